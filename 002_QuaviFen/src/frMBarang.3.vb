@@ -1,0 +1,284 @@
+Imports System.IO
+Imports MySql.Data.MySqlClient
+Imports DevExpress.Utils
+Imports DevExpress.XtraReports.UI
+Imports BELREVEX
+
+Partial Public Class frMBARANG
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub RefreshData(ByVal sKLP As String, ByVal sKey As String)
+        Try
+            sSQL = "SELECT * FROM MBARANG WHERE KLP='" & sKLP & "' AND KODE='" & sKey & "'"
+            Dim rs As New DataSet
+            rs = GetDataSet("MBARANG", sSQL)
+            If rs.Tables("MBARANG").Rows.Count > 0 Then
+                txtKlp.Text = rs.Tables("MBARANG").Rows(0).Item("KLP").ToString
+                txtKode.Text = rs.Tables("MBARANG").Rows(0).Item("KODE").ToString
+                txtNama.Text = rs.Tables("MBARANG").Rows(0).Item("NAMA").ToString
+                txtPN.Text = rs.Tables("MBARANG").Rows(0).Item("PN").ToString
+                txtTracking.SelectedIndex = CInt(rs.Tables("MBARANG").Rows(0).Item("TRACKING")) - 1
+                txtStn.Text = rs.Tables("MBARANG").Rows(0).Item("SATUAN").ToString
+
+                If iLevelUser.ToUpper = "SALES" Then
+                    LabelControl5.Visible = False
+                    txtStdBeli.Visible = False
+                Else
+                    LabelControl5.Visible = True
+                    txtStdBeli.Visible = True
+                End If
+
+                txtHBeli.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("HBELI"))
+                txtHJual.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("HJUAL"))
+                txtHJual2.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("HJUAL2"))
+                txtHJual3.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("HJUAL3"))
+                txtHJual4.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("HJUAL4"))
+
+                txtStdBeli.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("BELI"))
+                txtStdJual.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("JUAL"))
+                txtMinJual.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("MIN_JUAL"))
+                txtMinStock.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("MIN_STOCK"))
+                txtMaxStock.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("MAX_STOCK"))
+                txtBarcode.Text = rs.Tables("MBARANG").Rows(0).Item("BARCODE").ToString
+                txtKet.Text = rs.Tables("MBARANG").Rows(0).Item("KET").ToString
+                rbMarkUp.SelectedIndex = CInt(rs.Tables("MBARANG").Rows(0).Item("JMARKUP"))
+                txtMarkUp.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("MARKUP"))
+                txtPoin.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("POIN"))
+                rbDisc.SelectedIndex = CInt(rs.Tables("MBARANG").Rows(0).Item("JDISC"))
+                txtDisc.Value = CDbl(rs.Tables("MBARANG").Rows(0).Item("DISC"))
+
+                If CBool(rs.Tables("MBARANG").Rows(0).Item("AKTIF")) = True Then
+                    chkAktif.Checked = True
+                Else
+                    chkAktif.Checked = False
+                End If
+
+                If iLevelUser.ToUpper = "ADMIN" Then
+                    chkAktif.Visible = True
+                Else
+                    chkAktif.Visible = False
+                End If
+
+                PictureEdit1.Image = GetImageFromDB("MBARANG", "KLP='" & rs.Tables("MBARANG").Rows(0).Item("KLP").ToString & "' AND KODE='" & rs.Tables("MBARANG").Rows(0).Item("KODE").ToString & "'", "GAMBAR")
+                If PictureEdit1.Image Is Nothing Then
+                    PictureEdit1.Image = PictureEdit2.Image
+                End If
+
+                RefreshGrid(txtKlp.Text, txtKode.Text)
+                RefreshGridPecahan()
+
+                cmdUbah.Enabled = True
+                cmdHapus.Enabled = True
+                bEdit = True
+                sLastKLP = txtKlp.Text
+                sLastKode = txtKode.Text
+            Else
+                ClearForm()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+        End Try
+    End Sub
+
+    Private Sub SimpanData()
+        Try
+            Dim sStr() As String = txtKode.Text.Split(".")
+            Dim iLen As Integer = 0
+            iLen = sStr.Length
+
+            If bEdit = False Then
+                If bValidFieldValue("MBARANG", "KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'") = True Then AutoKode()
+
+                sSQL = "INSERT INTO" & _
+                " MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,BELI,JUAL,MIN_JUAL,MIN_STOCK,MAX_STOCK,KET,BARCODE,HBELI,HJUAL,HJUAL2,HJUAL3,HJUAL4,AKTIF,JMARKUP,MARKUP,POIN,JDISC,DISC)" & _
+                " VALUES('" & txtKlp.Text & "','" & txtKode.Text & _
+                "','" & txtNama.Text.Replace("'", "`") & _
+                "','" & txtPN.Text.Replace("'", "`") & _
+                "'," & txtTracking.SelectedIndex + 1 & _
+                ",'" & txtStn.Text & "'," & txtStdBeli.Value & "," & txtStdJual.Value & "," & _
+                txtMinJual.Value & "," & txtMinStock.Value & "," & txtMaxStock.Value & ",'" & txtKet.Text.Replace("'", "`") & "','" & _
+                txtBarcode.Text & "'," & _
+                txtHBeli.Value & "," & _
+                IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "2", txtHGrosir.Value, txtHJual.Value) & "," & _
+                IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1", txtHEceran.Value, txtHJual2.Value) & "," & _
+                txtHJual3.Value & "," & _
+                txtHJual4.Value & ",1,'" & _
+                rbMarkUp.SelectedIndex & "'," & txtMarkUp.Value & "," & txtPoin.Value & ",'" & rbDisc.SelectedIndex & "','" & txtDisc.Value & "')"
+                ExecuteSQL(sSQL)
+            Else
+                sSQL = "UPDATE MBARANG SET KLP='" & txtKlp.Text & _
+                "',NAMA='" & txtNama.Text.Replace("'", "`") & _
+                "',PN='" & txtPN.Text.Replace("'", "`") & _
+                "',TRACKING=" & txtTracking.SelectedIndex + 1 & _
+                ",SATUAN='" & txtStn.Text & _
+                "',BELI=" & txtStdBeli.Value & _
+                ",JUAL=" & txtStdJual.Value & _
+                ",MIN_JUAL=" & txtMinJual.Value & _
+                ",MIN_STOCK=" & txtMinStock.Value & _
+                ",MAX_STOCK=" & txtMaxStock.Value & _
+                ",KET='" & txtKet.Text.Replace("'", "`") & _
+                "',BARCODE='" & txtBarcode.Text & _
+                "',HBELI=" & txtHBeli.Value & _
+                ",HJUAL=" & IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "2", txtHGrosir.Value, txtHJual.Value) & _
+                ",HJUAL2=" & IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1", txtHEceran.Value, txtHJual2.Value) & _
+                ",HJUAL3=" & txtHJual3.Value & _
+                ",HJUAL4=" & txtHJual4.Value & _
+                ",AKTIF=" & IIf(chkAktif.Checked = True, 1, 0) & _
+                ",JMARKUP='" & rbMarkUp.SelectedIndex & _
+                "',MARKUP=" & txtMarkUp.Value & _
+                ",POIN=" & txtPoin.Value & _
+                ",JDISC='" & rbDisc.SelectedIndex & _
+                "',DISC='" & txtDisc.Value & _
+                "' WHERE KLP='" & txtKlp.Text & _
+                "' AND KODE='" & txtKode.Text & "'"
+                ExecuteSQL(sSQL)
+
+                sSQL = "UPDATE MBARCODE SET HARGA=" & txtHJual.Value & " WHERE BARCODE='" & txtBarcode.Text & "'"
+                ExecuteSQL(sSQL)
+
+                ExecuteSQL("UPDATE TPERSEDIAANAWALB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TBELIB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TJUALB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TRETURBELIB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TRETURJUALB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TREFUNDBELIB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TREFUNDJUALB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TTERIMARETURB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TGANTIRETURB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TTRANSFERGUDANGB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TADJUSTMENTSTOCKB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TTUKARSNJUAL SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TTUKARSNJUAL SET NAMA2='" & txtNama.Text & "' WHERE KLP2='" & txtKlp.Text & "' AND KODE2='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TTUKARSNBELI SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
+                ExecuteSQL("UPDATE TTUKARSNBELI SET NAMA2='" & txtNama.Text & "' WHERE KLP2='" & txtKlp.Text & "' AND KODE2='" & txtKode.Text & "'")
+
+                bEdit = False
+            End If
+
+            UpdateGambar()
+            sLastKLP = txtKlp.Text
+            sLastKode = txtKode.Text
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+        End Try
+    End Sub
+
+    Private Sub UpdateGambar()
+        Dim sStr() As String = OpenConnection().Split(";")
+        Select Case sStr(0)
+            Case "0", "1"
+                MsgBox(sStr(1))
+                Exit Sub
+        End Select
+        Dim cmd As MySqlCommand
+        cmd = CN.CreateCommand
+        cmd.CommandText = "UPDATE MBARANG SET GAMBAR=@Gambar WHERE KLP=@Klp AND KODE=@Kode"
+        cmd.Parameters.AddWithValue("@Klp", txtKlp.Text)
+        cmd.Parameters.AddWithValue("@Kode", txtKode.Text)
+
+        If PictureEdit1.Image Is Nothing Then
+            PictureEdit1.Image = PictureEdit2.Image
+        End If
+
+        Dim fs As MemoryStream
+        Dim bArr() As Byte
+        Dim bm As Bitmap
+        Try
+            fs = New MemoryStream()
+            bm = ResizeImage(PictureEdit1.Image, 256, 256)
+            bm.Save(fs, Imaging.ImageFormat.Jpeg)
+            bArr = fs.ToArray()
+            fs.Close()
+            cmd.Parameters.AddWithValue("@Gambar", bArr)
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+        cmd.Dispose()
+
+        CN.Close()
+    End Sub
+
+    Private Function DataIsValid() As Boolean
+        Try
+            If txtKlp.Text.Trim = "" Then
+                MsgBox("Kel. Barang tidak boleh kosong.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                txtKlp.Focus()
+                Return False
+            End If
+
+            If bValidFieldValue("MKLPBARANG", "KODE='" & txtKlp.Text & "'") = False Then
+                MsgBox("Salah pengisian dikolom Kel. Barang.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                txtKlp.Focus()
+                Return False
+            End If
+
+            If txtKode.Text.Trim = "" Then
+                MsgBox("Kode tidak boleh kosong.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                txtKode.Focus()
+                Return False
+            End If
+
+            If txtNama.Text.Trim = "" Then
+                MsgBox("Nama tidak boleh kosong.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                txtNama.Focus()
+                Return False
+            End If
+
+            If bEdit = False Then
+                If txtPN.Text.Trim = "" Then
+                    MsgBox("P/N tidak boleh kosong.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                    txtPN.Focus()
+                    Return False
+                End If
+
+                If bValidFieldValue("MBARANG", "PN='" & txtPN.Text & "'") = True Then
+                    MsgBox("PN sudah ada.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                    txtPN.Focus()
+                    Return False
+                End If
+            End If
+
+            If txtStn.Text.Trim = "" Then
+                MsgBox("Satuan tidak boleh kosong.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                txtStn.Focus()
+                Return False
+            End If
+
+            If bValidFieldValue("MSATUAN", "KODE='" & txtStn.Text & "'") = False Then
+                MsgBox("Salah pengisian dikolom Satuan.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                txtStn.Focus()
+                Return False
+            End If
+
+            If txtTracking.SelectedIndex < 0 Then
+                MsgBox("Tracking tidak boleh kosong.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                txtTracking.Focus()
+                Return False
+            End If
+
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+        End Try
+    End Function
+
+    Private Sub RefreshGrid(ByVal sKLP As String, ByVal sKey As String)
+        Try
+            sSQL = "SELECT A.KODE,A.NAMA,B.STOCK FROM MGUDANG A INNER JOIN MGUDANGDetil B ON A.KODE=B.GD WHERE B.KLP=@KLP AND B.KODE=@KODE " & IIf(sToko = sTokoPusat, "", "AND B.CABANG=@CABANG") & " -- ORDER BY A.KODE"
+            rsCMD = New MySqlCommand(sSQL.ToUpper, CN)
+            rsCMD.CommandType = CommandType.Text
+            rsCMD.Parameters.AddWithValue("@KLP", sKLP.ToUpper)
+            rsCMD.Parameters.AddWithValue("@KODE", sKey.ToUpper)
+            If sToko <> sTokoPusat Then
+                rsCMD.Parameters.AddWithValue("@CABANG", sToko.ToUpper)
+            End If
+            rsDA = New MySqlDataAdapter(rsCMD)
+            Dim rsMS As New DataSet
+            rsDA.Fill(rsMS)
+            grdGrid.DataSource = rsMS.Tables(0)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,51 @@
+Partial Class frMPERKIRAAN
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblToko As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKet As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdKeluar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdTabel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdCetak As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSimpan As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdHapus As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdUbah As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdTambah As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cboTipe As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtLevel6 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaLevel6 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLevel5 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaLevel5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLevel4 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaLevel4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLevel3 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaLevel3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLevel2 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaLevel2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLevel1 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaLevel1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cboSaldoNormal As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents cboKeuangan As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents cboSubPerkiraan As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents txtUpload As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PB1 As DevExpress.XtraEditors.ProgressBarControl
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+End Class

@@ -1,0 +1,148 @@
+Imports BELREVEX.CELLULAR
+Partial Public Class frmGantiRetur
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub PromptBRG()
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) = False Then Return
+
+        ' Each row is a returned item the customer still has to be given. SISA is the quantity
+        ' returned minus the quantity already replaced. For example, 5 returned and 3 replaced
+        ' gives SISA 2.
+        sSQL = "SELECT T1.NAMA,T1.PN,T1.TRACKING,(T1.QTY-IFNULL(T2.QTY,0)) AS SISA,T1.HARGA,T1.MIN_JUAL,T1.KODE,T1.KLP,T1.SATUAN FROM(" & vbCrLf
+        sSQL += "SELECT SUM(B.QTY) AS QTY,B.KLP,B.KODE,MBarang.NAMA,MBarang.PN,B.TRACKING,AVG(B.HARGA) AS HARGA,MBarang.MIN_JUAL,B.SATUAN FROM TReturJualA A " & vbCrLf
+        sSQL += "INNER JOIN TReturJualB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
+        sSQL += "INNER JOIN MBarang ON B.KLP=MBarang.KLP AND B.KODE=MBarang.KODE " & vbCrLf
+        ' Returns whose REF is 'POTONG NOTA' are left out, so they are never offered for
+        ' replacement. Backslashes are doubled as well as quotes because MySQL treats a backslash
+        ' inside a string literal as an escape.
+        sSQL += "WHERE A.REF<>'POTONG NOTA' AND A.PELANGGAN='" & txtPelanggan.Text.Replace("\", "\\").Replace("'", "''") & "' " & vbCrLf
+        sSQL += "GROUP BY B.KLP,B.KODE,MBarang.NAMA,MBarang.PN,B.TRACKING,MBarang.MIN_JUAL,B.SATUAN" & vbCrLf
+        sSQL += ") T1 " & vbCrLf
+        sSQL += "LEFT JOIN" & vbCrLf
+        ' Replacements are totalled per KLP and KODE only, then matched back to every return row
+        ' with the same item.
+        sSQL += "(SELECT IFNULL(SUM(B.QTY),0) AS QTY,B.KLP,B.KODE FROM TGantiReturA A INNER JOIN TGantiReturB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
+        sSQL += "WHERE A.PELANGGAN='" & txtPelanggan.Text.Replace("\", "\\").Replace("'", "''") & "' " & vbCrLf
+        sSQL += "GROUP BY B.KLP,B.KODE " & vbCrLf
+        sSQL += ") T2 ON T1.KLP=T2.KLP AND T1.KODE=T2.KODE" & vbCrLf
+
+        ' The LEFT JOIN leaves T2.QTY null for items never replaced, so IFNULL counts them as 0
+        ' replaced. Items with nothing left to replace are dropped.
+        sSQL += "WHERE (T1.QTY-IFNULL(T2.QTY,0))>0 " & vbCrLf
+
+        ' The result maps to sValues by position: 0 NAMA, 2 TRACKING, 6 KODE, 7 KLP, 8 SATUAN.
+        ' Columns with width 0 are hidden but still returned.
+        If ShowPrompt("PromptBRG Barang", sSQL, "MBARANG", _
+                   New String() {"Nama Barang", "P/N", " ", "Persediaan", "Harga Retur", "Min. Jual", "Kode", " ", " ", " ", "Toko"}, _
+                   False, New String() {"NAMA"}, New Integer() {380, 100, 20, 100, 100, 100, 0, 0, 0, 0, 60}, _
+                   New Boolean() {True, False, False, True, True, True, False, False, False, False, IIf(bAdaToko = True, True, False)}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") = True Then
+            ' Stays True while the code writes the row's cells. It is cleared only after focus
+            ' returns to NAMA.
+            bPromptGrid = True
+            ' The grid price is the last sale price for this KLP and KODE, not the averaged return
+            ' price shown in the prompt.
+            Dim dHargaBeli As Double = GetHargaJualTerakhir(sValues(7), sValues(6))
+            Dim dTotalPoin As Double = 0
+            If bAdaPoin = True Then
+                dTotalPoin = GetFieldValue("MBARANG", "KLP='" & sValues(7).Replace("\", "\\").Replace("'", "''") & "' AND KODE='" & sValues(6).Replace("\", "\\").Replace("'", "''") & "'", "POIN", "")
+            End If
+            If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) = True Then
+                bPromptGrid = True
+                ' AddNewRow turns the new-item row into a real row before its cells are set.
+                ' UpdateCurrentRow then commits it.
+                GridView1.AddNewRow()
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TRACKING"), sValues(2))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KODE"), sValues(6))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KLP"), sValues(7))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SATUAN"), sValues(8))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("HARGA"), dHargaBeli)
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("DISC"), "0")
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NILAI_DISC"), "0")
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TOTAL"), "0")
+                ' A replacement row always starts at quantity 1 with no discount.
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("QTY"), "1")
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NO_FAKTUR"), txtFaktur.Text)
+                ' The warehouse is the logged-in user's GD from MLOGIN when it is not empty.
+                ' Otherwise it is the system GD3 from MSYSTEM. IIf evaluates every argument, so
+                ' all three lookups run each time.
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), IIf(GetFieldValue("MLOGIN", "UID='" & sUserName.Replace("\", "\\").Replace("'", "''") & "'", "GD", "").ToString <> "", GetFieldValue("MLOGIN", "UID='" & sUserName.Replace("\", "\\").Replace("'", "''") & "'", "GD", "").ToString(), GetFieldValue("MSYSTEM", "", "GD3", "").ToString()))
+                ' INPOS is looked up by the key "KLP.KODE".
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("INPOS"), GetINPOS(sValues(7) & "." & sValues(6)))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("POIN"), "0")
+                bPromptGrid = True
+                GridView1.UpdateCurrentRow()
+            Else
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TRACKING"), sValues(2))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KODE"), sValues(6))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KLP"), sValues(7))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SATUAN"), sValues(8))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("HARGA"), dHargaBeli)
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("DISC"), "0")
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NILAI_DISC"), "0")
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TOTAL"), "0")
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("QTY"), "1")
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NO_FAKTUR"), txtFaktur.Text)
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), IIf(GetFieldValue("MLOGIN", "UID='" & sUserName.Replace("\", "\\").Replace("'", "''") & "'", "GD", "").ToString <> "", GetFieldValue("MLOGIN", "UID='" & sUserName.Replace("\", "\\").Replace("'", "''") & "'", "GD", "").ToString(), GetFieldValue("MSYSTEM", "", "GD3", "").ToString()))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("INPOS"), GetINPOS(sValues(7) & "." & sValues(6)))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("POIN"), "0")
+            End If
+            GridView1.FocusedColumn = GridView1.Columns("NAMA")
+            bPromptGrid = False
+        End If
+    End Sub
+    Private Sub reLookNama_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles reLookNama.ButtonClick
+        PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles reLookNama.KeyDown
+        If e.KeyCode = Keys.F1 Then
+            PromptBRG()
+        End If
+    End Sub
+    Private Sub repLookGD_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        PromptGD()
+    End Sub
+    Private Sub repLookGD_KeyDown(sender As Object, e As KeyEventArgs)
+        If e.KeyCode = Keys.F2 Then
+            PromptGD()
+        End If
+    End Sub
+    ''' <summary>
+    ''' Only the chosen warehouse code (sValues(0), KODE) is written, into the focused row's GD
+    ''' cell. No other cell changes.
+    ''' </summary>
+    Private Sub PromptGD()
+        If ShowPrompt("Prompt Gudang", "SELECT KODE,NAMA,AL1,AL2,TELP FROM MGUDANG", "MGUDANG", _
+                New String() {"Kode", "Nama", "Alamat", "Alamat2", "Telpon"}, False, New String() {}, New Integer() {50, 100, 100, 100, 75}, New Boolean() {True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") = True Then
+            bPromptGrid = True
+            If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) = True Then
+                bPromptGrid = True
+                ' Same pattern as the item prompt: the new-item row is made real, filled, then
+                ' committed.
+                GridView1.AddNewRow()
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), sValues(0))
+                bPromptGrid = True
+                GridView1.UpdateCurrentRow()
+            Else
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), sValues(0))
+            End If
+            GridView1.FocusedColumn = GridView1.Columns("GD")
+            bPromptGrid = False
+        End If
+    End Sub
+    Private Sub txtTerm_EditValueChanged(sender As Object, e As EventArgs) Handles txtTerm.EditValueChanged
+        ' The due date is the invoice date plus the term in days. For example, a date of the 1st
+        ' with a term of 30 gives the 31st.
+        dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
+    End Sub
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        ' Closing through this button clears bPrint and switches from the media panel to the SN
+        ' panel.
+        bPrint = False
+        Me.panelMedia.Visible = False
+        Me.panelSN.Visible = True
+        Me.SimpleButton5.Focus()
+    End Sub
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmGantiRetur2
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents PanelCetak As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelTipeCetak As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton13 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SimpleButton9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents panelMedia As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents panelSN As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cboTipeKertas As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CheckEdit1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents panelPelangganUmum As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cmdOkUmum As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtTelpUmum As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAL2Umum As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtAL1Umum As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaUmum As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Public WithEvents grdGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ROW_NO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NOTA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents KLP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents KODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NAMA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents reLookNama As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GUDANG As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repLookGD As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents HARGA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repHarga As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
+    Friend WithEvents repSP As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repEdit As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents repDelete As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PanelControl8 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton12 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton11 As DevExpress.XtraEditors.SimpleButton
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapFormatPersediaan
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,601 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLapHistorisBarang
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl()
+        Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
+        Me.txtNamaSupp_s = New DevExpress.XtraEditors.TextEdit()
+        Me.txtNamaSupp_d = New DevExpress.XtraEditors.TextEdit()
+        Me.txtSupp_d = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtSupp_s = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl()
+        Me.cboRelasi = New DevExpress.XtraEditors.ImageComboBoxEdit()
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl()
+        Me.ImageComboBoxEdit1 = New DevExpress.XtraEditors.ImageComboBoxEdit()
+        Me.txtNamaKel = New DevExpress.XtraEditors.TextEdit()
+        Me.txtPN = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtToko = New DevExpress.XtraEditors.ButtonEdit()
+        Me.lblToko = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNamaBarang = New DevExpress.XtraEditors.TextEdit()
+        Me.txtNamaToko = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKodeBarang = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
+        Me.dtTgl_s = New DevExpress.XtraEditors.DateEdit()
+        Me.txtKlpBarang = New DevExpress.XtraEditors.ButtonEdit()
+        Me.dtTgl_d = New DevExpress.XtraEditors.DateEdit()
+        Me.txtNamaGD = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtGD = New DevExpress.XtraEditors.ButtonEdit()
+        Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupControl1.SuspendLayout()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl2.SuspendLayout()
+        CType(Me.txtNamaSupp_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaSupp_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtSupp_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtSupp_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cboRelasi.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ImageComboBoxEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaKel.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtPN.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtToko.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaToko.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKodeBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKlpBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaGD.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtGD.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupControl1
+        '
+        Me.GroupControl1.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupControl1.AppearanceCaption.ForeColor = System.Drawing.Color.Black
+        Me.GroupControl1.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl1.AppearanceCaption.Options.UseForeColor = True
+        Me.GroupControl1.Controls.Add(Me.txtNamaSupp_s)
+        Me.GroupControl1.Controls.Add(Me.PanelControl2)
+        Me.GroupControl1.Controls.Add(Me.txtNamaSupp_d)
+        Me.GroupControl1.Controls.Add(Me.PanelControl1)
+        Me.GroupControl1.Controls.Add(Me.txtSupp_d)
+        Me.GroupControl1.Controls.Add(Me.cboRelasi)
+        Me.GroupControl1.Controls.Add(Me.LabelControl9)
+        Me.GroupControl1.Controls.Add(Me.LabelControl3)
+        Me.GroupControl1.Controls.Add(Me.txtSupp_s)
+        Me.GroupControl1.Controls.Add(Me.LabelControl10)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(1036, 483)
+        Me.GroupControl1.TabIndex = 0
+        Me.GroupControl1.Text = "Laporan Historis Barang"
+        '
+        'PanelControl2
+        '
+        Me.PanelControl2.Controls.Add(Me.LabelControl8)
+        Me.PanelControl2.Controls.Add(Me.LabelControl7)
+        Me.PanelControl2.Controls.Add(Me.ImageComboBoxEdit1)
+        Me.PanelControl2.Controls.Add(Me.txtNamaKel)
+        Me.PanelControl2.Controls.Add(Me.txtPN)
+        Me.PanelControl2.Controls.Add(Me.txtToko)
+        Me.PanelControl2.Controls.Add(Me.lblToko)
+        Me.PanelControl2.Controls.Add(Me.txtNamaBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl2)
+        Me.PanelControl2.Controls.Add(Me.LabelControl5)
+        Me.PanelControl2.Controls.Add(Me.txtKodeBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl6)
+        Me.PanelControl2.Controls.Add(Me.LabelControl4)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_s)
+        Me.PanelControl2.Controls.Add(Me.txtKlpBarang)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_d)
+        Me.PanelControl2.Controls.Add(Me.txtNamaGD)
+        Me.PanelControl2.Controls.Add(Me.LabelControl1)
+        Me.PanelControl2.Controls.Add(Me.txtGD)
+        Me.PanelControl2.Controls.Add(Me.txtNamaToko)
+        Me.PanelControl2.Location = New System.Drawing.Point(12, 30)
+        Me.PanelControl2.Name = "PanelControl2"
+        Me.PanelControl2.Size = New System.Drawing.Size(527, 178)
+        Me.PanelControl2.TabIndex = 0
+        '
+        'txtNamaSupp_s
+        '
+        Me.txtNamaSupp_s.Location = New System.Drawing.Point(768, 90)
+        Me.txtNamaSupp_s.Name = "txtNamaSupp_s"
+        Me.txtNamaSupp_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaSupp_s.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaSupp_s.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaSupp_s.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaSupp_s.Properties.ReadOnly = True
+        Me.txtNamaSupp_s.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaSupp_s.TabIndex = 118
+        Me.txtNamaSupp_s.Visible = False
+        '
+        'txtNamaSupp_d
+        '
+        Me.txtNamaSupp_d.Location = New System.Drawing.Point(768, 66)
+        Me.txtNamaSupp_d.Name = "txtNamaSupp_d"
+        Me.txtNamaSupp_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaSupp_d.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaSupp_d.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaSupp_d.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaSupp_d.Properties.ReadOnly = True
+        Me.txtNamaSupp_d.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaSupp_d.TabIndex = 117
+        Me.txtNamaSupp_d.Visible = False
+        '
+        'txtSupp_d
+        '
+        Me.txtSupp_d.EditValue = ""
+        Me.txtSupp_d.Location = New System.Drawing.Point(668, 66)
+        Me.txtSupp_d.Name = "txtSupp_d"
+        Me.txtSupp_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSupp_d.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtSupp_d.Properties.Appearance.Options.UseFont = True
+        Me.txtSupp_d.Properties.Appearance.Options.UseForeColor = True
+        Me.txtSupp_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtSupp_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtSupp_d.Properties.MaxLength = 5
+        Me.txtSupp_d.Size = New System.Drawing.Size(94, 20)
+        Me.txtSupp_d.TabIndex = 1
+        Me.txtSupp_d.Visible = False
+        '
+        'LabelControl9
+        '
+        Me.LabelControl9.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl9.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl9.Location = New System.Drawing.Point(568, 68)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(51, 14)
+        Me.LabelControl9.TabIndex = 115
+        Me.LabelControl9.Text = "Supplier :"
+        Me.LabelControl9.Visible = False
+        '
+        'txtSupp_s
+        '
+        Me.txtSupp_s.EditValue = ""
+        Me.txtSupp_s.Location = New System.Drawing.Point(668, 90)
+        Me.txtSupp_s.Name = "txtSupp_s"
+        Me.txtSupp_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSupp_s.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtSupp_s.Properties.Appearance.Options.UseFont = True
+        Me.txtSupp_s.Properties.Appearance.Options.UseForeColor = True
+        Me.txtSupp_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtSupp_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtSupp_s.Properties.MaxLength = 5
+        Me.txtSupp_s.Size = New System.Drawing.Size(94, 20)
+        Me.txtSupp_s.TabIndex = 2
+        Me.txtSupp_s.Visible = False
+        '
+        'LabelControl10
+        '
+        Me.LabelControl10.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl10.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl10.Location = New System.Drawing.Point(568, 92)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Size = New System.Drawing.Size(72, 14)
+        Me.LabelControl10.TabIndex = 116
+        Me.LabelControl10.Text = "s/d Supplier :"
+        Me.LabelControl10.Visible = False
+        '
+        'LabelControl8
+        '
+        Me.LabelControl8.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl8.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl8.Location = New System.Drawing.Point(14, 10)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Size = New System.Drawing.Size(28, 14)
+        Me.LabelControl8.TabIndex = 55
+        Me.LabelControl8.Text = "P/N :"
+        '
+        'cboRelasi
+        '
+        Me.cboRelasi.EditValue = CType(0, Short)
+        Me.cboRelasi.Location = New System.Drawing.Point(668, 42)
+        Me.cboRelasi.Name = "cboRelasi"
+        Me.cboRelasi.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboRelasi.Properties.Appearance.Options.UseFont = True
+        Me.cboRelasi.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cboRelasi.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Supplier", CType(0, Short), -1), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Pelanggan", CType(1, Short), -1)})
+        Me.cboRelasi.Size = New System.Drawing.Size(94, 20)
+        Me.cboRelasi.TabIndex = 0
+        Me.cboRelasi.Visible = False
+        '
+        'LabelControl7
+        '
+        Me.LabelControl7.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl7.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl7.Location = New System.Drawing.Point(15, 130)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(57, 14)
+        Me.LabelControl7.TabIndex = 54
+        Me.LabelControl7.Text = "Transaksi :"
+        '
+        'ImageComboBoxEdit1
+        '
+        Me.ImageComboBoxEdit1.EditValue = CType(0, Short)
+        Me.ImageComboBoxEdit1.Location = New System.Drawing.Point(114, 127)
+        Me.ImageComboBoxEdit1.Name = "ImageComboBoxEdit1"
+        Me.ImageComboBoxEdit1.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ImageComboBoxEdit1.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.ImageComboBoxEdit1.Properties.Appearance.Options.UseFont = True
+        Me.ImageComboBoxEdit1.Properties.Appearance.Options.UseForeColor = True
+        Me.ImageComboBoxEdit1.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ImageComboBoxEdit1.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Semua Transaksi", CType(0, Short), -1), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Hanya Pembelian", CType(1, Short), -1), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Hanya Penjualan", CType(2, Short), -1)})
+        Me.ImageComboBoxEdit1.Size = New System.Drawing.Size(181, 20)
+        Me.ImageComboBoxEdit1.TabIndex = 9
+        '
+        'txtNamaKel
+        '
+        Me.txtNamaKel.Location = New System.Drawing.Point(214, 31)
+        Me.txtNamaKel.Name = "txtNamaKel"
+        Me.txtNamaKel.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaKel.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaKel.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaKel.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaKel.Properties.ReadOnly = True
+        Me.txtNamaKel.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaKel.TabIndex = 53
+        '
+        'txtPN
+        '
+        Me.txtPN.EditValue = ""
+        Me.txtPN.Location = New System.Drawing.Point(114, 7)
+        Me.txtPN.Name = "txtPN"
+        Me.txtPN.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPN.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtPN.Properties.Appearance.Options.UseFont = True
+        Me.txtPN.Properties.Appearance.Options.UseForeColor = True
+        Me.txtPN.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtPN.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtPN.Properties.MaxLength = 20
+        Me.txtPN.Size = New System.Drawing.Size(400, 20)
+        Me.txtPN.TabIndex = 3
+        '
+        'LabelControl3
+        '
+        Me.LabelControl3.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl3.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl3.Location = New System.Drawing.Point(568, 45)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(37, 14)
+        Me.LabelControl3.TabIndex = 52
+        Me.LabelControl3.Text = "Relasi :"
+        Me.LabelControl3.Visible = False
+        '
+        'txtToko
+        '
+        Me.txtToko.Location = New System.Drawing.Point(114, 151)
+        Me.txtToko.Name = "txtToko"
+        Me.txtToko.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtToko.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtToko.Properties.Appearance.Options.UseFont = True
+        Me.txtToko.Properties.Appearance.Options.UseForeColor = True
+        Me.txtToko.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtToko.Properties.MaxLength = 2
+        Me.txtToko.Size = New System.Drawing.Size(51, 20)
+        Me.txtToko.TabIndex = 10
+        '
+        'lblToko
+        '
+        Me.lblToko.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblToko.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.lblToko.Location = New System.Drawing.Point(14, 153)
+        Me.lblToko.Name = "lblToko"
+        Me.lblToko.Size = New System.Drawing.Size(48, 14)
+        Me.lblToko.TabIndex = 30
+        Me.lblToko.Text = "Cabang :"
+        '
+        'txtNamaBarang
+        '
+        Me.txtNamaBarang.Location = New System.Drawing.Point(214, 55)
+        Me.txtNamaBarang.Name = "txtNamaBarang"
+        Me.txtNamaBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaBarang.Properties.ReadOnly = True
+        Me.txtNamaBarang.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaBarang.TabIndex = 50
+        '
+        'txtNamaToko
+        '
+        Me.txtNamaToko.Location = New System.Drawing.Point(171, 151)
+        Me.txtNamaToko.Name = "txtNamaToko"
+        Me.txtNamaToko.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaToko.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaToko.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaToko.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaToko.Properties.ReadOnly = True
+        Me.txtNamaToko.Size = New System.Drawing.Size(343, 20)
+        Me.txtNamaToko.TabIndex = 31
+        '
+        'LabelControl2
+        '
+        Me.LabelControl2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl2.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl2.Location = New System.Drawing.Point(14, 57)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(77, 14)
+        Me.LabelControl2.TabIndex = 49
+        Me.LabelControl2.Text = "Kode Barang :"
+        '
+        'LabelControl5
+        '
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl5.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl5.Location = New System.Drawing.Point(305, 83)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(17, 14)
+        Me.LabelControl5.TabIndex = 21
+        Me.LabelControl5.Text = "s/d"
+        '
+        'txtKodeBarang
+        '
+        Me.txtKodeBarang.EditValue = ""
+        Me.txtKodeBarang.Location = New System.Drawing.Point(114, 55)
+        Me.txtKodeBarang.Name = "txtKodeBarang"
+        Me.txtKodeBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKodeBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtKodeBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtKodeBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtKodeBarang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKodeBarang.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKodeBarang.Properties.MaxLength = 5
+        Me.txtKodeBarang.Size = New System.Drawing.Size(94, 20)
+        Me.txtKodeBarang.TabIndex = 5
+        '
+        'LabelControl6
+        '
+        Me.LabelControl6.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl6.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl6.Location = New System.Drawing.Point(14, 79)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(51, 14)
+        Me.LabelControl6.TabIndex = 19
+        Me.LabelControl6.Text = "Tanggal :"
+        '
+        'LabelControl4
+        '
+        Me.LabelControl4.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl4.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl4.Location = New System.Drawing.Point(14, 34)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(69, 14)
+        Me.LabelControl4.TabIndex = 47
+        Me.LabelControl4.Text = "Klp. Barang :"
+        '
+        'dtTgl_s
+        '
+        Me.dtTgl_s.EditValue = ""
+        Me.dtTgl_s.Location = New System.Drawing.Point(333, 79)
+        Me.dtTgl_s.Name = "dtTgl_s"
+        Me.dtTgl_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_s.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.dtTgl_s.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_s.Properties.Appearance.Options.UseForeColor = True
+        Me.dtTgl_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.dtTgl_s.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_s.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_s.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl_s.Properties.Mask.BeepOnError = True
+        Me.dtTgl_s.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_s.Properties.MaxLength = 30
+        Me.dtTgl_s.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_s.Size = New System.Drawing.Size(181, 20)
+        Me.dtTgl_s.TabIndex = 7
+        '
+        'txtKlpBarang
+        '
+        Me.txtKlpBarang.EditValue = ""
+        Me.txtKlpBarang.Location = New System.Drawing.Point(114, 31)
+        Me.txtKlpBarang.Name = "txtKlpBarang"
+        Me.txtKlpBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKlpBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtKlpBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtKlpBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtKlpBarang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKlpBarang.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKlpBarang.Properties.MaxLength = 5
+        Me.txtKlpBarang.Size = New System.Drawing.Size(94, 20)
+        Me.txtKlpBarang.TabIndex = 4
+        '
+        'dtTgl_d
+        '
+        Me.dtTgl_d.EditValue = ""
+        Me.dtTgl_d.Location = New System.Drawing.Point(114, 79)
+        Me.dtTgl_d.Name = "dtTgl_d"
+        Me.dtTgl_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_d.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.dtTgl_d.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_d.Properties.Appearance.Options.UseForeColor = True
+        Me.dtTgl_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.dtTgl_d.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_d.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_d.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl_d.Properties.Mask.BeepOnError = True
+        Me.dtTgl_d.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_d.Properties.MaxLength = 30
+        Me.dtTgl_d.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_d.Size = New System.Drawing.Size(181, 20)
+        Me.dtTgl_d.TabIndex = 6
+        '
+        'txtNamaGD
+        '
+        Me.txtNamaGD.Location = New System.Drawing.Point(171, 103)
+        Me.txtNamaGD.Name = "txtNamaGD"
+        Me.txtNamaGD.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaGD.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaGD.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaGD.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaGD.Properties.ReadOnly = True
+        Me.txtNamaGD.Size = New System.Drawing.Size(343, 20)
+        Me.txtNamaGD.TabIndex = 35
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl1.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl1.Location = New System.Drawing.Point(14, 105)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(50, 14)
+        Me.LabelControl1.TabIndex = 33
+        Me.LabelControl1.Text = "Gudang :"
+        '
+        'txtGD
+        '
+        Me.txtGD.Location = New System.Drawing.Point(114, 103)
+        Me.txtGD.Name = "txtGD"
+        Me.txtGD.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtGD.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtGD.Properties.Appearance.Options.UseFont = True
+        Me.txtGD.Properties.Appearance.Options.UseForeColor = True
+        Me.txtGD.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtGD.Properties.MaxLength = 2
+        Me.txtGD.Size = New System.Drawing.Size(51, 20)
+        Me.txtGD.TabIndex = 8
+        '
+        'PanelControl1
+        '
+        Me.PanelControl1.Controls.Add(Me.SimpleButton2)
+        Me.PanelControl1.Controls.Add(Me.SimpleButton1)
+        Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl1.Location = New System.Drawing.Point(2, 441)
+        Me.PanelControl1.Name = "PanelControl1"
+        Me.PanelControl1.Size = New System.Drawing.Size(1032, 40)
+        Me.PanelControl1.TabIndex = 1
+        '
+        'SimpleButton2
+        '
+        Me.SimpleButton2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton2.Appearance.Options.UseFont = True
+        Me.SimpleButton2.Location = New System.Drawing.Point(120, 5)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Size = New System.Drawing.Size(109, 29)
+        Me.SimpleButton2.TabIndex = 1
+        Me.SimpleButton2.TabStop = False
+        Me.SimpleButton2.Text = "&Keluar"
+        '
+        'SimpleButton1
+        '
+        Me.SimpleButton1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton1.Appearance.Options.UseFont = True
+        Me.SimpleButton1.Location = New System.Drawing.Point(5, 5)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Size = New System.Drawing.Size(109, 29)
+        Me.SimpleButton1.TabIndex = 0
+        Me.SimpleButton1.TabStop = False
+        Me.SimpleButton1.Text = "&Preview"
+        '
+        'frmLapHistorisBarang
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1036, 483)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.KeyPreview = True
+        Me.Name = "frmLapHistorisBarang"
+        Me.Text = "Laporan Historis Barang"
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupControl1.ResumeLayout(False)
+        Me.GroupControl1.PerformLayout()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl2.ResumeLayout(False)
+        Me.PanelControl2.PerformLayout()
+        CType(Me.txtNamaSupp_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaSupp_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtSupp_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtSupp_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cboRelasi.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ImageComboBoxEdit1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaKel.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtPN.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtToko.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaToko.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKodeBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKlpBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaGD.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtGD.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtNamaKel As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtPN As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtToko As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lblToko As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaBarang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaToko As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKodeBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtTgl_s As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtKlpBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents dtTgl_d As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtNamaGD As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtGD As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ImageComboBoxEdit1 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboRelasi As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents txtNamaSupp_s As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaSupp_d As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSupp_d As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSupp_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+End Class

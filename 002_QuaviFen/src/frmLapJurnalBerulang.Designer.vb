@@ -1,0 +1,443 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLapJurnalBerulang
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl()
+        Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKode_s = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKode_d = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.dtTgl_s = New DevExpress.XtraEditors.DateEdit()
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl()
+        Me.dtTgl_d = New DevExpress.XtraEditors.DateEdit()
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNamaACCAkum = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtACCAkum = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNamaACCBiaya = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtACCBiaya = New DevExpress.XtraEditors.ButtonEdit()
+        Me.cboTgl = New DevExpress.XtraEditors.RadioGroup()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl1.SuspendLayout()
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupControl1.SuspendLayout()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl2.SuspendLayout()
+        CType(Me.txtKode_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKode_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaACCAkum.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtACCAkum.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaACCBiaya.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtACCBiaya.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cboTgl.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'PanelControl1
+        '
+        Me.PanelControl1.Controls.Add(Me.SimpleButton2)
+        Me.PanelControl1.Controls.Add(Me.SimpleButton1)
+        Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl1.Location = New System.Drawing.Point(0, 316)
+        Me.PanelControl1.Name = "PanelControl1"
+        Me.PanelControl1.Size = New System.Drawing.Size(992, 50)
+        Me.PanelControl1.TabIndex = 3
+        '
+        'SimpleButton2
+        '
+        Me.SimpleButton2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton2.Appearance.Options.UseFont = True
+        Me.SimpleButton2.Location = New System.Drawing.Point(116, 5)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Size = New System.Drawing.Size(109, 40)
+        Me.SimpleButton2.TabIndex = 1
+        Me.SimpleButton2.Text = "&Keluar"
+        '
+        'SimpleButton1
+        '
+        Me.SimpleButton1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton1.Appearance.Options.UseFont = True
+        Me.SimpleButton1.Location = New System.Drawing.Point(5, 5)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Size = New System.Drawing.Size(109, 40)
+        Me.SimpleButton1.TabIndex = 0
+        Me.SimpleButton1.Text = "&Preview"
+        '
+        'GroupControl1
+        '
+        Me.GroupControl1.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupControl1.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl1.Controls.Add(Me.PanelControl2)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(992, 316)
+        Me.GroupControl1.TabIndex = 5
+        Me.GroupControl1.Text = "Laporan Jurnal Berulang"
+        '
+        'PanelControl2
+        '
+        Me.PanelControl2.Controls.Add(Me.cboTgl)
+        Me.PanelControl2.Controls.Add(Me.LabelControl8)
+        Me.PanelControl2.Controls.Add(Me.txtKode_s)
+        Me.PanelControl2.Controls.Add(Me.LabelControl3)
+        Me.PanelControl2.Controls.Add(Me.LabelControl5)
+        Me.PanelControl2.Controls.Add(Me.txtKode_d)
+        Me.PanelControl2.Controls.Add(Me.LabelControl1)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_s)
+        Me.PanelControl2.Controls.Add(Me.LabelControl6)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_d)
+        Me.PanelControl2.Controls.Add(Me.LabelControl2)
+        Me.PanelControl2.Controls.Add(Me.LabelControl9)
+        Me.PanelControl2.Controls.Add(Me.txtNamaACCAkum)
+        Me.PanelControl2.Controls.Add(Me.LabelControl10)
+        Me.PanelControl2.Controls.Add(Me.txtACCAkum)
+        Me.PanelControl2.Controls.Add(Me.LabelControl7)
+        Me.PanelControl2.Controls.Add(Me.txtNamaACCBiaya)
+        Me.PanelControl2.Controls.Add(Me.LabelControl4)
+        Me.PanelControl2.Controls.Add(Me.txtACCBiaya)
+        Me.PanelControl2.Location = New System.Drawing.Point(10, 31)
+        Me.PanelControl2.Name = "PanelControl2"
+        Me.PanelControl2.Size = New System.Drawing.Size(484, 132)
+        Me.PanelControl2.TabIndex = 0
+        '
+        'LabelControl8
+        '
+        Me.LabelControl8.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl8.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl8.Appearance.Options.UseFont = True
+        Me.LabelControl8.Appearance.Options.UseForeColor = True
+        Me.LabelControl8.Location = New System.Drawing.Point(256, 11)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Size = New System.Drawing.Size(16, 14)
+        Me.LabelControl8.TabIndex = 87
+        Me.LabelControl8.Text = "s.d"
+        '
+        'txtKode_s
+        '
+        Me.txtKode_s.EditValue = ""
+        Me.txtKode_s.Location = New System.Drawing.Point(276, 8)
+        Me.txtKode_s.Name = "txtKode_s"
+        Me.txtKode_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKode_s.Properties.Appearance.Options.UseFont = True
+        Me.txtKode_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKode_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKode_s.Properties.MaxLength = 20
+        Me.txtKode_s.Size = New System.Drawing.Size(103, 20)
+        Me.txtKode_s.TabIndex = 71
+        '
+        'LabelControl3
+        '
+        Me.LabelControl3.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl3.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl3.Appearance.Options.UseFont = True
+        Me.LabelControl3.Appearance.Options.UseForeColor = True
+        Me.LabelControl3.Location = New System.Drawing.Point(135, 11)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl3.TabIndex = 86
+        Me.LabelControl3.Text = ":"
+        '
+        'LabelControl5
+        '
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl5.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl5.Appearance.Options.UseFont = True
+        Me.LabelControl5.Appearance.Options.UseForeColor = True
+        Me.LabelControl5.Location = New System.Drawing.Point(14, 11)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(65, 14)
+        Me.LabelControl5.TabIndex = 85
+        Me.LabelControl5.Text = "Kode Aktiva"
+        '
+        'txtKode_d
+        '
+        Me.txtKode_d.EditValue = ""
+        Me.txtKode_d.Location = New System.Drawing.Point(148, 8)
+        Me.txtKode_d.Name = "txtKode_d"
+        Me.txtKode_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKode_d.Properties.Appearance.Options.UseFont = True
+        Me.txtKode_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKode_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKode_d.Properties.MaxLength = 20
+        Me.txtKode_d.Size = New System.Drawing.Size(103, 20)
+        Me.txtKode_d.TabIndex = 70
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl1.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl1.Appearance.Options.UseFont = True
+        Me.LabelControl1.Appearance.Options.UseForeColor = True
+        Me.LabelControl1.Location = New System.Drawing.Point(256, 107)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(16, 14)
+        Me.LabelControl1.TabIndex = 84
+        Me.LabelControl1.Text = "s.d"
+        '
+        'dtTgl_s
+        '
+        Me.dtTgl_s.EditValue = Nothing
+        Me.dtTgl_s.Location = New System.Drawing.Point(276, 104)
+        Me.dtTgl_s.Name = "dtTgl_s"
+        Me.dtTgl_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_s.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_s.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_s.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F2)
+        Me.dtTgl_s.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtTgl_s.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtTgl_s.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl_s.Properties.Mask.BeepOnError = True
+        Me.dtTgl_s.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_s.Properties.MaxLength = 30
+        Me.dtTgl_s.Size = New System.Drawing.Size(103, 20)
+        Me.dtTgl_s.TabIndex = 75
+        '
+        'LabelControl6
+        '
+        Me.LabelControl6.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl6.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl6.Appearance.Options.UseFont = True
+        Me.LabelControl6.Appearance.Options.UseForeColor = True
+        Me.LabelControl6.Location = New System.Drawing.Point(135, 107)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl6.TabIndex = 83
+        Me.LabelControl6.Text = ":"
+        '
+        'dtTgl_d
+        '
+        Me.dtTgl_d.EditValue = Nothing
+        Me.dtTgl_d.Location = New System.Drawing.Point(148, 104)
+        Me.dtTgl_d.Name = "dtTgl_d"
+        Me.dtTgl_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_d.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_d.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_d.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F2)
+        Me.dtTgl_d.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtTgl_d.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtTgl_d.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl_d.Properties.Mask.BeepOnError = True
+        Me.dtTgl_d.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_d.Properties.MaxLength = 30
+        Me.dtTgl_d.Size = New System.Drawing.Size(103, 20)
+        Me.dtTgl_d.TabIndex = 74
+        '
+        'LabelControl2
+        '
+        Me.LabelControl2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl2.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl2.Appearance.Options.UseFont = True
+        Me.LabelControl2.Appearance.Options.UseForeColor = True
+        Me.LabelControl2.Location = New System.Drawing.Point(14, 107)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(43, 14)
+        Me.LabelControl2.TabIndex = 82
+        Me.LabelControl2.Text = "Tanggal"
+        '
+        'LabelControl9
+        '
+        Me.LabelControl9.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl9.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl9.Appearance.Options.UseFont = True
+        Me.LabelControl9.Appearance.Options.UseForeColor = True
+        Me.LabelControl9.Location = New System.Drawing.Point(135, 57)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl9.TabIndex = 81
+        Me.LabelControl9.Text = ":"
+        '
+        'txtNamaACCAkum
+        '
+        Me.txtNamaACCAkum.Location = New System.Drawing.Point(254, 54)
+        Me.txtNamaACCAkum.Name = "txtNamaACCAkum"
+        Me.txtNamaACCAkum.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaACCAkum.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaACCAkum.Properties.MaxLength = 20
+        Me.txtNamaACCAkum.Properties.ReadOnly = True
+        Me.txtNamaACCAkum.Size = New System.Drawing.Size(218, 20)
+        Me.txtNamaACCAkum.TabIndex = 80
+        Me.txtNamaACCAkum.TabStop = False
+        '
+        'LabelControl10
+        '
+        Me.LabelControl10.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl10.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl10.Appearance.Options.UseFont = True
+        Me.LabelControl10.Appearance.Options.UseForeColor = True
+        Me.LabelControl10.Location = New System.Drawing.Point(14, 57)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Size = New System.Drawing.Size(77, 14)
+        Me.LabelControl10.TabIndex = 79
+        Me.LabelControl10.Text = "Perkiraan (CR)"
+        '
+        'txtACCAkum
+        '
+        Me.txtACCAkum.EditValue = ""
+        Me.txtACCAkum.Location = New System.Drawing.Point(148, 54)
+        Me.txtACCAkum.Name = "txtACCAkum"
+        Me.txtACCAkum.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtACCAkum.Properties.Appearance.Options.UseFont = True
+        Me.txtACCAkum.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtACCAkum.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtACCAkum.Properties.MaxLength = 20
+        Me.txtACCAkum.Size = New System.Drawing.Size(103, 20)
+        Me.txtACCAkum.TabIndex = 73
+        '
+        'LabelControl7
+        '
+        Me.LabelControl7.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl7.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl7.Appearance.Options.UseFont = True
+        Me.LabelControl7.Appearance.Options.UseForeColor = True
+        Me.LabelControl7.Location = New System.Drawing.Point(135, 34)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl7.TabIndex = 78
+        Me.LabelControl7.Text = ":"
+        '
+        'txtNamaACCBiaya
+        '
+        Me.txtNamaACCBiaya.Location = New System.Drawing.Point(254, 31)
+        Me.txtNamaACCBiaya.Name = "txtNamaACCBiaya"
+        Me.txtNamaACCBiaya.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaACCBiaya.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaACCBiaya.Properties.MaxLength = 20
+        Me.txtNamaACCBiaya.Properties.ReadOnly = True
+        Me.txtNamaACCBiaya.Size = New System.Drawing.Size(218, 20)
+        Me.txtNamaACCBiaya.TabIndex = 77
+        Me.txtNamaACCBiaya.TabStop = False
+        '
+        'LabelControl4
+        '
+        Me.LabelControl4.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl4.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl4.Appearance.Options.UseFont = True
+        Me.LabelControl4.Appearance.Options.UseForeColor = True
+        Me.LabelControl4.Location = New System.Drawing.Point(14, 34)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(78, 14)
+        Me.LabelControl4.TabIndex = 76
+        Me.LabelControl4.Text = "Perkiraan (DB)"
+        '
+        'txtACCBiaya
+        '
+        Me.txtACCBiaya.EditValue = ""
+        Me.txtACCBiaya.Location = New System.Drawing.Point(148, 31)
+        Me.txtACCBiaya.Name = "txtACCBiaya"
+        Me.txtACCBiaya.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtACCBiaya.Properties.Appearance.Options.UseFont = True
+        Me.txtACCBiaya.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtACCBiaya.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtACCBiaya.Properties.MaxLength = 20
+        Me.txtACCBiaya.Size = New System.Drawing.Size(103, 20)
+        Me.txtACCBiaya.TabIndex = 72
+        '
+        'cboTgl
+        '
+        Me.cboTgl.EditValue = CShort(0)
+        Me.cboTgl.Location = New System.Drawing.Point(148, 77)
+        Me.cboTgl.Name = "cboTgl"
+        Me.cboTgl.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboTgl.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.cboTgl.Properties.Appearance.Options.UseFont = True
+        Me.cboTgl.Properties.Appearance.Options.UseForeColor = True
+        Me.cboTgl.Properties.Columns = 2
+        Me.cboTgl.Properties.GlyphAlignment = DevExpress.Utils.HorzAlignment.Default
+        Me.cboTgl.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(Short.Parse("0"), "Tanggal"), New DevExpress.XtraEditors.Controls.RadioGroupItem(Short.Parse("1"), "Periode")})
+        Me.cboTgl.Size = New System.Drawing.Size(231, 24)
+        Me.cboTgl.TabIndex = 132
+        '
+        'frmLapJurnalBerulang
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(992, 366)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.Controls.Add(Me.PanelControl1)
+        Me.KeyPreview = True
+        Me.Name = "frmLapJurnalBerulang"
+        Me.Text = "Laporan Jurnal Berulang"
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl1.ResumeLayout(False)
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupControl1.ResumeLayout(False)
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl2.ResumeLayout(False)
+        Me.PanelControl2.PerformLayout()
+        CType(Me.txtKode_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKode_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaACCAkum.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtACCAkum.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaACCBiaya.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtACCBiaya.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cboTgl.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKode_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKode_d As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtTgl_s As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtTgl_d As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaACCAkum As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtACCAkum As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaACCBiaya As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtACCBiaya As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents cboTgl As DevExpress.XtraEditors.RadioGroup
+End Class

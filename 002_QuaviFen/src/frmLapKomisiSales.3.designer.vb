@@ -1,0 +1,4 @@
+Partial Class frmLapKomisiSales
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,415 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLapLabaRugiPembelian
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl()
+        Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
+        Me.LabelControl14 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFaktur_s = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl15 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFaktur_d = New DevExpress.XtraEditors.ButtonEdit()
+        Me.txtNamaKel = New DevExpress.XtraEditors.TextEdit()
+        Me.txtNamaBarang = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKodeBarang = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKlpBarang = New DevExpress.XtraEditors.ButtonEdit()
+        Me.txtNamaGD = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtGD = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl()
+        Me.dtTgl_s = New DevExpress.XtraEditors.DateEdit()
+        Me.dtTgl_d = New DevExpress.XtraEditors.DateEdit()
+        Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupControl1.SuspendLayout()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl2.SuspendLayout()
+        CType(Me.txtFaktur_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtFaktur_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaKel.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKodeBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKlpBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaGD.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtGD.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupControl1
+        '
+        Me.GroupControl1.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupControl1.AppearanceCaption.ForeColor = System.Drawing.Color.Black
+        Me.GroupControl1.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl1.AppearanceCaption.Options.UseForeColor = True
+        Me.GroupControl1.Controls.Add(Me.PanelControl2)
+        Me.GroupControl1.Controls.Add(Me.PanelControl1)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(845, 413)
+        Me.GroupControl1.TabIndex = 1
+        Me.GroupControl1.Text = "Laporan Laba/Rugi Pembelian"
+        '
+        'PanelControl2
+        '
+        Me.PanelControl2.Controls.Add(Me.LabelControl14)
+        Me.PanelControl2.Controls.Add(Me.txtFaktur_s)
+        Me.PanelControl2.Controls.Add(Me.LabelControl15)
+        Me.PanelControl2.Controls.Add(Me.txtFaktur_d)
+        Me.PanelControl2.Controls.Add(Me.txtNamaKel)
+        Me.PanelControl2.Controls.Add(Me.txtNamaBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl10)
+        Me.PanelControl2.Controls.Add(Me.txtKodeBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl11)
+        Me.PanelControl2.Controls.Add(Me.txtKlpBarang)
+        Me.PanelControl2.Controls.Add(Me.txtNamaGD)
+        Me.PanelControl2.Controls.Add(Me.LabelControl5)
+        Me.PanelControl2.Controls.Add(Me.txtGD)
+        Me.PanelControl2.Controls.Add(Me.LabelControl6)
+        Me.PanelControl2.Controls.Add(Me.LabelControl8)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_s)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_d)
+        Me.PanelControl2.Location = New System.Drawing.Point(12, 30)
+        Me.PanelControl2.Name = "PanelControl2"
+        Me.PanelControl2.Size = New System.Drawing.Size(527, 128)
+        Me.PanelControl2.TabIndex = 0
+        '
+        'LabelControl14
+        '
+        Me.LabelControl14.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl14.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl14.Location = New System.Drawing.Point(305, 34)
+        Me.LabelControl14.Name = "LabelControl14"
+        Me.LabelControl14.Size = New System.Drawing.Size(17, 14)
+        Me.LabelControl14.TabIndex = 135
+        Me.LabelControl14.Text = "s/d"
+        '
+        'txtFaktur_s
+        '
+        Me.txtFaktur_s.EditValue = ""
+        Me.txtFaktur_s.Location = New System.Drawing.Point(333, 31)
+        Me.txtFaktur_s.Name = "txtFaktur_s"
+        Me.txtFaktur_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFaktur_s.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtFaktur_s.Properties.Appearance.Options.UseFont = True
+        Me.txtFaktur_s.Properties.Appearance.Options.UseForeColor = True
+        Me.txtFaktur_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtFaktur_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtFaktur_s.Properties.MaxLength = 5
+        Me.txtFaktur_s.Size = New System.Drawing.Size(181, 20)
+        Me.txtFaktur_s.TabIndex = 133
+        '
+        'LabelControl15
+        '
+        Me.LabelControl15.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl15.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl15.Location = New System.Drawing.Point(14, 33)
+        Me.LabelControl15.Name = "LabelControl15"
+        Me.LabelControl15.Size = New System.Drawing.Size(65, 14)
+        Me.LabelControl15.TabIndex = 134
+        Me.LabelControl15.Text = "No. Faktur :"
+        '
+        'txtFaktur_d
+        '
+        Me.txtFaktur_d.EditValue = ""
+        Me.txtFaktur_d.Location = New System.Drawing.Point(114, 31)
+        Me.txtFaktur_d.Name = "txtFaktur_d"
+        Me.txtFaktur_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFaktur_d.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtFaktur_d.Properties.Appearance.Options.UseFont = True
+        Me.txtFaktur_d.Properties.Appearance.Options.UseForeColor = True
+        Me.txtFaktur_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtFaktur_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtFaktur_d.Properties.MaxLength = 5
+        Me.txtFaktur_d.Size = New System.Drawing.Size(181, 20)
+        Me.txtFaktur_d.TabIndex = 132
+        '
+        'txtNamaKel
+        '
+        Me.txtNamaKel.Location = New System.Drawing.Point(214, 77)
+        Me.txtNamaKel.Name = "txtNamaKel"
+        Me.txtNamaKel.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaKel.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaKel.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaKel.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaKel.Properties.ReadOnly = True
+        Me.txtNamaKel.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaKel.TabIndex = 74
+        '
+        'txtNamaBarang
+        '
+        Me.txtNamaBarang.Location = New System.Drawing.Point(214, 100)
+        Me.txtNamaBarang.Name = "txtNamaBarang"
+        Me.txtNamaBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaBarang.Properties.ReadOnly = True
+        Me.txtNamaBarang.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaBarang.TabIndex = 58
+        '
+        'LabelControl10
+        '
+        Me.LabelControl10.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl10.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl10.Location = New System.Drawing.Point(14, 102)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Size = New System.Drawing.Size(77, 14)
+        Me.LabelControl10.TabIndex = 57
+        Me.LabelControl10.Text = "Kode Barang :"
+        '
+        'txtKodeBarang
+        '
+        Me.txtKodeBarang.EditValue = ""
+        Me.txtKodeBarang.Location = New System.Drawing.Point(114, 100)
+        Me.txtKodeBarang.Name = "txtKodeBarang"
+        Me.txtKodeBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKodeBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtKodeBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtKodeBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtKodeBarang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKodeBarang.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKodeBarang.Properties.MaxLength = 5
+        Me.txtKodeBarang.Size = New System.Drawing.Size(94, 20)
+        Me.txtKodeBarang.TabIndex = 11
+        '
+        'LabelControl11
+        '
+        Me.LabelControl11.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl11.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl11.Location = New System.Drawing.Point(14, 79)
+        Me.LabelControl11.Name = "LabelControl11"
+        Me.LabelControl11.Size = New System.Drawing.Size(69, 14)
+        Me.LabelControl11.TabIndex = 56
+        Me.LabelControl11.Text = "Klp. Barang :"
+        '
+        'txtKlpBarang
+        '
+        Me.txtKlpBarang.EditValue = ""
+        Me.txtKlpBarang.Location = New System.Drawing.Point(114, 77)
+        Me.txtKlpBarang.Name = "txtKlpBarang"
+        Me.txtKlpBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKlpBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtKlpBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtKlpBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtKlpBarang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKlpBarang.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKlpBarang.Properties.MaxLength = 5
+        Me.txtKlpBarang.Size = New System.Drawing.Size(94, 20)
+        Me.txtKlpBarang.TabIndex = 10
+        '
+        'txtNamaGD
+        '
+        Me.txtNamaGD.Location = New System.Drawing.Point(171, 54)
+        Me.txtNamaGD.Name = "txtNamaGD"
+        Me.txtNamaGD.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaGD.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaGD.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaGD.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaGD.Properties.ReadOnly = True
+        Me.txtNamaGD.Size = New System.Drawing.Size(343, 20)
+        Me.txtNamaGD.TabIndex = 40
+        '
+        'LabelControl5
+        '
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl5.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl5.Location = New System.Drawing.Point(305, 11)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(17, 14)
+        Me.LabelControl5.TabIndex = 21
+        Me.LabelControl5.Text = "s/d"
+        '
+        'txtGD
+        '
+        Me.txtGD.Location = New System.Drawing.Point(114, 54)
+        Me.txtGD.Name = "txtGD"
+        Me.txtGD.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtGD.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtGD.Properties.Appearance.Options.UseFont = True
+        Me.txtGD.Properties.Appearance.Options.UseForeColor = True
+        Me.txtGD.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtGD.Properties.MaxLength = 2
+        Me.txtGD.Size = New System.Drawing.Size(51, 20)
+        Me.txtGD.TabIndex = 3
+        '
+        'LabelControl6
+        '
+        Me.LabelControl6.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl6.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl6.Location = New System.Drawing.Point(14, 11)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(51, 14)
+        Me.LabelControl6.TabIndex = 19
+        Me.LabelControl6.Text = "Tanggal :"
+        '
+        'LabelControl8
+        '
+        Me.LabelControl8.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl8.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl8.Location = New System.Drawing.Point(14, 56)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Size = New System.Drawing.Size(50, 14)
+        Me.LabelControl8.TabIndex = 39
+        Me.LabelControl8.Text = "Gudang :"
+        '
+        'dtTgl_s
+        '
+        Me.dtTgl_s.EditValue = ""
+        Me.dtTgl_s.Location = New System.Drawing.Point(333, 8)
+        Me.dtTgl_s.Name = "dtTgl_s"
+        Me.dtTgl_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_s.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.dtTgl_s.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_s.Properties.Appearance.Options.UseForeColor = True
+        Me.dtTgl_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.dtTgl_s.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_s.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_s.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl_s.Properties.Mask.BeepOnError = True
+        Me.dtTgl_s.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_s.Properties.MaxLength = 30
+        Me.dtTgl_s.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_s.Size = New System.Drawing.Size(181, 20)
+        Me.dtTgl_s.TabIndex = 7
+        '
+        'dtTgl_d
+        '
+        Me.dtTgl_d.EditValue = ""
+        Me.dtTgl_d.Location = New System.Drawing.Point(114, 8)
+        Me.dtTgl_d.Name = "dtTgl_d"
+        Me.dtTgl_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_d.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.dtTgl_d.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_d.Properties.Appearance.Options.UseForeColor = True
+        Me.dtTgl_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.dtTgl_d.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_d.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_d.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl_d.Properties.Mask.BeepOnError = True
+        Me.dtTgl_d.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_d.Properties.MaxLength = 30
+        Me.dtTgl_d.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_d.Size = New System.Drawing.Size(181, 20)
+        Me.dtTgl_d.TabIndex = 6
+        '
+        'PanelControl1
+        '
+        Me.PanelControl1.Controls.Add(Me.SimpleButton2)
+        Me.PanelControl1.Controls.Add(Me.SimpleButton1)
+        Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl1.Location = New System.Drawing.Point(2, 371)
+        Me.PanelControl1.Name = "PanelControl1"
+        Me.PanelControl1.Size = New System.Drawing.Size(841, 40)
+        Me.PanelControl1.TabIndex = 0
+        '
+        'SimpleButton2
+        '
+        Me.SimpleButton2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton2.Appearance.Options.UseFont = True
+        Me.SimpleButton2.Location = New System.Drawing.Point(120, 5)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Size = New System.Drawing.Size(109, 29)
+        Me.SimpleButton2.TabIndex = 1
+        Me.SimpleButton2.TabStop = False
+        Me.SimpleButton2.Text = "&Keluar"
+        '
+        'SimpleButton1
+        '
+        Me.SimpleButton1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton1.Appearance.Options.UseFont = True
+        Me.SimpleButton1.Location = New System.Drawing.Point(5, 5)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Size = New System.Drawing.Size(109, 29)
+        Me.SimpleButton1.TabIndex = 0
+        Me.SimpleButton1.TabStop = False
+        Me.SimpleButton1.Text = "&Preview"
+        '
+        'frmLapLabaRugiPembelian
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(845, 413)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.KeyPreview = True
+        Me.Name = "frmLapLabaRugiPembelian"
+        Me.Text = "Laporan Laba/Rugi Pembelian"
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupControl1.ResumeLayout(False)
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl2.ResumeLayout(False)
+        Me.PanelControl2.PerformLayout()
+        CType(Me.txtFaktur_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtFaktur_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaKel.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKodeBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKlpBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaGD.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtGD.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtNamaKel As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaBarang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKodeBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKlpBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaGD As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtGD As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtTgl_s As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtTgl_d As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFaktur_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFaktur_d As DevExpress.XtraEditors.ButtonEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapLabaRugiService
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapPenjualan
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapPenjualanSupplier
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

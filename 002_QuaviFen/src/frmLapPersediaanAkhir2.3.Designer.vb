@@ -1,0 +1,4 @@
+Partial Class frmLapPersediaanAkhir2
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

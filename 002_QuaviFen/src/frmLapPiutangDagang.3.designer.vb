@@ -1,0 +1,4 @@
+Partial Class frmLapPiutangDagang
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapRekapAwal
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

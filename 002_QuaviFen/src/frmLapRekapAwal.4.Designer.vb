@@ -1,0 +1,4 @@
+Partial Public Class frmLapRekapAwal
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

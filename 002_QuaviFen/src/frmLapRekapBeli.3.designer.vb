@@ -1,0 +1,4 @@
+Partial Class frmLapRekapBeli
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

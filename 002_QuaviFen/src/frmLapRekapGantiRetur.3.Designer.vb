@@ -1,0 +1,4 @@
+Partial Class frmLapRekapGantiRetur
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

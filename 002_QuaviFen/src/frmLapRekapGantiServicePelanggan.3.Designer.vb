@@ -1,0 +1,4 @@
+Partial Class frmLapRekapGantiServicePelanggan
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

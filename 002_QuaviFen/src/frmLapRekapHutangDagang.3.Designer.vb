@@ -1,0 +1,4 @@
+Partial Class frmLapRekapHutangDagang
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapRekapJual
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

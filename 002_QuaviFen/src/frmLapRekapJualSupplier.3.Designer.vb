@@ -1,0 +1,4 @@
+Partial Class frmLapRekapJualSupplier
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapRekapKomisiSales
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

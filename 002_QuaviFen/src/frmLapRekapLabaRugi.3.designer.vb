@@ -1,0 +1,4 @@
+Partial Class frmLapRekapLabaRugi
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapRekapLabaRugiService
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

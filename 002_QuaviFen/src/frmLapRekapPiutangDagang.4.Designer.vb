@@ -1,0 +1,4 @@
+Partial Class frmLapRekapPiutangDagang
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

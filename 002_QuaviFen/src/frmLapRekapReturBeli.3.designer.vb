@@ -1,0 +1,4 @@
+Partial Class frmLapRekapReturBeli
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapRekapReturServicePelanggan
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

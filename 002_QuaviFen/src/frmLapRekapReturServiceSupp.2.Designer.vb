@@ -1,0 +1,55 @@
+Partial Class frmLapRekapReturServiceSupp
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CheckEdit27 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit26 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit25 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit24 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit23 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit22 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit21 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit20 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit19 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit18 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit17 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit16 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit15 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CheckEdit14 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtRef_s As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtRef As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtPN_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtPN_d As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaKel As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaBarang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKodeBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKlpBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaSupp_s As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaSupp_d As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSupp_d As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFaktur_d As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaGD As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtGD As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSupp_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents CheckEdit13 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents txtFaktur_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents CheckEdit12 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CheckEdit11 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents CheckEdit10 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents txtToko As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents CheckEdit9 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmLapRekapTerimaServiceSupplier
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,584 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLapServiceSelesai
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl()
+        Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl()
+        Me.cboSparepart = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNamaKel = New DevExpress.XtraEditors.TextEdit()
+        Me.txtNamaBarang = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKodeBarang = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKlpBarang = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtPelanggan_s = New DevExpress.XtraEditors.ButtonEdit()
+        Me.txtNamaPelanggan_s = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl19 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtPelanggan_d = New DevExpress.XtraEditors.ButtonEdit()
+        Me.txtNamaPelanggan_d = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl18 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl22 = New DevExpress.XtraEditors.LabelControl()
+        Me.dtTgl_d = New DevExpress.XtraEditors.DateEdit()
+        Me.dtTgl_s = New DevExpress.XtraEditors.DateEdit()
+        Me.LabelControl20 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl21 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl16 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFaktur_d = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl13 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFaktur_s = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl14 = New DevExpress.XtraEditors.LabelControl()
+        Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupControl1.SuspendLayout()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl2.SuspendLayout()
+        CType(Me.cboSparepart.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaKel.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKodeBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKlpBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtPelanggan_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaPelanggan_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtPelanggan_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaPelanggan_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtFaktur_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtFaktur_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupControl1
+        '
+        Me.GroupControl1.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupControl1.AppearanceCaption.ForeColor = System.Drawing.Color.Black
+        Me.GroupControl1.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl1.AppearanceCaption.Options.UseForeColor = True
+        Me.GroupControl1.Controls.Add(Me.PanelControl2)
+        Me.GroupControl1.Controls.Add(Me.PanelControl1)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(848, 466)
+        Me.GroupControl1.TabIndex = 1
+        Me.GroupControl1.Text = "Laporan Service Selesai"
+        '
+        'PanelControl2
+        '
+        Me.PanelControl2.Controls.Add(Me.LabelControl7)
+        Me.PanelControl2.Controls.Add(Me.cboSparepart)
+        Me.PanelControl2.Controls.Add(Me.LabelControl9)
+        Me.PanelControl2.Controls.Add(Me.LabelControl6)
+        Me.PanelControl2.Controls.Add(Me.LabelControl5)
+        Me.PanelControl2.Controls.Add(Me.txtNamaKel)
+        Me.PanelControl2.Controls.Add(Me.txtNamaBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl3)
+        Me.PanelControl2.Controls.Add(Me.txtKodeBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl4)
+        Me.PanelControl2.Controls.Add(Me.txtKlpBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl1)
+        Me.PanelControl2.Controls.Add(Me.txtPelanggan_s)
+        Me.PanelControl2.Controls.Add(Me.txtNamaPelanggan_s)
+        Me.PanelControl2.Controls.Add(Me.LabelControl2)
+        Me.PanelControl2.Controls.Add(Me.LabelControl19)
+        Me.PanelControl2.Controls.Add(Me.txtPelanggan_d)
+        Me.PanelControl2.Controls.Add(Me.txtNamaPelanggan_d)
+        Me.PanelControl2.Controls.Add(Me.LabelControl18)
+        Me.PanelControl2.Controls.Add(Me.LabelControl22)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_d)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_s)
+        Me.PanelControl2.Controls.Add(Me.LabelControl20)
+        Me.PanelControl2.Controls.Add(Me.LabelControl21)
+        Me.PanelControl2.Controls.Add(Me.LabelControl16)
+        Me.PanelControl2.Controls.Add(Me.txtFaktur_d)
+        Me.PanelControl2.Controls.Add(Me.LabelControl13)
+        Me.PanelControl2.Controls.Add(Me.txtFaktur_s)
+        Me.PanelControl2.Controls.Add(Me.LabelControl14)
+        Me.PanelControl2.Location = New System.Drawing.Point(12, 30)
+        Me.PanelControl2.Name = "PanelControl2"
+        Me.PanelControl2.Size = New System.Drawing.Size(529, 174)
+        Me.PanelControl2.TabIndex = 0
+        '
+        'LabelControl7
+        '
+        Me.LabelControl7.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl7.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl7.Location = New System.Drawing.Point(99, 149)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl7.TabIndex = 192
+        Me.LabelControl7.Text = ":"
+        '
+        'cboSparepart
+        '
+        Me.cboSparepart.EditValue = "1. Tidak"
+        Me.cboSparepart.Location = New System.Drawing.Point(113, 146)
+        Me.cboSparepart.Name = "cboSparepart"
+        Me.cboSparepart.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboSparepart.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.cboSparepart.Properties.Appearance.Options.UseFont = True
+        Me.cboSparepart.Properties.Appearance.Options.UseForeColor = True
+        Me.cboSparepart.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cboSparepart.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cboSparepart.Properties.DisplayFormat.FormatString = "d"
+        Me.cboSparepart.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.cboSparepart.Properties.EditFormat.FormatString = "d"
+        Me.cboSparepart.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.cboSparepart.Properties.Items.AddRange(New Object() {"1. Tidak", "2. Ya"})
+        Me.cboSparepart.Properties.MaxLength = 5
+        Me.cboSparepart.Size = New System.Drawing.Size(94, 20)
+        Me.cboSparepart.TabIndex = 190
+        '
+        'LabelControl9
+        '
+        Me.LabelControl9.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl9.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl9.Location = New System.Drawing.Point(13, 149)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(53, 14)
+        Me.LabelControl9.TabIndex = 191
+        Me.LabelControl9.Text = "Sparepart"
+        '
+        'LabelControl6
+        '
+        Me.LabelControl6.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl6.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl6.Location = New System.Drawing.Point(99, 126)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl6.TabIndex = 189
+        Me.LabelControl6.Text = ":"
+        '
+        'LabelControl5
+        '
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl5.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl5.Location = New System.Drawing.Point(99, 103)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl5.TabIndex = 188
+        Me.LabelControl5.Text = ":"
+        '
+        'txtNamaKel
+        '
+        Me.txtNamaKel.Location = New System.Drawing.Point(210, 100)
+        Me.txtNamaKel.Name = "txtNamaKel"
+        Me.txtNamaKel.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaKel.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaKel.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaKel.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaKel.Properties.ReadOnly = True
+        Me.txtNamaKel.Size = New System.Drawing.Size(303, 20)
+        Me.txtNamaKel.TabIndex = 187
+        '
+        'txtNamaBarang
+        '
+        Me.txtNamaBarang.Location = New System.Drawing.Point(210, 123)
+        Me.txtNamaBarang.Name = "txtNamaBarang"
+        Me.txtNamaBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaBarang.Properties.ReadOnly = True
+        Me.txtNamaBarang.Size = New System.Drawing.Size(303, 20)
+        Me.txtNamaBarang.TabIndex = 186
+        '
+        'LabelControl3
+        '
+        Me.LabelControl3.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl3.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl3.Location = New System.Drawing.Point(13, 126)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(69, 14)
+        Me.LabelControl3.TabIndex = 185
+        Me.LabelControl3.Text = "Kode Barang"
+        '
+        'txtKodeBarang
+        '
+        Me.txtKodeBarang.EditValue = ""
+        Me.txtKodeBarang.Location = New System.Drawing.Point(113, 123)
+        Me.txtKodeBarang.Name = "txtKodeBarang"
+        Me.txtKodeBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKodeBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtKodeBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtKodeBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtKodeBarang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKodeBarang.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKodeBarang.Properties.MaxLength = 5
+        Me.txtKodeBarang.Size = New System.Drawing.Size(94, 20)
+        Me.txtKodeBarang.TabIndex = 7
+        '
+        'LabelControl4
+        '
+        Me.LabelControl4.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl4.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl4.Location = New System.Drawing.Point(13, 104)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(61, 14)
+        Me.LabelControl4.TabIndex = 184
+        Me.LabelControl4.Text = "Klp. Barang"
+        '
+        'txtKlpBarang
+        '
+        Me.txtKlpBarang.EditValue = ""
+        Me.txtKlpBarang.Location = New System.Drawing.Point(113, 100)
+        Me.txtKlpBarang.Name = "txtKlpBarang"
+        Me.txtKlpBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKlpBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtKlpBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtKlpBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtKlpBarang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKlpBarang.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKlpBarang.Properties.MaxLength = 5
+        Me.txtKlpBarang.Size = New System.Drawing.Size(94, 20)
+        Me.txtKlpBarang.TabIndex = 6
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl1.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl1.Location = New System.Drawing.Point(13, 33)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(76, 14)
+        Me.LabelControl1.TabIndex = 179
+        Me.LabelControl1.Text = "s.d Pelanggan"
+        '
+        'txtPelanggan_s
+        '
+        Me.txtPelanggan_s.EditValue = ""
+        Me.txtPelanggan_s.Location = New System.Drawing.Point(113, 31)
+        Me.txtPelanggan_s.Name = "txtPelanggan_s"
+        Me.txtPelanggan_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPelanggan_s.Properties.Appearance.Options.UseFont = True
+        Me.txtPelanggan_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtPelanggan_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtPelanggan_s.Properties.MaxLength = 5
+        Me.txtPelanggan_s.Size = New System.Drawing.Size(94, 20)
+        Me.txtPelanggan_s.TabIndex = 1
+        '
+        'txtNamaPelanggan_s
+        '
+        Me.txtNamaPelanggan_s.Location = New System.Drawing.Point(210, 31)
+        Me.txtNamaPelanggan_s.Name = "txtNamaPelanggan_s"
+        Me.txtNamaPelanggan_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaPelanggan_s.Properties.Appearance.ForeColor = System.Drawing.Color.Red
+        Me.txtNamaPelanggan_s.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaPelanggan_s.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaPelanggan_s.Properties.ReadOnly = True
+        Me.txtNamaPelanggan_s.Size = New System.Drawing.Size(303, 20)
+        Me.txtNamaPelanggan_s.TabIndex = 180
+        Me.txtNamaPelanggan_s.TabStop = False
+        '
+        'LabelControl2
+        '
+        Me.LabelControl2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl2.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl2.Location = New System.Drawing.Point(99, 33)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl2.TabIndex = 181
+        Me.LabelControl2.Text = ":"
+        '
+        'LabelControl19
+        '
+        Me.LabelControl19.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl19.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl19.Location = New System.Drawing.Point(13, 10)
+        Me.LabelControl19.Name = "LabelControl19"
+        Me.LabelControl19.Size = New System.Drawing.Size(56, 14)
+        Me.LabelControl19.TabIndex = 175
+        Me.LabelControl19.Text = "Pelanggan"
+        '
+        'txtPelanggan_d
+        '
+        Me.txtPelanggan_d.EditValue = ""
+        Me.txtPelanggan_d.Location = New System.Drawing.Point(113, 8)
+        Me.txtPelanggan_d.Name = "txtPelanggan_d"
+        Me.txtPelanggan_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPelanggan_d.Properties.Appearance.Options.UseFont = True
+        Me.txtPelanggan_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtPelanggan_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtPelanggan_d.Properties.MaxLength = 5
+        Me.txtPelanggan_d.Size = New System.Drawing.Size(94, 20)
+        Me.txtPelanggan_d.TabIndex = 0
+        '
+        'txtNamaPelanggan_d
+        '
+        Me.txtNamaPelanggan_d.Location = New System.Drawing.Point(210, 8)
+        Me.txtNamaPelanggan_d.Name = "txtNamaPelanggan_d"
+        Me.txtNamaPelanggan_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaPelanggan_d.Properties.Appearance.ForeColor = System.Drawing.Color.Red
+        Me.txtNamaPelanggan_d.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaPelanggan_d.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaPelanggan_d.Properties.ReadOnly = True
+        Me.txtNamaPelanggan_d.Size = New System.Drawing.Size(303, 20)
+        Me.txtNamaPelanggan_d.TabIndex = 176
+        Me.txtNamaPelanggan_d.TabStop = False
+        '
+        'LabelControl18
+        '
+        Me.LabelControl18.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl18.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl18.Location = New System.Drawing.Point(99, 10)
+        Me.LabelControl18.Name = "LabelControl18"
+        Me.LabelControl18.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl18.TabIndex = 177
+        Me.LabelControl18.Text = ":"
+        '
+        'LabelControl22
+        '
+        Me.LabelControl22.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl22.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl22.Location = New System.Drawing.Point(99, 78)
+        Me.LabelControl22.Name = "LabelControl22"
+        Me.LabelControl22.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl22.TabIndex = 173
+        Me.LabelControl22.Text = ":"
+        '
+        'dtTgl_d
+        '
+        Me.dtTgl_d.EditValue = ""
+        Me.dtTgl_d.Location = New System.Drawing.Point(113, 77)
+        Me.dtTgl_d.Name = "dtTgl_d"
+        Me.dtTgl_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_d.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.dtTgl_d.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_d.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_d.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.None
+        Me.dtTgl_d.Properties.Mask.BeepOnError = True
+        Me.dtTgl_d.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_d.Properties.MaxLength = 30
+        Me.dtTgl_d.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_d.Size = New System.Drawing.Size(181, 20)
+        Me.dtTgl_d.TabIndex = 4
+        '
+        'dtTgl_s
+        '
+        Me.dtTgl_s.EditValue = ""
+        Me.dtTgl_s.Location = New System.Drawing.Point(332, 77)
+        Me.dtTgl_s.Name = "dtTgl_s"
+        Me.dtTgl_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_s.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.dtTgl_s.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_s.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_s.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.None
+        Me.dtTgl_s.Properties.Mask.BeepOnError = True
+        Me.dtTgl_s.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_s.Properties.MaxLength = 30
+        Me.dtTgl_s.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_s.Size = New System.Drawing.Size(181, 20)
+        Me.dtTgl_s.TabIndex = 5
+        '
+        'LabelControl20
+        '
+        Me.LabelControl20.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl20.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl20.Location = New System.Drawing.Point(13, 78)
+        Me.LabelControl20.Name = "LabelControl20"
+        Me.LabelControl20.Size = New System.Drawing.Size(47, 14)
+        Me.LabelControl20.TabIndex = 171
+        Me.LabelControl20.Text = "Tanggal "
+        '
+        'LabelControl21
+        '
+        Me.LabelControl21.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl21.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl21.Location = New System.Drawing.Point(305, 79)
+        Me.LabelControl21.Name = "LabelControl21"
+        Me.LabelControl21.Size = New System.Drawing.Size(17, 14)
+        Me.LabelControl21.TabIndex = 172
+        Me.LabelControl21.Text = "s/d"
+        '
+        'LabelControl16
+        '
+        Me.LabelControl16.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl16.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl16.Location = New System.Drawing.Point(99, 56)
+        Me.LabelControl16.Name = "LabelControl16"
+        Me.LabelControl16.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl16.TabIndex = 170
+        Me.LabelControl16.Text = ":"
+        '
+        'txtFaktur_d
+        '
+        Me.txtFaktur_d.EditValue = ""
+        Me.txtFaktur_d.Location = New System.Drawing.Point(113, 54)
+        Me.txtFaktur_d.Name = "txtFaktur_d"
+        Me.txtFaktur_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFaktur_d.Properties.Appearance.Options.UseFont = True
+        Me.txtFaktur_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtFaktur_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtFaktur_d.Properties.MaxLength = 20
+        Me.txtFaktur_d.Size = New System.Drawing.Size(181, 20)
+        Me.txtFaktur_d.TabIndex = 2
+        '
+        'LabelControl13
+        '
+        Me.LabelControl13.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl13.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl13.Location = New System.Drawing.Point(13, 56)
+        Me.LabelControl13.Name = "LabelControl13"
+        Me.LabelControl13.Size = New System.Drawing.Size(57, 14)
+        Me.LabelControl13.TabIndex = 168
+        Me.LabelControl13.Text = "No Faktur "
+        '
+        'txtFaktur_s
+        '
+        Me.txtFaktur_s.EditValue = ""
+        Me.txtFaktur_s.Location = New System.Drawing.Point(332, 54)
+        Me.txtFaktur_s.Name = "txtFaktur_s"
+        Me.txtFaktur_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFaktur_s.Properties.Appearance.Options.UseFont = True
+        Me.txtFaktur_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtFaktur_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtFaktur_s.Properties.MaxLength = 20
+        Me.txtFaktur_s.Size = New System.Drawing.Size(181, 20)
+        Me.txtFaktur_s.TabIndex = 3
+        '
+        'LabelControl14
+        '
+        Me.LabelControl14.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl14.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl14.Location = New System.Drawing.Point(305, 56)
+        Me.LabelControl14.Name = "LabelControl14"
+        Me.LabelControl14.Size = New System.Drawing.Size(17, 14)
+        Me.LabelControl14.TabIndex = 169
+        Me.LabelControl14.Text = "s/d"
+        '
+        'PanelControl1
+        '
+        Me.PanelControl1.Controls.Add(Me.SimpleButton2)
+        Me.PanelControl1.Controls.Add(Me.SimpleButton1)
+        Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl1.Location = New System.Drawing.Point(2, 424)
+        Me.PanelControl1.Name = "PanelControl1"
+        Me.PanelControl1.Size = New System.Drawing.Size(844, 40)
+        Me.PanelControl1.TabIndex = 0
+        '
+        'SimpleButton2
+        '
+        Me.SimpleButton2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton2.Appearance.Options.UseFont = True
+        Me.SimpleButton2.Location = New System.Drawing.Point(120, 5)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Size = New System.Drawing.Size(109, 29)
+        Me.SimpleButton2.TabIndex = 1
+        Me.SimpleButton2.Text = "&Keluar"
+        '
+        'SimpleButton1
+        '
+        Me.SimpleButton1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton1.Appearance.Options.UseFont = True
+        Me.SimpleButton1.Location = New System.Drawing.Point(5, 5)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Size = New System.Drawing.Size(109, 29)
+        Me.SimpleButton1.TabIndex = 0
+        Me.SimpleButton1.Text = "&Preview"
+        '
+        'frmLapServiceSelesai
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(848, 466)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.KeyPreview = True
+        Me.Name = "frmLapServiceSelesai"
+        Me.Text = "Laporan Service Selesai"
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupControl1.ResumeLayout(False)
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl2.ResumeLayout(False)
+        Me.PanelControl2.PerformLayout()
+        CType(Me.cboSparepart.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaKel.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKodeBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKlpBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtPelanggan_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaPelanggan_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtPelanggan_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaPelanggan_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtFaktur_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtFaktur_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaKel As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaBarang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKodeBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKlpBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtPelanggan_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaPelanggan_s As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtPelanggan_d As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtNamaPelanggan_d As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtTgl_d As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtTgl_s As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFaktur_d As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFaktur_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboSparepart As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,452 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class frmLapStockReturServicePelanggan
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl()
+        Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
+        Me.dtTgl_s = New DevExpress.XtraEditors.DateEdit()
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl()
+        Me.cboBatasan = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.txtNamaPelanggan_s = New DevExpress.XtraEditors.TextEdit()
+        Me.txtNamaPelanggan_d = New DevExpress.XtraEditors.TextEdit()
+        Me.txtPelanggan_d = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtPelanggan_s = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNamaKel = New DevExpress.XtraEditors.TextEdit()
+        Me.txtNamaBarang = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKodeBarang = New DevExpress.XtraEditors.ButtonEdit()
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKlpBarang = New DevExpress.XtraEditors.ButtonEdit()
+        Me.dtTgl_d = New DevExpress.XtraEditors.DateEdit()
+        Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupControl1.SuspendLayout()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl2.SuspendLayout()
+        CType(Me.dtTgl_s.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cboBatasan.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaPelanggan_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaPelanggan_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtPelanggan_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtPelanggan_s.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaKel.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKodeBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKlpBarang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupControl1
+        '
+        Me.GroupControl1.AppearanceCaption.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupControl1.AppearanceCaption.ForeColor = System.Drawing.Color.Black
+        Me.GroupControl1.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl1.AppearanceCaption.Options.UseForeColor = True
+        Me.GroupControl1.Controls.Add(Me.PanelControl2)
+        Me.GroupControl1.Controls.Add(Me.PanelControl1)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(755, 425)
+        Me.GroupControl1.TabIndex = 3
+        Me.GroupControl1.Text = "Laporan Stock Retur Service Pelanggan"
+        '
+        'PanelControl2
+        '
+        Me.PanelControl2.Controls.Add(Me.LabelControl5)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_s)
+        Me.PanelControl2.Controls.Add(Me.LabelControl9)
+        Me.PanelControl2.Controls.Add(Me.cboBatasan)
+        Me.PanelControl2.Controls.Add(Me.txtNamaPelanggan_s)
+        Me.PanelControl2.Controls.Add(Me.txtNamaPelanggan_d)
+        Me.PanelControl2.Controls.Add(Me.txtPelanggan_d)
+        Me.PanelControl2.Controls.Add(Me.LabelControl1)
+        Me.PanelControl2.Controls.Add(Me.txtPelanggan_s)
+        Me.PanelControl2.Controls.Add(Me.LabelControl3)
+        Me.PanelControl2.Controls.Add(Me.txtNamaKel)
+        Me.PanelControl2.Controls.Add(Me.txtNamaBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl2)
+        Me.PanelControl2.Controls.Add(Me.txtKodeBarang)
+        Me.PanelControl2.Controls.Add(Me.LabelControl6)
+        Me.PanelControl2.Controls.Add(Me.LabelControl4)
+        Me.PanelControl2.Controls.Add(Me.txtKlpBarang)
+        Me.PanelControl2.Controls.Add(Me.dtTgl_d)
+        Me.PanelControl2.Location = New System.Drawing.Point(12, 32)
+        Me.PanelControl2.Name = "PanelControl2"
+        Me.PanelControl2.Size = New System.Drawing.Size(520, 146)
+        Me.PanelControl2.TabIndex = 0
+        '
+        'LabelControl5
+        '
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl5.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl5.Appearance.Options.UseFont = True
+        Me.LabelControl5.Appearance.Options.UseForeColor = True
+        Me.LabelControl5.Location = New System.Drawing.Point(214, 99)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(16, 14)
+        Me.LabelControl5.TabIndex = 122
+        Me.LabelControl5.Text = "s.d"
+        '
+        'dtTgl_s
+        '
+        Me.dtTgl_s.EditValue = New Date(CType(0, Long))
+        Me.dtTgl_s.Location = New System.Drawing.Point(236, 96)
+        Me.dtTgl_s.Name = "dtTgl_s"
+        Me.dtTgl_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_s.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.dtTgl_s.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_s.Properties.Appearance.Options.UseForeColor = True
+        Me.dtTgl_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_s.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.dtTgl_s.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_s.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_s.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl_s.Properties.Mask.BeepOnError = True
+        Me.dtTgl_s.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_s.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_s.Properties.MaxLength = 30
+        Me.dtTgl_s.Size = New System.Drawing.Size(94, 20)
+        Me.dtTgl_s.TabIndex = 121
+        '
+        'LabelControl9
+        '
+        Me.LabelControl9.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl9.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl9.Appearance.Options.UseFont = True
+        Me.LabelControl9.Appearance.Options.UseForeColor = True
+        Me.LabelControl9.Location = New System.Drawing.Point(14, 121)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(50, 14)
+        Me.LabelControl9.TabIndex = 120
+        Me.LabelControl9.Text = "Batasan :"
+        '
+        'cboBatasan
+        '
+        Me.cboBatasan.EditValue = "3. Out Standing"
+        Me.cboBatasan.Location = New System.Drawing.Point(114, 118)
+        Me.cboBatasan.Name = "cboBatasan"
+        Me.cboBatasan.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboBatasan.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.cboBatasan.Properties.Appearance.Options.UseFont = True
+        Me.cboBatasan.Properties.Appearance.Options.UseForeColor = True
+        Me.cboBatasan.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cboBatasan.Properties.DisplayFormat.FormatString = "d"
+        Me.cboBatasan.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.cboBatasan.Properties.EditFormat.FormatString = "d"
+        Me.cboBatasan.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.cboBatasan.Properties.Items.AddRange(New Object() {"1. Semua", "2. Saldo Awal", "3. Out Standing", "4. Out Standing + Saldo Awal", "5. Sudah Ganti"})
+        Me.cboBatasan.Properties.MaxLength = 5
+        Me.cboBatasan.Size = New System.Drawing.Size(216, 20)
+        Me.cboBatasan.TabIndex = 119
+        '
+        'txtNamaPelanggan_s
+        '
+        Me.txtNamaPelanggan_s.Location = New System.Drawing.Point(210, 30)
+        Me.txtNamaPelanggan_s.Name = "txtNamaPelanggan_s"
+        Me.txtNamaPelanggan_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaPelanggan_s.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaPelanggan_s.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaPelanggan_s.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaPelanggan_s.Properties.ReadOnly = True
+        Me.txtNamaPelanggan_s.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaPelanggan_s.TabIndex = 118
+        '
+        'txtNamaPelanggan_d
+        '
+        Me.txtNamaPelanggan_d.Location = New System.Drawing.Point(210, 8)
+        Me.txtNamaPelanggan_d.Name = "txtNamaPelanggan_d"
+        Me.txtNamaPelanggan_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaPelanggan_d.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaPelanggan_d.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaPelanggan_d.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaPelanggan_d.Properties.ReadOnly = True
+        Me.txtNamaPelanggan_d.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaPelanggan_d.TabIndex = 117
+        '
+        'txtPelanggan_d
+        '
+        Me.txtPelanggan_d.EditValue = ""
+        Me.txtPelanggan_d.Location = New System.Drawing.Point(114, 8)
+        Me.txtPelanggan_d.Name = "txtPelanggan_d"
+        Me.txtPelanggan_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPelanggan_d.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtPelanggan_d.Properties.Appearance.Options.UseFont = True
+        Me.txtPelanggan_d.Properties.Appearance.Options.UseForeColor = True
+        Me.txtPelanggan_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtPelanggan_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtPelanggan_d.Properties.MaxLength = 5
+        Me.txtPelanggan_d.Size = New System.Drawing.Size(94, 20)
+        Me.txtPelanggan_d.TabIndex = 0
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl1.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl1.Appearance.Options.UseFont = True
+        Me.LabelControl1.Appearance.Options.UseForeColor = True
+        Me.LabelControl1.Location = New System.Drawing.Point(14, 11)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(64, 14)
+        Me.LabelControl1.TabIndex = 115
+        Me.LabelControl1.Text = "Pelanggan :"
+        '
+        'txtPelanggan_s
+        '
+        Me.txtPelanggan_s.EditValue = ""
+        Me.txtPelanggan_s.Location = New System.Drawing.Point(114, 30)
+        Me.txtPelanggan_s.Name = "txtPelanggan_s"
+        Me.txtPelanggan_s.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPelanggan_s.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtPelanggan_s.Properties.Appearance.Options.UseFont = True
+        Me.txtPelanggan_s.Properties.Appearance.Options.UseForeColor = True
+        Me.txtPelanggan_s.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtPelanggan_s.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtPelanggan_s.Properties.MaxLength = 5
+        Me.txtPelanggan_s.Size = New System.Drawing.Size(94, 20)
+        Me.txtPelanggan_s.TabIndex = 1
+        '
+        'LabelControl3
+        '
+        Me.LabelControl3.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl3.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl3.Appearance.Options.UseFont = True
+        Me.LabelControl3.Appearance.Options.UseForeColor = True
+        Me.LabelControl3.Location = New System.Drawing.Point(14, 33)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(85, 14)
+        Me.LabelControl3.TabIndex = 116
+        Me.LabelControl3.Text = "s/d Pelanggan :"
+        '
+        'txtNamaKel
+        '
+        Me.txtNamaKel.Location = New System.Drawing.Point(210, 52)
+        Me.txtNamaKel.Name = "txtNamaKel"
+        Me.txtNamaKel.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaKel.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaKel.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaKel.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaKel.Properties.ReadOnly = True
+        Me.txtNamaKel.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaKel.TabIndex = 60
+        '
+        'txtNamaBarang
+        '
+        Me.txtNamaBarang.Location = New System.Drawing.Point(210, 74)
+        Me.txtNamaBarang.Name = "txtNamaBarang"
+        Me.txtNamaBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtNamaBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtNamaBarang.Properties.ReadOnly = True
+        Me.txtNamaBarang.Size = New System.Drawing.Size(300, 20)
+        Me.txtNamaBarang.TabIndex = 58
+        '
+        'LabelControl2
+        '
+        Me.LabelControl2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl2.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl2.Appearance.Options.UseFont = True
+        Me.LabelControl2.Appearance.Options.UseForeColor = True
+        Me.LabelControl2.Location = New System.Drawing.Point(14, 77)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(77, 14)
+        Me.LabelControl2.TabIndex = 57
+        Me.LabelControl2.Text = "Kode Barang :"
+        '
+        'txtKodeBarang
+        '
+        Me.txtKodeBarang.EditValue = ""
+        Me.txtKodeBarang.Location = New System.Drawing.Point(114, 74)
+        Me.txtKodeBarang.Name = "txtKodeBarang"
+        Me.txtKodeBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKodeBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtKodeBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtKodeBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtKodeBarang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKodeBarang.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKodeBarang.Properties.MaxLength = 5
+        Me.txtKodeBarang.Size = New System.Drawing.Size(94, 20)
+        Me.txtKodeBarang.TabIndex = 3
+        '
+        'LabelControl6
+        '
+        Me.LabelControl6.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl6.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl6.Appearance.Options.UseFont = True
+        Me.LabelControl6.Appearance.Options.UseForeColor = True
+        Me.LabelControl6.Location = New System.Drawing.Point(14, 99)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(51, 14)
+        Me.LabelControl6.TabIndex = 19
+        Me.LabelControl6.Text = "Tanggal :"
+        '
+        'LabelControl4
+        '
+        Me.LabelControl4.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl4.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl4.Appearance.Options.UseFont = True
+        Me.LabelControl4.Appearance.Options.UseForeColor = True
+        Me.LabelControl4.Location = New System.Drawing.Point(14, 55)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(69, 14)
+        Me.LabelControl4.TabIndex = 56
+        Me.LabelControl4.Text = "Klp. Barang :"
+        '
+        'txtKlpBarang
+        '
+        Me.txtKlpBarang.EditValue = ""
+        Me.txtKlpBarang.Location = New System.Drawing.Point(114, 52)
+        Me.txtKlpBarang.Name = "txtKlpBarang"
+        Me.txtKlpBarang.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKlpBarang.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.txtKlpBarang.Properties.Appearance.Options.UseFont = True
+        Me.txtKlpBarang.Properties.Appearance.Options.UseForeColor = True
+        Me.txtKlpBarang.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtKlpBarang.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKlpBarang.Properties.MaxLength = 5
+        Me.txtKlpBarang.Size = New System.Drawing.Size(94, 20)
+        Me.txtKlpBarang.TabIndex = 2
+        '
+        'dtTgl_d
+        '
+        Me.dtTgl_d.EditValue = New Date(CType(0, Long))
+        Me.dtTgl_d.Location = New System.Drawing.Point(114, 96)
+        Me.dtTgl_d.Name = "dtTgl_d"
+        Me.dtTgl_d.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl_d.Properties.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.dtTgl_d.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl_d.Properties.Appearance.Options.UseForeColor = True
+        Me.dtTgl_d.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl_d.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl_d.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.dtTgl_d.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_d.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.dtTgl_d.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl_d.Properties.Mask.BeepOnError = True
+        Me.dtTgl_d.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl_d.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl_d.Properties.MaxLength = 30
+        Me.dtTgl_d.Size = New System.Drawing.Size(94, 20)
+        Me.dtTgl_d.TabIndex = 4
+        '
+        'PanelControl1
+        '
+        Me.PanelControl1.Controls.Add(Me.SimpleButton2)
+        Me.PanelControl1.Controls.Add(Me.SimpleButton1)
+        Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl1.Location = New System.Drawing.Point(2, 373)
+        Me.PanelControl1.Name = "PanelControl1"
+        Me.PanelControl1.Size = New System.Drawing.Size(751, 50)
+        Me.PanelControl1.TabIndex = 28
+        '
+        'SimpleButton2
+        '
+        Me.SimpleButton2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton2.Appearance.Options.UseFont = True
+        Me.SimpleButton2.Location = New System.Drawing.Point(120, 5)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Size = New System.Drawing.Size(109, 40)
+        Me.SimpleButton2.TabIndex = 1
+        Me.SimpleButton2.TabStop = False
+        Me.SimpleButton2.Text = "&Keluar"
+        '
+        'SimpleButton1
+        '
+        Me.SimpleButton1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton1.Appearance.Options.UseFont = True
+        Me.SimpleButton1.Location = New System.Drawing.Point(5, 5)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Size = New System.Drawing.Size(109, 40)
+        Me.SimpleButton1.TabIndex = 0
+        Me.SimpleButton1.TabStop = False
+        Me.SimpleButton1.Text = "&Preview"
+        '
+        'frmLapStockReturServicePelanggan
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(755, 425)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.KeyPreview = True
+        Me.Name = "frmLapStockReturServicePelanggan"
+        Me.Text = "Laporan Stock Retur Service Pelanggan"
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupControl1.ResumeLayout(False)
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl2.ResumeLayout(False)
+        Me.PanelControl2.PerformLayout()
+        CType(Me.dtTgl_s.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cboBatasan.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaPelanggan_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaPelanggan_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtPelanggan_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtPelanggan_s.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaKel.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKodeBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKlpBarang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl_d.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtNamaPelanggan_s As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaPelanggan_d As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtPelanggan_d As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtPelanggan_s As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaKel As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaBarang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKodeBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKlpBarang As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents dtTgl_d As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtTgl_s As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboBatasan As DevExpress.XtraEditors.ComboBoxEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmParameterSystem
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmPembelian
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents panelHistorisHutang As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSaldoPiutang As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtLimit As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SimpleButton7 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents GridControl2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelCetak As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents panelSN As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents panelMedia As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
+    Public WithEvents grdGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents NOTA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents KLP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents KODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NAMA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents reLookNama As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GUDANG As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repLookGD As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents QTY As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents UNIT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents HARGA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repHarga As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
+    Friend WithEvents DISC As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NILAI_DISC As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TOTAL As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TRACKING As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repSN As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repEdit As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repDelete As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents panelSearch As DevExpress.XtraEditors.PanelControl
+End Class

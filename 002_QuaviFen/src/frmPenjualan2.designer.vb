@@ -1,0 +1,1848 @@
+Partial Class frmPenjualan2
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPenjualan2))
+        Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
+        Me.panelPelangganUmum = New DevExpress.XtraEditors.GroupControl()
+        Me.cmdOkUmum = New DevExpress.XtraEditors.SimpleButton()
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtTelpUmum = New DevExpress.XtraEditors.TextEdit()
+        Me.txtAL2Umum = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtAL1Umum = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNamaUmum = New DevExpress.XtraEditors.TextEdit()
+        Me.grdGrid = New DevExpress.XtraGrid.GridControl()
+        Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.ROW_NO = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.NOTA = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.KLP = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.KODE = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.NAMA = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.reLookNama = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.GUDANG = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.repLookGD = New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit()
+        Me.LEVEL_HARGA = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.repLevelHarga = New DevExpress.XtraEditors.Repository.RepositoryItemComboBox()
+        Me.QTY = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.repHarga = New DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit()
+        Me.UNIT = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.HARGA = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.DISC = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.NILAI_DISC = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.TOTAL = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.TRACKING = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn1 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.repSN = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.GridColumn2 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.repEdit = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.GridColumn3 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.repDelete = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.GridColumn12 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.PanelControl8 = New DevExpress.XtraEditors.PanelControl()
+        Me.SimpleButton16 = New DevExpress.XtraEditors.SimpleButton()
+        Me.txtRecnum = New DevExpress.XtraEditors.TextEdit()
+        Me.SimpleButton14 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton13 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton12 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton11 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton10 = New DevExpress.XtraEditors.SimpleButton()
+        Me.panelSearch = New DevExpress.XtraEditors.PanelControl()
+        Me.PictureEdit2 = New DevExpress.XtraEditors.PictureEdit()
+        Me.PictureEdit1 = New DevExpress.XtraEditors.PictureEdit()
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtSearch = New DevExpress.XtraEditors.TextEdit()
+        Me.PanelControl3 = New DevExpress.XtraEditors.PanelControl()
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl()
+        Me.txtKet = New DevExpress.XtraEditors.MemoEdit()
+        Me.PanelControl6 = New DevExpress.XtraEditors.PanelControl()
+        Me.LabelControl30 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtDiscPersen = New DevExpress.XtraEditors.SpinEdit()
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl17 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl18 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl16 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl14 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl15 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtDisc = New DevExpress.XtraEditors.SpinEdit()
+        Me.txtPpnPersen = New DevExpress.XtraEditors.SpinEdit()
+        Me.txtOngkos = New DevExpress.XtraEditors.SpinEdit()
+        Me.txtNetto = New DevExpress.XtraEditors.SpinEdit()
+        Me.txtPpn = New DevExpress.XtraEditors.SpinEdit()
+        Me.txtLain2 = New DevExpress.XtraEditors.SpinEdit()
+        Me.PanelControl5 = New DevExpress.XtraEditors.PanelControl()
+        Me.LabelControl29 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl28 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl27 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl26 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtFaktur = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl22 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtPelanggan = New DevExpress.XtraEditors.ButtonEdit()
+        Me.lblCetak = New DevExpress.XtraEditors.TextEdit()
+        Me.dtTgl = New DevExpress.XtraEditors.DateEdit()
+        Me.LabelControl23 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
+        Me.PanelControl4 = New DevExpress.XtraEditors.PanelControl()
+        Me.lblInfo = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNamaToko = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
+        Me.lblToko = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtToko = New DevExpress.XtraEditors.ButtonEdit()
+        Me.txtRef = New DevExpress.XtraEditors.TextEdit()
+        Me.txtNamaSalesman = New DevExpress.XtraEditors.TextEdit()
+        Me.txtNamaPelanggan = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl21 = New DevExpress.XtraEditors.LabelControl()
+        Me.dtTgl2 = New DevExpress.XtraEditors.DateEdit()
+        Me.txtSalesman = New DevExpress.XtraEditors.ButtonEdit()
+        Me.dtJTGL = New DevExpress.XtraEditors.DateEdit()
+        Me.txtTerm = New DevExpress.XtraEditors.SpinEdit()
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.PanelCetak = New DevExpress.XtraEditors.GroupControl()
+        Me.panelMedia = New DevExpress.XtraEditors.PanelControl()
+        Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
+        Me.LabelControl19 = New DevExpress.XtraEditors.LabelControl()
+        Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
+        Me.panelSN = New DevExpress.XtraEditors.PanelControl()
+        Me.cboTipeKertas = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.SimpleButton3 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton4 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton5 = New DevExpress.XtraEditors.SimpleButton()
+        Me.CheckEdit1 = New DevExpress.XtraEditors.CheckEdit()
+        Me.PanelTipeCetak = New DevExpress.XtraEditors.PanelControl()
+        Me.SimpleButton17 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton15 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton6 = New DevExpress.XtraEditors.SimpleButton()
+        Me.SimpleButton8 = New DevExpress.XtraEditors.SimpleButton()
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl()
+        Me.SimpleButton9 = New DevExpress.XtraEditors.SimpleButton()
+        Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
+        Me.PanelControl7 = New DevExpress.XtraEditors.PanelControl()
+        Me.AutoRefresh = New DevExpress.XtraEditors.PictureEdit()
+        Me.cmdPrev = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdNext = New DevExpress.XtraEditors.SimpleButton()
+        Me.lblLocked = New DevExpress.XtraEditors.LabelControl()
+        Me.cmdKeluar = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdTabel = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdCetak = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdSimpan = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdHapus = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdUbah = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdTambah = New DevExpress.XtraEditors.SimpleButton()
+        Me.GroupControl2 = New DevExpress.XtraEditors.GroupControl()
+        Me.LabelControl25 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl24 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtSaldoPiutang = New DevExpress.XtraEditors.SpinEdit()
+        Me.txtLimit = New DevExpress.XtraEditors.SpinEdit()
+        Me.LabelControl13 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl12 = New DevExpress.XtraEditors.LabelControl()
+        Me.SimpleButton7 = New DevExpress.XtraEditors.SimpleButton()
+        Me.GridControl2 = New DevExpress.XtraGrid.GridControl()
+        Me.GridView3 = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.GridColumn4 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn5 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn6 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.REF = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn7 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn8 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn9 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn10 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn11 = New DevExpress.XtraGrid.Columns.GridColumn()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl1.SuspendLayout()
+        CType(Me.panelPelangganUmum, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.panelPelangganUmum.SuspendLayout()
+        CType(Me.txtTelpUmum.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtAL2Umum.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtAL1Umum.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaUmum.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grdGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.reLookNama, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.repLookGD, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.repLevelHarga, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.repHarga, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.repSN, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.repEdit, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.repDelete, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl8, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl8.SuspendLayout()
+        CType(Me.txtRecnum.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.panelSearch, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.panelSearch.SuspendLayout()
+        CType(Me.PictureEdit2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtSearch.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl3, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl3.SuspendLayout()
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupControl1.SuspendLayout()
+        CType(Me.txtKet.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl6, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl6.SuspendLayout()
+        CType(Me.txtDiscPersen.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtDisc.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtPpnPersen.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtOngkos.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNetto.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtPpn.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtLain2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl5.SuspendLayout()
+        CType(Me.txtFaktur.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtPelanggan.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lblCetak.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl4, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl4.SuspendLayout()
+        CType(Me.txtNamaToko.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtToko.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtRef.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaSalesman.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaPelanggan.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl2.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtTgl2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtSalesman.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtJTGL.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dtJTGL.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtTerm.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelCetak, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelCetak.SuspendLayout()
+        CType(Me.panelMedia, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.panelMedia.SuspendLayout()
+        CType(Me.panelSN, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.panelSN.SuspendLayout()
+        CType(Me.cboTipeKertas.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CheckEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelTipeCetak, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelTipeCetak.SuspendLayout()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl2.SuspendLayout()
+        CType(Me.PanelControl7, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl7.SuspendLayout()
+        CType(Me.AutoRefresh.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GroupControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupControl2.SuspendLayout()
+        CType(Me.txtSaldoPiutang.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtLimit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView3, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        'Timer2
+        Me.Timer2.Interval = 600000
+        'PanelControl1
+        Me.PanelControl1.Controls.Add(Me.panelPelangganUmum)
+        Me.PanelControl1.Controls.Add(Me.grdGrid)
+        Me.PanelControl1.Controls.Add(Me.PanelControl8)
+        Me.PanelControl1.Controls.Add(Me.panelSearch)
+        Me.PanelControl1.Controls.Add(Me.PanelControl3)
+        Me.PanelControl1.Controls.Add(Me.PanelControl5)
+        Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PanelControl1.Location = New System.Drawing.Point(0, 0)
+        Me.PanelControl1.Name = "PanelControl1"
+        Me.PanelControl1.Size = New System.Drawing.Size(1080, 550)
+        Me.PanelControl1.TabIndex = 39
+        'panelPelangganUmum
+        Me.panelPelangganUmum.AppearanceCaption.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.panelPelangganUmum.AppearanceCaption.ForeColor = System.Drawing.Color.Navy
+        Me.panelPelangganUmum.AppearanceCaption.Options.UseFont = True
+        Me.panelPelangganUmum.AppearanceCaption.Options.UseForeColor = True
+        Me.panelPelangganUmum.Controls.Add(Me.cmdOkUmum)
+        Me.panelPelangganUmum.Controls.Add(Me.LabelControl9)
+        Me.panelPelangganUmum.Controls.Add(Me.txtTelpUmum)
+        Me.panelPelangganUmum.Controls.Add(Me.txtAL2Umum)
+        Me.panelPelangganUmum.Controls.Add(Me.LabelControl8)
+        Me.panelPelangganUmum.Controls.Add(Me.txtAL1Umum)
+        Me.panelPelangganUmum.Controls.Add(Me.LabelControl7)
+        Me.panelPelangganUmum.Controls.Add(Me.txtNamaUmum)
+        Me.panelPelangganUmum.Location = New System.Drawing.Point(234, 63)
+        Me.panelPelangganUmum.Name = "panelPelangganUmum"
+        Me.panelPelangganUmum.Size = New System.Drawing.Size(342, 180)
+        Me.panelPelangganUmum.TabIndex = 34
+        Me.panelPelangganUmum.Visible = False
+        'cmdOkUmum
+        Me.cmdOkUmum.Location = New System.Drawing.Point(261, 142)
+        Me.cmdOkUmum.Name = "cmdOkUmum"
+        Me.cmdOkUmum.Size = New System.Drawing.Size(65, 21)
+        Me.cmdOkUmum.TabIndex = 17
+        Me.cmdOkUmum.Text = "OK"
+        'LabelControl9
+        Me.LabelControl9.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl9.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl9.Location = New System.Drawing.Point(13, 118)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(40, 17)
+        Me.LabelControl9.TabIndex = 15
+        Me.LabelControl9.Text = "Telp :"
+        'txtTelpUmum
+        Me.txtTelpUmum.Location = New System.Drawing.Point(85, 114)
+        Me.txtTelpUmum.Name = "txtTelpUmum"
+        Me.txtTelpUmum.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTelpUmum.Properties.Appearance.Options.UseFont = True
+        Me.txtTelpUmum.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtTelpUmum.Properties.MaxLength = 20
+        Me.txtTelpUmum.Size = New System.Drawing.Size(241, 24)
+        Me.txtTelpUmum.TabIndex = 14
+        'txtAL2Umum
+        Me.txtAL2Umum.Location = New System.Drawing.Point(85, 86)
+        Me.txtAL2Umum.Name = "txtAL2Umum"
+        Me.txtAL2Umum.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAL2Umum.Properties.Appearance.Options.UseFont = True
+        Me.txtAL2Umum.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtAL2Umum.Properties.MaxLength = 20
+        Me.txtAL2Umum.Size = New System.Drawing.Size(241, 24)
+        Me.txtAL2Umum.TabIndex = 13
+        'LabelControl8
+        Me.LabelControl8.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl8.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl8.Location = New System.Drawing.Point(13, 62)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Size = New System.Drawing.Size(60, 17)
+        Me.LabelControl8.TabIndex = 12
+        Me.LabelControl8.Text = "Alamat :"
+        'txtAL1Umum
+        Me.txtAL1Umum.Location = New System.Drawing.Point(85, 58)
+        Me.txtAL1Umum.Name = "txtAL1Umum"
+        Me.txtAL1Umum.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAL1Umum.Properties.Appearance.Options.UseFont = True
+        Me.txtAL1Umum.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtAL1Umum.Properties.MaxLength = 20
+        Me.txtAL1Umum.Size = New System.Drawing.Size(241, 24)
+        Me.txtAL1Umum.TabIndex = 11
+        'LabelControl7
+        Me.LabelControl7.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl7.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl7.Location = New System.Drawing.Point(13, 34)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(51, 17)
+        Me.LabelControl7.TabIndex = 10
+        Me.LabelControl7.Text = "Nama :"
+        'txtNamaUmum
+        Me.txtNamaUmum.Location = New System.Drawing.Point(85, 30)
+        Me.txtNamaUmum.Name = "txtNamaUmum"
+        Me.txtNamaUmum.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaUmum.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaUmum.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtNamaUmum.Properties.MaxLength = 20
+        Me.txtNamaUmum.Size = New System.Drawing.Size(241, 24)
+        Me.txtNamaUmum.TabIndex = 9
+        'grdGrid
+        Me.grdGrid.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grdGrid.Location = New System.Drawing.Point(2, 150)
+        Me.grdGrid.MainView = Me.GridView1
+        Me.grdGrid.Name = "grdGrid"
+        Me.grdGrid.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.reLookNama, Me.repLookGD, Me.repHarga, Me.repSN, Me.repEdit, Me.repDelete, Me.repLevelHarga})
+        Me.grdGrid.Size = New System.Drawing.Size(1076, 230)
+        Me.grdGrid.TabIndex = 6
+        Me.grdGrid.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView1})
+        'GridView1
+        Me.GridView1.Appearance.FooterPanel.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView1.Appearance.FooterPanel.Options.UseFont = True
+        Me.GridView1.Appearance.HeaderPanel.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView1.Appearance.HeaderPanel.Options.UseFont = True
+        Me.GridView1.Appearance.Row.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView1.Appearance.Row.Options.UseFont = True
+        Me.GridView1.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.ROW_NO, Me.NOTA, Me.KLP, Me.KODE, Me.NAMA, Me.GUDANG, Me.LEVEL_HARGA, Me.QTY, Me.UNIT, Me.HARGA, Me.DISC, Me.NILAI_DISC, Me.TOTAL, Me.TRACKING, Me.GridColumn1, Me.GridColumn2, Me.GridColumn3, Me.GridColumn12})
+        Me.GridView1.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.None
+        Me.GridView1.GridControl = Me.grdGrid
+        Me.GridView1.Name = "GridView1"
+        Me.GridView1.NewItemRowText = "Click disini"
+        Me.GridView1.OptionsNavigation.AutoFocusNewRow = True
+        Me.GridView1.OptionsNavigation.EnterMoveNextColumn = True
+        Me.GridView1.OptionsView.EnableAppearanceEvenRow = True
+        Me.GridView1.OptionsView.EnableAppearanceOddRow = True
+        Me.GridView1.OptionsView.NewItemRowPosition = DevExpress.XtraGrid.Views.Grid.NewItemRowPosition.Bottom
+        Me.GridView1.OptionsView.ShowFooter = True
+        Me.GridView1.OptionsView.ShowGroupPanel = False
+        Me.GridView1.OptionsView.ShowIndicator = False
+        Me.GridView1.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowForFocusedRow
+        'ROW_NO
+        Me.ROW_NO.AppearanceCell.BackColor = System.Drawing.Color.LemonChiffon
+        Me.ROW_NO.AppearanceCell.Options.UseBackColor = True
+        Me.ROW_NO.Caption = "No"
+        Me.ROW_NO.Name = "ROW_NO"
+        Me.ROW_NO.OptionsColumn.AllowEdit = False
+        Me.ROW_NO.OptionsColumn.AllowFocus = False
+        Me.ROW_NO.OptionsColumn.FixedWidth = True
+        Me.ROW_NO.OptionsColumn.ReadOnly = True
+        Me.ROW_NO.Visible = True
+        Me.ROW_NO.VisibleIndex = 0
+        Me.ROW_NO.Width = 30
+        'NOTA
+        Me.NOTA.Caption = "No Faktur"
+        Me.NOTA.FieldName = "NO_FAKTUR"
+        Me.NOTA.Name = "NOTA"
+        Me.NOTA.Width = 104
+        'KLP
+        Me.KLP.Caption = "Kelompok"
+        Me.KLP.FieldName = "KLP"
+        Me.KLP.Name = "KLP"
+        Me.KLP.Width = 68
+        'KODE
+        Me.KODE.Caption = "Kode"
+        Me.KODE.FieldName = "KODE"
+        Me.KODE.Name = "KODE"
+        Me.KODE.Width = 66
+        'NAMA
+        Me.NAMA.Caption = "Perincian"
+        Me.NAMA.ColumnEdit = Me.reLookNama
+        Me.NAMA.FieldName = "NAMA"
+        Me.NAMA.Name = "NAMA"
+        Me.NAMA.OptionsColumn.ReadOnly = True
+        Me.NAMA.Visible = True
+        Me.NAMA.VisibleIndex = 1
+        Me.NAMA.Width = 294
+        'reLookNama
+        Me.reLookNama.AutoHeight = False
+        Me.reLookNama.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.reLookNama.Name = "reLookNama"
+        Me.reLookNama.NullText = "Cari Data Barang dahulu..."
+        'GUDANG
+        Me.GUDANG.Caption = "Gudang"
+        Me.GUDANG.ColumnEdit = Me.repLookGD
+        Me.GUDANG.FieldName = "GD"
+        Me.GUDANG.Name = "GUDANG"
+        Me.GUDANG.OptionsColumn.FixedWidth = True
+        Me.GUDANG.Visible = True
+        Me.GUDANG.VisibleIndex = 2
+        Me.GUDANG.Width = 80
+        'repLookGD
+        Me.repLookGD.AppearanceDropDown.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.repLookGD.AppearanceDropDown.Options.UseFont = True
+        Me.repLookGD.AppearanceDropDownHeader.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.repLookGD.AppearanceDropDownHeader.Options.UseFont = True
+        Me.repLookGD.AutoHeight = False
+        Me.repLookGD.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.repLookGD.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F1)
+        Me.repLookGD.Name = "repLookGD"
+        Me.repLookGD.NullText = ""
+        'LEVEL_HARGA
+        Me.LEVEL_HARGA.Caption = "Level Harga"
+        Me.LEVEL_HARGA.ColumnEdit = Me.repLevelHarga
+        Me.LEVEL_HARGA.FieldName = "LEVEL_JUAL"
+        Me.LEVEL_HARGA.Name = "LEVEL_HARGA"
+        Me.LEVEL_HARGA.OptionsColumn.FixedWidth = True
+        Me.LEVEL_HARGA.Visible = True
+        Me.LEVEL_HARGA.VisibleIndex = 3
+        Me.LEVEL_HARGA.Width = 120
+        'repLevelHarga
+        Me.repLevelHarga.AutoHeight = False
+        Me.repLevelHarga.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.repLevelHarga.Items.AddRange(New Object() {"Harga Jual 1", "Harga Jual 2", "Harga Jual 3", "Harga Jual 4"})
+        Me.repLevelHarga.Name = "repLevelHarga"
+        'QTY
+        Me.QTY.AppearanceCell.Options.UseTextOptions = True
+        Me.QTY.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.QTY.AppearanceHeader.Options.UseTextOptions = True
+        Me.QTY.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.QTY.Caption = "Qty"
+        Me.QTY.ColumnEdit = Me.repHarga
+        Me.QTY.DisplayFormat.FormatString = "#,##0"
+        Me.QTY.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.QTY.FieldName = "QTY"
+        Me.QTY.Name = "QTY"
+        Me.QTY.OptionsColumn.FixedWidth = True
+        Me.QTY.OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Equals
+        Me.QTY.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "QTY", "{0:#,##0}")})
+        Me.QTY.Visible = True
+        Me.QTY.VisibleIndex = 4
+        Me.QTY.Width = 80
+        'repHarga
+        Me.repHarga.AutoHeight = False
+        Me.repHarga.DisplayFormat.FormatString = "#,##0.00"
+        Me.repHarga.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.repHarga.EditFormat.FormatString = "#,##0.00"
+        Me.repHarga.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.repHarga.Name = "repHarga"
+        Me.repHarga.NullText = "0"
+        'UNIT
+        Me.UNIT.AppearanceCell.BackColor = System.Drawing.Color.LemonChiffon
+        Me.UNIT.AppearanceCell.Options.UseBackColor = True
+        Me.UNIT.Caption = " "
+        Me.UNIT.FieldName = "SATUAN"
+        Me.UNIT.Name = "UNIT"
+        Me.UNIT.OptionsColumn.AllowEdit = False
+        Me.UNIT.OptionsColumn.AllowFocus = False
+        Me.UNIT.OptionsColumn.FixedWidth = True
+        Me.UNIT.OptionsColumn.ReadOnly = True
+        Me.UNIT.Visible = True
+        Me.UNIT.VisibleIndex = 5
+        Me.UNIT.Width = 40
+        'HARGA
+        Me.HARGA.AppearanceCell.Options.UseTextOptions = True
+        Me.HARGA.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.HARGA.AppearanceHeader.Options.UseTextOptions = True
+        Me.HARGA.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.HARGA.Caption = "Harga"
+        Me.HARGA.ColumnEdit = Me.repHarga
+        Me.HARGA.DisplayFormat.FormatString = "#,##0.00"
+        Me.HARGA.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.HARGA.FieldName = "HARGA"
+        Me.HARGA.Name = "HARGA"
+        Me.HARGA.OptionsColumn.FixedWidth = True
+        Me.HARGA.OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Equals
+        Me.HARGA.Visible = True
+        Me.HARGA.VisibleIndex = 6
+        Me.HARGA.Width = 150
+        'DISC
+        Me.DISC.AppearanceCell.Options.UseTextOptions = True
+        Me.DISC.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.DISC.AppearanceHeader.Options.UseTextOptions = True
+        Me.DISC.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.DISC.Caption = "Diskon"
+        Me.DISC.ColumnEdit = Me.repHarga
+        Me.DISC.DisplayFormat.FormatString = "#,##0.00"
+        Me.DISC.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.DISC.FieldName = "DISC"
+        Me.DISC.Name = "DISC"
+        Me.DISC.Width = 74
+        'NILAI_DISC
+        Me.NILAI_DISC.AppearanceCell.BackColor = System.Drawing.Color.LemonChiffon
+        Me.NILAI_DISC.AppearanceCell.Options.UseBackColor = True
+        Me.NILAI_DISC.AppearanceCell.Options.UseTextOptions = True
+        Me.NILAI_DISC.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.NILAI_DISC.AppearanceHeader.Options.UseTextOptions = True
+        Me.NILAI_DISC.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.NILAI_DISC.Caption = "Total Diskon"
+        Me.NILAI_DISC.DisplayFormat.FormatString = "#,##0.00"
+        Me.NILAI_DISC.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.NILAI_DISC.FieldName = "NILAI_DISC"
+        Me.NILAI_DISC.Name = "NILAI_DISC"
+        Me.NILAI_DISC.OptionsColumn.AllowEdit = False
+        Me.NILAI_DISC.OptionsColumn.AllowFocus = False
+        Me.NILAI_DISC.OptionsColumn.FixedWidth = True
+        Me.NILAI_DISC.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "NILAI_DISC", "{0:#,##0.00}")})
+        Me.NILAI_DISC.Visible = True
+        Me.NILAI_DISC.VisibleIndex = 7
+        Me.NILAI_DISC.Width = 150
+        'TOTAL
+        Me.TOTAL.AppearanceCell.BackColor = System.Drawing.Color.LemonChiffon
+        Me.TOTAL.AppearanceCell.Options.UseBackColor = True
+        Me.TOTAL.AppearanceCell.Options.UseTextOptions = True
+        Me.TOTAL.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.TOTAL.AppearanceHeader.Options.UseTextOptions = True
+        Me.TOTAL.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.TOTAL.Caption = "Total"
+        Me.TOTAL.DisplayFormat.FormatString = "#,##0.00"
+        Me.TOTAL.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.TOTAL.FieldName = "TOTAL"
+        Me.TOTAL.Name = "TOTAL"
+        Me.TOTAL.OptionsColumn.AllowEdit = False
+        Me.TOTAL.OptionsColumn.AllowFocus = False
+        Me.TOTAL.OptionsColumn.FixedWidth = True
+        Me.TOTAL.OptionsColumn.ReadOnly = True
+        Me.TOTAL.OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Equals
+        Me.TOTAL.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "TOTAL", "{0:#,##0.00}")})
+        Me.TOTAL.Visible = True
+        Me.TOTAL.VisibleIndex = 8
+        Me.TOTAL.Width = 150
+        'TRACKING
+        Me.TRACKING.Caption = "TRACKING"
+        Me.TRACKING.FieldName = "TRACKING"
+        Me.TRACKING.Name = "TRACKING"
+        'GridColumn1
+        Me.GridColumn1.AppearanceHeader.Options.UseTextOptions = True
+        Me.GridColumn1.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.GridColumn1.Caption = "SN"
+        Me.GridColumn1.ColumnEdit = Me.repSN
+        Me.GridColumn1.Name = "GridColumn1"
+        Me.GridColumn1.OptionsColumn.FixedWidth = True
+        Me.GridColumn1.Width = 50
+        'repSN
+        Me.repSN.AutoHeight = False
+        Me.repSN.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.repSN.Name = "repSN"
+        Me.repSN.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        'GridColumn2
+        Me.GridColumn2.AppearanceHeader.Options.UseTextOptions = True
+        Me.GridColumn2.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.GridColumn2.Caption = "Edit"
+        Me.GridColumn2.ColumnEdit = Me.repEdit
+        Me.GridColumn2.Name = "GridColumn2"
+        Me.GridColumn2.OptionsColumn.FixedWidth = True
+        Me.GridColumn2.Width = 50
+        'repEdit
+        Me.repEdit.AutoHeight = False
+        Me.repEdit.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.repEdit.Name = "repEdit"
+        Me.repEdit.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        'GridColumn3
+        Me.GridColumn3.AppearanceHeader.Options.UseTextOptions = True
+        Me.GridColumn3.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.GridColumn3.Caption = "Del"
+        Me.GridColumn3.ColumnEdit = Me.repDelete
+        Me.GridColumn3.Name = "GridColumn3"
+        Me.GridColumn3.OptionsColumn.FixedWidth = True
+        Me.GridColumn3.Width = 50
+        'repDelete
+        Me.repDelete.AutoHeight = False
+        Me.repDelete.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.repDelete.Name = "repDelete"
+        Me.repDelete.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        'GridColumn12
+        Me.GridColumn12.Caption = "INPOS"
+        Me.GridColumn12.FieldName = "INPOS"
+        Me.GridColumn12.Name = "GridColumn12"
+        'PanelControl8
+        Me.PanelControl8.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.PanelControl8.Controls.Add(Me.SimpleButton16)
+        Me.PanelControl8.Controls.Add(Me.txtRecnum)
+        Me.PanelControl8.Controls.Add(Me.SimpleButton14)
+        Me.PanelControl8.Controls.Add(Me.SimpleButton13)
+        Me.PanelControl8.Controls.Add(Me.SimpleButton12)
+        Me.PanelControl8.Controls.Add(Me.SimpleButton11)
+        Me.PanelControl8.Controls.Add(Me.SimpleButton10)
+        Me.PanelControl8.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl8.Location = New System.Drawing.Point(2, 380)
+        Me.PanelControl8.Name = "PanelControl8"
+        Me.PanelControl8.Size = New System.Drawing.Size(1076, 20)
+        Me.PanelControl8.TabIndex = 36
+        'SimpleButton16
+        Me.SimpleButton16.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton16.Appearance.Options.UseFont = True
+        Me.SimpleButton16.Dock = System.Windows.Forms.DockStyle.Left
+        Me.SimpleButton16.Location = New System.Drawing.Point(116, 0)
+        Me.SimpleButton16.Name = "SimpleButton16"
+        Me.SimpleButton16.Size = New System.Drawing.Size(76, 20)
+        Me.SimpleButton16.TabIndex = 25
+        Me.SimpleButton16.Text = "Shift+F4"
+        'txtRecnum
+        Me.txtRecnum.EditValue = ""
+        Me.txtRecnum.Location = New System.Drawing.Point(575, -3)
+        Me.txtRecnum.Name = "txtRecnum"
+        Me.txtRecnum.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtRecnum.Properties.Appearance.Options.UseFont = True
+        Me.txtRecnum.Properties.MaxLength = 2
+        Me.txtRecnum.Properties.ReadOnly = True
+        Me.txtRecnum.Size = New System.Drawing.Size(71, 24)
+        Me.txtRecnum.TabIndex = 24
+        Me.txtRecnum.TabStop = False
+        Me.txtRecnum.Visible = False
+        'SimpleButton14
+        Me.SimpleButton14.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton14.Appearance.Options.UseFont = True
+        Me.SimpleButton14.Dock = System.Windows.Forms.DockStyle.Left
+        Me.SimpleButton14.Location = New System.Drawing.Point(0, 0)
+        Me.SimpleButton14.Name = "SimpleButton14"
+        Me.SimpleButton14.Size = New System.Drawing.Size(116, 20)
+        Me.SimpleButton14.TabIndex = 23
+        Me.SimpleButton14.Text = "Barcode (Alt+B)"
+        'SimpleButton13
+        Me.SimpleButton13.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton13.Appearance.Options.UseFont = True
+        Me.SimpleButton13.Dock = System.Windows.Forms.DockStyle.Right
+        Me.SimpleButton13.Location = New System.Drawing.Point(804, 0)
+        Me.SimpleButton13.Name = "SimpleButton13"
+        Me.SimpleButton13.Size = New System.Drawing.Size(68, 20)
+        Me.SimpleButton13.TabIndex = 21
+        Me.SimpleButton13.Text = "Detil"
+        'SimpleButton12
+        Me.SimpleButton12.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton12.Appearance.Options.UseFont = True
+        Me.SimpleButton12.Dock = System.Windows.Forms.DockStyle.Right
+        Me.SimpleButton12.Location = New System.Drawing.Point(872, 0)
+        Me.SimpleButton12.Name = "SimpleButton12"
+        Me.SimpleButton12.Size = New System.Drawing.Size(68, 20)
+        Me.SimpleButton12.TabIndex = 20
+        Me.SimpleButton12.Text = "SN"
+        'SimpleButton11
+        Me.SimpleButton11.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton11.Appearance.Options.UseFont = True
+        Me.SimpleButton11.Dock = System.Windows.Forms.DockStyle.Right
+        Me.SimpleButton11.Location = New System.Drawing.Point(940, 0)
+        Me.SimpleButton11.Name = "SimpleButton11"
+        Me.SimpleButton11.Size = New System.Drawing.Size(68, 20)
+        Me.SimpleButton11.TabIndex = 19
+        Me.SimpleButton11.Text = "Disc"
+        'SimpleButton10
+        Me.SimpleButton10.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SimpleButton10.Appearance.Options.UseFont = True
+        Me.SimpleButton10.Dock = System.Windows.Forms.DockStyle.Right
+        Me.SimpleButton10.Location = New System.Drawing.Point(1008, 0)
+        Me.SimpleButton10.Name = "SimpleButton10"
+        Me.SimpleButton10.Size = New System.Drawing.Size(68, 20)
+        Me.SimpleButton10.TabIndex = 18
+        Me.SimpleButton10.Text = "Del"
+        'panelSearch
+        Me.panelSearch.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.panelSearch.Controls.Add(Me.PictureEdit2)
+        Me.panelSearch.Controls.Add(Me.PictureEdit1)
+        Me.panelSearch.Controls.Add(Me.LabelControl10)
+        Me.panelSearch.Controls.Add(Me.LabelControl11)
+        Me.panelSearch.Controls.Add(Me.txtSearch)
+        Me.panelSearch.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panelSearch.Location = New System.Drawing.Point(2, 120)
+        Me.panelSearch.Name = "panelSearch"
+        Me.panelSearch.Size = New System.Drawing.Size(1076, 30)
+        Me.panelSearch.TabIndex = 35
+        Me.panelSearch.Visible = False
+        'PictureEdit2
+        Me.PictureEdit2.EditValue = resources.GetObject("PictureEdit2.EditValue")
+        Me.PictureEdit2.Location = New System.Drawing.Point(589, 4)
+        Me.PictureEdit2.Name = "PictureEdit2"
+        Me.PictureEdit2.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.PictureEdit2.Properties.PictureAlignment = System.Drawing.ContentAlignment.MiddleRight
+        Me.PictureEdit2.Size = New System.Drawing.Size(28, 22)
+        Me.PictureEdit2.TabIndex = 38
+        Me.PictureEdit2.ToolTip = "  Clear  "
+        'PictureEdit1
+        Me.PictureEdit1.EditValue = resources.GetObject("PictureEdit1.EditValue")
+        Me.PictureEdit1.Location = New System.Drawing.Point(620, 3)
+        Me.PictureEdit1.Name = "PictureEdit1"
+        Me.PictureEdit1.Size = New System.Drawing.Size(24, 24)
+        Me.PictureEdit1.TabIndex = 37
+        Me.PictureEdit1.ToolTip = "  Close  "
+        'LabelControl10
+        Me.LabelControl10.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl10.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl10.Location = New System.Drawing.Point(118, 4)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Size = New System.Drawing.Size(5, 17)
+        Me.LabelControl10.TabIndex = 34
+        Me.LabelControl10.Text = ":"
+        'LabelControl11
+        Me.LabelControl11.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl11.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl11.Location = New System.Drawing.Point(10, 4)
+        Me.LabelControl11.Name = "LabelControl11"
+        Me.LabelControl11.Size = New System.Drawing.Size(70, 17)
+        Me.LabelControl11.TabIndex = 33
+        Me.LabelControl11.Text = "Perincian"
+        'txtSearch
+        Me.txtSearch.Location = New System.Drawing.Point(137, 3)
+        Me.txtSearch.Name = "txtSearch"
+        Me.txtSearch.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSearch.Properties.Appearance.Options.UseFont = True
+        Me.txtSearch.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtSearch.Properties.MaxLength = 20
+        Me.txtSearch.Size = New System.Drawing.Size(480, 24)
+        Me.txtSearch.TabIndex = 32
+        'PanelControl3
+        Me.PanelControl3.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.PanelControl3.Controls.Add(Me.GroupControl1)
+        Me.PanelControl3.Controls.Add(Me.PanelControl6)
+        Me.PanelControl3.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl3.Location = New System.Drawing.Point(2, 400)
+        Me.PanelControl3.Name = "PanelControl3"
+        Me.PanelControl3.Size = New System.Drawing.Size(1076, 148)
+        Me.PanelControl3.TabIndex = 7
+        'GroupControl1
+        Me.GroupControl1.Controls.Add(Me.txtKet)
+        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GroupControl1.Location = New System.Drawing.Point(0, 0)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(768, 148)
+        Me.GroupControl1.TabIndex = 26
+        Me.GroupControl1.Text = "Keterangan :"
+        'txtKet
+        Me.txtKet.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtKet.EditValue = ""
+        Me.txtKet.Location = New System.Drawing.Point(2, 21)
+        Me.txtKet.Name = "txtKet"
+        Me.txtKet.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKet.Properties.Appearance.Options.UseFont = True
+        Me.txtKet.Properties.MaxLength = 100
+        Me.txtKet.Size = New System.Drawing.Size(764, 125)
+        Me.txtKet.TabIndex = 0
+        'PanelControl6
+        Me.PanelControl6.Controls.Add(Me.LabelControl30)
+        Me.PanelControl6.Controls.Add(Me.txtDiscPersen)
+        Me.PanelControl6.Controls.Add(Me.LabelControl4)
+        Me.PanelControl6.Controls.Add(Me.LabelControl17)
+        Me.PanelControl6.Controls.Add(Me.LabelControl18)
+        Me.PanelControl6.Controls.Add(Me.LabelControl16)
+        Me.PanelControl6.Controls.Add(Me.LabelControl14)
+        Me.PanelControl6.Controls.Add(Me.LabelControl15)
+        Me.PanelControl6.Controls.Add(Me.txtDisc)
+        Me.PanelControl6.Controls.Add(Me.txtPpnPersen)
+        Me.PanelControl6.Controls.Add(Me.txtOngkos)
+        Me.PanelControl6.Controls.Add(Me.txtNetto)
+        Me.PanelControl6.Controls.Add(Me.txtPpn)
+        Me.PanelControl6.Controls.Add(Me.txtLain2)
+        Me.PanelControl6.Dock = System.Windows.Forms.DockStyle.Right
+        Me.PanelControl6.Location = New System.Drawing.Point(768, 0)
+        Me.PanelControl6.Name = "PanelControl6"
+        Me.PanelControl6.Size = New System.Drawing.Size(308, 148)
+        Me.PanelControl6.TabIndex = 25
+        'LabelControl30
+        Me.LabelControl30.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl30.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl30.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl30.Location = New System.Drawing.Point(165, 10)
+        Me.LabelControl30.Name = "LabelControl30"
+        Me.LabelControl30.Size = New System.Drawing.Size(13, 17)
+        Me.LabelControl30.TabIndex = 26
+        Me.LabelControl30.Text = "%"
+        'txtDiscPersen
+        Me.txtDiscPersen.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtDiscPersen.Location = New System.Drawing.Point(104, 7)
+        Me.txtDiscPersen.Name = "txtDiscPersen"
+        Me.txtDiscPersen.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDiscPersen.Properties.Appearance.Options.UseFont = True
+        Me.txtDiscPersen.Properties.DisplayFormat.FormatString = "#,##0.00"
+        Me.txtDiscPersen.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtDiscPersen.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtDiscPersen.Properties.MaxLength = 20
+        Me.txtDiscPersen.Properties.NullText = "0"
+        Me.txtDiscPersen.Size = New System.Drawing.Size(57, 24)
+        Me.txtDiscPersen.TabIndex = 25
+        'LabelControl4
+        Me.LabelControl4.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl4.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl4.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl4.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.LabelControl4.Location = New System.Drawing.Point(14, 10)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(79, 18)
+        Me.LabelControl4.TabIndex = 13
+        Me.LabelControl4.Text = "Diskon :"
+        'LabelControl17
+        Me.LabelControl17.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl17.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl17.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl17.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.LabelControl17.Location = New System.Drawing.Point(14, 118)
+        Me.LabelControl17.Name = "LabelControl17"
+        Me.LabelControl17.Size = New System.Drawing.Size(79, 18)
+        Me.LabelControl17.TabIndex = 23
+        Me.LabelControl17.Text = "Netto :"
+        'LabelControl18
+        Me.LabelControl18.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl18.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl18.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl18.Location = New System.Drawing.Point(165, 64)
+        Me.LabelControl18.Name = "LabelControl18"
+        Me.LabelControl18.Size = New System.Drawing.Size(13, 17)
+        Me.LabelControl18.TabIndex = 24
+        Me.LabelControl18.Text = "%"
+        'LabelControl16
+        Me.LabelControl16.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl16.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl16.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl16.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.LabelControl16.Location = New System.Drawing.Point(14, 91)
+        Me.LabelControl16.Name = "LabelControl16"
+        Me.LabelControl16.Size = New System.Drawing.Size(79, 18)
+        Me.LabelControl16.TabIndex = 22
+        Me.LabelControl16.Text = "Lain2 :"
+        'LabelControl14
+        Me.LabelControl14.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl14.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl14.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl14.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.LabelControl14.Location = New System.Drawing.Point(14, 37)
+        Me.LabelControl14.Name = "LabelControl14"
+        Me.LabelControl14.Size = New System.Drawing.Size(79, 18)
+        Me.LabelControl14.TabIndex = 14
+        Me.LabelControl14.Text = "Ongkos :"
+        'LabelControl15
+        Me.LabelControl15.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl15.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl15.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl15.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.LabelControl15.Location = New System.Drawing.Point(14, 64)
+        Me.LabelControl15.Name = "LabelControl15"
+        Me.LabelControl15.Size = New System.Drawing.Size(79, 18)
+        Me.LabelControl15.TabIndex = 21
+        Me.LabelControl15.Text = "PPN :"
+        'txtDisc
+        Me.txtDisc.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtDisc.Location = New System.Drawing.Point(183, 7)
+        Me.txtDisc.Name = "txtDisc"
+        Me.txtDisc.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDisc.Properties.Appearance.Options.UseFont = True
+        Me.txtDisc.Properties.DisplayFormat.FormatString = "#,##0.00"
+        Me.txtDisc.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtDisc.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtDisc.Properties.MaxLength = 20
+        Me.txtDisc.Properties.NullText = "0"
+        Me.txtDisc.Size = New System.Drawing.Size(117, 24)
+        Me.txtDisc.TabIndex = 15
+        'txtPpnPersen
+        Me.txtPpnPersen.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtPpnPersen.Location = New System.Drawing.Point(104, 61)
+        Me.txtPpnPersen.Name = "txtPpnPersen"
+        Me.txtPpnPersen.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPpnPersen.Properties.Appearance.Options.UseFont = True
+        Me.txtPpnPersen.Properties.DisplayFormat.FormatString = "#,##0.00"
+        Me.txtPpnPersen.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtPpnPersen.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtPpnPersen.Properties.MaxLength = 20
+        Me.txtPpnPersen.Properties.NullText = "0"
+        Me.txtPpnPersen.Size = New System.Drawing.Size(57, 24)
+        Me.txtPpnPersen.TabIndex = 20
+        'txtOngkos
+        Me.txtOngkos.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtOngkos.Location = New System.Drawing.Point(104, 34)
+        Me.txtOngkos.Name = "txtOngkos"
+        Me.txtOngkos.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtOngkos.Properties.Appearance.Options.UseFont = True
+        Me.txtOngkos.Properties.DisplayFormat.FormatString = "#,##0.00"
+        Me.txtOngkos.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtOngkos.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtOngkos.Properties.MaxLength = 20
+        Me.txtOngkos.Properties.NullText = "0"
+        Me.txtOngkos.Size = New System.Drawing.Size(196, 24)
+        Me.txtOngkos.TabIndex = 16
+        'txtNetto
+        Me.txtNetto.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtNetto.Location = New System.Drawing.Point(104, 115)
+        Me.txtNetto.Name = "txtNetto"
+        Me.txtNetto.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNetto.Properties.Appearance.Options.UseFont = True
+        Me.txtNetto.Properties.DisplayFormat.FormatString = "#,##0.00"
+        Me.txtNetto.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtNetto.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtNetto.Properties.MaxLength = 20
+        Me.txtNetto.Properties.NullText = "0"
+        Me.txtNetto.Properties.ReadOnly = True
+        Me.txtNetto.Size = New System.Drawing.Size(196, 24)
+        Me.txtNetto.TabIndex = 19
+        'txtPpn
+        Me.txtPpn.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtPpn.Location = New System.Drawing.Point(183, 61)
+        Me.txtPpn.Name = "txtPpn"
+        Me.txtPpn.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPpn.Properties.Appearance.Options.UseFont = True
+        Me.txtPpn.Properties.DisplayFormat.FormatString = "#,##0.00"
+        Me.txtPpn.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtPpn.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtPpn.Properties.MaxLength = 20
+        Me.txtPpn.Properties.NullText = "0"
+        Me.txtPpn.Properties.ReadOnly = True
+        Me.txtPpn.Size = New System.Drawing.Size(117, 24)
+        Me.txtPpn.TabIndex = 17
+        'txtLain2
+        Me.txtLain2.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtLain2.Location = New System.Drawing.Point(104, 88)
+        Me.txtLain2.Name = "txtLain2"
+        Me.txtLain2.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtLain2.Properties.Appearance.Options.UseFont = True
+        Me.txtLain2.Properties.DisplayFormat.FormatString = "#,##0.00"
+        Me.txtLain2.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtLain2.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtLain2.Properties.MaxLength = 20
+        Me.txtLain2.Properties.NullText = "0"
+        Me.txtLain2.Size = New System.Drawing.Size(196, 24)
+        Me.txtLain2.TabIndex = 18
+        'PanelControl5
+        Me.PanelControl5.Controls.Add(Me.LabelControl29)
+        Me.PanelControl5.Controls.Add(Me.LabelControl28)
+        Me.PanelControl5.Controls.Add(Me.LabelControl27)
+        Me.PanelControl5.Controls.Add(Me.LabelControl26)
+        Me.PanelControl5.Controls.Add(Me.txtFaktur)
+        Me.PanelControl5.Controls.Add(Me.LabelControl22)
+        Me.PanelControl5.Controls.Add(Me.txtPelanggan)
+        Me.PanelControl5.Controls.Add(Me.lblCetak)
+        Me.PanelControl5.Controls.Add(Me.dtTgl)
+        Me.PanelControl5.Controls.Add(Me.LabelControl23)
+        Me.PanelControl5.Controls.Add(Me.LabelControl3)
+        Me.PanelControl5.Controls.Add(Me.PanelControl4)
+        Me.PanelControl5.Controls.Add(Me.LabelControl2)
+        Me.PanelControl5.Controls.Add(Me.txtNamaToko)
+        Me.PanelControl5.Controls.Add(Me.LabelControl5)
+        Me.PanelControl5.Controls.Add(Me.lblToko)
+        Me.PanelControl5.Controls.Add(Me.LabelControl1)
+        Me.PanelControl5.Controls.Add(Me.txtToko)
+        Me.PanelControl5.Controls.Add(Me.txtRef)
+        Me.PanelControl5.Controls.Add(Me.txtNamaSalesman)
+        Me.PanelControl5.Controls.Add(Me.txtNamaPelanggan)
+        Me.PanelControl5.Controls.Add(Me.LabelControl21)
+        Me.PanelControl5.Controls.Add(Me.dtTgl2)
+        Me.PanelControl5.Controls.Add(Me.txtSalesman)
+        Me.PanelControl5.Controls.Add(Me.dtJTGL)
+        Me.PanelControl5.Controls.Add(Me.txtTerm)
+        Me.PanelControl5.Dock = System.Windows.Forms.DockStyle.Top
+        Me.PanelControl5.Location = New System.Drawing.Point(2, 2)
+        Me.PanelControl5.Name = "PanelControl5"
+        Me.PanelControl5.Size = New System.Drawing.Size(1076, 118)
+        Me.PanelControl5.TabIndex = 34
+        'LabelControl29
+        Me.LabelControl29.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl29.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl29.Location = New System.Drawing.Point(118, 91)
+        Me.LabelControl29.Name = "LabelControl29"
+        Me.LabelControl29.Size = New System.Drawing.Size(5, 17)
+        Me.LabelControl29.TabIndex = 37
+        Me.LabelControl29.Text = ":"
+        'LabelControl28
+        Me.LabelControl28.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl28.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl28.Location = New System.Drawing.Point(118, 64)
+        Me.LabelControl28.Name = "LabelControl28"
+        Me.LabelControl28.Size = New System.Drawing.Size(5, 17)
+        Me.LabelControl28.TabIndex = 36
+        Me.LabelControl28.Text = ":"
+        'LabelControl27
+        Me.LabelControl27.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl27.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl27.Location = New System.Drawing.Point(118, 36)
+        Me.LabelControl27.Name = "LabelControl27"
+        Me.LabelControl27.Size = New System.Drawing.Size(5, 17)
+        Me.LabelControl27.TabIndex = 35
+        Me.LabelControl27.Text = ":"
+        'LabelControl26
+        Me.LabelControl26.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl26.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl26.Location = New System.Drawing.Point(118, 8)
+        Me.LabelControl26.Name = "LabelControl26"
+        Me.LabelControl26.Size = New System.Drawing.Size(5, 17)
+        Me.LabelControl26.TabIndex = 34
+        Me.LabelControl26.Text = ":"
+        'txtFaktur
+        Me.txtFaktur.EditValue = ""
+        Me.txtFaktur.Location = New System.Drawing.Point(137, 5)
+        Me.txtFaktur.Name = "txtFaktur"
+        Me.txtFaktur.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFaktur.Properties.Appearance.Options.UseFont = True
+        Me.txtFaktur.Properties.MaxLength = 2
+        Me.txtFaktur.Properties.ReadOnly = True
+        Me.txtFaktur.Size = New System.Drawing.Size(180, 24)
+        Me.txtFaktur.TabIndex = 0
+        Me.txtFaktur.TabStop = False
+        'LabelControl22
+        Me.LabelControl22.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl22.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl22.Location = New System.Drawing.Point(753, 64)
+        Me.LabelControl22.Name = "LabelControl22"
+        Me.LabelControl22.Size = New System.Drawing.Size(8, 17)
+        Me.LabelControl22.TabIndex = 33
+        Me.LabelControl22.Text = "x"
+        'txtPelanggan
+        Me.txtPelanggan.Location = New System.Drawing.Point(137, 61)
+        Me.txtPelanggan.Name = "txtPelanggan"
+        Me.txtPelanggan.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPelanggan.Properties.Appearance.Options.UseFont = True
+        Me.txtPelanggan.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtPelanggan.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtPelanggan.Properties.MaxLength = 5
+        Me.txtPelanggan.Size = New System.Drawing.Size(91, 24)
+        Me.txtPelanggan.TabIndex = 5
+        Me.txtPelanggan.TabStop = False
+        'lblCetak
+        Me.lblCetak.EditValue = ""
+        Me.lblCetak.Location = New System.Drawing.Point(714, 61)
+        Me.lblCetak.Name = "lblCetak"
+        Me.lblCetak.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCetak.Properties.Appearance.Options.UseFont = True
+        Me.lblCetak.Properties.Appearance.Options.UseTextOptions = True
+        Me.lblCetak.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.lblCetak.Properties.MaxLength = 2
+        Me.lblCetak.Properties.ReadOnly = True
+        Me.lblCetak.Size = New System.Drawing.Size(35, 24)
+        Me.lblCetak.TabIndex = 32
+        Me.lblCetak.TabStop = False
+        'dtTgl
+        Me.dtTgl.EditValue = Nothing
+        Me.dtTgl.Location = New System.Drawing.Point(137, 33)
+        Me.dtTgl.Name = "dtTgl"
+        Me.dtTgl.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F2)
+        Me.dtTgl.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtTgl.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtTgl.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl.Properties.Mask.BeepOnError = True
+        Me.dtTgl.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl.Properties.MaxLength = 30
+        Me.dtTgl.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl.Size = New System.Drawing.Size(180, 24)
+        Me.dtTgl.TabIndex = 2
+        Me.dtTgl.TabStop = False
+        'LabelControl23
+        Me.LabelControl23.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl23.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl23.Location = New System.Drawing.Point(656, 64)
+        Me.LabelControl23.Name = "LabelControl23"
+        Me.LabelControl23.Size = New System.Drawing.Size(52, 17)
+        Me.LabelControl23.TabIndex = 31
+        Me.LabelControl23.Text = "Cetak :"
+        'LabelControl3
+        Me.LabelControl3.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl3.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl3.Location = New System.Drawing.Point(12, 64)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(81, 17)
+        Me.LabelControl3.TabIndex = 4
+        Me.LabelControl3.Text = "Pelanggan "
+        'PanelControl4
+        Me.PanelControl4.Controls.Add(Me.lblInfo)
+        Me.PanelControl4.Location = New System.Drawing.Point(656, 89)
+        Me.PanelControl4.Name = "PanelControl4"
+        Me.PanelControl4.Size = New System.Drawing.Size(321, 25)
+        Me.PanelControl4.TabIndex = 25
+        'lblInfo
+        Me.lblInfo.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInfo.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.lblInfo.Appearance.TextOptions.VAlignment = DevExpress.Utils.VertAlignment.Top
+        Me.lblInfo.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.lblInfo.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblInfo.Location = New System.Drawing.Point(2, 2)
+        Me.lblInfo.Name = "lblInfo"
+        Me.lblInfo.Size = New System.Drawing.Size(317, 21)
+        Me.lblInfo.TabIndex = 23
+        'LabelControl2
+        Me.LabelControl2.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl2.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl2.Location = New System.Drawing.Point(12, 36)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(70, 17)
+        Me.LabelControl2.TabIndex = 2
+        Me.LabelControl2.Text = "Tanggal   "
+        'txtNamaToko
+        Me.txtNamaToko.Location = New System.Drawing.Point(727, 33)
+        Me.txtNamaToko.Name = "txtNamaToko"
+        Me.txtNamaToko.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaToko.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaToko.Properties.MaxLength = 20
+        Me.txtNamaToko.Properties.ReadOnly = True
+        Me.txtNamaToko.Size = New System.Drawing.Size(296, 24)
+        Me.txtNamaToko.TabIndex = 24
+        Me.txtNamaToko.TabStop = False
+        'LabelControl5
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl5.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl5.Location = New System.Drawing.Point(323, 8)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(39, 17)
+        Me.LabelControl5.TabIndex = 8
+        Me.LabelControl5.Text = "Ref. :"
+        'lblToko
+        Me.lblToko.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblToko.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.lblToko.Location = New System.Drawing.Point(656, 8)
+        Me.lblToko.Name = "lblToko"
+        Me.lblToko.Size = New System.Drawing.Size(65, 17)
+        Me.lblToko.TabIndex = 22
+        Me.lblToko.Text = "Cabang :"
+        'LabelControl1
+        Me.LabelControl1.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl1.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl1.Location = New System.Drawing.Point(12, 8)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(81, 17)
+        Me.LabelControl1.TabIndex = 0
+        Me.LabelControl1.Text = "No. Faktur "
+        'txtToko
+        Me.txtToko.Location = New System.Drawing.Point(727, 5)
+        Me.txtToko.Name = "txtToko"
+        Me.txtToko.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtToko.Properties.Appearance.Options.UseFont = True
+        Me.txtToko.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtToko.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtToko.Properties.MaxLength = 5
+        Me.txtToko.Size = New System.Drawing.Size(111, 24)
+        Me.txtToko.TabIndex = 23
+        Me.txtToko.TabStop = False
+        'txtRef
+        Me.txtRef.Location = New System.Drawing.Point(368, 5)
+        Me.txtRef.Name = "txtRef"
+        Me.txtRef.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtRef.Properties.Appearance.Options.UseFont = True
+        Me.txtRef.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtRef.Properties.MaxLength = 20
+        Me.txtRef.Size = New System.Drawing.Size(278, 24)
+        Me.txtRef.TabIndex = 1
+        'txtNamaSalesman
+        Me.txtNamaSalesman.Location = New System.Drawing.Point(232, 89)
+        Me.txtNamaSalesman.Name = "txtNamaSalesman"
+        Me.txtNamaSalesman.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaSalesman.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaSalesman.Properties.MaxLength = 20
+        Me.txtNamaSalesman.Properties.ReadOnly = True
+        Me.txtNamaSalesman.Size = New System.Drawing.Size(414, 24)
+        Me.txtNamaSalesman.TabIndex = 21
+        Me.txtNamaSalesman.TabStop = False
+        'txtNamaPelanggan
+        Me.txtNamaPelanggan.Location = New System.Drawing.Point(232, 61)
+        Me.txtNamaPelanggan.Name = "txtNamaPelanggan"
+        Me.txtNamaPelanggan.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaPelanggan.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaPelanggan.Properties.MaxLength = 20
+        Me.txtNamaPelanggan.Properties.ReadOnly = True
+        Me.txtNamaPelanggan.Size = New System.Drawing.Size(414, 24)
+        Me.txtNamaPelanggan.TabIndex = 10
+        Me.txtNamaPelanggan.TabStop = False
+        'LabelControl21
+        Me.LabelControl21.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl21.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl21.Location = New System.Drawing.Point(12, 91)
+        Me.LabelControl21.Name = "LabelControl21"
+        Me.LabelControl21.Size = New System.Drawing.Size(79, 17)
+        Me.LabelControl21.TabIndex = 19
+        Me.LabelControl21.Text = "Salesman  "
+        'dtTgl2
+        Me.dtTgl2.EditValue = Nothing
+        Me.dtTgl2.Location = New System.Drawing.Point(536, 33)
+        Me.dtTgl2.Name = "dtTgl2"
+        Me.dtTgl2.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtTgl2.Properties.Appearance.Options.UseFont = True
+        Me.dtTgl2.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.dtTgl2.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F2)
+        Me.dtTgl2.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl2.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtTgl2.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtTgl2.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtTgl2.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtTgl2.Properties.Mask.BeepOnError = True
+        Me.dtTgl2.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtTgl2.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtTgl2.Properties.MaxLength = 30
+        Me.dtTgl2.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtTgl2.Size = New System.Drawing.Size(110, 24)
+        Me.dtTgl2.TabIndex = 3
+        Me.dtTgl2.TabStop = False
+        Me.dtTgl2.Visible = False
+        'txtSalesman
+        Me.txtSalesman.Location = New System.Drawing.Point(137, 89)
+        Me.txtSalesman.Name = "txtSalesman"
+        Me.txtSalesman.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSalesman.Properties.Appearance.Options.UseFont = True
+        Me.txtSalesman.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.txtSalesman.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtSalesman.Properties.MaxLength = 5
+        Me.txtSalesman.Size = New System.Drawing.Size(91, 24)
+        Me.txtSalesman.TabIndex = 20
+        Me.txtSalesman.TabStop = False
+        'dtJTGL
+        Me.dtJTGL.EditValue = Nothing
+        Me.dtJTGL.Location = New System.Drawing.Point(369, 33)
+        Me.dtJTGL.Name = "dtJTGL"
+        Me.dtJTGL.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtJTGL.Properties.Appearance.Options.UseFont = True
+        Me.dtJTGL.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F2)
+        Me.dtJTGL.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.dtJTGL.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtJTGL.Properties.EditFormat.FormatString = "dd/MM/yyyy"
+        Me.dtJTGL.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.dtJTGL.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Strong
+        Me.dtJTGL.Properties.Mask.BeepOnError = True
+        Me.dtJTGL.Properties.Mask.EditMask = "dd/MM/yyyy"
+        Me.dtJTGL.Properties.Mask.UseMaskAsDisplayFormat = True
+        Me.dtJTGL.Properties.MaxLength = 30
+        Me.dtJTGL.Properties.ReadOnly = True
+        Me.dtJTGL.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.dtJTGL.Size = New System.Drawing.Size(161, 24)
+        Me.dtJTGL.TabIndex = 18
+        Me.dtJTGL.TabStop = False
+        'txtTerm
+        Me.txtTerm.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtTerm.Location = New System.Drawing.Point(320, 33)
+        Me.txtTerm.Name = "txtTerm"
+        Me.txtTerm.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTerm.Properties.Appearance.Options.UseFont = True
+        Me.txtTerm.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtTerm.Properties.MaxLength = 20
+        Me.txtTerm.Properties.NullText = "0"
+        Me.txtTerm.Size = New System.Drawing.Size(46, 24)
+        Me.txtTerm.TabIndex = 4
+        'Timer1
+        Me.Timer1.Interval = 1000
+        'PanelCetak
+        Me.PanelCetak.Controls.Add(Me.panelMedia)
+        Me.PanelCetak.Controls.Add(Me.panelSN)
+        Me.PanelCetak.Controls.Add(Me.PanelTipeCetak)
+        Me.PanelCetak.Location = New System.Drawing.Point(882, 3)
+        Me.PanelCetak.Name = "PanelCetak"
+        Me.PanelCetak.Size = New System.Drawing.Size(306, 104)
+        Me.PanelCetak.TabIndex = 41
+        Me.PanelCetak.Visible = False
+        'panelMedia
+        Me.panelMedia.Controls.Add(Me.SimpleButton1)
+        Me.panelMedia.Controls.Add(Me.LabelControl19)
+        Me.panelMedia.Controls.Add(Me.SimpleButton2)
+        Me.panelMedia.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panelMedia.Location = New System.Drawing.Point(2, 21)
+        Me.panelMedia.Name = "panelMedia"
+        Me.panelMedia.Size = New System.Drawing.Size(302, 81)
+        Me.panelMedia.TabIndex = 3
+        'SimpleButton1
+        Me.SimpleButton1.Location = New System.Drawing.Point(154, 37)
+        Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Size = New System.Drawing.Size(103, 28)
+        Me.SimpleButton1.TabIndex = 1
+        Me.SimpleButton1.Text = "Layar"
+        'LabelControl19
+        Me.LabelControl19.Appearance.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl19.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl19.Location = New System.Drawing.Point(84, 10)
+        Me.LabelControl19.Name = "LabelControl19"
+        Me.LabelControl19.Size = New System.Drawing.Size(136, 18)
+        Me.LabelControl19.TabIndex = 1
+        Me.LabelControl19.Text = "Media Pencetakan"
+        'SimpleButton2
+        Me.SimpleButton2.Location = New System.Drawing.Point(49, 37)
+        Me.SimpleButton2.Name = "SimpleButton2"
+        Me.SimpleButton2.Size = New System.Drawing.Size(103, 28)
+        Me.SimpleButton2.TabIndex = 0
+        Me.SimpleButton2.Text = "Printer"
+        'panelSN
+        Me.panelSN.Controls.Add(Me.cboTipeKertas)
+        Me.panelSN.Controls.Add(Me.SimpleButton3)
+        Me.panelSN.Controls.Add(Me.SimpleButton4)
+        Me.panelSN.Controls.Add(Me.SimpleButton5)
+        Me.panelSN.Controls.Add(Me.CheckEdit1)
+        Me.panelSN.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panelSN.Location = New System.Drawing.Point(2, 21)
+        Me.panelSN.Name = "panelSN"
+        Me.panelSN.Size = New System.Drawing.Size(302, 81)
+        Me.panelSN.TabIndex = 4
+        'cboTipeKertas
+        Me.cboTipeKertas.EditValue = "1/2 Continous Form"
+        Me.cboTipeKertas.Location = New System.Drawing.Point(29, 12)
+        Me.cboTipeKertas.Name = "cboTipeKertas"
+        Me.cboTipeKertas.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboTipeKertas.Properties.Appearance.Options.UseFont = True
+        Me.cboTipeKertas.Properties.Appearance.Options.UseTextOptions = True
+        Me.cboTipeKertas.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.cboTipeKertas.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cboTipeKertas.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.cboTipeKertas.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F1)
+        Me.cboTipeKertas.Properties.Items.AddRange(New Object() {"1/2 Continous Form", "Full Continous Form"})
+        Me.cboTipeKertas.Size = New System.Drawing.Size(250, 20)
+        Me.cboTipeKertas.TabIndex = 6
+        Me.cboTipeKertas.TabStop = False
+        'SimpleButton3
+        Me.SimpleButton3.Location = New System.Drawing.Point(197, 37)
+        Me.SimpleButton3.Name = "SimpleButton3"
+        Me.SimpleButton3.Size = New System.Drawing.Size(82, 28)
+        Me.SimpleButton3.TabIndex = 2
+        Me.SimpleButton3.Text = "Blank"
+        'SimpleButton4
+        Me.SimpleButton4.Location = New System.Drawing.Point(113, 37)
+        Me.SimpleButton4.Name = "SimpleButton4"
+        Me.SimpleButton4.Size = New System.Drawing.Size(82, 28)
+        Me.SimpleButton4.TabIndex = 1
+        Me.SimpleButton4.Text = "Listing"
+        'SimpleButton5
+        Me.SimpleButton5.Location = New System.Drawing.Point(29, 37)
+        Me.SimpleButton5.Name = "SimpleButton5"
+        Me.SimpleButton5.Size = New System.Drawing.Size(82, 28)
+        Me.SimpleButton5.TabIndex = 0
+        Me.SimpleButton5.Text = "Standard"
+        'CheckEdit1
+        Me.CheckEdit1.Location = New System.Drawing.Point(86, 24)
+        Me.CheckEdit1.Name = "CheckEdit1"
+        Me.CheckEdit1.Properties.Caption = "No. Faktur Perusahaan"
+        Me.CheckEdit1.Size = New System.Drawing.Size(198, 19)
+        Me.CheckEdit1.TabIndex = 5
+        Me.CheckEdit1.Visible = False
+        'PanelTipeCetak
+        Me.PanelTipeCetak.Controls.Add(Me.SimpleButton17)
+        Me.PanelTipeCetak.Controls.Add(Me.SimpleButton15)
+        Me.PanelTipeCetak.Controls.Add(Me.SimpleButton6)
+        Me.PanelTipeCetak.Controls.Add(Me.SimpleButton8)
+        Me.PanelTipeCetak.Controls.Add(Me.LabelControl6)
+        Me.PanelTipeCetak.Controls.Add(Me.SimpleButton9)
+        Me.PanelTipeCetak.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PanelTipeCetak.Location = New System.Drawing.Point(2, 21)
+        Me.PanelTipeCetak.Name = "PanelTipeCetak"
+        Me.PanelTipeCetak.Size = New System.Drawing.Size(302, 81)
+        Me.PanelTipeCetak.TabIndex = 5
+        'SimpleButton17
+        Me.SimpleButton17.Location = New System.Drawing.Point(199, 50)
+        Me.SimpleButton17.Name = "SimpleButton17"
+        Me.SimpleButton17.Size = New System.Drawing.Size(88, 24)
+        Me.SimpleButton17.TabIndex = 4
+        Me.SimpleButton17.Text = "Struct POS"
+        'SimpleButton15
+        Me.SimpleButton15.Location = New System.Drawing.Point(109, 50)
+        Me.SimpleButton15.Name = "SimpleButton15"
+        Me.SimpleButton15.Size = New System.Drawing.Size(88, 24)
+        Me.SimpleButton15.TabIndex = 2
+        Me.SimpleButton15.Text = "Tanda Terima"
+        'SimpleButton6
+        Me.SimpleButton6.Location = New System.Drawing.Point(199, 24)
+        Me.SimpleButton6.Name = "SimpleButton6"
+        Me.SimpleButton6.Size = New System.Drawing.Size(88, 24)
+        Me.SimpleButton6.TabIndex = 3
+        Me.SimpleButton6.Text = "Struct"
+        'SimpleButton8
+        Me.SimpleButton8.Location = New System.Drawing.Point(109, 24)
+        Me.SimpleButton8.Name = "SimpleButton8"
+        Me.SimpleButton8.Size = New System.Drawing.Size(88, 24)
+        Me.SimpleButton8.TabIndex = 1
+        Me.SimpleButton8.Text = "Surat Jalan"
+        'LabelControl6
+        Me.LabelControl6.Appearance.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl6.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl6.Location = New System.Drawing.Point(90, 3)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(123, 18)
+        Me.LabelControl6.TabIndex = 1
+        Me.LabelControl6.Text = "Tipe Pencetakan"
+        'SimpleButton9
+        Me.SimpleButton9.Location = New System.Drawing.Point(19, 24)
+        Me.SimpleButton9.Name = "SimpleButton9"
+        Me.SimpleButton9.Size = New System.Drawing.Size(88, 50)
+        Me.SimpleButton9.TabIndex = 0
+        Me.SimpleButton9.Text = "Faktur"
+        'PanelControl2
+        Me.PanelControl2.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.PanelControl2.Controls.Add(Me.PanelControl7)
+        Me.PanelControl2.Controls.Add(Me.lblLocked)
+        Me.PanelControl2.Controls.Add(Me.cmdKeluar)
+        Me.PanelControl2.Controls.Add(Me.cmdTabel)
+        Me.PanelControl2.Controls.Add(Me.cmdCetak)
+        Me.PanelControl2.Controls.Add(Me.cmdSimpan)
+        Me.PanelControl2.Controls.Add(Me.cmdHapus)
+        Me.PanelControl2.Controls.Add(Me.cmdUbah)
+        Me.PanelControl2.Controls.Add(Me.cmdTambah)
+        Me.PanelControl2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl2.Location = New System.Drawing.Point(0, 550)
+        Me.PanelControl2.Name = "PanelControl2"
+        Me.PanelControl2.Size = New System.Drawing.Size(1080, 42)
+        Me.PanelControl2.TabIndex = 40
+        'PanelControl7
+        Me.PanelControl7.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.PanelControl7.Controls.Add(Me.AutoRefresh)
+        Me.PanelControl7.Controls.Add(Me.cmdPrev)
+        Me.PanelControl7.Controls.Add(Me.cmdNext)
+        Me.PanelControl7.Dock = System.Windows.Forms.DockStyle.Right
+        Me.PanelControl7.Location = New System.Drawing.Point(940, 0)
+        Me.PanelControl7.Name = "PanelControl7"
+        Me.PanelControl7.Size = New System.Drawing.Size(140, 42)
+        Me.PanelControl7.TabIndex = 25
+        'AutoRefresh
+        Me.AutoRefresh.EditValue = resources.GetObject("AutoRefresh.EditValue")
+        Me.AutoRefresh.Location = New System.Drawing.Point(8, 6)
+        Me.AutoRefresh.Name = "AutoRefresh"
+        Me.AutoRefresh.Size = New System.Drawing.Size(31, 29)
+        Me.AutoRefresh.TabIndex = 22
+        Me.AutoRefresh.Visible = False
+        'cmdPrev
+        Me.cmdPrev.Image = CType(resources.GetObject("cmdPrev.Image"), System.Drawing.Image)
+        Me.cmdPrev.ImageLocation = DevExpress.XtraEditors.ImageLocation.MiddleCenter
+        Me.cmdPrev.Location = New System.Drawing.Point(44, 6)
+        Me.cmdPrev.Name = "cmdPrev"
+        Me.cmdPrev.Size = New System.Drawing.Size(43, 29)
+        Me.cmdPrev.TabIndex = 1
+        'cmdNext
+        Me.cmdNext.Image = CType(resources.GetObject("cmdNext.Image"), System.Drawing.Image)
+        Me.cmdNext.ImageLocation = DevExpress.XtraEditors.ImageLocation.MiddleCenter
+        Me.cmdNext.Location = New System.Drawing.Point(89, 6)
+        Me.cmdNext.Name = "cmdNext"
+        Me.cmdNext.Size = New System.Drawing.Size(43, 29)
+        Me.cmdNext.TabIndex = 0
+        'lblLocked
+        Me.lblLocked.Appearance.Font = New System.Drawing.Font("Tahoma", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLocked.Appearance.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lblLocked.Location = New System.Drawing.Point(796, 4)
+        Me.lblLocked.Name = "lblLocked"
+        Me.lblLocked.Size = New System.Drawing.Size(110, 33)
+        Me.lblLocked.TabIndex = 23
+        Me.lblLocked.Text = "LOCKED"
+        Me.lblLocked.Visible = False
+        'cmdKeluar
+        Me.cmdKeluar.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdKeluar.Appearance.Options.UseFont = True
+        Me.cmdKeluar.ImageLocation = DevExpress.XtraEditors.ImageLocation.TopCenter
+        Me.cmdKeluar.Location = New System.Drawing.Point(680, 6)
+        Me.cmdKeluar.Name = "cmdKeluar"
+        Me.cmdKeluar.Size = New System.Drawing.Size(110, 29)
+        Me.cmdKeluar.TabIndex = 8
+        Me.cmdKeluar.Text = "&Keluar-Esc"
+        'cmdTabel
+        Me.cmdTabel.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdTabel.Appearance.Options.UseFont = True
+        Me.cmdTabel.ImageLocation = DevExpress.XtraEditors.ImageLocation.TopCenter
+        Me.cmdTabel.Location = New System.Drawing.Point(344, 6)
+        Me.cmdTabel.Name = "cmdTabel"
+        Me.cmdTabel.Size = New System.Drawing.Size(110, 29)
+        Me.cmdTabel.TabIndex = 4
+        Me.cmdTabel.Text = "&Tabel-F7"
+        'cmdCetak
+        Me.cmdCetak.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdCetak.Appearance.Options.UseFont = True
+        Me.cmdCetak.ImageLocation = DevExpress.XtraEditors.ImageLocation.TopCenter
+        Me.cmdCetak.Location = New System.Drawing.Point(456, 6)
+        Me.cmdCetak.Name = "cmdCetak"
+        Me.cmdCetak.Size = New System.Drawing.Size(110, 29)
+        Me.cmdCetak.TabIndex = 5
+        Me.cmdCetak.Text = "&Cetak-F8"
+        'cmdSimpan
+        Me.cmdSimpan.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdSimpan.Appearance.Options.UseFont = True
+        Me.cmdSimpan.ImageLocation = DevExpress.XtraEditors.ImageLocation.TopCenter
+        Me.cmdSimpan.Location = New System.Drawing.Point(568, 6)
+        Me.cmdSimpan.Name = "cmdSimpan"
+        Me.cmdSimpan.Size = New System.Drawing.Size(110, 29)
+        Me.cmdSimpan.TabIndex = 7
+        Me.cmdSimpan.Text = "&Simpan-F12"
+        'cmdHapus
+        Me.cmdHapus.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdHapus.Appearance.Options.UseFont = True
+        Me.cmdHapus.ImageLocation = DevExpress.XtraEditors.ImageLocation.TopCenter
+        Me.cmdHapus.Location = New System.Drawing.Point(232, 6)
+        Me.cmdHapus.Name = "cmdHapus"
+        Me.cmdHapus.Size = New System.Drawing.Size(110, 29)
+        Me.cmdHapus.TabIndex = 3
+        Me.cmdHapus.Text = "&Hapus-F6"
+        'cmdUbah
+        Me.cmdUbah.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdUbah.Appearance.Options.UseFont = True
+        Me.cmdUbah.ImageLocation = DevExpress.XtraEditors.ImageLocation.TopCenter
+        Me.cmdUbah.Location = New System.Drawing.Point(120, 6)
+        Me.cmdUbah.Name = "cmdUbah"
+        Me.cmdUbah.Size = New System.Drawing.Size(110, 29)
+        Me.cmdUbah.TabIndex = 2
+        Me.cmdUbah.Text = "&Ubah-F5"
+        'cmdTambah
+        Me.cmdTambah.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdTambah.Appearance.Options.UseFont = True
+        Me.cmdTambah.ImageLocation = DevExpress.XtraEditors.ImageLocation.TopCenter
+        Me.cmdTambah.Location = New System.Drawing.Point(8, 6)
+        Me.cmdTambah.Name = "cmdTambah"
+        Me.cmdTambah.Size = New System.Drawing.Size(110, 29)
+        Me.cmdTambah.TabIndex = 1
+        Me.cmdTambah.Text = "&Tambah-F4"
+        'GroupControl2
+        Me.GroupControl2.AppearanceCaption.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupControl2.AppearanceCaption.ForeColor = System.Drawing.Color.Navy
+        Me.GroupControl2.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl2.AppearanceCaption.Options.UseForeColor = True
+        Me.GroupControl2.Controls.Add(Me.LabelControl25)
+        Me.GroupControl2.Controls.Add(Me.LabelControl24)
+        Me.GroupControl2.Controls.Add(Me.txtSaldoPiutang)
+        Me.GroupControl2.Controls.Add(Me.txtLimit)
+        Me.GroupControl2.Controls.Add(Me.LabelControl13)
+        Me.GroupControl2.Controls.Add(Me.LabelControl12)
+        Me.GroupControl2.Controls.Add(Me.SimpleButton7)
+        Me.GroupControl2.Controls.Add(Me.GridControl2)
+        Me.GroupControl2.Location = New System.Drawing.Point(234, 63)
+        Me.GroupControl2.Name = "GroupControl2"
+        Me.GroupControl2.Size = New System.Drawing.Size(782, 255)
+        Me.GroupControl2.TabIndex = 42
+        Me.GroupControl2.Text = "Info Piutang :"
+        Me.GroupControl2.Visible = False
+        'LabelControl25
+        Me.LabelControl25.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl25.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl25.Location = New System.Drawing.Point(638, 233)
+        Me.LabelControl25.Name = "LabelControl25"
+        Me.LabelControl25.Size = New System.Drawing.Size(5, 17)
+        Me.LabelControl25.TabIndex = 31
+        Me.LabelControl25.Text = ":"
+        'LabelControl24
+        Me.LabelControl24.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl24.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl24.Location = New System.Drawing.Point(638, 4)
+        Me.LabelControl24.Name = "LabelControl24"
+        Me.LabelControl24.Size = New System.Drawing.Size(5, 17)
+        Me.LabelControl24.TabIndex = 30
+        Me.LabelControl24.Text = ":"
+        'txtSaldoPiutang
+        Me.txtSaldoPiutang.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtSaldoPiutang.Location = New System.Drawing.Point(649, 230)
+        Me.txtSaldoPiutang.Name = "txtSaldoPiutang"
+        Me.txtSaldoPiutang.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSaldoPiutang.Properties.Appearance.Options.UseFont = True
+        Me.txtSaldoPiutang.Properties.DisplayFormat.FormatString = "#,##0"
+        Me.txtSaldoPiutang.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtSaldoPiutang.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtSaldoPiutang.Properties.Increment = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtSaldoPiutang.Properties.MaxLength = 20
+        Me.txtSaldoPiutang.Properties.NullText = "0"
+        Me.txtSaldoPiutang.Properties.ReadOnly = True
+        Me.txtSaldoPiutang.Size = New System.Drawing.Size(108, 22)
+        Me.txtSaldoPiutang.TabIndex = 29
+        Me.txtSaldoPiutang.TabStop = False
+        'txtLimit
+        Me.txtLimit.EditValue = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtLimit.Location = New System.Drawing.Point(649, 2)
+        Me.txtLimit.Name = "txtLimit"
+        Me.txtLimit.Properties.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtLimit.Properties.Appearance.Options.UseFont = True
+        Me.txtLimit.Properties.DisplayFormat.FormatString = "#,##0"
+        Me.txtLimit.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.txtLimit.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Default
+        Me.txtLimit.Properties.Increment = New Decimal(New Integer() {0, 0, 0, 0})
+        Me.txtLimit.Properties.MaxLength = 20
+        Me.txtLimit.Properties.NullText = "0"
+        Me.txtLimit.Properties.ReadOnly = True
+        Me.txtLimit.Size = New System.Drawing.Size(108, 22)
+        Me.txtLimit.TabIndex = 28
+        Me.txtLimit.TabStop = False
+        'LabelControl13
+        Me.LabelControl13.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl13.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl13.Location = New System.Drawing.Point(531, 233)
+        Me.LabelControl13.Name = "LabelControl13"
+        Me.LabelControl13.Size = New System.Drawing.Size(100, 17)
+        Me.LabelControl13.TabIndex = 20
+        Me.LabelControl13.Text = "Saldo Piutang"
+        'LabelControl12
+        Me.LabelControl12.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl12.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.LabelControl12.Location = New System.Drawing.Point(531, 4)
+        Me.LabelControl12.Name = "LabelControl12"
+        Me.LabelControl12.Size = New System.Drawing.Size(85, 17)
+        Me.LabelControl12.TabIndex = 19
+        Me.LabelControl12.Text = "Kredit Limit"
+        'SimpleButton7
+        Me.SimpleButton7.Location = New System.Drawing.Point(2, 230)
+        Me.SimpleButton7.Name = "SimpleButton7"
+        Me.SimpleButton7.Size = New System.Drawing.Size(65, 21)
+        Me.SimpleButton7.TabIndex = 17
+        Me.SimpleButton7.Text = "Close"
+        'GridControl2
+        Me.GridControl2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.GridControl2.Location = New System.Drawing.Point(2, 25)
+        Me.GridControl2.MainView = Me.GridView3
+        Me.GridControl2.Name = "GridControl2"
+        Me.GridControl2.Size = New System.Drawing.Size(778, 203)
+        Me.GridControl2.TabIndex = 18
+        Me.GridControl2.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView3})
+        'GridView3
+        Me.GridView3.Appearance.FooterPanel.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView3.Appearance.FooterPanel.Options.UseFont = True
+        Me.GridView3.Appearance.GroupFooter.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView3.Appearance.GroupFooter.Options.UseFont = True
+        Me.GridView3.Appearance.HeaderPanel.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView3.Appearance.HeaderPanel.Options.UseFont = True
+        Me.GridView3.Appearance.Row.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView3.Appearance.Row.Options.UseFont = True
+        Me.GridView3.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.GridColumn4, Me.GridColumn5, Me.GridColumn6, Me.REF, Me.GridColumn7, Me.GridColumn8, Me.GridColumn9, Me.GridColumn10, Me.GridColumn11})
+        Me.GridView3.GridControl = Me.GridControl2
+        Me.GridView3.GroupSummary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridGroupSummaryItem(DevExpress.Data.SummaryItemType.Sum, "NETTO", Me.GridColumn7, "{0:#,#0.00}"), New DevExpress.XtraGrid.GridGroupSummaryItem(DevExpress.Data.SummaryItemType.Count, "NO_FAKTUR", Me.GridColumn6, "Total : {0:#,#} Faktur")})
+        Me.GridView3.Name = "GridView3"
+        Me.GridView3.OptionsBehavior.AutoExpandAllGroups = True
+        Me.GridView3.OptionsFilter.UseNewCustomFilterDialog = True
+        Me.GridView3.OptionsView.ColumnAutoWidth = False
+        Me.GridView3.OptionsView.ShowFooter = True
+        Me.GridView3.OptionsView.ShowGroupPanel = False
+        Me.GridView3.OptionsView.ShowIndicator = False
+        'GridColumn4
+        Me.GridColumn4.Caption = "Tipe"
+        Me.GridColumn4.FieldName = "TIPE"
+        Me.GridColumn4.Name = "GridColumn4"
+        Me.GridColumn4.OptionsColumn.AllowEdit = False
+        Me.GridColumn4.OptionsColumn.AllowFocus = False
+        Me.GridColumn4.OptionsColumn.ReadOnly = True
+        Me.GridColumn4.Width = 88
+        'GridColumn5
+        Me.GridColumn5.Caption = "Supplier/Pelanggan"
+        Me.GridColumn5.FieldName = "RELASI"
+        Me.GridColumn5.Name = "GridColumn5"
+        Me.GridColumn5.OptionsColumn.AllowEdit = False
+        Me.GridColumn5.OptionsColumn.AllowFocus = False
+        Me.GridColumn5.OptionsColumn.ReadOnly = True
+        Me.GridColumn5.Width = 220
+        'GridColumn6
+        Me.GridColumn6.Caption = "No Faktur"
+        Me.GridColumn6.FieldName = "NO_FAKTUR"
+        Me.GridColumn6.Name = "GridColumn6"
+        Me.GridColumn6.OptionsColumn.AllowEdit = False
+        Me.GridColumn6.OptionsColumn.AllowFocus = False
+        Me.GridColumn6.OptionsColumn.FixedWidth = True
+        Me.GridColumn6.OptionsColumn.ReadOnly = True
+        Me.GridColumn6.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count, "NO_FAKTUR", "Total : {0:#,#} Faktur")})
+        Me.GridColumn6.Visible = True
+        Me.GridColumn6.VisibleIndex = 0
+        Me.GridColumn6.Width = 140
+        'REF
+        Me.REF.Caption = "Ref."
+        Me.REF.FieldName = "REF"
+        Me.REF.Name = "REF"
+        Me.REF.OptionsColumn.AllowEdit = False
+        Me.REF.OptionsColumn.AllowFocus = False
+        Me.REF.OptionsColumn.FixedWidth = True
+        Me.REF.OptionsColumn.ReadOnly = True
+        Me.REF.Visible = True
+        Me.REF.VisibleIndex = 1
+        Me.REF.Width = 140
+        'GridColumn7
+        Me.GridColumn7.AppearanceCell.Options.UseTextOptions = True
+        Me.GridColumn7.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.GridColumn7.AppearanceHeader.Options.UseTextOptions = True
+        Me.GridColumn7.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.GridColumn7.Caption = "Netto"
+        Me.GridColumn7.DisplayFormat.FormatString = "#,#0"
+        Me.GridColumn7.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn7.FieldName = "NETTO"
+        Me.GridColumn7.Name = "GridColumn7"
+        Me.GridColumn7.OptionsColumn.AllowEdit = False
+        Me.GridColumn7.OptionsColumn.AllowFocus = False
+        Me.GridColumn7.OptionsColumn.FixedWidth = True
+        Me.GridColumn7.OptionsColumn.ReadOnly = True
+        Me.GridColumn7.Visible = True
+        Me.GridColumn7.VisibleIndex = 4
+        Me.GridColumn7.Width = 110
+        'GridColumn8
+        Me.GridColumn8.Caption = "Tgl"
+        Me.GridColumn8.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.GridColumn8.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.GridColumn8.FieldName = "TGL"
+        Me.GridColumn8.Name = "GridColumn8"
+        Me.GridColumn8.OptionsColumn.AllowEdit = False
+        Me.GridColumn8.OptionsColumn.AllowFocus = False
+        Me.GridColumn8.OptionsColumn.FixedWidth = True
+        Me.GridColumn8.OptionsColumn.ReadOnly = True
+        Me.GridColumn8.Visible = True
+        Me.GridColumn8.VisibleIndex = 2
+        Me.GridColumn8.Width = 80
+        'GridColumn9
+        Me.GridColumn9.Caption = "J. Tempo"
+        Me.GridColumn9.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.GridColumn9.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.GridColumn9.FieldName = "JTGL"
+        Me.GridColumn9.Name = "GridColumn9"
+        Me.GridColumn9.OptionsColumn.AllowEdit = False
+        Me.GridColumn9.OptionsColumn.AllowFocus = False
+        Me.GridColumn9.OptionsColumn.FixedWidth = True
+        Me.GridColumn9.OptionsColumn.ReadOnly = True
+        Me.GridColumn9.Visible = True
+        Me.GridColumn9.VisibleIndex = 3
+        Me.GridColumn9.Width = 80
+        'GridColumn10
+        Me.GridColumn10.AppearanceCell.Options.UseTextOptions = True
+        Me.GridColumn10.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.GridColumn10.AppearanceHeader.Options.UseTextOptions = True
+        Me.GridColumn10.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.GridColumn10.Caption = "Bayar + Pot."
+        Me.GridColumn10.DisplayFormat.FormatString = "#,#0"
+        Me.GridColumn10.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn10.FieldName = "BAYAR"
+        Me.GridColumn10.Name = "GridColumn10"
+        Me.GridColumn10.OptionsColumn.AllowEdit = False
+        Me.GridColumn10.OptionsColumn.AllowFocus = False
+        Me.GridColumn10.OptionsColumn.FixedWidth = True
+        Me.GridColumn10.OptionsColumn.ReadOnly = True
+        Me.GridColumn10.Visible = True
+        Me.GridColumn10.VisibleIndex = 5
+        Me.GridColumn10.Width = 95
+        'GridColumn11
+        Me.GridColumn11.AppearanceCell.Options.UseTextOptions = True
+        Me.GridColumn11.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.GridColumn11.AppearanceHeader.Options.UseTextOptions = True
+        Me.GridColumn11.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.GridColumn11.Caption = "Sisa"
+        Me.GridColumn11.DisplayFormat.FormatString = "#,#0"
+        Me.GridColumn11.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn11.FieldName = "SISA"
+        Me.GridColumn11.Name = "GridColumn11"
+        Me.GridColumn11.OptionsColumn.AllowEdit = False
+        Me.GridColumn11.OptionsColumn.AllowFocus = False
+        Me.GridColumn11.OptionsColumn.FixedWidth = True
+        Me.GridColumn11.OptionsColumn.ReadOnly = True
+        Me.GridColumn11.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "SISA", "{0:#,#0}")})
+        Me.GridColumn11.Visible = True
+        Me.GridColumn11.VisibleIndex = 6
+        Me.GridColumn11.Width = 110
+        'frmPenjualan2
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1080, 592)
+        Me.Controls.Add(Me.PanelCetak)
+        Me.Controls.Add(Me.GroupControl2)
+        Me.Controls.Add(Me.PanelControl1)
+        Me.Controls.Add(Me.PanelControl2)
+        Me.KeyPreview = True
+        Me.Name = "frmPenjualan2"
+        Me.Text = "Penjualan"
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl1.ResumeLayout(False)
+        CType(Me.panelPelangganUmum, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.panelPelangganUmum.ResumeLayout(False)
+        Me.panelPelangganUmum.PerformLayout()
+        CType(Me.txtTelpUmum.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtAL2Umum.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtAL1Umum.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaUmum.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grdGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.reLookNama, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.repLookGD, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.repLevelHarga, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.repHarga, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.repSN, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.repEdit, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.repDelete, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl8, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl8.ResumeLayout(False)
+        CType(Me.txtRecnum.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.panelSearch, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.panelSearch.ResumeLayout(False)
+        Me.panelSearch.PerformLayout()
+        CType(Me.PictureEdit2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureEdit1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtSearch.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl3, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl3.ResumeLayout(False)
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupControl1.ResumeLayout(False)
+        CType(Me.txtKet.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl6, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl6.ResumeLayout(False)
+        Me.PanelControl6.PerformLayout()
+        CType(Me.txtDiscPersen.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtDisc.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtPpnPersen.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtOngkos.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNetto.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtPpn.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtLain2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl5.ResumeLayout(False)
+        Me.PanelControl5.PerformLayout()
+        CType(Me.txtFaktur.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtPelanggan.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lblCetak.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl4, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl4.ResumeLayout(False)
+        CType(Me.txtNamaToko.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtToko.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtRef.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaSalesman.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaPelanggan.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl2.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtTgl2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtSalesman.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtJTGL.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dtJTGL.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtTerm.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelCetak, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelCetak.ResumeLayout(False)
+        CType(Me.panelMedia, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.panelMedia.ResumeLayout(False)
+        Me.panelMedia.PerformLayout()
+        CType(Me.panelSN, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.panelSN.ResumeLayout(False)
+        CType(Me.cboTipeKertas.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CheckEdit1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelTipeCetak, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelTipeCetak.ResumeLayout(False)
+        Me.PanelTipeCetak.PerformLayout()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl2.ResumeLayout(False)
+        Me.PanelControl2.PerformLayout()
+        CType(Me.PanelControl7, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl7.ResumeLayout(False)
+        CType(Me.AutoRefresh.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GroupControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupControl2.ResumeLayout(False)
+        Me.GroupControl2.PerformLayout()
+        CType(Me.txtSaldoPiutang.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtLimit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView3, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

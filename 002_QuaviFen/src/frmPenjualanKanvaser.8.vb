@@ -1,0 +1,267 @@
+Imports DevExpress.XtraEditors.Repository
+Imports DevExpress.XtraGrid.Views.Base
+Imports System.ComponentModel
+Imports DevExpress.XtraEditors
+
+Partial Public Class frmPenjualanKanvaser
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub frmEdit()
+        Try
+            ' Only bDariFormKey is tested here, so by the reset below it is already False and only
+            ' bDariForm changes there.
+            If bDariFormKey Then Exit Sub
+
+            ' A disabled save button means the invoice is read-only, so no edit dialog opens.
+            If cmdSimpan.Enabled = False Then Exit Sub
+            ' The new-item row has no stored line yet, so it has nothing to edit.
+            If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) = True Then Exit Sub
+
+            iLastRow = GridView1.FocusedRowHandle
+
+            ' The selected line is copied into the shared edit record before the dialog opens;
+            ' RECNUM tells the dialog which stored line it belongs to.
+            With frmEditTransaksi.sEdit
+                frmEditTransaksi.sEditForm = frmEditTransaksi.sForm.TJUALB
+                .FAKTUR = txtFaktur.Text
+                .KLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+                .KODE = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+                .PERINCIAN = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+                .GUDANG = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+                .QTY = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "QTY").ToString
+                .HARGA = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA").ToString
+                .DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "DISC").ToString
+                .NILAI_DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NILAI_DISC").ToString
+                .TOTAL = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL").ToString
+                .RECNUM = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+            End With
+
+            If bDariForm Then bDariForm = False : bDariFormKey = False
+            frmEditTransaksi.ShowDialog()
+
+            GridView1.Focus()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The row is recorded before deleting so DeleteGrid acts on the row whose button was pressed.
+    ''' </summary>
+    Private Sub repDelete_ButtonClick(sender As System.Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repDelete.ButtonClick
+        iLastRow = GridView1.FocusedRowHandle
+        DeleteGrid()
+    End Sub
+
+    Private Enum tipeCetak
+        Faktur
+        SuratJalan
+        Struct
+    End Enum
+
+    Private Sub SimpleButton9_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton9.Click
+        eTipeCetak = tipeCetak.Faktur
+        PanelTipeCetak.Visible = False
+        panelMedia.Visible = True
+        SimpleButton2.Focus()
+    End Sub
+
+    Private Sub SimpleButton8_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton8.Click
+        eTipeCetak = tipeCetak.SuratJalan
+        PanelTipeCetak.Visible = False
+        panelMedia.Visible = True
+        SimpleButton2.Focus()
+    End Sub
+
+    Private Sub txtNamaPelanggan_EditValueChanged(sender As System.Object, e As System.EventArgs) Handles txtNamaPelanggan.EditValueChanged
+
+    End Sub
+
+    Private Sub txtNamaPelanggan_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtNamaPelanggan.KeyDown
+        If e.KeyCode = Keys.Enter Then txtSalesman.Focus()
+    End Sub
+
+    Private Sub cmdOkUmum_Click(sender As System.Object, e As System.EventArgs) Handles cmdOkUmum.Click
+        panelPelangganUmum.Visible = False
+        txtSalesman.Focus()
+    End Sub
+
+    Private Sub txtNamaUmum_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtNamaUmum.KeyDown
+        If e.KeyCode = Keys.Enter Then txtAL1Umum.Focus()
+    End Sub
+
+    Private Sub txtAL1Umum_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtAL1Umum.KeyDown
+        If e.KeyCode = Keys.Enter Then txtAL2Umum.Focus()
+    End Sub
+
+    Private Sub txtAL2Umum_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtAL2Umum.KeyDown
+        If e.KeyCode = Keys.Enter Then txtTelpUmum.Focus()
+    End Sub
+
+    Private Sub txtTelpUmum_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtTelpUmum.KeyDown
+        If e.KeyCode = Keys.Enter Then cmdOkUmum.PerformClick()
+    End Sub
+
+    Private Sub dtTgl2_EditValueChanged(sender As System.Object, e As System.EventArgs) Handles dtTgl2.EditValueChanged
+        ' Due date = invoice date + term in days, e.g. 1 March with a term of 30 gives 31 March.
+        dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
+    End Sub
+
+    Private Sub GridView1_ShownEditor(sender As Object, e As System.EventArgs) Handles GridView1.ShownEditor
+        Dim view As BaseView = CType(sender, BaseView)
+        ' Lookup editors open their list at once, so a value is picked without an extra click.
+        If TypeOf view.ActiveEditor Is LookUpEdit Then
+            Dim edit As LookUpEdit = CType(view.ActiveEditor, LookUpEdit)
+            edit.ShowPopup()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Enter moves to the grid; Escape clears the search and restores the full line list.
+    ''' </summary>
+    Private Sub txtSearch_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            grdGrid.Focus()
+        ElseIf e.KeyCode = Keys.Escape Then
+            ' Clearing the text also fires the search handler with an empty pattern; the next call
+            ' reloads with no extra clause at all.
+            txtSearch.Text = ""
+            RefreshGrid(txtFaktur.Text, "")
+            panelSearch.Visible = False
+        End If
+    End Sub
+
+    Private Sub PictureEdit2_Click(sender As System.Object, e As System.EventArgs) Handles PictureEdit2.Click
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text, "")
+        txtSearch.Focus()
+    End Sub
+
+    Private Sub PictureEdit1_Click(sender As System.Object, e As System.EventArgs) Handles PictureEdit1.Click
+        panelSearch.Visible = False
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text, "")
+    End Sub
+
+    Private Sub txtSearch_EditValueChanged(sender As System.Object, e As System.EventArgs) Handles txtSearch.EditValueChanged
+        ' The typed text is placed inside a LIKE pattern, so lines whose NAMA contains it anywhere
+        ' match.
+        RefreshGrid(txtFaktur.Text, "AND NAMA LIKE '%" + txtSearch.Text.Replace("\", "\\").Replace("'", "''") + "%'")
+    End Sub
+
+    Private Sub GridView1_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles GridView1.RowCellClick
+        iLastRow = GridView1.FocusedRowHandle
+    End Sub
+
+    Private Sub repEdit_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles repEdit.KeyDown
+        ' Ctrl+Enter is required so a plain Enter still moves around the grid.
+        If e.Control And e.KeyCode = Keys.Enter Then frmEdit()
+    End Sub
+
+    Private Sub repSN_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles repSN.KeyDown
+        If e.Control And e.KeyCode = Keys.Enter Then frmSN()
+    End Sub
+
+    Private Sub repDelete_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles repDelete.KeyDown
+        If e.Control And e.KeyCode = Keys.Enter Then
+            iLastRow = GridView1.FocusedRowHandle
+            DeleteGrid()
+        End If
+    End Sub
+
+    Private Sub SimpleButton7_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton7.Click
+        GroupControl2.Visible = False
+    End Sub
+
+    Private Sub cmdNext_Click(sender As System.Object, e As System.EventArgs) Handles cmdNext.Click
+        ' An empty result means there is no invoice in that direction and the form is left
+        ' unchanged.
+        Dim fak As String = GetFakturFromNavigation(Trans.TJUALA, txtFaktur.Text, True)
+        If fak <> "" Then
+            ' The flag is True only while RefreshData runs, so handlers fired by the reload can
+            ' tell it came from navigation.
+            bDariNavigasi = True
+            RefreshData(fak)
+            bDariNavigasi = False
+        End If
+    End Sub
+
+    Private Sub cmdPrev_Click(sender As System.Object, e As System.EventArgs) Handles cmdPrev.Click
+        Dim fak As String = GetFakturFromNavigation(Trans.TJUALA, txtFaktur.Text, False)
+        If fak <> "" Then
+            bDariNavigasi = True
+            RefreshData(fak)
+            bDariNavigasi = False
+        End If
+    End Sub
+
+    Private Sub SimpleButton12_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton12.Click
+        frmSN()
+    End Sub
+
+    Private Sub SimpleButton11_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton11.Click
+
+    End Sub
+
+    Private Sub SimpleButton10_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton10.Click
+        DeleteGrid()
+    End Sub
+
+    Private Sub GridView1_ShowingEditor(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles GridView1.ShowingEditor
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) = False Then
+            If GridView1.FocusedColumn.FieldName = "QTY" Then
+                ' Lines with TRACKING = 1 cannot have QTY or GD typed in; the editor is cancelled
+                ' and focus is tabbed past.
+                If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then
+                    e.Cancel = True
+                    ' The flag alternates, so a TAB is sent on every other cancelled attempt for
+                    ' this column rather than on each one.
+                    If bTAB(0) = True Then
+                        bTAB(0) = False
+                    Else
+                        SendKeys.Send("{TAB}")
+                        bTAB(0) = True
+                    End If
+                End If
+            End If
+
+            If GridView1.FocusedColumn.FieldName = "GD" Then
+                If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then
+                    e.Cancel = True
+                    If bTAB(1) = True Then
+                        bTAB(1) = False
+                    Else
+                        SendKeys.Send("{TAB}")
+                        bTAB(1) = True
+                    End If
+                End If
+            End If
+
+
+        End If
+    End Sub
+
+    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText
+        Dim column As DevExpress.XtraGrid.Columns.GridColumn = e.Column
+        ' Numbering is 1-based from the data-source index, e.g. index 0 shows "1.".
+        If column.Name = "ROW_NO" Then
+            If Not e.ListSourceRowIndex < 0 Then
+                e.DisplayText = (e.ListSourceRowIndex + 1).ToString() + "."
+            Else
+                ' Rows without a data-source index show the view's RowCount instead.
+                e.DisplayText = GridView1.RowCount.ToString() + "."
+            End If
+        End If
+    End Sub
+
+    Private Sub reLookNama_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles reLookNama.KeyPress
+        ' Typed characters are dropped, so the name can only be chosen from the lookup list.
+        e.Handled = True
+    End Sub
+
+    Private Sub dtTgl_EditValueChanged(sender As System.Object, e As System.EventArgs) Handles dtTgl.EditValueChanged
+
+    End Sub
+
+
+End Class

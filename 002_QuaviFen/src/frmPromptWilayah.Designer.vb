@@ -1,0 +1,573 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmPromptWilayah
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPromptWilayah))
+        Me.PanelControl3 = New DevExpress.XtraEditors.PanelControl()
+        Me.txtFax = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNamaPerusahaan = New DevExpress.XtraEditors.TextEdit()
+        Me.txtTelp = New DevExpress.XtraEditors.TextEdit()
+        Me.txtAL2 = New DevExpress.XtraEditors.TextEdit()
+        Me.txtAL1 = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl6 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl7 = New DevExpress.XtraEditors.LabelControl()
+        Me.PanelControl1 = New DevExpress.XtraEditors.PanelControl()
+        Me.CheckEdit1 = New DevExpress.XtraEditors.CheckEdit()
+        Me.txtInisial = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtKode = New DevExpress.XtraEditors.TextEdit()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
+        Me.txtNama = New DevExpress.XtraEditors.TextEdit()
+        Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
+        Me.cmdTabel = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdCetak = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdHapus = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdUbah = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdKeluar = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdSimpan = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmdTambah = New DevExpress.XtraEditors.SimpleButton()
+        Me.PanelControl4 = New DevExpress.XtraEditors.PanelControl()
+        Me.LabelControl8 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl9 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl10 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl11 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl12 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl13 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl15 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl16 = New DevExpress.XtraEditors.LabelControl()
+        CType(Me.PanelControl3, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl3.SuspendLayout()
+        CType(Me.txtFax.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNamaPerusahaan.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtTelp.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtAL2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtAL1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl1.SuspendLayout()
+        CType(Me.CheckEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtInisial.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtKode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtNama.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl2.SuspendLayout()
+        CType(Me.PanelControl4, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelControl4.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'PanelControl3
+        '
+        Me.PanelControl3.Controls.Add(Me.LabelControl11)
+        Me.PanelControl3.Controls.Add(Me.LabelControl15)
+        Me.PanelControl3.Controls.Add(Me.txtFax)
+        Me.PanelControl3.Controls.Add(Me.LabelControl16)
+        Me.PanelControl3.Controls.Add(Me.LabelControl12)
+        Me.PanelControl3.Controls.Add(Me.LabelControl3)
+        Me.PanelControl3.Controls.Add(Me.LabelControl13)
+        Me.PanelControl3.Controls.Add(Me.txtNamaPerusahaan)
+        Me.PanelControl3.Controls.Add(Me.txtTelp)
+        Me.PanelControl3.Controls.Add(Me.txtAL2)
+        Me.PanelControl3.Controls.Add(Me.txtAL1)
+        Me.PanelControl3.Controls.Add(Me.LabelControl5)
+        Me.PanelControl3.Controls.Add(Me.LabelControl6)
+        Me.PanelControl3.Controls.Add(Me.LabelControl7)
+        Me.PanelControl3.Location = New System.Drawing.Point(8, 119)
+        Me.PanelControl3.Name = "PanelControl3"
+        Me.PanelControl3.Size = New System.Drawing.Size(488, 126)
+        Me.PanelControl3.TabIndex = 7
+        Me.PanelControl3.Visible = False
+        '
+        'txtFax
+        '
+        Me.txtFax.Location = New System.Drawing.Point(71, 99)
+        Me.txtFax.Name = "txtFax"
+        Me.txtFax.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFax.Properties.Appearance.Options.UseFont = True
+        Me.txtFax.Properties.MaxLength = 50
+        Me.txtFax.Size = New System.Drawing.Size(382, 20)
+        Me.txtFax.TabIndex = 18
+        '
+        'LabelControl3
+        '
+        Me.LabelControl3.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl3.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl3.Appearance.Options.UseFont = True
+        Me.LabelControl3.Appearance.Options.UseForeColor = True
+        Me.LabelControl3.Appearance.Options.UseTextOptions = True
+        Me.LabelControl3.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl3.Location = New System.Drawing.Point(10, 102)
+        Me.LabelControl3.Name = "LabelControl3"
+        Me.LabelControl3.Size = New System.Drawing.Size(26, 14)
+        Me.LabelControl3.TabIndex = 19
+        Me.LabelControl3.Text = "Fax. "
+        '
+        'txtNamaPerusahaan
+        '
+        Me.txtNamaPerusahaan.Location = New System.Drawing.Point(71, 7)
+        Me.txtNamaPerusahaan.Name = "txtNamaPerusahaan"
+        Me.txtNamaPerusahaan.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNamaPerusahaan.Properties.Appearance.Options.UseFont = True
+        Me.txtNamaPerusahaan.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtNamaPerusahaan.Properties.MaxLength = 30
+        Me.txtNamaPerusahaan.Size = New System.Drawing.Size(245, 20)
+        Me.txtNamaPerusahaan.TabIndex = 11
+        '
+        'txtTelp
+        '
+        Me.txtTelp.Location = New System.Drawing.Point(71, 76)
+        Me.txtTelp.Name = "txtTelp"
+        Me.txtTelp.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTelp.Properties.Appearance.Options.UseFont = True
+        Me.txtTelp.Properties.MaxLength = 50
+        Me.txtTelp.Size = New System.Drawing.Size(382, 20)
+        Me.txtTelp.TabIndex = 16
+        '
+        'txtAL2
+        '
+        Me.txtAL2.Location = New System.Drawing.Point(71, 53)
+        Me.txtAL2.Name = "txtAL2"
+        Me.txtAL2.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAL2.Properties.Appearance.Options.UseFont = True
+        Me.txtAL2.Properties.MaxLength = 50
+        Me.txtAL2.Size = New System.Drawing.Size(382, 20)
+        Me.txtAL2.TabIndex = 14
+        '
+        'txtAL1
+        '
+        Me.txtAL1.Location = New System.Drawing.Point(71, 30)
+        Me.txtAL1.Name = "txtAL1"
+        Me.txtAL1.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAL1.Properties.Appearance.Options.UseFont = True
+        Me.txtAL1.Properties.MaxLength = 50
+        Me.txtAL1.Size = New System.Drawing.Size(382, 20)
+        Me.txtAL1.TabIndex = 12
+        '
+        'LabelControl5
+        '
+        Me.LabelControl5.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl5.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl5.Appearance.Options.UseFont = True
+        Me.LabelControl5.Appearance.Options.UseForeColor = True
+        Me.LabelControl5.Appearance.Options.UseTextOptions = True
+        Me.LabelControl5.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl5.Location = New System.Drawing.Point(11, 10)
+        Me.LabelControl5.Name = "LabelControl5"
+        Me.LabelControl5.Size = New System.Drawing.Size(34, 14)
+        Me.LabelControl5.TabIndex = 13
+        Me.LabelControl5.Text = "Nama "
+        '
+        'LabelControl6
+        '
+        Me.LabelControl6.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl6.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl6.Appearance.Options.UseFont = True
+        Me.LabelControl6.Appearance.Options.UseForeColor = True
+        Me.LabelControl6.Appearance.Options.UseTextOptions = True
+        Me.LabelControl6.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl6.Location = New System.Drawing.Point(10, 79)
+        Me.LabelControl6.Name = "LabelControl6"
+        Me.LabelControl6.Size = New System.Drawing.Size(32, 14)
+        Me.LabelControl6.TabIndex = 17
+        Me.LabelControl6.Text = "Telp. "
+        '
+        'LabelControl7
+        '
+        Me.LabelControl7.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl7.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl7.Appearance.Options.UseFont = True
+        Me.LabelControl7.Appearance.Options.UseForeColor = True
+        Me.LabelControl7.Appearance.Options.UseTextOptions = True
+        Me.LabelControl7.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.LabelControl7.Location = New System.Drawing.Point(11, 33)
+        Me.LabelControl7.Name = "LabelControl7"
+        Me.LabelControl7.Size = New System.Drawing.Size(41, 14)
+        Me.LabelControl7.TabIndex = 15
+        Me.LabelControl7.Text = "Alamat "
+        '
+        'PanelControl1
+        '
+        Me.PanelControl1.Controls.Add(Me.LabelControl8)
+        Me.PanelControl1.Controls.Add(Me.LabelControl9)
+        Me.PanelControl1.Controls.Add(Me.LabelControl10)
+        Me.PanelControl1.Controls.Add(Me.CheckEdit1)
+        Me.PanelControl1.Controls.Add(Me.txtInisial)
+        Me.PanelControl1.Controls.Add(Me.LabelControl4)
+        Me.PanelControl1.Controls.Add(Me.txtKode)
+        Me.PanelControl1.Controls.Add(Me.LabelControl1)
+        Me.PanelControl1.Controls.Add(Me.LabelControl2)
+        Me.PanelControl1.Controls.Add(Me.txtNama)
+        Me.PanelControl1.Location = New System.Drawing.Point(8, 8)
+        Me.PanelControl1.Name = "PanelControl1"
+        Me.PanelControl1.Size = New System.Drawing.Size(488, 105)
+        Me.PanelControl1.TabIndex = 6
+        '
+        'CheckEdit1
+        '
+        Me.CheckEdit1.AutoSizeInLayoutControl = True
+        Me.CheckEdit1.Location = New System.Drawing.Point(70, 77)
+        Me.CheckEdit1.Name = "CheckEdit1"
+        Me.CheckEdit1.Properties.Caption = "Centang bila ingin membuat sendiri Company Profile di Print Out Faktur Penjualan" & _
+            "."
+        Me.CheckEdit1.Size = New System.Drawing.Size(421, 19)
+        Me.CheckEdit1.TabIndex = 10
+        '
+        'txtInisial
+        '
+        Me.txtInisial.EditValue = ""
+        Me.txtInisial.Location = New System.Drawing.Point(71, 29)
+        Me.txtInisial.Name = "txtInisial"
+        Me.txtInisial.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtInisial.Properties.Appearance.Options.UseFont = True
+        Me.txtInisial.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtInisial.Properties.MaxLength = 20
+        Me.txtInisial.Size = New System.Drawing.Size(145, 20)
+        Me.txtInisial.TabIndex = 1
+        '
+        'LabelControl4
+        '
+        Me.LabelControl4.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl4.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl4.Appearance.Options.UseFont = True
+        Me.LabelControl4.Appearance.Options.UseForeColor = True
+        Me.LabelControl4.Location = New System.Drawing.Point(11, 32)
+        Me.LabelControl4.Name = "LabelControl4"
+        Me.LabelControl4.Size = New System.Drawing.Size(32, 14)
+        Me.LabelControl4.TabIndex = 9
+        Me.LabelControl4.Text = "Inisial "
+        '
+        'txtKode
+        '
+        Me.txtKode.EditValue = ""
+        Me.txtKode.Location = New System.Drawing.Point(71, 6)
+        Me.txtKode.Name = "txtKode"
+        Me.txtKode.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtKode.Properties.Appearance.Options.UseFont = True
+        Me.txtKode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtKode.Properties.MaxLength = 3
+        Me.txtKode.Size = New System.Drawing.Size(44, 20)
+        Me.txtKode.TabIndex = 0
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl1.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl1.Appearance.Options.UseFont = True
+        Me.LabelControl1.Appearance.Options.UseForeColor = True
+        Me.LabelControl1.Location = New System.Drawing.Point(11, 9)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(32, 14)
+        Me.LabelControl1.TabIndex = 0
+        Me.LabelControl1.Text = "Kode "
+        '
+        'LabelControl2
+        '
+        Me.LabelControl2.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl2.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl2.Appearance.Options.UseFont = True
+        Me.LabelControl2.Appearance.Options.UseForeColor = True
+        Me.LabelControl2.Location = New System.Drawing.Point(11, 55)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(34, 14)
+        Me.LabelControl2.TabIndex = 2
+        Me.LabelControl2.Text = "Nama "
+        '
+        'txtNama
+        '
+        Me.txtNama.Location = New System.Drawing.Point(71, 52)
+        Me.txtNama.Name = "txtNama"
+        Me.txtNama.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNama.Properties.Appearance.Options.UseFont = True
+        Me.txtNama.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtNama.Properties.MaxLength = 30
+        Me.txtNama.Size = New System.Drawing.Size(278, 20)
+        Me.txtNama.TabIndex = 2
+        '
+        'PanelControl2
+        '
+        Me.PanelControl2.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.PanelControl2.Controls.Add(Me.cmdTabel)
+        Me.PanelControl2.Controls.Add(Me.cmdCetak)
+        Me.PanelControl2.Controls.Add(Me.cmdHapus)
+        Me.PanelControl2.Controls.Add(Me.cmdUbah)
+        Me.PanelControl2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.PanelControl2.Location = New System.Drawing.Point(0, 299)
+        Me.PanelControl2.Name = "PanelControl2"
+        Me.PanelControl2.Size = New System.Drawing.Size(504, 42)
+        Me.PanelControl2.TabIndex = 8
+        Me.PanelControl2.Visible = False
+        '
+        'cmdTabel
+        '
+        Me.cmdTabel.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdTabel.Appearance.Options.UseFont = True
+        Me.cmdTabel.ImageOptions.Location = DevExpress.XtraEditors.ImageLocation.MiddleLeft
+        Me.cmdTabel.Location = New System.Drawing.Point(237, 7)
+        Me.cmdTabel.Name = "cmdTabel"
+        Me.cmdTabel.Size = New System.Drawing.Size(110, 29)
+        Me.cmdTabel.TabIndex = 4
+        Me.cmdTabel.Text = "&Tabel-F7"
+        '
+        'cmdCetak
+        '
+        Me.cmdCetak.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdCetak.Appearance.Options.UseFont = True
+        Me.cmdCetak.ImageOptions.Location = DevExpress.XtraEditors.ImageLocation.MiddleLeft
+        Me.cmdCetak.Location = New System.Drawing.Point(349, 7)
+        Me.cmdCetak.Name = "cmdCetak"
+        Me.cmdCetak.Size = New System.Drawing.Size(110, 29)
+        Me.cmdCetak.TabIndex = 5
+        Me.cmdCetak.Text = "&Cetak-F8"
+        '
+        'cmdHapus
+        '
+        Me.cmdHapus.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdHapus.Appearance.Options.UseFont = True
+        Me.cmdHapus.ImageOptions.Location = DevExpress.XtraEditors.ImageLocation.MiddleLeft
+        Me.cmdHapus.Location = New System.Drawing.Point(125, 7)
+        Me.cmdHapus.Name = "cmdHapus"
+        Me.cmdHapus.Size = New System.Drawing.Size(110, 29)
+        Me.cmdHapus.TabIndex = 3
+        Me.cmdHapus.Text = "&Hapus-F6"
+        '
+        'cmdUbah
+        '
+        Me.cmdUbah.Appearance.Font = New System.Drawing.Font("Arial Rounded MT Bold", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdUbah.Appearance.Options.UseFont = True
+        Me.cmdUbah.ImageOptions.Location = DevExpress.XtraEditors.ImageLocation.MiddleLeft
+        Me.cmdUbah.Location = New System.Drawing.Point(13, 7)
+        Me.cmdUbah.Name = "cmdUbah"
+        Me.cmdUbah.Size = New System.Drawing.Size(110, 29)
+        Me.cmdUbah.TabIndex = 2
+        Me.cmdUbah.Text = "&Ubah-F5"
+        '
+        'cmdKeluar
+        '
+        Me.cmdKeluar.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdKeluar.Appearance.Options.UseFont = True
+        Me.cmdKeluar.ImageOptions.Image = CType(resources.GetObject("cmdKeluar.ImageOptions.Image"), System.Drawing.Image)
+        Me.cmdKeluar.ImageOptions.Location = DevExpress.XtraEditors.ImageLocation.MiddleLeft
+        Me.cmdKeluar.Location = New System.Drawing.Point(229, 5)
+        Me.cmdKeluar.Name = "cmdKeluar"
+        Me.cmdKeluar.Size = New System.Drawing.Size(110, 29)
+        Me.cmdKeluar.TabIndex = 8
+        Me.cmdKeluar.Text = "&Keluar-Esc"
+        '
+        'cmdSimpan
+        '
+        Me.cmdSimpan.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdSimpan.Appearance.Options.UseFont = True
+        Me.cmdSimpan.ImageOptions.Image = CType(resources.GetObject("cmdSimpan.ImageOptions.Image"), System.Drawing.Image)
+        Me.cmdSimpan.ImageOptions.Location = DevExpress.XtraEditors.ImageLocation.MiddleLeft
+        Me.cmdSimpan.Location = New System.Drawing.Point(117, 5)
+        Me.cmdSimpan.Name = "cmdSimpan"
+        Me.cmdSimpan.Size = New System.Drawing.Size(110, 29)
+        Me.cmdSimpan.TabIndex = 7
+        Me.cmdSimpan.Text = "&Simpan-F12"
+        '
+        'cmdTambah
+        '
+        Me.cmdTambah.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdTambah.Appearance.Options.UseFont = True
+        Me.cmdTambah.ImageOptions.Image = CType(resources.GetObject("cmdTambah.ImageOptions.Image"), System.Drawing.Image)
+        Me.cmdTambah.ImageOptions.Location = DevExpress.XtraEditors.ImageLocation.MiddleLeft
+        Me.cmdTambah.Location = New System.Drawing.Point(5, 5)
+        Me.cmdTambah.Name = "cmdTambah"
+        Me.cmdTambah.Size = New System.Drawing.Size(110, 29)
+        Me.cmdTambah.TabIndex = 1
+        Me.cmdTambah.Text = "&Tambah-F4"
+        '
+        'PanelControl4
+        '
+        Me.PanelControl4.Controls.Add(Me.cmdKeluar)
+        Me.PanelControl4.Controls.Add(Me.cmdTambah)
+        Me.PanelControl4.Controls.Add(Me.cmdSimpan)
+        Me.PanelControl4.Location = New System.Drawing.Point(8, 251)
+        Me.PanelControl4.Name = "PanelControl4"
+        Me.PanelControl4.Size = New System.Drawing.Size(488, 39)
+        Me.PanelControl4.TabIndex = 9
+        '
+        'LabelControl8
+        '
+        Me.LabelControl8.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl8.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl8.Appearance.Options.UseFont = True
+        Me.LabelControl8.Appearance.Options.UseForeColor = True
+        Me.LabelControl8.Location = New System.Drawing.Point(61, 55)
+        Me.LabelControl8.Name = "LabelControl8"
+        Me.LabelControl8.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl8.TabIndex = 13
+        Me.LabelControl8.Text = ":"
+        '
+        'LabelControl9
+        '
+        Me.LabelControl9.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl9.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl9.Appearance.Options.UseFont = True
+        Me.LabelControl9.Appearance.Options.UseForeColor = True
+        Me.LabelControl9.Location = New System.Drawing.Point(61, 32)
+        Me.LabelControl9.Name = "LabelControl9"
+        Me.LabelControl9.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl9.TabIndex = 12
+        Me.LabelControl9.Text = ":"
+        '
+        'LabelControl10
+        '
+        Me.LabelControl10.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl10.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl10.Appearance.Options.UseFont = True
+        Me.LabelControl10.Appearance.Options.UseForeColor = True
+        Me.LabelControl10.Location = New System.Drawing.Point(61, 9)
+        Me.LabelControl10.Name = "LabelControl10"
+        Me.LabelControl10.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl10.TabIndex = 11
+        Me.LabelControl10.Text = ":"
+        '
+        'LabelControl11
+        '
+        Me.LabelControl11.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl11.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl11.Appearance.Options.UseFont = True
+        Me.LabelControl11.Appearance.Options.UseForeColor = True
+        Me.LabelControl11.Location = New System.Drawing.Point(61, 56)
+        Me.LabelControl11.Name = "LabelControl11"
+        Me.LabelControl11.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl11.TabIndex = 16
+        Me.LabelControl11.Text = ":"
+        '
+        'LabelControl12
+        '
+        Me.LabelControl12.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl12.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl12.Appearance.Options.UseFont = True
+        Me.LabelControl12.Appearance.Options.UseForeColor = True
+        Me.LabelControl12.Location = New System.Drawing.Point(61, 33)
+        Me.LabelControl12.Name = "LabelControl12"
+        Me.LabelControl12.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl12.TabIndex = 15
+        Me.LabelControl12.Text = ":"
+        '
+        'LabelControl13
+        '
+        Me.LabelControl13.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl13.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl13.Appearance.Options.UseFont = True
+        Me.LabelControl13.Appearance.Options.UseForeColor = True
+        Me.LabelControl13.Location = New System.Drawing.Point(61, 10)
+        Me.LabelControl13.Name = "LabelControl13"
+        Me.LabelControl13.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl13.TabIndex = 14
+        Me.LabelControl13.Text = ":"
+        '
+        'LabelControl15
+        '
+        Me.LabelControl15.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl15.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl15.Appearance.Options.UseFont = True
+        Me.LabelControl15.Appearance.Options.UseForeColor = True
+        Me.LabelControl15.Location = New System.Drawing.Point(61, 102)
+        Me.LabelControl15.Name = "LabelControl15"
+        Me.LabelControl15.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl15.TabIndex = 15
+        Me.LabelControl15.Text = ":"
+        '
+        'LabelControl16
+        '
+        Me.LabelControl16.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelControl16.Appearance.ForeColor = System.Drawing.Color.Black
+        Me.LabelControl16.Appearance.Options.UseFont = True
+        Me.LabelControl16.Appearance.Options.UseForeColor = True
+        Me.LabelControl16.Location = New System.Drawing.Point(61, 79)
+        Me.LabelControl16.Name = "LabelControl16"
+        Me.LabelControl16.Size = New System.Drawing.Size(4, 14)
+        Me.LabelControl16.TabIndex = 14
+        Me.LabelControl16.Text = ":"
+        '
+        'frmPromptWilayah
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(504, 341)
+        Me.Controls.Add(Me.PanelControl4)
+        Me.Controls.Add(Me.PanelControl2)
+        Me.Controls.Add(Me.PanelControl3)
+        Me.Controls.Add(Me.PanelControl1)
+        Me.KeyPreview = True
+        Me.Name = "frmPromptWilayah"
+        Me.Text = "Input Master Wilayah :"
+        CType(Me.PanelControl3, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl3.ResumeLayout(False)
+        Me.PanelControl3.PerformLayout()
+        CType(Me.txtFax.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNamaPerusahaan.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtTelp.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtAL2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtAL1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl1.ResumeLayout(False)
+        Me.PanelControl1.PerformLayout()
+        CType(Me.CheckEdit1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtInisial.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtKode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtNama.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PanelControl2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl2.ResumeLayout(False)
+        CType(Me.PanelControl4, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelControl4.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtFax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaPerusahaan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTelp As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAL2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAL1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CheckEdit1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents txtInisial As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNama As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdTabel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdCetak As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdHapus As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdUbah As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdKeluar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSimpan As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdTambah As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+End Class

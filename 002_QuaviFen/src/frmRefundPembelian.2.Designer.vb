@@ -1,0 +1,55 @@
+Partial Class frmRefundPembelian
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents panelSearch As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PictureEdit2 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents PictureEdit1 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSearch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtNota As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents rbTipe As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents lblCetak As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSupp As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtTgl As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtNamaToko As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblToko As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtToko As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtRef As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaSupp As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dTBELI_s As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dTBELI_d As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtKet As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents AutoRefresh As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents cmdPrev As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdNext As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblLocked As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdKeluar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdTabel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdCetak As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSimpan As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdHapus As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdUbah As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdTambah As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelCetak As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents panelMedia As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents panelSN As DevExpress.XtraEditors.PanelControl
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmReturPenjualan
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Public WithEvents grdGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents NOTA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents KLP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents KODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NAMA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents reLookNama As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GUDANG As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repLookGD As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents QTY As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents UNIT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents HARGA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repHarga As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
+    Friend WithEvents DISC As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NILAI_DISC As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TOTAL As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TRACKING As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repSN As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repEdit As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repDelete As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents panelSearch As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PictureEdit2 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents PictureEdit1 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSearch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtFaktur As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtPelanggan As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lblCetak As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dtTgl As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaToko As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblToko As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtToko As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaSalesman As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtRef As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaPelanggan As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmTransferAntarGudang
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents PanelCetak As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents panelMedia As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents panelSN As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Public WithEvents grdGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents NOTA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents KLP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents KODE As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents NAMA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents reLookNama As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents QTY As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents UNIT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents HARGA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repHarga As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
+    Friend WithEvents TOTAL As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TRACKING As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repSN As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repEdit As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents repDelete As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents panelSearch As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PictureEdit2 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents PictureEdit1 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSearch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtKet As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtNota As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKeGD As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lblCetak As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDrGD As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmTukarTambah
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSupp As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lblCetak As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dtTgl As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaToko As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblToko As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtToko As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtRef As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFaktur As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaSupp As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents AutoRefresh As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents cmdPrev As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdNext As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblLocked As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdKeluar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdTabel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdCetak As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdSimpan As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdHapus As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdUbah As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdTambah As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents txtPelanggan As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaSalesman As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNamaPelanggan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSalesman As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Public WithEvents GridControl1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmUtama
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents BarButtonItem68 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroup7 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents BarButtonItem69 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem72 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents MENU_SERVICE As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents BarButtonItem77 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem78 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem79 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem80 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem81 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem20 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarButtonItem82 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem91 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem89 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem90 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem95 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem96 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem97 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem98 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem99 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents M13 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem101 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem102 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem100 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboSizeMode As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents BarButtonItem75 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TF6 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents gpTagihan As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents L22 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents L23 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents M14 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents lblStatusServer As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents RibbonPageGroup11 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents groupService As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonPageGroup13 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents M15 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS2 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS3 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS4 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS4B As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS5 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS6 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS7 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents TS8 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem21 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarButtonItem112 As DevExpress.XtraBars.BarButtonItem
+End Class

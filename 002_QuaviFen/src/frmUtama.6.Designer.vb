@@ -1,0 +1,53 @@
+Partial Class frmUtama
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents BarSubItem29 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarButtonItem137 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem138 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem139 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem140 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SimpleButton4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents panelMenus As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents RadioGroup1 As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PictureEdit1 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents panelAdministrator As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD1 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD2 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents HyperLinkEdit1 As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents SimpleButton8 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton7 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BarSubItem32 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarButtonItem141 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem143 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD3 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BarButtonItem142 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD4 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD5 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNamaGD As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtGD As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BarButtonItem145 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents picDummy2 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents BarButtonItem144 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem146 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem147 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem148 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem149 As DevExpress.XtraBars.BarButtonItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmUtama
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents BarButtonItem210 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem211 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem212 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem213 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem215 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem214 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem216 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem217 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem218 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem219 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem220 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem221 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem222 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem223 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem224 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem225 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem226 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem227 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD7 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BarButtonItem228 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem229 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem230 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem231 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD8 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BarButtonItem232 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem233 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD9 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl27 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SimpleButton9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton10 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BarButtonItem234 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem235 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem236 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents LabelControl28 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD10 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl29 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl30 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboAD11 As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents LabelControl31 As DevExpress.XtraEditors.LabelControl
+End Class
