@@ -3,8 +3,9 @@
 -- new database (lower_case_table_names=1, sql_mode='').
 -- Left to the program: MAUTO_NUMBER and MLOGIN_GD_LR (CekDatabase2), MPERKIRAAN,
 -- MSUBPERKIRAAN, MONITOR_SALDO, MFORMLABARUGI and MFORMNERACA (CekDatabaseGL), and the
--- temporary table NAVIGATION. Columns that the program's own checks add to these tables
--- (ALTER TABLE ... ADD) stand here with the same definitions, so those checks find them.
+-- temporary table NAVIGATION. Columns that the program's own checks add to the tables of
+-- this file (ALTER TABLE ... ADD) stand here with the same definitions, so those checks find
+-- them and skip.
 -- MSYSTEM.TGL_MULAI, the start of the trial period, is left to the program, which adds it
 -- and stamps it on the first start.
 
@@ -266,7 +267,7 @@ CREATE TABLE IF NOT EXISTS MLOGIN (
   POPUP_HP          INT DEFAULT 0,
   TIPE_USER         VARCHAR(1) DEFAULT NULL,
   CABANG            VARCHAR(2) DEFAULT NULL,
-  GD                VARCHAR(5) DEFAULT NULL,
+  GD                VARCHAR(5) DEFAULT '',
   UNPOST            INT DEFAULT 0,
   THEMES            VARCHAR(100) DEFAULT NULL,
   SIZE_MODE         INT DEFAULT 0,
