@@ -1,6 +1,11 @@
 -- Tables T to Z of the database schema (share "t-z").
 -- Worked out from the SQL in the VB files: each column that a statement names or that the
--- code reads from a SELECT * of the table. Tables that the code creates itself are left out.
+-- code reads from a SELECT * of the table or of its grid. Left to the program, which creates
+-- them itself: TBONUS_POS (CekDatabase2); TKASA, TKASB, TJURNALUMUMA, TJURNALUMUMB,
+-- TNERACASALDO, TNERACATRADING, TNERACATRADINGTEMP, TSUBPERKIRAAN, TFIXEDULANGA, TFIXEDULANGB,
+-- TTRADING and TLR_DITAHAN (CekDatabaseGL); the temporary TempA, TempHPP_Masuk, TempHPP_Keluar
+-- and TempStock. Columns that the program's own checks add (ALTER TABLE ... ADD) stand here with
+-- the same definitions, so those checks find them.
 
 CREATE TABLE IF NOT EXISTS `TADJUSTMENTSTOCKA` (
   `NO_FAKTUR` VARCHAR(20) NOT NULL,
