@@ -151,31 +151,16 @@ INNER JOIN TKIRIMSERVICEB B ON A.NO_NOTA=B.NO_NOTA;
 -- and frmLapStockService2: taken in for service (LOKASI 1), sent to an outside service
 -- (LOKASI 2), back from it (LOKASI 3). The latest such document counts; NULL when there is none.
 DROP FUNCTION IF EXISTS `GET_TGLSERVICE`;
-DELIMITER $$
-CREATE FUNCTION `GET_TGLSERVICE` (pSN VARCHAR(50)) RETURNS DATETIME
-READS SQL DATA
-BEGIN
+CREATE FUNCTION `GET_TGLSERVICE` (pSN VARCHAR(50)) RETURNS DATETIME READS SQL DATA
   RETURN (SELECT MAX(A.TGL) FROM TSERVICEA A INNER JOIN TSERVICEB B ON A.NO_ORDER=B.NO_ORDER WHERE B.SN=pSN);
-END$$
-DELIMITER ;
 
 DROP FUNCTION IF EXISTS `GET_TGLSERVICEKIRIM`;
-DELIMITER $$
-CREATE FUNCTION `GET_TGLSERVICEKIRIM` (pSN VARCHAR(50)) RETURNS DATETIME
-READS SQL DATA
-BEGIN
+CREATE FUNCTION `GET_TGLSERVICEKIRIM` (pSN VARCHAR(50)) RETURNS DATETIME READS SQL DATA
   RETURN (SELECT MAX(A.TGL) FROM TKIRIMSERVICEA A INNER JOIN TKIRIMSERVICEB B ON A.NO_NOTA=B.NO_NOTA WHERE B.SN=pSN);
-END$$
-DELIMITER ;
 
 DROP FUNCTION IF EXISTS `GET_TGLSERVICEKEMBALI`;
-DELIMITER $$
-CREATE FUNCTION `GET_TGLSERVICEKEMBALI` (pSN VARCHAR(50)) RETURNS DATETIME
-READS SQL DATA
-BEGIN
+CREATE FUNCTION `GET_TGLSERVICEKEMBALI` (pSN VARCHAR(50)) RETURNS DATETIME READS SQL DATA
   RETURN (SELECT MAX(A.TGL) FROM TKEMBALISERVICEA A INNER JOIN TKEMBALISERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.SN=pSN);
-END$$
-DELIMITER ;
 
 -- ---------------------------------------------------------------------------------------------
 -- Procedures
@@ -187,13 +172,9 @@ DELIMITER ;
 -- price x quantity otherwise, the signed amount of a cash row) and its profit that value less
 -- the purchase cost found for it (HARGA_BELI_SN).
 DROP PROCEDURE IF EXISTS `sp_labarugi`;
-DELIMITER $$
 CREATE PROCEDURE `sp_labarugi` ()
-BEGIN
   UPDATE LLABARUGI SET PENDAPATAN=IFNULL(HARGA_JUAL_SN,0),
     LABARUGI=IFNULL(HARGA_JUAL_SN,0) - IFNULL(HARGA_BELI_SN,0);
-END$$
-DELIMITER ;
 
 -- sp_HitungStock: recounts MGUDANGDETIL for one item; called after every stock movement. The
 -- body is the one that sp_hitungStock (ModulGlobal.8.vb) creates on the first start.
@@ -317,643 +298,103 @@ End$$
 DELIMITER ;
 
 -- The sp_createSN... procedures write the serial numbers of each tracked line (TRACKING 1) of one
--- document into that line's SN, one per CHAR(13)-ended entry, numbered "1. " ... when ADA_NOMOR
--- is 'Y', for the reports and receipts that print them. They have the shape of the code's own
--- sp_createSNTukarTambah (ModulGlobal.7.vb); a line without serials gets ''.
+-- document into that line's SN, one CHAR(13)-ended entry per serial in the order they were
+-- entered, numbered "1. ", "2. " ... when ADA_NOMOR is 'Y', for the reports and receipts that
+-- print them; a line without serials gets ''. They do what the code's own sp_createSNTukarTambah
+-- (ModulGlobal.7.vb) does, for the other documents.
 
 -- sp_createSNAWAL: opening stock (frmPersediaanAwal, frmLapPersediaanAwal).
 DROP PROCEDURE IF EXISTS `sp_createSNAWAL`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNAWAL` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TPERSEDIAANAWALB WHERE NO_FAKTUR=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TPERSEDIAANAWALC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TPERSEDIAANAWALB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TPERSEDIAANAWALB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TPERSEDIAANAWALC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNBELI: purchases (frmPembelian, frmLapPembelian, frmLapPembelianDetil, frmLapDaftarImeiBeli).
 DROP PROCEDURE IF EXISTS `sp_createSNBELI`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNBELI` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TBELIB WHERE NO_FAKTUR=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TBELIC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TBELIB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TBELIB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TBELIC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNGANTI: replacement returns to customers (frmGantiRetur2, frmLapGantiRetur).
 DROP PROCEDURE IF EXISTS `sp_createSNGANTI`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNGANTI` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TGANTIRETURB WHERE NO_FAKTUR=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TGANTIRETURC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TGANTIRETURB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TGANTIRETURB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TGANTIRETURC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNJUAL: sales (frmLapPenjualan, frmLapPenjualanDetil, frmLapDaftarImeiJual, frmLapBonusPenjualan).
 DROP PROCEDURE IF EXISTS `sp_createSNJUAL`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNJUAL` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TJUALB WHERE NO_FAKTUR=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TJUALC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TJUALB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TJUALB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TJUALC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNREFUNDBELI: purchase refunds (frmRefundPembelian, frmPotongNota2Supp, frmTerimaUangSupplier, frmLapRefundPembelian).
 DROP PROCEDURE IF EXISTS `sp_createSNREFUNDBELI`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNREFUNDBELI` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TREFUNDBELIB WHERE NO_NOTA=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TREFUNDBELIC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TREFUNDBELIB SET SN=sSN WHERE NO_NOTA=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TREFUNDBELIB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TREFUNDBELIC WHERE NO_NOTA=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_NOTA=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNREFUNDJUAL: sales refunds (frmRefundPenjualan, frmPotongNota2Pelanggan, frmLapRefundPenjualan).
 DROP PROCEDURE IF EXISTS `sp_createSNREFUNDJUAL`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNREFUNDJUAL` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TREFUNDJUALB WHERE NO_NOTA=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TREFUNDJUALC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TREFUNDJUALB SET SN=sSN WHERE NO_NOTA=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TREFUNDJUALB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TREFUNDJUALC WHERE NO_NOTA=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_NOTA=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNRETURBELI: purchase returns (frmLapReturPembelian).
 DROP PROCEDURE IF EXISTS `sp_createSNRETURBELI`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNRETURBELI` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TRETURBELIB WHERE NO_FAKTUR=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TRETURBELIC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TRETURBELIB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TRETURBELIB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TRETURBELIC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNRETURJUAL: sales returns (frmLapReturPenjualan).
 DROP PROCEDURE IF EXISTS `sp_createSNRETURJUAL`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNRETURJUAL` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TRETURJUALB WHERE NO_FAKTUR=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TRETURJUALC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TRETURJUALB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TRETURJUALB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TRETURJUALC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNTERIMA: returns received from suppliers (frmTerimaRetur, frmLapTerimaRetur).
 DROP PROCEDURE IF EXISTS `sp_createSNTERIMA`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNTERIMA` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TTERIMARETURB WHERE NO_FAKTUR=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TTERIMARETURC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TTERIMARETURB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TTERIMARETURB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TTERIMARETURC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNTRANSFERGUDANG: warehouse transfers (frmTransferAntarGudang, frmLapTransferGudang, frmLapTransferGudangMarkUP).
 DROP PROCEDURE IF EXISTS `sp_createSNTRANSFERGUDANG`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNTRANSFERGUDANG` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TTRANSFERGUDANGB WHERE NO_NOTA=BUKTI AND TRACKING='1';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TTRANSFERGUDANGC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TTRANSFERGUDANGB SET SN=sSN WHERE NO_NOTA=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TTRANSFERGUDANGB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TTRANSFERGUDANGC WHERE NO_NOTA=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_NOTA=BUKTI AND B.TRACKING='1';
 
 -- sp_createSNTUKARTAMBAH1: trade-ins, the lines coming in (TIPE_BARANG 'M', frmLapTukarTambah).
 DROP PROCEDURE IF EXISTS `sp_createSNTUKARTAMBAH1`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNTUKARTAMBAH1` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TTUKARTAMBAHB WHERE NO_FAKTUR=BUKTI AND TRACKING='1' AND TIPE_BARANG='M';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TTUKARTAMBAHC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TTUKARTAMBAHB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
+  UPDATE TTUKARTAMBAHB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TTUKARTAMBAHC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1' AND B.TIPE_BARANG='M';
 
 -- sp_createSNTUKARTAMBAH2: trade-ins, the other lines (frmLapTukarTambah).
 DROP PROCEDURE IF EXISTS `sp_createSNTUKARTAMBAH2`;
-DELIMITER $$
 CREATE PROCEDURE `sp_createSNTUKARTAMBAH2` (BUKTI varchar(20), ADA_NOMOR varchar(1))
-BEGIN
-  DECLARE row_terakhir INT;
-  DECLARE fRECNUM DOUBLE;
-  DECLARE sSN TEXT;
-  DECLARE csr_barang CURSOR FOR
-    SELECT RECNUM FROM TTUKARTAMBAHB WHERE NO_FAKTUR=BUKTI AND TRACKING='1' AND TIPE_BARANG<>'M';
-  DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir=1;
-
-  SET row_terakhir = 0;
-  OPEN csr_barang;
-  loop_row: WHILE (row_terakhir = 0) DO
-    FETCH csr_barang INTO fRECNUM;
-    IF row_terakhir = 1 THEN
-      LEAVE loop_row;
-    END IF;
-
-    _sn: BEGIN
-      DECLARE row_terakhir2 INT;
-      DECLARE fSN VARCHAR(50);
-      DECLARE fNO INT;
-      DECLARE csr_sn CURSOR FOR
-        SELECT SN FROM TTUKARTAMBAHC WHERE RECNUM_BARANG=fRECNUM ORDER BY INPOS;
-      DECLARE CONTINUE HANDLER FOR NOT FOUND SET row_terakhir2=1;
-
-      SET sSN = '';
-      SET fNO = 1;
-      SET row_terakhir2 = 0;
-      OPEN csr_sn;
-      loop_row2: WHILE (row_terakhir2 = 0) DO
-        FETCH csr_sn INTO fSN;
-        IF row_terakhir2 = 1 THEN
-          LEAVE loop_row2;
-        END IF;
-        IF ADA_NOMOR = 'Y' THEN
-          SET sSN = CONCAT(sSN, fNO, '. ', fSN, CHAR(13));
-        ELSE
-          SET sSN = CONCAT(sSN, fSN, CHAR(13));
-        END IF;
-        SET fNO = fNO + 1;
-      END WHILE loop_row2;
-      CLOSE csr_sn;
-    END _sn;
-
-    UPDATE TTUKARTAMBAHB SET SN=sSN WHERE NO_FAKTUR=BUKTI AND RECNUM=fRECNUM;
-  END WHILE loop_row;
-  CLOSE csr_barang;
-END$$
-DELIMITER ;
-
+  UPDATE TTUKARTAMBAHB B SET B.SN=(SELECT IFNULL(GROUP_CONCAT(CONCAT(IF(ADA_NOMOR='Y', CONCAT(T.NO, '. '), ''), T.SN, CHAR(13)) ORDER BY T.NO SEPARATOR ''), '')
+    FROM (SELECT RECNUM_BARANG, SN, ROW_NUMBER() OVER (PARTITION BY RECNUM_BARANG ORDER BY INPOS) AS NO FROM TTUKARTAMBAHC WHERE NO_FAKTUR=BUKTI) T
+    WHERE T.RECNUM_BARANG=B.RECNUM)
+  WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1' AND B.TIPE_BARANG<>'M';
