@@ -1,0 +1,517 @@
+' Stand-in for the drop-down and typed editors of DevExpress.XtraEditors (DevExpress WinForms):
+' PopupBaseEdit, ComboBoxEdit, ImageComboBoxEdit, LookUpEditBase, LookUpEdit, DateEdit, SpinEdit,
+' MemoEdit and HyperLinkEdit. The drop-down is a ToolStripDropDown holding a list (or a calendar);
+' F4, Alt+Down, the CloseUpKey or the editor's first Combo button open it, Enter or a click takes a choice.
+Imports System.Globalization
+Imports DevExpress.Data.Filtering
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Repository
+
+Namespace DevExpress.XtraEditors
+
+    Partial Public Class PopupBaseEdit
+        Inherits ButtonEdit
+
+        Private fPopup As ToolStripDropDown
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemPopupBase
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemPopupBase
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemPopupBase)
+            End Get
+        End Property
+
+        Public ReadOnly Property IsPopupOpen As Boolean
+            Get
+                Return fPopup IsNot Nothing
+            End Get
+        End Property
+
+        Public Sub ShowPopup()
+            If Properties.ReadOnly Then Return
+            ClosePopup()
+            Dim content = CreatePopupContent()
+            If content Is Nothing Then Return
+            Dim host As New ToolStripControlHost(content) With {.AutoSize = False, .Size = content.Size, .Margin = Padding.Empty, .Padding = Padding.Empty}
+            fPopup = New ToolStripDropDown With {.Padding = Padding.Empty}
+            fPopup.Items.Add(host)
+            AddHandler fPopup.Closed, Sub(s, e) fPopup = Nothing
+            fPopup.Show(Me, New Point(0, Height))
+            content.Focus()
+        End Sub
+
+        Public Sub ClosePopup()
+            Dim popup = fPopup
+            fPopup = Nothing
+            If popup Is Nothing Then Return
+            popup.Close()
+            popup.Dispose()
+        End Sub
+
+        ''' <summary>The choices of the drop-down list: the text shown (Key) and the value taken (Value).</summary>
+        Protected Overridable Function GetListItems() As IList(Of KeyValuePair(Of String, Object))
+            Return Nothing
+        End Function
+
+        ''' <summary>Place of a value among the choices (-1 when it is none of them).</summary>
+        Protected Function IndexOfValue(value As Object) As Integer
+            Dim items = GetListItems()
+            If items Is Nothing Then Return -1
+            For i = 0 To items.Count - 1
+                If ImageComboBoxItemCollection.ValueEquals(items(i).Value, value) Then Return i
+            Next
+            Return -1
+        End Function
+
+        ''' <summary>The drop-down: a list of the choices, on the current one.</summary>
+        Protected Overridable Function CreatePopupContent() As Control
+            Dim items = GetListItems()
+            If items Is Nothing Then Return Nothing
+            Dim list As New ListBox With {.IntegralHeight = False, .Font = Font}
+            list.Items.AddRange(items.Select(Function(i) CObj(i.Key)).ToArray())
+            list.Size = New Size(Math.Max(Width, PopupWidth), Math.Max(1, Math.Min(items.Count, 10)) * list.ItemHeight + 4)
+            list.SelectedIndex = Math.Min(IndexOfValue(EditValue), items.Count - 1)
+            AddHandler list.KeyDown,
+                Sub(s, e)
+                    If e.KeyCode = Keys.Enter AndAlso list.SelectedIndex >= 0 Then
+                        e.Handled = True
+                        AcceptPopupValue(items(list.SelectedIndex).Value)
+                    ElseIf e.KeyCode = Keys.Escape Then
+                        e.Handled = True
+                        ClosePopup()
+                    End If
+                End Sub
+            AddHandler list.MouseClick,
+                Sub(s, e)
+                    Dim i = list.IndexFromPoint(e.Location)
+                    If i >= 0 Then AcceptPopupValue(items(i).Value)
+                End Sub
+            Return list
+        End Function
+
+        Protected Overridable ReadOnly Property PopupWidth As Integer
+            Get
+                Return 0
+            End Get
+        End Property
+
+        Protected Sub AcceptPopupValue(value As Object)
+            ClosePopup()
+            EditValue = value
+            MaskBox.Focus()
+            MaskBox.SelectAll()
+        End Sub
+
+        Protected Overrides Sub OnEditorButtonClick(button As EditorButton)
+            If button.Index = 0 AndAlso (button.Kind = ButtonPredefines.Combo OrElse button.Kind = ButtonPredefines.DropDown) Then
+                If IsPopupOpen Then ClosePopup() Else ShowPopup()
+            Else
+                MyBase.OnEditorButtonClick(button)
+            End If
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.Handled Then Return
+            If e.KeyData = Keys.F4 OrElse e.KeyData = (Keys.Alt Or Keys.Down) OrElse (Properties.CloseUpKey.IsExist AndAlso e.KeyData = Properties.CloseUpKey.Key) Then
+                e.Handled = True
+                If IsPopupOpen Then ClosePopup() Else ShowPopup()
+            End If
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then ClosePopup()
+            MyBase.Dispose(disposing)
+        End Sub
+    End Class
+
+    ''' <summary>A text editor with a list of items; the edit value is the chosen item (or the typed text).</summary>
+    Partial Public Class ComboBoxEdit
+        Inherits PopupBaseEdit
+
+        Private fLastIndex As Integer = -1
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemComboBox
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemComboBox
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemComboBox)
+            End Get
+        End Property
+
+        Public Custom Event SelectedIndexChanged As EventHandler
+            AddHandler(value As EventHandler)
+                AddHandler Properties.SelectedIndexChanged, value
+            End AddHandler
+            RemoveHandler(value As EventHandler)
+                RemoveHandler Properties.SelectedIndexChanged, value
+            End RemoveHandler
+            RaiseEvent(sender As Object, e As EventArgs)
+                Properties.RaiseSelectedIndexChanged(sender, e)
+            End RaiseEvent
+        End Event
+
+        Protected Overrides Function GetListItems() As IList(Of KeyValuePair(Of String, Object))
+            Return Properties.Items.Select(Function(i) New KeyValuePair(Of String, Object)(Convert.ToString(i, CultureInfo.CurrentCulture), i)).ToList()
+        End Function
+
+        Public Property SelectedIndex As Integer
+            Get
+                Return IndexOfValue(EditValue)
+            End Get
+            Set(value As Integer)
+                Dim items = GetListItems()
+                EditValue = If(value >= 0 AndAlso value < items.Count, items(value).Value, Nothing)
+            End Set
+        End Property
+
+        Public Overridable Property SelectedItem As Object
+            Get
+                Return If(SelectedIndex < 0, Nothing, EditValue)
+            End Get
+            Set(value As Object)
+                EditValue = value
+            End Set
+        End Property
+
+        ''' <summary>Typed text that is the text of an item chooses that item.</summary>
+        Protected Overrides Function ParseEditText(text As String) As Object
+            Dim items = GetListItems()
+            Dim i = items.ToList().FindIndex(Function(p) p.Key = text)
+            Return If(i >= 0, items(i).Value, ParseFreeText(text))
+        End Function
+
+        Protected Overridable Function ParseFreeText(text As String) As Object
+            Return text
+        End Function
+
+        Protected Overrides Sub OnEditValueChanged()
+            Dim i = SelectedIndex
+            If i <> fLastIndex Then
+                fLastIndex = i
+                Properties.RaiseSelectedIndexChanged(Me, EventArgs.Empty)
+            End If
+            MyBase.OnEditValueChanged()
+        End Sub
+
+        ''' <summary>Up and Down step through the items.</summary>
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.Handled OrElse Properties.ReadOnly OrElse IsPopupOpen Then Return
+            Dim count = GetListItems().Count
+            If e.KeyData = Keys.Down AndAlso SelectedIndex < count - 1 Then
+                SelectedIndex += 1
+                e.Handled = True
+            ElseIf e.KeyData = Keys.Up AndAlso SelectedIndex > 0 Then
+                SelectedIndex -= 1
+                e.Handled = True
+            End If
+        End Sub
+    End Class
+
+    ''' <summary>A combo box whose items show a description and give their own value.</summary>
+    Partial Public Class ImageComboBoxEdit
+        Inherits ComboBoxEdit
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemImageComboBox
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemImageComboBox
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemImageComboBox)
+            End Get
+        End Property
+
+        Protected Overrides Function GetListItems() As IList(Of KeyValuePair(Of String, Object))
+            Return Properties.Items.Select(Function(i) New KeyValuePair(Of String, Object)(i.Description, i.Value)).ToList()
+        End Function
+
+        Public Overrides Property SelectedItem As Object
+            Get
+                Return Properties.Items.GetItem(EditValue)
+            End Get
+            Set(value As Object)
+                Dim item = TryCast(value, ImageComboBoxItem)
+                EditValue = If(item Is Nothing, Nothing, item.Value)
+            End Set
+        End Property
+
+        ''' <summary>Text that is no item's description leaves the value as it was.</summary>
+        Protected Overrides Function ParseFreeText(text As String) As Object
+            Return EditValue
+        End Function
+    End Class
+
+    ''' <summary>An editor that chooses a row of a data source: the edit value is the row's ValueMember, the text its DisplayMember.</summary>
+    Partial Public Class LookUpEditBase
+        Inherits PopupBaseEdit
+
+        Private fSearchText As String = ""
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemLookUpEditBase
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemLookUpEditBase
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemLookUpEditBase)
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property PopupWidth As Integer
+            Get
+                Return Properties.PopupWidth
+            End Get
+        End Property
+
+        ''' <summary>The rows as choices; while the user has typed a search text, only the rows that the PopupFilter criteria fit.</summary>
+        Protected Overrides Function GetListItems() As IList(Of KeyValuePair(Of String, Object))
+            Dim p = Properties
+            Dim rows = If(p.ListSource, New ArrayList())
+            Dim criteria As CriteriaOperator = Nothing
+            If fSearchText <> "" Then
+                Dim field = If(p.DisplayMember = "", p.ValueMember, p.DisplayMember)
+                Dim kind = If(p.PopupFilterMode = PopupFilterMode.StartsWith, FunctionOperatorType.StartsWith, FunctionOperatorType.Contains)
+                Dim e As New PopupFilterEventArgs(fSearchText, New FunctionOperator(kind, New OperandProperty(field), fSearchText))
+                p.RaisePopupFilter(Me, e)
+                criteria = e.Criteria
+            End If
+            Dim items As New List(Of KeyValuePair(Of String, Object))
+            For Each row In rows
+                If criteria IsNot Nothing AndAlso Not criteria.Fit(row) Then Continue For
+                Dim key = RepositoryItemLookUpEditBase.GetRowValue(row, p.ValueMember)
+                items.Add(New KeyValuePair(Of String, Object)(p.GetDisplayText(key), key))
+            Next
+            Return items
+        End Function
+
+        ''' <summary>Typed text that is a row's display text chooses that row; other text is kept to filter the drop-down.</summary>
+        Protected Overrides Function ParseEditText(text As String) As Object
+            Dim p = Properties
+            If text = p.GetDisplayText(EditValue) Then
+                fSearchText = ""
+                Return EditValue
+            End If
+            Dim row = p.FindRow(If(p.DisplayMember = "", p.ValueMember, p.DisplayMember), text)
+            fSearchText = If(row Is Nothing, text, "")
+            Return If(row Is Nothing, EditValue, RepositoryItemLookUpEditBase.GetRowValue(row, p.ValueMember))
+        End Function
+
+        Protected Overrides Sub UpdateDisplay()
+            fSearchText = ""
+            MyBase.UpdateDisplay()
+        End Sub
+
+        Public Function GetColumnValue(fieldName As String) As Object
+            Return RepositoryItemLookUpEditBase.GetRowValue(Properties.GetDataSourceRowByKeyValue(EditValue), fieldName)
+        End Function
+    End Class
+
+    Partial Public Class LookUpEdit
+        Inherits LookUpEditBase
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemLookUpEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemLookUpEdit
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemLookUpEdit)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A date editor: the edit value is a Date (Nothing when empty), shown in the mask or display format, chosen on a calendar.</summary>
+    Partial Public Class DateEdit
+        Inherits PopupBaseEdit
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemDateEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemDateEdit
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemDateEdit)
+            End Get
+        End Property
+
+        ''' <summary>The date of the editor (Date.MinValue while it is empty).</summary>
+        Public Property DateTime As Date
+            Get
+                Return If(TypeOf EditValue Is Date, CDate(EditValue), Date.MinValue)
+            End Get
+            Set(value As Date)
+                EditValue = value
+            End Set
+        End Property
+
+        Protected Overrides Function ConvertEditValue(value As Object) As Object
+            If value Is Nothing OrElse TypeOf value Is DBNull Then Return Nothing
+            If TypeOf value Is Date Then Return value
+            If TypeOf value Is String Then Return ParseDate(CStr(value))
+            Return CDate(value)
+        End Function
+
+        Protected Overrides Function ParseEditText(text As String) As Object
+            If text.Trim() = "" Then Return Nothing
+            Dim d = ParseDate(text)
+            Return If(d, EditValue)
+        End Function
+
+        Private Function ParseDate(text As String) As Object
+            If text.Trim() = "" Then Return Nothing
+            Dim d As Date
+            If Date.TryParseExact(text.Trim(), Properties.DateFormat, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
+            If Date.TryParse(text, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
+            Return Nothing
+        End Function
+
+        Protected Overrides Function CreatePopupContent() As Control
+            Dim calendar As New MonthCalendar With {.MaxSelectionCount = 1}
+            If TypeOf EditValue Is Date Then calendar.SetDate(CDate(EditValue))
+            calendar.Size = calendar.PreferredSize
+            AddHandler calendar.DateSelected, Sub(s, e) AcceptPopupValue(e.Start.Date)
+            AddHandler calendar.KeyDown,
+                Sub(s, e)
+                    If e.KeyCode = Keys.Enter Then
+                        e.Handled = True
+                        AcceptPopupValue(calendar.SelectionStart.Date)
+                    ElseIf e.KeyCode = Keys.Escape Then
+                        e.Handled = True
+                        ClosePopup()
+                    End If
+                End Sub
+            Return calendar
+        End Function
+    End Class
+
+    Partial Public Class BaseSpinEdit
+        Inherits ButtonEdit
+    End Class
+
+    ''' <summary>A number editor: the edit value is a Decimal; Up and Down step it by Increment within MinValue and MaxValue.</summary>
+    Partial Public Class SpinEdit
+        Inherits BaseSpinEdit
+
+        Public Sub New()
+            EditValue = 0D
+        End Sub
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemSpinEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemSpinEdit
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemSpinEdit)
+            End Get
+        End Property
+
+        Public Property Value As Decimal
+            Get
+                Return If(EditValue Is Nothing, 0D, CDec(EditValue))
+            End Get
+            Set(value As Decimal)
+                EditValue = value
+            End Set
+        End Property
+
+        Protected Overrides Function ConvertEditValue(value As Object) As Object
+            If value Is Nothing OrElse TypeOf value Is DBNull Then Return Nothing
+            Dim d As Decimal
+            If TypeOf value Is String Then
+                If Not Decimal.TryParse(CStr(value), NumberStyles.Any, CultureInfo.CurrentCulture, d) Then Return EditValue
+            Else
+                d = Convert.ToDecimal(value, CultureInfo.CurrentCulture)
+            End If
+            Return Properties.CheckRange(d)
+        End Function
+
+        Protected Overrides Function ParseEditText(text As String) As Object
+            If text.Trim() = "" Then Return 0D
+            Return ConvertEditValue(text)
+        End Function
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.Handled OrElse Properties.ReadOnly Then Return
+            If e.KeyData = Keys.Up OrElse e.KeyData = Keys.Down Then
+                e.Handled = True
+                Value = Properties.CheckRange(Value + If(e.KeyData = Keys.Up, Properties.Increment, -Properties.Increment))
+                MaskBox.SelectAll()
+            End If
+        End Sub
+    End Class
+
+    ''' <summary>A multi-line text editor.</summary>
+    Partial Public Class MemoEdit
+        Inherits TextEdit
+
+        Public Sub New()
+            MaskBox.Multiline = True
+            MaskBox.WordWrap = True
+            OnPropertiesChanged()
+        End Sub
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemMemoEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemMemoEdit
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemMemoEdit)
+            End Get
+        End Property
+
+        Protected Overrides Sub OnPropertiesChanged()
+            MyBase.OnPropertiesChanged()
+            If MaskBox Is Nothing Then Return
+            MaskBox.ScrollBars = Properties.ScrollBars
+            MaskBox.AcceptsReturn = Properties.AcceptsReturn
+        End Sub
+
+        Public Sub ScrollToCaret()
+            MaskBox.ScrollToCaret()
+        End Sub
+    End Class
+
+    ''' <summary>A text shown as a link: a click on it raises OpenLink.</summary>
+    Partial Public Class HyperLinkEdit
+        Inherits ButtonEdit
+
+        Public Sub New()
+            MaskBox.ForeColor = Color.Blue
+            MaskBox.Cursor = Cursors.Hand
+            AddHandler MaskBox.Click, Sub(s, e) Properties.RaiseOpenLink(Me, New OpenLinkEventArgs(EditValue))
+        End Sub
+
+        Protected Overrides Function NewProperties() As RepositoryItem
+            Return New RepositoryItemHyperLinkEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As RepositoryItemHyperLinkEdit
+            Get
+                Return DirectCast(MyBase.Properties, RepositoryItemHyperLinkEdit)
+            End Get
+        End Property
+
+        Public Custom Event OpenLink As OpenLinkEventHandler
+            AddHandler(value As OpenLinkEventHandler)
+                AddHandler Properties.OpenLink, value
+            End AddHandler
+            RemoveHandler(value As OpenLinkEventHandler)
+                RemoveHandler Properties.OpenLink, value
+            End RemoveHandler
+            RaiseEvent(sender As Object, e As OpenLinkEventArgs)
+                Properties.RaiseOpenLink(sender, e)
+            End RaiseEvent
+        End Event
+    End Class
+
+End Namespace
