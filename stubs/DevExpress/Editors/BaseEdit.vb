@@ -151,6 +151,31 @@ Namespace DevExpress.XtraEditors
             End RaiseEvent
         End Event
 
+        Public Property [ReadOnly] As Boolean
+            Get
+                Return fProperties.ReadOnly
+            End Get
+            Set(value As Boolean)
+                fProperties.ReadOnly = value
+            End Set
+        End Property
+
+        ''' <summary>Clears the edit value.</summary>
+        Public Sub Reset()
+            EditValue = Nothing
+        End Sub
+
+        ''' <summary>Raised when a Validating handler refuses the edit value.</summary>
+        Public Event InvalidValue As InvalidValueExceptionEventHandler
+
+        ''' <summary>The message that InvalidValue shows when validation refuses the value.</summary>
+        Public Property ErrorText As String = ""
+
+        Protected Overrides Sub OnValidating(e As CancelEventArgs)
+            MyBase.OnValidating(e)
+            If e.Cancel Then RaiseEvent InvalidValue(Me, New InvalidValueExceptionEventArgs(ErrorText, fEditValue))
+        End Sub
+
         ''' <summary>Focuses the hosted control, where the user types.</summary>
         Public Shadows Function Focus() As Boolean
             If fInner Is Nothing Then Return MyBase.Focus()

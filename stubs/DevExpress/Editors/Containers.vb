@@ -322,6 +322,31 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
+    ''' <summary>A bar code of its Text; the stand-in shows the code as text (the symbology is a setting).</summary>
+    Partial Public Class BarCodeControl
+        Inherits Control
+
+        Public Sub New()
+            SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer, True)
+        End Sub
+
+        Public Property Symbology As DevExpress.XtraPrinting.BarCode.BarCodeGeneratorBase
+        Public Property AutoModule As Boolean
+        Public Property BorderStyle As BorderStyles = BorderStyles.Default
+        Public Property HorizontalTextAlignment As HorzAlignment = HorzAlignment.Default
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim flags = TextFormatFlags.VerticalCenter Or If(HorizontalTextAlignment = HorzAlignment.Center, TextFormatFlags.HorizontalCenter, If(HorizontalTextAlignment = HorzAlignment.Far, TextFormatFlags.Right, TextFormatFlags.Left))
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, flags)
+        End Sub
+    End Class
+
     ''' <summary>A panel that a PopupContainerEdit shows as its drop-down.</summary>
     Partial Public Class PopupContainerControl
         Inherits Panel

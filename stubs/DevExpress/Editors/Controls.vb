@@ -314,6 +314,37 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Delegate Sub OpenLinkEventHandler(sender As Object, e As OpenLinkEventArgs)
 
+    ''' <summary>Arguments of InvalidValue: an edit value that did not pass validation.</summary>
+    Partial Public Class InvalidValueExceptionEventArgs
+        Inherits EventArgs
+
+        Public Sub New(errorText As String, value As Object)
+            Me.ErrorText = errorText
+            Me.Value = value
+        End Sub
+
+        Public Property ErrorText As String
+        Public Property Value As Object
+        Public Property ExceptionMode As ExceptionMode = ExceptionMode.DisplayError
+    End Class
+
+    Public Delegate Sub InvalidValueExceptionEventHandler(sender As Object, e As InvalidValueExceptionEventArgs)
+
+    ''' <summary>Arguments of a grid's ValidatingEditor: the value that the cell editor is about to give.</summary>
+    Partial Public Class BaseContainerValidateEditorEventArgs
+        Inherits EventArgs
+
+        Public Sub New(value As Object)
+            Me.Value = value
+        End Sub
+
+        Public Property Value As Object
+        Public Property Valid As Boolean = True
+        Public Property ErrorText As String = ""
+    End Class
+
+    Public Delegate Sub BaseContainerValidateEditorEventHandler(sender As Object, e As BaseContainerValidateEditorEventArgs)
+
     ''' <summary>An item of a ComboBoxEdit's list with its own value (ImageComboBoxEdit).</summary>
     Partial Public Class ImageComboBoxItem
         Public Sub New()

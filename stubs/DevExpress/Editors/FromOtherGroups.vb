@@ -6,3 +6,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Partial Public Class GridView
     End Class
 End Namespace
+
+Namespace DevExpress.XtraPrinting.BarCode
+    Partial Public Class BarCodeGeneratorBase
+    End Class
+End Namespace

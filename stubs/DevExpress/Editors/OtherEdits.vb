@@ -30,6 +30,8 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        Public Property AutoSizeInLayoutControl As Boolean
+
         Public Custom Event CheckedChanged As EventHandler
             AddHandler(value As EventHandler)
                 AddHandler Properties.CheckedChanged, value

@@ -1,7 +1,8 @@
 ' Stand-in for the drop-down and typed editors of DevExpress.XtraEditors (DevExpress WinForms):
 ' PopupBaseEdit, ComboBoxEdit, ImageComboBoxEdit, LookUpEditBase, LookUpEdit, DateEdit, SpinEdit,
-' MemoEdit and HyperLinkEdit. The drop-down is a ToolStripDropDown holding a list (or a calendar);
+' MemoEdit and HyperLinkEdit. The drop-down holds a list (or a calendar);
 ' F4, Alt+Down, the CloseUpKey or the editor's first Combo button open it, Enter or a click takes a choice.
+' The drop-down is a control laid on the form under the editor, so the focus stays where the user types.
 Imports System.Globalization
 Imports DevExpress.Data.Filtering
 Imports DevExpress.XtraEditors.Controls
@@ -12,7 +13,12 @@ Namespace DevExpress.XtraEditors
     Partial Public Class PopupBaseEdit
         Inherits ButtonEdit
 
-        Private fPopup As ToolStripDropDown
+        Private fPopup As Control
+        Private fPopupItems As IList(Of KeyValuePair(Of String, Object))
+
+        Public Sub New()
+            AddHandler MaskBox.LostFocus, Sub(s, e) If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf CloseUnfocusedPopup))
+        End Sub
 
         Protected Overrides Function NewProperties() As RepositoryItem
             Return New RepositoryItemPopupBase
@@ -30,25 +36,47 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        ''' <summary>The open drop-down's control (Nothing while it is closed).</summary>
+        Protected ReadOnly Property PopupControl As Control
+            Get
+                Return fPopup
+            End Get
+        End Property
+
+        ''' <summary>Opens the drop-down under the editor, on top of the other controls of its form; the focus stays in the editor.</summary>
         Public Sub ShowPopup()
             If Properties.ReadOnly Then Return
             ClosePopup()
+            Dim host = FindForm()
             Dim content = CreatePopupContent()
-            If content Is Nothing Then Return
-            Dim host As New ToolStripControlHost(content) With {.AutoSize = False, .Size = content.Size, .Margin = Padding.Empty, .Padding = Padding.Empty}
-            fPopup = New ToolStripDropDown With {.Padding = Padding.Empty}
-            fPopup.Items.Add(host)
-            AddHandler fPopup.Closed, Sub(s, e) fPopup = Nothing
-            fPopup.Show(Me, New Point(0, Height))
-            content.Focus()
+            If content Is Nothing OrElse host Is Nothing Then Return
+            Dim place As New Point(0, Height)
+            If IsHandleCreated AndAlso host.IsHandleCreated Then
+                place = host.PointToClient(PointToScreen(place))
+            Else
+                Dim c As Control = Me
+                While c IsNot host AndAlso c IsNot Nothing
+                    place.Offset(c.Location)
+                    c = c.Parent
+                End While
+            End If
+            content.Location = place
+            content.TabStop = False
+            host.Controls.Add(content)
+            content.BringToFront()
+            fPopup = content
         End Sub
 
         Public Sub ClosePopup()
             Dim popup = fPopup
             fPopup = Nothing
             If popup Is Nothing Then Return
-            popup.Close()
+            popup.Parent?.Controls.Remove(popup)
             popup.Dispose()
+        End Sub
+
+        Private Sub CloseUnfocusedPopup()
+            If fPopup IsNot Nothing AndAlso Not ContainsFocus AndAlso Not fPopup.ContainsFocus Then ClosePopup()
         End Sub
 
         ''' <summary>The choices of the drop-down list: the text shown (Key) and the value taken (Value).</summary>
@@ -66,30 +94,49 @@ Namespace DevExpress.XtraEditors
             Return -1
         End Function
 
-        ''' <summary>The drop-down: a list of the choices, on the current one.</summary>
+        ''' <summary>The drop-down: a list of the choices, on the current one; a click takes one.</summary>
         Protected Overridable Function CreatePopupContent() As Control
-            Dim items = GetListItems()
-            If items Is Nothing Then Return Nothing
+            If GetListItems() Is Nothing Then Return Nothing
             Dim list As New ListBox With {.IntegralHeight = False, .Font = Font}
-            list.Items.AddRange(items.Select(Function(i) CObj(i.Key)).ToArray())
-            list.Size = New Size(Math.Max(Width, PopupWidth), Math.Max(1, Math.Min(items.Count, 10)) * list.ItemHeight + 4)
-            list.SelectedIndex = Math.Min(IndexOfValue(EditValue), items.Count - 1)
-            AddHandler list.KeyDown,
-                Sub(s, e)
-                    If e.KeyCode = Keys.Enter AndAlso list.SelectedIndex >= 0 Then
-                        e.Handled = True
-                        AcceptPopupValue(items(list.SelectedIndex).Value)
-                    ElseIf e.KeyCode = Keys.Escape Then
-                        e.Handled = True
-                        ClosePopup()
-                    End If
-                End Sub
+            FillPopupList(list)
             AddHandler list.MouseClick,
                 Sub(s, e)
                     Dim i = list.IndexFromPoint(e.Location)
-                    If i >= 0 Then AcceptPopupValue(items(i).Value)
+                    If i >= 0 Then AcceptPopupValue(fPopupItems(i).Value)
                 End Sub
             Return list
+        End Function
+
+        Private Sub FillPopupList(list As ListBox)
+            fPopupItems = GetListItems()
+            list.Items.Clear()
+            list.Items.AddRange(fPopupItems.Select(Function(i) CObj(i.Key)).ToArray())
+            list.Size = New Size(Math.Max(Width, PopupWidth), Math.Max(1, Math.Min(fPopupItems.Count, 10)) * list.ItemHeight + 4)
+            Dim index = Math.Min(IndexOfValue(EditValue), fPopupItems.Count - 1)
+            Dim typed = MaskBox.Text
+            If typed <> Properties.GetDisplayText(EditValue) AndAlso typed <> "" AndAlso fPopupItems.Count > 0 Then
+                index = Math.Max(0, fPopupItems.ToList().FindIndex(Function(i) i.Key.StartsWith(typed, StringComparison.CurrentCultureIgnoreCase)))
+            End If
+            list.SelectedIndex = index
+        End Sub
+
+        ''' <summary>Shows the choices anew in the open drop-down (after the search text changed).</summary>
+        Protected Sub RefreshPopupList()
+            Dim list = TryCast(fPopup, ListBox)
+            If list IsNot Nothing Then FillPopupList(list)
+        End Sub
+
+        ''' <summary>Keys for the open drop-down, typed in the editor: Up, Down, Enter takes the choice, Escape closes.</summary>
+        Protected Overridable Function ProcessPopupKey(key As Keys) As Boolean
+            Dim list = TryCast(fPopup, ListBox)
+            If list Is Nothing Then Return False
+            Select Case key
+                Case Keys.Down : list.SelectedIndex = Math.Min(list.SelectedIndex + 1, list.Items.Count - 1)
+                Case Keys.Up : list.SelectedIndex = Math.Max(list.SelectedIndex - 1, Math.Min(0, list.Items.Count - 1))
+                Case Keys.Enter : If list.SelectedIndex >= 0 Then AcceptPopupValue(fPopupItems(list.SelectedIndex).Value) Else ClosePopup()
+                Case Else : Return False
+            End Select
+            Return True
         End Function
 
         Protected Overridable ReadOnly Property PopupWidth As Integer
@@ -108,12 +155,19 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnEditorButtonClick(button As EditorButton)
             If button.Index = 0 AndAlso (button.Kind = ButtonPredefines.Combo OrElse button.Kind = ButtonPredefines.DropDown) Then
                 If IsPopupOpen Then ClosePopup() Else ShowPopup()
+                MaskBox.Focus()
             Else
                 MyBase.OnEditorButtonClick(button)
             End If
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If IsPopupOpen AndAlso (e.KeyData = Keys.Escape OrElse ProcessPopupKey(e.KeyData)) Then
+                If e.KeyData = Keys.Escape Then ClosePopup()
+                e.Handled = True
+                e.SuppressKeyPress = True
+                Return
+            End If
             MyBase.OnKeyDown(e)
             If e.Handled Then Return
             If e.KeyData = Keys.F4 OrElse e.KeyData = (Keys.Alt Or Keys.Down) OrElse (Properties.CloseUpKey.IsExist AndAlso e.KeyData = Properties.CloseUpKey.Key) Then
@@ -300,6 +354,7 @@ Namespace DevExpress.XtraEditors
             End If
             Dim row = p.FindRow(If(p.DisplayMember = "", p.ValueMember, p.DisplayMember), text)
             fSearchText = If(row Is Nothing, text, "")
+            If IsPopupOpen Then RefreshPopupList()
             Return If(row Is Nothing, EditValue, RepositoryItemLookUpEditBase.GetRowValue(row, p.ValueMember))
         End Function
 
@@ -377,17 +432,22 @@ Namespace DevExpress.XtraEditors
             If TypeOf EditValue Is Date Then calendar.SetDate(CDate(EditValue))
             calendar.Size = calendar.PreferredSize
             AddHandler calendar.DateSelected, Sub(s, e) AcceptPopupValue(e.Start.Date)
-            AddHandler calendar.KeyDown,
-                Sub(s, e)
-                    If e.KeyCode = Keys.Enter Then
-                        e.Handled = True
-                        AcceptPopupValue(calendar.SelectionStart.Date)
-                    ElseIf e.KeyCode = Keys.Escape Then
-                        e.Handled = True
-                        ClosePopup()
-                    End If
-                End Sub
             Return calendar
+        End Function
+
+        ''' <summary>Keys for the open calendar: arrows move the day, Enter takes it.</summary>
+        Protected Overrides Function ProcessPopupKey(key As Keys) As Boolean
+            Dim calendar = TryCast(PopupControl, MonthCalendar)
+            If calendar Is Nothing Then Return False
+            Dim steps As New Dictionary(Of Keys, Integer) From {{Keys.Left, -1}, {Keys.Right, 1}, {Keys.Up, -7}, {Keys.Down, 7}}
+            If steps.ContainsKey(key) Then
+                calendar.SetDate(calendar.SelectionStart.AddDays(steps(key)))
+            ElseIf key = Keys.Enter Then
+                AcceptPopupValue(calendar.SelectionStart.Date)
+            Else
+                Return False
+            End If
+            Return True
         End Function
     End Class
 

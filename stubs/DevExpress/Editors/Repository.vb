@@ -170,6 +170,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public ReadOnly Property Buttons As New EditorButtonCollection
+        Public Property ButtonsStyle As BorderStyles = BorderStyles.Default
 
         Protected Overrides Function NewEditor() As BaseEdit
             Return New ButtonEdit
@@ -404,6 +405,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property BestFitMode As BestFitMode
         Public Property DropDownItemHeight As Integer
         Public Property UseDropDownRowsAsMaxCount As Boolean
+        Public Property AllowGlyphSkinning As DefaultBoolean = DefaultBoolean.Default
+        Public ReadOnly Property ContextImageOptions As New RepositoryItemContextImageOptions
 
         Protected Overrides Function NewEditor() As BaseEdit
             Return New LookUpEdit
@@ -578,6 +581,10 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Sub RaiseOpenLink(sender As Object, e As OpenLinkEventArgs)
             RaiseEvent OpenLink(sender, e)
         End Sub
+    End Class
+
+    Partial Public Class RepositoryItemContextImageOptions
+        Public Property AllowGlyphSkinning As DefaultBoolean = DefaultBoolean.Default
     End Class
 
     Public Enum CalendarView
