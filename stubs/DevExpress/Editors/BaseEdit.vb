@@ -51,6 +51,7 @@ Namespace DevExpress.XtraEditors
 
         Private Sub OnPropertiesChangedHandler(sender As Object, e As EventArgs)
             OnPropertiesChanged()
+            If Not ContainsFocus Then UpdateDisplay()
         End Sub
 
         ''' <summary>Shows the settings of Properties on the hosted control.</summary>
@@ -73,15 +74,29 @@ Namespace DevExpress.XtraEditors
             AddHandler inner.MouseDown, Sub(s, e) OnMouseDown(e)
             AddHandler inner.MouseUp, Sub(s, e) OnMouseUp(e)
             AddHandler inner.MouseMove, Sub(s, e) OnMouseMove(e)
-            AddHandler inner.GotFocus, Sub(s, e) OnGotFocus(e)
+            AddHandler inner.GotFocus, Sub(s, e) RaiseGotFocus(e)
             AddHandler inner.LostFocus, Sub(s, e) OnInnerLostFocus(e)
         End Sub
 
-        Friend ReadOnly Property InnerControl As Control
+        ''' <summary>Whether Tab reaches the editor: it is the hosted control that takes the focus.</summary>
+        Public Shadows Property TabStop As Boolean
             Get
-                Return fInner
+                Return MyBase.TabStop
             End Get
+            Set(value As Boolean)
+                MyBase.TabStop = value
+                If fInner IsNot Nothing Then fInner.TabStop = value
+            End Set
         End Property
+
+        Private Sub RaiseGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+        End Sub
+
+        ''' <summary>The focus given to the editor itself goes on to the hosted control.</summary>
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            If fInner Is Nothing Then MyBase.OnGotFocus(e) Else fInner.Focus()
+        End Sub
 
         Private Sub OnInnerLostFocus(e As EventArgs)
             UpdateDisplay()

@@ -207,6 +207,10 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Event SelectedIndexChanged As EventHandler
 
+        Public Sub New()
+            AddHandler Items.CollectionChanged, Sub(s, e) OnPropertiesChanged()
+        End Sub
+
         Public Property DropDownRows As Integer = 7
         Public Property HighlightedItemStyle As HighlightStyle
         Public ReadOnly Property Items As New ComboBoxItemCollection
@@ -224,6 +228,10 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemComboBox
 
         Public Shadows ReadOnly Property Items As New ImageComboBoxItemCollection
+
+        Public Sub New()
+            AddHandler Items.CollectionChanged, Sub(s, e) OnPropertiesChanged()
+        End Sub
         Public Property SmallImages As Object
 
         Protected Overrides Function NewEditor() As BaseEdit
