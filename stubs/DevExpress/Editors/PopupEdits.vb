@@ -422,7 +422,11 @@ Namespace DevExpress.XtraEditors
         Private Function ParseDate(text As String) As Object
             If text.Trim() = "" Then Return Nothing
             Dim d As Date
-            If Date.TryParseExact(text.Trim(), Properties.DateFormat, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
+            Dim format = Properties.DateFormat
+            If Date.TryParseExact(text.Trim(), format, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
+            ' Digits alone, as typed into the mask (01022024 for dd/MM/yyyy).
+            Dim digitsFormat = New String(format.Where(AddressOf Char.IsLetter).ToArray())
+            If text.Trim().All(AddressOf Char.IsDigit) AndAlso Date.TryParseExact(text.Trim(), digitsFormat, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
             If Date.TryParse(text, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
             Return Nothing
         End Function
