@@ -413,6 +413,11 @@ Namespace DevExpress.XtraEditors.Controls
         Public Sub New()
         End Sub
 
+        Public Sub New(fieldName As String, caption As String)
+            Me.FieldName = fieldName
+            Me.Caption = caption
+        End Sub
+
         Public Sub New(fieldName As String, width As Integer, caption As String)
             Me.FieldName = fieldName
             Me.Width = width

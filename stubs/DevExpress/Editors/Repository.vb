@@ -43,9 +43,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property EditFormat As New FormatInfo
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
 
-        ''' <summary>The editor that these settings belong to, when it is a standalone editor.</summary>
-        Public Property OwnerEdit As BaseEdit
-
         Public Property [ReadOnly] As Boolean
             Get
                 Return fReadOnly
