@@ -97,7 +97,7 @@ Namespace DevExpress.XtraEditors
         ''' <summary>The drop-down: a list of the choices, on the current one; a click takes one.</summary>
         Protected Overridable Function CreatePopupContent() As Control
             If GetListItems() Is Nothing Then Return Nothing
-            Dim list As New ListBox With {.IntegralHeight = False, .Font = Font}
+            Dim list As New PopupList With {.IntegralHeight = False, .Font = Font}
             FillPopupList(list)
             AddHandler list.MouseClick,
                 Sub(s, e)
@@ -180,6 +180,23 @@ Namespace DevExpress.XtraEditors
             If disposing Then ClosePopup()
             MyBase.Dispose(disposing)
         End Sub
+
+        ''' <summary>A drop-down list that a click does not focus, so that the editor keeps the focus.</summary>
+        Private Class PopupList
+            Inherits ListBox
+
+            Public Sub New()
+                SetStyle(ControlStyles.Selectable, False)
+            End Sub
+        End Class
+
+        Protected Class PopupCalendar
+            Inherits MonthCalendar
+
+            Public Sub New()
+                SetStyle(ControlStyles.Selectable, False)
+            End Sub
+        End Class
     End Class
 
     ''' <summary>A text editor with a list of items; the edit value is the chosen item (or the typed text).</summary>
@@ -432,7 +449,7 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Protected Overrides Function CreatePopupContent() As Control
-            Dim calendar As New MonthCalendar With {.MaxSelectionCount = 1}
+            Dim calendar As New PopupCalendar With {.MaxSelectionCount = 1}
             If TypeOf EditValue Is Date Then calendar.SetDate(CDate(EditValue))
             calendar.Size = calendar.PreferredSize
             AddHandler calendar.DateSelected, Sub(s, e) AcceptPopupValue(e.Start.Date)
