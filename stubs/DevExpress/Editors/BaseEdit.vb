@@ -238,7 +238,7 @@ Namespace DevExpress.XtraEditors
     Partial Public Class TextEdit
         Inherits BaseEdit
 
-        Friend ReadOnly MaskBox As New TextBox
+        Friend ReadOnly MaskBox As New EditorTextBox(Me)
         Private fUpdating As Boolean
 
         Public Sub New()
@@ -328,11 +328,37 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
+        ''' <summary>Whether the editor takes a key itself (the keys of an open drop-down).</summary>
+        Friend Overridable Function WantsKey(keyData As Keys) As Boolean
+            Return False
+        End Function
+
         Protected Overridable ReadOnly Property IsTextDisabled As Boolean
             Get
                 Return False
             End Get
         End Property
+    End Class
+
+    ''' <summary>The TextBox of a text editor: keys that the editor wants (those of its open drop-down) stay with it
+    ''' rather than go to the dialog keys of the form or of a grid that holds it.</summary>
+    Friend Class EditorTextBox
+        Inherits TextBox
+
+        Private ReadOnly fOwner As TextEdit
+
+        Friend Sub New(owner As TextEdit)
+            fOwner = owner
+        End Sub
+
+        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+            Return fOwner.WantsKey(keyData) OrElse MyBase.IsInputKey(keyData)
+        End Function
+
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+            If fOwner.WantsKey(keyData) Then Return False
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
     End Class
 
     ''' <summary>A text editor with buttons beside the text; a click on one raises ButtonClick.</summary>

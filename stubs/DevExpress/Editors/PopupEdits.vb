@@ -97,7 +97,9 @@ Namespace DevExpress.XtraEditors
         ''' <summary>The drop-down: a list of the choices, on the current one; a click takes one.</summary>
         Protected Overridable Function CreatePopupContent() As Control
             If GetListItems() Is Nothing Then Return Nothing
-            Dim list As New PopupList With {.IntegralHeight = False, .Font = Font}
+            ' A binding context of its own: adding a list to a form without one would make the form
+            ' create its own, which rebinds the form's data-bound controls (a grid closes its cell editor).
+            Dim list As New PopupList With {.IntegralHeight = False, .Font = Font, .BindingContext = New BindingContext()}
             FillPopupList(list)
             AddHandler list.MouseClick,
                 Sub(s, e)
@@ -137,6 +139,10 @@ Namespace DevExpress.XtraEditors
                 Case Else : Return False
             End Select
             Return True
+        End Function
+
+        Friend Overrides Function WantsKey(keyData As Keys) As Boolean
+            Return IsPopupOpen AndAlso (keyData = Keys.Escape OrElse keyData = Keys.Enter OrElse keyData = Keys.Up OrElse keyData = Keys.Down OrElse keyData = Keys.Left OrElse keyData = Keys.Right)
         End Function
 
         Protected Overridable ReadOnly Property PopupWidth As Integer
