@@ -14,7 +14,6 @@ Namespace DevExpress.XtraEditors
         Inherits Control
 
         Public Property ToolTip As String = ""
-        Public Property SuperTip As SuperToolTip
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
     End Class
 
@@ -117,19 +116,13 @@ Namespace DevExpress.XtraEditors
             Return value
         End Function
 
-        ''' <summary>Takes a new value: EditValueChanging may refuse it, EditValueChanged follows.</summary>
+        ''' <summary>Takes a new value and raises EditValueChanged when it differs from the old one.</summary>
         Protected Sub SetEditValue(value As Object, updateText As Boolean)
             If Object.Equals(fEditValue, value) Then
                 If updateText Then UpdateDisplay()
                 Return
             End If
-            Dim changing As New ChangingEventArgs(fEditValue, value)
-            fProperties.RaiseEditValueChanging(Me, changing)
-            If changing.Cancel Then
-                UpdateDisplay()
-                Return
-            End If
-            fEditValue = changing.NewValue
+            fEditValue = value
             If updateText Then UpdateDisplay()
             OnEditValueChanged()
         End Sub
@@ -151,18 +144,6 @@ Namespace DevExpress.XtraEditors
             End RemoveHandler
             RaiseEvent(sender As Object, e As EventArgs)
                 fProperties.RaiseEditValueChanged(sender, e)
-            End RaiseEvent
-        End Event
-
-        Public Custom Event EditValueChanging As ChangingEventHandler
-            AddHandler(value As ChangingEventHandler)
-                AddHandler fProperties.EditValueChanging, value
-            End AddHandler
-            RemoveHandler(value As ChangingEventHandler)
-                RemoveHandler fProperties.EditValueChanging, value
-            End RemoveHandler
-            RaiseEvent(sender As Object, e As ChangingEventArgs)
-                fProperties.RaiseEditValueChanging(sender, e)
             End RaiseEvent
         End Event
 

@@ -287,20 +287,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Delegate Sub ButtonPressedEventHandler(sender As Object, e As ButtonPressedEventArgs)
 
-    Partial Public Class ChangingEventArgs
-        Inherits System.ComponentModel.CancelEventArgs
-
-        Public Sub New(oldValue As Object, newValue As Object)
-            Me.OldValue = oldValue
-            Me.NewValue = newValue
-        End Sub
-
-        Public ReadOnly Property OldValue As Object
-        Public Property NewValue As Object
-    End Class
-
-    Public Delegate Sub ChangingEventHandler(sender As Object, e As ChangingEventArgs)
-
     Partial Public Class OpenLinkEventArgs
         Inherits EventArgs
 
@@ -381,7 +367,6 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
 
         Public Property Value As Object
-        Public Property Tag As Object
 
         Public Property Description As String
             Get

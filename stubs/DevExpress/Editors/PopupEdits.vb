@@ -247,15 +247,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Overridable Property SelectedItem As Object
-            Get
-                Return If(SelectedIndex < 0, Nothing, EditValue)
-            End Get
-            Set(value As Object)
-                EditValue = value
-            End Set
-        End Property
-
         ''' <summary>Typed text that is the text of an item chooses that item.</summary>
         Protected Overrides Function ParseEditText(text As String) As Object
             Dim items = GetListItems()
@@ -308,16 +299,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function GetListItems() As IList(Of KeyValuePair(Of String, Object))
             Return Properties.Items.Select(Function(i) New KeyValuePair(Of String, Object)(i.Description, i.Value)).ToList()
         End Function
-
-        Public Overrides Property SelectedItem As Object
-            Get
-                Return Properties.Items.GetItem(EditValue)
-            End Get
-            Set(value As Object)
-                Dim item = TryCast(value, ImageComboBoxItem)
-                EditValue = If(item Is Nothing, Nothing, item.Value)
-            End Set
-        End Property
 
         ''' <summary>Text that is no item's description leaves the value as it was.</summary>
         Protected Overrides Function ParseFreeText(text As String) As Object

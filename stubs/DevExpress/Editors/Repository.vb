@@ -19,7 +19,6 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Event PropertiesChanged As EventHandler
 
         Public Event EditValueChanged As EventHandler
-        Public Event EditValueChanging As ChangingEventHandler
         Public Event KeyDown As KeyEventHandler
         Public Event KeyPress As KeyPressEventHandler
         Public Event Click As EventHandler
@@ -33,7 +32,6 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public Property Name As String = ""
-        Public Property Tag As Object
         Public Property AutoHeight As Boolean = True
         Public Property NullText As String = ""
         Public Property AllowFocused As Boolean = True
@@ -96,10 +94,6 @@ Namespace DevExpress.XtraEditors.Repository
 
         Friend Sub RaiseEditValueChanged(sender As Object, e As EventArgs)
             RaiseEvent EditValueChanged(sender, e)
-        End Sub
-
-        Friend Sub RaiseEditValueChanging(sender As Object, e As ChangingEventArgs)
-            RaiseEvent EditValueChanging(sender, e)
         End Sub
 
         Friend Sub RaiseKeyDown(sender As Object, e As KeyEventArgs)
@@ -229,7 +223,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Sub New()
             AddHandler Items.CollectionChanged, Sub(s, e) OnPropertiesChanged()
         End Sub
-        Public Property SmallImages As Object
 
         Protected Overrides Function NewEditor() As BaseEdit
             Return New ImageComboBoxEdit
@@ -251,7 +244,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property Increment As Decimal = 1D
         Public Property MinValue As Decimal
         Public Property MaxValue As Decimal
-        Public Property IsFloatValue As Boolean = True
 
         Protected Overrides Function NewEditor() As BaseEdit
             Return New SpinEdit
