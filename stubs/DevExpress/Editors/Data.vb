@@ -74,7 +74,7 @@ Namespace DevExpress.Data.Filtering
         End Function
 
         Friend Shared Function FormatValue(value As Object) As String
-            If value Is Nothing OrElse TypeOf value Is DBNull Then Return "?"
+            If value Is Nothing OrElse TypeOf value Is DBNull Then Return "Null"
             If TypeOf value Is String OrElse TypeOf value Is Char Then Return "'" & value.ToString().Replace("'", "''") & "'"
             If TypeOf value Is Date Then Return "#" & CDate(value).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "#"
             If TypeOf value Is Boolean Then Return If(CBool(value), "True", "False")
