@@ -1,0 +1,131 @@
+' Stands in for the in-place editing of DevExpress.XtraGrid.Views.Base.ColumnView: the editor that
+' a column's repository item (ColumnEdit, or a text editor) creates over the focused cell, with
+' the ShowingEditor, ShownEditor and ValidatingEditor events.
+Imports System.ComponentModel
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraEditors.Repository
+Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraGrid.Views.Grid
+
+Namespace DevExpress.XtraGrid.Views.Base
+
+    Partial Public Class BaseView
+        Friend Editor As BaseEdit
+
+        ''' <summary>The editor open in the focused cell, or Nothing.</summary>
+        Public ReadOnly Property ActiveEditor As BaseEdit
+            Get
+                Return Editor
+            End Get
+        End Property
+
+        Public ReadOnly Property IsEditing As Boolean
+            Get
+                Return Editor IsNot Nothing
+            End Get
+        End Property
+    End Class
+
+    Partial Public Class ColumnView
+        Public Event ShowingEditor As CancelEventHandler
+        Public Event ShownEditor As EventHandler
+        Public Event ValidatingEditor As EventHandler(Of BaseContainerValidateEditorEventArgs)
+
+        ''' <summary>True when the user may change the focused cell.</summary>
+        Friend Function CanEditFocusedCell() As Boolean
+            Dim column = FocusedColumn
+            If column Is Nothing OrElse Not column.OptionsColumn.AllowEdit OrElse column.OptionsColumn.ReadOnly Then Return False
+            If FocusedRowHandle = GridControl.InvalidRowHandle Then Return False
+            Dim gv = TryCast(Me, GridView)
+            Return gv Is Nothing OrElse (gv.OptionsBehavior.Editable AndAlso Not gv.OptionsBehavior.ReadOnly)
+        End Function
+
+        ''' <summary>Opens the focused column's editor over the focused cell, holding the cell's
+        ''' value, unless a ShowingEditor handler cancels it.</summary>
+        Friend Sub ShowEditor()
+            If Editor IsNot Nothing OrElse Not IsShown OrElse Not CanEditFocusedCell() Then Return
+            Dim e As New CancelEventArgs()
+            RaiseEvent ShowingEditor(Me, e)
+            If e.Cancel Then Return
+            Dim item = If(FocusedColumn.ColumnEdit, New RepositoryItemTextEdit())
+            Dim opened = item.CreateEditor()
+            opened.EditValue = GetRowCellValue(FocusedRowHandle, FocusedColumn)
+            Editor = opened
+            GridControl.Table.PlaceEditor(opened)
+            RaiseEvent ShownEditor(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>Writes the editor's value into the focused cell, once ValidatingEditor accepts
+        ''' it, and closes the editor.</summary>
+        Public Sub CloseEditor()
+            Dim opened = Editor
+            If opened Is Nothing Then Return
+            Dim e As New BaseContainerValidateEditorEventArgs(opened.EditValue)
+            RaiseEvent ValidatingEditor(Me, e)
+            If Not e.Valid Then
+                If Not String.IsNullOrEmpty(e.ErrorText) Then MessageBox.Show(e.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
+            End If
+            Editor = Nothing
+            If Not Equals(e.Value, GetRowCellValue(FocusedRowHandle, FocusedColumn)) Then SetRowCellValue(FocusedRowHandle, FocusedColumn, e.Value)
+            GridControl.Table.RemoveEditor(opened)
+        End Sub
+
+        ''' <summary>Closes the editor and drops what was typed in it.</summary>
+        Friend Sub HideEditor()
+            Dim opened = Editor
+            If opened Is Nothing Then Return
+            Editor = Nothing
+            GridControl.Table.RemoveEditor(opened)
+        End Sub
+    End Class
+End Namespace
+
+Namespace DevExpress.XtraGrid
+
+    Partial Friend Class GridTable
+        ''' <summary>Puts the editor over the current cell and hands it the keyboard.</summary>
+        Friend Sub PlaceEditor(editor As BaseEdit)
+            If CurrentCell IsNot Nothing Then editor.Bounds = GetCellDisplayRectangle(CurrentCell.ColumnIndex, CurrentCell.RowIndex, False)
+            AddHandler editor.KeyDown, AddressOf OnEditorKeyDown
+            AddHandler editor.Leave, AddressOf OnEditorLeave
+            Controls.Add(editor)
+            editor.Focus()
+        End Sub
+
+        Friend Sub RemoveEditor(editor As BaseEdit)
+            RemoveHandler editor.KeyDown, AddressOf OnEditorKeyDown
+            RemoveHandler editor.Leave, AddressOf OnEditorLeave
+            Dim hadFocus = editor.ContainsFocus
+            Controls.Remove(editor)
+            editor.Dispose()
+            If hadFocus Then Focus()
+            Invalidate()
+        End Sub
+
+        Private Sub OnEditorLeave(sender As Object, e As EventArgs)
+            View?.CloseEditor()
+        End Sub
+
+        ''' <summary>Keys typed in the editor reach the view's KeyDown too; Enter and Tab then post
+        ''' the value and move on, Escape drops it.</summary>
+        Private Sub OnEditorKeyDown(sender As Object, e As KeyEventArgs)
+            Dim v = View
+            If v Is Nothing Then Return
+            v.RaiseKeyDown(e)
+            If e.Handled Then Return
+            Select Case e.KeyCode
+                Case Keys.Enter, Keys.Tab
+                    e.Handled = True
+                    v.CloseEditor()
+                    If v.IsEditing Then Return
+                    Dim gv = TryCast(v, GridView)
+                    If e.KeyCode = Keys.Tab OrElse gv Is Nothing OrElse gv.OptionsNavigation.EnterMoveNextColumn Then MoveToNextCell(v, e.Shift)
+                Case Keys.Escape
+                    e.Handled = True
+                    v.HideEditor()
+            End Select
+        End Sub
+    End Class
+End Namespace
