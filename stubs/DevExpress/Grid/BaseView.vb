@@ -185,6 +185,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>Binds the view to the grid's list, dropping any row being typed, and focuses
         ''' the first row; FocusedRowChanged tells the handlers of the new data.</summary>
         Friend Sub SetList(list As IList)
+            HideEditor()
             Dim old = TryCast(_list, IBindingList)
             If old IsNot Nothing Then RemoveHandler old.ListChanged, AddressOf OnListChanged
             If _newRow IsNot Nothing AndAlso _newRow IsNot _posting Then TryCast(_newRow, IEditableObject)?.CancelEdit()
@@ -403,6 +404,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
             Set(value As GridColumn)
                 If value Is _focusedColumn Then Return
+                CloseEditor()
                 Dim prev = _focusedColumn
                 _focusedColumn = value
                 If IsShown Then GridControl.Table.ShowFocus()
@@ -494,17 +496,14 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return e.DisplayText
         End Function
 
+        ''' <summary>A value as text: through the column's DisplayFormat when it has one, else
+        ''' through its repository item (a lookup shows its display field); dates as short dates.</summary>
         Friend Shared Function FormatValue(column As GridColumn, value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
-            Dim format = column.DisplayFormat.FormatString
-            If String.IsNullOrEmpty(format) AndAlso TypeOf value Is DateTime Then format = "d"
-            If String.IsNullOrEmpty(format) Then Return value.ToString()
-            If Not format.Contains("{") Then format = "{0:" & format & "}"
-            Try
-                Return String.Format(format, value)
-            Catch ex As FormatException
-                Return value.ToString()
-            End Try
+            If Not column.DisplayFormat.IsEmpty Then Return column.DisplayFormat.GetDisplayText(value)
+            If column.ColumnEdit IsNot Nothing Then Return column.ColumnEdit.GetDisplayText(value)
+            If TypeOf value Is DateTime Then Return CDate(value).ToShortDateString()
+            Return value.ToString()
         End Function
 
         ''' <summary>Footer text of a column: its summaries over the data rows.</summary>

@@ -57,7 +57,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         ''' <summary>Writes the editor's value into the focused cell, once ValidatingEditor accepts
-        ''' it, and closes the editor.</summary>
+        ''' it and it converts to the field's type (empty text to a null), and closes the editor.</summary>
         Public Sub CloseEditor()
             Dim opened = Editor
             If opened Is Nothing Then Return
@@ -67,8 +67,18 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If Not String.IsNullOrEmpty(e.ErrorText) Then MessageBox.Show(e.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
             End If
+            Dim value = e.Value
+            Dim type = If(Nullable.GetUnderlyingType(FocusedColumn.ColumnType), FocusedColumn.ColumnType)
+            If TypeOf value Is String AndAlso type IsNot GetType(String) AndAlso type IsNot GetType(Object) Then
+                Try
+                    value = If(CStr(value) = "", DBNull.Value, Convert.ChangeType(value, type))
+                Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+                    MessageBox.Show("Invalid value", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return
+                End Try
+            End If
             Editor = Nothing
-            If Not Equals(e.Value, GetRowCellValue(FocusedRowHandle, FocusedColumn)) Then SetRowCellValue(FocusedRowHandle, FocusedColumn, e.Value)
+            If Not Equals(value, GetRowCellValue(FocusedRowHandle, FocusedColumn)) Then SetRowCellValue(FocusedRowHandle, FocusedColumn, value)
             GridControl.Table.RemoveEditor(opened)
         End Sub
 

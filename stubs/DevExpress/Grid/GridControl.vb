@@ -4,6 +4,7 @@
 ' caption above and a footer of column summaries below.
 Imports System.ComponentModel
 Imports DevExpress.LookAndFeel
+Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
@@ -30,7 +31,7 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property ViewCollection As New List(Of BaseView)
         Public ReadOnly Property RepositoryItems As New List(Of RepositoryItem)
         Public ReadOnly Property EmbeddedNavigator As New GridControlNavigator()
-        Public ReadOnly Property LookAndFeel As New UserLookAndFeel(Me)
+        Public ReadOnly Property LookAndFeel As New UserLookAndFeel()
 
         Public Sub New()
             Table = New GridTable(Me) With {.Dock = DockStyle.Fill}
@@ -277,6 +278,7 @@ Namespace DevExpress.XtraGrid
             Dim gv = TryCast(View, GridView)
             If gv Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.ColumnIndex >= _columns.Count Then Return
             gv.RaiseRowCellClick(New RowCellClickEventArgs(e, HandleOf(e.RowIndex), _columns(e.ColumnIndex)))
+            If e.Button = MouseButtons.Left AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = e.RowIndex AndAlso CurrentCell.ColumnIndex = e.ColumnIndex Then gv.ShowEditor()
         End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
@@ -322,7 +324,11 @@ Namespace DevExpress.XtraGrid
             If e.Handled OrElse v Is Nothing Then Return
             Select Case e.KeyCode
                 Case Keys.Enter, Keys.Tab
-                    MoveToNextCell(v, e.Shift)
+                    Dim gv = TryCast(v, GridView)
+                    If e.KeyCode = Keys.Enter AndAlso gv IsNot Nothing AndAlso Not gv.OptionsNavigation.EnterMoveNextColumn Then v.ShowEditor() Else MoveToNextCell(v, e.Shift)
+                    e.Handled = True
+                Case Keys.F2
+                    v.ShowEditor()
                     e.Handled = True
                 Case Keys.Escape
                     v.CancelUpdateCurrentRow()
@@ -332,9 +338,17 @@ Namespace DevExpress.XtraGrid
             End Select
         End Sub
 
+        ''' <summary>A typed character opens the focused cell's editor and goes into it.</summary>
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-            View?.RaiseKeyPress(e)
-            If Not e.Handled Then MyBase.OnKeyPress(e)
+            Dim v = View
+            v?.RaiseKeyPress(e)
+            If e.Handled OrElse v Is Nothing OrElse Char.IsControl(e.KeyChar) OrElse v.IsEditing Then Return
+            v.ShowEditor()
+            Dim text = TryCast(v.ActiveEditor, TextEdit)
+            If text Is Nothing Then Return
+            text.Text = e.KeyChar
+            text.SelectionStart = 1
+            e.Handled = True
         End Sub
 
         ''' <summary>Focuses the next (or previous) column that takes the focus; past the row's last
