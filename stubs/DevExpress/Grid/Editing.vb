@@ -109,7 +109,8 @@ Namespace DevExpress.XtraGrid
             RemoveHandler editor.Leave, AddressOf OnEditorLeave
             Dim hadFocus = editor.ContainsFocus
             Controls.Remove(editor)
-            editor.Dispose()
+            ' The editor may be closed from its own event (a button's click): it goes once that is over.
+            If IsHandleCreated Then BeginInvoke(New Action(AddressOf editor.Dispose)) Else editor.Dispose()
             If hadFocus Then Focus()
             Invalidate()
         End Sub

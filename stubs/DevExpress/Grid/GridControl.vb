@@ -352,7 +352,8 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         ''' <summary>Focuses the next (or previous) column that takes the focus; past the row's last
-        ''' one, the first of the next row.</summary>
+        ''' one, the first of the next row. Past the last column of the new item row, the new record
+        ''' is posted and the new item row focused again for the next one.</summary>
         Private Sub MoveToNextCell(v As ColumnView, back As Boolean)
             Dim focusable = _columns.Where(Function(c) c.OptionsColumn.AllowFocus).ToList()
             If focusable.Count = 0 Then Return
@@ -362,8 +363,11 @@ Namespace DevExpress.XtraGrid
                 Return
             End If
             Dim r = RowIndexOf(v.FocusedRowHandle) + If(back, -1, 1)
-            If r < 0 OrElse r >= RowCount OrElse Not v.FocusRow(HandleOf(r)) Then Return
-            v.FocusedColumn = focusable(If(back, focusable.Count - 1, 0))
+            If r >= 0 AndAlso r < RowCount AndAlso HandleOf(r) <> v.FocusedRowHandle Then
+                If v.FocusRow(HandleOf(r)) Then v.FocusedColumn = focusable(If(back, focusable.Count - 1, 0))
+            ElseIf Not back AndAlso v.IsNewItemRow(v.FocusedRowHandle) AndAlso v.UpdateCurrentRow() AndAlso v.FocusRow(GridControl.NewItemRowHandle) Then
+                v.FocusedColumn = focusable(0)
+            End If
         End Sub
     End Class
 
