@@ -20,13 +20,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         ShowAlways
         ShowForFocusedRow
         ShowForFocusedCell
-        ShowOnlyInEditor
     End Enum
 
     Public Enum ScrollVisibility
-        Never
-        Always
         Auto
+        Always
     End Enum
 
     ''' <summary>A view shown by a GridControl.</summary>
@@ -38,13 +36,23 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _loading As Integer
 
         Public Property Name As String = ""
-        Public Property ViewCaption As String = ""
+        Private _viewCaption As String = ""
 
         Public Event KeyDown As KeyEventHandler
         Public Event KeyPress As KeyPressEventHandler
         Public Event Click As EventHandler
         Public Event DoubleClick As EventHandler
         Public Event GotFocus As EventHandler
+
+        Public Property ViewCaption As String
+            Get
+                Return _viewCaption
+            End Get
+            Set(value As String)
+                _viewCaption = value
+                If IsShown Then _grid.ShowChrome(TryCast(Me, Grid.GridView))
+            End Set
+        End Property
 
         Public Property GridControl As GridControl
             Get
@@ -201,16 +209,15 @@ Namespace DevExpress.XtraGrid.Views.Base
             If _focusedColumn Is Nothing OrElse _focusedColumn.View IsNot Me Then
                 _focusedColumn = VisibleColumns.FirstOrDefault(Function(c) c.OptionsColumn.AllowFocus)
             End If
-            Dim prev = _focusedRowHandle
             _focusedRowHandle = ExistingRow(0)
             OnLayoutChanged()
-            If list IsNot Nothing AndAlso Not IsLoading Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, _focusedRowHandle))
+            If list IsNot Nothing AndAlso Not IsLoading Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs())
         End Sub
 
         ''' <summary>Creates a visible column for each field of the data source.</summary>
         Private Sub PopulateColumns()
             For Each p As PropertyDescriptor In ListBindingHelper.GetListItemProperties(_list)
-                Columns.Add(New GridColumn() With {.FieldName = p.Name, .Caption = p.Name, .Name = "col" & p.Name, .Visible = True})
+                Columns.AddRange({New GridColumn() With {.FieldName = p.Name, .Caption = p.Name, .Name = "col" & p.Name, .Visible = True}})
             Next
         End Sub
 
@@ -220,7 +227,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
-            If e.ListChangedType = ListChangedType.ItemChanged AndAlso SortColumns.Count = 0 Then
+            If e.ListChangedType = ListChangedType.ItemChanged AndAlso SortInfo.Count = 0 Then
                 If IsShown Then GridControl.Table.Invalidate()
                 Return
             End If
@@ -230,13 +237,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If IsShown Then GridControl.Table.ShowRows()
         End Sub
 
-        Private Function SortColumns() As List(Of GridColumn)
-            Dim sorted = SortInfo.Where(Function(s) s.Column.View Is Me AndAlso s.Column.SortOrder <> ColumnSortOrder.None).Select(Function(s) s.Column).ToList()
-            sorted.AddRange(Columns.Cast(Of GridColumn).Where(Function(c) c.SortOrder <> ColumnSortOrder.None AndAlso Not sorted.Contains(c)))
-            Return sorted
-        End Function
-
-        ''' <summary>Lists the data rows in view order, sorted by the columns' SortOrder.</summary>
+        ''' <summary>Lists the data rows in view order, sorted as SortInfo asks.</summary>
         Private Sub BuildRows()
             _rows.Clear()
             If _list Is Nothing Then Return
@@ -244,13 +245,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             For i As Integer = 0 To _list.Count - 1
                 If i <> newIndex Then _rows.Add(i)
             Next
-            Dim sorted = SortColumns()
-            If sorted.Count = 0 Then Return
+            If SortInfo.Count = 0 Then Return
             Dim ordered = _rows.OrderBy(Function(i) 0)
-            For Each c In sorted
-                Dim col = c
-                Dim key As Func(Of Integer, Object) = Function(i) SortKey(ListValue(i, col.FieldName))
-                ordered = If(col.SortOrder = ColumnSortOrder.Descending, ordered.ThenByDescending(key, ValueComparer), ordered.ThenBy(key, ValueComparer))
+            For Each s In SortInfo
+                Dim field = s.Column.FieldName
+                Dim key As Func(Of Integer, Object) = Function(i) SortKey(ListValue(i, field))
+                ordered = If(s.SortOrder = ColumnSortOrder.Descending, ordered.ThenByDescending(key, ValueComparer), ordered.ThenBy(key, ValueComparer))
             Next
             Dim result = ordered.ToList()
             _rows.Clear()
@@ -299,17 +299,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             If column Is Nothing Then Return Nothing
             Dim i = ListIndex(rowHandle)
             If column.UnboundType = UnboundColumnType.Bound OrElse i < 0 Then Return ListValue(i, column.FieldName)
-            Dim e As New CustomColumnDataEventArgs(column, i, True)
+            Dim e As New CustomColumnDataEventArgs(column, i)
             RaiseEvent CustomUnboundColumnData(Me, e)
             Return e.Value
         End Function
 
         Public Function GetFocusedRowCellValue(fieldName As String) As Object
             Return GetRowCellValue(_focusedRowHandle, fieldName)
-        End Function
-
-        Public Function GetFocusedRowCellValue(column As GridColumn) As Object
-            Return GetRowCellValue(_focusedRowHandle, column)
         End Function
 
         Public Function GetListSourceRowCellValue(listSourceRowIndex As Integer, fieldName As String) As Object
@@ -385,7 +381,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim prev = _focusedRowHandle
             _focusedRowHandle = ExistingRow(rowHandle)
             If IsShown Then GridControl.Table.ShowFocus()
-            If prev <> _focusedRowHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, _focusedRowHandle))
+            If prev <> _focusedRowHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs())
             Return True
         End Function
 
@@ -408,7 +404,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim prev = _focusedColumn
                 _focusedColumn = value
                 If IsShown Then GridControl.Table.ShowFocus()
-                RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prev, value))
+                RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prev))
             End Set
         End Property
 
@@ -426,16 +422,16 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim item = If(_focusedRowHandle = GridControl.NewItemRowHandle, _newRow, _editRow)
             If item Is Nothing OrElse item Is _posting Then Return True
             Dim handle = If(item Is _newRow, GridControl.NewItemRowHandle, _focusedRowHandle)
-            Dim e As New ValidateRowEventArgs(handle, item)
+            Dim e As New ValidateRowEventArgs(handle)
             RaiseEvent ValidateRow(Me, e)
             If Not e.Valid AndAlso (_newRow Is item OrElse _editRow Is item) Then
-                Dim x As New InvalidRowExceptionEventArgs(e.ErrorText, handle, item)
+                Dim x As New InvalidRowExceptionEventArgs()
                 RaiseEvent InvalidRowException(Me, x)
                 Select Case x.ExceptionMode
                     Case ExceptionMode.ThrowException
-                        Throw New WarningException(x.ErrorText)
+                        Throw New WarningException("Invalid row.")
                     Case ExceptionMode.DisplayError
-                        If MessageBox.Show(x.ErrorText & Environment.NewLine & "Do you want to correct the value?", x.WindowCaption,
+                        If MessageBox.Show("Invalid row." & Environment.NewLine & "Do you want to correct the value?", "Error",
                                            MessageBoxButtons.YesNo, MessageBoxIcon.Error) = DialogResult.No Then CancelUpdateCurrentRow()
                         Return False
                     Case ExceptionMode.NoAction
@@ -449,7 +445,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim version = _dataVersion
             _posting = item
             Try
-                RaiseEvent RowUpdated(Me, New RowObjectEventArgs(handle, item))
+                RaiseEvent RowUpdated(Me, New RowObjectEventArgs(handle))
             Finally
                 _posting = Nothing
             End Try
@@ -461,7 +457,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                     Dim i = _list.IndexOf(item)
                     _focusedRowHandle = If(i < 0, _focusedRowHandle, _rows.IndexOf(i))
                     If IsShown Then GridControl.Table.ShowFocus()
-                    RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(GridControl.NewItemRowHandle, _focusedRowHandle))
+                    RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs())
                 End If
             End If
             Return True
@@ -491,7 +487,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Function GetDisplayText(rowHandle As Integer, column As GridColumn) As String
             Dim value = GetRowCellValue(rowHandle, column)
             Dim i = If(rowHandle = GridControl.NewItemRowHandle, GridControl.NewItemRowHandle, ListIndex(rowHandle))
-            Dim e As New CustomColumnDisplayTextEventArgs(column, value, FormatValue(column, value), i)
+            Dim e As New CustomColumnDisplayTextEventArgs(column, FormatValue(column, value), i)
             RaiseEvent CustomColumnDisplayText(Me, e)
             Return e.DisplayText
         End Function
@@ -539,34 +535,22 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Sorts the view by the given columns, in their order.</summary>
         Public Overloads Sub AddRange(items As GridColumnSortInfo())
-            For Each s In items
-                Add(s)
-                s.Column.SortOrder = s.SortOrder
-            Next
+            MyBase.AddRange(items)
+            _view.RefreshData()
         End Sub
     End Class
 
     Partial Public Class FocusedRowChangedEventArgs
         Inherits EventArgs
-
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
-        Public ReadOnly Property FocusedRowHandle As Integer
-
-        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
-            Me.PrevFocusedRowHandle = prevFocusedRowHandle
-            Me.FocusedRowHandle = focusedRowHandle
-        End Sub
     End Class
 
     Partial Public Class FocusedColumnChangedEventArgs
         Inherits EventArgs
 
         Public ReadOnly Property PrevFocusedColumn As GridColumn
-        Public ReadOnly Property FocusedColumn As GridColumn
 
-        Public Sub New(prevFocusedColumn As GridColumn, focusedColumn As GridColumn)
+        Public Sub New(prevFocusedColumn As GridColumn)
             Me.PrevFocusedColumn = prevFocusedColumn
-            Me.FocusedColumn = focusedColumn
         End Sub
     End Class
 
@@ -574,14 +558,12 @@ Namespace DevExpress.XtraGrid.Views.Base
         Inherits EventArgs
 
         Public ReadOnly Property Column As GridColumn
-        Public ReadOnly Property Value As Object
         Public Property DisplayText As String
         ''' <summary>Index of the row in the data source; negative for the new item row.</summary>
         Public ReadOnly Property ListSourceRowIndex As Integer
 
-        Public Sub New(column As GridColumn, value As Object, displayText As String, listSourceRowIndex As Integer)
+        Public Sub New(column As GridColumn, displayText As String, listSourceRowIndex As Integer)
             Me.Column = column
-            Me.Value = value
             Me.DisplayText = displayText
             Me.ListSourceRowIndex = listSourceRowIndex
         End Sub
@@ -592,13 +574,11 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public ReadOnly Property Column As GridColumn
         Public ReadOnly Property ListSourceRowIndex As Integer
-        Public ReadOnly Property IsGetData As Boolean
         Public Property Value As Object
 
-        Public Sub New(column As GridColumn, listSourceRowIndex As Integer, isGetData As Boolean)
+        Public Sub New(column As GridColumn, listSourceRowIndex As Integer)
             Me.Column = column
             Me.ListSourceRowIndex = listSourceRowIndex
-            Me.IsGetData = isGetData
         End Sub
     End Class
 
@@ -606,11 +586,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         Inherits EventArgs
 
         Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Row As Object
 
-        Public Sub New(rowHandle As Integer, row As Object)
+        Public Sub New(rowHandle As Integer)
             Me.RowHandle = rowHandle
-            Me.Row = row
         End Sub
     End Class
 
@@ -618,26 +596,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         Inherits RowObjectEventArgs
 
         Public Property Valid As Boolean = True
-        Public Property ErrorText As String = "Invalid row."
 
-        Public Sub New(rowHandle As Integer, row As Object)
-            MyBase.New(rowHandle, row)
+        Public Sub New(rowHandle As Integer)
+            MyBase.New(rowHandle)
         End Sub
     End Class
 
+    ''' <summary>ValidateRow refused the row: ExceptionMode tells what the view does then
+    ''' (DisplayError, the default, asks the user whether to correct the row or drop its changes).</summary>
     Partial Public Class InvalidRowExceptionEventArgs
         Inherits EventArgs
 
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Row As Object
-        Public Property ErrorText As String
-        Public Property WindowCaption As String = "Error"
         Public Property ExceptionMode As ExceptionMode = ExceptionMode.DisplayError
-
-        Public Sub New(errorText As String, rowHandle As Integer, row As Object)
-            Me.ErrorText = errorText
-            Me.RowHandle = rowHandle
-            Me.Row = row
-        End Sub
     End Class
 End Namespace

@@ -38,7 +38,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If column Is Nothing OrElse Not column.OptionsColumn.AllowEdit OrElse column.OptionsColumn.ReadOnly Then Return False
             If FocusedRowHandle = GridControl.InvalidRowHandle Then Return False
             Dim gv = TryCast(Me, GridView)
-            Return gv Is Nothing OrElse (gv.OptionsBehavior.Editable AndAlso Not gv.OptionsBehavior.ReadOnly)
+            Return gv Is Nothing OrElse Not gv.OptionsBehavior.ReadOnly
         End Function
 
         ''' <summary>Opens the focused column's editor over the focused cell, holding the cell's

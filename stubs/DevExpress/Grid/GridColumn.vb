@@ -10,10 +10,8 @@ Namespace DevExpress.XtraGrid.Columns
 
     Public Enum AutoFilterCondition
         [Default]
-        [Like]
         Equals
         Contains
-        BeginsWith
     End Enum
 
     ''' <summary>A column of a view, bound to the data source field FieldName.</summary>
@@ -27,7 +25,6 @@ Namespace DevExpress.XtraGrid.Columns
         Friend VisibleKey As Integer = -1
         Private _width As Integer = 75
         Private _columnEdit As RepositoryItem
-        Private _sortOrder As ColumnSortOrder = ColumnSortOrder.None
 
         Public Property Name As String = ""
         Public ReadOnly Property OptionsColumn As New OptionsColumn()
@@ -40,7 +37,7 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property UnboundType As UnboundColumnType = UnboundColumnType.Bound
 
         ''' <summary>The view that holds this column.</summary>
-        Public ReadOnly Property View As ColumnView
+        Friend ReadOnly Property View As ColumnView
             Get
                 Return _view
             End Get
@@ -87,16 +84,6 @@ Namespace DevExpress.XtraGrid.Columns
             Set(value As RepositoryItem)
                 _columnEdit = value
                 Changed()
-            End Set
-        End Property
-
-        Public Property SortOrder As ColumnSortOrder
-            Get
-                Return _sortOrder
-            End Get
-            Set(value As ColumnSortOrder)
-                _sortOrder = value
-                If _view IsNot Nothing Then _view.RefreshData()
             End Set
         End Property
 
@@ -192,11 +179,6 @@ Namespace DevExpress.XtraGrid.Columns
             Return InnerList.Cast(Of GridColumn).FirstOrDefault(Function(c) c.Name = columnName)
         End Function
 
-        Public Function Add(column As GridColumn) As GridColumn
-            List.Add(column)
-            Return column
-        End Function
-
         Public Sub AddRange(columns As GridColumn())
             For Each c In columns
                 List.Add(c)
@@ -249,9 +231,6 @@ Namespace DevExpress.XtraGrid
         Public Property FieldName As String = ""
         Public Property DisplayFormat As String = ""
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(summaryType As SummaryItemType, fieldName As String, displayFormat As String)
             Me.SummaryType = summaryType
             Me.FieldName = fieldName
@@ -262,11 +241,8 @@ Namespace DevExpress.XtraGrid
     Partial Public Class GridColumnSummaryItem
         Inherits GridSummaryItem
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(summaryType As SummaryItemType)
-            Me.SummaryType = summaryType
+            MyBase.New(summaryType, "", "")
         End Sub
 
         Public Sub New(summaryType As SummaryItemType, fieldName As String, displayFormat As String)

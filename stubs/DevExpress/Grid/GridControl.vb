@@ -17,15 +17,14 @@ Namespace DevExpress.XtraGrid
         Implements ISupportInitialize
 
         ''' <summary>Handle of the row where new records are typed.</summary>
-        Public Const NewItemRowHandle As Integer = -2147483647
+        Friend Const NewItemRowHandle As Integer = -2147483647
         ''' <summary>Handle that stands for no row.</summary>
-        Public Const InvalidRowHandle As Integer = Integer.MinValue
+        Friend Const InvalidRowHandle As Integer = Integer.MinValue
 
         Friend ReadOnly Table As GridTable
         Friend ReadOnly Footer As New GridFooter(Me)
         Private ReadOnly _caption As New Label() With {.Dock = DockStyle.Top, .TextAlign = ContentAlignment.MiddleCenter, .Visible = False}
         Private _dataSource As Object
-        Private _dataMember As String = ""
         Private _mainView As BaseView
 
         Public ReadOnly Property ViewCollection As New List(Of BaseView)
@@ -50,16 +49,6 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
-        Public Property DataMember As String
-            Get
-                Return _dataMember
-            End Get
-            Set(value As String)
-                _dataMember = If(value, "")
-                BindView()
-            End Set
-        End Property
-
         Public Property MainView As BaseView
             Get
                 Return _mainView
@@ -68,7 +57,6 @@ Namespace DevExpress.XtraGrid
                 _mainView = value
                 If value Is Nothing Then Return
                 value.GridControl = Me
-                If Not ViewCollection.Contains(value) Then ViewCollection.Add(value)
                 BindView()
             End Set
         End Property
@@ -80,12 +68,13 @@ Namespace DevExpress.XtraGrid
             End Get
         End Property
 
-        ''' <summary>Hands the list behind DataSource and DataMember on to the main view.</summary>
+        ''' <summary>Hands the list behind DataSource (a DataTable's is its DefaultView) on to the
+        ''' main view.</summary>
         Private Sub BindView()
             Dim view = TryCast(_mainView, ColumnView)
             If view Is Nothing Then Return
             Dim list As IList = Nothing
-            If _dataSource IsNot Nothing Then list = TryCast(ListBindingHelper.GetList(_dataSource, _dataMember), IList)
+            If _dataSource IsNot Nothing Then list = TryCast(ListBindingHelper.GetList(_dataSource), IList)
             view.SetList(list)
         End Sub
 
@@ -224,25 +213,16 @@ Namespace DevExpress.XtraGrid
             End Try
         End Sub
 
-        Private ReadOnly Property NewRowOnTop As Boolean
-            Get
-                Dim gv = TryCast(View, GridView)
-                Return gv IsNot Nothing AndAlso gv.OptionsView.NewItemRowPosition = NewItemRowPosition.Top AndAlso gv.RowCount > gv.DataRowCount
-            End Get
-        End Property
-
-        ''' <summary>Row handle of a table row.</summary>
+        ''' <summary>Row handle of a table row: the data rows, then the new item row.</summary>
         Friend Function HandleOf(rowIndex As Integer) As Integer
-            If NewRowOnTop Then Return If(rowIndex = 0, GridControl.NewItemRowHandle, rowIndex - 1)
             Return If(rowIndex >= View.DataRowCount, GridControl.NewItemRowHandle, rowIndex)
         End Function
 
         ''' <summary>Table row of a row handle, -1 when the table does not show it.</summary>
         Friend Function RowIndexOf(rowHandle As Integer) As Integer
             Dim v = View
-            If rowHandle = GridControl.NewItemRowHandle Then Return If(v.RowCount > v.DataRowCount, If(NewRowOnTop, 0, v.DataRowCount), -1)
-            If rowHandle < 0 Then Return -1
-            Return rowHandle + If(NewRowOnTop, 1, 0)
+            If rowHandle = GridControl.NewItemRowHandle Then Return If(v.RowCount > v.DataRowCount, v.DataRowCount, -1)
+            Return If(rowHandle < 0, -1, rowHandle)
         End Function
 
         Protected Overrides Sub OnCellValueNeeded(e As DataGridViewCellValueEventArgs)
@@ -277,7 +257,7 @@ Namespace DevExpress.XtraGrid
             MyBase.OnCellMouseClick(e)
             Dim gv = TryCast(View, GridView)
             If gv Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.ColumnIndex >= _columns.Count Then Return
-            gv.RaiseRowCellClick(New RowCellClickEventArgs(e, HandleOf(e.RowIndex), _columns(e.ColumnIndex)))
+            gv.RaiseRowCellClick(New RowCellClickEventArgs(e))
             If e.Button = MouseButtons.Left AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = e.RowIndex AndAlso CurrentCell.ColumnIndex = e.ColumnIndex Then gv.ShowEditor()
         End Sub
 

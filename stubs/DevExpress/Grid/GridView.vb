@@ -11,7 +11,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Enum NewItemRowPosition
         None
-        Top
         Bottom
     End Enum
 
@@ -19,7 +18,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         None
         CellFocus
         RowFocus
-        RowFullFocus
     End Enum
 
     Partial Public Class GridView
@@ -150,7 +148,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Partial Public Class GridOptionsBehavior
         Public Property [ReadOnly] As Boolean
-        Public Property Editable As Boolean = True
         Public Property AutoExpandAllGroups As Boolean
         Public Property AllowAddRows As DefaultBoolean = DefaultBoolean.Default
         Public Property AllowDeleteRows As DefaultBoolean = DefaultBoolean.Default
@@ -197,17 +194,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property ViewCaption As New AppearanceObject()
     End Class
 
-    ''' <summary>A click on a cell: the mouse event with the row and column under it.</summary>
+    ''' <summary>A click on a cell of the focused row.</summary>
     Partial Public Class RowCellClickEventArgs
         Inherits MouseEventArgs
 
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Column As GridColumn
-
-        Public Sub New(e As MouseEventArgs, rowHandle As Integer, column As GridColumn)
+        Public Sub New(e As MouseEventArgs)
             MyBase.New(e.Button, e.Clicks, e.X, e.Y, e.Delta)
-            Me.RowHandle = rowHandle
-            Me.Column = column
         End Sub
     End Class
 End Namespace
