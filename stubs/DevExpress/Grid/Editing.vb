@@ -98,14 +98,14 @@ Namespace DevExpress.XtraGrid
         ''' <summary>Puts the editor over the current cell and hands it the keyboard.</summary>
         Friend Sub PlaceEditor(editor As BaseEdit)
             If CurrentCell IsNot Nothing Then editor.Bounds = GetCellDisplayRectangle(CurrentCell.ColumnIndex, CurrentCell.RowIndex, False)
-            AddHandler editor.KeyDown, AddressOf OnEditorKeyDown
+            AddHandler editor.Properties.KeyDown, AddressOf OnEditorKeyDown
             AddHandler editor.Leave, AddressOf OnEditorLeave
             Controls.Add(editor)
             editor.Focus()
         End Sub
 
         Friend Sub RemoveEditor(editor As BaseEdit)
-            RemoveHandler editor.KeyDown, AddressOf OnEditorKeyDown
+            RemoveHandler editor.Properties.KeyDown, AddressOf OnEditorKeyDown
             RemoveHandler editor.Leave, AddressOf OnEditorLeave
             Dim hadFocus = editor.ContainsFocus
             Controls.Remove(editor)
@@ -119,11 +119,12 @@ Namespace DevExpress.XtraGrid
             View?.CloseEditor()
         End Sub
 
-        ''' <summary>Keys typed in the editor reach the view's KeyDown too; Enter and Tab then post
-        ''' the value and move on, Escape drops it.</summary>
+        ''' <summary>Keys typed in the editor, after the repository item's own KeyDown handlers,
+        ''' reach the view's KeyDown; unless handled there, Enter and Tab post the value and move
+        ''' on, Escape drops it.</summary>
         Private Sub OnEditorKeyDown(sender As Object, e As KeyEventArgs)
             Dim v = View
-            If v Is Nothing Then Return
+            If v Is Nothing OrElse sender IsNot v.ActiveEditor OrElse e.Handled Then Return
             v.RaiseKeyDown(e)
             If e.Handled Then Return
             Select Case e.KeyCode
