@@ -164,7 +164,7 @@ Namespace DevExpress.XtraGrid
                     Dim column As New DataGridViewTextBoxColumn() With {
                         .HeaderText = If(String.IsNullOrEmpty(c.Caption), c.FieldName, c.Caption),
                         .Width = Math.Max(c.Width, 5), .FillWeight = Math.Max(c.Width, 1),
-                        .SortMode = DataGridViewColumnSortMode.NotSortable, .ReadOnly = True}
+                        .SortMode = DataGridViewColumnSortMode.NotSortable}
                     Dim t = Type.GetTypeCode(If(Nullable.GetUnderlyingType(c.ColumnType), c.ColumnType))
                     If t >= TypeCode.SByte AndAlso t <= TypeCode.Decimal Then column.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                     Columns.Add(column)
@@ -252,6 +252,12 @@ Namespace DevExpress.XtraGrid
             If r < 0 OrElse r >= RowCount OrElse c >= ColumnCount Then Return False
             Return MyBase.SetCurrentCellAddressCore(c, r, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         End Function
+
+        ''' <summary>The table's own editing (BeginEdit) opens the view's editor instead.</summary>
+        Protected Overrides Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
+            e.Cancel = True
+            View?.ShowEditor()
+        End Sub
 
         Protected Overrides Sub OnCellMouseClick(e As DataGridViewCellMouseEventArgs)
             MyBase.OnCellMouseClick(e)
