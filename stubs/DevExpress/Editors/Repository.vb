@@ -170,6 +170,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public ReadOnly Property Buttons As New EditorButtonCollection
+        Public Property ButtonsStyle As BorderStyles = BorderStyles.Default
 
         Protected Overrides Function NewEditor() As BaseEdit
             Return New ButtonEdit
@@ -206,6 +207,10 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Event SelectedIndexChanged As EventHandler
 
+        Public Sub New()
+            AddHandler Items.CollectionChanged, Sub(s, e) OnPropertiesChanged()
+        End Sub
+
         Public Property DropDownRows As Integer = 7
         Public Property HighlightedItemStyle As HighlightStyle
         Public ReadOnly Property Items As New ComboBoxItemCollection
@@ -223,6 +228,10 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemComboBox
 
         Public Shadows ReadOnly Property Items As New ImageComboBoxItemCollection
+
+        Public Sub New()
+            AddHandler Items.CollectionChanged, Sub(s, e) OnPropertiesChanged()
+        End Sub
         Public Property SmallImages As Object
 
         Protected Overrides Function NewEditor() As BaseEdit
@@ -404,6 +413,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property BestFitMode As BestFitMode
         Public Property DropDownItemHeight As Integer
         Public Property UseDropDownRowsAsMaxCount As Boolean
+        Public Property AllowGlyphSkinning As DefaultBoolean = DefaultBoolean.Default
+        Public ReadOnly Property ContextImageOptions As New RepositoryItemContextImageOptions
 
         Protected Overrides Function NewEditor() As BaseEdit
             Return New LookUpEdit
@@ -578,6 +589,10 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Sub RaiseOpenLink(sender As Object, e As OpenLinkEventArgs)
             RaiseEvent OpenLink(sender, e)
         End Sub
+    End Class
+
+    Partial Public Class RepositoryItemContextImageOptions
+        Public Property AllowGlyphSkinning As DefaultBoolean = DefaultBoolean.Default
     End Class
 
     Public Enum CalendarView
