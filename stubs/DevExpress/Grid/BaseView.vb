@@ -248,8 +248,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             If SortInfo.Count = 0 Then Return
             Dim ordered = _rows.OrderBy(Function(i) 0)
             For Each s In SortInfo
-                Dim field = s.Column.FieldName
-                Dim key As Func(Of Integer, Object) = Function(i) SortKey(ListValue(i, field))
+                Dim p = FieldProperty(s.Column.FieldName)
+                If p Is Nothing Then Continue For
+                Dim key As Func(Of Integer, Object) = Function(i) SortKey(p.GetValue(_list(i)))
                 ordered = If(s.SortOrder = ColumnSortOrder.Descending, ordered.ThenByDescending(key, ValueComparer), ordered.ThenBy(key, ValueComparer))
             Next
             Dim result = ordered.ToList()
@@ -506,13 +507,13 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Function SummaryText(column As GridColumn) As String
             Dim texts As New List(Of String)
             For Each s In column.Summary
-                Dim field = If(String.IsNullOrEmpty(s.FieldName), column.FieldName, s.FieldName)
-                Dim values = _rows.Select(Function(i) ListValue(i, field)).Where(Function(v) v IsNot Nothing AndAlso Not IsDBNull(v)).ToList()
+                Dim p = FieldProperty(If(String.IsNullOrEmpty(s.FieldName), column.FieldName, s.FieldName))
+                Dim values = If(p Is Nothing, New List(Of Object), _rows.Select(Function(i) p.GetValue(_list(i))).Where(Function(v) Not IsDBNull(v) AndAlso v IsNot Nothing).ToList())
                 Dim numbers = values.Select(Function(v) If(IsNumeric(v), CDec(v), 0D)).ToList()
                 Dim result As Object = Nothing
                 Select Case s.SummaryType
                     Case SummaryItemType.Sum : result = numbers.Sum()
-                    Case SummaryItemType.Count : result = values.Count
+                    Case SummaryItemType.Count : result = _rows.Count
                     Case SummaryItemType.Min : result = If(numbers.Count = 0, Nothing, CObj(numbers.Min()))
                     Case SummaryItemType.Max : result = If(numbers.Count = 0, Nothing, CObj(numbers.Max()))
                     Case SummaryItemType.Average : result = If(numbers.Count = 0, Nothing, CObj(numbers.Average()))
