@@ -420,6 +420,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>Posts the row being edited before the focus goes to nextRowHandle.</summary>
         Private Function PostFocusedRow(nextRowHandle As Integer) As Boolean
             CloseEditor()
+            If IsEditing Then Return False
             Dim item = If(_focusedRowHandle = GridControl.NewItemRowHandle, _newRow, _editRow)
             If item Is Nothing OrElse item Is _posting Then Return True
             Dim handle = If(item Is _newRow, GridControl.NewItemRowHandle, _focusedRowHandle)
@@ -441,7 +442,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             If _newRow IsNot item AndAlso _editRow IsNot item Then Return e.Valid
             TryCast(item, IEditableObject)?.EndEdit()
-            TryCast(_list, ICancelAddNew)?.EndNew(_list.IndexOf(item))
+            If item Is _newRow Then TryCast(_list, ICancelAddNew)?.EndNew(_list.IndexOf(item))
             _editRow = Nothing
             Dim version = _dataVersion
             _posting = item
