@@ -28,6 +28,9 @@ Namespace DevExpress.XtraGrid.Views.Base
     End Class
 
     Partial Public Class ColumnView
+        ' The editor's value when it opened: a value left as it was is not written back.
+        Private _editorStartValue As Object
+
         Public Event ShowingEditor As CancelEventHandler
         Public Event ShownEditor As EventHandler
         Public Event ValidatingEditor As EventHandler(Of BaseContainerValidateEditorEventArgs)
@@ -51,16 +54,22 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim item = If(FocusedColumn.ColumnEdit, New RepositoryItemTextEdit())
             Dim opened = item.CreateEditor()
             opened.EditValue = GetRowCellValue(FocusedRowHandle, FocusedColumn)
+            _editorStartValue = opened.EditValue
             Editor = opened
             GridControl.Table.PlaceEditor(opened)
             RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
 
-        ''' <summary>Writes the editor's value into the focused cell, once ValidatingEditor accepts
-        ''' it and it converts to the field's type (empty text to a null), and closes the editor.</summary>
+        ''' <summary>Closes the editor. A value the user changed is written into the focused cell
+        ''' once ValidatingEditor accepts it and it converts to the field's type (empty text to a
+        ''' null).</summary>
         Public Sub CloseEditor()
             Dim opened = Editor
             If opened Is Nothing Then Return
+            If Equals(opened.EditValue, _editorStartValue) OrElse (IsEmptyValue(opened.EditValue) AndAlso IsEmptyValue(_editorStartValue)) Then
+                HideEditor()
+                Return
+            End If
             Dim e As New BaseContainerValidateEditorEventArgs(opened.EditValue)
             RaiseEvent ValidatingEditor(Me, e)
             If Not e.Valid Then
@@ -78,9 +87,13 @@ Namespace DevExpress.XtraGrid.Views.Base
                 End Try
             End If
             Editor = Nothing
-            If Not Equals(value, GetRowCellValue(FocusedRowHandle, FocusedColumn)) Then SetRowCellValue(FocusedRowHandle, FocusedColumn, value)
+            SetRowCellValue(FocusedRowHandle, FocusedColumn, value)
             GridControl.Table.RemoveEditor(opened)
         End Sub
+
+        Private Shared Function IsEmptyValue(value As Object) As Boolean
+            Return value Is Nothing OrElse IsDBNull(value) OrElse Equals(value, "")
+        End Function
 
         ''' <summary>Closes the editor and drops what was typed in it.</summary>
         Friend Sub HideEditor()
