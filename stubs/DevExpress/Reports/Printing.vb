@@ -8,12 +8,23 @@ Imports System.IO
 
 Namespace DevExpress.XtraPrinting
 
-    ''' <summary>One text page of a document.</summary>
+    ''' <summary>
+    ''' One text page of a document: its lines for a page number and page count, and its own number
+    ''' and count within the document that made it.
+    ''' </summary>
     Partial Public Class Page
-        Friend ReadOnly Lines As List(Of String)
+        Friend ReadOnly Lines As Func(Of Integer, Integer, List(Of String))
+        Friend ReadOnly Number As Integer
+        Friend ReadOnly Count As Integer
+
+        Friend Sub New(lines As Func(Of Integer, Integer, List(Of String)), number As Integer, count As Integer)
+            Me.Lines = lines
+            Me.Number = number
+            Me.Count = count
+        End Sub
 
         Friend Sub New(lines As List(Of String))
-            Me.Lines = lines
+            Me.New(Function(n, c) lines, 1, 1)
         End Sub
     End Class
 
@@ -64,7 +75,18 @@ Namespace DevExpress.XtraPrinting
         Inherits System.ComponentModel.Component
 
         Public Property ShowMarginsWarning As Boolean = True
+        Private continuous As Boolean
+
+        ''' <summary>Numbers the pages through the whole list, as when another report's pages are added.</summary>
         Public Property ContinuousPageNumbering As Boolean
+            Get
+                Return continuous
+            End Get
+            Set(value As Boolean)
+                continuous = value
+                OnDocumentChanged()
+            End Set
+        End Property
         Public ReadOnly Property Links As New List(Of PrintableComponentLink)
         Public ReadOnly Property Pages As PageList
 
@@ -227,12 +249,15 @@ Namespace DevExpress.XtraPrinting
             Return pages
         End Function
 
-        Friend Function DocumentText(pages As IEnumerable(Of Page), pageBreak As String) As String
-            Return String.Join(pageBreak, pages.Select(Function(p) String.Join(vbCrLf, p.Lines)))
+        ''' <summary>The pages' text; with ContinuousPageNumbering pages are numbered through the whole list.</summary>
+        Friend Function DocumentText(ps As PrintingSystem, pageBreak As String) As String
+            Dim pages = ps.Pages
+            Return String.Join(pageBreak, pages.Select(Function(p, i) String.Join(vbCrLf,
+                If(ps.ContinuousPageNumbering, p.Lines(i + 1, pages.Count), p.Lines(p.Number, p.Count)))))
         End Function
 
         ''' <summary>Writes the pages to a new text file in the print folder; returns its path.</summary>
-        Friend Function PrintOut(pages As IEnumerable(Of Page), name As String) As String
+        Friend Function PrintOut(ps As PrintingSystem, name As String) As String
             Dim dir = Environment.GetEnvironmentVariable("QUAVIFEN_PRINT_DIR")
             If String.IsNullOrEmpty(dir) Then dir = Path.Combine(Application.StartupPath, "Print")
             Directory.CreateDirectory(dir)
@@ -243,7 +268,7 @@ Namespace DevExpress.XtraPrinting
                 n += 1
                 file = stem & "_" & n & ".txt"
             End While
-            IO.File.WriteAllText(file, DocumentText(pages, vbCrLf & vbFormFeed) & vbCrLf)
+            IO.File.WriteAllText(file, DocumentText(ps, vbCrLf & vbFormFeed) & vbCrLf)
             Return file
         End Function
 
@@ -294,7 +319,7 @@ Namespace DevExpress.XtraPrinting.Control
         End Property
 
         Private Sub ShowDocument(sender As Object, e As EventArgs)
-            box.Text = If(ps Is Nothing, "", TextPages.DocumentText(ps.Pages, vbCrLf & New String("-"c, 80) & vbCrLf))
+            box.Text = If(ps Is Nothing, "", TextPages.DocumentText(ps, vbCrLf & New String("-"c, 80) & vbCrLf))
         End Sub
     End Class
 

@@ -38,6 +38,8 @@
 '   (a .NET format: "n0", "dd/MM/yyyy", or "{0:n2} IDR"), Visible. Line breaks in a text make
 '   the line taller. A Field outside Detail shows the first row of its group (header) or the last
 '   (footer); a Sum totals its group, the page (page bands) or the whole report (other bands).
+' Receipts: the program sets PageHeight from the ReportHeader, GroupHeader, ReportFooter and
+'   Detail heights, so their layouts have those four bands, Margins="0,0,0,0", no page bands.
 Imports System.Data.Common
 Imports System.Drawing.Printing
 Imports System.Runtime.CompilerServices
@@ -229,11 +231,10 @@ Namespace DevExpress.XtraReports.UI
                 Dim body = bodies(i).SelectMany(Function(b) b.Lines).ToList()
                 ' The report header comes above the page header of the first page.
                 Dim above = If(i = 0, Math.Min(reportHeaderLines, body.Count), 0)
-                Dim lines = mark.Concat(body.Take(above)).
-                    Concat(RenderBand(pageHeader, pageRows, pageRows.FirstOrDefault(), i + 1, bodies.Count)).
+                document.Add(New Page(Function(n, c) mark.Concat(body.Take(above)).
+                    Concat(RenderBand(pageHeader, pageRows, pageRows.FirstOrDefault(), n, c)).
                     Concat(body.Skip(above)).
-                    Concat(RenderBand(pageFooter, pageRows, pageRows.LastOrDefault(), i + 1, bodies.Count))
-                document.Add(New Page(lines.ToList()))
+                    Concat(RenderBand(pageFooter, pageRows, pageRows.LastOrDefault(), n, c)).ToList(), i + 1, bodies.Count))
             Next
             Pages.Replace(document)
         End Sub
@@ -337,7 +338,7 @@ Namespace DevExpress.XtraReports.UI
         <Extension()>
         Public Sub Print(report As XtraReport)
             If report.Pages.Count = 0 Then report.CreateDocument()
-            TextPages.PrintOut(report.Pages, report.Name)
+            TextPages.PrintOut(report.PrintingSystem, report.Name)
         End Sub
 
         <Extension()>
