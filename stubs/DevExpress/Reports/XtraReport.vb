@@ -149,9 +149,16 @@ Namespace DevExpress.XtraReports.UI
             End Get
         End Property
 
-        ''' <summary>Reads a layout file; a path written with "\" is read with this system's separator.</summary>
+        ''' <summary>
+        ''' Reads a layout file. As on Windows, "\" parts the path and the file name's case does not
+        ''' matter (the program names FPos2.repx also as FPOS2.repx).
+        ''' </summary>
         Public Sub LoadLayout(fileName As String)
             Dim path = fileName.Replace("\"c, IO.Path.DirectorySeparatorChar)
+            Dim folder = IO.Path.GetDirectoryName(path)
+            If Not IO.File.Exists(path) AndAlso IO.Directory.Exists(folder) Then
+                path = If(IO.Directory.GetFiles(folder).FirstOrDefault(Function(f) String.Equals(IO.Path.GetFileName(f), IO.Path.GetFileName(path), StringComparison.OrdinalIgnoreCase)), path)
+            End If
             Dim root = XElement.Load(path)
             Name = If(CStr(root.Attribute("Name")), IO.Path.GetFileNameWithoutExtension(path))
             PaperKind = CType([Enum].Parse(GetType(PaperKind), If(CStr(root.Attribute("PaperKind")), "Letter"), True), PaperKind)
