@@ -26,7 +26,7 @@
 '   an inch (default margins 100). A page holds (page height - top - bottom margin) / 16.67 lines.
 ' DataSource: the SELECT, run through ODBC; Member names the table (DataMember); Connection is
 '   optional, as the program sets "DSN=..." itself. Rows keep the query's order; groups need it.
-' Band: Kind is a BandKind name; Name for FindControl; Visible; Height (hundredths of an inch,
+' Band: Kind is a BandKind name; Visible; Height (hundredths of an inch,
 '   default 16.67 a line); Field on GroupHeader/GroupFooter lists the grouping columns (comma
 '   separated). Group headers nest in the order written; a GroupFooter closes the GroupHeader of
 '   the same Field. ReportHeader/Footer print once (the report header above the first page
@@ -72,7 +72,6 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     Partial Public Class Band
-        Public Property Name As String = ""
         Public Property Kind As BandKind
         Public Property HeightF As Single
         Public Property Visible As Boolean = True
@@ -177,7 +176,6 @@ Namespace DevExpress.XtraReports.UI
             For Each e In root.Elements("Band")
                 Dim band As New Band With {
                     .Kind = CType([Enum].Parse(GetType(BandKind), CStr(e.Attribute("Kind")), True), BandKind),
-                    .Name = If(CStr(e.Attribute("Name")), ""),
                     .Visible = If(CType(e.Attribute("Visible"), Boolean?), True),
                     .GroupFields = If(CStr(e.Attribute("Field")), "")}
                 band.Controls.AddRange(e.Elements().Select(AddressOf ReadControl))
