@@ -240,12 +240,4 @@ Partial Module ModuleProject
         End Try
     End Function
 
-    ''' <summary>
-    ''' Every text value put inside a quoted SQL literal in this module passes through here first. A
-    ''' Nothing input is returned as Nothing, and &amp; then concatenates it as an empty string.
-    ''' </summary>
-    Private Function EscapeSqlText(ByVal value As String) As String
-        If value Is Nothing Then Return Nothing
-        Return MySqlHelper.EscapeString(value)
-    End Function
 End Module

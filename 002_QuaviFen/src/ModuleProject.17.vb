@@ -7,14 +7,6 @@ Partial Module ModuleProject
 
 
     ''' <summary>
-    ''' Backslash is doubled because MySQL reads it as an escape in string literals by default. The
-    ''' quote is doubled so it stays literal. Example: a'b\c becomes a''b\\c.
-    ''' </summary>
-    Private Function EscapeSqlValue(ByVal Value As String) As String
-        Return Replace(Replace(Value, "\", "\\"), "'", "''")
-    End Function
-
-    ''' <summary>
     ''' Shows the creator and last editor of one document in a modal dialog.
     ''' </summary>
     Public Sub ShowInfoUserEdit(ByVal iTrans As eJTrans, ByVal BUKTI As String)

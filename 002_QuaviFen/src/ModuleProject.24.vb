@@ -5,14 +5,6 @@ Imports System.Drawing.Printing
 
 Partial Module ModuleProject
     ''' <summary>
-    ''' Doubles backslashes as well as single quotes, so a value can sit inside a single-quoted SQL
-    ''' literal without ending it.
-    ''' </summary>
-    Private Function EscapeSqlValue(ByVal sValue As String) As String
-        Return Replace(Replace(sValue, "\", "\\"), "'", "''")
-    End Function
-
-    ''' <summary>
     ''' Balance is total DEBET minus total KREDIT across every source below, for the one payment
     ''' type asked.
     ''' </summary>

@@ -3,15 +3,6 @@ Partial Public Class frMPERKIRAAN
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Escapes text for a MySQL string literal between single quotes. Backslashes are doubled
-    ''' because MySQL treats a backslash as an escape by default, so a trailing backslash would
-    ''' otherwise swallow the closing quote. For example, O'Neil\A becomes O''Neil\\A.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        Return Replace(Replace(sValue, "\", "\\"), "'", "''")
-    End Function
-
-    ''' <summary>
     ''' Checks the form before saving and fills the level path fields. Each failure shows a message,
     ''' focuses the offending field and returns False at the first problem found. If an exception is
     ''' caught, the return value is never assigned, so the function returns the Boolean default

@@ -7,16 +7,6 @@ Partial Public Class frMPERKIRAAN
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Escapes a value for use inside a single-quoted SQL literal. Backslashes are doubled because
-    ''' MySQL treats a backslash as an escape character in string literals, and single quotes are
-    ''' doubled so the value cannot end the literal early. Nothing comes back as an empty string.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Imports accounts from the chosen Excel file into MPERKIRAAN, one INSERT per sheet row.
     ''' </summary>
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click

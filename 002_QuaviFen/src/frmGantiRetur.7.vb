@@ -329,11 +329,4 @@ Partial Public Class frmGantiRetur
         Return bResult
     End Function
 
-    ''' <summary>
-    ''' Nothing becomes an empty string, and the result is escaped for use inside a quoted SQL
-    ''' literal.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(If(value, String.Empty))
-    End Function
 End Class

@@ -6,13 +6,6 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frmGantiRetur2
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then
-            Return ""
-        End If
-        Return MySqlHelper.EscapeString(sValue)
-    End Function
-
     Private Sub SetIconToolbar()
         With cmdTambah
             .ImageList = frmUtama.ToolbarImageList2

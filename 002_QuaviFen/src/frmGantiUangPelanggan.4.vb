@@ -13,12 +13,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmGantiUangPelanggan
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Function EscapeSql(ByVal sValue As String) As String
-        ' Nothing becomes an empty string, so the built query still has a quoted value.
-        If sValue Is Nothing Then Return ""
-        Return MySqlHelper.EscapeString(sValue)
-    End Function
-
     ''' <summary>
     ''' RefreshGrid with an empty key also reloads the grid with no detail lines.
     ''' </summary>

@@ -36,13 +36,6 @@ Partial Public Class frmHitungUlangHPP
         dtTgl_s.DateTime = Now
     End Sub
 
-    Private Function EscapeSql(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        ' Quotes are doubled and backslashes escaped so the value stays a single MySQL string
-        ' literal. Nothing becomes an empty string.
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub HitungTotalFaktur()
         Try
             lblJudulProses.Text = "HITUNG TOTAL FAKTUR ..."

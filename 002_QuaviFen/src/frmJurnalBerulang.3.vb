@@ -4,15 +4,6 @@ Partial Public Class frmJurnalBerulang
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Backslashes are doubled as well as quotes because MySQL treats a backslash inside a string
-    ''' literal as an escape. Otherwise a trailing backslash would swallow the closing quote.
-    ''' Example: A'B\ becomes A''B\\.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
-
-    ''' <summary>
     ''' Code uniqueness is checked only when adding, since the code is read-only while editing. If
     ''' an exception is raised, the message is shown and the function ends without a Return, so the
     ''' result is False.

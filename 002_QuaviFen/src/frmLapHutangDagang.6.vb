@@ -12,11 +12,6 @@ Imports DevExpress.XtraReports.UI
 Partial Public Class frmLapHutangDagang
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub NewTempTable()
         Try
             Dim strCriteria As String = ""

@@ -1,15 +1,6 @@
 Partial Public Class frmLapHutangDagang
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Escapes a value for use inside a single-quoted MySQL literal. Quotes are doubled and
-    ''' backslashes doubled, since MySQL treats a backslash as an escape by default. Without this, a
-    ''' trailing backslash would swallow the closing quote. Example: O'Neil\ becomes O''Neil\\.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
-
     Private Sub txtFaktur_d_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFaktur_d.ButtonClick
         ' With a branch active, the list holds only invoices of branch sToko, and the fifth
         ' argument follows the same flag. Newest invoices come first, and sValues(0) is NO_FAKTUR

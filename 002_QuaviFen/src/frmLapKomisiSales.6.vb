@@ -29,14 +29,6 @@ Partial Public Class frmLapKomisiSales
     End Sub
 
     ''' <summary>
-    ''' Escapes a value for a single-quoted MySQL literal: backslashes are doubled because MySQL
-    ''' treats them as escapes, and quotes are doubled. Example: O'Ne\il becomes O''Ne\\il.
-    ''' </summary>
-    Private Function SqlStr(ByVal value As String) As String
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Re-applies purchase and sale price refunds to every LTRLABARUGI row with TRACKING 1, then
     ''' recomputes its profit or loss.
     ''' </summary>

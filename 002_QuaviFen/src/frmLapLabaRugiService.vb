@@ -7,15 +7,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmLapLabaRugiService
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Doubles backslashes and single quotes so the text can sit inside a quoted MySQL string
-    ''' literal. Nothing becomes "", so callers can pass empty boxes straight through.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return sValue.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub NewCreateTempTable()
         Try
             Dim sField As String = "MPELANGGAN.NAMA"

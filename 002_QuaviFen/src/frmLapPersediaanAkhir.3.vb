@@ -9,15 +9,6 @@ Imports System.Drawing.Printing
 Partial Public Class frmLapPersediaanAkhir
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Doubles backslashes and single quotes so the value fits inside a MySQL single-quoted
-    ''' literal: O'Neil\ becomes O''Neil\\. A Nothing value becomes an empty string.
-    ''' </summary>
-    Private Shared Function SqlStr(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub CreateTempTable2()
         Try
             ' The constant '' keeps SORT1 a valid expression when none of the four options is

@@ -214,13 +214,4 @@ Partial Public Class frmLapPersediaanAkhir
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Backslashes are doubled before quotes so a trailing backslash cannot swallow the closing
-    ''' quote under MySQL's default escaping. Nothing becomes an empty string.
-    ''' </summary>
-    Private Function SqlEscape(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
 End Class

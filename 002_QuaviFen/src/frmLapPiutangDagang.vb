@@ -256,11 +256,4 @@ Partial Public Class frmLapPiutangDagang
         End Try
     End Sub
 
-    ''' <summary>
-    ''' This only escapes the text; callers still wrap the result in single quotes.
-    ''' </summary>
-    Private Shared Function EscapeSqlText(ByVal sValue As String) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(sValue)
-    End Function
-
 End Class

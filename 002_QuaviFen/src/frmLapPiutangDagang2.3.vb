@@ -8,15 +8,6 @@ Partial Public Class frmLapPiutangDagang2
     End Sub
 
     ''' <summary>
-    ''' Doubles backslashes and single quotes so a value can sit inside a single-quoted MySQL
-    ''' literal. Nothing becomes an empty string.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return sValue.Replace("\", "\\").Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Fills LPIUTANGDAGANG with one row per document dated before dtTgl_d, then applies customer
     ''' payments and credit notes dated up to dtTgl_s. Any error is shown in a message box, the
     ''' remaining steps are skipped, and rows already written stay in the table.

@@ -9,15 +9,6 @@ Partial Public Class frmLapPiutangDagang2
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Returns "" for Nothing so the result can always be concatenated. Escapes the value so it can
-    ''' sit inside a single-quoted SQL literal.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return MySqlHelper.EscapeString(sValue)
-    End Function
-
-    ''' <summary>
     ''' Writes the opening-balance rows for the current user into LPIUTANGDAGANG. Invoice-type
     ''' documents come first, then credit-type documents, and both use the same pair of work tables.
     ''' </summary>

@@ -4,15 +4,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmLapPiutangDagang2
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Nothing becomes an empty string. The escaped result is only valid inside single quotes,
-    ''' which every caller adds.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return MySqlHelper.EscapeString(sValue)
-    End Function
-
     Private Sub NewTempTable()
         Try
             Dim sWhere As String = ""

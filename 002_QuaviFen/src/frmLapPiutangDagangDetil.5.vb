@@ -5,15 +5,6 @@ Partial Public Class frmLapPiutangDagangDetil
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Backslashes are doubled as well as quotes because MySQL treats a backslash inside a quoted
-    ''' literal as an escape character. Nothing is returned unchanged.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return sValue
-        Return sValue.Replace("\", "\\").Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Builds the opening rows in LPIUTANGDETIL for every receivable dated before dtTgl_d. It then
     ''' replays each receipt or credit note up to dtTgl_s against its invoice, so every payment gets
     ''' its own row with the running balance.

@@ -257,15 +257,4 @@ Partial Public Class frmLapPiutangDagangDetil
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Nothing becomes an empty string. Any other value is passed through MySqlHelper.EscapeString
-    ''' so quotes in it stay inside the single-quoted literal it is joined into.
-    ''' </summary>
-    Private Function EscapeSqlText(ByVal value As String) As String
-        If value Is Nothing Then
-            Return ""
-        End If
-        Return MySqlHelper.EscapeString(value)
-    End Function
-
 End Class

@@ -6,17 +6,6 @@ Imports System.Windows.Forms
 Partial Public Class frmLapRekapBeli
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Escapes a value for use inside a single-quoted MySQL literal: backslashes and quotes are
-    ''' doubled. For example, O'Neil becomes O''Neil and A\B becomes A\\B. Nothing returns an empty
-    ''' string, so the lookups still build valid SQL. Every user name or typed code placed in a
-    ''' query below goes through this.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return sValue.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub txtPN_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtPN_d.ButtonClick
         ' Columns come back as PN, KLP, KODE, so index 0 is the product code. The same query is
         ' repeated in the F1 and txtPN_s handlers.

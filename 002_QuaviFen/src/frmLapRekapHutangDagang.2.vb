@@ -7,15 +7,6 @@ Partial Public Class frmLapRekapHutangDagang
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Nothing becomes an empty string. Other values are escaped for use inside single-quoted SQL
-    ''' literals.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
-
-    ''' <summary>
     ''' Appends opening-balance rows to LHUTANGDAGANG for everything dated before dtTgl_d, then
     ''' overlays payments, discounts and debit notes dated up to dtTgl_s.
     ''' </summary>

@@ -1025,15 +1025,4 @@ Partial Public Class frmLapRekapKomisiSales
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Prepares text for a single-quoted MySQL string literal. Nothing becomes an empty string.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        ' Backslashes are doubled because MySQL treats a backslash as an escape by default, so a
-        ' trailing backslash could otherwise absorb the closing quote. Quotes are doubled: A'B
-        ' becomes A''B, and a\b becomes a\\b.
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
 End Class

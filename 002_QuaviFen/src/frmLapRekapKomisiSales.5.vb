@@ -4,16 +4,6 @@ Partial Public Class frmLapRekapKomisiSales
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Doubles backslashes as well as single quotes, because MySQL by default treats a backslash
-    ''' inside a quoted literal as an escape. Example: a code typed as O'K\1 is sent as O''K\\1 and
-    ''' still matches the stored text. Every user-typed value placed between quotes in this form
-    ''' goes through here.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        Return Replace(Replace(sValue, "\", "\\"), "'", "''")
-    End Function
-
-    ''' <summary>
     ''' Builds the report: shows the progress form without blocking, rebuilds the working table,
     ''' drops its rows without a sort key, then opens the printable summary with the company name
     ''' from MSYSTEM.

@@ -3,15 +3,6 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frmLapRekapLabaRugi
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Backslashes are doubled as well as quotes because MySQL string literals treat a backslash as
-    ''' an escape. A Nothing value becomes an empty literal.
-    ''' </summary>
-    Private Function EscapeSqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return sValue.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         Dim sCriteria As String = ""
         Dim nLabaRugi As Double

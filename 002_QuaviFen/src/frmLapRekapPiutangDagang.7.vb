@@ -3,14 +3,6 @@ Partial Public Class frmLapRekapPiutangDagang
   Inherits DevExpress.XtraEditors.XtraForm
 
   ''' <summary>
-  ''' Doubles every single quote so a value stays inside a '...' literal, e.g. a'b becomes a''b.
-  ''' Nothing else is escaped, so it is only good for quoted string values.
-  ''' </summary>
-  Private Function SqlText(ByVal sValue As String) As String
-    Return Replace(sValue, "'", "''")
-  End Function
-
-  ''' <summary>
   ''' Rebuilds LPIUTANGDAGANG from the chosen balance filter, then opens the report limited to the
   ''' current user's rows.
   ''' </summary>

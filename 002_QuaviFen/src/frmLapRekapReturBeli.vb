@@ -4,15 +4,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmLapRekapReturBeli
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Doubles backslashes and single quotes so the value can sit inside a single-quoted MySQL
-    ''' literal, where a backslash escapes by default. Nothing becomes an empty string.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return sValue.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         Dim sCriteria As String = ""
         Dim s1 As String

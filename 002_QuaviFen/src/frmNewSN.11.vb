@@ -5,14 +5,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmNewSN
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Every value typed into a form passes through here before it is placed inside single quotes
-    ''' in the SQL text.
-    ''' </summary>
-    Private Shared Function EscapeSql(ByVal sValue As String) As String
-        Return MySqlHelper.EscapeString(sValue)
-    End Function
-
     Private Sub InputSNBeli()
 
         Try

@@ -8,15 +8,6 @@ Partial Public Class frmNewSN
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Escapes a value for use inside a single-quoted MySQL literal, and turns Nothing into an
-    ''' empty string. Escape each value only once, because escaping an escaped value changes its
-    ''' quotes and backslashes so it no longer matches the stored text.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
-
-    ''' <summary>
     ''' Checks a scanned serial for a stock adjustment line and records its movement. On any failed
     ''' check it beeps, reselects the serial text and leaves STATUS_SN unchanged.
     ''' </summary>

@@ -5,14 +5,6 @@ Partial Public Class frmNewSN
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Escapes quotes and backslashes so the value can sit inside a single-quoted SQL literal. It
-    ''' only works inside quotes, so every value passed through it below is wrapped in '...'.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(value)
-    End Function
-
-    ''' <summary>
     ''' Sells one scanned serial. The checks run in this order: already scanned on this invoice,
     ''' known in STATUS_SN, MK is "M", same warehouse, same item, customer credit limit, then price
     ''' against HPP. Any failure plays the error sound, reselects the text and saves nothing.

@@ -7,13 +7,6 @@ Partial Public Class frmNewSN
 
 #Region "Inisialisasi Varible"
 
-    ''' <summary>
-    ''' Nothing becomes '' before escaping. Every value is placed inside single-quoted SQL literals,
-    ''' so each must pass through here.
-    ''' </summary>
-    Private Shared Function EscapeSql(ByVal sValue As String) As String
-        Return Global.MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(sValue, ""))
-    End Function
 #End Region
 
 #Region "Subrutin InputSNRefundJual()"

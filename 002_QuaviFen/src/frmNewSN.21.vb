@@ -11,15 +11,6 @@ Partial Public Class frmNewSN
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Doubles backslashes and single quotes so the value can sit inside a single-quoted MySQL
-    ''' literal. Nothing becomes an empty string.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Books every serial from Dari to Sampai into the transaction chosen by sn_Form and logs each
     ''' rejected serial in MemoEdit2.
     ''' </summary>

@@ -4,14 +4,6 @@ Imports DevExpress.XtraGrid
 Partial Public Class frmNewSN
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Nothing becomes an empty string. The escaped result is meant to sit inside the single quotes
-    ''' the callers add.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return Global.MySql.Data.MySqlClient.MySqlHelper.EscapeString(sValue)
-    End Function
     Private Sub UpdateGridTukarTambah()
         Dim ds As New DataSet
         ' Each serial row counts as one unit, so the serial count becomes the line QTY. COUNT

@@ -174,11 +174,6 @@ Partial Public Class frmNewSN
         UpdateBatasKreditSupplier(frmReturPembelian2.txtSupp.Text)
     End Sub
 
-    Private Shared Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
-
     Private Sub frmNewSN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()

@@ -15,14 +15,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class frmPembelian
     Inherits XtraForm
 
-    ''' <summary>
-    ''' Backslashes are doubled because MySQL treats them as escapes inside quoted strings, and
-    ''' single quotes are doubled. Example: O'Neil\ becomes O''Neil\\.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        Return Replace(Replace(sValue, "\", "\\"), "'", "''")
-    End Function
-
     Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
         Dim sFaktur As String = txtFaktur.Text
         PanelCetak.Visible = False

@@ -4,15 +4,6 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frmPenerimaanDetil
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Backslashes are doubled as well as quotes because MySQL treats a backslash as an escape
-    ''' inside string literals by default. Without it, "A\" would escape the closing quote. With it,
-    ''' the value becomes "A\\".
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
-
     Private Sub txtFaktur_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFaktur.KeyDown
         ' A read-only invoice field ignores both Enter and F1, so the number cannot be replaced
         ' through the lookup.

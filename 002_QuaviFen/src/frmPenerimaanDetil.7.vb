@@ -2,12 +2,6 @@ Imports BELREVEX
 Partial Public Class frmPenerimaanDetil
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Function SqlText(ByVal value As String) As String
-        ' Backslashes and single quotes are doubled before the value goes inside a quoted MySQL
-        ' literal. For example, a\b'c becomes a\\b''c.
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
-
     Private Sub txtFakturUM_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFakturUM.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtKet.Focus()

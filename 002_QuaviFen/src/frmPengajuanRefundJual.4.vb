@@ -432,13 +432,4 @@ Partial Public Class frmPengajuanRefundJual
             End If
         End If
     End Sub
-    ''' <summary>
-    ''' Backslashes are doubled as well as quotes because MySQL treats a backslash as an escape
-    ''' inside string literals by default. For example, O'Ne\il becomes O''Ne\\il. Nothing becomes
-    ''' an empty string.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return sValue.Replace("\", "\\").Replace("'", "''")
-    End Function
 End Class

@@ -9,8 +9,6 @@ Imports QuaviFen.ModuleProject
 Partial Public Class frmPenjualan2
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private bDariFormKey As Boolean
-
     Private Enum tipeCetak
         Faktur = 0
         SuratJalan = 1

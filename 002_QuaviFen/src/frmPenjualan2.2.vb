@@ -5,17 +5,11 @@ Partial Public Class frmPenjualan2
 
     'Required by the Windows Form Designer
 
-    Dim bJatuhTempo As Boolean = False
-    Dim bJatuhTempo2 As Boolean = False
-    Dim bClosePopup As Boolean = False
-    Dim bDariForm As Boolean = False, bDariFormKey As Boolean = False, bDariNavigasi As Boolean = False
     ''' <summary>
     ''' VB array bounds give the upper index, so this holds two flags, indices 0 and 1.
     ''' </summary>
     Dim bTAB(1) As Boolean
     Dim bEdit As Boolean = False
-    Dim bPromptGrid As Boolean = False, bEscGrid As Boolean = False, bPrint As Boolean = False
-    Dim bStruct As Boolean = False
 
     Dim iLastRow As Long = 0
 

@@ -4,9 +4,6 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frmPenjualan2
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Shared Function EscapeSql(ByVal sValue As String) As String
-        Return Replace(Replace(sValue, "\", "\\"), "'", "''")
-    End Function
     Private Sub SetIconToolbar()
         cmdTambah.ImageList = frmUtama.ToolbarImageList2 : cmdTambah.ImageIndex = 1
         cmdUbah.ImageList = frmUtama.ToolbarImageList2 : cmdUbah.ImageIndex = 2

@@ -3,8 +3,6 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frmPenjualan2
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim bDariNavigasi As Boolean
-
     ''' <summary>
     ''' Builds the receivables query for the customer in txtPelanggan. With bTotalPiutang it yields
     ''' one row holding the summed SISA; otherwise it yields one row per open document, newest

@@ -12,15 +12,6 @@ Imports System.Math
 Partial Public Class frmPenjualan2
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Backslashes are doubled as well as quotes because MySQL treats a backslash as an escape
-    ''' inside string literals by default. Nothing becomes an empty string.
-    ''' </summary>
-    Private Function EscapeSql(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return sValue.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub cmdTabel_Click(sender As Object, e As EventArgs) Handles cmdTabel.Click
         If bMultiToko = True Then
             sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,IFNULL(B.NAMA,'') AS NAMA,A.NETTO,A.ICETAK,A.USER_NAME,A.LAST_USER FROM TJUALA A LEFT JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE WHERE A.JFORM=1 " & IIf(bAdaToko = True, "", "AND A.CABANG='" & EscapeSql(sToko) & "' ")

@@ -56,10 +56,6 @@ Partial Public Class frmPenjualanKanvaser
     ''' </summary>
     Dim eTipeCetak As tipeCetak
 
-    Private bJatuhTempo2 As Boolean
-    Private bDariForm As Boolean
-    Private bDariFormKey As Boolean
-    Private bDariNavigasi As Boolean
     Private bEdit As Boolean
     ''' <summary>
     ''' dtTrading, daTrading and cbTrading start as Nothing. Any member that uses them before they

@@ -6,12 +6,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Partial Public Class frmReturPembelian
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Function SqlText(ByVal sValue As String) As String
-        ' MySQL treats a backslash as an escape character in string literals, so backslashes are
-        ' doubled as well as quotes. For example, ab'c\ becomes ab''c\\.
-        Return Replace(Replace(sValue, "\", "\\"), "'", "''")
-    End Function
-
     ''' <summary>
     ''' Any exception is shown and then falls through without a Return, so the Boolean function
     ''' yields False and the save is refused.

@@ -3,14 +3,6 @@ Imports BELREVEX
 Partial Public Class frmReturPembelian
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Escapes the value for use inside a quoted SQL string literal, so callers still add the
-    ''' surrounding quotes themselves.
-    ''' </summary>
-    Private Shared Function SqlStr(ByVal value As String) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
-
 #Region "Grid validation"
 
     Private Sub GridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyDown

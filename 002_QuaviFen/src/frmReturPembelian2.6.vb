@@ -7,14 +7,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Partial Public Class frmReturPembelian2
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Escapes a value for use inside a quoted MySQL literal. Nothing becomes an empty string, so
-    ''' callers need no null check.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        Return MySqlHelper.EscapeString(If(sValue, ""))
-    End Function
-
     Private Sub GridView1_ValidateRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
         ' Lines can only be saved once the header row exists in TRETURBELI2A. Otherwise the edit
         ' is cancelled rather than left pending.

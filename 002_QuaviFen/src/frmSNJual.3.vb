@@ -3,10 +3,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmSNJual
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Function SqlText(ByVal sValue As String) As String
-        Return MySqlHelper.EscapeString(sValue)
-    End Function
-
     Private Sub InputSNJual()
         Try
             If bValidFieldValue("IMEITEMP", "NO_FAKTUR='" & snNota & "' AND SN='" & SqlText(txtSerial.Text) & "'") Then

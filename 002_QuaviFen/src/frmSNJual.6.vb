@@ -3,15 +3,6 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frmSNJual
     Inherits DevExpress.XtraEditors.XtraForm
 
-    ''' <summary>
-    ''' Escapes a value for use inside a single-quoted MySQL literal. Nothing becomes an empty
-    ''' string. Every literal in this form's SQL passes through here.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return ""
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(sValue)
-    End Function
-
     Private Sub cmdAutoloadF9_Click(sender As Object, e As EventArgs) Handles cmdAutoloadF9.Click
         If txtFakturF9.Text = "" Then
             MsgBox("Cari No Faktur dahulu", MsgBoxStyle.Information)

@@ -92,14 +92,6 @@ Partial Public Class frmTukarSNJual
 
     End Sub
     ''' <summary>
-    ''' Passes Nothing through unchanged. The escaped result is only valid inside a single-quoted
-    ''' MySQL string literal, which is how every caller uses it.
-    ''' </summary>
-    Private Function SqlText(ByVal s As String) As String
-        If s Is Nothing Then Return s
-        Return MySqlHelper.EscapeString(s)
-    End Function
-    ''' <summary>
     ''' Looks up the price from the sale lines joined to the serial. If no sale line matches, it
     ''' falls back to HARGA_JUAL in KARTUSN. If the query throws, the error is swallowed and the
     ''' function returns the Double default, 0.

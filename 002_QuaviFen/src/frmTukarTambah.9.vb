@@ -229,12 +229,4 @@ Partial Public Class frmTukarTambah
 
     End Sub
 
-    ''' <summary>
-    ''' Doubles single quotes so a value can sit inside '...' in the filters above, so "a'b" becomes
-    ''' "a''b". Nothing is returned unchanged.
-    ''' </summary>
-    Private Function SqlText(ByVal sValue As String) As String
-        If sValue Is Nothing Then Return sValue
-        Return sValue.Replace("'", "''")
-    End Function
 End Class
