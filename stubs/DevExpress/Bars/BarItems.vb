@@ -204,7 +204,7 @@ Namespace DevExpress.XtraBars
             Dim cb = TryCast(si, ToolStripComboBox)
             If cb IsNot Nothing Then
                 cb.ToolTipText = Caption
-                cb.SelectedIndex = cb.Items.IndexOf(EditValue)
+                cb.SelectedIndex = If(EditValue Is Nothing, -1, cb.Items.IndexOf(EditValue))
             End If
         End Sub
     End Class

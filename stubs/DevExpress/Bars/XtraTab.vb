@@ -50,7 +50,7 @@ Namespace DevExpress.XtraTab
         ''' <summary>Shows the visible pages, in the order of TabPages, and keeps the selection where it can.</summary>
         Friend Sub SyncPages()
             Dim shown = TabPages.Where(Function(p) p.PageVisible).ToList()
-            If Not shown.SequenceEqual(MyBase.TabPages.Cast(Of TabPage)()) Then
+            If Not shown.SequenceEqual(MyBase.TabPages.OfType(Of XtraTabPage)()) Then
                 syncing = True
                 MyBase.TabPages.Clear()
                 For Each p In shown
