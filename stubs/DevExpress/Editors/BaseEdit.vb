@@ -14,7 +14,6 @@ Namespace DevExpress.XtraEditors
         Inherits Control
 
         Public Property ToolTip As String = ""
-        Public Property SuperTip As SuperToolTip
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
     End Class
 
@@ -117,19 +116,13 @@ Namespace DevExpress.XtraEditors
             Return value
         End Function
 
-        ''' <summary>Takes a new value: EditValueChanging may refuse it, EditValueChanged follows.</summary>
+        ''' <summary>Takes a new value and raises EditValueChanged when it differs from the old one.</summary>
         Protected Sub SetEditValue(value As Object, updateText As Boolean)
             If Object.Equals(fEditValue, value) Then
                 If updateText Then UpdateDisplay()
                 Return
             End If
-            Dim changing As New ChangingEventArgs(fEditValue, value)
-            fProperties.RaiseEditValueChanging(Me, changing)
-            If changing.Cancel Then
-                UpdateDisplay()
-                Return
-            End If
-            fEditValue = changing.NewValue
+            fEditValue = value
             If updateText Then UpdateDisplay()
             OnEditValueChanged()
         End Sub
@@ -151,18 +144,6 @@ Namespace DevExpress.XtraEditors
             End RemoveHandler
             RaiseEvent(sender As Object, e As EventArgs)
                 fProperties.RaiseEditValueChanged(sender, e)
-            End RaiseEvent
-        End Event
-
-        Public Custom Event EditValueChanging As ChangingEventHandler
-            AddHandler(value As ChangingEventHandler)
-                AddHandler fProperties.EditValueChanging, value
-            End AddHandler
-            RemoveHandler(value As ChangingEventHandler)
-                RemoveHandler fProperties.EditValueChanging, value
-            End RemoveHandler
-            RaiseEvent(sender As Object, e As ChangingEventArgs)
-                fProperties.RaiseEditValueChanging(sender, e)
             End RaiseEvent
         End Event
 
@@ -238,7 +219,7 @@ Namespace DevExpress.XtraEditors
     Partial Public Class TextEdit
         Inherits BaseEdit
 
-        Friend ReadOnly MaskBox As New TextBox
+        Friend ReadOnly MaskBox As New EditorTextBox(Me)
         Private fUpdating As Boolean
 
         Public Sub New()
@@ -328,11 +309,37 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
+        ''' <summary>Whether the editor takes a key itself (the keys of an open drop-down).</summary>
+        Friend Overridable Function WantsKey(keyData As Keys) As Boolean
+            Return False
+        End Function
+
         Protected Overridable ReadOnly Property IsTextDisabled As Boolean
             Get
                 Return False
             End Get
         End Property
+    End Class
+
+    ''' <summary>The TextBox of a text editor: keys that the editor wants (those of its open drop-down) stay with it
+    ''' rather than go to the dialog keys of the form or of a grid that holds it.</summary>
+    Friend Class EditorTextBox
+        Inherits TextBox
+
+        Private ReadOnly fOwner As TextEdit
+
+        Friend Sub New(owner As TextEdit)
+            fOwner = owner
+        End Sub
+
+        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+            Return fOwner.WantsKey(keyData) OrElse MyBase.IsInputKey(keyData)
+        End Function
+
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+            If fOwner.WantsKey(keyData) Then Return False
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
     End Class
 
     ''' <summary>A text editor with buttons beside the text; a click on one raises ButtonClick.</summary>

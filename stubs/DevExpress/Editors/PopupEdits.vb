@@ -97,7 +97,9 @@ Namespace DevExpress.XtraEditors
         ''' <summary>The drop-down: a list of the choices, on the current one; a click takes one.</summary>
         Protected Overridable Function CreatePopupContent() As Control
             If GetListItems() Is Nothing Then Return Nothing
-            Dim list As New ListBox With {.IntegralHeight = False, .Font = Font}
+            ' A binding context of its own: adding a list to a form without one would make the form
+            ' create its own, which rebinds the form's data-bound controls (a grid closes its cell editor).
+            Dim list As New PopupList With {.IntegralHeight = False, .Font = Font, .BindingContext = New BindingContext()}
             FillPopupList(list)
             AddHandler list.MouseClick,
                 Sub(s, e)
@@ -137,6 +139,10 @@ Namespace DevExpress.XtraEditors
                 Case Else : Return False
             End Select
             Return True
+        End Function
+
+        Friend Overrides Function WantsKey(keyData As Keys) As Boolean
+            Return IsPopupOpen AndAlso (keyData = Keys.Escape OrElse keyData = Keys.Enter OrElse keyData = Keys.Up OrElse keyData = Keys.Down OrElse keyData = Keys.Left OrElse keyData = Keys.Right)
         End Function
 
         Protected Overridable ReadOnly Property PopupWidth As Integer
@@ -180,6 +186,23 @@ Namespace DevExpress.XtraEditors
             If disposing Then ClosePopup()
             MyBase.Dispose(disposing)
         End Sub
+
+        ''' <summary>A drop-down list that a click does not focus, so that the editor keeps the focus.</summary>
+        Private Class PopupList
+            Inherits ListBox
+
+            Public Sub New()
+                SetStyle(ControlStyles.Selectable, False)
+            End Sub
+        End Class
+
+        Protected Class PopupCalendar
+            Inherits MonthCalendar
+
+            Public Sub New()
+                SetStyle(ControlStyles.Selectable, False)
+            End Sub
+        End Class
     End Class
 
     ''' <summary>A text editor with a list of items; the edit value is the chosen item (or the typed text).</summary>
@@ -221,15 +244,6 @@ Namespace DevExpress.XtraEditors
             Set(value As Integer)
                 Dim items = GetListItems()
                 EditValue = If(value >= 0 AndAlso value < items.Count, items(value).Value, Nothing)
-            End Set
-        End Property
-
-        Public Overridable Property SelectedItem As Object
-            Get
-                Return If(SelectedIndex < 0, Nothing, EditValue)
-            End Get
-            Set(value As Object)
-                EditValue = value
             End Set
         End Property
 
@@ -285,16 +299,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function GetListItems() As IList(Of KeyValuePair(Of String, Object))
             Return Properties.Items.Select(Function(i) New KeyValuePair(Of String, Object)(i.Description, i.Value)).ToList()
         End Function
-
-        Public Overrides Property SelectedItem As Object
-            Get
-                Return Properties.Items.GetItem(EditValue)
-            End Get
-            Set(value As Object)
-                Dim item = TryCast(value, ImageComboBoxItem)
-                EditValue = If(item Is Nothing, Nothing, item.Value)
-            End Set
-        End Property
 
         ''' <summary>Text that is no item's description leaves the value as it was.</summary>
         Protected Overrides Function ParseFreeText(text As String) As Object
@@ -422,13 +426,17 @@ Namespace DevExpress.XtraEditors
         Private Function ParseDate(text As String) As Object
             If text.Trim() = "" Then Return Nothing
             Dim d As Date
-            If Date.TryParseExact(text.Trim(), Properties.DateFormat, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
+            Dim format = Properties.DateFormat
+            If Date.TryParseExact(text.Trim(), format, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
+            ' Digits alone, as typed into the mask (01022024 for dd/MM/yyyy).
+            Dim digitsFormat = New String(format.Where(AddressOf Char.IsLetter).ToArray())
+            If text.Trim().All(AddressOf Char.IsDigit) AndAlso Date.TryParseExact(text.Trim(), digitsFormat, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
             If Date.TryParse(text, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
             Return Nothing
         End Function
 
         Protected Overrides Function CreatePopupContent() As Control
-            Dim calendar As New MonthCalendar With {.MaxSelectionCount = 1}
+            Dim calendar As New PopupCalendar With {.MaxSelectionCount = 1}
             If TypeOf EditValue Is Date Then calendar.SetDate(CDate(EditValue))
             calendar.Size = calendar.PreferredSize
             AddHandler calendar.DateSelected, Sub(s, e) AcceptPopupValue(e.Start.Date)
