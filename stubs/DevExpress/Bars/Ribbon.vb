@@ -35,7 +35,7 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Private initializing As Boolean
         Private dirty As Boolean = True
-        Private appItem As ToolStripMenuItem
+        Private fDropDown As Object
 
         Public Event ItemPress As ItemClickEventHandler
         Public Event ItemClick As ItemClickEventHandler
@@ -63,8 +63,18 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property ApplicationIcon As Bitmap
         Public Property ShowToolbarCustomizeItem As Boolean = True
         Public Property StatusBar As RibbonStatusBar
-        ''' <summary>What the application button opens: a PopupMenu (ApplicationMenu) or a BackstageViewControl.</summary>
+        ''' <summary>What the application button opens: a PopupMenu (ApplicationMenu) or a BackstageViewControl, hidden until then.</summary>
         Public Property ApplicationButtonDropDownControl As Object
+            Get
+                Return fDropDown
+            End Get
+            Set(value As Object)
+                fDropDown = value
+                Dim backstage = TryCast(value, BackstageViewControl)
+                If backstage IsNot Nothing Then backstage.Visible = False
+                Changed()
+            End Set
+        End Property
 
         ''' <summary>A minimized ribbon shows its page headers only, as this menu always does.</summary>
         Public Property Minimized As Boolean
@@ -100,11 +110,11 @@ Namespace DevExpress.XtraBars.Ribbon
         Private Sub Rebuild()
             dirty = False
             MyBase.Items.Clear()
-            appItem = New ToolStripMenuItem("Menu", ApplicationIcon)
+            Dim appItem As New ToolStripMenuItem("Menu", ApplicationIcon)
             AddHandler appItem.Click, AddressOf OnApplicationButton
-            appItem.Visible = ApplicationButtonDropDownControl IsNot Nothing OrElse ApplicationButtonClickEvent IsNot Nothing
+            appItem.Visible = fDropDown IsNot Nothing OrElse ApplicationButtonClickEvent IsNot Nothing
             MyBase.Items.Add(appItem)
-            Dim popup = TryCast(ApplicationButtonDropDownControl, PopupMenu)
+            Dim popup = TryCast(fDropDown, PopupMenu)
             If popup IsNot Nothing Then popup.ItemLinks.FillStrip(appItem.DropDownItems)
             For Each p In Pages
                 MyBase.Items.Add(p.CreateMenu())
@@ -114,7 +124,7 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Private Sub OnApplicationButton(sender As Object, e As EventArgs)
             RaiseEvent ApplicationButtonClick(Me, EventArgs.Empty)
-            Dim backstage = TryCast(ApplicationButtonDropDownControl, BackstageViewControl)
+            Dim backstage = TryCast(fDropDown, BackstageViewControl)
             If backstage IsNot Nothing Then
                 backstage.Visible = Not backstage.Visible
                 If backstage.Visible Then backstage.BringToFront()
