@@ -271,7 +271,6 @@ Namespace DevExpress.XtraBars
             Return link
         End Function
 
-
         Protected Overrides Sub InsertItem(index As Integer, link As BarItemLink)
             link.Owner = Me
             link.Item.Links.Add(link)
@@ -332,7 +331,6 @@ Namespace DevExpress.XtraBars
             Me.links = links
         End Sub
 
-
         Protected Overrides Sub InsertItem(index As Integer, info As LinkPersistInfo)
             MyBase.InsertItem(index, info)
             links.Add(info.Item, info.BeginGroup)
@@ -348,7 +346,6 @@ Namespace DevExpress.XtraBars
         Friend Sub New(host As IBarItemHost)
             Me.host = host
         End Sub
-
 
         Protected Overrides Sub InsertItem(index As Integer, item As BarItem)
             item.Host = host

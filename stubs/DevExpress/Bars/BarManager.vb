@@ -97,7 +97,6 @@ Namespace DevExpress.XtraBars
             Me.manager = manager
         End Sub
 
-
         Protected Overrides Sub InsertItem(index As Integer, bar As Bar)
             bar.Manager = manager
             MyBase.InsertItem(index, bar)

@@ -81,7 +81,6 @@ Namespace DevExpress.XtraTab
             Me.owner = owner
         End Sub
 
-
         Protected Overrides Sub InsertItem(index As Integer, page As XtraTabPage)
             page.Owner = owner
             MyBase.InsertItem(index, page)
