@@ -31,6 +31,13 @@ Partial Public Class frmReturPembelian
     Friend WithEvents RepositoryItemButtonEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
     Friend WithEvents RepositoryItemSpinEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
 
+  ''' <summary>The print choices of panelTipeCetak: its Faktur, Struct and Tanda Terima buttons.</summary>
+  Private Enum etipeCetak
+      Faktur
+      Struct
+      TandaTerima
+  End Enum
+
   ''' <summary>
   ''' Until assigned, TipeCetak holds the enum member whose value is zero.
   ''' </summary>

@@ -145,8 +145,8 @@ Public Class frmDiscTransaksi
                 sSQL = "UPDATE TJUALB SET TOTAL=(HARGA*QTY)-NILAI_DISC-IFNULL(HPPN,0) WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
 
-                Call frmPenjualan.RefreshGrid(txtFaktur.Text, "")
-                Call frmPenjualan.HitungTotal()
+                Call frmPenjualan2.RefreshGrid(txtFaktur.Text, "")
+                Call frmPenjualan2.HitungTotal()
             Case eJTrans.ReturPembelian
                 sSQL = "UPDATE TRETURBELIB SET DISC1=" & txtDiscPersen.Value & ",NILAI_DISC1=" & txtDisc.Value & ",DISC2=" & txtDiscPersen2.Value & ",NILAI_DISC2=" & txtDisc2.Value & ",DISC3=" & txtDiscPersen3.Value & ",NILAI_DISC3=" & txtDisc3.Value & ",NILAI_DISC=QTY*" & txtDisc.Value + txtDisc2.Value + txtDisc3.Value & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)

@@ -54,8 +54,8 @@ Public Class frmEditTransaksi
                 frmPembelian.RefreshGrid(sEdit.FAKTUR, "")
                 frmPembelian.HitungTotal()
             Case sForm.TJUALB
-                frmPenjualan.RefreshGrid(sEdit.FAKTUR, "")
-                frmPenjualan.HitungTotal()
+                frmPenjualan2.RefreshGrid(sEdit.FAKTUR, "")
+                frmPenjualan2.HitungTotal()
             Case sForm.TPERSEDIAANAWALB
                 frmPersediaanAwal.RefreshGrid(sEdit.FAKTUR, "")
             Case sForm.TREFUNDBELIB

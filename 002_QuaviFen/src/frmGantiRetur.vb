@@ -48,6 +48,13 @@ Partial Public Class frmGantiRetur
     Friend WithEvents RepositoryItemButtonEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
     Friend WithEvents RepositoryItemSpinEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
 
+    ''' <summary>The print choices, as in frmGantiRetur2.</summary>
+    Private Enum tipeCetak
+        FakturStandard
+        FakturDenganHarga
+        FakturDenganSparepart
+    End Enum
+
     Private eTipeCetak As tipeCetak
     ''' <summary>
     ''' The table starts as Nothing and is only usable after code assigns it.

@@ -4,7 +4,7 @@ Public Class frmInputDetail
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         ' Saves the memo to SN of the TJUALB row matched by frmPenjualan's invoice number and the
         ' hidden txtRecnum, so both must already be filled.
-        sSQL = "UPDATE TJUALB SET SN='" & SqlText(txtMemo.Text) & "' WHERE NO_FAKTUR='" & SqlText(frmPenjualan.txtFaktur.Text) & "' AND RECNUM='" & SqlText(txtRecnum.Text) & "'"
+        sSQL = "UPDATE TJUALB SET SN='" & SqlText(txtMemo.Text) & "' WHERE NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "' AND RECNUM='" & SqlText(txtRecnum.Text) & "'"
         ExecuteSQL(sSQL)
         Me.Close()
     End Sub

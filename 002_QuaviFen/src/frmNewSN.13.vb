@@ -68,7 +68,7 @@ Partial Public Class frmNewSN
                 ' bOtorisasiF4 makes the credit-limit check run only for the first serial of this
                 ' form instance. The shown code sets it True but never resets it.
                 If bOtorisasiF4 = False Then
-                    If Not BatasKreditPelanggan(frmPenjualan.txtPelanggan.Text, snHarga) Then Exit Sub
+                    If Not BatasKreditPelanggan(frmPenjualan2.txtPelanggan.Text, snHarga) Then Exit Sub
                     bOtorisasiF4 = True
                 End If
                 ' The below-HPP check runs only when CEK_HPP_SN_JUAL is "0".
@@ -150,14 +150,14 @@ Partial Public Class frmNewSN
                     sRecnuMBARANG = 0
                     ' A customer with a price group is priced from MKLPHARGA STD_JUAL instead of
                     ' MBARANG HJUAL.
-                    If GetFieldValue("MPELANGGAN", "KODE='" & SqlText(frmPenjualan.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString <> "" Then
-                        snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & SqlText(GetFieldValue("MPELANGGAN", "KODE='" & SqlText(frmPenjualan.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString) & "' AND KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "STD_JUAL", "")
+                    If GetFieldValue("MPELANGGAN", "KODE='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString <> "" Then
+                        snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & SqlText(GetFieldValue("MPELANGGAN", "KODE='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString) & "' AND KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "STD_JUAL", "")
                     End If
                 End If
 
                 If bOtorisasiF4 = False Then
                     ' The credit limit is checked against the price just loaded for this serial.
-                    If Not BatasKreditPelanggan(frmPenjualan.txtPelanggan.Text, snHarga) Then Exit Sub
+                    If Not BatasKreditPelanggan(frmPenjualan2.txtPelanggan.Text, snHarga) Then Exit Sub
                     bOtorisasiF4 = True
                 End If
             End If

@@ -119,8 +119,8 @@ Partial Public Class frmNewSN
 
                                 snHarga = GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "HJUAL", "")
 
-                                If GetFieldValue("MPELANGGAN", "KODE='" & frmPenjualan.txtPelanggan.Text & "'", "KLP_HARGA", "").ToString <> "" Then
-                                    snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & GetFieldValue("MPELANGGAN", "KODE='" & frmPenjualan.txtPelanggan.Text & "'", "KLP_HARGA", "").ToString & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "'", "STD_JUAL", "")
+                                If GetFieldValue("MPELANGGAN", "KODE='" & frmPenjualan2.txtPelanggan.Text & "'", "KLP_HARGA", "").ToString <> "" Then
+                                    snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & GetFieldValue("MPELANGGAN", "KODE='" & frmPenjualan2.txtPelanggan.Text & "'", "KLP_HARGA", "").ToString & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "'", "STD_JUAL", "")
                                 End If
                             End If
 
@@ -136,15 +136,15 @@ Partial Public Class frmNewSN
                             End If
 
                             sRecnuMBARANG = GetFieldValue("TJUALB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' ", "RECNUM", "").ToString
-                            frmPenjualan.RefreshGrid(Me.txtNoFaktur.Text, "")
+                            frmPenjualan2.RefreshGrid(Me.txtNoFaktur.Text, "")
                         End If
 
                         'insert data 
                         Dim sINPOS As String = GetINPOS(fif)
                         If InsertTableSN(sINPOS, 0) Then
-                            sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='C',NFORM='Penjualan',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmPenjualan.txtRef.Text & "',"
-                            sSQL = sSQL + "TGL='" & frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan.txtPelanggan.Text & "',NRELASI='" & frmPenjualan.txtNamaPelanggan.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & frmPenjualan.txtKet.Text & "' WHERE SN='" & fif & "'"
+                            sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='C',NFORM='Penjualan',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmPenjualan2.txtRef.Text & "',"
+                            sSQL = sSQL + "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan2.txtPelanggan.Text & "',NRELASI='" & frmPenjualan2.txtNamaPelanggan.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
+                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & frmPenjualan2.txtKet.Text & "' WHERE SN='" & fif & "'"
                             If ModuleProject.bExecuteSQL(sSQL, True, False) = False Then
                                 bValidTransaction = False
                             End If

@@ -203,8 +203,8 @@ Partial Public Class frmNewSN
                                 ' MKLPHARGA STD_JUAL when the customer has a price group.
                                 snHarga = CType(GetFieldValue("MBARANG", "KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "HJUAL", ""), Double)
 
-                                If GetFieldValue("MPELANGGAN", "KODE='" + SqlText(frmPenjualan.txtPelanggan.Text) + "'", "KLP_HARGA", "").ToString <> "" Then
-                                    snHarga = CDbl(GetFieldValue("MKLPHARGA", "KODE_HARGA='" + SqlText(GetFieldValue("MPELANGGAN", "KODE='" + SqlText(frmPenjualan.txtPelanggan.Text) + "'", "KLP_HARGA", "").ToString) + "' AND KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "STD_JUAL", ""))
+                                If GetFieldValue("MPELANGGAN", "KODE='" + SqlText(frmPenjualan2.txtPelanggan.Text) + "'", "KLP_HARGA", "").ToString <> "" Then
+                                    snHarga = CDbl(GetFieldValue("MKLPHARGA", "KODE_HARGA='" + SqlText(GetFieldValue("MPELANGGAN", "KODE='" + SqlText(frmPenjualan2.txtPelanggan.Text) + "'", "KLP_HARGA", "").ToString) + "' AND KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "STD_JUAL", ""))
                                 End If
                             End If
 
@@ -222,7 +222,7 @@ Partial Public Class frmNewSN
                             ' after the insert so it also covers an existing line.
                             sRecnuMBARANG = GetFieldValue("TJUALB", "NO_FAKTUR='" + SqlText(txtNoFaktur.Text) + "' AND KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "' AND GD='" + SqlText(snGD) + "' ", "RECNUM", "").ToString
 
-                            frmPenjualan.RefreshGrid(txtNoFaktur.Text, "")
+                            frmPenjualan2.RefreshGrid(txtNoFaktur.Text, "")
                         End If
 
                         'update status sn
@@ -230,9 +230,9 @@ Partial Public Class frmNewSN
                         ' A sale sets MK to 'K'. The next sale or transfer of this serial then
                         ' fails the MK check and is logged as sold or out.
                         If InsertTableSN(NewINPOS, 0) = True Then
-                            sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" + SqlText(NewINPOS) + "',JFORM='C',NFORM='Penjualan',BUKTI='" + SqlText(txtNoFaktur.Text) + "',REF='" + SqlText(frmPenjualan.txtRef.Text) + "',"
-                            sSQL = sSQL + "TGL='" + frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',RELASI='" + SqlText(frmPenjualan.txtPelanggan.Text) + "',NRELASI='" + SqlText(frmPenjualan.txtNamaPelanggan.Text) + "',GD='" + SqlText(snGD) + "',NGD='" + SqlText(GetFieldValue("MGUDANG", "KODE='" + SqlText(snGD) + "'", "NAMA", "").ToString) + "',"
-                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" + SqlText(frmPenjualan.txtKet.Text) + "' WHERE SN='" + SqlText(txtSerial.Text) + "'"
+                            sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" + SqlText(NewINPOS) + "',JFORM='C',NFORM='Penjualan',BUKTI='" + SqlText(txtNoFaktur.Text) + "',REF='" + SqlText(frmPenjualan2.txtRef.Text) + "',"
+                            sSQL = sSQL + "TGL='" + frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',RELASI='" + SqlText(frmPenjualan2.txtPelanggan.Text) + "',NRELASI='" + SqlText(frmPenjualan2.txtNamaPelanggan.Text) + "',GD='" + SqlText(snGD) + "',NGD='" + SqlText(GetFieldValue("MGUDANG", "KODE='" + SqlText(snGD) + "'", "NAMA", "").ToString) + "',"
+                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" + SqlText(frmPenjualan2.txtKet.Text) + "' WHERE SN='" + SqlText(txtSerial.Text) + "'"
                             If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
                         End If
 

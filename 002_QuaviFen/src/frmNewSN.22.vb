@@ -76,9 +76,9 @@ Partial Public Class frmNewSN
 					sSQL += "'" & sRecnuMBARANG & "','" & sNoFakturSQL & "','" & snKLP & "','" & snKode & "','" & sSerialSQL & "','" & Now.ToString("yyyy/MM/dd") & "','" & sINPOS & "')" & vbCrLf
 					ExecuteSQL(sSQL)
 
-					sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='C',NFORM='Penjualan',BUKTI='" & sNoFakturSQL & "',REF='" & MySqlHelper.EscapeString(frmPenjualan.txtRef.Text) & "',"
-					sSQL += "TGL='" & frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & MySqlHelper.EscapeString(frmPenjualan.txtPelanggan.Text) & "',NRELASI='" & MySqlHelper.EscapeString(frmPenjualan.txtNamaPelanggan.Text) & "',GD='" & snGD & "',NGD='" & MySqlHelper.EscapeString(GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
-					sSQL += "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & MySqlHelper.EscapeString(frmPenjualan.txtKet.Text) & "' WHERE SN='" & sSerialSQL & "'"
+					sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='C',NFORM='Penjualan',BUKTI='" & sNoFakturSQL & "',REF='" & MySqlHelper.EscapeString(frmPenjualan2.txtRef.Text) & "',"
+					sSQL += "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & MySqlHelper.EscapeString(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & MySqlHelper.EscapeString(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & snGD & "',NGD='" & MySqlHelper.EscapeString(GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
+					sSQL += "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & MySqlHelper.EscapeString(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & sSerialSQL & "'"
 					ExecuteSQL(sSQL)
 				Catch ex As Exception
 					MemoEdit3.Text += sSerial & " : " & ex.Message & vbCrLf

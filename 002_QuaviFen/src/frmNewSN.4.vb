@@ -80,7 +80,7 @@ Partial Public Class frmNewSN
         dQTY2 = CELLULAR.GetFieldValue("TJUALB", "NO_FAKTUR='" & NoFakturSQL() & "' AND RECNUM='" & sRecnuMBARANG & "'", "TOTAL", "")
 
         If CELLULAR.GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1" Then
-            frmPenjualan.HitungTotal()
+            frmPenjualan2.HitungTotal()
         Else
             frmPenjualan2.HitungTotal()
         End If

@@ -22,9 +22,9 @@ Partial Public Class frmNewSN
             Case sForm.TJUALC
                 Call JualClosing()
                 Call UpdateGridJual()
-                frmPenjualan.RefreshGrid(txtNoFaktur.Text, "")
-                frmPenjualan.HitungTotal()
-                Dim sKodePelanggan As String = frmPenjualan.txtPelanggan.Text
+                frmPenjualan2.RefreshGrid(txtNoFaktur.Text, "")
+                frmPenjualan2.HitungTotal()
+                Dim sKodePelanggan As String = frmPenjualan2.txtPelanggan.Text
                 ' When LEVEL_HARGA_JUAL is not "1", the customer is read from frmPenjualan2
                 ' instead of frmPenjualan.
                 If GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString <> "1" Then
@@ -204,8 +204,8 @@ Partial Public Class frmNewSN
                 Dim sNamaMBarang As String = GetFieldValue("MBARANG", "KLP='" & EscapeSql(sKodeKlp) & "' AND KODE='" & EscapeSql(sKodeMBarang) & "'", "NAMA", "").ToString
                 ' A customer price group replaces the HJUAL price with this item's STD_JUAL from
                 ' MKLPHARGA.
-                If GetFieldValue("MPELANGGAN", "KODE='" & EscapeSql(frmPenjualan.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString <> "" Then
-                    dStdJual = CType(GetFieldValue("MKLPHARGA", "KODE_HARGA='" & EscapeSql(GetFieldValue("MPELANGGAN", "KODE='" & EscapeSql(frmPenjualan.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString) & "' AND KLP='" & EscapeSql(sKodeKlp) & "' AND KODE='" & EscapeSql(sKodeMBarang) & "'", "STD_JUAL", ""), Double)
+                If GetFieldValue("MPELANGGAN", "KODE='" & EscapeSql(frmPenjualan2.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString <> "" Then
+                    dStdJual = CType(GetFieldValue("MKLPHARGA", "KODE_HARGA='" & EscapeSql(GetFieldValue("MPELANGGAN", "KODE='" & EscapeSql(frmPenjualan2.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString) & "' AND KLP='" & EscapeSql(sKodeKlp) & "' AND KODE='" & EscapeSql(sKodeMBarang) & "'", "STD_JUAL", ""), Double)
                 End If
 
                 ' A TJUALB line is found or created here only when bCtrl_F4 is set. Otherwise
@@ -243,9 +243,9 @@ Partial Public Class frmNewSN
                         sSQL += "'" & CInt(sRecnuMBARANG) & "','" & EscapeSql(txtNoFaktur.Text) & "','" & EscapeSql(sKodeKlp) & "','" & EscapeSql(sKodeMBarang) & "','" & EscapeSql(sSN) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & EscapeSql(sKodeMSATLokasi) & "',0)" & vbCrLf
                         Call ExecuteSQL(sSQL)
 
-                        sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & EscapeSql(sKodeMSATLokasi) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & EscapeSql(txtNoFaktur.Text) & "',REF='" & EscapeSql(frmPenjualan.txtRef.Text) & "',"
-                        sSQL += "TGL='" & frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmPenjualan.txtPelanggan.Text) & "',NRELASI='" & EscapeSql(frmPenjualan.txtNamaPelanggan.Text) & "',GD='" & EscapeSql(sGD) & "',NGD='" & EscapeSql(GetFieldValue("MGUDANG", "KODE='" & EscapeSql(sGD) & "'", "NAMA", "").ToString) & "',"
-                        sSQL += "GD2='',NGD2='',HARGA=" & dStdJual & ",KET='" & EscapeSql(frmPenjualan.txtKet.Text) & "' WHERE SN='" & EscapeSql(sSN) & "'"
+                        sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & EscapeSql(sKodeMSATLokasi) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & EscapeSql(txtNoFaktur.Text) & "',REF='" & EscapeSql(frmPenjualan2.txtRef.Text) & "',"
+                        sSQL += "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & EscapeSql(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & EscapeSql(sGD) & "',NGD='" & EscapeSql(GetFieldValue("MGUDANG", "KODE='" & EscapeSql(sGD) & "'", "NAMA", "").ToString) & "',"
+                        sSQL += "GD2='',NGD2='',HARGA=" & dStdJual & ",KET='" & EscapeSql(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & EscapeSql(sSN) & "'"
                         Call ExecuteSQL(sSQL)
                     Catch ex As Exception
 

@@ -23,8 +23,8 @@ Partial Public Class frmNewSN
                 Dim snHarga As Double = 0.0
                 If CDbl(GetFieldValue("MSYSTEM", "", "DEFAULT_HJUAL", "")) = 0 Then
                     snHarga = GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "HJUAL", "")
-                    If GetFieldValue("MPELANGGAN", "KODE='" & frmPenjualan.txtPelanggan.Text & "'", "KLP_HARGA", "").ToString <> "" Then
-                        snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & GetFieldValue("MPELANGGAN", "KODE='" & frmPenjualan.txtPelanggan.Text & "'", "KLP_HARGA", "").ToString & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "'", "STD_JUAL", "")
+                    If GetFieldValue("MPELANGGAN", "KODE='" & frmPenjualan2.txtPelanggan.Text & "'", "KLP_HARGA", "").ToString <> "" Then
+                        snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & GetFieldValue("MPELANGGAN", "KODE='" & frmPenjualan2.txtPelanggan.Text & "'", "KLP_HARGA", "").ToString & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "'", "STD_JUAL", "")
                     End If
                 Else
                     snHarga = GetHargaJualTerakhir(snKLP, snKode)
@@ -39,14 +39,14 @@ Partial Public Class frmNewSN
                     sSQL &= "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0," & snHarga & ",0,'" & snINPOS_IMEITEMP & "')"
                     ExecuteSQL(sSQL)
                     sRecnuMBARANG = GetFieldValue("TJUALB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND INPOS='" & snINPOS_IMEITEMP & "' ", "RECNUM", "").ToString
-                    frmPenjualan.RefreshGrid(txtNoFaktur.Text, "")
+                    frmPenjualan2.RefreshGrid(txtNoFaktur.Text, "")
                 Else
                     sRecnuMBARANG = GetFieldValue("TJUALB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' ", "RECNUM", "").ToString
                 End If
 
-                sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT A.SN,A.KLP,A.KODE,A.GD,A.INPOS FROM(SELECT * FROM IMEITEMP WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS A LEFT JOIN (SELECT NO_FAKTUR,SN FROM TJUALC WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS B ON A.SN=B.SN WHERE B.SN IS NULL AND A.KLP='" & snKLP & "' AND A.KODE='" & snKode & "' AND A.GD='" & snGD & "') A ON STATUS_SN.SN=A.SN SET MK='K',STATUS_SN.INPOS=A.INPOS,JFORM='C',NFORM='Penjualan',BUKTI='" & txtNoFaktur.Text & "',REF='" & frmPenjualan.txtRef.Text & "',"
-                sSQL &= "TGL='" & frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan.txtPelanggan.Text & "',NRELASI='" & frmPenjualan.txtNamaPelanggan.Text & "',STATUS_SN.GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                sSQL &= "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & frmPenjualan.txtKet.Text & "' "
+                sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT A.SN,A.KLP,A.KODE,A.GD,A.INPOS FROM(SELECT * FROM IMEITEMP WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS A LEFT JOIN (SELECT NO_FAKTUR,SN FROM TJUALC WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS B ON A.SN=B.SN WHERE B.SN IS NULL AND A.KLP='" & snKLP & "' AND A.KODE='" & snKode & "' AND A.GD='" & snGD & "') A ON STATUS_SN.SN=A.SN SET MK='K',STATUS_SN.INPOS=A.INPOS,JFORM='C',NFORM='Penjualan',BUKTI='" & txtNoFaktur.Text & "',REF='" & frmPenjualan2.txtRef.Text & "',"
+                sSQL &= "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan2.txtPelanggan.Text & "',NRELASI='" & frmPenjualan2.txtNamaPelanggan.Text & "',STATUS_SN.GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
+                sSQL &= "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & frmPenjualan2.txtKet.Text & "' "
                 ExecuteSQL(sSQL)
 
                 sSQL = "INSERT INTO TJUALC(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN) " & vbCrLf
@@ -67,10 +67,10 @@ Partial Public Class frmNewSN
         End If
 
         UpdateGridJual()
-        frmPenjualan.RefreshGrid(txtNoFaktur.Text, "")
-        frmPenjualan.HitungTotal()
+        frmPenjualan2.RefreshGrid(txtNoFaktur.Text, "")
+        frmPenjualan2.HitungTotal()
 
-        UpdateBatasKreditPelanggan(frmPenjualan.txtPelanggan.Text)
+        UpdateBatasKreditPelanggan(frmPenjualan2.txtPelanggan.Text)
     End Sub
     Private Sub TukarTambahClosing()
         sSQL = "SELECT * FROM IMEITEMP WHERE RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND FLAG='1'"

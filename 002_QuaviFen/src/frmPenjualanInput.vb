@@ -80,7 +80,7 @@ Public Class frmPenjualanInput
 
             ' SIMPAN DETAIL PENJUALAN
             sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC1,NILAI_DISC1,DISC2,NILAI_DISC2,DISC3,NILAI_DISC3,DISC,NILAI_DISC,HARGA,TOTAL,HDISC,HONGKOS,HPPN,HLAIN2,HPP,INPOS,HPP_T2,LEVEL_JUAL,POIN) VALUES (" & vbCrLf
-            sSQL = sSQL & "'" & SqlText(frmPenjualan.txtFaktur.Text) & "','" & SqlText(txtKlpBarang.Text) & "','" & SqlText(txtKodeBarang.Text) & "','" & SqlText(txtTracking.Text) & "','" & SqlText(txtNamaBarang.Text) & "','" & SqlText(txtGD_d.Text) & "','" & txtQty.Value & "','" & SqlText(txtSatuan.Text) & "'," & vbCrLf
+            sSQL = sSQL & "'" & SqlText(frmPenjualan2.txtFaktur.Text) & "','" & SqlText(txtKlpBarang.Text) & "','" & SqlText(txtKodeBarang.Text) & "','" & SqlText(txtTracking.Text) & "','" & SqlText(txtNamaBarang.Text) & "','" & SqlText(txtGD_d.Text) & "','" & txtQty.Value & "','" & SqlText(txtSatuan.Text) & "'," & vbCrLf
             ' The discount and cost columns are written as zero. LEVEL_JUAL stores the combo index
             ' 0 to 2, the same index IsiHargaLevel maps to HJUAL, HJUAL2 or HJUAL3.
             sSQL = sSQL & "0,0,0,0,0,0,0,0,'" & txtHarga.Value & "','" & txtTotal.Value & "',0,0,0,0,0,'" & GetINPOS(txtKlpBarang.Text & "." & txtKodeBarang.Text) & "',0,'" & cboLevelHarga.SelectedIndex & "',0)" & vbCrLf
@@ -88,15 +88,15 @@ Public Class frmPenjualanInput
             ExecuteSQL(sSQL)
             ' The invoice grid and totals are refreshed right after the insert, before any serial
             ' number dialog opens.
-            frmPenjualan.RefreshGrid(frmPenjualan.txtFaktur.Text, "")
-            frmPenjualan.HitungTotal()
+            frmPenjualan2.RefreshGrid(frmPenjualan2.txtFaktur.Text, "")
+            frmPenjualan2.HitungTotal()
 
             ' Tracking type "1" asks for serial numbers. The sn* values and bCtrl_F4 are set here,
             ' before either dialog opens.
             If txtTracking.Text = "1" Then
                 bCtrl_F4 = False
                 snHarga = CDbl(txtHarga.Value)
-                snNota = frmPenjualan.txtFaktur.Text
+                snNota = frmPenjualan2.txtFaktur.Text
                 snKLP = txtKlpBarang.Text
                 snKode = txtKodeBarang.Text
                 snGD = txtGD_d.Text
@@ -107,18 +107,18 @@ Public Class frmPenjualanInput
                     frmNewSN.Refresh()
                     ' The highest RECNUM on this invoice is taken as the line just inserted, so
                     ' this lookup must stay after ExecuteSQL.
-                    frmNewSN.sRecnuMBARANG = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan.txtFaktur.Text) & "'", "MAX(RECNUM)", "").ToString
+                    frmNewSN.sRecnuMBARANG = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "'", "MAX(RECNUM)", "").ToString
                     frmNewSN.Text = "Serial Number - Penjualan"
                     frmNewSN.sn_Form = frmNewSN.sForm.TJUALC
                     frmNewSN.txtNamaBarang.Text = txtNamaBarang.Text
-                    frmNewSN.txtNoFaktur.Text = frmPenjualan.txtFaktur.Text
+                    frmNewSN.txtNoFaktur.Text = frmPenjualan2.txtFaktur.Text
                     frmNewSN.ShowDialog()
                     frmNewSN = Nothing
                 Else
                     frmSN_JUAL.Refresh()
-                    frmSN_JUAL.sRecnumBRG = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan.txtFaktur.Text) & "'", "MAX(RECNUM)", "").ToString
+                    frmSN_JUAL.sRecnumBRG = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "'", "MAX(RECNUM)", "").ToString
                     frmSN_JUAL.txtNamaBarang.Text = txtNamaBarang.Text
-                    frmSN_JUAL.txtNoFaktur.Text = frmPenjualan.txtFaktur.Text
+                    frmSN_JUAL.txtNoFaktur.Text = frmPenjualan2.txtFaktur.Text
                     frmSN_JUAL.ShowDialog()
                     frmSN_JUAL = Nothing
                 End If

@@ -6,6 +6,10 @@ Partial Public Class frmPrompt
     Inherits DevExpress.XtraEditors.XtraForm
 
     Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents HyperLinkEdit1 As DevExpress.XtraEditors.HyperLinkEdit
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents panelUtama As DevExpress.XtraEditors.PanelControl
     Friend WithEvents txtCari As DevExpress.XtraEditors.TextEdit
     Friend WithEvents cboCari As DevExpress.XtraEditors.ComboBoxEdit

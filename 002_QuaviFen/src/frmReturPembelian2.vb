@@ -37,6 +37,13 @@ Partial Public Class frmReturPembelian2
     Friend WithEvents txtRecnumC As DevExpress.XtraEditors.TextEdit
     Friend WithEvents RECNUM_C As DevExpress.XtraGrid.Columns.GridColumn
 
+    ''' <summary>The print choices of panelTipeCetak: its Faktur, Struct and Tanda Terima buttons.</summary>
+    Private Enum etipeCetak
+        Faktur
+        Struct
+        TandaTerima
+    End Enum
+
     Private TipeCetak As etipeCetak
     ''' <summary>
     ''' Rows here are written back through daTrading.Update, which sends only rows whose RowState is

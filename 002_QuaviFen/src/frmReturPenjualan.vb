@@ -28,6 +28,13 @@ Partial Public Class frmReturPenjualan
     Friend WithEvents RepositoryItemButtonEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
     Friend WithEvents RepositoryItemSpinEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
 
+    ''' <summary>The print choices of panelTipeCetak: its Faktur, Struct and Tanda Terima buttons.</summary>
+    Private Enum etipeCetak
+        Faktur
+        Struct
+        TandaTerima
+    End Enum
+
     ''' <summary>
     ''' Until it is assigned, TipeCetak holds the enum's zero value, which is the default for any
     ''' enum field.

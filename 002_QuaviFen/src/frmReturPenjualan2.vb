@@ -41,6 +41,13 @@ Partial Public Class frmReturPenjualan2
     Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents repEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
 
+    ''' <summary>The print choices of panelTipeCetak: its Faktur, Struct and Tanda Terima buttons.</summary>
+    Private Enum etipeCetak
+        Faktur
+        Struct
+        TandaTerima
+    End Enum
+
     ''' <summary>
     ''' The value is not set in these declarations, so it holds its type's default until it is
     ''' assigned.

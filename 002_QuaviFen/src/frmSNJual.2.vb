@@ -16,7 +16,7 @@ Partial Public Class frmSNJual
         Try
             sSQL = "SELECT * FROM IMEITEMP WHERE NO_FAKTUR=@NO_FAKTUR " & IIf(bCtrl_F4, "", " AND RECNUM_BARANG=@RECNUM_BARANG") & " " & IIf(bCari, "AND SN LIKE @SN", "") & " ORDER BY RECNUM"
             daTrading = New MySqlDataAdapter(sSQL, CN)
-            daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", frmPenjualan.txtFaktur.Text)
+            daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", frmPenjualan2.txtFaktur.Text)
             daTrading.SelectCommand.Parameters.AddWithValue("@RECNUM_BARANG", txtRecnumBarang.Text)
             daTrading.SelectCommand.Parameters.AddWithValue("@SN", IIf(txtCariSN.Text.Contains("%"), txtCariSN.Text, "%" & txtCariSN.Text & "%"))
             cbTrading = New MySqlCommandBuilder(rsDA)
@@ -74,7 +74,7 @@ Partial Public Class frmSNJual
             ExecuteSQL(sSQL)
         End If
         dTot = GetFieldValue("TJUALB", "NO_FAKTUR='" & snNota & "' AND RECNUM='" & txtRecnumBarang.Text & "'", "TOTAL", "")
-        Call UpdateBatasKreditPelanggan(frmPenjualan.txtPelanggan.Text)
+        Call UpdateBatasKreditPelanggan(frmPenjualan2.txtPelanggan.Text)
         ExecuteSQL("DELETE FROM IMEITEMP WHERE NO_FAKTUR='" & snNota & "'")
         bCtrl_F4 = False
     End Sub

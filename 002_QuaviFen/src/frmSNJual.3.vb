@@ -55,7 +55,7 @@ Partial Public Class frmSNJual
                 End If
 
                 If Not bOtorisasiF4 Then
-                    If Not BatasKreditPelanggan(frmPenjualan.txtPelanggan.Text, snHarga) Then
+                    If Not BatasKreditPelanggan(frmPenjualan2.txtPelanggan.Text, snHarga) Then
                         Exit Sub
                     End If
                     bOtorisasiF4 = True
@@ -77,23 +77,23 @@ Partial Public Class frmSNJual
                 End If
 
                 If Not bOtorisasiF4 Then
-                    If Not BatasKreditPelanggan(frmPenjualan.txtPelanggan.Text, snHarga) Then
+                    If Not BatasKreditPelanggan(frmPenjualan2.txtPelanggan.Text, snHarga) Then
                         Exit Sub
                     End If
                     bOtorisasiF4 = True
                 End If
 
-                If Not bValidFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan.txtFaktur.Text) & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' ") Then
+                If Not bValidFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' ") Then
                     sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                     sSQL = sSQL & "VALUES ('" & snNota & "','" & snKLP & "','" & snKode & "',1,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "NAMA", "").ToString) & "','" & snGD & "',"
                     sSQL = sSQL & "0,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString) & "',0,0," & snHarga & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
 
                     ExecuteSQL(sSQL)
-                    frmPenjualan.RefreshGrid(frmPenjualan.txtFaktur.Text, "")
+                    frmPenjualan2.RefreshGrid(frmPenjualan2.txtFaktur.Text, "")
                 End If
                 'Didapatkan recnum barang disini
                 'Disimpan di form ini (Detile Barang)
-                txtRecnumBarang.Text = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan.txtFaktur.Text) & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' ", "RECNUM", "").ToString
+                txtRecnumBarang.Text = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' ", "RECNUM", "").ToString
             End If
 
             CON = New MySqlConnection(CONNECTION_STRING)
@@ -111,9 +111,9 @@ Partial Public Class frmSNJual
             If InsertTableSN(sINPOS) Then
                 'Update serial number keluar
                 Try
-                    sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlText(sINPOS) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & snNota & "',REF='" & SqlText(frmPenjualan.txtRef.Text) & "',"
-                    sSQL = sSQL & "TGL='" & frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPenjualan.txtPelanggan.Text) & "',NRELASI='" & SqlText(frmPenjualan.txtNamaPelanggan.Text) & "',GD='" & snGD & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
-                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPenjualan.txtKet.Text) & "' WHERE SN='" & SqlText(txtSerial.Text) & "'"
+                    sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlText(sINPOS) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & snNota & "',REF='" & SqlText(frmPenjualan2.txtRef.Text) & "',"
+                    sSQL = sSQL & "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & SqlText(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & snGD & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
+                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlText(txtSerial.Text) & "'"
 
                     If Not bExecuteSQL(sSQL, True, False) Then
                         bValidTransaction = False
@@ -151,7 +151,7 @@ Partial Public Class frmSNJual
             'Masukkan detil barang
             sSQL = "INSERT INTO TJUALC(RECNUM_BARANG," & sNOFAKTUR & ",KLP,KODE,SN,DOE,INPOS,HPP_SN) " & vbCrLf
 
-            sSQL = sSQL & "VALUES (" & IIf(bCtrl_F4, CInt(txtRecnumBarang.Text), CInt(frmPenjualan.txtRecnum.Text)) & ",'" & SqlText(frmPenjualan.txtFaktur.Text) & "','" & snKLP & "','" & snKode & "','" & SqlText(txtSerial.Text) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & SqlText(sINPOS) & "',0) " & vbCrLf
+            sSQL = sSQL & "VALUES (" & IIf(bCtrl_F4, CInt(txtRecnumBarang.Text), CInt(frmPenjualan2.txtRecnum.Text)) & ",'" & SqlText(frmPenjualan2.txtFaktur.Text) & "','" & snKLP & "','" & snKode & "','" & SqlText(txtSerial.Text) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & SqlText(sINPOS) & "',0) " & vbCrLf
 
             If Not bExecuteSQL(sSQL, True, False) Then
                 bValidTransaction = False
@@ -159,7 +159,7 @@ Partial Public Class frmSNJual
 
             'Masukkan no imei di tabel IMEITemp sebagai IMEI yang akan divalidasi secara berkala
             sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG," & sNOFAKTUR & ",KLP,KODE,SN,DOE,INPOS,HPP_SN,GD) " & vbCrLf
-            sSQL = sSQL & "VALUES (" & IIf(bCtrl_F4, CInt(txtRecnumBarang.Text), CInt(frmPenjualan.txtRecnum.Text)) & ",'" & SqlText(frmPenjualan.txtFaktur.Text) & "','" & snKLP & "','" & snKode & "','" & SqlText(txtSerial.Text) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & SqlText(sINPOS) & "',0,'') " & vbCrLf
+            sSQL = sSQL & "VALUES (" & IIf(bCtrl_F4, CInt(txtRecnumBarang.Text), CInt(frmPenjualan2.txtRecnum.Text)) & ",'" & SqlText(frmPenjualan2.txtFaktur.Text) & "','" & snKLP & "','" & snKode & "','" & SqlText(txtSerial.Text) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & SqlText(sINPOS) & "',0,'') " & vbCrLf
             If Not bExecuteSQL(sSQL, True, False) Then
                 bValidTransaction = False
             End If

@@ -105,8 +105,8 @@ Partial Public Class frmSNJual
                             ' KLP_HARGA, the STD_JUAL for this item in that price group replaces
                             ' it.
                             snHarga = GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "HJUAL")
-                            If (GetFieldValue("MPELANGGAN", "KODE='" & SqlText(frmPenjualan.txtPelanggan.Text) & "'", "KLP_HARGA").ToString) <> "" Then
-                                snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & SqlText(GetFieldValue("MPELANGGAN", "KODE='" & SqlText(frmPenjualan.txtPelanggan.Text) & "'", "KLP_HARGA").ToString) & "' AND KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "STD_JUAL")
+                            If (GetFieldValue("MPELANGGAN", "KODE='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "'", "KLP_HARGA").ToString) <> "" Then
+                                snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & SqlText(GetFieldValue("MPELANGGAN", "KODE='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "'", "KLP_HARGA").ToString) & "' AND KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "STD_JUAL")
                             End If
                         End If
 
@@ -126,7 +126,7 @@ Partial Public Class frmSNJual
                         ' warehouse.
                         txtRecnumBarang.Text = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(snNota) & "' AND KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "' AND GD='" & SqlText(snGD) & "' ", "RECNUM").ToString
 
-                        Call frmPenjualan.RefreshGrid((frmPenjualan.txtFaktur.Text), "")
+                        Call frmPenjualan2.RefreshGrid((frmPenjualan2.txtFaktur.Text), "")
                     End If
 
                     Dim sInPos As String
@@ -136,12 +136,12 @@ Partial Public Class frmSNJual
                         ' MK='K' marks the serial as out. That is what makes the check above
                         ' reject it if the same sheet is uploaded again. Sale data comes from
                         ' frmPenjualan.
-                        sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlText(sInPos) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlText(snNota) & "',REF='" & SqlText(frmPenjualan.txtRef.Text) & "',"
+                        sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlText(sInPos) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlText(snNota) & "',REF='" & SqlText(frmPenjualan2.txtRef.Text) & "',"
                         ' The date is written as "yyyy/MM/dd HH:mm:ss" no matter what the local
                         ' format is.
-                        sSQL = sSQL + "TGL='" & frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPenjualan.txtPelanggan.Text) & "',NRELASI='" & SqlText(frmPenjualan.txtNamaPelanggan.Text) & "',GD='" & SqlText(snGD) & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & SqlText(snGD) & "'", "NAMA").ToString) & "',"
+                        sSQL = sSQL + "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & SqlText(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & SqlText(snGD) & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & SqlText(snGD) & "'", "NAMA").ToString) & "',"
                         ' A sale has no destination warehouse, so GD2 and NGD2 are cleared.
-                        sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPenjualan.txtKet.Text) & "' WHERE SN='" & SqlText(sSN) & "'"
+                        sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlText(sSN) & "'"
                         If bExecuteSQL(sSQL, True) = False Then bValidTransaction = False
                     End If
                     If bValidTransaction Then

@@ -268,8 +268,8 @@ Partial Public Class frmSNJual
                         ' The price is MBARANG.HJUAL. When the customer has a price group it is
                         ' replaced by that group's STD_JUAL for the item.
                         snHarga = GetFieldValue("MBARANG", "KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'", "HJUAL", "")
-                        If GetFieldValue("MPELANGGAN", "KODE='" & SqlStr(frmPenjualan.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString <> "" Then
-                            snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & SqlStr(GetFieldValue("MPELANGGAN", "KODE='" & SqlStr(frmPenjualan.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString) & "' AND KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'", "STD_JUAL", "")
+                        If GetFieldValue("MPELANGGAN", "KODE='" & SqlStr(frmPenjualan2.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString <> "" Then
+                            snHarga = GetFieldValue("MKLPHARGA", "KODE_HARGA='" & SqlStr(GetFieldValue("MPELANGGAN", "KODE='" & SqlStr(frmPenjualan2.txtPelanggan.Text) & "'", "KLP_HARGA", "").ToString) & "' AND KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'", "STD_JUAL", "")
                         End If
                     End If
 
@@ -288,7 +288,7 @@ Partial Public Class frmSNJual
                     ' invoice line just found or created.
                     txtRecnumBarang.Text = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlStr(snNota) & "' AND KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "' AND GD='" & SqlStr(snGD) & "' ", "RECNUM", "").ToString
 
-                    frmPenjualan.RefreshGrid(frmPenjualan.txtFaktur.Text, "")
+                    frmPenjualan2.RefreshGrid(frmPenjualan2.txtFaktur.Text, "")
                 End If
 
                 Dim sKey2 As String
@@ -296,9 +296,9 @@ Partial Public Class frmSNJual
                 ' When InsertTableSN returns False the status row is left unchanged.
                 If InsertTableSN(sKey2) = True Then
                     'update status SN
-                    sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlStr(sKey2) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlStr(snNota) & "',REF='" & SqlStr(frmPenjualan.txtRef.Text) & "',"
-                    sSQL = sSQL & "TGL='" & frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlStr(frmPenjualan.txtPelanggan.Text) & "',NRELASI='" & SqlStr(frmPenjualan.txtNamaPelanggan.Text) & "',GD='" & SqlStr(snGD) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(snGD) & "'", "NAMA", "").ToString) & "',"
-                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlStr(frmPenjualan.txtKet.Text) & "' WHERE SN='" & SqlStr(txtSerial.Text) & "'"
+                    sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlStr(sKey2) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlStr(snNota) & "',REF='" & SqlStr(frmPenjualan2.txtRef.Text) & "',"
+                    sSQL = sSQL & "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlStr(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & SqlStr(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & SqlStr(snGD) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(snGD) & "'", "NAMA", "").ToString) & "',"
+                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlStr(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlStr(txtSerial.Text) & "'"
                     If bExecuteSQL(sSQL, True, False) = False Then
                         bValidTransaction = False
                     End If

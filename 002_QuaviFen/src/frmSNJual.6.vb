@@ -81,11 +81,11 @@ Partial Public Class frmSNJual
                             sSQL = sSQL & "'" & SqlText(txtRecnumBarang.Text) & "','" & SqlText(snNota) & "','" & SqlText(snKLP) & "','" & SqlText(snKode) & "','" & SqlText(sSN) & "','" & Now.ToString("yyyy/MM/dd") & "','" & SqlText(sDoe) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
-                            sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlText(sDoe) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlText(snNota) & "',REF='" & SqlText(frmPenjualan.txtRef.Text) & "',"
-                            sSQL = sSQL & "TGL='" & frmPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPenjualan.txtPelanggan.Text) & "',NRELASI='" & SqlText(frmPenjualan.txtNamaPelanggan.Text) & "',GD='" & SqlText(snGD) & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & SqlText(snGD) & "'", "NAMA", "").ToString) & "',"
+                            sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlText(sDoe) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlText(snNota) & "',REF='" & SqlText(frmPenjualan2.txtRef.Text) & "',"
+                            sSQL = sSQL & "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & SqlText(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & SqlText(snGD) & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & SqlText(snGD) & "'", "NAMA", "").ToString) & "',"
                             ' HARGA is written as a bare numeric literal from snHarga, without
                             ' quotes or escaping.
-                            sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPenjualan.txtKet.Text) & "' WHERE SN='" & SqlText(sSN) & "'"
+                            sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlText(sSN) & "'"
                             ExecuteSQL(sSQL)
                         Catch ex As Exception
                             MemoEdit3.Text = MemoEdit3.Text & sSN & " : " & ex.Message & Chr(13) & Chr(10)

@@ -149,18 +149,18 @@ Public Class frmScanBarcode
                 Dim sSTOCKROOM As String = CELLULAR.GetFieldValue("MSYSTEM", "", "GD3", "").ToString
                 If CELLULAR.GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then sSTOCKROOM = CELLULAR.GetFieldValue("MLOGIN_GD", "UID='" & SqlStr(sUserName) & "'", "GD", "").ToString
                 Dim dHARGA As Double = CELLULAR.GetFieldValue("MBARANG", "BARCODE='" & SqlStr(txtBarcode.Text) & "'", "HJUAL", "")
-                If Not CELLULAR.bValidFieldValue("TJUALB", "NO_FAKTUR='" & SqlStr(frmPenjualan.txtFaktur.Text) & "' AND KLP='" & SqlStr(sKLP) & "' AND KODE='" & SqlStr(sKode) & "' AND GD='" & SqlStr(sSTOCKROOM) & "' AND SATUAN='" & SqlStr(sSatuan) & "'") Then
+                If Not CELLULAR.bValidFieldValue("TJUALB", "NO_FAKTUR='" & SqlStr(frmPenjualan2.txtFaktur.Text) & "' AND KLP='" & SqlStr(sKLP) & "' AND KODE='" & SqlStr(sKode) & "' AND GD='" & SqlStr(sSTOCKROOM) & "' AND SATUAN='" & SqlStr(sSatuan) & "'") Then
                     CELLULAR.sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC1,NILAI_DISC1,DISC2,NILAI_DISC2,DISC3,NILAI_DISC3,DISC,NILAI_DISC,HARGA,TOTAL,HDISC,HONGKOS,HPPN,HLAIN2,HPP,INPOS,SN) VALUES ("
-                    CELLULAR.sSQL = CELLULAR.sSQL & "'" & SqlStr(frmPenjualan.txtFaktur.Text) & "','" & SqlStr(sKLP) & "','" & SqlStr(sKode) & "','" & SqlStr(sTraking) & "','" & SqlStr(sNAMA) & "','" & SqlStr(sSTOCKROOM) & "'," & IIf(sTraking = "1", "0", "1") & ",'" & SqlStr(sSatuan) & "',0,0,0,0,0,0,0,0," & dHARGA & "," & IIf(sTraking = "1", "0", dHARGA) & ",0,0,0,0,0,'" & SqlStr(GetINPOS(sKLP & "." & sKode)) & "','')"
+                    CELLULAR.sSQL = CELLULAR.sSQL & "'" & SqlStr(frmPenjualan2.txtFaktur.Text) & "','" & SqlStr(sKLP) & "','" & SqlStr(sKode) & "','" & SqlStr(sTraking) & "','" & SqlStr(sNAMA) & "','" & SqlStr(sSTOCKROOM) & "'," & IIf(sTraking = "1", "0", "1") & ",'" & SqlStr(sSatuan) & "',0,0,0,0,0,0,0,0," & dHARGA & "," & IIf(sTraking = "1", "0", dHARGA) & ",0,0,0,0,0,'" & SqlStr(GetINPOS(sKLP & "." & sKode)) & "','')"
                     CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 Else
                     If sTraking = "2" Then
-                        CELLULAR.sSQL = "UPDATE TJUALB SET QTY=QTY+1,TOTAL=QTY*HARGA WHERE NO_FAKTUR='" & SqlStr(frmPenjualan.txtFaktur.Text) & "' AND KLP='" & SqlStr(sKLP) & "' AND KODE='" & SqlStr(sKode) & "' AND GD='" & SqlStr(sSTOCKROOM) & "' AND SATUAN='" & SqlStr(sSatuan) & "'"
+                        CELLULAR.sSQL = "UPDATE TJUALB SET QTY=QTY+1,TOTAL=QTY*HARGA WHERE NO_FAKTUR='" & SqlStr(frmPenjualan2.txtFaktur.Text) & "' AND KLP='" & SqlStr(sKLP) & "' AND KODE='" & SqlStr(sKode) & "' AND GD='" & SqlStr(sSTOCKROOM) & "' AND SATUAN='" & SqlStr(sSatuan) & "'"
                         CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                     End If
                 End If
-                frmPenjualan.RefreshGrid(frmPenjualan.txtFaktur.Text, "")
-                frmPenjualan.HitungTotal()
+                frmPenjualan2.RefreshGrid(frmPenjualan2.txtFaktur.Text, "")
+                frmPenjualan2.HitungTotal()
             Case ModuleProject.eJTrans.ReturPembelian
                 If CELLULAR.GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "1" Then
                     If CELLULAR.GetFieldValue("MSYSTEM", "", "GD2", "") = "" Then
@@ -271,15 +271,15 @@ Public Class frmScanBarcode
                 ' carrying the bundle quantity, the bundle price and the barcode in BUNDLE. For
                 ' example, QTY 3 at HARGA 10000 gives TOTAL 30000.
                 CELLULAR.sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC1,NILAI_DISC1,DISC2,NILAI_DISC2,DISC3,NILAI_DISC3,DISC,NILAI_DISC,HARGA,TOTAL,HDISC,HONGKOS,HPPN,HLAIN2,HPP,INPOS,SN,BUNDLE) VALUES ("
-                CELLULAR.sSQL = CELLULAR.sSQL & "'" & SqlStr(frmPenjualan.txtFaktur.Text) & "','" & SqlStr(sKLP) & "','" & SqlStr(sKode) & "','" & SqlStr(sTraking) & "','" & SqlStr(sNAMA) & "','" & SqlStr(sSTOCKROOM) & "'," & dQTY & ",'" & SqlStr(sSatuan) & "',0,0,0,0,0,0,0,0," & dHARGA & "," & dQTY * dHARGA & ",0,0,0,0,0,'" & SqlStr(GetINPOS(sKLP & "." & sKode)) & "','','" & SqlStr(txtBarcode.Text) & "')"
+                CELLULAR.sSQL = CELLULAR.sSQL & "'" & SqlStr(frmPenjualan2.txtFaktur.Text) & "','" & SqlStr(sKLP) & "','" & SqlStr(sKode) & "','" & SqlStr(sTraking) & "','" & SqlStr(sNAMA) & "','" & SqlStr(sSTOCKROOM) & "'," & dQTY & ",'" & SqlStr(sSatuan) & "',0,0,0,0,0,0,0,0," & dHARGA & "," & dQTY * dHARGA & ",0,0,0,0,0,'" & SqlStr(GetINPOS(sKLP & "." & sKode)) & "','','" & SqlStr(txtBarcode.Text) & "')"
                 CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 ' Stamping FJUAL with the sale invoice makes the check at the top of PROSES reject
                 ' this barcode. It also drops the bundle from the pick list, so a bundle cannot be
                 ' added to a sale twice.
-                CELLULAR.sSQL = "UPDATE TBUNDLEB SET FJUAL='" & SqlStr(frmPenjualan.txtFaktur.Text) & "' WHERE BARCODE='" & SqlStr(txtBarcode.Text) & "'"
+                CELLULAR.sSQL = "UPDATE TBUNDLEB SET FJUAL='" & SqlStr(frmPenjualan2.txtFaktur.Text) & "' WHERE BARCODE='" & SqlStr(txtBarcode.Text) & "'"
                 CELLULAR.ExecuteSQL(CELLULAR.sSQL)
-                frmPenjualan.RefreshGrid(frmPenjualan.txtFaktur.Text, "")
-                frmPenjualan.HitungTotal()
+                frmPenjualan2.RefreshGrid(frmPenjualan2.txtFaktur.Text, "")
+                frmPenjualan2.HitungTotal()
             Case ModuleProject.eJTrans.TransferGudang
                 Dim sGudangAsal As String = frmTransferAntarGudang.txtDrGD.Text
                 Dim dHARGA As Double = CELLULAR.GetFieldValue("MBARANG", "BARCODE='" & SqlStr(txtBarcode.Text) & "'", "HBELI", "")

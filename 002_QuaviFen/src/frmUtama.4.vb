@@ -170,9 +170,9 @@ Partial Public Class frmUtama
             frmPenjualan2.Show()
             frmPenjualan2.Focus()
         Else
-            frmPenjualan.MdiParent = Me
-            frmPenjualan.Show()
-            frmPenjualan.Focus()
+            frmPenjualan2.MdiParent = Me
+            frmPenjualan2.Show()
+            frmPenjualan2.Focus()
         End If
     End Sub
     Private Sub T6_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles T6.ItemClick
