@@ -15,6 +15,138 @@ Public Class CELLULAR
         SERVICE_CENTER
         FULL_VERSION
         FULL_GL
+        'Editions that the program's forms name: each a value of its own, set only where CekLicense or
+        'the start sets sVersi.
+        Calrivan
+        DB_Jungle_FZ
+        ServiceCenter
+        ServiceCenterLite
+        Fashion
+        customFashion
+        eSERVICE
+        eSERVICEDistributor
+        SERVICE
+        SERVICE_TRADING
+        WelbenorFh
+        DemoFh
+        FH_Agen
+        FH_Retail
+        RETAIL
+        PALUGADA
+        Perkakas
+        PermataBaru
+        FashionOne
+        Toserba
+        ServiceV2
+        CELLULAR_SERVICE
+        MOBILE_PHONE_SHOP
+        SERVICESQL
+        Cellular
+        Grosir
+        ACCESORIES
+        SPAREPART
+        eCELLULAR_SERVICE
+        FIT
+        UD_TAM
+        Altama
+        AutoService
+        AutoServiceWin
+        Cyletec
+        SERVICETOKO
+        Premium
+        SuperAlphaCell
+        SuperCellular
+        Lengkap
+        JS
+        JSBANDUNG
+        Platinum
+        Gold
+        Batam
+        Gudang
+        Pusat
+        Cabang
+        Lambang
+        Versi4
+        Versi5
+        DEMO
+        BELNORIO
+        EDI
+        Trading
+        ServiceTrading
+        SMALLPHARMA
+        Trading2A
+        Trading2B
+        Jawa
+        Sumatera
+        TOKOSERVICE
+        BS2
+        Advance
+        DTS
+        Dsitributor
+        EXTENDED
+        vbBiometricNETCUSTOMER2
+        vbNETCUSTOMER2
+        MOTOR
+        STOCK
+        RESTO
+        APOTIK
+        TOKO_OBAT
+        BMR
+        MITOKO
+        Jaya
+        Nala
+        VERSI_400
+        VERSI_400BkKsr
+        AutoMillAccs
+        BS2SERVICE
+        GroupTorterel
+        GroupCalrivan
+        ServiceRetail
+        Versi_2
+        Versi_3
+        Pro
+        Suzuki
+        CALRIVAN_Versi3
+        CALRIVAN_Versi1
+        Vcl
+        Foodstuff
+        CRM
+        CRM_Cloud
+        ELE
+        FMB
+        SSB
+        MBO
+        SVC
+        CABANG_ONLINE
+        PUSATRELOADED
+        PUSATRELOADED_SUPERADMIN
+        Gold_KGG
+        Platinum_Khanza
+        Trading_ZENVENIA
+        Trading_Telvatra
+        Full
+        Small
+        eCALRIVAN
+        eBRIDEVIA
+        Optik
+        Gentra
+        TEDCELL
+        Fullpack
+        APM
+        JASA
+        Franchise
+        eKASA
+        eTRADING
+        eSERVICE_MOBILE
+        CalrivanService
+        GARRITROService
+        Trial
+        VERSI_TM
+        VERSI_SURABAYA
+        VERSI_SERVER
+        VERSI_SERVICE
+        VERSI_STORE
+        ExpDate
     End Enum
 
     'Tipe Angka
@@ -22,6 +154,8 @@ Public Class CELLULAR
         Number
         Desimal
         Waktu
+        'A decimal amount: the keys of Desimal.
+        FLOAT_ = Desimal
     End Enum
 
     'Tipe Proses
@@ -31,6 +165,59 @@ Public Class CELLULAR
         eHAPUS
         eEDIT
         eCETAK
+        'The forms' own names for the rights that cekPermission checks.
+        Tambah = eTAMBAH
+        Add = eTAMBAH
+        Baru = eTAMBAH
+        BUAT_BARU = eTAMBAH
+        cBaru = eTAMBAH
+        CREATE = eTAMBAH
+        Data = eTAMBAH
+        Disimpan = eTAMBAH
+        Entri = eTAMBAH
+        Input = eTAMBAH
+        INSERT_ = eTAMBAH
+        PROS_INSERT = eTAMBAH
+        simpan = eTAMBAH
+        TambahData = eTAMBAH
+        tambahProses = eTAMBAH
+        Transaksi_TAMBAH = eTAMBAH
+        Append = eTAMBAH
+        Ubah = eEDIT
+        Edit = eEDIT
+        cMerubah = eEDIT
+        Diubah = eEDIT
+        EDIT_DATA = eEDIT
+        Modified = eEDIT
+        eUbah = eEDIT
+        pUbah = eEDIT
+        PROS_EDIT = eEDIT
+        UbahData = eEDIT
+        ubahProses = eEDIT
+        UPDATE_ = eEDIT
+        Transaksi_UBAH = eEDIT
+        Hapus = eHAPUS
+        Delete = eHAPUS
+        cMenghapus = eHAPUS
+        DELETE_ = eHAPUS
+        DELETED = eHAPUS
+        Dihapus = eHAPUS
+        HAPUS_DATA = eHAPUS
+        hapusProses = eHAPUS
+        pHapus = eHAPUS
+        PROS_DELETE = eHAPUS
+        Transaksi_HAPUS = eHAPUS
+        Cetak = eCETAK
+        Print = eCETAK
+        cPrinting = eCETAK
+        CETAK_REPORT = eCETAK
+        DiCetak = eCETAK
+        lihat = eCETAK
+        pCetak = eCETAK
+        PotongNota1 = eCETAK
+        Printed = eCETAK
+        REPORTING = eCETAK
+        Transaksi_CETAK = eCETAK
     End Enum
     Public Shared sVersi As eVersi
     Public Shared iVersi As Integer = 0   '=0 Produk Standard
@@ -272,7 +459,7 @@ Public Class CELLULAR
     '** Function Upgrade 06 April 2008
     '** 1. Bisa pakai fungsi select lebih dai satu kolum
     '** 2. lebih rapi
-    Public Shared Function GetFieldValue(ByVal sTable As String, ByVal sSQLWhere As String, ByVal sSelected As String, Optional ByVal sFieldSelected As String = "") As Object
+    Public Shared Function GetFieldValue(ByVal sTable As String, Optional ByVal sSQLWhere As String = "", Optional ByVal sSelected As String = "", Optional ByVal sFieldSelected As String = "") As Object
         Dim dst As New System.Data.DataSet
         Dim sQuery As String = ""
         Dim vReturn As Object
@@ -521,7 +708,7 @@ Public Class CELLULAR
         End Try
     End Function
 
-    Public Shared Function GetImageFromDB(ByVal sTable As String, ByRef sWhere As String, ByVal sFieldImage As String) As Bitmap
+    Public Shared Function GetImageFromDB(ByVal sTable As String, Optional ByRef sWhere As String = "", Optional ByVal sFieldImage As String = "") As Bitmap
         Dim cmd As MySqlCommand
 
         Dim dst As New System.Data.DataSet
@@ -872,7 +1059,7 @@ GetDriveSerialNumber_Error:
 
     End Function
 
-    Public Shared Function cekPermission(ByVal iLevelUser As String, ByVal sName As String, ByVal sTipe As eTipeProses, ByVal sKeterangan As String) As Boolean
+    Public Shared Function cekPermission(ByVal iLevelUser As String, ByVal sName As String, ByVal sTipe As eTipeProses, Optional ByVal sKeterangan As String = "") As Boolean
         Try
             Dim bReturn As Boolean = False
             If iLevelUser.ToUpper = "ADMIN" Then

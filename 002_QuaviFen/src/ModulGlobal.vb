@@ -345,7 +345,7 @@ Partial Module ModulGlobal
                     ' The series is built with the same view type that later decides which diagram
                     ' class the chart is cast to.
                     ser = New Series(sNamaField(I), sView)
-                    For X = 0 To rsDT.Tables(sTable).Rows.Count - 1
+                    For X As Integer = 0 To rsDT.Tables(sTable).Rows.Count - 1
                         ser.Points.Add(New SeriesPoint(rsDT.Tables(sTable).Rows(X).Item(sNamaParameterX).ToString, rsDT.Tables(sTable).Rows(X).Item(sNamaParameterY).ToString))
                     Next
                     frmChart.CC.Series.AddRange(New Series() {ser})
@@ -412,7 +412,7 @@ Partial Module ModulGlobal
 
                 frmChart.CC.Titles(0).Font = New Font("TAHOMA", 16)
                 If sJudul.Length > 0 Then
-                    For X = 1 To sJudul.Length - 1
+                    For X As Integer = 1 To sJudul.Length - 1
                         TITLE = New ChartTitle
                         TITLE.Text = sJudul(X)
                         frmChart.CC.Titles.Add(TITLE)

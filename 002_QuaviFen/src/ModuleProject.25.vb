@@ -125,6 +125,107 @@ Partial Module ModuleProject
         Bundle
         TransferTipeBayar
         BonusPOS
+        ' The names that GetAutoNumber, UpdateCetakFaktur and the forms use for the kinds above.
+        PEMBELIAN = FakturPembelian
+        TransaksiBeliA = FakturPembelian
+        RETURBELI = ReturPembelian
+        TransaksiRBeliA = ReturPembelian
+        PENJUALAN = FakturPenjualan
+        TransaksiJualA = FakturPenjualan
+        JualA = FakturPenjualan
+        ReturJual = ReturPenjualan
+        TransaksiRJualA = ReturPenjualan
+        REFUNDBELI = RefundPembelian
+        RefundBeliA = RefundPembelian
+        REFUNDJUAL = RefundPenjualan
+        RefundJualA = RefundPenjualan
+        PembayaranHutangA = Pembayaran
+        NotaDebetA = NotaDebet
+        PenerimaanPiutangA = Penerimaan
+        NotaKreditA = NotaKredit
+        PERSEDIAANAWAL = PersediaanBarang
+        PersediaanAwalA = PersediaanBarang
+        HUTANGAWAL = HutangDagang
+        HutangAwalA = HutangDagang
+        PIUTANGAWAL = PiutangDagang
+        PiutangAwalA = PiutangDagang
+        TransferGudangA = TransferGudang
+        TUKARTAMBAHHANDPHONE = TukarTambah
+        TukarTambahBarang = TukarTambah
+        KASDISTRIBUTOR = KasMasuk
+        KasMasukA = KasMasuk
+        KASCABANG = KasKeluar
+        KasKeluarA = KasKeluar
+        POS = TransPOS
+        POSA = TransPOS
+        TUKARSNBELI = TukarImeiBeli
+        TukarSNBeliA = TukarImeiBeli
+        TUKARSNJUAL = TukarImeiJual
+        TukarSNJualA = TukarImeiJual
+        PengajuanRefundBeliA = PengajuanRefundBeli
+        PengajuanRefundJualA = PengajuanRefundJual
+        AdjustmentStockA = AdjustmentStock
+        CASHINVOICE = Kanvaser
+        PEMBUATANSERVICEHP = FormService
+        ServiceA = FormService
+        PENCATATANHASILKERJASERVICE = PengerjaanService
+        KerjaServiceA = PengerjaanService
+        PENGIRIMANKESERVICECENTER = KirimService
+        KirimServiceA = KirimService
+        NotaSerService = PotongNotaService
+        SWAPBARANGDISERVICECENTER = SwapStockService
+        KembaliServiceA = ServiceKembali
+        INVOICESERVICE = PengembalianService
+        PengembalianServiceA = PengembalianService
+        BatalService = RejecTSERVICE
+        JurnalUmumA = JurnalUmum
+        Retur = GantiRetur
+        GantiReturA = GantiRetur
+        PurchaseOrderSPC = GantiRetur
+        TerimaBarangRetur = TerimaRetur
+        TerimaReturA = TerimaRetur
+        TagihanFeeSWAP = Tagihan
+        PotonganServiceBaru = PotongNotaService2
+        PEMBELIANUM = UangMukaBeli
+        HargaBeli = UangMukaBeli
+        DPUM = UangMukaJual
+        HargaJual = UangMukaJual
+        POS2 = PenjualanRetail
+        PENUKARANPOIN = PengambilanPoin
+        TambilPOIN = PengambilanPoin
+        GantiRetur2A = GantiRetur2
+        PotongNota1A = PotongNota1
+        PotongNota2A = PotongNota2
+        RETURBELI2 = ReturPembelian2
+        ReturBeli2A = ReturPembelian2
+        RETURJUAL2 = ReturPenjualan2
+        ReturJual2A = ReturPenjualan2
+        TerimaUang2A = TerimaUang
+        GantiUangA = GantiUang
+        TRANSFER_TYPEBAYAR = TransferTipeBayar
+        BONUS_POS = BonusPOS
+    End Enum
+
+    ''' <summary>
+    ''' The document kinds of LockTransaksi (the codes of its Select Case) under the names that the
+    ''' forms give them.
+    ''' </summary>
+    Public Enum eLockTrans
+        UBAH_PENERIMAAN_GUDANG = 9
+        TukarImeiJual = 14
+    End Enum
+    Public Enum SImTransaksi
+        ePurchaseReturn = 15
+    End Enum
+    ''' <summary>
+    ''' Service work and service returns, passed to LockTransaksi as their eJTrans kinds (it has no
+    ''' case of their own for them).
+    ''' </summary>
+    Public Enum JenisTransaksiTertutup
+        TS2 = eJTrans.PengerjaanService
+    End Enum
+    Public Enum JTrans
+        KembaliService = eJTrans.ServiceKembali
     End Enum
 
     ''' <summary>

@@ -134,7 +134,7 @@ Partial Module ModuleProject
                     sCode = "SG"
                     sTabel = "TSWAPSTOCKSERVICE"
                     sField = "NO_FAKTUR"
-                Case eJTrans.PENGEMBALIANSERVICE
+                Case eJTrans.ServiceKembali
                     sCode = "OX"
                     sTabel = "TKEMBALISERVICEA"
                     sField = "NO_FAKTUR"
@@ -202,11 +202,11 @@ Partial Module ModuleProject
                     sCode = "PP"
                     sTabel = "TPOTONGNOTA2A"
                     sField = "NO_FAKTUR"
-                Case eJTrans.RETURJUAL2
+                Case eJTrans.RETURBELI2
                     sCode = "SS"
                     sTabel = "TRETURBELI2A"
                     sField = "NO_FAKTUR"
-                Case eJTrans.RETURBELI2
+                Case eJTrans.RETURJUAL2
                     sCode = "SP"
                     sTabel = "TRETURJUAL2A"
                     sField = "NO_FAKTUR"

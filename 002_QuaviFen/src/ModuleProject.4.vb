@@ -241,7 +241,7 @@ Partial Module ModuleProject
                 Case eJTrans.GantiRetur2A
                     TableOnDB = "TGANTIRETUR2A"
                     FieldNoFaktur = "NO_FAKTUR"
-                Case eJTrans.TerimaRetur
+                Case eJTrans.TerimaRetur2
                     TableOnDB = "TTERIMARETUR2A"
                     FieldNoFaktur = "NO_FAKTUR"
                 Case eJTrans.PotongNota1A
@@ -274,7 +274,7 @@ Partial Module ModuleProject
 
     Public Sub LOCKED(ByVal JFORM As eJTrans, ByVal BUKTI As String)
         Try
-            sSQL = "INSERT INTO LOCKED VALUES ('" & sUserName & "'," & JFORM & ",'" & BUKTI & "','" & Format(Now, "yyyy/MM/dd") & "')"
+            sSQL = "INSERT INTO LOCKED VALUES ('" & sUserName & "'," & JFORM & ",'" & BUKTI & "','" & Strings.Format(Now, "yyyy/MM/dd") & "')"
             ExecuteSQL(sSQL)
         Catch ex As Exception
             MsgBox(ex.Message)
