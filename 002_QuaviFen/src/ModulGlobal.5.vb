@@ -17,6 +17,35 @@ Imports DevExpress.XtraTab
 
 Partial Module ModulGlobal
     ''' <summary>
+    ''' The schema check that frmUtama runs while MSYSTEM.CEKDATABASE is not '1': the
+    ''' general-ledger layout (CekDatabaseGL, its fourteen steps on frmProgress3's bar) and the
+    ''' indexes (CekIndex).
+    ''' </summary>
+    Public Sub CekDatabase()
+        Try
+            frmProgress3.Show()
+            frmProgress3.Text = "Checking Database :"
+            frmProgress3.PB.Properties.Step = 1
+            frmProgress3.PB.Properties.Minimum = 0
+            frmProgress3.PB.Properties.Maximum = 14
+            frmProgress3.PB.Properties.PercentView = True
+            CekDatabaseGL()
+            CekIndex()
+            frmProgress3.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "CekDatabase")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The once-only step of CekDatabaseGL that MSYSTEM.SP_CREATEPERKIRAAN marks as done. No code
+    ''' or report of the program calls the stored procedure that it is named for, so there is
+    ''' nothing for it to create.
+    ''' </summary>
+    Private Sub SP_CREATEPERKIRAAN()
+    End Sub
+
+    ''' <summary>
     ''' Brings the configured schema up to the general-ledger layout. Each step first checks
     ''' information_schema.COLUMNS, or a data table, and runs its DDL or DML only when the check
     ''' finds nothing, so the method can run on every start and skips work already done. Each check

@@ -252,6 +252,29 @@ Partial Public Class frmUtama
         If CN.State = ConnectionState.Open Then CN.Close() : CN = Nothing
     End Sub
 
+    ''' <summary>
+    ''' The menu as the user's level may see it: each ribbon page and item named after a right of
+    ''' MLEVEL (MENU1, M1, T1, L1 ...) shows only when MLEVEL.TAMPIL is set for iLevelUser. Pages
+    ''' and items without a row keep their state.
+    ''' </summary>
+    Private Sub ReadSecurity()
+        Dim dtLevel As New DataTable
+        Using cmd As New MySqlCommand("SELECT NAMA,TAMPIL FROM MLEVEL WHERE LVL=@lvl", New MySqlConnection(CONNECTION_STRING))
+            cmd.Parameters.AddWithValue("@lvl", iLevelUser)
+            Call New MySqlDataAdapter(cmd).Fill(dtLevel)
+        End Using
+        Dim bTampil As New Dictionary(Of String, Boolean)(StringComparer.OrdinalIgnoreCase)
+        For Each row As DataRow In dtLevel.Rows
+            bTampil(row("NAMA").ToString) = Not IsDBNull(row("TAMPIL")) AndAlso CBool(row("TAMPIL"))
+        Next
+        For Each item As BarItem In RibbonControl.Items
+            If bTampil.ContainsKey(item.Name) Then item.Visibility = If(bTampil(item.Name), BarItemVisibility.Always, BarItemVisibility.Never)
+        Next
+        For Each page As DevExpress.XtraBars.Ribbon.RibbonPage In RibbonControl.Pages
+            If bTampil.ContainsKey(page.Name) Then page.Visible = bTampil(page.Name)
+        Next
+    End Sub
+
     Private Sub SetBahasa()
         ' Any exception here is discarded, leaving the captions set so far.
         Try

@@ -1,6 +1,16 @@
 Partial Class frmUtama
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
+    ''' <summary>
+    ''' The main window's components. Its ribbon, status bar and docking panels are laid out in a
+    ''' later issue.
+    ''' </summary>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.IsMdiContainer = True
+        Me.Name = "frmUtama"
+    End Sub
+
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
