@@ -3,11 +3,17 @@ Imports BELREVEX.CELLULAR
 ''' <summary>
 ''' The auto-lock that the main window runs on closing while MSYSTEM.AUTOLOCK_HARI is not 0: it
 ''' locks (LOCKED='Y') the documents of the kinds that LockTransaksi checks whose date lies more
-''' than AUTOLOCK_HARI days back, then closes.
+''' than AUTOLOCK_HARI days back, showing each table on frmProgress's line and bar, then closes.
 ''' </summary>
 Public Class frmAutoLock
+    Inherits frmProgress
     Private ReadOnly sTables As String() = {"TBELIA", "TJUALA", "TRETURBELIA", "TRETURJUALA", "TTRANSFERGUDANGA", "TREFUNDBELIA", "TREFUNDJUALA",
         "TPEMBAYARANA", "TPENERIMAANA", "TNOTADEBETA", "TNOTAKREDITA", "TTUKARSNBELI", "TTUKARSNJUAL", "TTERIMARETURA", "TGANTIRETURA"}
+
+    Public Sub New()
+        Name = "frmAutoLock"
+        Text = "Auto Lock"
+    End Sub
 
     Private Sub frmAutoLock_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         PB.Properties.Minimum = 0
