@@ -34,8 +34,8 @@ Partial Public Class frmNewSN
         Keluar
     End Enum
     ''' <summary>
-    ''' Members take implicit values 0 to 16 in this order, and sFormB lists the same kinds in the
-    ''' same order. Inserting or moving one shifts every later value.
+    ''' Members take implicit values in this order; the first seventeen, 0 to 16, are the kinds that
+    ''' sFormB lists in the same order. Inserting or moving one shifts every later value.
     ''' </summary>
     Public Enum sForm
         TPERSEDIAANAWALC
@@ -55,6 +55,15 @@ Partial Public Class frmNewSN
         TORDERC
         TRETURBELI2C
         TRETURJUAL2C
+        TBELI
+        TTERIMACABANG
+        TRETUR_JUAL_MODIF
+        TPRODUKSI
+        TPRODUKSI_DETIL
+        TKERUSAKAN
+        TKERUSAKAN2
+        TTERIMAGUDANGC
+        TKIRIMGUDANGC
     End Enum
     Public Enum sFormB
         TPERSEDIAANAWALB
