@@ -141,4 +141,108 @@ Partial Public Class frmAdjustmentStock
 
     End Sub
 
+    ''' <summary>
+    ''' Saves the header: the first save inserts it with the creating user and time, a later one
+    ''' updates it with the editing user and time.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim sQuery As String = "INSERT INTO TADJUSTMENTSTOCKA(NO_FAKTUR,REF,TGL,CABANG,KET,ICETAK,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,0,@p5,@p6)"
+        If bValidFieldValue("TADJUSTMENTSTOCKA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'") Then
+            sQuery = "UPDATE TADJUSTMENTSTOCKA SET REF=@p1,TGL=@p2,CABANG=@p3,KET=@p4,USER_EDIT=@p5,TGL_EDIT=@p6 WHERE NO_FAKTUR=@p0"
+        End If
+        ExecuteSQLParam(sQuery, txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtKet.Text, sUserName, Now)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the new-item row with the item picked in the prompt: sValues follows the query's
+    ''' columns, 0 NAMA, 2 TRACKING, 6 KODE, 7 KLP, 8 SATUAN. The price follows the direction
+    ''' chosen in MK, so it starts at 0.
+    ''' </summary>
+    Private Sub PromptBRG()
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,0 AS PERSEDIAAN,A.HJUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN FROM MBARANG A WHERE A.AKTIF=1) TBA "
+        If ShowPromptBarang("Prompt Barang", sSQL, "MBARANG",
+                            New String() {"Nama Barang", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " "}, False,
+                            New String() {"NAMA"},
+                            New Integer() {380, 100, 20, 100, 100, 100, 0, 0, 0},
+                            New Boolean() {True, False, True, False, True, True, False, False, False}, False) Then
+            bPromptGrid = True
+            GridView1.AddNewRow()
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TRACKING"), sValues(2))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KODE"), sValues(6))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KLP"), sValues(7))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SATUAN"), sValues(8))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("HARGA"), "0")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TOTAL"), "0")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("QTY"), "1")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NO_FAKTUR"), txtFaktur.Text)
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("INPOS"), GetINPOS(sValues(7) & "." & sValues(6)))
+            GridView1.UpdateCurrentRow()
+            GridView1.FocusedColumn = GridView1.Columns("NAMA")
+            bPromptGrid = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the serial numbers of the focused line, only while the document is being edited and
+    ''' only for a line tracked by serial number (TRACKING "1").
+    ''' </summary>
+    Private Sub frmSN()
+        If bDariFormKey Then Exit Sub
+        If cmdSimpan.Enabled = False Then Exit Sub
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        iLastRow = GridView1.FocusedRowHandle
+        snNota = txtFaktur.Text
+        snKLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+        snKode = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+        snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+        snHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
+        If bDariForm Then
+            bDariForm = False
+            bDariFormKey = False
+        End If
+        If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then
+            frmNewSN.Refresh()
+            frmNewSN.sRecnuMBARANG = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+            frmNewSN.Text = "Serial Number - Adjustment Stock"
+            frmNewSN.sn_Form = frmNewSN.sForm.TADJUSTMENTSTOCKC
+            frmNewSN.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+            frmNewSN.txtNoFaktur.Text = txtFaktur.Text
+            frmNewSN.ShowDialog()
+            frmNewSN = Nothing
+        End If
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Hands the focused line to frmEditTransaksi, under the same guards as frmSN.
+    ''' </summary>
+    Private Sub frmEdit()
+        If bDariFormKey Then Exit Sub
+        If cmdSimpan.Enabled = False Then Exit Sub
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        iLastRow = GridView1.FocusedRowHandle
+        frmEditTransaksi.sEditForm = frmEditTransaksi.sForm.TADJUSTMENTSTOCKB
+        With frmEditTransaksi.sEdit
+            .FAKTUR = txtFaktur.Text
+            .KLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+            .KODE = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+            .PERINCIAN = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+            .GUDANG = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+            .QTY = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "QTY").ToString
+            .HARGA = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA").ToString
+            .DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "DISC").ToString
+            .NILAI_DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NILAI_DISC").ToString
+            .TOTAL = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL").ToString
+            .RECNUM = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        End With
+        If bDariForm Then
+            bDariForm = False
+            bDariFormKey = False
+        End If
+        frmEditTransaksi.ShowDialog()
+        GridView1.Focus()
+    End Sub
+
 End Class

@@ -426,4 +426,20 @@ Partial Public Class frmLogistik
         Return value.Replace("\", "\\").Replace("'", "''")
     End Function
 
+    ''' <summary>
+    ''' Saves the header: the first save inserts it with the creating user and time, a later one
+    ''' updates it with the editing user and time. NETTO is kept up to date by HitungTotal.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim sQuery As String = "INSERT INTO TLOGISTIKA(NO_FAKTUR,REF,TGL,PENGIRIM,NPENGIRIM,AL_PENGIRIM,PENERIMA,NPENERIMA,AL_PENERIMA,KET,FORKLIFT,PACKING,ANGKUTAN,ADM,NETTO,ICETAK,USER_NAME,TGL_INPUT) " &
+                               "VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,0,@p15,@p16)"
+        If bValidFieldValue("TLOGISTIKA", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'") Then
+            sQuery = "UPDATE TLOGISTIKA SET REF=@p1,TGL=@p2,PENGIRIM=@p3,NPENGIRIM=@p4,AL_PENGIRIM=@p5,PENERIMA=@p6,NPENERIMA=@p7,AL_PENERIMA=@p8,KET=@p9," &
+                     "FORKLIFT=@p10,PACKING=@p11,ANGKUTAN=@p12,ADM=@p13,NETTO=@p14,USER_EDIT=@p15,LOE=@p16 WHERE NO_FAKTUR=@p0"
+        End If
+        ExecuteSQLParam(sQuery, txtFaktur.Text, txtRef.Text, dtTgl.DateTime, txtPengirim.Text, txtNamaPengirim.Text, txtAlamatPengirim.Text,
+                        txtPenerima.Text, txtNamaPenerima.Text, txtAlamatPenerima.Text, txtKet.Text, txtForklift.Value, txtPacking.Value,
+                        txtAngkutan.Value, txtAdm.Value, txtJumlah.Value, sUserName, Now)
+    End Sub
+
 End Class

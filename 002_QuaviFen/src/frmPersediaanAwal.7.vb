@@ -413,4 +413,72 @@ Partial Public Class frmPersediaanAwal
         JFormBarcode = eJTrans.PersediaanBarang
         frmScanBarcode.Show(Me)
     End Sub
+
+    ''' <summary>
+    ''' Saves the header: the first save inserts it with the creating user and time, a later one
+    ''' updates it with the editing user and time.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim sQuery As String = "INSERT INTO TPERSEDIAANAWALA(NO_FAKTUR,REF,TGL,CABANG,SUPP,KET,ICETAK,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,0,@p6,@p7)"
+        If bValidFieldValue("TPERSEDIAANAWALA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'") Then
+            sQuery = "UPDATE TPERSEDIAANAWALA SET REF=@p1,TGL=@p2,CABANG=@p3,SUPP=@p4,KET=@p5,USER_EDIT=@p6,TGL_EDIT=@p7 WHERE NO_FAKTUR=@p0"
+        End If
+        ExecuteSQLParam(sQuery, txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtSupp.Text, txtKet.Text, sUserName, Now)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the focused grid row through the line adapter and reloads the lines, so a new line
+    ''' shows the RECNUM it was given. False when the row was refused or the write failed.
+    ''' </summary>
+    Private Function SaveGridData() As Boolean
+        Dim bSaved As Boolean = False
+        Try
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(grdGrid.FocusedView, DevExpress.XtraGrid.Views.Base.ColumnView)
+            view.CloseEditor()
+            If view.UpdateCurrentRow() Then
+                Dim cb As New MySql.Data.MySqlClient.MySqlCommandBuilder(daTrading)
+                cb.ConflictOption = ConflictOption.OverwriteChanges
+                daTrading.UpdateCommand = cb.GetUpdateCommand()
+                daTrading.Update(dtTrading)
+                bSaved = True
+            End If
+            RefreshGrid(txtFaktur.Text, "")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Return bSaved
+    End Function
+
+    ''' <summary>
+    ''' Fills the new-item row with the item picked in the prompt: sValues follows the query's
+    ''' columns, 0 NAMA, 2 TRACKING, 6 KODE, 7 KLP, 8 SATUAN. Price and warehouse are typed next.
+    ''' </summary>
+    Private Sub PromptBRG()
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,0 AS PERSEDIAAN,A.HJUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN FROM MBARANG A WHERE A.AKTIF=1) TBA "
+        If ShowPromptBarang("Prompt Barang", sSQL, "MBARANG",
+                            New String() {"Nama Barang", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " "}, False,
+                            New String() {"NAMA"},
+                            New Integer() {380, 100, 20, 100, 100, 100, 0, 0, 0},
+                            New Boolean() {True, False, True, False, True, True, False, False, False}, False) Then
+            bPromptGrid = True
+            GridView1.AddNewRow()
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TRACKING"), sValues(2))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KODE"), sValues(6))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KLP"), sValues(7))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SATUAN"), sValues(8))
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("HARGA"), "0")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("DISC"), "0")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NILAI_DISC"), "0")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TOTAL"), "0")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("QTY"), "1")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NO_FAKTUR"), txtFaktur.Text)
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("INPOS"), GetINPOS(sValues(7) & "." & sValues(6)))
+            GridView1.UpdateCurrentRow()
+            GridView1.FocusedColumn = GridView1.Columns("NAMA")
+            bPromptGrid = False
+        End If
+    End Sub
+
 End Class

@@ -357,4 +357,16 @@ Partial Public Class frmProsesBundle
         End If
     End Sub
 
+    ''' <summary>
+    ''' Saves the header with its supplier and warehouse; the purchase invoice that
+    ''' CreateFakturBeli makes is written to FAKTUR_BELI there.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim sQuery As String = "INSERT INTO TBUNDLEA(NO_FAKTUR,REF,TGL,SUPP,NSUPP,GD,USER_NAME) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)"
+        If bValidFieldValue("TBUNDLEA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'") Then
+            sQuery = "UPDATE TBUNDLEA SET REF=@p1,TGL=@p2,SUPP=@p3,NSUPP=@p4,GD=@p5 WHERE NO_FAKTUR=@p0"
+        End If
+        ExecuteSQLParam(sQuery, txtFaktur.Text, txtRef.Text, dtTgl.DateTime, txtSupp.Text, txtNamaSupp.Text, txtGD_d.Text, sUserName)
+    End Sub
+
 End Class

@@ -430,4 +430,17 @@ Partial Public Class frmStockOpname
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Saves the header as a count by serial number (TIPE '1'): the first save inserts it with the
+    ''' creating user and time, a later one updates it with the editing user and time. TIPE_GD holds
+    ''' the index of cboTipeGudang, as RefreshData reads it back.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim sQuery As String = "INSERT INTO TSTOCKOPNAMEA(NO_FAKTUR,REF,TGL,CABANG,TIPE_GD,GD,TIPE,ICETAK,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,'1',0,@p6,@p7)"
+        If bValidFieldValue("TSTOCKOPNAMEA", "NO_FAKTUR='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txtFaktur.Text) & "'") Then
+            sQuery = "UPDATE TSTOCKOPNAMEA SET REF=@p1,TGL=@p2,CABANG=@p3,TIPE_GD=@p4,GD=@p5,USER_EDIT=@p6,TGL_EDIT=@p7 WHERE NO_FAKTUR=@p0"
+        End If
+        ExecuteSQLParam(sQuery, txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), cboTipeGudang.SelectedIndex.ToString, txtGD.Text, sUserName, Now)
+    End Sub
+
 End Class

@@ -464,4 +464,22 @@ Public Class frmStockOpname2
 
 
     End Sub
+
+    ''' <summary>
+    ''' Saves the header as a count by barcode (TIPE '2'): the first save inserts it with the
+    ''' creating user and time and lists the warehouse's stock of items tracked by quantity
+    ''' (GetDataT2), which scanning then counts; a later save updates it with the editing user and
+    ''' time.
+    ''' </summary>
+    Private Sub SimpanData()
+        If bValidFieldValue("TSTOCKOPNAMEA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'") Then
+            ExecuteSQLParam("UPDATE TSTOCKOPNAMEA SET REF=@p1,TGL=@p2,CABANG=@p3,GD=@p4,USER_EDIT=@p5,TGL_EDIT=@p6 WHERE NO_FAKTUR=@p0",
+                            txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtGD.Text, sUserName, Now)
+        Else
+            ExecuteSQLParam("INSERT INTO TSTOCKOPNAMEA(NO_FAKTUR,REF,TGL,CABANG,TIPE_GD,GD,TIPE,ICETAK,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,'1',@p4,'2',0,@p5,@p6)",
+                            txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtGD.Text, sUserName, Now)
+            GetDataT2()
+        End If
+    End Sub
+
 End Class
