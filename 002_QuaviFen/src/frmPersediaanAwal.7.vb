@@ -416,14 +416,14 @@ Partial Public Class frmPersediaanAwal
 
     ''' <summary>
     ''' Saves the header: the first save inserts it with the creating user and time, a later one
-    ''' updates it with the editing user and time.
+    ''' updates it with the editing user and time. TOKO is the shop of the session that made it.
     ''' </summary>
     Private Sub SimpanData()
-        Dim sQuery As String = "INSERT INTO TPERSEDIAANAWALA(NO_FAKTUR,REF,TGL,CABANG,SUPP,KET,ICETAK,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,0,@p6,@p7)"
+        Dim sQuery As String = "INSERT INTO TPERSEDIAANAWALA(NO_FAKTUR,REF,TGL,CABANG,SUPP,KET,ICETAK,USER_NAME,TGL_INPUT,TOKO) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,0,@p6,@p7,@p8)"
         If bValidFieldValue("TPERSEDIAANAWALA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'") Then
             sQuery = "UPDATE TPERSEDIAANAWALA SET REF=@p1,TGL=@p2,CABANG=@p3,SUPP=@p4,KET=@p5,USER_EDIT=@p6,TGL_EDIT=@p7 WHERE NO_FAKTUR=@p0"
         End If
-        ExecuteSQLParam(sQuery, txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtSupp.Text, txtKet.Text, sUserName, Now)
+        ExecuteSQLParam(sQuery, txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtSupp.Text, txtKet.Text, sUserName, Now, sToko)
     End Sub
 
     ''' <summary>

@@ -292,18 +292,18 @@ Partial Public Class frmTransferAntarGudang
 
     ''' <summary>
     ''' Saves the header: the first save inserts it with the creating, sending and receiving users
-    ''' and the creating time, a later one updates it with the editing user and time. The receiving
-    ''' user stays as saved, since frmTransferGudangTerima records the receipt; an empty one means
-    ''' the goods are still on their way.
+    ''' and the creating time and shop, a later one updates it with the editing user and time. The
+    ''' receiving user stays as saved, since frmTransferGudangTerima records the receipt; an empty
+    ''' one means the goods are still on their way.
     ''' </summary>
     Private Sub SimpanData()
-        Dim sQuery As String = "INSERT INTO TTRANSFERGUDANGA(NO_NOTA,REF,TGL,CABANG,DR_GD,KE_GD,KET,USER_TUJU,USER_BUAT,USER_TERIMA,ICETAK,USER_NAME,TGL_INPUT) " &
-                               "VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,0,@p10,@p11)"
+        Dim sQuery As String = "INSERT INTO TTRANSFERGUDANGA(NO_NOTA,REF,TGL,CABANG,DR_GD,KE_GD,KET,USER_TUJU,USER_BUAT,USER_TERIMA,ICETAK,USER_NAME,TGL_INPUT,TOKO) " &
+                               "VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,0,@p10,@p11,@p12)"
         If bValidFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & EscapeSql(txtNota.Text) & "'") Then
             sQuery = "UPDATE TTRANSFERGUDANGA SET REF=@p1,TGL=@p2,CABANG=@p3,DR_GD=@p4,KE_GD=@p5,KET=@p6,USER_TUJU=@p7,USER_EDIT=@p10,TGL_EDIT=@p11 WHERE NO_NOTA=@p0"
         End If
         ExecuteSQLParam(sQuery, txtNota.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtDrGD.Text, txtKeGD.Text, txtKet.Text,
-                        txtUserTuju.Text, txtUserBuat.Text, txtUserTerima.Text, sUserName, Now)
+                        txtUserTuju.Text, txtUserBuat.Text, txtUserTerima.Text, sUserName, Now, sToko)
     End Sub
 
 End Class
