@@ -138,6 +138,22 @@ Partial Public Class frmGantiRetur
     End Sub
 
     ''' <summary>
+    ''' Writes the header: a new document gets JFORM 1 (the one the table prompt lists), its user
+    ''' and input time; a saved one its editing user and time.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TGANTIRETURA", "NO_FAKTUR", txtFaktur.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"REF", txtRef.Text}, {"TGL", dtTgl.DateTime},
+            {"TGL2", dtTgl2.DateTime}, {"TERM", txtTerm.Value}, {"JTGL", dtJTGL.DateTime},
+            {"PELANGGAN", txtPelanggan.Text}, {"SALESMAN", txtSalesman.Text}, {"KET", txtKet.Text},
+            {"DISC", txtDisc.Value}, {"ONGKOS", txtOngkos.Value}, {"PPN", txtPpnPersen.Value}, {"NILAI_PPN", txtPpn.Value},
+            {"LAIN2", txtLain2.Value}, {"NETTO", txtNetto.Value}, {"NAMA_UMUM", txtNamaUmum.Text},
+            {"AL1_UMUM", txtAL1Umum.Text}, {"AL2_UMUM", txtAL2Umum.Text}, {"TELP_UMUM", txtTelpUmum.Text}},
+            Function() New Dictionary(Of String, Object) From {{"JFORM", "1"}, {"USER_NAME", sUserName}, {"TGL_INPUT", Now}},
+            New Dictionary(Of String, Object) From {{"USER_EDIT", sUserName}, {"TGL_EDIT", Now}})
+    End Sub
+
+    ''' <summary>
     ''' sSearch is appended as raw SQL after the NO_FAKTUR filter, so it must be empty or start with
     ''' AND.
     ''' </summary>

@@ -145,4 +145,94 @@ Partial Public Class frmGantiRetur
         Me.panelSN.Visible = True
         Me.SimpleButton5.Focus()
     End Sub
+
+    ''' <summary>
+    ''' Shows the serials of the item line sRecnumBarang in the lower grid.
+    ''' </summary>
+    Sub RefreshGridSN(ByVal sRecnumBarang As String)
+        dt2Trading = ServiceSQL.Tabel("SELECT * FROM TGANTIRETURC WHERE RECNUM_BARANG=@P0 ORDER BY RECNUM", sRecnumBarang)
+        GridControl1.DataSource = dt2Trading
+    End Sub
+
+    ''' <summary>
+    ''' Opens serial entry for the focused saved line of a serial-tracked item (TRACKING 1) while the
+    ''' document can be saved; other lines only get the focus back.
+    ''' </summary>
+    Private Sub frmSN()
+        If bDariFormKey OrElse Not cmdSimpan.Enabled OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        iLastRow = GridView1.FocusedRowHandle
+        snNota = txtFaktur.Text
+        snKLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+        snKode = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+        snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+        snHarga = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA"))
+        bDariForm = False
+        If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then
+            bCtrl_F4 = False
+            frmNewSN.Refresh()
+            frmNewSN.sRecnuMBARANG = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+            frmNewSN.Text = "Serial Number - Ganti Retur"
+            frmNewSN.sn_Form = frmNewSN.sForm.TGANTIRETURC
+            frmNewSN.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+            frmNewSN.txtNoFaktur.Text = txtFaktur.Text
+            frmNewSN.ShowDialog()
+            frmNewSN = Nothing
+        End If
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Hands the focused saved line to frmEditTransaksi as a TGANTIRETURB line while the document
+    ''' can be saved.
+    ''' </summary>
+    Private Sub frmEdit()
+        If bDariFormKey OrElse Not cmdSimpan.Enabled OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        iLastRow = GridView1.FocusedRowHandle
+        frmEditTransaksi.sEditForm = frmEditTransaksi.sForm.TGANTIRETURB
+        With frmEditTransaksi.sEdit
+            .FAKTUR = txtFaktur.Text
+            .KLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+            .KODE = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+            .PERINCIAN = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+            .GUDANG = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+            .QTY = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "QTY").ToString
+            .HARGA = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA").ToString
+            .DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "DISC").ToString
+            .NILAI_DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NILAI_DISC").ToString
+            .TOTAL = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL").ToString
+            .RECNUM = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        End With
+        bDariForm = False
+        frmEditTransaksi.ShowDialog()
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Sets QTY of every serial-tracked line (TRACKING 1) to its number of serials in TGANTIRETURC
+    ''' and works out its discount and total again as a save does, then the document total.
+    ''' </summary>
+    Private Sub CekQtyT1()
+        If txtFaktur.Text = "" Then Exit Sub
+        ServiceSQL.Execute("UPDATE TGANTIRETURB B SET B.QTY=(SELECT COUNT(C.SN) FROM TGANTIRETURC C WHERE C.RECNUM_BARANG=B.RECNUM)," &
+                           "B.NILAI_DISC=(IFNULL(B.NILAI_DISC1,0)+IFNULL(B.NILAI_DISC2,0)+IFNULL(B.NILAI_DISC3,0))*B.QTY,B.TOTAL=(B.HARGA*B.QTY)-B.NILAI_DISC " &
+                           "WHERE B.NO_FAKTUR=@P0 AND B.TRACKING=1", txtFaktur.Text)
+        RefreshGrid(txtFaktur.Text)
+        HitungTotal()
+    End Sub
+
+    ''' <summary>
+    ''' When MSYSTEM.HPP_BIAYA is "0", spreads the document's discount, freight, tax and other costs
+    ''' over its units: each line gets QTY times the cost per unit in HDISC, HONGKOS, HPPN and HLAIN2.
+    ''' </summary>
+    Private Sub HitungHPP()
+        Try
+            If GetFieldValue("MSYSTEM", "", "HPP_BIAYA", "").ToString <> "0" Then Exit Sub
+            Dim dQty As Double = CDbl(ServiceSQL.Tabel("SELECT IFNULL(SUM(QTY),0) FROM TGANTIRETURB WHERE NO_FAKTUR=@P0", txtFaktur.Text).Rows(0)(0))
+            If dQty = 0 Then Exit Sub
+            ServiceSQL.Execute("UPDATE TGANTIRETURB SET HDISC=QTY*@P1,HONGKOS=QTY*@P2,HPPN=QTY*@P3,HLAIN2=QTY*@P4 WHERE NO_FAKTUR=@P0", txtFaktur.Text,
+                               Math.Max(0, txtDisc.Value) / dQty, Math.Max(0, txtOngkos.Value) / dQty, Math.Max(0, txtPpn.Value) / dQty, Math.Max(0, txtLain2.Value) / dQty)
+        Catch ex As Exception
+            MsgBox("Error di procedure : HitungHPP" & vbCrLf & ex.Message)
+        End Try
+    End Sub
 End Class

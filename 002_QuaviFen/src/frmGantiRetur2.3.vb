@@ -136,6 +136,21 @@ Partial Public Class frmGantiRetur2
         RefreshGrid("")
     End Sub
 
+    ''' <summary>
+    ''' Writes the header: a new document gets JFORM 1 (the one the table prompt lists), its user
+    ''' and input time; a saved one its editing user.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TGANTIRETUR2A", "NO_FAKTUR", txtFaktur.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"REF", txtRef.Text}, {"TGL", dtTgl.DateTime},
+            {"TGL2", dtTgl2.DateTime}, {"TERM", txtTerm.Value}, {"JTGL", dtJTGL.DateTime},
+            {"PELANGGAN", txtPelanggan.Text}, {"SALESMAN", txtSalesman.Text}, {"KET", txtKet.Text},
+            {"NETTO", txtTotal.Value}, {"NAMA_UMUM", txtNamaUmum.Text}, {"AL1_UMUM", txtAL1Umum.Text},
+            {"AL2_UMUM", txtAL2Umum.Text}, {"TELP_UMUM", txtTelpUmum.Text}},
+            Function() New Dictionary(Of String, Object) From {{"JFORM", "1"}, {"USER_NAME", sUserName}, {"TGL_INPUT", Now}},
+            New Dictionary(Of String, Object) From {{"USER_EDIT", sUserName}})
+    End Sub
+
     Private Sub RefreshData(ByVal sKey As String)
         Try
             sSQL = "SELECT * FROM TGANTIRETUR2A WHERE NO_FAKTUR='" & SqlText(sKey) & "'"

@@ -109,6 +109,18 @@ Partial Public Class frmKembaliService
         RefreshGrid("")
     End Sub
 
+    ''' <summary>
+    ''' Writes the header; a new document also gets its input time.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TKEMBALISERVICEA", "NO_FAKTUR", txtFaktur.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"REF", txtRef.Text}, {"TGL", dtTgl.DateTime},
+            {"TERM", txtTerm.Value}, {"SUPP", txtSupp.Text}, {"TEKNISI", txtTeknisi.Text}, {"KET", txtKet.Text},
+            {"DISC", txtDisc.Value}, {"ONGKOS", txtOngkos.Value}, {"PPN", txtPpnPersen.Value}, {"NILAI_PPN", txtPpn.Value},
+            {"LAIN2", txtLain2.Value}, {"NETTO", txtNetto.Value}},
+            Function() New Dictionary(Of String, Object) From {{"TGL_INPUT", Now}})
+    End Sub
+
     Private Sub RefreshData(sKey As String)
         Try
             ' Backslashes and single quotes in the key are both doubled, so the key stays inside

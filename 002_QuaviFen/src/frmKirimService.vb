@@ -88,6 +88,15 @@ Public Class frmKirimService
     ''' Loads one note header by number. If no row matches, the form is cleared instead. A null key
     ''' is treated as an empty string.
     ''' </summary>
+    ''' <summary>
+    ''' Writes the header; a new document also gets its input time.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TKIRIMSERVICEA", "NO_NOTA", txtNoNota.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"REF", txtRef.Text}, {"TGL", dtTgl.DateTime},
+            {"KET", txtKet.Text}, {"USER_SERAH", txtUser.Text}, {"SUPP", txtKepada.Text}},
+            Function() New Dictionary(Of String, Object) From {{"TGL_INPUT", Now}})
+    End Sub
     Private Sub RefreshData(ByVal sKey As String)
         Try
             sSQL = "SELECT * FROM TKIRIMSERVICEA WHERE NO_NOTA='" & MySqlHelper.EscapeString(If(sKey, "")) & "'"

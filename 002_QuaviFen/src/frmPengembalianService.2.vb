@@ -106,6 +106,18 @@ Partial Public Class frmPengembalianService
         RefreshGrid("")
     End Sub
 
+    ''' <summary>
+    ''' Writes the header; a new document also gets its input time.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TPENGEMBALIANSERVICEA", "NO_FAKTUR", txtFaktur.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"REF", txtRef.Text}, {"TGL", dtTgl.DateTime},
+            {"PELANGGAN", txtPelanggan.Text}, {"USER_SERAH", txtUser.Text}, {"KET", txtKet.Text},
+            {"DISC", txtDisc.Value}, {"ONGKOS", txtOngkos.Value}, {"PPN", txtPpnPersen.Value}, {"NILAI_PPN", txtPpn.Value},
+            {"LAIN2", txtLain2.Value}, {"NETTO", txtNetto.Value}},
+            Function() New Dictionary(Of String, Object) From {{"TGL_INPUT", Now}})
+    End Sub
+
     Private Sub RefreshData(ByVal sKey As String)
         Try
             ' The key is escaped before being joined into the SQL, and a Nothing key is sent as an

@@ -115,6 +115,25 @@ Partial Public Class frmPengerjaanService
     ''' Loads one order header by its number, using only the first matching row. A Nothing key is
     ''' searched as an empty string. If no row matches, the form is cleared.
     ''' </summary>
+    ''' <summary>
+    ''' Writes the work order; a new one also gets its input time and an INPOS drawn for the IMEI,
+    ''' which the delete check compares with STATUS_SERVICE. The IMEI's service status is then
+    ''' recomputed, as a delete does.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TKERJASERVICEA", "NO_KERJA", txtNoKerja.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"TGL", dtTgl.DateTime}, {"SN", txtSN.Text},
+            {"NAMA", txtTipeBarang.Text}, {"KLP", txtKLP.Text}, {"KODE", txtKODE.Text}, {"GD_SERVICE", txtGD.Text},
+            {"KERUSAKAN1", txtKerusakan1.Text}, {"KERUSAKAN2", txtKerusakan2.Text}, {"KERUSAKAN3", txtKerusakan3.Text},
+            {"TEKNISI", txtTeknisi.Text}, {"REIMBUSMENT", txtReimbusment.Text}, {"STATUS_BARANG", cboStatus.SelectedIndex.ToString},
+            {"BAUT", txtBaut.Text}, {"NO_DPP", txtNoDPP.Text}, {"KET", txtKet.Text}},
+            Function()
+                txtInpos.Text = GetINPOS(txtSN.Text)
+                Return New Dictionary(Of String, Object) From {{"INPOS", txtInpos.Text}, {"TGL_INPUT", Now}}
+            End Function)
+        UpdateStatusAkhirService(txtSN.Text)
+    End Sub
+
     Private Sub RefreshData(ByVal sKey As String)
         Try
             sSQL = "SELECT * FROM TKERJASERVICEA WHERE NO_KERJA='" & MySqlHelper.EscapeString(If(sKey, "")) & "'"

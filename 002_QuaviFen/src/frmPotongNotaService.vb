@@ -223,6 +223,27 @@ Public Class frmPotongNotaService
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
         End Try
     End Function
+    ''' <summary>
+    ''' Checks the entry and writes the deduction (a new one gets its INPOS from the IMEI), then
+    ''' recomputes the IMEI's statuses and the supplier's used credit, as a delete does, and shows
+    ''' the saved record in browse mode.
+    ''' </summary>
+    Private Sub SimpanData()
+        If Not DataIsValid() Then Exit Sub
+        ServiceSQL.Simpan("TPOTONGNOTASERVICE", "NO_FAKTUR", txtFaktur.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"TGL", dtTgl.DateTime}, {"SN", txtSN.Text},
+            {"KLP", txtKLP.Text}, {"KODE", txtKODE.Text}, {"NAMA", txtTipeBarang.Text}, {"GD", txtGD.Text},
+            {"PELANGGAN", txtPelanggan.Text}, {"NILAI_JUAL", txtNilaiJual.Value}, {"FAKTUR_JUAL", txtFakturJual.Text},
+            {"TGL_JUAL", If(dtTglJual.Text = "", Nothing, CType(dtTglJual.DateTime, Object))}, {"NILAI_SR", txtNilaiSR.Value},
+            {"KET1", txtKet1.Text}, {"KET2", txtKet2.Text}, {"SUPP", txtSupp.Text}, {"NILAI_PR", txtNilaiPR.Value},
+            {"KET3", txtKet3.Text}, {"KET4", txtKet4.Text}},
+            Function() New Dictionary(Of String, Object) From {{"INPOS", GetINPOS(txtSN.Text)}})
+        UpdateStatusAkhirSN(txtSN.Text)
+        UpdateStatusAkhirService(txtSN.Text)
+        UpdateBatasKreditSupplier(txtSupp.Text)
+        setTombol(True)
+        RefreshData(txtFaktur.Text)
+    End Sub
     Private Sub frmPotongNotaService_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub

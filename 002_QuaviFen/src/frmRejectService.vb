@@ -104,6 +104,7 @@ Public Class frmRejectService
                 txtTipeBayar.Text = MyData.Tables("TREJECTSERVICE").Rows(0).Item("TIPE_BAYAR").ToString
                 txtAlasan1.Text = MyData.Tables("TREJECTSERVICE").Rows(0).Item("ALASAN1").ToString
                 txtAlasan2.Text = MyData.Tables("TREJECTSERVICE").Rows(0).Item("ALASAN2").ToString
+                txtInpos.Text = MyData.Tables("TREJECTSERVICE").Rows(0).Item("INPOS").ToString
 
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
@@ -174,6 +175,22 @@ Public Class frmRejectService
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
+
+    ''' <summary>
+    ''' Checks the entry, writes the reject (a new one gets its INPOS from the IMEI), recomputes the
+    ''' IMEI's service status and shows the saved reject in browse mode.
+    ''' </summary>
+    Private Sub SimpanData()
+        If Not DataIsValid() Then Exit Sub
+        ServiceSQL.Simpan("TREJECTSERVICE", "NO_ORDER", txtNoOrder.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"SN", txtSN.Text}, {"TEKNISI", txtTeknisi.Text},
+            {"TGL", dtTgl.DateTime}, {"HARGA", txtHarga.Value}, {"KEMBALI", txtKembali.Value},
+            {"TIPE_BAYAR", txtTipeBayar.Text}, {"ALASAN1", txtAlasan1.Text}, {"ALASAN2", txtAlasan2.Text}},
+            Function() New Dictionary(Of String, Object) From {{"INPOS", GetINPOS(txtSN.Text)}})
+        UpdateStatusAkhirService(txtSN.Text)
+        setTombol(True)
+        RefreshData(txtNoOrder.Text)
+    End Sub
 
     ''' <summary>
     ''' Focus returns to Add every time the form is activated.

@@ -100,6 +100,15 @@ Public Class frmService
     ''' <summary>
     ''' An unknown order number clears the form.
     ''' </summary>
+    ''' <summary>
+    ''' Writes the header; a new document also gets its input time.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TSERVICEA", "NO_ORDER", txtNoOrder.Text, New Dictionary(Of String, Object) From {
+            {"NO_DPP", txtNoDPP.Text}, {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"TGL", dtTgl.DateTime},
+            {"KET", txtKet.Text}, {"USER_TERIMA", txtUser.Text}, {"GD", txtKeGD.Text}},
+            Function() New Dictionary(Of String, Object) From {{"TGL_INPUT", Now}})
+    End Sub
     Private Sub RefreshData(ByVal sKey As String)
         Try
             sSQL = "SELECT * FROM TSERVICEA WHERE NO_ORDER='" & MySqlHelper.EscapeString(sKey) & "'"

@@ -227,6 +227,29 @@ Partial Public Class frmSwapStockService
         End Try
     End Function
 
+    ''' <summary>
+    ''' Checks the entry and writes the swap: the serviced IMEI comes into stock at INPOS and the
+    ''' swap IMEI leaves at INPOS3, both drawn only for a new swap. Both IMEIs' statuses are then
+    ''' recomputed, as a delete does, and the saved swap is shown in browse mode.
+    ''' </summary>
+    Private Sub SimpanData()
+        If Not DataIsValid() Then Exit Sub
+        ServiceSQL.Simpan("TSWAPSTOCKSERVICE", "NO_FAKTUR", txtFaktur.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"TGL", dtTgl.DateTime}, {"SN", txtSN.Text},
+            {"KLP", txtKLP.Text}, {"KODE", txtKODE.Text}, {"NAMA", txtTipeBarang.Text}, {"GD", txtGD.Text},
+            {"TERIMA", txtPelanggan.Text}, {"FAKTUR_JUAL", txtFakturJual.Text}, {"HARGA_JUAL", txtHargaJual.Value},
+            {"HPP_PLUS", txtNilaiHppPlus.Value}, {"SN2", txtSNTukar.Text}, {"KLP2", txtKLP2.Text}, {"KODE2", txtKODE2.Text},
+            {"NAMA2", txtTipeBarangTukar.Text}, {"GD2", txtGD2.Text}, {"FAKTUR_TUKAR", txtFakturTukar.Text},
+            {"HPP_MIN", txtNilaiHppMin.Value}, {"HPP", txtHPP.Value}, {"KET1", txtKet1.Text}, {"KET2", txtKet2.Text}},
+            Function() New Dictionary(Of String, Object) From {{"INPOS", GetINPOS(txtSN.Text)}, {"INPOS3", GetINPOS(txtSNTukar.Text)}})
+        For Each sSN As String In {txtSN.Text, txtSNTukar.Text}
+            UpdateStatusAkhirSN(sSN)
+            UpdateStatusAkhirService(sSN)
+        Next
+        setTombol(True)
+        RefreshData(txtFaktur.Text)
+    End Sub
+
     Private Sub frmSwapStockService_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         call SetIconToolbar()

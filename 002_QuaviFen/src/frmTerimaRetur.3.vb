@@ -125,6 +125,20 @@ Partial Public Class frmTerimaRetur
         RefreshGrid("", "")
 
     End Sub
+    ''' <summary>
+    ''' Writes the header: a new document gets its user and input time, a saved one its editing
+    ''' user and time.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TTERIMARETURA", "NO_FAKTUR", txtFaktur.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"REF", txtRef.Text}, {"TGL", dtTgl.DateTime},
+            {"TGL2", dtTgl2.DateTime}, {"TERM", txtTerm.Value}, {"JTGL", dtJTGL.DateTime},
+            {"SUPP", txtSupp.Text}, {"KET", txtKet.Text}, {"DISC_PERSEN", txtDiscPersen.Value}, {"DISC", txtDisc.Value},
+            {"ONGKOS", txtOngkos.Value}, {"PPN", txtPpnPersen.Value}, {"NILAI_PPN", txtPpn.Value},
+            {"LAIN2", txtLain2.Value}, {"NETTO", txtNetto.Value}},
+            Function() New Dictionary(Of String, Object) From {{"USER_NAME", sUserName}, {"TGL_INPUT", Now}},
+            New Dictionary(Of String, Object) From {{"USER_EDIT", sUserName}, {"TGL_EDIT", Now}})
+    End Sub
     Private Sub RefreshData(ByVal sKey As String)
 
         Try
@@ -164,7 +178,7 @@ Partial Public Class frmTerimaRetur
                 lblCetak.Text = oRsLoad.Tables("TTERIMARETURA").Rows(0).Item("ICETAK").ToString
                 ' The lock check uses the loaded number and date rather than sKey, so it runs only
                 ' after the fields above are set.
-                If LockTransaksi(SImTransaksi.ePurchaseReturn, txtFaktur.Text, dtTgl.DateTime, False, True) = True Then
+                If LockTransaksi(15, txtFaktur.Text, dtTgl.DateTime, False, True) = True Then
                     lblLocked.Visible = True
                 Else
                     lblLocked.Visible = False

@@ -148,5 +148,76 @@ Partial Public Class frmTerimaRetur
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shows the supplier's open payables in the Info Hutang panel with its credit limit and the
+    ''' limit left after them, unless MSYSTEM.SHOW_HUTANG_BELI is 1 or documents are being browsed;
+    ''' the panel stays hidden when nothing is open.
+    ''' </summary>
+    Private Sub ShowPopUpHutang()
+        Try
+            If GetFieldValue("MSYSTEM", "", "SHOW_HUTANG_BELI", "").ToString = "1" OrElse bDariNavigasi Then Exit Sub
+            GridControl2.DataSource = GetDataSet("HUTANG", QueryPiutang()).Tables("HUTANG")
+            txtLimit.Value = CDec(ServiceSQL.Tabel("SELECT IFNULL(MAX(KREDIT_LIMIT),0) FROM MSUPPLIER WHERE KODE=@P0", txtSupp.Text).Rows(0)(0))
+            txtSaldoPiutang.Value = txtLimit.Value - CDec(GetDataSet("HUTANG", QueryPiutang(True)).Tables("HUTANG").Rows(0)("SISA"))
+            GroupControl2.Visible = GridView3.RowCount > 0
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
 
+    ''' <summary>
+    ''' Commits the grid's pending line, writes it to TTERIMARETURB through the grid's adapter and
+    ''' reloads the grid. True only when the line was committed and written.
+    ''' </summary>
+    Private Function SaveGridData() As Boolean
+        Try
+            Dim View As ColumnView = grdGrid.FocusedView
+            View.CloseEditor()
+            If Not View.UpdateCurrentRow() Then Return False
+            Dim cb As New MySqlCommandBuilder(daTrading)
+            cb.ConflictOption = ConflictOption.OverwriteChanges
+            daTrading.UpdateCommand = cb.GetUpdateCommand
+            daTrading.Update(dtTrading)
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return False
+        Finally
+            RefreshGrid(txtFaktur.Text, "")
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Fills the new line with an item that was returned to this supplier and has not all come back
+    ''' yet (SISA = returned less received on this supplier's documents), priced at its last purchase
+    ''' price, quantity 1, in the user's warehouse (else MSYSTEM.GD3).
+    ''' </summary>
+    Private Sub PromptBRG()
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Return
+        ' ShowPrompt runs the text as it is, so the supplier code goes in escaped.
+        Dim sSupp As String = SqlEsc(txtSupp.Text)
+        sSQL = "SELECT T1.NAMA,T1.PN,T1.TRACKING,(T1.QTY-IFNULL(T2.QTY,0)) AS SISA,T1.HARGA,T1.KODE,T1.KLP,T1.SATUAN FROM(" & vbCrLf
+        sSQL &= "SELECT SUM(B.QTY) AS QTY,B.KLP,B.KODE,M.NAMA,M.PN,B.TRACKING,AVG(B.HARGA) AS HARGA,B.SATUAN FROM TRETURBELIA A " & vbCrLf
+        sSQL &= "INNER JOIN TRETURBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MBARANG M ON B.KLP=M.KLP AND B.KODE=M.KODE" & vbCrLf
+        sSQL &= "WHERE A.SUPP='" & sSupp & "' GROUP BY B.KLP,B.KODE,M.NAMA,M.PN,B.TRACKING,B.SATUAN) T1" & vbCrLf
+        sSQL &= "LEFT JOIN (SELECT SUM(B.QTY) AS QTY,B.KLP,B.KODE FROM TTERIMARETURA A INNER JOIN TTERIMARETURB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
+        sSQL &= "WHERE A.SUPP='" & sSupp & "' GROUP BY B.KLP,B.KODE) T2 ON T1.KLP=T2.KLP AND T1.KODE=T2.KODE" & vbCrLf
+        sSQL &= "WHERE (T1.QTY-IFNULL(T2.QTY,0))>0"
+        If Not ShowPrompt("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "P/N", " ", "Sisa", "Harga Retur", "Kode", " ", " "},
+                          False, New String() {"NAMA"}, New Integer() {380, 100, 20, 100, 100, 0, 0, 0},
+                          New Boolean() {True, False, False, True, True, False, False, False}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then Return
+        Dim sGD As String = ServiceSQL.Tabel("SELECT IFNULL(MAX(GD),'') FROM MLOGIN WHERE UID=@P0", sUserName).Rows(0)(0).ToString
+        If sGD = "" Then sGD = GetFieldValue("MSYSTEM", "", "GD3", "").ToString
+        bPromptGrid = True
+        GridView1.AddNewRow()
+        For Each kv As KeyValuePair(Of String, Object) In New Dictionary(Of String, Object) From {
+                {"NAMA", sValues(0)}, {"TRACKING", sValues(2)}, {"KODE", sValues(5)}, {"KLP", sValues(6)}, {"SATUAN", sValues(7)},
+                {"HARGA", GetHargaBeliTerakhir(sValues(6), sValues(5))}, {"DISC", 0}, {"NILAI_DISC", 0}, {"TOTAL", 0}, {"QTY", 1},
+                {"NO_FAKTUR", txtFaktur.Text}, {"GD", sGD}, {"INPOS", GetINPOS(sValues(6) & "." & sValues(5))}, {"POIN", 0}}
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns(kv.Key), kv.Value)
+        Next
+        GridView1.UpdateCurrentRow()
+        GridView1.FocusedColumn = GridView1.Columns("NAMA")
+        bPromptGrid = False
+    End Sub
 End Class

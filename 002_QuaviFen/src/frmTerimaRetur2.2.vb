@@ -97,6 +97,18 @@ Partial Public Class frmTerimaRetur2
 
         RefreshGrid("", "")
     End Sub
+    ''' <summary>
+    ''' Writes the header: a new document gets its user and input time, a saved one its editing
+    ''' user.
+    ''' </summary>
+    Private Sub SimpanData()
+        ServiceSQL.Simpan("TTERIMARETUR2A", "NO_FAKTUR", txtFaktur.Text, New Dictionary(Of String, Object) From {
+            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"REF", txtRef.Text}, {"TGL", dtTgl.DateTime},
+            {"TGL2", dtTgl2.DateTime}, {"TERM", txtTerm.Value}, {"JTGL", dtJTGL.DateTime},
+            {"SUPP", txtSupp.Text}, {"KET", txtKet.Text}, {"NETTO", txtTotal.Value}},
+            Function() New Dictionary(Of String, Object) From {{"USER_NAME", sUserName}, {"TGL_INPUT", Now}},
+            New Dictionary(Of String, Object) From {{"USER_EDIT", sUserName}})
+    End Sub
     Private Sub RefreshData(ByVal sKey As String)
         Try
             sSQL = "SELECT * FROM TTERIMARETUR2A WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(sKey) & "'"

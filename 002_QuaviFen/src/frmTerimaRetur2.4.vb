@@ -334,4 +334,54 @@ Partial Public Class frmTerimaRetur2
             End With
         End With
     End Sub
+
+    ''' <summary>
+    ''' Deletes the focused saved line while the document can be saved, unless either of its serials
+    ''' has moved on since (its INPOS no longer the one in STATUS_SN) or the document holds spare
+    ''' parts. The purchase return that the line answered is freed again, both serials get their
+    ''' statuses back and both items' stock is recomputed. The last line is kept.
+    ''' </summary>
+    Private Sub DeleteGrid()
+        If Not cmdSimpan.Enabled OrElse GridView1.RowCount <= 1 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If MsgBox("Apakah anda yakin ingin menghapus Imei ini?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") <> MsgBoxResult.Yes Then Exit Sub
+        Dim iBaris As Integer = GridView1.FocusedRowHandle
+        Dim Sel As Func(Of String, String) = Function(sKolom) GridView1.GetRowCellValue(iBaris, sKolom).ToString
+        For Each sAkhir As String In {"_RETUR", ""}
+            If Sel("INPOS" & sAkhir) <> ServiceSQL.Tabel("SELECT IFNULL(MAX(INPOS),'') FROM STATUS_SN WHERE SN=@P0", Sel("SN" & sAkhir)).Rows(0)(0).ToString Then
+                StatusSN(Sel("SN" & sAkhir), "", False)
+                Exit Sub
+            End If
+        Next
+        If ServiceSQL.Tabel("SELECT 1 FROM TTERIMARETUR2C WHERE NO_FAKTUR=@P0 LIMIT 1", txtFaktur.Text).Rows.Count > 0 Then
+            MsgBox("Hapus data sparepart dahulu...", MsgBoxStyle.Information, "Error")
+            Exit Sub
+        End If
+        Dim asSN() As String = {Sel("SN_RETUR"), Sel("SN")}
+        Dim asBarang() As String = {Sel("KLP_RETUR"), Sel("KODE_RETUR"), Sel("KLP"), Sel("KODE")}
+        ServiceSQL.Execute("DELETE FROM TTERIMARETUR2B WHERE RECNUM=@P0", Sel("RECNUM"))
+        ServiceSQL.Execute("UPDATE TRETURBELI2C SET BUKTI_TERIMA='',IMEI_TERIMA='',HARGA_TERIMA=0,KLP_TERIMA='',KODE_TERIMA='',NAMA_TERIMA='',TGL_TERIMA=NULL,REF_TERIMA='' " &
+                           "WHERE BUKTI_TERIMA=@P0 AND IMEI_TERIMA=@P1", txtFaktur.Text, asSN(1))
+        For i As Integer = 0 To 1
+            UpdateStatusAkhirSN(asSN(i))
+            ServiceSQL.Execute("CALL sp_HitungStock(@P0,@P1,@P2)", sToko, asBarang(2 * i), asBarang(2 * i + 1))
+        Next
+        RefreshGrid(txtFaktur.Text, "")
+    End Sub
+
+    ''' <summary>
+    ''' Shows the supplier's open payables in the Info Hutang panel with its credit limit and the
+    ''' limit left after them, unless MSYSTEM.SHOW_HUTANG_BELI is 1 or documents are being browsed;
+    ''' the panel stays hidden when nothing is open.
+    ''' </summary>
+    Private Sub ShowPopUpHutang()
+        Try
+            If GetFieldValue("MSYSTEM", "", "SHOW_HUTANG_BELI", "").ToString = "1" OrElse bDariNavigasi Then Exit Sub
+            GridControl2.DataSource = GetDataSet("HUTANG", QueryPiutang()).Tables("HUTANG")
+            txtLimit.Value = CDec(ServiceSQL.Tabel("SELECT IFNULL(MAX(KREDIT_LIMIT),0) FROM MSUPPLIER WHERE KODE=@P0", txtSupp.Text).Rows(0)(0))
+            txtSaldoPiutang.Value = txtLimit.Value - CDec(GetDataSet("HUTANG", QueryPiutang(True)).Tables("HUTANG").Rows(0)("SISA"))
+            GroupControl2.Visible = GridView3.RowCount > 0
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
 End Class
