@@ -11,7 +11,7 @@ Partial Public Class frmKembaliService
 
     Private Sub cmdHapus_Click(sender As System.Object, e As System.EventArgs) Handles cmdHapus.Click
         ' A True result from the lock check stops the delete before the permission check runs.
-        If LockTransaksi(8, txtFaktur.Text, dtTgl.DateTime, True, False) = True Then Exit Sub
+        If LockTransaksi(JTrans.KembaliService, txtFaktur.Text, dtTgl.DateTime, True, False) = True Then Exit Sub
 
         If cekPermission(iLevelUser, "TS6", eTipeProses.HAPUS, "") = False Then Exit Sub
         ' The header is deleted only when no detail rows in TKEMBALISERVICEB still carry this

@@ -367,7 +367,7 @@ Partial Public Class frmPengerjaanService
     End Sub
 
     Private Sub cmdUbah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUbah.Click
-        If ModuleProject.LockTransaksi(8, txtNoKerja.Text, dtTgl.DateTime, True, False) Then Exit Sub
+        If ModuleProject.LockTransaksi(JenisTransaksiTertutup.TS2, txtNoKerja.Text, dtTgl.DateTime, True, False) Then Exit Sub
         If Not cekPermission(iLevelUser, "TS2", eTipeProses.Edit, "") Then Exit Sub
         ' The record lock is taken only after the closed-period and permission checks pass, so an
         ' early exit above never leaves a lock behind. Batal, save and form closing release it
@@ -408,7 +408,7 @@ Partial Public Class frmPengerjaanService
     End Sub
 
     Private Sub cmdHapus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHapus.Click
-        If ModuleProject.LockTransaksi(8, txtNoKerja.Text, dtTgl.DateTime, True, False) Then Exit Sub
+        If ModuleProject.LockTransaksi(JenisTransaksiTertutup.TS2, txtNoKerja.Text, dtTgl.DateTime, True, False) Then Exit Sub
         If Not cekPermission(iLevelUser, "TS2", eTipeProses.Hapus, "") Then Exit Sub
 
         Dim sSN As String = txtSN.Text

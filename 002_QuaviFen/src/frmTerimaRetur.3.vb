@@ -178,7 +178,7 @@ Partial Public Class frmTerimaRetur
                 lblCetak.Text = oRsLoad.Tables("TTERIMARETURA").Rows(0).Item("ICETAK").ToString
                 ' The lock check uses the loaded number and date rather than sKey, so it runs only
                 ' after the fields above are set.
-                If LockTransaksi(15, txtFaktur.Text, dtTgl.DateTime, False, True) = True Then
+                If LockTransaksi(SImTransaksi.ePurchaseReturn, txtFaktur.Text, dtTgl.DateTime, False, True) = True Then
                     lblLocked.Visible = True
                 Else
                     lblLocked.Visible = False

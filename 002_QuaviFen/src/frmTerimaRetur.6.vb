@@ -160,7 +160,7 @@ Partial Public Class frmTerimaRetur
                 ElseIf sUserName.ToUpper <> "ADMINISTRATOR" Then
                     'Cek user beda gudang
                     If bMultiCabang = False Then
-                        Dim cLogGD As String = GetFieldValue("MSYSTEM", "", "MLOGIN_GD").ToString
+                        Dim cLogGD As String = GetFieldValue("MSYSTEM", , "MLOGIN_GD").ToString
                         ' Single branch with MLOGIN_GD = "0": the user must be linked to this
                         ' warehouse or to "SG" in MLOGIN_GD. Any other setting only requires the
                         ' warehouse to exist in MGUDANG.
