@@ -116,13 +116,14 @@ Partial Public Class frmPengerjaanService
     ''' searched as an empty string. If no row matches, the form is cleared.
     ''' </summary>
     ''' <summary>
-    ''' Writes the work order; a new one also gets its input time and an INPOS drawn for the IMEI,
-    ''' which the delete check compares with STATUS_SERVICE. The IMEI's service status is then
-    ''' recomputed, as a delete does.
+    ''' Writes the work order, with its number also in NO_ORDER, where the line check and the print
+    ''' look for it; a new one also gets its input time and an INPOS drawn for the IMEI, which the
+    ''' delete check compares with STATUS_SERVICE. The IMEI's service status is then recomputed, as
+    ''' a delete does.
     ''' </summary>
     Private Sub SimpanData()
         ServiceSQL.Simpan("TKERJASERVICEA", "NO_KERJA", txtNoKerja.Text, New Dictionary(Of String, Object) From {
-            {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"TGL", dtTgl.DateTime}, {"SN", txtSN.Text},
+            {"NO_ORDER", txtNoKerja.Text}, {"CABANG", If(bAdaToko, txtToko.Text, sToko)}, {"TGL", dtTgl.DateTime}, {"SN", txtSN.Text},
             {"NAMA", txtTipeBarang.Text}, {"KLP", txtKLP.Text}, {"KODE", txtKODE.Text}, {"GD_SERVICE", txtGD.Text},
             {"KERUSAKAN1", txtKerusakan1.Text}, {"KERUSAKAN2", txtKerusakan2.Text}, {"KERUSAKAN3", txtKerusakan3.Text},
             {"TEKNISI", txtTeknisi.Text}, {"REIMBUSMENT", txtReimbusment.Text}, {"STATUS_BARANG", cboStatus.SelectedIndex.ToString},
