@@ -64,7 +64,7 @@ Partial Public Class frmParameterSystem
                 ' When no logo image is returned, the image already held by PictureEdit6 is used
                 ' instead. The watermark and logistics logo below follow the same rule with
                 ' PictureEdit8 and PictureEdit9.
-                PictureEdit7.Image = GetImageFromDB("MSYSTEM", , "GAMBAR_LOGO")
+                PictureEdit7.Image = GetImageFromDB("MSYSTEM", "", "GAMBAR_LOGO")
                 If PictureEdit7.Image Is Nothing Then PictureEdit7.Image = PictureEdit6.Image
                 txtFakturFooter.Text = ds.Tables("MSYSTEM").Rows(0).Item("FOOTER").ToString()
                 txtFooterGanti.Text = ds.Tables("MSYSTEM").Rows(0).Item("FOOTER_GANTI").ToString()
@@ -204,9 +204,9 @@ Partial Public Class frmParameterSystem
                 ' A stored watermark flag is applied even when no watermark image exists. In that
                 ' case the fallback image from PictureEdit8 is shown.
                 cboWatermarkJual.Checked = ds.Tables("MSYSTEM").Rows(0).Item("WATERMARK_JUAL")
-                picWatermarkJual.Image = GetImageFromDB("MSYSTEM", , "WATERMARK_JUAL_IMAGE")
+                picWatermarkJual.Image = GetImageFromDB("MSYSTEM", "", "WATERMARK_JUAL_IMAGE")
                 If picWatermarkJual.Image Is Nothing Then picWatermarkJual.Image = PictureEdit8.Image
-                PictureEdit10.Image = GetImageFromDB("MSYSTEM", , "LOGO_LOGISTIK")
+                PictureEdit10.Image = GetImageFromDB("MSYSTEM", "", "LOGO_LOGISTIK")
                 If PictureEdit10.Image Is Nothing Then PictureEdit10.Image = PictureEdit9.Image
                 txtKopBawahLogistik.Text = ds.Tables("MSYSTEM").Rows(0).Item("KOP_BAWAH_LOGISTIK").ToString()
                 txtFooterLogistik1.Text = ds.Tables("MSYSTEM").Rows(0).Item("FOOTER_LOGISTIK1").ToString()

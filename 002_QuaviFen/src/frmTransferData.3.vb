@@ -330,7 +330,7 @@ Partial Public Class frmTransferData
     ''' Each picker only stores the chosen path. Clearing FileName keeps the last choice from being
     ''' preselected. RestoreDirectory puts the working directory back after the dialog closes.
     ''' </summary>
-    Private Sub txtGudang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtGudang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtGudang.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -341,7 +341,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtKlpBarang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtKlpBarang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtKlpBarang.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -352,7 +352,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtBarang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtBarang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtBarang.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -363,7 +363,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtSatuan_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtSatuan_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtSatuan.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -374,7 +374,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtKelSupplier_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtKelSupplier_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtKelSupplier.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -385,7 +385,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtSupplier_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtSupplier_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtSupplier.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -396,7 +396,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtKelPelanggan_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtKelPelanggan_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtKelPelanggan.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -407,7 +407,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtPelanggan_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtPelanggan_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtPelanggan.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -418,7 +418,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtSalesman_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtSalesman_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtSalesman.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -429,7 +429,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtTipeBayar_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtTipeBayar_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtTipeBayar.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -440,7 +440,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtAwalHutang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtAwalHutang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtAwalHutang.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -451,7 +451,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub txtAwalPiutang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtAwalPiutang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtAwalPiutang.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True
@@ -462,11 +462,11 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click
         Me.Close()
     End Sub
 
-    Private Sub frmTransferData_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmTransferData_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

@@ -45,7 +45,7 @@ Partial Public Class frmTransferData
     End Function
 
 
-    Private Sub txtSupp_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtSupp_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtSupp.ButtonClick
         If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MSUPPLIER", "MSUPPLIER", _
                       New String() {"Nama", "Kode", "Alamat"}, False, New String() { _
                           "NAMA"}, New Integer() {250, 100, 350}, _
@@ -57,12 +57,12 @@ Partial Public Class frmTransferData
 
     End Sub
 
-    Private Sub txtSupp_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSupp_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSupp.EditValueChanged
         ' Backslashes are doubled before quotes so the typed code stays one MySQL string literal.
         txtNamaSupp.Text = GetFieldValue("MSUPPLIER", "KODE='" & txtSupp.Text.Replace("\", "\\").Replace("'", "''") & "'", "NAMA", "").ToString
     End Sub
 
-    Private Sub txtSupp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSupp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSupp.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' F1 opens the same supplier prompt as the edit button.
             If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MSUPPLIER", "MSUPPLIER", _
@@ -104,7 +104,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub ButtonEdit1_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub ButtonEdit1_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ButtonEdit1.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         ' The process's current directory is put back after the dialog closes.
@@ -117,7 +117,7 @@ Partial Public Class frmTransferData
         End If
     End Sub
 
-    Private Sub ButtonEdit2_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub ButtonEdit2_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ButtonEdit2.ButtonClick
         OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls"
         OpenFileDialog1.FilterIndex = 2
         OpenFileDialog1.RestoreDirectory = True

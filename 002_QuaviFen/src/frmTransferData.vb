@@ -37,7 +37,7 @@ Partial Public Class frmTransferData
     ''' loader shows its own error messages and then returns, so one failing sheet does not stop the
     ''' loaders after it.
     ''' </summary>
-    Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         If txtGudang.Text <> "" Then
             UploadGudang()
         End If
