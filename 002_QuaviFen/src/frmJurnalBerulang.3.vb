@@ -138,6 +138,58 @@ keluar:
     End Function
 
     ''' <summary>
+    ''' Validates the entry, then writes it to TFIXEDULANGA under JFORM '2': a new row with the
+    ''' input date, the user and a print count of 0, or the changed fields of the stored row. After
+    ''' a save the entry counts as stored, so saving it again updates it instead of failing the
+    ''' duplicate-code check. Returns True when the row is written.
+    ''' </summary>
+    Private Function SimpanData() As Boolean
+        If Not DataIsValid() Then Return False
+        Dim ResultStr() As String = OpenConnection().Split(";"c)
+        Select Case ResultStr(0)
+            Case "0", "1"
+                MsgBox(ResultStr(1))
+                Return False
+        End Select
+        Try
+            Using cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT COUNT(*) FROM TFIXEDULANGA WHERE JFORM='2' AND KODE=@KODE", CN)
+                cmd.Parameters.AddWithValue("@KODE", txtKodeAktiva.Text)
+                cmd.Parameters.AddWithValue("@CABANG", txtToko.Text)
+                cmd.Parameters.AddWithValue("@NCABANG", txtNamaToko.Text)
+                cmd.Parameters.AddWithValue("@KET", txtKet.Text)
+                cmd.Parameters.AddWithValue("@ACC_DB", txtACC_DB.Text)
+                cmd.Parameters.AddWithValue("@BAG_DB", txtBagianDB.Text)
+                cmd.Parameters.AddWithValue("@ACC_CR", txtACC_CR.Text)
+                cmd.Parameters.AddWithValue("@BAG_CR", txtBagianCR.Text)
+                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime.Date)
+                cmd.Parameters.AddWithValue("@SALDO", txtNilaiPerolehan.Value)
+                cmd.Parameters.AddWithValue("@BULAN", txtBulan.Value)
+                cmd.Parameters.AddWithValue("@TGL_D", dtDari.DateTime.Date)
+                cmd.Parameters.AddWithValue("@TGL_S", dtSampai.DateTime.Date)
+                cmd.Parameters.AddWithValue("@NILAI", txtNilaiBuku.Value)
+                cmd.Parameters.AddWithValue("@TGL_TUTUP", If(chkTglJual.Checked, CObj(dtTglJual.DateTime.Date), DBNull.Value))
+                cmd.Parameters.AddWithValue("@CHK_TUTUP", If(chkTglJual.Checked, "1", "0"))
+                cmd.Parameters.AddWithValue("@USER_NAME", sUserName)
+                If CInt(cmd.ExecuteScalar()) = 0 Then
+                    cmd.CommandText = "INSERT INTO TFIXEDULANGA(CABANG,NCABANG,JFORM,KODE,KET,ACC_DB,BAG_DB,ACC_CR,BAG_CR,TGL,SALDO,BULAN,TGL_D,TGL_S,NILAI,TGL_TUTUP,CHK_TUTUP,TGL_INPUT,USER_NAME,ICETAK) " &
+                                      "VALUES (@CABANG,@NCABANG,'2',@KODE,@KET,@ACC_DB,@BAG_DB,@ACC_CR,@BAG_CR,@TGL,@SALDO,@BULAN,@TGL_D,@TGL_S,@NILAI,@TGL_TUTUP,@CHK_TUTUP,NOW(),@USER_NAME,0)"
+                Else
+                    cmd.CommandText = "UPDATE TFIXEDULANGA SET CABANG=@CABANG,NCABANG=@NCABANG,KET=@KET,ACC_DB=@ACC_DB,BAG_DB=@BAG_DB,ACC_CR=@ACC_CR,BAG_CR=@BAG_CR,TGL=@TGL,SALDO=@SALDO,BULAN=@BULAN," &
+                                      "TGL_D=@TGL_D,TGL_S=@TGL_S,NILAI=@NILAI,TGL_TUTUP=@TGL_TUTUP,CHK_TUTUP=@CHK_TUTUP,LOE=NOW() WHERE JFORM='2' AND KODE=@KODE"
+                End If
+                cmd.ExecuteNonQuery()
+            End Using
+            bEdit = True
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+            Return False
+        Finally
+            CN.Close()
+        End Try
+    End Function
+
+    ''' <summary>
     ''' When Save is enabled there are unsaved changes, so the user must confirm. Either way the
     ''' lock is released using the code still on screen, so UNLOCKED has to run before ClearForm.
     ''' </summary>

@@ -213,6 +213,39 @@ Partial Public Class frmJurnalUmum
         End Try
     End Function
 
+    ''' <summary>
+    ''' Writes the voucher header to TJURNALUMUMA: the first save adds the row with the input date,
+    ''' the user and a print count of 0; later saves rewrite the branch, reference and date.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim ResultStr() As String = OpenConnection().Split(";"c)
+        Select Case ResultStr(0)
+            Case "0", "1"
+                MsgBox(ResultStr(1))
+                Return
+        End Select
+        Try
+            Using cmd As New MySqlCommand("SELECT COUNT(*) FROM TJURNALUMUMA WHERE VOUCHER=@VOUCHER", CN)
+                cmd.Parameters.AddWithValue("@VOUCHER", txtVoucher.Text)
+                cmd.Parameters.AddWithValue("@CABANG", txtToko.Text)
+                cmd.Parameters.AddWithValue("@NCABANG", txtNamaToko.Text)
+                cmd.Parameters.AddWithValue("@REF", txtRef.Text)
+                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime.Date)
+                cmd.Parameters.AddWithValue("@USER_NAME", sUserName)
+                If CInt(cmd.ExecuteScalar()) = 0 Then
+                    cmd.CommandText = "INSERT INTO TJURNALUMUMA(CABANG,NCABANG,VOUCHER,REF,TGL,TGL_INPUT,USER_NAME,ICETAK) VALUES (@CABANG,@NCABANG,@VOUCHER,@REF,@TGL,NOW(),@USER_NAME,0)"
+                Else
+                    cmd.CommandText = "UPDATE TJURNALUMUMA SET CABANG=@CABANG,NCABANG=@NCABANG,REF=@REF,TGL=@TGL,LOE=NOW() WHERE VOUCHER=@VOUCHER"
+                End If
+                cmd.ExecuteNonQuery()
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        Finally
+            CN.Close()
+        End Try
+    End Sub
+
     Private Sub Batal()
         If Me.cmdSimpan.Enabled = True Then
             ' An enabled Simpan button marks unsaved changes, so the user is asked before they are

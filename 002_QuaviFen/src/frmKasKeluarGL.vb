@@ -210,6 +210,42 @@ Public Class frmKasKeluarGL
         End Try
 
     End Function
+    ''' <summary>
+    ''' Writes the voucher header to TKASA as a cash payment (JKAS 'K'): the first save adds the row
+    ''' with the input date, the user and a print count of 0; later saves rewrite the header fields.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim ResultStr() As String = OpenConnection().Split(";"c)
+        Select Case ResultStr(0)
+            Case "0", "1"
+                MsgBox(ResultStr(1))
+                Return
+        End Select
+        Try
+            Using cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT COUNT(*) FROM TKASA WHERE NO_FAKTUR=@NO_FAKTUR", CN)
+                cmd.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
+                cmd.Parameters.AddWithValue("@CABANG", txtToko.Text)
+                cmd.Parameters.AddWithValue("@NCABANG", txtNamaToko.Text)
+                cmd.Parameters.AddWithValue("@REF", txtRef.Text)
+                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime.Date)
+                cmd.Parameters.AddWithValue("@TIPE_BAYAR", txtTipeBayar.Text)
+                cmd.Parameters.AddWithValue("@PERKIRAAN", txtPerkiraan.Text)
+                cmd.Parameters.AddWithValue("@USER_TERIMA", txtKaryawan.Text)
+                cmd.Parameters.AddWithValue("@USER_NAME", sUserName)
+                If CInt(cmd.ExecuteScalar()) = 0 Then
+                    cmd.CommandText = "INSERT INTO TKASA(CABANG,NCABANG,JKAS,NO_FAKTUR,REF,TGL,TIPE_BAYAR,PERKIRAAN,USER_TERIMA,TGL_INPUT,USER_NAME,ICETAK) " &
+                                      "VALUES (@CABANG,@NCABANG,'K',@NO_FAKTUR,@REF,@TGL,@TIPE_BAYAR,@PERKIRAAN,@USER_TERIMA,NOW(),@USER_NAME,0)"
+                Else
+                    cmd.CommandText = "UPDATE TKASA SET CABANG=@CABANG,NCABANG=@NCABANG,REF=@REF,TGL=@TGL,TIPE_BAYAR=@TIPE_BAYAR,PERKIRAAN=@PERKIRAAN,USER_TERIMA=@USER_TERIMA,LOE=NOW() WHERE NO_FAKTUR=@NO_FAKTUR"
+                End If
+                cmd.ExecuteNonQuery()
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        Finally
+            CN.Close()
+        End Try
+    End Sub
 
     Private Sub Batal()
 

@@ -210,6 +210,42 @@ Public Class frmKasMasuk
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
         End Try
     End Function
+    ''' <summary>
+    ''' Validates the header, then writes it to TKAS under JFORM 1: a new row the first time (its
+    ''' NILAI starts at 0 and follows the detail lines), the header fields on later saves. TOKO is
+    ''' the session's branch, which the voucher list filters on.
+    ''' </summary>
+    Private Sub SimpanData()
+        If Not DataIsValid() Then Exit Sub
+        Dim ResultStr() As String = BELREVEX.CELLULAR.OpenConnection().Split(";"c)
+        Select Case ResultStr(0)
+            Case "0", "1"
+                MsgBox(ResultStr(1))
+                Return
+        End Select
+        Try
+            Using cmd As New MySqlCommand("SELECT COUNT(*) FROM TKAS WHERE JFORM='1' AND NO_FAKTUR=@NO_FAKTUR", BELREVEX.CELLULAR.CN)
+                cmd.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
+                cmd.Parameters.AddWithValue("@REF", txtRef.Text)
+                cmd.Parameters.AddWithValue("@CABANG", IIf(bAdaToko, txtToko.Text, sToko))
+                cmd.Parameters.AddWithValue("@TOKO", sToko)
+                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime.Date)
+                cmd.Parameters.AddWithValue("@TIPE_BAYAR", txtTipeBayar.Text)
+                cmd.Parameters.AddWithValue("@LINK_LR", txtLinkLR.SelectedIndex.ToString)
+                cmd.Parameters.AddWithValue("@KET", txtKet.Text)
+                If CInt(cmd.ExecuteScalar()) = 0 Then
+                    cmd.CommandText = "INSERT INTO TKAS(JFORM,NO_FAKTUR,REF,CABANG,TOKO,TGL,TIPE_BAYAR,NILAI,LINK_LR,KET) VALUES ('1',@NO_FAKTUR,@REF,@CABANG,@TOKO,@TGL,@TIPE_BAYAR,0,@LINK_LR,@KET)"
+                Else
+                    cmd.CommandText = "UPDATE TKAS SET REF=@REF,CABANG=@CABANG,TGL=@TGL,TIPE_BAYAR=@TIPE_BAYAR,LINK_LR=@LINK_LR,KET=@KET WHERE JFORM='1' AND NO_FAKTUR=@NO_FAKTUR"
+                End If
+                cmd.ExecuteNonQuery()
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+        Finally
+            BELREVEX.CELLULAR.CN.Close()
+        End Try
+    End Sub
     Private Sub txtRef_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRef.KeyDown
         If e.KeyCode = Keys.Enter Then
             If bAdaToko Then

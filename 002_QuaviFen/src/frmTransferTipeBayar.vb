@@ -216,6 +216,52 @@ Partial Public Class frmTransferTipeBayar
         End Try
     End Function
 
+    ''' <summary>
+    ''' Validates the transfer, then writes it to TTRANSFER_TIPEBAYAR: a new transfer gets the next
+    ''' position of each payment type (GetInposTB); an edited one keeps its positions and accounts
+    ''' and rewrites the reference, date, amount, link and note.
+    ''' </summary>
+    Private Sub SimpanData()
+        If Not DataIsValid() Then Exit Sub
+        Dim sInposD As String = "", sInposS As String = ""
+        If Not bEdit Then
+            sInposD = GetInposTB(txtTipeBayar_d.Text, dtTgl.DateTime)
+            sInposS = GetInposTB(txtTipeBayar_s.Text, dtTgl.DateTime)
+        End If
+        Dim ResultStr() As String = OpenConnection().Split(";"c)
+        Select Case ResultStr(0)
+            Case "0", "1"
+                MsgBox(ResultStr(1))
+                Return
+        End Select
+        Try
+            Using cmd As New MySql.Data.MySqlClient.MySqlCommand("", CN)
+                cmd.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
+                cmd.Parameters.AddWithValue("@REF", txtRef.Text)
+                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime.Date)
+                cmd.Parameters.AddWithValue("@NILAI", txtNilaiTransfer.Value)
+                cmd.Parameters.AddWithValue("@LINK_LR", txtLinkLR.SelectedIndex.ToString)
+                cmd.Parameters.AddWithValue("@KET", txtKet.Text)
+                If Not bEdit Then
+                    cmd.Parameters.AddWithValue("@CABANG", sToko)
+                    cmd.Parameters.AddWithValue("@TIPE_BAYAR_D", txtTipeBayar_d.Text)
+                    cmd.Parameters.AddWithValue("@TIPE_BAYAR_S", txtTipeBayar_s.Text)
+                    cmd.Parameters.AddWithValue("@INPOS_TB_D", sInposD)
+                    cmd.Parameters.AddWithValue("@INPOS_TB_S", sInposS)
+                    cmd.CommandText = "INSERT INTO TTRANSFER_TIPEBAYAR(CABANG,NO_FAKTUR,REF,TGL,TIPE_BAYAR_D,TIPE_BAYAR_S,NILAI,LINK_LR,KET,INPOS_TB_D,INPOS_TB_S) " &
+                                      "VALUES (@CABANG,@NO_FAKTUR,@REF,@TGL,@TIPE_BAYAR_D,@TIPE_BAYAR_S,@NILAI,@LINK_LR,@KET,@INPOS_TB_D,@INPOS_TB_S)"
+                Else
+                    cmd.CommandText = "UPDATE TTRANSFER_TIPEBAYAR SET REF=@REF,TGL=@TGL,NILAI=@NILAI,LINK_LR=@LINK_LR,KET=@KET WHERE NO_FAKTUR=@NO_FAKTUR"
+                End If
+                cmd.ExecuteNonQuery()
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, "Error")
+        Finally
+            CN.Close()
+        End Try
+    End Sub
+
     Private Sub txtRef_KeyDown(sender As Object, e As KeyEventArgs) Handles txtRef.KeyDown
         If e.KeyCode = Keys.Enter Then dtTgl.Focus()
     End Sub
