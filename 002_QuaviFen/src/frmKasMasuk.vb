@@ -229,7 +229,7 @@ Public Class frmKasMasuk
                 cmd.Parameters.AddWithValue("@REF", txtRef.Text)
                 cmd.Parameters.AddWithValue("@CABANG", IIf(bAdaToko, txtToko.Text, sToko))
                 cmd.Parameters.AddWithValue("@TOKO", sToko)
-                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime.Date)
+                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime)
                 cmd.Parameters.AddWithValue("@TIPE_BAYAR", txtTipeBayar.Text)
                 cmd.Parameters.AddWithValue("@LINK_LR", txtLinkLR.SelectedIndex.ToString)
                 cmd.Parameters.AddWithValue("@KET", txtKet.Text)

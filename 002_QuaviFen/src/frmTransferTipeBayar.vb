@@ -238,7 +238,7 @@ Partial Public Class frmTransferTipeBayar
             Using cmd As New MySql.Data.MySqlClient.MySqlCommand("", CN)
                 cmd.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
                 cmd.Parameters.AddWithValue("@REF", txtRef.Text)
-                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime.Date)
+                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime)
                 cmd.Parameters.AddWithValue("@NILAI", txtNilaiTransfer.Value)
                 cmd.Parameters.AddWithValue("@LINK_LR", txtLinkLR.SelectedIndex.ToString)
                 cmd.Parameters.AddWithValue("@KET", txtKet.Text)
