@@ -125,7 +125,7 @@ Partial Public Class frmParameterSystem
         End If
     End Sub
 
-    Private Sub txtTipeBayar_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtTipeBayar_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtTipeBayar.ButtonClick
         If ShowPrompt("Prompt Tipe Bayar",
         "SELECT KODE,NAMA FROM MTIPEBAYAR",
         "MTIPEBAYAR", New String() {"Kode", "Nama"},
@@ -136,7 +136,7 @@ Partial Public Class frmParameterSystem
         End If
     End Sub
 
-    Private Sub txtTipeBayar_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtTipeBayar_KeyDown(sender As Object, e As KeyEventArgs) Handles txtTipeBayar.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter on an empty code, or on a code not found in MTIPEBAYAR, reopens the prompt
             ' instead of moving on. Focus only advances on a code that exists. Because Or
@@ -165,7 +165,7 @@ Partial Public Class frmParameterSystem
         End If
     End Sub
 
-    Private Sub txtTipeBayar_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub txtTipeBayar_EditValueChanged(sender As Object, e As EventArgs) Handles txtTipeBayar.EditValueChanged
         ' The name box is refreshed from MTIPEBAYAR on every edit. It stays empty when the code
         ' does not match.
         txtNamaTipeBayar.Text = GetFieldValue("MTIPEBAYAR", "KODE='" & MySqlHelper.EscapeString(txtTipeBayar.Text) & "'", "NAMA", "").ToString
@@ -174,7 +174,7 @@ Partial Public Class frmParameterSystem
 
     End Sub
 
-    Private Sub txtLevelHBeli_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtLevelHBeli_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtLevelHBeli.ButtonClick
         If ShowPrompt("Prompt Level",
         "SELECT DISTINCT LVL FROM MLEVEL",
         "MLEVEL", New String() {"Level"},
@@ -185,7 +185,7 @@ Partial Public Class frmParameterSystem
         End If
     End Sub
 
-    Private Sub txtLevelHBeli_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtLevelHBeli_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLevelHBeli.KeyDown
         If e.KeyCode = Keys.Enter Then
 
         ElseIf e.KeyCode = Keys.F1 Then
