@@ -1,5 +1,5 @@
 Imports BELREVEX.CELLULAR
-Imports ModuleProject.eJTrans
+Imports QuaviFen.ModuleProject.eJTrans
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmPembayaranDetil

@@ -193,6 +193,50 @@ Partial Public Class frmPembelian
         End Try
     End Function
 
+    ''' <summary>
+    ''' Writes the invoice header to TBELIA: the first save inserts it with its creator and input
+    ''' date, later saves update it with the editor and edit date. The lines are kept by the grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            Dim daX As New MySqlDataAdapter("SELECT * FROM TBELIA WHERE NO_FAKTUR=@NO_FAKTUR", BELREVEX.CELLULAR.CN)
+            daX.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
+            Dim cbX As New MySqlCommandBuilder(daX) With {.ConflictOption = ConflictOption.OverwriteChanges}
+            Dim dtX As New DataTable
+            daX.Fill(dtX)
+            Dim r As DataRow
+            If dtX.Rows.Count = 0 Then
+                r = dtX.Rows.Add()
+                r("NO_FAKTUR") = txtFaktur.Text
+                r("TGL_INPUT") = Now
+                r("USER_NAME") = sUserName
+            Else
+                r = dtX.Rows(0)
+                r("TGL_EDIT") = Now
+                r("USER_EDIT") = sUserName
+            End If
+            r("REF") = txtRef.Text
+            r("CABANG") = IIf(bAdaToko, txtToko.Text, sToko)
+            r("TGL") = dtTgl.DateTime
+            r("TGL2") = dtTgl2.DateTime
+            r("TERM") = txtTerm.Value
+            r("JTGL") = dtJTGL.DateTime
+            r("SUPP") = txtSupp.Text
+            r("KET") = txtKet.Text
+            r("DISC_PERSEN") = txtDiscPersen.Value
+            r("DISC") = txtDisc.Value
+            r("ONGKOS") = txtOngkos.Value
+            r("PPN") = txtPpnPersen.Value
+            r("NILAI_PPN") = txtPpn.Value
+            r("LAIN2") = txtLain2.Value
+            r("NETTO") = txtNetto.Value
+            r("ICETAK") = Val(lblCetak.Text)
+            daX.Update(dtX)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
     Private Sub Batal()
         If cmdSimpan.Enabled = True Then
             If MsgBox("Data belum tersimpan." & vbNewLine & _

@@ -54,6 +54,40 @@ Partial Public Class frmPembelian
     End Sub
 
 
+    ''' <summary>
+    ''' Fills the new-item row with the item picked from MBARANG: its name, group, code, unit and
+    ''' tracking, the purchase price HBELI, quantity 1, the default purchase warehouse GD1 and the
+    ''' item's INPOS. Saved lines are not changed here.
+    ''' </summary>
+    Private Sub PromptBRG()
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bAdaToko Then sAdaToko = txtToko.Text
+        sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,0 AS PERSEDIAAN,A.HBELI,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN FROM MBARANG A WHERE A.AKTIF=1) TBA "
+        If Not ShowPromptBarang("Prompt Barang", sSQL, "MBARANG",
+                                New String() {"Nama Barang", "P/N", " ", "Persediaan", "Harga Beli", "Min. Jual", "Kode", " ", " "}, False,
+                                New String() {"NAMA"}, New Integer() {380, 100, 20, 100, 100, 100, 0, 0, 0},
+                                New Boolean() {True, False, True, False, True, True, False, False, False}, False) Then Exit Sub
+        ' The prompt has focus while it is open; the row it was opened from takes the pick.
+        bPromptGrid = True
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then GridView1.AddNewRow()
+        Dim iRow As Integer = GridView1.FocusedRowHandle
+        GridView1.SetRowCellValue(iRow, "NO_FAKTUR", txtFaktur.Text)
+        GridView1.SetRowCellValue(iRow, "NAMA", sValues(0))
+        GridView1.SetRowCellValue(iRow, "TRACKING", sValues(2))
+        GridView1.SetRowCellValue(iRow, "HARGA", Val(sValues(4)))
+        GridView1.SetRowCellValue(iRow, "KODE", sValues(6))
+        GridView1.SetRowCellValue(iRow, "KLP", sValues(7))
+        GridView1.SetRowCellValue(iRow, "SATUAN", sValues(8))
+        GridView1.SetRowCellValue(iRow, "QTY", 1)
+        GridView1.SetRowCellValue(iRow, "DISC", 0)
+        GridView1.SetRowCellValue(iRow, "NILAI_DISC", 0)
+        GridView1.SetRowCellValue(iRow, "TOTAL", 0)
+        GridView1.SetRowCellValue(iRow, "POIN", 0)
+        GridView1.SetRowCellValue(iRow, "GD", GetFieldValue("MSYSTEM", "", "GD1", "").ToString)
+        GridView1.SetRowCellValue(iRow, "INPOS", GetINPOS(sValues(7) & "." & sValues(6)))
+        bPromptGrid = False
+    End Sub
+
     Private Sub GridView1_FocusedColumnChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles GridView1.FocusedColumnChanged
         ' Any error in this handler is ignored and focus handling carries on.
         On Error Resume Next
@@ -103,16 +137,17 @@ Partial Public Class frmPembelian
                     ' serials of the selected line, with HPP_SN 0 and GD blank.
                     ExecuteSQL("DELETE FROM IMEITEMP WHERE RANDOM_ID='" & RANDOM_ID & "'")
                     sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID) " & vbCrLf
-                    sSQL += "SELECT RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,0 AS HPP_SN,'' AS GD,'" & RANDOM_ID & "' AS RANDOM_ID FROM TBELIC WHERE NO_FAKTUR='" & Replace(txtFaktur.Text, "'", "''") & "' AND RECNUM='" & Replace(sIDT, "'", "''") & "' ORDER BY RECNUM "
+                    sSQL += "SELECT RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,0 AS HPP_SN,'' AS GD,'" & RANDOM_ID & "' AS RANDOM_ID FROM TBELIC WHERE NO_FAKTUR='" & Replace(txtFaktur.Text, "'", "''") & "' AND RECNUM_BARANG='" & Replace(sIDT, "'", "''") & "' ORDER BY RECNUM "
                     ExecuteSQL(sSQL)
 
-                    frmSN_BELI.Refresh()
-                    frmSN_BELI.sRecnumBRG = sIDT
+                    frmNewSN.Refresh()
+                    frmNewSN.sRecnuMBARANG = sIDT
+                    frmNewSN.sn_Form = frmNewSN.sForm.TBELIC
 
-                    frmSN_BELI.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
-                    frmSN_BELI.txtNoFaktur.Text = txtFaktur.Text
-                    frmSN_BELI.ShowDialog()
-                    frmSN_BELI = Nothing
+                    frmNewSN.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+                    frmNewSN.txtNoFaktur.Text = txtFaktur.Text
+                    frmNewSN.ShowDialog()
+                    frmNewSN = Nothing
                 End If
             ElseIf e.KeyCode = Keys.Escape Then
                 ' The next ValidateRow rejects the row silently. When no cell is being edited,

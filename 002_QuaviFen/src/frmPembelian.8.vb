@@ -276,14 +276,15 @@ Partial Public Class frmPembelian
                      "WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & sRecnum & "' ORDER BY RECNUM "
                 ExecuteSQL(sSQL)
 
-                frmSN_BELI.Refresh()
-                frmSN_BELI.sRecnumBRG = sRecnum
-                frmSN_BELI.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
-                frmSN_BELI.txtNoFaktur.Text = txtFaktur.Text
-                frmSN_BELI.ShowDialog()
+                frmNewSN.Refresh()
+                frmNewSN.sRecnuMBARANG = sRecnum
+                frmNewSN.sn_Form = frmNewSN.sForm.TBELIC
+                frmNewSN.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+                frmNewSN.txtNoFaktur.Text = txtFaktur.Text
+                frmNewSN.ShowDialog()
                 ' Clearing the default instance makes the next use build a new form, so no field
                 ' values carry over from this line.
-                frmSN_BELI = Nothing
+                frmNewSN = Nothing
             End If
             GridView1.Focus()
         Catch ex As Exception

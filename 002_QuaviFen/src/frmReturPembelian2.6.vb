@@ -52,7 +52,7 @@ Partial Public Class frmReturPembelian2
                             If bMultiCabang = False Then
                                 ' With MLOGIN_GD set to "0", the user needs a MLOGIN_GD entry for
                                 ' this warehouse. An entry for 'SG' also passes.
-                                If GetFieldValue("MSYSTEM", , "MLOGIN_GD").ToString = "0" Then
+                                If GetFieldValue("MSYSTEM", "", "MLOGIN_GD").ToString = "0" Then
                                     If bValidFieldValue("MLOGIN_GD", "GD='" & SqlText(clView.GetRowCellValue(e.RowHandle, "GD").ToString) & "' AND UID='" & SqlText(sUserName) & "'") = False Then
                                         If bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & SqlText(sUserName) & "'") = False Then
                                             MsgBox("Gudang tidak terdaftar di Master User untuk user '" & sUserName & "'.", vbInformation, "Pesan")

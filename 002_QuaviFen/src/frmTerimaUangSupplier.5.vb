@@ -13,7 +13,7 @@ Partial Public Class frmTerimaUangSupplier
     Private Sub cmdCetak_Click(sender As Object, e As EventArgs) Handles cmdCetak.Click
         ' The paper type starts at half continuous form on every print request.
         cboTipeKertas.SelectedIndex = 0
-        If Not cekPermission(ModulGlobal.iLevelUser, "RS4", eTipeProses.CETAK) Then Exit Sub
+        If Not cekPermission(ModulGlobal.iLevelUser, "RS4", eTipeProses.CETAK, "") Then Exit Sub
         If sUserName.ToUpper <> "ADMINISTRATOR" Then
             ' Only ADMINISTRATOR skips the lock check. Other users stop here when LockTransaksi
             ' returns True.
@@ -308,7 +308,7 @@ Partial Public Class frmTerimaUangSupplier
                            "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         ' sUser is the first three letters of the creator and of the current user, e.g.
         ' "ADMINISTRATOR" and "KASIR" give "ADM/KAS". Both names need at least three characters.
-        Dim valuearray() As String = New String() {GetFieldValue("MSYSTEM", , "JF4").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
+        Dim valuearray() As String = New String() {GetFieldValue("MSYSTEM", "", "JF4").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
                                AttributToko.sFax, GetFieldValue("TTERIMAUANGA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, _
                                AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
 
@@ -375,7 +375,7 @@ Partial Public Class frmTerimaUangSupplier
         cmdCetak.Focus()
         Dim nameArray() As String = New String() {"lblJudul", "NamaPerusahaan",
                            "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        Dim valuearray() As String = New String() {GetFieldValue("MSYSTEM", , "JF4").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
+        Dim valuearray() As String = New String() {GetFieldValue("MSYSTEM", "", "JF4").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
                                AttributToko.sFax, GetFieldValue("TTERIMAUANGA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, _
                                AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         ' This passes True where SimpleButton1 passes False. Otherwise it prints the same receipt.
