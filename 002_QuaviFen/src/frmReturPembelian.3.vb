@@ -297,4 +297,20 @@ Partial Public Class frmReturPembelian
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Loads the serial numbers of one return line, keyed by that line's RECNUM, into GridControl1.
+    ''' </summary>
+    Public Sub RefreshGridSN(ByVal sRecnumBarang As String)
+        Try
+            da2Trading = New MySqlDataAdapter("SELECT * FROM TRETURBELIC WHERE RECNUM_BARANG=@RECNUM_BARANG ORDER BY RECNUM", CN)
+            da2Trading.SelectCommand.Parameters.AddWithValue("@RECNUM_BARANG", sRecnumBarang)
+            cb2Trading = New MySqlCommandBuilder(da2Trading)
+            dt2Trading = New DataTable
+            da2Trading.Fill(dt2Trading)
+            GridControl1.DataSource = dt2Trading
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
 End Class

@@ -121,6 +121,70 @@ Partial Public Class frmReturPembelian
         AutoRefresh.Visible = False
     End Sub
 
+    ''' <summary>
+    ''' Writes the return header to TRETURBELIA: the first save inserts it with its creator and
+    ''' input date, later saves update it with the editor and edit date. The lines are kept by the
+    ''' grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            Dim daX As New MySqlDataAdapter("SELECT * FROM TRETURBELIA WHERE NO_FAKTUR=@NO_FAKTUR", CN)
+            daX.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
+            Dim cbX As New MySqlCommandBuilder(daX) With {.ConflictOption = ConflictOption.OverwriteChanges}
+            Dim dtX As New DataTable
+            daX.Fill(dtX)
+            Dim r As DataRow
+            If dtX.Rows.Count = 0 Then
+                r = dtX.Rows.Add()
+                r("NO_FAKTUR") = txtFaktur.Text
+                r("TGL_INPUT") = Now
+                r("USER_NAME") = sUserName
+            Else
+                r = dtX.Rows(0)
+                r("TGL_EDIT") = Now
+                r("USER_EDIT") = sUserName
+            End If
+            r("REF") = txtRef.Text
+            r("CABANG") = IIf(bAdaToko, txtToko.Text, sToko)
+            r("TGL") = dtTgl.DateTime
+            r("TGL2") = dtTgl2.DateTime
+            r("TERM") = txtTerm.Value
+            r("JTGL") = dtJTGL.DateTime
+            r("SUPP") = txtSupp.Text
+            r("KET") = txtKet.Text
+            r("PPN") = txtPpnPersen.Value
+            r("NILAI_PPN") = txtPpn.Value
+            r("LAIN2") = txtLain2.Value
+            r("NETTO") = txtNetto.Value
+            r("ICETAK") = Val(lblCetak.Text)
+            daX.Update(dtX)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets the QTY of each serial-tracked line to the number of its serials in TRETURBELIC and
+    ''' rebuilds its totals as the save does; the stock of an item whose quantity changed is counted
+    ''' again.
+    ''' </summary>
+    Private Sub CekQtyT1()
+        Try
+            If txtFaktur.Text = "" Then Exit Sub
+            Const sJumlahSN As String = "(SELECT COUNT(C.SN) FROM TRETURBELIC C WHERE C.RECNUM_BARANG=B.RECNUM)"
+            Dim dtX As DataTable = MySqlHelper.ExecuteDataset(sCONNECTSTRING, "SELECT DISTINCT B.KLP,B.KODE FROM TRETURBELIB B WHERE B.NO_FAKTUR=@NO_FAKTUR AND B.TRACKING=1 AND B.QTY<>" & sJumlahSN, New MySqlParameter("@NO_FAKTUR", txtFaktur.Text)).Tables(0)
+            If dtX.Rows.Count = 0 Then Exit Sub
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TRETURBELIB B SET B.QTY=" & sJumlahSN & ",B.NILAI_DISC=(IFNULL(B.NILAI_DISC1,0)+IFNULL(B.NILAI_DISC2,0)+IFNULL(B.NILAI_DISC3,0))*B.QTY,B.TOTAL=(B.HARGA*B.QTY)-B.NILAI_DISC WHERE B.NO_FAKTUR=@NO_FAKTUR AND B.TRACKING=1", New MySqlParameter("@NO_FAKTUR", txtFaktur.Text))
+            For Each r As DataRow In dtX.Rows
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "CALL sp_HitungStock(@TOKO,@KLP,@KODE)", New MySqlParameter("@TOKO", sToko), New MySqlParameter("@KLP", r("KLP")), New MySqlParameter("@KODE", r("KODE")))
+            Next
+            RefreshGrid(txtFaktur.Text, "")
+            HitungTotal()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
     Private Sub cmdTabel_Click(sender As Object, e As EventArgs) Handles cmdTabel.Click
         ' With multiple branches and no store field, the list is limited to the current branch.
         ' Single-branch online mode shows only the last three months.

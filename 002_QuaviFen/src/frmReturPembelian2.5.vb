@@ -1,4 +1,5 @@
 Imports BELREVEX.CELLULAR
+Imports MySql.Data.MySqlClient
 
 Partial Public Class frmReturPembelian2
     Inherits DevExpress.XtraEditors.XtraForm
@@ -58,6 +59,144 @@ Partial Public Class frmReturPembelian2
         cmdCetak.Focus()
         Timer1.Enabled = False
         AutoRefresh.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Writes the return header to TRETURBELI2A: the first save inserts it with its creator and
+    ''' input date, later saves update it with the editor. The lines are kept by the grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            Dim daX As New MySqlDataAdapter("SELECT * FROM TRETURBELI2A WHERE NO_FAKTUR=@NO_FAKTUR", CN)
+            daX.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
+            Dim cbX As New MySqlCommandBuilder(daX) With {.ConflictOption = ConflictOption.OverwriteChanges}
+            Dim dtX As New DataTable
+            daX.Fill(dtX)
+            Dim r As DataRow
+            If dtX.Rows.Count = 0 Then
+                r = dtX.Rows.Add()
+                r("NO_FAKTUR") = txtFaktur.Text
+                r("TGL_INPUT") = Now
+                r("USER_NAME") = sUserName
+            Else
+                r = dtX.Rows(0)
+                r("USER_EDIT") = sUserName
+            End If
+            r("REF") = txtRef.Text
+            r("CABANG") = IIf(bAdaToko, txtToko.Text, sToko)
+            r("TGL") = dtTgl.DateTime
+            r("TGL2") = dtTgl2.DateTime
+            r("TERM") = txtTerm.Value
+            r("JTGL") = dtJTGL.DateTime
+            r("SUPP") = txtSupp.Text
+            r("KET") = txtKet.Text
+            r("PPN") = txtPpnPersen.Value
+            r("NILAI_PPN") = txtPpn.Value
+            r("LAIN2") = txtLain2.Value
+            r("NETTO") = txtNetto.Value
+            r("ICETAK") = Val(lblCetak.Text)
+            daX.Update(dtX)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets the QTY of each serial-tracked line to the number of its serials in TRETURBELI2C and
+    ''' rebuilds its totals as the save does; the stock of an item whose quantity changed is counted
+    ''' again.
+    ''' </summary>
+    Private Sub CekQtyT1()
+        Try
+            If txtFaktur.Text = "" Then Exit Sub
+            Const sJumlahSN As String = "(SELECT COUNT(C.SN) FROM TRETURBELI2C C WHERE C.RECNUM_BARANG=B.RECNUM)"
+            Dim dtX As DataTable = MySqlHelper.ExecuteDataset(sCONNECTSTRING, "SELECT DISTINCT B.KLP,B.KODE FROM TRETURBELI2B B WHERE B.NO_FAKTUR=@NO_FAKTUR AND B.TRACKING=1 AND B.QTY<>" & sJumlahSN, New MySqlParameter("@NO_FAKTUR", txtFaktur.Text)).Tables(0)
+            If dtX.Rows.Count = 0 Then Exit Sub
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TRETURBELI2B B SET B.QTY=" & sJumlahSN & ",B.NILAI_DISC=(IFNULL(B.NILAI_DISC1,0)+IFNULL(B.NILAI_DISC2,0)+IFNULL(B.NILAI_DISC3,0))*B.QTY,B.TOTAL=(B.HARGA*B.QTY)-B.NILAI_DISC WHERE B.NO_FAKTUR=@NO_FAKTUR AND B.TRACKING=1", New MySqlParameter("@NO_FAKTUR", txtFaktur.Text))
+            For Each r As DataRow In dtX.Rows
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "CALL sp_HitungStock(@TOKO,@KLP,@KODE)", New MySqlParameter("@TOKO", sToko), New MySqlParameter("@KLP", r("KLP")), New MySqlParameter("@KODE", r("KODE")))
+            Next
+            RefreshGrid(txtFaktur.Text, "")
+            HitungTotal()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills the new-item row with the item picked from MBARANG: its name, group, code, unit and
+    ''' tracking, the purchase price HBELI, quantity 1, the default purchase-return warehouse GD2
+    ''' and the item's INPOS. Saved lines are not changed here.
+    ''' </summary>
+    Private Sub PromptBRG()
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bAdaToko Then sAdaToko = txtToko.Text
+        sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,0 AS PERSEDIAAN,A.HBELI,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN FROM MBARANG A WHERE A.AKTIF=1) TBA "
+        If Not ShowPromptBarang("Prompt Barang", sSQL, "MBARANG",
+                                New String() {"Nama Barang", "P/N", " ", "Persediaan", "Harga Beli", "Min. Jual", "Kode", " ", " "}, False,
+                                New String() {"NAMA"}, New Integer() {380, 100, 20, 100, 100, 100, 0, 0, 0},
+                                New Boolean() {True, False, True, False, True, True, False, False, False}, False) Then Exit Sub
+        bPromptGrid = True
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then GridView1.AddNewRow()
+        Dim iRow As Integer = GridView1.FocusedRowHandle
+        GridView1.SetRowCellValue(iRow, "NO_FAKTUR", txtFaktur.Text)
+        GridView1.SetRowCellValue(iRow, "NAMA", sValues(0))
+        GridView1.SetRowCellValue(iRow, "TRACKING", sValues(2))
+        GridView1.SetRowCellValue(iRow, "HARGA", Val(sValues(4)))
+        GridView1.SetRowCellValue(iRow, "KODE", sValues(6))
+        GridView1.SetRowCellValue(iRow, "KLP", sValues(7))
+        GridView1.SetRowCellValue(iRow, "SATUAN", sValues(8))
+        GridView1.SetRowCellValue(iRow, "QTY", 1)
+        GridView1.SetRowCellValue(iRow, "DISC", 0)
+        GridView1.SetRowCellValue(iRow, "NILAI_DISC", 0)
+        GridView1.SetRowCellValue(iRow, "TOTAL", 0)
+        GridView1.SetRowCellValue(iRow, "GD", GetFieldValue("MSYSTEM", "", "GD2", "").ToString)
+        GridView1.SetRowCellValue(iRow, "INPOS", GetINPOS(sValues(7) & "." & sValues(6)))
+        bPromptGrid = False
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl+I: the serial numbers of the focused line, as F11 opens them, while the return can be
+    ''' saved. The new-item row has no serials yet.
+    ''' </summary>
+    Private Sub frmSN()
+        If bDariFormKey Then Exit Sub
+        If Not cmdSimpan.Enabled Then Exit Sub
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        bDariForm = False
+        GridView1_KeyDown(GridView1, New KeyEventArgs(Keys.F11))
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl+E: copies the focused line into the shared edit dialog for TRETURBELI2B, under the same
+    ''' guards as the serial-number dialog.
+    ''' </summary>
+    Private Sub frmEdit()
+        Try
+            If bDariFormKey Then Exit Sub
+            If Not cmdSimpan.Enabled Then Exit Sub
+            If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+            iLastRow = GridView1.FocusedRowHandle
+            frmEditTransaksi.sEditForm = frmEditTransaksi.sForm.TRETURBELI2B
+            With frmEditTransaksi.sEdit
+                .FAKTUR = txtFaktur.Text
+                .KLP = GridView1.GetRowCellValue(iLastRow, "KLP").ToString
+                .KODE = GridView1.GetRowCellValue(iLastRow, "KODE").ToString
+                .PERINCIAN = GridView1.GetRowCellValue(iLastRow, "NAMA").ToString
+                .GUDANG = GridView1.GetRowCellValue(iLastRow, "GD").ToString
+                .QTY = GridView1.GetRowCellValue(iLastRow, "QTY").ToString
+                .HARGA = GridView1.GetRowCellValue(iLastRow, "HARGA").ToString
+                .DISC = GridView1.GetRowCellValue(iLastRow, "DISC").ToString
+                .NILAI_DISC = GridView1.GetRowCellValue(iLastRow, "NILAI_DISC").ToString
+                .TOTAL = GridView1.GetRowCellValue(iLastRow, "TOTAL").ToString
+                .RECNUM = GridView1.GetRowCellValue(iLastRow, "RECNUM").ToString
+            End With
+            bDariForm = False
+            frmEditTransaksi.ShowDialog()
+            GridView1.Focus()
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub cmdTabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTabel.Click
