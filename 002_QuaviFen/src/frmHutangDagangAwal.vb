@@ -1,6 +1,7 @@
 Imports System.Windows.Forms
 Imports DevExpress.XtraEditors.Controls
 Imports BELREVEX.CELLULAR
+Imports MySql.Data.MySqlClient
 
 Public Class frmHutangDagangAwal
     ''' <summary>
@@ -137,6 +138,33 @@ Public Class frmHutangDagangAwal
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
+
+    ''' <summary>
+    ''' Checks the entry and writes it to THUTANGDAGANGAWAL, a new one with its creator and input
+    ''' date, an edited one with its editor and edit date; then the supplier's credit is counted
+    ''' again and the form shows the saved record in browse mode.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            If Not DataIsValid() Then Exit Sub
+            Dim p() As MySqlParameter = {New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text),
+                New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)), New MySqlParameter("@TGL", dtTgl.DateTime),
+                New MySqlParameter("@JTGL", dtTgl2.DateTime), New MySqlParameter("@SUPP", txtSupp.Text),
+                New MySqlParameter("@SALDO", txtSaldo.Value), New MySqlParameter("@USER", sUserName)}
+            If Not bEdit Then
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "INSERT INTO THUTANGDAGANGAWAL(NO_FAKTUR,REF,CABANG,TGL,JTGL,SUPP,SALDO,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@JTGL,@SUPP,@SALDO,@USER,NOW())", p)
+            Else
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE THUTANGDAGANGAWAL SET REF=@REF,CABANG=@CABANG,TGL=@TGL,JTGL=@JTGL,SUPP=@SUPP,SALDO=@SALDO,USER_EDIT=@USER,TGL_EDIT=NOW() WHERE NO_FAKTUR=@NO_FAKTUR", p)
+            End If
+            UpdateBatasKreditSupplier(txtSupp.Text)
+            bEdit = False
+            setTombol(True)
+            RefreshData(txtFaktur.Text)
+            cmdTambah.Focus()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
 
     Private Sub txtRef_KeyDown(sender As Object, e As KeyEventArgs) Handles txtRef.KeyDown
         If e.KeyCode = Keys.Enter Then

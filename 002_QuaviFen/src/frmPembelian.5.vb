@@ -199,39 +199,15 @@ Partial Public Class frmPembelian
     ''' </summary>
     Private Sub SimpanData()
         Try
-            Dim daX As New MySqlDataAdapter("SELECT * FROM TBELIA WHERE NO_FAKTUR=@NO_FAKTUR", BELREVEX.CELLULAR.CN)
-            daX.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
-            Dim cbX As New MySqlCommandBuilder(daX) With {.ConflictOption = ConflictOption.OverwriteChanges}
-            Dim dtX As New DataTable
-            daX.Fill(dtX)
-            Dim r As DataRow
-            If dtX.Rows.Count = 0 Then
-                r = dtX.Rows.Add()
-                r("NO_FAKTUR") = txtFaktur.Text
-                r("TGL_INPUT") = Now
-                r("USER_NAME") = sUserName
-            Else
-                r = dtX.Rows(0)
-                r("TGL_EDIT") = Now
-                r("USER_EDIT") = sUserName
-            End If
-            r("REF") = txtRef.Text
-            r("CABANG") = IIf(bAdaToko, txtToko.Text, sToko)
-            r("TGL") = dtTgl.DateTime
-            r("TGL2") = dtTgl2.DateTime
-            r("TERM") = txtTerm.Value
-            r("JTGL") = dtJTGL.DateTime
-            r("SUPP") = txtSupp.Text
-            r("KET") = txtKet.Text
-            r("DISC_PERSEN") = txtDiscPersen.Value
-            r("DISC") = txtDisc.Value
-            r("ONGKOS") = txtOngkos.Value
-            r("PPN") = txtPpnPersen.Value
-            r("NILAI_PPN") = txtPpn.Value
-            r("LAIN2") = txtLain2.Value
-            r("NETTO") = txtNetto.Value
-            r("ICETAK") = Val(lblCetak.Text)
-            daX.Update(dtX)
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
+                "INSERT INTO TBELIA(NO_FAKTUR,REF,CABANG,TGL,TGL2,TERM,JTGL,SUPP,KET,DISC_PERSEN,DISC,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@TGL2,@TERM,@JTGL,@SUPP,@KET,@DISC_PERSEN,@DISC,@ONGKOS,@PPN,@NILAI_PPN,@LAIN2,@NETTO,@USER,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,TGL2=@TGL2,TERM=@TERM,JTGL=@JTGL,SUPP=@SUPP,KET=@KET,DISC_PERSEN=@DISC_PERSEN,DISC=@DISC,ONGKOS=@ONGKOS,PPN=@PPN,NILAI_PPN=@NILAI_PPN,LAIN2=@LAIN2,NETTO=@NETTO,USER_EDIT=@USER,TGL_EDIT=NOW()",
+                New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TGL2", dtTgl2.DateTime), New MySqlParameter("@TERM", txtTerm.Value),
+                New MySqlParameter("@JTGL", dtJTGL.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
+                New MySqlParameter("@DISC_PERSEN", txtDiscPersen.Value), New MySqlParameter("@DISC", txtDisc.Value), New MySqlParameter("@ONGKOS", txtOngkos.Value),
+                New MySqlParameter("@PPN", txtPpnPersen.Value), New MySqlParameter("@NILAI_PPN", txtPpn.Value), New MySqlParameter("@LAIN2", txtLain2.Value),
+                New MySqlParameter("@NETTO", txtNetto.Value), New MySqlParameter("@USER", sUserName))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try

@@ -67,35 +67,14 @@ Partial Public Class frmReturPembelian2
     ''' </summary>
     Private Sub SimpanData()
         Try
-            Dim daX As New MySqlDataAdapter("SELECT * FROM TRETURBELI2A WHERE NO_FAKTUR=@NO_FAKTUR", CN)
-            daX.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
-            Dim cbX As New MySqlCommandBuilder(daX) With {.ConflictOption = ConflictOption.OverwriteChanges}
-            Dim dtX As New DataTable
-            daX.Fill(dtX)
-            Dim r As DataRow
-            If dtX.Rows.Count = 0 Then
-                r = dtX.Rows.Add()
-                r("NO_FAKTUR") = txtFaktur.Text
-                r("TGL_INPUT") = Now
-                r("USER_NAME") = sUserName
-            Else
-                r = dtX.Rows(0)
-                r("USER_EDIT") = sUserName
-            End If
-            r("REF") = txtRef.Text
-            r("CABANG") = IIf(bAdaToko, txtToko.Text, sToko)
-            r("TGL") = dtTgl.DateTime
-            r("TGL2") = dtTgl2.DateTime
-            r("TERM") = txtTerm.Value
-            r("JTGL") = dtJTGL.DateTime
-            r("SUPP") = txtSupp.Text
-            r("KET") = txtKet.Text
-            r("PPN") = txtPpnPersen.Value
-            r("NILAI_PPN") = txtPpn.Value
-            r("LAIN2") = txtLain2.Value
-            r("NETTO") = txtNetto.Value
-            r("ICETAK") = Val(lblCetak.Text)
-            daX.Update(dtX)
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
+                "INSERT INTO TRETURBELI2A(NO_FAKTUR,REF,CABANG,TGL,TGL2,TERM,JTGL,SUPP,KET,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@TGL2,@TERM,@JTGL,@SUPP,@KET,@PPN,@NILAI_PPN,@LAIN2,@NETTO,@USER,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,TGL2=@TGL2,TERM=@TERM,JTGL=@JTGL,SUPP=@SUPP,KET=@KET,PPN=@PPN,NILAI_PPN=@NILAI_PPN,LAIN2=@LAIN2,NETTO=@NETTO,USER_EDIT=@USER",
+                New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TGL2", dtTgl2.DateTime), New MySqlParameter("@TERM", txtTerm.Value),
+                New MySqlParameter("@JTGL", dtJTGL.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
+                New MySqlParameter("@PPN", txtPpnPersen.Value), New MySqlParameter("@NILAI_PPN", txtPpn.Value), New MySqlParameter("@LAIN2", txtLain2.Value),
+                New MySqlParameter("@NETTO", txtNetto.Value), New MySqlParameter("@USER", sUserName))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
