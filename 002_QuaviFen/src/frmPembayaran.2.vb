@@ -235,6 +235,24 @@ Partial Public Class frmPembayaran
         End Try
     End Function
 
+    ''' <summary>
+    ''' Writes the payment voucher header to TPEMBAYARANA: the first save inserts it with its
+    ''' creator and input date, later saves update it with the editor and edit date. The lines are
+    ''' kept by the grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
+                "INSERT INTO TPEMBAYARANA(VOUCHER,REF,CABANG,TGL,KET,TIPE_BAYAR,USER_NAME,TGL_INPUT) VALUES (@VOUCHER,@REF,@CABANG,@TGL,@KET,@TIPE_BAYAR,@USER,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,KET=@KET,TIPE_BAYAR=@TIPE_BAYAR,USER_EDIT=@USER,TGL_EDIT=NOW()",
+                New MySqlParameter("@VOUCHER", txtVoucher.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@KET", txtKet.Text), New MySqlParameter("@TIPE_BAYAR", txtTipeBayar.Text),
+                New MySqlParameter("@USER", sUserName))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
     Private Sub Batal()
         Dim ansHapus As Integer
 

@@ -206,6 +206,24 @@ Partial Public Class frmPengajuanRefundBeli
         End Try
     End Function
 
+    ''' <summary>
+    ''' Writes the refund request header to TPENGAJUANREFUNDBELIA: the first save inserts it with
+    ''' its creator and input date, later saves update it. The lines are kept by the grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
+                "INSERT INTO TPENGAJUANREFUNDBELIA(NO_NOTA,REF,CABANG,TGL,TIPE,TGL_BELI_D,TGL_BELI_S,SUPP,KET,USER_NAME,TGL_INPUT) VALUES (@NO_NOTA,@REF,@CABANG,@TGL,@TIPE,@TGL_BELI_D,@TGL_BELI_S,@SUPP,@KET,@USER,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,TIPE=@TIPE,TGL_BELI_D=@TGL_BELI_D,TGL_BELI_S=@TGL_BELI_S,SUPP=@SUPP,KET=@KET",
+                New MySqlParameter("@NO_NOTA", txtNota.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TIPE", rbTipe.SelectedIndex.ToString), New MySqlParameter("@TGL_BELI_D", dTBELI_d.DateTime),
+                New MySqlParameter("@TGL_BELI_S", dTBELI_s.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
+                New MySqlParameter("@USER", sUserName))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
     Private Sub Batal()
         ' Confirmation is asked only while Save is enabled, meaning there are unsaved changes. The
         ' lines below that re-enable navigation and stop the timer run even when the answer is No.

@@ -3,6 +3,7 @@ Imports BELREVEX.CELLULAR
 Imports BELREVEX
 Imports BELREVEX.ModuleMain
 Imports BELREVEX.CELLULAR.CETAK
+Imports MySql.Data.MySqlClient
 
 Partial Public Class frmPotongNota2Supp
     Inherits DevExpress.XtraEditors.XtraForm
@@ -120,6 +121,23 @@ Partial Public Class frmPotongNota2Supp
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
+    ''' <summary>
+    ''' Writes the note header to TPOTONGNOTA1A: the first save inserts it with its creator and
+    ''' input date, later saves update it with the editor. The lines are kept by the grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
+                "INSERT INTO TPOTONGNOTA1A(NO_FAKTUR,REF,CABANG,TGL,SUPP,KET,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@SUPP,@KET,@USER,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,SUPP=@SUPP,KET=@KET,USER_EDIT=@USER",
+                New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
+                New MySqlParameter("@USER", sUserName))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
     Private Sub Batal()
         ' The user is asked to confirm only while there are unsaved changes, which is shown by
         ' Save being enabled.

@@ -1,4 +1,5 @@
 Imports BELREVEX.CELLULAR
+Imports MySql.Data.MySqlClient
 Public Class frmPotongNotaSupplier
     ''' <summary>
     ''' True only from Ubah until the next Tambah. It decides whether DataIsValid checks the IMEI.
@@ -200,6 +201,37 @@ Public Class frmPotongNotaSupplier
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
+
+    ''' <summary>
+    ''' Checks the entry and writes it to TPOTONGNOTASERVICE2. A new note takes the IMEI's item,
+    ''' warehouse, supplier and purchase as shown, a fresh INPOS and STOCK 'Y', so the unit leaves
+    ''' stock to the supplier; an edited note keeps its IMEI and changes date, value and remarks.
+    ''' Then the IMEI's service status and the supplier's credit are counted again, as a delete does.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            If Not DataIsValid() Then Exit Sub
+            If Not bEdit Then txtInpos.Text = GetINPOS(txtSN.Text)
+            Dim p() As MySqlParameter = {New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@SN", txtSN.Text), New MySqlParameter("@KLP", txtKLP.Text), New MySqlParameter("@KODE", txtKODE.Text),
+                New MySqlParameter("@NAMA", txtTipeBarang.Text), New MySqlParameter("@GD", txtGD.Text), New MySqlParameter("@SUPP", txtSupp.Text),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@NILAI_PR", txtNilaiPR.Value), New MySqlParameter("@NILAI_BELI", txtNilaiBeli.Value),
+                New MySqlParameter("@FAKTUR_BELI", txtFakturBeli.Text), New MySqlParameter("@TGL_BELI", IIf(txtFakturBeli.Text = "", DBNull.Value, dtTglBeli.DateTime)),
+                New MySqlParameter("@KET1", txtKet3.Text), New MySqlParameter("@KET2", txtKet4.Text), New MySqlParameter("@INPOS", txtInpos.Text)}
+            If Not bEdit Then
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "INSERT INTO TPOTONGNOTASERVICE2(NO_FAKTUR,CABANG,SN,KLP,KODE,NAMA,GD,SUPP,TGL,NILAI_PR,NILAI_BELI,FAKTUR_BELI,TGL_BELI,KET1,KET2,INPOS,STOCK) VALUES (@NO_FAKTUR,@CABANG,@SN,@KLP,@KODE,@NAMA,@GD,@SUPP,@TGL,@NILAI_PR,@NILAI_BELI,@FAKTUR_BELI,@TGL_BELI,@KET1,@KET2,@INPOS,'Y')", p)
+            Else
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TPOTONGNOTASERVICE2 SET TGL=@TGL,NILAI_PR=@NILAI_PR,KET1=@KET1,KET2=@KET2 WHERE NO_FAKTUR=@NO_FAKTUR", p)
+            End If
+            UpdateStatusAkhirService(txtSN.Text)
+            UpdateBatasKreditSupplier(txtSupp.Text)
+            bEdit = False
+            setTombol(True)
+            RefreshData(txtFaktur.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
 
     Private Sub frmPotongNotaService_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()

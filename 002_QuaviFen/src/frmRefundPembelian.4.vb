@@ -2,9 +2,29 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
 Imports System.Data
 Imports BELREVEX
+Imports MySql.Data.MySqlClient
 
 Partial Public Class frmRefundPembelian
     Inherits DevExpress.XtraEditors.XtraForm
+
+    ''' <summary>
+    ''' Writes the refund header to TREFUNDBELIA: the first save inserts it with its creator and
+    ''' input date, later saves update it with the editor and edit date. The lines are kept by the
+    ''' grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
+                "INSERT INTO TREFUNDBELIA(NO_NOTA,REF,CABANG,TGL,TIPE,TGL_BELI_D,TGL_BELI_S,NO_PENGAJUAN,SUPP,KET,USER_NAME,TGL_INPUT) VALUES (@NO_NOTA,@REF,@CABANG,@TGL,@TIPE,@TGL_BELI_D,@TGL_BELI_S,@NO_PENGAJUAN,@SUPP,@KET,@USER,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,TIPE=@TIPE,TGL_BELI_D=@TGL_BELI_D,TGL_BELI_S=@TGL_BELI_S,NO_PENGAJUAN=@NO_PENGAJUAN,SUPP=@SUPP,KET=@KET,USER_EDIT=@USER,TGL_EDIT=NOW()",
+                New MySqlParameter("@NO_NOTA", txtNota.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TIPE", rbTipe.SelectedIndex.ToString), New MySqlParameter("@TGL_BELI_D", dTBELI_d.DateTime),
+                New MySqlParameter("@TGL_BELI_S", dTBELI_s.DateTime), New MySqlParameter("@NO_PENGAJUAN", txtNoPengajuan.Text), New MySqlParameter("@SUPP", txtSupp.Text),
+                New MySqlParameter("@KET", txtKet.Text), New MySqlParameter("@USER", sUserName))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
 
     ''' <summary>
     ''' With unsaved changes, the user must confirm, and every line must have a quantity above zero.

@@ -119,6 +119,23 @@ Partial Public Class frmTerimaUangSupplier
     ''' The edit lock is released using the number still in txtFaktur, so it must run before
     ''' ClearForm. The navigation buttons and the auto-refresh timer are reset whatever the answer.
     ''' </summary>
+    ''' <summary>
+    ''' Writes the receipt header to TTERIMAUANGA: the first save inserts it with its creator and
+    ''' input date, later saves update it with the editor. The lines are kept by the grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
+                "INSERT INTO TTERIMAUANGA(NO_FAKTUR,REF,CABANG,TGL,SUPP,KET,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@SUPP,@KET,@USER,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,SUPP=@SUPP,KET=@KET,USER_EDIT=@USER",
+                New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
+                New MySqlParameter("@USER", sUserName))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
     Private Sub Batal()
         ' An enabled save button means there are unsaved changes, so the user confirms first.
         If cmdSimpan.Enabled = True Then

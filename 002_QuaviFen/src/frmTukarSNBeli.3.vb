@@ -162,6 +162,38 @@ Partial Public Class frmTukarSNBeli
         cmdCetak.Focus()
     End Sub
 
+    ''' <summary>
+    ''' Writes the swap to TTUKARSNBELI. A new swap records the old unit (item from its stock
+    ''' status) going back to the supplier under a fresh INPOS2 and the replacement coming into
+    ''' GD2 under a fresh INPOS3; an edit changes reference, date, remarks and the replacement's
+    ''' price. The stock status of both serial numbers is then built again.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            Dim p() As MySqlParameter = {New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@SN_LAMA", txtSNLama.Text), New MySqlParameter("@FAKTUR_BELI", txtNoFaktur.Text),
+                New MySqlParameter("@NAMA", txtNamaBarang.Text), New MySqlParameter("@GD", txtGD.Text), New MySqlParameter("@HARGA", txtHarga.Value),
+                New MySqlParameter("@SUPP", txtSuppDummy.Text), New MySqlParameter("@SUPPLIER", txtSupplier.Text), New MySqlParameter("@KET", txtKet.Text),
+                New MySqlParameter("@SN2", txtSNPengganti.Text), New MySqlParameter("@NAMA2", txtNamaBarang2.Text), New MySqlParameter("@KLP2", txtKLP.Text),
+                New MySqlParameter("@KODE2", txtKode.Text), New MySqlParameter("@GD2", txtGD2.Text), New MySqlParameter("@HARGA2", txtHarga2.Value),
+                New MySqlParameter("@INPOS2", If(bEdit, "", GetINPOS(txtSNLama.Text))), New MySqlParameter("@INPOS3", If(bEdit, "", GetINPOS(txtSNPengganti.Text))),
+                New MySqlParameter("@USER", sUserName)}
+            If Not bEdit Then
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "INSERT INTO TTUKARSNBELI(NO_FAKTUR,REF,TGL,CABANG,SN_LAMA,FAKTUR_BELI,NAMA,KLP,KODE,GD,HARGA,SUPP,SUPPLIER,KET,SN2,NAMA2,KLP2,KODE2,GD2,HARGA2,INPOS2,INPOS3,USER_NAME,TGL_INPUT) " &
+                    "SELECT @NO_FAKTUR,@REF,@TGL,@CABANG,@SN_LAMA,@FAKTUR_BELI,@NAMA,S.KLP,S.KODE,@GD,@HARGA,@SUPP,@SUPPLIER,@KET,@SN2,@NAMA2,@KLP2,@KODE2,@GD2,@HARGA2,@INPOS2,@INPOS3,@USER,NOW() FROM STATUS_SN S WHERE S.SN=@SN_LAMA", p)
+            Else
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TTUKARSNBELI SET REF=@REF,TGL=@TGL,KET=@KET,HARGA2=@HARGA2,USER_EDIT=@USER,TGL_EDIT=NOW() WHERE NO_FAKTUR=@NO_FAKTUR", p)
+            End If
+            UpdateStatusAkhirSN(txtSNLama.Text)
+            UpdateStatusAkhirSN(txtSNPengganti.Text)
+            bEdit = False
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
+
     Private Sub cmdKeluar_Click(sender As Object, e As EventArgs) Handles cmdKeluar.Click
         Me.Close()
     End Sub

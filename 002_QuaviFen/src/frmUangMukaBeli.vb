@@ -213,6 +213,36 @@ Public Class frmUangMukaBeli
         End Try
     End Function
 
+    ''' <summary>
+    ''' Checks the entry and writes it to TUMBELI: a new down payment takes the cash positions of
+    ''' both payment types (INPOS_TB, INPOS_TB2), an edited one keeps its payment types and
+    ''' positions. Then the supplier's credit is counted again and the form shows the saved entry.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            If Not DataIsValid() Then Exit Sub
+            Dim p() As MySqlParameter = {New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text),
+                New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)), New MySqlParameter("@TGL", dtTgl.DateTime),
+                New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@TIPE_BAYAR", txtTipeBayar.Text), New MySqlParameter("@TIPE_BAYAR2", txtTipeBayar2.Text),
+                New MySqlParameter("@NILAI", txtSaldo.Value), New MySqlParameter("@KET", txtKet.Text), New MySqlParameter("@KET2", txtKet2.Text),
+                New MySqlParameter("@KET3", txtKet3.Text), New MySqlParameter("@KET4", txtKet4.Text),
+                New MySqlParameter("@INPOS_TB", If(bEdit, "", GetInposTB(txtTipeBayar.Text, dtTgl.DateTime))),
+                New MySqlParameter("@INPOS_TB2", If(bEdit, "", GetInposTB(txtTipeBayar2.Text, dtTgl.DateTime)))}
+            If Not bEdit Then
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "INSERT INTO TUMBELI(NO_FAKTUR,REF,CABANG,TGL,SUPP,TIPE_BAYAR,TIPE_BAYAR2,NILAI,KET,KET2,KET3,KET4,INPOS_TB,INPOS_TB2) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@SUPP,@TIPE_BAYAR,@TIPE_BAYAR2,@NILAI,@KET,@KET2,@KET3,@KET4,@INPOS_TB,@INPOS_TB2)", p)
+            Else
+                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TUMBELI SET REF=@REF,TGL=@TGL,SUPP=@SUPP,NILAI=@NILAI,KET=@KET,KET2=@KET2,KET3=@KET3,KET4=@KET4 WHERE NO_FAKTUR=@NO_FAKTUR", p)
+            End If
+            UpdateBatasKreditSupplier(txtSupp.Text)
+            bEdit = False
+            setTombol(True)
+            RefreshData(txtFaktur.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
+
     Private Sub txtRef_KeyDown(sender As Object, e As KeyEventArgs) Handles txtRef.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Without branch fields, Enter skips straight to the date, because the branch editors
