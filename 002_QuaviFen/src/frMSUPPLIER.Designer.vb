@@ -1,6 +1,14 @@
 Partial Class frMSUPPLIER
     Inherits DevExpress.XtraEditors.XtraForm
 
+    ''' <summary>
+    ''' The supplier window's components. Its controls are laid out in a later issue.
+    ''' </summary>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.Name = "frMSUPPLIER"
+    End Sub
+
     Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
     Friend WithEvents txtNoSeri As DevExpress.XtraEditors.TextEdit
     Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl

@@ -44,6 +44,16 @@ Public Class frmUploadDataBarang
         End Try
     End Function
 
+    ''' <summary>
+    ''' Appends text to the upload log in the memo and repaints it at once, since the upload runs on
+    ''' the UI thread; the caret goes to the end, after the newest line.
+    ''' </summary>
+    Private Sub txtMemo(ByVal memo As MemoEdit, ByVal sText As String)
+        memo.Text &= sText
+        memo.SelectionStart = memo.Text.Length
+        memo.Update()
+    End Sub
+
     Private Sub UploadBarang()
         Dim h As Long = 0
 
