@@ -73,43 +73,30 @@ Partial Class setingAkunKelBarang
         Me.SimpleButton1 = New DevExpress.XtraEditors.SimpleButton()
         Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
         Me.SuspendLayout()
-        TambahBaris(0, "Kel. Barang", txtKode, txtNama)
-        TambahBaris(1, "Persediaan", txtAccount1, txtNamaAccount1)
-        TambahBaris(2, "Penjualan", txtAccount2, txtNamaAccount2)
-        TambahBaris(3, "HPP Penjualan", txtAccount3, txtNamaAccount3)
-        TambahBaris(4, "Retur Pembelian", txtAccount4, txtNamaAccount4)
-        TambahBaris(5, "Retur Penjualan", txtAccount5, txtNamaAccount5)
-        TambahBaris(6, "Adjustment", txtAccount6, txtNamaAccount6)
-        TambahBaris(7, "Service", txtAccount7, txtNamaAccount7)
-        TambahBaris(8, "HPP Bahan", txtAccount8, txtNamaAccount8)
-        TambahBaris(9, "Refund Pembelian", txtAccount9, txtNamaAccount9)
-        TambahBaris(10, "Refund Penjualan", txtAccount10, txtNamaAccount10)
-        TambahBaris(11, "Tukar Beli", txtAccount11, txtNamaAccount11)
-        TambahBaris(12, "Tukar Jual", txtAccount12, txtNamaAccount12)
-        Me.SimpleButton1.Location = New System.Drawing.Point(312, 12 + 26 * 13)
-        Me.SimpleButton1.Size = New System.Drawing.Size(109, 30)
-        Me.SimpleButton1.Text = "&Simpan"
-        Me.SimpleButton2.Location = New System.Drawing.Point(423, 12 + 26 * 13)
-        Me.SimpleButton2.Size = New System.Drawing.Size(109, 30)
-        Me.SimpleButton2.Text = "&Keluar"
-        Me.Controls.Add(Me.SimpleButton1)
-        Me.Controls.Add(Me.SimpleButton2)
-        Me.ClientSize = New System.Drawing.Size(544, 54 + 26 * 13)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
-        Me.KeyPreview = True
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
+        TambahBaris(Me, 0, "Kel. Barang", txtKode, txtNama)
+        TambahBaris(Me, 1, "Persediaan", txtAccount1, txtNamaAccount1)
+        TambahBaris(Me, 2, "Penjualan", txtAccount2, txtNamaAccount2)
+        TambahBaris(Me, 3, "HPP Penjualan", txtAccount3, txtNamaAccount3)
+        TambahBaris(Me, 4, "Retur Pembelian", txtAccount4, txtNamaAccount4)
+        TambahBaris(Me, 5, "Retur Penjualan", txtAccount5, txtNamaAccount5)
+        TambahBaris(Me, 6, "Adjustment", txtAccount6, txtNamaAccount6)
+        TambahBaris(Me, 7, "Service", txtAccount7, txtNamaAccount7)
+        TambahBaris(Me, 8, "HPP Bahan", txtAccount8, txtNamaAccount8)
+        TambahBaris(Me, 9, "Refund Pembelian", txtAccount9, txtNamaAccount9)
+        TambahBaris(Me, 10, "Refund Penjualan", txtAccount10, txtNamaAccount10)
+        TambahBaris(Me, 11, "Tukar Beli", txtAccount11, txtNamaAccount11)
+        TambahBaris(Me, 12, "Tukar Jual", txtAccount12, txtNamaAccount12)
+        AturJendela(Me, 13, SimpleButton1, SimpleButton2)
         Me.Name = "setingAkunKelBarang"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Setting Account Jurnal Kel. Barang"
         Me.ResumeLayout(False)
     End Sub
 
     ''' <summary>
-    ''' Puts one labelled row on the form: the code box, with a picker button when it is one, and the
-    ''' read-only box with its name.
+    ''' Puts one labelled row on an account window: the code box, with a picker button when it is
+    ''' one, and the read-only box with its name. setingAkunGudangvb lays out its rows here too.
     ''' </summary>
-    Private Sub TambahBaris(ByVal iBaris As Integer, ByVal sLabel As String, ByVal txtKodeBaris As DevExpress.XtraEditors.TextEdit, ByVal txtNamaBaris As DevExpress.XtraEditors.TextEdit)
+    Friend Shared Sub TambahBaris(ByVal frm As System.Windows.Forms.Form, ByVal iBaris As Integer, ByVal sLabel As String, ByVal txtKodeBaris As DevExpress.XtraEditors.TextEdit, ByVal txtNamaBaris As DevExpress.XtraEditors.TextEdit)
         Dim lbl As New DevExpress.XtraEditors.LabelControl With {.Text = sLabel, .Location = New System.Drawing.Point(12, 15 + 26 * iBaris)}
         txtKodeBaris.Location = New System.Drawing.Point(140, 12 + 26 * iBaris)
         txtKodeBaris.Size = New System.Drawing.Size(110, 20)
@@ -121,6 +108,26 @@ Partial Class setingAkunKelBarang
         txtNamaBaris.Location = New System.Drawing.Point(256, 12 + 26 * iBaris)
         txtNamaBaris.Size = New System.Drawing.Size(276, 20)
         txtNamaBaris.Properties.ReadOnly = True
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {lbl, txtKodeBaris, txtNamaBaris})
+        frm.Controls.AddRange(New System.Windows.Forms.Control() {lbl, txtKodeBaris, txtNamaBaris})
+    End Sub
+
+    ''' <summary>
+    ''' Puts the Simpan and Keluar buttons under the given number of rows and sizes the dialog to
+    ''' them; Esc reaches the window through KeyPreview.
+    ''' </summary>
+    Friend Shared Sub AturJendela(ByVal frm As System.Windows.Forms.Form, ByVal iBaris As Integer, ByVal cmdSimpan As DevExpress.XtraEditors.SimpleButton, ByVal cmdKeluar As DevExpress.XtraEditors.SimpleButton)
+        cmdSimpan.Location = New System.Drawing.Point(312, 12 + 26 * iBaris)
+        cmdSimpan.Size = New System.Drawing.Size(109, 30)
+        cmdSimpan.Text = "&Simpan"
+        cmdKeluar.Location = New System.Drawing.Point(423, 12 + 26 * iBaris)
+        cmdKeluar.Size = New System.Drawing.Size(109, 30)
+        cmdKeluar.Text = "&Keluar"
+        frm.Controls.AddRange(New System.Windows.Forms.Control() {cmdSimpan, cmdKeluar})
+        frm.ClientSize = New System.Drawing.Size(544, 54 + 26 * iBaris)
+        frm.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        frm.KeyPreview = True
+        frm.MaximizeBox = False
+        frm.MinimizeBox = False
+        frm.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
     End Sub
 End Class
