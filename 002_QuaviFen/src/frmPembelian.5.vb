@@ -193,6 +193,26 @@ Partial Public Class frmPembelian
         End Try
     End Function
 
+    ''' <summary>
+    ''' Writes the invoice header to TBELIA: the first save inserts it with its creator and input
+    ''' date, later saves update it with the editor and edit date. The lines are kept by the grid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Try
+            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
+                "INSERT INTO TBELIA(NO_FAKTUR,REF,CABANG,TGL,TGL2,TERM,JTGL,SUPP,KET,DISC_PERSEN,DISC,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@TGL2,@TERM,@JTGL,@SUPP,@KET,@DISC_PERSEN,@DISC,@ONGKOS,@PPN,@NILAI_PPN,@LAIN2,@NETTO,@USER,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,TGL2=@TGL2,TERM=@TERM,JTGL=@JTGL,SUPP=@SUPP,KET=@KET,DISC_PERSEN=@DISC_PERSEN,DISC=@DISC,ONGKOS=@ONGKOS,PPN=@PPN,NILAI_PPN=@NILAI_PPN,LAIN2=@LAIN2,NETTO=@NETTO,USER_EDIT=@USER,TGL_EDIT=NOW()",
+                New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
+                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TGL2", dtTgl2.DateTime), New MySqlParameter("@TERM", txtTerm.Value),
+                New MySqlParameter("@JTGL", dtJTGL.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
+                New MySqlParameter("@DISC_PERSEN", txtDiscPersen.Value), New MySqlParameter("@DISC", txtDisc.Value), New MySqlParameter("@ONGKOS", txtOngkos.Value),
+                New MySqlParameter("@PPN", txtPpnPersen.Value), New MySqlParameter("@NILAI_PPN", txtPpn.Value), New MySqlParameter("@LAIN2", txtLain2.Value),
+                New MySqlParameter("@NETTO", txtNetto.Value), New MySqlParameter("@USER", sUserName))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+        End Try
+    End Sub
+
     Private Sub Batal()
         If cmdSimpan.Enabled = True Then
             If MsgBox("Data belum tersimpan." & vbNewLine & _
