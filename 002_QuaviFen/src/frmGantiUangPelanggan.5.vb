@@ -164,7 +164,7 @@ Partial Public Class frmGantiUangPelanggan
         '=================
         If LockTransaksi(7, txtFaktur.Text, dtTgl.DateTime, True, False) Then Exit Sub
         If Not CELLULAR.cekPermission(iLevelUser, "RS8", CELLULAR.eTipeProses.EDIT, "") Then Exit Sub
-        Dim ds As Data.DataSet = New Data.DataSet
+        Dim ds As System.Data.DataSet = New System.Data.DataSet
         Dim data As String = ""
         ' Grouping by voucher and date lists each credit note once, even when it covers several
         ' lines of this voucher.
@@ -261,7 +261,7 @@ Partial Public Class frmGantiUangPelanggan
         '===================
         If LockTransaksi(7, txtFaktur.Text, dtTgl.DateTime, True, False) Then Exit Sub
         If Not CELLULAR.cekPermission(iLevelUser, "RS8", CELLULAR.eTipeProses.HAPUS, "") Then Exit Sub
-        Dim ds As Data.DataSet = New Data.DataSet
+        Dim ds As System.Data.DataSet = New System.Data.DataSet
         Dim data As String = ""
         ' Any credit note row for this voucher blocks deletion.
         ds = CELLULAR.GetDataSet("TNOTAKREDITB", "SELECT * FROM TNOTAKREDITB WHERE NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'")

@@ -263,4 +263,101 @@ Partial Public Class frmPenjualan2
         End If
     End Sub
 
+    ''' <summary>
+    ''' Only the chosen warehouse code (sValues(0), KODE) goes into the focused row's GD cell; on the
+    ''' new-item row the row is first made real and then committed, as the item prompt does.
+    ''' </summary>
+    Private Sub PromptGD()
+        If ShowPrompt("Prompt Gudang", "SELECT KODE,NAMA,AL1,AL2,TELP FROM MGUDANG", "MGUDANG", New String() {"Kode", "Nama", "Alamat", "Alamat2", "Telpon"}, False, New String() {}, New Integer() {50, 100, 100, 100, 75}, New Boolean() {True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
+            bPromptGrid = True
+            If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then
+                GridView1.AddNewRow()
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), sValues(0))
+                bPromptGrid = True
+                GridView1.UpdateCurrentRow()
+            Else
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), sValues(0))
+            End If
+            GridView1.FocusedColumn = GridView1.Columns("GD")
+            bPromptGrid = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl+I and the SN button: the focused line's serials, when it is serial-tracked (tracking
+    ''' "1"), are copied from TJUALC into IMEITEMP and edited in frmNewSN, as F11 does. Nothing opens
+    ''' while the invoice is not being edited or on the new-item row.
+    ''' </summary>
+    Private Sub frmSN()
+        If bDariFormKey Then Exit Sub
+        If Not cmdSimpan.Enabled Then Exit Sub
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bDariForm Then bDariForm = False : bDariFormKey = False
+        iLastRow = GridView1.FocusedRowHandle
+        Dim sRecnum As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        txtRecnum.Text = sRecnum
+        snNota = txtFaktur.Text
+        snKLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+        snKode = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+        snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+        snHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
+        If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then
+            ExecuteSQL("DELETE FROM IMEITEMP WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(sRecnum) & "'")
+            ExecuteSQL("INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD) " &
+                       "SELECT RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,'' AS GD FROM TJUALC WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(sRecnum) & "' ORDER BY RECNUM")
+            bCtrl_F4 = False
+            frmNewSN.Refresh()
+            frmNewSN.sRecnuMBARANG = sRecnum
+            frmNewSN.Text = "Serial Number - Penjualan"
+            frmNewSN.sn_Form = frmNewSN.sForm.TJUALC
+            frmNewSN.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+            frmNewSN.txtNoFaktur.Text = txtFaktur.Text
+            frmNewSN.ShowDialog()
+            frmNewSN = Nothing
+        End If
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl+E and the Disc button: the focused line goes to frmEditTransaksi, which saves it and,
+    ''' on closing, reloads this invoice's grid and total.
+    ''' </summary>
+    Private Sub frmEdit()
+        If bDariFormKey Then Exit Sub
+        If Not cmdSimpan.Enabled Then Exit Sub
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bDariForm Then bDariForm = False : bDariFormKey = False
+        iLastRow = GridView1.FocusedRowHandle
+        frmEditTransaksi.sEditForm = frmEditTransaksi.sForm.TJUALB
+        With frmEditTransaksi.sEdit
+            .FAKTUR = txtFaktur.Text
+            .KLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+            .KODE = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+            .PERINCIAN = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+            .GUDANG = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+            .QTY = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "QTY").ToString
+            .HARGA = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA").ToString
+            .DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "DISC").ToString
+            .NILAI_DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NILAI_DISC").ToString
+            .TOTAL = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL").ToString
+            .RECNUM = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        End With
+        frmEditTransaksi.ShowDialog()
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The Detil button: the focused line's free text (TJUALB.SN) is edited in frmInputDetail, which
+    ''' writes it back for this invoice and the RECNUM given here.
+    ''' </summary>
+    Private Sub frmDetil3()
+        If Not cmdSimpan.Enabled Then Exit Sub
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        iLastRow = GridView1.FocusedRowHandle
+        frmInputDetail.txtRecnum.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        frmInputDetail.txtMemo.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "SN").ToString
+        frmInputDetail.ShowDialog()
+        RefreshGrid(txtFaktur.Text, "")
+    End Sub
+
 End Class

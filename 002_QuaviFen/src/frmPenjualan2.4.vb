@@ -186,6 +186,25 @@ Partial Public Class frmPenjualan2
         txtNetto.Value = CDec(dTotalLL - txtDisc.Value + (txtOngkos.Value + txtPpn.Value + txtLain2.Value))
         SimpanData()
     End Sub
+    ''' <summary>
+    ''' Writes the header to TJUALA. The first save of a new invoice inserts it (JFORM 1, print
+    ''' count 0, the session shop and the creating user); every later save, HitungTotal's
+    ''' included, updates it. The walk-in name is stored with the "- " prefix that RefreshData
+    ''' strips.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtTgl2.DateTime, txtTerm.Value, dtJTGL.DateTime,
+                                  txtPelanggan.Text, txtSalesman.Text, txtKet.Text, txtDiscPersen.Value, txtDisc.Value, txtOngkos.Value, txtPpnPersen.Value,
+                                  txtPpn.Value, txtLain2.Value, txtNetto.Value, IIf(txtNamaUmum.Text = "", "", "- " & txtNamaUmum.Text), txtAL1Umum.Text,
+                                  txtAL2Umum.Text, txtTelpUmum.Text, sUserName, Now, txtFaktur.Text, sToko}
+        If ExecuteSQLParam("UPDATE TJUALA SET REF=@p0,CABANG=@p1,TGL=@p2,TGL2=@p3,TERM=@p4,JTGL=@p5,PELANGGAN=@p6,SALESMAN=@p7,KET=@p8," &
+                           "DISC_PERSEN=@p9,DISC=@p10,ONGKOS=@p11,PPN=@p12,NILAI_PPN=@p13,LAIN2=@p14,NETTO=@p15,NAMA_UMUM=@p16,AL1_UMUM=@p17," &
+                           "AL2_UMUM=@p18,TELP_UMUM=@p19,USER_EDIT=@p20,LAST_USER=@p20,TGL_EDIT=@p21 WHERE NO_FAKTUR=@p22", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TJUALA(REF,CABANG,TGL,TGL2,TERM,JTGL,PELANGGAN,SALESMAN,KET,DISC_PERSEN,DISC,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO," &
+                            "NAMA_UMUM,AL1_UMUM,AL2_UMUM,TELP_UMUM,USER_NAME,LAST_USER,TGL_INPUT,NO_FAKTUR,TOKO,JFORM,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4," &
+                            "@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17,@p18,@p19,@p20,@p20,@p21,@p22,@p23,'1',0)", oNilai)
+        End If
+    End Sub
     Public Sub RefreshGrid(ByVal sKey As String, Optional ByVal sSearch As String = "")
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TJUALB WHERE NO_FAKTUR='" & EscapeSql(sKey) & "' " & sSearch & " ORDER BY RECNUM", CN)

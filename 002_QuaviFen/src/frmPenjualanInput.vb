@@ -102,7 +102,7 @@ Public Class frmPenjualanInput
                 snGD = txtGD_d.Text
 
                 ' FORM_SN_JUAL "0" in MSYSTEM selects frmNewSN. Any other value selects
-                ' frmSN_JUAL.
+                ' frmSNJual.
                 If GetFieldValue("MSYSTEM", "", "FORM_SN_JUAL", "").ToString = "0" Then
                     frmNewSN.Refresh()
                     ' The highest RECNUM on this invoice is taken as the line just inserted, so
@@ -115,12 +115,11 @@ Public Class frmPenjualanInput
                     frmNewSN.ShowDialog()
                     frmNewSN = Nothing
                 Else
-                    frmSN_JUAL.Refresh()
-                    frmSN_JUAL.sRecnumBRG = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "'", "MAX(RECNUM)", "").ToString
-                    frmSN_JUAL.txtNamaBarang.Text = txtNamaBarang.Text
-                    frmSN_JUAL.txtNoFaktur.Text = frmPenjualan2.txtFaktur.Text
-                    frmSN_JUAL.ShowDialog()
-                    frmSN_JUAL = Nothing
+                    frmSNJual.Refresh()
+                    frmSNJual.txtRecnumBarang.Text = GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "'", "MAX(RECNUM)", "").ToString
+                    frmSNJual.txtNama.Text = txtNamaBarang.Text
+                    frmSNJual.ShowDialog()
+                    frmSNJual = Nothing
                 End If
 
             End If

@@ -238,4 +238,146 @@ Partial Public Class frmReturPenjualan
         If sValue Is Nothing Then Return ""
         Return Global.MySql.Data.MySqlClient.MySqlHelper.EscapeString(sValue)
     End Function
+
+    ''' <summary>
+    ''' Writes the header to TRETURJUALA: the first save of a new return inserts it (print count 0,
+    ''' the session shop and the creating user), every later save updates it.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtTgl2.DateTime, txtTerm.Value, dtJTGL.DateTime,
+                                  txtPelanggan.Text, txtSalesman.Text, txtKet.Text, txtPpnPersen.Value, txtPpn.Value, txtLain2.Value, txtNetto.Value,
+                                  sUserName, Now, txtFaktur.Text, sToko}
+        If ExecuteSQLParam("UPDATE TRETURJUALA SET REF=@p0,CABANG=@p1,TGL=@p2,TGL2=@p3,TERM=@p4,JTGL=@p5,PELANGGAN=@p6,SALESMAN=@p7,KET=@p8," &
+                           "PPN=@p9,NILAI_PPN=@p10,LAIN2=@p11,NETTO=@p12,USER_EDIT=@p13,TGL_EDIT=@p14 WHERE NO_FAKTUR=@p15", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TRETURJUALA(REF,CABANG,TGL,TGL2,TERM,JTGL,PELANGGAN,SALESMAN,KET,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT," &
+                            "NO_FAKTUR,TOKO,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,0)", oNilai)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Loads the serial numbers of one item line, keyed by that line's RECNUM.
+    ''' </summary>
+    Public Sub RefreshGridSN(ByVal sRecnumBarang As String)
+        Try
+            da2Trading = New MySqlDataAdapter("SELECT * FROM TRETURJUALC WHERE RECNUM_BARANG=@recnum ORDER BY RECNUM", CN)
+            da2Trading.SelectCommand.Parameters.AddWithValue("@recnum", sRecnumBarang)
+            cb2Trading = New MySqlCommandBuilder(da2Trading)
+            dt2Trading = New DataTable
+            da2Trading.Fill(dt2Trading)
+            GridControl1.DataSource = dt2Trading
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Serial-tracked lines take as quantity the number of serials stored for them in TRETURJUALC;
+    ''' a line whose count differs gets that quantity, its discount and total rebuilt from it, and
+    ''' the item's stock recounted.
+    ''' </summary>
+    Private Sub CekQtyT1()
+        If txtFaktur.Text = "" Then Exit Sub
+        Dim rs As DataSet = FillDataSet("TRETURJUALB", "SELECT B.RECNUM,B.KLP,B.KODE,B.QTY,B.HARGA,B.DISC,(SELECT COUNT(C.SN) FROM TRETURJUALC C " &
+                                        "WHERE C.RECNUM_BARANG=B.RECNUM) AS QTY_SN FROM TRETURJUALB B WHERE B.NO_FAKTUR=@p0 AND B.TRACKING=1", txtFaktur.Text)
+        For Each row As DataRow In rs.Tables("TRETURJUALB").Rows
+            Dim dQty As Double = CDbl(row("QTY_SN"))
+            If CDbl(row("QTY")) <> dQty Then
+                Dim dTotal As Double = CDbl(row("HARGA")) * dQty
+                Dim dDisc As Double = dTotal * CDbl(row("DISC")) / 100
+                ExecuteParamSQL("UPDATE TRETURJUALB SET QTY=@p0,NILAI_DISC=@p1,TOTAL=@p2 WHERE RECNUM=@p3", dQty, dDisc, dTotal - dDisc, row("RECNUM"))
+                ExecuteSQL("CALL sp_HitungStock('" & EscapeSqlText(sToko) & "','" & EscapeSqlText(row("KLP").ToString) & "','" & EscapeSqlText(row("KODE").ToString) & "')")
+            End If
+        Next
+        RefreshGrid(txtFaktur.Text, "")
+        HitungTotal()
+    End Sub
+
+    ''' <summary>
+    ''' The item prompt of the new-item row (F1 on the name, or leaving an empty name). The picked
+    ''' item fills the row with quantity 1, the user's warehouse (MSYSTEM.GD4 when the user has
+    ''' none) and the price this customer last paid for it on a sale or a refund, and the row is
+    ''' committed, which saves it.
+    ''' </summary>
+    Private Sub PromptBRG()
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bAdaToko Then sAdaToko = txtToko.Text
+        sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,0 AS PERSEDIAAN,A.HJUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN " & IIf(bMultiToko, IIf(txtToko.Text = "00", "", ",'" & SqlAman(txtToko.Text) & "' AS TOKO"), "") & " FROM MBARANG A WHERE A.AKTIF=1 AND A.TRACKING<>'4') TBA "
+        If Not ShowPromptBarang("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"},
+                                False, New String() {"NAMA"}, New Integer() {380, 100, 20, 100, 100, 100, 0, 0, 0, 60}, New Boolean() {True, False, True, False, True, True, False, False, False, bAdaToko}, True) Then Exit Sub
+        bPromptGrid = True
+        Dim rs As DataSet = FillDataSet("HARGA", "SELECT T1.HARGA FROM (SELECT A.TGL,B.HARGA FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.PELANGGAN=@p0 AND B.KLP=@p1 AND B.KODE=@p2 " &
+                                        "UNION ALL SELECT A.TGL,B.HARGA FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA WHERE A.PELANGGAN=@p0 AND B.KLP=@p1 AND B.KODE=@p2) T1 ORDER BY T1.TGL DESC LIMIT 1",
+                                        txtPelanggan.Text, sValues(7), sValues(6))
+        Dim sGD As String = GetFieldValue("MLOGIN", "UID='" & SqlAman(sUserName) & "'", "GD", "").ToString
+        If sGD = "" Then sGD = GetFieldValue("MSYSTEM", "", "GD4", "").ToString
+        GridView1.AddNewRow()
+        Dim oKolom() As String = {"NAMA", "TRACKING", "KODE", "KLP", "SATUAN", "HARGA", "DISC", "NILAI_DISC", "TOTAL", "QTY", "NO_FAKTUR", "GD", "INPOS", "POIN"}
+        Dim oNilai() As Object = {sValues(0), sValues(2), sValues(6), sValues(7), sValues(8), If(rs.Tables("HARGA").Rows.Count > 0, rs.Tables("HARGA").Rows(0)("HARGA"), 0),
+                                  0, 0, 0, 1, txtFaktur.Text, sGD, GetINPOS(sValues(7) & "." & sValues(6)), 0}
+        For i As Integer = 0 To oKolom.Length - 1
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns(oKolom(i)), oNilai(i))
+        Next
+        bPromptGrid = True
+        GridView1.UpdateCurrentRow()
+        GridView1.FocusedColumn = GridView1.Columns("NAMA")
+        bPromptGrid = False
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl+I and the SN button: the focused serial-tracked line's serials are edited in frmNewSN.
+    ''' Nothing opens while the return is not being edited or on the new-item row.
+    ''' </summary>
+    Private Sub frmSN()
+        If bDariFormKey Then Exit Sub
+        If Not cmdSimpan.Enabled Then Exit Sub
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bDariForm Then bDariForm = False : bDariFormKey = False
+        iLastRow = GridView1.FocusedRowHandle
+        Dim sRecnum As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        txtRecnum.Text = sRecnum
+        snHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
+        snNota = txtFaktur.Text
+        snKLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+        snKode = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+        snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+        If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then
+            frmNewSN.Refresh()
+            frmNewSN.sRecnuMBARANG = sRecnum
+            frmNewSN.Text = "Serial Number - Retur Jual"
+            frmNewSN.sn_Form = frmNewSN.sForm.TRETURJUALC
+            frmNewSN.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+            frmNewSN.txtNoFaktur.Text = txtFaktur.Text
+            frmNewSN.ShowDialog()
+            frmNewSN = Nothing
+        End If
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl+E and the Disc button: the focused line goes to frmEditTransaksi, which saves it and,
+    ''' on closing, reloads this return's grid and total.
+    ''' </summary>
+    Private Sub frmEdit()
+        If bDariFormKey Then Exit Sub
+        If Not cmdSimpan.Enabled Then Exit Sub
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bDariForm Then bDariForm = False : bDariFormKey = False
+        iLastRow = GridView1.FocusedRowHandle
+        frmEditTransaksi.sEditForm = frmEditTransaksi.sForm.TRETURJUALB
+        With frmEditTransaksi.sEdit
+            .FAKTUR = txtFaktur.Text
+            .KLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+            .KODE = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+            .PERINCIAN = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+            .GUDANG = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+            .QTY = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "QTY").ToString
+            .HARGA = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA").ToString
+            .DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "DISC").ToString
+            .NILAI_DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NILAI_DISC").ToString
+            .TOTAL = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL").ToString
+            .RECNUM = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        End With
+        frmEditTransaksi.ShowDialog()
+        GridView1.Focus()
+    End Sub
 End Class
