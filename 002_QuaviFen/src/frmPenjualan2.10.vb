@@ -302,18 +302,7 @@ Partial Public Class frmPenjualan2
         snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
         snHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
         If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then
-            ExecuteSQL("DELETE FROM IMEITEMP WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(sRecnum) & "'")
-            ExecuteSQL("INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD) " &
-                       "SELECT RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,'' AS GD FROM TJUALC WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(sRecnum) & "' ORDER BY RECNUM")
-            bCtrl_F4 = False
-            frmNewSN.Refresh()
-            frmNewSN.sRecnuMBARANG = sRecnum
-            frmNewSN.Text = "Serial Number - Penjualan"
-            frmNewSN.sn_Form = frmNewSN.sForm.TJUALC
-            frmNewSN.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
-            frmNewSN.txtNoFaktur.Text = txtFaktur.Text
-            frmNewSN.ShowDialog()
-            frmNewSN = Nothing
+            ShowSNJual(txtFaktur.Text, sRecnum, GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString)
         End If
         GridView1.Focus()
     End Sub

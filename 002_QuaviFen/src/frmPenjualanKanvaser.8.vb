@@ -46,6 +46,92 @@ Partial Public Class frmPenjualanKanvaser
     End Sub
 
     ''' <summary>
+    ''' Ctrl+I and the SN button: the focused serial-tracked line's serials are edited in frmNewSN.
+    ''' Nothing opens while the invoice is not being edited or on the new-item row.
+    ''' </summary>
+    Private Sub frmSN()
+        If bDariFormKey Then Exit Sub
+        If cmdSimpan.Enabled = False Then Exit Sub
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bDariForm Then bDariForm = False : bDariFormKey = False
+        iLastRow = GridView1.FocusedRowHandle
+        snNota = txtFaktur.Text
+        snKLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+        snKode = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+        snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+        snHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
+        If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then
+            ShowSNJual(txtFaktur.Text, GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString, GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString)
+        End If
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl+F5: the serials of the whole invoice in one dialog, under the same guards as frmSN.
+    ''' </summary>
+    Private Sub frmSN_CtrlF5()
+        If bDariFormKey Then Exit Sub
+        If cmdSimpan.Enabled = False Then Exit Sub
+        If bDariForm Then bDariForm = False : bDariFormKey = False
+        snNota = txtFaktur.Text
+        snKLP = ""
+        snKode = ""
+        snGD = ""
+        ShowSNJual(txtFaktur.Text, "", "[Ctrl + F5]")
+        GridView1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The item prompt of the new-item row (leaving an empty name). The picked item fills the row
+    ''' with quantity 1, its first selling price (HJUAL) and the user's warehouse from MLOGIN, and
+    ''' the row is committed, which saves it.
+    ''' </summary>
+    Private Sub PromptBRG()
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If bValidFieldValue("MBLACKLIST", "JFORM='1' AND KODE='" & SqlStr(txtPelanggan.Text) & "'") Then
+            MsgBox(txtNamaPelanggan.Text & " tidak dapat order penjualan karena terdaftar di blacklist Pelanggan", MsgBoxStyle.Information)
+            txtPelanggan.Focus()
+            Exit Sub
+        End If
+        If bAdaToko Then sAdaToko = txtToko.Text
+        sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,0 AS PERSEDIAAN,A.HJUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN " & IIf(bMultiToko, IIf(txtToko.Text = "00", "", ",'" & SqlStr(txtToko.Text) & "' AS TOKO"), "") & " FROM MBARANG A WHERE A.AKTIF=1 AND A.TRACKING<>'4') TBA "
+        If Not ShowPromptBarang("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "P/N", " ", "Persediaan", "H. Jual", "Min. Jual", "Kode", " ", " ", "Toko"},
+                                False, New String() {"NAMA"}, New Integer() {380, 100, 20, 100, 100, 100, 0, 0, 0, 60}, New Boolean() {True, False, True, False, True, True, False, False, False, bAdaToko}, True) Then Exit Sub
+        bPromptGrid = True
+        GridView1.AddNewRow()
+        Dim oKolom() As String = {"NAMA", "TRACKING", "KODE", "KLP", "SATUAN", "HARGA", "DISC", "NILAI_DISC", "TOTAL", "QTY", "NO_FAKTUR", "GD", "INPOS"}
+        Dim oNilai() As Object = {sValues(0), sValues(2), sValues(6), sValues(7), sValues(8), sValues(4), 0, 0, 0, 1, txtFaktur.Text,
+                                  GetFieldValue("MLOGIN", "UID='" & SqlStr(sUserName) & "'", "GD", "").ToString, GetINPOS(sValues(7) & "." & sValues(6))}
+        For i As Integer = 0 To oKolom.Length - 1
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns(oKolom(i)), oNilai(i))
+        Next
+        bPromptGrid = True
+        GridView1.UpdateCurrentRow()
+        GridView1.FocusedColumn = GridView1.Columns("NAMA")
+        bPromptGrid = False
+    End Sub
+
+    ''' <summary>
+    ''' Writes the header to TJUALA as a canvasser invoice (JFORM 2): the first save of a new
+    ''' invoice inserts it (print count 0, the session shop and the creating user), every later
+    ''' save, HitungTotal's included, updates it. The walk-in name is stored with the "- " prefix
+    ''' that RefreshData strips.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtTgl2.DateTime, txtTerm.Value, dtJTGL.DateTime,
+                                  txtPelanggan.Text, txtSalesman.Text, txtKet.Text, txtDisc.Value, txtOngkos.Value, txtPpnPersen.Value, txtPpn.Value,
+                                  txtLain2.Value, txtNetto.Value, IIf(txtNamaUmum.Text = "", "", "- " & txtNamaUmum.Text), txtAL1Umum.Text, txtAL2Umum.Text,
+                                  txtTelpUmum.Text, sUserName, Now, txtFaktur.Text, sToko}
+        If ExecuteSQLParam("UPDATE TJUALA SET REF=@p0,CABANG=@p1,TGL=@p2,TGL2=@p3,TERM=@p4,JTGL=@p5,PELANGGAN=@p6,SALESMAN=@p7,KET=@p8,DISC=@p9," &
+                           "ONGKOS=@p10,PPN=@p11,NILAI_PPN=@p12,LAIN2=@p13,NETTO=@p14,NAMA_UMUM=@p15,AL1_UMUM=@p16,AL2_UMUM=@p17,TELP_UMUM=@p18," &
+                           "USER_EDIT=@p19,LAST_USER=@p19,TGL_EDIT=@p20 WHERE NO_FAKTUR=@p21", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TJUALA(REF,CABANG,TGL,TGL2,TERM,JTGL,PELANGGAN,SALESMAN,KET,DISC,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,NAMA_UMUM,AL1_UMUM," &
+                            "AL2_UMUM,TELP_UMUM,USER_NAME,LAST_USER,TGL_INPUT,NO_FAKTUR,TOKO,JFORM,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9," &
+                            "@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17,@p18,@p19,@p19,@p20,@p21,@p22,'2',0)", oNilai)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' The row is recorded before deleting so DeleteGrid acts on the row whose button was pressed.
     ''' </summary>
     Private Sub repDelete_ButtonClick(sender As System.Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repDelete.ButtonClick

@@ -271,23 +271,11 @@ Partial Public Class frmReturPenjualan
     End Sub
 
     ''' <summary>
-    ''' Serial-tracked lines take as quantity the number of serials stored for them in TRETURJUALC;
-    ''' a line whose count differs gets that quantity, its discount and total rebuilt from it, and
-    ''' the item's stock recounted.
+    ''' Serial-tracked lines take as quantity the number of serials stored for them in TRETURJUALC.
     ''' </summary>
     Private Sub CekQtyT1()
         If txtFaktur.Text = "" Then Exit Sub
-        Dim rs As DataSet = FillDataSet("TRETURJUALB", "SELECT B.RECNUM,B.KLP,B.KODE,B.QTY,B.HARGA,B.DISC,(SELECT COUNT(C.SN) FROM TRETURJUALC C " &
-                                        "WHERE C.RECNUM_BARANG=B.RECNUM) AS QTY_SN FROM TRETURJUALB B WHERE B.NO_FAKTUR=@p0 AND B.TRACKING=1", txtFaktur.Text)
-        For Each row As DataRow In rs.Tables("TRETURJUALB").Rows
-            Dim dQty As Double = CDbl(row("QTY_SN"))
-            If CDbl(row("QTY")) <> dQty Then
-                Dim dTotal As Double = CDbl(row("HARGA")) * dQty
-                Dim dDisc As Double = dTotal * CDbl(row("DISC")) / 100
-                ExecuteParamSQL("UPDATE TRETURJUALB SET QTY=@p0,NILAI_DISC=@p1,TOTAL=@p2 WHERE RECNUM=@p3", dQty, dDisc, dTotal - dDisc, row("RECNUM"))
-                ExecuteSQL("CALL sp_HitungStock('" & EscapeSqlText(sToko) & "','" & EscapeSqlText(row("KLP").ToString) & "','" & EscapeSqlText(row("KODE").ToString) & "')")
-            End If
-        Next
+        QtyFromSerials("TRETURJUALB", "TRETURJUALC", txtFaktur.Text)
         RefreshGrid(txtFaktur.Text, "")
         HitungTotal()
     End Sub

@@ -239,4 +239,28 @@ Partial Public Class frmReturPenjualan2
         End Try
     End Function
 
+    ''' <summary>
+    ''' Writes the header to TRETURJUAL2A: the first save of a new return inserts it (print count
+    ''' 0, the session shop and the creating user), every later save updates it.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtTgl2.DateTime, txtTerm.Value, dtJTGL.DateTime,
+                                  txtPelanggan.Text, txtSalesman.Text, txtKet.Text, txtPpnPersen.Value, txtPpn.Value, txtLain2.Value, txtNetto.Value,
+                                  sUserName, Now, txtFaktur.Text, sToko}
+        If ExecuteSQLParam("UPDATE TRETURJUAL2A SET REF=@p0,CABANG=@p1,TGL=@p2,TGL2=@p3,TERM=@p4,JTGL=@p5,PELANGGAN=@p6,SALESMAN=@p7,KET=@p8," &
+                           "PPN=@p9,NILAI_PPN=@p10,LAIN2=@p11,NETTO=@p12,USER_EDIT=@p13 WHERE NO_FAKTUR=@p15", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TRETURJUAL2A(REF,CABANG,TGL,TGL2,TERM,JTGL,PELANGGAN,SALESMAN,KET,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT," &
+                            "NO_FAKTUR,TOKO,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,0)", oNilai)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Serial-tracked lines take as quantity the number of serials stored for them in TRETURJUAL2C.
+    ''' </summary>
+    Private Sub CekQtyT1()
+        If txtFaktur.Text = "" Then Exit Sub
+        QtyFromSerials("TRETURJUAL2B", "TRETURJUAL2C", txtFaktur.Text)
+        RefreshGrid(txtFaktur.Text, "")
+        HitungTotal()
+    End Sub
 End Class

@@ -1,0 +1,96 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' What the sales forms share: ExecuteSQL and GetDataSet with their values passed as parameters
+''' (@p0, @p1 ... take the values in the order given; both open CELLULAR's connection the way
+''' ExecuteSQL does, so the same licence check runs first), the serial recount of a document and
+''' the serial dialog of a sale.
+''' </summary>
+Module ModuleSales
+    ''' <summary>Returns the number of rows the statement matched, or -1 when it did not run.</summary>
+    Public Function ExecuteSQLParam(ByVal sQuery As String, ByVal ParamArray oValues() As Object) As Integer
+        Dim cmd As MySqlCommand = CommandParam(sQuery, oValues)
+        If cmd Is Nothing Then Return -1
+        Try
+            Return cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return -1
+        Finally
+            cmd.Dispose()
+            CN.Close()
+        End Try
+    End Function
+
+    ''' <summary>The rows land in a table named sTable; Nothing when the query did not run.</summary>
+    Public Function GetDataSetParam(ByVal sTable As String, ByVal sQuery As String, ByVal ParamArray oValues() As Object) As DataSet
+        Dim cmd As MySqlCommand = CommandParam(sQuery, oValues)
+        If cmd Is Nothing Then Return Nothing
+        Try
+            Dim ds As New DataSet
+            Using da As New MySqlDataAdapter(cmd)
+                da.Fill(ds, sTable)
+            End Using
+            Return ds
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return Nothing
+        Finally
+            cmd.Dispose()
+            CN.Close()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The serial-tracked lines (TRACKING 1) of one document take as quantity the number of
+    ''' serials stored for them; a line whose count differs gets that quantity, its discount and
+    ''' its total rebuilt from it, and the item's stock is recounted for the session shop.
+    ''' </summary>
+    Public Sub QtyFromSerials(ByVal sLines As String, ByVal sSerials As String, ByVal sFaktur As String)
+        Dim ds As DataSet = GetDataSetParam(sLines, "SELECT B.RECNUM,B.KLP,B.KODE,B.QTY,B.HARGA,B.DISC,(SELECT COUNT(C.SN) FROM " & sSerials &
+                                            " C WHERE C.RECNUM_BARANG=B.RECNUM) AS QTY_SN FROM " & sLines & " B WHERE B.NO_FAKTUR=@p0 AND B.TRACKING=1", sFaktur)
+        If ds Is Nothing Then Exit Sub
+        For Each row As DataRow In ds.Tables(sLines).Rows
+            Dim dQty As Double = CDbl(row("QTY_SN"))
+            If CDbl(row("QTY")) <> dQty Then
+                Dim dTotal As Double = CDbl(row("HARGA")) * dQty
+                Dim dDisc As Double = dTotal * CDbl(row("DISC")) / 100
+                ExecuteSQLParam("UPDATE " & sLines & " SET QTY=@p0,NILAI_DISC=@p1,TOTAL=@p2 WHERE RECNUM=@p3", dQty, dDisc, dTotal - dDisc, row("RECNUM"))
+                ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, row("KLP"), row("KODE"))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The serials of a sale (TJUALC) are edited in frmNewSN through IMEITEMP: those of one line,
+    ''' by its RECNUM, or with sRecnum "" those of the whole invoice (bCtrl_F4, the Shift+F4 mode).
+    ''' The caller sets snNota, snKLP, snKode and snGD first.
+    ''' </summary>
+    Public Sub ShowSNJual(ByVal sFaktur As String, ByVal sRecnum As String, ByVal sNama As String)
+        ExecuteSQLParam("DELETE FROM IMEITEMP WHERE NO_FAKTUR=@p0 AND (@p1='' OR RECNUM_BARANG=@p1)", sFaktur, sRecnum)
+        ExecuteSQLParam("INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD) SELECT RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,'' " &
+                        "FROM TJUALC WHERE NO_FAKTUR=@p0 AND (@p1='' OR RECNUM_BARANG=@p1) ORDER BY RECNUM", sFaktur, sRecnum)
+        bCtrl_F4 = (sRecnum = "")
+        frmNewSN.Refresh()
+        If sRecnum <> "" Then frmNewSN.sRecnuMBARANG = sRecnum
+        frmNewSN.Text = "Serial Number - Penjualan"
+        frmNewSN.sn_Form = frmNewSN.sForm.TJUALC
+        frmNewSN.txtNamaBarang.Text = sNama
+        frmNewSN.txtNoFaktur.Text = sFaktur
+        frmNewSN.ShowDialog()
+        frmNewSN = Nothing
+    End Sub
+
+    Private Function CommandParam(ByVal sQuery As String, ByVal oValues() As Object) As MySqlCommand
+        Dim sState() As String = OpenConnection().Split(";"c)
+        If sState(0) = "0" OrElse sState(0) = "1" Then
+            MsgBox(sState(sState.Length - 1))
+            Return Nothing
+        End If
+        Dim cmd As New MySqlCommand(sQuery, CN)
+        For i As Integer = 0 To oValues.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, oValues(i))
+        Next
+        Return cmd
+    End Function
+End Module
