@@ -81,6 +81,18 @@ Module ModuleSales
         frmNewSN = Nothing
     End Sub
 
+    ''' <summary>
+    ''' Writes the header of a voucher (credit note, receipt) to sTable: the first save inserts it
+    ''' with print count 0, the session shop and the creating user; every later save updates it.
+    ''' </summary>
+    Public Sub SimpanVoucher(ByVal sTable As String, ByVal sVoucher As String, ByVal sRef As String, ByVal sCabang As String, ByVal dTgl As Date,
+                             ByVal sKet As String, ByVal sTipeBayar As String)
+        Dim oNilai() As Object = {sRef, sCabang, dTgl, sKet, sTipeBayar, sUserName, Now, sVoucher, sToko}
+        If ExecuteSQLParam("UPDATE " & sTable & " SET REF=@p0,CABANG=@p1,TGL=@p2,KET=@p3,TIPE_BAYAR=@p4,USER_EDIT=@p5,TGL_EDIT=@p6 WHERE VOUCHER=@p7", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO " & sTable & "(REF,CABANG,TGL,KET,TIPE_BAYAR,USER_NAME,TGL_INPUT,VOUCHER,TOKO,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,0)", oNilai)
+        End If
+    End Sub
+
     Private Function CommandParam(ByVal sQuery As String, ByVal oValues() As Object) As MySqlCommand
         Dim sState() As String = OpenConnection().Split(";"c)
         If sState(0) = "0" OrElse sState(0) = "1" Then

@@ -128,6 +128,12 @@ Public Class frmNotaKredit
         End Try
     End Sub
     ''' <summary>
+    ''' Writes the header to TNOTAKREDITA; see SimpanVoucher.
+    ''' </summary>
+    Private Sub SimpanData()
+        SimpanVoucher("TNOTAKREDITA", txtVoucher.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtKet.Text, txtTipeBayar.Text)
+    End Sub
+    ''' <summary>
     ''' Returns False and focuses the field on the first failed check. An exception also yields
     ''' False, since True is assigned only at the end.
     ''' </summary>

@@ -126,6 +126,13 @@ Partial Public Class frmPenerimaan
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Writes the header to TPENERIMAANA; see SimpanVoucher.
+    ''' </summary>
+    Private Sub SimpanData()
+        SimpanVoucher("TPENERIMAANA", txtVoucher.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtKet.Text, txtTipeBayar.Text)
+    End Sub
+
     Private Function DataIsValid() As Boolean
         Try
 

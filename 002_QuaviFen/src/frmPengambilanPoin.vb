@@ -311,6 +311,17 @@ Public Class frmPengambilanPoin
 
 
     ''' <summary>
+    ''' Writes the header to TAMBILPOINA: the first save of a new voucher inserts it (print count 0
+    ''' and the creating user), every later save updates it.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtKet.Text, sUserName, Now, txtFaktur.Text}
+        If ExecuteSQLParam("UPDATE TAMBILPOINA SET REF=@p0,CABANG=@p1,TGL=@p2,KET=@p3,USER_EDIT=@p4 WHERE NO_FAKTUR=@p6", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TAMBILPOINA(REF,CABANG,TGL,KET,USER_NAME,TGL_INPUT,NO_FAKTUR,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,0)", oNilai)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Enter on the date saves the header and moves into the grid. VisibleColumns(1) is the
     ''' customer-name column, after ROW_NO.
     ''' </summary>

@@ -110,6 +110,26 @@ Public Class frmPiutangDagangAwal
     ''' fails. These lookups test only that the code exists, not AKTIF. An exception shows the
     ''' message and returns False.
     ''' </summary>
+    ''' <summary>
+    ''' Saves the opening receivable once DataIsValid passes: a new one (bEdit False) is inserted
+    ''' with the session shop's branch unless one is chosen and the creating user, an edited one is
+    ''' updated; the form then returns to browse mode, empty.
+    ''' </summary>
+    Private Sub SimpanData()
+        If Not DataIsValid() Then Exit Sub
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtTgl2.DateTime, txtPelanggan.Text, txtSalesman.Text,
+                                  txtSaldo.Value, sUserName, Now, txtFaktur.Text}
+        If Not bEdit Then
+            ExecuteSQLParam("INSERT INTO TPIUTANGDAGANGAWAL(REF,CABANG,TGL,JTGL,PELANGGAN,SALESMAN,SALDO,USER_NAME,TGL_INPUT,NO_FAKTUR,ICETAK) " &
+                            "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,0)", oNilai)
+        Else
+            ExecuteSQLParam("UPDATE TPIUTANGDAGANGAWAL SET REF=@p0,CABANG=@p1,TGL=@p2,JTGL=@p3,PELANGGAN=@p4,SALESMAN=@p5,SALDO=@p6,USER_EDIT=@p7,TGL_EDIT=@p8 " &
+                            "WHERE NO_FAKTUR=@p9", oNilai)
+            bEdit = False
+        End If
+        setTombol(True)
+        ClearForm()
+    End Sub
     Private Function DataIsValid() As Boolean
         Try
             If txtPelanggan.Text = "" Then

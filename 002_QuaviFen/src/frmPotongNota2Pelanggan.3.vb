@@ -90,6 +90,17 @@ Partial Public Class frmPotongNota2Pelanggan
     ''' Any exception leaves the function without a Return, so it yields False and the save is
     ''' blocked.
     ''' </summary>
+    ''' <summary>
+    ''' Writes the header to TPOTONGNOTA2A: the first save of a new note inserts it (print count 0
+    ''' and the creating user), every later save updates it.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtPelanggan.Text, txtSalesman.Text, txtKet.Text, sUserName, Now, txtFaktur.Text}
+        If ExecuteSQLParam("UPDATE TPOTONGNOTA2A SET REF=@p0,CABANG=@p1,TGL=@p2,PELANGGAN=@p3,SALESMAN=@p4,KET=@p5,USER_EDIT=@p6 WHERE NO_FAKTUR=@p8", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TPOTONGNOTA2A(REF,CABANG,TGL,PELANGGAN,SALESMAN,KET,USER_NAME,TGL_INPUT,NO_FAKTUR,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,0)", oNilai)
+        End If
+    End Sub
+
     Private Function DataIsValid() As Boolean
         Try
             If bTrial Then

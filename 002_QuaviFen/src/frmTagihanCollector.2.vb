@@ -151,6 +151,20 @@ Partial Public Class frmTagihanCollector
             MsgBox(ex.Message)
         End Try
     End Sub
+    ''' <summary>
+    ''' Writes the header to TTAGIHANA: the first save of a new collection list inserts it (print
+    ''' count 0, the session shop and the creating user), every later save updates it.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtJTGL.DateTime, txtUser.Text, txtCollector.Text,
+                                  txtWilayah.Text, txtKet.Text, sUserName, Now, txtVoucher.Text, sToko}
+        If ExecuteSQLParam("UPDATE TTAGIHANA SET REF=@p0,CABANG=@p1,TGL=@p2,JTGL=@p3,FINANCE=@p4,COLLECTOR=@p5,WILAYAH=@p6,KET=@p7,USER_EDIT=@p8,TGL_EDIT=@p9 " &
+                           "WHERE NO_FAKTUR=@p10", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TTAGIHANA(REF,CABANG,TGL,JTGL,FINANCE,COLLECTOR,WILAYAH,KET,USER_NAME,TGL_INPUT,NO_FAKTUR,TOKO,ICETAK) " &
+                            "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,0)", oNilai)
+        End If
+    End Sub
+
     Private Function DataIsValid() As Boolean
         Try
             If dtTgl.Text = "" Then

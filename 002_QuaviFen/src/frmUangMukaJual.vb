@@ -120,6 +120,26 @@ Public Class frmUangMukaJual
 
     'periksa validasi data sebelum disimpan
     'jika fungsi mengembalikan nilai TRUE berarti data valid
+    ''' <summary>
+    ''' Saves the down payment once DataIsValid passes: a new one (bEdit False) is inserted with the
+    ''' balance-order numbers (INPOS_TB, INPOS_TB2) of its two payment types, an edited one is
+    ''' updated. The form then returns to browse mode and keeps the record shown for printing.
+    ''' </summary>
+    Private Sub SimpanData()
+        If Not DataIsValid() Then Exit Sub
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtPelanggan.Text, txtSaldo.Value, txtKet.Text, txtKet2.Text,
+                                  txtKet3.Text, txtKet4.Text, txtFaktur.Text, txtTipeBayar.Text, txtTipeBayar2.Text}
+        If Not bEdit Then
+            ExecuteSQLParam("INSERT INTO TUMJUAL(REF,CABANG,TGL,PELANGGAN,NILAI,KET,KET2,KET3,KET4,NO_FAKTUR,TIPE_BAYAR,TIPE_BAYAR2,INPOS_TB,INPOS_TB2,ICETAK) " &
+                            "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,0)",
+                            oNilai.Concat({GetInposTB(txtTipeBayar.Text, dtTgl.DateTime), GetInposTB(txtTipeBayar2.Text, dtTgl.DateTime)}).ToArray)
+        Else
+            ExecuteSQLParam("UPDATE TUMJUAL SET REF=@p0,CABANG=@p1,TGL=@p2,PELANGGAN=@p3,NILAI=@p4,KET=@p5,KET2=@p6,KET3=@p7,KET4=@p8 WHERE NO_FAKTUR=@p9", oNilai)
+        End If
+        bEdit = False
+        setTombol(True)
+    End Sub
+
     Private Function DataIsValid() As Boolean
         ' Checks run in screen order and stop at the first failure, which focuses the field at
         ' fault. If an exception is raised, the message is shown and the function returns False.
