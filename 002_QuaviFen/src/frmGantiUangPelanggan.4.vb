@@ -33,6 +33,17 @@ Partial Public Class frmGantiUangPelanggan
 
         RefreshGrid("", "")
     End Sub
+    ''' <summary>
+    ''' Writes the header to TGANTIUANGA: the first save of a new voucher inserts it (print count 0
+    ''' and the creating user), every later save updates it. NETTO is kept by RefreshGrid.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtPelanggan.Text, txtKet.Text, sUserName, Now, txtFaktur.Text}
+        If ExecuteSQLParam("UPDATE TGANTIUANGA SET REF=@p0,CABANG=@p1,TGL=@p2,PELANGGAN=@p3,KET=@p4,USER_EDIT=@p5 WHERE NO_FAKTUR=@p7", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TGANTIUANGA(REF,CABANG,TGL,PELANGGAN,KET,USER_NAME,TGL_INPUT,NO_FAKTUR,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,0)", oNilai)
+        End If
+    End Sub
+
     Private Sub RefreshData(ByVal sKey As String)
         Dim result As DataSet
         Try

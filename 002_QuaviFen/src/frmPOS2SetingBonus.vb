@@ -150,6 +150,30 @@ Public Class frmPOS2SetingBonus
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Saves the bonus rule: a new one (bEdit False) is inserted, an edited one updated. Each coded
+    ''' choice is stored as its index with the shown text beside it (the N columns the grid lists),
+    ''' and the list of rules in force is reloaded.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {dtTgl_d.DateTime, dtTgl_s.DateTime, cboTipePelanggan.SelectedIndex.ToString, cboTipePelanggan.Text, txtKlpBarang.Text,
+                                  txtNamaKel.Text, txtKodeBarang.Text, txtNamaBarang.Text, cboKriteriaBonus.SelectedIndex.ToString, cboKriteriaBonus.Text,
+                                  cboKriteriaBonus2.SelectedIndex.ToString, cboKriteriaBonus2.Text, txtKriteriaNilai.Value, txtKriteriaNilai2.Value,
+                                  cboBarangBonus.SelectedIndex.ToString, cboBarangBonus.Text, txtKlpBonus.Text, txtKodeBonus.Text, txtNamaBarangBonus.Text,
+                                  txtNilaiBonus.Value, txtKet.Text, txtFaktur.Text}
+        If bEdit Then
+            ExecuteSQLParam("UPDATE TBONUS_POS SET TGL_D=@p0,TGL_S=@p1,TIPE_PELANGGAN=@p2,NTIPE_PELANGGAN=@p3,KLP=@p4,NKLP=@p5,KODE=@p6,NKODE=@p7," &
+                            "KRITERIA_BONUS1=@p8,NKRITERIA_BONUS1=@p9,KRITERIA_BONUS2=@p10,NKRITERIA_BONUS2=@p11,NILAI1=@p12,NILAI2=@p13,TIPE_BONUS=@p14," &
+                            "NTIPE_BONUS=@p15,KLP_BONUS=@p16,KODE_BONUS=@p17,BARANG_BONUS=@p18,NILAI_BONUS=@p19,KET=@p20 WHERE NO_FAKTUR=@p21", oNilai)
+        Else
+            ExecuteSQLParam("INSERT INTO TBONUS_POS(TGL_D,TGL_S,TIPE_PELANGGAN,NTIPE_PELANGGAN,KLP,NKLP,KODE,NKODE,KRITERIA_BONUS1,NKRITERIA_BONUS1,KRITERIA_BONUS2," &
+                            "NKRITERIA_BONUS2,NILAI1,NILAI2,TIPE_BONUS,NTIPE_BONUS,KLP_BONUS,KODE_BONUS,BARANG_BONUS,NILAI_BONUS,KET,NO_FAKTUR) VALUES(@p0,@p1,@p2," &
+                            "@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17,@p18,@p19,@p20,@p21)", oNilai)
+        End If
+        bEdit = False
+        RefreshGrid()
+    End Sub
+
     Private Function DataIsValid() As Boolean
         Try
             If txtKriteriaNilai.Value <= 0 Then

@@ -154,6 +154,21 @@ Partial Public Class frmPengajuanRefundJual
             MsgBox(ex.Message)
         End Try
     End Sub
+    ''' <summary>
+    ''' Writes the header to TPENGAJUANREFUNDJUALA: the first save of a new request inserts it
+    ''' (print count 0 and the creating user), every later save updates it. TIPE is the index of
+    ''' rbTipe, as RefreshData reads it back.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dTBELI_d.DateTime, dTBELI_s.DateTime, rbTipe.SelectedIndex.ToString,
+                                  txtPelanggan.Text, txtKet.Text, sUserName, Now, txtNota.Text}
+        If ExecuteSQLParam("UPDATE TPENGAJUANREFUNDJUALA SET REF=@p0,CABANG=@p1,TGL=@p2,TGL_JUAL_D=@p3,TGL_JUAL_S=@p4,TIPE=@p5,PELANGGAN=@p6,KET=@p7 " &
+                           "WHERE NO_NOTA=@p10", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TPENGAJUANREFUNDJUALA(REF,CABANG,TGL,TGL_JUAL_D,TGL_JUAL_S,TIPE,PELANGGAN,KET,USER_NAME,TGL_INPUT,NO_NOTA,ICETAK) " &
+                            "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,0)", oNilai)
+        End If
+    End Sub
+
     Private Function DataIsValid() As Boolean
         Try
             If txtPelanggan.Text = "" Then

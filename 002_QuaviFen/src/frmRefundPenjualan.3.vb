@@ -251,6 +251,21 @@ Partial Public Class frmRefundPenjualan
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Writes the header to TREFUNDJUALA: the first save of a new note inserts it (print count 0,
+    ''' the session shop and the creating user), every later save updates it. TIPE is the index of
+    ''' rbTipe, as RefreshData reads it back.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dTBELI_d.DateTime, dTBELI_s.DateTime, rbTipe.SelectedIndex.ToString,
+                                  txtNoPengajuan.Text, txtPelanggan.Text, txtKet.Text, sUserName, Now, txtNota.Text, sToko}
+        If ExecuteSQLParam("UPDATE TREFUNDJUALA SET REF=@p0,CABANG=@p1,TGL=@p2,TGL_JUAL_D=@p3,TGL_JUAL_S=@p4,TIPE=@p5,NO_PENGAJUAN=@p6,PELANGGAN=@p7,KET=@p8," &
+                           "USER_EDIT=@p9 WHERE NO_NOTA=@p11", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TREFUNDJUALA(REF,CABANG,TGL,TGL_JUAL_D,TGL_JUAL_S,TIPE,NO_PENGAJUAN,PELANGGAN,KET,USER_NAME,TGL_INPUT,NO_NOTA,TOKO,ICETAK) " &
+                            "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,0)", oNilai)
+        End If
+    End Sub
+
     Private Function DataIsValid() As Boolean
         Try
             If bTrial = True Then

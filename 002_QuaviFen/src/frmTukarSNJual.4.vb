@@ -172,5 +172,34 @@ Partial Public Class frmTukarSNJual
         If e.KeyCode = Keys.Enter Then txtKet.Focus()
     End Sub
 
+    ''' <summary>
+    ''' Saves the swap. A new one is written with the items of both serials from STATUS_SN and
+    ''' movement numbers per item (INPOS and INPOS2 for the old serial, which comes back in, and
+    ''' INPOS3 for the replacement, which goes out); an edit changes only the reference, date,
+    ''' note and prices. Both serials' last status and both items' stock are then recounted.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim dsSN As DataSet = GetDataSetParam("SN", "SELECT SN,KLP,KODE FROM STATUS_SN WHERE SN IN (@p0,@p1)", txtSNLama.Text, txtSNPengganti.Text)
+        Dim rLama() As DataRow = dsSN.Tables("SN").Select("SN='" & txtSNLama.Text.Replace("'", "''") & "'")
+        Dim rGanti() As DataRow = dsSN.Tables("SN").Select("SN='" & txtSNPengganti.Text.Replace("'", "''") & "'")
+        If rLama.Length = 0 OrElse rGanti.Length = 0 Then Exit Sub
+        If Not bEdit Then
+            Dim sInpos As String = GetINPOS(rLama(0)("KLP").ToString & "." & rLama(0)("KODE").ToString)
+            ExecuteSQLParam("INSERT INTO TTUKARSNJUAL(NO_FAKTUR,REF,TGL,CABANG,SN_LAMA,FAKTUR_BELI,KLP,KODE,NAMA,GD,PELANGGAN,NPELANGGAN,HARGA,HPP_SN,KET," &
+                            "SN2,KLP2,KODE2,NAMA2,GD2,HARGA2,HPP_SN2,INPOS,INPOS2,INPOS3,USER_NAME,TGL_INPUT,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8," &
+                            "@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17,@p18,@p19,@p20,@p21,@p22,@p22,@p23,@p24,@p25,0)",
+                            txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtSNLama.Text, txtNoFaktur.Text, rLama(0)("KLP"),
+                            rLama(0)("KODE"), txtNamaBarang.Text, txtGD.Text, txtPelangganDummy.Text, txtPelanggan.Text, txtHarga.Value, txtHPP_SNlama.Value,
+                            txtKet.Text, txtSNPengganti.Text, rGanti(0)("KLP"), rGanti(0)("KODE"), txtNamaBarang2.Text, txtGD2.Text, txtHarga2.Value,
+                            txtHPP_SNganti.Value, sInpos, GetINPOS(rGanti(0)("KLP").ToString & "." & rGanti(0)("KODE").ToString), sUserName, Now)
+        Else
+            ExecuteSQLParam("UPDATE TTUKARSNJUAL SET REF=@p0,TGL=@p1,KET=@p2,HPP_SN=@p3,HARGA2=@p4,USER_EDIT=@p5,TGL_EDIT=@p6 WHERE NO_FAKTUR=@p7",
+                            txtRef.Text, dtTgl.DateTime, txtKet.Text, txtHPP_SNlama.Value, txtHarga2.Value, sUserName, Now, txtFaktur.Text)
+        End If
+        For Each r As DataRow In {rLama(0), rGanti(0)}
+            UpdateStatusAkhirSN(r("SN").ToString)
+            ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, r("KLP"), r("KODE"))
+        Next
+    End Sub
 
 End Class

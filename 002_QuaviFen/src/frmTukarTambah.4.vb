@@ -167,6 +167,21 @@ Partial Public Class frmTukarTambah
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Writes the header to TTUKARTAMBAHA with the totals HitungTotal shows: the first save of a
+    ''' new trade-in inserts it (print count 0 and the creating user), every later save updates it.
+    ''' </summary>
+    Private Sub SimpanData()
+        Dim oNilai() As Object = {txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtSupp.Text, txtPelanggan.Text, txtSalesman.Text,
+                                  txtTotalMasuk.Value, txtTotalKeluar.Value, txtNetto.Value, txtTerima.Text, txtNilaiTerima.Value, txtBayar.Text,
+                                  txtNilaiBayar.Value, txtKet.Text, txtFaktur.Text, sUserName, Now}
+        If ExecuteSQLParam("UPDATE TTUKARTAMBAHA SET REF=@p0,CABANG=@p1,TGL=@p2,SUPP=@p3,PELANGGAN=@p4,SALESMAN=@p5,TOTAL_MASUK=@p6,TOTAL_KELUAR=@p7," &
+                           "NETTO=@p8,TERIMA=@p9,NILAI_TERIMA=@p10,BAYAR=@p11,NILAI_BAYAR=@p12,KET=@p13 WHERE NO_FAKTUR=@p14", oNilai) = 0 Then
+            ExecuteSQLParam("INSERT INTO TTUKARTAMBAHA(REF,CABANG,TGL,SUPP,PELANGGAN,SALESMAN,TOTAL_MASUK,TOTAL_KELUAR,NETTO,TERIMA,NILAI_TERIMA,BAYAR,NILAI_BAYAR," &
+                            "KET,NO_FAKTUR,USER_NAME,TGL_INPUT,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,0)", oNilai)
+        End If
+    End Sub
+
     Public Sub HitungTotal()
         Dim rs As New DataSet
         rs = GetDataSet("TTUKARTAMBAHB", "SELECT IFNULL(SUM(TOTAL),0) AS TOTAL FROM TTUKARTAMBAHB WHERE TIPE_BARANG='M' AND NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'")
