@@ -45,7 +45,7 @@ Public Class frmBayarPOS
     Private Sub frmBayarPOS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Every close, including Cancel and after payment, puts the configured idle lines back on
         ' the pole display.
-        PoleDisplay(GetFieldValue("MSYSTEM", "", "PD_LINE1").ToString, GetFieldValue("MSYSTEM", "", "PD_LINE2").ToString)
+        PoleDisplay(GetFieldValue("MSYSTEM", , "PD_LINE1").ToString, GetFieldValue("MSYSTEM", , "PD_LINE2").ToString)
     End Sub
 
     ' EVENT KEYDOWN 
@@ -186,7 +186,7 @@ Public Class frmBayarPOS
 
         SetQtyBarang()
 
-        Dim sOpenCD As String = GetFieldValue("MSYSTEM", "", "CD_PORTNAME").ToString
+        Dim sOpenCD As String = GetFieldValue("MSYSTEM", , "CD_PORTNAME").ToString
         Dim ePort As ModulGlobal.ePort
 
         Select Case sOpenCD
@@ -214,11 +214,11 @@ Public Class frmBayarPOS
         If bStruct Then
             If bPOSHutang = False Then
                 Dim asSP As String() = {"NamaPerusahaan", "AL1", "AL2", "Telp", "sFooter"}
-                Dim asVal As String() = {GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", "", "ALAMAT_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", "", "ALAMAT_PERUSAHAAN2").ToString, GetFieldValue("MSYSTEM", "", "TELP_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", "", "FOOTER_POS").ToString}
+                Dim asVal As String() = {GetFieldValue("MSYSTEM", , "NAMA_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", , "ALAMAT_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", , "ALAMAT_PERUSAHAAN2").ToString, GetFieldValue("MSYSTEM", , "TELP_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", , "FOOTER_POS").ToString}
                 ShowReportRibbon(Application.StartupPath & "\Report\FPos.repx", "[INV] = '" & sInv & "'", asSP, asVal, "Print Struct Penjualan", bPrintDirect, True, , , , , eJTrans.TransPOS, sInv, True, dULang, eTipeKertas.HalfContinousForm)
             Else
                 Dim asSP As String() = {"NamaPerusahaan", "AL1", "AL2", "Telp", "sFooter", "sPelanggan", "sHutang", "sPenerima"}
-                Dim asVal As String() = {GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", "", "ALAMAT_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", "", "ALAMAT_PERUSAHAAN2").ToString, GetFieldValue("MSYSTEM", "", "TELP_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", "", "FOOTER_POS").ToString, ": " & frmPOS.txtNamaPelanggan.Text, "", frmPOS.txtNamaPelanggan.Text}
+                Dim asVal As String() = {GetFieldValue("MSYSTEM", , "NAMA_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", , "ALAMAT_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", , "ALAMAT_PERUSAHAAN2").ToString, GetFieldValue("MSYSTEM", , "TELP_PERUSAHAAN").ToString, GetFieldValue("MSYSTEM", , "FOOTER_POS").ToString, ": " & frmPOS.txtNamaPelanggan.Text, "", frmPOS.txtNamaPelanggan.Text}
                 ShowReportRibbon(Application.StartupPath & "\Report\FPos2.repx", "[INV] = '" & sInv & "'", asSP, asVal, "Print Struct Penjualan", bPrintDirect, True, , , , , eJTrans.TransPOS, sInv, True, dULang, eTipeKertas.HalfContinousForm)
             End If
             ' bPOSHutang is reset only after a receipt has been produced.
@@ -270,7 +270,7 @@ Public Class frmBayarPOS
                     sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlStr(sInPos) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlStr(frmPOS.LabelControl6.Text) & "',REF='',"
                     ' CDate parses the sale date with the current culture, then writes it in a
                     ' fixed yyyy/MM/dd HH:mm:ss form.
-                    sSQL = sSQL & "TGL='" & CDate(frmPOS.LabelControl5.Text).ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='',NRELASI='Point Of Sales',GD='" & SqlStr(GetFieldValue("MSYSTEM", "", "GD9").ToString) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(GetFieldValue("MSYSTEM", "", "GD9").ToString) & "'", "NAMA").ToString) & "',"
+                    sSQL = sSQL & "TGL='" & CDate(frmPOS.LabelControl5.Text).ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='',NRELASI='Point Of Sales',GD='" & SqlStr(GetFieldValue("MSYSTEM", , "GD9").ToString) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(GetFieldValue("MSYSTEM", , "GD9").ToString) & "'", "NAMA").ToString) & "',"
                     sSQL = sSQL & "GD2='',NGD2='',HARGA=" & CDbl(dsBarang.Tables("TPOSB").Rows(i)("HARGA")) & ",KET='' WHERE SN='" & SqlStr(sImei) & "'"
                     ExecuteSQL(sSQL)
                 Next
