@@ -236,7 +236,7 @@ Public Class frmBayarPOS
 
             If dsBarang.Tables("TPOSB").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBarang.Tables("TPOSB").Rows.Count - 1
-                    Dim dHPP As Double = ProsesHPP_T2(CDbl(dsBarang.Tables("TPOSB").Rows(i)("KLP")), dsBarang.Tables("TPOSB").Rows(i)("KLP").ToString, dsBarang.Tables("TPOSB").Rows(i)("KODE").ToString)
+                    Dim dHPP As Double = ProsesHPP_T2(CDbl(dsBarang.Tables("TPOSB").Rows(i)("QTY")), dsBarang.Tables("TPOSB").Rows(i)("KLP").ToString, dsBarang.Tables("TPOSB").Rows(i)("KODE").ToString)
 
                     ' HPP_T2
                     sSQL = "UPDATE TPOSB SET HPP_T2=" & dHPP & " WHERE ID='" & SqlStr(dsBarang.Tables("TPOSB").Rows(i)("ID").ToString) & "' "

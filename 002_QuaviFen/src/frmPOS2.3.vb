@@ -143,4 +143,62 @@ Partial Public Class frmPOS2
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Loads the lines of the invoice in lblInvoice into both grids (grdGrid for retail and member,
+    ''' grdGrid2 for wholesale) and shows their summed TOTAL in lblTotal.
+    ''' </summary>
+    Public Sub RefreshGrid()
+        Try
+            daRetail = New MySqlDataAdapter("SELECT * FROM TPOS2B WHERE INV=@INV ORDER BY RECNUM", CN)
+            daRetail.SelectCommand.Parameters.AddWithValue("@INV", lblInvoice.Text)
+            cbRetail = New MySqlCommandBuilder(daRetail)
+            dtRetail = New DataTable
+            daRetail.Fill(dtRetail)
+            grdGrid.DataSource = dtRetail
+
+            daRetail2 = New MySqlDataAdapter(daRetail.SelectCommand.Clone())
+            cbRetail2 = New MySqlCommandBuilder(daRetail2)
+            dtRetail2 = New DataTable
+            daRetail2.Fill(dtRetail2)
+            grdGrid2.DataSource = dtRetail2
+
+            Dim oTotal As Object = dtRetail.Compute("SUM(TOTAL)", "")
+            lblTotal.Text = CDbl(If(IsDBNull(oTotal), 0, oTotal)).ToString("#,##0.00")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Starts a sale from frmPOS2Tambah: a new invoice of type iTipe (1 retail, 2 wholesale,
+    ''' 3 member) for the customer and salesman given is stored with status INPUT, shown, and
+    ''' opened for its lines.
+    ''' </summary>
+    Public Sub Tambah(ByVal sPelanggan As String, ByVal sSalesman As String, ByVal iTipe As Integer)
+        Dim sInv As String = GetAutoNumber(eJTrans.POS2, Now, "").ToString
+        ExecuteSQLParam("INSERT INTO TPOS2A(INV,TGL,PELANGGAN,SALESMAN,TIPE,STATUS,USER_NAME) VALUES(@p0,@p1,@p2,@p3,@p4,'INPUT',@p5)",
+                        sInv, Now, sPelanggan, sSalesman, iTipe.ToString, sUserName)
+        RefreshData(sInv)
+        setTombol(False)
+        LockedControl(True)
+    End Sub
+
+    ''' <summary>
+    ''' Removes the focused line of the grid shown from the sale being entered, after a
+    ''' confirmation, and recounts that item's stock; goods without serials get their cost
+    ''' consumption reversed as frmPOS does.
+    ''' </summary>
+    Private Sub DeleteBarang()
+        If cmdTambah.Enabled Then Exit Sub
+        Dim view As GridView = If(grdGrid2.Visible, GridView2, GridView1)
+        If view.RowCount < 1 OrElse view.IsNewItemRow(view.FocusedRowHandle) Then Exit Sub
+        If MsgBox("Apakah anda yakin ingin menghapus barang " & view.GetRowCellValue(view.FocusedRowHandle, "NAMA").ToString & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") <> MsgBoxResult.Yes Then Exit Sub
+        Dim sKLP As String = view.GetRowCellValue(view.FocusedRowHandle, "KLP").ToString
+        Dim sKode As String = view.GetRowCellValue(view.FocusedRowHandle, "KODE").ToString
+        ExecuteSQLParam("DELETE FROM TPOS2B WHERE RECNUM=@p0", view.GetRowCellValue(view.FocusedRowHandle, "RECNUM"))
+        If view.GetRowCellValue(view.FocusedRowHandle, "TRACKING").ToString = "2" Then ProsesHPP_T2Edit(CDbl(view.GetRowCellValue(view.FocusedRowHandle, "QTY")), sKLP, sKode)
+        ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, sKLP, sKode)
+        RefreshGrid()
+    End Sub
 End Class
