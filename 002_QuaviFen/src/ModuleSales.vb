@@ -3,8 +3,8 @@ Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' What the sales forms share: ExecuteSQL and GetDataSet with their values passed as parameters
 ''' (@p0, @p1 ... take the values in the order given; both open CELLULAR's connection the way
-''' ExecuteSQL does, so the same licence check runs first), the serial recount of a document and
-''' the serial dialog of a sale.
+''' ExecuteSQL does, so the same licence check runs first), the serial recount of a document, the
+''' serial dialog of a sale and the line edit dialog.
 ''' </summary>
 Module ModuleSales
     ''' <summary>Returns the number of rows the statement matched, or -1 when it did not run.</summary>
@@ -91,6 +91,28 @@ Module ModuleSales
         If ExecuteSQLParam("UPDATE " & sTable & " SET REF=@p0,CABANG=@p1,TGL=@p2,KET=@p3,TIPE_BAYAR=@p4,USER_EDIT=@p5,TGL_EDIT=@p6 WHERE VOUCHER=@p7", oNilai) = 0 Then
             ExecuteSQLParam("INSERT INTO " & sTable & "(REF,CABANG,TGL,KET,TIPE_BAYAR,USER_NAME,TGL_INPUT,VOUCHER,TOKO,ICETAK) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,0)", oNilai)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The focused line of a document's grid goes to frmEditTransaksi as text; the dialog saves it
+    ''' and, on closing, reloads the document that eForm names.
+    ''' </summary>
+    Public Sub ShowEditTransaksi(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal eForm As frmEditTransaksi.sForm, ByVal sFaktur As String)
+        frmEditTransaksi.sEditForm = eForm
+        With frmEditTransaksi.sEdit
+            .FAKTUR = sFaktur
+            .KLP = view.GetRowCellValue(view.FocusedRowHandle, "KLP").ToString
+            .KODE = view.GetRowCellValue(view.FocusedRowHandle, "KODE").ToString
+            .PERINCIAN = view.GetRowCellValue(view.FocusedRowHandle, "NAMA").ToString
+            .GUDANG = view.GetRowCellValue(view.FocusedRowHandle, "GD").ToString
+            .QTY = view.GetRowCellValue(view.FocusedRowHandle, "QTY").ToString
+            .HARGA = view.GetRowCellValue(view.FocusedRowHandle, "HARGA").ToString
+            .DISC = view.GetRowCellValue(view.FocusedRowHandle, "DISC").ToString
+            .NILAI_DISC = view.GetRowCellValue(view.FocusedRowHandle, "NILAI_DISC").ToString
+            .TOTAL = view.GetRowCellValue(view.FocusedRowHandle, "TOTAL").ToString
+            .RECNUM = view.GetRowCellValue(view.FocusedRowHandle, "RECNUM").ToString
+        End With
+        frmEditTransaksi.ShowDialog()
     End Sub
 
     Private Function CommandParam(ByVal sQuery As String, ByVal oValues() As Object) As MySqlCommand

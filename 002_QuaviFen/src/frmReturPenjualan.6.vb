@@ -351,21 +351,7 @@ Partial Public Class frmReturPenjualan
         If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
         If bDariForm Then bDariForm = False : bDariFormKey = False
         iLastRow = GridView1.FocusedRowHandle
-        frmEditTransaksi.sEditForm = frmEditTransaksi.sForm.TRETURJUALB
-        With frmEditTransaksi.sEdit
-            .FAKTUR = txtFaktur.Text
-            .KLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
-            .KODE = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
-            .PERINCIAN = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
-            .GUDANG = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
-            .QTY = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "QTY").ToString
-            .HARGA = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA").ToString
-            .DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "DISC").ToString
-            .NILAI_DISC = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NILAI_DISC").ToString
-            .TOTAL = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL").ToString
-            .RECNUM = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
-        End With
-        frmEditTransaksi.ShowDialog()
+        ShowEditTransaksi(GridView1, frmEditTransaksi.sForm.TRETURJUALB, txtFaktur.Text)
         GridView1.Focus()
     End Sub
 End Class
