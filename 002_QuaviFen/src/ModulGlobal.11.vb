@@ -52,7 +52,7 @@ Partial Module ModulGlobal
    ''' Inserts a blank separator row right after position URUT2 inside group URUT1 of the
    ''' profit-and-loss table (bLR True) or the balance-sheet table.
    ''' </summary>
-   Private Sub CreateSeparator(URUT1 As Integer, URUT2 As Integer, bLR As Boolean)
+   Friend Sub CreateSeparator(URUT1 As Integer, URUT2 As Integer, bLR As Boolean)
       Dim KODE, KET, TIPE, I_LEVEL, LEVEL1, LEVEL2, LEVEL3, LEVEL4, LEVEL5, LEVEL6, SALDO_NORMAL, SUB_PERKIRAAN As String
       Dim KEUANGAN As String
       KODE = "SEPARATOR"

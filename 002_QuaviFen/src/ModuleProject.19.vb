@@ -92,6 +92,36 @@ Partial Module ModuleProject
     End Function
 
     ''' <summary>
+    ''' Recosts item KLP/KODE after one of its stock-in lines (position sINPOS) was edited: every
+    ''' stock-in line gets its full QTY back in SISA_T2, the outgoing lines are drawn again in date
+    ''' and INPOS order through ProsesHPP_T2, and those at or after sINPOS get the new HPP, as
+    ''' frmHitungUlangHPP does for a whole item. Outgoing adjustments draw but keep no HPP.
+    ''' </summary>
+    Sub ProsesHPPedit(ByVal sINPOS As String, ByVal sKLP As String, ByVal sKODE As String)
+        Dim qKLP As String = EscapeSqlValue(sKLP)
+        Dim qKODE As String = EscapeSqlValue(sKODE)
+        For Each sTable As String In {"TPERSEDIAANAWALB", "TBELIB", "TADJUSTMENTSTOCKB", "TRETURJUALB", "TTUKARTAMBAHB", "TTERIMARETURB"}
+            ExecuteSQL("UPDATE " & sTable & " SET SISA_T2=QTY WHERE KLP='" & qKLP & "' AND KODE='" & qKODE & "'")
+        Next
+        sSQL = "SELECT * FROM (" & vbCrLf
+        sSQL &= "SELECT 'TJUALB' AS TB,B.RECNUM,B.INPOS,B.QTY,A.TGL FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP='" & qKLP & "' AND B.KODE='" & qKODE & "'" & vbCrLf
+        sSQL &= "UNION ALL SELECT 'TGANTIRETURB',B.RECNUM,B.INPOS,B.QTY,A.TGL FROM TGANTIRETURA A INNER JOIN TGANTIRETURB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP='" & qKLP & "' AND B.KODE='" & qKODE & "'" & vbCrLf
+        sSQL &= "UNION ALL SELECT 'TPOS2B',B.RECNUM,B.INPOS_BARANG,B.QTY,A.TGL FROM TPOS2A A INNER JOIN TPOS2B B ON A.INV=B.INV WHERE B.TRACKING='2' AND B.KLP='" & qKLP & "' AND B.KODE='" & qKODE & "'" & vbCrLf
+        sSQL &= "UNION ALL SELECT 'TRETURBELIB',B.RECNUM,B.INPOS,B.QTY,A.TGL FROM TRETURBELIA A INNER JOIN TRETURBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP='" & qKLP & "' AND B.KODE='" & qKODE & "'" & vbCrLf
+        sSQL &= "UNION ALL SELECT 'TADJUSTMENTSTOCKB',B.RECNUM,B.INPOS,B.QTY,A.TGL FROM TADJUSTMENTSTOCKA A INNER JOIN TADJUSTMENTSTOCKB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.MK='KELUAR' AND B.KLP='" & qKLP & "' AND B.KODE='" & qKODE & "'" & vbCrLf
+        sSQL &= ") T1 ORDER BY T1.TGL,T1.INPOS"
+        Dim DT As DataSet = GetDataSet("MTRANS", sSQL)
+        If DT Is Nothing Then Exit Sub
+        For Each R As DataRow In DT.Tables("MTRANS").Rows
+            Dim HPP As Double = ProsesHPP_T2(R("QTY"), sKLP, sKODE)
+            If HPP = 0 Then HPP = GetHargaBeliTerakhir(sKLP, sKODE, R("INPOS").ToString) * R("QTY")
+            If R("TB").ToString <> "TADJUSTMENTSTOCKB" AndAlso String.CompareOrdinal(R("INPOS").ToString, sINPOS) >= 0 Then
+                ExecuteSQL("UPDATE " & R("TB").ToString & " SET HPP=" & HPP.ToString(Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & EscapeSqlValue(R("RECNUM").ToString) & "'")
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Finds the price at which unit sSN last came into stock before position INPOS, then subtracts
     ''' purchase refunds booked since then. INPOS values are compared as strings, so "latest"
     ''' follows text order. Returns 0 when nothing is found or on any error, so a 0 cannot be told

@@ -11,6 +11,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Enum NewItemRowPosition
         None
+        Top
         Bottom
     End Enum
 
