@@ -77,10 +77,22 @@ Namespace DevExpress.XtraEditors.Repository
             Return DisplayFormat.GetDisplayText(editValue)
         End Function
 
+        Private fInitCount As Integer
+
+        ''' <summary>True between BeginInit and EndInit, while designer code sets the editor up: its
+        ''' EditValueChanged is not raised then.</summary>
+        Public ReadOnly Property IsLoading As Boolean
+            Get
+                Return fInitCount > 0
+            End Get
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            fInitCount += 1
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            If fInitCount > 0 Then fInitCount -= 1
             OnPropertiesChanged()
         End Sub
 
@@ -93,6 +105,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Friend Sub RaiseEditValueChanged(sender As Object, e As EventArgs)
+            If IsLoading Then Return
             RaiseEvent EditValueChanged(sender, e)
         End Sub
 
