@@ -305,4 +305,78 @@ Partial Public Class frmPembelian
 
 
     End Sub
+    ''' <summary>
+    ''' Runs after the grid commits a line: the line is written to TBELIB, then a new serial-tracked
+    ''' line opens the serial window, an edited one passes its price to its serials in STATUS_SN, a
+    ''' counted line recounts its stock, and the header is saved again with the new totals.
+    ''' </summary>
+    Private Sub GridView1_RowUpdated(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowObjectEventArgs) Handles GridView1.RowUpdated
+        Dim bNewRecord As Boolean = GridView1.IsNewItemRow(e.RowHandle)
+        Dim sKLP As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+        Dim sKode As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+        Dim sGudang As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+        Dim sTracking As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString
+        Dim sNamaBarang As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+        Dim sRecnumBarang As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        ' Read before the save: whether the warehouse held none of the item yet.
+        Dim sStockKosong As String = IIf(GetStock(sKLP, sKode, sGudang) <= 0, "Y", "")
+        snHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
+        snNota = txtFaktur.Text
+        snKLP = sKLP
+        snKode = sKode
+        snGD = sGudang
+
+        If SaveGridData() = False Then Exit Sub
+        ' A new line lands last, above the new-item row.
+        If bNewRecord Then sRecnumBarang = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString
+        txtRecnum.Text = sRecnumBarang
+
+        If sTracking = "1" Then
+            If bNewRecord Then
+                If Not bValidFieldValue("TBELIB", "RECNUM='" & SqlText(sRecnumBarang) & "'") Then
+                    RefreshGrid(txtFaktur.Text, "")
+                    Exit Sub
+                End If
+                ExecuteSQL("DELETE FROM IMEITEMP WHERE RANDOM_ID='" & RANDOM_ID & "'")
+                frmNewSN.Refresh()
+                frmNewSN.sRecnuMBARANG = sRecnumBarang
+                frmNewSN.Text = "Serial Number - Pembelian"
+                frmNewSN.sn_Form = frmNewSN.sForm.TBELIC
+                frmNewSN.txtNamaBarang.Text = sNamaBarang
+                frmNewSN.txtNoFaktur.Text = txtFaktur.Text
+                frmNewSN.ShowDialog()
+                frmNewSN = Nothing
+            Else
+                ExecuteSQLParam("UPDATE STATUS_SN INNER JOIN TBELIC T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET STATUS_SN.HARGA=@p0 WHERE T1.NO_FAKTUR=@p1 AND T1.RECNUM_BARANG=@p2",
+                                snHarga, txtFaktur.Text, sRecnumBarang)
+            End If
+        ElseIf sTracking = "2" Or sTracking = "4" Then
+            If Not bNewRecord Then ProsesHPPedit(GetFieldValue("TBELIB", "RECNUM='" & SqlText(sRecnumBarang) & "'", "INPOS", "").ToString, sKLP, sKode)
+            ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, sKLP, sKode)
+            If bNewRecord Then ExecuteSQLParam("UPDATE TBELIB SET STOCK_KOSONG=@p0 WHERE RECNUM=@p1", sStockKosong, sRecnumBarang)
+        End If
+        UpdateBatasKreditSupplier(txtSupp.Text)
+
+        bEdit = True
+        HitungTotal()
+        SimpanData()
+    End Sub
+
+    ''' <summary>Writes the focused line back through the grid's adapter; the grid is reloaded either way.</summary>
+    Private Function SaveGridData() As Boolean
+        Try
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = grdGrid.FocusedView
+            view.CloseEditor()
+            If view.UpdateCurrentRow() Then
+                Dim cb As New MySql.Data.MySqlClient.MySqlCommandBuilder(daTrading)
+                cb.ConflictOption = ConflictOption.OverwriteChanges
+                daTrading.UpdateCommand = cb.GetUpdateCommand
+                daTrading.Update(dtTrading)
+                SaveGridData = True
+            End If
+            RefreshGrid(txtFaktur.Text, "")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Function
 End Class

@@ -16,6 +16,28 @@ Partial Public Class frmPembelian
     Inherits XtraForm
 
     Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+        CetakFaktur(False)
+    End Sub
+
+    ''' <summary>Standard prints the lines with their serial numbers, Listing numbers each serial.</summary>
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+        ExecuteSQLParam("CALL sp_createSNBELI(@p0,'N')", txtFaktur.Text)
+        CetakFaktur(True)
+    End Sub
+
+    Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
+        ExecuteSQLParam("CALL sp_createSNBELI(@p0,'Y')", txtFaktur.Text)
+        CetakFaktur(True)
+    End Sub
+
+    ''' <summary>The screen: the printer's steps, with the report shown in the preview.</summary>
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        SimpleButton2_Click(sender, e)
+        bPrint = False
+    End Sub
+
+    ''' <summary>Prints the invoice in the chosen layout; without detail the lines and serials stay out.</summary>
+    Private Sub CetakFaktur(ByVal bAdaDetil As Boolean)
         Dim sFaktur As String = txtFaktur.Text
         PanelCetak.Visible = False
         PanelTipeCetak.Visible = True
@@ -85,7 +107,7 @@ Partial Public Class frmPembelian
                     GetFieldValue("MSYSTEM", "", "FOOTER_SERVICE", "").ToString
                 }
         End Select
-        ShowReportRibbon(Application.StartupPath & "\Report\" & reportName, "[NO_FAKTUR] = '" & sFaktur & "'", parField, parValue, "Print Faktur Pembelian", bPrint, False, "", "", Nothing, Nothing, eJTrans.FakturPembelian,
+        ShowReportRibbon(Application.StartupPath & "\Report\" & reportName, "[NO_FAKTUR] = '" & sFaktur & "'", parField, parValue, "Print Faktur Pembelian", bPrint, bAdaDetil, "", "", Nothing, Nothing, eJTrans.FakturPembelian,
                   txtFaktur.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
         ' bPrint is set only when the serial-number panel is opened, and it is cleared after one
         ' print so the next report starts as a preview.

@@ -169,4 +169,16 @@ Partial Public Class frmPembelian
         End If
         RefreshGridBarcode()
     End Sub
+    Private Sub reLookNama_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles reLookNama.ButtonClick
+        PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyDown(sender As Object, e As KeyEventArgs) Handles reLookNama.KeyDown
+        If e.KeyCode = Keys.F1 Then PromptBRG()
+    End Sub
+
+    Private Sub txtTerm_EditValueChanged(sender As Object, e As EventArgs) Handles txtTerm.EditValueChanged
+        ' The due date follows the term: the invoice date plus that many days.
+        dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
+    End Sub
 End Class
