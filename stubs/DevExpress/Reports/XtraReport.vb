@@ -300,7 +300,7 @@ Namespace DevExpress.XtraReports.UI
             If band Is Nothing OrElse Not band.Visible Then Return lines
             For Each line In band.Controls.Where(Function(c) c.Visible)
                 Dim cells = If(line.Kind = "Line", line.Controls, New List(Of XRControl) From {line})
-                Dim texts = cells.Select(Function(c) If(c.Visible, CellText(c, scope, row, page, pageCount), "").Replace(vbCrLf, vbLf).Split(vbLf(0))).ToList()
+                Dim texts = cells.Select(Function(c) If(c.Visible, CellText(c, scope, row, page, pageCount), "").Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).TrimEnd(vbLf(0)).Split(vbLf(0))).ToList()
                 For k = 0 To texts.Select(Function(t) t.Length).DefaultIfEmpty(1).Max() - 1
                     Dim n = k
                     lines.Add(String.Join(" ", cells.Select(Function(c, i) TextPages.Pad(If(n < texts(i).Length, texts(i)(n), ""), c.Width, c.Align))).TrimEnd())
