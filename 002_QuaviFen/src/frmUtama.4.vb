@@ -305,13 +305,13 @@ Partial Public Class frmUtama
         frmTukarTambah.Focus()
     End Sub
 
-    Private Sub T18_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub T18_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles T18.ItemClick
         frmPengajuanRefundBeli.MdiParent = Me
         frmPengajuanRefundBeli.Show()
         frmPengajuanRefundBeli.Focus()
     End Sub
 
-    Private Sub T19_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub T19_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles T19.ItemClick
         frmPengajuanRefundJual.MdiParent = Me
         frmPengajuanRefundJual.Show()
         frmPengajuanRefundJual.Focus()
