@@ -3063,6 +3063,7 @@ Partial Class frmUtama
         '
         Me.RadioGroup1.Location = New System.Drawing.Point(8, 8)
         Me.RadioGroup1.Name = "RadioGroup1"
+        Me.RadioGroup1.Properties.Columns = 1
         Me.RadioGroup1.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(Nothing, "Hitung Ulang HPP"), New DevExpress.XtraEditors.Controls.RadioGroupItem(Nothing, "Hitung Ulang Harga Modal Retur Jual"), New DevExpress.XtraEditors.Controls.RadioGroupItem(Nothing, "Hitung Ulang Semua Stock IMEI"), New DevExpress.XtraEditors.Controls.RadioGroupItem(Nothing, "Fix IMEI di Ganti Service Pelanggan")})
         Me.RadioGroup1.Size = New System.Drawing.Size(488, 100)
         '
