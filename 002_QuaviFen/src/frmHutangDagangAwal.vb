@@ -147,14 +147,11 @@ Public Class frmHutangDagangAwal
     Private Sub SimpanData()
         Try
             If Not DataIsValid() Then Exit Sub
-            Dim p() As MySqlParameter = {New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text),
-                New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)), New MySqlParameter("@TGL", dtTgl.DateTime),
-                New MySqlParameter("@JTGL", dtTgl2.DateTime), New MySqlParameter("@SUPP", txtSupp.Text),
-                New MySqlParameter("@SALDO", txtSaldo.Value), New MySqlParameter("@USER", sUserName)}
+            Dim p() As Object = {txtFaktur.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtTgl2.DateTime, txtSupp.Text, txtSaldo.Value, sUserName}
             If Not bEdit Then
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "INSERT INTO THUTANGDAGANGAWAL(NO_FAKTUR,REF,CABANG,TGL,JTGL,SUPP,SALDO,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@JTGL,@SUPP,@SALDO,@USER,NOW())", p)
+                ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL(NO_FAKTUR,REF,CABANG,TGL,JTGL,SUPP,SALDO,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,NOW())", p)
             Else
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE THUTANGDAGANGAWAL SET REF=@REF,CABANG=@CABANG,TGL=@TGL,JTGL=@JTGL,SUPP=@SUPP,SALDO=@SALDO,USER_EDIT=@USER,TGL_EDIT=NOW() WHERE NO_FAKTUR=@NO_FAKTUR", p)
+                ExecuteSQLParam("UPDATE THUTANGDAGANGAWAL SET REF=@p1,CABANG=@p2,TGL=@p3,JTGL=@p4,SUPP=@p5,SALDO=@p6,USER_EDIT=@p7,TGL_EDIT=NOW() WHERE NO_FAKTUR=@p0", p)
             End If
             UpdateBatasKreditSupplier(txtSupp.Text)
             bEdit = False

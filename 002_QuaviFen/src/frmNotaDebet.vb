@@ -233,12 +233,8 @@ Public Class frmNotaDebet
     ''' </summary>
     Private Sub SimpanData()
         Try
-            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
-                "INSERT INTO TNOTADEBETA(VOUCHER,REF,CABANG,TGL,KET,TIPE_BAYAR,USER_NAME,TGL_INPUT) VALUES (@VOUCHER,@REF,@CABANG,@TGL,@KET,@TIPE_BAYAR,@USER,NOW()) " &
-                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,KET=@KET,TIPE_BAYAR=@TIPE_BAYAR,USER_EDIT=@USER,TGL_EDIT=NOW()",
-                New MySqlParameter("@VOUCHER", txtVoucher.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
-                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@KET", txtKet.Text), New MySqlParameter("@TIPE_BAYAR", txtTipeBayar.Text),
-                New MySqlParameter("@USER", sUserName))
+            ExecuteSQLParam("INSERT INTO TNOTADEBETA(VOUCHER,REF,CABANG,TGL,KET,TIPE_BAYAR,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@p1,CABANG=@p2,TGL=@p3,KET=@p4,TIPE_BAYAR=@p5,USER_EDIT=@p6,TGL_EDIT=NOW()", txtVoucher.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtKet.Text, txtTipeBayar.Text, sUserName)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try

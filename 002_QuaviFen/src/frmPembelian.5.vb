@@ -199,15 +199,8 @@ Partial Public Class frmPembelian
     ''' </summary>
     Private Sub SimpanData()
         Try
-            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
-                "INSERT INTO TBELIA(NO_FAKTUR,REF,CABANG,TGL,TGL2,TERM,JTGL,SUPP,KET,DISC_PERSEN,DISC,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@TGL2,@TERM,@JTGL,@SUPP,@KET,@DISC_PERSEN,@DISC,@ONGKOS,@PPN,@NILAI_PPN,@LAIN2,@NETTO,@USER,NOW()) " &
-                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,TGL2=@TGL2,TERM=@TERM,JTGL=@JTGL,SUPP=@SUPP,KET=@KET,DISC_PERSEN=@DISC_PERSEN,DISC=@DISC,ONGKOS=@ONGKOS,PPN=@PPN,NILAI_PPN=@NILAI_PPN,LAIN2=@LAIN2,NETTO=@NETTO,USER_EDIT=@USER,TGL_EDIT=NOW()",
-                New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
-                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TGL2", dtTgl2.DateTime), New MySqlParameter("@TERM", txtTerm.Value),
-                New MySqlParameter("@JTGL", dtJTGL.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
-                New MySqlParameter("@DISC_PERSEN", txtDiscPersen.Value), New MySqlParameter("@DISC", txtDisc.Value), New MySqlParameter("@ONGKOS", txtOngkos.Value),
-                New MySqlParameter("@PPN", txtPpnPersen.Value), New MySqlParameter("@NILAI_PPN", txtPpn.Value), New MySqlParameter("@LAIN2", txtLain2.Value),
-                New MySqlParameter("@NETTO", txtNetto.Value), New MySqlParameter("@USER", sUserName))
+            ExecuteSQLParam("INSERT INTO TBELIA(NO_FAKTUR,REF,CABANG,TGL,TGL2,TERM,JTGL,SUPP,KET,DISC_PERSEN,DISC,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@p1,CABANG=@p2,TGL=@p3,TGL2=@p4,TERM=@p5,JTGL=@p6,SUPP=@p7,KET=@p8,DISC_PERSEN=@p9,DISC=@p10,ONGKOS=@p11,PPN=@p12,NILAI_PPN=@p13,LAIN2=@p14,NETTO=@p15,USER_EDIT=@p16,TGL_EDIT=NOW()", txtFaktur.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtTgl2.DateTime, txtTerm.Value, dtJTGL.DateTime, txtSupp.Text, txtKet.Text, txtDiscPersen.Value, txtDisc.Value, txtOngkos.Value, txtPpnPersen.Value, txtPpn.Value, txtLain2.Value, txtNetto.Value, sUserName)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try

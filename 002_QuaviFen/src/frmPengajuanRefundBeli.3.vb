@@ -212,13 +212,8 @@ Partial Public Class frmPengajuanRefundBeli
     ''' </summary>
     Private Sub SimpanData()
         Try
-            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
-                "INSERT INTO TPENGAJUANREFUNDBELIA(NO_NOTA,REF,CABANG,TGL,TIPE,TGL_BELI_D,TGL_BELI_S,SUPP,KET,USER_NAME,TGL_INPUT) VALUES (@NO_NOTA,@REF,@CABANG,@TGL,@TIPE,@TGL_BELI_D,@TGL_BELI_S,@SUPP,@KET,@USER,NOW()) " &
-                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,TIPE=@TIPE,TGL_BELI_D=@TGL_BELI_D,TGL_BELI_S=@TGL_BELI_S,SUPP=@SUPP,KET=@KET",
-                New MySqlParameter("@NO_NOTA", txtNota.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
-                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TIPE", rbTipe.SelectedIndex.ToString), New MySqlParameter("@TGL_BELI_D", dTBELI_d.DateTime),
-                New MySqlParameter("@TGL_BELI_S", dTBELI_s.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
-                New MySqlParameter("@USER", sUserName))
+            ExecuteSQLParam("INSERT INTO TPENGAJUANREFUNDBELIA(NO_NOTA,REF,CABANG,TGL,TIPE,TGL_BELI_D,TGL_BELI_S,SUPP,KET,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@p1,CABANG=@p2,TGL=@p3,TIPE=@p4,TGL_BELI_D=@p5,TGL_BELI_S=@p6,SUPP=@p7,KET=@p8", txtNota.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, rbTipe.SelectedIndex.ToString, dTBELI_d.DateTime, dTBELI_s.DateTime, txtSupp.Text, txtKet.Text, sUserName)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try

@@ -127,12 +127,8 @@ Partial Public Class frmPotongNota2Supp
     ''' </summary>
     Private Sub SimpanData()
         Try
-            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
-                "INSERT INTO TPOTONGNOTA1A(NO_FAKTUR,REF,CABANG,TGL,SUPP,KET,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@SUPP,@KET,@USER,NOW()) " &
-                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,SUPP=@SUPP,KET=@KET,USER_EDIT=@USER",
-                New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
-                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
-                New MySqlParameter("@USER", sUserName))
+            ExecuteSQLParam("INSERT INTO TPOTONGNOTA1A(NO_FAKTUR,REF,CABANG,TGL,SUPP,KET,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@p1,CABANG=@p2,TGL=@p3,SUPP=@p4,KET=@p5,USER_EDIT=@p6", txtFaktur.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtSupp.Text, txtKet.Text, sUserName)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try

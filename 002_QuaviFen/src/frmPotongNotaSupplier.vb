@@ -212,16 +212,11 @@ Public Class frmPotongNotaSupplier
         Try
             If Not DataIsValid() Then Exit Sub
             If Not bEdit Then txtInpos.Text = GetINPOS(txtSN.Text)
-            Dim p() As MySqlParameter = {New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
-                New MySqlParameter("@SN", txtSN.Text), New MySqlParameter("@KLP", txtKLP.Text), New MySqlParameter("@KODE", txtKODE.Text),
-                New MySqlParameter("@NAMA", txtTipeBarang.Text), New MySqlParameter("@GD", txtGD.Text), New MySqlParameter("@SUPP", txtSupp.Text),
-                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@NILAI_PR", txtNilaiPR.Value), New MySqlParameter("@NILAI_BELI", txtNilaiBeli.Value),
-                New MySqlParameter("@FAKTUR_BELI", txtFakturBeli.Text), New MySqlParameter("@TGL_BELI", IIf(txtFakturBeli.Text = "", DBNull.Value, dtTglBeli.DateTime)),
-                New MySqlParameter("@KET1", txtKet3.Text), New MySqlParameter("@KET2", txtKet4.Text), New MySqlParameter("@INPOS", txtInpos.Text)}
+            Dim p() As Object = {txtFaktur.Text, IIf(bAdaToko, txtToko.Text, sToko), txtSN.Text, txtKLP.Text, txtKODE.Text, txtTipeBarang.Text, txtGD.Text, txtSupp.Text, dtTgl.DateTime, txtNilaiPR.Value, txtNilaiBeli.Value, txtFakturBeli.Text, IIf(txtFakturBeli.Text = "", DBNull.Value, dtTglBeli.DateTime), txtKet3.Text, txtKet4.Text, txtInpos.Text}
             If Not bEdit Then
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "INSERT INTO TPOTONGNOTASERVICE2(NO_FAKTUR,CABANG,SN,KLP,KODE,NAMA,GD,SUPP,TGL,NILAI_PR,NILAI_BELI,FAKTUR_BELI,TGL_BELI,KET1,KET2,INPOS,STOCK) VALUES (@NO_FAKTUR,@CABANG,@SN,@KLP,@KODE,@NAMA,@GD,@SUPP,@TGL,@NILAI_PR,@NILAI_BELI,@FAKTUR_BELI,@TGL_BELI,@KET1,@KET2,@INPOS,'Y')", p)
+                ExecuteSQLParam("INSERT INTO TPOTONGNOTASERVICE2(NO_FAKTUR,CABANG,SN,KLP,KODE,NAMA,GD,SUPP,TGL,NILAI_PR,NILAI_BELI,FAKTUR_BELI,TGL_BELI,KET1,KET2,INPOS,STOCK) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,'Y')", p)
             Else
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TPOTONGNOTASERVICE2 SET TGL=@TGL,NILAI_PR=@NILAI_PR,KET1=@KET1,KET2=@KET2 WHERE NO_FAKTUR=@NO_FAKTUR", p)
+                ExecuteSQLParam("UPDATE TPOTONGNOTASERVICE2 SET TGL=@p8,NILAI_PR=@p9,KET1=@p13,KET2=@p14 WHERE NO_FAKTUR=@p0", p)
             End If
             UpdateStatusAkhirService(txtSN.Text)
             UpdateBatasKreditSupplier(txtSupp.Text)

@@ -128,39 +128,22 @@ Partial Public Class frmReturPembelian
     ''' </summary>
     Private Sub SimpanData()
         Try
-            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING,
-                "INSERT INTO TRETURBELIA(NO_FAKTUR,REF,CABANG,TGL,TGL2,TERM,JTGL,SUPP,KET,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@TGL2,@TERM,@JTGL,@SUPP,@KET,@PPN,@NILAI_PPN,@LAIN2,@NETTO,@USER,NOW()) " &
-                "ON DUPLICATE KEY UPDATE REF=@REF,CABANG=@CABANG,TGL=@TGL,TGL2=@TGL2,TERM=@TERM,JTGL=@JTGL,SUPP=@SUPP,KET=@KET,PPN=@PPN,NILAI_PPN=@NILAI_PPN,LAIN2=@LAIN2,NETTO=@NETTO,USER_EDIT=@USER,TGL_EDIT=NOW()",
-                New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
-                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TGL2", dtTgl2.DateTime), New MySqlParameter("@TERM", txtTerm.Value),
-                New MySqlParameter("@JTGL", dtJTGL.DateTime), New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@KET", txtKet.Text),
-                New MySqlParameter("@PPN", txtPpnPersen.Value), New MySqlParameter("@NILAI_PPN", txtPpn.Value), New MySqlParameter("@LAIN2", txtLain2.Value),
-                New MySqlParameter("@NETTO", txtNetto.Value), New MySqlParameter("@USER", sUserName))
+            ExecuteSQLParam("INSERT INTO TRETURBELIA(NO_FAKTUR,REF,CABANG,TGL,TGL2,TERM,JTGL,SUPP,KET,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,TGL_INPUT) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,NOW()) " &
+                "ON DUPLICATE KEY UPDATE REF=@p1,CABANG=@p2,TGL=@p3,TGL2=@p4,TERM=@p5,JTGL=@p6,SUPP=@p7,KET=@p8,PPN=@p9,NILAI_PPN=@p10,LAIN2=@p11,NETTO=@p12,USER_EDIT=@p13,TGL_EDIT=NOW()", txtFaktur.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, dtTgl2.DateTime, txtTerm.Value, dtJTGL.DateTime, txtSupp.Text, txtKet.Text, txtPpnPersen.Value, txtPpn.Value, txtLain2.Value, txtNetto.Value, sUserName)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
 
     ''' <summary>
-    ''' Sets the QTY of each serial-tracked line to the number of its serials in TRETURBELIC and
-    ''' rebuilds its totals as the save does; the stock of an item whose quantity changed is counted
-    ''' again.
+    ''' Sets the QTY of each serial-tracked line to the number of its serials and rebuilds its total;
+    ''' the stock of an item whose quantity changed is counted again.
     ''' </summary>
     Private Sub CekQtyT1()
-        Try
-            If txtFaktur.Text = "" Then Exit Sub
-            Const sJumlahSN As String = "(SELECT COUNT(C.SN) FROM TRETURBELIC C WHERE C.RECNUM_BARANG=B.RECNUM)"
-            Dim dtX As DataTable = MySqlHelper.ExecuteDataset(sCONNECTSTRING, "SELECT DISTINCT B.KLP,B.KODE FROM TRETURBELIB B WHERE B.NO_FAKTUR=@NO_FAKTUR AND B.TRACKING=1 AND B.QTY<>" & sJumlahSN, New MySqlParameter("@NO_FAKTUR", txtFaktur.Text)).Tables(0)
-            If dtX.Rows.Count = 0 Then Exit Sub
-            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TRETURBELIB B SET B.QTY=" & sJumlahSN & ",B.NILAI_DISC=(IFNULL(B.NILAI_DISC1,0)+IFNULL(B.NILAI_DISC2,0)+IFNULL(B.NILAI_DISC3,0))*B.QTY,B.TOTAL=(B.HARGA*B.QTY)-B.NILAI_DISC WHERE B.NO_FAKTUR=@NO_FAKTUR AND B.TRACKING=1", New MySqlParameter("@NO_FAKTUR", txtFaktur.Text))
-            For Each r As DataRow In dtX.Rows
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "CALL sp_HitungStock(@TOKO,@KLP,@KODE)", New MySqlParameter("@TOKO", sToko), New MySqlParameter("@KLP", r("KLP")), New MySqlParameter("@KODE", r("KODE")))
-            Next
-            RefreshGrid(txtFaktur.Text, "")
-            HitungTotal()
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+        If txtFaktur.Text = "" Then Exit Sub
+        QtyFromSerials("TRETURBELIB", "TRETURBELIC", txtFaktur.Text)
+        RefreshGrid(txtFaktur.Text, "")
+        HitungTotal()
     End Sub
 
     Private Sub cmdTabel_Click(sender As Object, e As EventArgs) Handles cmdTabel.Click

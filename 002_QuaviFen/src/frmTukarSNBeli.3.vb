@@ -170,20 +170,12 @@ Partial Public Class frmTukarSNBeli
     ''' </summary>
     Private Sub SimpanData()
         Try
-            Dim p() As MySqlParameter = {New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text),
-                New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)),
-                New MySqlParameter("@SN_LAMA", txtSNLama.Text), New MySqlParameter("@FAKTUR_BELI", txtNoFaktur.Text),
-                New MySqlParameter("@NAMA", txtNamaBarang.Text), New MySqlParameter("@GD", txtGD.Text), New MySqlParameter("@HARGA", txtHarga.Value),
-                New MySqlParameter("@SUPP", txtSuppDummy.Text), New MySqlParameter("@SUPPLIER", txtSupplier.Text), New MySqlParameter("@KET", txtKet.Text),
-                New MySqlParameter("@SN2", txtSNPengganti.Text), New MySqlParameter("@NAMA2", txtNamaBarang2.Text), New MySqlParameter("@KLP2", txtKLP.Text),
-                New MySqlParameter("@KODE2", txtKode.Text), New MySqlParameter("@GD2", txtGD2.Text), New MySqlParameter("@HARGA2", txtHarga2.Value),
-                New MySqlParameter("@INPOS2", If(bEdit, "", GetINPOS(txtSNLama.Text))), New MySqlParameter("@INPOS3", If(bEdit, "", GetINPOS(txtSNPengganti.Text))),
-                New MySqlParameter("@USER", sUserName)}
+            Dim p() As Object = {txtFaktur.Text, txtRef.Text, dtTgl.DateTime, IIf(bAdaToko, txtToko.Text, sToko), txtSNLama.Text, txtNoFaktur.Text, txtNamaBarang.Text, txtGD.Text, txtHarga.Value, txtSuppDummy.Text, txtSupplier.Text, txtKet.Text, txtSNPengganti.Text, txtNamaBarang2.Text, txtKLP.Text, txtKode.Text, txtGD2.Text, txtHarga2.Value, If(bEdit, "", GetINPOS(txtSNLama.Text)), If(bEdit, "", GetINPOS(txtSNPengganti.Text)), sUserName}
             If Not bEdit Then
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "INSERT INTO TTUKARSNBELI(NO_FAKTUR,REF,TGL,CABANG,SN_LAMA,FAKTUR_BELI,NAMA,KLP,KODE,GD,HARGA,SUPP,SUPPLIER,KET,SN2,NAMA2,KLP2,KODE2,GD2,HARGA2,INPOS2,INPOS3,USER_NAME,TGL_INPUT) " &
-                    "SELECT @NO_FAKTUR,@REF,@TGL,@CABANG,@SN_LAMA,@FAKTUR_BELI,@NAMA,S.KLP,S.KODE,@GD,@HARGA,@SUPP,@SUPPLIER,@KET,@SN2,@NAMA2,@KLP2,@KODE2,@GD2,@HARGA2,@INPOS2,@INPOS3,@USER,NOW() FROM STATUS_SN S WHERE S.SN=@SN_LAMA", p)
+                ExecuteSQLParam("INSERT INTO TTUKARSNBELI(NO_FAKTUR,REF,TGL,CABANG,SN_LAMA,FAKTUR_BELI,NAMA,KLP,KODE,GD,HARGA,SUPP,SUPPLIER,KET,SN2,NAMA2,KLP2,KODE2,GD2,HARGA2,INPOS2,INPOS3,USER_NAME,TGL_INPUT) " &
+                    "SELECT @p0,@p1,@p2,@p3,@p4,@p5,@p6,S.KLP,S.KODE,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17,@p18,@p19,@p20,NOW() FROM STATUS_SN S WHERE S.SN=@p4", p)
             Else
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TTUKARSNBELI SET REF=@REF,TGL=@TGL,KET=@KET,HARGA2=@HARGA2,USER_EDIT=@USER,TGL_EDIT=NOW() WHERE NO_FAKTUR=@NO_FAKTUR", p)
+                ExecuteSQLParam("UPDATE TTUKARSNBELI SET REF=@p1,TGL=@p2,KET=@p11,HARGA2=@p17,USER_EDIT=@p20,TGL_EDIT=NOW() WHERE NO_FAKTUR=@p0", p)
             End If
             UpdateStatusAkhirSN(txtSNLama.Text)
             UpdateStatusAkhirSN(txtSNPengganti.Text)

@@ -221,17 +221,11 @@ Public Class frmUangMukaBeli
     Private Sub SimpanData()
         Try
             If Not DataIsValid() Then Exit Sub
-            Dim p() As MySqlParameter = {New MySqlParameter("@NO_FAKTUR", txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text),
-                New MySqlParameter("@CABANG", IIf(bAdaToko, txtToko.Text, sToko)), New MySqlParameter("@TGL", dtTgl.DateTime),
-                New MySqlParameter("@SUPP", txtSupp.Text), New MySqlParameter("@TIPE_BAYAR", txtTipeBayar.Text), New MySqlParameter("@TIPE_BAYAR2", txtTipeBayar2.Text),
-                New MySqlParameter("@NILAI", txtSaldo.Value), New MySqlParameter("@KET", txtKet.Text), New MySqlParameter("@KET2", txtKet2.Text),
-                New MySqlParameter("@KET3", txtKet3.Text), New MySqlParameter("@KET4", txtKet4.Text),
-                New MySqlParameter("@INPOS_TB", If(bEdit, "", GetInposTB(txtTipeBayar.Text, dtTgl.DateTime))),
-                New MySqlParameter("@INPOS_TB2", If(bEdit, "", GetInposTB(txtTipeBayar2.Text, dtTgl.DateTime)))}
+            Dim p() As Object = {txtFaktur.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), dtTgl.DateTime, txtSupp.Text, txtTipeBayar.Text, txtTipeBayar2.Text, txtSaldo.Value, txtKet.Text, txtKet2.Text, txtKet3.Text, txtKet4.Text, If(bEdit, "", GetInposTB(txtTipeBayar.Text, dtTgl.DateTime)), If(bEdit, "", GetInposTB(txtTipeBayar2.Text, dtTgl.DateTime))}
             If Not bEdit Then
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "INSERT INTO TUMBELI(NO_FAKTUR,REF,CABANG,TGL,SUPP,TIPE_BAYAR,TIPE_BAYAR2,NILAI,KET,KET2,KET3,KET4,INPOS_TB,INPOS_TB2) VALUES (@NO_FAKTUR,@REF,@CABANG,@TGL,@SUPP,@TIPE_BAYAR,@TIPE_BAYAR2,@NILAI,@KET,@KET2,@KET3,@KET4,@INPOS_TB,@INPOS_TB2)", p)
+                ExecuteSQLParam("INSERT INTO TUMBELI(NO_FAKTUR,REF,CABANG,TGL,SUPP,TIPE_BAYAR,TIPE_BAYAR2,NILAI,KET,KET2,KET3,KET4,INPOS_TB,INPOS_TB2) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13)", p)
             Else
-                MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE TUMBELI SET REF=@REF,TGL=@TGL,SUPP=@SUPP,NILAI=@NILAI,KET=@KET,KET2=@KET2,KET3=@KET3,KET4=@KET4 WHERE NO_FAKTUR=@NO_FAKTUR", p)
+                ExecuteSQLParam("UPDATE TUMBELI SET REF=@p1,TGL=@p3,SUPP=@p4,NILAI=@p7,KET=@p8,KET2=@p9,KET3=@p10,KET4=@p11 WHERE NO_FAKTUR=@p0", p)
             End If
             UpdateBatasKreditSupplier(txtSupp.Text)
             bEdit = False
