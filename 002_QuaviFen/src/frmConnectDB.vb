@@ -16,18 +16,28 @@ Public Class frmConnectDB
     End Sub
 
     Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
-        SaveSetting(sID & CL, "Database", "Server", txtServer.Text.Trim)
-        SaveSetting(sID & CL, "Database", "Port", txtPort.Text.Trim)
-        SaveSetting(sID & CL, "Database", "User", txtUser.Text.Trim)
-        SaveSetting(sID & CL, "Database", "Password", Encrypt_Word(txtPassword.Text))
-        SaveSetting(sID & CL, "Database", "Database", txtDatabase.Text.Trim)
+        If SimpanKoneksi(txtServer.Text, txtPort.Text, txtUser.Text, txtPassword.Text, txtDatabase.Text) Then
+            DialogResult = System.Windows.Forms.DialogResult.OK
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Stores a connection where OpenConnection reads it and tries it, telling the user how it
+    ''' went; also the save of frmLogin2's database panel. True when the database opened.
+    ''' </summary>
+    Friend Shared Function SimpanKoneksi(ByVal sServer As String, ByVal sPort As String, ByVal sUser As String, ByVal sPassword As String, ByVal sDatabase As String) As Boolean
+        SaveSetting(sID & CL, "Database", "Server", sServer.Trim)
+        SaveSetting(sID & CL, "Database", "Port", sPort.Trim)
+        SaveSetting(sID & CL, "Database", "User", sUser.Trim)
+        SaveSetting(sID & CL, "Database", "Password", Encrypt_Word(sPassword))
+        SaveSetting(sID & CL, "Database", "Database", sDatabase.Trim)
         Dim sResult As String() = OpenConnection().Split(";"c)
         If sResult(0) = "2" OrElse sResult(0) = "3" Then
             CN.Close()
-            MsgBox("Koneksi database berhasil.", MsgBoxStyle.Information, Me.Text)
-            DialogResult = System.Windows.Forms.DialogResult.OK
-        Else
-            MsgBox(sResult(1), MsgBoxStyle.Exclamation, Me.Text)
+            MsgBox("Koneksi database berhasil.", MsgBoxStyle.Information, "Koneksi Database")
+            Return True
         End If
-    End Sub
+        MsgBox(sResult(1), MsgBoxStyle.Exclamation, "Koneksi Database")
+        Return False
+    End Function
 End Class

@@ -6,6 +6,22 @@ Partial Public Class frmSplash2
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Stopping the timer first keeps login from opening again on the next tick.
         Timer1.Enabled = False
+        ' The start's choice of its login, made once Shown's licence and connection checks have
+        ' connected: MSYSTEM.STARTUP 0 keeps the splash with frmLogin, any other value hands on to
+        ' frmLogin2. A start whose checks did not connect goes on to frmLogin.
+        If BELREVEX.CELLULAR.bKoneksi Then
+            ' The STARTUP column is added only when missing from the configured schema. Existing
+            ' rows then get 1.
+            If BELREVEX.CELLULAR.bValidFieldValue("information_schema.COLUMNS", "TABLE_SCHEMA='" & GetSetting(BELREVEX.CELLULAR.sID & BELREVEX.CELLULAR.CL, "Database", "Database", "") & "' AND TABLE_NAME='MSYSTEM' AND COLUMN_NAME='STARTUP'") = False Then
+                BELREVEX.CELLULAR.ExecuteSQL("ALTER TABLE MSYSTEM ADD (STARTUP INT(1) DEFAULT NULL)")
+                BELREVEX.CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET STARTUP=1")
+            End If
+            If BELREVEX.CELLULAR.GetFieldValue("MSYSTEM", "", "STARTUP", "").ToString <> "0" Then
+                frmLogin2.Show()
+                Me.Close()
+                Exit Sub
+            End If
+        End If
         frmLogin.Show(Me)
     End Sub
 
@@ -24,20 +40,6 @@ Partial Public Class frmSplash2
 
         If CL_New.Count > 0 Then
             BELREVEX.CELLULAR.CL = CL_New(0)
-        End If
-
-        ' The STARTUP column is added only when missing from the configured schema. Existing rows
-        ' then get 1.
-        If BELREVEX.CELLULAR.bValidFieldValue("information_schema.COLUMNS", "TABLE_SCHEMA='" & GetSetting(BELREVEX.CELLULAR.sID & BELREVEX.CELLULAR.CL, "Database", "Database", "") & "' AND TABLE_NAME='MSYSTEM' AND COLUMN_NAME='STARTUP'") = False Then
-            BELREVEX.CELLULAR.ExecuteSQL("ALTER TABLE MSYSTEM ADD (STARTUP INT(1) DEFAULT NULL)")
-            BELREVEX.CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET STARTUP=1")
-        End If
-
-
-        If BELREVEX.CELLULAR.GetFieldValue("MSYSTEM", "", "STARTUP", "") = "0" Then
-            Application.Run(New frmSplash2())
-        Else
-            Application.Run(New frmLogin2())
         End If
 
         If (sKANTOR = eKANTOR.BELREVEX) Then
