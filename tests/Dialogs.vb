@@ -14,8 +14,17 @@ Public Class Dialogs
     Private ReadOnly lHandled As New HashSet(Of Form)
     ''' <summary>The text of each message box, in the order they were shown.</summary>
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The modal forms answered through OnDialog, in the order they were shown.</summary>
+    Public ReadOnly Answered As New List(Of Form)
+    Private ReadOnly dPrevious As Dialogs
+    Private exFailure As Exception
+
+    ''' <summary>The Dialogs that answers now (the last one made and not yet disposed), or Nothing.</summary>
+    Public Shared Property Current As Dialogs
 
     Public Sub New()
+        dPrevious = Current
+        Current = Me
         AddHandler tTimer.Tick, AddressOf Tick
         tTimer.Start()
     End Sub
@@ -48,9 +57,26 @@ Public Class Dialogs
                 End If
             ElseIf f.Modal AndAlso dHandlers.ContainsKey(f.GetType()) Then
                 lHandled.Add(f)
-                dHandlers(f.GetType())(f)
+                Answered.Add(f)
+                ' The handler runs from the message loop, not inside this tick (a timer does not tick
+                ' again while its handler runs), so that the boxes its clicks open are answered too.
+                Dim act As Action(Of Form) = dHandlers(f.GetType())
+                f.BeginInvoke(New MethodInvoker(Sub() Answer(f, act)))
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs a dialog's handler. What it throws would be lost in the message loop: it is kept for
+    ''' Dispose to throw, and the dialog is cancelled so that the test goes on.
+    ''' </summary>
+    Private Sub Answer(ByVal f As Form, ByVal act As Action(Of Form))
+        Try
+            act(f)
+        Catch ex As Exception
+            If exFailure Is Nothing Then exFailure = ex
+            If Not f.IsDisposed AndAlso f.Visible Then f.DialogResult = DialogResult.Cancel
+        End Try
     End Sub
 
     ''' <summary>The last message box's text, or "" when none showed.</summary>
@@ -63,5 +89,7 @@ Public Class Dialogs
     Public Sub Dispose() Implements IDisposable.Dispose
         tTimer.Stop()
         tTimer.Dispose()
+        If Current Is Me Then Current = dPrevious
+        If exFailure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(exFailure).Throw()
     End Sub
 End Class

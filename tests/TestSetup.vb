@@ -33,14 +33,19 @@ Public Class TestSetup
         CELLULAR.CL = ""
         CreateDatabase()
         WriteLicence(CELLULAR.GetDriveSerialNumber("C"))
+        WriteConnection()
+        File.WriteAllText(Path.Combine(sHome, ".odbc.ini"),
+            "[" & AppId & "]" & vbLf & "Driver=MariaDB Unicode" & vbLf & "SERVER=" & DbHost & vbLf & "PORT=" & DbPort & vbLf &
+            "DATABASE=" & DbName & vbLf & "USER=" & DbUser & vbLf & "PASSWORD=" & DbPassword & vbLf)
+    End Sub
+
+    ''' <summary>The connection to the test database, where CELLULAR.OpenConnection reads it.</summary>
+    Public Shared Sub WriteConnection()
         SaveSetting(AppId, "Database", "Server", DbHost)
         SaveSetting(AppId, "Database", "Port", DbPort)
         SaveSetting(AppId, "Database", "User", DbUser)
         SaveSetting(AppId, "Database", "Password", CELLULAR.Encrypt_Word(DbPassword))
         SaveSetting(AppId, "Database", "Database", DbName)
-        File.WriteAllText(Path.Combine(sHome, ".odbc.ini"),
-            "[" & AppId & "]" & vbLf & "Driver=MariaDB Unicode" & vbLf & "SERVER=" & DbHost & vbLf & "PORT=" & DbPort & vbLf &
-            "DATABASE=" & DbName & vbLf & "USER=" & DbUser & vbLf & "PASSWORD=" & DbPassword & vbLf)
     End Sub
 
     ''' <summary>The repository's root: the folder above the test run that holds 001_BELREVEX and db/.</summary>
