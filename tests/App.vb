@@ -22,7 +22,7 @@ Public NotInheritable Class App
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
     ''' <summary>How long WaitFor pumps the program's messages before the test fails.</summary>
-    Public Shared Property Timeout As TimeSpan = TimeSpan.FromMinutes(5)
+    Public Shared Property Timeout As TimeSpan = TimeSpan.FromMinutes(2)
 
     ''' <summary>
     ''' Starts the program as its user does and logs in as the seeded user (ADMIN, password
