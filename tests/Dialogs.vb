@@ -42,6 +42,8 @@ Public Class Dialogs
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        ' A dialog that closed may show again (ShowDialog hides the program's default instances).
+        lHandled.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If lHandled.Contains(f) OrElse Not f.Visible Then Continue For
             If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
