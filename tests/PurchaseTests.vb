@@ -2,43 +2,25 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
-''' How the purchase and finance tests work the program's windows as a user: the main window's
-''' menu, keys, grid cells, the rows a job wrote and the pages it printed.
+''' What the purchase and finance tests add to App to work the program's windows as a user: grid
+''' cells, the program's prompts, the rows a job wrote and the pages it printed.
 ''' </summary>
 Friend Module Layar
     Public Const BarisBaru As Integer = Integer.MinValue + 1
 
-    ''' <summary>The logged-in main window.</summary>
-    Public Function Utama() As frmUtama
-        If Not Global.QuaviFen.My.MyProject.Forms.frmUtama.Visible Then
-            ModulGlobal.sUserName = "ADMIN"
-            ModulGlobal.iLevelUser = "ADMIN"
-            Global.QuaviFen.My.MyProject.Forms.frmUtama.Show()
-            Tunggu(500)
-        End If
-        Return Global.QuaviFen.My.MyProject.Forms.frmUtama
-    End Function
-
-    ''' <summary>Clicks the main window's menu item of that name and returns the window it opened.</summary>
+    ''' <summary>The main window's menu item of that name, clicked; the window it opened.</summary>
     Public Function Menu(Of T As Form)(ByVal sItem As String) As T
-        Dim f = Utama()
-        f.RibbonControl.Items.Cast(Of DevExpress.XtraBars.BarItem).First(Function(i) i.Name = sItem).PerformClick()
-        Tunggu()
-        Return Application.OpenForms.OfType(Of T).First()
+        If App.FindForm(Of frmUtama)() Is Nothing Then App.Start()
+        Return DirectCast(App.OpenFromMenu(sItem), T)
     End Function
 
+    ''' <summary>Lets the program work its messages for a while.</summary>
     Public Sub Tunggu(Optional ByVal ms As Integer = 200)
         Dim t As Date = Now.AddMilliseconds(ms)
         Do While Now < t
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
-    End Sub
-
-    ''' <summary>A key pressed in a control.</summary>
-    Public Sub Tekan(ByVal c As Control, ByVal k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        Tunggu(50)
     End Sub
 
     ''' <summary>Opens the editor of a grid cell as a click does and returns it.</summary>
@@ -49,12 +31,17 @@ Friend Module Layar
         Return view.ActiveEditor
     End Function
 
-    ''' <summary>Picks the row of a prompt whose column holds the value and confirms it.</summary>
+    ''' <summary>Picks the row of a list whose column holds the value and confirms it.</summary>
     Public Sub Pilih(ByVal view As GridView, ByVal sField As String, ByVal sValue As String, ByVal ok As SimpleButton)
         For i = 0 To view.RowCount - 1
             If view.GetRowCellValue(i, sField).ToString = sValue Then view.FocusedRowHandle = i : Exit For
         Next
         ok.PerformClick()
+    End Sub
+
+    ''' <summary>Picks a row of the program's prompt (frmPrompt) and confirms it with its OK button.</summary>
+    Public Sub PilihPrompt(ByVal f As frmPrompt, ByVal sField As String, ByVal sValue As String)
+        Pilih(f.GridView1, sField, sValue, f.SimpleButton1)
     End Sub
 
     Public Function Baris(ByVal sSql As String, ByVal ParamArray oNilai() As Object) As DataTable
@@ -76,7 +63,7 @@ Friend Module Layar
         End Get
     End Property
 
-    ''' <summary>The text of the last page printed from the layout of that name.</summary>
+    ''' <summary>The text of the last pages printed from the layout of that name.</summary>
     Public Function Cetakan(ByVal sLayout As String) As String
         Dim f = IO.Directory.GetFiles(FolderCetak, sLayout & "_*.txt").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).LastOrDefault()
         Return If(f Is Nothing, "", IO.File.ReadAllText(f))
@@ -93,7 +80,12 @@ Public Class PurchaseTests
         ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AKTIF,TERM,HUTANG) VALUES ('PF1','Supplier PF',1,30,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,HBELI,AKTIF) VALUES ('PFH','00001','Ponsel PF','','1','UNIT',1000000,1),('PFA','00001','Charger PF','','2','PCS',50000,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA) VALUES ('PFG','00','Gudang PF')")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('PFK','Kas PF','1')")
+        ' The cash that the payments are made from.
+        ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','PF-KAS-AWAL',NOW(),'PFK',50000000)")
+        ExecuteSQLParam("INSERT INTO TKASDETIL (JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT) VALUES ('1','PF-KAS-AWAL','Modal',50000000,NOW())")
         Dim x = FolderCetak
+        App.Start()
     End Sub
 
     <SetUp>
@@ -105,23 +97,22 @@ Public Class PurchaseTests
     <TearDown>
     Public Sub Tutup()
         For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.IsMdiChild).ToList()
-            f.Close()
+            f.Dispose()
         Next
-        Tunggu()
         d.Dispose()
     End Sub
 
-    ''' <summary>A purchase invoice: header, one serial-tracked line with the serials scanned in, saved and printed.</summary>
+    ''' <summary>A purchase invoice: header, one serial-tracked line with the serials scanned in, saved.</summary>
     Private Function Beli(ByVal sKlp As String, ByVal ParamArray sSerial() As String) As String
         Dim p = Menu(Of frmPembelian)("T3")
-        p.cmdTambah.PerformClick()
-        p.txtSupp.Text = "PF1"
-        Tekan(p.txtSupp, Keys.Enter)
+        App.Click(p.cmdTambah)
+        App.TypeInto(p.txtSupp, "PF1")
+        App.PressKey(p.txtSupp, Keys.Enter)
         d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", sKlp, pb.cmdOK))
         d.OnDialog(Of frmNewSN)(Sub(sn)
                                     For Each s In sSerial
-                                        sn.txtSerial.Text = s
-                                        Tekan(sn.txtSerial, Keys.Enter)
+                                        App.TypeInto(sn.txtSerial, s)
+                                        App.PressKey(sn.txtSerial, Keys.Enter)
                                     Next
                                     sn.Close()
                                 End Sub)
@@ -129,9 +120,8 @@ Public Class PurchaseTests
         ed.PerformClick(ed.Properties.Buttons(0))
         Tunggu()
         p.GridView1.UpdateCurrentRow()
-        Tunggu(500)
-        p.cmdSimpan.PerformClick()
         Tunggu()
+        App.Click(p.cmdSimpan)
         Return p.txtFaktur.Text
     End Function
 
@@ -140,18 +130,54 @@ Public Class PurchaseTests
         Dim sFaktur = Beli("PFH", "35PF0000000011", "35PF0000000012")
 
         Dim b = Baris("SELECT A.NETTO,A.SUPP,B.QTY,B.TOTAL FROM TBELIA A JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR=@p0", sFaktur)
-        Assert.That(b.Rows.Count, [Is].EqualTo(1))
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
         Assert.That(b.Rows(0)("QTY"), [Is].EqualTo(2))
         Assert.That(b.Rows(0)("NETTO"), [Is].EqualTo(2000000))
         Assert.That(Nilai("SELECT COUNT(*) FROM STATUS_SN WHERE BUKTI=@p0 AND MK='M' AND GD='PFG'", sFaktur), [Is].EqualTo(2))
         Assert.That(Nilai("SELECT STOCK FROM MGUDANGDETIL WHERE KLP='PFH' AND KODE='00001' AND GD='PFG'"), [Is].EqualTo(2))
 
-        Dim p = Application.OpenForms.OfType(Of frmPembelian).First()
-        p.cmdCetak.PerformClick()
-        p.SimpleButton13.PerformClick()
-        p.SimpleButton2.PerformClick()
-        p.SimpleButton5.PerformClick()
-        Tunggu()
+        Dim p = App.FindForm(Of frmPembelian)()
+        App.Click(p.cmdCetak)
+        App.Click(p.SimpleButton13)
+        App.Click(p.SimpleButton2)
+        App.Click(p.SimpleButton5)
         Assert.That(Cetakan("FPembelian"), [Does].Contain(sFaktur).And.Contain("35PF0000000012").And.Contain("2,000,000"))
+    End Sub
+
+    ''' <summary>A payment voucher: its header, then one line that pays part of an invoice from cash.</summary>
+    Private Function Bayar(ByVal sFaktur As String, ByVal dBayar As Double) As frmPembayaran
+        Dim p = Menu(Of frmPembayaran)("T12")
+        App.Click(p.cmdTambah)
+        App.Click(p.cmdSimpan)
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", sFaktur))
+        d.OnDialog(Of frmPembayaranDetil)(Sub(pd)
+                                               App.TypeInto(pd.txtSupp, "PF1")
+                                               App.PressKey(pd.txtFaktur, Keys.F1)
+                                               App.TypeInto(pd.txtTipeBayar, "PFK")
+                                               App.TypeInto(pd.txtBayar, dBayar.ToString())
+                                               App.Click(pd.cmdSimpan)
+                                               If pd.Visible Then App.Click(pd.cmdKeluar)
+                                           End Sub)
+        p.GridView1.FocusedRowHandle = BarisBaru
+        p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NAMA")
+        p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NO_FAKTUR")
+        Tunggu()
+        App.Click(p.cmdSimpan)
+        Return p
+    End Function
+
+    <Test>
+    Public Sub PaymentPaysPartOfAnInvoiceFromCash()
+        Dim sFaktur = Beli("PFH", "35PF0000000021")
+        Dim p = Bayar(sFaktur, 400000)
+
+        Dim b = Baris("SELECT SUPP,TIPE_BAYAR,SALDO_HUTANG,BAYAR FROM TPEMBAYARANB WHERE VOUCHER=@p0 AND NO_FAKTUR=@p1", p.txtVoucher.Text, sFaktur)
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("SALDO_HUTANG"), [Is].EqualTo(1000000))
+        Assert.That(b.Rows(0)("BAYAR"), [Is].EqualTo(400000))
+
+        App.Click(p.cmdCetak)
+        App.Click(p.SimpleButton2)
+        Assert.That(Cetakan("FPembayaran"), [Does].Contain(p.txtVoucher.Text).And.Contain(sFaktur).And.Contain("400,000"))
     End Sub
 End Class
