@@ -80,9 +80,9 @@ Public Class PurchaseTests
         ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AKTIF,TERM,HUTANG) VALUES ('PF1','Supplier PF',1,30,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,HBELI,AKTIF) VALUES ('PFH','00001','Ponsel PF','','1','UNIT',1000000,1),('PFA','00001','Charger PF','','2','PCS',50000,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA) VALUES ('PFG','00','Gudang PF')")
-        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('PFK','Kas PF','1')")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('Z7','Kas PF','1'),('Z6','Uang Muka PF','6')")
         ' The cash that the payments are made from.
-        ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','PF-KAS-AWAL',NOW(),'PFK',50000000)")
+        ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','PF-KAS-AWAL',NOW(),'Z7',50000000)")
         ExecuteSQLParam("INSERT INTO TKASDETIL (JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT) VALUES ('1','PF-KAS-AWAL','Modal',50000000,NOW())")
         Dim x = FolderCetak
         App.Start()
@@ -153,7 +153,7 @@ Public Class PurchaseTests
         d.OnDialog(Of frmPembayaranDetil)(Sub(pd)
                                                App.TypeInto(pd.txtSupp, "PF1")
                                                App.PressKey(pd.txtFaktur, Keys.F1)
-                                               App.TypeInto(pd.txtTipeBayar, "PFK")
+                                               App.TypeInto(pd.txtTipeBayar, "Z7")
                                                App.TypeInto(pd.txtBayar, dBayar.ToString())
                                                App.Click(pd.cmdSimpan)
                                                If pd.Visible Then App.Click(pd.cmdKeluar)
@@ -179,5 +179,40 @@ Public Class PurchaseTests
         App.Click(p.cmdCetak)
         App.Click(p.SimpleButton2)
         Assert.That(Cetakan("FPembayaran"), [Does].Contain(p.txtVoucher.Text).And.Contain(sFaktur).And.Contain("400,000"))
+    End Sub
+
+    <Test>
+    Public Sub OpeningPayableIsSavedAndAnEmptySupplierRefused()
+        Dim f = Menu(Of frmHutangDagangAwal)("T11")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtRef, "SALDO AWAL PF")
+        App.Click(f.cmdSimpan)
+        Assert.That(d.LastMessage, [Is].EqualTo("Supplier tidak boleh kosong."))
+
+        App.TypeInto(f.txtSupp, "PF1")
+        App.TypeInto(f.txtSaldo, "750000")
+        App.Click(f.cmdSimpan)
+        Dim b = Baris("SELECT SUPP,SALDO,REF FROM THUTANGDAGANGAWAL WHERE NO_FAKTUR=@p0", f.txtFaktur.Text)
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("SALDO"), [Is].EqualTo(750000))
+        Assert.That(f.cmdTambah.Enabled, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub DownPaymentIsSavedAndPrinted()
+        Dim f = Menu(Of frmUangMukaBeli)("BarButtonItem106")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.TypeInto(f.txtTipeBayar, "Z6")
+        App.TypeInto(f.txtTipeBayar2, "Z7")
+        App.TypeInto(f.txtSaldo, "300000")
+        App.Click(f.cmdSimpan)
+        Dim b = Baris("SELECT SUPP,NILAI,TIPE_BAYAR FROM TUMBELI WHERE NO_FAKTUR=@p0", f.txtFaktur.Text)
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("NILAI"), [Is].EqualTo(300000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Cetakan("FUMBeli"), [Does].Contain(f.txtFaktur.Text).And.Contain("Supplier PF").And.Contain("300,000"))
     End Sub
 End Class
