@@ -77,7 +77,7 @@ Public Class PurchaseTests
 
     <OneTimeSetUp>
     Public Sub Data()
-        ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AKTIF,TERM,HUTANG) VALUES ('PF1','Supplier PF',1,30,1)")
+        ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AL2,TELP,FAX,AKTIF,TERM,HUTANG) VALUES ('PF1','Supplier PF','Jl. Pasar 1','','021-1','',1,30,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,HBELI,AKTIF) VALUES ('PFH','00001','Ponsel PF','','1','UNIT',1000000,1),('PFA','00001','Charger PF','','2','PCS',50000,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA) VALUES ('PFG','00','Gudang PF')")
         ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('Z7','Kas PF','1'),('Z6','Uang Muka PF','6')")
@@ -214,5 +214,29 @@ Public Class PurchaseTests
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FUMBeli"), [Does].Contain(f.txtFaktur.Text).And.Contain("Supplier PF").And.Contain("300,000"))
+    End Sub
+
+    <Test>
+    Public Sub SerialSwapSendsTheOldSerialBackAndTakesTheNewOneIn()
+        Dim sFaktur = Beli("PFH", "35PF0000000031")
+        Dim f = Menu(Of frmTukarSNBeli)("T4")
+        App.Click(f.cmdTambah)
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "SN", "35PF0000000031"))
+        App.PressKey(f.txtSNLama, Keys.Enter)
+        Assert.That(f.txtNoFaktur.Text, [Is].EqualTo(sFaktur))
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PFH", pb.cmdOK))
+        App.PressKey(f.txtNamaBarang2, Keys.F1)
+        App.TypeInto(f.txtHarga2, "1000000")
+        App.TypeInto(f.txtGD2, "PFG")
+        App.TypeInto(f.txtSNPengganti, "35PF0000000032")
+        App.PressKey(f.txtSNPengganti, Keys.Enter)
+
+        Assert.That(Nilai("SELECT SN2 FROM TTUKARSNBELI WHERE NO_FAKTUR=@p0 AND SN_LAMA='35PF0000000031'", f.txtFaktur.Text), [Is].EqualTo("35PF0000000032"), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT MK FROM STATUS_SN WHERE SN='35PF0000000031'"), [Is].EqualTo("K"))
+        Assert.That(Nilai("SELECT MK FROM STATUS_SN WHERE SN='35PF0000000032'"), [Is].EqualTo("M"))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Cetakan("FTukarSNBeli"), [Does].Contain("35PF0000000031").And.Contain("35PF0000000032"))
     End Sub
 End Class
