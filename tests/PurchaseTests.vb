@@ -239,4 +239,70 @@ Public Class PurchaseTests
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FTukarSNBeli"), [Does].Contain("35PF0000000031").And.Contain("35PF0000000032"))
     End Sub
+
+    ''' <summary>A purchase return of one serial of a purchase, saved.</summary>
+    Private Function Retur(ByVal sSerial As String) As String
+        Dim r = Menu(Of frmReturPembelian)("T7")
+        App.Click(r.cmdTambah)
+        App.TypeInto(r.txtSupp, "PF1")
+        App.PressKey(r.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PFH", pb.cmdOK))
+        d.OnDialog(Of frmNewSN)(Sub(sn)
+                                    App.TypeInto(sn.txtSerial, sSerial)
+                                    App.PressKey(sn.txtSerial, Keys.Enter)
+                                    App.PressKey(sn.MemoEdit5, Keys.Enter)
+                                    sn.Close()
+                                End Sub)
+        App.PressKey(Sel(r.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        r.GridView1.UpdateCurrentRow()
+        Tunggu()
+        App.Click(r.cmdSimpan)
+        Return r.txtFaktur.Text
+    End Function
+
+    <Test>
+    Public Sub PurchaseReturnSendsTheSerialOutAndLowersTheDebt()
+        Beli("PFH", "35PF0000000041", "35PF0000000042")
+        Dim sRetur = Retur("35PF0000000042")
+
+        Assert.That(Nilai("SELECT NETTO FROM TRETURBELIA WHERE NO_FAKTUR=@p0", sRetur), [Is].EqualTo(1000000), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT MK FROM STATUS_SN WHERE SN='35PF0000000042'"), [Is].EqualTo("K"))
+        Assert.That(Nilai("SELECT MK FROM STATUS_SN WHERE SN='35PF0000000041'"), [Is].EqualTo("M"))
+
+        Dim r = App.FindForm(Of frmReturPembelian)()
+        App.Click(r.cmdCetak)
+        App.Click(r.SimpleButton8)
+        App.Click(r.SimpleButton2)
+        App.Click(r.SimpleButton5)
+        Assert.That(Cetakan("FReturPembelian"), [Does].Contain(sRetur).And.Contain("35PF0000000042"))
+    End Sub
+
+    <Test>
+    Public Sub DebitNoteTakesTheRefundOfAReturn()
+        Beli("PFH", "35PF0000000051")
+        Dim sRetur = Retur("35PF0000000051")
+        Dim f = Menu(Of frmNotaDebet)("T13")
+        App.Click(f.cmdTambah)
+        App.Click(f.cmdSimpan)
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", sRetur))
+        d.OnDialog(Of frmNotaDebetDetil)(Sub(nd)
+                                              App.TypeInto(nd.txtSupp, "PF1")
+                                              App.Click(nd.txtFaktur)
+                                              App.PressKey(nd.txtFaktur, Keys.F1)
+                                              App.TypeInto(nd.txtTipeBayar, "Z7")
+                                              App.TypeInto(nd.txtDK, "1000000")
+                                              App.Click(nd.cmdSimpan)
+                                              If nd.Visible Then App.Click(nd.cmdKeluar)
+                                          End Sub)
+        f.GridView1.FocusedRowHandle = BarisBaru
+        f.GridView1.FocusedColumn = f.GridView1.Columns.ColumnByFieldName("NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.Columns.ColumnByFieldName("NO_FAKTUR")
+        Tunggu()
+        App.Click(f.cmdSimpan)
+
+        Assert.That(Nilai("SELECT DK FROM TNOTADEBETB WHERE VOUCHER=@p0 AND NO_FAKTUR=@p1", f.txtVoucher.Text, sRetur), [Is].EqualTo(1000000), String.Join(" | ", d.Messages))
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Cetakan("FNotaDebet"), [Does].Contain(f.txtVoucher.Text).And.Contain(sRetur).And.Contain("1,000,000"))
+    End Sub
 End Class
