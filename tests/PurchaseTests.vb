@@ -305,4 +305,31 @@ Public Class PurchaseTests
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FNotaDebet"), [Does].Contain(f.txtVoucher.Text).And.Contain(sRetur).And.Contain("1,000,000"))
     End Sub
+
+    <Test>
+    Public Sub PriceRefundOfAPurchasedItem()
+        Beli("PFA")
+        Dim f = Menu(Of frmRefundPembelian)("T9")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.PressKey(f.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PFA", pb.cmdOK))
+        App.PressKey(Sel(f.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        f.GridView1.UpdateCurrentRow()
+        Tunggu()
+        App.TypeInto(Sel(f.GridView1, 0, "HARGA"), "45000")
+        f.GridView1.UpdateCurrentRow()
+        Tunggu()
+        App.Click(f.cmdSimpan)
+
+        Dim b = Baris("SELECT QTY,HARGA_LAMA,HARGA,TOTAL FROM TREFUNDBELIB WHERE NO_NOTA=@p0", f.txtNota.Text)
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("HARGA_LAMA"), [Is].EqualTo(50000))
+        Assert.That(b.Rows(0)("TOTAL"), [Is].EqualTo(5000), String.Join(" | ", d.Messages))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        App.Click(f.SimpleButton5)
+        Assert.That(Cetakan("FRefundPembelian"), [Does].Contain(f.txtNota.Text).And.Contain("5,000"))
+    End Sub
 End Class
