@@ -332,4 +332,30 @@ Public Class PurchaseTests
         App.Click(f.SimpleButton5)
         Assert.That(Cetakan("FRefundPembelian"), [Does].Contain(f.txtNota.Text).And.Contain("5,000"))
     End Sub
+
+    <Test>
+    Public Sub RefundRequestIsSavedWithItsLinesAndPrinted()
+        Beli("PFA")
+        Dim f = Menu(Of frmPengajuanRefundBeli)("T18")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.PressKey(f.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PFA", pb.cmdOK))
+        App.PressKey(Sel(f.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        f.GridView1.UpdateCurrentRow()
+        Tunggu()
+        App.TypeInto(Sel(f.GridView1, 0, "HARGA"), "40000")
+        f.GridView1.UpdateCurrentRow()
+        Tunggu()
+        App.Click(f.cmdSimpan)
+
+        Dim b = Baris("SELECT QTY,HARGA_LAMA,HARGA,TOTAL FROM TPENGAJUANREFUNDBELIB WHERE NO_NOTA=@p0", f.txtNota.Text)
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("TOTAL"), [Is].EqualTo(10000), String.Join(" | ", d.Messages))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        App.Click(f.SimpleButton5)
+        Assert.That(Cetakan("FPengajuanRefundBeli"), [Does].Contain(f.txtNota.Text).And.Contain("10,000"))
+    End Sub
 End Class
