@@ -358,4 +358,30 @@ Public Class PurchaseTests
         App.Click(f.SimpleButton5)
         Assert.That(Cetakan("FPengajuanRefundBeli"), [Does].Contain(f.txtNota.Text).And.Contain("10,000"))
     End Sub
+
+    <Test>
+    Public Sub ServiceNoteCutOfASerialAtTheSuppliersService()
+        Dim sFaktur = Beli("PFH", "35PF0000000071")
+        ' The unit went to the supplier's service (as the service part's sending records it).
+        ExecuteSQLParam("INSERT INTO TSERVICEA (NO_ORDER,TGL) VALUES ('PF-SV-1',NOW())")
+        ExecuteSQLParam("INSERT INTO TSERVICEB (NO_ORDER,SN,NAMA,INPOS) VALUES ('PF-SV-1','35PF0000000071','Ponsel PF','1')")
+        ExecuteSQLParam("INSERT INTO TKIRIMSERVICEA (NO_NOTA,SUPP,TGL) VALUES ('PF-KS-1','PF1',NOW())")
+        ExecuteSQLParam("INSERT INTO TKIRIMSERVICEB (NO_NOTA,SN,KLP,KODE,NAMA,GD,SUPP,NO_FAKTUR) VALUES ('PF-KS-1','35PF0000000071','PFH','00001','Ponsel PF','PFG','PF1',@p0)", sFaktur)
+        ExecuteSQLParam("INSERT INTO STATUS_SERVICE (SN,KLP,KODE,NAMA,MK,LOKASI,BUKTI,TGL) VALUES ('35PF0000000071','PFH','00001','Ponsel PF','K','2','PF-KS-1',NOW())")
+
+        Dim f = Menu(Of frmPotongNotaSupplier)("TS4B")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSN, "35PF0000000071")
+        Assert.That(f.txtSupp.Text, [Is].EqualTo("PF1"))
+        App.TypeInto(f.txtNilaiPR, "800000")
+        App.Click(f.cmdSimpan)
+
+        Dim b = Baris("SELECT SN,SUPP,NILAI_PR,STOCK FROM TPOTONGNOTASERVICE2 WHERE NO_FAKTUR=@p0", f.txtFaktur.Text)
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("NILAI_PR"), [Is].EqualTo(800000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Cetakan("FPotongNota2"), [Does].Contain("35PF0000000071").And.Contain("800,000"))
+    End Sub
 End Class
