@@ -63,6 +63,19 @@ Friend Module Layar
         End Get
     End Property
 
+    ''' <summary>The text of the report preview that opened last.</summary>
+    Public Function Pratinjau() As String
+        Dim f = Application.OpenForms.OfType(Of frmReportRibbon)().LastOrDefault()
+        Return If(f Is Nothing, "", f.PrintControl1.Text)
+    End Function
+
+    ''' <summary>Closes the windows a test opened: the main window's children and the report previews.</summary>
+    Public Sub TutupJendela()
+        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.IsMdiChild OrElse TypeOf x Is frmReportRibbon).ToList()
+            f.Dispose()
+        Next
+    End Sub
+
     ''' <summary>The text of the last pages printed from the layout of that name.</summary>
     Public Function Cetakan(ByVal sLayout As String) As String
         Dim f = IO.Directory.GetFiles(FolderCetak, sLayout & "_*.txt").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).LastOrDefault()
@@ -96,9 +109,7 @@ Public Class PurchaseTests
 
     <TearDown>
     Public Sub Tutup()
-        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.IsMdiChild).ToList()
-            f.Dispose()
-        Next
+        TutupJendela()
         d.Dispose()
     End Sub
 
@@ -383,5 +394,56 @@ Public Class PurchaseTests
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FPotongNota2"), [Does].Contain("35PF0000000071").And.Contain("800,000"))
+    End Sub
+
+    ''' <summary>A service return to the supplier of one serial, with its damage, saved.</summary>
+    Private Function ReturService(ByVal sSerial As String) As String
+        Dim r = Menu(Of frmReturPembelian2)("BarButtonItem159")
+        App.Click(r.cmdTambah)
+        App.TypeInto(r.txtSupp, "PF1")
+        App.PressKey(r.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PFH", pb.cmdOK))
+        d.OnDialog(Of frmNewSN)(Sub(sn)
+                                    App.TypeInto(sn.txtSerial, sSerial)
+                                    App.PressKey(sn.txtSerial, Keys.Enter)
+                                    App.TypeInto(sn.MemoEdit5, "LAYAR RETAK")
+                                    App.PressKey(sn.MemoEdit5, Keys.Enter)
+                                    sn.Close()
+                                End Sub)
+        App.PressKey(Sel(r.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        r.GridView1.UpdateCurrentRow()
+        Tunggu()
+        App.Click(r.cmdSimpan)
+        Return r.txtFaktur.Text
+    End Function
+
+    <Test>
+    Public Sub ServiceReturnAndItsNoteCutSettleTheSerial()
+        Beli("PFH", "35PF0000000081")
+        Dim sRetur = ReturService("35PF0000000081")
+        Assert.That(Nilai("SELECT KERUSAKAN FROM TRETURBELI2C WHERE NO_FAKTUR=@p0 AND SN='35PF0000000081'", sRetur), [Is].EqualTo("LAYAR RETAK"), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT MK FROM STATUS_SN WHERE SN='35PF0000000081'"), [Is].EqualTo("K"))
+
+        Dim f = Menu(Of frmPotongNota2Supp)("BarButtonItem155")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.PressKey(f.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPotongNota2SuppInput)(Sub(pi)
+                                                    App.TypeInto(pi.txtSNLama, "35PF0000000081")
+                                                    App.TypeInto(pi.txtHarga, "950000")
+                                                    App.Click(pi.SimpleButton1)
+                                                    App.Click(pi.SimpleButton2)
+                                                End Sub)
+        f.GridView1.FocusedRowHandle = BarisBaru
+        f.GridView1.FocusedColumn = f.GridView1.Columns.ColumnByFieldName("SN")
+        f.GridView1.FocusedColumn = f.GridView1.Columns.ColumnByFieldName("NAMA")
+        Tunggu()
+        App.Click(f.cmdSimpan)
+
+        Assert.That(Nilai("SELECT NILAI_RETUR FROM TPOTONGNOTA1B WHERE NO_FAKTUR=@p0 AND SN='35PF0000000081'", f.txtFaktur.Text), [Is].EqualTo(950000), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT IMEI_TERIMA FROM TRETURBELI2C WHERE NO_FAKTUR=@p0", sRetur), [Is].EqualTo("35PF0000000081"))
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Pratinjau(), [Does].Contain(f.txtFaktur.Text).And.Contain("950,000"))
     End Sub
 End Class
