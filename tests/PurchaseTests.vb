@@ -446,4 +446,29 @@ Public Class PurchaseTests
         App.Click(f.SimpleButton2)
         Assert.That(Pratinjau(), [Does].Contain(f.txtFaktur.Text).And.Contain("950,000"))
     End Sub
+
+    <Test>
+    Public Sub MoneyFromTheSupplierSettlesAServiceReturn()
+        Beli("PFH", "35PF0000000091")
+        Dim sRetur = ReturService("35PF0000000091")
+        Dim f = Menu(Of frmTerimaUangSupplier)("BarButtonItem163")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.PressKey(f.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmTerimaUangSupplierInput)(Sub(ti)
+                                                       App.TypeInto(ti.txtSNLama, "35PF0000000091")
+                                                       App.TypeInto(ti.txtHarga, "700000")
+                                                       App.Click(ti.SimpleButton1)
+                                                       App.Click(ti.SimpleButton2)
+                                                   End Sub)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        Tunggu()
+        App.Click(f.cmdSimpan)
+
+        Assert.That(Nilai("SELECT NILAI_RETUR FROM TTERIMAUANGB WHERE NO_FAKTUR=@p0 AND SN='35PF0000000091'", f.txtFaktur.Text), [Is].EqualTo(700000), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT IMEI_TERIMA FROM TRETURBELI2C WHERE NO_FAKTUR=@p0", sRetur), [Is].EqualTo("35PF0000000091"))
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Cetakan("FTerimaUang"), [Does].Contain(f.txtFaktur.Text).And.Contain("700,000"))
+    End Sub
 End Class
