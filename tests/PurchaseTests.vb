@@ -471,4 +471,35 @@ Public Class PurchaseTests
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FTerimaUang"), [Does].Contain(f.txtFaktur.Text).And.Contain("700,000"))
     End Sub
+
+    <Test>
+    Public Sub ImeiListsShowThePurchasedSerials()
+        Dim sFaktur = Beli("PFH", "35PF0000000101")
+        Dim g = Menu(Of frmDaftarImeiBeliGrid)("BarButtonItem225")
+        App.TypeInto(g.txtSupp_d, "PF1")
+        App.Click(g.SimpleButton1)
+        Dim rows = Enumerable.Range(0, g.GridView6.RowCount).Select(Function(i) g.GridView6.GetRowCellValue(i, "SN").ToString).ToList()
+        Assert.That(rows, [Does].Contain("35PF0000000101"), String.Join(" | ", d.Messages))
+
+        Dim j = Menu(Of frmDaftarImeiBeliJual)("BarButtonItem249")
+        App.TypeInto(j.txtSupp_d, "PF1")
+        App.Click(j.SimpleButton1)
+        Assert.That(Nilai("SELECT SORT FROM LDAFTARIMEI_BELI_JUAL WHERE UID=@p0 AND SN='35PF0000000101'", ModulGlobal.sUserName).ToString, [Does].StartWith(sFaktur), String.Join(" | ", d.Messages))
+    End Sub
+
+    <Test>
+    Public Sub SaleDateCheckListsTheSoldSerialWithItsPurchase()
+        Dim sFaktur = Beli("PFH", "35PF0000000111")
+        ' A sale of that serial dated before its purchase (as the sales part records it), which the check lists.
+        ExecuteSQLParam("INSERT INTO TJUALA (NO_FAKTUR,TGL,USER_NAME) VALUES ('PF-J-1',NOW() - INTERVAL 2 DAY,'ADMIN')")
+        ExecuteSQLParam("INSERT INTO TJUALB (NO_FAKTUR,KLP,KODE,NAMA,HARGA,QTY,TRACKING) VALUES ('PF-J-1','PFH','00001','Ponsel PF',1200000,1,1)")
+        ExecuteSQLParam("INSERT INTO TJUALC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'PF-J-1',MAX(RECNUM),'PFH','00001','35PF0000000111','9' FROM TJUALB WHERE NO_FAKTUR='PF-J-1'")
+
+        Dim f = Menu(Of CheckTglJualdariBeli)("BarButtonItem234")
+        f.dtTgl_d.DateTime = Today.AddDays(-7)
+        App.Click(f.SimpleButton3)
+        Assert.That(Nilai("SELECT FAKTUR_BELI FROM LCHECK_IMEI WHERE UID=@p0 AND SN='35PF0000000111'", ModulGlobal.sUserName), [Is].EqualTo(sFaktur), String.Join(" | ", d.Messages))
+        App.Click(f.SimpleButton1)
+        Assert.That(Pratinjau(), [Does].Contain("35PF0000000111").And.Contain("PF-J-1"))
+    End Sub
 End Class
