@@ -113,6 +113,10 @@ Public Class PurchaseTests
         d.Dispose()
     End Sub
 
+    Private Shared Function Stock(ByVal sKlp As String) As Double
+        Return CDbl(If(Nilai("SELECT STOCK FROM MGUDANGDETIL WHERE KLP=@p0 AND KODE='00001' AND GD='PFG'", sKlp), 0))
+    End Function
+
     ''' <summary>A purchase invoice: header, one serial-tracked line with the serials scanned in, saved.</summary>
     Private Function Beli(ByVal sKlp As String, ByVal ParamArray sSerial() As String) As String
         Dim p = Menu(Of frmPembelian)("T3")
@@ -138,6 +142,7 @@ Public Class PurchaseTests
 
     <Test>
     Public Sub PurchaseInvoiceBooksSerialsStockAndDebt()
+        Dim dStock = Stock("PFH")
         Dim sFaktur = Beli("PFH", "35PF0000000011", "35PF0000000012")
 
         Dim b = Baris("SELECT A.NETTO,A.SUPP,B.QTY,B.TOTAL FROM TBELIA A JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR=@p0", sFaktur)
@@ -145,7 +150,7 @@ Public Class PurchaseTests
         Assert.That(b.Rows(0)("QTY"), [Is].EqualTo(2))
         Assert.That(b.Rows(0)("NETTO"), [Is].EqualTo(2000000))
         Assert.That(Nilai("SELECT COUNT(*) FROM STATUS_SN WHERE BUKTI=@p0 AND MK='M' AND GD='PFG'", sFaktur), [Is].EqualTo(2))
-        Assert.That(Nilai("SELECT STOCK FROM MGUDANGDETIL WHERE KLP='PFH' AND KODE='00001' AND GD='PFG'"), [Is].EqualTo(2))
+        Assert.That(Stock("PFH"), [Is].EqualTo(dStock + 2))
 
         Dim p = App.FindForm(Of frmPembelian)()
         App.Click(p.cmdCetak)
