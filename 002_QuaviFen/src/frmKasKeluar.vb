@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Cash payment voucher (menu T24). The header is a TKAS row and its lines are TKASDETIL rows,
 ''' both under JFORM 2. Lines are added one at a time in frmKasInputGrid, which takes the date and
@@ -8,37 +6,10 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Public Class frmKasKeluar
 
-    ''' <summary>
-    ''' Runs one statement behind OpenConnection's licence and connection checks, with its values as
-    ''' parameters, and returns the rows it selects (none for other statements). Nothing means the
-    ''' connection was refused or the statement failed, and the reason has been shown.
-    ''' </summary>
-    Private Function RunSQL(ByVal sQuery As String, ByVal ParamArray oParams() As MySqlParameter) As DataTable
-        Dim ResultStr() As String = OpenConnection().Split(";"c)
-        Select Case ResultStr(0)
-            Case "0", "1"
-                MsgBox(ResultStr(1))
-                Return Nothing
-        End Select
-        Try
-            Using cmd As New MySqlCommand(sQuery, CN)
-                cmd.Parameters.AddRange(oParams)
-                Using da As New MySqlDataAdapter(cmd)
-                    Dim dt As New DataTable
-                    da.Fill(dt)
-                    Return dt
-                End Using
-            End Using
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
-            Return Nothing
-        Finally
-            CN.Close()
-        End Try
-    End Function
-
-    Private Function FakturParam(ByVal sFaktur As String) As MySqlParameter
-        Return New MySqlParameter("@NO_FAKTUR", sFaktur)
+    ''' <summary>The rows a query selects, through the shared GetDataSetParam; Nothing when it failed.</summary>
+    Private Function Tabel(ByVal sQuery As String, ByVal ParamArray oValues() As Object) As DataTable
+        Dim ds As DataSet = GetDataSetParam("T", sQuery, oValues)
+        Return If(ds Is Nothing, Nothing, ds.Tables("T"))
     End Function
 
     ''' <summary>
@@ -46,7 +17,7 @@ Public Class frmKasKeluar
     ''' frmKasInputGrid checks the next line against.
     ''' </summary>
     Public Sub RefreshGrid(ByVal sKey As String)
-        grdGrid.DataSource = RunSQL("SELECT RECNUM,PERINCIAN,NILAI FROM TKASDETIL WHERE JFORM='2' AND NO_FAKTUR=@NO_FAKTUR ORDER BY RECNUM", FakturParam(sKey))
+        grdGrid.DataSource = Tabel("SELECT RECNUM,PERINCIAN,NILAI FROM TKASDETIL WHERE JFORM='2' AND NO_FAKTUR=@p0 ORDER BY RECNUM", sKey)
         txtSaldoTipeBayar.Value = If(txtNamaTipeBayar.Text = "", 0, CDec(GetSaldoTipeBayar(txtTipeBayar.Text)))
     End Sub
 
@@ -83,7 +54,7 @@ Public Class frmKasKeluar
     ''' Loads the voucher sKey, or clears the form when there is none.
     ''' </summary>
     Private Sub RefreshData(ByVal sKey As String)
-        Dim dt As DataTable = RunSQL("SELECT * FROM TKAS WHERE JFORM='2' AND NO_FAKTUR=@NO_FAKTUR", FakturParam(sKey))
+        Dim dt As DataTable = Tabel("SELECT * FROM TKAS WHERE JFORM='2' AND NO_FAKTUR=@p0", sKey)
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             ClearForm()
             Return
@@ -114,7 +85,7 @@ Public Class frmKasKeluar
             txtTipeBayar.Focus()
             Return False
         End If
-        Dim dt As DataTable = RunSQL("SELECT KODE FROM MLOGIN_TIPEBAYAR WHERE UID=@UID AND KODE=@KODE", New MySqlParameter("@UID", sUserName), New MySqlParameter("@KODE", txtTipeBayar.Text))
+        Dim dt As DataTable = Tabel("SELECT KODE FROM MLOGIN_TIPEBAYAR WHERE UID=@p0 AND KODE=@p1", sUserName, txtTipeBayar.Text)
         If dt Is Nothing Then Return False
         If dt.Rows.Count > 0 Then
             MsgBox("Tipe bayar tidak terdaftar untuk user anda.", MsgBoxStyle.Information, "Pesan")
@@ -135,17 +106,15 @@ Public Class frmKasKeluar
     ''' </summary>
     Private Function SimpanData() As Boolean
         If Not DataIsValid() Then Return False
-        Dim dt As DataTable = RunSQL("SELECT NO_FAKTUR FROM TKAS WHERE JFORM='2' AND NO_FAKTUR=@NO_FAKTUR", FakturParam(txtFaktur.Text))
+        Dim dt As DataTable = Tabel("SELECT NO_FAKTUR FROM TKAS WHERE JFORM='2' AND NO_FAKTUR=@p0", txtFaktur.Text)
         If dt Is Nothing Then Return False
         Dim sQuery As String
         If dt.Rows.Count = 0 Then
-            sQuery = "INSERT INTO TKAS(JFORM,NO_FAKTUR,REF,CABANG,TOKO,TGL,TIPE_BAYAR,NILAI,LINK_LR,KET) VALUES ('2',@NO_FAKTUR,@REF,@TOKO,@TOKO,@TGL,@TIPE_BAYAR,0,@LINK_LR,@KET)"
+            sQuery = "INSERT INTO TKAS(JFORM,NO_FAKTUR,REF,CABANG,TOKO,TGL,TIPE_BAYAR,NILAI,LINK_LR,KET) VALUES ('2',@p0,@p1,@p2,@p2,@p3,@p4,0,@p5,@p6)"
         Else
-            sQuery = "UPDATE TKAS SET REF=@REF,TGL=@TGL,TIPE_BAYAR=@TIPE_BAYAR,LINK_LR=@LINK_LR,KET=@KET WHERE JFORM='2' AND NO_FAKTUR=@NO_FAKTUR"
+            sQuery = "UPDATE TKAS SET REF=@p1,TGL=@p3,TIPE_BAYAR=@p4,LINK_LR=@p5,KET=@p6 WHERE JFORM='2' AND NO_FAKTUR=@p0"
         End If
-        Return RunSQL(sQuery, FakturParam(txtFaktur.Text), New MySqlParameter("@REF", txtRef.Text), New MySqlParameter("@TOKO", sToko),
-                      New MySqlParameter("@TGL", dtTgl.DateTime), New MySqlParameter("@TIPE_BAYAR", txtTipeBayar.Text),
-                      New MySqlParameter("@LINK_LR", txtLinkLR.SelectedIndex.ToString), New MySqlParameter("@KET", txtKet.Text)) IsNot Nothing
+        Return ExecuteSQLParam(sQuery, txtFaktur.Text, txtRef.Text, sToko, dtTgl.DateTime, txtTipeBayar.Text, txtLinkLR.SelectedIndex.ToString, txtKet.Text) >= 0
     End Function
 
     Private Sub frmKasKeluar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -248,8 +217,8 @@ Public Class frmKasKeluar
             MsgBox("Hanya level yang di daftarkan di parameter system yang bisa hapus data.", MsgBoxStyle.Information, "Pesan")
             Exit Sub
         End If
-        RunSQL("DELETE FROM TKASDETIL WHERE JFORM='2' AND NO_FAKTUR=@NO_FAKTUR", FakturParam(txtFaktur.Text))
-        RunSQL("DELETE FROM TKAS WHERE JFORM='2' AND NO_FAKTUR=@NO_FAKTUR", FakturParam(txtFaktur.Text))
+        ExecuteSQLParam("DELETE FROM TKASDETIL WHERE JFORM='2' AND NO_FAKTUR=@p0", txtFaktur.Text)
+        ExecuteSQLParam("DELETE FROM TKAS WHERE JFORM='2' AND NO_FAKTUR=@p0", txtFaktur.Text)
         setTombol(True)
         ClearForm()
     End Sub
@@ -273,8 +242,8 @@ Public Class frmKasKeluar
     ''' </summary>
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
         If GridView1.RowCount = 0 Then Exit Sub
-        RunSQL("DELETE FROM TKASDETIL WHERE RECNUM=@RECNUM", New MySqlParameter("@RECNUM", GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM")))
-        RunSQL("UPDATE TKAS SET NILAI=(SELECT IFNULL(SUM(NILAI),0) FROM TKASDETIL WHERE JFORM='2' AND NO_FAKTUR=@NO_FAKTUR) WHERE JFORM='2' AND NO_FAKTUR=@NO_FAKTUR", FakturParam(txtFaktur.Text))
+        ExecuteSQLParam("DELETE FROM TKASDETIL WHERE RECNUM=@p0", GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM"))
+        ExecuteSQLParam("UPDATE TKAS SET NILAI=(SELECT IFNULL(SUM(NILAI),0) FROM TKASDETIL WHERE JFORM='2' AND NO_FAKTUR=@p0) WHERE JFORM='2' AND NO_FAKTUR=@p0", txtFaktur.Text)
         RefreshGrid(txtFaktur.Text)
     End Sub
 
@@ -289,7 +258,7 @@ Public Class frmKasKeluar
     ''' Shows the payment type's name and its balance; an unknown code shows neither.
     ''' </summary>
     Private Sub txtTipeBayar_EditValueChanged(sender As Object, e As EventArgs) Handles txtTipeBayar.EditValueChanged
-        Dim dt As DataTable = RunSQL("SELECT NAMA FROM MTIPEBAYAR WHERE KODE=@KODE", New MySqlParameter("@KODE", txtTipeBayar.Text))
+        Dim dt As DataTable = Tabel("SELECT NAMA FROM MTIPEBAYAR WHERE KODE=@p0", txtTipeBayar.Text)
         txtNamaTipeBayar.Text = If(dt IsNot Nothing AndAlso dt.Rows.Count > 0, dt.Rows(0)("NAMA").ToString, "")
         txtSaldoTipeBayar.Value = If(txtNamaTipeBayar.Text = "", 0, CDec(GetSaldoTipeBayar(txtTipeBayar.Text)))
     End Sub

@@ -217,34 +217,14 @@ Public Class frmKasMasuk
     ''' </summary>
     Private Sub SimpanData()
         If Not DataIsValid() Then Exit Sub
-        Dim ResultStr() As String = BELREVEX.CELLULAR.OpenConnection().Split(";"c)
-        Select Case ResultStr(0)
-            Case "0", "1"
-                MsgBox(ResultStr(1))
-                Return
-        End Select
-        Try
-            Using cmd As New MySqlCommand("SELECT COUNT(*) FROM TKAS WHERE JFORM='1' AND NO_FAKTUR=@NO_FAKTUR", BELREVEX.CELLULAR.CN)
-                cmd.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
-                cmd.Parameters.AddWithValue("@REF", txtRef.Text)
-                cmd.Parameters.AddWithValue("@CABANG", IIf(bAdaToko, txtToko.Text, sToko))
-                cmd.Parameters.AddWithValue("@TOKO", sToko)
-                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime)
-                cmd.Parameters.AddWithValue("@TIPE_BAYAR", txtTipeBayar.Text)
-                cmd.Parameters.AddWithValue("@LINK_LR", txtLinkLR.SelectedIndex.ToString)
-                cmd.Parameters.AddWithValue("@KET", txtKet.Text)
-                If CInt(cmd.ExecuteScalar()) = 0 Then
-                    cmd.CommandText = "INSERT INTO TKAS(JFORM,NO_FAKTUR,REF,CABANG,TOKO,TGL,TIPE_BAYAR,NILAI,LINK_LR,KET) VALUES ('1',@NO_FAKTUR,@REF,@CABANG,@TOKO,@TGL,@TIPE_BAYAR,0,@LINK_LR,@KET)"
-                Else
-                    cmd.CommandText = "UPDATE TKAS SET REF=@REF,CABANG=@CABANG,TGL=@TGL,TIPE_BAYAR=@TIPE_BAYAR,LINK_LR=@LINK_LR,KET=@KET WHERE JFORM='1' AND NO_FAKTUR=@NO_FAKTUR"
-                End If
-                cmd.ExecuteNonQuery()
-            End Using
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
-        Finally
-            BELREVEX.CELLULAR.CN.Close()
-        End Try
+        Dim p() As Object = {txtFaktur.Text, txtRef.Text, IIf(bAdaToko, txtToko.Text, sToko), sToko, dtTgl.DateTime, txtTipeBayar.Text, txtLinkLR.SelectedIndex.ToString, txtKet.Text}
+        Dim ds As DataSet = GetDataSetParam("TKAS", "SELECT NO_FAKTUR FROM TKAS WHERE JFORM='1' AND NO_FAKTUR=@p0", p)
+        If ds Is Nothing Then Exit Sub
+        If ds.Tables("TKAS").Rows.Count = 0 Then
+            ExecuteSQLParam("INSERT INTO TKAS(JFORM,NO_FAKTUR,REF,CABANG,TOKO,TGL,TIPE_BAYAR,NILAI,LINK_LR,KET) VALUES ('1',@p0,@p1,@p2,@p3,@p4,@p5,0,@p6,@p7)", p)
+        Else
+            ExecuteSQLParam("UPDATE TKAS SET REF=@p1,CABANG=@p2,TGL=@p4,TIPE_BAYAR=@p5,LINK_LR=@p6,KET=@p7 WHERE JFORM='1' AND NO_FAKTUR=@p0", p)
+        End If
     End Sub
     Private Sub txtRef_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRef.KeyDown
         If e.KeyCode = Keys.Enter Then
