@@ -1,0 +1,79 @@
+''' <summary>Cash, bank and the general ledger, as the users work them from the main window.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class FinanceTests
+    Private d As Dialogs
+
+    <OneTimeSetUp>
+    Public Sub Data()
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('Y1','Kas FN','1'),('Y2','Bank FN','2')")
+        ' What the bank holds before the payments are made from it.
+        ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','FN-BANK-AWAL',NOW(),'Y2',1000000)")
+        ExecuteSQLParam("INSERT INTO TKASDETIL (JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT) VALUES ('1','FN-BANK-AWAL','Modal',1000000,NOW())")
+        Dim x = FolderCetak
+        App.Start()
+    End Sub
+
+    <SetUp>
+    Public Sub Buka()
+        d = New Dialogs()
+    End Sub
+
+    <TearDown>
+    Public Sub Tutup()
+        TutupJendela()
+        d.Dispose()
+    End Sub
+
+    ''' <summary>Adds one line to the cash voucher whose line entry (frmKasInputGrid) opens next.</summary>
+    Private Sub Perincian(ByVal sKet As String, ByVal dNilai As Double)
+        ' Dialogs sees a dialog that shows again only once it has seen it closed.
+        Tunggu()
+        d.OnDialog(Of frmKasInputGrid)(Sub(g)
+                                           App.TypeInto(g.txtKet, sKet)
+                                           App.TypeInto(g.txtNilai, dNilai.ToString())
+                                           App.Click(g.SimpleButton1)
+                                           g.Close()
+                                       End Sub)
+    End Sub
+
+    <Test>
+    Public Sub CashReceiptIsSavedWithItsLinesAndPrinted()
+        Dim f = Menu(Of frmKasMasuk)("T23")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtRef, "SETORAN FN")
+        App.TypeInto(f.txtTipeBayar, "Y1")
+        App.Click(f.cmdSimpan)
+        Assert.That(d.LastMessage, [Is].EqualTo("Isi data perincian dahulu"))
+
+        Perincian("Setoran modal", 2500000)
+        App.Click(f.SimpleButton1)
+        App.Click(f.cmdSimpan)
+        Dim b = Baris("SELECT REF,TIPE_BAYAR,NILAI FROM TKAS WHERE JFORM='1' AND NO_FAKTUR=@p0", f.txtFaktur.Text)
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("NILAI"), [Is].EqualTo(2500000))
+        Assert.That(GetSaldoTipeBayar("Y1"), [Is].EqualTo(2500000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton6)
+        Assert.That(Cetakan("FKas"), [Does].Contain(f.txtFaktur.Text).And.Contain("BUKTI PEMASUKAN KAS").And.Contain("Setoran modal").And.Contain("2,500,000"))
+    End Sub
+
+    <Test>
+    Public Sub CashPaymentTakesNoMoreThanThePaymentTypeHolds()
+        Dim f = Menu(Of frmKasKeluar)("T24")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtTipeBayar, "Y2")
+        Dim dSaldo = GetSaldoTipeBayar("Y2")
+        Assert.That(f.txtSaldoTipeBayar.Value, [Is].EqualTo(dSaldo))
+        Perincian("Sewa toko", dSaldo + 1)
+        App.Click(f.SimpleButton1)
+        Assert.That(d.Messages, Has.Some.StartsWith("Saldo Bank FN tidak mencukupi."))
+        Assert.That(f.GridView1.RowCount, [Is].EqualTo(0))
+
+        Perincian("Sewa toko", 300000)
+        App.Click(f.SimpleButton1)
+        App.Click(f.cmdSimpan)
+        Assert.That(Nilai("SELECT NILAI FROM TKAS WHERE JFORM='2' AND NO_FAKTUR=@p0", f.txtFaktur.Text), [Is].EqualTo(300000), String.Join(" | ", d.Messages))
+        Assert.That(GetSaldoTipeBayar("Y2"), [Is].EqualTo(dSaldo - 300000))
+    End Sub
+End Class
