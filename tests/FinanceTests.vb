@@ -6,6 +6,7 @@ Public Class FinanceTests
     <OneTimeSetUp>
     Public Sub Data()
         ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('Y1','Kas FN','1'),('Y2','Bank FN','2')")
+        ExecuteSQLParam("UPDATE MTIPEBAYAR SET AC_KAS='11010000' WHERE KODE='Y1'")
         ' What the bank holds before the payments are made from it.
         ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','FN-BANK-AWAL',NOW(),'Y2',1000000)")
         ExecuteSQLParam("INSERT INTO TKASDETIL (JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT) VALUES ('1','FN-BANK-AWAL','Modal',1000000,NOW())")
@@ -75,5 +76,82 @@ Public Class FinanceTests
         App.Click(f.cmdSimpan)
         Assert.That(Nilai("SELECT NILAI FROM TKAS WHERE JFORM='2' AND NO_FAKTUR=@p0", f.txtFaktur.Text), [Is].EqualTo(300000), String.Join(" | ", d.Messages))
         Assert.That(GetSaldoTipeBayar("Y2"), [Is].EqualTo(dSaldo - 300000))
+    End Sub
+
+    ''' <summary>Adds one account line to the ledger voucher whose line entry opens next.</summary>
+    Private Sub Akun(Of T As Form)(ByVal sAkun As String, ByVal sKet As String, ByVal dJumlah As Double)
+        Tunggu()
+        d.OnDialog(Of T)(Sub(k)
+                             App.TypeInto(k.Controls.Find("txtAccount1", True)(0), sAkun)
+                             App.TypeInto(k.Controls.Find("txtKet", True)(0), sKet)
+                             Dim j = k.Controls.Find("txtJumlah", True)(0)
+                             App.TypeInto(j, dJumlah.ToString())
+                             App.PressKey(j, Keys.Enter)
+                             k.Close()
+                         End Sub)
+    End Sub
+
+    <Test>
+    Public Sub LedgerCashReceiptBooksItsAccountLinesAndPrints()
+        Dim f = Menu(Of frmKasMasukGL)("BarButtonItem212")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtRef, "MODAL FN")
+        App.TypeInto(f.txtTipeBayar, "Y1")
+        App.PressKey(f.txtTipeBayar, Keys.Enter)
+        Assert.That(Nilai("SELECT PERKIRAAN FROM TKASA WHERE NO_FAKTUR=@p0 AND JKAS='M'", f.txtFaktur.Text), [Is].EqualTo("11010000"), String.Join(" | ", d.Messages))
+
+        Akun(Of frmKasInput)("41010000", "Setoran modal", 1500000)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "PERKIRAAN"), Keys.F1)
+        App.Click(f.cmdSimpan)
+        Dim b = Baris("SELECT PERKIRAAN,KET,JUMLAH FROM TKASB WHERE NO_FAKTUR=@p0", f.txtFaktur.Text)
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("JUMLAH"), [Is].EqualTo(1500000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Cetakan("FPembayaran"), [Does].Contain(f.txtFaktur.Text).And.Contain("41010000").And.Contain("1,500,000"))
+    End Sub
+
+    <Test>
+    Public Sub LedgerCashPaymentBooksItsAccountLines()
+        Dim f = Menu(Of frmKasKeluarGL)("BarButtonItem213")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtTipeBayar, "Y1")
+        App.PressKey(f.txtTipeBayar, Keys.Enter)
+        Akun(Of frmKasInput)("19020100", "Sewa toko", 600000)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "PERKIRAAN"), Keys.F1)
+        App.Click(f.cmdSimpan)
+        Assert.That(Nilai("SELECT JKAS FROM TKASA WHERE NO_FAKTUR=@p0", f.txtFaktur.Text), [Is].EqualTo("K"), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT SUM(JUMLAH) FROM TKASB WHERE NO_FAKTUR=@p0 AND PERKIRAAN='19020100'", f.txtFaktur.Text), [Is].EqualTo(600000))
+        Assert.That(f.txtFaktur.Text, [Does].StartWith("KC-"))
+    End Sub
+
+    <Test>
+    Public Sub GeneralJournalBalancesDebitAndCreditAndRefusesAHeaderAccount()
+        Dim f = Menu(Of frmJurnalUmum)("BarButtonItem193")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtRef, "JURNAL FN")
+        App.PressKey(f.dtTgl, Keys.Enter)
+        ' 11000000 is a header account (TIPE 0): no journal line may go to it.
+        Akun(Of frmJurnalUmumInput)("11000000", "Kas", 500000)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "PERKIRAAN"), Keys.F1)
+        Assert.That(d.Messages, Has.Member("Invalid Account Jurnal"))
+        Assert.That(Nilai("SELECT COUNT(*) FROM TJURNALUMUMB WHERE VOUCHER=@p0", f.txtVoucher.Text), [Is].EqualTo(0))
+
+        Akun(Of frmJurnalUmumInput)("11010000", "Kas masuk", 500000)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "PERKIRAAN"), Keys.F1)
+        Assert.That(f.txtNetto.Value, [Is].EqualTo(500000))
+        Akun(Of frmJurnalUmumInput)("41010000", "Modal", 500000)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "PERKIRAAN"), Keys.F1)
+        Assert.That(f.txtNetto.Value, [Is].EqualTo(0))
+        App.Click(f.cmdSimpan)
+        Dim b = Baris("SELECT DC,DEBET,KREDIT FROM TJURNALUMUMB WHERE VOUCHER=@p0 ORDER BY PERKIRAAN", f.txtVoucher.Text)
+        Assert.That(b.Rows.Count, [Is].EqualTo(2), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("DC"), [Is].EqualTo("D"))
+        Assert.That(b.Rows(1)("KREDIT"), [Is].EqualTo(500000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Cetakan("FPembayaran"), [Does].Contain(f.txtVoucher.Text).And.Contain("41010000").And.Contain("500,000"))
     End Sub
 End Class

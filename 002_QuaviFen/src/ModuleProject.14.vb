@@ -372,15 +372,33 @@ Partial Module ModuleProject
     ''' Fills a table named sTable, which callers then read by that name and test for zero rows.
     ''' </summary>
     Private Function GetDataSetParam(ByVal sTable As String, ByVal sQuery As String, ByVal ParamArray oParams() As MySqlParameter) As DataSet
-        Dim oDS As New DataSet
-        Using oCmd As New MySqlCommand(sQuery, CON)
-            oCmd.Parameters.AddRange(oParams)
-            oCmd.CommandTimeout = 0
-            Using oDA As New MySqlDataAdapter(oCmd)
-                oDA.Fill(oDS, sTable)
-            End Using
-        End Using
-        Return oDS
+        Return OnCON(Function(oCon)
+                         Dim oDS As New DataSet
+                         Using oCmd As New MySqlCommand(sQuery, oCon)
+                             oCmd.Parameters.AddRange(oParams)
+                             oCmd.CommandTimeout = 0
+                             Using oDA As New MySqlDataAdapter(oCmd)
+                                 oDA.Fill(oDS, sTable)
+                             End Using
+                         End Using
+                         Return oDS
+                     End Function)
+    End Function
+
+    ''' <summary>
+    ''' Runs one command of these helpers on the shared CON while a transaction holds it open;
+    ''' otherwise (CON is closed between transactions) on CELLULAR's connection, opened behind its
+    ''' licence check as ExecuteSQL opens it and closed after the command.
+    ''' </summary>
+    Private Function OnCON(Of T)(ByVal fn As Func(Of MySqlConnection, T)) As T
+        If CON IsNot Nothing AndAlso CON.State = ConnectionState.Open Then Return fn(CON)
+        Dim sState() As String = OpenConnection().Split(";"c)
+        If sState(0) = "0" OrElse sState(0) = "1" Then Throw New InvalidOperationException(sState(sState.Length - 1))
+        Try
+            Return fn(CN)
+        Finally
+            CN.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -389,12 +407,14 @@ Partial Module ModuleProject
     ''' value is NULL, otherwise the raw value.
     ''' </summary>
     Private Function GetFieldValueParam(ByVal sTable As String, ByVal sKey As String, ByVal sValue As String, ByVal sField As String) As Object
-        Using oCmd As New MySqlCommand("SELECT " & sField & " FROM " & sTable & " WHERE " & sKey & "=@VAL LIMIT 1", CON)
-            oCmd.Parameters.AddWithValue("@VAL", sValue)
-            Dim oResult As Object = oCmd.ExecuteScalar()
-            If oResult Is Nothing OrElse IsDBNull(oResult) Then Return ""
-            Return oResult
-        End Using
+        Return OnCON(Function(oCon)
+                         Using oCmd As New MySqlCommand("SELECT " & sField & " FROM " & sTable & " WHERE " & sKey & "=@VAL LIMIT 1", oCon)
+                             oCmd.Parameters.AddWithValue("@VAL", sValue)
+                             Dim oResult As Object = oCmd.ExecuteScalar()
+                             If oResult Is Nothing OrElse IsDBNull(oResult) Then Return ""
+                             Return oResult
+                         End Using
+                     End Function)
     End Function
 
     ''' <summary>
@@ -402,10 +422,12 @@ Partial Module ModuleProject
     ''' text as in GetFieldValueParam.
     ''' </summary>
     Private Function bValidFieldValueParam(ByVal sTable As String, ByVal sKey As String, ByVal sValue As String) As Boolean
-        Using oCmd As New MySqlCommand("SELECT 1 FROM " & sTable & " WHERE " & sKey & "=@VAL LIMIT 1", CON)
-            oCmd.Parameters.AddWithValue("@VAL", sValue)
-            Return oCmd.ExecuteScalar() IsNot Nothing
-        End Using
+        Return OnCON(Function(oCon)
+                         Using oCmd As New MySqlCommand("SELECT 1 FROM " & sTable & " WHERE " & sKey & "=@VAL LIMIT 1", oCon)
+                             oCmd.Parameters.AddWithValue("@VAL", sValue)
+                             Return oCmd.ExecuteScalar() IsNot Nothing
+                         End Using
+                     End Function)
     End Function
 
 End Module

@@ -814,7 +814,7 @@ Partial Public Class frmJurnalUmum
 
         Dim dSaldo As Double = 0
         Dim rsLook As New DataSet
-        rsLook = GetVoucherDataSet("TJURNALUMUMB", "SELECT IFNULL(SUM(BAYAR),0) AS SALDO FROM TJURNALUMUMB WHERE VOUCHER=@VOUCHER", Me.txtVoucher.Text)
+        rsLook = GetVoucherDataSet("TJURNALUMUMB", "SELECT IFNULL(SUM(DEBET),0) AS SALDO FROM TJURNALUMUMB WHERE VOUCHER=@VOUCHER", Me.txtVoucher.Text)
         dSaldo = rsLook.Tables("TJURNALUMUMB").Rows(0).Item("SALDO")
 
         Dim sName(1) As String
@@ -840,7 +840,7 @@ Partial Public Class frmJurnalUmum
 
         Dim dSaldo As Double = 0
         Dim rsLook As New DataSet
-        rsLook = GetVoucherDataSet("TJURNALUMUMB", "SELECT IFNULL(SUM(SALDO_HUTANG),0) AS SALDO FROM TJURNALUMUMB WHERE VOUCHER=@VOUCHER", Me.txtVoucher.Text)
+        rsLook = GetVoucherDataSet("TJURNALUMUMB", "SELECT IFNULL(SUM(DEBET),0) AS SALDO FROM TJURNALUMUMB WHERE VOUCHER=@VOUCHER", Me.txtVoucher.Text)
         dSaldo = rsLook.Tables("TJURNALUMUMB").Rows(0).Item("SALDO")
 
         Dim sName(1) As String
