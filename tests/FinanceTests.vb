@@ -154,4 +154,42 @@ Public Class FinanceTests
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FPembayaran"), [Does].Contain(f.txtVoucher.Text).And.Contain("41010000").And.Contain("500,000"))
     End Sub
+
+    <Test>
+    Public Sub FixedAssetDepreciationRunsToAZeroBookValue()
+        Dim f = Menu(Of frmFixedAsset)("BarButtonItem192")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtKodeAktiva, "FA-FN1")
+        App.TypeInto(f.txtKet, "Etalase")
+        App.TypeInto(f.txtACCBiaya, "19020100")
+        App.TypeInto(f.txtACCAkum, "21020400")
+        App.TypeInto(f.txtNilaiPerolehan, "1000000")
+        App.TypeInto(f.txtBulan, "12")
+        App.PressKey(f.txtNilaiBuku, Keys.Enter)
+
+        Assert.That(Nilai("SELECT JFORM FROM TFIXEDULANGA WHERE KODE='FA-FN1'"), [Is].EqualTo("1"), String.Join(" | ", d.Messages))
+        Dim b = Baris("SELECT BIAYA,AKUM,NILAI_BUKU FROM TFIXEDULANGB WHERE KODE='FA-FN1' ORDER BY PERIOD")
+        Assert.That(b.Rows.Count, [Is].EqualTo(12))
+        Assert.That(CDbl(b.Rows(0)("BIAYA")), [Is].EqualTo(83333.33).Within(0.01))
+        Assert.That(CDbl(b.Rows(11)("AKUM")), [Is].EqualTo(1000000).Within(0.01))
+        Assert.That(CDbl(b.Rows(11)("NILAI_BUKU")), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub RecurringJournalSpreadsItsValueAndRefusesACodeInUse()
+        Dim f = Menu(Of frmJurnalBerulang)("BarButtonItem194")
+        For Each sBulan In {"12", "6"}
+            App.Click(f.cmdTambah)
+            App.TypeInto(f.txtKodeAktiva, "JB-FN1")
+            App.TypeInto(f.txtACC_DB, "19020100")
+            App.TypeInto(f.txtACC_CR, "11010000")
+            App.TypeInto(f.txtNilaiPerolehan, "1200000")
+            App.TypeInto(f.txtBulan, sBulan)
+            App.PressKey(f.txtNilaiBuku, Keys.Enter)
+            App.Click(f.cmdSimpan)
+        Next
+        Assert.That(d.LastMessage, [Is].EqualTo("Kode Aktiva sudah ada"))
+        Assert.That(Nilai("SELECT BULAN FROM TFIXEDULANGA WHERE KODE='JB-FN1' AND JFORM='2'"), [Is].EqualTo(12))
+        Assert.That(Nilai("SELECT COUNT(*) FROM TFIXEDULANGB WHERE KODE='JB-FN1' AND BIAYA=100000"), [Is].EqualTo(12))
+    End Sub
 End Class
