@@ -7,6 +7,11 @@ Public Class FinanceTests
     Public Sub Data()
         ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('Y1','Kas FN','1'),('Y2','Bank FN','2')")
         ExecuteSQLParam("UPDATE MTIPEBAYAR SET AC_KAS='11010000' WHERE KODE='Y1'")
+        ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AL2,TELP,FAX,AKTIF,TERM,HUTANG,AC_HUTANG) VALUES ('FN1','Supplier FN','','','','',1,30,1,'32010000')")
+        ' An opening payable of FN1, partly paid from cash (as the payables part writes them).
+        ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,TGL,SUPP,SALDO) VALUES ('AP-FN-1',NOW(),'FN1',400000)")
+        ExecuteSQLParam("INSERT INTO TPEMBAYARANA (VOUCHER,TGL) VALUES ('PV-FN-1',NOW())")
+        ExecuteSQLParam("INSERT INTO TPEMBAYARANB (VOUCHER,SUPP,NAMA,NO_FAKTUR,TIPE_BAYAR,SALDO_HUTANG,DISC,BAYAR,BIAYA) VALUES ('PV-FN-1','FN1','Supplier FN','AP-FN-1','Y1',400000,0,150000,0)")
         ' What the bank holds before the payments are made from it.
         ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','FN-BANK-AWAL',NOW(),'Y2',1000000)")
         ExecuteSQLParam("INSERT INTO TKASDETIL (JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT) VALUES ('1','FN-BANK-AWAL','Modal',1000000,NOW())")
@@ -40,6 +45,7 @@ Public Class FinanceTests
     <Test>
     Public Sub CashReceiptIsSavedWithItsLinesAndPrinted()
         Dim f = Menu(Of frmKasMasuk)("T23")
+        Dim dKas = GetSaldoTipeBayar("Y1")
         App.Click(f.cmdTambah)
         App.TypeInto(f.txtRef, "SETORAN FN")
         App.TypeInto(f.txtTipeBayar, "Y1")
@@ -52,7 +58,7 @@ Public Class FinanceTests
         Dim b = Baris("SELECT REF,TIPE_BAYAR,NILAI FROM TKAS WHERE JFORM='1' AND NO_FAKTUR=@p0", f.txtFaktur.Text)
         Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
         Assert.That(b.Rows(0)("NILAI"), [Is].EqualTo(2500000))
-        Assert.That(GetSaldoTipeBayar("Y1"), [Is].EqualTo(2500000))
+        Assert.That(GetSaldoTipeBayar("Y1"), [Is].EqualTo(dKas + 2500000))
 
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton6)
@@ -191,5 +197,97 @@ Public Class FinanceTests
         Assert.That(d.LastMessage, [Is].EqualTo("Kode Aktiva sudah ada"))
         Assert.That(Nilai("SELECT BULAN FROM TFIXEDULANGA WHERE KODE='JB-FN1' AND JFORM='2'"), [Is].EqualTo(12))
         Assert.That(Nilai("SELECT COUNT(*) FROM TFIXEDULANGB WHERE KODE='JB-FN1' AND BIAYA=100000"), [Is].EqualTo(12))
+    End Sub
+
+    <Test>
+    Public Sub TrialBalanceOpeningLinesKeepDebitAndCreditEven()
+        Dim f = Menu(Of frmNeracaSaldo)("BarButtonItem191")
+        Dim dNetto = f.txtNetto.Value
+        Akun(Of frmNeracaSaldoInput)("11010000", "Saldo awal kas", 2000000)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "PERKIRAAN"), Keys.F1)
+        Assert.That(f.txtNetto.Value, [Is].EqualTo(dNetto + 2000000), String.Join(" | ", d.Messages))
+        Akun(Of frmNeracaSaldoInput)("41010000", "Saldo awal modal", 2000000)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "PERKIRAAN"), Keys.F1)
+        Assert.That(f.txtNetto.Value, [Is].EqualTo(dNetto))
+        Assert.That(Nilai("SELECT KREDIT FROM TNERACASALDO WHERE PERKIRAAN='41010000' AND KET_BB='Saldo awal modal'"), [Is].EqualTo(2000000))
+    End Sub
+
+    <Test>
+    Public Sub LedgerPostingBooksTheOpeningPayable()
+        Dim f = Menu(Of frmPostingGL)("BarButtonItem207")
+        App.Click(f.SimpleButton1)
+        Assert.That(d.LastMessage, [Is].EqualTo("Proses Posting selesai."))
+        Dim b = Baris("SELECT CABANG,DEBET,KREDIT FROM TNERACATRADING WHERE NOBUK='AP-FN-1' AND ID_TRANSAKSI='A1'")
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("CABANG"), [Is].EqualTo("001"))
+        Assert.That(b.Rows(0)("KREDIT"), [Is].EqualTo(400000))
+    End Sub
+
+    <Test>
+    Public Sub GeneratedPaymentSettlesACashPurchaseAndNeedsAPaymentType()
+        ExecuteSQLParam("INSERT INTO TBELIA (NO_FAKTUR,TGL,SUPP,TERM,NETTO) VALUES ('PI-FN-1',NOW(),'FN1',0,750000)")
+        Dim f = Menu(Of frmGenerateKeuangan)("T26")
+        App.Click(f.CheckEdit0)
+        App.Click(f.SimpleButton1)
+        Assert.That(d.LastMessage, [Is].EqualTo("Tipe Bayar Pembelian tidak boleh kosong"))
+
+        App.TypeInto(f.txtTipeBayar1, "Y1")
+        App.Click(f.SimpleButton1)
+        Dim b = Baris("SELECT TIPE_BAYAR,SALDO_HUTANG,BAYAR FROM TPEMBAYARANB WHERE NO_FAKTUR='PI-FN-1'")
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("BAYAR"), [Is].EqualTo(750000))
+        Assert.That(f.MemoEdit1.Text, [Does].Contain("PI-FN-1"))
+    End Sub
+
+    <Test>
+    Public Sub HeldProfitIsKeptForTheMonth()
+        Dim f = Menu(Of frmProsesLRDitahan)("BarButtonItem223")
+        App.Click(f.SimpleButton1)
+        Assert.That(Nilai("SELECT COUNT(*) FROM TLR_DITAHAN WHERE MONTH(BLN)=MONTH(NOW()) AND YEAR(BLN)=YEAR(NOW())"), [Is].EqualTo(1), String.Join(" | ", d.Messages))
+    End Sub
+
+    <Test>
+    Public Sub TransferMovesMoneyBetweenPaymentTypesWithinTheBalance()
+        Dim f = Menu(Of frmTransferTipeBayar)("BarButtonItem245")
+        Dim dBank = GetSaldoTipeBayar("Y2"), dKas = GetSaldoTipeBayar("Y1")
+        For Each dNilai In {dBank + 1, 200000}
+            App.Click(f.cmdTambah)
+            App.TypeInto(f.txtTipeBayar_d, "Y2")
+            App.TypeInto(f.txtTipeBayar_s, "Y1")
+            App.TypeInto(f.txtNilaiTransfer, dNilai.ToString())
+            App.Click(f.cmdSimpan)
+        Next
+        Assert.That(d.Messages, Has.Some.StartsWith("Saldo Bank FN tidak mencukupi."))
+        Assert.That(GetSaldoTipeBayar("Y2"), [Is].EqualTo(dBank - 200000))
+        Assert.That(GetSaldoTipeBayar("Y1"), [Is].EqualTo(dKas + 200000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton6)
+        Assert.That(Cetakan("FTransferKasBank"), [Does].Contain(f.txtFaktur.Text).And.Contain("Bank FN").And.Contain("200,000"))
+    End Sub
+
+    <Test>
+    Public Sub HistoryOfDeletedPaymentLinesByVoucher()
+        ExecuteSQLParam("INSERT INTO DELETE_KEUANGAN (USER_NAME,TGL_DELETE,TIPE,VOUCHER,RELASI,NO_FAKTUR,BAYAR) VALUES ('ADMIN',NOW(),'PEMBAYARAN','PV-FN-DEL','FN1','PI-FN-9',125000)")
+        Dim f = Menu(Of frmHistorisDeleteKeuangan)("BarButtonItem128")
+        f.ImageComboBoxEdit1.SelectedIndex = 1
+        App.TypeInto(f.txtSN, "PV-FN-NONE")
+        App.PressKey(f.txtSN, Keys.Enter)
+        Assert.That(d.LastMessage, [Is].EqualTo("Voucher tidak ditemukan."))
+        App.TypeInto(f.txtSN, "PV-FN-DEL")
+        App.PressKey(f.txtSN, Keys.Enter)
+        Assert.That(f.GridView6.RowCount, [Is].EqualTo(1))
+        Assert.That(f.GridView6.GetRowCellValue(0, "NO_FAKTUR"), [Is].EqualTo("PI-FN-9"))
+    End Sub
+
+    <Test>
+    Public Sub DebtHistoryShowsWhatIsPaidAndWhatIsLeft()
+        Dim f = Menu(Of frmHistorisHutangPiutang)("BarButtonItem129")
+        App.TypeInto(f.txtSN, "AP-FN-1")
+        App.PressKey(f.txtSN, Keys.Enter)
+        Assert.That(f.txtNetto.Value, [Is].EqualTo(400000))
+        Assert.That(f.txtTotalBayar.Value, [Is].EqualTo(150000))
+        Assert.That(f.txtSisa.Value, [Is].EqualTo(250000))
+        Assert.That(f.txtStatus.Text, [Is].EqualTo("BELUM LUNAS"))
     End Sub
 End Class
