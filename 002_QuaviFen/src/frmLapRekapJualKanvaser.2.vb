@@ -148,10 +148,9 @@ Partial Public Class frmLapRekapJualKanvaser
             For a = 0 To oDS.Tables("TJUALA").Rows.Count - 1
                 frmProgress.PB.PerformStep()
                 frmProgress.PB.Update()
-                ' The INSERT has no column list, so the value order must match LREKAPJUAL's column
-                ' order: SORT1, SORT2, SORT3, QTY, SATUAN, TOTAL, DISC, ONGKOS, LAIN2, NETTO, then
-                ' SORT4 last.
-                sSQL = "INSERT INTO LREKAPJUAL VALUES ("
+                ' The values follow the column list: SORT1, SORT2, SORT3, QTY, SATUAN, TOTAL (as
+                ' GROSS), DISC, ONGKOS, LAIN2, NETTO, then SORT4 last.
+                sSQL = "INSERT INTO LREKAPJUAL(SORT1,SORT2,SORT3,QTY,SATUAN,GROSS,DISC,ONGKOS,LAIN2,NETTO,SORT4) VALUES ("
                 sSQL &= "'" & SqlText(oDS.Tables("TJUALA").Rows(a).Item("SORT1").ToString) & "',"
                 sSQL &= "'" & SqlText(oDS.Tables("TJUALA").Rows(a).Item("SORT2").ToString) & "',"
                 sSQL &= "'" & SqlText(oDS.Tables("TJUALA").Rows(a).Item("SORT3").ToString) & "',"
