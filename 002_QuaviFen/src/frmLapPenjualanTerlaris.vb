@@ -41,7 +41,7 @@ Public Class frmLapPenjualanTerlaris
     End Function
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
-        sSQL = "SELECT * FROM(" & vbCrLf
+        sSQL = "SELECT T1.KLP,T1.KODE,T1.NAMA,T1.GD,SUM(T1.QTY) AS QTY FROM(" & vbCrLf
         ' Each bound carries a time of day, while DATE() strips the time from the column. On load
         ' the range runs from the first of the month at 00:00:00 to the current moment.
         sSQL += "SELECT A.PELANGGAN,A.SALESMAN,A.TGL,B.KLP,B.KODE,B.NAMA,SUM(B.QTY) AS QTY,B.GD FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd HH:mm:ss") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
@@ -80,7 +80,7 @@ LEWATI_2:
 
         ' GD is part of the grouping, so one item sold from two warehouses shows as two bars. A
         ' count of 10 appends "LIMIT 10". Zero or a negative count adds no limit.
-        sSQL += "GROUP BY T1.KLP,T1.KODE,T1.NAMA,T1.GD ORDER BY T1.QTY DESC " & IIf(txtJumlah.Value > 0, "LIMIT " & txtJumlah.Value & " ", "") & vbCrLf
+        sSQL += "GROUP BY T1.KLP,T1.KODE,T1.NAMA,T1.GD ORDER BY QTY DESC " & IIf(txtJumlah.Value > 0, "LIMIT " & txtJumlah.Value & " ", "") & vbCrLf
         ' ShowChart reads the NAMA and QTY columns by name, so the final SELECT must keep those
         ' aliases.
         ShowChart("Grafik Penjualan Terlaris",
