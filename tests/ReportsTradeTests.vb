@@ -1,0 +1,441 @@
+Imports System.IO
+Imports QuaviFen
+
+''' <summary>
+''' What the report tests share: the rows of tests/ReportsData.sql (March 2019), loaded once a
+''' run; the report form that a menu item opens, with its period set to that month; and the text
+''' of the preview that its print button shows.
+''' </summary>
+Friend Module Reports
+    Friend ReadOnly Dari As New Date(2019, 3, 1)
+    Friend ReadOnly Sampai As New Date(2019, 3, 31)
+
+    ''' <summary>Loads the rows once a run, then starts the program behind the licence and the login.</summary>
+    Friend Sub StartWithData()
+        If Not CELLULAR.bValidFieldValue("MSUPPLIER", "KODE='RS1'") Then
+            Using d As New Dialogs()
+                Dim sql As String = File.ReadAllText(Path.Combine(TestSetup.RootFolder(), "tests", "ReportsData.sql"))
+                For Each s As String In sql.Split({";" & vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                    s = String.Join(vbLf, s.Split(vbLf(0)).Where(Function(l) Not l.StartsWith("--")))
+                    If s.Trim() <> "" Then CELLULAR.ExecuteSQL(s)
+                Next
+                Assert.That(d.Messages, [Is].Empty, "tests/ReportsData.sql")
+            End Using
+        End If
+        App.Start()
+    End Sub
+
+    ''' <summary>The form that the main window's menu item opens, its period set to March 2019.</summary>
+    Friend Function Open(Of T As Form)(ByVal item As String) As T
+        Dim f As T = DirectCast(App.OpenFromMenu(item), T)
+        For Each n As String In {"dtTgl_d", "dtTgl_s", "dtTgl"}
+            Dim c As Control = f.Controls.Find(n, True).FirstOrDefault()
+            If c IsNot Nothing Then DirectCast(c, DevExpress.XtraEditors.DateEdit).DateTime = If(n = "dtTgl_d", Dari, Sampai)
+        Next
+        Return f
+    End Function
+
+    ''' <summary>Clicks the button and returns the text that the report preview shows; closes both.</summary>
+    Friend Function Preview(ByVal button As Control) As String
+        App.Click(button)
+        Dim p As frmReportRibbon = Nothing
+        App.WaitUntil(Function()
+                          p = App.FindForm(Of frmReportRibbon)()
+                          Return p IsNot Nothing
+                      End Function, "the report preview")
+        Dim s As String = p.PrintControl1.Text
+        TestContext.Out.WriteLine(s)
+        p.Close()
+        button.FindForm().Close()
+        Return s
+    End Function
+
+    ''' <summary>The preview's line that begins with the text (after spaces), or "".</summary>
+    Friend Function LineOf(ByVal sText As String, ByVal sStart As String) As String
+        Return If(sText.Split({vbCrLf, vbLf}, StringSplitOptions.None).FirstOrDefault(Function(l) l.TrimStart().StartsWith(sStart)), "")
+    End Function
+End Module
+
+''' <summary>The stock, purchase, sales and profit reports, each run from its menu item over March 2019.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class ReportsTradeTests
+
+    <OneTimeSetUp>
+    Public Sub StartProgram()
+        Reports.StartWithData()
+    End Sub
+
+    <Test>
+    Public Sub SalesReportListsEachInvoiceWithItsNettoAndWhatWasPaid()
+        Dim f = Reports.Open(Of frmLapPenjualan)("BarButtonItem12")
+        f.cboSN.SelectedIndex = 1
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("TOKO REPORT JAYA").And.Contain("2,050,000").And.Contain("500,000").And.Contain("BELUM LUNAS"))
+        Assert.That(s, [Does].Contain("359000000000002"), "the serial under its line")
+        Assert.That(s, [Does].Not.Contain("RJ-K01"), "canvasser sales have their own report")
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("2,050,000").And.Contain("500,000"))
+    End Sub
+
+    <Test>
+    Public Sub SalesDetailReportListsTheItemLinesOfEachInvoice()
+        Dim f = Reports.Open(Of frmLapPenjualanDetil)("BarButtonItem73")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "SAMSUNG A10"), [Does].Contain("2,000,000"))
+        Assert.That(Reports.LineOf(s, "CASING A10"), [Does].Contain("50,000"))
+        Assert.That(Reports.LineOf(s, "Netto faktur"), [Does].Contain("2,050,000"))
+        Assert.That(Reports.LineOf(s, "Total netto"), [Does].Contain("2,125,000"), "with the canvasser invoice")
+    End Sub
+
+    <Test>
+    Public Sub CanvasserSalesReportListsOnlyTheCanvasserInvoices()
+        Dim f = Reports.Open(Of frmLapPenjualanKanvaser)("BarButtonItem15")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("LAPORAN PENJUALAN KANVASER"))
+        Assert.That(Reports.LineOf(s, "RJ-K01"), [Does].Contain("75,000"))
+        Assert.That(s, [Does].Not.Contain("RJ-001"))
+    End Sub
+
+    <Test>
+    Public Sub SalesBonusReportCountsTheQuantitiesSold()
+        Dim f = Reports.Open(Of frmLapBonusPenjualan)("BarButtonItem138")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("SAMSUNG A10"))
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].EndWith(" 3"))
+    End Sub
+
+    <Test>
+    Public Sub SalesBySupplierReportTracesEachSoldSerialToItsPurchase()
+        Dim f = Reports.Open(Of frmLapPenjualanSupplier)("BarButtonItem252")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("359000000000002").And.Contain("CV SUMBER REPORT").And.Contain("RB-001"))
+    End Sub
+
+    <Test>
+    Public Sub PurchaseReportListsEachInvoiceWithWhatWasPaid()
+        Dim f = Reports.Open(Of frmLapPembelian)("BarButtonItem9")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RB-001"), [Does].Contain("CV SUMBER REPORT").And.Contain("3,100,000").And.Contain("1,000,000").And.Contain("BELUM LUNAS"))
+    End Sub
+
+    <Test>
+    Public Sub PurchaseDetailReportListsTheSerialsOfEachLine()
+        Dim f = Reports.Open(Of frmLapPembelianDetil)("BarButtonItem70")
+        f.cboSN.SelectedIndex = 1
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "SAMSUNG A10"), [Does].Contain("3,000,000"))
+        Assert.That(s, [Does].Contain("359000000000002").And.Contain("359000000000003"))
+    End Sub
+
+    <Test>
+    Public Sub OpeningStockReportListsTheOpeningDocument()
+        Dim f = Reports.Open(Of frmLapPersediaanAwal)("BarButtonItem139")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RA-001"), [Does].Contain("CV SUMBER REPORT"))
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("1,100,000"))
+    End Sub
+
+    <Test>
+    Public Sub PurchaseRecapTotalsThePurchasesOfThePeriod()
+        Dim f = Reports.Open(Of frmLapRekapBeli)("BarButtonItem10")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain(" 12 ").And.Contain("3,100,000"))
+    End Sub
+
+    <Test>
+    Public Sub SalesRecapTotalsTheSalesOfThePeriod()
+        Dim f = Reports.Open(Of frmLapRekapJual)("BarButtonItem13")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain(" 6 ").And.Contain("2,125,000"))
+    End Sub
+
+    <Test>
+    Public Sub CanvasserSalesRecapTotalsTheCanvasserSales()
+        Dim f = Reports.Open(Of frmLapRekapJualKanvaser)("BarButtonItem16")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("75,000"))
+    End Sub
+
+    <Test>
+    Public Sub SupplierSalesRecapTotalsTheSalesBySupplier()
+        Dim fMain = App.FindForm(Of frmUtama)()
+        ' No menu item opens this report (see the part's notes); it opens as the menu opens the others.
+        Global.QuaviFen.My.MyProject.Forms.frmLapRekapJualSupplier.MdiParent = fMain
+        Global.QuaviFen.My.MyProject.Forms.frmLapRekapJualSupplier.Show()
+        Dim f = Global.QuaviFen.My.MyProject.Forms.frmLapRekapJualSupplier
+        f.dtTgl_d.DateTime = Reports.Dari : f.dtTgl_s.DateTime = Reports.Sampai
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("125,000"), "the counted items: the serials have their own report")
+    End Sub
+
+    <Test>
+    Public Sub PurchaseReturnReportsListTheReturnAndItsRecap()
+        Dim f = Reports.Open(Of frmLapReturPembelian)("BarButtonItem18")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RRB-001"), [Does].Contain("CV SUMBER REPORT"))
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("10,000"))
+        Dim r = Reports.Open(Of frmLapRekapReturBeli)("BarButtonItem19")
+        Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].Contain("10,000"))
+    End Sub
+
+    <Test>
+    Public Sub SalesReturnReportsListTheReturnAndItsRecap()
+        Dim f = Reports.Open(Of frmLapReturPenjualan)("BarButtonItem20")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RRJ-001"), [Does].Contain("TOKO REPORT JAYA"))
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("25,000"))
+        Dim r = Reports.Open(Of frmLapRekapReturJual)("BarButtonItem21")
+        Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].Contain("25,000"))
+    End Sub
+
+    <Test>
+    Public Sub PurchaseRefundReportListsTheRefundedSerial()
+        Dim f = Reports.Open(Of frmLapRefundPembelian)("BarButtonItem22")
+        f.cboSN.SelectedIndex = 1
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RFB-001"), [Does].Contain("CV SUMBER REPORT"))
+        Assert.That(Reports.LineOf(s, "SAMSUNG A10"), [Does].Contain("1,500,000").And.Contain("1,400,000"))
+        Assert.That(s, [Does].Contain("359000000000003"))
+    End Sub
+
+    <Test>
+    Public Sub SalesRefundReportListsTheRefundedSerial()
+        Dim f = Reports.Open(Of frmLapRefundPenjualan)("BarButtonItem23")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RFJ-001"), [Does].Contain("TOKO REPORT JAYA"))
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("100,000"))
+    End Sub
+
+    <Test>
+    Public Sub WarehouseTransferReportListsTheTransfer()
+        Dim f = Reports.Open(Of frmLapTransferGudang)("BarButtonItem8")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RT-001"), [Does].Contain("GUDANG PUSAT R").And.Contain("GUDANG CABANG R"))
+        Assert.That(Reports.LineOf(s, "CASING A10"), [Does].Contain(" 2 "))
+    End Sub
+
+    <Test>
+    Public Sub WarehouseTransferMarkUpReportListsTheTransfer()
+        Dim f = Reports.Open(Of frmLapTransferGudangMarkUP)("BarButtonItem250")
+        f.ComboBoxEdit1.SelectedIndex = 1
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RT-002"), [Does].Contain("GUDANG PUSAT R"))
+        Assert.That(Reports.LineOf(s, "SAMSUNG A10"), [Does].Contain("359000000000003").And.Contain("RB-001").And.Contain("1,500,000").And.Contain("1,600,000").And.Contain("100,000"))
+    End Sub
+
+    <Test>
+    Public Sub SerialSwapReportsListTheSwapsWithSupplierAndCustomer()
+        Dim f = Reports.Open(Of frmLapTukarSNBeli)("BarButtonItem11")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RTB-001"), [Does].Contain("359000000000003").And.Contain("359000000000009"))
+        Dim j = Reports.Open(Of frmLapTukarSNJual)("BarButtonItem14")
+        Assert.That(Reports.LineOf(Reports.Preview(j.SimpleButton1), "RTJ-001"), [Does].Contain("TOKO REPORT JAYA").And.Contain("359000000000002"))
+    End Sub
+
+    <Test>
+    Public Sub PointOfSaleReportListsThePaidBills()
+        Dim f = Reports.Open(Of frmLapPOS)("L20")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RPOS-001"), [Does].Contain("ADMIN"))
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("25,000"))
+    End Sub
+
+    <Test>
+    Public Sub ImeiListsOfPurchasesAndSalesListEachSerial()
+        Dim b = Reports.Open(Of frmLapDaftarImeiBeli)("BarButtonItem71")
+        Dim s = Reports.Preview(b.SimpleButton1)
+        Assert.That(s, [Does].Contain("359000000000002").And.Contain("359000000000003"))
+        Assert.That(Reports.LineOf(s, "Jumlah IMEI"), [Does].EndWith(" 2"))
+        Dim j = Reports.Open(Of frmLapDaftarImeiJual)("BarButtonItem74")
+        Assert.That(Reports.LineOf(Reports.Preview(j.SimpleButton1), "359000000000002"), [Does].Contain("2,000,000"))
+    End Sub
+
+    <Test>
+    Public Sub StockCardRunsTheBalanceOfAnItem()
+        Dim f = Reports.Open(Of frmLapKartuStock)("L3")
+        App.TypeInto(f.txtKlpBarang, "RAC")
+        App.TypeInto(f.txtKodeBarang, "R0001")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "04/03/2019"), [Does].Contain("RB-001").And.EndWith("10"))
+        Assert.That(Reports.LineOf(s, "Saldo akhir"), [Does].EndWith(" 4"))
+    End Sub
+
+    <Test>
+    Public Sub ItemHistoryListsTheDocumentsOfAnItem()
+        Dim f = Reports.Open(Of frmLapHistorisBarang)("L4")
+        App.TypeInto(f.txtKlpBarang, "RAC")
+        App.TypeInto(f.txtKodeBarang, "R0001")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("RB-001").And.Contain("RJ-001"))
+    End Sub
+
+    <Test>
+    Public Sub SerialHistoryListsTheDocumentsOfASerial()
+        Dim f = Reports.Open(Of frmLapHistorisSN)("L2")
+        App.TypeInto(f.txtSN, "359000000000002")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("RB-001").And.Contain("RJ-001"))
+        Dim a = Reports.Open(Of frmLapHistorisSNAll)("BarButtonItem131")
+        App.TypeInto(a.txtKlpBarang, "RHP")
+        App.TypeInto(a.txtKodeBarang, "R0001")
+        Assert.That(Reports.Preview(a.SimpleButton1), [Does].Contain("359000000000001").And.Contain("359000000000003"))
+    End Sub
+
+    <Test>
+    Public Sub StockMovementReportBalancesEachItem()
+        Dim f = Reports.Open(Of frmLapMutasiPersediaan)("L6")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "CASING A10"), [Does].Contain("10"))
+    End Sub
+
+    <Test>
+    Public Sub StockReportsListTheSerialsInStock()
+        Dim f = Reports.Open(Of frmLapPersediaanAkhir)("L5A")
+        f.cboSN.SelectedIndex = 1
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("359000000000001").And.Contain("359000000000003").And.Not.Contain("359000000000002"))
+        Dim g = Reports.Open(Of frmLapPersediaanAkhir2)("L5B")
+        Assert.That(Reports.LineOf(Reports.Preview(g.SimpleButton1), "SAMSUNG A10"), [Does].Contain(" 2 "))
+    End Sub
+
+    <Test>
+    Public Sub StockFormatReportListsTheSerialsInStock()
+        Dim f = Reports.Open(Of frmLapFormatPersediaan)("BarButtonItem145")
+        f.cboSN.SelectedIndex = 1
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("359000000000001"))
+    End Sub
+
+    <Test>
+    Public Sub MinimumStockReportListsTheItemsBelowTheirMinimum()
+        Dim f = Reports.Open(Of frmLapMinimalStock)("BarButtonItem144")
+        f.txtJumlah.Value = 3
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RHP"), [Does].Contain("SAMSUNG A10").And.EndWith("2 UNIT"))
+        Assert.That(s, [Does].Not.Contain("HEADSET X"), "five in stock, more than three")
+    End Sub
+
+    <Test>
+    Public Sub UnsoldItemsReportListsTheItemsWithoutSales()
+        Dim f = Reports.Open(Of frmLapBarangTidakBergerak)("L9")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("HEADSET X").And.Not.Contain("CASING A10"))
+    End Sub
+
+    <Test>
+    Public Sub BestSellersReportRanksTheItemsByQuantity()
+        Dim f = Reports.Open(Of frmLapPenjualanTerlaris2)("L8")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s.IndexOf("CASING A10"), [Is].LessThan(s.IndexOf("SAMSUNG A10")))
+    End Sub
+
+    <Test>
+    Public Sub SalesCommissionReportsComputeTheCommissionOfTheProfit()
+        Dim f = Reports.Open(Of frmLapKomisiSales)("L22")
+        f.txtKomisi.Value = 10
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("540,000").And.Contain("54,000"))
+        Dim r = Reports.Open(Of frmLapRekapKomisiSales)("L23")
+        r.txtKomisi.Value = 10
+        Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].Contain("1,105,000").And.EndWith("110,500"), "10% of the period's profit")
+    End Sub
+
+    <Test>
+    Public Sub ProfitReportsGiveTheProfitOfEachInvoice()
+        Dim f = Reports.Open(Of frmLapLabaRugi)("L18A")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("2,050,000").And.Contain("1,510,000").And.Contain("540,000"))
+        Assert.That(Reports.LineOf(s, "RRJ-001"), [Does].Contain("-25,000").And.Contain("-15,000"), "a return takes its profit back")
+        Assert.That(Reports.LineOf(s, "RTJ-001"), [Does].Contain("2,000,000").And.EndWith("1,000,000"), "a swap sells the new serial")
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].EndWith("1,605,000"))
+        Dim r = Reports.Open(Of frmLapRekapLabaRugi)("L18B")
+        Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].EndWith("1,105,000"))
+        Dim p = Reports.Open(Of frmLapLabaRugiSupplier)("BarButtonItem200")
+        Assert.That(Reports.Preview(p.SimpleButton1), [Does].Contain("CV SUMBER REPORT"))
+    End Sub
+
+    <Test>
+    Public Sub PurchaseProfitReportsFollowEachSerialFromPurchaseToSale()
+        Dim f = Reports.Open(Of frmLapLabaRugiPembelian)("BarButtonItem142")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "SAMSUNG A10              359000000000002"), [Does].Contain("RJ-001").And.Contain("500,000"))
+        Dim g = Reports.Open(Of frmLapLabaRugiPembelian2)("BarButtonItem222")
+        Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("359000000000002"))
+    End Sub
+
+    <Test>
+    Public Sub SerialProfitReportListsTheProfitOfEachSerial()
+        Dim f = Reports.Open(Of frmLapSNLabaRugi)("BarButtonItem204")
+        App.TypeInto(f.txtSN, "RB-001")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "SAMSUNG A10              359000000000002"), [Does].Contain("1,500,000").And.Contain("2,000,000").And.Contain("500,000").And.Contain("RJ-001"))
+    End Sub
+
+    <Test>
+    Public Sub TradeInReportListsTheTradeIns()
+        Dim f = Reports.Open(Of frmLapTukarTambah)("BarButtonItem147")
+        Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("RTT-001"))
+    End Sub
+
+    <Test>
+    Public Sub LogisticsReportsListTheShipments()
+        Dim f = Reports.Open(Of frmLapLogistik)("BarButtonItem228")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RL-001"), [Does].Contain("TOKO REPORT JAYA"))
+        Dim r = Reports.Open(Of frmLapRekapLogistik)("BarButtonItem229")
+        Assert.That(Reports.Preview(r.SimpleButton1), [Does].Contain("RL-001"))
+    End Sub
+
+    <Test>
+    Public Sub BundleStockReportListsTheBundles()
+        Dim f = Reports.Open(Of frmLapStockBundle)("BarButtonItem232")
+        Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("RBD-001"))
+    End Sub
+
+    <Test>
+    Public Sub MonthlySalesChartPlotsTheNettoOfEachDay()
+        Dim f = Reports.Open(Of frmLapGrafikJualBulanan)("L10")
+        f.cboBulan.SelectedIndex = 2
+        App.TypeInto(f.cboTahun, "2019")
+        App.Click(f.SimpleButton1)
+        Dim c = App.FindForm(Of frmChart)()
+        Dim pts = c.CC.Series(0).Points
+        Assert.That(pts.Count, [Is].EqualTo(31))
+        Assert.That(CDbl(pts(9).Values(0)), [Is].EqualTo(2050000), "10 March")
+        Assert.That(CDbl(pts(11).Values(0)), [Is].EqualTo(75000), "12 March")
+        c.Close()
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub BestSellersChartPlotsTheQuantitiesSold()
+        Dim f = Reports.Open(Of frmLapPenjualanTerlaris)("L11")
+        App.Click(f.SimpleButton1)
+        Dim c = App.FindForm(Of frmChart)()
+        Dim pts = c.CC.Series(0).Points
+        Dim casing = pts.Where(Function(p) CStr(p.Argument).Contains("CASING A10")).Sum(Function(p) CDbl(p.Values(0)))
+        Assert.That(casing, [Is].EqualTo(6), "two on RJ-001, three on RJ-K01, one at the point of sale")
+        c.Close()
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub ShippedSalesListShowsTheInvoicesSentByCourierAndPrintsIt()
+        Dim f = Reports.Open(Of frmLapPenjualanKirimExpedisi)("BarButtonItem236")
+        f.ImageComboBoxEdit1.SelectedIndex = 0
+        App.Click(f.SimpleButton1)
+        Assert.That(f.GridView6.RowCount, [Is].EqualTo(1))
+        Assert.That(f.GridView6.GetRowCellValue(0, "NO_FAKTUR"), [Is].EqualTo("RJ-001"))
+        App.Click(f.SimpleButton3)
+        Dim p = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Text = "Preview")
+        Assert.That(p.Controls(0).Text, [Does].Contain("RJ-001").And.Contain("JNE"))
+        p.Close()
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub WarehouseSerialListShowsTheSerialsInStock()
+        Dim f = Reports.Open(Of frmLapPersediaanGudang)("BarButtonItem251")
+        App.TypeInto(f.txtGD, "R1")
+        App.Click(f.SimpleButton3)
+        Dim sns = Enumerable.Range(0, f.GridView1.RowCount).Select(Function(i) CStr(f.GridView1.GetRowCellValue(i, "SN"))).ToList()
+        Assert.That(sns, [Is].EquivalentTo({"359000000000001", "359000000000003"}))
+        f.Close()
+    End Sub
+End Class
