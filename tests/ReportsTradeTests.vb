@@ -10,9 +10,13 @@ Friend Module Reports
     Friend ReadOnly Dari As New Date(2019, 3, 1)
     Friend ReadOnly Sampai As New Date(2019, 3, 31)
 
-    ''' <summary>Loads the rows once a run, then starts the program behind the licence and the login.</summary>
+    ''' <summary>
+    ''' Starts the program behind the licence and the login, with the rows loaded once a run (after a
+    ''' first start, which creates the ledger tables; the menu shows what the rows' settings allow).
+    ''' </summary>
     Friend Sub StartWithData()
         If Not CELLULAR.bValidFieldValue("MSUPPLIER", "KODE='RS1'") Then
+            App.Start()
             Using d As New Dialogs()
                 Dim sql As String = File.ReadAllText(Path.Combine(TestSetup.RootFolder(), "tests", "ReportsData.sql"))
                 For Each s As String In sql.Split({";" & vbLf}, StringSplitOptions.RemoveEmptyEntries)
@@ -56,14 +60,36 @@ Friend Module Reports
     End Function
 End Module
 
-''' <summary>The stock, purchase, sales and profit reports, each run from its menu item over March 2019.</summary>
-<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
-Public Class ReportsTradeTests
+''' <summary>
+''' Report tests start the program once with the rows of tests/ReportsData.sql; each test runs with
+''' a Dialogs that answers the program's message boxes and leaves only the main window open.
+''' </summary>
+Public MustInherit Class ReportsFixture
+    Protected d As Dialogs
 
     <OneTimeSetUp>
     Public Sub StartProgram()
         Reports.StartWithData()
     End Sub
+
+    <SetUp>
+    Public Sub AnswerBoxes()
+        d = New Dialogs()
+    End Sub
+
+    <TearDown>
+    Public Sub CloseReports()
+        d.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not TypeOf x Is frmUtama).ToList()
+            f.Close()
+        Next
+    End Sub
+End Class
+
+''' <summary>The stock, purchase, sales and profit reports, each run from its menu item over March 2019.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class ReportsTradeTests
+    Inherits ReportsFixture
 
     <Test>
     Public Sub SalesReportListsEachInvoiceWithItsNettoAndWhatWasPaid()

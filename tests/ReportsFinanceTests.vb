@@ -1,0 +1,254 @@
+Imports QuaviFen
+
+''' <summary>The payables, receivables, cash and ledger reports, each run from its menu item over March 2019.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class ReportsFinanceTests
+    Inherits ReportsFixture
+
+    <Test>
+    Public Sub PayablesReportGivesEachInvoicesBalance()
+        Dim f = Reports.Open(Of frmLapHutangDagang)("BarButtonItem24")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RB-001"), [Does].Contain("3,100,000").And.Contain("1,000,000").And.Contain("2,100,000"))
+    End Sub
+
+    <Test>
+    Public Sub ReceivablesReportsGiveEachInvoicesBalance()
+        Dim f = Reports.Open(Of frmLapPiutangDagang)("BarButtonItem32")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RJ-001"), [Does].Contain("2,050,000").And.Contain("500,000").And.Contain("1,550,000"))
+        Dim g = Reports.Open(Of frmLapPiutangDagang2)("BarButtonItem224")
+        Assert.That(Reports.LineOf(Reports.Preview(g.SimpleButton1), "RJ-001"), [Does].Contain("2,050,000"))
+    End Sub
+
+    <Test>
+    Public Sub PayablesAndReceivablesRecapsTotalEachParty()
+        Dim h = Reports.Open(Of frmLapRekapHutangDagang)("BarButtonItem25")
+        Assert.That(Reports.LineOf(Reports.Preview(h.SimpleButton1), "RS1"), [Does].Contain("CV SUMBER REPORT"))
+        Dim p = Reports.Open(Of frmLapRekapPiutangDagang)("BarButtonItem33")
+        Assert.That(Reports.LineOf(Reports.Preview(p.SimpleButton1), "RP1"), [Does].Contain("TOKO REPORT JAYA"))
+    End Sub
+
+    <Test>
+    Public Sub PayablesDetailListsThePaymentsOfEachInvoice()
+        Dim f = Reports.Open(Of frmLapHutangDagangDetil)("BarButtonItem69")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RPB-001"), [Does].Contain("1,000,000"))
+    End Sub
+
+    <Test>
+    Public Sub ReceivablesDetailListsTheReceiptsOfEachInvoice()
+        Dim f = Reports.Open(Of frmLapPiutangDagangDetil)("BarButtonItem72")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RPN-001"), [Does].Contain("500,000"))
+    End Sub
+
+    <Test>
+    Public Sub PaymentReportListsThePaymentsOfThePeriod()
+        Dim f = Reports.Open(Of frmLapPembayaran)("BarButtonItem30")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RB-001"), [Does].Contain("RPB-001").And.Contain("1,000,000"))
+    End Sub
+
+    <Test>
+    Public Sub ReceiptReportListsTheReceiptsOfThePeriod()
+        Dim f = Reports.Open(Of frmLapPenerimaan)("BarButtonItem36")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RJ-001"), [Does].Contain("RPN-001").And.Contain("500,000"))
+    End Sub
+
+    <Test>
+    Public Sub DebitAndCreditNoteReportsListTheNotes()
+        Dim d = Reports.Open(Of frmLapNotaDebet)("BarButtonItem31")
+        Assert.That(Reports.LineOf(Reports.Preview(d.SimpleButton1), "RFB-001"), [Does].Contain("RND-001").And.Contain("100,000"))
+        Dim k = Reports.Open(Of frmLapNotaKredit)("BarButtonItem37")
+        Assert.That(Reports.LineOf(Reports.Preview(k.SimpleButton1), "RFJ-001"), [Does].Contain("RNK-001").And.Contain("100,000"))
+    End Sub
+
+    <Test>
+    Public Sub OpeningPayableAndReceivableReportsListTheOpeningInvoices()
+        Dim h = Reports.Open(Of frmLapHutangAwal)("BarButtonItem219")
+        Assert.That(Reports.LineOf(Reports.Preview(h.SimpleButton1), "RHA-001"), [Does].Contain("CV SUMBER REPORT").And.Contain("500,000"))
+        Dim p = Reports.Open(Of frmLapPiutangAwal)("BarButtonItem220")
+        Assert.That(Reports.LineOf(Reports.Preview(p.SimpleButton1), "RPA-001"), [Does].Contain("TOKO REPORT JAYA").And.Contain("300,000"))
+    End Sub
+
+    <Test>
+    Public Sub PayableAndReceivableCardsRunTheBalanceOfAParty()
+        Dim h = Reports.Open(Of frmLapKartuHutang)("BarButtonItem26")
+        App.TypeInto(h.txtSupp, "RS1")
+        Dim s = Reports.Preview(h.SimpleButton1)
+        Assert.That(s, [Does].Contain("RB-001").And.Contain("RPB-001"))
+        Dim p = Reports.Open(Of frmLapKartuPiutang)("BarButtonItem34")
+        App.TypeInto(p.txtPelanggan, "RP1")
+        Assert.That(Reports.Preview(p.SimpleButton1), [Does].Contain("RJ-001").And.Contain("RPN-001"))
+    End Sub
+
+    <Test>
+    Public Sub AgeingReportsSpreadTheOpenInvoicesOverTheirAge()
+        Dim h = Reports.Open(Of frmLapUmurHutang)("BarButtonItem27")
+        h.dtTgl.DateTime = New Date(2019, 5, 15)
+        h.chkNoFaktur.Checked = True
+        Dim s = Reports.Preview(h.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RB-001"), [Does].Contain("2,100,000"), "42 days past due, less what was paid")
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("2,600,000").And.EndWith("2,610,000"), "31 - 60 days: RB-001 and RHA-001")
+        Dim p = Reports.Open(Of frmLapUmurPiutang)("BarButtonItem35")
+        p.dtTgl.DateTime = New Date(2019, 5, 15)
+        p.chkNoFaktur.Checked = True
+        Assert.That(Reports.LineOf(Reports.Preview(p.SimpleButton1), "RJ-001"), [Does].Contain("1,550,000"))
+    End Sub
+
+    <Test>
+    Public Sub DueDateReportListsTheOpenInvoices()
+        Dim f = Reports.Open(Of frmLapJatuhTempo)("L12")
+        f.cboBatasan.SelectedIndex = 2
+        Assert.That(Reports.Preview(f.SimpleButton2), [Does].Contain("RB-001"))
+    End Sub
+
+    <Test>
+    Public Sub DailyCashReportTotalsTheCashOfThePeriod()
+        Dim f = Reports.Open(Of frmLapKasHarian)("BarButtonItem93")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "Pembayaran hutang"), [Does].Contain("1,000,000"))
+        Assert.That(Reports.LineOf(s, "Penerimaan piutang"), [Does].Contain("500,000"))
+    End Sub
+
+    <Test>
+    Public Sub CashInAndOutReportsListTheCashDocuments()
+        Dim m = Reports.Open(Of frmLapKasMasuk)("L16A")
+        Assert.That(Reports.LineOf(Reports.Preview(m.SimpleButton1), "SEWA ETALASE"), [Does].Contain("200,000"))
+        Dim k = Reports.Open(Of frmLapKasKeluar)("L16B")
+        Assert.That(Reports.LineOf(Reports.Preview(k.SimpleButton1), "LISTRIK"), [Does].Contain("50,000"))
+    End Sub
+
+    <Test>
+    Public Sub CashMovementReportRunsTheBalanceOfEachPaymentType()
+        Dim f = Reports.Open(Of frmLapMutasiKas)("L17A")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("RPB-001").And.Contain("RPN-001"))
+    End Sub
+
+    <Test>
+    Public Sub BankMovementReportListsTheBankReceipts()
+        ' No menu item opens this report (see the part's notes); it opens as the menu opens the others.
+        Dim f = Global.QuaviFen.My.MyProject.Forms.frmLapMutasiBank
+        f.MdiParent = App.FindForm(Of frmUtama)()
+        f.Show()
+        f.dtTgl_d.DateTime = Reports.Dari : f.dtTgl_s.DateTime = Reports.Sampai
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("MUTASI BANK"))
+        Assert.That(Reports.LineOf(s, "25/03/2019 RPN-001"), [Does].Contain("500,000"))
+        Assert.That(s, [Does].Not.Contain("RPB-001"), "paid in cash")
+    End Sub
+
+    <Test>
+    Public Sub TransactionReportTotalsEachKindOfDocument()
+        Dim f = Reports.Open(Of frmLapTransaksi)("BarButtonItem94")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RB-001"), [Does].Contain("3,100,000"))
+        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("2,050,000"))
+    End Sub
+
+    <Test>
+    Public Sub DownPaymentReportsListTheDownPayments()
+        Dim b = Reports.Open(Of frmLapUMukaBeli)("BarButtonItem110")
+        Assert.That(Reports.LineOf(Reports.Preview(b.SimpleButton1), "RUB-001"), [Does].Contain("250,000"))
+        Dim j = Reports.Open(Of frmLapUMukaJual)("BarButtonItem111")
+        Assert.That(Reports.LineOf(Reports.Preview(j.SimpleButton1), "RUJ-001"), [Does].Contain("150,000"))
+        Dim g = Reports.Open(Of frmLapGiro)("BarButtonItem124")
+        Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("RUB-001"))
+    End Sub
+
+    <Test>
+    Public Sub NoteCutReportsListTheCutsOfSupplierAndCustomer()
+        Dim s1 = Reports.Open(Of frmLapPotongNota2Supp)("BarButtonItem171")
+        Assert.That(Reports.LineOf(Reports.Preview(s1.SimpleButton1), "RRS-01"), [Does].Contain("300,000"))
+        Dim p1 = Reports.Open(Of frmLapPotongNota2Pelanggan)("BarButtonItem177")
+        Assert.That(Reports.LineOf(Reports.Preview(p1.SimpleButton1), "RRP-01"), [Does].Contain("200,000"))
+        Dim rs = Reports.Open(Of frmLapRekapPotongNota2Supp)("BarButtonItem202")
+        Assert.That(Reports.LineOf(Reports.Preview(rs.SimpleButton1), "Grand Total"), [Does].Contain("300,000"))
+        Dim rp = Reports.Open(Of frmLapRekapPotongNota2Pelanggan)("BarButtonItem201")
+        Assert.That(Reports.LineOf(Reports.Preview(rp.SimpleButton1), "Grand Total"), [Does].Contain("200,000"))
+    End Sub
+
+    <Test>
+    Public Sub NoteCutBalanceReportsListWhatIsLeftOfEachCut()
+        Dim s1 = Reports.Open(Of frmLapSaldoPotongNotaSupplier)("BarButtonItem179")
+        Assert.That(Reports.LineOf(Reports.Preview(s1.SimpleButton1), "RPS-001"), [Does].Contain("300,000"))
+        Dim p1 = Reports.Open(Of frmLapSaldoPotongNotaPelanggan)("BarButtonItem180")
+        Assert.That(Reports.LineOf(Reports.Preview(p1.SimpleButton1), "RPP-001"), [Does].Contain("200,000"))
+    End Sub
+
+    <Test>
+    Public Sub ServiceNoteCutReportsListTheServiceCuts()
+        Dim s1 = Reports.Open(Of frmLapPotongNotaSupplier)("BarButtonItem150")
+        Assert.That(Reports.LineOf(Reports.Preview(s1.SimpleButton1), "RSS-001"), [Does].Contain("1,350,000"))
+        Dim p1 = Reports.Open(Of frmLapPotongNotaPelanggan)("BarButtonItem149")
+        Assert.That(Reports.LineOf(Reports.Preview(p1.SimpleButton1), "RSP-001"), [Does].Contain("TOKO REPORT JAYA").And.Contain("2,000,000"))
+    End Sub
+
+    <Test>
+    Public Sub PointReportsCountThePointsOfEachParty()
+        Dim p = Reports.Open(Of frmLapPoinPelanggan)("BarButtonItem143")
+        Assert.That(Reports.Preview(p.SimpleButton1), [Does].Contain("TOKO REPORT JAYA"))
+        Dim s1 = Reports.Open(Of frmLapPoinSupplier)("BarButtonItem141")
+        Assert.That(Reports.Preview(s1.SimpleButton1), [Does].Contain("CV SUMBER REPORT"))
+    End Sub
+
+    <Test>
+    Public Sub OpeningStockRecapTotalsTheOpeningStock()
+        Dim f = Reports.Open(Of frmLapRekapAwal)("BarButtonItem140")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "Grand Total"), [Does].Contain("1,100,000"))
+    End Sub
+
+    <Test>
+    Public Sub GeneralJournalReportListsTheJournals()
+        Dim f = Reports.Open(Of frmLapJurnalUmum)("BarButtonItem214")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RJU-001"), [Does].Contain("31/03/2019"))
+        Assert.That(Reports.LineOf(s, "82010000"), [Does].Contain("BIAYA GAJI").And.Contain("400,000"))
+    End Sub
+
+    <Test>
+    Public Sub LedgerReportsRunTheBalanceOfEachAccount()
+        Dim f = Reports.Open(Of frmLapBukuBesar)("BarButtonItem196")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "15/03/2019 RKG-001"), [Does].Contain("KAS KELUAR - ONGKIR CASING").And.EndWith("-75,000"))
+        Assert.That(Reports.LineOf(s, "31/03/2019 RJU-001"), [Does].EndWith("-2,475,000"), "the balance runs down the account")
+        Dim n = Reports.Open(Of frmLapNeracaPercobaan)("BarButtonItem195")
+        Assert.That(Reports.LineOf(Reports.Preview(n.SimpleButton1), "8201.0000"), [Does].Contain("BIAYA GAJI").And.EndWith("400,000"))
+    End Sub
+
+    <Test>
+    Public Sub CashLedgerReportListsTheCashVouchers()
+        Dim f = Reports.Open(Of frmLapKasGL)("BarButtonItem217")
+        f.cboTgl.SelectedIndex = 1
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "81010000"), [Does].Contain("ONGKIR CASING").And.Contain("75,000"))
+    End Sub
+
+    <Test>
+    Public Sub FixedAssetAndRecurringJournalReportsListTheirSchedules()
+        Dim a = Reports.Open(Of frmLapAktivaTetap)("BarButtonItem215")
+        Assert.That(Reports.LineOf(Reports.Preview(a.SimpleButton1), "RFA-001"), [Does].Contain("LAPTOP KASIR").And.Contain("12,000,000"))
+        Dim j = Reports.Open(Of frmLapJurnalBerulang)("BarButtonItem216")
+        Assert.That(Reports.LineOf(Reports.Preview(j.SimpleButton1), "RFU-001"), [Does].Contain("SEWA RUKO"))
+    End Sub
+
+    <Test>
+    Public Sub LedgerProfitAndLossAndBalanceSheetFollowTheirFormats()
+        Dim f = Reports.Open(Of frmLapGLLabaRugi)("BarButtonItem205")
+        f.cboBulan.SelectedIndex = 2
+        f.cboTahun.SelectedIndex = f.cboTahun.Properties.Items.IndexOf(f.cboTahun.Properties.Items.GetItem(2019))
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "61000000"), [Does].Contain("PEMBELIAN").And.Contain("3,100,000"))
+        Assert.That(Reports.LineOf(s, "82010000"), [Does].Contain("BIAYA GAJI").And.Contain("400,000"))
+        Dim n = Reports.Open(Of frmLapGLNeracaSaldo)("BarButtonItem206")
+        n.cboBulan.SelectedIndex = 2
+        n.cboTahun.SelectedIndex = n.cboTahun.Properties.Items.IndexOf(n.cboTahun.Properties.Items.GetItem(2019))
+        Assert.That(Reports.Preview(n.SimpleButton1), [Does].Contain("KAS BESAR"))
+    End Sub
+
+    <Test>
+    Public Sub TransactionProfitReportGivesTheProfitOfEachSale()
+        Dim f = Reports.Open(Of frmLapTRLabaRugi)("BarButtonItem203")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RJ-001"), [Does].Contain("2,050,000").And.Contain("540,000"))
+    End Sub
+End Class
