@@ -464,4 +464,70 @@ Public Class ReportsTradeTests
         Assert.That(sns, [Is].EquivalentTo({"359000000000001", "359000000000003"}))
         f.Close()
     End Sub
+
+    <Test>
+    Public Sub ReportsThatNeedASubjectRefuseToRunWithoutIt()
+        Dim k = Reports.Open(Of frmLapKartuStock)("L3")
+        App.Click(k.SimpleButton1)
+        Assert.That(d.LastMessage, [Is].EqualTo("Cari kelompok barang dahulu.."))
+        Dim h = Reports.Open(Of frmLapHistorisSN)("L2")
+        App.Click(h.SimpleButton1)
+        Assert.That(d.LastMessage, [Is].EqualTo("Cari Serial Number dahulu.."))
+        Dim c = Reports.Open(Of frmLapKomisiSales)("L22")
+        c.txtKomisi.Value = 150
+        App.Click(c.SimpleButton1)
+        Assert.That(d.LastMessage, [Is].EqualTo("Persentase hanya bisa sampai 100%"))
+        Assert.That(App.FindForm(Of frmReportRibbon)(), [Is].Null, "no preview")
+    End Sub
+
+    <Test>
+    Public Sub SerialsShowOnlyWhenTheDetailIsAskedFor()
+        Dim f = Reports.Open(Of frmLapPenjualan)("BarButtonItem12")
+        f.cboSN.SelectedIndex = 0
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("2,050,000"))
+        Assert.That(s, [Does].Not.Contain("359000000000002").And.Not.Contain("CASING A10"))
+    End Sub
+
+    <Test>
+    Public Sub AReversedPeriodGivesAnEmptyReport()
+        Dim f = Reports.Open(Of frmLapPenjualan)("BarButtonItem12")
+        f.dtTgl_d.DateTime = Reports.Sampai
+        f.dtTgl_s.DateTime = Reports.Dari
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Contain("31/03/2019 - 01/03/2019").And.Not.Contain("RJ-001"))
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].EndWith(" 0              0"))
+    End Sub
+
+    <Test>
+    Public Sub TheReportFilterKeepsOnlyTheChosenSupplier()
+        Dim f = Reports.Open(Of frmLapDaftarImeiBeli)("BarButtonItem71")
+        App.TypeInto(f.txtSupp_d, "RS1")
+        Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("359000000000002"))
+        Dim g = Reports.Open(Of frmLapDaftarImeiBeli)("BarButtonItem71")
+        App.TypeInto(g.txtSupp_d, "RS9")
+        Dim s = Reports.Preview(g.SimpleButton1)
+        Assert.That(s, [Does].Not.Contain("RB-001"))
+        Assert.That(Reports.LineOf(s, "Total IMEI"), [Does].Contain(" 0 "))
+    End Sub
+
+    <Test>
+    Public Sub WarehouseRightsLimitTheSalesReport()
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MLOGIN_GD='0'")
+        Try
+            Dim f = Reports.Open(Of frmLapPenjualan)("BarButtonItem12")
+            App.TypeInto(f.txtGD, "R1")
+            App.Click(f.SimpleButton1)
+            Assert.That(d.LastMessage, [Is].EqualTo("Gudang tidak terdaftar untuk user 'ADMIN'"))
+            Assert.That(App.FindForm(Of frmReportRibbon)(), [Is].Null)
+            f.Close()
+
+            CELLULAR.ExecuteSQL("INSERT INTO MLOGIN_GD (UID,GD,NAMA) VALUES ('ADMIN','R2','GUDANG CABANG R')")
+            Dim g = Reports.Open(Of frmLapPenjualan)("BarButtonItem12")
+            Assert.That(Reports.Preview(g.SimpleButton1), [Does].Not.Contain("RJ-001"), "sold from R1, which the user may not see")
+        Finally
+            CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MLOGIN_GD='1'")
+            CELLULAR.ExecuteSQL("DELETE FROM MLOGIN_GD WHERE UID='ADMIN' AND GD='R2'")
+        End Try
+    End Sub
 End Class
