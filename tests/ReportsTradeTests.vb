@@ -54,6 +54,24 @@ Friend Module Reports
         Return s
     End Function
 
+    ''' <summary>
+    ''' Answers the next Save dialog as the user does: types the file name into its name box and
+    ''' clicks its Save button (Mono's file dialog is a form of its own, shown modal).
+    ''' </summary>
+    Friend Sub SaveAs(ByVal sFile As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm")
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               Dim hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                               Dim dlg As Object = f.GetType().GetField("owner", hidden).GetValue(f)
+                               DirectCast(GetType(FileDialog).GetField("fileNameComboBox", hidden).GetValue(dlg), Control).Text = sFile
+                               DirectCast(GetType(FileDialog).GetField("openSaveButton", hidden).GetValue(dlg), Button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     ''' <summary>The preview's line that begins with the text (after spaces), or "".</summary>
     Friend Function LineOf(ByVal sText As String, ByVal sStart As String) As String
         Return If(sText.Split({vbCrLf, vbLf}, StringSplitOptions.None).FirstOrDefault(Function(l) l.TrimStart().StartsWith(sStart)), "")
@@ -456,12 +474,19 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
-    Public Sub WarehouseSerialListShowsTheSerialsInStock()
+    Public Sub WarehouseSerialListShowsTheSerialsInStockAndExportsThem()
         Dim f = Reports.Open(Of frmLapPersediaanGudang)("BarButtonItem251")
         App.TypeInto(f.txtGD, "R1")
         App.Click(f.SimpleButton3)
         Dim sns = Enumerable.Range(0, f.GridView1.RowCount).Select(Function(i) CStr(f.GridView1.GetRowCellValue(i, "SN"))).ToList()
         Assert.That(sns, [Is].EquivalentTo({"359000000000001", "359000000000003"}))
+
+        Dim sFile As String = Path.Combine(Path.GetTempPath(), "persediaan-gudang-" & Guid.NewGuid().ToString("N") & ".xls")
+        Reports.SaveAs(sFile)
+        App.Click(f.SimpleButton4)
+        Assert.That(d.LastMessage, [Is].EqualTo("Berhasil Export ke Excel..."))
+        Assert.That(Text.Encoding.ASCII.GetString(File.ReadAllBytes(sFile)), [Does].Contain("359000000000003"))
+        File.Delete(sFile)
         f.Close()
     End Sub
 
