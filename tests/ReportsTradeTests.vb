@@ -460,7 +460,7 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
-    Public Sub ShippedSalesListShowsTheInvoicesSentByCourierAndPrintsIt()
+    Public Sub ShippedSalesListShowsPrintsAndSavesTheCourierOfEachInvoice()
         Dim f = Reports.Open(Of frmLapPenjualanKirimExpedisi)("BarButtonItem236")
         f.ImageComboBoxEdit1.SelectedIndex = 0
         App.Click(f.SimpleButton1)
@@ -470,6 +470,12 @@ Public Class ReportsTradeTests
         Dim p = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Text = "Preview")
         Assert.That(p.Controls(0).Text, [Does].Contain("RJ-001").And.Contain("JNE"))
         p.Close()
+
+        ' The courier note is edited in the grid and saved to the invoice.
+        f.GridView6.SetRowCellValue(0, "KIRIM_KET", "TIKI")
+        f.GridView6.UpdateCurrentRow()
+        Assert.That(CELLULAR.GetFieldValue("TJUALA", "NO_FAKTUR='RJ-001'", "KIRIM_KET"), [Is].EqualTo("TIKI"))
+        CELLULAR.ExecuteSQL("UPDATE TJUALA SET KIRIM_KET='JNE' WHERE NO_FAKTUR='RJ-001'")
         f.Close()
     End Sub
 
@@ -538,6 +544,7 @@ Public Class ReportsTradeTests
 
     <Test>
     Public Sub WarehouseRightsLimitTheSalesReport()
+        Dim sOld As String = CELLULAR.GetFieldValue("MSYSTEM", "", "MLOGIN_GD").ToString()
         CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MLOGIN_GD='0'")
         Try
             Dim f = Reports.Open(Of frmLapPenjualan)("BarButtonItem12")
@@ -551,7 +558,7 @@ Public Class ReportsTradeTests
             Dim g = Reports.Open(Of frmLapPenjualan)("BarButtonItem12")
             Assert.That(Reports.Preview(g.SimpleButton1), [Does].Not.Contain("RJ-001"), "sold from R1, which the user may not see")
         Finally
-            CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MLOGIN_GD='1'")
+            CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MLOGIN_GD='" & sOld & "'")
             CELLULAR.ExecuteSQL("DELETE FROM MLOGIN_GD WHERE UID='ADMIN' AND GD='R2'")
         End Try
     End Sub
