@@ -258,11 +258,9 @@ Partial Public Class frmUtama
     ''' and items without a row keep their state.
     ''' </summary>
     Private Sub ReadSecurity()
-        Dim dtLevel As New DataTable
-        Using cmd As New MySqlCommand("SELECT NAMA,TAMPIL FROM MLEVEL WHERE LVL=@lvl", New MySqlConnection(CONNECTION_STRING))
-            cmd.Parameters.AddWithValue("@lvl", iLevelUser)
-            Call New MySqlDataAdapter(cmd).Fill(dtLevel)
-        End Using
+        Dim dsLevel As DataSet = GetDataSetParam("MLEVEL", "SELECT NAMA,TAMPIL FROM MLEVEL WHERE LVL=@p0", iLevelUser)
+        If dsLevel Is Nothing Then Exit Sub
+        Dim dtLevel As DataTable = dsLevel.Tables("MLEVEL")
         Dim bTampil As New Dictionary(Of String, Boolean)(StringComparer.OrdinalIgnoreCase)
         For Each row As DataRow In dtLevel.Rows
             bTampil(row("NAMA").ToString) = Not IsDBNull(row("TAMPIL")) AndAlso CBool(row("TAMPIL"))
