@@ -57,7 +57,7 @@ Partial Public Class frmSettingAkunMaster
     ''' Selects the first tab, then loads every grid so each tab already has data before the user
     ''' switches to it.
     ''' </summary>
-    Private Sub frmSettingAkunMaster_Load(sender As Object, e As EventArgs)
+    Private Sub frmSettingAkunMaster_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BackstageViewControl1.SelectedTabIndex = 0
         RefreshGudang()
         RefreshKelBarang()
@@ -70,7 +70,7 @@ Partial Public Class frmSettingAkunMaster
         Me.Close()
     End Sub
 
-    Private Sub frmSettingAkunMaster_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmSettingAkunMaster_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

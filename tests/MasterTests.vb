@@ -1,0 +1,220 @@
+Imports System.Reflection
+Imports QuaviFen
+
+''' <summary>
+''' The master-data jobs (items, groups, units, warehouses, branches, customers, suppliers,
+''' salesmen, employees, payment types, accounts, users and levels ...), each opened from the main
+''' window's menu and driven as a user does: Tambah, the fields, Simpan, the prompts, Hapus, Cetak.
+''' </summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class MasterTests
+
+    Private dlg As Dialogs
+
+    <OneTimeSetUp>
+    Public Sub Mulai()
+        ModulGlobal.iLevelUser = "ADMIN"
+        ModulGlobal.sUserName = "ADMIN"
+        Environment.SetEnvironmentVariable("ODBCINI", IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".odbc.ini"))
+        Dim sReport As String = IO.Path.Combine(Application.StartupPath, "Report")
+        IO.Directory.CreateDirectory(sReport)
+        For Each sFile In IO.Directory.GetFiles(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "Report"))
+            IO.File.Copy(sFile, IO.Path.Combine(sReport, IO.Path.GetFileName(sFile)), True)
+        Next
+        Using d As New Dialogs()
+            Try
+                Global.QuaviFen.My.MyProject.Forms.frmUtama.Show()
+            Catch ex As Exception
+                TestContext.Progress.WriteLine("frmUtama: " & ex.Message)
+            End Try
+            Application.DoEvents()
+            TestContext.Progress.WriteLine("frmUtama visible: " & Global.QuaviFen.My.MyProject.Forms.frmUtama.Visible & " " & String.Join("|", d.Messages))
+        End Using
+    End Sub
+
+    <SetUp>
+    Public Sub BukaSesi()
+        ModulGlobal.iLevelUser = "ADMIN"
+        ModulGlobal.sUserName = "ADMIN"
+        dlg = New Dialogs()
+    End Sub
+
+    <TearDown>
+    Public Sub TutupSesi()
+        For Each f As Form In Global.QuaviFen.My.MyProject.Forms.frmUtama.MdiChildren.Concat(Application.OpenForms.Cast(Of Form)).ToList()
+            If f IsNot Global.QuaviFen.My.MyProject.Forms.frmUtama Then f.Close()
+        Next
+        dlg.Dispose()
+    End Sub
+
+    ''' <summary>Clicks the main window's menu item and returns the form that it opened.</summary>
+    Private Shared Function Menu(Of T As Form)(ByVal sItem As String) As T
+        Dim fu = Global.QuaviFen.My.MyProject.Forms.frmUtama
+        Dim m = GetType(frmUtama).GetMethods(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(x) x.Name.Contains("_ItemClick") AndAlso HandlerOf(x) = sItem)
+        m.Invoke(fu, New Object() {Nothing, Nothing})
+        Application.DoEvents()
+        Return If(fu.MdiChildren.OfType(Of T).FirstOrDefault(), Application.OpenForms.OfType(Of T).First())
+    End Function
+
+    Private Shared Function HandlerOf(ByVal m As MethodInfo) As String
+        Dim h As New Dictionary(Of String, String) From {
+            {"BarButtonItem69_ItemClick", "L7"}, {"BarButtonItem41_ItemClick_1", "L19"}, {"BarButtonItem100_ItemClick", "M13"},
+            {"BarButtonItem76_ItemClick_3", "M14"}, {"BarButtonItem76_ItemClick_4", "M15"}}
+        If h.ContainsKey(m.Name) Then Return h(m.Name)
+        Return m.Name.Split("_"c)(0)
+    End Function
+
+    Private Shared Function Nilai(ByVal sTable As String, ByVal sWhere As String, ByVal sField As String) As String
+        Return CELLULAR.GetFieldValue(sTable, sWhere, sField, "").ToString()
+    End Function
+
+    Private Shared Function Ada(ByVal sTable As String, ByVal sWhere As String) As Boolean
+        Return CELLULAR.bValidFieldValue(sTable, sWhere)
+    End Function
+
+    ''' <summary>The text of the report preview that the last Cetak opened.</summary>
+    Private Function Laporan() As String
+        Application.DoEvents()
+        Dim frm = Application.OpenForms.OfType(Of frmReportRibbon).LastOrDefault()
+        Assert.That(frm, [Is].Not.Null, "no preview: " & dlg.LastMessage)
+        Return frm.PrintControl1.Text
+    End Function
+
+    <Test>
+    Public Sub SatuanDitambahDanDitolakTanpaKode()
+        Dim f = Menu(Of frMSATUAN)("M2")
+        f.cmdTambah.PerformClick()
+        f.txtKode.Text = ""
+        f.txtNama.Text = "PIECES"
+        f.cmdSimpan.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Kode tidak boleh kosong."))
+        f.txtKode.Text = "PCS"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MSATUAN", "KODE='PCS'", "NAMA"), [Is].EqualTo("PIECES"))
+        Assert.That(f.cmdTambah.Enabled, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub GudangDitambahDanDicetak()
+        Dim f = Menu(Of frMGUDANG)("M1")
+        f.cmdTambah.PerformClick()
+        f.txtKode.Text = "G1"
+        f.txtNama.Text = "GUDANG SATU"
+        f.txtAL1.Text = "JL. MERDEKA 1"
+        f.cboTipe.SelectedIndex = 0
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MGUDANG", "KODE='G1'", "NAMA"), [Is].EqualTo("GUDANG SATU"))
+        f.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("GUDANG SATU"))
+    End Sub
+    <Test>
+    Public Sub KelompokBarangDitambahDenganInisialBertitikDanDicetak()
+        Dim f = Menu(Of frMKLPBARANG)("M3")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        Assert.That(sKode, [Is].EqualTo("001"), "the first group's code")
+        f.txtInisial.Text = "HP"
+        f.txtNama.Text = "HANDPHONE"
+        f.txtTracking.SelectedIndex = 0
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MKLPBARANG", "KODE='001'", "INISIAL"), [Is].EqualTo("HP."))
+        Assert.That(Nilai("MKLPBARANG", "KODE='001'", "TRACKING"), [Is].EqualTo("1"))
+        f.cmdTambah.PerformClick()
+        f.txtInisial.Text = "HP."
+        f.txtNama.Text = "LAIN"
+        f.cmdSimpan.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Inisial sudah ada."))
+        f.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("HANDPHONE"))
+    End Sub
+
+    <Test>
+    Public Sub KelompokSupplierDanPelangganDitambahDanDicetak()
+        Dim fs = Menu(Of frMKLPSUPPLIER)("M6")
+        fs.cmdTambah.PerformClick()
+        Dim sKode As String = fs.txtKode.Text
+        fs.txtInisial.Text = "DIST"
+        fs.txtNama.Text = "DISTRIBUTOR"
+        fs.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MKLPSUPPLIER", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("DISTRIBUTOR"))
+        fs.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("DISTRIBUTOR"))
+
+        Dim fp = Menu(Of frMKLPPELANGGAN)("M9")
+        fp.cmdTambah.PerformClick()
+        sKode = fp.txtKode.Text
+        fp.txtInisial.Text = "RET"
+        fp.txtNama.Text = "RETAIL"
+        fp.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MKLPPELANGGAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("RETAIL"))
+        fp.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("RETAIL"))
+    End Sub
+
+    <Test>
+    Public Sub SalesmanDitambah()
+        Dim f = Menu(Of frMSALESMAN)("M8")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        f.txtNama.Text = "BUDI"
+        f.txtAL1.Text = "JL. MAWAR"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MSALESMAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("BUDI"))
+        Assert.That(Nilai("MSALESMAN", "KODE='" & sKode & "'", "AKTIF"), [Is].EqualTo("1"))
+    End Sub
+
+    <Test>
+    Public Sub TipeBayarDitambah()
+        Dim f = Menu(Of frMTIPEBAYAR)("M11")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        f.txtNama.Text = "TUNAI"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MTIPEBAYAR", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("TUNAI"))
+    End Sub
+
+    <Test>
+    Public Sub KaryawanDitambah()
+        Dim f = Menu(Of frMKARYAWAN)("M15")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        f.txtNama.Text = "ANDI TEKNISI"
+        f.txtTelp.Text = "0811"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MKARYAWAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("ANDI TEKNISI"))
+        Assert.That(Nilai("MKARYAWAN", "KODE='" & sKode & "'", "DATE(TGL_MASUK)"), [Is].EqualTo(Date.Today.ToString()))
+    End Sub
+
+    <Test>
+    Public Sub CabangDitambahDanDicetak()
+        Dim f = Menu(Of frmCabang)("BarButtonItem126")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        f.txtNama.Text = "TOKO PUSAT"
+        f.txtAL1.Text = "JL. RAYA 9"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MCABANG", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("TOKO PUSAT"))
+        f.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("TOKO PUSAT"))
+    End Sub
+
+    <Test>
+    Public Sub JasaKirimDitambah()
+        Dim f = Menu(Of frmMJasaKirim)("BarButtonItem238")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        f.txtNama.Text = "JNE"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MJASAKIRIM", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("JNE"))
+    End Sub
+
+    <Test>
+    Public Sub SubPerkiraanDitambah()
+        Dim f = Menu(Of frMSUBPERKIRAAN)("BarButtonItem210")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        f.txtNama.Text = "PROYEK A"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MSUBPERKIRAAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("PROYEK A"))
+    End Sub
+End Class
