@@ -217,4 +217,98 @@ Public Class MasterTests
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MSUBPERKIRAAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("PROYEK A"))
     End Sub
+    ''' <summary>Answers the authorisation that Ubah asks for with the admin's password.</summary>
+    Private Sub Otorisasi()
+        dlg.OnDialog(Of frmAuthorized)(Sub(a)
+                                           a.txtPassword.Text = "admin"
+                                           a.BeginInvoke(New Action(AddressOf a.SimpleButton2.PerformClick))
+                                       End Sub)
+    End Sub
+
+    <Test>
+    Public Sub PelangganDitambahDitolakTanpaKelompokDanDicetak()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPPELANGGAN(KODE,INISIAL,NAMA,SUB_INDEX) VALUES('P01','UMUM.','UMUM',2)")
+        Dim f = Menu(Of frMPELANGGAN)("M10")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        Assert.That(sKode, [Does].Match("^[0-9]{5}$"))
+        f.txtNama.Text = "TOKO MAJU"
+        f.txtAL1.Text = "JL. PASAR 5"
+        f.txtKreditLimit.Value = 1000000
+        f.cmdSimpan.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Kelompok tidak boleh kosong."))
+        f.txtKlp.Text = "XXX"
+        f.cmdSimpan.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Salah pengisian di kolom Kelompok."))
+        f.txtKlp.Text = "P01"
+        Assert.That(f.txtNamaKlp.Text, [Is].EqualTo("UMUM"))
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MPELANGGAN", "KODE='" & sKode & "'", "CONCAT(NAMA,'|',PIUTANG,'|',TIPE,'|',AKTIF,'|',BATAS_KREDIT)"), [Is].EqualTo("TOKO MAJU|1|1|1|1000000"))
+        Assert.That(f.cmdUbah.Enabled, [Is].True, "the saved customer stays on the form")
+        f.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("TOKO MAJU"))
+    End Sub
+
+    <Test>
+    Public Sub PiutangPelangganMengurangiBatasKreditDanMenolakHapus()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPPELANGGAN(KODE,INISIAL,NAMA,SUB_INDEX) VALUES('P01','UMUM.','UMUM',2)")
+        CELLULAR.ExecuteSQL("INSERT INTO MPELANGGAN(KODE,NAMA,KLP,KREDIT_LIMIT,BATAS_KREDIT,TERM,DISC,PIUTANG,AKTIF) VALUES('C900','CV BERHUTANG','P01',1000000,1000000,0,0,1,1)")
+        CELLULAR.ExecuteSQL("INSERT INTO TPIUTANGDAGANGAWAL(NO_FAKTUR,PELANGGAN,TGL,JTGL,SALDO,CABANG) VALUES('PA-001','C900',CURDATE(),CURDATE(),300000,'00')")
+        Dim f = Menu(Of frMPELANGGAN)("M10")
+        f.cmdNext.PerformClick()
+        While f.txtKode.Text <> "C900"
+            Dim sSebelum As String = f.txtKode.Text
+            f.cmdNext.PerformClick()
+            Assert.That(f.txtKode.Text, [Is].Not.EqualTo(sSebelum), "Next reaches every customer")
+        End While
+        Otorisasi()
+        f.cmdUbah.PerformClick()
+        Assert.That(dlg.Messages, [Does].Contain("Otorisasi berhasil."))
+        f.cmdRefreshPiutang.PerformClick()
+        Assert.That(f.txtSaldoPiutang.Value, [Is].EqualTo(300000D))
+        Assert.That(f.txtBatasKredit.Value, [Is].EqualTo(700000D))
+        Assert.That(DirectCast(f.GridControl2.DataSource, DataTable).Rows(0)("NO_FAKTUR"), [Is].EqualTo("PA-001"))
+        dlg.Answer(DialogResult.Yes)
+        f.cmdHapus.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Tidak bisa hapus karena pelanggan sudah digunakan di transaksi."))
+        Assert.That(Ada("MPELANGGAN", "KODE='C900'"), [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub SupplierDitambahDihapusDanDicetak()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPSUPPLIER(KODE,INISIAL,NAMA,SUB_INDEX) VALUES('S01','LOKAL.','LOKAL',2)")
+        Dim f = Menu(Of frMSUPPLIER)("M7")
+        f.cmdTambah.PerformClick()
+        Dim sKode As String = f.txtKode.Text
+        f.txtNama.Text = "PT SUMBER SELULER"
+        f.txtKlp.Text = "S01"
+        f.txtTerms.Value = 30
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MSUPPLIER", "KODE='" & sKode & "'", "CONCAT(NAMA,'|',HUTANG,'|',TERM,'|',KLP)"), [Is].EqualTo("PT SUMBER SELULER|1|30|S01"))
+        f.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("PT SUMBER SELULER"))
+        dlg.Answer(DialogResult.Yes)
+        f.cmdHapus.PerformClick()
+        Assert.That(Ada("MSUPPLIER", "KODE='" & sKode & "'"), [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub HutangSupplierMengurangiBatasKredit()
+        CELLULAR.ExecuteSQL("INSERT INTO MSUPPLIER(KODE,NAMA,KLP,KREDIT_LIMIT,BATAS_KREDIT,TERM,DISC,HUTANG,AKTIF) VALUES('S900','PT PIUTANG KAMI','S01',5000000,5000000,0,0,1,1)")
+        CELLULAR.ExecuteSQL("INSERT INTO THUTANGDAGANGAWAL(NO_FAKTUR,SUPP,TGL,JTGL,SALDO,CABANG) VALUES('HA-001','S900',CURDATE(),CURDATE(),1250000,'00')")
+        Dim f = Menu(Of frMSUPPLIER)("M7")
+        Do
+            Dim sSebelum As String = f.txtKode.Text
+            f.cmdNext.PerformClick()
+            Assert.That(f.txtKode.Text, [Is].Not.EqualTo(sSebelum), "Next reaches every supplier")
+        Loop Until f.txtKode.Text = "S900"
+        Otorisasi()
+        f.cmdUbah.PerformClick()
+        f.cmdRefreshHutang.PerformClick()
+        Assert.That(f.txtSaldoHutang.Value, [Is].EqualTo(1250000D))
+        Assert.That(f.txtBatasKredit.Value, [Is].EqualTo(3750000D))
+        dlg.Answer(DialogResult.Yes)
+        f.cmdHapus.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Tidak bisa hapus karena supplier sudah digunakan di transaksi."))
+    End Sub
 End Class
