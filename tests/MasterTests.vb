@@ -112,13 +112,12 @@ Public Class MasterTests
         Dim f = Menu(Of frMKLPBARANG)("M3")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
-        Assert.That(sKode, [Is].EqualTo("001"), "the first group's code")
+        Assert.That(sKode, [Is].EqualTo((CInt("0" & Nilai("MKLPBARANG", "", "MAX(KODE)")) + 1).ToString("000")), "the next group code")
         f.txtInisial.Text = "HP"
         f.txtNama.Text = "HANDPHONE"
         f.txtTracking.SelectedIndex = 0
         f.cmdSimpan.PerformClick()
-        Assert.That(Nilai("MKLPBARANG", "KODE='001'", "INISIAL"), [Is].EqualTo("HP."))
-        Assert.That(Nilai("MKLPBARANG", "KODE='001'", "TRACKING"), [Is].EqualTo("1"))
+        Assert.That(Nilai("MKLPBARANG", "KODE='" & sKode & "'", "CONCAT(INISIAL,'|',TRACKING,'|',SUB_INDEX)"), [Is].EqualTo("HP.|1|2"))
         f.cmdTambah.PerformClick()
         f.txtInisial.Text = "HP."
         f.txtNama.Text = "LAIN"
@@ -310,5 +309,37 @@ Public Class MasterTests
         dlg.Answer(DialogResult.Yes)
         f.cmdHapus.PerformClick()
         Assert.That(dlg.LastMessage, [Is].EqualTo("Tidak bisa hapus karena supplier sudah digunakan di transaksi."))
+    End Sub
+    <Test>
+    Public Sub BarangDitambahDariKelompoknyaDitolakPNKembarDanDicetak()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSATUAN(KODE,NAMA) VALUES('UNT','UNIT')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('901','HP.901.','HANDPHONE B','UNT',2,'1')")
+        Dim f = Menu(Of frMBARANG)("M4")
+        f.cmdTambah.PerformClick()
+        f.txtKlp.Text = "901"
+        Assert.That(f.txtKode.Text, [Is].EqualTo("00001"), "the group's next item code")
+        Assert.That(f.txtStn.Text, [Is].EqualTo("UNT"), "the unit comes from the group")
+        Assert.That(f.txtTracking.SelectedIndex, [Is].EqualTo(0), "serial tracking comes from the group")
+        f.txtNama.Text = "NOKIA 3310"
+        f.txtPN.Text = "PN-3310"
+        f.txtHJual.Value = 450000
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MBARANG", "KLP='901' AND KODE='00001'", "CONCAT(NAMA,'|',PN,'|',TRACKING,'|',SATUAN,'|',BARCODE,'|',HJUAL,'|',AKTIF)"),
+                    [Is].EqualTo("NOKIA 3310|PN-3310|1|UNT|90100001|450000|1"))
+        f.cmdTambah.PerformClick()
+        f.txtNama.Text = "NOKIA KEMBAR"
+        f.txtPN.Text = "PN-3310"
+        f.cmdSimpan.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("PN sudah ada."))
+        Assert.That(CELLULAR.GetFieldCount("MBARANG", "PN='PN-3310'", "KODE"), [Is].EqualTo(1))
+
+        CELLULAR.ExecuteSQL("INSERT INTO MGUDANGDETIL(GD,KLP,KODE,STOCK) VALUES('G9','901','00001',7)")
+        f.cmdCetak.PerformClick()
+        f.cboDetil.SelectedIndex = 1
+        f.cboQtyNol.SelectedIndex = 0
+        f.SimpleButton1.PerformClick()
+        Dim sLaporan As String = Laporan()
+        Assert.That(sLaporan, [Does].Contain("NOKIA 3310").And.Contain("Semua Barang"))
+        Assert.That(sLaporan, [Does].Match("NOKIA 3310.* 7\r?\n"), "the item's stock over all warehouses")
     End Sub
 End Class
