@@ -64,6 +64,12 @@ Public Class MasterTests
         Return m.Name.Split("_"c)(0)
     End Function
 
+    ''' <summary>Presses a key in a control as the keyboard does.</summary>
+    Private Shared Sub Tekan(ByVal ctl As Control, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {New KeyEventArgs(key)})
+        Application.DoEvents()
+    End Sub
+
     Private Shared Function Nilai(ByVal sTable As String, ByVal sWhere As String, ByVal sField As String) As String
         Return CELLULAR.GetFieldValue(sTable, sWhere, sField, "").ToString()
     End Function
@@ -341,5 +347,50 @@ Public Class MasterTests
         Dim sLaporan As String = Laporan()
         Assert.That(sLaporan, [Does].Contain("NOKIA 3310").And.Contain("Semua Barang"))
         Assert.That(sLaporan, [Does].Match("NOKIA 3310.* 7\r?\n"), "the item's stock over all warehouses")
+    End Sub
+    <Test>
+    Public Sub KelompokHargaTurunSepuluhPersenDariHargaJualLaluDiubahDiGrid()
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('902','00001','CHARGER','PN-CHG','2','UNT',200000,'BC-CHG')")
+        Dim f = Menu(Of frMKLPHARGA)("M5")
+        f.cmdTambah.PerformClick()
+        f.txtKode.Text = "H1"
+        f.txtNama.Text = "GROSIR"
+        f.CheckEdit1.Checked = True
+        f.cboTipe.SelectedIndex = 1
+        f.cboBerdasarkan.SelectedIndex = 0
+        Tekan(f.txtNilai, Keys.Enter)
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Nilai tidak boleh kosong"))
+        f.txtNilai.Value = 10
+        Tekan(f.txtNilai, Keys.Enter)
+        Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H1' AND KLP='902' AND KODE='00001'", "CONCAT(NAMA_HARGA,'|',STD_JUAL,'|',BARCODE)"), [Is].EqualTo("GROSIR|180000|BC-CHG"))
+        Dim gv = f.GridView6
+        gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).First(Function(r) gv.GetRowCellValue(r, "KODE").ToString() = "00001" AndAlso gv.GetRowCellValue(r, "KLP").ToString() = "902")
+        gv.SetRowCellValue(gv.FocusedRowHandle, "STD_JUAL", 175000)
+        gv.UpdateCurrentRow()
+        Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H1' AND KLP='902' AND KODE='00001'", "STD_JUAL"), [Is].EqualTo("175000"))
+        f.txtNama.Text = "GROSIR BESAR"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H1' AND KODE='00001'", "NAMA_HARGA"), [Is].EqualTo("GROSIR BESAR"))
+    End Sub
+    <Test>
+    Public Sub PerkiraanLevelDuaMenjadikanIndukHeaderDanDicetak()
+        Dim sInduk As String = Nilai("MPERKIRAAN", "I_LEVEL='1' ORDER BY KODE LIMIT 1", "KODE")
+        Dim f = Menu(Of frMPERKIRAAN)("BarButtonItem187")
+        f.cmdTambah.PerformClick()
+        f.txtKode.Text = "19999901"
+        f.txtKet.Text = "KAS PROYEK UJI"
+        f.cboLevel.SelectedIndex = 1
+        f.txtLevel1.Text = "XXXXXXXX"
+        f.cboKeuangan.SelectedIndex = 0
+        f.cboSaldoNormal.SelectedIndex = 0
+        f.cboSubPerkiraan.SelectedIndex = 1
+        f.cmdSimpan.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Invalid Account Jurnal Level 1"))
+        f.txtLevel1.Text = sInduk
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MPERKIRAAN", "KODE='19999901'", "CONCAT(KET,'|',TIPE,'|',I_LEVEL,'|',LEVEL1,'|',LEVEL2)"), [Is].EqualTo("KAS PROYEK UJI|1|2|" & sInduk & "|19999901"))
+        Assert.That(Nilai("MPERKIRAAN", "KODE='" & sInduk & "'", "TIPE"), [Is].EqualTo("0"), "the parent becomes a header")
+        f.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("19999901").And.Contain("KAS PROYEK UJI"))
     End Sub
 End Class
