@@ -70,6 +70,22 @@ Public Class MasterTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Types the answer into the next input box (Interaction.InputBox) and presses its OK button.
+    ''' </summary>
+    Private Shared Sub JawabInputBox(ByVal sJawab As String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.Modal AndAlso x.Controls.OfType(Of TextBox).Any())
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               Dim ctls = f.Controls.Cast(Of Control).ToList()
+                               ctls.OfType(Of TextBox).First().Text = sJawab
+                               f.BeginInvoke(New Action(AddressOf ctls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "").ToUpper() = "OK").PerformClick))
+                           End Sub
+        t.Start()
+    End Sub
+
     Private Shared Function Nilai(ByVal sTable As String, ByVal sWhere As String, ByVal sField As String) As String
         Return CELLULAR.GetFieldValue(sTable, sWhere, sField, "").ToString()
     End Function
@@ -392,5 +408,60 @@ Public Class MasterTests
         Assert.That(Nilai("MPERKIRAAN", "KODE='" & sInduk & "'", "TIPE"), [Is].EqualTo("0"), "the parent becomes a header")
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("19999901").And.Contain("KAS PROYEK UJI"))
+    End Sub
+    <Test>
+    Public Sub LevelBaruHanyaBolehYangDicentangDanDitolakHapusSelamaDipakai()
+        Dim f = Menu(Of frmLevel)("ULevel")
+        JawabInputBox("KASIR")
+        f.cmdTambah.PerformClick()
+        Assert.That(CELLULAR.GetFieldCount("MLEVEL", "LVL='KASIR'", "NAMA"), [Is].EqualTo(122), "a row for each menu, master, transaction, report and utility")
+        Assert.That(CELLULAR.GetFieldCount("MLEVEL", "LVL='KASIR' AND (TAMBAH=1 OR EDIT=1 OR HAPUS=1 OR CETAK=1)", "NAMA"), [Is].EqualTo(0))
+        Dim gv = f.GridView1
+        gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).First(Function(r) gv.GetRowCellValue(r, "LVL").ToString() = "KASIR")
+        Dim gm = f.GridView4
+        gm.FocusedRowHandle = Enumerable.Range(0, gm.RowCount).First(Function(r) gm.GetRowCellValue(r, "NAMA").ToString() = "M2")
+        gm.SetRowCellValue(gm.FocusedRowHandle, "TAMBAH", True)
+        gm.UpdateCurrentRow()
+        Assert.That(Nilai("MLEVEL", "LVL='KASIR' AND NAMA='M2'", "TAMBAH+0"), [Is].EqualTo("1"))
+
+        ModulGlobal.iLevelUser = "KASIR"
+        Dim fs = Menu(Of frMSATUAN)("M2")
+        fs.cmdTambah.PerformClick()
+        Assert.That(fs.cmdSimpan.Enabled, [Is].True, "units may be added")
+        Dim fg = Menu(Of frMGUDANG)("M1")
+        fg.cmdTambah.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Level untuk User anda tidak mempunyai hak untuk menambah data."))
+        Assert.That(fg.cmdSimpan.Enabled, [Is].False, "warehouses may not")
+        ModulGlobal.iLevelUser = "ADMIN"
+
+        CELLULAR.ExecuteSQL("INSERT INTO MLOGIN(UID,NAMA,PASS,LVL) VALUES('KSR','KASIR PAKAI','x','KASIR')")
+        dlg.Answer(DialogResult.Yes)
+        f.cmdHapus.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Level masih dipakai di master user"))
+        CELLULAR.ExecuteSQL("DELETE FROM MLOGIN WHERE UID='KSR'")
+        dlg.Answer(DialogResult.Yes)
+        f.cmdHapus.PerformClick()
+        Assert.That(Ada("MLEVEL", "LVL='KASIR'"), [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub UserDitambahDitolakTanpaLevelDanDicetak()
+        Dim f = Menu(Of frmMUser)("UUser")
+        f.cmdTambah.PerformClick()
+        f.txtUserID.Text = "KS"
+        f.txtNama.Text = "KASIR SATU"
+        f.PasswordTextBox.Text = "rahasia"
+        f.txtLevel.Text = "ADMIN"
+        f.cmdSimpan.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("User ID tidak boleh di bawah 3 digit"))
+        f.txtUserID.Text = "KASIR1"
+        f.txtLevel.Text = "TIDAKADA"
+        f.cmdSimpan.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Salah pengisian di kolom kode level"))
+        f.txtLevel.Text = "ADMIN"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MLOGIN", "UID='KASIR1'", "CONCAT(NAMA,'|',PASS,'|',LVL,'|',TIPE_USER,'|',CABANG)"), [Is].EqualTo("KASIR SATU|rahasia|ADMIN|1|"))
+        f.cmdCetak.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("KASIR1").And.Contain("KASIR SATU"))
     End Sub
 End Class

@@ -208,13 +208,13 @@ Partial Public Class frmMUser
         End Try
     End Function
 
-    Private Sub txtUserID_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtUserID_KeyDown(sender As Object, e As KeyEventArgs) Handles txtUserID.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtNama.Focus()
         End If
     End Sub
 
-    Private Sub txtNama_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtNama_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNama.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.PasswordTextBox.Focus()
         End If
@@ -226,7 +226,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub txtLevel_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtLevel_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtLevel.ButtonClick
         If ShowPrompt("Level", "SELECT DISTINCT LVL FROM MLEVEL",
                   "MLEVEL", New String() {"Level"}, False, New String() {"LVL"},
                   New Integer() {200}, New Boolean() {True},
@@ -235,7 +235,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub txtLevel_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtLevel_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLevel.KeyDown
         If e.KeyCode = Keys.Enter Then
             If txtLevel.Text = "" Or Not bValidFieldValue("MLEVEL", "LVL='" & SqlText(txtLevel.Text) & "'") Then
                 If ShowPrompt("Level", "SELECT DISTINCT LVL FROM MLEVEL",
@@ -291,7 +291,7 @@ Partial Public Class frmMUser
         Call setTombol(True)
     End Sub
 
-    Private Sub cmdTambah_Click(sender As Object, e As EventArgs)
+    Private Sub cmdTambah_Click(sender As Object, e As EventArgs) Handles cmdTambah.Click
         Call setTombol(False)
         cmdUbah.Enabled = False : cmdHapus.Enabled = False
         Call ClearForm()
@@ -309,11 +309,11 @@ Partial Public Class frmMUser
         cmdTambah.Focus()
     End Sub
 
-    Private Sub cmdKeluar_Click(sender As Object, e As EventArgs)
+    Private Sub cmdKeluar_Click(sender As Object, e As EventArgs) Handles cmdKeluar.Click
         Me.Close()
     End Sub
 
-    Private Sub cmdUbah_Click(sender As Object, e As EventArgs)
+    Private Sub cmdUbah_Click(sender As Object, e As EventArgs) Handles cmdUbah.Click
         Call setTombol(False)
         cmdUbah.Enabled = False
         txtUserID.Properties.ReadOnly = True
@@ -326,11 +326,11 @@ Partial Public Class frmMUser
         txtNama.Focus()
     End Sub
 
-    Private Sub cmdSimpan_Click(sender As Object, e As EventArgs)
+    Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
         Call SimpanData()
     End Sub
 
-    Private Sub cmdTabel_Click(sender As Object, e As EventArgs)
+    Private Sub cmdTabel_Click(sender As Object, e As EventArgs) Handles cmdTabel.Click
         If ShowPrompt("Prompt User", "SELECT UID,NAMA,LVL FROM MLOGIN WHERE UID<>'ADMINISTRATOR' ",
                   "MLOGIN", New String() {"User ID", "Nama", "Level"}, True, New String() {},
                   New Integer() {100, 300, 200}, New Boolean() {True, True, True},
@@ -342,7 +342,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub cmdHapus_Click(sender As Object, e As EventArgs)
+    Private Sub cmdHapus_Click(sender As Object, e As EventArgs) Handles cmdHapus.Click
         If MsgBox("Anda yakin ingin menghapus data di atas?", vbQuestion + vbYesNo, "Perhatian") = vbYes Then
             sSQL = "DELETE FROM MLOGIN WHERE UID='" & SqlText(txtUserID.Text) & "'"
             Call ExecuteSQL(sSQL)
@@ -352,14 +352,14 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub cmdCetak_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCetak_Click(sender As Object, e As EventArgs) Handles cmdCetak.Click
         Dim sParam() As String = {"lblTgl"}
         Dim sParamValue() As String = {"Test"}
         Call ShowReportRibbon(Application.StartupPath & "\Report\MUser.repx", "", sParam, sParamValue,
                       "Print Master User", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub cmdCariGambar_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCariGambar_Click(sender As Object, e As EventArgs) Handles cmdCariGambar.Click
         OpenFileDialog1.Filter = "All files(*.*)|*.*|All Image files (*.jpg;*.jpeg;*.gif;*.bmp;*.png)|*.jpg;*.jpeg;*.gif;*.bmp;*.png"
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.RestoreDirectory = True
@@ -370,7 +370,7 @@ Partial Public Class frmMUser
     End Sub
 
 
-    Private Sub cboPopUp_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cboPopUp_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPopUp.KeyDown
         If e.KeyCode = Keys.Enter Then
             cboHargaHistorisSN.Focus()
         End If
@@ -386,7 +386,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub txtToko_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtToko_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
         If ShowPrompt("Prompt Cabang", "SELECT NAMA,AL1,AL2,TELP,KODE,NPWP FROM MCABANG",
                       "MCABANG", New String() {"Nama", "Alamat", "Alamat2", "Telpon", "Kode", "NPWP"}, True, New String() {},
                       New Integer() {300, 200, 200, 75, 60, 80}, New Boolean() {True, True, True, True, True, True},
@@ -395,11 +395,11 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub txtToko_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub txtToko_EditValueChanged(sender As Object, e As EventArgs) Handles txtToko.EditValueChanged
         txtNamaToko.Text = GetFieldValue("MCABANG", "KODE='" + SqlText(txtToko.Text) + "'", "NAMA", "").ToString
     End Sub
 
-    Private Sub txtToko_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtToko_KeyDown(sender As Object, e As KeyEventArgs) Handles txtToko.KeyDown
         If e.KeyCode = Keys.Enter Then
             If txtToko.Text = "" Or Not bValidFieldValue("MCABANG", "KODE='" + SqlText(txtToko.Text) + "'") Then
                 If ShowPrompt("Prompt Cabang", "SELECT NAMA,AL1,AL2,TELP,KODE,NPWP FROM MCABANG",
@@ -421,7 +421,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub cboTipeUser_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cboTipeUser_KeyDown(sender As Object, e As KeyEventArgs) Handles cboTipeUser.KeyDown
         If e.KeyCode = Keys.Enter Then
             If cboTipeUser.SelectedIndex = 1 Then
                 txtToko.Focus()
@@ -431,7 +431,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub cboTipeUser_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboTipeUser_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTipeUser.SelectedIndexChanged
         If cboTipeUser.SelectedIndex = -1 Or cboTipeUser.SelectedIndex = 0 Then
             txtToko.Text = ""
             txtToko.Properties.ReadOnly = True

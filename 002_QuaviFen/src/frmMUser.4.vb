@@ -6,12 +6,12 @@ Imports DevExpress.XtraGrid.Views.Base
 Partial Public Class frmMUser
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub txtGD_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtGD_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGD.EditValueChanged
         ' An unknown or empty code gets the "" default, so a code with no match clears the name.
         txtNamaGD.Text = CELLULAR.GetFieldValue("MGUDANG", "KODE='" & EscapeSql(txtGD.Text) & "'", "NAMA", "").ToString
     End Sub
 
-    Private Sub txtGD_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub txtGD_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtGD.ButtonClick
         Dim b As Boolean
         ' The fixed 'SG' row comes first so the all-warehouses choice sits at the top of the
         ' prompt.
@@ -39,7 +39,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub txtGD_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtGD_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGD.KeyDown
         Dim b As Boolean
         If e.KeyCode = Keys.F1 Then
             CELLULAR.sSQL = "SELECT '#SEMUA GUDANG#' AS NAMA,'-' AS AL1,'SG' AS KODE " & vbCrLf
@@ -63,7 +63,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub GridView1_CustomColumnDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs)
+    Private Sub GridView1_CustomColumnDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText
         Select Case e.Column.Name
             Case "ROW_NO"
                 ' ListSourceRowIndex is the position in the data source, so source row 0 shows
@@ -92,7 +92,7 @@ Partial Public Class frmMUser
         txtGD.Text = ""
     End Sub
 
-    Private Sub repDelete_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub repDelete_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repDelete.ButtonClick
         DeleteGrid()
     End Sub
 
@@ -135,7 +135,7 @@ Partial Public Class frmMUser
         End Try
     End Sub
 
-    Private Sub GridView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GridView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyDown
         If e.KeyCode = Keys.Delete Then
             DeleteGrid()
         End If
@@ -255,7 +255,7 @@ Partial Public Class frmMUser
     ''' Every key press is marked handled, so typed characters are dropped and the code can only
     ''' come from the prompt.
     ''' </summary>
-    Private Sub txtGD_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtGD_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGD.KeyPress
         e.Handled = True
     End Sub
 
@@ -263,7 +263,7 @@ Partial Public Class frmMUser
     ''' Once a user has the 'SG' (#SEMUA GUDANG#) row, nothing more can be added, so 'SG' is always
     ''' that user's only MLOGIN_GD row.
     ''' </summary>
-    Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
         If CELLULAR.bValidFieldValue("MLOGIN_GD", "UID='" & EscapeSql(txtUserID.Text) & "' AND GD='SG'") Then
             MsgBox("Tidak bisa simpan, karena sudah ada #SEMUA GUDANG#.", MsgBoxStyle.Information, "Validasi")
             Exit Sub
