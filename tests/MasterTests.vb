@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports QuaviFen
 
 ''' <summary>
@@ -13,62 +12,39 @@ Public Class MasterTests
 
     <OneTimeSetUp>
     Public Sub Mulai()
-        ModulGlobal.iLevelUser = "ADMIN"
-        ModulGlobal.sUserName = "ADMIN"
+        ' The reports read through the DSN that the fixture writes under HOME, where unixODBC
+        ' looks for it only when ODBCINI names it; their layouts load from beside the program
+        ' (Application.StartupPath, the test runner's folder here).
         Environment.SetEnvironmentVariable("ODBCINI", IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".odbc.ini"))
         Dim sReport As String = IO.Path.Combine(Application.StartupPath, "Report")
         IO.Directory.CreateDirectory(sReport)
         For Each sFile In IO.Directory.GetFiles(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "Report"))
             IO.File.Copy(sFile, IO.Path.Combine(sReport, IO.Path.GetFileName(sFile)), True)
         Next
-        Using d As New Dialogs()
-            Try
-                Global.QuaviFen.My.MyProject.Forms.frmUtama.Show()
-            Catch ex As Exception
-                TestContext.Progress.WriteLine("frmUtama: " & ex.Message)
-            End Try
-            Application.DoEvents()
-            TestContext.Progress.WriteLine("frmUtama visible: " & Global.QuaviFen.My.MyProject.Forms.frmUtama.Visible & " " & String.Join("|", d.Messages))
-        End Using
+        ' The barcode, shipping-service and customer-per-user items show when their MSYSTEM
+        ' switches (AD9, AD12, AD13) are on.
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET AD9='1',AD12='1',AD13='1'")
+        App.Start()
     End Sub
 
     <SetUp>
     Public Sub BukaSesi()
-        ModulGlobal.iLevelUser = "ADMIN"
-        ModulGlobal.sUserName = "ADMIN"
         dlg = New Dialogs()
     End Sub
 
     <TearDown>
     Public Sub TutupSesi()
-        For Each f As Form In Global.QuaviFen.My.MyProject.Forms.frmUtama.MdiChildren.Concat(Application.OpenForms.Cast(Of Form)).ToList()
-            If f IsNot Global.QuaviFen.My.MyProject.Forms.frmUtama Then f.Close()
+        ModulGlobal.iLevelUser = "ADMIN"
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not TypeOf f Is frmUtama AndAlso Not f.IsDisposed Then f.Dispose()
         Next
         dlg.Dispose()
     End Sub
 
     ''' <summary>Clicks the main window's menu item and returns the form that it opened.</summary>
     Private Shared Function Menu(Of T As Form)(ByVal sItem As String) As T
-        Dim fu = Global.QuaviFen.My.MyProject.Forms.frmUtama
-        Dim m = GetType(frmUtama).GetMethods(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(x) x.Name.Contains("_ItemClick") AndAlso HandlerOf(x) = sItem)
-        m.Invoke(fu, New Object() {Nothing, Nothing})
-        Application.DoEvents()
-        Return If(fu.MdiChildren.OfType(Of T).FirstOrDefault(), Application.OpenForms.OfType(Of T).First())
+        Return DirectCast(App.OpenFromMenu(sItem), T)
     End Function
-
-    Private Shared Function HandlerOf(ByVal m As MethodInfo) As String
-        Dim h As New Dictionary(Of String, String) From {
-            {"BarButtonItem69_ItemClick", "L7"}, {"BarButtonItem41_ItemClick_1", "L19"}, {"BarButtonItem100_ItemClick", "M13"},
-            {"BarButtonItem76_ItemClick_3", "M14"}, {"BarButtonItem76_ItemClick_4", "M15"}}
-        If h.ContainsKey(m.Name) Then Return h(m.Name)
-        Return m.Name.Split("_"c)(0)
-    End Function
-
-    ''' <summary>Presses a key in a control as the keyboard does.</summary>
-    Private Shared Sub Tekan(ByVal ctl As Control, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {New KeyEventArgs(key)})
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>
     ''' Types the answer into the next input box (Interaction.InputBox) and presses its OK button.
@@ -208,15 +184,23 @@ Public Class MasterTests
 
     <Test>
     Public Sub CabangDitambahDanDicetak()
-        Dim f = Menu(Of frmCabang)("BarButtonItem126")
-        f.cmdTambah.PerformClick()
-        Dim sKode As String = f.txtKode.Text
-        f.txtNama.Text = "TOKO PUSAT"
-        f.txtAL1.Text = "JL. RAYA 9"
-        f.cmdSimpan.PerformClick()
-        Assert.That(Nilai("MCABANG", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("TOKO PUSAT"))
-        f.cmdCetak.PerformClick()
-        Assert.That(Laporan(), [Does].Contain("TOKO PUSAT"))
+        ' Branches are a menu item of a multi-branch install only.
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MULTI_CABANG='1'")
+        App.Start()
+        Try
+            Dim f = Menu(Of frmCabang)("BarButtonItem126")
+            f.cmdTambah.PerformClick()
+            Dim sKode As String = f.txtKode.Text
+            f.txtNama.Text = "TOKO PUSAT"
+            f.txtAL1.Text = "JL. RAYA 9"
+            f.cmdSimpan.PerformClick()
+            Assert.That(Nilai("MCABANG", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("TOKO PUSAT"))
+            f.cmdCetak.PerformClick()
+            Assert.That(Laporan(), [Does].Contain("TOKO PUSAT"))
+        Finally
+            CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MULTI_CABANG='0'")
+            App.Start()
+        End Try
     End Sub
 
     <Test>
@@ -242,7 +226,7 @@ Public Class MasterTests
     Private Sub Otorisasi()
         dlg.OnDialog(Of frmAuthorized)(Sub(a)
                                            a.txtPassword.Text = "admin"
-                                           a.BeginInvoke(New Action(AddressOf a.SimpleButton2.PerformClick))
+                                           a.SimpleButton2.PerformClick()
                                        End Sub)
     End Sub
 
@@ -374,10 +358,10 @@ Public Class MasterTests
         f.CheckEdit1.Checked = True
         f.cboTipe.SelectedIndex = 1
         f.cboBerdasarkan.SelectedIndex = 0
-        Tekan(f.txtNilai, Keys.Enter)
+        App.PressKey(f.txtNilai, Keys.Enter)
         Assert.That(dlg.LastMessage, [Is].EqualTo("Nilai tidak boleh kosong"))
         f.txtNilai.Value = 10
-        Tekan(f.txtNilai, Keys.Enter)
+        App.PressKey(f.txtNilai, Keys.Enter)
         Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H1' AND KLP='902' AND KODE='00001'", "CONCAT(NAMA_HARGA,'|',STD_JUAL,'|',BARCODE)"), [Is].EqualTo("GROSIR|180000|BC-CHG"))
         Dim gv = f.GridView6
         gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).First(Function(r) gv.GetRowCellValue(r, "KODE").ToString() = "00001" AndAlso gv.GetRowCellValue(r, "KLP").ToString() = "902")
