@@ -448,4 +448,47 @@ Public Class MasterTests
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("KASIR1").And.Contain("KASIR SATU"))
     End Sub
+    <Test>
+    Public Sub BarcodeBarangDicentangDanDicetakSebanyakQtyCetak()
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('903','00001','CASING','PN-CAS','2','UNT',25000,'BC-CAS')")
+        Dim f = Menu(Of FormMBarcode)("M13")
+        f.txtKlpBarang.Text = "903"
+        f.txtKodeBarang.Text = "00001"
+        Assert.That(f.txtNamaBarang.Text, [Is].EqualTo("CASING"))
+        f.SimpleButton3.PerformClick()
+        Assert.That(Nilai("MBARANG", "KLP='903' AND KODE='00001'", "CENTANG+0"), [Is].EqualTo("1"))
+        Dim gv = f.GridView1
+        Assert.That(gv.RowCount, [Is].EqualTo(1), "only the chosen item")
+        gv.FocusedRowHandle = 0
+        gv.SetRowCellValue(0, "QTY_CETAK", 3)
+        gv.UpdateCurrentRow()
+        Assert.That(Nilai("MBARANG", "KLP='903' AND KODE='00001'", "QTY_CETAK"), [Is].EqualTo("3"))
+        Dim bPopUp As Boolean = False
+        dlg.OnDialog(Of FormPopUpCetakBarcode)(Sub(p)
+                                                   bPopUp = True
+                                                   p.Close()
+                                               End Sub)
+        f.SimpleButton1.PerformClick()
+        Assert.That(bPopUp, [Is].True, "the barcode print dialog opens")
+        Assert.That(CELLULAR.GetFieldCount("LBARCODE", "BARCODE='BC-CAS' AND HARGA=25000", "NAMA"), [Is].EqualTo(3), "one label for each copy")
+    End Sub
+
+    <Test>
+    Public Sub BarcodeBerurutanDibuatDariPrefiksDanDicetak()
+        Dim f = Menu(Of FormMBarcode2)("BarButtonItem233")
+        f.txtPrefiks.Text = "VC"
+        f.cboDigit.SelectedIndex = 2
+        f.txtDari.Value = 8
+        f.txtSampai.Value = 10
+        f.txtHarga.Value = 10000
+        f.SimpleButton3.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Nama Barang tidak boleh kosong."))
+        f.txtNama.Text = "VOUCHER"
+        f.SimpleButton3.PerformClick()
+        Assert.That(CELLULAR.GetDataSet("MBARCODE2", "SELECT BARCODE FROM MBARCODE2 WHERE NAMA='VOUCHER' ORDER BY BARCODE").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()),
+                    [Is].EqualTo({"VC008", "VC009", "VC010"}))
+        dlg.OnDialog(Of FormPopUpCetakBarcode)(Sub(p) p.Close())
+        f.SimpleButton1.PerformClick()
+        Assert.That(CELLULAR.GetFieldCount("LBARCODE", "BARCODE LIKE 'VC0%' AND HARGA=10000", "NAMA"), [Is].EqualTo(3))
+    End Sub
 End Class
