@@ -491,4 +491,83 @@ Public Class MasterTests
         f.SimpleButton1.PerformClick()
         Assert.That(CELLULAR.GetFieldCount("LBARCODE", "BARCODE LIKE 'VC0%' AND HARGA=10000", "NAMA"), [Is].EqualTo(3))
     End Sub
+    ''' <summary>
+    ''' Clicks the button of the focused row's cell that shows the repository item, as the user
+    ''' does: the cell takes the focus, its editor opens and its button is pressed.
+    ''' </summary>
+    Private Shared Sub KlikTombolSel(ByVal gv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal rep As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+        gv.FocusedColumn = gv.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn).First(Function(c) c.ColumnEdit Is rep)
+        gv.GridControl.Controls.OfType(Of DataGridView).First().BeginEdit(True)
+        Application.DoEvents()
+        Dim be = DirectCast(gv.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+        be.PerformClick(be.Properties.Buttons(0))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Focuses the grid row whose column holds the value.</summary>
+    Private Shared Function Baris(ByVal gv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal sKolom As String, ByVal sNilai As String) As Integer
+        gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).First(Function(r) gv.GetRowCellValue(r, sKolom).ToString() = sNilai)
+        Return gv.FocusedRowHandle
+    End Function
+
+    <Test>
+    Public Sub HargaBarangDiubahDiGridDanDaftarHargaKelompoknyaDicetak()
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('904','AKS.904.','AKSESORIS','UNT',2,'2')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('904','00001','HEADSET','PN-HS','2','UNT',50000,'BC-HS'),('902','00002','KABEL DATA','PN-KD','2','UNT',15000,'BC-KD')")
+        Dim f = Menu(Of frmProsesBarang)("L7")
+        f.txtKlpBarang.Text = "904"
+        f.SimpleButton1.PerformClick()
+        Dim gv = f.GridView6
+        Assert.That(gv.RowCount, [Is].EqualTo(1), "the group's items only")
+        gv.SetRowCellValue(Baris(gv, "KODE", "00001"), "HJUAL", 55000)
+        gv.UpdateCurrentRow()
+        Assert.That(Nilai("MBARANG", "KLP='904' AND KODE='00001'", "HJUAL"), [Is].EqualTo("55000"))
+        f.SimpleButton2.PerformClick()
+        Dim sLaporan As String = Laporan()
+        Assert.That(sLaporan, [Does].Contain("Kel. Barang : AKSESORIS").And.Contain("HEADSET").And.Contain("55,000"))
+        Assert.That(sLaporan, [Does].Not.Contain("KABEL DATA"), "another group's item")
+    End Sub
+
+    <Test>
+    Public Sub PelangganDiubahDanDihapusDariDaftarnya()
+        CELLULAR.ExecuteSQL("INSERT INTO MPELANGGAN(KODE,NAMA,KLP,TELP) VALUES('C801','UD SINAR JAYA','P01','111'),('C802','UD SINAR TERANG','P01','222')")
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALA(NO_FAKTUR,PELANGGAN,TGL,NETTO) VALUES('FJ-C802','C802',CURDATE(),1000)")
+        Dim f = Menu(Of frmProsesPelanggan)("L19")
+        f.txtCari.Text = "SINAR"
+        Dim gv = f.GridView6
+        Assert.That(gv.RowCount, [Is].EqualTo(2), "the customers whose name holds the search")
+        gv.SetRowCellValue(Baris(gv, "KODE", "C801"), "TELP", "0811-999")
+        gv.UpdateCurrentRow()
+        Assert.That(Nilai("MPELANGGAN", "KODE='C801'", "TELP"), [Is].EqualTo("0811-999"))
+        Baris(gv, "KODE", "C802")
+        dlg.Answer(DialogResult.Yes)
+        KlikTombolSel(gv, f.repDelete)
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Tidak bisa hapus karena pelanggan sudah digunakan di transaksi."))
+        Baris(gv, "KODE", "C801")
+        dlg.Answer(DialogResult.Yes)
+        KlikTombolSel(gv, f.repDelete)
+        Assert.That(Ada("MPELANGGAN", "KODE='C801'"), [Is].False)
+        Assert.That(gv.RowCount, [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub SupplierDiubahDanDihapusDariDaftarnya()
+        CELLULAR.ExecuteSQL("INSERT INTO MSUPPLIER(KODE,NAMA,KLP,TELP) VALUES('S801','CV GADGET ABADI','S01','333'),('S802','CV GADGET BARU','S01','444')")
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIA(NO_FAKTUR,SUPP,TGL,NETTO) VALUES('FB-S802','S802',CURDATE(),1000)")
+        Dim f = Menu(Of frmProsesSupplier)("BarButtonItem103")
+        f.txtCari.Text = "GADGET"
+        Dim gv = f.GridView6
+        Assert.That(gv.RowCount, [Is].EqualTo(2))
+        gv.SetRowCellValue(Baris(gv, "KODE", "S801"), "TERM", 45)
+        gv.UpdateCurrentRow()
+        Assert.That(Nilai("MSUPPLIER", "KODE='S801'", "TERM"), [Is].EqualTo("45"))
+        Baris(gv, "KODE", "S802")
+        dlg.Answer(DialogResult.Yes)
+        KlikTombolSel(gv, f.repDelete)
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Tidak bisa hapus karena supplier sudah digunakan di transaksi."))
+        Baris(gv, "KODE", "S801")
+        dlg.Answer(DialogResult.Yes)
+        KlikTombolSel(gv, f.repDelete)
+        Assert.That(Ada("MSUPPLIER", "KODE='S801'"), [Is].False)
+    End Sub
 End Class
