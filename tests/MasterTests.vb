@@ -570,4 +570,46 @@ Public Class MasterTests
         KlikTombolSel(gv, f.repDelete)
         Assert.That(Ada("MSUPPLIER", "KODE='S801'"), [Is].False)
     End Sub
+    <Test>
+    Public Sub BarcodeKosongDiisiKelompokDanKodeBarang()
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('907','AKS.907.','TEMPERED GLASS','UNT',2,'2')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,BARCODE) VALUES('907','00001','TG SAMSUNG','PN-TG1','2','UNT',''),('907','00002','TG OPPO','PN-TG2','2','UNT','8991234')")
+        dlg.OnDialog(Of frmProsesBarcodeMasterBarang)(Sub(f)
+                                                          f.ImageComboBoxEdit1.SelectedIndex = 0
+                                                          f.txtKelBrg.Text = "907"
+                                                          f.CheckEdit1.Checked = True
+                                                          f.SimpleButton2.PerformClick()
+                                                      End Sub)
+        Menu(Of frmProsesBarcodeMasterBarang)("BarButtonItem157")
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Proses selesai."))
+        Assert.That(Nilai("MBARANG", "KLP='907' AND KODE='00001'", "BARCODE"), [Is].EqualTo("90700001"))
+        Assert.That(Nilai("MBARANG", "KLP='907' AND KODE='00002'", "BARCODE"), [Is].EqualTo("8991234"), "a barcode already set stays")
+    End Sub
+
+    <Test>
+    Public Sub GantiKelompokMemindahkanBarangBesertaStockDanTransaksinya()
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('905','HP.905.','HP LAMA','UNT',2,'2'),('906','HP.906.','HP BARU','UNT',2,'2')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES('905','00001','POWERBANK','PN-PB','2','UNT'),('906','00001','ADAPTOR','PN-AD','2','UNT')")
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIA(NO_FAKTUR,SUPP,TGL,NETTO) VALUES('FB-PB','S01',CURDATE(),400000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIB(NO_FAKTUR,KLP,KODE,NAMA,GD,TRACKING,QTY,HARGA) VALUES('FB-PB','905','00001','POWERBANK','G9','2',4,100000)")
+        CELLULAR.ExecuteSQL("CALL sp_HitungStock('00','905','00001')")
+        dlg.OnDialog(Of frmGantiKlpBarang)(Sub(f)
+                                               f.SimpleButton2.PerformClick()
+                                               Assert.That(dlg.LastMessage, [Is].EqualTo("Cari barang yang ingin diganti kelompoknya dahulu"))
+                                               f.txtKlpBarang.Text = "905"
+                                               f.txtKodeBarang.Text = "00001"
+                                               Assert.That(f.txtNamaBarang.Text, [Is].EqualTo("POWERBANK"))
+                                               f.txtKlpGanti.Text = "906"
+                                               Assert.That(f.txtKodeGanti.Text, [Is].EqualTo("00002"), "the next free code in the new group")
+                                               f.SimpleButton2.PerformClick()
+                                               f.Close()
+                                           End Sub)
+        Menu(Of frmGantiKlpBarang)("BarButtonItem184")
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Kelompok Barang berhasil diganti."))
+        Assert.That(Ada("MBARANG", "KLP='905' AND KODE='00001'"), [Is].False)
+        Assert.That(Nilai("MBARANG", "KLP='906' AND KODE='00002'", "NAMA"), [Is].EqualTo("POWERBANK"))
+        Assert.That(Nilai("MGUDANGDETIL", "KLP='906' AND KODE='00002' AND GD='G9'", "STOCK"), [Is].EqualTo("4"), "the stock is counted again under the new code")
+        Assert.That(Ada("MGUDANGDETIL", "KLP='905' AND KODE='00001'"), [Is].False)
+        Assert.That(Nilai("TBELIB", "NO_FAKTUR='FB-PB'", "CONCAT(KLP,KODE)"), [Is].EqualTo("90600002"))
+    End Sub
 End Class
