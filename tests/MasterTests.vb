@@ -504,6 +504,35 @@ Public Class MasterTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Types the path into the next file dialog's name box and presses its Save or Open button.
+    ''' </summary>
+    Private Shared Sub JawabFileDialog(ByVal sPath As String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().FullName.Contains("CommonDialog"))
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               Dim ctls = Semua(f).ToList()
+                               ctls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = sPath
+                               Dim b = ctls.OfType(Of Button).First(Function(x) {"SAVE", "OPEN"}.Contains(x.Text.Replace("&", "").ToUpper()))
+                               f.BeginInvoke(New Action(AddressOf b.PerformClick))
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Function Semua(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Semua(x)))
+    End Function
+
+    ''' <summary>Clicks the focused row's cell that shows the repository item.</summary>
+    Private Shared Sub KlikSel(ByVal gv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal rep As DevExpress.XtraEditors.Repository.RepositoryItem)
+        gv.FocusedColumn = gv.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn).First(Function(c) c.ColumnEdit Is rep)
+        gv.GridControl.Controls.OfType(Of DataGridView).First().BeginEdit(True)
+        Application.DoEvents()
+        App.Click(gv.ActiveEditor)
+    End Sub
+
     ''' <summary>Focuses the grid row whose column holds the value.</summary>
     Private Shared Function Baris(ByVal gv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal sKolom As String, ByVal sNilai As String) As Integer
         gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).First(Function(r) gv.GetRowCellValue(r, sKolom).ToString() = sNilai)
@@ -611,5 +640,126 @@ Public Class MasterTests
         Assert.That(Nilai("MGUDANGDETIL", "KLP='906' AND KODE='00002' AND GD='G9'", "STOCK"), [Is].EqualTo("4"), "the stock is counted again under the new code")
         Assert.That(Ada("MGUDANGDETIL", "KLP='905' AND KODE='00001'"), [Is].False)
         Assert.That(Nilai("TBELIB", "NO_FAKTUR='FB-PB'", "CONCAT(KLP,KODE)"), [Is].EqualTo("90600002"))
+    End Sub
+    <Test>
+    Public Sub NilaiBonusKelompokBarangDiisiDiGrid()
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('908','VC.908.','VOUCHER PULSA','UNT',2,'2')")
+        Dim f = Menu(Of frmNilaiBonusKelBarang)("BarButtonItem137")
+        Dim gv = f.GridView6
+        gv.SetRowCellValue(Baris(gv, "KODE", "908"), "NILAI_BONUS", 2500)
+        gv.UpdateCurrentRow()
+        Assert.That(Nilai("MKLPBARANG", "KODE='908'", "CONCAT(NILAI_BONUS,'|',NAMA)"), [Is].EqualTo("2500|VOUCHER PULSA"), "the bonus is saved and the group keeps its own name")
+    End Sub
+
+    <Test>
+    Public Sub DataBarangKelompokDieksporKeExcel()
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('909','SP.909.','SPAREPART','UNT',2,'2')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('909','00001','LCD A10','PN-LCD','2','UNT',350000,'BC-LCD')")
+        Dim f = Menu(Of frmDataMasterBarangkeExcel)("BarButtonItem226")
+        f.txtKlpBarang.Text = "909"
+        f.SimpleButton1.PerformClick()
+        Assert.That(f.GridView6.RowCount, [Is].EqualTo(1))
+        Dim sFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "barang-" & Guid.NewGuid().ToString("N") & ".xls")
+        JawabFileDialog(sFile)
+        f.SimpleButton3.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Berhasil Export ke Excel..."))
+        Using fs As New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read)
+            Dim sheet = New NPOI.HSSF.UserModel.HSSFWorkbook(fs).GetSheetAt(0)
+            Dim baris = Enumerable.Range(0, sheet.LastRowNum + 1).Select(Function(r) String.Join("|", sheet.GetRow(r).Cells.Select(Function(c) c.ToString()))).ToList()
+            Assert.That(baris, Has.Some.Contains("LCD A10").And.Some.Contains("BC-LCD"))
+        End Using
+        IO.File.Delete(sFile)
+    End Sub
+
+    <Test>
+    Public Sub UploadBarangMenolakTanpaFileDanKelompok()
+        Dim fb = Menu(Of frMBARANG)("M4")
+        fb.SimpleButton6.PerformClick()
+        Dim f = App.WaitFor(Function() App.FindForm(Of frmUploadDataBarang)(), "the upload window")
+        f.SimpleButton1.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Pilih Path Excel dahulu.."))
+        f.txtBarang.Text = "/tmp/barang.xls"
+        f.SimpleButton1.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Pilih Kelompok Barang Dengan SN dahulu.."))
+    End Sub
+
+    <Test>
+    Public Sub TabelTransaksiMengumpulkanPembelianDanPenjualanBulanIniDanDicetak()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MPELANGGAN(KODE,NAMA,KLP) VALUES('C700','PT PELANGGAN TABEL','P01')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSUPPLIER(KODE,NAMA,KLP) VALUES('S700','PT PEMASOK TABEL','S01')")
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALA(NO_FAKTUR,PELANGGAN,TGL,JTGL,NETTO,CABANG) VALUES('FJ-T700',  'C700',CURDATE(),CURDATE(),150000,'00')")
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIA(NO_FAKTUR,SUPP,TGL,JTGL,NETTO,CABANG) VALUES('FB-T700','S700',CURDATE(),CURDATE(),90000,'00')")
+        Dim f = Menu(Of frmTabelTransaksi)("BarButtonItem68")
+        f.SimpleButton1.PerformClick()
+        Dim dt = DirectCast(f.grdGrid.DataSource, DataTable)
+        Assert.That(dt.Select("BUKTI='FJ-T700'")(0)("RELASI"), [Is].EqualTo("PT PELANGGAN TABEL"))
+        Assert.That(dt.Select("BUKTI='FB-T700'")(0)("TIPE"), [Is].EqualTo("PEMBELIAN"))
+        f.SimpleButton2.PerformClick()
+        Dim sLaporan As String = Laporan()
+        Assert.That(sLaporan, [Does].Contain("FJ-T700").And.Contain("PT PEMASOK TABEL").And.Contain("PENJUALAN").And.Contain("150,000"))
+    End Sub
+
+    <Test>
+    Public Sub PelangganDipilihkanUntukUserDanDilepas()
+        CELLULAR.ExecuteSQL("INSERT INTO MLOGIN(UID,NAMA,PASS,LVL) VALUES('SALES1','SALES SATU','x','ADMIN')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPPELANGGAN(KODE,INISIAL,NAMA,SUB_INDEX) VALUES('P01','UMUM.','UMUM',2)")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MPELANGGAN(KODE,NAMA,KLP,AL1) VALUES('C601','TOKO SATU','P01','A'),('C602','TOKO DUA','P01','B')")
+        Dim f = Menu(Of frmPelangganPerUser)("BarButtonItem244")
+        f.SimpleButton3.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("- Pilih User -"), "a user is chosen first")
+        f.cboUID.SelectedIndex = f.cboUID.Properties.Items.IndexOf("SALES1")
+        dlg.OnDialog(Of frmPelangganPerUserInput)(Sub(p)
+                                                      p.SimpleButton1.PerformClick()
+                                                      p.SimpleButton4.PerformClick()
+                                                  End Sub)
+        f.SimpleButton3.PerformClick()
+        Assert.That(CELLULAR.GetFieldCount("MLOGIN_CUST", "UID='SALES1'", "PELANGGAN"), [Is].EqualTo(CELLULAR.GetFieldCount("MPELANGGAN A INNER JOIN MKLPPELANGGAN B ON A.KLP=B.KODE", "", "A.KODE")))
+        Dim gv = f.GridView1
+        Baris(gv, "PELANGGAN", "C602")
+        dlg.Answer(DialogResult.Yes)
+        KlikSel(gv, f.repDelete)
+        Assert.That(Ada("MLOGIN_CUST", "UID='SALES1' AND PELANGGAN='C602'"), [Is].False)
+        Assert.That(Ada("MLOGIN_CUST", "UID='SALES1' AND PELANGGAN='C601'"), [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub AkunPelangganDanGudangDisetelDariSettingAkunMaster()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MPELANGGAN(KODE,NAMA,KLP) VALUES('C501','TOKO AKUN','P01'),('C502','TOKO LAIN','P01')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MGUDANG(KODE,NAMA) VALUES('GA','GUDANG AKUN')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSUBPERKIRAAN(KODE,NAMA) VALUES('SA1','CABANG UTARA')")
+        Dim f = Menu(Of frmSettingAkunMaster)("BarButtonItem209")
+        f.BackstageViewTabItem4.Selected = True
+        Dim gv = f.GridView4
+        Baris(gv, "KODE", "C501")
+        dlg.OnDialog(Of setingAkunPelanggan)(Sub(p)
+                                                 Assert.That(p.txtKode.Text, [Is].EqualTo("C501"))
+                                                 p.SimpleButton3.PerformClick()
+                                                 p.SimpleButton1.PerformClick()
+                                             End Sub)
+        KlikSel(gv, f.repEditPelanggan)
+        Assert.That(Nilai("MPELANGGAN", "KODE='C501'", "CONCAT(AC_PIUTANG,'|',AC_UANGMUKA,'|',AC_DISCOUNT)"), [Is].EqualTo("13010000|34000000|57040000"))
+        Assert.That(Nilai("MPELANGGAN", "KODE='C502'", "IFNULL(AC_PIUTANG,'')"), [Is].EqualTo(""), "another customer keeps its accounts")
+        Assert.That(DirectCast(f.GridControl4.DataSource, DataTable).Select("KODE='C501'")(0)("AC_PIUTANG"), [Is].EqualTo("13010000"), "the list shows the new accounts")
+
+        f.BackstageViewTabItem1.Selected = True
+        Baris(f.GridView1, "KODE", "GA")
+        dlg.OnDialog(Of setingAkunGudangvb)(Sub(p)
+                                                p.txtAccount2.Text = "SA1"
+                                                Assert.That(p.txtNamaAccount2.Text, [Is].EqualTo("CABANG UTARA"))
+                                                p.SimpleButton1.PerformClick()
+                                            End Sub)
+        KlikSel(f.GridView1, f.repEditGudang)
+        Assert.That(Nilai("MGUDANG", "KODE='GA'", "SUB_PERKIRAAN"), [Is].EqualTo("SA1"))
+    End Sub
+
+    <Test>
+    Public Sub BlacklistPelangganDihapus()
+        CELLULAR.ExecuteSQL("INSERT INTO MBLACKLIST(KODE,NAMA,JFORM) VALUES('C999','PENGUTANG NAKAL','1'),('C998','PENGUTANG LAIN','1')")
+        Dim f = Menu(Of frmBlacklist)("M14")
+        Dim gv = f.GridView6
+        Baris(gv, "KODE", "C999")
+        KlikTombolSel(gv, f.repDelete)
+        Assert.That(Ada("MBLACKLIST", "KODE='C999'"), [Is].False)
+        Assert.That(Ada("MBLACKLIST", "KODE='C998'"), [Is].True)
     End Sub
 End Class

@@ -186,10 +186,12 @@ Partial Class frmSettingAkunMaster
         For Each s As String In sKolom
             cols.Add(New DevExpress.XtraGrid.Columns.GridColumn With {.FieldName = s.Split(":"c)(0), .Caption = s.Split(":"c)(1), .Visible = True})
         Next
+        For Each col In cols
+            col.OptionsColumn.AllowEdit = False
+        Next
         repEdit.Buttons.Add(New DevExpress.XtraEditors.Controls.EditorButton())
         cols.Add(New DevExpress.XtraGrid.Columns.GridColumn With {.Caption = "Edit", .ColumnEdit = repEdit, .UnboundType = DevExpress.Data.UnboundColumnType.Object, .Visible = True})
         gv.Columns.AddRange(cols.ToArray())
-        gv.OptionsBehavior.ReadOnly = True
         grd.RepositoryItems.Add(repEdit)
         grd.MainView = gv
         grd.Dock = System.Windows.Forms.DockStyle.Fill

@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Sets the sub-account (SUB_PERKIRAAN) of one warehouse in MGUDANG, or of every warehouse when the
 ''' code is "#ALL". The box opens the sub-account picker and shows the sub-account's name beside it.
@@ -25,8 +23,7 @@ Public Class setingAkunGudangvb
     ''' </summary>
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Try
-            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE MGUDANG SET SUB_PERKIRAAN=@SUB_PERKIRAAN" & If(txtKode.Text = "#ALL", "", " WHERE KODE=@KODE"),
-                New MySqlParameter("@SUB_PERKIRAAN", txtAccount2.Text), New MySqlParameter("@KODE", txtKode.Text))
+            ExecuteSQLParam("UPDATE MGUDANG SET SUB_PERKIRAAN=@p0" & If(txtKode.Text = "#ALL", "", " WHERE KODE=@p1"), txtAccount2.Text, txtKode.Text)
             frmSettingAkunMaster.RefreshGudang()
             Me.Close()
         Catch ex As Exception
@@ -41,7 +38,7 @@ Public Class setingAkunGudangvb
     End Sub
 
     Private Sub txtAccount2_EditValueChanged(sender As Object, e As EventArgs) Handles txtAccount2.EditValueChanged
-        txtNamaAccount2.Text = If(MySqlHelper.ExecuteScalar(sCONNECTSTRING, "SELECT NAMA FROM MSUBPERKIRAAN WHERE KODE=@KODE", New MySqlParameter("@KODE", txtAccount2.Text)), "").ToString
+        txtNamaAccount2.Text = setingAkunKelBarang.NamaAkun("SELECT NAMA FROM MSUBPERKIRAAN WHERE KODE=@p0", txtAccount2.Text)
     End Sub
 
     ''' <summary>

@@ -1,5 +1,4 @@
 Imports DevExpress.XtraEditors
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' Sets the journal accounts of one item group in MKLPBARANG, or of every group when the code is
@@ -41,12 +40,13 @@ Public Class setingAkunKelBarang
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Try
             Dim sSet As New List(Of String)
-            Dim p As New List(Of MySqlParameter) From {New MySqlParameter("@KODE", txtKode.Text)}
+            Dim oNilai As New List(Of Object)
             For i As Integer = 0 To sKolom.Length - 1
-                sSet.Add(sKolom(i) & "=@AC" & i)
-                p.Add(New MySqlParameter("@AC" & i, AccountBoxes()(i).Text))
+                sSet.Add(sKolom(i) & "=@p" & i)
+                oNilai.Add(AccountBoxes()(i).Text)
             Next
-            MySqlHelper.ExecuteNonQuery(sCONNECTSTRING, "UPDATE MKLPBARANG SET " & String.Join(",", sSet) & If(txtKode.Text = "#ALL", "", " WHERE KODE=@KODE"), p.ToArray())
+            oNilai.Add(txtKode.Text)
+            ExecuteSQLParam("UPDATE MKLPBARANG SET " & String.Join(",", sSet) & If(txtKode.Text = "#ALL", "", " WHERE KODE=@p" & sKolom.Length), oNilai.ToArray())
             frmSettingAkunMaster.RefreshKelBarang()
             Me.Close()
         Catch ex As Exception
@@ -65,8 +65,15 @@ Public Class setingAkunKelBarang
 
     Private Sub txtAccount_EditValueChanged(sender As Object, e As EventArgs) Handles txtAccount1.EditValueChanged, txtAccount2.EditValueChanged, txtAccount3.EditValueChanged, txtAccount4.EditValueChanged, txtAccount5.EditValueChanged, txtAccount6.EditValueChanged, txtAccount7.EditValueChanged, txtAccount8.EditValueChanged, txtAccount9.EditValueChanged, txtAccount10.EditValueChanged, txtAccount11.EditValueChanged, txtAccount12.EditValueChanged
         Dim i As Integer = Array.IndexOf(AccountBoxes(), sender)
-        NamaBoxes()(i).Text = If(MySqlHelper.ExecuteScalar(sCONNECTSTRING, "SELECT KET FROM MPERKIRAAN WHERE KODE=@KODE", New MySqlParameter("@KODE", AccountBoxes()(i).Text)), "").ToString
+        NamaBoxes()(i).Text = NamaAkun("SELECT KET FROM MPERKIRAAN WHERE KODE=@p0", AccountBoxes()(i).Text)
     End Sub
+
+    ''' <summary>The name that the query finds for the account code, or "" when there is none.</summary>
+    Friend Shared Function NamaAkun(ByVal sQuery As String, ByVal sKode As String) As String
+        Dim ds As DataSet = GetDataSetParam("AKUN", sQuery, sKode)
+        If ds Is Nothing OrElse ds.Tables("AKUN").Rows.Count = 0 Then Return ""
+        Return ds.Tables("AKUN").Rows(0)(0).ToString
+    End Function
 
     ''' <summary>
     ''' The boxes are emptied on every close, so "#ALL" starts from empty boxes the next time.
