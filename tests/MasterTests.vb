@@ -762,4 +762,33 @@ Public Class MasterTests
         Assert.That(Ada("MBLACKLIST", "KODE='C999'"), [Is].False)
         Assert.That(Ada("MBLACKLIST", "KODE='C998'"), [Is].True)
     End Sub
+    <Test>
+    Public Sub BarangDicariDiubahNamanyaSampaiKeTransaksiDanDitolakHapus()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSATUAN(KODE,NAMA) VALUES('UNT','UNIT')")
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('910','HP.910.','SAMSUNG','UNT',2,'1')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('910','00001','SAMSUNG A05','PN-A05','1','UNT',1500000,'BC-A05')")
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIB(NO_FAKTUR,KLP,KODE,NAMA,QTY,HARGA) VALUES('FB-A05','910','00001','SAMSUNG A05',1,1200000)")
+        Dim f = Menu(Of frMBARANG)("M4")
+        dlg.OnDialog(Of frmPromptBarang)(Sub(p)
+                                             App.TypeInto(p.txtCari, "A05")
+                                             App.PressKey(p.txtCari, Keys.Enter)
+                                             Assert.That(p.GridView1.RowCount, [Is].EqualTo(1))
+                                             p.GridView1.FocusedRowHandle = 0
+                                             p.cmdOK.PerformClick()
+                                         End Sub)
+        f.cmdTabel.PerformClick()
+        Assert.That(f.txtNama.Text, [Is].EqualTo("SAMSUNG A05"))
+        Assert.That(f.txtHJual.Value, [Is].EqualTo(1500000D))
+        f.cmdUbah.PerformClick()
+        f.txtNama.Text = "SAMSUNG GALAXY A05"
+        f.txtHJual.Value = 1450000
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MBARANG", "KLP='910' AND KODE='00001'", "CONCAT(NAMA,'|',HJUAL)"), [Is].EqualTo("SAMSUNG GALAXY A05|1450000"))
+        Assert.That(Nilai("TBELIB", "NO_FAKTUR='FB-A05'", "NAMA"), [Is].EqualTo("SAMSUNG GALAXY A05"), "the purchase line takes the new name")
+        f.cmdTabel.PerformClick()
+        dlg.Answer(DialogResult.Yes)
+        f.cmdHapus.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Tidak bisa hapus karena barang sudah digunakan di transaksi."))
+        Assert.That(Ada("MBARANG", "KLP='910' AND KODE='00001'"), [Is].True)
+    End Sub
 End Class
