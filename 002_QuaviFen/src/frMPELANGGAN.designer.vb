@@ -149,41 +149,9 @@ Partial Class frMPELANGGAN
         Me.cmdRefreshAllPiutang.Text = "Refresh Semua Piutang"
         Me.cmdPrev.Text = "<"
         Me.cmdNext.Text = ">"
-        Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PanelControl1.Name = "PanelControl1"
-        '
-        'GroupControl1
-        '
-        Me.GroupControl1.Controls.Add(Me.PanelControl1)
-        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.GroupControl1.Name = "GroupControl1"
-        Me.GroupControl1.Size = New System.Drawing.Size(900, 350)
-        Me.GroupControl1.Text = "Master Pelanggan"
-        '
-        'panelHistorisHutang
-        '
-        Me.GridControl2.MainView = Me.GridView3
-        Me.GridControl2.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GridControl2.Name = "GridControl2"
-        Me.GridView3.OptionsBehavior.ReadOnly = True
-        Me.panelHistorisHutang.Controls.Add(Me.GridControl2)
-        Me.panelHistorisHutang.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.panelHistorisHutang.Name = "panelHistorisHutang"
-        Me.panelHistorisHutang.Text = "Faktur yang belum lunas"
-        '
-        'PanelControl2
-        '
-        TambahTombol(Me.PanelControl2, Me.cmdTambah, Me.cmdUbah, Me.cmdHapus, Me.cmdSimpan, Me.cmdCetak, Me.cmdTabel, Me.cmdKeluar)
-        '
-        'frMPELANGGAN
-        '
-        Me.ClientSize = New System.Drawing.Size(900, 600)
-        Me.Controls.Add(Me.panelHistorisHutang)
-        Me.Controls.Add(Me.GroupControl1)
-        Me.Controls.Add(Me.PanelControl2)
-        Me.KeyPreview = True
+        AturJendela(Me, "Master Pelanggan", Me.GroupControl1, Me.PanelControl1, 350, Me.panelHistorisHutang, Me.GridControl2, Me.GridView3,
+                    Me.PanelControl2, Me.cmdTambah, Me.cmdUbah, Me.cmdHapus, Me.cmdSimpan, Me.cmdCetak, Me.cmdTabel, Me.cmdKeluar)
         Me.Name = "frMPELANGGAN"
-        Me.Text = "Master Pelanggan"
         Me.ResumeLayout(False)
     End Sub
 
@@ -209,19 +177,44 @@ Partial Class frMPELANGGAN
     End Sub
 
     ''' <summary>
-    ''' Docks the toolbar panel at the bottom with its buttons in a row: Tambah, Ubah, Hapus, Simpan,
-    ''' Cetak, Tabel and Keluar, each with its function key.
+    ''' Lays out a master window around its field panel: the fields in a group box docked at the top
+    ''' (with the window's title), the grid of documents still open below it, and the toolbar
+    ''' docked at the bottom with Tambah, Ubah, Hapus, Simpan, Cetak, Tabel and Keluar in a row,
+    ''' each with its function key. frMSUPPLIER is laid out here too.
     ''' </summary>
-    Friend Shared Sub TambahTombol(ByVal pnl As DevExpress.XtraEditors.PanelControl, ByVal ParamArray cmd() As DevExpress.XtraEditors.SimpleButton)
+    Friend Shared Sub AturJendela(ByVal frm As DevExpress.XtraEditors.XtraForm, ByVal sJudul As String, ByVal grpIsi As DevExpress.XtraEditors.GroupControl, ByVal pnlIsi As DevExpress.XtraEditors.PanelControl, ByVal iTinggiIsi As Integer,
+                                  ByVal grpFaktur As DevExpress.XtraEditors.GroupControl, ByVal grdFaktur As DevExpress.XtraGrid.GridControl, ByVal gvFaktur As DevExpress.XtraGrid.Views.Grid.GridView,
+                                  ByVal pnlTombol As DevExpress.XtraEditors.PanelControl, ByVal ParamArray cmd() As DevExpress.XtraEditors.SimpleButton)
+        pnlIsi.Dock = System.Windows.Forms.DockStyle.Fill
+        pnlIsi.Name = "PanelControl1"
+        grpIsi.Controls.Add(pnlIsi)
+        grpIsi.Dock = System.Windows.Forms.DockStyle.Top
+        grpIsi.Name = "GroupControl1"
+        grpIsi.Size = New System.Drawing.Size(900, iTinggiIsi)
+        grpIsi.Text = sJudul
+        grdFaktur.MainView = gvFaktur
+        grdFaktur.Dock = System.Windows.Forms.DockStyle.Fill
+        grdFaktur.Name = "GridControl2"
+        gvFaktur.OptionsBehavior.ReadOnly = True
+        grpFaktur.Controls.Add(grdFaktur)
+        grpFaktur.Dock = System.Windows.Forms.DockStyle.Fill
+        grpFaktur.Name = "panelHistorisHutang"
+        grpFaktur.Text = "Faktur yang belum lunas"
         Dim sText() As String = {"Tambah [F4]", "Ubah [F5]", "Hapus [F6]", "Simpan [F12]", "Cetak [F8]", "Tabel [F7]", "Keluar [Esc]"}
         For i As Integer = 0 To cmd.Length - 1
             cmd(i).Text = sText(i)
             cmd(i).Location = New System.Drawing.Point(8 + 112 * i, 8)
             cmd(i).Size = New System.Drawing.Size(108, 34)
-            pnl.Controls.Add(cmd(i))
+            pnlTombol.Controls.Add(cmd(i))
         Next
-        pnl.Dock = System.Windows.Forms.DockStyle.Bottom
-        pnl.Size = New System.Drawing.Size(900, 50)
-        pnl.Name = "PanelControl2"
+        pnlTombol.Dock = System.Windows.Forms.DockStyle.Bottom
+        pnlTombol.Size = New System.Drawing.Size(900, 50)
+        pnlTombol.Name = "PanelControl2"
+        frm.ClientSize = New System.Drawing.Size(900, iTinggiIsi + 250)
+        frm.Controls.Add(grpFaktur)
+        frm.Controls.Add(grpIsi)
+        frm.Controls.Add(pnlTombol)
+        frm.KeyPreview = True
+        frm.Text = sJudul
     End Sub
 End Class

@@ -85,41 +85,9 @@ Partial Class frMSUPPLIER
         Me.SimpleButton1.Text = "Refresh Semua Hutang"
         Me.cmdPrev.Text = "<"
         Me.cmdNext.Text = ">"
-        Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PanelControl1.Name = "PanelControl1"
-        '
-        'GroupControl1
-        '
-        Me.GroupControl1.Controls.Add(Me.PanelControl1)
-        Me.GroupControl1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.GroupControl1.Name = "GroupControl1"
-        Me.GroupControl1.Size = New System.Drawing.Size(900, 330)
-        Me.GroupControl1.Text = "Master Supplier"
-        '
-        'panelHistorisHutang
-        '
-        Me.GridControl2.MainView = Me.GridView3
-        Me.GridControl2.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GridControl2.Name = "GridControl2"
-        Me.GridView3.OptionsBehavior.ReadOnly = True
-        Me.panelHistorisHutang.Controls.Add(Me.GridControl2)
-        Me.panelHistorisHutang.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.panelHistorisHutang.Name = "panelHistorisHutang"
-        Me.panelHistorisHutang.Text = "Faktur yang belum lunas"
-        '
-        'PanelControl2
-        '
-        frMPELANGGAN.TambahTombol(Me.PanelControl2, Me.cmdTambah, Me.cmdUbah, Me.cmdHapus, Me.cmdSimpan, Me.cmdCetak, Me.cmdTabel, Me.cmdKeluar)
-        '
-        'frMSUPPLIER
-        '
-        Me.ClientSize = New System.Drawing.Size(900, 580)
-        Me.Controls.Add(Me.panelHistorisHutang)
-        Me.Controls.Add(Me.GroupControl1)
-        Me.Controls.Add(Me.PanelControl2)
-        Me.KeyPreview = True
+        frMPELANGGAN.AturJendela(Me, "Master Supplier", Me.GroupControl1, Me.PanelControl1, 330, Me.panelHistorisHutang, Me.GridControl2, Me.GridView3,
+                    Me.PanelControl2, Me.cmdTambah, Me.cmdUbah, Me.cmdHapus, Me.cmdSimpan, Me.cmdCetak, Me.cmdTabel, Me.cmdKeluar)
         Me.Name = "frMSUPPLIER"
-        Me.Text = "Master Supplier"
         Me.ResumeLayout(False)
     End Sub
 
