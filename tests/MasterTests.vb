@@ -12,15 +12,6 @@ Public Class MasterTests
 
     <OneTimeSetUp>
     Public Sub Mulai()
-        ' The reports read through the DSN that the fixture writes under HOME, where unixODBC
-        ' looks for it only when ODBCINI names it; their layouts load from beside the program
-        ' (Application.StartupPath, the test runner's folder here).
-        Environment.SetEnvironmentVariable("ODBCINI", IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".odbc.ini"))
-        Dim sReport As String = IO.Path.Combine(Application.StartupPath, "Report")
-        IO.Directory.CreateDirectory(sReport)
-        For Each sFile In IO.Directory.GetFiles(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "Report"))
-            IO.File.Copy(sFile, IO.Path.Combine(sReport, IO.Path.GetFileName(sFile)), True)
-        Next
         ' The barcode, shipping-service and customer-per-user items show when their MSYSTEM
         ' switches (AD9, AD12, AD13) are on.
         CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET AD9='1',AD12='1',AD13='1'")
