@@ -13,6 +13,28 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub PayablesReportKeepsOpenOrSettledInvoicesAsChosen()
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIA (NO_FAKTUR,CABANG,TGL,TGL2,TERM,JTGL,SUPP,REF,NETTO,USER_NAME) VALUES ('RB-009','00','2019-03-06','2019-03-06',0,'2019-03-06','RS1','SJ-79',200000,'ADMIN')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPEMBAYARANA (VOUCHER,CABANG,TGL,TIPE_BAYAR,REF,USER_NAME) VALUES ('RPB-009','00','2019-03-07','RK','BY-9','ADMIN')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPEMBAYARANB (RECNUM,VOUCHER,NO_FAKTUR,SUPP,TGL,TIPE_BAYAR,BAYAR,TOTAL,SALDO) VALUES (9009,'RPB-009','RB-009','RS1','2019-03-07','RK',200000,200000,200000)")
+        Try
+            Dim f = Reports.Open(Of frmLapHutangDagang)("BarButtonItem24")
+            Assert.That(f.cboBatasan.SelectedIndex, [Is].EqualTo(2), "Out Standing")
+            Dim s = Reports.Preview(f.SimpleButton1)
+            Assert.That(s, [Does].Contain("RB-001").And.Not.Contain("RB-009"))
+            Dim g = Reports.Open(Of frmLapHutangDagang)("BarButtonItem24")
+            g.cboBatasan.SelectedIndex = 4
+            s = Reports.Preview(g.SimpleButton1)
+            Assert.That(Reports.LineOf(s, "RB-009"), [Does].Contain("200,000"))
+            Assert.That(s, [Does].Not.Contain("RB-001"))
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TPEMBAYARANB WHERE VOUCHER='RPB-009'")
+            CELLULAR.ExecuteSQL("DELETE FROM TPEMBAYARANA WHERE VOUCHER='RPB-009'")
+            CELLULAR.ExecuteSQL("DELETE FROM TBELIA WHERE NO_FAKTUR='RB-009'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ReceivablesReportsGiveEachInvoicesBalance()
         Dim f = Reports.Open(Of frmLapPiutangDagang)("BarButtonItem32")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RJ-001"), [Does].Contain("2,050,000").And.Contain("500,000").And.Contain("1,550,000"))
