@@ -104,6 +104,26 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub CardsAndTrialBalanceRefuseToRunWithoutTheirSubject()
+        Dim h = Reports.Open(Of frmLapKartuHutang)("BarButtonItem26")
+        App.Click(h.SimpleButton1)
+        Assert.That(d.LastMessage, [Is].EqualTo("Cari Supplier dahulu."))
+        Dim p = Reports.Open(Of frmLapKartuPiutang)("BarButtonItem34")
+        App.Click(p.SimpleButton1)
+        Assert.That(d.LastMessage, [Is].EqualTo("Cari Pelanggan dahulu."))
+        Dim sOld As String = CELLULAR.GetFieldValue("MSYSTEM", "", "LR_BERJALAN").ToString()
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET LR_BERJALAN=''")
+        Try
+            Dim n = Reports.Open(Of frmLapGLNeracaSaldo)("BarButtonItem206")
+            App.Click(n.SimpleButton1)
+            Assert.That(d.LastMessage, [Is].EqualTo("Tentukan dahulu perkiraan untuk Laba rugi berjalan di Parameter system"))
+        Finally
+            CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET LR_BERJALAN='" & sOld & "'")
+        End Try
+        Assert.That(App.FindForm(Of frmReportRibbon)(), [Is].Null, "no preview")
+    End Sub
+
+    <Test>
     Public Sub AgeingReportsSpreadTheOpenInvoicesOverTheirAge()
         Dim h = Reports.Open(Of frmLapUmurHutang)("BarButtonItem27")
         h.dtTgl.DateTime = New Date(2019, 5, 15)
