@@ -27,6 +27,8 @@ Friend Module Reports
             End Using
         End If
         App.Start()
+        ' Users see every customer (AD13 off), whatever an earlier fixture switched on.
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET AD13='0'")
     End Sub
 
     ''' <summary>The form that the main window's menu item opens, its period set to March 2019.</summary>
