@@ -18,6 +18,12 @@ Public Class MasterTests
         App.Start()
     End Sub
 
+    <OneTimeTearDown>
+    Public Sub Selesai()
+        ' The switches go back to the start rows' values, so later fixtures see a new install.
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET AD9='0',AD12='0',AD13='0'")
+    End Sub
+
     <SetUp>
     Public Sub BukaSesi()
         dlg = New Dialogs()
