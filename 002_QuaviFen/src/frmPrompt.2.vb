@@ -35,7 +35,7 @@ Partial Public Class frmPrompt
                 ' Sort columns are joined with commas and prefixed with TABA; {"TGL","BUKTI"}
                 ' gives TABA.TGL,TABA.BUKTI. An empty sOrder adds no ORDER BY.
                 For k As Integer = 0 To Prompts.sOrder.Length - 1
-                    If (k = 0) Then sSQL += "ORDER BY "
+                    If (k = 0) Then sSQL += " ORDER BY "
                     sSQL += "TABA." & Prompts.sOrder(k)
                     If k <> Prompts.sOrder.Length - 1 Then sSQL += ","
                 Next
