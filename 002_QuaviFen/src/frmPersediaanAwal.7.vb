@@ -16,7 +16,7 @@ Partial Public Class frmPersediaanAwal
         Return sValue.Replace("\", "\\").Replace("'", "''")
     End Function
 
-    Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
+    Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click, SimpleButton4.Click, SimpleButton5.Click
         Dim strNoFakturPembelian As String
 
         ' The document number is captured before RefreshData reloads the screen.
@@ -51,6 +51,24 @@ Partial Public Class frmPersediaanAwal
         bPrint = True
         SimpleButton5.Focus()
 
+    End Sub
+
+    ''' <summary>
+    ''' Screen output: the report is previewed, not printed, after the serial choice.
+    ''' </summary>
+    Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        bPrint = False
+        SimpleButton5.Focus()
+    End Sub
+
+    Private Sub reLookNama_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles reLookNama.ButtonClick
+        PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles reLookNama.KeyDown
+        If e.KeyCode = Keys.F1 Then PromptBRG()
     End Sub
 
     Private Sub txtToko_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
