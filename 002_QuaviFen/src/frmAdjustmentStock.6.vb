@@ -174,6 +174,8 @@ Partial Public Class frmAdjustmentStock
             GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KLP"), sValues(7))
             GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SATUAN"), sValues(8))
             GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("HARGA"), "0")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, "DISC", "0")
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, "NILAI_DISC", "0")
             GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("TOTAL"), "0")
             GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("QTY"), "1")
             GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NO_FAKTUR"), txtFaktur.Text)
@@ -244,5 +246,244 @@ Partial Public Class frmAdjustmentStock
         frmEditTransaksi.ShowDialog()
         GridView1.Focus()
     End Sub
+
+#Region "Grid: lines, serials, search"
+    ''' <summary>
+    ''' A line is accepted once the header is stored; Escape and the item prompt each reject one
+    ''' validation. The item, the warehouse and the direction (MK) must be filled; a quantity
+    ''' below 1 becomes 1. An outgoing line of an item counted by quantity (TRACKING "2") may not
+    ''' take more than the warehouse holds, counting back what the stored line already took.
+    ''' </summary>
+    Private Sub GridView1_ValidateRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
+        If Not bValidFieldValue("TADJUSTMENTSTOCKA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'") Then
+            MsgBox("Bila menggunakan mouse, klik simpan dahulu untuk menyimpan header sebelum input barang", MsgBoxStyle.Exclamation, "Perhatian")
+            e.Valid = False
+            GridView1.CancelUpdateCurrentRow()
+            Exit Sub
+        End If
+        If bEscGrid Then
+            bEscGrid = False
+            e.Valid = False
+            Exit Sub
+        End If
+        If bPromptGrid Then
+            bPromptGrid = False
+            e.Valid = False
+            Exit Sub
+        End If
+        Dim v As DevExpress.XtraGrid.Views.Base.ColumnView = sender
+        For Each sField As String In {"NAMA", "GD", "MK"}
+            If v.GetRowCellValue(e.RowHandle, sField) Is Nothing OrElse v.GetRowCellValue(e.RowHandle, sField).ToString = "" Then
+                e.Valid = False
+                MsgBox(IIf(sField = "NAMA", "Barang", IIf(sField = "GD", "Gudang", "Masuk/Keluar")) & " tidak boleh kosong.", MsgBoxStyle.Information, "Message")
+                GridView1.FocusedColumn = GridView1.Columns(sField)
+                Exit Sub
+            End If
+        Next
+        If Not bValidFieldValue("MGUDANG", "KODE='" & MySqlHelper.EscapeString(v.GetRowCellValue(e.RowHandle, "GD").ToString) & "'") Then
+            e.Valid = False
+            MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
+            GridView1.FocusedColumn = GridView1.Columns("GD")
+            Exit Sub
+        End If
+        If IsDBNull(v.GetRowCellValue(e.RowHandle, "QTY")) OrElse CDbl(v.GetRowCellValue(e.RowHandle, "QTY")) < 1 Then v.SetRowCellValue(e.RowHandle, "QTY", 1)
+        HitTotalGrid()
+        If v.GetRowCellValue(e.RowHandle, "TRACKING").ToString = "2" AndAlso v.GetRowCellValue(e.RowHandle, "MK").ToString = "KELUAR" Then
+            Dim dTersedia As Double = GetStock(v.GetRowCellValue(e.RowHandle, "KLP").ToString, v.GetRowCellValue(e.RowHandle, "KODE").ToString, v.GetRowCellValue(e.RowHandle, "GD").ToString)
+            If Not GridView1.IsNewItemRow(e.RowHandle) Then
+                dTersedia += CDbl(GetFieldValue("TADJUSTMENTSTOCKB", "RECNUM='" & MySqlHelper.EscapeString(v.GetRowCellValue(e.RowHandle, "RECNUM").ToString) & "' AND MK='KELUAR'", "IFNULL(SUM(QTY),0)", ""))
+            End If
+            If CDbl(v.GetRowCellValue(e.RowHandle, "QTY")) > dTersedia Then
+                e.Valid = False
+                MsgBox("Tidak bisa rubah. Karena akan menyebabkan Qty minus.", MsgBoxStyle.Information, "Message")
+                GridView1.FocusedColumn = GridView1.Columns("QTY")
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the posted line, then: a new serial-tracked line opens the serial entry, a line
+    ''' counted by quantity recounts the item's stock; the header is saved again last.
+    ''' </summary>
+    Private Sub GridView1_RowUpdated(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowObjectEventArgs) Handles GridView1.RowUpdated
+        Dim bNew As Boolean = GridView1.IsNewItemRow(e.RowHandle)
+        snNota = txtFaktur.Text
+        snKLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
+        snKode = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
+        snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
+        snHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
+        Dim sTracking As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString
+        Dim sNama As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+        Dim sRecnum As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+
+        If Not SaveGridData() Then Exit Sub
+        If bNew Then sRecnum = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString
+
+        If sTracking = "1" Then
+            If bNew Then
+                frmNewSN.Refresh()
+                frmNewSN.sRecnuMBARANG = sRecnum
+                frmNewSN.Text = "Serial Number - Adjustment Stock"
+                frmNewSN.sn_Form = frmNewSN.sForm.TADJUSTMENTSTOCKC
+                frmNewSN.txtNamaBarang.Text = sNama
+                frmNewSN.txtNoFaktur.Text = txtFaktur.Text
+                frmNewSN.ShowDialog()
+                frmNewSN = Nothing
+            End If
+        ElseIf sTracking = "2" Or sTracking = "4" Then
+            ExecuteSQL("CALL sp_HitungStock('" & SqlStr(sToko) & "','" & SqlStr(snKLP) & "','" & SqlStr(snKode) & "')")
+        End If
+        bEdit = True
+        SimpanData()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the focused grid row through the line adapter and reloads the lines, so a new line
+    ''' shows the RECNUM it was given. False when the row was refused or the write failed.
+    ''' </summary>
+    Private Function SaveGridData() As Boolean
+        Dim bSaved As Boolean = False
+        Try
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(grdGrid.FocusedView, DevExpress.XtraGrid.Views.Base.ColumnView)
+            view.CloseEditor()
+            If view.UpdateCurrentRow() Then
+                Dim cb As New MySqlCommandBuilder(daTrading)
+                cb.ConflictOption = ConflictOption.OverwriteChanges
+                daTrading.UpdateCommand = cb.GetUpdateCommand()
+                daTrading.Update(dtTrading)
+                bSaved = True
+            End If
+            RefreshGrid(txtFaktur.Text, "")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Return bSaved
+    End Function
+
+    Private Sub GridView1_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles GridView1.RowCellClick
+        iLastRow = GridView1.FocusedRowHandle
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then RefreshGridSN(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Lookup cells (warehouse, direction) open their list as soon as their editor shows.
+    ''' </summary>
+    Private Sub GridView1_ShownEditor(sender As Object, e As EventArgs) Handles GridView1.ShownEditor
+        If TypeOf GridView1.ActiveEditor Is DevExpress.XtraEditors.LookUpEdit Then CType(GridView1.ActiveEditor, DevExpress.XtraEditors.LookUpEdit).ShowPopup()
+    End Sub
+
+    Private Sub reLookNama_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles reLookNama.ButtonClick
+        PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyDown(sender As Object, e As KeyEventArgs) Handles reLookNama.KeyDown
+        If e.KeyCode = Keys.F1 Then PromptBRG()
+    End Sub
+
+    Private Sub repSN_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repSN.ButtonClick
+        frmSN()
+    End Sub
+
+    Private Sub repEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repEdit.ButtonClick
+        frmEdit()
+    End Sub
+
+    Private Sub repDelete_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repDelete.ButtonClick
+        DeleteGrid()
+    End Sub
+
+    ''' <summary>Ctrl+Enter on a button cell does what its click does.</summary>
+    Private Sub repSN_KeyDown(sender As Object, e As KeyEventArgs) Handles repSN.KeyDown
+        If e.Control And e.KeyCode = Keys.Enter Then frmSN()
+    End Sub
+
+    Private Sub repEdit_KeyDown(sender As Object, e As KeyEventArgs) Handles repEdit.KeyDown
+        If e.Control And e.KeyCode = Keys.Enter Then frmEdit()
+    End Sub
+
+    Private Sub repDelete_KeyDown(sender As Object, e As KeyEventArgs) Handles repDelete.KeyDown
+        If e.Control And e.KeyCode = Keys.Enter Then
+            iLastRow = GridView1.FocusedRowHandle
+            DeleteGrid()
+        End If
+    End Sub
+
+    ''' <summary>Each change of the search text reloads the lines whose name holds it.</summary>
+    Private Sub txtSearch_EditValueChanged(sender As Object, e As EventArgs) Handles txtSearch.EditValueChanged
+        RefreshGrid(txtFaktur.Text, " AND NAMA LIKE @CARI")
+    End Sub
+
+    Private Sub txtSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            grdGrid.Focus()
+        ElseIf e.KeyCode = Keys.Escape Then
+            txtSearch.Text = ""
+            RefreshGrid(txtFaktur.Text, "")
+            panelSearch.Visible = False
+        End If
+    End Sub
+
+    Private Sub PictureEdit2_Click(sender As Object, e As EventArgs) Handles PictureEdit2.Click
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text, "")
+        txtSearch.Focus()
+    End Sub
+
+    Private Sub PictureEdit1_Click(sender As Object, e As EventArgs) Handles PictureEdit1.Click
+        panelSearch.Visible = False
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text, "")
+    End Sub
+#End Region
+
+#Region "Branch, timer, print"
+    Private Sub txtToko_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
+        If ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", {"Nama", "Kode", "Alamat"}, False, {"NAMA"}, {200, 100, 200},
+                      {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then txtToko.Text = sValues(1)
+    End Sub
+
+    ''' <summary>The branch's name follows its code; the warehouse list follows the branch.</summary>
+    Private Sub txtToko_EditValueChanged(sender As Object, e As EventArgs) Handles txtToko.EditValueChanged
+        SetLookUpGD()
+        txtNamaToko.Text = GetFieldValue("MCABANG", "KODE='" & SqlStr(txtToko.Text) & "'", "NAMA", "").ToString
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+    End Sub
+
+    ''' <summary>Screen output: the report is previewed, not printed, after the serial choice.</summary>
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        bPrint = False
+        SimpleButton5.Focus()
+    End Sub
+
+    ''' <summary>Printer output: the next print goes to the printer.</summary>
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        bPrint = True
+        SimpleButton5.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Prints the adjustment (FAdjustmentStock.repx, its lines with their serials) on the
+    ''' store's letterhead; a printer run counts the print.
+    ''' </summary>
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click, SimpleButton4.Click, SimpleButton5.Click
+        Dim sFaktur As String = txtFaktur.Text
+        PanelCetak.Visible = False
+        panelSN.Visible = False
+        panelMedia.Visible = True
+        cmdCetak.Focus()
+        Dim sField() As String = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sKota"}
+        Dim sIsi() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
+                                AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
+        ShowReportRibbon(Application.StartupPath & "\Report\FAdjustmentStock.repx", "[NO_FAKTUR] = '" & sFaktur & "'", sField, sIsi, "Print Adjustment Stock", bPrint, True, "", "", Nothing, Nothing, eJTrans.AdjustmentStock, sFaktur, False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
+        bPrint = False
+        RefreshData(sFaktur)
+    End Sub
+#End Region
 
 End Class
