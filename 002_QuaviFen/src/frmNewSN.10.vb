@@ -22,12 +22,12 @@ Partial Public Class frmNewSN
     ''' </summary>
     Private Function InsertTableSN(sINPOS As String, Optional HARGA_HPP As Double = 0) As Boolean
         Try
-            ' The warehouse transfer, receive and send tables store the document number as
-            ' NO_NOTA. All other tables use NO_FAKTUR. The IMEITEMP inserts always name NO_FAKTUR
-            ' directly.
+            ' The warehouse transfer, receive and send tables and the refund tables store the
+            ' document number as NO_NOTA. All other tables use NO_FAKTUR. The IMEITEMP inserts
+            ' always name NO_FAKTUR directly.
             Dim sFieldNo As String = "NO_FAKTUR"
             Select Case sn_Form
-                Case sForm.TTRANSFERGUDANGC, sForm.TTERIMAGUDANGC, sForm.TKIRIMGUDANGC
+                Case sForm.TTRANSFERGUDANGC, sForm.TTERIMAGUDANGC, sForm.TKIRIMGUDANGC, sForm.TREFUNDBELIC, sForm.TREFUNDJUALC
                     sFieldNo = "NO_NOTA"
             End Select
 

@@ -198,7 +198,7 @@ Partial Public Class frmNewSN
             ' These detail tables key the document by NO_NOTA. All others use NO_FAKTUR.
             Dim sFakturPenjualan As String = "NO_FAKTUR"
             Select Case sn_Form
-                Case sForm.TBELIC, sForm.TJUALC, sForm.TREFUNDBELIC, sForm.TREFUNDJUALC, sForm.TRETURBELIC, sForm.TRETURJUALC
+                Case sForm.TTRANSFERGUDANGC, sForm.TREFUNDBELIC, sForm.TREFUNDJUALC
                     sFakturPenjualan = "NO_NOTA"
             End Select
 

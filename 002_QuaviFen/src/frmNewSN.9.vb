@@ -10,7 +10,7 @@ Partial Public Class frmNewSN
 
         sFld = "NO_FAKTUR"
         Select Case sn_Form
-            Case sForm.TTRANSFERGUDANGC, sForm.TTERIMARETURC, sForm.TGANTIRETURC
+            Case sForm.TTRANSFERGUDANGC, sForm.TREFUNDBELIC, sForm.TREFUNDJUALC
                 sFld = "NO_NOTA"
         End Select
 
