@@ -45,7 +45,7 @@ Public Class frmMenuAdministrator
         CELLULAR.sSQL = "SELECT NAMA,PN,KLP,KODE FROM MBARANG WHERE TRACKING='2'"
         If ShowPrompt("Prompt Barang", CELLULAR.sSQL, "MBARANG", New String() {"Nama", "PN", "Kelompok", "Kode"}, False, New String() {"NAMA"}, New Integer() {230, 150, 100, 120}, New Boolean() {True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
             ' The indexes follow the SELECT column order: 0 NAMA, 2 KLP, 3 KODE.
-            LabelControl8.Text = CELLULAR.GetFieldValue("MKLBARANG", "KODE='" & EscapeSql(sValues(2)) & "'", "NAMA", "").ToString
+            LabelControl8.Text = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & EscapeSql(sValues(2)) & "'", "NAMA", "").ToString
             LabelControl9.Text = sValues(0)
             txtKLP.Text = sValues(2)
             txtKODE.Text = sValues(3)
@@ -73,7 +73,7 @@ Public Class frmMenuAdministrator
                 CELLULAR.sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & hargamodalakhir & "'WHERE RECNUM='" & EscapeSql(recnum) & "' "
                 CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 'PROGRESS BAR
-                frmProgress.lblInfo.Text = ds.Tables("TAB1").Rows(i).Item("NO_FAKTUR").ToString
+                frmProgress.lblInfo.Text = ds.Tables("TAB1").Rows(i).Item("NO_NOTA").ToString
                 frmProgress.lblInfo.Update()
                 frmProgress.PB.PerformStep()
                 frmProgress.PB.Update()
