@@ -530,6 +530,28 @@ Public Class StockTests
             Sql("UPDATE MSYSTEM SET AD8=0")
         End Try
     End Sub
+    <Test>
+    Public Sub BarcodeLabelsPrintEachCopyWithItsPrice()
+        Sql("UPDATE MBARANG SET CENTANG='0'")
+        Sql("UPDATE MBARANG SET CENTANG='1',QTY_CETAK=2,HJUAL=35000 WHERE KLP='ST' AND KODE='C4'")
+        Sql("UPDATE MSYSTEM SET AD9=1")
+        Try
+            App.Start()
+            Dim f As FormMBarcode = DirectCast(App.OpenFromMenu("M13"), FormMBarcode)
+            d.OnDialog(Of FormPopUpCetakBarcode)(Sub(p)
+                                                     p.cboTipeKertas.SelectedIndex = 1
+                                                     p.cboDenganHarga.SelectedIndex = 0
+                                                     p.SimpleButton3.PerformClick()
+                                                 End Sub)
+            App.Click(f.SimpleButton1)
+            Dim sReport As String = ReportText()
+            Assert.That(Split(sReport, "BRC4").Length - 1, [Is].EqualTo(2), "one label a copy")
+            StringAssert.Contains("Rp 35,000", sReport)
+        Finally
+            Sql("UPDATE MSYSTEM SET AD9=0")
+            Sql("UPDATE MBARANG SET CENTANG='0' WHERE KLP='ST' AND KODE='C4'")
+        End Try
+    End Sub
 #End Region
 #Region "Logistics"
     <Test>
