@@ -152,6 +152,30 @@ Public Class StockTests
     End Sub
 
     <Test>
+    Public Sub ScannedBarcodesAddAnOpeningStockLineAndCountRepeatedScans()
+        Sql("UPDATE MSYSTEM SET GD0='S2'")
+        Try
+            Dim f As frmPersediaanAwal = DirectCast(App.OpenFromMenu("T1"), frmPersediaanAwal)
+            App.Click(f.cmdTambah)
+            Dim sFaktur As String = f.txtFaktur.Text
+            App.TypeInto(f.txtSupp, "ST1")
+            App.PressKey(f.txtSupp, Keys.Enter)
+            App.Click(f.SimpleButton8)
+            Dim scan As frmScanBarcode = App.WaitFor(Function() App.FindForm(Of frmScanBarcode)(), "the barcode scan")
+            For Each sBarcode As String In {"BRC4", "BRC4", "NOBARCODE"}
+                App.TypeInto(scan.txtBarcode, sBarcode)
+                App.PressKey(scan.txtBarcode, Keys.Enter)
+            Next
+            Assert.That(d.LastMessage, [Is].EqualTo("Barcode tidak ditemukan di master barang"))
+            scan.Close()
+            Assert.That(Value("TPERSEDIAANAWALB", "NO_FAKTUR='" & sFaktur & "'", "GROUP_CONCAT(CONCAT(KODE,'/',GD,'/',QTY))"), [Is].EqualTo("C4/S2/2"))
+            Assert.That(f.GridView1.RowCount, [Is].EqualTo(2), "the line and the new row")
+        Finally
+            Sql("UPDATE MSYSTEM SET GD0=''")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub OpeningStockRefusesNoSupplierAKnownSerialALineWithoutSerialsAndAHeaderWithLines()
         SerialInStock("IMEIKNOWN001", "P2", "S1")
         Dim f As frmPersediaanAwal = DirectCast(App.OpenFromMenu("T1"), frmPersediaanAwal)
