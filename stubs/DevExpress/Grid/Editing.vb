@@ -35,10 +35,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event ShownEditor As EventHandler
         Public Event ValidatingEditor As EventHandler(Of BaseContainerValidateEditorEventArgs)
 
-        ''' <summary>True when the user may change the focused cell.</summary>
+        ''' <summary>True when the focused cell may open its editor (a read-only column's editor
+        ''' opens too, for its buttons and keys, and writes nothing back).</summary>
         Friend Function CanEditFocusedCell() As Boolean
             Dim column = FocusedColumn
-            If column Is Nothing OrElse Not column.OptionsColumn.AllowEdit OrElse column.OptionsColumn.ReadOnly Then Return False
+            If column Is Nothing OrElse Not column.OptionsColumn.AllowEdit Then Return False
             If FocusedRowHandle = GridControl.InvalidRowHandle Then Return False
             Dim gv = TryCast(Me, GridView)
             Return gv Is Nothing OrElse Not gv.OptionsBehavior.ReadOnly
@@ -66,7 +67,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub CloseEditor()
             Dim opened = Editor
             If opened Is Nothing Then Return
-            If Equals(opened.EditValue, _editorStartValue) OrElse (IsEmptyValue(opened.EditValue) AndAlso IsEmptyValue(_editorStartValue)) Then
+            If FocusedColumn.OptionsColumn.ReadOnly OrElse Equals(opened.EditValue, _editorStartValue) OrElse (IsEmptyValue(opened.EditValue) AndAlso IsEmptyValue(_editorStartValue)) Then
                 HideEditor()
                 Return
             End If
