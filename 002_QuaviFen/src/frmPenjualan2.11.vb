@@ -171,4 +171,227 @@ Partial Public Class frmPenjualan2
         ' quotes. Nothing comes back as an empty string.
         Return sValue.Replace("\", "\\").Replace("'", "''")
     End Function
+
+    ''' <summary>
+    ''' The line buttons of the grid and beside it: Del, Disc (the line's edit dialog) and SN.
+    ''' </summary>
+    Private Sub repDelete_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repDelete.ButtonClick
+        iLastRow = GridView1.FocusedRowHandle
+        DeleteGrid()
+    End Sub
+
+    Private Sub SimpleButton10_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton10.Click
+        DeleteGrid()
+    End Sub
+
+    Private Sub repEdit_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles repEdit.ButtonClick, SimpleButton11.Click
+        frmEdit()
+    End Sub
+
+    Private Sub repSN_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles repSN.ButtonClick, SimpleButton12.Click
+        frmSN()
+    End Sub
+
+    ''' <summary>Ctrl+Enter on a line's button does what its click does; a plain Enter moves on.</summary>
+    Private Sub repEdit_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles repEdit.KeyDown
+        If e.Control And e.KeyCode = Keys.Enter Then frmEdit()
+    End Sub
+
+    Private Sub repSN_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles repSN.KeyDown
+        If e.Control And e.KeyCode = Keys.Enter Then frmSN()
+    End Sub
+
+    Private Sub repDelete_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles repDelete.KeyDown
+        If e.Control And e.KeyCode = Keys.Enter Then
+            iLastRow = GridView1.FocusedRowHandle
+            DeleteGrid()
+        End If
+    End Sub
+
+    Private Sub reLookNama_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles reLookNama.KeyPress
+        ' The item is picked from the prompt only; typed characters are dropped.
+        e.Handled = True
+    End Sub
+
+    Private Sub GridView1_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles GridView1.RowCellClick
+        iLastRow = GridView1.FocusedRowHandle
+        If Not GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then txtRecnum.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+    End Sub
+
+    ''' <summary>
+    ''' A serial-tracked line takes its quantity from its serials and its warehouse from theirs, so
+    ''' neither cell opens an editor on a saved line.
+    ''' </summary>
+    Private Sub GridView1_ShowingEditor(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles GridView1.ShowingEditor
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If GridView1.FocusedColumn.FieldName = "QTY" OrElse GridView1.FocusedColumn.FieldName = "GD" Then
+            If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub GridView1_ShownEditor(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.ShownEditor
+        ' A lookup editor opens its list at once.
+        If TypeOf GridView1.ActiveEditor Is LookUpEdit Then CType(GridView1.ActiveEditor, LookUpEdit).ShowPopup()
+    End Sub
+
+    Private Sub GridView1_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText
+        ' Lines are numbered from 1; the new-item row shows the next number.
+        If e.Column.Name = "ROW_NO" Then e.DisplayText = If(e.ListSourceRowIndex >= 0, e.ListSourceRowIndex + 1, GridView1.RowCount).ToString & "."
+    End Sub
+
+    ''' <summary>F3's search box: its text filters the lines by name; Escape or the close picture ends it.</summary>
+    Private Sub txtSearch_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtSearch.EditValueChanged
+        RefreshGrid(txtFaktur.Text, "AND NAMA LIKE '%" & SqlText(txtSearch.Text) & "%'")
+    End Sub
+
+    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            grdGrid.Focus()
+        ElseIf e.KeyCode = Keys.Escape Then
+            PictureEdit1_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub PictureEdit1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureEdit1.Click
+        panelSearch.Visible = False
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text, "")
+    End Sub
+
+    Private Sub PictureEdit2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureEdit2.Click
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text, "")
+        txtSearch.Focus()
+    End Sub
+
+    ''' <summary>The walk-in customer's panel: Enter moves down its fields, OK closes it.</summary>
+    Private Sub cmdOkUmum_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOkUmum.Click
+        panelPelangganUmum.Visible = False
+        txtSalesman.Focus()
+    End Sub
+
+    Private Sub txtNamaUmum_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtNamaUmum.KeyDown, txtAL1Umum.KeyDown, txtAL2Umum.KeyDown, txtTelpUmum.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        If sender Is txtNamaUmum Then
+            txtAL1Umum.Focus()
+        ElseIf sender Is txtAL1Umum Then
+            txtAL2Umum.Focus()
+        ElseIf sender Is txtAL2Umum Then
+            txtTelpUmum.Focus()
+        Else
+            cmdOkUmum.PerformClick()
+        End If
+    End Sub
+
+    Private Sub txtNamaPelanggan_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtNamaPelanggan.KeyDown
+        If e.KeyCode = Keys.Enter Then txtSalesman.Focus()
+    End Sub
+
+    Private Sub SimpleButton7_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton7.Click
+        GroupControl2.Visible = False
+    End Sub
+
+    ''' <summary>The due date is the invoice date plus the term in days.</summary>
+    Private Sub txtTerm_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtTerm.EditValueChanged, dtTgl2.EditValueChanged
+        dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
+    End Sub
+
+    Private Sub txtToko_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
+        If ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {200, 100, 200}, New Boolean() {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
+            txtToko.Text = sValues(1)
+        End If
+    End Sub
+
+    Private Sub txtToko_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtToko.EditValueChanged
+        SetLookUpGD()
+        txtNamaToko.Text = GetFieldValue("MCABANG", "KODE='" & SqlText(txtToko.Text) & "'", "NAMA", "").ToString
+    End Sub
+
+    ''' <summary>
+    ''' The invoice discount as an amount and as a percent of the lines' total follow each other as
+    ''' the user types either; the PPN is its percent of the lines' total less the discount plus the
+    ''' freight. Leaving a charge saves the header with the new netto (HitungTotal).
+    ''' </summary>
+    Private Function TotalBarang() As Double
+        Return CDbl(GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "IFNULL(SUM(TOTAL),0)", ""))
+    End Function
+
+    Private Sub txtDiscPersen_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDiscPersen.EditValueChanged
+        If txtDiscPersen.Focused Then txtDisc.Value = CDec(TotalBarang() * txtDiscPersen.Value / 100)
+    End Sub
+
+    Private Sub txtDisc_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDisc.EditValueChanged
+        Dim dTotal As Double = TotalBarang()
+        If txtDisc.Focused AndAlso dTotal <> 0 Then txtDiscPersen.Value = CDec(txtDisc.Value / dTotal * 100)
+    End Sub
+
+    Private Sub txtPpnPersen_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtPpnPersen.LostFocus
+        txtPpn.Value = CDec((TotalBarang() - txtDisc.Value + txtOngkos.Value) * txtPpnPersen.Value / 100)
+        HitungTotal()
+    End Sub
+
+    Private Sub txtDisc_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtDisc.LostFocus, txtOngkos.LostFocus, txtPpn.LostFocus, txtLain2.LostFocus
+        HitungTotal()
+    End Sub
+
+    Private Sub cmdNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNext.Click, cmdPrev.Click
+        ' "" means no invoice further in that direction: the one shown stays.
+        Dim sFaktur As String = GetFakturFromNavigation(Trans.TJUALA, txtFaktur.Text, sender Is cmdNext)
+        If sFaktur = "" Then Exit Sub
+        bDariNavigasi = True
+        RefreshData(sFaktur)
+        bDariNavigasi = False
+    End Sub
+
+    ''' <summary>
+    ''' Printing: cmdCetak shows the print types (Faktur, Surat Jalan, Struct, Tanda Terima, Struct
+    ''' POS), then the media (Layar previews, Printer prints), then the forms (Standard with the
+    ''' serials of each line, Listing with them numbered, Blank without). A slip goes to the printer
+    ''' at once.
+    ''' </summary>
+    Private Sub SimpleButton9_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton9.Click, SimpleButton8.Click, SimpleButton6.Click
+        eTipeCetak = If(sender Is SimpleButton9, tipeCetak.Faktur, If(sender Is SimpleButton8, tipeCetak.SuratJalan, tipeCetak.Struct))
+        PanelTipeCetak.Visible = False
+        panelMedia.Visible = True
+        SimpleButton2.Focus()
+    End Sub
+
+    Private Sub SimpleButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton1.Click, SimpleButton2.Click
+        bPrint = sender Is SimpleButton2
+        If bPrint AndAlso (eTipeCetak = tipeCetak.Struct OrElse eTipeCetak = tipeCetak.StructPOS) Then
+            Cetak(True, "N")
+            Exit Sub
+        End If
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        SimpleButton5.Focus()
+    End Sub
+
+    Private Sub SimpleButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton5.Click, SimpleButton4.Click, SimpleButton3.Click
+        Cetak(sender IsNot SimpleButton3, If(sender Is SimpleButton4, "Y", "N"))
+    End Sub
+
+    Private Sub Cetak(ByVal bAdaSN As Boolean, ByVal sNomor As String)
+        Dim sReport As String = "FPenjualan.repx"
+        Select Case eTipeCetak
+            Case tipeCetak.SuratJalan : sReport = "FSuratJalan.repx"
+            Case tipeCetak.TandaTerima : sReport = "FPenjualanTT.repx"
+            Case tipeCetak.Struct, tipeCetak.StructPOS : sReport = "FPenjualanStruct.repx"
+        End Select
+        PanelCetak.Visible = False
+        PanelTipeCetak.Visible = True
+        panelMedia.Visible = False
+        panelSN.Visible = False
+        cmdCetak.Focus()
+        ExecuteSQLParam("CALL sp_createSNJUAL(@p0,@p1)", txtFaktur.Text, sNomor)
+        Dim sUser As String = GetFieldValue("TJUALA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString
+        ShowReportRibbon(Application.StartupPath & "\Report\" & sReport, "[NO_FAKTUR] = '" & txtFaktur.Text.Replace("'", "''") & "'",
+                         {"sSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"},
+                         {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
+                          Strings.Left(sUser, 3).ToUpper & "/" & Strings.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year},
+                         "Print Faktur Penjualan", bPrint, bAdaSN, "", "", Nothing, Nothing, eJTrans.FakturPenjualan, txtFaktur.Text, sReport = "FPenjualanStruct.repx", GridView1.RowCount,
+                         IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
+        bPrint = False
+        RefreshData(txtFaktur.Text)
+    End Sub
 End Class
