@@ -309,9 +309,10 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
-        ''' <summary>Whether the editor takes a key itself (the keys of an open drop-down).</summary>
+        ''' <summary>Whether the editor takes a key itself (the keys of an open drop-down; Enter, Tab
+        ''' and Escape in a grid's cell, which the grid's editing handles).</summary>
         Friend Overridable Function WantsKey(keyData As Keys) As Boolean
-            Return False
+            Return TypeOf Parent Is DevExpress.XtraGrid.GridTable AndAlso (keyData = Keys.Enter OrElse keyData = Keys.Tab OrElse keyData = Keys.Escape)
         End Function
 
         Protected Overridable ReadOnly Property IsTextDisabled As Boolean

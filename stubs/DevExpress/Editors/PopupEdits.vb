@@ -142,7 +142,7 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Friend Overrides Function WantsKey(keyData As Keys) As Boolean
-            Return IsPopupOpen AndAlso (keyData = Keys.Escape OrElse keyData = Keys.Enter OrElse keyData = Keys.Up OrElse keyData = Keys.Down OrElse keyData = Keys.Left OrElse keyData = Keys.Right)
+            Return IsPopupOpen AndAlso (keyData = Keys.Escape OrElse keyData = Keys.Enter OrElse keyData = Keys.Up OrElse keyData = Keys.Down OrElse keyData = Keys.Left OrElse keyData = Keys.Right) OrElse MyBase.WantsKey(keyData)
         End Function
 
         Protected Overridable ReadOnly Property PopupWidth As Integer
