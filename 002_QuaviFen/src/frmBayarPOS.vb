@@ -185,6 +185,7 @@ Public Class frmBayarPOS
         ExecuteSQL(sSQL)
 
         SetQtyBarang()
+        SimpanImei()
 
         Dim sOpenCD As String = GetFieldValue("MSYSTEM", , "CD_PORTNAME").ToString
         Dim ePort As ModulGlobal.ePort
@@ -268,9 +269,9 @@ Public Class frmBayarPOS
                     Dim sImei As String = dsBarang.Tables("TPOSB").Rows(i)("SN").ToString
                     Dim sInPos As String = GetINPOS(sImei)
                     sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlStr(sInPos) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlStr(frmPOS.LabelControl6.Text) & "',REF='',"
-                    ' CDate parses the sale date with the current culture, then writes it in a
-                    ' fixed yyyy/MM/dd HH:mm:ss form.
-                    sSQL = sSQL & "TGL='" & CDate(frmPOS.LabelControl5.Text).ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='',NRELASI='Point Of Sales',GD='" & SqlStr(GetFieldValue("MSYSTEM", , "GD9").ToString) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(GetFieldValue("MSYSTEM", , "GD9").ToString) & "'", "NAMA").ToString) & "',"
+                    ' The sale date is read in the dd/MM/yyyy form that frmPOS shows it in, then
+                    ' written in a fixed yyyy/MM/dd HH:mm:ss form.
+                    sSQL = sSQL & "TGL='" & Date.ParseExact(frmPOS.LabelControl5.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture).ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='',NRELASI='Point Of Sales',GD='" & SqlStr(GetFieldValue("MSYSTEM", , "GD9").ToString) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(GetFieldValue("MSYSTEM", , "GD9").ToString) & "'", "NAMA").ToString) & "',"
                     sSQL = sSQL & "GD2='',NGD2='',HARGA=" & CDbl(dsBarang.Tables("TPOSB").Rows(i)("HARGA")) & ",KET='' WHERE SN='" & SqlStr(sImei) & "'"
                     ExecuteSQL(sSQL)
                 Next
