@@ -1,0 +1,245 @@
+Imports QuaviFen
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' Sales, POS and receivables, run as their user runs them from the main window's menu. The
+''' fixture seeds a customer, a salesman, a warehouse and two items in stock: a charger counted
+''' by quantity (tracking 2, 10 at cost 30,000) and a phone counted by serial number (tracking 1,
+''' IMEI S-IMEI-01..03 at cost 1,500,000).
+''' </summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class SalesTests
+    Private dDialogs As Dialogs
+    Private sPrintDir As String
+
+    <OneTimeSetUp>
+    Public Sub SeedStock()
+        ' The program reads its layouts from Application.StartupPath\Report, here the test runner's folder.
+        ' unixODBC finds the run's DSN through ODBCINI.
+        Environment.SetEnvironmentVariable("ODBCINI", IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".odbc.ini"))
+        Dim sReport As String = IO.Path.Combine(Application.StartupPath, "Report")
+        IO.Directory.CreateDirectory(sReport)
+        For Each sFile As String In IO.Directory.GetFiles(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "Report"))
+            IO.File.Copy(sFile, IO.Path.Combine(sReport, IO.Path.GetFileName(sFile)), True)
+        Next
+        Sql("INSERT INTO MGUDANG(KODE,NAMA,CABANG) VALUES('SG1','Gudang Jual','00')")
+        Sql("INSERT INTO MSUPPLIER(KODE,NAMA) VALUES('SP1','Distributor')")
+        Sql("INSERT INTO MPELANGGAN(KODE,NAMA,AL1,SALESMAN,TERM,AKTIF,TIPE) VALUES('SC01','Toko Maju','Jl. Satu','SS1',0,1,'1'),('SC02','Toko Jaya','Jl. Dua','SS1',30,1,'2')")
+        Sql("INSERT INTO MSALESMAN(KODE,NAMA,AKTIF) VALUES('SS1','Budi',1)")
+        Sql("INSERT INTO MKLPBARANG(KODE,NAMA) VALUES('SLS','Aksesoris')")
+        Sql("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,BARCODE,TRACKING,SATUAN,HJUAL,HJUAL2,HJUAL3,MIN_JUAL,AKTIF) VALUES('SLS','00001','Charger Cepat','CH-1','899001','2','PCS',50000,45000,48000,0,1)," &
+            "('SLS','00002','Phone X','PX-1','','1','UNIT',2000000,1900000,1950000,0,1)")
+        Sql("INSERT INTO TPERSEDIAANAWALA(NO_FAKTUR,TGL,CABANG,SUPP) VALUES('SAW-1',NOW() - INTERVAL 2 DAY,'00','SP1')")
+        Sql("INSERT INTO TPERSEDIAANAWALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,SISA_T2,INPOS) VALUES('SAW-1','SLS','00001',2,'Charger Cepat','SG1',20,30000,600000,20,'2000010001')," &
+            "('SAW-1','SLS','00002',1,'Phone X','SG1',5,1500000,7500000,5,'2000010002')")
+        For i As Integer = 1 To 5
+            Sql("INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'SAW-1',RECNUM,KLP,KODE,'S-IMEI-0" & i & "','200001000" & i & "' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SAW-1' AND KODE='00002'")
+            ModuleProject.UpdateStatusAkhirSN("S-IMEI-0" & i)
+        Next
+        Sql("CALL sp_HitungStock('00','SLS','00001')")
+        Sql("CALL sp_HitungStock('00','SLS','00002')")
+        Sql("UPDATE MSYSTEM SET KODE_UMUM='SC01',GD9='SG1'")
+        Sql("UPDATE MLOGIN SET GD='SG1' WHERE UID='ADMIN'")
+    End Sub
+
+    <SetUp>
+    Public Sub StartProgram()
+        sPrintDir = IO.Path.Combine(IO.Path.GetTempPath(), "sales-print-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("QUAVIFEN_PRINT_DIR", sPrintDir)
+        dDialogs = New Dialogs()
+        App.Start()
+    End Sub
+
+    <TearDown>
+    Public Sub CloseProgram()
+        dDialogs.Dispose()
+        If IO.Directory.Exists(sPrintDir) Then IO.Directory.Delete(sPrintDir, True)
+        App.CloseAll()
+    End Sub
+
+    ' ---- helpers -------------------------------------------------------------------------------
+
+    Private Shared Sub Sql(ByVal s As String)
+        CELLULAR.ExecuteSQL(s)
+    End Sub
+
+    Private Shared Function Value(ByVal sQuery As String) As String
+        Dim ds As DataSet = CELLULAR.GetDataSet("T", sQuery)
+        Return If(ds.Tables("T").Rows.Count = 0, "", ds.Tables("T").Rows(0)(0).ToString())
+    End Function
+
+    ''' <summary>Picks the row whose column holds the value in a prompt's grid and presses OK.</summary>
+    Private Shared Sub Pick(ByVal view As GridView, ByVal ok As Control, ByVal sColumn As String, ByVal sValue As String)
+        For i As Integer = 0 To view.RowCount - 1
+            If view.GetRowCellValue(i, sColumn).ToString = sValue Then view.FocusedRowHandle = i
+        Next
+        App.Click(ok)
+    End Sub
+
+    ''' <summary>Opens the editor of a cell of the grid as a click on it does.</summary>
+    Private Shared Function EditCell(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal view As GridView, ByVal iRow As Integer, ByVal sColumn As String) As DevExpress.XtraEditors.BaseEdit
+        view.FocusedRowHandle = iRow
+        view.FocusedColumn = view.Columns(sColumn)
+        grid.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
+        Return view.ActiveEditor
+    End Function
+
+    Private Const NewRow As Integer = -2147483647
+
+    ''' <summary>
+    ''' A sales invoice line as the user adds it: F1 in the new row's item cell, the item picked in
+    ''' the prompt, the quantity typed, the row left; a serial-tracked line asks for its serials.
+    ''' </summary>
+    Private Sub AddSaleLine(ByVal f As frmPenjualan2, ByVal sKode As String, ByVal iQty As Integer, ParamArray sSerials() As String)
+        dDialogs.OnDialog(Of frmPromptBarang)(Sub(p) Pick(p.GridView1, p.cmdOK, "KODE", sKode))
+        dDialogs.OnDialog(Of frmNewSN)(Sub(sn)
+                                           For Each s As String In sSerials
+                                               App.TypeInto(sn.txtSerial, s)
+                                               App.PressKey(sn.txtSerial, Keys.Enter)
+                                           Next
+                                           App.Click(sn.cmdClose)
+                                       End Sub)
+        App.PressKey(EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA"), Keys.F1)
+        If iQty <> 1 Then
+            EditCell(f.grdGrid, f.GridView1, f.GridView1.FocusedRowHandle, "QTY").EditValue = iQty
+            f.GridView1.CloseEditor()
+        End If
+        f.GridView1.UpdateCurrentRow()
+    End Sub
+
+    Private Function NewInvoice(ByVal sPelanggan As String) As frmPenjualan2
+        Dim f As frmPenjualan2 = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtPelanggan, sPelanggan)
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        App.TypeInto(f.txtSalesman, "SS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        Return f
+    End Function
+
+    ' ---- sales invoice (frmPenjualan2) -----------------------------------------------------------
+
+    <Test>
+    Public Sub SalesInvoiceTakesStockAndSerialsAndLeavesTheCustomerADebt()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        Dim dPhone As Double = ModuleProject.GetStock("SLS", "00002", "SG1")
+        Dim f As frmPenjualan2 = NewInvoice("SC02")
+        Dim sFaktur As String = f.txtFaktur.Text
+        AddSaleLine(f, "00001", 3)
+        AddSaleLine(f, "00002", 1, "S-IMEI-01")
+        App.Click(f.cmdSimpan)
+
+        Assert.That(dDialogs.Messages, Has.None.Contains("rror"))
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',SALESMAN,'/',TERM,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC02/SS1/30/2150000"))
+        Assert.That(Value("SELECT GROUP_CONCAT(CONCAT(KODE,'x',QTY,'=',TOTAL,' hpp ',HPP) ORDER BY RECNUM) FROM TJUALB WHERE NO_FAKTUR='" & sFaktur & "'"),
+                    [Is].EqualTo("00001x3=150000 hpp 90000,00002x1=2000000 hpp 0"))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 3))
+        Assert.That(ModuleProject.GetStock("SLS", "00002", "SG1"), [Is].EqualTo(dPhone - 1))
+        Assert.That(Value("SELECT CONCAT(MK,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-01'"), [Is].EqualTo("K/" & sFaktur))
+        Assert.That(Value("SELECT COUNT(*) FROM TJUALC WHERE NO_FAKTUR='" & sFaktur & "' AND SN='S-IMEI-01'"), [Is].EqualTo("1"))
+        Assert.That(ModuleProject.GetPiutang("SC02"), [Is].EqualTo(2150000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton9)
+        App.Click(f.SimpleButton2)
+        App.Click(f.SimpleButton5)
+        Assert.That(IO.Directory.Exists(sPrintDir), String.Join(" | ", dDialogs.Messages).Replace(vbCr, "").Replace(vbLf, " "))
+        Dim sPrinted As String = IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single())
+        Assert.That(sPrinted, Does.Contain(sFaktur).And.Contain("Charger Cepat").And.Contain("S-IMEI-01").And.Contain("2,150,000"))
+    End Sub
+    <Test>
+    Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesOrReceiptsExist()
+        Dim f As frmPenjualan2 = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
+        App.Click(f.cmdTambah)
+        App.Click(f.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Pelanggan tidak boleh kosong."))
+        Assert.That(Value("SELECT COUNT(*) FROM TJUALA WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("0"))
+        f.Close()
+
+        f = NewInvoice("SC01")
+        Dim sFaktur As String = f.txtFaktur.Text
+        AddSaleLine(f, "00001", 99)
+        Assert.That(dDialogs.LastMessage, Does.StartWith("Persedian tidak mencukupi."))
+        f.GridView1.CancelUpdateCurrentRow()
+        Assert.That(Value("SELECT COUNT(*) FROM TJUALB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("0"))
+        AddSaleLine(f, "00001", 1)
+        App.Click(f.cmdSimpan)
+
+        App.Click(f.cmdHapus)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Hapus Barang dahulu."))
+        ' Opened again, the form's previous button (Ctrl+Left) brings the last invoice back.
+        f.Close()
+        f = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
+        App.Click(f.cmdPrev)
+        Assert.That(f.txtFaktur.Text, [Is].EqualTo(sFaktur))
+        Sql("INSERT INTO TPENERIMAANB(VOUCHER,NO_FAKTUR,TGL,BAYAR) VALUES('SV-1','" & sFaktur & "',NOW(),10000)")
+        App.Click(f.cmdUbah)
+        Assert.That(dDialogs.LastMessage, Does.StartWith("Transaksi '" & sFaktur & "' tidak bisa di ubah karena sudah ada penerimaan."))
+        Assert.That(f.cmdSimpan.Enabled, [Is].False)
+        Assert.That(Value("SELECT COUNT(*) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"))
+    End Sub
+    ' ---- point of sale 2 (frmPOS2) ----------------------------------------------------------------
+
+    ''' <summary>Types a barcode or IMEI into the new line of the till and presses Enter.</summary>
+    Private Shared Sub Scan(ByVal f As frmPOS2, ByVal sKode As String)
+        App.TypeInto(EditCell(f.grdGrid, f.GridView1, NewRow, "SN"), sKode)
+        App.PressKey(f.GridView1.ActiveEditor, Keys.Enter)
+    End Sub
+
+    <Test>
+    Public Sub PosSaleTakesGoodsAndAnImeiAndIsPaidInCash()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        dDialogs.OnDialog(Of frmPOS2Tambah)(Sub(t) App.Click(t.SimpleButton2))
+        App.Click(f.cmdTambah)
+        Dim sInv As String = f.lblInvoice.Text
+        Assert.That(sInv, [Is].Not.Empty)
+        Scan(f, "899001")
+        Scan(f, "S-IMEI-02")
+        Assert.That(f.lblTotal.Text, [Is].EqualTo("2,050,000.00"))
+        dDialogs.OnDialog(Of frmPOS2Bayar)(Sub(b)
+                                               App.TypeInto(b.txtTotalBayar, "2100000")
+                                               App.PressKey(b.txtTotalBayar, Keys.Enter)
+                                           End Sub)
+        App.Click(f.cmdBayar)
+
+        Assert.That(Value("SELECT CONCAT(STATUS,'/',PELANGGAN,'/',TOTAL,'/',BAYAR,'/',KEMBALI) FROM TPOS2A WHERE INV='" & sInv & "'"), [Is].EqualTo("BAYAR/SC01/2050000/2100000/50000"))
+        Assert.That(Value("SELECT GROUP_CONCAT(CONCAT(KODE,'x',QTY,'=',TOTAL,' hpp ',HPP) ORDER BY RECNUM) FROM TPOS2B WHERE INV='" & sInv & "'"), [Is].EqualTo("00001x1=50000 hpp 30000,00002x1=2000000 hpp 0"))
+        Assert.That(Value("SELECT CONCAT(MK,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-02'"), [Is].EqualTo("K/" & sInv))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 1))
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-02").And.Contain("50,000"))
+        Assert.That(f.lblInvoice.Text, [Is].Empty)
+    End Sub
+    ' ---- point of sale (frmPOS, frmBayarPOS) ------------------------------------------------------
+
+    <Test>
+    Public Sub PosCashSaleSettlesTheBillTakesStockAndTheImei()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        ' No menu item of the main window opens this till (see the report); it is shown as the menu shows frmPOS2.
+        Dim f As frmPOS = Global.QuaviFen.My.MyProject.Forms.frmPOS
+        f.Show()
+        App.Click(f.cmdTambah)
+        Dim sInv As String = f.LabelControl6.Text
+        App.TypeInto(f.txtQty, "2")
+        App.TypeInto(f.txtBarcode, "899001")
+        App.PressKey(f.txtBarcode, Keys.Enter)
+        App.TypeInto(f.txtBarcode, "S-IMEI-03")
+        App.PressKey(f.txtBarcode, Keys.Enter)
+        Assert.That(f.lblTotalFaktur.Text, [Is].EqualTo("2,100,000.00"))
+        dDialogs.OnDialog(Of frmBayarPOS)(Sub(b)
+                                              App.TypeInto(b.txtBayarTunai, "2200000")
+                                              App.PressKey(b.txtBayarTunai, Keys.Enter)
+                                              App.PressKey(b.txtBayarKartu, Keys.Enter)
+                                              App.Click(b.SimpleButton4)
+                                          End Sub)
+        App.Click(f.cmdBayar)
+        App.Click(f.SimpleButton4)
+
+        Assert.That(Value("SELECT CONCAT(STATUS,'/',TOTAL_HARGA,'/',TOTAL_BAYAR,'/',TOTAL_KEMBALI,'/',TOTAL_QTY) FROM TPOSA WHERE INV='" & sInv & "'"), [Is].EqualTo("BAYAR/2100000/2200000/100000/3"))
+        Assert.That(Value("SELECT HPP_T2 FROM TPOSB WHERE INV='" & sInv & "' AND KODE='00001'"), [Is].EqualTo("60000"))
+        Assert.That(Value("SELECT CONCAT(MK,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-03'"), [Is].EqualTo("K/" & sInv))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-03").And.Contain("100,000"))
+        Assert.That(f.LabelControl6.Text, [Is].Empty)
+    End Sub
+End Class
