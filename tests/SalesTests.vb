@@ -36,6 +36,11 @@ Public Class SalesTests
             Sql("INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'SAW-1',RECNUM,KLP,KODE,'S-IMEI-0" & i & "','200001000" & i & "' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SAW-1' AND KODE='00002'")
             ModuleProject.UpdateStatusAkhirSN("S-IMEI-0" & i)
         Next
+        ' An earlier sale to SC02: two chargers and the phone S-IMEI-05.
+        Sql("INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,SALESMAN,NETTO,JFORM,CABANG) VALUES('SI-SEED-1',NOW() - INTERVAL 1 DAY,NOW(),NOW(),0,'SC02','SS1',2100000,'1','00')")
+        Sql("INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL) VALUES('SI-SEED-1','SLS','00001',2,'Charger Cepat','SG1',2,'PCS',50000,100000),('SI-SEED-1','SLS','00002',1,'Phone X','SG1',1,'UNIT',2000000,2000000)")
+        Sql("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-05','2001010005' FROM TJUALB WHERE NO_FAKTUR='SI-SEED-1' AND KODE='00002'")
+        ModuleProject.UpdateStatusAkhirSN("S-IMEI-05")
         Sql("CALL sp_HitungStock('00','SLS','00001')")
         Sql("CALL sp_HitungStock('00','SLS','00002')")
         Sql("UPDATE MSYSTEM SET KODE_UMUM='SC01',GD9='SG1'")
@@ -91,6 +96,10 @@ Public Class SalesTests
     ''' the prompt, the quantity typed, the row left; a serial-tracked line asks for its serials.
     ''' </summary>
     Private Sub AddSaleLine(ByVal f As frmPenjualan2, ByVal sKode As String, ByVal iQty As Integer, ParamArray sSerials() As String)
+        AddLine(f.grdGrid, f.GridView1, sKode, iQty, sSerials)
+    End Sub
+
+    Private Sub AddLine(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal view As GridView, ByVal sKode As String, ByVal iQty As Integer, ByVal sSerials() As String)
         dDialogs.OnDialog(Of frmPromptBarang)(Sub(p) Pick(p.GridView1, p.cmdOK, "KODE", sKode))
         dDialogs.OnDialog(Of frmNewSN)(Sub(sn)
                                            For Each s As String In sSerials
@@ -99,12 +108,12 @@ Public Class SalesTests
                                            Next
                                            App.Click(sn.cmdClose)
                                        End Sub)
-        App.PressKey(EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA"), Keys.F1)
+        App.PressKey(EditCell(grid, view, NewRow, "NAMA"), Keys.F1)
         If iQty <> 1 Then
-            EditCell(f.grdGrid, f.GridView1, f.GridView1.FocusedRowHandle, "QTY").EditValue = iQty
-            f.GridView1.CloseEditor()
+            EditCell(grid, view, view.FocusedRowHandle, "QTY").EditValue = iQty
+            view.CloseEditor()
         End If
-        f.GridView1.UpdateCurrentRow()
+        view.UpdateCurrentRow()
     End Sub
 
     Private Function NewInvoice(ByVal sPelanggan As String) As frmPenjualan2
@@ -241,5 +250,34 @@ Public Class SalesTests
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-03").And.Contain("100,000"))
         Assert.That(f.LabelControl6.Text, [Is].Empty)
+    End Sub
+    ' ---- sales return (frmReturPenjualan) ----------------------------------------------------------
+
+    <Test>
+    Public Sub SalesReturnTakesGoodsAndTheImeiBackIntoStock()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        Dim dPhone As Double = ModuleProject.GetStock("SLS", "00002", "SG1")
+        Dim f As frmReturPenjualan = DirectCast(App.OpenFromMenu("T8"), frmReturPenjualan)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtPelanggan, "SC02")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        App.TypeInto(f.txtSalesman, "SS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        AddLine(f.grdGrid, f.GridView1, "00001", 1, {})
+        AddLine(f.grdGrid, f.GridView1, "00002", 1, {"S-IMEI-05"})
+        App.Click(f.cmdSimpan)
+
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NETTO) FROM TRETURJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC02/2050000"))
+        Assert.That(Value("SELECT GROUP_CONCAT(CONCAT(KODE,'x',QTY,'@',HARGA) ORDER BY RECNUM) FROM TRETURJUALB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("00001x1@50000,00002x1@2000000"))
+        Assert.That(Value("SELECT CONCAT(MK,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-05'"), [Is].EqualTo("M/" & sFaktur))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger + 1))
+        Assert.That(ModuleProject.GetStock("SLS", "00002", "SG1"), [Is].EqualTo(dPhone + 1))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton8)
+        App.Click(f.SimpleButton2)
+        App.Click(f.SimpleButton5)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain("RETUR PENJUALAN").And.Contain(sFaktur).And.Contain("S-IMEI-05"))
     End Sub
 End Class

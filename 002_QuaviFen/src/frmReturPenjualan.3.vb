@@ -117,7 +117,7 @@ Partial Public Class frmReturPenjualan
         Try
             sSQL = "SELECT * FROM TRETURJUALA WHERE NO_FAKTUR=@p0"
             Dim rs As New DataSet
-            rs = FillDataSet("TRETURJUALA", sSQL, If(sKey, ""))
+            rs = GetDataSetParam("TRETURJUALA", sSQL, If(sKey, ""))
 
             If rs.Tables("TRETURJUALA").Rows.Count > 0 Then
                 txtFaktur.Text = rs.Tables("TRETURJUALA").Rows(0).Item("NO_FAKTUR").ToString
@@ -163,7 +163,7 @@ Partial Public Class frmReturPenjualan
             If sUserName.ToUpper <> "ADMINISTRATOR" Then
                 If Not bMultiCabang Then
                     If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then
-                        If FillDataSet("MLOGIN_GD", "SELECT 1 FROM MLOGIN_GD WHERE GD='SG' AND UID=@p0 LIMIT 1", If(sUserName, "")).Tables("MLOGIN_GD").Rows.Count = 0 Then
+                        If GetDataSetParam("MLOGIN_GD", "SELECT 1 FROM MLOGIN_GD WHERE GD='SG' AND UID=@p0 LIMIT 1", If(sUserName, "")).Tables("MLOGIN_GD").Rows.Count = 0 Then
                             sSQL = sSQL & "AND KODE IN (SELECT GD FROM MLOGIN_GD WHERE UID=@uid)"
                         End If
                     End If
@@ -201,44 +201,19 @@ Partial Public Class frmReturPenjualan
         End Try
     End Sub
 
-    Private Function FillDataSet(ByVal sTable As String, ByVal sQuery As String, ByVal ParamArray oParams() As Object) As DataSet
-        Dim rs As New DataSet
-        Dim da As New MySqlDataAdapter(sQuery, CN)
-        For i As Integer = 0 To oParams.Length - 1
-            da.SelectCommand.Parameters.AddWithValue("@p" & i, oParams(i))
-        Next
-        da.Fill(rs, sTable)
-        Return rs
-    End Function
-
-    Private Sub ExecuteParamSQL(ByVal sQuery As String, ByVal ParamArray oParams() As Object)
-        Dim da As New MySqlDataAdapter(sQuery, CN)
-        Dim cmd As MySqlCommand = da.SelectCommand
-        For i As Integer = 0 To oParams.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, oParams(i))
-        Next
-        Dim bOpen As Boolean = cmd.Connection.State <> System.Data.ConnectionState.Open
-        If bOpen Then cmd.Connection.Open()
-        Try
-            cmd.ExecuteNonQuery()
-        Finally
-            If bOpen Then cmd.Connection.Close()
-        End Try
-    End Sub
-
     Public Sub HitungTotal()
-        If FillDataSet("TRETURJUALA", "SELECT 1 FROM TRETURJUALA WHERE NO_FAKTUR=@p0 LIMIT 1", txtFaktur.Text).Tables("TRETURJUALA").Rows.Count = 0 Then
+        If GetDataSetParam("TRETURJUALA", "SELECT 1 FROM TRETURJUALA WHERE NO_FAKTUR=@p0 LIMIT 1", txtFaktur.Text).Tables("TRETURJUALA").Rows.Count = 0 Then
             Exit Sub
         End If
         Dim rs As New DataSet
-        rs = FillDataSet("TRETURJUALB", "SELECT IFNULL(SUM(TOTAL),0) AS TOTAL FROM TRETURJUALB WHERE NO_FAKTUR=@p0", txtFaktur.Text)
+        rs = GetDataSetParam("TRETURJUALB", "SELECT IFNULL(SUM(TOTAL),0) AS TOTAL FROM TRETURJUALB WHERE NO_FAKTUR=@p0", txtFaktur.Text)
         Dim dblTotal As Double = CDbl(rs.Tables("TRETURJUALB").Rows(0).Item("TOTAL"))
         txtNetto.Value = dblTotal + (txtPpn.Value + txtLain2.Value)
     End Sub
 
     Private Sub HitungHPP()
         Try
-            If FillDataSet("TRETURJUALB", "SELECT 1 FROM TRETURJUALB WHERE NO_FAKTUR=@p0 LIMIT 1", txtFaktur.Text).Tables("TRETURJUALB").Rows.Count = 0 Then
+            If GetDataSetParam("TRETURJUALB", "SELECT 1 FROM TRETURJUALB WHERE NO_FAKTUR=@p0 LIMIT 1", txtFaktur.Text).Tables("TRETURJUALB").Rows.Count = 0 Then
                 Exit Sub
             End If
 
@@ -246,19 +221,19 @@ Partial Public Class frmReturPenjualan
                 Dim dblQTy As Double = 0
                 sSQL = "SELECT IFNULL(SUM(QTY),0) AS QTY FROM TRETURJUALB WHERE NO_FAKTUR=@p0"
                 Dim rs As New DataSet
-                rs = FillDataSet("TRETURJUALB", sSQL, txtFaktur.Text)
+                rs = GetDataSetParam("TRETURJUALB", sSQL, txtFaktur.Text)
                 If rs.Tables("TRETURJUALB").Rows.Count > 0 Then
                     dblQTy = rs.Tables("TRETURJUALB").Rows(0).Item("QTY")
                 End If
                 Dim dblbPpn As Double = IIf(txtPpn.Value > 0, (CDbl(txtPpn.Value) / dblQTy), 0)
                 Dim dblbLain2 As Double = IIf(txtLain2.Value > 0, (CDbl(txtLain2.Value) / dblQTy), 0)
                 sSQL = "UPDATE TRETURJUALB SET HPPN=QTY * @p0,HLAIN2=QTY * @p1 WHERE NO_FAKTUR=@p2"
-                ExecuteParamSQL(sSQL, dblbPpn, dblbLain2, txtFaktur.Text)
+                ExecuteSQLParam(sSQL, dblbPpn, dblbLain2, txtFaktur.Text)
                 sSQL = "UPDATE TRETURJUALB SET HPP=TOTAL - (HPPN + HLAIN2) WHERE NO_FAKTUR=@p0"
-                ExecuteParamSQL(sSQL, txtFaktur.Text)
+                ExecuteSQLParam(sSQL, txtFaktur.Text)
             Else
                 sSQL = "UPDATE TRETURJUALB SET HPP=TOTAL WHERE NO_FAKTUR=@p0"
-                ExecuteParamSQL(sSQL, txtFaktur.Text)
+                ExecuteSQLParam(sSQL, txtFaktur.Text)
             End If
         Catch ex As Exception
             MsgBox("Error di procedure : HitungHPP" & vbCrLf & ex.Message)

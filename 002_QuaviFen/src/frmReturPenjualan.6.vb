@@ -293,7 +293,7 @@ Partial Public Class frmReturPenjualan
         If Not ShowPromptBarang("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"},
                                 False, New String() {"NAMA"}, New Integer() {380, 100, 20, 100, 100, 100, 0, 0, 0, 60}, New Boolean() {True, False, True, False, True, True, False, False, False, bAdaToko}, True) Then Exit Sub
         bPromptGrid = True
-        Dim rs As DataSet = FillDataSet("HARGA", "SELECT T1.HARGA FROM (SELECT A.TGL,B.HARGA FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.PELANGGAN=@p0 AND B.KLP=@p1 AND B.KODE=@p2 " &
+        Dim rs As DataSet = GetDataSetParam("HARGA", "SELECT T1.HARGA FROM (SELECT A.TGL,B.HARGA FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.PELANGGAN=@p0 AND B.KLP=@p1 AND B.KODE=@p2 " &
                                         "UNION ALL SELECT A.TGL,B.HARGA FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA WHERE A.PELANGGAN=@p0 AND B.KLP=@p1 AND B.KODE=@p2) T1 ORDER BY T1.TGL DESC LIMIT 1",
                                         txtPelanggan.Text, sValues(7), sValues(6))
         Dim sGD As String = GetFieldValue("MLOGIN", "UID='" & SqlAman(sUserName) & "'", "GD", "").ToString
@@ -353,5 +353,178 @@ Partial Public Class frmReturPenjualan
         iLastRow = GridView1.FocusedRowHandle
         ShowEditTransaksi(GridView1, frmEditTransaksi.sForm.TRETURJUALB, txtFaktur.Text)
         GridView1.Focus()
+    End Sub
+    ''' <summary>The line buttons of the grid and beside it: Del, Disc (the line's edit dialog) and SN.</summary>
+    Private Sub repDelete_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles repDelete.ButtonClick, SimpleButton10.Click
+        iLastRow = GridView1.FocusedRowHandle
+        DeleteGrid()
+    End Sub
+
+    Private Sub repEdit_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles repEdit.ButtonClick, SimpleButton11.Click
+        frmEdit()
+    End Sub
+
+    Private Sub repSN_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles repSN.ButtonClick, SimpleButton12.Click
+        frmSN()
+    End Sub
+
+    ''' <summary>Ctrl+Enter on a line's button does what its click does; a plain Enter moves on.</summary>
+    Private Sub repEdit_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles repEdit.KeyDown, repSN.KeyDown, repDelete.KeyDown
+        If Not (e.Control And e.KeyCode = Keys.Enter) Then Exit Sub
+        If sender Is repEdit Then
+            frmEdit()
+        ElseIf sender Is repSN Then
+            frmSN()
+        Else
+            repDelete_ButtonClick(sender, e)
+        End If
+    End Sub
+
+    ''' <summary>F1 or the button of the new line's item cell opens the item prompt; typing is dropped.</summary>
+    Private Sub reLookNama_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles reLookNama.ButtonClick
+        PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles reLookNama.KeyDown
+        If e.KeyCode = Keys.F1 Then PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles reLookNama.KeyPress
+        e.Handled = True
+    End Sub
+
+    ''' <summary>The serials of the line clicked or focused show beside the lines (GridControl1).</summary>
+    Private Sub GridView1_FocusedRowChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.FocusedRowChanged, GridView1.RowCellClick
+        iLastRow = GridView1.FocusedRowHandle
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        txtRecnum.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        RefreshGridSN(txtRecnum.Text)
+    End Sub
+
+    ''' <summary>A serial-tracked line's quantity and warehouse come from its serials: neither cell opens on a saved line.</summary>
+    Private Sub GridView1_ShowingEditor(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles GridView1.ShowingEditor
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If GridView1.FocusedColumn.FieldName = "QTY" OrElse GridView1.FocusedColumn.FieldName = "GD" Then
+            If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub GridView1_ShownEditor(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.ShownEditor
+        If TypeOf GridView1.ActiveEditor Is DevExpress.XtraEditors.LookUpEdit Then CType(GridView1.ActiveEditor, DevExpress.XtraEditors.LookUpEdit).ShowPopup()
+    End Sub
+
+    Private Sub GridView1_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText, GridView2.CustomColumnDisplayText
+        If e.Column.Name = "ROW_NO" OrElse e.Column.Name = "ROW_NO2" Then e.DisplayText = If(e.ListSourceRowIndex >= 0, e.ListSourceRowIndex + 1, CType(sender, DevExpress.XtraGrid.Views.Grid.GridView).RowCount).ToString & "."
+    End Sub
+
+    ''' <summary>F3's search box: its text filters the lines by name; Escape or the close picture ends it.</summary>
+    Private Sub txtSearch_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtSearch.EditValueChanged
+        RefreshGrid(txtFaktur.Text, "AND NAMA LIKE '%" & SqlText(txtSearch.Text) & "%'")
+    End Sub
+
+    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            grdGrid.Focus()
+        ElseIf e.KeyCode = Keys.Escape Then
+            PictureEdit1_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub PictureEdit1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureEdit1.Click
+        panelSearch.Visible = False
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text, "")
+    End Sub
+
+    Private Sub PictureEdit2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureEdit2.Click
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text, "")
+        txtSearch.Focus()
+    End Sub
+
+    Private Sub SimpleButton14_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton14.Click
+        If bDariFormKey OrElse Not cmdSimpan.Enabled Then Exit Sub
+        JFormBarcode = eJTrans.ReturPenjualan
+        frmScanBarcode.Show(Me)
+    End Sub
+
+    ''' <summary>The due date is the return's date plus the term in days.</summary>
+    Private Sub txtTerm_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtTerm.EditValueChanged
+        dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
+    End Sub
+
+    Private Sub txtToko_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
+        If ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {200, 100, 200}, New Boolean() {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
+            txtToko.Text = sValues(1)
+        End If
+    End Sub
+
+    Private Sub txtToko_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtToko.EditValueChanged
+        SetLookUpGD()
+        txtNamaToko.Text = GetFieldValue("MCABANG", "KODE='" & SqlText(txtToko.Text) & "'", "NAMA", "").ToString
+    End Sub
+
+    ''' <summary>The PPN is its percent of the lines' total; leaving a charge shows the new netto.</summary>
+    Private Sub txtPpnPersen_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtPpnPersen.LostFocus
+        txtPpn.Value = CDec(CDbl(GetFieldValue("TRETURJUALB", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "IFNULL(SUM(TOTAL),0)", "")) * txtPpnPersen.Value / 100)
+        HitungTotal()
+    End Sub
+
+    Private Sub txtPpn_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtPpn.LostFocus, txtLain2.LostFocus
+        HitungTotal()
+    End Sub
+
+    Private Sub cmdNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNext.Click, cmdPrev.Click
+        Dim sFaktur As String = GetFakturFromNavigation(Trans.TRETURJUALA, txtFaktur.Text, sender Is cmdNext)
+        If sFaktur = "" Then Exit Sub
+        bDariNavigasi = True
+        RefreshData(sFaktur)
+        bDariNavigasi = False
+    End Sub
+
+    ''' <summary>
+    ''' Printing: the types (Faktur, Struct, Tanda Terima), then the media (Layar previews, Printer
+    ''' prints), then the forms (Standard with the serials of each line, Listing with them
+    ''' numbered, Blank without). A slip goes to the printer at once.
+    ''' </summary>
+    Private Sub SimpleButton8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton8.Click, SimpleButton7.Click, SimpleButton6.Click
+        TipeCetak = If(sender Is SimpleButton8, etipeCetak.Faktur, If(sender Is SimpleButton7, etipeCetak.TandaTerima, etipeCetak.Struct))
+        panelTipeCetak.Visible = False
+        panelMedia.Visible = True
+        SimpleButton2.Focus()
+    End Sub
+
+    Private Sub SimpleButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton1.Click, SimpleButton2.Click
+        bPrint = sender Is SimpleButton2
+        If bPrint AndAlso TipeCetak = etipeCetak.Struct Then
+            Cetak(True, "N")
+            Exit Sub
+        End If
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        SimpleButton5.Focus()
+    End Sub
+
+    Private Sub SimpleButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton5.Click, SimpleButton4.Click, SimpleButton3.Click
+        Cetak(sender IsNot SimpleButton3, If(sender Is SimpleButton4, "Y", "N"))
+    End Sub
+
+    Private Sub Cetak(ByVal bAdaSN As Boolean, ByVal sNomor As String)
+        Dim sReport As String = If(TipeCetak = etipeCetak.TandaTerima, "FReturPenjualanTT.repx", If(TipeCetak = etipeCetak.Struct, "FReturPenjualanStruct.repx", "FReturPenjualan.repx"))
+        PanelCetak.Visible = False
+        panelTipeCetak.Visible = True
+        panelMedia.Visible = False
+        panelSN.Visible = False
+        cmdCetak.Focus()
+        ExecuteSQLParam("CALL sp_createSNRETURJUAL(@p0,@p1)", txtFaktur.Text, sNomor)
+        Dim sUser As String = GetFieldValue("TRETURJUALA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString
+        ShowReportRibbon(Application.StartupPath & "\Report\" & sReport, "[NO_FAKTUR] = '" & txtFaktur.Text.Replace("'", "''") & "'",
+                         {"sSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"},
+                         {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
+                          Strings.Left(sUser, 3).ToUpper & "/" & Strings.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year},
+                         "Print Faktur Retur Penjualan", bPrint, bAdaSN, "", "", Nothing, Nothing, eJTrans.ReturPenjualan, txtFaktur.Text, TipeCetak = etipeCetak.Struct, GridView1.RowCount,
+                         IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
+        bPrint = False
+        RefreshData(txtFaktur.Text)
     End Sub
 End Class
