@@ -36,11 +36,13 @@ Public Class SalesTests
             Sql("INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'SAW-1',RECNUM,KLP,KODE,'S-IMEI-0" & i & "','200001000" & i & "' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SAW-1' AND KODE='00002'")
             ModuleProject.UpdateStatusAkhirSN("S-IMEI-0" & i)
         Next
-        ' An earlier sale to SC02: two chargers and the phone S-IMEI-05.
-        Sql("INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,SALESMAN,NETTO,JFORM,CABANG) VALUES('SI-SEED-1',NOW() - INTERVAL 1 DAY,NOW(),NOW(),0,'SC02','SS1',2100000,'1','00')")
-        Sql("INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL) VALUES('SI-SEED-1','SLS','00001',2,'Charger Cepat','SG1',2,'PCS',50000,100000),('SI-SEED-1','SLS','00002',1,'Phone X','SG1',1,'UNIT',2000000,2000000)")
-        Sql("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-05','2001010005' FROM TJUALB WHERE NO_FAKTUR='SI-SEED-1' AND KODE='00002'")
-        ModuleProject.UpdateStatusAkhirSN("S-IMEI-05")
+        ' An earlier sale to SC02: two chargers and the phones S-IMEI-04 and S-IMEI-05.
+        Sql("INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,SALESMAN,NETTO,JFORM,CABANG) VALUES('SI-SEED-1',NOW() - INTERVAL 1 DAY,NOW(),NOW(),0,'SC02','SS1',4100000,'1','00')")
+        Sql("INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL) VALUES('SI-SEED-1','SLS','00001',2,'Charger Cepat','SG1',2,'PCS',50000,100000),('SI-SEED-1','SLS','00002',1,'Phone X','SG1',2,'UNIT',2000000,4000000)")
+        For i As Integer = 4 To 5
+            Sql("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-0" & i & "','200101000" & i & "' FROM TJUALB WHERE NO_FAKTUR='SI-SEED-1' AND KODE='00002'")
+            ModuleProject.UpdateStatusAkhirSN("S-IMEI-0" & i)
+        Next
         Sql("CALL sp_HitungStock('00','SLS','00001')")
         Sql("CALL sp_HitungStock('00','SLS','00002')")
         Sql("UPDATE MSYSTEM SET KODE_UMUM='SC01',GD9='SG1'")
@@ -279,5 +281,32 @@ Public Class SalesTests
         App.Click(f.SimpleButton2)
         App.Click(f.SimpleButton5)
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain("RETUR PENJUALAN").And.Contain(sFaktur).And.Contain("S-IMEI-05"))
+    End Sub
+    <Test>
+    Public Sub ServiceReturnTakesTheCustomersImeiWithItsDamage()
+        Dim dPhone As Double = ModuleProject.GetStock("SLS", "00002", "SG1")
+        Dim f As frmReturPenjualan2 = DirectCast(App.OpenFromMenu("BarButtonItem161"), frmReturPenjualan2)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtPelanggan, "SC02")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        App.TypeInto(f.txtSalesman, "SS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        AddLine(f.grdGrid, f.GridView1, "00002", 1, {"S-IMEI-04"})
+        f.GridView1.FocusedRowHandle = NewRow
+        f.GridView1.FocusedRowHandle = 0
+        f.GridView2.FocusedRowHandle = 0
+        f.GridView2.FocusedColumn = f.GridColumn8
+        f.GridControl1.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
+        Dim ed As DevExpress.XtraEditors.ButtonEdit = DirectCast(f.GridView2.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+        App.TypeInto(f.memoKerusakan, "LCD pecah")
+        App.Click(f.SimpleButton9)
+        App.Click(f.cmdSimpan)
+
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NETTO) FROM TRETURJUAL2A WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC02/0"), "a service return carries no price")
+        Assert.That(Value("SELECT CONCAT(MK,'/',JFORM,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-04'"), [Is].EqualTo("M/4A/" & sFaktur))
+        Assert.That(ModuleProject.GetStock("SLS", "00002", "SG1"), [Is].EqualTo(dPhone + 1))
+        Assert.That(Value("SELECT KERUSAKAN FROM TRETURJUAL2C WHERE NO_FAKTUR='" & sFaktur & "' AND SN='S-IMEI-04'"), [Is].EqualTo("LCD pecah"))
     End Sub
 End Class

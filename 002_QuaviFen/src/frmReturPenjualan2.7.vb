@@ -340,4 +340,119 @@ Partial Public Class frmReturPenjualan2
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
     End Sub
+    Private Sub SimpleButton10_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton10.Click
+        iLastRow = GridView1.FocusedRowHandle
+        DeleteGrid()
+    End Sub
+
+    Private Sub SimpleButton11_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton11.Click
+        frmEdit()
+    End Sub
+
+    Private Sub SimpleButton12_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton12.Click
+        frmSN()
+    End Sub
+
+    Private Sub SimpleButton14_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton14.Click
+        If bDariFormKey OrElse Not cmdSimpan.Enabled Then Exit Sub
+        JFormBarcode = eJTrans.ReturPenjualan2
+        frmScanBarcode.Show(Me)
+    End Sub
+
+    Private Sub reLookNama_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles reLookNama.KeyPress
+        e.Handled = True
+    End Sub
+
+    ''' <summary>The serials of the focused line show beside the lines (GridControl1).</summary>
+    Private Sub GridView1_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        txtRecnum.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        RefreshGridSN(txtRecnum.Text)
+    End Sub
+
+    ''' <summary>A serial-tracked line's quantity and warehouse come from its serials: neither cell opens on a saved line.</summary>
+    Private Sub GridView1_ShowingEditor(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles GridView1.ShowingEditor
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If GridView1.FocusedColumn.FieldName = "QTY" OrElse GridView1.FocusedColumn.FieldName = "GD" Then
+            If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub GridView1_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText, GridView2.CustomColumnDisplayText
+        If e.Column.Name = "ROW_NO" OrElse e.Column.Name = "ROW_NO2" Then e.DisplayText = If(e.ListSourceRowIndex >= 0, e.ListSourceRowIndex + 1, CType(sender, DevExpress.XtraGrid.Views.Grid.GridView).RowCount).ToString & "."
+    End Sub
+
+    ''' <summary>The edit button of a serial opens the panel where its damage (KERUSAKAN) is written down.</summary>
+    Private Sub repEdit2_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repEdit2.ButtonClick
+        If Not cmdSimpan.Enabled OrElse GridView2.FocusedRowHandle < 0 Then Exit Sub
+        txtRecnumC.Text = GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "RECNUM").ToString
+        txtImei.Text = GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "SN").ToString
+        memoKerusakan.Text = GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "KERUSAKAN").ToString
+        GroupControl2.Visible = True
+        memoKerusakan.Focus()
+    End Sub
+
+    Private Sub SimpleButton9_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton9.Click
+        ExecuteSQLParam("UPDATE TRETURJUAL2C SET KERUSAKAN=@p0 WHERE RECNUM=@p1", memoKerusakan.Text, txtRecnumC.Text)
+        GroupControl2.Visible = False
+        RefreshGridSN(txtRecnum.Text)
+    End Sub
+
+    ''' <summary>The due date is the return's date plus the term in days.</summary>
+    Private Sub dtTgl_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtTgl.EditValueChanged
+        dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
+    End Sub
+
+    Private Sub cmdNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNext.Click, cmdPrev.Click
+        Dim sFaktur As String = GetFakturFromNavigation(Trans.TRETURJUAL2A, txtFaktur.Text, sender Is cmdNext)
+        If sFaktur = "" Then Exit Sub
+        bDariNavigasi = True
+        RefreshData(sFaktur)
+        bDariNavigasi = False
+    End Sub
+
+    ''' <summary>
+    ''' Printing: the types (Faktur, Struct, Tanda Service), then the media (Layar previews, Printer
+    ''' prints), then the forms (Standard and Listing with the lines' serials, Blank without). A
+    ''' slip goes to the printer at once.
+    ''' </summary>
+    Private Sub SimpleButton8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton8.Click, SimpleButton7.Click, SimpleButton6.Click
+        TipeCetak = If(sender Is SimpleButton8, etipeCetak.Faktur, If(sender Is SimpleButton7, etipeCetak.TandaTerima, etipeCetak.Struct))
+        panelTipeCetak.Visible = False
+        panelMedia.Visible = True
+        SimpleButton2.Focus()
+    End Sub
+
+    Private Sub SimpleButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton1.Click, SimpleButton2.Click
+        bPrint = sender Is SimpleButton2
+        If bPrint AndAlso TipeCetak = etipeCetak.Struct Then
+            Cetak(True)
+            Exit Sub
+        End If
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        SimpleButton5.Focus()
+    End Sub
+
+    Private Sub SimpleButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton5.Click, SimpleButton4.Click, SimpleButton3.Click
+        Cetak(sender IsNot SimpleButton3)
+    End Sub
+
+    Private Sub Cetak(ByVal bAdaSN As Boolean)
+        Dim sReport As String = If(TipeCetak = etipeCetak.TandaTerima, "FReturPenjualan2TT.repx", If(TipeCetak = etipeCetak.Struct, "FReturPenjualan2Struct.repx", "FReturPenjualan2.repx"))
+        PanelCetak.Visible = False
+        panelTipeCetak.Visible = True
+        panelMedia.Visible = False
+        panelSN.Visible = False
+        cmdCetak.Focus()
+        Dim sUser As String = GetFieldValue("TRETURJUAL2A", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString
+        ShowReportRibbon(Application.StartupPath & "\Report\" & sReport, "[NO_FAKTUR] = '" & txtFaktur.Text.Replace("'", "''") & "'",
+                         {"sSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"},
+                         {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
+                          Strings.Left(sUser, 3).ToUpper & "/" & Strings.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year},
+                         "Print Faktur Retur Service Pelanggan", bPrint, bAdaSN, "", "", Nothing, Nothing, eJTrans.ReturPenjualan2, txtFaktur.Text, TipeCetak = etipeCetak.Struct, GridView1.RowCount,
+                         IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
+        bPrint = False
+        RefreshData(txtFaktur.Text)
+    End Sub
 End Class
