@@ -37,10 +37,10 @@ Public Class SalesTests
             ModuleProject.UpdateStatusAkhirSN("S-IMEI-0" & i)
         Next
         ' An earlier sale to SC02: two chargers and the phones S-IMEI-04 and S-IMEI-05.
-        Sql("INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,SALESMAN,NETTO,JFORM,CABANG) VALUES('SI-SEED-1',NOW() - INTERVAL 1 DAY,NOW(),NOW(),0,'SC02','SS1',4100000,'1','00')")
-        Sql("INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL) VALUES('SI-SEED-1','SLS','00001',2,'Charger Cepat','SG1',2,'PCS',50000,100000),('SI-SEED-1','SLS','00002',1,'Phone X','SG1',2,'UNIT',2000000,4000000)")
+        Sql("INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,SALESMAN,NETTO,JFORM,CABANG) VALUES('SI-2000/01-000001',NOW() - INTERVAL 1 DAY,NOW(),NOW() + INTERVAL 30 DAY,30,'SC02','SS1',4100000,'1','00')")
+        Sql("INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL) VALUES('SI-2000/01-000001','SLS','00001',2,'Charger Cepat','SG1',2,'PCS',50000,100000),('SI-2000/01-000001','SLS','00002',1,'Phone X','SG1',2,'UNIT',2000000,4000000)")
         For i As Integer = 4 To 5
-            Sql("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-0" & i & "','200101000" & i & "' FROM TJUALB WHERE NO_FAKTUR='SI-SEED-1' AND KODE='00002'")
+            Sql("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-0" & i & "','200101000" & i & "' FROM TJUALB WHERE NO_FAKTUR='SI-2000/01-000001' AND KODE='00002'")
             ModuleProject.UpdateStatusAkhirSN("S-IMEI-0" & i)
         Next
         Sql("CALL sp_HitungStock('00','SLS','00001')")
@@ -134,6 +134,7 @@ Public Class SalesTests
     Public Sub SalesInvoiceTakesStockAndSerialsAndLeavesTheCustomerADebt()
         Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
         Dim dPhone As Double = ModuleProject.GetStock("SLS", "00002", "SG1")
+        Dim dPiutang As Double = ModuleProject.GetPiutang("SC02")
         Dim f As frmPenjualan2 = NewInvoice("SC02")
         Dim sFaktur As String = f.txtFaktur.Text
         AddSaleLine(f, "00001", 3)
@@ -148,7 +149,7 @@ Public Class SalesTests
         Assert.That(ModuleProject.GetStock("SLS", "00002", "SG1"), [Is].EqualTo(dPhone - 1))
         Assert.That(Value("SELECT CONCAT(MK,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-01'"), [Is].EqualTo("K/" & sFaktur))
         Assert.That(Value("SELECT COUNT(*) FROM TJUALC WHERE NO_FAKTUR='" & sFaktur & "' AND SN='S-IMEI-01'"), [Is].EqualTo("1"))
-        Assert.That(ModuleProject.GetPiutang("SC02"), [Is].EqualTo(2150000))
+        Assert.That(ModuleProject.GetPiutang("SC02"), [Is].EqualTo(dPiutang + 2150000))
 
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton9)
@@ -308,5 +309,23 @@ Public Class SalesTests
         Assert.That(Value("SELECT CONCAT(MK,'/',JFORM,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-04'"), [Is].EqualTo("M/4A/" & sFaktur))
         Assert.That(ModuleProject.GetStock("SLS", "00002", "SG1"), [Is].EqualTo(dPhone + 1))
         Assert.That(Value("SELECT KERUSAKAN FROM TRETURJUAL2C WHERE NO_FAKTUR='" & sFaktur & "' AND SN='S-IMEI-04'"), [Is].EqualTo("LCD pecah"))
+    End Sub
+    <Test>
+    Public Sub CanvasserSaleIsAnInvoiceOfItsOwnKind()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        ' No menu item of the main window opens the canvasser's invoice (see the report); it is shown as the menu shows the others.
+        Dim f As frmPenjualanKanvaser = Global.QuaviFen.My.MyProject.Forms.frmPenjualanKanvaser
+        f.Show()
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtPelanggan, "SC02")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        App.TypeInto(f.txtSalesman, "SS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        AddLine(f.grdGrid, f.GridView1, "00001", 2, {})
+        App.Click(f.cmdSimpan)
+
+        Assert.That(Value("SELECT CONCAT(JFORM,'/',PELANGGAN,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2/SC02/100000"))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
     End Sub
 End Class

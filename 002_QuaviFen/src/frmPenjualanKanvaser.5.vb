@@ -94,7 +94,7 @@ Partial Public Class frmPenjualanKanvaser
                     ' Overdue check, credit sales only. It lists this customer's invoices that
                     ' still have a balance, meaning NETTO minus the summed payments and discounts
                     ' is above zero. IFNULL turns invoices with no payment rows into 0 paid. The
-                    ' due date is compared as year/month/day text.
+                    ' due date's day is compared with today's.
                     sSQL = "SELECT T3.TIPE,T3.RELASI,T3.NAMA AS RELASI,T3.BUKTI AS NO_FAKTUR,T3.NETTO,T3.TGL,T3.JTGL,T3.DISC FROM(" & vbCrLf
                     sSQL &= "SELECT T2.TIPE,T2.TOKO,T2.NO_FAKTUR AS BUKTI,T2.REF,T2.TGL,T2.JTGL,T2.PELANGGAN AS RELASI,(SELECT NAMA FROM MPELANGGAN WHERE KODE=T2.PELANGGAN) AS NAMA,T2.NETTO,T2.BAYAR,T2.DISC FROM (" & vbCrLf
                     sSQL &= "SELECT DISTINCT 'Piutang' AS TIPE,A.TOKO,A.PELANGGAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.NETTO,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.DISC,0)) AS DISC FROM TJUALA A LEFT JOIN TPENERIMAANB B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
@@ -102,7 +102,7 @@ Partial Public Class frmPenjualanKanvaser
                     sSQL &= ") T2" & vbCrLf
                     sSQL &= ") T3" & vbCrLf
                     sSQL &= "WHERE T3.NETTO-(T3.BAYAR+T3.DISC) > 0" & vbCrLf
-                    sSQL &= "AND CONVERT(NVARCHAR(20),T3.JTGL,111)=CONVERT(NVARCHAR(20),GETDATE(),111)" & vbCrLf
+                    sSQL &= "AND DATE(T3.JTGL)=CURDATE()" & vbCrLf
                     sSQL &= "AND T3.RELASI='" & Replace(txtPelanggan.Text, "'", "''") & "' " & vbCrLf
                     Dim dz As New DataSet
                     dz = GetDataSet("JUAL", sSQL)

@@ -138,9 +138,9 @@ Partial Public Class frmPenjualanKanvaser
                         ' DISC are not applied to dAmount.
                         dAmount = CType(view.GetRowCellValue(e.RowHandle, "HARGA"), Double) - CType(GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND KLP='" & SqlStr(view.GetRowCellValue(e.RowHandle, "KLP").ToString) & "' AND KODE='" & SqlStr(view.GetRowCellValue(e.RowHandle, "KODE").ToString) & "'", "HARGA", ""), Double)
                     End If
-                    ' A True result from BatasKreditPelanggan means the limit would be exceeded,
+                    ' A False result from BatasKreditPelanggan means the limit would be exceeded,
                     ' so the row is rejected.
-                    If BatasKreditPelanggan(txtPelanggan.Text, dAmount) Then
+                    If Not BatasKreditPelanggan(txtPelanggan.Text, dAmount) Then
                         e.Valid = False
                         Exit Sub
                     End If

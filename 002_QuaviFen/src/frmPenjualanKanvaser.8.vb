@@ -350,4 +350,92 @@ Partial Public Class frmPenjualanKanvaser
     End Sub
 
 
+    Private Sub repEdit_ButtonClick(sender As Object, e As EventArgs) Handles repEdit.ButtonClick
+        frmEdit()
+    End Sub
+
+    Private Sub repSN_ButtonClick(sender As Object, e As EventArgs) Handles repSN.ButtonClick
+        frmSN()
+    End Sub
+
+    ''' <summary>F1 or the button of the new line's item cell opens the item prompt.</summary>
+    Private Sub reLookNama_ButtonClick(sender As Object, e As EventArgs) Handles reLookNama.ButtonClick
+        PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles reLookNama.KeyDown
+        If e.KeyCode = Keys.F1 Then PromptBRG()
+    End Sub
+
+    ''' <summary>The due date is the invoice date plus the term in days.</summary>
+    Private Sub txtTerm_EditValueChanged(sender As Object, e As EventArgs) Handles txtTerm.EditValueChanged
+        dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
+    End Sub
+
+    Private Sub txtToko_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
+        If ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {200, 100, 200}, New Boolean() {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
+            txtToko.Text = sValues(1)
+        End If
+    End Sub
+
+    Private Sub txtToko_EditValueChanged(sender As Object, e As EventArgs) Handles txtToko.EditValueChanged
+        SetLookUpGD()
+        txtNamaToko.Text = GetFieldValue("MCABANG", "KODE='" & SqlStr(txtToko.Text) & "'", "NAMA", "").ToString
+    End Sub
+
+    ''' <summary>The PPN is its percent of the lines' total less the discount plus the freight; leaving a charge saves the header with the new netto.</summary>
+    Private Sub txtPpnPersen_LostFocus(sender As Object, e As EventArgs) Handles txtPpnPersen.LostFocus
+        txtPpn.Value = CDec((CDbl(GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "'", "IFNULL(SUM(TOTAL),0)", "")) - txtDisc.Value + txtOngkos.Value) * txtPpnPersen.Value / 100)
+        HitungTotal()
+    End Sub
+
+    Private Sub txtDisc_LostFocus(sender As Object, e As EventArgs) Handles txtDisc.LostFocus, txtOngkos.LostFocus, txtPpn.LostFocus, txtLain2.LostFocus
+        HitungTotal()
+    End Sub
+
+    ''' <summary>
+    ''' Printing: after the type (Faktur, Surat Jalan, Struct), Layar previews and Printer prints; the
+    ''' forms are Standard (the serials of each line), Listing (numbered) and Blank (none). A slip
+    ''' goes to the printer at once. The layouts are those of the sales invoice.
+    ''' </summary>
+    Private Sub SimpleButton6_Click(sender As Object, e As EventArgs) Handles SimpleButton6.Click
+        eTipeCetak = tipeCetak.Struct
+        PanelTipeCetak.Visible = False
+        panelMedia.Visible = True
+        SimpleButton2.Focus()
+    End Sub
+
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click, SimpleButton2.Click
+        bPrint = sender Is SimpleButton2
+        If bPrint AndAlso eTipeCetak = tipeCetak.Struct Then
+            Cetak(True, "N")
+            Exit Sub
+        End If
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        SimpleButton5.Focus()
+    End Sub
+
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click, SimpleButton4.Click, SimpleButton3.Click
+        Cetak(sender IsNot SimpleButton3, If(sender Is SimpleButton4, "Y", "N"))
+    End Sub
+
+    Private Sub Cetak(ByVal bAdaSN As Boolean, ByVal sNomor As String)
+        Dim sReport As String = If(eTipeCetak = tipeCetak.SuratJalan, "FSuratJalan.repx", If(eTipeCetak = tipeCetak.Struct, "FPenjualanStruct.repx", "FPenjualan.repx"))
+        PanelCetak.Visible = False
+        PanelTipeCetak.Visible = True
+        panelMedia.Visible = False
+        panelSN.Visible = False
+        cmdCetak.Focus()
+        ExecuteSQLParam("CALL sp_createSNJUAL(@p0,@p1)", txtFaktur.Text, sNomor)
+        Dim sUser As String = GetFieldValue("TJUALA", "NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "'", "USER_NAME", "").ToString
+        ShowReportRibbon(Application.StartupPath & "\Report\" & sReport, "[NO_FAKTUR] = '" & txtFaktur.Text.Replace("'", "''") & "'",
+                         {"sSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"},
+                         {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
+                          Strings.Left(sUser, 3).ToUpper & "/" & Strings.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year},
+                         "Print Faktur Penjualan Kanvaser", bPrint, bAdaSN, "", "", Nothing, Nothing, eJTrans.FakturPenjualan, txtFaktur.Text, eTipeCetak = tipeCetak.Struct, GridView1.RowCount,
+                         eTipeKertas.HalfContinousForm, "", "", Nothing)
+        bPrint = False
+        RefreshData(txtFaktur.Text)
+    End Sub
 End Class
