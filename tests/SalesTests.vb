@@ -328,4 +328,22 @@ Public Class SalesTests
         Assert.That(Value("SELECT CONCAT(JFORM,'/',PELANGGAN,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2/SC02/100000"))
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
     End Sub
+    ' ---- receivables -------------------------------------------------------------------------------
+
+    <Test>
+    Public Sub OpeningReceivableIsOwedAndNeedsACustomer()
+        Dim dPiutang As Double = ModuleProject.GetPiutang("SC01")
+        Dim f As frmPiutangDagangAwal = DirectCast(App.OpenFromMenu("T14"), frmPiutangDagangAwal)
+        App.Click(f.cmdTambah)
+        App.Click(f.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Pelanggan tidak boleh kosong."))
+
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtPelanggan, "SC01")
+        App.TypeInto(f.txtSalesman, "SS1")
+        App.TypeInto(f.txtSaldo, "750000")
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',SALESMAN,'/',SALDO) FROM TPIUTANGDAGANGAWAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC01/SS1/750000"))
+        Assert.That(ModuleProject.GetPiutang("SC01"), [Is].EqualTo(dPiutang + 750000))
+    End Sub
 End Class
