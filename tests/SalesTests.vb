@@ -26,6 +26,7 @@ Public Class SalesTests
         Sql("INSERT INTO MSUPPLIER(KODE,NAMA) VALUES('SP1','Distributor')")
         Sql("INSERT INTO MPELANGGAN(KODE,NAMA,AL1,SALESMAN,TERM,AKTIF,TIPE) VALUES('SC01','Toko Maju','Jl. Satu','SS1',0,1,'1'),('SC02','Toko Jaya','Jl. Dua','SS1',30,1,'2')")
         Sql("INSERT INTO MSALESMAN(KODE,NAMA,AKTIF) VALUES('SS1','Budi',1)")
+        Sql("INSERT INTO MTIPEBAYAR(KODE,NAMA,TIPE) VALUES('SK','Kas Toko','1'),('SU','Uang Muka','6')")
         Sql("INSERT INTO MKLPBARANG(KODE,NAMA) VALUES('SLS','Aksesoris')")
         Sql("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,BARCODE,TRACKING,SATUAN,HJUAL,HJUAL2,HJUAL3,MIN_JUAL,AKTIF) VALUES('SLS','00001','Charger Cepat','CH-1','899001','2','PCS',50000,45000,48000,0,1)," &
             "('SLS','00002','Phone X','PX-1','','1','UNIT',2000000,1900000,1950000,0,1)")
@@ -345,5 +346,24 @@ Public Class SalesTests
         App.Click(f.cmdSimpan)
         Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',SALESMAN,'/',SALDO) FROM TPIUTANGDAGANGAWAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC01/SS1/750000"))
         Assert.That(ModuleProject.GetPiutang("SC01"), [Is].EqualTo(dPiutang + 750000))
+    End Sub
+    <Test>
+    Public Sub DownPaymentIsReceivedIntoCashAndPrinted()
+        Dim f As frmUangMukaJual = DirectCast(App.OpenFromMenu("BarButtonItem107"), frmUangMukaJual)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtPelanggan, "SC01")
+        App.TypeInto(f.txtTipeBayar, "SK")
+        App.TypeInto(f.txtTipeBayar2, "SK")
+        App.TypeInto(f.txtSaldo, "300000")
+        App.Click(f.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Salah pengisian di kolom Tipe Bayar Uang Muka."), "a down payment goes to a down-payment type (TIPE 6)")
+
+        App.TypeInto(f.txtTipeBayar, "SU")
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NILAI,'/',TIPE_BAYAR,'/',TIPE_BAYAR2) FROM TUMJUAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC01/300000/SU/SK"))
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Maju").And.Contain("TIGA RATUS RIBU"))
     End Sub
 End Class
