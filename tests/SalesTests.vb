@@ -14,14 +14,6 @@ Public Class SalesTests
 
     <OneTimeSetUp>
     Public Sub SeedStock()
-        ' The program reads its layouts from Application.StartupPath\Report, here the test runner's folder.
-        ' unixODBC finds the run's DSN through ODBCINI.
-        Environment.SetEnvironmentVariable("ODBCINI", IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".odbc.ini"))
-        Dim sReport As String = IO.Path.Combine(Application.StartupPath, "Report")
-        IO.Directory.CreateDirectory(sReport)
-        For Each sFile As String In IO.Directory.GetFiles(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "Report"))
-            IO.File.Copy(sFile, IO.Path.Combine(sReport, IO.Path.GetFileName(sFile)), True)
-        Next
         Sql("INSERT INTO MGUDANG(KODE,NAMA,CABANG) VALUES('SG1','Gudang Jual','00')")
         Sql("INSERT INTO MSUPPLIER(KODE,NAMA) VALUES('SP1','Distributor')")
         Sql("INSERT INTO MPELANGGAN(KODE,NAMA,AL1,SALESMAN,TERM,AKTIF,TIPE) VALUES('SC01','Toko Maju','Jl. Satu','SS1',0,1,'1'),('SC02','Toko Jaya','Jl. Dua','SS1',30,1,'2')")
