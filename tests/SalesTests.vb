@@ -358,4 +358,34 @@ Public Class SalesTests
         App.Click(f.SimpleButton2)
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Maju").And.Contain("TIGA RATUS RIBU"))
     End Sub
+    <Test>
+    Public Sub CustomerReceiptPaysPartOfAnInvoiceAndNoMoreThanItsBalance()
+        Dim dPiutang As Double = ModuleProject.GetPiutang("SC02")
+        Dim f As frmPenerimaan = DirectCast(App.OpenFromMenu("T15"), frmPenerimaan)
+        App.Click(f.cmdTambah)
+        Dim sVoucher As String = f.txtVoucher.Text
+        App.Click(f.cmdSimpan)
+        Dim iTry As Integer = 0
+        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SI-2000/01-000001"))
+        dDialogs.OnDialog(Of frmPenerimaanDetil)(Sub(d)
+                                                     iTry += 1
+                                                     App.TypeInto(d.txtPelanggan, "SC02")
+                                                     App.PressKey(d.txtFaktur, Keys.F1)
+                                                     App.TypeInto(d.txtTipeBayar, "SK")
+                                                     App.TypeInto(d.txtBayar, If(iTry = 1, "9000000", "1000000"))
+                                                     App.Click(d.cmdSimpan)
+                                                     If d.Visible Then App.Click(d.cmdKeluar)
+                                                 End Sub)
+        EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Pembayaran tidak bisa lebih besar dari saldo piutang"))
+        Assert.That(Value("SELECT COUNT(*) FROM TPENERIMAANB WHERE VOUCHER='" & sVoucher & "'"), [Is].EqualTo("0"))
+
+        EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NO_FAKTUR,'/',SALDO_PIUTANG,'/',BAYAR,'/',TIPE_BAYAR) FROM TPENERIMAANB WHERE VOUCHER='" & sVoucher & "'"),
+                    [Is].EqualTo("SC02/SI-2000/01-000001/4100000/1000000/SK"))
+        Assert.That(ModuleProject.GetPiutang("SC02"), [Is].EqualTo(dPiutang - 1000000))
+    End Sub
 End Class
