@@ -359,6 +359,43 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Maju").And.Contain("TIGA RATUS RIBU"))
     End Sub
     <Test>
+    Public Sub CreditNotePaysOutAReturnOnlyFromCashThatCoversIt()
+        Sql("INSERT INTO TRETURJUALA(NO_FAKTUR,TGL,JTGL,PELANGGAN,SALESMAN,NETTO,CABANG) VALUES('SR-CN-1',NOW() - INTERVAL 1 DAY,NOW(),'SC01','SS1',500000,'00')")
+        Dim dPiutang As Double = ModuleProject.GetPiutang("SC01")
+        Dim f As frmNotaKredit = DirectCast(App.OpenFromMenu("T16"), frmNotaKredit)
+        App.Click(f.cmdTambah)
+        Dim sVoucher As String = f.txtVoucher.Text
+        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SR-CN-1"))
+        dDialogs.OnDialog(Of frmNotaKreditDetil)(Sub(d)
+                                                     App.TypeInto(d.txtPelanggan, "SC01")
+                                                     App.PressKey(d.txtFaktur, Keys.F1)
+                                                     App.TypeInto(d.txtTipeBayar, "SK")
+                                                     App.TypeInto(d.txtDK, "200000")
+                                                     App.Click(d.cmdSimpan)
+                                                     If d.Visible Then App.Click(d.cmdKeluar)
+                                                 End Sub)
+        EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Saldo Kas Toko tidak mencukupi." & vbCrLf & "Saldo Tersisa = 0"))
+        Assert.That(Value("SELECT COUNT(*) FROM TNOTAKREDITB WHERE VOUCHER='" & sVoucher & "'"), [Is].EqualTo("0"))
+
+        Sql("INSERT INTO TKAS(JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES('1','KM-CN-1',NOW(),'SK',1000000)")
+        Sql("INSERT INTO TKASDETIL(JFORM,NO_FAKTUR,NILAI,PERINCIAN,TGL_INPUT) VALUES('1','KM-CN-1',1000000,'Setoran',NOW())")
+        EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
+        ' The first save stores the header and keeps the voucher open for more lines; the second closes it.
+        App.Click(f.cmdSimpan)
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NO_FAKTUR,'/',SALDO_PIUTANG,'/',DK,'/',TIPE_BAYAR) FROM TNOTAKREDITB WHERE VOUCHER='" & sVoucher & "'"),
+                    [Is].EqualTo("SC01/SR-CN-1/-500000/200000/SK"))
+        Assert.That(ModuleProject.GetPiutang("SC01"), [Is].EqualTo(dPiutang + 200000))
+        Assert.That(ModuleProject.GetSaldoTipeBayar("SK"), [Is].EqualTo(800000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sVoucher).And.Contain("SR-CN-1").And.Contain("DUA RATUS RIBU"))
+    End Sub
+    <Test>
     Public Sub CustomerReceiptPaysPartOfAnInvoiceAndNoMoreThanItsBalance()
         Dim dPiutang As Double = ModuleProject.GetPiutang("SC02")
         Dim f As frmPenerimaan = DirectCast(App.OpenFromMenu("T15"), frmPenerimaan)
