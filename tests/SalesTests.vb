@@ -396,6 +396,38 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sVoucher).And.Contain("SR-CN-1").And.Contain("DUA RATUS RIBU"))
     End Sub
     <Test>
+    Public Sub GiroFromACustomerIsRecordedOnceAndCashedForNoMoreThanItsValue()
+        Dim f As frmGiro = DirectCast(App.OpenFromMenu("BarButtonItem108"), frmGiro)
+        App.Click(f.cmdTambah)
+        f.cboTipeGiro.SelectedIndex = 1
+        App.TypeInto(f.txtNoGiro, "GR-001")
+        App.TypeInto(f.txtRelasi, "SP1")
+        App.TypeInto(f.txtBank, "SK")
+        App.TypeInto(f.txtNominal, "750000")
+        App.Click(f.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Salah pengisian di kolom pemilik"), "a giro received comes from a customer")
+        App.TypeInto(f.txtRelasi, "SC02")
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(JFORM,'/',RELASI,'/',NAMA,'/',BANK,'/',NOMINAL) FROM TGIRO WHERE NO_GIRO='GR-001'"), [Is].EqualTo("1/SC02/Toko Jaya/SK/750000"))
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtNoGiro, "GR-001")
+        App.Click(f.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("No Giro sudah ada"))
+        f.Close()
+
+        Dim g As frmGiro2 = DirectCast(App.OpenFromMenu("BarButtonItem109"), frmGiro2)
+        Dim iRow As Integer = Enumerable.Range(0, g.GridView6.RowCount).First(Function(i) g.GridView6.GetRowCellValue(i, "NO_GIRO").ToString = "GR-001")
+        EditCell(g.grdGrid, g.GridView6, iRow, "STATUS").EditValue = "Pencairan"
+        EditCell(g.grdGrid, g.GridView6, iRow, "NILAI_CAIR").EditValue = 800000
+        g.GridView6.CloseEditor()
+        g.GridView6.UpdateCurrentRow()
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Nilai Cair tidak boleh lebih besar dari Nominal Giro"))
+        EditCell(g.grdGrid, g.GridView6, iRow, "NILAI_CAIR").EditValue = 750000
+        g.GridView6.CloseEditor()
+        g.GridView6.UpdateCurrentRow()
+        Assert.That(Value("SELECT CONCAT(STATUS,'/',NILAI_CAIR) FROM TGIRO WHERE NO_GIRO='GR-001'"), [Is].EqualTo("Pencairan/750000"))
+    End Sub
+    <Test>
     Public Sub CustomerReceiptPaysPartOfAnInvoiceAndNoMoreThanItsBalance()
         Dim dPiutang As Double = ModuleProject.GetPiutang("SC02")
         Dim f As frmPenerimaan = DirectCast(App.OpenFromMenu("T15"), frmPenerimaan)
