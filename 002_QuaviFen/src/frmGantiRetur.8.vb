@@ -150,7 +150,7 @@ Partial Public Class frmGantiRetur
     ''' Shows the serials of the item line sRecnumBarang in the lower grid.
     ''' </summary>
     Sub RefreshGridSN(ByVal sRecnumBarang As String)
-        dt2Trading = ServiceSQL.Tabel("SELECT * FROM TGANTIRETURC WHERE RECNUM_BARANG=@P0 ORDER BY RECNUM", sRecnumBarang)
+        dt2Trading = GetDataSetParam("T", "SELECT * FROM TGANTIRETURC WHERE RECNUM_BARANG=@p0 ORDER BY RECNUM", sRecnumBarang).Tables(0)
         GridControl1.DataSource = dt2Trading
     End Sub
 
@@ -213,9 +213,9 @@ Partial Public Class frmGantiRetur
     ''' </summary>
     Private Sub CekQtyT1()
         If txtFaktur.Text = "" Then Exit Sub
-        ServiceSQL.Execute("UPDATE TGANTIRETURB B SET B.QTY=(SELECT COUNT(C.SN) FROM TGANTIRETURC C WHERE C.RECNUM_BARANG=B.RECNUM)," &
+        ExecuteSQLParam("UPDATE TGANTIRETURB B SET B.QTY=(SELECT COUNT(C.SN) FROM TGANTIRETURC C WHERE C.RECNUM_BARANG=B.RECNUM)," &
                            "B.NILAI_DISC=(IFNULL(B.NILAI_DISC1,0)+IFNULL(B.NILAI_DISC2,0)+IFNULL(B.NILAI_DISC3,0))*B.QTY,B.TOTAL=(B.HARGA*B.QTY)-B.NILAI_DISC " &
-                           "WHERE B.NO_FAKTUR=@P0 AND B.TRACKING=1", txtFaktur.Text)
+                           "WHERE B.NO_FAKTUR=@p0 AND B.TRACKING=1", txtFaktur.Text)
         RefreshGrid(txtFaktur.Text)
         HitungTotal()
     End Sub
@@ -227,9 +227,9 @@ Partial Public Class frmGantiRetur
     Private Sub HitungHPP()
         Try
             If GetFieldValue("MSYSTEM", "", "HPP_BIAYA", "").ToString <> "0" Then Exit Sub
-            Dim dQty As Double = CDbl(ServiceSQL.Tabel("SELECT IFNULL(SUM(QTY),0) FROM TGANTIRETURB WHERE NO_FAKTUR=@P0", txtFaktur.Text).Rows(0)(0))
+            Dim dQty As Double = CDbl(GetDataSetParam("T", "SELECT IFNULL(SUM(QTY),0) FROM TGANTIRETURB WHERE NO_FAKTUR=@p0", txtFaktur.Text).Tables(0).Rows(0)(0))
             If dQty = 0 Then Exit Sub
-            ServiceSQL.Execute("UPDATE TGANTIRETURB SET HDISC=QTY*@P1,HONGKOS=QTY*@P2,HPPN=QTY*@P3,HLAIN2=QTY*@P4 WHERE NO_FAKTUR=@P0", txtFaktur.Text,
+            ExecuteSQLParam("UPDATE TGANTIRETURB SET HDISC=QTY*@p1,HONGKOS=QTY*@p2,HPPN=QTY*@p3,HLAIN2=QTY*@p4 WHERE NO_FAKTUR=@p0", txtFaktur.Text,
                                Math.Max(0, txtDisc.Value) / dQty, Math.Max(0, txtOngkos.Value) / dQty, Math.Max(0, txtPpn.Value) / dQty, Math.Max(0, txtLain2.Value) / dQty)
         Catch ex As Exception
             MsgBox("Error di procedure : HitungHPP" & vbCrLf & ex.Message)

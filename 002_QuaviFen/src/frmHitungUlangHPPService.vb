@@ -23,9 +23,9 @@ Public Class frmHitungUlangHPPService
     ''' item's last purchase price before the line's INPOS.
     ''' </summary>
     Private Sub SimpleButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton1.Click
-        Dim dtBaris As DataTable = ServiceSQL.Tabel("SELECT C.RECNUM,C.KLP,C.KODE,C.QTY,C.INPOS,B.SN,A.NO_FAKTUR,A.TGL FROM TPENGEMBALIANSERVICEA A " &
+        Dim dtBaris As DataTable = GetDataSetParam("T", "SELECT C.RECNUM,C.KLP,C.KODE,C.QTY,C.INPOS,B.SN,A.NO_FAKTUR,A.TGL FROM TPENGEMBALIANSERVICEA A " &
             "INNER JOIN TPENGEMBALIANSERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TPENGEMBALIANSERVICEC C ON B.RECNUM=C.RECNUM_SN " &
-            "WHERE DATE(A.TGL) BETWEEN @P0 AND @P1 ORDER BY A.TGL", dtTgl_d.DateTime.Date, dtTgl_s.DateTime.Date)
+            "WHERE DATE(A.TGL) BETWEEN @p0 AND @p1 ORDER BY A.TGL", dtTgl_d.DateTime.Date, dtTgl_s.DateTime.Date).Tables(0)
         If dtBaris.Rows.Count = 0 Then Exit Sub
         frmProgress.Show(frmUtama)
         frmProgress.Text = "Hitung Ulang HPP Service :"
@@ -35,12 +35,12 @@ Public Class frmHitungUlangHPPService
         For Each r As DataRow In dtBaris.Rows
             frmProgress.lblInfo.Text = r("NO_FAKTUR").ToString
             frmProgress.lblInfo.Update()
-            Dim dtKerja As DataTable = ServiceSQL.Tabel("SELECT B.HPP/B.QTY FROM TKERJASERVICEA A INNER JOIN TKERJASERVICEB B ON A.NO_KERJA=B.NO_KERJA " &
-                "WHERE A.SN=@P0 AND B.KLP=@P1 AND B.KODE=@P2 AND B.QTY<>0 AND A.TGL<=@P3 ORDER BY A.INPOS DESC LIMIT 1", r("SN"), r("KLP"), r("KODE"), r("TGL"))
+            Dim dtKerja As DataTable = GetDataSetParam("T", "SELECT B.HPP/B.QTY FROM TKERJASERVICEA A INNER JOIN TKERJASERVICEB B ON A.NO_KERJA=B.NO_KERJA " &
+                "WHERE A.SN=@p0 AND B.KLP=@p1 AND B.KODE=@p2 AND B.QTY<>0 AND A.TGL<=@p3 ORDER BY A.INPOS DESC LIMIT 1", r("SN"), r("KLP"), r("KODE"), r("TGL")).Tables(0)
             Dim dHarga As Double = 0
             If dtKerja.Rows.Count > 0 AndAlso Not IsDBNull(dtKerja.Rows(0)(0)) Then dHarga = CDbl(dtKerja.Rows(0)(0))
             If dHarga = 0 Then dHarga = GetHargaBeliTerakhir(r("KLP").ToString, r("KODE").ToString, r("INPOS").ToString)
-            ServiceSQL.Execute("UPDATE TPENGEMBALIANSERVICEC SET HPP=QTY*@P1 WHERE RECNUM=@P0", r("RECNUM"), dHarga)
+            ExecuteSQLParam("UPDATE TPENGEMBALIANSERVICEC SET HPP=QTY*@p1 WHERE RECNUM=@p0", r("RECNUM"), dHarga)
             frmProgress.PB.PerformStep()
             frmProgress.PB.Update()
         Next

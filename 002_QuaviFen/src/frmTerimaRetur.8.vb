@@ -157,7 +157,7 @@ Partial Public Class frmTerimaRetur
         Try
             If GetFieldValue("MSYSTEM", "", "SHOW_HUTANG_BELI", "").ToString = "1" OrElse bDariNavigasi Then Exit Sub
             GridControl2.DataSource = GetDataSet("HUTANG", QueryPiutang()).Tables("HUTANG")
-            txtLimit.Value = CDec(ServiceSQL.Tabel("SELECT IFNULL(MAX(KREDIT_LIMIT),0) FROM MSUPPLIER WHERE KODE=@P0", txtSupp.Text).Rows(0)(0))
+            txtLimit.Value = CDec(GetDataSetParam("T", "SELECT IFNULL(MAX(KREDIT_LIMIT),0) FROM MSUPPLIER WHERE KODE=@p0", txtSupp.Text).Tables(0).Rows(0)(0))
             txtSaldoPiutang.Value = txtLimit.Value - CDec(GetDataSet("HUTANG", QueryPiutang(True)).Tables("HUTANG").Rows(0)("SISA"))
             GroupControl2.Visible = GridView3.RowCount > 0
         Catch ex As Exception
@@ -206,7 +206,7 @@ Partial Public Class frmTerimaRetur
         If Not ShowPrompt("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "P/N", " ", "Sisa", "Harga Retur", "Kode", " ", " "},
                           False, New String() {"NAMA"}, New Integer() {380, 100, 20, 100, 100, 0, 0, 0},
                           New Boolean() {True, False, False, True, True, False, False, False}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then Return
-        Dim sGD As String = ServiceSQL.Tabel("SELECT IFNULL(MAX(GD),'') FROM MLOGIN WHERE UID=@P0", sUserName).Rows(0)(0).ToString
+        Dim sGD As String = GetDataSetParam("T", "SELECT IFNULL(MAX(GD),'') FROM MLOGIN WHERE UID=@p0", sUserName).Tables(0).Rows(0)(0).ToString
         If sGD = "" Then sGD = GetFieldValue("MSYSTEM", "", "GD3", "").ToString
         bPromptGrid = True
         GridView1.AddNewRow()

@@ -347,23 +347,23 @@ Partial Public Class frmTerimaRetur2
         Dim iBaris As Integer = GridView1.FocusedRowHandle
         Dim Sel As Func(Of String, String) = Function(sKolom) GridView1.GetRowCellValue(iBaris, sKolom).ToString
         For Each sAkhir As String In {"_RETUR", ""}
-            If Sel("INPOS" & sAkhir) <> ServiceSQL.Tabel("SELECT IFNULL(MAX(INPOS),'') FROM STATUS_SN WHERE SN=@P0", Sel("SN" & sAkhir)).Rows(0)(0).ToString Then
+            If Sel("INPOS" & sAkhir) <> GetDataSetParam("T", "SELECT IFNULL(MAX(INPOS),'') FROM STATUS_SN WHERE SN=@p0", Sel("SN" & sAkhir)).Tables(0).Rows(0)(0).ToString Then
                 StatusSN(Sel("SN" & sAkhir), "", False)
                 Exit Sub
             End If
         Next
-        If ServiceSQL.Tabel("SELECT 1 FROM TTERIMARETUR2C WHERE NO_FAKTUR=@P0 LIMIT 1", txtFaktur.Text).Rows.Count > 0 Then
+        If GetDataSetParam("T", "SELECT 1 FROM TTERIMARETUR2C WHERE NO_FAKTUR=@p0 LIMIT 1", txtFaktur.Text).Tables(0).Rows.Count > 0 Then
             MsgBox("Hapus data sparepart dahulu...", MsgBoxStyle.Information, "Error")
             Exit Sub
         End If
         Dim asSN() As String = {Sel("SN_RETUR"), Sel("SN")}
         Dim asBarang() As String = {Sel("KLP_RETUR"), Sel("KODE_RETUR"), Sel("KLP"), Sel("KODE")}
-        ServiceSQL.Execute("DELETE FROM TTERIMARETUR2B WHERE RECNUM=@P0", Sel("RECNUM"))
-        ServiceSQL.Execute("UPDATE TRETURBELI2C SET BUKTI_TERIMA='',IMEI_TERIMA='',HARGA_TERIMA=0,KLP_TERIMA='',KODE_TERIMA='',NAMA_TERIMA='',TGL_TERIMA=NULL,REF_TERIMA='' " &
-                           "WHERE BUKTI_TERIMA=@P0 AND IMEI_TERIMA=@P1", txtFaktur.Text, asSN(1))
+        ExecuteSQLParam("DELETE FROM TTERIMARETUR2B WHERE RECNUM=@p0", Sel("RECNUM"))
+        ExecuteSQLParam("UPDATE TRETURBELI2C SET BUKTI_TERIMA='',IMEI_TERIMA='',HARGA_TERIMA=0,KLP_TERIMA='',KODE_TERIMA='',NAMA_TERIMA='',TGL_TERIMA=NULL,REF_TERIMA='' " &
+                           "WHERE BUKTI_TERIMA=@p0 AND IMEI_TERIMA=@p1", txtFaktur.Text, asSN(1))
         For i As Integer = 0 To 1
             UpdateStatusAkhirSN(asSN(i))
-            ServiceSQL.Execute("CALL sp_HitungStock(@P0,@P1,@P2)", sToko, asBarang(2 * i), asBarang(2 * i + 1))
+            ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, asBarang(2 * i), asBarang(2 * i + 1))
         Next
         RefreshGrid(txtFaktur.Text, "")
     End Sub
@@ -377,7 +377,7 @@ Partial Public Class frmTerimaRetur2
         Try
             If GetFieldValue("MSYSTEM", "", "SHOW_HUTANG_BELI", "").ToString = "1" OrElse bDariNavigasi Then Exit Sub
             GridControl2.DataSource = GetDataSet("HUTANG", QueryPiutang()).Tables("HUTANG")
-            txtLimit.Value = CDec(ServiceSQL.Tabel("SELECT IFNULL(MAX(KREDIT_LIMIT),0) FROM MSUPPLIER WHERE KODE=@P0", txtSupp.Text).Rows(0)(0))
+            txtLimit.Value = CDec(GetDataSetParam("T", "SELECT IFNULL(MAX(KREDIT_LIMIT),0) FROM MSUPPLIER WHERE KODE=@p0", txtSupp.Text).Tables(0).Rows(0)(0))
             txtSaldoPiutang.Value = txtLimit.Value - CDec(GetDataSet("HUTANG", QueryPiutang(True)).Tables("HUTANG").Rows(0)("SISA"))
             GroupControl2.Visible = GridView3.RowCount > 0
         Catch ex As Exception
