@@ -325,7 +325,7 @@ Namespace DevExpress.XtraReports.UI
                 Case "PageInfo"
                     Return String.Format(If(c.Format = "", "{0}", c.Format), page, pageCount)
                 Case Else
-                    Return c.Text
+                    Return If(c.Text, "")
             End Select
         End Function
 
