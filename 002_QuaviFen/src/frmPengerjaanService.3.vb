@@ -18,8 +18,9 @@ Partial Public Class frmPengerjaanService
                 txtSN.Focus()
                 Return False
             End If
-            If Not bEdit Then
-                ' Only new orders check that the IMEI is in service status S1. On edit, the IMEI
+            If Not bEdit AndAlso Not CELLULAR.bValidFieldValue("TKERJASERVICEA", "NO_KERJA='" & MySqlHelper.EscapeString(txtNoKerja.Text) & "'") Then
+                ' Only new orders, before their header is stored (Enter in Ket or the first part
+                ' stores it), check that the IMEI is in service status S1. On edit, the IMEI
                 ' field is read-only (set in cmdUbah_Click), so the check is skipped.
                 If Not CELLULAR.bValidFieldValue("STATUS_SERVICE", "SN='" & MySqlHelper.EscapeString(txtSN.Text) & "' AND JFORM IN ('S1')") Then
                     StatusSN(txtSN.Text, "", True)
