@@ -1,0 +1,249 @@
+Imports System.IO
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Views.Grid
+Imports QuaviFen
+
+''' <summary>
+''' The service and warranty-return jobs, driven from the main window's menu as a user runs them:
+''' intake, repair work, sending out and receiving back, hand-back to the customer, rejects, swaps,
+''' warranty returns received and replaced.
+''' </summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class ServiceTests
+    Friend Const NewRow As Integer = -2147483647
+
+    ''' <summary>The masters the jobs read: a technician, a service warehouse, a customer, a supplier, a serial-tracked item.</summary>
+    <OneTimeSetUp>
+    Public Sub Masters()
+        ' The program reads its layouts from Application.StartupPath\Report, here the test runner's
+        ' folder; unixODBC finds the run's DSN through ODBCINI.
+        Environment.SetEnvironmentVariable("ODBCINI", Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".odbc.ini"))
+        Dim sReport As String = Path.Combine(Application.StartupPath, "Report")
+        Directory.CreateDirectory(sReport)
+        For Each sFile As String In Directory.GetFiles(Path.Combine(TestContext.CurrentContext.TestDirectory, "Report"))
+            File.Copy(sFile, Path.Combine(sReport, Path.GetFileName(sFile)), True)
+        Next
+        For Each s As String In {
+            "INSERT IGNORE INTO MKARYAWAN (KODE,NAMA) VALUES ('V1','Teknisi Satu')",
+            "INSERT IGNORE INTO MGUDANG (KODE,NAMA,TIPE) VALUES ('V1','Gudang Service','1'),('V2','Gudang Jual','0')",
+            "INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,TELP) VALUES ('VP1','Pelanggan Service','0811')",
+            "INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,TELP) VALUES ('V1','Service Center','Jl. Servis 1','0219')",
+            "INSERT IGNORE INTO MKLPBARANG (KODE,NAMA,TRACKING) VALUES ('SV1','HP Service','1')",
+            "INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES ('SV1','SV001','HP Service A','','1','UNIT'),('SV1','SP001','LCD A','','2','PCS')",
+            "INSERT IGNORE INTO TPERSEDIAANAWALA (NO_FAKTUR,TGL) VALUES ('SV-AWAL',NOW())",
+            "INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,TRACKING) SELECT 'SV-AWAL','SV1','SP001','LCD A','V2',5,2 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SV-AWAL')",
+            "CALL sp_HitungStock('','SV1','SP001')"}
+            CELLULAR.ExecuteSQL(s)
+        Next
+    End Sub
+
+    <SetUp>
+    Public Sub MainWindow()
+        If App.FindForm(Of frmUtama)() Is Nothing Then App.Start()
+    End Sub
+
+    ''' <summary>A serial sold to the customer, as STATUS_SN holds it after a sale.</summary>
+    Friend Shared Sub SoldSerial(ByVal sSN As String)
+        CELLULAR.ExecuteSQL("DELETE FROM STATUS_SN WHERE SN='" & sSN & "'")
+        CELLULAR.ExecuteSQL("INSERT INTO STATUS_SN (SN,KLP,KODE,MK,INPOS,JFORM,RELASI,GD,HARGA,TGL) VALUES ('" & sSN & "','SV1','SV001','K','" &
+                            Now.ToString("yyyyMMddHHmmss") & "0001','J1','VP1','V2',1500000,NOW())")
+    End Sub
+
+    ''' <summary>Opens the editor of one grid cell as a click on it does.</summary>
+    Friend Shared Function CellEditor(ByVal grid As GridControl, ByVal iRow As Integer, ByVal sField As String) As BaseEdit
+        Dim view As GridView = CType(grid.MainView, GridView)
+        view.FocusedRowHandle = iRow
+        view.FocusedColumn = view.Columns(sField)
+        grid.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
+        Return view.ActiveEditor
+    End Function
+
+    Friend Shared Sub ClickCellButton(ByVal grid As GridControl, ByVal iRow As Integer, ByVal sField As String)
+        Dim ed As ButtonEdit = CType(CellEditor(grid, iRow, sField), ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+    End Sub
+
+    ''' <summary>The text of the last document printed (the stand-in prints to text files).</summary>
+    Friend Shared Function LastPrint() As String
+        Dim sDir As String = Environment.GetEnvironmentVariable("QUAVIFEN_PRINT_DIR")
+        If String.IsNullOrEmpty(sDir) Then sDir = Path.Combine(Application.StartupPath, "Print")
+        If Not Directory.Exists(sDir) Then Return ""
+        Dim f As FileInfo = New DirectoryInfo(sDir).GetFiles("*.txt").OrderBy(Function(x) x.LastWriteTimeUtc).LastOrDefault()
+        Return If(f Is Nothing, "", File.ReadAllText(f.FullName))
+    End Function
+
+    Friend Shared Function Scalar(ByVal sSQL As String) As String
+        Dim ds As DataSet = CELLULAR.GetDataSet("T", sSQL)
+        Return If(ds.Tables(0).Rows.Count = 0, "", ds.Tables(0).Rows(0)(0).ToString())
+    End Function
+
+    ''' <summary>Service intake of one sold serial for the customer VP1 (menu TS1); returns the order number with frmService left open.</summary>
+    Friend Shared Function TakeIn(ByVal d As Dialogs, ByVal sSN As String, ByRef f As frmService) As String
+        SoldSerial(sSN)
+        f = CType(App.OpenFromMenu("TS1"), frmService)
+        f.cmdTambah.PerformClick()
+        App.TypeInto(f.txtUser, "V1")
+        App.TypeInto(f.txtKeGD, "V1")
+        f.cmdSimpan.PerformClick()
+        d.OnDialog(Of frmServiceInput)(
+            Sub(i)
+                App.TypeInto(i.txtSN, sSN)
+                App.TypeInto(i.txtPelanggan, "VP1")
+                App.TypeInto(i.txtKerusakan1, "LCD MATI")
+                i.cmdSimpan.PerformClick()
+                i.cmdKeluar.PerformClick()
+            End Sub)
+        ClickCellButton(f.grdGrid, NewRow, "SN")
+        f.cmdSimpan.PerformClick()
+        Return f.txtNoOrder.Text
+    End Function
+
+    <Test>
+    Public Sub IntakeTakesADeviceIntoService()
+        Using d As New Dialogs()
+            Dim f As frmService = Nothing
+            Dim sOrder As String = TakeIn(d, "SVSN0001", f)
+            Assert.That(d.Messages, Has.Member("Header berhasil disimpan."))
+            Assert.That(Scalar("SELECT CONCAT(PELANGGAN,'|',KERUSAKAN1,'|',KODE) FROM TSERVICEB WHERE NO_ORDER='" & sOrder & "'"), [Is].EqualTo("VP1|LCD MATI|SV001"))
+            Assert.That(Scalar("SELECT CONCAT(JFORM,'|',BUKTI,'|',RELASI) FROM STATUS_SERVICE WHERE SN='SVSN0001'"), [Is].EqualTo("S1|" & sOrder & "|VP1"))
+            f.cmdCetak.PerformClick()
+            f.SimpleButton2.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("SVSN0001").And.Contain("LCD MATI"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT ICETAK FROM TSERVICEA WHERE NO_ORDER='" & sOrder & "'"), [Is].EqualTo("1"))
+            f.Close()
+        End Using
+    End Sub
+
+    ''' <summary>Takes a serial in and works on it with one LCD A from warehouse V2 at 250,000 (menu TS2); returns the work order number with frmPengerjaanService left open.</summary>
+    Friend Shared Function Repair(ByVal d As Dialogs, ByVal sSN As String, ByRef f As frmPengerjaanService) As String
+        Dim fIn As frmService = Nothing
+        TakeIn(d, sSN, fIn)
+        fIn.Close()
+        f = CType(App.OpenFromMenu("TS2"), frmPengerjaanService)
+        f.cmdTambah.PerformClick()
+        App.TypeInto(f.txtSN, sSN)
+        App.TypeInto(f.txtTeknisi, "V1")
+        App.PressKey(f.txtKet, Keys.Enter)
+        d.OnDialog(Of frmPengerjaanServiceInput)(
+            Sub(i)
+                d.OnDialog(Of frmPromptBarang)(
+                    Sub(p)
+                        App.TypeInto(p.txtCari, "LCD A")
+                        App.PressKey(p.txtCari, Keys.Enter)
+                        p.cmdOK.PerformClick()
+                    End Sub)
+                i.txtSparePart.PerformClick(i.txtSparePart.Properties.Buttons(0))
+                App.TypeInto(i.txtGD, "V2")
+                App.TypeInto(i.txtQty, "1")
+                App.TypeInto(i.txtHarga, "250000")
+                i.cmdSimpan.PerformClick()
+                i.cmdKeluar.PerformClick()
+            End Sub)
+        ClickCellButton(f.grdGrid, NewRow, "NAMA")
+        f.cmdSimpan.PerformClick()
+        Return f.txtNoKerja.Text
+    End Function
+
+    <Test>
+    Public Sub RepairWorkUsesASparePart()
+        Using d As New Dialogs()
+            Dim f As frmPengerjaanService = Nothing
+            Dim sKerja As String = Repair(d, "SVSN0002", f)
+            Assert.That(Scalar("SELECT CONCAT(SN,'|',TEKNISI,'|',GD_SERVICE,'|',KERUSAKAN1) FROM TKERJASERVICEA WHERE NO_KERJA='" & sKerja & "'"), [Is].EqualTo("SVSN0002|V1|V1|LCD MATI"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT CONCAT(KODE,'|',GD,'|',QTY,'|',TOTAL) FROM TKERJASERVICEB WHERE NO_KERJA='" & sKerja & "'"), [Is].EqualTo("SP001|V2|1|250000"), String.Join("|", d.Messages))
+            Assert.That(f.cmdSimpan.Enabled, [Is].False, String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT JFORM FROM STATUS_SERVICE WHERE SN='SVSN0002'"), [Is].EqualTo("S2A"))
+            f.Close()
+        End Using
+    End Sub
+    ''' <summary>Sends a serial taken in to the external service centre V1 (menu TS3); returns the note number with frmKirimService left open.</summary>
+    Friend Shared Function SendOut(ByVal d As Dialogs, ByVal sSN As String, ByRef f As frmKirimService) As String
+        Dim fIn As frmService = Nothing
+        TakeIn(d, sSN, fIn)
+        fIn.Close()
+        f = CType(App.OpenFromMenu("TS3"), frmKirimService)
+        f.cmdTambah.PerformClick()
+        App.TypeInto(f.txtUser, "V1")
+        App.TypeInto(f.txtKepada, "V1")
+        d.OnDialog(Of frmKirimServiceInput)(
+            Sub(i)
+                App.TypeInto(i.txtSN, sSN)
+                i.cmdSimpan.PerformClick()
+                i.cmdKeluar.PerformClick()
+            End Sub)
+        ClickCellButton(f.grdGrid, NewRow, "SN")
+        f.cmdSimpan.PerformClick()
+        Return f.txtNoNota.Text
+    End Function
+
+    <Test>
+    Public Sub SendingOutHandsTheDeviceToTheServiceCentre()
+        Using d As New Dialogs()
+            Dim f As frmKirimService = Nothing
+            Dim sNota As String = SendOut(d, "SVSN0003", f)
+            Assert.That(Scalar("SELECT CONCAT(A.SUPP,'|',B.SN,'|',B.PEMILIK) FROM TKIRIMSERVICEA A INNER JOIN TKIRIMSERVICEB B ON A.NO_NOTA=B.NO_NOTA WHERE A.NO_NOTA='" & sNota & "'"), [Is].EqualTo("V1|SVSN0003|VP1"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT CONCAT(JFORM,'|',LOKASI,'|',SUPP_EXTERNAL) FROM STATUS_SERVICE WHERE SN='SVSN0003'"), [Is].EqualTo("S3|2|V1"))
+            f.cmdCetak.PerformClick()
+            f.SimpleButton2.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("SVSN0003").And.Contain("Service Center").And.Contain("Pelanggan Service"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub ReceivingBackFromTheServiceCentre()
+        Using d As New Dialogs()
+            Dim fOut As frmKirimService = Nothing
+            SendOut(d, "SVSN0004", fOut)
+            fOut.Close()
+            Dim f As frmKembaliService = CType(App.OpenFromMenu("TS6"), frmKembaliService)
+            f.cmdTambah.PerformClick()
+            App.TypeInto(f.txtSupp, "V1")
+            App.TypeInto(f.txtTeknisi, "V1")
+            d.OnDialog(Of frmKembaliServiceInput)(
+                Sub(i)
+                    App.TypeInto(i.txtSN, "SVSN0004")
+                    App.TypeInto(i.txtBiaya, "75000")
+                    i.cmdSimpan.PerformClick()
+                    i.cmdKeluar.PerformClick()
+                End Sub)
+            ClickCellButton(f.grdGrid, NewRow, "SN")
+            f.cmdSimpan.PerformClick()
+            Dim sFaktur As String = f.txtFaktur.Text
+            Assert.That(Scalar("SELECT CONCAT(A.SUPP,'|',B.SN,'|',B.BIAYA,'|',B.MILIK_SENDIRI) FROM TKEMBALISERVICEA A INNER JOIN TKEMBALISERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("V1|SVSN0004|75000|N"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT CONCAT(JFORM,'|',LOKASI,'|',MK) FROM STATUS_SERVICE WHERE SN='SVSN0004'"), [Is].EqualTo("S6|3|M"))
+            f.Close()
+        End Using
+    End Sub
+    <Test>
+    Public Sub ReturningTheRepairedDeviceChargesItsSpareParts()
+        Using d As New Dialogs()
+            Dim fKerja As frmPengerjaanService = Nothing
+            Repair(d, "SVSN0005", fKerja)
+            fKerja.Close()
+            Dim dStock As Double = CDbl(Scalar("SELECT IFNULL(SUM(STOCK),0) FROM MGUDANGDETIL WHERE KLP='SV1' AND KODE='SP001' AND GD='V2'"))
+            Dim f As frmPengembalianService = CType(App.OpenFromMenu("TS7"), frmPengembalianService)
+            f.cmdTambah.PerformClick()
+            App.TypeInto(f.txtPelanggan, "VP1")
+            App.TypeInto(f.txtUser, "V1")
+            d.OnDialog(Of frmPengembalianServiceInput)(
+                Sub(i)
+                    App.TypeInto(i.txtSN, "SVSN0005")
+                    i.cmdSimpan.PerformClick()
+                    i.cmdKeluar.PerformClick()
+                End Sub)
+            ClickCellButton(f.grdGrid, NewRow, "SN")
+            f.cmdSimpan.PerformClick()
+            Dim sFaktur As String = f.txtFaktur.Text
+            Assert.That(Scalar("SELECT CONCAT(A.PELANGGAN,'|',B.SN,'|',B.HARGA,'|',A.NETTO) FROM TPENGEMBALIANSERVICEA A INNER JOIN TPENGEMBALIANSERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("VP1|SVSN0005|250000|250000"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT CONCAT(KODE,'|',QTY,'|',TOTAL) FROM TPENGEMBALIANSERVICEC WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SP001|1|250000"))
+            Assert.That(Scalar("SELECT CONCAT(JFORM,'|',MK) FROM STATUS_SERVICE WHERE SN='SVSN0005'"), [Is].EqualTo("S7|K"))
+            Assert.That(CDbl(Scalar("SELECT SUM(STOCK) FROM MGUDANGDETIL WHERE KLP='SV1' AND KODE='SP001' AND GD='V2'")), [Is].EqualTo(dStock - 1), "the spare part leaves the warehouse with the device")
+            f.cmdCetak.PerformClick()
+            f.SimpleButton2.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("SVSN0005").And.Contain("LCD A").And.Contain("250,000"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+End Class
