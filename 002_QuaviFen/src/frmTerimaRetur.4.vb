@@ -335,9 +335,9 @@ Partial Public Class frmTerimaRetur
 
     End Sub
 
-    Private Sub txtTerm_GotFocus(sender As Object, e As EventArgs) Handles txtTerm.GotFocus
-        ' The due date is the document date plus the term in days, recalculated only when the term
-        ' field gains focus.
+    Private Sub txtTerm_GotFocus(sender As Object, e As EventArgs) Handles txtTerm.GotFocus, txtTerm.EditValueChanged
+        ' The due date is the document date plus the term in days, recalculated when the term
+        ' field gains focus and when the term changes.
         dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
     End Sub
 

@@ -51,8 +51,13 @@ Partial Public Class frmTerimaRetur
         RefreshData(txtFaktur.Text)
     End Sub
 
-    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
+    ''' <summary>
+    ''' Blank prints the return without its lines; Standard (SimpleButton5) with its lines and their
+    ''' serials, which sp_createSNTERIMA writes first.
+    ''' </summary>
+    Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click, SimpleButton5.Click
         Dim sDocNo As String = txtFaktur.Text
+        If sender Is SimpleButton5 Then ExecuteSQLParam("call sp_createSNTERIMA(@p0,'N')", txtFaktur.Text)
         PanelCetak.Visible = False
         panelMedia.Visible = True
         cmdCetak.Focus()
@@ -62,17 +67,18 @@ Partial Public Class frmTerimaRetur
                                     AttributToko.sFax, GetFieldValue("TTERIMARETURA", "NO_FAKTUR='" + EscapeSql(txtFaktur.Text) + "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper + "/" + sUserName.Substring(0, 3).ToUpper,
                                     AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         ShowReportRibbon(CStr(Application.StartupPath + "\Report\FTerimaRetur" & IIf(bHideHPP, "", "TH") & ".repx"), "[NO_FAKTUR] = '" & sDocNo + "'", sKolom, sValue,
-                                 "Print Faktur Pembelian", bPrint, False, "", "", Nothing, Nothing, eJTrans.TerimaRetur, txtFaktur.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
+                                 "Print Faktur Pembelian", bPrint, sender Is SimpleButton5, "", "", Nothing, Nothing, eJTrans.TerimaRetur, txtFaktur.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
         bPrint = False
         RefreshData(txtFaktur.Text)
     End Sub
 
     ''' <summary>
-    ''' Arms the next print call with bPrint = True.
+    ''' Arms the next print call with bPrint = True for the printer, False for the screen
+    ''' (SimpleButton1), and offers the layouts.
     ''' </summary>
-    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click, SimpleButton1.Click
         panelMedia.Visible = False
-        bPrint = True
+        bPrint = sender Is SimpleButton2
         SimpleButton5.Focus()
     End Sub
 #End Region

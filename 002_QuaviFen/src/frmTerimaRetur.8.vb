@@ -187,6 +187,14 @@ Partial Public Class frmTerimaRetur
         End Try
     End Function
 
+    Private Sub reLookNama_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles reLookNama.ButtonClick
+        PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyDown(sender As Object, e As KeyEventArgs) Handles reLookNama.KeyDown
+        If e.KeyCode = Keys.F1 Then PromptBRG()
+    End Sub
+
     ''' <summary>
     ''' Fills the new line with an item that was returned to this supplier and has not all come back
     ''' yet (SISA = returned less received on this supplier's documents), priced at its last purchase
