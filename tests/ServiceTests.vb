@@ -16,19 +16,12 @@ Public Class ServiceTests
     ''' <summary>The masters the jobs read: a technician, a service warehouse, a customer, a supplier, a serial-tracked item.</summary>
     <OneTimeSetUp>
     Public Sub Masters()
-        ' The program reads its layouts from Application.StartupPath\Report, here the test runner's
-        ' folder; unixODBC finds the run's DSN through ODBCINI.
-        Environment.SetEnvironmentVariable("ODBCINI", Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".odbc.ini"))
-        Dim sReport As String = Path.Combine(Application.StartupPath, "Report")
-        Directory.CreateDirectory(sReport)
-        For Each sFile As String In Directory.GetFiles(Path.Combine(TestContext.CurrentContext.TestDirectory, "Report"))
-            File.Copy(sFile, Path.Combine(sReport, Path.GetFileName(sFile)), True)
-        Next
         For Each s As String In {
             "INSERT IGNORE INTO MKARYAWAN (KODE,NAMA) VALUES ('V1','Teknisi Satu')",
             "INSERT IGNORE INTO MGUDANG (KODE,NAMA,TIPE) VALUES ('V1','Gudang Service','1'),('V2','Gudang Jual','0')",
             "INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,TELP) VALUES ('VP1','Pelanggan Service','0811')",
             "INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,TELP) VALUES ('V1','Service Center','Jl. Servis 1','0219')",
+            "INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('V1','Tunai Service','0')",
             "INSERT IGNORE INTO MKLPBARANG (KODE,NAMA,TRACKING) VALUES ('SV1','HP Service','1')",
             "INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES ('SV1','SV001','HP Service A','','1','UNIT'),('SV1','SP001','LCD A','','2','PCS')",
             "INSERT IGNORE INTO TPERSEDIAANAWALA (NO_FAKTUR,TGL) VALUES ('SV-AWAL',NOW())",
@@ -216,26 +209,32 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
+    ''' <summary>Takes a serial in, repairs it with one LCD A and returns it to the customer VP1 (menu TS7); returns the return's number with frmPengembalianService left open.</summary>
+    Friend Shared Function GiveBack(ByVal d As Dialogs, ByVal sSN As String, ByRef f As frmPengembalianService) As String
+        Dim fKerja As frmPengerjaanService = Nothing
+        Repair(d, sSN, fKerja)
+        fKerja.Close()
+        f = CType(App.OpenFromMenu("TS7"), frmPengembalianService)
+        f.cmdTambah.PerformClick()
+        App.TypeInto(f.txtPelanggan, "VP1")
+        App.TypeInto(f.txtUser, "V1")
+        d.OnDialog(Of frmPengembalianServiceInput)(
+            Sub(i)
+                App.TypeInto(i.txtSN, sSN)
+                i.cmdSimpan.PerformClick()
+                i.cmdKeluar.PerformClick()
+            End Sub)
+        ClickCellButton(f.grdGrid, NewRow, "SN")
+        f.cmdSimpan.PerformClick()
+        Return f.txtFaktur.Text
+    End Function
+
     <Test>
     Public Sub ReturningTheRepairedDeviceChargesItsSpareParts()
         Using d As New Dialogs()
-            Dim fKerja As frmPengerjaanService = Nothing
-            Repair(d, "SVSN0005", fKerja)
-            fKerja.Close()
             Dim dStock As Double = CDbl(Scalar("SELECT IFNULL(SUM(STOCK),0) FROM MGUDANGDETIL WHERE KLP='SV1' AND KODE='SP001' AND GD='V2'"))
-            Dim f As frmPengembalianService = CType(App.OpenFromMenu("TS7"), frmPengembalianService)
-            f.cmdTambah.PerformClick()
-            App.TypeInto(f.txtPelanggan, "VP1")
-            App.TypeInto(f.txtUser, "V1")
-            d.OnDialog(Of frmPengembalianServiceInput)(
-                Sub(i)
-                    App.TypeInto(i.txtSN, "SVSN0005")
-                    i.cmdSimpan.PerformClick()
-                    i.cmdKeluar.PerformClick()
-                End Sub)
-            ClickCellButton(f.grdGrid, NewRow, "SN")
-            f.cmdSimpan.PerformClick()
-            Dim sFaktur As String = f.txtFaktur.Text
+            Dim f As frmPengembalianService = Nothing
+            Dim sFaktur As String = GiveBack(d, "SVSN0005", f)
             Assert.That(Scalar("SELECT CONCAT(A.PELANGGAN,'|',B.SN,'|',B.HARGA,'|',A.NETTO) FROM TPENGEMBALIANSERVICEA A INNER JOIN TPENGEMBALIANSERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("VP1|SVSN0005|250000|250000"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT CONCAT(KODE,'|',QTY,'|',TOTAL) FROM TPENGEMBALIANSERVICEC WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SP001|1|250000"))
             Assert.That(Scalar("SELECT CONCAT(JFORM,'|',MK) FROM STATUS_SERVICE WHERE SN='SVSN0005'"), [Is].EqualTo("S7|K"))
@@ -243,6 +242,31 @@ Public Class ServiceTests
             f.cmdCetak.PerformClick()
             f.SimpleButton2.PerformClick()
             Assert.That(LastPrint(), [Does].Contain("SVSN0005").And.Contain("LCD A").And.Contain("250,000"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub RejectingAReturnedDevicePaysBackPartOfItsPrice()
+        Using d As New Dialogs()
+            Dim fBack As frmPengembalianService = Nothing
+            GiveBack(d, "SVSN0006", fBack)
+            fBack.Close()
+            Dim f As frmRejectService = CType(App.OpenFromMenu("TS8"), frmRejectService)
+            f.cmdTambah.PerformClick()
+            Dim sNo As String = f.txtNoOrder.Text
+            App.TypeInto(f.txtSN, "SVSN0006")
+            Assert.That(f.txtHarga.Value, [Is].EqualTo(250000D))
+            App.TypeInto(f.txtTeknisi, "V1")
+            App.TypeInto(f.txtKembali, "100000")
+            App.TypeInto(f.txtTipeBayar, "V1")
+            App.TypeInto(f.txtAlasan1, "MASIH RUSAK")
+            f.cmdSimpan.PerformClick()
+            Assert.That(Scalar("SELECT CONCAT(SN,'|',HARGA,'|',KEMBALI,'|',TIPE_BAYAR) FROM TREJECTSERVICE WHERE NO_ORDER='" & sNo & "'"), [Is].EqualTo("SVSN0006|250000|100000|V1"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT JFORM FROM STATUS_SERVICE WHERE SN='SVSN0006'"), [Is].EqualTo("S8"))
+            f.cmdCetak.PerformClick()
+            f.SimpleButton2.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("BUKTI REJECT SERVICE").And.Contain("SVSN0006").And.Contain("100,000"), String.Join("|", d.Messages))
             f.Close()
         End Using
     End Sub
