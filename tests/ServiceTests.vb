@@ -270,4 +270,32 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
+    <Test>
+    Public Sub SwappingAServicedDeviceForAStockUnit()
+        Using d As New Dialogs()
+            Dim fIn As frmService = Nothing
+            TakeIn(d, "SVSN0007", fIn)
+            fIn.Close()
+            CELLULAR.ExecuteSQL("DELETE FROM STATUS_SN WHERE SN='SVST0001'")
+            CELLULAR.ExecuteSQL("INSERT INTO STATUS_SN (SN,KLP,KODE,MK,INPOS,JFORM,GD,HARGA,TGL) VALUES ('SVST0001','SV1','SV001','M','" & Now.ToString("yyyyMMddHHmmss") & "0002','B1','V2',1400000,NOW())")
+            Dim f As frmSwapStockService = CType(App.OpenFromMenu("TS5"), frmSwapStockService)
+            f.cmdTambah.PerformClick()
+            Dim sFaktur As String = f.txtFaktur.Text
+            App.TypeInto(f.txtSN, "SVSN0007")
+            Assert.That(f.txtPelanggan.Text, [Is].EqualTo("VP1"), "the customer comes from the intake")
+            App.TypeInto(f.txtGD, "V2")
+            App.TypeInto(f.txtSNTukar, "SVST0001")
+            Assert.That(f.txtGD2.Text, [Is].EqualTo("V2"))
+            App.TypeInto(f.txtNilaiHppPlus, "1400000")
+            App.TypeInto(f.txtNilaiHppMin, "100000")
+            f.cmdSimpan.PerformClick()
+            Assert.That(Scalar("SELECT CONCAT(SN,'|',SN2,'|',TERIMA,'|',GD,'|',GD2,'|',HPP) FROM TSWAPSTOCKSERVICE WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SVSN0007|SVST0001|VP1|V2|V2|1300000"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT JFORM FROM STATUS_SERVICE WHERE SN='SVSN0007'"), [Is].EqualTo("S5"))
+            Assert.That(Scalar("SELECT JFORM FROM STATUS_SERVICE WHERE SN='SVST0001'"), [Is].EqualTo("S5B"))
+            f.cmdCetak.PerformClick()
+            f.SimpleButton2.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("SWAP STOCK SERVICE").And.Contain("SVST0001").And.Contain("Pelanggan Service"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
 End Class
