@@ -19,7 +19,7 @@ Public Class ServiceTests
         For Each s As String In {
             "INSERT IGNORE INTO MKARYAWAN (KODE,NAMA) VALUES ('V1','Teknisi Satu')",
             "INSERT IGNORE INTO MGUDANG (KODE,NAMA,TIPE) VALUES ('V1','Gudang Service','1'),('V2','Gudang Jual','0')",
-            "INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,TELP) VALUES ('VP1','Pelanggan Service','0811')",
+            "INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AL2,TELP,FAX) VALUES ('VP1','Pelanggan Service','Jl. Pelanggan 2','','0811','')",
             "INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,TELP) VALUES ('V1','Service Center','Jl. Servis 1','0219')",
             "INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('V1','Tunai Service','0')",
             "INSERT IGNORE INTO MKLPBARANG (KODE,NAMA,TRACKING) VALUES ('SV1','HP Service','1')",
@@ -295,6 +295,28 @@ Public Class ServiceTests
             f.cmdCetak.PerformClick()
             f.SimpleButton2.PerformClick()
             Assert.That(LastPrint(), [Does].Contain("SWAP STOCK SERVICE").And.Contain("SVST0001").And.Contain("Pelanggan Service"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+    <Test>
+    Public Sub CuttingTheSaleNoteOfAServicedDevice()
+        Using d As New Dialogs()
+            Dim fIn As frmService = Nothing
+            TakeIn(d, "SVSN0008", fIn)
+            fIn.Close()
+            Dim f As frmPotongNotaService = CType(App.OpenFromMenu("TS4"), frmPotongNotaService)
+            f.cmdTambah.PerformClick()
+            Dim sFaktur As String = f.txtFaktur.Text
+            App.TypeInto(f.txtSN, "SVSN0008")
+            Assert.That(f.txtPelanggan.Text, [Is].EqualTo("VP1"), "the customer comes from the intake")
+            App.TypeInto(f.txtGD, "V2")
+            App.TypeInto(f.txtNilaiSR, "1200000")
+            f.cmdSimpan.PerformClick()
+            Assert.That(Scalar("SELECT CONCAT(SN,'|',PELANGGAN,'|',GD,'|',NILAI_SR) FROM TPOTONGNOTASERVICE WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SVSN0008|VP1|V2|1200000"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT JFORM FROM STATUS_SERVICE WHERE SN='SVSN0008'"), [Is].EqualTo("S4"))
+            f.cmdCetak.PerformClick()
+            f.SimpleButton2.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("SVSN0008").And.Contain("1,200,000").And.Contain("Pelanggan Service"), String.Join("|", d.Messages))
             f.Close()
         End Using
     End Sub
