@@ -25,7 +25,7 @@ Public Class ServiceTests
             "INSERT IGNORE INTO MKLPBARANG (KODE,NAMA,TRACKING) VALUES ('SV1','HP Service','1')",
             "INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES ('SV1','SV001','HP Service A','','1','UNIT'),('SV1','SP001','LCD A','','2','PCS')",
             "INSERT IGNORE INTO TPERSEDIAANAWALA (NO_FAKTUR,TGL) VALUES ('SV-AWAL',NOW())",
-            "INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,TRACKING) SELECT 'SV-AWAL','SV1','SP001','LCD A','V2',5,2 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SV-AWAL')",
+            "INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SISA_T2,HARGA,TOTAL,TRACKING) SELECT 'SV-AWAL','SV1','SP001','LCD A','V2',5,5,150000,750000,2 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SV-AWAL')",
             "CALL sp_HitungStock('','SV1','SP001')"}
             CELLULAR.ExecuteSQL(s)
         Next
@@ -64,6 +64,15 @@ Public Class ServiceTests
         If Not Directory.Exists(sDir) Then Return ""
         Dim f As FileInfo = New DirectoryInfo(sDir).GetFiles("*.txt").OrderBy(Function(x) x.LastWriteTimeUtc).LastOrDefault()
         Return If(f Is Nothing, "", File.ReadAllText(f.FullName))
+    End Function
+
+    ''' <summary>The text of the preview last opened (frmReportRibbon), which is then closed.</summary>
+    Friend Shared Function LastPreview() As String
+        Dim f As frmReportRibbon = Application.OpenForms.OfType(Of frmReportRibbon)().LastOrDefault()
+        If f Is Nothing Then Return ""
+        Dim s As String = f.PrintControl1.Text
+        f.Close()
+        Return s
     End Function
 
     Friend Shared Function Scalar(ByVal sSQL As String) As String
@@ -317,6 +326,79 @@ Public Class ServiceTests
             f.cmdCetak.PerformClick()
             f.SimpleButton2.PerformClick()
             Assert.That(LastPrint(), [Does].Contain("SVSN0008").And.Contain("1,200,000").And.Contain("Pelanggan Service"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+    <Test>
+    Public Sub ServiceStatusShowsTheLastStepOfADevice()
+        Using d As New Dialogs()
+            Dim fIn As frmService = Nothing
+            Dim sOrder As String = TakeIn(d, "SVSN0009", fIn)
+            fIn.Close()
+            Dim sInfo As String = ""
+            d.OnDialog(Of frmMessageService)(
+                Sub(m)
+                    sInfo = m.lblInfo.Text
+                    m.SimpleButton1.PerformClick()
+                End Sub)
+            d.OnDialog(Of frmStatusService)(
+                Sub(st)
+                    App.TypeInto(st.txtSN, "SVSN0009")
+                    App.PressKey(st.txtSN, Keys.Enter)
+                    st.SimpleButton2.PerformClick()
+                End Sub)
+            App.OpenFromMenu("BarButtonItem112")
+            Assert.That(sInfo, [Does].Contain("SVSN0009").And.Contain("SERVICE MASUK").And.Contain(sOrder), String.Join("|", d.Messages))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub ReindexingRebuildsTheStatusOfADevice()
+        Using d As New Dialogs()
+            Dim fIn As frmService = Nothing
+            Dim sOrder As String = TakeIn(d, "SVSN0010", fIn)
+            fIn.Close()
+            CELLULAR.ExecuteSQL("UPDATE STATUS_SERVICE SET JFORM='S7',BUKTI='X' WHERE SN='SVSN0010'")
+            Dim f As frmReIndexImeiService = CType(App.OpenFromMenu("BarButtonItem133"), frmReIndexImeiService)
+            App.TypeInto(f.txtSN, "SVSN0010")
+            f.SimpleButton3.PerformClick()
+            Assert.That(Scalar("SELECT CONCAT(JFORM,'|',BUKTI) FROM STATUS_SERVICE WHERE SN='SVSN0010'"), [Is].EqualTo("S1|" & sOrder), String.Join("|", d.Messages))
+            Assert.That(f.GridView6.GetRowCellValue(0, "SN"), [Is].EqualTo("SVSN0010"))
+            f.Close()
+            Dim fSN As frmProsesReindexImeiService = CType(App.OpenFromMenu("BarButtonItem246"), frmProsesReindexImeiService)
+            App.TypeInto(fSN.txtSN, "SVSN0010")
+            fSN.SimpleButton3.PerformClick()
+            Assert.That(Scalar("SELECT CONCAT(SN,'|',KET) FROM LREINDEX_IMEI"), [Is].EqualTo("SVSN0010|OK"), String.Join("|", d.Messages))
+            fSN.Close()
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub RecountingTheCostOfReturnedSpareParts()
+        Using d As New Dialogs()
+            Dim fBack As frmPengembalianService = Nothing
+            Dim sFaktur As String = GiveBack(d, "SVSN0011", fBack)
+            fBack.Close()
+            Assert.That(Scalar("SELECT B.HPP FROM TKERJASERVICEA A INNER JOIN TKERJASERVICEB B ON A.NO_KERJA=B.NO_KERJA WHERE A.SN='SVSN0011'"), [Is].EqualTo("150000"), "the part's cost from the opening stock")
+            CELLULAR.ExecuteSQL("UPDATE TPENGEMBALIANSERVICEC SET HPP=0 WHERE NO_FAKTUR='" & sFaktur & "'")
+            Dim f As frmHitungUlangHPPService = CType(App.OpenFromMenu("BarButtonItem136"), frmHitungUlangHPPService)
+            f.SimpleButton1.PerformClick()
+            Assert.That(d.LastMessage, [Is].EqualTo("Proses Selesai..."))
+            Assert.That(CDbl(Scalar("SELECT HPP FROM TPENGEMBALIANSERVICEC WHERE NO_FAKTUR='" & sFaktur & "'")), [Is].EqualTo(150000), "the cost of the part on the device's work order")
+            f.Close()
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub RejectReportListsTheRejectsOfThePeriod()
+        Using d As New Dialogs()
+            CELLULAR.ExecuteSQL("DELETE FROM TREJECTSERVICE WHERE NO_ORDER LIKE 'SVRJ%'")
+            CELLULAR.ExecuteSQL("INSERT INTO TREJECTSERVICE (NO_ORDER,TGL,SN,TEKNISI,HARGA,KEMBALI,TIPE_BAYAR,ALASAN1) VALUES ('SVRJ1',NOW(),'SVSN0090','V1',300000,50000,'V1','DALAM'),('SVRJ2',DATE_SUB(NOW(),INTERVAL 2 MONTH),'SVSN0091','V1',999000,0,'V1','LUAR')")
+            Dim f As frmLapRejectService = CType(App.OpenFromMenu("BarButtonItem154"), frmLapRejectService)
+            f.SimpleButton1.PerformClick()
+            Dim sText As String = LastPreview()
+            Assert.That(sText, [Does].Contain("SVSN0090").And.Contain("Teknisi Satu"), String.Join("|", d.Messages))
+            Assert.That(sText, [Does].Not.Contain("SVSN0091"), "outside the period")
             f.Close()
         End Using
     End Sub
