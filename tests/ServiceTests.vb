@@ -16,6 +16,10 @@ Public Class ServiceTests
     ''' <summary>The masters the jobs read: a technician, a service warehouse, a customer, a supplier, a serial-tracked item.</summary>
     <OneTimeSetUp>
     Public Sub Masters()
+        CreateMasters()
+    End Sub
+
+    Friend Shared Sub CreateMasters()
         For Each s As String In {
             "INSERT IGNORE INTO MKARYAWAN (KODE,NAMA) VALUES ('V1','Teknisi Satu')",
             "INSERT IGNORE INTO MGUDANG (KODE,NAMA,TIPE) VALUES ('V1','Gudang Service','1'),('V2','Gudang Jual','0')",
@@ -193,29 +197,35 @@ Public Class ServiceTests
         End Using
     End Sub
 
+    ''' <summary>Receives a serial sent out back from the service centre V1 at a cost of 75,000 (menu TS6); returns the document number.</summary>
+    Friend Shared Function Receive(ByVal d As Dialogs, ByVal sSN As String) As String
+        Dim f As frmKembaliService = CType(App.OpenFromMenu("TS6"), frmKembaliService)
+        f.cmdTambah.PerformClick()
+        App.TypeInto(f.txtSupp, "V1")
+        App.TypeInto(f.txtTeknisi, "V1")
+        d.OnDialog(Of frmKembaliServiceInput)(
+            Sub(i)
+                App.TypeInto(i.txtSN, sSN)
+                App.TypeInto(i.txtBiaya, "75000")
+                i.cmdSimpan.PerformClick()
+                i.cmdKeluar.PerformClick()
+            End Sub)
+        ClickCellButton(f.grdGrid, NewRow, "SN")
+        f.cmdSimpan.PerformClick()
+        Dim sFaktur As String = f.txtFaktur.Text
+        f.Close()
+        Return sFaktur
+    End Function
+
     <Test>
     Public Sub ReceivingBackFromTheServiceCentre()
         Using d As New Dialogs()
             Dim fOut As frmKirimService = Nothing
             SendOut(d, "SVSN0004", fOut)
             fOut.Close()
-            Dim f As frmKembaliService = CType(App.OpenFromMenu("TS6"), frmKembaliService)
-            f.cmdTambah.PerformClick()
-            App.TypeInto(f.txtSupp, "V1")
-            App.TypeInto(f.txtTeknisi, "V1")
-            d.OnDialog(Of frmKembaliServiceInput)(
-                Sub(i)
-                    App.TypeInto(i.txtSN, "SVSN0004")
-                    App.TypeInto(i.txtBiaya, "75000")
-                    i.cmdSimpan.PerformClick()
-                    i.cmdKeluar.PerformClick()
-                End Sub)
-            ClickCellButton(f.grdGrid, NewRow, "SN")
-            f.cmdSimpan.PerformClick()
-            Dim sFaktur As String = f.txtFaktur.Text
+            Dim sFaktur As String = Receive(d, "SVSN0004")
             Assert.That(Scalar("SELECT CONCAT(A.SUPP,'|',B.SN,'|',B.BIAYA,'|',B.MILIK_SENDIRI) FROM TKEMBALISERVICEA A INNER JOIN TKEMBALISERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("V1|SVSN0004|75000|N"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT CONCAT(JFORM,'|',LOKASI,'|',MK) FROM STATUS_SERVICE WHERE SN='SVSN0004'"), [Is].EqualTo("S6|3|M"))
-            f.Close()
         End Using
     End Sub
     ''' <summary>Takes a serial in, repairs it with one LCD A and returns it to the customer VP1 (menu TS7); returns the return's number with frmPengembalianService left open.</summary>
