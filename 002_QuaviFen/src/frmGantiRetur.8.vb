@@ -235,4 +235,213 @@ Partial Public Class frmGantiRetur
             MsgBox("Error di procedure : HitungHPP" & vbCrLf & ex.Message)
         End Try
     End Sub
+    ''' <summary>
+    ''' The line buttons of the grid and beside it: Del, Disc (the line's edit dialog) and SN; Ctrl+Enter
+    ''' on a line's button does what its click does.
+    ''' </summary>
+    Private Sub repDelete_ButtonClick(sender As Object, e As EventArgs) Handles repDelete.ButtonClick, SimpleButton10.Click
+        iLastRow = GridView1.FocusedRowHandle
+        DeleteGrid()
+    End Sub
+
+    Private Sub repEdit_ButtonClick(sender As Object, e As EventArgs) Handles repEdit.ButtonClick, SimpleButton11.Click
+        frmEdit()
+    End Sub
+
+    Private Sub repSN_ButtonClick(sender As Object, e As EventArgs) Handles repSN.ButtonClick, SimpleButton12.Click
+        frmSN()
+    End Sub
+
+    Private Sub repLine_KeyDown(sender As Object, e As KeyEventArgs) Handles repDelete.KeyDown, repEdit.KeyDown, repSN.KeyDown
+        If Not (e.Control AndAlso e.KeyCode = Keys.Enter) Then Exit Sub
+        If sender Is repDelete Then
+            repDelete_ButtonClick(sender, e)
+        ElseIf sender Is repEdit Then
+            frmEdit()
+        Else
+            frmSN()
+        End If
+    End Sub
+
+    Private Sub reLookNama_KeyPress(sender As Object, e As KeyPressEventArgs) Handles reLookNama.KeyPress
+        ' The item is picked from the prompt only; typed characters are dropped.
+        e.Handled = True
+    End Sub
+
+    Private Sub GridView1_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles GridView1.RowCellClick
+        iLastRow = GridView1.FocusedRowHandle
+    End Sub
+
+    ''' <summary>The serials of the focused saved line show in the lower grid.</summary>
+    Private Sub GridView1_GotFocus(sender As Object, e As EventArgs) Handles GridView1.GotFocus
+        If GridView1.FocusedRowHandle >= 0 Then RefreshGridSN(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString)
+    End Sub
+
+    ''' <summary>A serial-tracked saved line takes its quantity and warehouse from its serials, so neither cell opens an editor.</summary>
+    Private Sub GridView1_ShowingEditor(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles GridView1.ShowingEditor
+        If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        If GridView1.FocusedColumn.FieldName = "QTY" OrElse GridView1.FocusedColumn.FieldName = "GD" Then
+            If GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString = "1" Then e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub GridView1_ShownEditor(sender As Object, e As EventArgs) Handles GridView1.ShownEditor
+        If TypeOf GridView1.ActiveEditor Is DevExpress.XtraEditors.LookUpEdit Then CType(GridView1.ActiveEditor, DevExpress.XtraEditors.LookUpEdit).ShowPopup()
+    End Sub
+
+    ''' <summary>Lines and serials are numbered from 1; the new-item row shows the next number.</summary>
+    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText, GridView2.CustomColumnDisplayText
+        If e.Column.Name <> "ROW_NO" AndAlso e.Column.Name <> "ROW_NO2" Then Exit Sub
+        Dim view As DevExpress.XtraGrid.Views.Grid.GridView = CType(sender, DevExpress.XtraGrid.Views.Grid.GridView)
+        e.DisplayText = If(e.ListSourceRowIndex >= 0, e.ListSourceRowIndex + 1, view.RowCount).ToString & "."
+    End Sub
+
+    ''' <summary>F3's search box: its text filters the lines by name; Escape or the close picture ends it.</summary>
+    Private Sub txtSearch_EditValueChanged(sender As Object, e As EventArgs) Handles txtSearch.EditValueChanged
+        RefreshGrid(txtFaktur.Text, txtSearch.Text)
+    End Sub
+
+    Private Sub txtSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            grdGrid.Focus()
+        ElseIf e.KeyCode = Keys.Escape Then
+            PictureEdit1_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub PictureEdit1_Click(sender As Object, e As EventArgs) Handles PictureEdit1.Click
+        panelSearch.Visible = False
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text)
+    End Sub
+
+    Private Sub PictureEdit2_Click(sender As Object, e As EventArgs) Handles PictureEdit2.Click
+        txtSearch.Text = ""
+        RefreshGrid(txtFaktur.Text)
+        txtSearch.Focus()
+    End Sub
+
+    ''' <summary>The walk-in customer's panel: Enter moves down its fields, OK closes it.</summary>
+    Private Sub cmdOkUmum_Click(sender As Object, e As EventArgs) Handles cmdOkUmum.Click
+        panelPelangganUmum.Visible = False
+        txtSalesman.Focus()
+    End Sub
+
+    Private Sub txtNamaUmum_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNamaUmum.KeyDown, txtAL1Umum.KeyDown, txtAL2Umum.KeyDown, txtTelpUmum.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        If sender Is txtNamaUmum Then
+            txtAL1Umum.Focus()
+        ElseIf sender Is txtAL1Umum Then
+            txtAL2Umum.Focus()
+        ElseIf sender Is txtAL2Umum Then
+            txtTelpUmum.Focus()
+        Else
+            cmdOkUmum.PerformClick()
+        End If
+    End Sub
+
+    ''' <summary>Under the walk-in code the customer's name opens the walk-in panel for the rest of the address.</summary>
+    Private Sub txtNamaPelanggan_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNamaPelanggan.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        If txtPelanggan.Text.ToUpper = GetFieldValue("MSYSTEM", "", "KODE_UMUM", "").ToString.ToUpper Then
+            panelPelangganUmum.Visible = True
+            txtNamaUmum.Focus()
+        Else
+            txtSalesman.Focus()
+        End If
+    End Sub
+
+    Private Sub txtNamaPelanggan_EditValueChanged(sender As Object, e As EventArgs) Handles txtNamaPelanggan.EditValueChanged
+        If txtNamaPelanggan.Focused Then txtNamaUmum.Text = txtNamaPelanggan.Text
+    End Sub
+
+    Private Sub txtToko_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
+        If ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {200, 100, 200}, New Boolean() {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
+            txtToko.Text = sValues(1)
+        End If
+    End Sub
+
+    Private Sub txtToko_EditValueChanged(sender As Object, e As EventArgs) Handles txtToko.EditValueChanged
+        SetLookUpGD()
+        txtNamaToko.Text = GetFieldValue("MCABANG", "KODE='" & SqlText(txtToko.Text) & "'", "NAMA", "").ToString
+    End Sub
+
+    ''' <summary>
+    ''' The discount as an amount and as a percent of the lines' total follow each other as the user
+    ''' types either; the PPN is its percent of the lines' total less the discount plus the freight.
+    ''' Leaving a charge saves the header with the new netto (HitungTotal).
+    ''' </summary>
+    Private Function TotalBarang() As Double
+        Return CDbl(GetDataSetParam("T", "SELECT IFNULL(SUM(TOTAL),0) FROM TGANTIRETURB WHERE NO_FAKTUR=@p0", txtFaktur.Text).Tables(0).Rows(0)(0))
+    End Function
+
+    Private Sub txtDiscPersen_EditValueChanged(sender As Object, e As EventArgs) Handles txtDiscPersen.EditValueChanged
+        If txtDiscPersen.Focused Then txtDisc.Value = CDec(TotalBarang() * txtDiscPersen.Value / 100)
+    End Sub
+
+    Private Sub txtDisc_EditValueChanged(sender As Object, e As EventArgs) Handles txtDisc.EditValueChanged
+        Dim dTotal As Double = TotalBarang()
+        If txtDisc.Focused AndAlso dTotal <> 0 Then txtDiscPersen.Value = CDec(txtDisc.Value / dTotal * 100)
+    End Sub
+
+    Private Sub txtPpnPersen_LostFocus(sender As Object, e As EventArgs) Handles txtPpnPersen.LostFocus
+        txtPpn.Value = CDec((TotalBarang() - txtDisc.Value + txtOngkos.Value) * txtPpnPersen.Value / 100)
+        HitungTotal()
+    End Sub
+
+    Private Sub txtDisc_LostFocus(sender As Object, e As EventArgs) Handles txtDisc.LostFocus, txtOngkos.LostFocus, txtPpn.LostFocus, txtLain2.LostFocus
+        HitungTotal()
+    End Sub
+
+    ''' <summary>The due date is the date plus the term in days, as the term's own handler sets it.</summary>
+    Private Sub dtTgl_EditValueChanged(sender As Object, e As EventArgs) Handles dtTgl.EditValueChanged, dtTgl2.EditValueChanged
+        dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
+    End Sub
+
+    Private Sub cmdNext_Click(sender As Object, e As EventArgs) Handles cmdNext.Click, cmdPrev.Click
+        ' "" means no document further in that direction: the one shown stays.
+        Dim sFaktur As String = GetFakturFromNavigation(Trans.TGANTIRETURA, txtFaktur.Text, sender Is cmdNext)
+        If sFaktur = "" Then Exit Sub
+        bDariNavigasi = True
+        RefreshData(sFaktur)
+        bDariNavigasi = False
+    End Sub
+
+    ''' <summary>
+    ''' Printing: cmdCetak shows the print types (Faktur, Surat Jalan, Tanda Terima, Struct), then the
+    ''' media (Layar previews, Printer prints), then the forms (Standard with the serials of each
+    ''' line, Listing with them numbered, Blank without). The replacement prints on its one layout,
+    ''' FGantiReturStruct, as a receipt when Struct was chosen.
+    ''' </summary>
+    Private Sub SimpleButton9_Click(sender As Object, e As EventArgs) Handles SimpleButton9.Click, SimpleButton8.Click, SimpleButton13.Click, SimpleButton6.Click
+        bStruct = sender Is SimpleButton6
+        PanelTipeCetak.Visible = False
+        panelMedia.Visible = True
+        SimpleButton2.Focus()
+    End Sub
+
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        bPrint = True
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        SimpleButton5.Focus()
+    End Sub
+
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click, SimpleButton4.Click, SimpleButton3.Click
+        PanelCetak.Visible = False
+        PanelTipeCetak.Visible = True
+        panelMedia.Visible = False
+        panelSN.Visible = False
+        cmdCetak.Focus()
+        ExecuteSQLParam("CALL sp_createSNGANTI(@p0,@p1)", txtFaktur.Text, If(sender Is SimpleButton4, "Y", "N"))
+        Dim sUser As String = GetFieldValue("TGANTIRETURA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString
+        ShowReportRibbon(Application.StartupPath & "\Report\FGantiReturStruct.repx", "[NO_FAKTUR] = '" & txtFaktur.Text.Replace("'", "''") & "'",
+                         {"SALESMAN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sKasir", "sUser"},
+                         {": " & txtNamaSalesman.Text, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
+                          ": " & sUserName, Strings.Left(sUser, 3).ToUpper & "/" & Strings.Left(sUserName, 3).ToUpper},
+                         "Print Faktur Ganti Retur", bPrint, sender IsNot SimpleButton3, "", "", Nothing, Nothing, eJTrans.GantiRetur, txtFaktur.Text, bStruct, GridView1.RowCount,
+                         IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
+        bPrint = False
+        RefreshData(txtFaktur.Text)
+    End Sub
 End Class

@@ -113,9 +113,10 @@ Partial Public Class frmTerimaRetur2
         End If
     End Sub
 
-    Private Sub txtTerm_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTerm.GotFocus
+    Private Sub txtTerm_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTerm.GotFocus, txtTerm.EditValueChanged
         ' The due date is the document date plus the term in days, for example 10 Jan with a term
-        ' of 30 gives 9 Feb. It is recalculated only when the term field gets focus.
+        ' of 30 gives 9 Feb. It is recalculated when the term field gets focus and when the term
+        ' changes.
         dtJTGL.DateTime = dtTgl.DateTime.AddDays(txtTerm.Value)
     End Sub
 

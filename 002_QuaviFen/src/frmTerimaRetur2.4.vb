@@ -384,4 +384,37 @@ Partial Public Class frmTerimaRetur2
             MsgBox(ex.Message)
         End Try
     End Sub
+    ''' <summary>
+    ''' A new line is a returned serial that comes back from the supplier: its item lookup, F1 in it,
+    ''' or leaving its empty name opens frmTerimaRetur2Input while the document can be saved.
+    ''' </summary>
+    Private Sub PromptBRG()
+        If cmdSimpan.Enabled AndAlso GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then frmTerimaRetur2Input.ShowDialog()
+    End Sub
+
+    Private Sub reLookNama_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles reLookNama.ButtonClick
+        PromptBRG()
+    End Sub
+
+    Private Sub reLookNama_KeyDown(sender As Object, e As KeyEventArgs) Handles reLookNama.KeyDown
+        If e.KeyCode = Keys.F1 Then PromptBRG()
+    End Sub
+
+    Private Sub GridView1_FocusedColumnChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles GridView1.FocusedColumnChanged
+        If e.PrevFocusedColumn IsNot Nothing AndAlso e.PrevFocusedColumn.FieldName = "NAMA" AndAlso Convert.ToString(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA")) = "" Then PromptBRG()
+    End Sub
+
+    Private Sub txtToko_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
+        If ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {200, 100, 200}, New Boolean() {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
+            txtToko.Text = sValues(1)
+        End If
+    End Sub
+
+    ''' <summary>The screen (Layar) and the printer arm the next print and offer the layouts.</summary>
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click, SimpleButton2.Click
+        bPrint = sender Is SimpleButton2
+        panelMedia.Visible = False
+        panelSN.Visible = True
+        SimpleButton5.Focus()
+    End Sub
 End Class
