@@ -25,6 +25,7 @@ Public Class ServiceTests
             "INSERT IGNORE INTO MGUDANG (KODE,NAMA,TIPE) VALUES ('V1','Gudang Service','1'),('V2','Gudang Jual','0')",
             "INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AL2,TELP,FAX) VALUES ('VP1','Pelanggan Service','Jl. Pelanggan 2','','0811','')",
             "INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,TELP) VALUES ('V1','Service Center','Jl. Servis 1','0219')",
+            "INSERT IGNORE INTO MSALESMAN (KODE,NAMA) VALUES ('V1','Sales Service')",
             "INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('V1','Tunai Service','0')",
             "INSERT IGNORE INTO MKLPBARANG (KODE,NAMA,TRACKING) VALUES ('SV1','HP Service','1')",
             "INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES ('SV1','SV001','HP Service A','','1','UNIT'),('SV1','SP001','LCD A','','2','PCS')",
@@ -409,6 +410,70 @@ Public Class ServiceTests
             Dim sText As String = LastPreview()
             Assert.That(sText, [Does].Contain("SVSN0090").And.Contain("Teknisi Satu"), String.Join("|", d.Messages))
             Assert.That(sText, [Does].Not.Contain("SVSN0091"), "outside the period")
+            f.Close()
+        End Using
+    End Sub
+    ''' <summary>Shows a document in a form by its navigation buttons, as a user steps to it.</summary>
+    Friend Shared Sub StepTo(ByVal txtNo As Control, ByVal cmdNext As Button, ByVal sNo As String)
+        For n As Integer = 1 To 50
+            If txtNo.Text = sNo Then Return
+            cmdNext.PerformClick()
+        Next
+        Assert.Fail(sNo & " not reached by navigation")
+    End Sub
+
+    <Test>
+    Public Sub ReceivedWarrantyReturnPrintsWithItsSerials()
+        For Each sSQL As String In {
+            "DELETE FROM TTERIMARETURA WHERE NO_FAKTUR='SVTR-0A'", "DELETE FROM TTERIMARETURB WHERE NO_FAKTUR='SVTR-0A'", "DELETE FROM TTERIMARETURC WHERE NO_FAKTUR='SVTR-0A'",
+            "INSERT INTO TTERIMARETURA (NO_FAKTUR,TGL,TGL2,JTGL,SUPP,REF,NETTO,USER_NAME) VALUES ('SVTR-0A',NOW(),NOW(),NOW(),'V1','RT-1',1400000,'ADMIN')",
+            "INSERT INTO TTERIMARETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (9101,'SVTR-0A','SV1','SV001','HP Service A','V2',1,'UNIT',1400000,1400000,1)",
+            "INSERT INTO TTERIMARETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVTR-0A',9101,'SV1','SV001','SVRT0001','1')"}
+            CELLULAR.ExecuteSQL(sSQL)
+        Next
+        Using d As New Dialogs()
+            Dim f As frmTerimaRetur = CType(App.OpenFromMenu("T21"), frmTerimaRetur)
+            StepTo(f.txtFaktur, f.cmdNext, "SVTR-0A")
+            f.cmdUbah.PerformClick()
+            f.cmdSimpan.PerformClick()
+            Assert.That(f.cmdCetak.Enabled, [Is].True, String.Join("|", d.Messages))
+            f.cmdCetak.PerformClick()
+            f.SimpleButton2.PerformClick()
+            f.SimpleButton5.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("TERIMA RETUR PEMBELIAN").And.Contain("SVRT0001").And.Contain("Service Center"), String.Join("|", d.Messages))
+            f.cmdCetak.PerformClick()
+            f.SimpleButton2.PerformClick()
+            f.SimpleButton4.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("DAFTAR SERIAL NUMBER TERIMA RETUR").And.Contain("SVRT0001"), "the listing follows the receipt")
+            f.Close()
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub WarrantyReplacementPrintsItsReceipt()
+        For Each sSQL As String In {
+            "DELETE FROM TGANTIRETURA WHERE NO_FAKTUR='SVGR-0A'", "DELETE FROM TGANTIRETURB WHERE NO_FAKTUR='SVGR-0A'", "DELETE FROM TGANTIRETURC WHERE NO_FAKTUR='SVGR-0A'",
+            "INSERT INTO TGANTIRETURA (NO_FAKTUR,TGL,TGL2,JTGL,PELANGGAN,SALESMAN,REF,NETTO,USER_NAME) VALUES ('SVGR-0A',NOW(),NOW(),NOW(),'VP1','','GR-1',0,'ADMIN')",
+            "INSERT INTO TGANTIRETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (9101,'SVGR-0A','SV1','SV001','HP Service A','V2',1,'UNIT',1450000,1450000,1)",
+            "INSERT INTO TGANTIRETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVGR-0A',9101,'SV1','SV001','SVRG0001','1')"}
+            CELLULAR.ExecuteSQL(sSQL)
+        Next
+        Using d As New Dialogs()
+            Dim f As frmGantiRetur = CType(App.OpenFromMenu("T22"), frmGantiRetur)
+            StepTo(f.txtFaktur, f.cmdNext, "SVGR-0A")
+            Assert.That(f.txtNamaPelanggan.Text, [Is].EqualTo("Pelanggan Service"))
+            f.cmdUbah.PerformClick()
+            f.cmdSimpan.PerformClick()
+            Assert.That(d.LastMessage, [Is].EqualTo("Salesman tidak boleh kosong."), "a replacement needs its salesman")
+            App.TypeInto(f.txtSalesman, "V1")
+            f.cmdSimpan.PerformClick()
+            Assert.That(f.cmdCetak.Enabled, [Is].True, String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT CONCAT(SALESMAN,'|',NETTO) FROM TGANTIRETURA WHERE NO_FAKTUR='SVGR-0A'"), [Is].EqualTo("V1|1450000"))
+            f.cmdCetak.PerformClick()
+            f.SimpleButton9.PerformClick()
+            f.SimpleButton2.PerformClick()
+            f.SimpleButton5.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain("GANTI RETUR").And.Contain("SVRG0001").And.Contain("1,450,000"), String.Join("|", d.Messages))
             f.Close()
         End Using
     End Sub
