@@ -30,7 +30,7 @@ Public Class ServiceTests
             "INSERT IGNORE INTO MKLPBARANG (KODE,NAMA,TRACKING) VALUES ('SV1','HP Service','1')",
             "INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES ('SV1','SV001','HP Service A','','1','UNIT'),('SV1','SP001','LCD A','','2','PCS')",
             "INSERT IGNORE INTO TPERSEDIAANAWALA (NO_FAKTUR,TGL) VALUES ('SV-AWAL',NOW())",
-            "INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SISA_T2,HARGA,TOTAL,TRACKING) SELECT 'SV-AWAL','SV1','SP001','LCD A','V2',5,5,150000,750000,2 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SV-AWAL')",
+            "INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SISA_T2,HARGA,TOTAL,TRACKING) SELECT 'SV-AWAL','SV1','SP001','LCD A','V2',20,20,150000,3000000,2 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SV-AWAL')",
             "CALL sp_HitungStock('','SV1','SP001')"}
             CELLULAR.ExecuteSQL(s)
         Next
@@ -52,7 +52,7 @@ Public Class ServiceTests
     Friend Shared Function CellEditor(ByVal grid As GridControl, ByVal iRow As Integer, ByVal sField As String) As BaseEdit
         Dim view As GridView = CType(grid.MainView, GridView)
         view.FocusedRowHandle = iRow
-        view.FocusedColumn = view.Columns(sField)
+        view.FocusedColumn = If(view.Columns(sField), view.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn).First(Function(c) c.Name = sField))
         grid.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
         Return view.ActiveEditor
     End Function
@@ -474,6 +474,54 @@ Public Class ServiceTests
             f.SimpleButton2.PerformClick()
             f.SimpleButton5.PerformClick()
             Assert.That(LastPrint(), [Does].Contain("GANTI RETUR").And.Contain("SVRG0001").And.Contain("1,450,000"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+    <Test>
+    Public Sub SparePartsOfAReturnedDevice()
+        Using d As New Dialogs()
+            Dim fKerja As frmPengerjaanService = Nothing
+            Repair(d, "SVSN0012", fKerja)
+            fKerja.Close()
+            Dim f As frmPengembalianService = CType(App.OpenFromMenu("TS7"), frmPengembalianService)
+            f.cmdTambah.PerformClick()
+            App.TypeInto(f.txtPelanggan, "VP1")
+            App.TypeInto(f.txtUser, "V1")
+            d.OnDialog(Of frmPengembalianServiceInput)(
+                Sub(i)
+                    App.TypeInto(i.txtSN, "SVSN0012")
+                    i.cmdSimpan.PerformClick()
+                    i.cmdKeluar.PerformClick()
+                End Sub)
+            ClickCellButton(f.grdGrid, NewRow, "SN")
+            d.OnDialog(Of frmSparePart)(
+                Sub(sp)
+                    ClickCellButton(sp.GridControl1, 0, "GridColumn20")
+                    d.OnDialog(Of frmSparePartInput)(
+                        Sub(i)
+                            d.OnDialog(Of frmPromptBarang)(
+                                Sub(p)
+                                    App.TypeInto(p.txtCari, "LCD A")
+                                    App.PressKey(p.txtCari, Keys.Enter)
+                                    p.cmdOK.PerformClick()
+                                End Sub)
+                            i.txtSparePart.PerformClick(i.txtSparePart.Properties.Buttons(0))
+                            App.TypeInto(i.txtGD, "V2")
+                            App.TypeInto(i.txtQty, "1")
+                            App.TypeInto(i.txtHarga, "100000")
+                            i.cmdSimpan.PerformClick()
+                            i.cmdKeluar.PerformClick()
+                        End Sub)
+                    ClickCellButton(sp.GridControl1, NewRow, "NAMA")
+                    sp.SimpleButton2.PerformClick()
+                End Sub)
+            ClickCellButton(f.grdGrid, 0, "GridColumn11")
+            Assert.That(d.Messages, Has.Member("Spare part hasil autoload pengerjaan service tidak bisa dihapus"), "the part of the work order stays")
+            Dim sFaktur As String = f.txtFaktur.Text
+            Assert.That(Scalar("SELECT COUNT(*) FROM TPENGEMBALIANSERVICEC WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT HARGA FROM TPENGEMBALIANSERVICEB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("350000"), "the device's price is its parts")
+            f.cmdSimpan.PerformClick()
+            Assert.That(Scalar("SELECT NETTO FROM TPENGEMBALIANSERVICEA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("350000"))
             f.Close()
         End Using
     End Sub
