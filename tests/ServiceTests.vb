@@ -525,4 +525,47 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
+    <Test>
+    Public Sub ValueAndSparePartsOfAMoneyReplacement()
+        For Each sSQL As String In {
+            "DELETE FROM TGANTIUANGA WHERE NO_FAKTUR='SVGU-0A'", "DELETE FROM TGANTIUANGB WHERE NO_FAKTUR='SVGU-0A'", "DELETE FROM TGANTIUANGC WHERE NO_FAKTUR='SVGU-0A'",
+            "INSERT INTO TGANTIUANGA (NO_FAKTUR,TGL,PELANGGAN,REF,NETTO,USER_NAME) VALUES ('SVGU-0A',NOW(),'VP1','GU-1',900000,'ADMIN')",
+            "INSERT INTO TGANTIUANGB (RECNUM,NO_FAKTUR,KLP,KODE,SN,NAMA,GD,QTY,NO_RETUR,NILAI_RETUR,TOTAL_SP,TOTAL,TRACKING) VALUES (9101,'SVGU-0A','SV1','SV001','SVRG0002','HP Service A','V2',1,'SVRJ2-01',900000,0,900000,1)"}
+            CELLULAR.ExecuteSQL(sSQL)
+        Next
+        Using d As New Dialogs()
+            Dim f As frmGantiUangPelanggan = CType(App.OpenFromMenu("BarButtonItem164"), frmGantiUangPelanggan)
+            StepTo(f.txtFaktur, f.cmdNext, "SVGU-0A")
+            f.cmdUbah.PerformClick()
+            d.OnDialog(Of frmEditHargaReturService)(
+                Sub(h)
+                    App.TypeInto(h.txtHarga1, "850000")
+                    h.SimpleButton1.PerformClick()
+                End Sub)
+            ClickCellButton(f.grdGrid, 0, "GridColumn9")
+            Assert.That(Scalar("SELECT NILAI_RETUR FROM TGANTIUANGB WHERE RECNUM=9101"), [Is].EqualTo("850000"), String.Join("|", d.Messages))
+            d.OnDialog(Of frmInputSparePart)(
+                Sub(sp)
+                    d.OnDialog(Of frmInputSparePart2)(
+                        Sub(i)
+                            d.OnDialog(Of frmPromptBarang)(
+                                Sub(p)
+                                    App.TypeInto(p.txtCari, "LCD A")
+                                    App.PressKey(p.txtCari, Keys.Enter)
+                                    p.cmdOK.PerformClick()
+                                End Sub)
+                            i.txtSparePart.PerformClick(i.txtSparePart.Properties.Buttons(0))
+                            App.TypeInto(i.txtQty, "1")
+                            App.TypeInto(i.txtHarga, "100000")
+                            i.cmdSimpan.PerformClick()
+                            i.cmdKeluar.PerformClick()
+                        End Sub)
+                    ClickCellButton(sp.GridControl1, NewRow, "NAMA")
+                    sp.SimpleButton2.PerformClick()
+                End Sub)
+            ClickCellButton(f.grdGrid, 0, "GridColumn12")
+            Assert.That(Scalar("SELECT CONCAT(TOTAL_SP,'|',TOTAL) FROM TGANTIUANGB WHERE RECNUM=9101"), [Is].EqualTo("100000|950000"), "the value less nothing plus the spare part: " & String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
 End Class
