@@ -23,6 +23,9 @@ Public Class ServiceReportTests
             Dim fIn As frmService = Nothing
             ServiceTests.TakeIn(d, "SVRP0004", fIn)
             fIn.Close()
+            Dim fSwap As frmSwapStockService = Nothing
+            ServiceTests.Swap(d, "SVRP0003", "SVRP0013", fSwap)
+            fSwap.Close()
         End Using
     End Sub
 
@@ -79,6 +82,13 @@ Public Class ServiceReportTests
             Dim s As String = Preview(d, "BarButtonItem113")
             Assert.That(s, [Does].Contain("SVRP0004"))
             Assert.That(s, [Does].Not.Contain("SVRP0001"), "handed back to its customer")
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub SwapReport()
+        Using d As New Dialogs()
+            Assert.That(Preview(d, "BarButtonItem151"), [Does].Contain("SVRP0003").And.Contain("SVRP0013").And.Contain("1,400,000"))
         End Using
     End Sub
 

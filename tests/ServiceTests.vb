@@ -290,25 +290,31 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
+    ''' <summary>Takes a serial in and swaps it for the stock unit sStock of warehouse V2 (menu TS5); returns the swap's number with frmSwapStockService left open.</summary>
+    Friend Shared Function Swap(ByVal d As Dialogs, ByVal sSN As String, ByVal sStock As String, ByRef f As frmSwapStockService) As String
+        Dim fIn As frmService = Nothing
+        TakeIn(d, sSN, fIn)
+        fIn.Close()
+        CELLULAR.ExecuteSQL("DELETE FROM STATUS_SN WHERE SN='" & sStock & "'")
+        CELLULAR.ExecuteSQL("INSERT INTO STATUS_SN (SN,KLP,KODE,MK,INPOS,JFORM,GD,HARGA,TGL) VALUES ('" & sStock & "','SV1','SV001','M','" & Now.ToString("yyyyMMddHHmmss") & "0002','B1','V2',1400000,NOW())")
+        f = CType(App.OpenFromMenu("TS5"), frmSwapStockService)
+        f.cmdTambah.PerformClick()
+        App.TypeInto(f.txtSN, sSN)
+        App.TypeInto(f.txtGD, "V2")
+        App.TypeInto(f.txtSNTukar, sStock)
+        App.TypeInto(f.txtNilaiHppPlus, "1400000")
+        App.TypeInto(f.txtNilaiHppMin, "100000")
+        f.cmdSimpan.PerformClick()
+        Return f.txtFaktur.Text
+    End Function
+
     <Test>
     Public Sub SwappingAServicedDeviceForAStockUnit()
         Using d As New Dialogs()
-            Dim fIn As frmService = Nothing
-            TakeIn(d, "SVSN0007", fIn)
-            fIn.Close()
-            CELLULAR.ExecuteSQL("DELETE FROM STATUS_SN WHERE SN='SVST0001'")
-            CELLULAR.ExecuteSQL("INSERT INTO STATUS_SN (SN,KLP,KODE,MK,INPOS,JFORM,GD,HARGA,TGL) VALUES ('SVST0001','SV1','SV001','M','" & Now.ToString("yyyyMMddHHmmss") & "0002','B1','V2',1400000,NOW())")
-            Dim f As frmSwapStockService = CType(App.OpenFromMenu("TS5"), frmSwapStockService)
-            f.cmdTambah.PerformClick()
-            Dim sFaktur As String = f.txtFaktur.Text
-            App.TypeInto(f.txtSN, "SVSN0007")
+            Dim f As frmSwapStockService = Nothing
+            Dim sFaktur As String = Swap(d, "SVSN0007", "SVST0001", f)
             Assert.That(f.txtPelanggan.Text, [Is].EqualTo("VP1"), "the customer comes from the intake")
-            App.TypeInto(f.txtGD, "V2")
-            App.TypeInto(f.txtSNTukar, "SVST0001")
             Assert.That(f.txtGD2.Text, [Is].EqualTo("V2"))
-            App.TypeInto(f.txtNilaiHppPlus, "1400000")
-            App.TypeInto(f.txtNilaiHppMin, "100000")
-            f.cmdSimpan.PerformClick()
             Assert.That(Scalar("SELECT CONCAT(SN,'|',SN2,'|',TERIMA,'|',GD,'|',GD2,'|',HPP) FROM TSWAPSTOCKSERVICE WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SVSN0007|SVST0001|VP1|V2|V2|1300000"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT JFORM FROM STATUS_SERVICE WHERE SN='SVSN0007'"), [Is].EqualTo("S5"))
             Assert.That(Scalar("SELECT JFORM FROM STATUS_SERVICE WHERE SN='SVST0001'"), [Is].EqualTo("S5B"))
