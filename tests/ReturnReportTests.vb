@@ -13,8 +13,7 @@ Public Class ReturnReportTests
     Public Sub ReturnDocuments()
         ServiceTests.CreateMasters()
         App.Start()
-        For Each s As String In {
-            "INSERT IGNORE INTO MSALESMAN (KODE,NAMA) VALUES ('V1','Sales Service')",
+        ServiceTests.RunSQL(
             "DELETE FROM TRETURJUALA WHERE NO_FAKTUR LIKE 'SVRJ-0%'", "DELETE FROM TRETURJUALB WHERE NO_FAKTUR LIKE 'SVRJ-0%'", "DELETE FROM TRETURJUALC WHERE NO_FAKTUR LIKE 'SVRJ-0%'",
             "INSERT INTO TRETURJUALA (NO_FAKTUR,TGL,JTGL,PELANGGAN,SALESMAN,REF,NETTO) VALUES ('SVRJ-01',NOW(),NOW(),'VP1','V1','',1500000)",
             "INSERT INTO TRETURJUALB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (9001,'SVRJ-01','SV1','SV001','HP Service A','V2',1,'UNIT',1500000,1500000,1)",
@@ -53,28 +52,8 @@ Public Class ReturnReportTests
             "INSERT INTO TGANTIUANGB (NO_FAKTUR,SN,NAMA,NO_RETUR,NILAI_RETUR,TOTAL) VALUES ('SVGU-01','SVRR0010','HP Service A','SVRJ2-01',900000,900000)",
             "DELETE FROM TTERIMAUANGA WHERE NO_FAKTUR='SVTU-01'", "DELETE FROM TTERIMAUANGB WHERE NO_FAKTUR='SVTU-01'",
             "INSERT INTO TTERIMAUANGA (NO_FAKTUR,TGL,SUPP,REF,NETTO) VALUES ('SVTU-01',NOW(),'V1','',800000)",
-            "INSERT INTO TTERIMAUANGB (NO_FAKTUR,SN,NAMA,NO_RETUR,NILAI_RETUR,TOTAL) VALUES ('SVTU-01','SVRR0011','HP Service A','SVRB2-01',800000,800000)"}
-            CELLULAR.ExecuteSQL(s)
-        Next
+            "INSERT INTO TTERIMAUANGB (NO_FAKTUR,SN,NAMA,NO_RETUR,NILAI_RETUR,TOTAL) VALUES ('SVTU-01','SVRR0011','HP Service A','SVRB2-01',800000,800000)")
     End Sub
-
-    <SetUp>
-    Public Sub MainWindow()
-        If App.FindForm(Of frmUtama)() Is Nothing Then App.Start()
-    End Sub
-
-    ''' <summary>Opens a report from its menu item, lets the test set its filters, previews it and returns the preview's text.</summary>
-    Private Shared Function Preview(ByVal sItem As String, Optional ByVal setup As Action(Of Form) = Nothing) As String
-        Using d As New Dialogs()
-            Dim f As Form = App.OpenFromMenu(sItem)
-            If setup IsNot Nothing Then setup(f)
-            CType(f.GetType().GetProperty("SimpleButton1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(f), Button).PerformClick()
-            Dim sText As String = ServiceTests.LastPreview()
-            f.Close()
-            Assert.That(sText, [Is].Not.Empty, String.Join("|", d.Messages))
-            Return sText
-        End Using
-    End Function
 
     <TestCase("BarButtonItem86", "SVGR-01", "1,450,000", TestName:="ReplacementsToCustomers")>
     <TestCase("BarButtonItem87", "Grand Total", "1,450,000", TestName:="ReplacementsToCustomersRecap")>
@@ -91,16 +70,16 @@ Public Class ReturnReportTests
     <TestCase("BarButtonItem178", "SVGU-01", "900,000", TestName:="MoneyPaidForServiceReturns")>
     <TestCase("BarButtonItem172", "SVTU-01", "800,000", TestName:="MoneyReceivedForServiceReturns")>
     Public Sub ReturnReportShowsItsDocument(ByVal sItem As String, ByVal sText1 As String, ByVal sText2 As String)
-        Assert.That(Preview(sItem), [Does].Contain(sText1).And.Contain(sText2))
+        Assert.That(ServiceTests.Preview(sItem), [Does].Contain(sText1).And.Contain(sText2))
     End Sub
 
     <Test>
     Public Sub OutstandingReturnsOfCustomersAndSuppliers()
-        Dim s As String = Preview("BarButtonItem88")
+        Dim s As String = ServiceTests.Preview("BarButtonItem88")
         Assert.That(s, [Does].Contain("SVRJ-02").And.Contain("Pelanggan Service"))
         Assert.That(s, [Does].Not.Contain("SVRJ-01"), "replaced by SVGR-01")
-        Assert.That(Preview("BarButtonItem85"), [Does].Contain("SVRB-01").And.Contain("Service Center"), "two returned, one received")
-        Assert.That(Preview("BarButtonItem166", Sub(f) CType(f, frmLapStockReturServicePelanggan).dtTgl_d.DateTime = Now), [Does].Contain("SVRJ2-01"))
-        Assert.That(Preview("BarButtonItem165", Sub(f) CType(f, frmLapStockReturServiceSupp).dtTgl_d.DateTime = Now), [Does].Contain("SVRB2-01").And.Contain("MATI TOTAL"))
+        Assert.That(ServiceTests.Preview("BarButtonItem85"), [Does].Contain("SVRB-01").And.Contain("Service Center"), "two returned, one received")
+        Assert.That(ServiceTests.Preview("BarButtonItem166", Sub(f) CType(f, frmLapStockReturServicePelanggan).dtTgl_d.DateTime = Now), [Does].Contain("SVRJ2-01"))
+        Assert.That(ServiceTests.Preview("BarButtonItem165", Sub(f) CType(f, frmLapStockReturServiceSupp).dtTgl_d.DateTime = Now), [Does].Contain("SVRB2-01").And.Contain("MATI TOTAL"))
     End Sub
 End Class

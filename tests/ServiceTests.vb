@@ -20,7 +20,7 @@ Public Class ServiceTests
     End Sub
 
     Friend Shared Sub CreateMasters()
-        For Each s As String In {
+        RunSQL(
             "INSERT IGNORE INTO MKARYAWAN (KODE,NAMA) VALUES ('V1','Teknisi Satu')",
             "INSERT IGNORE INTO MGUDANG (KODE,NAMA,TIPE) VALUES ('V1','Gudang Service','1'),('V2','Gudang Jual','0')",
             "INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AL2,TELP,FAX) VALUES ('VP1','Pelanggan Service','Jl. Pelanggan 2','','0811','')",
@@ -31,7 +31,11 @@ Public Class ServiceTests
             "INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES ('SV1','SV001','HP Service A','','1','UNIT'),('SV1','SP001','LCD A','','2','PCS')",
             "INSERT IGNORE INTO TPERSEDIAANAWALA (NO_FAKTUR,TGL) VALUES ('SV-AWAL',NOW())",
             "INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SISA_T2,HARGA,TOTAL,TRACKING) SELECT 'SV-AWAL','SV1','SP001','LCD A','V2',20,20,150000,3000000,2 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SV-AWAL')",
-            "CALL sp_HitungStock('','SV1','SP001')"}
+            "CALL sp_HitungStock('','SV1','SP001')")
+    End Sub
+
+    Friend Shared Sub RunSQL(ByVal ParamArray sSQL As String())
+        For Each s As String In sSQL
             CELLULAR.ExecuteSQL(s)
         Next
     End Sub
@@ -71,13 +75,19 @@ Public Class ServiceTests
         Return If(f Is Nothing, "", File.ReadAllText(f.FullName))
     End Function
 
-    ''' <summary>The text of the preview last opened (frmReportRibbon), which is then closed.</summary>
-    Friend Shared Function LastPreview() As String
-        Dim f As frmReportRibbon = Application.OpenForms.OfType(Of frmReportRibbon)().LastOrDefault()
-        If f Is Nothing Then Return ""
-        Dim s As String = f.PrintControl1.Text
-        f.Close()
-        Return s
+    ''' <summary>Opens a report from its menu item, lets the test set its filters, previews it and returns the preview's text.</summary>
+    Friend Shared Function Preview(ByVal sItem As String, Optional ByVal setup As Action(Of Form) = Nothing) As String
+        Using d As New Dialogs()
+            Dim f As Form = App.OpenFromMenu(sItem)
+            If setup IsNot Nothing Then setup(f)
+            CType(f.GetType().GetProperty("SimpleButton1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(f), Button).PerformClick()
+            Dim r As frmReportRibbon = Application.OpenForms.OfType(Of frmReportRibbon)().LastOrDefault()
+            Assert.That(r, [Is].Not.Null, String.Join("|", d.Messages))
+            Dim sText As String = r.PrintControl1.Text
+            r.Close()
+            f.Close()
+            Return sText
+        End Using
     End Function
 
     Friend Shared Function Scalar(ByVal sSQL As String) As String
@@ -85,10 +95,10 @@ Public Class ServiceTests
         Return If(ds.Tables(0).Rows.Count = 0, "", ds.Tables(0).Rows(0)(0).ToString())
     End Function
 
-    ''' <summary>Service intake of one sold serial for the customer VP1 (menu TS1); returns the order number with frmService left open.</summary>
-    Friend Shared Function TakeIn(ByVal d As Dialogs, ByVal sSN As String, ByRef f As frmService) As String
+    ''' <summary>Service intake of one sold serial for the customer VP1 (menu TS1); returns frmService left open on the order.</summary>
+    Friend Shared Function TakeIn(ByVal d As Dialogs, ByVal sSN As String) As frmService
         SoldSerial(sSN)
-        f = CType(App.OpenFromMenu("TS1"), frmService)
+        Dim f As frmService = CType(App.OpenFromMenu("TS1"), frmService)
         f.cmdTambah.PerformClick()
         App.TypeInto(f.txtUser, "V1")
         App.TypeInto(f.txtKeGD, "V1")
@@ -103,14 +113,14 @@ Public Class ServiceTests
             End Sub)
         ClickCellButton(f.grdGrid, NewRow, "SN")
         f.cmdSimpan.PerformClick()
-        Return f.txtNoOrder.Text
+        Return f
     End Function
 
     <Test>
     Public Sub IntakeTakesADeviceIntoService()
         Using d As New Dialogs()
-            Dim f As frmService = Nothing
-            Dim sOrder As String = TakeIn(d, "SVSN0001", f)
+            Dim f As frmService = TakeIn(d, "SVSN0001")
+            Dim sOrder As String = f.txtNoOrder.Text
             Assert.That(d.Messages, Has.Member("Header berhasil disimpan."))
             Assert.That(Scalar("SELECT CONCAT(PELANGGAN,'|',KERUSAKAN1,'|',KODE) FROM TSERVICEB WHERE NO_ORDER='" & sOrder & "'"), [Is].EqualTo("VP1|LCD MATI|SV001"))
             Assert.That(Scalar("SELECT CONCAT(JFORM,'|',BUKTI,'|',RELASI) FROM STATUS_SERVICE WHERE SN='SVSN0001'"), [Is].EqualTo("S1|" & sOrder & "|VP1"))
@@ -122,25 +132,17 @@ Public Class ServiceTests
         End Using
     End Sub
 
-    ''' <summary>Takes a serial in and works on it with one LCD A from warehouse V2 at 250,000 (menu TS2); returns the work order number with frmPengerjaanService left open.</summary>
-    Friend Shared Function Repair(ByVal d As Dialogs, ByVal sSN As String, ByRef f As frmPengerjaanService) As String
-        Dim fIn As frmService = Nothing
-        TakeIn(d, sSN, fIn)
-        fIn.Close()
-        f = CType(App.OpenFromMenu("TS2"), frmPengerjaanService)
+    ''' <summary>Takes a serial in and works on it with one LCD A from warehouse V2 at 250,000 (menu TS2); returns frmPengerjaanService left open on the work order.</summary>
+    Friend Shared Function Repair(ByVal d As Dialogs, ByVal sSN As String) As frmPengerjaanService
+        TakeIn(d, sSN).Close()
+        Dim f As frmPengerjaanService = CType(App.OpenFromMenu("TS2"), frmPengerjaanService)
         f.cmdTambah.PerformClick()
         App.TypeInto(f.txtSN, sSN)
         App.TypeInto(f.txtTeknisi, "V1")
         App.PressKey(f.txtKet, Keys.Enter)
         d.OnDialog(Of frmPengerjaanServiceInput)(
             Sub(i)
-                d.OnDialog(Of frmPromptBarang)(
-                    Sub(p)
-                        App.TypeInto(p.txtCari, "LCD A")
-                        App.PressKey(p.txtCari, Keys.Enter)
-                        p.cmdOK.PerformClick()
-                    End Sub)
-                i.txtSparePart.PerformClick(i.txtSparePart.Properties.Buttons(0))
+                PickPart(d, i.txtSparePart)
                 App.TypeInto(i.txtGD, "V2")
                 App.TypeInto(i.txtQty, "1")
                 App.TypeInto(i.txtHarga, "250000")
@@ -149,14 +151,25 @@ Public Class ServiceTests
             End Sub)
         ClickCellButton(f.grdGrid, NewRow, "NAMA")
         f.cmdSimpan.PerformClick()
-        Return f.txtNoKerja.Text
+        Return f
     End Function
+
+    ''' <summary>Picks the spare part LCD A in the item prompt that the button of ed opens.</summary>
+    Friend Shared Sub PickPart(ByVal d As Dialogs, ByVal ed As ButtonEdit)
+        d.OnDialog(Of frmPromptBarang)(
+            Sub(p)
+                App.TypeInto(p.txtCari, "LCD A")
+                App.PressKey(p.txtCari, Keys.Enter)
+                p.cmdOK.PerformClick()
+            End Sub)
+        ed.PerformClick(ed.Properties.Buttons(0))
+    End Sub
 
     <Test>
     Public Sub RepairWorkUsesASparePart()
         Using d As New Dialogs()
-            Dim f As frmPengerjaanService = Nothing
-            Dim sKerja As String = Repair(d, "SVSN0002", f)
+            Dim f As frmPengerjaanService = Repair(d, "SVSN0002")
+            Dim sKerja As String = f.txtNoKerja.Text
             Assert.That(Scalar("SELECT CONCAT(SN,'|',TEKNISI,'|',GD_SERVICE,'|',KERUSAKAN1) FROM TKERJASERVICEA WHERE NO_KERJA='" & sKerja & "'"), [Is].EqualTo("SVSN0002|V1|V1|LCD MATI"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT CONCAT(KODE,'|',GD,'|',QTY,'|',TOTAL) FROM TKERJASERVICEB WHERE NO_KERJA='" & sKerja & "'"), [Is].EqualTo("SP001|V2|1|250000"), String.Join("|", d.Messages))
             Assert.That(f.cmdSimpan.Enabled, [Is].False, String.Join("|", d.Messages))
@@ -164,12 +177,10 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
-    ''' <summary>Sends a serial taken in to the external service centre V1 (menu TS3); returns the note number with frmKirimService left open.</summary>
-    Friend Shared Function SendOut(ByVal d As Dialogs, ByVal sSN As String, ByRef f As frmKirimService) As String
-        Dim fIn As frmService = Nothing
-        TakeIn(d, sSN, fIn)
-        fIn.Close()
-        f = CType(App.OpenFromMenu("TS3"), frmKirimService)
+    ''' <summary>Sends a serial taken in to the external service centre V1 (menu TS3); returns frmKirimService left open on the note.</summary>
+    Friend Shared Function SendOut(ByVal d As Dialogs, ByVal sSN As String) As frmKirimService
+        TakeIn(d, sSN).Close()
+        Dim f As frmKirimService = CType(App.OpenFromMenu("TS3"), frmKirimService)
         f.cmdTambah.PerformClick()
         App.TypeInto(f.txtUser, "V1")
         App.TypeInto(f.txtKepada, "V1")
@@ -181,14 +192,14 @@ Public Class ServiceTests
             End Sub)
         ClickCellButton(f.grdGrid, NewRow, "SN")
         f.cmdSimpan.PerformClick()
-        Return f.txtNoNota.Text
+        Return f
     End Function
 
     <Test>
     Public Sub SendingOutHandsTheDeviceToTheServiceCentre()
         Using d As New Dialogs()
-            Dim f As frmKirimService = Nothing
-            Dim sNota As String = SendOut(d, "SVSN0003", f)
+            Dim f As frmKirimService = SendOut(d, "SVSN0003")
+            Dim sNota As String = f.txtNoNota.Text
             Assert.That(Scalar("SELECT CONCAT(A.SUPP,'|',B.SN,'|',B.PEMILIK) FROM TKIRIMSERVICEA A INNER JOIN TKIRIMSERVICEB B ON A.NO_NOTA=B.NO_NOTA WHERE A.NO_NOTA='" & sNota & "'"), [Is].EqualTo("V1|SVSN0003|VP1"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT CONCAT(JFORM,'|',LOKASI,'|',SUPP_EXTERNAL) FROM STATUS_SERVICE WHERE SN='SVSN0003'"), [Is].EqualTo("S3|2|V1"))
             f.cmdCetak.PerformClick()
@@ -221,20 +232,16 @@ Public Class ServiceTests
     <Test>
     Public Sub ReceivingBackFromTheServiceCentre()
         Using d As New Dialogs()
-            Dim fOut As frmKirimService = Nothing
-            SendOut(d, "SVSN0004", fOut)
-            fOut.Close()
+            SendOut(d, "SVSN0004").Close()
             Dim sFaktur As String = Receive(d, "SVSN0004")
             Assert.That(Scalar("SELECT CONCAT(A.SUPP,'|',B.SN,'|',B.BIAYA,'|',B.MILIK_SENDIRI) FROM TKEMBALISERVICEA A INNER JOIN TKEMBALISERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("V1|SVSN0004|75000|N"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT CONCAT(JFORM,'|',LOKASI,'|',MK) FROM STATUS_SERVICE WHERE SN='SVSN0004'"), [Is].EqualTo("S6|3|M"))
         End Using
     End Sub
-    ''' <summary>Takes a serial in, repairs it with one LCD A and returns it to the customer VP1 (menu TS7); returns the return's number with frmPengembalianService left open.</summary>
-    Friend Shared Function GiveBack(ByVal d As Dialogs, ByVal sSN As String, ByRef f As frmPengembalianService) As String
-        Dim fKerja As frmPengerjaanService = Nothing
-        Repair(d, sSN, fKerja)
-        fKerja.Close()
-        f = CType(App.OpenFromMenu("TS7"), frmPengembalianService)
+    ''' <summary>Takes a serial in, repairs it with one LCD A and returns it to the customer VP1 (menu TS7), saved unless bSave is False; returns frmPengembalianService left open on the return.</summary>
+    Friend Shared Function GiveBack(ByVal d As Dialogs, ByVal sSN As String, Optional ByVal bSave As Boolean = True) As frmPengembalianService
+        Repair(d, sSN).Close()
+        Dim f As frmPengembalianService = CType(App.OpenFromMenu("TS7"), frmPengembalianService)
         f.cmdTambah.PerformClick()
         App.TypeInto(f.txtPelanggan, "VP1")
         App.TypeInto(f.txtUser, "V1")
@@ -245,16 +252,16 @@ Public Class ServiceTests
                 i.cmdKeluar.PerformClick()
             End Sub)
         ClickCellButton(f.grdGrid, NewRow, "SN")
-        f.cmdSimpan.PerformClick()
-        Return f.txtFaktur.Text
+        If bSave Then f.cmdSimpan.PerformClick()
+        Return f
     End Function
 
     <Test>
     Public Sub ReturningTheRepairedDeviceChargesItsSpareParts()
         Using d As New Dialogs()
             Dim dStock As Double = CDbl(Scalar("SELECT IFNULL(SUM(STOCK),0) FROM MGUDANGDETIL WHERE KLP='SV1' AND KODE='SP001' AND GD='V2'"))
-            Dim f As frmPengembalianService = Nothing
-            Dim sFaktur As String = GiveBack(d, "SVSN0005", f)
+            Dim f As frmPengembalianService = GiveBack(d, "SVSN0005")
+            Dim sFaktur As String = f.txtFaktur.Text
             Assert.That(Scalar("SELECT CONCAT(A.PELANGGAN,'|',B.SN,'|',B.HARGA,'|',A.NETTO) FROM TPENGEMBALIANSERVICEA A INNER JOIN TPENGEMBALIANSERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("VP1|SVSN0005|250000|250000"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT CONCAT(KODE,'|',QTY,'|',TOTAL) FROM TPENGEMBALIANSERVICEC WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SP001|1|250000"))
             Assert.That(Scalar("SELECT CONCAT(JFORM,'|',MK) FROM STATUS_SERVICE WHERE SN='SVSN0005'"), [Is].EqualTo("S7|K"))
@@ -269,9 +276,7 @@ Public Class ServiceTests
     <Test>
     Public Sub RejectingAReturnedDevicePaysBackPartOfItsPrice()
         Using d As New Dialogs()
-            Dim fBack As frmPengembalianService = Nothing
-            GiveBack(d, "SVSN0006", fBack)
-            fBack.Close()
+            GiveBack(d, "SVSN0006").Close()
             Dim f As frmRejectService = CType(App.OpenFromMenu("TS8"), frmRejectService)
             f.cmdTambah.PerformClick()
             Dim sNo As String = f.txtNoOrder.Text
@@ -290,14 +295,12 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
-    ''' <summary>Takes a serial in and swaps it for the stock unit sStock of warehouse V2 (menu TS5); returns the swap's number with frmSwapStockService left open.</summary>
-    Friend Shared Function Swap(ByVal d As Dialogs, ByVal sSN As String, ByVal sStock As String, ByRef f As frmSwapStockService) As String
-        Dim fIn As frmService = Nothing
-        TakeIn(d, sSN, fIn)
-        fIn.Close()
+    ''' <summary>Takes a serial in and swaps it for the stock unit sStock of warehouse V2 (menu TS5); returns frmSwapStockService left open on the swap.</summary>
+    Friend Shared Function Swap(ByVal d As Dialogs, ByVal sSN As String, ByVal sStock As String) As frmSwapStockService
+        TakeIn(d, sSN).Close()
         CELLULAR.ExecuteSQL("DELETE FROM STATUS_SN WHERE SN='" & sStock & "'")
         CELLULAR.ExecuteSQL("INSERT INTO STATUS_SN (SN,KLP,KODE,MK,INPOS,JFORM,GD,HARGA,TGL) VALUES ('" & sStock & "','SV1','SV001','M','" & Now.ToString("yyyyMMddHHmmss") & "0002','B1','V2',1400000,NOW())")
-        f = CType(App.OpenFromMenu("TS5"), frmSwapStockService)
+        Dim f As frmSwapStockService = CType(App.OpenFromMenu("TS5"), frmSwapStockService)
         f.cmdTambah.PerformClick()
         App.TypeInto(f.txtSN, sSN)
         App.TypeInto(f.txtGD, "V2")
@@ -305,14 +308,14 @@ Public Class ServiceTests
         App.TypeInto(f.txtNilaiHppPlus, "1400000")
         App.TypeInto(f.txtNilaiHppMin, "100000")
         f.cmdSimpan.PerformClick()
-        Return f.txtFaktur.Text
+        Return f
     End Function
 
     <Test>
     Public Sub SwappingAServicedDeviceForAStockUnit()
         Using d As New Dialogs()
-            Dim f As frmSwapStockService = Nothing
-            Dim sFaktur As String = Swap(d, "SVSN0007", "SVST0001", f)
+            Dim f As frmSwapStockService = Swap(d, "SVSN0007", "SVST0001")
+            Dim sFaktur As String = f.txtFaktur.Text
             Assert.That(f.txtPelanggan.Text, [Is].EqualTo("VP1"), "the customer comes from the intake")
             Assert.That(f.txtGD2.Text, [Is].EqualTo("V2"))
             Assert.That(Scalar("SELECT CONCAT(SN,'|',SN2,'|',TERIMA,'|',GD,'|',GD2,'|',HPP) FROM TSWAPSTOCKSERVICE WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SVSN0007|SVST0001|VP1|V2|V2|1300000"), String.Join("|", d.Messages))
@@ -327,9 +330,7 @@ Public Class ServiceTests
     <Test>
     Public Sub CuttingTheSaleNoteOfAServicedDevice()
         Using d As New Dialogs()
-            Dim fIn As frmService = Nothing
-            TakeIn(d, "SVSN0008", fIn)
-            fIn.Close()
+            TakeIn(d, "SVSN0008").Close()
             Dim f As frmPotongNotaService = CType(App.OpenFromMenu("TS4"), frmPotongNotaService)
             f.cmdTambah.PerformClick()
             Dim sFaktur As String = f.txtFaktur.Text
@@ -349,8 +350,8 @@ Public Class ServiceTests
     <Test>
     Public Sub ServiceStatusShowsTheLastStepOfADevice()
         Using d As New Dialogs()
-            Dim fIn As frmService = Nothing
-            Dim sOrder As String = TakeIn(d, "SVSN0009", fIn)
+            Dim fIn As frmService = TakeIn(d, "SVSN0009")
+            Dim sOrder As String = fIn.txtNoOrder.Text
             fIn.Close()
             Dim sInfo As String = ""
             d.OnDialog(Of frmMessageService)(
@@ -372,8 +373,8 @@ Public Class ServiceTests
     <Test>
     Public Sub ReindexingRebuildsTheStatusOfADevice()
         Using d As New Dialogs()
-            Dim fIn As frmService = Nothing
-            Dim sOrder As String = TakeIn(d, "SVSN0010", fIn)
+            Dim fIn As frmService = TakeIn(d, "SVSN0010")
+            Dim sOrder As String = fIn.txtNoOrder.Text
             fIn.Close()
             CELLULAR.ExecuteSQL("UPDATE STATUS_SERVICE SET JFORM='S7',BUKTI='X' WHERE SN='SVSN0010'")
             Dim f As frmReIndexImeiService = CType(App.OpenFromMenu("BarButtonItem133"), frmReIndexImeiService)
@@ -393,8 +394,8 @@ Public Class ServiceTests
     <Test>
     Public Sub RecountingTheCostOfReturnedSpareParts()
         Using d As New Dialogs()
-            Dim fBack As frmPengembalianService = Nothing
-            Dim sFaktur As String = GiveBack(d, "SVSN0011", fBack)
+            Dim fBack As frmPengembalianService = GiveBack(d, "SVSN0011")
+            Dim sFaktur As String = fBack.txtFaktur.Text
             fBack.Close()
             Assert.That(Scalar("SELECT B.HPP FROM TKERJASERVICEA A INNER JOIN TKERJASERVICEB B ON A.NO_KERJA=B.NO_KERJA WHERE A.SN='SVSN0011'"), [Is].EqualTo("150000"), "the part's cost from the opening stock")
             CELLULAR.ExecuteSQL("UPDATE TPENGEMBALIANSERVICEC SET HPP=0 WHERE NO_FAKTUR='" & sFaktur & "'")
@@ -408,16 +409,11 @@ Public Class ServiceTests
 
     <Test>
     Public Sub RejectReportListsTheRejectsOfThePeriod()
-        Using d As New Dialogs()
-            CELLULAR.ExecuteSQL("DELETE FROM TREJECTSERVICE WHERE NO_ORDER LIKE 'SVRJ%'")
-            CELLULAR.ExecuteSQL("INSERT INTO TREJECTSERVICE (NO_ORDER,TGL,SN,TEKNISI,HARGA,KEMBALI,TIPE_BAYAR,ALASAN1) VALUES ('SVRJ1',NOW(),'SVSN0090','V1',300000,50000,'V1','DALAM'),('SVRJ2',DATE_SUB(NOW(),INTERVAL 2 MONTH),'SVSN0091','V1',999000,0,'V1','LUAR')")
-            Dim f As frmLapRejectService = CType(App.OpenFromMenu("BarButtonItem154"), frmLapRejectService)
-            f.SimpleButton1.PerformClick()
-            Dim sText As String = LastPreview()
-            Assert.That(sText, [Does].Contain("SVSN0090").And.Contain("Teknisi Satu"), String.Join("|", d.Messages))
-            Assert.That(sText, [Does].Not.Contain("SVSN0091"), "outside the period")
-            f.Close()
-        End Using
+        RunSQL("DELETE FROM TREJECTSERVICE WHERE NO_ORDER LIKE 'SVRJ%'",
+               "INSERT INTO TREJECTSERVICE (NO_ORDER,TGL,SN,TEKNISI,HARGA,KEMBALI,TIPE_BAYAR,ALASAN1) VALUES ('SVRJ1',NOW(),'SVSN0090','V1',300000,50000,'V1','DALAM'),('SVRJ2',DATE_SUB(NOW(),INTERVAL 2 MONTH),'SVSN0091','V1',999000,0,'V1','LUAR')")
+        Dim sText As String = Preview("BarButtonItem154")
+        Assert.That(sText, [Does].Contain("SVSN0090").And.Contain("Teknisi Satu"))
+        Assert.That(sText, [Does].Not.Contain("SVSN0091"), "outside the period")
     End Sub
     ''' <summary>Shows a document in a form by its navigation buttons, as a user steps to it.</summary>
     Friend Shared Sub StepTo(ByVal txtNo As Control, ByVal cmdNext As Button, ByVal sNo As String)
@@ -430,13 +426,11 @@ Public Class ServiceTests
 
     <Test>
     Public Sub ReceivedWarrantyReturnPrintsWithItsSerials()
-        For Each sSQL As String In {
+        RunSQL(
             "DELETE FROM TTERIMARETURA WHERE NO_FAKTUR='SVTR-0A'", "DELETE FROM TTERIMARETURB WHERE NO_FAKTUR='SVTR-0A'", "DELETE FROM TTERIMARETURC WHERE NO_FAKTUR='SVTR-0A'",
             "INSERT INTO TTERIMARETURA (NO_FAKTUR,TGL,TGL2,JTGL,SUPP,REF,NETTO,USER_NAME) VALUES ('SVTR-0A',NOW(),NOW(),NOW(),'V1','RT-1',1400000,'ADMIN')",
             "INSERT INTO TTERIMARETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (9101,'SVTR-0A','SV1','SV001','HP Service A','V2',1,'UNIT',1400000,1400000,1)",
-            "INSERT INTO TTERIMARETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVTR-0A',9101,'SV1','SV001','SVRT0001','1')"}
-            CELLULAR.ExecuteSQL(sSQL)
-        Next
+            "INSERT INTO TTERIMARETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVTR-0A',9101,'SV1','SV001','SVRT0001','1')")
         Using d As New Dialogs()
             Dim f As frmTerimaRetur = CType(App.OpenFromMenu("T21"), frmTerimaRetur)
             StepTo(f.txtFaktur, f.cmdNext, "SVTR-0A")
@@ -457,13 +451,11 @@ Public Class ServiceTests
 
     <Test>
     Public Sub WarrantyReplacementPrintsItsReceipt()
-        For Each sSQL As String In {
+        RunSQL(
             "DELETE FROM TGANTIRETURA WHERE NO_FAKTUR='SVGR-0A'", "DELETE FROM TGANTIRETURB WHERE NO_FAKTUR='SVGR-0A'", "DELETE FROM TGANTIRETURC WHERE NO_FAKTUR='SVGR-0A'",
             "INSERT INTO TGANTIRETURA (NO_FAKTUR,TGL,TGL2,JTGL,PELANGGAN,SALESMAN,REF,NETTO,USER_NAME) VALUES ('SVGR-0A',NOW(),NOW(),NOW(),'VP1','','GR-1',0,'ADMIN')",
             "INSERT INTO TGANTIRETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (9101,'SVGR-0A','SV1','SV001','HP Service A','V2',1,'UNIT',1450000,1450000,1)",
-            "INSERT INTO TGANTIRETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVGR-0A',9101,'SV1','SV001','SVRG0001','1')"}
-            CELLULAR.ExecuteSQL(sSQL)
-        Next
+            "INSERT INTO TGANTIRETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVGR-0A',9101,'SV1','SV001','SVRG0001','1')")
         Using d As New Dialogs()
             Dim f As frmGantiRetur = CType(App.OpenFromMenu("T22"), frmGantiRetur)
             StepTo(f.txtFaktur, f.cmdNext, "SVGR-0A")
@@ -486,32 +478,13 @@ Public Class ServiceTests
     <Test>
     Public Sub SparePartsOfAReturnedDevice()
         Using d As New Dialogs()
-            Dim fKerja As frmPengerjaanService = Nothing
-            Repair(d, "SVSN0012", fKerja)
-            fKerja.Close()
-            Dim f As frmPengembalianService = CType(App.OpenFromMenu("TS7"), frmPengembalianService)
-            f.cmdTambah.PerformClick()
-            App.TypeInto(f.txtPelanggan, "VP1")
-            App.TypeInto(f.txtUser, "V1")
-            d.OnDialog(Of frmPengembalianServiceInput)(
-                Sub(i)
-                    App.TypeInto(i.txtSN, "SVSN0012")
-                    i.cmdSimpan.PerformClick()
-                    i.cmdKeluar.PerformClick()
-                End Sub)
-            ClickCellButton(f.grdGrid, NewRow, "SN")
+            Dim f As frmPengembalianService = GiveBack(d, "SVSN0012", False)
             d.OnDialog(Of frmSparePart)(
                 Sub(sp)
                     ClickCellButton(sp.GridControl1, 0, "GridColumn20")
                     d.OnDialog(Of frmSparePartInput)(
                         Sub(i)
-                            d.OnDialog(Of frmPromptBarang)(
-                                Sub(p)
-                                    App.TypeInto(p.txtCari, "LCD A")
-                                    App.PressKey(p.txtCari, Keys.Enter)
-                                    p.cmdOK.PerformClick()
-                                End Sub)
-                            i.txtSparePart.PerformClick(i.txtSparePart.Properties.Buttons(0))
+                            PickPart(d, i.txtSparePart)
                             App.TypeInto(i.txtGD, "V2")
                             App.TypeInto(i.txtQty, "1")
                             App.TypeInto(i.txtHarga, "100000")
@@ -533,12 +506,10 @@ Public Class ServiceTests
     End Sub
     <Test>
     Public Sub ValueAndSparePartsOfAMoneyReplacement()
-        For Each sSQL As String In {
+        RunSQL(
             "DELETE FROM TGANTIUANGA WHERE NO_FAKTUR='SVGU-0A'", "DELETE FROM TGANTIUANGB WHERE NO_FAKTUR='SVGU-0A'", "DELETE FROM TGANTIUANGC WHERE NO_FAKTUR='SVGU-0A'",
             "INSERT INTO TGANTIUANGA (NO_FAKTUR,TGL,PELANGGAN,REF,NETTO,USER_NAME) VALUES ('SVGU-0A',NOW(),'VP1','GU-1',900000,'ADMIN')",
-            "INSERT INTO TGANTIUANGB (RECNUM,NO_FAKTUR,KLP,KODE,SN,NAMA,GD,QTY,NO_RETUR,NILAI_RETUR,TOTAL_SP,TOTAL,TRACKING) VALUES (9101,'SVGU-0A','SV1','SV001','SVRG0002','HP Service A','V2',1,'SVRJ2-01',900000,0,900000,1)"}
-            CELLULAR.ExecuteSQL(sSQL)
-        Next
+            "INSERT INTO TGANTIUANGB (RECNUM,NO_FAKTUR,KLP,KODE,SN,NAMA,GD,QTY,NO_RETUR,NILAI_RETUR,TOTAL_SP,TOTAL,TRACKING) VALUES (9101,'SVGU-0A','SV1','SV001','SVRG0002','HP Service A','V2',1,'SVRJ2-01',900000,0,900000,1)")
         Using d As New Dialogs()
             Dim f As frmGantiUangPelanggan = CType(App.OpenFromMenu("BarButtonItem164"), frmGantiUangPelanggan)
             StepTo(f.txtFaktur, f.cmdNext, "SVGU-0A")
@@ -554,13 +525,7 @@ Public Class ServiceTests
                 Sub(sp)
                     d.OnDialog(Of frmInputSparePart2)(
                         Sub(i)
-                            d.OnDialog(Of frmPromptBarang)(
-                                Sub(p)
-                                    App.TypeInto(p.txtCari, "LCD A")
-                                    App.PressKey(p.txtCari, Keys.Enter)
-                                    p.cmdOK.PerformClick()
-                                End Sub)
-                            i.txtSparePart.PerformClick(i.txtSparePart.Properties.Buttons(0))
+                            PickPart(d, i.txtSparePart)
                             App.TypeInto(i.txtQty, "1")
                             App.TypeInto(i.txtHarga, "100000")
                             i.cmdSimpan.PerformClick()
