@@ -57,6 +57,17 @@ Public Class ServiceReportTests
     End Sub
 
     <Test>
+    Public Sub ProfitOfAHandBackIsItsPartsLessTheirCost()
+        Dim sBack As String = ServiceTests.Scalar("SELECT NO_FAKTUR FROM TPENGEMBALIANSERVICEB WHERE SN='SVRP0001'")
+        Using d As New Dialogs()
+            ' The parts that the hand-back takes from the work order get their cost from the HPP recount.
+            CType(App.OpenFromMenu("BarButtonItem136"), frmHitungUlangHPPService).SimpleButton1.PerformClick()
+        End Using
+        Assert.That(ServiceTests.Preview("L24", Sub(f) CType(f, frmLapLabaRugiService).txtFaktur_d.Text = sBack), [Does].Contain("Pelanggan Service").And.Contain("250,000").And.Contain("150,000").And.Contain("100,000"))
+        Assert.That(ServiceTests.Preview("BarButtonItem135", Sub(f) CType(f, frmLapRekapLabaRugiService).txtFaktur_d.Text = sBack), [Does].Contain("REKAP LABA / RUGI").And.Contain("250,000").And.Contain("100,000"))
+    End Sub
+
+    <Test>
     Public Sub SerialHistoryOfAServicedDevice()
         Dim s As String = ServiceTests.Preview("BarButtonItem114", Sub(f) App.TypeInto(CType(f, frmLapHistorisSNService).txtSN, "SVRP0001"))
         Assert.That(s, [Does].Contain("SVRP0001").And.Contain("Service Masuk").And.Contain("Pengembalian Service"))
