@@ -34,10 +34,14 @@ Public Class ServiceTests
             "CALL sp_HitungStock('','SV1','SP001')")
     End Sub
 
+    ''' <summary>Runs the statements of a test's data; a statement that fails (ExecuteSQL shows its error) fails the test.</summary>
     Friend Shared Sub RunSQL(ByVal ParamArray sSQL As String())
-        For Each s As String In sSQL
-            CELLULAR.ExecuteSQL(s)
-        Next
+        Using d As New Dialogs()
+            For Each s As String In sSQL
+                CELLULAR.ExecuteSQL(s)
+            Next
+            Assert.That(d.Messages, [Is].Empty)
+        End Using
     End Sub
 
     <SetUp>
@@ -429,8 +433,8 @@ Public Class ServiceTests
         RunSQL(
             "DELETE FROM TTERIMARETURA WHERE NO_FAKTUR='SVTR-0A'", "DELETE FROM TTERIMARETURB WHERE NO_FAKTUR='SVTR-0A'", "DELETE FROM TTERIMARETURC WHERE NO_FAKTUR='SVTR-0A'",
             "INSERT INTO TTERIMARETURA (NO_FAKTUR,TGL,TGL2,JTGL,SUPP,REF,NETTO,USER_NAME) VALUES ('SVTR-0A',NOW(),NOW(),NOW(),'V1','RT-1',1400000,'ADMIN')",
-            "INSERT INTO TTERIMARETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (9101,'SVTR-0A','SV1','SV001','HP Service A','V2',1,'UNIT',1400000,1400000,1)",
-            "INSERT INTO TTERIMARETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVTR-0A',9101,'SV1','SV001','SVRT0001','1')")
+            "INSERT INTO TTERIMARETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (47101,'SVTR-0A','SV1','SV001','HP Service A','V2',1,'UNIT',1400000,1400000,1)",
+            "INSERT INTO TTERIMARETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVTR-0A',47101,'SV1','SV001','SVRT0001','1')")
         Using d As New Dialogs()
             Dim f As frmTerimaRetur = CType(App.OpenFromMenu("T21"), frmTerimaRetur)
             StepTo(f.txtFaktur, f.cmdNext, "SVTR-0A")
@@ -454,8 +458,8 @@ Public Class ServiceTests
         RunSQL(
             "DELETE FROM TGANTIRETURA WHERE NO_FAKTUR='SVGR-0A'", "DELETE FROM TGANTIRETURB WHERE NO_FAKTUR='SVGR-0A'", "DELETE FROM TGANTIRETURC WHERE NO_FAKTUR='SVGR-0A'",
             "INSERT INTO TGANTIRETURA (NO_FAKTUR,TGL,TGL2,JTGL,PELANGGAN,SALESMAN,REF,NETTO,USER_NAME) VALUES ('SVGR-0A',NOW(),NOW(),NOW(),'VP1','','GR-1',0,'ADMIN')",
-            "INSERT INTO TGANTIRETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (9101,'SVGR-0A','SV1','SV001','HP Service A','V2',1,'UNIT',1450000,1450000,1)",
-            "INSERT INTO TGANTIRETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVGR-0A',9101,'SV1','SV001','SVRG0001','1')")
+            "INSERT INTO TGANTIRETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (47101,'SVGR-0A','SV1','SV001','HP Service A','V2',1,'UNIT',1450000,1450000,1)",
+            "INSERT INTO TGANTIRETURC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('SVGR-0A',47101,'SV1','SV001','SVRG0001','1')")
         Using d As New Dialogs()
             Dim f As frmGantiRetur = CType(App.OpenFromMenu("T22"), frmGantiRetur)
             StepTo(f.txtFaktur, f.cmdNext, "SVGR-0A")
@@ -509,7 +513,7 @@ Public Class ServiceTests
         RunSQL(
             "DELETE FROM TGANTIUANGA WHERE NO_FAKTUR='SVGU-0A'", "DELETE FROM TGANTIUANGB WHERE NO_FAKTUR='SVGU-0A'", "DELETE FROM TGANTIUANGC WHERE NO_FAKTUR='SVGU-0A'",
             "INSERT INTO TGANTIUANGA (NO_FAKTUR,TGL,PELANGGAN,REF,NETTO,USER_NAME) VALUES ('SVGU-0A',NOW(),'VP1','GU-1',900000,'ADMIN')",
-            "INSERT INTO TGANTIUANGB (RECNUM,NO_FAKTUR,KLP,KODE,SN,NAMA,GD,QTY,NO_RETUR,NILAI_RETUR,TOTAL_SP,TOTAL,TRACKING) VALUES (9101,'SVGU-0A','SV1','SV001','SVRG0002','HP Service A','V2',1,'SVRJ2-01',900000,0,900000,1)")
+            "INSERT INTO TGANTIUANGB (RECNUM,NO_FAKTUR,KLP,KODE,SN,NAMA,GD,QTY,NO_RETUR,NILAI_RETUR,TOTAL_SP,TOTAL,TRACKING) VALUES (47101,'SVGU-0A','SV1','SV001','SVRG0002','HP Service A','V2',1,'SVRJ2-01',900000,0,900000,1)")
         Using d As New Dialogs()
             Dim f As frmGantiUangPelanggan = CType(App.OpenFromMenu("BarButtonItem164"), frmGantiUangPelanggan)
             StepTo(f.txtFaktur, f.cmdNext, "SVGU-0A")
@@ -520,7 +524,7 @@ Public Class ServiceTests
                     h.SimpleButton1.PerformClick()
                 End Sub)
             ClickCellButton(f.grdGrid, 0, "GridColumn9")
-            Assert.That(Scalar("SELECT NILAI_RETUR FROM TGANTIUANGB WHERE RECNUM=9101"), [Is].EqualTo("850000"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT NILAI_RETUR FROM TGANTIUANGB WHERE RECNUM=47101"), [Is].EqualTo("850000"), String.Join("|", d.Messages))
             d.OnDialog(Of frmInputSparePart)(
                 Sub(sp)
                     d.OnDialog(Of frmInputSparePart2)(
@@ -535,7 +539,7 @@ Public Class ServiceTests
                     sp.SimpleButton2.PerformClick()
                 End Sub)
             ClickCellButton(f.grdGrid, 0, "GridColumn12")
-            Assert.That(Scalar("SELECT CONCAT(TOTAL_SP,'|',TOTAL) FROM TGANTIUANGB WHERE RECNUM=9101"), [Is].EqualTo("100000|950000"), "the value less nothing plus the spare part: " & String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT CONCAT(TOTAL_SP,'|',TOTAL) FROM TGANTIUANGB WHERE RECNUM=47101"), [Is].EqualTo("100000|950000"), "the value less nothing plus the spare part: " & String.Join("|", d.Messages))
             f.Close()
         End Using
     End Sub
