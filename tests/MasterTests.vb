@@ -75,8 +75,54 @@ Public Class MasterTests
         Return frm.PrintControl1.Text
     End Function
 
+    ''' <summary>
+    ''' Clicks the button that opens the prompt and, once the prompt's Load has listed its rows, takes
+    ''' the row whose column holds the value (OK), or cancels when no row does.
+    ''' </summary>
+    Private Sub Cari(ByVal tombol As Control, ByVal sKolom As String, ByVal sNilai As String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim p = App.FindForm(Of frmPrompt)()
+                               If p Is Nothing OrElse p.cboCari.Properties.Items.Count = 0 Then Return
+                               t.Stop()
+                               Dim gv = p.GridView1
+                               Dim iBaris = Enumerable.Range(0, gv.RowCount).Where(Function(r) gv.GetRowCellValue(r, sKolom).ToString() = sNilai).DefaultIfEmpty(-1).First()
+                               If iBaris < 0 Then
+                                   App.Click(p.SimpleButton2)
+                               Else
+                                   gv.FocusedRowHandle = iBaris
+                                   App.Click(p.SimpleButton1)
+                               End If
+                           End Sub
+        t.Start()
+        App.Click(tombol)
+        t.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' A saved record's round in its master form: Tabel finds it through the prompt (the row whose
+    ''' prompt column holds the code) and shows it, Ubah and Simpan rename it, Hapus (answered Yes)
+    ''' deletes it.
+    ''' </summary>
+    Private Sub CariUbahHapus(ByVal f As Form, ByVal txtNama As Control, ByVal sTabel As String, ByVal sKunci As String, ByVal sKolomNama As String,
+                              ByVal sKolomPrompt As String, ByVal sKode As String, ByVal sNamaBaru As String)
+        Dim tombol = Function(sTombol As String) f.Controls.Find(sTombol, True)(0)
+        Dim sWhere As String = sKunci & "='" & sKode & "'"
+        Dim sNama As String = Nilai(sTabel, sWhere, sKolomNama)
+        Cari(tombol("cmdTabel"), sKolomPrompt, sKode)
+        Assert.That(txtNama.Text.Trim(), [Is].EqualTo(sNama), "the prompt's record is shown")
+        App.Click(tombol("cmdUbah"))
+        txtNama.Text = sNamaBaru
+        App.Click(tombol("cmdSimpan"))
+        Assert.That(Nilai(sTabel, sWhere, sKolomNama), [Is].EqualTo(sNamaBaru))
+        Cari(tombol("cmdTabel"), sKolomPrompt, sKode)
+        dlg.Answer(DialogResult.Yes)
+        App.Click(tombol("cmdHapus"))
+        Assert.That(Ada(sTabel, sWhere), [Is].False, dlg.LastMessage)
+    End Sub
+
     <Test>
-    Public Sub SatuanDitambahDanDitolakTanpaKode()
+    Public Sub SatuanDitambahDitolakTanpaKodeDiubahDanDihapus()
         Dim f = Menu(Of frMSATUAN)("M2")
         f.cmdTambah.PerformClick()
         f.txtKode.Text = ""
@@ -87,10 +133,11 @@ Public Class MasterTests
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MSATUAN", "KODE='PCS'", "NAMA"), [Is].EqualTo("PIECES"))
         Assert.That(f.cmdTambah.Enabled, [Is].True)
+        CariUbahHapus(f, f.txtNama, "MSATUAN", "KODE", "NAMA", "KODE", "PCS", "PIECE")
     End Sub
 
     <Test>
-    Public Sub GudangDitambahDanDicetak()
+    Public Sub GudangDitambahDicetakDiubahDanDihapus()
         Dim f = Menu(Of frMGUDANG)("M1")
         f.cmdTambah.PerformClick()
         f.txtKode.Text = "G1"
@@ -101,9 +148,10 @@ Public Class MasterTests
         Assert.That(Nilai("MGUDANG", "KODE='G1'", "NAMA"), [Is].EqualTo("GUDANG SATU"))
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("GUDANG SATU"))
+        CariUbahHapus(f, f.txtNama, "MGUDANG", "KODE", "NAMA", "KODE", "G1", "GUDANG UTAMA")
     End Sub
     <Test>
-    Public Sub KelompokBarangDitambahDenganInisialBertitikDanDicetak()
+    Public Sub KelompokBarangDitambahDenganInisialBertitikDicetakDiubahDanDihapus()
         Dim f = Menu(Of frMKLPBARANG)("M3")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
@@ -120,10 +168,11 @@ Public Class MasterTests
         Assert.That(dlg.LastMessage, [Is].EqualTo("Inisial sudah ada."))
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("HANDPHONE"))
+        CariUbahHapus(f, f.txtNama, "MKLPBARANG", "KODE", "NAMA", "KODE2", sKode, "PONSEL")
     End Sub
 
     <Test>
-    Public Sub KelompokSupplierDanPelangganDitambahDanDicetak()
+    Public Sub KelompokSupplierDanPelangganDitambahDicetakDiubahDanDihapus()
         Dim fs = Menu(Of frMKLPSUPPLIER)("M6")
         fs.cmdTambah.PerformClick()
         Dim sKode As String = fs.txtKode.Text
@@ -133,6 +182,7 @@ Public Class MasterTests
         Assert.That(Nilai("MKLPSUPPLIER", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("DISTRIBUTOR"))
         fs.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("DISTRIBUTOR"))
+        CariUbahHapus(fs, fs.txtNama, "MKLPSUPPLIER", "KODE", "NAMA", "KODE2", sKode, "DISTRIBUTOR RESMI")
 
         Dim fp = Menu(Of frMKLPPELANGGAN)("M9")
         fp.cmdTambah.PerformClick()
@@ -143,10 +193,11 @@ Public Class MasterTests
         Assert.That(Nilai("MKLPPELANGGAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("RETAIL"))
         fp.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("RETAIL"))
+        CariUbahHapus(fp, fp.txtNama, "MKLPPELANGGAN", "KODE", "NAMA", "KODE2", sKode, "ECERAN")
     End Sub
 
     <Test>
-    Public Sub SalesmanDitambah()
+    Public Sub SalesmanDitambahDiubahDanDihapus()
         Dim f = Menu(Of frMSALESMAN)("M8")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
@@ -155,20 +206,23 @@ Public Class MasterTests
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MSALESMAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("BUDI"))
         Assert.That(Nilai("MSALESMAN", "KODE='" & sKode & "'", "AKTIF"), [Is].EqualTo("1"))
+        CariUbahHapus(f, f.txtNama, "MSALESMAN", "KODE", "NAMA", "KODE", sKode, "BUDI SANTOSO")
     End Sub
 
     <Test>
-    Public Sub TipeBayarDitambah()
+    Public Sub TipeBayarDitambahDiubahDanDihapus()
         Dim f = Menu(Of frMTIPEBAYAR)("M11")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
         f.txtNama.Text = "TUNAI"
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MTIPEBAYAR", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("TUNAI"))
+        CariUbahHapus(f, f.txtNama, "MTIPEBAYAR", "KODE", "NAMA", "KODE", sKode, "TUNAI TOKO")
     End Sub
 
     <Test>
-    Public Sub KaryawanDitambah()
+    Public Sub KaryawanDitambahDariMasterLaluDiubahDanDihapusDariPenjualan()
+        ' The employee window is both in the master menu (M15) and in the sales group (BarButtonItem82).
         Dim f = Menu(Of frMKARYAWAN)("M15")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
@@ -177,10 +231,13 @@ Public Class MasterTests
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MKARYAWAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("ANDI TEKNISI"))
         Assert.That(Nilai("MKARYAWAN", "KODE='" & sKode & "'", "DATE(TGL_MASUK)"), [Is].EqualTo(Date.Today.ToString()))
+        f.Close()
+        f = Menu(Of frMKARYAWAN)("BarButtonItem82")
+        CariUbahHapus(f, f.txtNama, "MKARYAWAN", "KODE", "NAMA", "KODE", sKode, "ANDI KASIR")
     End Sub
 
     <Test>
-    Public Sub CabangDitambahDanDicetak()
+    Public Sub CabangDitambahDicetakDiubahDanDihapus()
         ' Branches are a menu item of a multi-branch install only.
         CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MULTI_CABANG='1'")
         App.Start()
@@ -194,6 +251,7 @@ Public Class MasterTests
             Assert.That(Nilai("MCABANG", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("TOKO PUSAT"))
             f.cmdCetak.PerformClick()
             Assert.That(Laporan(), [Does].Contain("TOKO PUSAT"))
+            CariUbahHapus(f, f.txtNama, "MCABANG", "KODE", "NAMA", "KODE", sKode, "TOKO PUSAT BARU")
         Finally
             CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MULTI_CABANG='0'")
             App.Start()
@@ -201,23 +259,25 @@ Public Class MasterTests
     End Sub
 
     <Test>
-    Public Sub JasaKirimDitambah()
+    Public Sub JasaKirimDitambahDiubahDanDihapus()
         Dim f = Menu(Of frmMJasaKirim)("BarButtonItem238")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
         f.txtNama.Text = "JNE"
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MJASAKIRIM", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("JNE"))
+        CariUbahHapus(f, f.txtNama, "MJASAKIRIM", "KODE", "NAMA", "KODE", sKode, "JNE EXPRESS")
     End Sub
 
     <Test>
-    Public Sub SubPerkiraanDitambah()
+    Public Sub SubPerkiraanDitambahDiubahDanDihapus()
         Dim f = Menu(Of frMSUBPERKIRAAN)("BarButtonItem210")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
         f.txtNama.Text = "PROYEK A"
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MSUBPERKIRAAN", "KODE='" & sKode & "'", "NAMA"), [Is].EqualTo("PROYEK A"))
+        CariUbahHapus(f, f.txtNama, "MSUBPERKIRAAN", "KODE", "NAMA", "KODE", sKode, "PROYEK B")
     End Sub
     ''' <summary>Answers the authorisation that Ubah asks for with the admin's password.</summary>
     Private Sub Otorisasi()
@@ -346,7 +406,7 @@ Public Class MasterTests
         Assert.That(sLaporan, [Does].Match("NOKIA 3310.* 7\r?\n"), "the item's stock over all warehouses")
     End Sub
     <Test>
-    Public Sub KelompokHargaTurunSepuluhPersenDariHargaJualLaluDiubahDiGrid()
+    Public Sub KelompokHargaTurunSepuluhPersenDariHargaJualDiubahDiGridDanDihapus()
         CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('902','00001','CHARGER','PN-CHG','2','UNT',200000,'BC-CHG')")
         Dim f = Menu(Of frMKLPHARGA)("M5")
         f.cmdTambah.PerformClick()
@@ -368,9 +428,10 @@ Public Class MasterTests
         f.txtNama.Text = "GROSIR BESAR"
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H1' AND KODE='00001'", "NAMA_HARGA"), [Is].EqualTo("GROSIR BESAR"))
+        CariUbahHapus(f, f.txtNama, "MKLPHARGA", "KODE_HARGA", "NAMA_HARGA", "KODE_HARGA", "H1", "GROSIR KECIL")
     End Sub
     <Test>
-    Public Sub PerkiraanLevelDuaMenjadikanIndukHeaderDanDicetak()
+    Public Sub PerkiraanLevelDuaMenjadikanIndukHeaderDicetakDiubahDanDihapus()
         Dim sInduk As String = Nilai("MPERKIRAAN", "I_LEVEL='1' ORDER BY KODE LIMIT 1", "KODE")
         Dim f = Menu(Of frMPERKIRAAN)("BarButtonItem187")
         f.cmdTambah.PerformClick()
@@ -389,6 +450,7 @@ Public Class MasterTests
         Assert.That(Nilai("MPERKIRAAN", "KODE='" & sInduk & "'", "TIPE"), [Is].EqualTo("0"), "the parent becomes a header")
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("19999901").And.Contain("KAS PROYEK UJI"))
+        CariUbahHapus(f, f.txtKet, "MPERKIRAAN", "KODE", "KET", "KODE", "19999901", "KAS PROYEK B")
     End Sub
     <Test>
     Public Sub LevelBaruHanyaBolehYangDicentangDanDitolakHapusSelamaDipakai()
@@ -426,7 +488,7 @@ Public Class MasterTests
     End Sub
 
     <Test>
-    Public Sub UserDitambahDitolakTanpaLevelDanDicetak()
+    Public Sub UserDitambahDitolakTanpaLevelDicetakDiubahDanDihapus()
         Dim f = Menu(Of frmMUser)("UUser")
         f.cmdTambah.PerformClick()
         f.txtUserID.Text = "KS"
@@ -444,6 +506,7 @@ Public Class MasterTests
         Assert.That(Nilai("MLOGIN", "UID='KASIR1'", "CONCAT(NAMA,'|',PASS,'|',LVL,'|',TIPE_USER,'|',CABANG)"), [Is].EqualTo("KASIR SATU|rahasia|ADMIN|1|"))
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("KASIR1").And.Contain("KASIR SATU"))
+        CariUbahHapus(f, f.txtNama, "MLOGIN", "UID", "NAMA", "UID", "KASIR1", "KASIR PERTAMA")
     End Sub
     <Test>
     Public Sub BarcodeBarangDicentangDanDicetakSebanyakQtyCetak()
@@ -750,9 +813,14 @@ Public Class MasterTests
     End Sub
 
     <Test>
-    Public Sub BlacklistPelangganDihapus()
-        CELLULAR.ExecuteSQL("INSERT INTO MBLACKLIST(KODE,NAMA,JFORM) VALUES('C999','PENGUTANG NAKAL','1'),('C998','PENGUTANG LAIN','1')")
+    Public Sub BlacklistPelangganDitambahSekaliDariPromptDanDihapus()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MPELANGGAN(KODE,NAMA,KLP) VALUES('C999','PENGUTANG NAKAL','P01')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBLACKLIST(KODE,NAMA,JFORM) VALUES('C998','PENGUTANG LAIN','1')")
         Dim f = Menu(Of frmBlacklist)("M14")
+        Cari(f.SimpleButton4, "KODE", "C999")
+        Assert.That(Nilai("MBLACKLIST", "KODE='C999' AND JFORM='1'", "NAMA"), [Is].EqualTo("PENGUTANG NAKAL"))
+        Cari(f.SimpleButton4, "KODE", "C999")
+        Assert.That(CELLULAR.GetFieldCount("MBLACKLIST", "KODE='C999'", "NAMA"), [Is].EqualTo(1), "a customer is listed once")
         Dim gv = f.GridView6
         Baris(gv, "KODE", "C999")
         KlikTombolSel(gv, f.repDelete)
