@@ -95,7 +95,8 @@ Public Class MasterTests
                                End If
                            End Sub
         t.Start()
-        App.Click(tombol)
+        Dim be = TryCast(tombol, DevExpress.XtraEditors.ButtonEdit)
+        If be Is Nothing Then App.Click(tombol) Else be.PerformClick(be.Properties.Buttons(0))
         t.Dispose()
     End Sub
 
@@ -810,6 +811,46 @@ Public Class MasterTests
                                             End Sub)
         KlikSel(f.GridView1, f.repEditGudang)
         Assert.That(Nilai("MGUDANG", "KODE='GA'", "SUB_PERKIRAAN"), [Is].EqualTo("SA1"))
+    End Sub
+
+    <Test>
+    Public Sub AkunSupplierTipeBayarDanKelompokBarangDisetelDariSettingAkunMaster()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSUPPLIER(KODE,NAMA,KLP) VALUES('S501','PT AKUN SATU','S01'),('S502','PT AKUN DUA','S01')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MTIPEBAYAR(KODE,NAMA) VALUES('TB5','BANK AKUN'),('TB6','BANK LAIN')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSUBPERKIRAAN(KODE,NAMA) VALUES('SA5','CABANG SELATAN')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('911','HP.911.','HP AKUN','UNT',2,'1')")
+        Dim f = Menu(Of frmSettingAkunMaster)("BarButtonItem209")
+        f.BackstageViewTabItem3.Selected = True
+        dlg.OnDialog(Of setingAkunSupplier)(Sub(p)
+                                                Assert.That(p.txtKode.Text, [Is].EqualTo("#ALL"))
+                                                p.SimpleButton3.PerformClick()
+                                                p.SimpleButton1.PerformClick()
+                                            End Sub)
+        App.Click(f.SimpleButton5)
+        Assert.That(CELLULAR.GetFieldCount("MSUPPLIER", "IFNULL(CONCAT(AC_HUTANG,'|',AC_UANGMUKA,'|',AC_DISCOUNT),'')<>'32010000|16010000|63000000'", "KODE"), [Is].EqualTo(0), "every supplier takes the default accounts")
+
+        f.BackstageViewTabItem5.Selected = True
+        Baris(f.GridView5, "KODE", "TB5")
+        dlg.OnDialog(Of setingAkunTipeBayar)(Sub(p)
+                                                 p.SimpleButton3.PerformClick()
+                                                 Cari(p.txtAccount2, "KODE", "SA5")
+                                                 Assert.That(p.txtNamaAccount2.Text, [Is].EqualTo("CABANG SELATAN"))
+                                                 p.SimpleButton1.PerformClick()
+                                             End Sub)
+        KlikSel(f.GridView5, f.repEditTipeBayar)
+        Assert.That(Nilai("MTIPEBAYAR", "KODE='TB5'", "CONCAT(AC_KAS,'|',SUB_PERKIRAAN)"), [Is].EqualTo("12999700|SA5"))
+        Assert.That(Nilai("MTIPEBAYAR", "KODE='TB6'", "IFNULL(AC_KAS,'')"), [Is].EqualTo(""), "another payment type keeps its accounts")
+
+        f.BackstageViewTabItem2.Selected = True
+        Baris(f.GridView2, "KODE", "911")
+        dlg.OnDialog(Of setingAkunKelBarang)(Sub(p)
+                                                 Assert.That(p.txtKode.Text, [Is].EqualTo("911"))
+                                                 p.txtAccount1.Text = "14010000"
+                                                 p.txtAccount2.Text = "41010000"
+                                                 p.SimpleButton1.PerformClick()
+                                             End Sub)
+        KlikSel(f.GridView2, f.repEditKelBarang)
+        Assert.That(Nilai("MKLPBARANG", "KODE='911'", "CONCAT(AC_PERSEDIAAN,'|',AC_PENJUALAN)"), [Is].EqualTo("14010000|41010000"))
     End Sub
 
     <Test>
