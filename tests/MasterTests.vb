@@ -107,7 +107,7 @@ Public Class MasterTests
     ''' </summary>
     Private Sub CariUbahHapus(ByVal f As Form, ByVal txtNama As Control, ByVal sTabel As String, ByVal sKunci As String, ByVal sKolomNama As String,
                               ByVal sKolomPrompt As String, ByVal sKode As String, ByVal sNamaBaru As String)
-        Dim tombol = Function(sTombol As String) f.Controls.Find(sTombol, True)(0)
+        Dim tombol = Function(sTombol As String) DirectCast(f.GetType().GetProperty(sTombol, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f), Control)
         Dim sWhere As String = sKunci & "='" & sKode & "'"
         Dim sNama As String = Nilai(sTabel, sWhere, sKolomNama)
         Cari(tombol("cmdTabel"), sKolomPrompt, sKode)
@@ -289,7 +289,7 @@ Public Class MasterTests
     End Sub
 
     <Test>
-    Public Sub PelangganDitambahDitolakTanpaKelompokDanDicetak()
+    Public Sub PelangganDitambahDitolakTanpaKelompokDicetakDiubahDanDihapus()
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPPELANGGAN(KODE,INISIAL,NAMA,SUB_INDEX) VALUES('P01','UMUM.','UMUM',2)")
         Dim f = Menu(Of frMPELANGGAN)("M10")
         f.cmdTambah.PerformClick()
@@ -310,6 +310,8 @@ Public Class MasterTests
         Assert.That(f.cmdUbah.Enabled, [Is].True, "the saved customer stays on the form")
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("TOKO MAJU"))
+        Otorisasi()
+        CariUbahHapus(f, f.txtNama, "MPELANGGAN", "KODE", "NAMA", "KODE", sKode, "TOKO MAJU JAYA")
     End Sub
 
     <Test>
@@ -338,7 +340,7 @@ Public Class MasterTests
     End Sub
 
     <Test>
-    Public Sub SupplierDitambahDihapusDanDicetak()
+    Public Sub SupplierDitambahDicetakDiubahDanDihapus()
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPSUPPLIER(KODE,INISIAL,NAMA,SUB_INDEX) VALUES('S01','LOKAL.','LOKAL',2)")
         Dim f = Menu(Of frMSUPPLIER)("M7")
         f.cmdTambah.PerformClick()
@@ -350,9 +352,8 @@ Public Class MasterTests
         Assert.That(Nilai("MSUPPLIER", "KODE='" & sKode & "'", "CONCAT(NAMA,'|',HUTANG,'|',TERM,'|',KLP)"), [Is].EqualTo("PT SUMBER SELULER|1|30|S01"))
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("PT SUMBER SELULER"))
-        dlg.Answer(DialogResult.Yes)
-        f.cmdHapus.PerformClick()
-        Assert.That(Ada("MSUPPLIER", "KODE='" & sKode & "'"), [Is].False)
+        Otorisasi()
+        CariUbahHapus(f, f.txtNama, "MSUPPLIER", "KODE", "NAMA", "KODE", sKode, "PT SUMBER SELULER JAYA")
     End Sub
 
     <Test>
