@@ -76,10 +76,11 @@ Public Class MasterTests
     End Function
 
     ''' <summary>
-    ''' Clicks the button that opens the prompt and, once the prompt's Load has listed its rows, takes
-    ''' the row whose column holds the value (OK), or cancels when no row does.
+    ''' Opens the prompt as the user does (a click on Tabel, F1 in a field, a field's button) and, once
+    ''' the prompt's Load has listed its rows, takes the row whose column holds the value (OK), or
+    ''' cancels when no row does.
     ''' </summary>
-    Private Sub Cari(ByVal tombol As Control, ByVal sKolom As String, ByVal sNilai As String)
+    Private Sub Cari(ByVal buka As Action, ByVal sKolom As String, ByVal sNilai As String)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                Dim p = App.FindForm(Of frmPrompt)()
@@ -95,8 +96,7 @@ Public Class MasterTests
                                End If
                            End Sub
         t.Start()
-        Dim be = TryCast(tombol, DevExpress.XtraEditors.ButtonEdit)
-        If be Is Nothing Then App.Click(tombol) Else be.PerformClick(be.Properties.Buttons(0))
+        buka()
         t.Dispose()
     End Sub
 
@@ -110,13 +110,13 @@ Public Class MasterTests
         Dim tombol = Function(sTombol As String) DirectCast(f.GetType().GetProperty(sTombol, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f), Control)
         Dim sWhere As String = sKunci & "='" & sKode & "'"
         Dim sNama As String = Nilai(sTabel, sWhere, sKolomNama)
-        Cari(tombol("cmdTabel"), sKolomPrompt, sKode)
+        Cari(Sub() App.Click(tombol("cmdTabel")), sKolomPrompt, sKode)
         Assert.That(txtNama.Text.Trim(), [Is].EqualTo(sNama), "the prompt's record is shown")
         App.Click(tombol("cmdUbah"))
         txtNama.Text = sNamaBaru
         App.Click(tombol("cmdSimpan"))
         Assert.That(Nilai(sTabel, sWhere, sKolomNama), [Is].EqualTo(sNamaBaru))
-        Cari(tombol("cmdTabel"), sKolomPrompt, sKode)
+        Cari(Sub() App.Click(tombol("cmdTabel")), sKolomPrompt, sKode)
         dlg.Answer(DialogResult.Yes)
         App.Click(tombol("cmdHapus"))
         Assert.That(Ada(sTabel, sWhere), [Is].False, dlg.LastMessage)
@@ -291,6 +291,7 @@ Public Class MasterTests
     <Test>
     Public Sub PelangganDitambahDitolakTanpaKelompokDicetakDiubahDanDihapus()
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPPELANGGAN(KODE,INISIAL,NAMA,SUB_INDEX) VALUES('P01','UMUM.','UMUM',2)")
+        CELLULAR.ExecuteSQL("INSERT INTO MSALESMAN(KODE,NAMA) VALUES('SL9','SALES LAPANGAN')")
         Dim f = Menu(Of frMPELANGGAN)("M10")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
@@ -303,10 +304,11 @@ Public Class MasterTests
         f.txtKlp.Text = "XXX"
         f.cmdSimpan.PerformClick()
         Assert.That(dlg.LastMessage, [Is].EqualTo("Salah pengisian di kolom Kelompok."))
-        f.txtKlp.Text = "P01"
+        Cari(Sub() App.PressKey(f.txtKlp, Keys.F1), "KODE2", "P01")
         Assert.That(f.txtNamaKlp.Text, [Is].EqualTo("UMUM"))
+        Cari(Sub() App.PressKey(f.txtSalesman, Keys.F1), "KODE", "SL9")
         f.cmdSimpan.PerformClick()
-        Assert.That(Nilai("MPELANGGAN", "KODE='" & sKode & "'", "CONCAT(NAMA,'|',PIUTANG,'|',TIPE,'|',AKTIF,'|',BATAS_KREDIT)"), [Is].EqualTo("TOKO MAJU|1|1|1|1000000"))
+        Assert.That(Nilai("MPELANGGAN", "KODE='" & sKode & "'", "CONCAT(NAMA,'|',PIUTANG,'|',TIPE,'|',AKTIF,'|',BATAS_KREDIT,'|',SALESMAN)"), [Is].EqualTo("TOKO MAJU|1|1|1|1000000|SL9"))
         Assert.That(f.cmdUbah.Enabled, [Is].True, "the saved customer stays on the form")
         f.cmdCetak.PerformClick()
         Assert.That(Laporan(), [Does].Contain("TOKO MAJU"))
@@ -346,7 +348,7 @@ Public Class MasterTests
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
         f.txtNama.Text = "PT SUMBER SELULER"
-        f.txtKlp.Text = "S01"
+        Cari(Sub() App.PressKey(f.txtKlp, Keys.F1), "KODE2", "S01")
         f.txtTerms.Value = 30
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MSUPPLIER", "KODE='" & sKode & "'", "CONCAT(NAMA,'|',HUTANG,'|',TERM,'|',KLP)"), [Is].EqualTo("PT SUMBER SELULER|1|30|S01"))
@@ -381,7 +383,7 @@ Public Class MasterTests
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('901','HP.901.','HANDPHONE B','UNT',2,'1')")
         Dim f = Menu(Of frMBARANG)("M4")
         f.cmdTambah.PerformClick()
-        f.txtKlp.Text = "901"
+        Cari(Sub() App.PressKey(f.txtKlp, Keys.F1), "KODE2", "901")
         Assert.That(f.txtKode.Text, [Is].EqualTo("00001"), "the group's next item code")
         Assert.That(f.txtStn.Text, [Is].EqualTo("UNT"), "the unit comes from the group")
         Assert.That(f.txtTracking.SelectedIndex, [Is].EqualTo(0), "serial tracking comes from the group")
@@ -834,7 +836,7 @@ Public Class MasterTests
         Baris(f.GridView5, "KODE", "TB5")
         dlg.OnDialog(Of setingAkunTipeBayar)(Sub(p)
                                                  p.SimpleButton3.PerformClick()
-                                                 Cari(p.txtAccount2, "KODE", "SA5")
+                                                 Cari(Sub() p.txtAccount2.PerformClick(p.txtAccount2.Properties.Buttons(0)), "KODE", "SA5")
                                                  Assert.That(p.txtNamaAccount2.Text, [Is].EqualTo("CABANG SELATAN"))
                                                  p.SimpleButton1.PerformClick()
                                              End Sub)
@@ -859,9 +861,9 @@ Public Class MasterTests
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MPELANGGAN(KODE,NAMA,KLP) VALUES('C999','PENGUTANG NAKAL','P01')")
         CELLULAR.ExecuteSQL("INSERT INTO MBLACKLIST(KODE,NAMA,JFORM) VALUES('C998','PENGUTANG LAIN','1')")
         Dim f = Menu(Of frmBlacklist)("M14")
-        Cari(f.SimpleButton4, "KODE", "C999")
+        Cari(Sub() App.Click(f.SimpleButton4), "KODE", "C999")
         Assert.That(Nilai("MBLACKLIST", "KODE='C999' AND JFORM='1'", "NAMA"), [Is].EqualTo("PENGUTANG NAKAL"))
-        Cari(f.SimpleButton4, "KODE", "C999")
+        Cari(Sub() App.Click(f.SimpleButton4), "KODE", "C999")
         Assert.That(CELLULAR.GetFieldCount("MBLACKLIST", "KODE='C999'", "NAMA"), [Is].EqualTo(1), "a customer is listed once")
         Dim gv = f.GridView6
         Baris(gv, "KODE", "C999")
