@@ -872,7 +872,7 @@ Public Class MasterTests
         Assert.That(Ada("MBLACKLIST", "KODE='C998'"), [Is].True)
     End Sub
     <Test>
-    Public Sub BarangDicariDiubahNamanyaSampaiKeTransaksiDanDitolakHapus()
+    Public Sub BarangDicariDiubahNamanyaSampaiKeTransaksiDitolakHapusLaluDihapusBesertaPecahannya()
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSATUAN(KODE,NAMA) VALUES('UNT','UNIT')")
         CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('910','HP.910.','SAMSUNG','UNT',2,'1')")
         CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('910','00001','SAMSUNG A05','PN-A05','1','UNT',1500000,'BC-A05')")
@@ -899,5 +899,11 @@ Public Class MasterTests
         f.cmdHapus.PerformClick()
         Assert.That(dlg.LastMessage, [Is].EqualTo("Tidak bisa hapus karena barang sudah digunakan di transaksi."))
         Assert.That(Ada("MBARANG", "KLP='910' AND KODE='00001'"), [Is].True)
+        CELLULAR.ExecuteSQL("DELETE FROM TBELIB WHERE NO_FAKTUR='FB-A05'")
+        CELLULAR.ExecuteSQL("INSERT INTO MPECAHAN(KLP,KODE,NAMA,PECAHAN) VALUES('910','00001','DUS',10)")
+        dlg.Answer(DialogResult.Yes)
+        f.cmdHapus.PerformClick()
+        Assert.That(Ada("MBARANG", "KLP='910' AND KODE='00001'"), [Is].False)
+        Assert.That(Ada("MPECAHAN", "KLP='910' AND KODE='00001'"), [Is].False, "its fractions go with it")
     End Sub
 End Class

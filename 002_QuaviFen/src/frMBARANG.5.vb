@@ -87,8 +87,8 @@ Partial Public Class frMBARANG
         txtStn.Text = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlp.Text) & "'", "SATUAN", "").ToString
         ' TRACKING is stored one-based and the combo is zero-based. A stored 4 selects index 3,
         ' which also shows the fraction panel. NULL becomes 0, which gives index -1 and clears the
-        ' selection.
-        txtTracking.SelectedIndex = CInt(GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlp.Text) & "'", "IFNULL(TRACKING,0) AS TRACKING", "TRACKING")) - 1
+        ' selection, as does an empty or unknown group (no row: an empty text, read as 0).
+        txtTracking.SelectedIndex = Val(GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlp.Text) & "'", "IFNULL(TRACKING,0) AS TRACKING", "TRACKING")) - 1
         ' A code is generated only when the group exists. An unknown or empty group clears the
         ' product code.
         If txtNamaKlp.Text <> "" Then
