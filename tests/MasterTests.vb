@@ -116,10 +116,16 @@ Public Class MasterTests
         txtNama.Text = sNamaBaru
         App.Click(tombol("cmdSimpan"))
         Assert.That(Nilai(sTabel, sWhere, sKolomNama), [Is].EqualTo(sNamaBaru))
+        CariLaluHapus(f, sKolomPrompt, sKode)
+        Assert.That(Ada(sTabel, sWhere), [Is].False, dlg.LastMessage)
+    End Sub
+
+    ''' <summary>Finds the record through the form's Tabel prompt and presses Hapus, answered Yes.</summary>
+    Private Sub CariLaluHapus(ByVal f As Form, ByVal sKolomPrompt As String, ByVal sKode As String)
+        Dim tombol = Function(sTombol As String) DirectCast(f.GetType().GetProperty(sTombol, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f), Control)
         Cari(Sub() App.Click(tombol("cmdTabel")), sKolomPrompt, sKode)
         dlg.Answer(DialogResult.Yes)
         App.Click(tombol("cmdHapus"))
-        Assert.That(Ada(sTabel, sWhere), [Is].False, dlg.LastMessage)
     End Sub
 
     <Test>
@@ -854,6 +860,31 @@ Public Class MasterTests
                                              End Sub)
         KlikSel(f.GridView2, f.repEditKelBarang)
         Assert.That(Nilai("MKLPBARANG", "KODE='911'", "CONCAT(AC_PERSEDIAAN,'|',AC_PENJUALAN)"), [Is].EqualTo("14010000|41010000"))
+    End Sub
+
+    <Test>
+    Public Sub MasterDitolakHapusSelamaDipakai()
+        Dim sToko As String = ModulGlobal.sToko
+        CELLULAR.ExecuteSQL("INSERT INTO MSATUAN(KODE,NAMA) VALUES('SU8','SATUAN PAKAI')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,SATUAN) VALUES('988','00001','BARANG PAKAI','PN-988','SU8')")
+        CELLULAR.ExecuteSQL("INSERT INTO MGUDANG(KODE,NAMA,CABANG,TIPE,SUB_PERKIRAAN) VALUES('GU8','GUDANG PAKAI','" & sToko & "','0','SA8')")
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIB(NO_FAKTUR,KLP,KODE,NAMA,GD,QTY) VALUES('FB-GU8','988','00001','BARANG PAKAI','GU8',1)")
+        CELLULAR.ExecuteSQL("INSERT INTO MSUBPERKIRAAN(KODE,NAMA) VALUES('SA8','SUB PAKAI')")
+        CELLULAR.ExecuteSQL("INSERT INTO MSALESMAN(KODE,NAMA,CABANG) VALUES('SL8','SALES PAKAI','" & sToko & "')")
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPHARGA(KODE_HARGA,NAMA_HARGA,KLP,KODE) VALUES('H8','HARGA PAKAI','988','00001')")
+        CELLULAR.ExecuteSQL("INSERT INTO MPELANGGAN(KODE,NAMA,KLP,SALESMAN,KLP_HARGA) VALUES('C888','PELANGGAN PAKAI','P01','SL8','H8')")
+        CELLULAR.ExecuteSQL("INSERT INTO MTIPEBAYAR(KODE,NAMA,TIPE) VALUES('TB8','BAYAR PAKAI','1')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPEMBAYARANB(VOUCHER,TIPE_BAYAR,BAYAR) VALUES('PV-TB8','TB8',1000)")
+        For Each c In {New With {.Menu = "M2", .Kolom = "KODE", .Kode = "SU8", .Tabel = "MSATUAN", .Kunci = "KODE", .Pesan = "Tidak bisa hapus karena satuan sudah digunakan."},
+                       New With {.Menu = "M1", .Kolom = "KODE", .Kode = "GU8", .Tabel = "MGUDANG", .Kunci = "KODE", .Pesan = "Tidak bisa hapus karena gudang sudah digunakan di transaksi."},
+                       New With {.Menu = "BarButtonItem210", .Kolom = "KODE", .Kode = "SA8", .Tabel = "MSUBPERKIRAAN", .Kunci = "KODE", .Pesan = "Tidak bisa hapus karena sub perkiraan sudah digunakan di master gudang."},
+                       New With {.Menu = "M8", .Kolom = "KODE", .Kode = "SL8", .Tabel = "MSALESMAN", .Kunci = "KODE", .Pesan = "Tidak bisa hapus karena salesman sudah digunakan di master pelanggan."},
+                       New With {.Menu = "M5", .Kolom = "KODE_HARGA", .Kode = "H8", .Tabel = "MKLPHARGA", .Kunci = "KODE_HARGA", .Pesan = "Tidak bisa hapus karena kelompok harga sudah digunakan."},
+                       New With {.Menu = "M11", .Kolom = "KODE", .Kode = "TB8", .Tabel = "MTIPEBAYAR", .Kunci = "KODE", .Pesan = "Tidak bisa hapus karena sudah digunakan di transaksi."}}
+            CariLaluHapus(Menu(Of Form)(c.Menu), c.Kolom, c.Kode)
+            Assert.That(dlg.LastMessage, [Is].EqualTo(c.Pesan), c.Tabel)
+            Assert.That(Ada(c.Tabel, c.Kunci & "='" & c.Kode & "'"), [Is].True, c.Tabel)
+        Next
     End Sub
 
     <Test>
