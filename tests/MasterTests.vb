@@ -414,6 +414,11 @@ Public Class MasterTests
         Dim sLaporan As String = Laporan()
         Assert.That(sLaporan, [Does].Contain("NOKIA 3310").And.Contain("Semua Barang"))
         Assert.That(sLaporan, [Does].Match("NOKIA 3310.* 7\r?\n"), "the item's stock over all warehouses")
+        Application.OpenForms.OfType(Of frmReportRibbon).Last().Close()
+        f.cmdCetak.PerformClick()
+        f.cboDetil.SelectedIndex = 0
+        f.SimpleButton1.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("DETIL PER GUDANG").And.Match("G9 .* 7\r?\n"), "the stock of each warehouse")
     End Sub
     <Test>
     Public Sub KelompokHargaTurunSepuluhPersenDariHargaJualDiubahDiGridDanDihapus()
