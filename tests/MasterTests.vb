@@ -446,6 +446,27 @@ Public Class MasterTests
         CariUbahHapus(f, f.txtNama, "MKLPHARGA", "KODE_HARGA", "NAMA_HARGA", "KODE_HARGA", "H1", "GROSIR KECIL")
     End Sub
     <Test>
+    Public Sub KelompokHargaNaikPersenNaikAtauTurunNominalAtauSamaDenganHargaJual()
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('912','00001','TONGSIS','PN-TS','2','UNT',20000,'BC-TS')")
+        Dim f = Menu(Of frMKLPHARGA)("M5")
+        For Each c In {New With {.Kode = "H2", .Cek = True, .Tipe = 0, .Dasar = 0, .Nilai = 10D, .Harga = "22000"},
+                       New With {.Kode = "H3", .Cek = True, .Tipe = 0, .Dasar = 1, .Nilai = 500D, .Harga = "20500"},
+                       New With {.Kode = "H4", .Cek = True, .Tipe = 1, .Dasar = 1, .Nilai = 500D, .Harga = "19500"},
+                       New With {.Kode = "H5", .Cek = False, .Tipe = 0, .Dasar = 0, .Nilai = 0D, .Harga = "20000"}}
+            f.cmdTambah.PerformClick()
+            f.txtKode.Text = c.Kode
+            f.txtNama.Text = "HARGA " & c.Kode
+            f.CheckEdit1.Checked = c.Cek
+            f.cboTipe.SelectedIndex = c.Tipe
+            f.cboBerdasarkan.SelectedIndex = c.Dasar
+            f.txtNilai.Value = c.Nilai
+            App.PressKey(f.txtNilai, Keys.Enter)
+            Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='" & c.Kode & "' AND KLP='912' AND KODE='00001'", "STD_JUAL"), [Is].EqualTo(c.Harga), c.Kode)
+            App.PressKey(f.txtNama, Keys.Escape)
+        Next
+    End Sub
+
+    <Test>
     Public Sub PerkiraanLevelDuaMenjadikanIndukHeaderDicetakDiubahDanDihapus()
         Dim sInduk As String = Nilai("MPERKIRAAN", "I_LEVEL='1' ORDER BY KODE LIMIT 1", "KODE")
         Dim f = Menu(Of frMPERKIRAAN)("BarButtonItem187")
