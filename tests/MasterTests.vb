@@ -928,6 +928,41 @@ Public Class MasterTests
         Assert.That(Ada("MBLACKLIST", "KODE='C999'"), [Is].False)
         Assert.That(Ada("MBLACKLIST", "KODE='C998'"), [Is].True)
     End Sub
+    ''' <summary>Finds the one item whose name holds the text through the item form's Tabel prompt.</summary>
+    Private Sub CariBarang(ByVal f As frMBARANG, ByVal sCari As String)
+        dlg.OnDialog(Of frmPromptBarang)(Sub(p)
+                                             App.TypeInto(p.txtCari, sCari)
+                                             App.PressKey(p.txtCari, Keys.Enter)
+                                             Assert.That(p.GridView1.RowCount, [Is].EqualTo(1))
+                                             p.GridView1.FocusedRowHandle = 0
+                                             p.cmdOK.PerformClick()
+                                         End Sub)
+        f.cmdTabel.PerformClick()
+    End Sub
+
+    <Test>
+    Public Sub PecahanBarangElektrikDitambahDitolakTanpaInisialDanDihapus()
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('913','PLS.913.','PULSA','UNT',2,'4')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES('913','00001','PULSA TSEL','PN-PLS','4','UNT')")
+        Dim f = Menu(Of frMBARANG)("M4")
+        CariBarang(f, "PULSA TSEL")
+        f.cmdUbah.PerformClick()
+        Assert.That(f.panelPecahan.Visible, [Is].True, "electric credit is sold in fractions")
+        f.txtNilaiPecahan.Value = 10000
+        f.txtHPP.Value = 9800
+        f.SimpleButton3.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Inisial tidak boleh kosong"))
+        f.txtInisial.Text = "K"
+        f.SimpleButton3.PerformClick()
+        Assert.That(Nilai("MPECAHAN", "KLP='913' AND KODE='00001'", "CONCAT(NAMA,'|',PECAHAN,'|',HPP)"), [Is].EqualTo("PULSA TSEL K 10000|10000|9800"))
+        Assert.That(f.txtTracking.Properties.ReadOnly, [Is].True, "tracking is kept while fractions exist")
+        f.GridView2.FocusedRowHandle = 0
+        dlg.Answer(DialogResult.Yes)
+        KlikTombolSel(f.GridView2, f.repDeletePecahan)
+        Assert.That(Ada("MPECAHAN", "KLP='913' AND KODE='00001'"), [Is].False)
+        Assert.That(f.txtTracking.Properties.ReadOnly, [Is].False)
+    End Sub
+
     <Test>
     Public Sub BarangDicariDiubahNamanyaSampaiKeTransaksiDitolakHapusLaluDihapusBesertaPecahannya()
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSATUAN(KODE,NAMA) VALUES('UNT','UNIT')")
@@ -935,14 +970,7 @@ Public Class MasterTests
         CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('910','00001','SAMSUNG A05','PN-A05','1','UNT',1500000,'BC-A05')")
         CELLULAR.ExecuteSQL("INSERT INTO TBELIB(NO_FAKTUR,KLP,KODE,NAMA,QTY,HARGA) VALUES('FB-A05','910','00001','SAMSUNG A05',1,1200000)")
         Dim f = Menu(Of frMBARANG)("M4")
-        dlg.OnDialog(Of frmPromptBarang)(Sub(p)
-                                             App.TypeInto(p.txtCari, "A05")
-                                             App.PressKey(p.txtCari, Keys.Enter)
-                                             Assert.That(p.GridView1.RowCount, [Is].EqualTo(1))
-                                             p.GridView1.FocusedRowHandle = 0
-                                             p.cmdOK.PerformClick()
-                                         End Sub)
-        f.cmdTabel.PerformClick()
+        CariBarang(f, "A05")
         Assert.That(f.txtNama.Text, [Is].EqualTo("SAMSUNG A05"))
         Assert.That(f.txtHJual.Value, [Is].EqualTo(1500000D))
         f.cmdUbah.PerformClick()
