@@ -622,6 +622,7 @@ Partial Module ModulGlobal
             sSQL = sSQL & "  `PERKIRAAN` varchar(10) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `NPERKIRAAN` varchar(100) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `KET` varchar(50) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
+            sSQL = sSQL & "  `KET_BB` varchar(50) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `SUB_PERKIRAAN` varchar(10) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `KET2` varchar(50) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `DC` varchar(1) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
@@ -639,6 +640,7 @@ Partial Module ModulGlobal
             sSQL = sSQL & "  `PERKIRAAN` varchar(10) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `NPERKIRAAN` varchar(100) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `KET` varchar(50) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
+            sSQL = sSQL & "  `KET_BB` varchar(50) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `SUB_PERKIRAAN` varchar(10) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `KET2` varchar(50) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
             sSQL = sSQL & "  `DC` varchar(1) CHARACTER SET utf8 DEFAULT NULL," & vbCrLf
