@@ -545,6 +545,33 @@ Public Class MasterTests
         CariUbahHapus(f, f.txtNama, "MLOGIN", "UID", "NAMA", "UID", "KASIR1", "KASIR PERTAMA")
     End Sub
     <Test>
+    Public Sub GudangUserSemuaGudangMenggantikanYangLainDanTipeBayarnyaDisembunyikan()
+        CELLULAR.ExecuteSQL("INSERT INTO MLOGIN(UID,NAMA,PASS,LVL,POPUP_HP,HARGA_HISTORIS_SN,TIPE_USER) VALUES('GDUSER','USER GUDANG','x','ADMIN',0,0,0)")
+        CELLULAR.ExecuteSQL("INSERT INTO MGUDANG(KODE,NAMA,TIPE) VALUES('GW1','GUDANG USER','0')")
+        CELLULAR.ExecuteSQL("INSERT INTO MTIPEBAYAR(KODE,NAMA,TIPE) VALUES('TBU','KAS USER','1')")
+        ' The list of a user's warehouses is open while MSYSTEM.MLOGIN_GD is 0.
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MLOGIN_GD=0")
+        Dim f = Menu(Of frmMUser)("UUser")
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET MLOGIN_GD=1")
+        Cari(Sub() App.Click(f.cmdTabel), "UID", "GDUSER")
+        f.cmdUbah.PerformClick()
+        f.BackstageViewTabItem1.Selected = True
+        Cari(Sub() App.PressKey(f.txtGD, Keys.F1), "KODE", "GW1")
+        f.SimpleButton3.PerformClick()
+        Assert.That(Nilai("MLOGIN_GD", "UID='GDUSER'", "GROUP_CONCAT(GD)"), [Is].EqualTo("GW1"))
+        Cari(Sub() App.PressKey(f.txtGD, Keys.F1), "KODE", "SG")
+        f.SimpleButton3.PerformClick()
+        Assert.That(Nilai("MLOGIN_GD", "UID='GDUSER'", "GROUP_CONCAT(CONCAT(GD,'|',NAMA))"), [Is].EqualTo("SG|#SEMUA GUDANG#"), "all warehouses replace the others")
+        Cari(Sub() App.PressKey(f.txtGD, Keys.F1), "KODE", "GW1")
+        f.SimpleButton3.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Tidak bisa simpan, karena sudah ada #SEMUA GUDANG#."))
+        f.BackstageViewTabItem2.Selected = True
+        Cari(Sub() f.txtTipeBayar.PerformClick(f.txtTipeBayar.Properties.Buttons(0)), "KODE", "TBU")
+        f.SimpleButton1.PerformClick()
+        Assert.That(Nilai("MLOGIN_TIPEBAYAR", "UID='GDUSER'", "CONCAT(KODE,'|',NAMA)"), [Is].EqualTo("TBU|KAS USER"))
+    End Sub
+
+    <Test>
     Public Sub BarcodeBarangDicentangDanDicetakSebanyakQtyCetak()
         CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('903','00001','CASING','PN-CAS','2','UNT',25000,'BC-CAS')")
         Dim f = Menu(Of FormMBarcode)("M13")
