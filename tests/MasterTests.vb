@@ -991,6 +991,30 @@ Public Class MasterTests
     End Sub
 
     <Test>
+    Public Sub StockBarangDihitungUlangDariPembeliannyaDanDitelusuriBerikutnya()
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('914','AKS.914.','KABEL','UNT',2,'2')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES('914','00001','KABEL TYPE C','PN-TC','2','UNT'),('914','00002','KABEL LIGHTNING','PN-LG','2','UNT')")
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIA(NO_FAKTUR,SUPP,TGL,NETTO) VALUES('FB-TC','S01',CURDATE(),60000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIB(NO_FAKTUR,KLP,KODE,NAMA,GD,TRACKING,QTY,HARGA) VALUES('FB-TC','914','00001','KABEL TYPE C','G9','2',6,10000)")
+        CELLULAR.ExecuteSQL("INSERT INTO MGUDANGDETIL(GD,KLP,KODE,STOCK) VALUES('G9','914','00001',99)")
+        Dim f = Menu(Of frMBARANG)("M4")
+        f.cmdRefreshStock.PerformClick()
+        f.SimpleButton2.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Kel. Barang tidak boleh kosong..."))
+        f.txtKelBrg.Text = "914"
+        f.txtKodeBrg.Text = "00001"
+        f.SimpleButton2.PerformClick()
+        Assert.That(dlg.LastMessage, [Is].EqualTo("Proses Selesai"))
+        Assert.That(Nilai("MGUDANGDETIL", "GD='G9' AND KLP='914' AND KODE='00001'", "STOCK"), [Is].EqualTo("6"), "the stock is counted again from the purchase")
+
+        CariBarang(f, "TYPE C")
+        f.cmdNext.PerformClick()
+        Assert.That(f.txtNama.Text, [Is].EqualTo("KABEL LIGHTNING"))
+        f.cmdPrev.PerformClick()
+        Assert.That(f.txtNama.Text, [Is].EqualTo("KABEL TYPE C"))
+    End Sub
+
+    <Test>
     Public Sub BarangDicariDiubahNamanyaSampaiKeTransaksiDitolakHapusLaluDihapusBesertaPecahannya()
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSATUAN(KODE,NAMA) VALUES('UNT','UNIT')")
         CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('910','HP.910.','SAMSUNG','UNT',2,'1')")
