@@ -22,6 +22,9 @@ Public Class MasterTests
     Public Sub Selesai()
         ' The switches go back to the start rows' values, so later fixtures see a new install.
         CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET AD9='0',AD12='0',AD13='0'")
+        ' So do the items: those of the groups 901 to 988 that these tests made go, so that a later
+        ' fixture's item prompt lists its own items only.
+        CELLULAR.ExecuteSQL("DELETE FROM MBARANG WHERE KLP BETWEEN '901' AND '988'")
     End Sub
 
     <SetUp>
