@@ -42,12 +42,11 @@ Public Class Dialogs
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
-        ' A dialog that closed may show again (ShowDialog hides the program's default instances).
-        lHandled.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
+        lHandled.RemoveWhere(Function(f) f.IsDisposed)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If lHandled.Contains(f) OrElse Not f.Visible Then Continue For
             If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
-                lHandled.Add(f)
+                Handled(f)
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 If qAnswers.Count > 0 Then
                     f.DialogResult = qAnswers.Dequeue()
@@ -58,7 +57,7 @@ Public Class Dialogs
                     buttons(CInt(eDefault) \ 256).PerformClick()
                 End If
             ElseIf f.Modal AndAlso dHandlers.ContainsKey(f.GetType()) Then
-                lHandled.Add(f)
+                Handled(f)
                 Answered.Add(f)
                 ' The handler runs from the message loop, not inside this tick (a timer does not tick
                 ' again while its handler runs), so that the boxes its clicks open are answered too.
@@ -66,6 +65,20 @@ Public Class Dialogs
                 f.BeginInvoke(New MethodInvoker(Sub() Answer(f, act)))
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Marks a form as answered until it hides: a dialog that closes may show again at once
+    ''' (ShowDialog hides the program's default instances), sooner than the next tick.
+    ''' </summary>
+    Private Sub Handled(ByVal f As Form)
+        lHandled.Add(f)
+        RemoveHandler f.VisibleChanged, AddressOf Hidden
+        AddHandler f.VisibleChanged, AddressOf Hidden
+    End Sub
+
+    Private Sub Hidden(ByVal sender As Object, ByVal e As EventArgs)
+        If Not DirectCast(sender, Form).Visible Then lHandled.Remove(DirectCast(sender, Form))
     End Sub
 
     ''' <summary>
