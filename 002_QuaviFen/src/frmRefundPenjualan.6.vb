@@ -140,12 +140,13 @@ Partial Public Class frmRefundPenjualan
     End Function
 
     Private Sub reLookNama_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles reLookNama.ButtonClick
-
+        PromptBRG()
     End Sub
 
     Private Sub reLookNama_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles reLookNama.KeyDown
         Select Case e.KeyCode
             Case Keys.F1
+                PromptBRG()
         End Select
     End Sub
     ''' <summary>
