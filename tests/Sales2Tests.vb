@@ -6,8 +6,8 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' redemption, customer note offsets, the tools that change a transaction's customer, salesman or
 ''' netto, the IMEI list of sales and the POS recap, run from the main window's menu. The fixture
 ''' seeds a warehouse, two customers, two salesmen, a phone counted by serial (T-IMEI-01..06 at
-''' cost 1,500,000) and a charger (20 at cost 30,000), and a sale (TJ-1) of T-IMEI-01, T-IMEI-02
-''' and two chargers to TC01.
+''' cost 1,500,000) and a charger (20 at cost 30,000), a sale (TJ-1) of T-IMEI-01..03 and two
+''' chargers to TC01, and a service return (TR2-1) of T-RET-01 from TC01.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
 Public Class Sales2Tests
@@ -27,13 +27,13 @@ Public Class Sales2Tests
             "INSERT INTO TPERSEDIAANAWALA(NO_FAKTUR,TGL,CABANG,SUPP) VALUES('TAW-1',NOW() - INTERVAL 3 DAY,'00','TSP')",
             "INSERT INTO TPERSEDIAANAWALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,SISA_T2,INPOS) VALUES('TAW-1','TLS','T0001',1,'Phone T','TG1',6,1500000,9000000,6,'2000020001'),('TAW-1','TLS','T0002',2,'Charger T','TG1',20,30000,600000,20,'2000020002')",
             "INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,SALESMAN,NETTO,JFORM,CABANG) VALUES('TJ-1',NOW() - INTERVAL 1 DAY,NOW(),NOW() + INTERVAL 30 DAY,30,'TC01','TS1',4100000,'1','00')",
-            "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,POIN) VALUES('TJ-1','TLS','T0001',1,'Phone T','TG1',2,'UNIT',2000000,4000000,40),('TJ-1','TLS','T0002',2,'Charger T','TG1',2,'PCS',50000,100000,10)",
+            "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,POIN) VALUES('TJ-1','TLS','T0001',1,'Phone T','TG1',3,'UNIT',2000000,6000000,40),('TJ-1','TLS','T0002',2,'Charger T','TG1',2,'PCS',50000,100000,10)",
             "INSERT INTO TRETURJUAL2A(NO_FAKTUR,TGL,PELANGGAN,SALESMAN,CABANG) VALUES('TR2-1',NOW() - INTERVAL 1 DAY,'TC01','TS1','00')",
             "INSERT INTO TRETURJUAL2B(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA) VALUES('TR2-1','TLS','T0001',1,'Phone T','TG1',1,'UNIT',1800000)",
             "INSERT INTO TRETURJUAL2C(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,KERUSAKAN,KIRIM_SUPPLIER,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'T-RET-01','Mati total','N','2002020001' FROM TRETURJUAL2B WHERE NO_FAKTUR='TR2-1'")
         For i As Integer = 1 To 6
             ServiceTests.RunSQL("INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'TAW-1',RECNUM,KLP,KODE,'T-IMEI-0" & i & "','200002000" & i & "' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='TAW-1' AND KODE='T0001'")
-            If i <= 2 Then ServiceTests.RunSQL("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'T-IMEI-0" & i & "','200102000" & i & "' FROM TJUALB WHERE NO_FAKTUR='TJ-1' AND KODE='T0001'")
+            If i <= 3 Then ServiceTests.RunSQL("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'T-IMEI-0" & i & "','200102000" & i & "' FROM TJUALB WHERE NO_FAKTUR='TJ-1' AND KODE='T0001'")
             ModuleProject.UpdateStatusAkhirSN("T-IMEI-0" & i)
         Next
         ModuleProject.UpdateStatusAkhirSN("T-RET-01")
@@ -128,7 +128,7 @@ Public Class Sales2Tests
         App.TypeInto(f.txtPelanggan_d, "TC01")
         App.Click(f.SimpleButton1)
         Dim sSN = Enumerable.Range(0, f.GridView6.RowCount).Select(Function(i) f.GridView6.GetRowCellValue(i, "SN").ToString & "/" & f.GridView6.GetRowCellValue(i, "PELANGGAN").ToString & "/" & f.GridView6.GetRowCellValue(i, "SALESMAN").ToString)
-        Assert.That(sSN, [Is].EquivalentTo({"T-IMEI-01/Toko Lima/Adi", "T-IMEI-02/Toko Lima/Adi"}))
+        Assert.That(sSN, [Is].EquivalentTo({"T-IMEI-01/Toko Lima/Adi", "T-IMEI-02/Toko Lima/Adi", "T-IMEI-03/Toko Lima/Adi"}))
     End Sub
 
     <Test>
@@ -163,15 +163,36 @@ Public Class Sales2Tests
                                       End Sub)
         App.Click(f.cmdSimpan)
         Assert.That(sStatus, [Does].Contain("T-IMEI-02").And.Contain("PENJUALAN").And.Contain("TJ-1"), "a serial already sold is no replacement: its status is shown")
-        App.TypeInto(f.txtSNPengganti, "T-IMEI-03")
+        App.TypeInto(f.txtSNPengganti, "T-IMEI-04")
         f.txtHarga2.Value = 2100000
         App.Click(f.cmdSimpan)
 
-        Assert.That(ServiceTests.Scalar("SELECT CONCAT(SN_LAMA,'/',FAKTUR_BELI,'/',PELANGGAN,'/',SN2,'/',GD2,'/',HARGA2) FROM TTUKARSNJUAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("T-IMEI-01/TJ-1/TC01/T-IMEI-03/TG1/2100000"), String.Join("|", d.Messages))
-        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(SN,':',MK,JFORM) ORDER BY SN) FROM STATUS_SN WHERE SN IN ('T-IMEI-01','T-IMEI-03')"), [Is].EqualTo("T-IMEI-01:M6,T-IMEI-03:KE"))
+        Assert.That(ServiceTests.Scalar("SELECT CONCAT(SN_LAMA,'/',FAKTUR_BELI,'/',PELANGGAN,'/',SN2,'/',GD2,'/',HARGA2) FROM TTUKARSNJUAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("T-IMEI-01/TJ-1/TC01/T-IMEI-04/TG1/2100000"), String.Join("|", d.Messages))
+        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(SN,':',MK,JFORM) ORDER BY SN) FROM STATUS_SN WHERE SN IN ('T-IMEI-01','T-IMEI-04')"), [Is].EqualTo("T-IMEI-01:M6,T-IMEI-04:KE"))
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton2)
-        Assert.That(Cetakan("FTukarSNJual"), [Does].Contain(sFaktur).And.Contain("T-IMEI-03"))
+        Assert.That(Cetakan("FTukarSNJual"), [Does].Contain(sFaktur).And.Contain("T-IMEI-04"))
+    End Sub
+
+    <Test>
+    Public Sub DeletingASwapPutsBothSerialsBackAndLogsThem()
+        Dim f = Menu(Of frmTukarSNJual)("T6")
+        App.Click(f.cmdTambah)
+        Dim sFaktur = f.txtFaktur.Text
+        App.TypeInto(f.txtSNLama, "T-IMEI-02")
+        App.TypeInto(f.txtGD2, "TG1")
+        App.TypeInto(f.txtSNPengganti, "T-IMEI-05")
+        App.Click(f.cmdSimpan)
+        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(SN,':',MK,JFORM) ORDER BY SN) FROM STATUS_SN WHERE SN IN ('T-IMEI-02','T-IMEI-05')"), [Is].EqualTo("T-IMEI-02:M6,T-IMEI-05:KE"))
+        f.Close()
+
+        f = Menu(Of frmTukarSNJual)("T6")
+        d.OnDialog(Of frmPrompt)(Sub(p) PilihPrompt(p, "NO_FAKTUR", sFaktur))
+        App.Click(f.cmdTabel)
+        App.Click(f.cmdHapus)
+        Assert.That(ServiceTests.Scalar("SELECT COUNT(*) FROM TTUKARSNJUAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("0"))
+        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(SN,':',MK,JFORM,':',BUKTI) ORDER BY SN) FROM STATUS_SN WHERE SN IN ('T-IMEI-02','T-IMEI-05')"), [Is].EqualTo("T-IMEI-02:KC:TJ-1,T-IMEI-05:M1:TAW-1"))
+        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(SN ORDER BY SN) FROM DELETE_SN WHERE BUKTI='" & sFaktur & "'"), [Is].EqualTo("T-IMEI-02,T-IMEI-05"))
     End Sub
 
     ' ---- refunds and their requests (frmPengajuanRefundJual, frmRefundPenjualan) -----------------
@@ -216,6 +237,29 @@ Public Class Sales2Tests
         Assert.That(Cetakan("FRefundPenjualan"), [Does].Contain(sNota).And.Contain("Charger T").And.Contain("20,000"))
     End Sub
 
+    <Test>
+    Public Sub RefundOfAPhoneTakesOnlyAnImeiSoldToTheCustomerAndRepricesIt()
+        Dim f = Menu(Of frmRefundPenjualan)("T10")
+        App.Click(f.cmdTambah)
+        Dim sNota = f.txtNota.Text
+        App.TypeInto(f.txtPelanggan, "TC01")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        d.OnDialog(Of frmNewSN)(Sub(sn)
+                                    For Each s As String In {"T-IMEI-06", "T-IMEI-03"}
+                                        App.TypeInto(sn.txtSerial, s)
+                                        App.PressKey(sn.txtSerial, Keys.Enter)
+                                    Next
+                                    App.Click(sn.cmdClose)
+                                End Sub)
+        Barang(f.GridView1, "T0001", 1900000, 1)
+        App.Click(f.cmdSimpan)
+
+        Assert.That(d.Messages, [Has].Member("Serial Number bukan dari Pelanggan Toko Lima"), "an IMEI in stock was never sold to the customer")
+        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(C.SN) FROM TREFUNDJUALC C WHERE C.NO_NOTA='" & sNota & "'"), [Is].EqualTo("T-IMEI-03"))
+        Assert.That(ServiceTests.Scalar("SELECT CONCAT(QTY,'@',HARGA_LAMA,'-',HARGA,'=',TOTAL) FROM TREFUNDJUALB WHERE NO_NOTA='" & sNota & "'"), [Is].EqualTo("1@2000000-1900000=100000"))
+        Assert.That(ServiceTests.Scalar("SELECT CONCAT(MK,JFORM,'/',BUKTI,'/',HARGA) FROM STATUS_SN WHERE SN='T-IMEI-03'"), [Is].EqualTo("KH/" & sNota & "/1900000"))
+    End Sub
+
     ' ---- trade-in (frmTukarTambah) -------------------------------------------------------------------
 
     <Test>
@@ -248,6 +292,32 @@ Public Class Sales2Tests
         App.Click(f.SimpleButton2)
         App.Click(f.SimpleButton5)
         Assert.That(Cetakan("FTukarTambah"), [Does].Contain(sFaktur).And.Contain("Charger T"))
+    End Sub
+
+    <Test>
+    Public Sub TradeInOfPhonesTakesTheCustomersImeiInAndAnImeiFromStockOut()
+        Dim f = Menu(Of frmTukarTambah)("BarButtonItem146")
+        App.Click(f.cmdTambah)
+        Dim sFaktur = f.txtFaktur.Text
+        App.TypeInto(f.txtSupp, "TSP")
+        App.TypeInto(f.txtPelanggan, "TC01")
+        App.TypeInto(f.txtSalesman, "TS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        For Each sSN As String In {"T-TT-01", "T-IMEI-06"}
+            d.OnDialog(Of frmNewSN)(Sub(sn)
+                                        App.TypeInto(sn.txtSerial, sSN)
+                                        App.PressKey(sn.txtSerial, Keys.Enter)
+                                        App.Click(sn.cmdClose)
+                                    End Sub)
+            If sSN = "T-IMEI-06" Then f.XtraTabControl1.SelectedTabPage = f.XtraTabPage2
+            Barang(If(sSN = "T-TT-01", f.GridView1, f.GridView2), "T0001", If(sSN = "T-TT-01", 1200000, 2000000), 1, "TG1")
+        Next
+        App.TypeInto(f.txtTerima, "TK")
+        f.txtNilaiTerima.Value = 800000
+        App.Click(f.cmdSimpan)
+
+        Assert.That(ServiceTests.Scalar("SELECT CONCAT(TOTAL_MASUK,'/',TOTAL_KELUAR,'/',NILAI_TERIMA) FROM TTUKARTAMBAHA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1200000/2000000/800000"), String.Join("|", d.Messages))
+        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(SN,':',MK,JFORM,':',BUKTI) ORDER BY SN) FROM STATUS_SN WHERE SN IN ('T-TT-01','T-IMEI-06')"), [Is].EqualTo("T-IMEI-06:KG:" & sFaktur & ",T-TT-01:M8:" & sFaktur))
     End Sub
 
     ' ---- point redemption (frmPengambilanPoin) ----------------------------------------------------
