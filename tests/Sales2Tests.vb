@@ -175,7 +175,7 @@ Public Class Sales2Tests
     End Sub
 
     <Test>
-    Public Sub DeletingASwapPutsBothSerialsBackAndLogsThem()
+    Public Sub DeletingASwapWaitsForItsLockThenPutsBothSerialsBackAndLogsThem()
         Dim f = Menu(Of frmTukarSNJual)("T6")
         App.Click(f.cmdTambah)
         Dim sFaktur = f.txtFaktur.Text
@@ -189,6 +189,11 @@ Public Class Sales2Tests
         f = Menu(Of frmTukarSNJual)("T6")
         d.OnDialog(Of frmPrompt)(Sub(p) PilihPrompt(p, "NO_FAKTUR", sFaktur))
         App.Click(f.cmdTabel)
+        ServiceTests.RunSQL("UPDATE TTUKARSNJUAL SET LOCKED='Y' WHERE NO_FAKTUR='" & sFaktur & "'")
+        d.OnDialog(Of frmAuthorized)(Sub(a) App.Click(a.SimpleButton1))
+        App.Click(f.cmdHapus)
+        Assert.That(ServiceTests.Scalar("SELECT COUNT(*) FROM TTUKARSNJUAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"), "a locked swap stays without an authorisation")
+        ServiceTests.RunSQL("UPDATE TTUKARSNJUAL SET LOCKED='' WHERE NO_FAKTUR='" & sFaktur & "'")
         App.Click(f.cmdHapus)
         Assert.That(ServiceTests.Scalar("SELECT COUNT(*) FROM TTUKARSNJUAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("0"))
         Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(SN,':',MK,JFORM,':',BUKTI) ORDER BY SN) FROM STATUS_SN WHERE SN IN ('T-IMEI-02','T-IMEI-05')"), [Is].EqualTo("T-IMEI-02:KC:TJ-1,T-IMEI-05:M1:TAW-1"))
