@@ -350,6 +350,9 @@ Public Class Sales2Tests
 
         Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(PELANGGAN,'/',NPELANGGAN,'/',POIN)) FROM TAMBILPOINB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("TC01/Toko Lima/30"))
         Assert.That(ModuleProject.GetPoinPelanggan("TC01"), [Is].EqualTo(20))
+        App.Click(f.cmdHapus)
+        Assert.That(d.LastMessage, [Is].EqualTo("Hapus Detil poin dahulu."), "a voucher with lines is not deleted")
+        Assert.That(ServiceTests.Scalar("SELECT COUNT(*) FROM TAMBILPOINA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"))
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FAmbilPoin"), [Does].Contain(sFaktur).And.Contain("Toko Lima"))
