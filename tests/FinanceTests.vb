@@ -66,6 +66,34 @@ Public Class FinanceTests
     End Sub
 
     <Test>
+    Public Sub CashReceiptIsDeletedOnlyByALevelTheSettingsName()
+        Dim f = Menu(Of frmKasMasuk)("T23")
+        Dim dKas = GetSaldoTipeBayar("Y1")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtTipeBayar, "Y1")
+        Perincian("Setoran salah", 700000)
+        App.Click(f.SimpleButton1)
+        App.Click(f.cmdSimpan)
+        Dim sFaktur = f.txtFaktur.Text
+        Tunggu()
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", sFaktur))
+        App.Click(f.cmdTabel)
+        Assert.That(f.txtSaldo.Value, [Is].EqualTo(700000))
+        Try
+            d.Answer(DialogResult.Yes, DialogResult.Yes)
+            App.Click(f.cmdHapus)
+            Assert.That(d.LastMessage, [Is].EqualTo("Hanya level yang di daftarkan di parameter system yang bisa hapus data."))
+            ExecuteSQLParam("UPDATE MSYSTEM SET AUTHORIZED=@p0", iLevelUser)
+            d.Answer(DialogResult.Yes, DialogResult.Yes)
+            App.Click(f.cmdHapus)
+        Finally
+            ExecuteSQLParam("UPDATE MSYSTEM SET AUTHORIZED=''")
+        End Try
+        Assert.That(Nilai("SELECT COUNT(*) FROM TKASDETIL WHERE JFORM='1' AND NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(0), String.Join(" | ", d.Messages))
+        Assert.That(GetSaldoTipeBayar("Y1"), [Is].EqualTo(dKas))
+    End Sub
+
+    <Test>
     Public Sub CashPaymentTakesNoMoreThanThePaymentTypeHolds()
         Dim f = Menu(Of frmKasKeluar)("T24")
         App.Click(f.cmdTambah)
@@ -289,5 +317,68 @@ Public Class FinanceTests
         Assert.That(f.txtTotalBayar.Value, [Is].EqualTo(150000))
         Assert.That(f.txtSisa.Value, [Is].EqualTo(250000))
         Assert.That(f.txtStatus.Text, [Is].EqualTo("BELUM LUNAS"))
+    End Sub
+    ''' <summary>Focuses the layout row of that text and deletes it, answering Yes.</summary>
+    Private Sub HapusBaris(ByVal f As frmFormLabaRugi, ByVal sKet As String)
+        For i = 0 To f.GridView1.RowCount - 1
+            If f.GridView1.GetRowCellValue(i, "KET").ToString = sKet Then f.GridView1.FocusedRowHandle = i
+        Next
+        d.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+    End Sub
+
+    <Test>
+    Public Sub ProfitAndLossLayoutPutsAnAccountAndATotalAfterTheFocusedRow()
+        Dim f = Menu(Of frmFormLabaRugi)("BarButtonItem189")
+        App.Click(f.cmdTotal)
+        Assert.That(d.LastMessage, [Is].EqualTo("Isi keterangan, dari dan sampai perkiraan total dahulu."))
+
+        Dim iUrut2 = If(f.GridView1.RowCount = 0, 0, CInt(f.GridView1.GetRowCellValue(0, "URUT2")))
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "41010000"))
+        App.Click(f.cmdPerkiraan)
+        App.TypeInto(f.txtKet, "TOTAL FN")
+        App.TypeInto(f.txtDari, "41000000")
+        App.TypeInto(f.txtSampai, "41999999")
+        App.Click(f.cmdTotal)
+        Dim b = Baris("SELECT KODE,URUT2,DARI FROM MFORMLABARUGI WHERE KODE IN ('41010000','TOTAL') AND URUT2>@p0 ORDER BY URUT2", iUrut2)
+        Assert.That(b.Rows.Count, [Is].EqualTo(2), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("URUT2"), [Is].EqualTo(iUrut2 + 1))
+        Assert.That(b.Rows(1)("URUT2"), [Is].EqualTo(iUrut2 + 2))
+
+        HapusBaris(f, "TOTAL FN")
+        HapusBaris(f, CStr(Nilai("SELECT KET FROM MPERKIRAAN WHERE KODE='41010000'")))
+        Assert.That(Nilai("SELECT COUNT(*) FROM MFORMLABARUGI WHERE KODE IN ('41010000','TOTAL')"), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub BalanceSheetLayoutKeepsItsOwnRows()
+        Dim f = Menu(Of frmFormNeraca)("BarButtonItem188")
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "11020000"))
+        App.Click(f.cmdPerkiraan)
+        Assert.That(Nilai("SELECT COUNT(*) FROM MFORMNERACA WHERE KODE='11020000'"), [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT COUNT(*) FROM MFORMLABARUGI WHERE KODE='11020000'"), [Is].EqualTo(0))
+        HapusBaris(f, "KAS KECIL-TOKO")
+        Assert.That(Nilai("SELECT COUNT(*) FROM MFORMNERACA WHERE KODE='11020000'"), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub LedgerSettingsKeepTheProfitAccountsChosenFromDetailAccounts()
+        Dim sLama = Baris("SELECT LR_BERJALAN,LR_DITAHAN FROM MSYSTEM").Rows(0)
+        Try
+            Dim f = Menu(Of frmParSysGL)("BarButtonItem208")
+            Dim sAkun As New List(Of String)
+            d.OnDialog(Of frmPrompt)(Sub(pr)
+                                          sAkun.AddRange(Enumerable.Range(0, pr.GridView1.RowCount).Select(Function(i) pr.GridView1.GetRowCellValue(i, "KODE").ToString))
+                                          PilihPrompt(pr, "KODE", "11980000")
+                                      End Sub)
+            f.txtLRDitahan.PerformClick(f.txtLRDitahan.Properties.Buttons(0))
+            Assert.That(sAkun, Has.No.Member("11000000"))
+            Assert.That(f.txtNamaLRDitahan.Text, [Is].EqualTo("SELISIH KAS"))
+            App.Click(f.cmdSimpan)
+            Assert.That(d.LastMessage, [Is].EqualTo("Data telah disimpan."))
+            Assert.That(Nilai("SELECT LR_DITAHAN FROM MSYSTEM"), [Is].EqualTo("11980000"))
+        Finally
+            ExecuteSQLParam("UPDATE MSYSTEM SET LR_BERJALAN=@p0,LR_DITAHAN=@p1", sLama("LR_BERJALAN"), sLama("LR_DITAHAN"))
+        End Try
     End Sub
 End Class

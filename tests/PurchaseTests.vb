@@ -39,9 +39,26 @@ Friend Module Layar
         ok.PerformClick()
     End Sub
 
-    ''' <summary>Picks a row of the program's prompt (frmPrompt) and confirms it with its OK button.</summary>
+    ''' <summary>
+    ''' Picks a row of the program's prompt (frmPrompt) and confirms it with its OK button. The prompt's
+    ''' Load lets messages run before it reads its rows, so a timer waits for the row without holding
+    ''' that Load up; a row that does not come within 20 s closes the prompt unpicked.
+    ''' </summary>
     Public Sub PilihPrompt(ByVal f As frmPrompt, ByVal sField As String, ByVal sValue As String)
-        Pilih(f.GridView1, sField, sValue, f.SimpleButton1)
+        Dim t As New Timer With {.Interval = 50}
+        Dim dSampai As Date = Now.AddSeconds(20)
+        AddHandler t.Tick, Sub()
+                               Dim bAda = Not f.IsDisposed AndAlso f.GridView1.Columns.ColumnByFieldName(sField) IsNot Nothing AndAlso
+                                   Enumerable.Range(0, f.GridView1.RowCount).Any(Function(i) CStr(f.GridView1.GetRowCellValue(i, sField)) = sValue)
+                               If Not bAda AndAlso Now < dSampai AndAlso Not f.IsDisposed Then Return
+                               t.Dispose()
+                               If bAda Then
+                                   Pilih(f.GridView1, sField, sValue, f.SimpleButton1)
+                               ElseIf Not f.IsDisposed Then
+                                   f.Close()
+                               End If
+                           End Sub
+        t.Start()
     End Sub
 
     Public Function Baris(ByVal sSql As String, ByVal ParamArray oNilai() As Object) As DataTable
@@ -195,6 +212,20 @@ Public Class PurchaseTests
         App.Click(p.cmdCetak)
         App.Click(p.SimpleButton2)
         Assert.That(Cetakan("FPembayaran"), [Does].Contain(p.txtVoucher.Text).And.Contain(sFaktur).And.Contain("400,000"))
+    End Sub
+
+    <Test>
+    Public Sub APaidInvoiceIsLookedUpButNotDeleted()
+        Dim sFaktur = Beli("PFH", "35PF0000000121")
+        Bayar(sFaktur, 100000)
+        Dim p = App.FindForm(Of frmPembelian)()
+        Tunggu()
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", sFaktur))
+        App.Click(p.cmdTabel)
+        Assert.That(p.txtFaktur.Text, [Is].EqualTo(sFaktur))
+        App.Click(p.cmdHapus)
+        Assert.That(d.LastMessage, [Does].StartWith("Transaksi '" & sFaktur & "' tidak bisa di hapus karena sudah ada pembayaran."))
+        Assert.That(Nilai("SELECT COUNT(*) FROM TBELIA WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(1))
     End Sub
 
     <Test>

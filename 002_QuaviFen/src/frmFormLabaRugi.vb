@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Layout of the GL profit and loss report (MFORMLABARUGI), which frmLapGLLabaRugi prints in the
 ''' order URUT1 (group), URUT2 (place in the group). A row is an account copied from MPERKIRAAN, a
@@ -10,37 +8,9 @@ Imports MySql.Data.MySqlClient
 Public Class frmFormLabaRugi
     Protected sTabel As String = "MFORMLABARUGI"
 
-    ''' <summary>
-    ''' Runs one statement behind OpenConnection's licence and connection checks, with its values as
-    ''' parameters, and returns the rows it selects (none for other statements). Nothing means the
-    ''' connection was refused or the statement failed, and the reason has been shown.
-    ''' </summary>
-    Private Function RunSQL(ByVal sQuery As String, ByVal ParamArray oParams() As MySqlParameter) As DataTable
-        Dim ResultStr() As String = OpenConnection().Split(";"c)
-        Select Case ResultStr(0)
-            Case "0", "1"
-                MsgBox(ResultStr(1))
-                Return Nothing
-        End Select
-        Try
-            Using cmd As New MySqlCommand(sQuery, CN)
-                cmd.Parameters.AddRange(oParams)
-                Using da As New MySqlDataAdapter(cmd)
-                    Dim dt As New DataTable
-                    da.Fill(dt)
-                    Return dt
-                End Using
-            End Using
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
-            Return Nothing
-        Finally
-            CN.Close()
-        End Try
-    End Function
-
     Private Sub RefreshGrid()
-        grdGrid.DataSource = RunSQL("SELECT URUT1,URUT2,KODE,KET,I_LEVEL,DARI,SAMPAI FROM " & sTabel & " ORDER BY URUT1,URUT2")
+        Dim ds As DataSet = GetDataSetParam(sTabel, "SELECT URUT1,URUT2,KODE,KET,I_LEVEL,DARI,SAMPAI FROM " & sTabel & " ORDER BY URUT1,URUT2")
+        If ds IsNot Nothing Then grdGrid.DataSource = ds.Tables(sTabel)
     End Sub
 
     Private Function FocusedUrut(ByVal sField As String) As Integer
@@ -59,7 +29,7 @@ Public Class frmFormLabaRugi
         End If
         iUrut1 = FocusedUrut("URUT1")
         iUrut2 = FocusedUrut("URUT2") + 1
-        Return RunSQL("UPDATE " & sTabel & " SET URUT2=URUT2+1 WHERE URUT1=@URUT1 AND URUT2>=@URUT2", New MySqlParameter("@URUT1", iUrut1), New MySqlParameter("@URUT2", iUrut2)) IsNot Nothing
+        Return ExecuteSQLParam("UPDATE " & sTabel & " SET URUT2=URUT2+1 WHERE URUT1=@p0 AND URUT2>=@p1", iUrut1, iUrut2) >= 0
     End Function
 
     Private Sub frmFormLabaRugi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -78,10 +48,9 @@ Public Class frmFormLabaRugi
                           New String() {"KODE"}, New Integer() {300, 120, 60}, New Boolean() {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then Exit Sub
         Dim iUrut1, iUrut2 As Integer
         If Not MakeRoom(iUrut1, iUrut2) Then Exit Sub
-        RunSQL("INSERT INTO " & sTabel & "(KODE,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,KEUANGAN,SALDO_NORMAL,SUB_PERKIRAAN,DARI,SAMPAI,URUT1,URUT2) " &
+        ExecuteSQLParam("INSERT INTO " & sTabel & "(KODE,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,KEUANGAN,SALDO_NORMAL,SUB_PERKIRAAN,DARI,SAMPAI,URUT1,URUT2) " &
                "SELECT KODE,IFNULL(KET,''),IFNULL(TIPE,''),IFNULL(I_LEVEL,''),IFNULL(LEVEL1,''),IFNULL(LEVEL2,''),IFNULL(LEVEL3,''),IFNULL(LEVEL4,''),IFNULL(LEVEL5,''),IFNULL(LEVEL6,'')," &
-               "IFNULL(KEUANGAN,''),IFNULL(SALDO_NORMAL,''),IFNULL(SUB_PERKIRAAN,''),'','',@URUT1,@URUT2 FROM MPERKIRAAN WHERE KODE=@KODE",
-               New MySqlParameter("@KODE", sValues(1)), New MySqlParameter("@URUT1", iUrut1), New MySqlParameter("@URUT2", iUrut2))
+               "IFNULL(KEUANGAN,''),IFNULL(SALDO_NORMAL,''),IFNULL(SUB_PERKIRAAN,''),'','',@p1,@p2 FROM MPERKIRAAN WHERE KODE=@p0", sValues(1), iUrut1, iUrut2)
         RefreshGrid()
     End Sub
 
@@ -96,10 +65,9 @@ Public Class frmFormLabaRugi
         End If
         Dim iUrut1, iUrut2 As Integer
         If Not MakeRoom(iUrut1, iUrut2) Then Exit Sub
-        RunSQL("INSERT INTO " & sTabel & "(KODE,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,KEUANGAN,SALDO_NORMAL,SUB_PERKIRAAN,DARI,SAMPAI,URUT1,URUT2) " &
-               "VALUES ('TOTAL',@KET,'0',@I_LEVEL,'','','','','','','','','',@DARI,@SAMPAI,@URUT1,@URUT2)",
-               New MySqlParameter("@KET", txtKet.Text), New MySqlParameter("@I_LEVEL", CInt(txtLevel.Value).ToString), New MySqlParameter("@DARI", txtDari.Text),
-               New MySqlParameter("@SAMPAI", txtSampai.Text), New MySqlParameter("@URUT1", iUrut1), New MySqlParameter("@URUT2", iUrut2))
+        ExecuteSQLParam("INSERT INTO " & sTabel & "(KODE,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,KEUANGAN,SALDO_NORMAL,SUB_PERKIRAAN,DARI,SAMPAI,URUT1,URUT2) " &
+               "VALUES ('TOTAL',@p0,'0',@p1,'','','','','','','','','',@p2,@p3,@p4,@p5)",
+               txtKet.Text, CInt(txtLevel.Value).ToString, txtDari.Text, txtSampai.Text, iUrut1, iUrut2)
         txtKet.Text = ""
         txtDari.Text = ""
         txtSampai.Text = ""
@@ -118,7 +86,7 @@ Public Class frmFormLabaRugi
     Private Sub cmdHapus_Click(sender As Object, e As EventArgs) Handles cmdHapus.Click
         If GridView1.RowCount = 0 Then Exit Sub
         If MsgBox("Baris '" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KET").ToString & "' akan di hapus?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") <> MsgBoxResult.Yes Then Exit Sub
-        RunSQL("DELETE FROM " & sTabel & " WHERE URUT1=@URUT1 AND URUT2=@URUT2", New MySqlParameter("@URUT1", FocusedUrut("URUT1")), New MySqlParameter("@URUT2", FocusedUrut("URUT2")))
+        ExecuteSQLParam("DELETE FROM " & sTabel & " WHERE URUT1=@p0 AND URUT2=@p1", FocusedUrut("URUT1"), FocusedUrut("URUT2"))
         RefreshGrid()
     End Sub
 

@@ -218,32 +218,15 @@ Partial Public Class frmJurnalUmum
     ''' the user and a print count of 0; later saves rewrite the branch, reference and date.
     ''' </summary>
     Private Sub SimpanData()
-        Dim ResultStr() As String = OpenConnection().Split(";"c)
-        Select Case ResultStr(0)
-            Case "0", "1"
-                MsgBox(ResultStr(1))
-                Return
-        End Select
-        Try
-            Using cmd As New MySqlCommand("SELECT COUNT(*) FROM TJURNALUMUMA WHERE VOUCHER=@VOUCHER", CN)
-                cmd.Parameters.AddWithValue("@VOUCHER", txtVoucher.Text)
-                cmd.Parameters.AddWithValue("@CABANG", txtToko.Text)
-                cmd.Parameters.AddWithValue("@NCABANG", txtNamaToko.Text)
-                cmd.Parameters.AddWithValue("@REF", txtRef.Text)
-                cmd.Parameters.AddWithValue("@TGL", dtTgl.DateTime.Date)
-                cmd.Parameters.AddWithValue("@USER_NAME", sUserName)
-                If CInt(cmd.ExecuteScalar()) = 0 Then
-                    cmd.CommandText = "INSERT INTO TJURNALUMUMA(CABANG,NCABANG,VOUCHER,REF,TGL,TGL_INPUT,USER_NAME,ICETAK) VALUES (@CABANG,@NCABANG,@VOUCHER,@REF,@TGL,NOW(),@USER_NAME,0)"
-                Else
-                    cmd.CommandText = "UPDATE TJURNALUMUMA SET CABANG=@CABANG,NCABANG=@NCABANG,REF=@REF,TGL=@TGL,LOE=NOW() WHERE VOUCHER=@VOUCHER"
-                End If
-                cmd.ExecuteNonQuery()
-            End Using
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            CN.Close()
-        End Try
+        Dim ds As DataSet = GetDataSetParam("TJURNALUMUMA", "SELECT VOUCHER FROM TJURNALUMUMA WHERE VOUCHER=@p0", txtVoucher.Text)
+        If ds Is Nothing Then Exit Sub
+        If ds.Tables("TJURNALUMUMA").Rows.Count = 0 Then
+            ExecuteSQLParam("INSERT INTO TJURNALUMUMA(VOUCHER,CABANG,NCABANG,REF,TGL,TGL_INPUT,USER_NAME,ICETAK) VALUES (@p0,@p1,@p2,@p3,@p4,NOW(),@p5,0)",
+                            txtVoucher.Text, txtToko.Text, txtNamaToko.Text, txtRef.Text, dtTgl.DateTime.Date, sUserName)
+        Else
+            ExecuteSQLParam("UPDATE TJURNALUMUMA SET CABANG=@p1,NCABANG=@p2,REF=@p3,TGL=@p4,LOE=NOW() WHERE VOUCHER=@p0",
+                            txtVoucher.Text, txtToko.Text, txtNamaToko.Text, txtRef.Text, dtTgl.DateTime.Date)
+        End If
     End Sub
 
     Private Sub Batal()

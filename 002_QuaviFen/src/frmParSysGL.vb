@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' GL settings in MSYSTEM: the accounts of the current year's profit and loss (LR_BERJALAN) and of
 ''' retained earnings (LR_DITAHAN), which the balance sheet and the year-end closing need.
@@ -42,24 +40,9 @@ Public Class frmParSysGL
     End Sub
 
     Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
-        Dim ResultStr() As String = OpenConnection().Split(";"c)
-        Select Case ResultStr(0)
-            Case "0", "1"
-                MsgBox(ResultStr(1))
-                Return
-        End Select
-        Try
-            Using cmd As New MySqlCommand("UPDATE MSYSTEM SET LR_BERJALAN=@LR_BERJALAN,LR_DITAHAN=@LR_DITAHAN", CN)
-                cmd.Parameters.AddWithValue("@LR_BERJALAN", txtLRBerjalan.Text)
-                cmd.Parameters.AddWithValue("@LR_DITAHAN", txtLRDitahan.Text)
-                cmd.ExecuteNonQuery()
-            End Using
+        If ExecuteSQLParam("UPDATE MSYSTEM SET LR_BERJALAN=@p0,LR_DITAHAN=@p1", txtLRBerjalan.Text, txtLRDitahan.Text) >= 0 Then
             MsgBox("Data telah disimpan.", MsgBoxStyle.Information, "Pesan")
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
-        Finally
-            CN.Close()
-        End Try
+        End If
     End Sub
 
     Private Sub cmdKeluar_Click(sender As Object, e As EventArgs) Handles cmdKeluar.Click
