@@ -245,6 +245,34 @@ Public Class PurchaseTests
         Assert.That(f.cmdTambah.Enabled, [Is].True)
     End Sub
 
+    ''' <summary>Looks the opening payable up through the form's Tabel prompt and opens it for editing.</summary>
+    Private Sub UbahHutangAwal(ByVal f As frmHutangDagangAwal, ByVal sFaktur As String)
+        Tunggu()
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", sFaktur))
+        App.Click(f.cmdTabel)
+        App.Click(f.cmdUbah)
+    End Sub
+
+    <Test>
+    Public Sub OpeningPayableIsEditedUntilAPaymentTakesIt()
+        Dim f = Menu(Of frmHutangDagangAwal)("T11")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.TypeInto(f.txtSaldo, "500000")
+        App.Click(f.cmdSimpan)
+        Dim sFaktur = f.txtFaktur.Text
+        UbahHutangAwal(f, sFaktur)
+        App.TypeInto(f.txtSaldo, "600000")
+        App.Click(f.cmdSimpan)
+        Assert.That(Nilai("SELECT SALDO FROM THUTANGDAGANGAWAL WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(600000), String.Join(" | ", d.Messages))
+
+        ' A payment of it (as the payment voucher writes its line).
+        ExecuteSQLParam("INSERT INTO TPEMBAYARANB (VOUCHER,TGL,SUPP,NO_FAKTUR,TIPE_BAYAR,SALDO_HUTANG,BAYAR) VALUES ('PV-PF-AWAL',NOW(),'PF1',@p0,'Z7',600000,100000)", sFaktur)
+        UbahHutangAwal(f, sFaktur)
+        Assert.That(d.LastMessage, [Does].StartWith("Transaksi '" & sFaktur & "' tidak bisa di ubah karena sudah ada pembayaran."))
+        Assert.That(f.cmdSimpan.Enabled, [Is].False)
+    End Sub
+
     <Test>
     Public Sub DownPaymentIsSavedAndPrinted()
         Dim f = Menu(Of frmUangMukaBeli)("BarButtonItem106")
