@@ -177,6 +177,28 @@ Public Class PurchaseTests
         Assert.That(Cetakan("FPembelian"), [Does].Contain(sFaktur).And.Contain("35PF0000000012").And.Contain("2,000,000"))
     End Sub
 
+    <Test>
+    Public Sub ALineWhoseStockIsGoneIsNotDeleted()
+        Dim sFaktur = Beli("PFA")
+        Dim dStock = Stock("PFA")
+        ' What was bought has been sold since (as a sale lowers the warehouse's stock).
+        ExecuteSQLParam("UPDATE MGUDANGDETIL SET STOCK=0 WHERE KLP='PFA' AND KODE='00001' AND GD='PFG'")
+        Try
+            Dim p = App.FindForm(Of frmPembelian)()
+            Tunggu()
+            d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", sFaktur))
+            App.Click(p.cmdTabel)
+            App.Click(p.cmdUbah)
+            p.GridView1.FocusedRowHandle = 0
+            d.Answer(DialogResult.Yes)
+            App.Click(p.SimpleButton10)
+            Assert.That(d.LastMessage, [Is].EqualTo("Tidak bisa hapus. Karena akan menyebabkan Qty minus."))
+            Assert.That(Nilai("SELECT COUNT(*) FROM TBELIB WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(1))
+        Finally
+            ExecuteSQLParam("UPDATE MGUDANGDETIL SET STOCK=@p0 WHERE KLP='PFA' AND KODE='00001' AND GD='PFG'", dStock)
+        End Try
+    End Sub
+
     ''' <summary>A payment voucher: its header, then one line that pays part of an invoice from cash.</summary>
     Private Function Bayar(ByVal sFaktur As String, ByVal dBayar As Double) As frmPembayaran
         Dim p = Menu(Of frmPembayaran)("T12")
