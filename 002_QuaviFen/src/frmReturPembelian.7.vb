@@ -314,6 +314,13 @@ Partial Public Class frmReturPembelian
 
     End Sub
 
+    ''' <summary>Moving to another saved line shows its serials, as a click on it does.</summary>
+    Private Sub GridView1_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        txtRecnum.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        RefreshGridSN(txtRecnum.Text)
+    End Sub
+
     Private Sub repEdit_KeyDown(sender As Object, e As KeyEventArgs) Handles repEdit.KeyDown
         If e.Control And e.KeyCode = Keys.Enter Then
             frmEdit()

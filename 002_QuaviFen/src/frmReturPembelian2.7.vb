@@ -75,6 +75,13 @@ Partial Public Class frmReturPembelian2
         RefreshGridSN(txtRecnum.Text)
     End Sub
 
+    ''' <summary>Moving to another saved line shows its serials, as a click on it does.</summary>
+    Private Sub GridView1_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged
+        If GridView1.FocusedRowHandle < 0 OrElse GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
+        txtRecnum.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
+        RefreshGridSN(txtRecnum.Text)
+    End Sub
+
     ''' <summary>A saved serial-tracked line takes its quantity from its serials and its warehouse from theirs.</summary>
     Private Sub GridView1_ShowingEditor(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles GridView1.ShowingEditor
         If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
@@ -156,6 +163,10 @@ Partial Public Class frmReturPembelian2
 
     Private Sub SimpleButton10_Click(sender As Object, e As EventArgs) Handles SimpleButton10.Click
         DeleteGrid()
+    End Sub
+
+    Private Sub SimpleButton11_Click(sender As Object, e As EventArgs) Handles SimpleButton11.Click
+        frmEdit()
     End Sub
 
     Private Sub SimpleButton12_Click(sender As Object, e As EventArgs) Handles SimpleButton12.Click
