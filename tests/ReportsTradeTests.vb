@@ -503,7 +503,7 @@ Public Class ReportsTradeTests
         Dim k = Reports.Open(Of frmLapKartuStock)("L3")
         App.Click(k.SimpleButton1)
         Assert.That(d.LastMessage, [Is].EqualTo("Cari kelompok barang dahulu.."))
-        Dim h = Reports.Open(Of frmLapHistorisSN)("L2")
+        Dim h = Reports.Open(Of frmLapHistorisSN)("BarButtonItem40")
         App.Click(h.SimpleButton1)
         Assert.That(d.LastMessage, [Is].EqualTo("Cari Serial Number dahulu.."))
         Dim c = Reports.Open(Of frmLapKomisiSales)("L22")
