@@ -18,11 +18,11 @@ Public Class frmLapLogistik
         ' Sender filter rules: only the first box filled gives an exact match, both boxes empty
         ' gives no filter, and any other mix gives a BETWEEN range on the code.
         If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-            sSQL += "AND A.PELANGGAN='" & SqlText(txtPelanggan_d.Text) & "' " & vbCrLf
+            sSQL += "AND A.PENGIRIM='" & SqlText(txtPelanggan_d.Text) & "' " & vbCrLf
         ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
 
         Else
-            sSQL += "AND (A.PELANGGAN BETWEEN '" & SqlText(txtPelanggan_d.Text) & "' AND '" & SqlText(txtPelanggan_s.Text) & "') " & vbCrLf
+            sSQL += "AND (A.PENGIRIM BETWEEN '" & SqlText(txtPelanggan_d.Text) & "' AND '" & SqlText(txtPelanggan_s.Text) & "') " & vbCrLf
         End If
         ' Invoice filter uses the same rules as the sender filter.
         If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then

@@ -108,10 +108,10 @@ Public Class frmLapRekapLogistik
         ' From only gives an exact match. Both empty adds no filter. Any other mix uses BETWEEN,
         ' so a To value with an empty From takes every code up to To.
         If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-            sSQL = sSQL & "AND A.PELANGGAN='" & SqlText(txtPelanggan_d.Text) & "' " & vbCrLf
+            sSQL = sSQL & "AND A.PENGIRIM='" & SqlText(txtPelanggan_d.Text) & "' " & vbCrLf
         ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
         Else
-            sSQL = sSQL & "AND (A.PELANGGAN BETWEEN '" & SqlText(txtPelanggan_d.Text) & "' AND '" & SqlText(txtPelanggan_s.Text) & "') " & vbCrLf
+            sSQL = sSQL & "AND (A.PENGIRIM BETWEEN '" & SqlText(txtPelanggan_d.Text) & "' AND '" & SqlText(txtPelanggan_s.Text) & "') " & vbCrLf
         End If
         ' Same three cases as the sender range, applied to invoice numbers.
         If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
