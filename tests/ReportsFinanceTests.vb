@@ -65,6 +65,14 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub ReceivablesDetailKeepsOnlyTheChosenCustomersDocuments()
+        Dim f = Reports.Open(Of frmLapPiutangDagangDetil)("BarButtonItem72")
+        App.TypeInto(f.txtSupp_d, "RP2")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Not.Contain("RJ-001").And.Not.Contain("RFJ-001"), "the sale and the refund note are RP1's")
+    End Sub
+
+    <Test>
     Public Sub PaymentReportListsThePaymentsOfThePeriod()
         Dim f = Reports.Open(Of frmLapPembayaran)("BarButtonItem30")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RB-001"), [Does].Contain("RPB-001").And.Contain("1,000,000"))

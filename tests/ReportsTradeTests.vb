@@ -246,6 +246,7 @@ Public Class ReportsTradeTests
     <Test>
     Public Sub SalesRefundReportListsTheRefundedSerial()
         Dim f = Reports.Open(Of frmLapRefundPenjualan)("BarButtonItem23")
+        App.TypeInto(f.txtPelanggan_d, "RP1")
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(Reports.LineOf(s, "RFJ-001"), [Does].Contain("TOKO REPORT JAYA"))
         Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("100,000"))
@@ -423,6 +424,7 @@ Public Class ReportsTradeTests
     <Test>
     Public Sub LogisticsReportsListTheShipments()
         Dim f = Reports.Open(Of frmLapLogistik)("BarButtonItem228")
+        App.TypeInto(f.txtPelanggan_d, "RP1")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RL-001"), [Does].Contain("TOKO REPORT JAYA"))
         Dim r = Reports.Open(Of frmLapRekapLogistik)("BarButtonItem229")
         Assert.That(Reports.Preview(r.SimpleButton1), [Does].Contain("RL-001"))
