@@ -65,11 +65,15 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
-    Public Sub ReceivablesDetailKeepsOnlyTheChosenCustomersDocuments()
+    Public Sub ReceivablesReportsKeepOnlyTheChosenCustomerAndInvoices()
         Dim f = Reports.Open(Of frmLapPiutangDagangDetil)("BarButtonItem72")
         App.TypeInto(f.txtSupp_d, "RP2")
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(s, [Does].Not.Contain("RJ-001").And.Not.Contain("RFJ-001"), "the sale and the refund note are RP1's")
+        Dim r = Reports.Open(Of frmLapRekapPiutangDagang)("BarButtonItem33")
+        App.TypeInto(r.txtFaktur_d, "RJ-001")
+        App.TypeInto(r.txtFaktur_s, "RJ-001")
+        Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "RP1"), [Does].Contain("2,050,000").And.EndWith("1,550,000"), "RJ-001 alone")
     End Sub
 
     <Test>

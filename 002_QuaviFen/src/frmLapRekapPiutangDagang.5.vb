@@ -197,7 +197,7 @@ Partial Public Class frmLapRekapPiutangDagang
             sSQL &= ") T1 " & vbCrLf
             ' A row is kept when either balance form is non-zero, so any invoice not exactly
             ' settled stays in the report.
-            sSQL &= "WHERE (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0" & vbCrLf
+            sSQL &= "WHERE ((T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0)" & vbCrLf
             If txtSalesman.Text <> "" Then
                 If bMenuLogistik = False Then
                     If chkKecuali.Checked = True Then

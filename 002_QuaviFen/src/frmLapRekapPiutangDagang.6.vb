@@ -199,9 +199,9 @@ Partial Public Class frmLapRekapPiutangDagang
             Select Case cboBatasan.SelectedIndex
                 Case 0
                 Case 4
-                    sSQL &= "AND (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<=0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<=0 " & vbCrLf
+                    sSQL &= "AND ((T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<=0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<=0) " & vbCrLf
                 Case Else
-                    sSQL &= "AND (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0" & vbCrLf
+                    sSQL &= "AND ((T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0)" & vbCrLf
             End Select
             If txtSalesman.Text <> "" Then
                 If bMenuLogistik = False Then
