@@ -397,6 +397,11 @@ Public Class ReportsTradeTests
         Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].EndWith("1,105,000"))
         Dim p = Reports.Open(Of frmLapLabaRugiSupplier)("BarButtonItem200")
         Assert.That(Reports.Preview(p.SimpleButton1), [Does].Contain("CV SUMBER REPORT"))
+        Dim q = Reports.Open(Of frmLapLabaRugiSupplier)("BarButtonItem200")
+        q.cboTransaksi.SelectedIndex = 2
+        Dim sRetur = Reports.Preview(q.SimpleButton1)
+        Assert.That(sRetur, [Does].Contain("RRJ-001").And.Contain("CASING A10"))
+        Assert.That(Reports.LineOf(sRetur, "RJ-001"), [Is].Empty, "sales returns only")
     End Sub
 
     <Test>
