@@ -298,6 +298,10 @@ Public Class ReportsFinanceTests
         n.cboBulan.SelectedIndex = 2
         n.cboTahun.SelectedIndex = n.cboTahun.Properties.Items.IndexOf(n.cboTahun.Properties.Items.GetItem(2019))
         Assert.That(Reports.Preview(n.SimpleButton1), [Does].Contain("KAS BESAR"))
+        Dim y = Reports.Open(Of frmLapGLNeracaSaldo)("BarButtonItem206")
+        y.RadioGroup1.SelectedIndex = 1
+        y.cboTahun.SelectedIndex = y.cboTahun.Properties.Items.IndexOf(y.cboTahun.Properties.Items.GetItem(2019))
+        Assert.That(Reports.Preview(y.SimpleButton1), [Does].Contain("Tahun : 2019").And.Contain("KAS BESAR"), "the year's detail")
     End Sub
 
     <Test>

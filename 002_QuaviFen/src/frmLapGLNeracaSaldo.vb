@@ -124,8 +124,8 @@ Partial Public Class frmLapGLNeracaSaldo
     End Sub
 
     ''' <summary>
-    ''' The detailed mode is yearly. The month is locked and cleared to -1, and the month choice is
-    ''' restored when switching back.
+    ''' The detailed mode is yearly. The month is locked at December, the year's last month, which
+    ''' bounds its settlements; switching back restores the current month.
     ''' </summary>
     Private Sub RadioGroup1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles RadioGroup1.SelectedIndexChanged
         Select Case RadioGroup1.SelectedIndex
@@ -136,7 +136,7 @@ Partial Public Class frmLapGLNeracaSaldo
             Case 1
                 cboBulan.Properties.ReadOnly = True
                 cboBulan.Properties.Buttons(0).Visible = False
-                cboBulan.SelectedIndex = -1
+                cboBulan.SelectedIndex = 11
         End Select
     End Sub
 
