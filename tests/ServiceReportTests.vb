@@ -15,7 +15,7 @@ Public Class ServiceReportTests
         Using d As New Dialogs()
             ServiceTests.GiveBack(d, "SVRP0001").Close()
             ServiceTests.SendOut(d, "SVRP0002").Close()
-            ServiceTests.Receive(d, "SVRP0002").Close()
+            ServiceTests.Receive(d, "SVRP0002")
             ServiceTests.TakeIn(d, "SVRP0004").Close()
             ServiceTests.Swap(d, "SVRP0003", "SVRP0013").Close()
         End Using

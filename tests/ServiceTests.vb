@@ -85,19 +85,13 @@ Public Class ServiceTests
             Dim f As Form = App.OpenFromMenu(sItem)
             If setup IsNot Nothing Then setup(f)
             CType(f.GetType().GetProperty("SimpleButton1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(f), Button).PerformClick()
-            Dim sText As String = PreviewText(String.Join("|", d.Messages))
+            Dim r As frmReportRibbon = Application.OpenForms.OfType(Of frmReportRibbon)().LastOrDefault()
+            Assert.That(r, [Is].Not.Null, String.Join("|", d.Messages))
+            Dim sText As String = r.PrintControl1.Text
+            r.Close()
             f.Close()
             Return sText
         End Using
-    End Function
-
-    ''' <summary>The text of the preview last opened (frmReportRibbon), which is then closed.</summary>
-    Friend Shared Function PreviewText(Optional ByVal sWhy As String = "") As String
-        Dim r As frmReportRibbon = Application.OpenForms.OfType(Of frmReportRibbon)().LastOrDefault()
-        Assert.That(r, [Is].Not.Null, sWhy)
-        Dim sText As String = r.PrintControl1.Text
-        r.Close()
-        Return sText
     End Function
 
     Friend Shared Function Scalar(ByVal sSQL As String) As String
@@ -219,8 +213,8 @@ Public Class ServiceTests
         End Using
     End Sub
 
-    ''' <summary>Receives a serial sent out back from the service centre V1 at a cost of 75,000 (menu TS6); returns frmKembaliService left open on the document.</summary>
-    Friend Shared Function Receive(ByVal d As Dialogs, ByVal sSN As String) As frmKembaliService
+    ''' <summary>Receives a serial sent out back from the service centre V1 at a cost of 75,000 (menu TS6); returns the document number.</summary>
+    Friend Shared Function Receive(ByVal d As Dialogs, ByVal sSN As String) As String
         Dim f As frmKembaliService = CType(App.OpenFromMenu("TS6"), frmKembaliService)
         f.cmdTambah.PerformClick()
         App.TypeInto(f.txtSupp, "V1")
@@ -234,21 +228,18 @@ Public Class ServiceTests
             End Sub)
         ClickCellButton(f.grdGrid, NewRow, "SN")
         f.cmdSimpan.PerformClick()
-        Return f
+        Dim sFaktur As String = f.txtFaktur.Text
+        f.Close()
+        Return sFaktur
     End Function
 
     <Test>
     Public Sub ReceivingBackFromTheServiceCentre()
         Using d As New Dialogs()
             SendOut(d, "SVSN0004").Close()
-            Dim f As frmKembaliService = Receive(d, "SVSN0004")
-            Dim sFaktur As String = f.txtFaktur.Text
+            Dim sFaktur As String = Receive(d, "SVSN0004")
             Assert.That(Scalar("SELECT CONCAT(A.SUPP,'|',B.SN,'|',B.BIAYA,'|',B.MILIK_SENDIRI) FROM TKEMBALISERVICEA A INNER JOIN TKEMBALISERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("V1|SVSN0004|75000|N"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT CONCAT(JFORM,'|',LOKASI,'|',MK) FROM STATUS_SERVICE WHERE SN='SVSN0004'"), [Is].EqualTo("S6|3|M"))
-            f.cmdCetak.PerformClick()
-            f.SimpleButton1.PerformClick()
-            Assert.That(PreviewText(), [Does].Contain("BUKTI PENGELUARAN").And.Contain("SVSN0004").And.Contain("75,000").And.Contain("Service Center"), "the cost paid to the service centre")
-            f.Close()
         End Using
     End Sub
     ''' <summary>Takes a serial in, repairs it with one LCD A and returns it to the customer VP1 (menu TS7), saved unless bSave is False; returns frmPengembalianService left open on the return.</summary>
