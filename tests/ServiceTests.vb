@@ -480,6 +480,82 @@ Public Class ServiceTests
         End Using
     End Sub
     <Test>
+    Public Sub ServiceUnitComesBackFromTheSupplier()
+        RunSQL(
+            "DELETE FROM TRETURBELI2A WHERE NO_FAKTUR='SVRB-0A'", "DELETE FROM TRETURBELI2B WHERE NO_FAKTUR='SVRB-0A'", "DELETE FROM TRETURBELI2C WHERE NO_FAKTUR='SVRB-0A'", "DELETE FROM STATUS_SN WHERE SN='SVRB0001'",
+            "INSERT INTO STATUS_SN (SN,KLP,KODE,MK,INPOS,JFORM,RELASI,GD,HARGA,TGL) VALUES ('SVRB0001','SV1','SV001','K','20260101000000001','R2','V1','V2',1400000,NOW())",
+            "INSERT INTO TRETURBELI2A (NO_FAKTUR,TGL,SUPP,REF) VALUES ('SVRB-0A',NOW(),'V1','RB-1')",
+            "INSERT INTO TRETURBELI2B (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING) VALUES (47102,'SVRB-0A','SV1','SV001','HP Service A','V2',1,1400000,1400000,1)",
+            "INSERT INTO TRETURBELI2C (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,KERUSAKAN) VALUES ('SVRB-0A',47102,'SV1','SV001','SVRB0001','MATI TOTAL')")
+        Using d As New Dialogs()
+            Dim f As frmTerimaRetur2 = CType(App.OpenFromMenu("BarButtonItem160"), frmTerimaRetur2)
+            f.cmdTambah.PerformClick()
+            App.TypeInto(f.txtSupp, "V1")
+            d.OnDialog(Of frmTerimaRetur2Input)(
+                Sub(i)
+                    i.SimpleButton1.PerformClick()
+                    App.TypeInto(i.txtSNLama, "SVRB0001")
+                    App.TypeInto(i.txtGD2, "V2")
+                    App.TypeInto(i.txtSNPengganti, "SVRB0001")
+                    i.SimpleButton1.PerformClick()
+                    i.SimpleButton2.PerformClick()
+                End Sub)
+            ClickCellButton(f.grdGrid, NewRow, "GridColumn2")
+            f.cmdSimpan.PerformClick()
+            Dim sFaktur As String = f.txtFaktur.Text
+            Assert.That(d.Messages, Has.Member("Imei Retur tidak boleh kosong."), "a line needs its returned serial")
+            Assert.That(Scalar("SELECT CONCAT(A.SUPP,'|',B.SN_RETUR,'|',B.SN,'|',B.GD,'|',B.NO_RETUR) FROM TTERIMARETUR2A A INNER JOIN TTERIMARETUR2B B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("V1|SVRB0001|SVRB0001|V2|SVRB-0A"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT CONCAT(BUKTI_TERIMA,'|',IMEI_TERIMA) FROM TRETURBELI2C WHERE NO_FAKTUR='SVRB-0A'"), [Is].EqualTo(sFaktur & "|SVRB0001"), "the return to the supplier is answered")
+            Assert.That(Scalar("SELECT CONCAT(MK,'|',JFORM,'|',GD,'|',BUKTI) FROM STATUS_SN WHERE SN='SVRB0001'"), [Is].EqualTo("M|K2|V2|" & sFaktur), "the unit is back in stock")
+            f.Close()
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub CustomersServiceReturnIsReplacedFromStock()
+        RunSQL(
+            "DELETE FROM TRETURJUAL2A WHERE NO_FAKTUR='SVGS-0A'", "DELETE FROM TRETURJUAL2B WHERE NO_FAKTUR='SVGS-0A'", "DELETE FROM TRETURJUAL2C WHERE NO_FAKTUR='SVGS-0A'", "DELETE FROM STATUS_SN WHERE SN LIKE 'SVGS000%'",
+            "INSERT INTO STATUS_SN (SN,KLP,KODE,MK,INPOS,JFORM,RELASI,GD,HARGA,TGL) VALUES ('SVGS0001','SV1','SV001','M','20260101000000002','R1','VP1','V2',1500000,NOW()),('SVGS0002','SV1','SV001','M','20260101000000003','1','','V2',1400000,NOW()),('SVGS0009','SV1','SV001','K','20260101000000004','J1','VP1','V2',1500000,NOW())",
+            "INSERT INTO TRETURJUAL2A (NO_FAKTUR,TGL,PELANGGAN,REF) VALUES ('SVGS-0A',NOW(),'VP1','RJ-1')",
+            "INSERT INTO TRETURJUAL2B (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING) VALUES (47103,'SVGS-0A','SV1','SV001','HP Service A','V2',1,1500000,1500000,1)",
+            "INSERT INTO TRETURJUAL2C (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,KERUSAKAN,KIRIM_SUPPLIER) VALUES ('SVGS-0A',47103,'SV1','SV001','SVGS0001','LCD PECAH','N')")
+        Using d As New Dialogs()
+            Dim f As frmGantiRetur2 = CType(App.OpenFromMenu("BarButtonItem162"), frmGantiRetur2)
+            f.cmdTambah.PerformClick()
+            App.TypeInto(f.txtPelanggan, "VP1")
+            App.TypeInto(f.txtSalesman, "V1")
+            d.OnDialog(Of frmGantiRetur2Input)(
+                Sub(i)
+                    App.TypeInto(i.txtSNLama, "SVGS0001")
+                    App.TypeInto(i.txtSNPengganti, "SVGS0009")
+                    Dim sStatus As String = ""
+                    d.OnDialog(Of frmMsgStatusSN)(
+                        Sub(m)
+                            sStatus = m.lblInfo.Text
+                            m.SimpleButton1.PerformClick()
+                        End Sub)
+                    i.SimpleButton1.PerformClick()
+                    Assert.That(sStatus, [Does].Contain("SVGS0009"), "a sold unit is no replacement: its status is shown")
+                    Assert.That(CInt(Scalar("SELECT COUNT(*) FROM TGANTIRETUR2B WHERE SN_RETUR='SVGS0001'")), [Is].EqualTo(0))
+                    App.TypeInto(i.txtSNPengganti, "SVGS0002")
+                    i.SimpleButton1.PerformClick()
+                    i.SimpleButton2.PerformClick()
+                End Sub)
+            ClickCellButton(f.grdGrid, NewRow, "GridColumn1")
+            f.cmdSimpan.PerformClick()
+            Dim sFaktur As String = f.txtFaktur.Text
+            Assert.That(Scalar("SELECT CONCAT(A.PELANGGAN,'|',B.SN_RETUR,'|',B.SN,'|',B.NO_RETUR) FROM TGANTIRETUR2A A INNER JOIN TGANTIRETUR2B B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("VP1|SVGS0001|SVGS0002|SVGS-0A"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT CONCAT(BUKTI_GANTI,'|',IMEI_GANTI) FROM TRETURJUAL2C WHERE NO_FAKTUR='SVGS-0A'"), [Is].EqualTo(sFaktur & "|SVGS0002"))
+            Assert.That(Scalar("SELECT GROUP_CONCAT(SN,':',MK,':',JFORM ORDER BY SN) FROM STATUS_SN WHERE SN IN ('SVGS0001','SVGS0002')"), [Is].EqualTo("SVGS0001:M:L1,SVGS0002:K:L2"), "the returned unit stays, the replacement goes out")
+            f.cmdCetak.PerformClick()
+            f.SimpleButton9.PerformClick()
+            f.SimpleButton2.PerformClick()
+            Assert.That(LastPrint(), [Does].Contain(sFaktur).And.Contain("SVGS0001").And.Contain("SVGS0002").And.Contain("LCD PECAH"), String.Join("|", d.Messages))
+            Assert.That(d.Messages, Has.None.Contains("SQL"), "the print checks the lock of its own document")
+            f.Close()
+        End Using
+    End Sub
+    <Test>
     Public Sub SparePartsOfAReturnedDevice()
         Using d As New Dialogs()
             Dim f As frmPengembalianService = GiveBack(d, "SVSN0012", False)

@@ -21,7 +21,7 @@ Partial Public Class frmGantiRetur
         If cekPermission(iLevelUser, "T22", eTipeProses.CETAK, "") = False Then Exit Sub
         ' Only ADMINISTRATOR, compared case-insensitively, may print a locked transaction.
         If Not sUserName.ToUpper = "ADMINISTRATOR" Then
-            If LockTransaksi(eJTrans.GantiRetur, txtFaktur.Text, dtTgl.DateTime, True, False) Then Exit Sub
+            If LockTransaksi(16, txtFaktur.Text, dtTgl.DateTime, True, False) Then Exit Sub
         End If
         If GridView1.RowCount < 1 Then
             MsgBox("Tidak ada detil yang bisa di cetak.", MsgBoxStyle.Information, "Message")

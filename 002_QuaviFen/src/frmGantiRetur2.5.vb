@@ -18,7 +18,7 @@ Partial Public Class frmGantiRetur2
         Return Replace(Replace(sValue, "\", "\\"), "'", "''")
     End Function
     Private Sub cmdUbah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUbah.Click
-        If LockTransaksi(eJTrans.GantiRetur, Me.txtFaktur.Text, Me.dtTgl.DateTime, True, False) Then Exit Sub
+        If LockTransaksi(16, Me.txtFaktur.Text, Me.dtTgl.DateTime, True, False) Then Exit Sub
         If Not CekPermission(iLevelUser, "RS6", eTipeProses.Ubah, "") Then Exit Sub
         Dim dsCheckASTPNR As New DataSet
         Dim asQuery As String = ""
@@ -119,7 +119,7 @@ Partial Public Class frmGantiRetur2
         End If
     End Sub
     Private Sub cmdHapus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHapus.Click
-        If LockTransaksi(eJTrans.GantiRetur, Me.txtFaktur.Text, Me.dtTgl.DateTime, True, False) Then Exit Sub
+        If LockTransaksi(16, Me.txtFaktur.Text, Me.dtTgl.DateTime, True, False) Then Exit Sub
         If Not CekPermission(iLevelUser, "RS6", eTipeProses.Hapus, "") Then Exit Sub
         If MsgBox("No Faktur '" & Me.txtFaktur.Text & "' akan di hapus?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = MsgBoxResult.Yes Then
             ' The header can only be deleted once it has no lines. Each line has to go through
@@ -143,7 +143,7 @@ Partial Public Class frmGantiRetur2
         If Not CekPermission(iLevelUser, "RS6", eTipeProses.Cetak, "") Then Exit Sub
         ' The date-lock check is skipped for the ADMINISTRATOR user, compared case-insensitively.
         If sUserName.ToUpper <> "ADMINISTRATOR" Then
-            If LockTransaksi(eJTrans.PurchaseOrderSPC, Me.txtFaktur.Text, Me.dtTgl.DateTime, True, False) Then Exit Sub
+            If LockTransaksi(16, Me.txtFaktur.Text, Me.dtTgl.DateTime, True, False) Then Exit Sub
         End If
         If GridView1.RowCount < 1 Then
             MsgBox("Tidak ada detil yang bisa di cetak.", MsgBoxStyle.Information, "Message")
