@@ -525,6 +525,9 @@ Public Class ServiceTests
             Assert.That(Scalar("SELECT CONCAT(A.SUPP,'|',B.SN_RETUR,'|',B.SN,'|',B.GD,'|',B.NO_RETUR,'|',B.TOTAL_SP,'|',A.NETTO) FROM TTERIMARETUR2A A INNER JOIN TTERIMARETUR2B B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("V1|SVRB0001|SVRB0001|V2|SVRB-0A|100000|100000"), String.Join("|", d.Messages))
             Assert.That(Scalar("SELECT CONCAT(BUKTI_TERIMA,'|',IMEI_TERIMA) FROM TRETURBELI2C WHERE NO_FAKTUR='SVRB-0A'"), [Is].EqualTo(sFaktur & "|SVRB0001"), "the return to the supplier is answered")
             Assert.That(Scalar("SELECT CONCAT(MK,'|',JFORM,'|',GD,'|',BUKTI) FROM STATUS_SN WHERE SN='SVRB0001'"), [Is].EqualTo("M|K2|V2|" & sFaktur), "the unit is back in stock")
+            f.cmdHapus.PerformClick()
+            Assert.That(d.LastMessage, [Is].EqualTo("Hapus Barang dahulu."), "a document with lines is not deleted")
+            Assert.That(Scalar("SELECT COUNT(*) FROM TTERIMARETUR2A WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"))
             f.Close()
         End Using
     End Sub
@@ -587,6 +590,9 @@ Public Class ServiceTests
             f.SimpleButton2.PerformClick()
             Assert.That(LastPrint(), [Does].Contain(sFaktur).And.Contain("SVGS0001").And.Contain("SVGS0002").And.Contain("LCD PECAH").And.Contain("LCD A"), String.Join("|", d.Messages))
             Assert.That(d.Messages, Has.None.Contains("SQL"), "the print checks the lock of its own document")
+            f.cmdHapus.PerformClick()
+            Assert.That(d.LastMessage, [Is].EqualTo("Hapus Barang dahulu."), "a document with lines is not deleted")
+            Assert.That(Scalar("SELECT COUNT(*) FROM TGANTIRETUR2A WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"))
             f.Close()
         End Using
     End Sub
