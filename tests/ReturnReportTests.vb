@@ -56,21 +56,27 @@ Public Class ReturnReportTests
     End Sub
 
     <TestCase("BarButtonItem86", "SVGR-01", "1,450,000", TestName:="ReplacementsToCustomers")>
-    <TestCase("BarButtonItem87", "Grand Total", "1,450,000", TestName:="ReplacementsToCustomersRecap")>
+    <TestCase("BarButtonItem87", "Grand Total", "1,450,000", "SVGR-01", TestName:="ReplacementsToCustomersRecap")>
     <TestCase("BarButtonItem83", "SVTR-01", "1,400,000", TestName:="ReturnsReceivedFromSuppliers")>
-    <TestCase("BarButtonItem84", "Grand Total", "1,400,000", TestName:="ReturnsReceivedFromSuppliersRecap")>
+    <TestCase("BarButtonItem84", "Grand Total", "1,400,000", "SVTR-01", TestName:="ReturnsReceivedFromSuppliersRecap")>
     <TestCase("BarButtonItem173", "SVRJ2-01", "1,300,000", TestName:="ServiceReturnsOfCustomers")>
-    <TestCase("BarButtonItem174", "Grand Total", "1,300,000", TestName:="ServiceReturnsOfCustomersRecap")>
+    <TestCase("BarButtonItem174", "Grand Total", "1,300,000", "SVRJ2-01", TestName:="ServiceReturnsOfCustomersRecap")>
     <TestCase("BarButtonItem167", "SVRB2-01", "1,200,000", TestName:="ServiceReturnsToSuppliers")>
-    <TestCase("BarButtonItem168", "Grand Total", "1,200,000", TestName:="ServiceReturnsToSuppliersRecap")>
+    <TestCase("BarButtonItem168", "Grand Total", "1,200,000", "SVRB2-01", TestName:="ServiceReturnsToSuppliersRecap")>
     <TestCase("BarButtonItem169", "SVTR2-01", "1,150,000", TestName:="ServiceReturnsReceivedFromSuppliers")>
-    <TestCase("BarButtonItem185", "Grand Total", "1,150,000", TestName:="ServiceReturnsReceivedFromSuppliersRecap")>
+    <TestCase("BarButtonItem185", "Grand Total", "1,150,000", "SVTR2-01", TestName:="ServiceReturnsReceivedFromSuppliersRecap")>
     <TestCase("BarButtonItem175", "SVGR2-01", "1,250,000", TestName:="ServiceReplacementsToCustomers")>
-    <TestCase("BarButtonItem186", "Grand Total", "1,250,000", TestName:="ServiceReplacementsToCustomersRecap")>
+    <TestCase("BarButtonItem186", "Grand Total", "1,250,000", "SVGR2-01", TestName:="ServiceReplacementsToCustomersRecap")>
     <TestCase("BarButtonItem178", "SVGU-01", "900,000", TestName:="MoneyPaidForServiceReturns")>
     <TestCase("BarButtonItem172", "SVTU-01", "800,000", TestName:="MoneyReceivedForServiceReturns")>
-    Public Sub ReturnReportShowsItsDocument(ByVal sItem As String, ByVal sText1 As String, ByVal sText2 As String)
-        Assert.That(ServiceTests.Preview(sItem), [Does].Contain(sText1).And.Contain(sText2))
+    Public Sub ReturnReportShowsItsDocument(ByVal sItem As String, ByVal sText1 As String, ByVal sText2 As String, Optional ByVal sFaktur As String = "")
+        ' A recap totals the period: its number range keeps it to this document, which other tests' documents share.
+        Assert.That(ServiceTests.Preview(sItem, Sub(f)
+                                                  If sFaktur = "" Then Return
+                                                  For Each s As String In {"txtFaktur_d", "txtFaktur_s"}
+                                                      CType(f.GetType().GetProperty(s, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(f), Control).Text = sFaktur
+                                                  Next
+                                              End Sub), [Does].Contain(sText1).And.Contain(sText2))
     End Sub
 
     <Test>
