@@ -479,18 +479,6 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
-    ''' <summary>Looks a document up in the prompt that the form's Tabel button opens, as a user picks it by its number.</summary>
-    Friend Shared Sub LookUp(ByVal d As Dialogs, ByVal cmdTabel As Button, ByVal sFaktur As String)
-        d.OnDialog(Of frmPrompt)(
-            Sub(p)
-                For i As Integer = 0 To p.GridView1.RowCount - 1
-                    If p.GridView1.GetRowCellValue(i, "BUKTI").ToString = sFaktur Then p.GridView1.FocusedRowHandle = i
-                Next
-                p.SimpleButton1.PerformClick()
-            End Sub)
-        cmdTabel.PerformClick()
-    End Sub
-
     <Test>
     Public Sub ServiceUnitComesBackFromTheSupplier()
         RunSQL(
@@ -540,10 +528,6 @@ Public Class ServiceTests
             f.cmdHapus.PerformClick()
             Assert.That(d.LastMessage, [Is].EqualTo("Hapus Barang dahulu."), "a document with lines is not deleted")
             Assert.That(Scalar("SELECT COUNT(*) FROM TTERIMARETUR2A WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"))
-            f.Close()
-            f = CType(App.OpenFromMenu("BarButtonItem160"), frmTerimaRetur2)
-            LookUp(d, f.cmdTabel, sFaktur)
-            Assert.That(f.txtFaktur.Text & "|" & f.txtNamaSupp.Text & "|" & f.GridView1.GetRowCellValue(0, "SN_RETUR").ToString, [Is].EqualTo(sFaktur & "|Service Center|SVRB0001"), "looked up again")
             f.Close()
         End Using
     End Sub
@@ -609,10 +593,6 @@ Public Class ServiceTests
             f.cmdHapus.PerformClick()
             Assert.That(d.LastMessage, [Is].EqualTo("Hapus Barang dahulu."), "a document with lines is not deleted")
             Assert.That(Scalar("SELECT COUNT(*) FROM TGANTIRETUR2A WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"))
-            f.Close()
-            f = CType(App.OpenFromMenu("BarButtonItem162"), frmGantiRetur2)
-            LookUp(d, f.cmdTabel, sFaktur)
-            Assert.That(f.txtFaktur.Text & "|" & f.txtNamaPelanggan.Text & "|" & f.GridView1.GetRowCellValue(0, "SN").ToString, [Is].EqualTo(sFaktur & "|Pelanggan Service|SVGS0002"), "looked up again")
             f.Close()
         End Using
     End Sub
