@@ -39,9 +39,26 @@ Friend Module Layar
         ok.PerformClick()
     End Sub
 
-    ''' <summary>Picks a row of the program's prompt (frmPrompt) and confirms it with its OK button.</summary>
+    ''' <summary>
+    ''' Picks a row of the program's prompt (frmPrompt) and confirms it with its OK button. The prompt's
+    ''' Load lets messages run before it reads its rows, so a timer waits for the row without holding
+    ''' that Load up; a row that does not come within 20 s closes the prompt unpicked.
+    ''' </summary>
     Public Sub PilihPrompt(ByVal f As frmPrompt, ByVal sField As String, ByVal sValue As String)
-        Pilih(f.GridView1, sField, sValue, f.SimpleButton1)
+        Dim t As New Timer With {.Interval = 50}
+        Dim dSampai As Date = Now.AddSeconds(20)
+        AddHandler t.Tick, Sub()
+                               Dim bAda = Not f.IsDisposed AndAlso f.GridView1.Columns.ColumnByFieldName(sField) IsNot Nothing AndAlso
+                                   Enumerable.Range(0, f.GridView1.RowCount).Any(Function(i) CStr(f.GridView1.GetRowCellValue(i, sField)) = sValue)
+                               If Not bAda AndAlso Now < dSampai AndAlso Not f.IsDisposed Then Return
+                               t.Dispose()
+                               If bAda Then
+                                   Pilih(f.GridView1, sField, sValue, f.SimpleButton1)
+                               ElseIf Not f.IsDisposed Then
+                                   f.Close()
+                               End If
+                           End Sub
+        t.Start()
     End Sub
 
     Public Function Baris(ByVal sSql As String, ByVal ParamArray oNilai() As Object) As DataTable
@@ -160,6 +177,28 @@ Public Class PurchaseTests
         Assert.That(Cetakan("FPembelian"), [Does].Contain(sFaktur).And.Contain("35PF0000000012").And.Contain("2,000,000"))
     End Sub
 
+    <Test>
+    Public Sub ALineWhoseStockIsGoneIsNotDeleted()
+        Dim sFaktur = Beli("PFA")
+        Dim dStock = Stock("PFA")
+        ' What was bought has been sold since (as a sale lowers the warehouse's stock).
+        ExecuteSQLParam("UPDATE MGUDANGDETIL SET STOCK=0 WHERE KLP='PFA' AND KODE='00001' AND GD='PFG'")
+        Try
+            Dim p = App.FindForm(Of frmPembelian)()
+            Tunggu()
+            d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", sFaktur))
+            App.Click(p.cmdTabel)
+            App.Click(p.cmdUbah)
+            p.GridView1.FocusedRowHandle = 0
+            d.Answer(DialogResult.Yes)
+            App.Click(p.SimpleButton10)
+            Assert.That(d.LastMessage, [Is].EqualTo("Tidak bisa hapus. Karena akan menyebabkan Qty minus."))
+            Assert.That(Nilai("SELECT COUNT(*) FROM TBELIB WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(1))
+        Finally
+            ExecuteSQLParam("UPDATE MGUDANGDETIL SET STOCK=@p0 WHERE KLP='PFA' AND KODE='00001' AND GD='PFG'", dStock)
+        End Try
+    End Sub
+
     ''' <summary>A payment voucher: its header, then one line that pays part of an invoice from cash.</summary>
     Private Function Bayar(ByVal sFaktur As String, ByVal dBayar As Double) As frmPembayaran
         Dim p = Menu(Of frmPembayaran)("T12")
@@ -198,6 +237,20 @@ Public Class PurchaseTests
     End Sub
 
     <Test>
+    Public Sub APaidInvoiceIsLookedUpButNotDeleted()
+        Dim sFaktur = Beli("PFH", "35PF0000000121")
+        Bayar(sFaktur, 100000)
+        Dim p = App.FindForm(Of frmPembelian)()
+        Tunggu()
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", sFaktur))
+        App.Click(p.cmdTabel)
+        Assert.That(p.txtFaktur.Text, [Is].EqualTo(sFaktur))
+        App.Click(p.cmdHapus)
+        Assert.That(d.LastMessage, [Does].StartWith("Transaksi '" & sFaktur & "' tidak bisa di hapus karena sudah ada pembayaran."))
+        Assert.That(Nilai("SELECT COUNT(*) FROM TBELIA WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(1))
+    End Sub
+
+    <Test>
     Public Sub OpeningPayableIsSavedAndAnEmptySupplierRefused()
         Dim f = Menu(Of frmHutangDagangAwal)("T11")
         App.Click(f.cmdTambah)
@@ -212,6 +265,34 @@ Public Class PurchaseTests
         Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
         Assert.That(b.Rows(0)("SALDO"), [Is].EqualTo(750000))
         Assert.That(f.cmdTambah.Enabled, [Is].True)
+    End Sub
+
+    ''' <summary>Looks the opening payable up through the form's Tabel prompt and opens it for editing.</summary>
+    Private Sub UbahHutangAwal(ByVal f As frmHutangDagangAwal, ByVal sFaktur As String)
+        Tunggu()
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", sFaktur))
+        App.Click(f.cmdTabel)
+        App.Click(f.cmdUbah)
+    End Sub
+
+    <Test>
+    Public Sub OpeningPayableIsEditedUntilAPaymentTakesIt()
+        Dim f = Menu(Of frmHutangDagangAwal)("T11")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.TypeInto(f.txtSaldo, "500000")
+        App.Click(f.cmdSimpan)
+        Dim sFaktur = f.txtFaktur.Text
+        UbahHutangAwal(f, sFaktur)
+        App.TypeInto(f.txtSaldo, "600000")
+        App.Click(f.cmdSimpan)
+        Assert.That(Nilai("SELECT SALDO FROM THUTANGDAGANGAWAL WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(600000), String.Join(" | ", d.Messages))
+
+        ' A payment of it (as the payment voucher writes its line).
+        ExecuteSQLParam("INSERT INTO TPEMBAYARANB (VOUCHER,TGL,SUPP,NO_FAKTUR,TIPE_BAYAR,SALDO_HUTANG,BAYAR) VALUES ('PV-PF-AWAL',NOW(),'PF1',@p0,'Z7',600000,100000)", sFaktur)
+        UbahHutangAwal(f, sFaktur)
+        Assert.That(d.LastMessage, [Does].StartWith("Transaksi '" & sFaktur & "' tidak bisa di ubah karena sudah ada pembayaran."))
+        Assert.That(f.cmdSimpan.Enabled, [Is].False)
     End Sub
 
     <Test>

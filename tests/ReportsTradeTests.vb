@@ -246,6 +246,7 @@ Public Class ReportsTradeTests
     <Test>
     Public Sub SalesRefundReportListsTheRefundedSerial()
         Dim f = Reports.Open(Of frmLapRefundPenjualan)("BarButtonItem23")
+        App.TypeInto(f.txtPelanggan_d, "RP1")
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(Reports.LineOf(s, "RFJ-001"), [Does].Contain("TOKO REPORT JAYA"))
         Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("100,000"))
@@ -396,6 +397,11 @@ Public Class ReportsTradeTests
         Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].EndWith("1,105,000"))
         Dim p = Reports.Open(Of frmLapLabaRugiSupplier)("BarButtonItem200")
         Assert.That(Reports.Preview(p.SimpleButton1), [Does].Contain("CV SUMBER REPORT"))
+        Dim q = Reports.Open(Of frmLapLabaRugiSupplier)("BarButtonItem200")
+        q.cboTransaksi.SelectedIndex = 2
+        Dim sRetur = Reports.Preview(q.SimpleButton1)
+        Assert.That(sRetur, [Does].Contain("RRJ-001").And.Contain("CASING A10"))
+        Assert.That(Reports.LineOf(sRetur, "RJ-001"), [Is].Empty, "sales returns only")
     End Sub
 
     <Test>
@@ -423,6 +429,7 @@ Public Class ReportsTradeTests
     <Test>
     Public Sub LogisticsReportsListTheShipments()
         Dim f = Reports.Open(Of frmLapLogistik)("BarButtonItem228")
+        App.TypeInto(f.txtPelanggan_d, "RP1")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RL-001"), [Does].Contain("TOKO REPORT JAYA"))
         Dim r = Reports.Open(Of frmLapRekapLogistik)("BarButtonItem229")
         Assert.That(Reports.Preview(r.SimpleButton1), [Does].Contain("RL-001"))
@@ -503,7 +510,7 @@ Public Class ReportsTradeTests
         Dim k = Reports.Open(Of frmLapKartuStock)("L3")
         App.Click(k.SimpleButton1)
         Assert.That(d.LastMessage, [Is].EqualTo("Cari kelompok barang dahulu.."))
-        Dim h = Reports.Open(Of frmLapHistorisSN)("L2")
+        Dim h = Reports.Open(Of frmLapHistorisSN)("BarButtonItem40")
         App.Click(h.SimpleButton1)
         Assert.That(d.LastMessage, [Is].EqualTo("Cari Serial Number dahulu.."))
         Dim c = Reports.Open(Of frmLapKomisiSales)("L22")
