@@ -11,6 +11,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Public Class SalesTests
     Private dDialogs As Dialogs
     Private sPrintDir As String
+    Private ciStart As Globalization.CultureInfo
 
     <OneTimeSetUp>
     Public Sub SeedStock()
@@ -47,11 +48,13 @@ Public Class SalesTests
         sPrintDir = IO.Path.Combine(IO.Path.GetTempPath(), "sales-print-" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("QUAVIFEN_PRINT_DIR", sPrintDir)
         dDialogs = New Dialogs()
+        ciStart = Threading.Thread.CurrentThread.CurrentCulture
         App.Start()
     End Sub
 
     <TearDown>
     Public Sub CloseProgram()
+        Threading.Thread.CurrentThread.CurrentCulture = ciStart
         dDialogs.Dispose()
         If IO.Directory.Exists(sPrintDir) Then IO.Directory.Delete(sPrintDir, True)
         App.CloseAll()
@@ -357,6 +360,68 @@ Public Class SalesTests
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton2)
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Maju").And.Contain("TIGA RATUS RIBU"))
+    End Sub
+    <Test>
+    Public Sub CollectorBillListsTheInvoicesOfAnAreaAndIsPrinted()
+        Sql("INSERT INTO MKLPPELANGGAN(KODE,NAMA) VALUES('SW1','Utara')")
+        ' The invoice prompt hands its date back as day/month/year text, as the shop's machines write dates.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As frmTagihanCollector = DirectCast(App.OpenFromMenu("TF6"), frmTagihanCollector)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtVoucher.Text
+        App.TypeInto(f.txtUser, "SS1")
+        App.TypeInto(f.txtCollector, "SS1")
+        App.TypeInto(f.txtWilayah, "SW9")
+        App.Click(f.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Salah pengisian di kolom Wilayah."))
+        App.TypeInto(f.txtWilayah, "SW1")
+        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "BUKTI", "SI-2000/01-000001"))
+        dDialogs.OnDialog(Of frmTagihanInput)(Sub(d)
+                                                  App.TypeInto(d.txtPelanggan, "SC02")
+                                                  App.PressKey(d.txtFaktur, Keys.F1)
+                                                  App.Click(d.cmdSimpan)
+                                                  App.Click(d.cmdKeluar)
+                                              End Sub)
+        EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
+        App.Click(f.cmdSimpan)
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(FINANCE,'/',COLLECTOR,'/',WILAYAH) FROM TTAGIHANA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SS1/SS1/SW1"))
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NAMA,'/',FAKTUR,'/',SALDO) FROM TTAGIHANB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC02/Toko Jaya/SI-2000/01-000001/4100000"))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Jaya").And.Contain("4,100,000"))
+    End Sub
+    <Test>
+    Public Sub MoneyRefundPaysForAServiceReturnsImeiAndIsPrinted()
+        ' SC02 brought the phone S-IMEI-GU in as a service return; nothing has replaced it yet.
+        Sql("INSERT INTO TRETURJUAL2A(NO_FAKTUR,TGL,PELANGGAN,SALESMAN,CABANG) VALUES('SRS-GU-1',NOW() - INTERVAL 1 DAY,'SC02','SS1','00')")
+        Sql("INSERT INTO TRETURJUAL2B(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA) VALUES('SRS-GU-1','SLS','00002',1,'Phone X','SG1',1,1900000)")
+        Sql("INSERT INTO TRETURJUAL2C(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,KERUSAKAN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-GU','Mati total','2002010001' FROM TRETURJUAL2B WHERE NO_FAKTUR='SRS-GU-1'")
+        ModuleProject.UpdateStatusAkhirSN("S-IMEI-GU")
+        Dim f As frmGantiUangPelanggan = DirectCast(App.OpenFromMenu("BarButtonItem164"), frmGantiUangPelanggan)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtPelanggan, "SC02")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "SN", "S-IMEI-GU"))
+        dDialogs.OnDialog(Of frmGantiUangPelangganInput)(Sub(d)
+                                                             App.PressKey(d.txtSNLama, Keys.F1)
+                                                             App.Click(d.SimpleButton1)
+                                                             App.Click(d.SimpleButton2)
+                                                         End Sub)
+        f.GridView1.FocusedColumn = f.GridView1.Columns("NO_RETUR")
+        App.Click(f.cmdSimpan)
+
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NETTO) FROM TGANTIUANGA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC02/1900000"))
+        Assert.That(Value("SELECT CONCAT(SN,'/',NO_RETUR,'/',NILAI_RETUR) FROM TGANTIUANGB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("S-IMEI-GU/SRS-GU-1/1900000"))
+        Assert.That(Value("SELECT CONCAT(BUKTI_GANTI,'/',IMEI_GANTI) FROM TRETURJUAL2C WHERE SN='S-IMEI-GU'"), [Is].EqualTo(sFaktur & "/S-IMEI-GU"))
+        Assert.That(Value("SELECT CONCAT(JFORM,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-GU'"), [Is].EqualTo("M2/" & sFaktur))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("S-IMEI-GU").And.Contain("1,900,000"))
     End Sub
     <Test>
     Public Sub CreditNotePaysOutAReturnOnlyFromCashThatCoversIt()
