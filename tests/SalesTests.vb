@@ -90,6 +90,15 @@ Public Class SalesTests
     Private Const NewRow As Integer = -2147483647
 
     ''' <summary>
+    ''' Answers a dialog that shows again with a new Dialogs: the one before may not have looked at
+    ''' the open forms while the dialog was hidden, and would take it for one it has answered.
+    ''' </summary>
+    Private Sub AnswerAnew()
+        dDialogs.Dispose()
+        dDialogs = New Dialogs()
+    End Sub
+
+    ''' <summary>
     ''' A sales invoice line as the user adds it: F1 in the new row's item cell, the item picked in
     ''' the prompt, the quantity typed, the row left; a serial-tracked line asks for its serials.
     ''' </summary>
@@ -218,6 +227,63 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-02").And.Contain("50,000"))
         Assert.That(f.lblInvoice.Text, [Is].Empty)
     End Sub
+    <Test>
+    Public Sub PosLineEditChangesItsQuantityAndTotalAndADeletedSaleGivesTheGoodsBack()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        dDialogs.OnDialog(Of frmPOS2Tambah)(Sub(t) App.Click(t.SimpleButton2))
+        App.Click(f.cmdTambah)
+        Dim sInv As String = f.lblInvoice.Text
+        Scan(f, "899001")
+        f.GridView1.FocusedRowHandle = 0
+        dDialogs.OnDialog(Of frmPOS2EditBarang)(Sub(d)
+                                                    App.TypeInto(d.txtQty, "0")
+                                                    App.Click(d.SimpleButton2)
+                                                    App.TypeInto(d.txtQty, "3")
+                                                    App.PressKey(d.txtQty, Keys.Enter)
+                                                End Sub)
+        App.Click(f.cmdEditBarang)
+        Assert.That(dDialogs.Messages, Has.Member("Qty harus diisi."))
+        Assert.That(Value("SELECT CONCAT(KODE,'x',QTY,'=',TOTAL) FROM TPOS2B WHERE INV='" & sInv & "'"), [Is].EqualTo("00001x3=150000"))
+        Assert.That(f.lblTotal.Text, [Is].EqualTo("150,000.00"))
+
+        dDialogs.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+        Assert.That(Value("SELECT COUNT(*) FROM TPOS2B WHERE INV='" & sInv & "'"), [Is].EqualTo("0"))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger))
+    End Sub
+    <Test>
+    Public Sub PosSettingsKeepTheTillsCashTypeOnlyWhenItIsKnown()
+        Dim sTipe As String = Value("SELECT TIPE_BAYAR_POS FROM MSYSTEM")
+        Sql("INSERT INTO MTIPEBAYAR(KODE,NAMA,TIPE) VALUES('SP','Kas POS','1')")
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        dDialogs.OnDialog(Of frmPOS2Setting)(Sub(d)
+                                                 App.TypeInto(d.txtTipeBayar, "ZZ")
+                                                 App.Click(d.SimpleButton2)
+                                                 App.TypeInto(d.txtTipeBayar, "SP")
+                                                 App.Click(d.SimpleButton2)
+                                             End Sub)
+        App.Click(f.cmdSetingPOS)
+        Assert.That(dDialogs.Messages, Has.Member("Salah isi kode di kolom Tipe Bayar TUNAI."))
+        Assert.That(Value("SELECT CONCAT(KODE_UMUM,'/',GD9,'/',TIPE_BAYAR_POS) FROM MSYSTEM"), [Is].EqualTo("SC01/SG1/SP"))
+        Sql("UPDATE MSYSTEM SET TIPE_BAYAR_POS='" & sTipe & "'")
+    End Sub
+    <Test>
+    Public Sub PosBonusRuleNeedsItsCriterionAndIsListedWhileInForce()
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        App.Click(f.cmdSetingBonus)
+        Dim b As frmPOS2SetingBonus = App.FindForm(Of frmPOS2SetingBonus)()
+        App.Click(b.cmdTambah)
+        Dim sNo As String = b.txtFaktur.Text
+        App.Click(b.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Kriteria Nilai untuk mendapatkan bonus harus di isi dan tidak boleh minus."))
+        App.TypeInto(b.txtKriteriaNilai, "3")
+        b.cboBarangBonus.SelectedIndex = 1
+        App.TypeInto(b.txtNilaiBonus, "5000")
+        App.Click(b.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(NKRITERIA_BONUS1,'/',NILAI1,'/',NTIPE_BONUS,'/',NILAI_BONUS) FROM TBONUS_POS WHERE NO_FAKTUR='" & sNo & "'"), [Is].EqualTo("Dari Total QTY/3/Dapat Potongan/5000"))
+        Assert.That(b.GridView1.RowCount, [Is].EqualTo(1))
+    End Sub
     ' ---- point of sale (frmPOS, frmBayarPOS) ------------------------------------------------------
 
     <Test>
@@ -249,6 +315,29 @@ Public Class SalesTests
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-03").And.Contain("100,000"))
         Assert.That(f.LabelControl6.Text, [Is].Empty)
+    End Sub
+    <Test>
+    Public Sub PosItemEditChangesTheQuantityOnlyWithinTheStock()
+        Dim f As frmPOS = Global.QuaviFen.My.MyProject.Forms.frmPOS
+        f.Show()
+        App.Click(f.cmdTambah)
+        Dim sInv As String = f.LabelControl6.Text
+        App.TypeInto(f.txtBarcode, "899001")
+        App.PressKey(f.txtBarcode, Keys.Enter)
+        dDialogs.OnDialog(Of frmEditPOS)(Sub(d)
+                                             App.TypeInto(d.txtQty, "999")
+                                             App.Click(d.SimpleButton1)
+                                             App.TypeInto(d.txtQty, "4")
+                                             App.Click(d.SimpleButton1)
+                                         End Sub)
+        ' The line's own Edit button (the bar's edit button is hidden).
+        f.GridView1.FocusedRowHandle = 0
+        f.GridView1.FocusedColumn = f.GridColumn4
+        f.grdGrid.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
+        Dim ed As DevExpress.XtraEditors.ButtonEdit = DirectCast(f.GridView1.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+        Assert.That(dDialogs.Messages, Has.Some.StartsWith("Persedian tidak mencukupi."))
+        Assert.That(Value("SELECT CONCAT(QTY,'=',TOTAL_GRID) FROM TPOSB WHERE INV='" & sInv & "'"), [Is].EqualTo("4=200000"))
     End Sub
     ' ---- sales return (frmReturPenjualan) ----------------------------------------------------------
 
@@ -430,15 +519,17 @@ Public Class SalesTests
         Dim f As frmNotaKredit = DirectCast(App.OpenFromMenu("T16"), frmNotaKredit)
         App.Click(f.cmdTambah)
         Dim sVoucher As String = f.txtVoucher.Text
-        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SR-CN-1"))
-        dDialogs.OnDialog(Of frmNotaKreditDetil)(Sub(d)
-                                                     App.TypeInto(d.txtPelanggan, "SC01")
-                                                     App.PressKey(d.txtFaktur, Keys.F1)
-                                                     App.TypeInto(d.txtTipeBayar, "SK")
-                                                     App.TypeInto(d.txtDK, "200000")
-                                                     App.Click(d.cmdSimpan)
-                                                     If d.Visible Then App.Click(d.cmdKeluar)
-                                                 End Sub)
+        Dim pickFaktur As Action(Of frmPrompt) = Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SR-CN-1")
+        Dim fill As Action(Of frmNotaKreditDetil) = Sub(d)
+                                                        App.TypeInto(d.txtPelanggan, "SC01")
+                                                        App.PressKey(d.txtFaktur, Keys.F1)
+                                                        App.TypeInto(d.txtTipeBayar, "SK")
+                                                        App.TypeInto(d.txtDK, "200000")
+                                                        App.Click(d.cmdSimpan)
+                                                        If d.Visible Then App.Click(d.cmdKeluar)
+                                                    End Sub
+        dDialogs.OnDialog(pickFaktur)
+        dDialogs.OnDialog(fill)
         EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
         f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
         Assert.That(dDialogs.LastMessage, [Is].EqualTo("Saldo Kas Toko tidak mencukupi." & vbCrLf & "Saldo Tersisa = 0"))
@@ -446,6 +537,9 @@ Public Class SalesTests
 
         Sql("INSERT INTO TKAS(JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES('1','KM-CN-1',NOW(),'SK',1000000)")
         Sql("INSERT INTO TKASDETIL(JFORM,NO_FAKTUR,NILAI,PERINCIAN,TGL_INPUT) VALUES('1','KM-CN-1',1000000,'Setoran',NOW())")
+        AnswerAnew()
+        dDialogs.OnDialog(pickFaktur)
+        dDialogs.OnDialog(fill)
         EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
         f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
         ' The first save stores the header and keeps the voucher open for more lines; the second closes it.
@@ -493,33 +587,42 @@ Public Class SalesTests
         Assert.That(Value("SELECT CONCAT(STATUS,'/',NILAI_CAIR) FROM TGIRO WHERE NO_GIRO='GR-001'"), [Is].EqualTo("Pencairan/750000"))
     End Sub
     <Test>
-    Public Sub CustomerReceiptPaysPartOfAnInvoiceAndNoMoreThanItsBalance()
+    Public Sub CustomerReceiptPaysPartOfAnInvoiceAndNoMoreThanItsBalanceAndIsPrinted()
         Dim dPiutang As Double = ModuleProject.GetPiutang("SC02")
         Dim f As frmPenerimaan = DirectCast(App.OpenFromMenu("T15"), frmPenerimaan)
         App.Click(f.cmdTambah)
         Dim sVoucher As String = f.txtVoucher.Text
         App.Click(f.cmdSimpan)
-        Dim iTry As Integer = 0
-        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SI-2000/01-000001"))
-        dDialogs.OnDialog(Of frmPenerimaanDetil)(Sub(d)
-                                                     iTry += 1
-                                                     App.TypeInto(d.txtPelanggan, "SC02")
-                                                     App.PressKey(d.txtFaktur, Keys.F1)
-                                                     App.TypeInto(d.txtTipeBayar, "SK")
-                                                     App.TypeInto(d.txtBayar, If(iTry = 1, "9000000", "1000000"))
-                                                     App.Click(d.cmdSimpan)
-                                                     If d.Visible Then App.Click(d.cmdKeluar)
-                                                 End Sub)
+        Dim sBayar As String = "9000000"
+        Dim pickFaktur As Action(Of frmPrompt) = Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SI-2000/01-000001")
+        Dim fill As Action(Of frmPenerimaanDetil) = Sub(d)
+                                                        App.TypeInto(d.txtPelanggan, "SC02")
+                                                        App.PressKey(d.txtFaktur, Keys.F1)
+                                                        App.TypeInto(d.txtTipeBayar, "SK")
+                                                        App.TypeInto(d.txtBayar, sBayar)
+                                                        App.Click(d.cmdSimpan)
+                                                        If d.Visible Then App.Click(d.cmdKeluar)
+                                                    End Sub
+        dDialogs.OnDialog(pickFaktur)
+        dDialogs.OnDialog(fill)
         EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
         f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
         Assert.That(dDialogs.LastMessage, [Is].EqualTo("Pembayaran tidak bisa lebih besar dari saldo piutang"))
         Assert.That(Value("SELECT COUNT(*) FROM TPENERIMAANB WHERE VOUCHER='" & sVoucher & "'"), [Is].EqualTo("0"))
 
+        sBayar = "1000000"
+        AnswerAnew()
+        dDialogs.OnDialog(pickFaktur)
+        dDialogs.OnDialog(fill)
         EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
         f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
         App.Click(f.cmdSimpan)
         Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NO_FAKTUR,'/',SALDO_PIUTANG,'/',BAYAR,'/',TIPE_BAYAR) FROM TPENERIMAANB WHERE VOUCHER='" & sVoucher & "'"),
                     [Is].EqualTo("SC02/SI-2000/01-000001/4100000/1000000/SK"))
         Assert.That(ModuleProject.GetPiutang("SC02"), [Is].EqualTo(dPiutang - 1000000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sVoucher).And.Contain("Toko Jaya").And.Contain("1,000,000"))
     End Sub
 End Class
