@@ -165,6 +165,20 @@ Public Class SalesTests
         Assert.That(sPrinted, Does.Contain(sFaktur).And.Contain("Charger Cepat").And.Contain("S-IMEI-01").And.Contain("2,150,000"))
     End Sub
     <Test>
+    Public Sub SalesInvoiceLineDeletedGivesItsStockBack()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        Dim f As frmPenjualan2 = NewInvoice("SC01")
+        Dim sFaktur As String = f.txtFaktur.Text
+        AddSaleLine(f, "00001", 2)
+        AddSaleLine(f, "00001", 1)
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 3))
+        f.GridView1.FocusedRowHandle = 0
+        dDialogs.Answer(DialogResult.Yes)
+        App.Click(f.SimpleButton10)
+        Assert.That(Value("SELECT GROUP_CONCAT(CONCAT(KODE,'x',QTY)) FROM TJUALB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("00001x1"))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 1))
+    End Sub
+    <Test>
     Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesOrReceiptsExist()
         Dim f As frmPenjualan2 = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
         App.Click(f.cmdTambah)
@@ -369,7 +383,7 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain("RETUR PENJUALAN").And.Contain(sFaktur).And.Contain("S-IMEI-05"))
     End Sub
     <Test>
-    Public Sub ServiceReturnTakesTheCustomersImeiWithItsDamage()
+    Public Sub ServiceReturnTakesTheCustomersImeiWithItsDamageAndIsPrinted()
         Dim dPhone As Double = ModuleProject.GetStock("SLS", "00002", "SG1")
         Dim f As frmReturPenjualan2 = DirectCast(App.OpenFromMenu("BarButtonItem161"), frmReturPenjualan2)
         App.Click(f.cmdTambah)
@@ -394,6 +408,12 @@ Public Class SalesTests
         Assert.That(Value("SELECT CONCAT(MK,'/',JFORM,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-04'"), [Is].EqualTo("M/4A/" & sFaktur))
         Assert.That(ModuleProject.GetStock("SLS", "00002", "SG1"), [Is].EqualTo(dPhone + 1))
         Assert.That(Value("SELECT KERUSAKAN FROM TRETURJUAL2C WHERE NO_FAKTUR='" & sFaktur & "' AND SN='S-IMEI-04'"), [Is].EqualTo("LCD pecah"))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton8)
+        App.Click(f.SimpleButton2)
+        App.Click(f.SimpleButton5)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("S-IMEI-04"))
     End Sub
     <Test>
     Public Sub CanvasserSaleIsAnInvoiceOfItsOwnKind()
@@ -432,7 +452,7 @@ Public Class SalesTests
         Assert.That(ModuleProject.GetPiutang("SC01"), [Is].EqualTo(dPiutang + 750000))
     End Sub
     <Test>
-    Public Sub DownPaymentIsReceivedIntoCashAndPrinted()
+    Public Sub DownPaymentIsReceivedIntoCashPrintedLookedUpAndDeletedWhileUnused()
         Dim f As frmUangMukaJual = DirectCast(App.OpenFromMenu("BarButtonItem107"), frmUangMukaJual)
         App.Click(f.cmdTambah)
         Dim sFaktur As String = f.txtFaktur.Text
@@ -449,6 +469,18 @@ Public Class SalesTests
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton2)
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Maju").And.Contain("TIGA RATUS RIBU"))
+
+        ' Looked up again, it is deleted only while no customer receipt draws on it.
+        Sql("INSERT INTO TPENERIMAANB(VOUCHER,NO_FAKTUR,UANG_MUKA,BAYAR) VALUES('SV-UM-1','SI-2000/01-000001','" & sFaktur & "',0)")
+        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", sFaktur))
+        App.Click(f.cmdTabel)
+        dDialogs.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Tidak bisa hapus karena sudah digunakan di Penerimaan"))
+        Sql("DELETE FROM TPENERIMAANB WHERE VOUCHER='SV-UM-1'")
+        dDialogs.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+        Assert.That(Value("SELECT COUNT(*) FROM TUMJUAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("0"))
     End Sub
     <Test>
     Public Sub CollectorBillListsTheInvoicesOfAnAreaAndIsPrinted()

@@ -426,7 +426,7 @@ Partial Public Class frmReturPenjualan2
     Private Sub SimpleButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton1.Click, SimpleButton2.Click
         bPrint = sender Is SimpleButton2
         If bPrint AndAlso TipeCetak = etipeCetak.Struct Then
-            Cetak(True)
+            Cetak(True, "N")
             Exit Sub
         End If
         panelMedia.Visible = False
@@ -435,16 +435,17 @@ Partial Public Class frmReturPenjualan2
     End Sub
 
     Private Sub SimpleButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SimpleButton5.Click, SimpleButton4.Click, SimpleButton3.Click
-        Cetak(sender IsNot SimpleButton3)
+        Cetak(sender IsNot SimpleButton3, If(sender Is SimpleButton4, "Y", "N"))
     End Sub
 
-    Private Sub Cetak(ByVal bAdaSN As Boolean)
+    Private Sub Cetak(ByVal bAdaSN As Boolean, ByVal sNomor As String)
         Dim sReport As String = If(TipeCetak = etipeCetak.TandaTerima, "FReturPenjualan2TT.repx", If(TipeCetak = etipeCetak.Struct, "FReturPenjualan2Struct.repx", "FReturPenjualan2.repx"))
         PanelCetak.Visible = False
         panelTipeCetak.Visible = True
         panelMedia.Visible = False
         panelSN.Visible = False
         cmdCetak.Focus()
+        ExecuteSQLParam("CALL sp_createSNRETURJUAL2(@p0,@p1)", txtFaktur.Text, sNomor)
         Dim sUser As String = GetFieldValue("TRETURJUAL2A", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString
         ShowReportRibbon(Application.StartupPath & "\Report\" & sReport, "[NO_FAKTUR] = '" & txtFaktur.Text.Replace("'", "''") & "'",
                          {"sSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"},
