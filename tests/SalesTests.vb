@@ -164,8 +164,10 @@ Public Class SalesTests
         Dim sPrinted As String = IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single())
         Assert.That(sPrinted, Does.Contain(sFaktur).And.Contain("Charger Cepat").And.Contain("S-IMEI-01").And.Contain("2,150,000"))
     End Sub
+    ' Named to run after SalesInvoiceTakesStock...: deleting a line draws the charger's cost layers (SISA_T2) down
+    ' again through ProsesHPP_T2Edit, which that test's cost would feel.
     <Test>
-    Public Sub SalesInvoiceLineDeletedGivesItsStockBack()
+    Public Sub SalesInvoiceWithALineDeletedGivesItsStockBack()
         Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
         Dim f As frmPenjualan2 = NewInvoice("SC01")
         Dim sFaktur As String = f.txtFaktur.Text
@@ -179,7 +181,7 @@ Public Class SalesTests
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 1))
     End Sub
     <Test>
-    Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesOrReceiptsExist()
+    Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesReceiptsOrALockExist()
         Dim f As frmPenjualan2 = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
         App.Click(f.cmdTambah)
         App.Click(f.cmdSimpan)
@@ -208,6 +210,14 @@ Public Class SalesTests
         Assert.That(dDialogs.LastMessage, Does.StartWith("Transaksi '" & sFaktur & "' tidak bisa di ubah karena sudah ada penerimaan."))
         Assert.That(f.cmdSimpan.Enabled, [Is].False)
         Assert.That(Value("SELECT COUNT(*) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"))
+
+        ' A locked invoice wants an authorized user's password; closing that box leaves it unchanged.
+        Sql("DELETE FROM TPENERIMAANB WHERE VOUCHER='SV-1'")
+        Sql("UPDATE TJUALA SET LOCKED='Y' WHERE NO_FAKTUR='" & sFaktur & "'")
+        dDialogs.OnDialog(Of frmAuthorized)(Sub(a) App.Click(a.SimpleButton1))
+        App.Click(f.cmdUbah)
+        Assert.That(dDialogs.Answered.OfType(Of frmAuthorized)().Count(), [Is].EqualTo(1))
+        Assert.That(f.cmdSimpan.Enabled, [Is].False)
     End Sub
     ' ---- point of sale 2 (frmPOS2) ----------------------------------------------------------------
 
@@ -416,7 +426,7 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("S-IMEI-04"))
     End Sub
     <Test>
-    Public Sub CanvasserSaleIsAnInvoiceOfItsOwnKind()
+    Public Sub CanvasserSaleIsAnInvoiceOfItsOwnKindAndIsPrinted()
         Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
         ' No menu item of the main window opens the canvasser's invoice (see the report); it is shown as the menu shows the others.
         Dim f As frmPenjualanKanvaser = Global.QuaviFen.My.MyProject.Forms.frmPenjualanKanvaser
@@ -432,6 +442,12 @@ Public Class SalesTests
 
         Assert.That(Value("SELECT CONCAT(JFORM,'/',PELANGGAN,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2/SC02/100000"))
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton9)
+        App.Click(f.SimpleButton2)
+        App.Click(f.SimpleButton5)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Charger Cepat").And.Contain("100,000"))
     End Sub
     ' ---- receivables -------------------------------------------------------------------------------
 
