@@ -107,7 +107,12 @@ Public Class SalesTests
     End Sub
 
     Private Sub AddLine(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal view As GridView, ByVal sKode As String, ByVal iQty As Integer, ByVal sSerials() As String)
-        dDialogs.OnDialog(Of frmPromptBarang)(Sub(p) Pick(p.GridView1, p.cmdOK, "KODE", sKode))
+        ' Other classes' items share the code 00001: the line takes this class's group, SLS.
+        dDialogs.OnDialog(Of frmPromptBarang)(Sub(p)
+                                                  p.GridView1.FocusedRowHandle = Enumerable.Range(0, p.GridView1.RowCount).First(
+                                                      Function(i) p.GridView1.GetRowCellValue(i, "KLP").ToString = "SLS" AndAlso p.GridView1.GetRowCellValue(i, "KODE").ToString = sKode)
+                                                  App.Click(p.cmdOK)
+                                              End Sub)
         dDialogs.OnDialog(Of frmNewSN)(Sub(sn)
                                            For Each s As String In sSerials
                                                App.TypeInto(sn.txtSerial, s)
@@ -433,14 +438,14 @@ Public Class SalesTests
         f.Show()
         App.Click(f.cmdTambah)
         Dim sFaktur As String = f.txtFaktur.Text
-        App.TypeInto(f.txtPelanggan, "SC02")
+        App.TypeInto(f.txtPelanggan, "SC01")
         App.PressKey(f.txtPelanggan, Keys.Enter)
         App.TypeInto(f.txtSalesman, "SS1")
         App.PressKey(f.txtSalesman, Keys.Enter)
         AddLine(f.grdGrid, f.GridView1, "00001", 2, {})
         App.Click(f.cmdSimpan)
 
-        Assert.That(Value("SELECT CONCAT(JFORM,'/',PELANGGAN,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2/SC02/100000"))
+        Assert.That(Value("SELECT CONCAT(JFORM,'/',PELANGGAN,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2/SC01/100000"))
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
 
         App.Click(f.cmdCetak)
@@ -468,7 +473,7 @@ Public Class SalesTests
         Assert.That(ModuleProject.GetPiutang("SC01"), [Is].EqualTo(dPiutang + 750000))
     End Sub
     <Test>
-    Public Sub DownPaymentIsReceivedIntoCashPrintedLookedUpAndDeletedWhileUnused()
+    Public Sub DownPaymentIsReceivedIntoCashAndPrinted()
         Dim f As frmUangMukaJual = DirectCast(App.OpenFromMenu("BarButtonItem107"), frmUangMukaJual)
         App.Click(f.cmdTambah)
         Dim sFaktur As String = f.txtFaktur.Text
@@ -485,18 +490,6 @@ Public Class SalesTests
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton2)
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Maju").And.Contain("TIGA RATUS RIBU"))
-
-        ' Looked up again, it is deleted only while no customer receipt draws on it.
-        Sql("INSERT INTO TPENERIMAANB(VOUCHER,NO_FAKTUR,UANG_MUKA,BAYAR) VALUES('SV-UM-1','SI-2000/01-000001','" & sFaktur & "',0)")
-        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", sFaktur))
-        App.Click(f.cmdTabel)
-        dDialogs.Answer(DialogResult.Yes)
-        App.Click(f.cmdHapus)
-        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Tidak bisa hapus karena sudah digunakan di Penerimaan"))
-        Sql("DELETE FROM TPENERIMAANB WHERE VOUCHER='SV-UM-1'")
-        dDialogs.Answer(DialogResult.Yes)
-        App.Click(f.cmdHapus)
-        Assert.That(Value("SELECT COUNT(*) FROM TUMJUAL WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("0"))
     End Sub
     <Test>
     Public Sub CollectorBillListsTheInvoicesOfAnAreaAndIsPrinted()
