@@ -11,6 +11,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Public Class SalesTests
     Private dDialogs As Dialogs
     Private sPrintDir As String
+    Private ciStart As Globalization.CultureInfo
 
     <OneTimeSetUp>
     Public Sub SeedStock()
@@ -47,11 +48,13 @@ Public Class SalesTests
         sPrintDir = IO.Path.Combine(IO.Path.GetTempPath(), "sales-print-" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("QUAVIFEN_PRINT_DIR", sPrintDir)
         dDialogs = New Dialogs()
+        ciStart = Threading.Thread.CurrentThread.CurrentCulture
         App.Start()
     End Sub
 
     <TearDown>
     Public Sub CloseProgram()
+        Threading.Thread.CurrentThread.CurrentCulture = ciStart
         dDialogs.Dispose()
         If IO.Directory.Exists(sPrintDir) Then IO.Directory.Delete(sPrintDir, True)
         App.CloseAll()
@@ -87,6 +90,15 @@ Public Class SalesTests
     Private Const NewRow As Integer = -2147483647
 
     ''' <summary>
+    ''' Answers a dialog that shows again with a new Dialogs: the one before may not have looked at
+    ''' the open forms while the dialog was hidden, and would take it for one it has answered.
+    ''' </summary>
+    Private Sub AnswerAnew()
+        dDialogs.Dispose()
+        dDialogs = New Dialogs()
+    End Sub
+
+    ''' <summary>
     ''' A sales invoice line as the user adds it: F1 in the new row's item cell, the item picked in
     ''' the prompt, the quantity typed, the row left; a serial-tracked line asks for its serials.
     ''' </summary>
@@ -95,7 +107,12 @@ Public Class SalesTests
     End Sub
 
     Private Sub AddLine(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal view As GridView, ByVal sKode As String, ByVal iQty As Integer, ByVal sSerials() As String)
-        dDialogs.OnDialog(Of frmPromptBarang)(Sub(p) Pick(p.GridView1, p.cmdOK, "KODE", sKode))
+        ' Other classes' items share the code 00001: the line takes this class's group, SLS.
+        dDialogs.OnDialog(Of frmPromptBarang)(Sub(p)
+                                                  p.GridView1.FocusedRowHandle = Enumerable.Range(0, p.GridView1.RowCount).First(
+                                                      Function(i) p.GridView1.GetRowCellValue(i, "KLP").ToString = "SLS" AndAlso p.GridView1.GetRowCellValue(i, "KODE").ToString = sKode)
+                                                  App.Click(p.cmdOK)
+                                              End Sub)
         dDialogs.OnDialog(Of frmNewSN)(Sub(sn)
                                            For Each s As String In sSerials
                                                App.TypeInto(sn.txtSerial, s)
@@ -152,8 +169,24 @@ Public Class SalesTests
         Dim sPrinted As String = IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single())
         Assert.That(sPrinted, Does.Contain(sFaktur).And.Contain("Charger Cepat").And.Contain("S-IMEI-01").And.Contain("2,150,000"))
     End Sub
+    ' Named to run after SalesInvoiceTakesStock...: deleting a line draws the charger's cost layers (SISA_T2) down
+    ' again through ProsesHPP_T2Edit, which that test's cost would feel.
     <Test>
-    Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesOrReceiptsExist()
+    Public Sub SalesInvoiceWithALineDeletedGivesItsStockBack()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        Dim f As frmPenjualan2 = NewInvoice("SC01")
+        Dim sFaktur As String = f.txtFaktur.Text
+        AddSaleLine(f, "00001", 2)
+        AddSaleLine(f, "00001", 1)
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 3))
+        f.GridView1.FocusedRowHandle = 0
+        dDialogs.Answer(DialogResult.Yes)
+        App.Click(f.SimpleButton10)
+        Assert.That(Value("SELECT GROUP_CONCAT(CONCAT(KODE,'x',QTY)) FROM TJUALB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("00001x1"))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 1))
+    End Sub
+    <Test>
+    Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesReceiptsOrALockExist()
         Dim f As frmPenjualan2 = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
         App.Click(f.cmdTambah)
         App.Click(f.cmdSimpan)
@@ -182,6 +215,14 @@ Public Class SalesTests
         Assert.That(dDialogs.LastMessage, Does.StartWith("Transaksi '" & sFaktur & "' tidak bisa di ubah karena sudah ada penerimaan."))
         Assert.That(f.cmdSimpan.Enabled, [Is].False)
         Assert.That(Value("SELECT COUNT(*) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("1"))
+
+        ' A locked invoice wants an authorized user's password; closing that box leaves it unchanged.
+        Sql("DELETE FROM TPENERIMAANB WHERE VOUCHER='SV-1'")
+        Sql("UPDATE TJUALA SET LOCKED='Y' WHERE NO_FAKTUR='" & sFaktur & "'")
+        dDialogs.OnDialog(Of frmAuthorized)(Sub(a) App.Click(a.SimpleButton1))
+        App.Click(f.cmdUbah)
+        Assert.That(dDialogs.Answered.OfType(Of frmAuthorized)().Count(), [Is].EqualTo(1))
+        Assert.That(f.cmdSimpan.Enabled, [Is].False)
     End Sub
     ' ---- point of sale 2 (frmPOS2) ----------------------------------------------------------------
 
@@ -215,6 +256,63 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-02").And.Contain("50,000"))
         Assert.That(f.lblInvoice.Text, [Is].Empty)
     End Sub
+    <Test>
+    Public Sub PosLineEditChangesItsQuantityAndTotalAndADeletedSaleGivesTheGoodsBack()
+        Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        dDialogs.OnDialog(Of frmPOS2Tambah)(Sub(t) App.Click(t.SimpleButton2))
+        App.Click(f.cmdTambah)
+        Dim sInv As String = f.lblInvoice.Text
+        Scan(f, "899001")
+        f.GridView1.FocusedRowHandle = 0
+        dDialogs.OnDialog(Of frmPOS2EditBarang)(Sub(d)
+                                                    App.TypeInto(d.txtQty, "0")
+                                                    App.Click(d.SimpleButton2)
+                                                    App.TypeInto(d.txtQty, "3")
+                                                    App.PressKey(d.txtQty, Keys.Enter)
+                                                End Sub)
+        App.Click(f.cmdEditBarang)
+        Assert.That(dDialogs.Messages, Has.Member("Qty harus diisi."))
+        Assert.That(Value("SELECT CONCAT(KODE,'x',QTY,'=',TOTAL) FROM TPOS2B WHERE INV='" & sInv & "'"), [Is].EqualTo("00001x3=150000"))
+        Assert.That(f.lblTotal.Text, [Is].EqualTo("150,000.00"))
+
+        dDialogs.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+        Assert.That(Value("SELECT COUNT(*) FROM TPOS2B WHERE INV='" & sInv & "'"), [Is].EqualTo("0"))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger))
+    End Sub
+    <Test>
+    Public Sub PosSettingsKeepTheTillsCashTypeOnlyWhenItIsKnown()
+        Dim sTipe As String = Value("SELECT TIPE_BAYAR_POS FROM MSYSTEM")
+        Sql("INSERT INTO MTIPEBAYAR(KODE,NAMA,TIPE) VALUES('SP','Kas POS','1')")
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        dDialogs.OnDialog(Of frmPOS2Setting)(Sub(d)
+                                                 App.TypeInto(d.txtTipeBayar, "ZZ")
+                                                 App.Click(d.SimpleButton2)
+                                                 App.TypeInto(d.txtTipeBayar, "SP")
+                                                 App.Click(d.SimpleButton2)
+                                             End Sub)
+        App.Click(f.cmdSetingPOS)
+        Assert.That(dDialogs.Messages, Has.Member("Salah isi kode di kolom Tipe Bayar TUNAI."))
+        Assert.That(Value("SELECT CONCAT(KODE_UMUM,'/',GD9,'/',TIPE_BAYAR_POS) FROM MSYSTEM"), [Is].EqualTo("SC01/SG1/SP"))
+        Sql("UPDATE MSYSTEM SET TIPE_BAYAR_POS='" & sTipe & "'")
+    End Sub
+    <Test>
+    Public Sub PosBonusRuleNeedsItsCriterionAndIsListedWhileInForce()
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        App.Click(f.cmdSetingBonus)
+        Dim b As frmPOS2SetingBonus = App.FindForm(Of frmPOS2SetingBonus)()
+        App.Click(b.cmdTambah)
+        Dim sNo As String = b.txtFaktur.Text
+        App.Click(b.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Kriteria Nilai untuk mendapatkan bonus harus di isi dan tidak boleh minus."))
+        App.TypeInto(b.txtKriteriaNilai, "3")
+        b.cboBarangBonus.SelectedIndex = 1
+        App.TypeInto(b.txtNilaiBonus, "5000")
+        App.Click(b.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(NKRITERIA_BONUS1,'/',NILAI1,'/',NTIPE_BONUS,'/',NILAI_BONUS) FROM TBONUS_POS WHERE NO_FAKTUR='" & sNo & "'"), [Is].EqualTo("Dari Total QTY/3/Dapat Potongan/5000"))
+        Assert.That(b.GridView1.RowCount, [Is].EqualTo(1))
+    End Sub
     ' ---- point of sale (frmPOS, frmBayarPOS) ------------------------------------------------------
 
     <Test>
@@ -247,6 +345,29 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-03").And.Contain("100,000"))
         Assert.That(f.LabelControl6.Text, [Is].Empty)
     End Sub
+    <Test>
+    Public Sub PosItemEditChangesTheQuantityOnlyWithinTheStock()
+        Dim f As frmPOS = Global.QuaviFen.My.MyProject.Forms.frmPOS
+        f.Show()
+        App.Click(f.cmdTambah)
+        Dim sInv As String = f.LabelControl6.Text
+        App.TypeInto(f.txtBarcode, "899001")
+        App.PressKey(f.txtBarcode, Keys.Enter)
+        dDialogs.OnDialog(Of frmEditPOS)(Sub(d)
+                                             App.TypeInto(d.txtQty, "999")
+                                             App.Click(d.SimpleButton1)
+                                             App.TypeInto(d.txtQty, "4")
+                                             App.Click(d.SimpleButton1)
+                                         End Sub)
+        ' The line's own Edit button (the bar's edit button is hidden).
+        f.GridView1.FocusedRowHandle = 0
+        f.GridView1.FocusedColumn = f.GridColumn4
+        f.grdGrid.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
+        Dim ed As DevExpress.XtraEditors.ButtonEdit = DirectCast(f.GridView1.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+        Assert.That(dDialogs.Messages, Has.Some.StartsWith("Persedian tidak mencukupi."))
+        Assert.That(Value("SELECT CONCAT(QTY,'=',TOTAL_GRID) FROM TPOSB WHERE INV='" & sInv & "'"), [Is].EqualTo("4=200000"))
+    End Sub
     ' ---- sales return (frmReturPenjualan) ----------------------------------------------------------
 
     <Test>
@@ -277,7 +398,7 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain("RETUR PENJUALAN").And.Contain(sFaktur).And.Contain("S-IMEI-05"))
     End Sub
     <Test>
-    Public Sub ServiceReturnTakesTheCustomersImeiWithItsDamage()
+    Public Sub ServiceReturnTakesTheCustomersImeiWithItsDamageAndIsPrinted()
         Dim dPhone As Double = ModuleProject.GetStock("SLS", "00002", "SG1")
         Dim f As frmReturPenjualan2 = DirectCast(App.OpenFromMenu("BarButtonItem161"), frmReturPenjualan2)
         App.Click(f.cmdTambah)
@@ -302,24 +423,36 @@ Public Class SalesTests
         Assert.That(Value("SELECT CONCAT(MK,'/',JFORM,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-04'"), [Is].EqualTo("M/4A/" & sFaktur))
         Assert.That(ModuleProject.GetStock("SLS", "00002", "SG1"), [Is].EqualTo(dPhone + 1))
         Assert.That(Value("SELECT KERUSAKAN FROM TRETURJUAL2C WHERE NO_FAKTUR='" & sFaktur & "' AND SN='S-IMEI-04'"), [Is].EqualTo("LCD pecah"))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton8)
+        App.Click(f.SimpleButton2)
+        App.Click(f.SimpleButton5)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("S-IMEI-04"))
     End Sub
     <Test>
-    Public Sub CanvasserSaleIsAnInvoiceOfItsOwnKind()
+    Public Sub CanvasserSaleIsAnInvoiceOfItsOwnKindAndIsPrinted()
         Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
         ' No menu item of the main window opens the canvasser's invoice (see the report); it is shown as the menu shows the others.
         Dim f As frmPenjualanKanvaser = Global.QuaviFen.My.MyProject.Forms.frmPenjualanKanvaser
         f.Show()
         App.Click(f.cmdTambah)
         Dim sFaktur As String = f.txtFaktur.Text
-        App.TypeInto(f.txtPelanggan, "SC02")
+        App.TypeInto(f.txtPelanggan, "SC01")
         App.PressKey(f.txtPelanggan, Keys.Enter)
         App.TypeInto(f.txtSalesman, "SS1")
         App.PressKey(f.txtSalesman, Keys.Enter)
         AddLine(f.grdGrid, f.GridView1, "00001", 2, {})
         App.Click(f.cmdSimpan)
 
-        Assert.That(Value("SELECT CONCAT(JFORM,'/',PELANGGAN,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2/SC02/100000"))
+        Assert.That(Value("SELECT CONCAT(JFORM,'/',PELANGGAN,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2/SC01/100000"))
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton9)
+        App.Click(f.SimpleButton2)
+        App.Click(f.SimpleButton5)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Charger Cepat").And.Contain("100,000"))
     End Sub
     ' ---- receivables -------------------------------------------------------------------------------
 
@@ -359,21 +492,85 @@ Public Class SalesTests
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Maju").And.Contain("TIGA RATUS RIBU"))
     End Sub
     <Test>
+    Public Sub CollectorBillListsTheInvoicesOfAnAreaAndIsPrinted()
+        Sql("INSERT INTO MKLPPELANGGAN(KODE,NAMA) VALUES('SW1','Utara')")
+        ' The invoice prompt hands its date back as day/month/year text, as the shop's machines write dates.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As frmTagihanCollector = DirectCast(App.OpenFromMenu("TF6"), frmTagihanCollector)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtVoucher.Text
+        App.TypeInto(f.txtUser, "SS1")
+        App.TypeInto(f.txtCollector, "SS1")
+        App.TypeInto(f.txtWilayah, "SW9")
+        App.Click(f.cmdSimpan)
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Salah pengisian di kolom Wilayah."))
+        App.TypeInto(f.txtWilayah, "SW1")
+        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "BUKTI", "SI-2000/01-000001"))
+        dDialogs.OnDialog(Of frmTagihanInput)(Sub(d)
+                                                  App.TypeInto(d.txtPelanggan, "SC02")
+                                                  App.PressKey(d.txtFaktur, Keys.F1)
+                                                  App.Click(d.cmdSimpan)
+                                                  App.Click(d.cmdKeluar)
+                                              End Sub)
+        EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
+        App.Click(f.cmdSimpan)
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(FINANCE,'/',COLLECTOR,'/',WILAYAH) FROM TTAGIHANA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SS1/SS1/SW1"))
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NAMA,'/',FAKTUR,'/',SALDO) FROM TTAGIHANB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC02/Toko Jaya/SI-2000/01-000001/4100000"))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("Toko Jaya").And.Contain("4,100,000"))
+    End Sub
+    <Test>
+    Public Sub MoneyRefundPaysForAServiceReturnsImeiAndIsPrinted()
+        ' SC02 brought the phone S-IMEI-GU in as a service return; nothing has replaced it yet.
+        Sql("INSERT INTO TRETURJUAL2A(NO_FAKTUR,TGL,PELANGGAN,SALESMAN,CABANG) VALUES('SRS-GU-1',NOW() - INTERVAL 1 DAY,'SC02','SS1','00')")
+        Sql("INSERT INTO TRETURJUAL2B(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA) VALUES('SRS-GU-1','SLS','00002',1,'Phone X','SG1',1,1900000)")
+        Sql("INSERT INTO TRETURJUAL2C(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,KERUSAKAN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-GU','Mati total','2002010001' FROM TRETURJUAL2B WHERE NO_FAKTUR='SRS-GU-1'")
+        ModuleProject.UpdateStatusAkhirSN("S-IMEI-GU")
+        Dim f As frmGantiUangPelanggan = DirectCast(App.OpenFromMenu("BarButtonItem164"), frmGantiUangPelanggan)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtPelanggan, "SC02")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "SN", "S-IMEI-GU"))
+        dDialogs.OnDialog(Of frmGantiUangPelangganInput)(Sub(d)
+                                                             App.PressKey(d.txtSNLama, Keys.F1)
+                                                             App.Click(d.SimpleButton1)
+                                                             App.Click(d.SimpleButton2)
+                                                         End Sub)
+        f.GridView1.FocusedColumn = f.GridView1.Columns("NO_RETUR")
+        App.Click(f.cmdSimpan)
+
+        Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NETTO) FROM TGANTIUANGA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("SC02/1900000"))
+        Assert.That(Value("SELECT CONCAT(SN,'/',NO_RETUR,'/',NILAI_RETUR) FROM TGANTIUANGB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("S-IMEI-GU/SRS-GU-1/1900000"))
+        Assert.That(Value("SELECT CONCAT(BUKTI_GANTI,'/',IMEI_GANTI) FROM TRETURJUAL2C WHERE SN='S-IMEI-GU'"), [Is].EqualTo(sFaktur & "/S-IMEI-GU"))
+        Assert.That(Value("SELECT CONCAT(JFORM,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-GU'"), [Is].EqualTo("M2/" & sFaktur))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sFaktur).And.Contain("S-IMEI-GU").And.Contain("1,900,000"))
+    End Sub
+    <Test>
     Public Sub CreditNotePaysOutAReturnOnlyFromCashThatCoversIt()
         Sql("INSERT INTO TRETURJUALA(NO_FAKTUR,TGL,JTGL,PELANGGAN,SALESMAN,NETTO,CABANG) VALUES('SR-CN-1',NOW() - INTERVAL 1 DAY,NOW(),'SC01','SS1',500000,'00')")
         Dim dPiutang As Double = ModuleProject.GetPiutang("SC01")
         Dim f As frmNotaKredit = DirectCast(App.OpenFromMenu("T16"), frmNotaKredit)
         App.Click(f.cmdTambah)
         Dim sVoucher As String = f.txtVoucher.Text
-        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SR-CN-1"))
-        dDialogs.OnDialog(Of frmNotaKreditDetil)(Sub(d)
-                                                     App.TypeInto(d.txtPelanggan, "SC01")
-                                                     App.PressKey(d.txtFaktur, Keys.F1)
-                                                     App.TypeInto(d.txtTipeBayar, "SK")
-                                                     App.TypeInto(d.txtDK, "200000")
-                                                     App.Click(d.cmdSimpan)
-                                                     If d.Visible Then App.Click(d.cmdKeluar)
-                                                 End Sub)
+        Dim pickFaktur As Action(Of frmPrompt) = Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SR-CN-1")
+        Dim fill As Action(Of frmNotaKreditDetil) = Sub(d)
+                                                        App.TypeInto(d.txtPelanggan, "SC01")
+                                                        App.PressKey(d.txtFaktur, Keys.F1)
+                                                        App.TypeInto(d.txtTipeBayar, "SK")
+                                                        App.TypeInto(d.txtDK, "200000")
+                                                        App.Click(d.cmdSimpan)
+                                                        If d.Visible Then App.Click(d.cmdKeluar)
+                                                    End Sub
+        dDialogs.OnDialog(pickFaktur)
+        dDialogs.OnDialog(fill)
         EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
         f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
         Assert.That(dDialogs.LastMessage, [Is].EqualTo("Saldo Kas Toko tidak mencukupi." & vbCrLf & "Saldo Tersisa = 0"))
@@ -381,6 +578,9 @@ Public Class SalesTests
 
         Sql("INSERT INTO TKAS(JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES('1','KM-CN-1',NOW(),'SK',1000000)")
         Sql("INSERT INTO TKASDETIL(JFORM,NO_FAKTUR,NILAI,PERINCIAN,TGL_INPUT) VALUES('1','KM-CN-1',1000000,'Setoran',NOW())")
+        AnswerAnew()
+        dDialogs.OnDialog(pickFaktur)
+        dDialogs.OnDialog(fill)
         EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
         f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
         ' The first save stores the header and keeps the voucher open for more lines; the second closes it.
@@ -428,33 +628,42 @@ Public Class SalesTests
         Assert.That(Value("SELECT CONCAT(STATUS,'/',NILAI_CAIR) FROM TGIRO WHERE NO_GIRO='GR-001'"), [Is].EqualTo("Pencairan/750000"))
     End Sub
     <Test>
-    Public Sub CustomerReceiptPaysPartOfAnInvoiceAndNoMoreThanItsBalance()
+    Public Sub CustomerReceiptPaysPartOfAnInvoiceAndNoMoreThanItsBalanceAndIsPrinted()
         Dim dPiutang As Double = ModuleProject.GetPiutang("SC02")
         Dim f As frmPenerimaan = DirectCast(App.OpenFromMenu("T15"), frmPenerimaan)
         App.Click(f.cmdTambah)
         Dim sVoucher As String = f.txtVoucher.Text
         App.Click(f.cmdSimpan)
-        Dim iTry As Integer = 0
-        dDialogs.OnDialog(Of frmPrompt)(Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SI-2000/01-000001"))
-        dDialogs.OnDialog(Of frmPenerimaanDetil)(Sub(d)
-                                                     iTry += 1
-                                                     App.TypeInto(d.txtPelanggan, "SC02")
-                                                     App.PressKey(d.txtFaktur, Keys.F1)
-                                                     App.TypeInto(d.txtTipeBayar, "SK")
-                                                     App.TypeInto(d.txtBayar, If(iTry = 1, "9000000", "1000000"))
-                                                     App.Click(d.cmdSimpan)
-                                                     If d.Visible Then App.Click(d.cmdKeluar)
-                                                 End Sub)
+        Dim sBayar As String = "9000000"
+        Dim pickFaktur As Action(Of frmPrompt) = Sub(p) Pick(p.GridView1, p.SimpleButton1, "NO_FAKTUR", "SI-2000/01-000001")
+        Dim fill As Action(Of frmPenerimaanDetil) = Sub(d)
+                                                        App.TypeInto(d.txtPelanggan, "SC02")
+                                                        App.PressKey(d.txtFaktur, Keys.F1)
+                                                        App.TypeInto(d.txtTipeBayar, "SK")
+                                                        App.TypeInto(d.txtBayar, sBayar)
+                                                        App.Click(d.cmdSimpan)
+                                                        If d.Visible Then App.Click(d.cmdKeluar)
+                                                    End Sub
+        dDialogs.OnDialog(pickFaktur)
+        dDialogs.OnDialog(fill)
         EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
         f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
         Assert.That(dDialogs.LastMessage, [Is].EqualTo("Pembayaran tidak bisa lebih besar dari saldo piutang"))
         Assert.That(Value("SELECT COUNT(*) FROM TPENERIMAANB WHERE VOUCHER='" & sVoucher & "'"), [Is].EqualTo("0"))
 
+        sBayar = "1000000"
+        AnswerAnew()
+        dDialogs.OnDialog(pickFaktur)
+        dDialogs.OnDialog(fill)
         EditCell(f.grdGrid, f.GridView1, NewRow, "NAMA")
         f.GridView1.FocusedColumn = f.GridView1.VisibleColumns(f.GridView1.VisibleColumns.IndexOf(f.GridView1.Columns("NAMA")) + 1)
         App.Click(f.cmdSimpan)
         Assert.That(Value("SELECT CONCAT(PELANGGAN,'/',NO_FAKTUR,'/',SALDO_PIUTANG,'/',BAYAR,'/',TIPE_BAYAR) FROM TPENERIMAANB WHERE VOUCHER='" & sVoucher & "'"),
                     [Is].EqualTo("SC02/SI-2000/01-000001/4100000/1000000/SK"))
         Assert.That(ModuleProject.GetPiutang("SC02"), [Is].EqualTo(dPiutang - 1000000))
+
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sVoucher).And.Contain("Toko Jaya").And.Contain("1,000,000"))
     End Sub
 End Class
