@@ -20,7 +20,7 @@ Public Class StockTests
         Sql("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,AKTIF) VALUES " &
             "('ST','P1','Phone P1','','1','PCS',1),('ST','P2','Phone P2','','1','PCS',1),('ST','P3','Phone P3','','1','PCS',1)," &
             "('ST','C1','Charger C1','','2','PCS',1),('ST','C2','Charger C2','','2','PCS',1),('ST','C3','Charger C3','','2','PCS',1)")
-        Sql("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,AKTIF,BARCODE) VALUES ('ST','C4','Charger C4','','2','PCS',1,'BRC4'),('BND','B0001','Kabel Data','','2','M',1,''),('LG','D0001','Dokumen','','3','KG',1,''),('ST','P4','Phone P4','','1','PCS',1,''),('ST','P5','Phone P5','','1','PCS',1,''),('ST','C5','Charger C5','','2','PCS',1,''),('ST','E1','Pulsa E1','','4','RP',1,'')")
+        Sql("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,AKTIF,BARCODE) VALUES ('ST','C4','Charger C4','','2','PCS',1,'BRC4'),('BND','B0001','Kabel Data','','2','M',1,''),('LG','D0001','Dokumen','','3','KG',1,''),('ST','P4','Phone P4','','1','PCS',1,''),('ST','P5','Phone P5','','1','PCS',1,''),('ST','C5','Charger C5','','2','PCS',1,''),('ST','E1','Pulsa E1','','4','RP',1,''),('ST','C6','Charger C6','','2','PCS',1,'')")
         Sql("INSERT IGNORE INTO MKLPPELANGGAN (KODE,NAMA,SUB_INDEX) VALUES ('JKT','Jakarta',2)")
         Sql("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AL2,KLP,AKTIF,PELANGGAN_UMUM) VALUES ('LP1','Pengirim Satu','Jl. Kirim','','JKT',1,0),('LP2','Penerima Dua','Jl. Terima','','JKT',1,0)")
     End Sub
@@ -110,6 +110,25 @@ Public Class StockTests
         Sql("INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING) VALUES ('AWAL-" & sKode & sGD & "','ST','" & sKode & "','','" & sGD & "'," & dQty & ",100," & dQty * 100 & ",2)")
         Sql("UPDATE TPERSEDIAANAWALB SET INPOS='0000' WHERE NO_FAKTUR='AWAL-" & sKode & sGD & "'")
         Sql("CALL sp_HitungStock('00','ST','" & sKode & "')")
+    End Sub
+    ''' <summary>Looks the document up through the form's table button and its prompt, as a user picks it.</summary>
+    Private Sub LookUp(ByVal cmdTabel As Control, ByVal sBukti As String)
+        d.OnDialog(Of frmPrompt)(Sub(p)
+                                     p.GridView1.FocusedRowHandle = RowOf(p.GridView1, "BUKTI", sBukti)
+                                     p.SimpleButton1.PerformClick()
+                                 End Sub)
+        App.Click(cmdTabel)
+    End Sub
+
+    ''' <summary>Deletes the item's line with the form's delete button, then the document, each confirmed.</summary>
+    Private Sub DeleteLineAndDocument(ByVal view As GridView, ByVal sKode As String, ByVal cmdDelete As Control, ByVal cmdSimpan As Control, ByVal cmdHapus As Control)
+        view.FocusedRowHandle = RowOf(view, "KODE", sKode)
+        d.Answer(DialogResult.Yes)
+        App.Click(cmdDelete)
+        Assert.That(RowOf(view, "KODE", sKode), [Is].EqualTo(-1), "the line is gone")
+        App.Click(cmdSimpan)
+        d.Answer(DialogResult.Yes)
+        App.Click(cmdHapus)
     End Sub
 #End Region
 
@@ -214,6 +233,30 @@ Public Class StockTests
         Assert.That(d.LastMessage, [Is].EqualTo("Hapus Barang dahulu."))
         Assert.That(Value("TPERSEDIAANAWALA", "NO_FAKTUR='" & sFaktur & "'", "SUPP"), [Is].EqualTo("ST1"))
     End Sub
+
+    <Test>
+    Public Sub AnOpeningStockIsFoundEditedAndDeletedWithItsStock()
+        Dim f As frmPersediaanAwal = DirectCast(App.OpenFromMenu("T1"), frmPersediaanAwal)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtSupp, "ST1")
+        App.PressKey(f.txtSupp, Keys.Enter)
+        AddItem(f.GridView1, "C6")
+        f.GridView1.SetRowCellValue(NewRow, "GD", "S1")
+        f.GridView1.SetRowCellValue(NewRow, "QTY", 3)
+        f.GridView1.UpdateCurrentRow()
+        App.Click(f.cmdSimpan)
+        Dim dStock As Double = Stock("C6", "S1")
+        f.Close()
+
+        f = DirectCast(App.OpenFromMenu("T1"), frmPersediaanAwal)
+        LookUp(f.cmdTabel, sFaktur)
+        Assert.That(f.txtSupp.Text, [Is].EqualTo("ST1"))
+        App.Click(f.cmdUbah)
+        DeleteLineAndDocument(f.GridView1, "C6", f.SimpleButton10, f.cmdSimpan, f.cmdHapus)
+        Assert.That(Stock("C6", "S1"), [Is].EqualTo(dStock - 3))
+        Assert.That(Value("TPERSEDIAANAWALA", "NO_FAKTUR='" & sFaktur & "'", "COUNT(*)"), [Is].EqualTo("0"))
+    End Sub
 #End Region
 
 #Region "Warehouse transfer"
@@ -248,6 +291,33 @@ Public Class StockTests
         Dim sReport As String = ReportText()
         StringAssert.Contains("Charger C2", sReport)
         StringAssert.Contains("IMEITRF00001", sReport, "the listing report follows the note")
+    End Sub
+
+    <Test>
+    Public Sub AFoundTransferGivesBackItsStockWhenItsLineAndNoteAreDeleted()
+        QtyInStock("C6", "S2", 6)
+        Dim f As frmTransferAntarGudang = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
+        App.Click(f.cmdTambah)
+        Dim sNota As String = f.txtNota.Text
+        App.TypeInto(f.txtDrGD, "S2")
+        App.TypeInto(f.txtKeGD, "S1")
+        App.PressKey(f.txtKeGD, Keys.Enter)
+        AddItem(f.GridView1, "C6")
+        f.GridView1.SetRowCellValue(NewRow, "QTY", 4)
+        f.GridView1.UpdateCurrentRow()
+        App.Click(f.cmdSimpan)
+        Assert.That(Stock("C6", "S2"), [Is].EqualTo(2))
+        Dim dTarget As Double = Stock("C6", "S1")
+        f.Close()
+
+        f = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
+        LookUp(f.cmdTabel, sNota)
+        Assert.That(f.txtDrGD.Text & f.txtKeGD.Text, [Is].EqualTo("S2S1"))
+        App.Click(f.cmdUbah)
+        DeleteLineAndDocument(f.GridView1, "C6", f.SimpleButton10, f.cmdSimpan, f.cmdHapus)
+        Assert.That(Stock("C6", "S2"), [Is].EqualTo(6))
+        Assert.That(Stock("C6", "S1"), [Is].EqualTo(dTarget - 4))
+        Assert.That(Value("TTRANSFERGUDANGA", "NO_NOTA='" & sNota & "'", "COUNT(*)"), [Is].EqualTo("0"))
     End Sub
 
     <Test>
@@ -334,6 +404,32 @@ Public Class StockTests
         Dim sReport As String = ReportText()
         StringAssert.Contains("IMEIADJ00001", sReport)
         StringAssert.Contains("KELUAR", sReport)
+    End Sub
+
+    <Test>
+    Public Sub AFoundAdjustmentGivesBackItsStockWhenItsLineAndDocumentAreDeleted()
+        QtyInStock("C6", "S1", 5)
+        Dim dStock As Double = Stock("C6", "S1")
+        Dim f As frmAdjustmentStock = DirectCast(App.OpenFromMenu("T20"), frmAdjustmentStock)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.PressKey(f.dtTgl, Keys.Enter)
+        AddItem(f.GridView1, "C6")
+        f.GridView1.SetRowCellValue(NewRow, "GD", "S1")
+        f.GridView1.SetRowCellValue(NewRow, "MK", "MASUK")
+        f.GridView1.SetRowCellValue(NewRow, "QTY", 2)
+        f.GridView1.UpdateCurrentRow()
+        App.Click(f.cmdSimpan)
+        Assert.That(Stock("C6", "S1"), [Is].EqualTo(dStock + 2))
+        f.Close()
+
+        f = DirectCast(App.OpenFromMenu("T20"), frmAdjustmentStock)
+        LookUp(f.cmdTabel, sFaktur)
+        Assert.That(f.txtFaktur.Text, [Is].EqualTo(sFaktur))
+        App.Click(f.cmdUbah)
+        DeleteLineAndDocument(f.GridView1, "C6", f.SimpleButton10, f.cmdSimpan, f.cmdHapus)
+        Assert.That(Stock("C6", "S1"), [Is].EqualTo(dStock))
+        Assert.That(Value("TADJUSTMENTSTOCKA", "NO_FAKTUR='" & sFaktur & "'", "COUNT(*)"), [Is].EqualTo("0"))
     End Sub
 
     <Test>
