@@ -672,6 +672,24 @@ Public Class StockTests
             Sql("UPDATE MBARANG SET CENTANG='0' WHERE KLP='ST' AND KODE='C4'")
         End Try
     End Sub
+
+    <Test>
+    Public Sub PriceCheckShowsTheNameAndPriceOfAScannedBarcode()
+        Sql("UPDATE MBARANG SET HJUAL=35000 WHERE KLP='ST' AND KODE='C4'")
+        Dim sShown As String = ""
+        d.OnDialog(Of frmCekHargaBarcode)(Sub(c) c.BeginInvoke(Sub()
+                                                                   For Each sBarcode As String In {"BRC4", "NOBARCODE"}
+                                                                       App.TypeInto(c.txtCari, sBarcode)
+                                                                       App.PressKey(c.txtCari, Keys.Enter)
+                                                                       sShown &= c.txtNama.Text & "/" & c.txtHJual.Value & ";"
+                                                                   Next
+                                                                   App.PressKey(c.txtCari, Keys.Escape)
+                                                               End Sub))
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        App.Click(f.cmdHargaBarang)
+        f.Close()
+        Assert.That(sShown, [Is].EqualTo("Charger C4/35000;/0;"), "an unknown barcode clears the price")
+    End Sub
 #End Region
 #Region "Logistics"
     <Test>
