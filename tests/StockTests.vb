@@ -51,8 +51,12 @@ Public Class StockTests
 
     ''' <summary>Opens the cell's editor as a click in the cell does and returns it.</summary>
     Private Shared Function EditCell(ByVal view As GridView, ByVal iRow As Integer, ByVal sField As String) As BaseEdit
+        Return EditCell(view, iRow, view.Columns(sField))
+    End Function
+
+    Private Shared Function EditCell(ByVal view As GridView, ByVal iRow As Integer, ByVal column As DevExpress.XtraGrid.Columns.GridColumn) As BaseEdit
         view.FocusedRowHandle = iRow
-        view.FocusedColumn = view.Columns(sField)
+        view.FocusedColumn = column
         view.GridControl.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
         Return view.ActiveEditor
     End Function
@@ -516,6 +520,32 @@ Public Class StockTests
         App.Click(f.SimpleButton4)
         StringAssert.Contains("Charger C4", ReportText())
     End Sub
+
+    <Test>
+    Public Sub ASerialCountIsFoundAndDeletedWithItsSerials()
+        Sql("INSERT INTO TSTOCKOPNAMEA (NO_FAKTUR,TGL,TIPE,TIPE_GD,GD,CABANG) VALUES ('SO-DEL-1',NOW(),'1','1','S1','00')")
+        Sql("INSERT INTO TSTOCKOPNAMEB (NO_FAKTUR,SN,GD,KLP,KODE) VALUES ('SO-DEL-1','IMEIOPNDEL01','S1','ST','P3')")
+        d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton4))
+        Dim f As frmStockOpname = DirectCast(App.OpenFromMenu("BarButtonItem130"), frmStockOpname)
+        LookUp(f.cmdTabel, "SO-DEL-1")
+        Assert.That(f.txtGD.Text, [Is].EqualTo("S1"))
+        d.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+        Assert.That(Value("TSTOCKOPNAMEA", "NO_FAKTUR='SO-DEL-1'", "COUNT(*)") & Value("TSTOCKOPNAMEB", "NO_FAKTUR='SO-DEL-1'", "COUNT(*)"), [Is].EqualTo("00"))
+    End Sub
+
+    <Test>
+    Public Sub AQuantityCountIsFoundAndDeletedWithItsLines()
+        Sql("INSERT INTO TSTOCKOPNAMEA (NO_FAKTUR,TGL,TIPE,TIPE_GD,GD,CABANG) VALUES ('SO-DEL-2',NOW(),'2','1','S2','00')")
+        Sql("INSERT INTO TSTOCKOPNAMEB2 (NO_FAKTUR,SN,KLP,KODE,NAMA,GD,TRACKING,QTY_SYSTEM,QTY_FISIK,SELISIH,URUT) VALUES ('SO-DEL-2','BRC4','ST','C4','Charger C4','S2','2',3,1,2,1)")
+        d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton1))
+        Dim f As frmStockOpname2 = DirectCast(App.OpenFromMenu("BarButtonItem130"), frmStockOpname2)
+        LookUp(f.cmdTabel, "SO-DEL-2")
+        Assert.That(f.GridView2.RowCount, [Is].GreaterThanOrEqualTo(1))
+        d.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+        Assert.That(Value("TSTOCKOPNAMEA", "NO_FAKTUR='SO-DEL-2'", "COUNT(*)") & Value("TSTOCKOPNAMEB2", "NO_FAKTUR='SO-DEL-2'", "COUNT(*)"), [Is].EqualTo("00"))
+    End Sub
 #End Region
 #Region "Serial numbers"
     <Test>
@@ -729,6 +759,31 @@ Public Class StockTests
             Dim sReport As String = ReportText()
             StringAssert.Contains("AWB-77", sReport)
             StringAssert.Contains("LIMA PULUH DUA RIBU", sReport)
+        Finally
+            Sql("UPDATE MSYSTEM SET AD7=0")
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub AFoundLogisticsInvoiceIsDeletedAfterItsLine()
+        Sql("INSERT INTO TLOGISTIKA (NO_FAKTUR,TGL,TGL_INPUT,PENGIRIM,PENERIMA,NETTO,USER_NAME) VALUES ('INV-LOG-2',NOW(),NOW(),'LP1','LP2',5000,'ADMIN')")
+        Sql("INSERT INTO TLOGISTIKB (NO_FAKTUR,JENIS_BARANG,KG,TARIF,JUMLAH) VALUES ('INV-LOG-2','Paket',1,5000,5000)")
+        Sql("UPDATE MSYSTEM SET AD7=1")
+        Try
+            App.Start()
+            Dim f As frmLogistik = DirectCast(App.OpenFromMenu("BarButtonItem227"), frmLogistik)
+            LookUp(f.cmdTabel, "INV-LOG-2")
+            Assert.That(f.txtPengirim.Text, [Is].EqualTo("LP1"))
+            App.Click(f.cmdUbah)
+            d.Answer(DialogResult.Yes)
+            d.OnDialog(Of frmLogistikInput)(Sub(b) App.Click(b.cmdKeluar)) ' the new row that takes the focus asks for a line
+            Dim ed As ButtonEdit = DirectCast(EditCell(f.GridView1, 0, f.GridColumn9), ButtonEdit)
+            ed.PerformClick(ed.Properties.Buttons(0))
+            Assert.That(Value("TLOGISTIKB", "NO_FAKTUR='INV-LOG-2'", "COUNT(*)"), [Is].EqualTo("0"))
+            App.Click(f.cmdSimpan)
+            d.Answer(DialogResult.Yes)
+            App.Click(f.cmdHapus)
+            Assert.That(Value("TLOGISTIKA", "NO_FAKTUR='INV-LOG-2'", "COUNT(*)"), [Is].EqualTo("0"))
         Finally
             Sql("UPDATE MSYSTEM SET AD7=0")
         End Try

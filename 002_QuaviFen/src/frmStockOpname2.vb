@@ -350,7 +350,7 @@ Public Class frmStockOpname2
                     "Lanjut hapus no faktur ini?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = MsgBoxResult.Yes Then
             sSQL = "DELETE FROM TSTOCKOPNAMEC WHERE NO_FAKTUR='" & txtFaktur.Text & "'"
             ExecuteSQL(sSQL)
-            sSQL = "DELETE FROM TSTOCKOPNAMEB WHERE NO_FAKTUR='" & txtFaktur.Text & "'"
+            sSQL = "DELETE FROM TSTOCKOPNAMEB2 WHERE NO_FAKTUR='" & txtFaktur.Text & "'"
             ExecuteSQL(sSQL)
             sSQL = "DELETE FROM TSTOCKOPNAMEA WHERE NO_FAKTUR='" & txtFaktur.Text & "'"
             ExecuteSQL(sSQL)
