@@ -681,6 +681,29 @@ Public Class StockTests
         End Try
     End Sub
     <Test>
+    Public Sub AFoundBundleIsDeletedAfterItsPacks()
+        Sql("INSERT INTO TBUNDLEA (NO_FAKTUR,TGL,SUPP,NSUPP,GD,USER_NAME) VALUES ('BND-DEL-1',NOW(),'ST1','Supplier Stock','S1','ADMIN')")
+        Sql("INSERT INTO TBUNDLEB (NO_FAKTUR,KLP,KODE,NAMA,BARCODE,QTY,HARGA_BELI,HARGA,TOTAL) VALUES ('BND-DEL-1','BND','B0001','Kabel Data','BNDDEL000001',1,100,150,100)")
+        Sql("UPDATE MSYSTEM SET AD8=1")
+        Try
+            App.Start()
+            Dim f As frmProsesBundle = DirectCast(App.OpenFromMenu("BarButtonItem231"), frmProsesBundle)
+            LookUp(f.cmdTabel, "BND-DEL-1")
+            Assert.That(f.GridView1.GetRowCellValue(0, "BARCODE"), [Is].EqualTo("BNDDEL000001"))
+            App.Click(f.cmdUbah)
+            d.Answer(DialogResult.Yes)
+            App.Click(EditCell(f.GridView1, 0, f.GridColumn8))
+            Assert.That(Value("TBUNDLEB", "NO_FAKTUR='BND-DEL-1'", "COUNT(*)"), [Is].EqualTo("0"))
+            App.Click(f.cmdSimpan)
+            LookUp(f.cmdTabel, "BND-DEL-1")
+            d.Answer(DialogResult.Yes, DialogResult.Yes)
+            App.Click(f.cmdHapus)
+            Assert.That(Value("TBUNDLEA", "NO_FAKTUR='BND-DEL-1'", "COUNT(*)"), [Is].EqualTo("0"))
+        Finally
+            Sql("UPDATE MSYSTEM SET AD8=0")
+        End Try
+    End Sub
+    <Test>
     Public Sub BarcodeLabelsPrintEachCopyWithItsPrice()
         Sql("UPDATE MBARANG SET CENTANG='0'")
         Sql("UPDATE MBARANG SET CENTANG='1',QTY_CETAK=2,HJUAL=35000 WHERE KLP='ST' AND KODE='C4'")

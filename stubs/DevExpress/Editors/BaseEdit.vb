@@ -411,7 +411,11 @@ Namespace DevExpress.XtraEditors
                     .Width = If(eb.Width > 0, eb.Width, 20),
                     .Text = ButtonText(eb), .Image = eb.Image, .Enabled = eb.Enabled,
                     .TabStop = False, .Tag = eb, .FlatStyle = FlatStyle.Flat}
-                AddHandler b.Click, Sub(s, e) OnEditorButtonClick(DirectCast(DirectCast(s, Button).Tag, EditorButton))
+                ' A click on a button is a click on the editor too, as the editors' Click handlers expect.
+                AddHandler b.Click, Sub(s, e)
+                                        OnEditorButtonClick(DirectCast(DirectCast(s, Button).Tag, EditorButton))
+                                        OnClick(e)
+                                    End Sub
                 Controls.Add(b)
                 fButtonControls.Add(b)
             Next
