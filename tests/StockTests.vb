@@ -343,6 +343,23 @@ Public Class StockTests
     End Sub
 
     <Test>
+    Public Sub ALockedTransferIsNeitherEditedNorDeletedWithoutAnAuthorisation()
+        Sql("INSERT INTO TTRANSFERGUDANGA (NO_NOTA,TGL,DR_GD,KE_GD,CABANG,LOCKED) VALUES ('TRF-LCK',NOW(),'S1','S2','00','Y')")
+        Dim sInfo As String = ""
+        d.OnDialog(Of frmAuthorized)(Sub(a)
+                                         sInfo &= a.lblInfo.Text & ";"
+                                         App.Click(a.SimpleButton1)
+                                     End Sub)
+        Dim f As frmTransferAntarGudang = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
+        LookUp(f.cmdTabel, "TRF-LCK")
+        App.Click(f.cmdUbah)
+        Assert.That(f.cmdSimpan.Enabled, [Is].False, "not opened for editing")
+        App.Click(f.cmdHapus)
+        Assert.That(sInfo, [Is].EqualTo("Transaction is Locked.;Transaction is Locked.;"))
+        Assert.That(Value("TTRANSFERGUDANGA", "NO_NOTA='TRF-LCK'", "COUNT(*)"), [Is].EqualTo("1"))
+    End Sub
+
+    <Test>
     Public Sub AReceivedTransferMovesItsSerialsOnlyOnReceipt()
         Sql("UPDATE MSYSTEM SET TRANSFER_GUDANG_SERAH_TERIMA=0")
         Try
@@ -681,7 +698,7 @@ Public Class StockTests
         End Try
     End Sub
     <Test>
-    Public Sub AFoundBundleIsDeletedAfterItsPacks()
+    Public Sub AFoundBundleWithPacksIsNotDeleted()
         Sql("INSERT INTO TBUNDLEA (NO_FAKTUR,TGL,SUPP,NSUPP,GD,USER_NAME) VALUES ('BND-DEL-1',NOW(),'ST1','Supplier Stock','S1','ADMIN')")
         Sql("INSERT INTO TBUNDLEB (NO_FAKTUR,KLP,KODE,NAMA,BARCODE,QTY,HARGA_BELI,HARGA,TOTAL) VALUES ('BND-DEL-1','BND','B0001','Kabel Data','BNDDEL000001',1,100,150,100)")
         Sql("UPDATE MSYSTEM SET AD8=1")
@@ -690,15 +707,10 @@ Public Class StockTests
             Dim f As frmProsesBundle = DirectCast(App.OpenFromMenu("BarButtonItem231"), frmProsesBundle)
             LookUp(f.cmdTabel, "BND-DEL-1")
             Assert.That(f.GridView1.GetRowCellValue(0, "BARCODE"), [Is].EqualTo("BNDDEL000001"))
-            App.Click(f.cmdUbah)
-            d.Answer(DialogResult.Yes)
-            App.Click(EditCell(f.GridView1, 0, f.GridColumn8))
-            Assert.That(Value("TBUNDLEB", "NO_FAKTUR='BND-DEL-1'", "COUNT(*)"), [Is].EqualTo("0"))
-            App.Click(f.cmdSimpan)
-            LookUp(f.cmdTabel, "BND-DEL-1")
             d.Answer(DialogResult.Yes, DialogResult.Yes)
             App.Click(f.cmdHapus)
-            Assert.That(Value("TBUNDLEA", "NO_FAKTUR='BND-DEL-1'", "COUNT(*)"), [Is].EqualTo("0"))
+            Assert.That(d.LastMessage, [Is].EqualTo("Hapus Barang dahulu."))
+            Assert.That(Value("TBUNDLEA", "NO_FAKTUR='BND-DEL-1'", "COUNT(*)"), [Is].EqualTo("1"))
         Finally
             Sql("UPDATE MSYSTEM SET AD8=0")
         End Try

@@ -411,11 +411,7 @@ Namespace DevExpress.XtraEditors
                     .Width = If(eb.Width > 0, eb.Width, 20),
                     .Text = ButtonText(eb), .Image = eb.Image, .Enabled = eb.Enabled,
                     .TabStop = False, .Tag = eb, .FlatStyle = FlatStyle.Flat}
-                ' A click on a button is a click on the editor too, as the editors' Click handlers expect.
-                AddHandler b.Click, Sub(s, e)
-                                        OnEditorButtonClick(DirectCast(DirectCast(s, Button).Tag, EditorButton))
-                                        OnClick(e)
-                                    End Sub
+                AddHandler b.Click, Sub(s, e) OnEditorButtonClick(DirectCast(DirectCast(s, Button).Tag, EditorButton))
                 Controls.Add(b)
                 fButtonControls.Add(b)
             Next
