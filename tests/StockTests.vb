@@ -115,13 +115,27 @@ Public Class StockTests
         Sql("UPDATE TPERSEDIAANAWALB SET INPOS='0000' WHERE NO_FAKTUR='AWAL-" & sKode & sGD & "'")
         Sql("CALL sp_HitungStock('00','ST','" & sKode & "')")
     End Sub
-    ''' <summary>Looks the document up through the form's table button and its prompt, as a user picks it.</summary>
+
+    ''' <summary>
+    ''' Looks the document up through the form's table button and picks it in the prompt, as a
+    ''' user does once the prompt shows its rows (the prompt fills its grid while it loads, so the
+    ''' pick waits on a timer of the prompt's own message loop; after 20 s it cancels the prompt).
+    ''' </summary>
     Private Sub LookUp(ByVal cmdTabel As Control, ByVal sBukti As String)
-        d.OnDialog(Of frmPrompt)(Sub(p)
-                                     p.GridView1.FocusedRowHandle = RowOf(p.GridView1, "BUKTI", sBukti)
-                                     p.SimpleButton1.PerformClick()
-                                 End Sub)
-        App.Click(cmdTabel)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim p As frmPrompt = App.FindForm(Of frmPrompt)()
+                                   If p Is Nothing Then Return
+                                   Dim iRow As Integer = RowOf(p.GridView1, "BUKTI", sBukti)
+                                   If iRow < 0 AndAlso sw.Elapsed.TotalSeconds < 20 Then Return
+                                   t.Stop()
+                                   p.GridView1.FocusedRowHandle = iRow
+                                   If iRow < 0 Then p.SimpleButton2.PerformClick() Else p.SimpleButton1.PerformClick()
+                               End Sub
+            t.Start()
+            App.Click(cmdTabel)
+        End Using
     End Sub
 
     ''' <summary>Deletes the item's line with the form's delete button, then the document, each confirmed.</summary>
