@@ -65,6 +65,18 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub ReceivablesReportsKeepOnlyTheChosenCustomerAndInvoices()
+        Dim f = Reports.Open(Of frmLapPiutangDagangDetil)("BarButtonItem72")
+        App.TypeInto(f.txtSupp_d, "RP2")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(s, [Does].Not.Contain("RJ-001").And.Not.Contain("RFJ-001"), "the sale and the refund note are RP1's")
+        Dim r = Reports.Open(Of frmLapRekapPiutangDagang)("BarButtonItem33")
+        App.TypeInto(r.txtFaktur_d, "RJ-001")
+        App.TypeInto(r.txtFaktur_s, "RJ-001")
+        Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "RP1"), [Does].Contain("2,050,000").And.EndWith("1,550,000"), "RJ-001 alone")
+    End Sub
+
+    <Test>
     Public Sub PaymentReportListsThePaymentsOfThePeriod()
         Dim f = Reports.Open(Of frmLapPembayaran)("BarButtonItem30")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RB-001"), [Does].Contain("RPB-001").And.Contain("1,000,000"))
@@ -286,6 +298,10 @@ Public Class ReportsFinanceTests
         n.cboBulan.SelectedIndex = 2
         n.cboTahun.SelectedIndex = n.cboTahun.Properties.Items.IndexOf(n.cboTahun.Properties.Items.GetItem(2019))
         Assert.That(Reports.Preview(n.SimpleButton1), [Does].Contain("KAS BESAR"))
+        Dim y = Reports.Open(Of frmLapGLNeracaSaldo)("BarButtonItem206")
+        y.RadioGroup1.SelectedIndex = 1
+        y.cboTahun.SelectedIndex = y.cboTahun.Properties.Items.IndexOf(y.cboTahun.Properties.Items.GetItem(2019))
+        Assert.That(Reports.Preview(y.SimpleButton1), [Does].Contain("Tahun : 2019").And.Contain("KAS BESAR"), "the year's detail")
     End Sub
 
     <Test>
