@@ -20,7 +20,7 @@ Public Class StockTests
         Sql("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,AKTIF) VALUES " &
             "('ST','P1','Phone P1','','1','PCS',1),('ST','P2','Phone P2','','1','PCS',1),('ST','P3','Phone P3','','1','PCS',1)," &
             "('ST','C1','Charger C1','','2','PCS',1),('ST','C2','Charger C2','','2','PCS',1),('ST','C3','Charger C3','','2','PCS',1)")
-        Sql("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,AKTIF,BARCODE) VALUES ('ST','C4','Charger C4','','2','PCS',1,'BRC4'),('BND','B0001','Kabel Data','','2','M',1,''),('LG','D0001','Dokumen','','3','KG',1,''),('ST','P4','Phone P4','','1','PCS',1,''),('ST','P5','Phone P5','','1','PCS',1,''),('ST','C5','Charger C5','','2','PCS',1,''),('ST','E1','Pulsa E1','','4','RP',1,'')")
+        Sql("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,AKTIF,BARCODE) VALUES ('ST','C4','Charger C4','','2','PCS',1,'BRC4'),('BND','B0001','Kabel Data','','2','M',1,''),('LG','D0001','Dokumen','','3','KG',1,''),('ST','P4','Phone P4','','1','PCS',1,''),('ST','P5','Phone P5','','1','PCS',1,''),('ST','C5','Charger C5','','2','PCS',1,''),('ST','E1','Pulsa E1','','4','RP',1,''),('ST','C6','Charger C6','','2','PCS',1,'')")
         Sql("INSERT IGNORE INTO MKLPPELANGGAN (KODE,NAMA,SUB_INDEX) VALUES ('JKT','Jakarta',2)")
         Sql("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AL2,KLP,AKTIF,PELANGGAN_UMUM) VALUES ('LP1','Pengirim Satu','Jl. Kirim','','JKT',1,0),('LP2','Penerima Dua','Jl. Terima','','JKT',1,0)")
     End Sub
@@ -51,8 +51,12 @@ Public Class StockTests
 
     ''' <summary>Opens the cell's editor as a click in the cell does and returns it.</summary>
     Private Shared Function EditCell(ByVal view As GridView, ByVal iRow As Integer, ByVal sField As String) As BaseEdit
+        Return EditCell(view, iRow, view.Columns(sField))
+    End Function
+
+    Private Shared Function EditCell(ByVal view As GridView, ByVal iRow As Integer, ByVal column As DevExpress.XtraGrid.Columns.GridColumn) As BaseEdit
         view.FocusedRowHandle = iRow
-        view.FocusedColumn = view.Columns(sField)
+        view.FocusedColumn = column
         view.GridControl.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
         Return view.ActiveEditor
     End Function
@@ -110,6 +114,39 @@ Public Class StockTests
         Sql("INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING) VALUES ('AWAL-" & sKode & sGD & "','ST','" & sKode & "','','" & sGD & "'," & dQty & ",100," & dQty * 100 & ",2)")
         Sql("UPDATE TPERSEDIAANAWALB SET INPOS='0000' WHERE NO_FAKTUR='AWAL-" & sKode & sGD & "'")
         Sql("CALL sp_HitungStock('00','ST','" & sKode & "')")
+    End Sub
+
+    ''' <summary>
+    ''' Looks the document up through the form's table button and picks it in the prompt, as a
+    ''' user does once the prompt shows its rows (the prompt fills its grid while it loads, so the
+    ''' pick waits on a timer of the prompt's own message loop; after 20 s it cancels the prompt).
+    ''' </summary>
+    Private Sub LookUp(ByVal cmdTabel As Control, ByVal sBukti As String)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim p As frmPrompt = App.FindForm(Of frmPrompt)()
+                                   If p Is Nothing Then Return
+                                   Dim iRow As Integer = RowOf(p.GridView1, "BUKTI", sBukti)
+                                   If iRow < 0 AndAlso sw.Elapsed.TotalSeconds < 20 Then Return
+                                   t.Stop()
+                                   p.GridView1.FocusedRowHandle = iRow
+                                   If iRow < 0 Then p.SimpleButton2.PerformClick() Else p.SimpleButton1.PerformClick()
+                               End Sub
+            t.Start()
+            App.Click(cmdTabel)
+        End Using
+    End Sub
+
+    ''' <summary>Deletes the item's line with the form's delete button, then the document, each confirmed.</summary>
+    Private Sub DeleteLineAndDocument(ByVal view As GridView, ByVal sKode As String, ByVal cmdDelete As Control, ByVal cmdSimpan As Control, ByVal cmdHapus As Control)
+        view.FocusedRowHandle = RowOf(view, "KODE", sKode)
+        d.Answer(DialogResult.Yes)
+        App.Click(cmdDelete)
+        Assert.That(RowOf(view, "KODE", sKode), [Is].EqualTo(-1), "the line is gone")
+        App.Click(cmdSimpan)
+        d.Answer(DialogResult.Yes)
+        App.Click(cmdHapus)
     End Sub
 #End Region
 
@@ -214,6 +251,30 @@ Public Class StockTests
         Assert.That(d.LastMessage, [Is].EqualTo("Hapus Barang dahulu."))
         Assert.That(Value("TPERSEDIAANAWALA", "NO_FAKTUR='" & sFaktur & "'", "SUPP"), [Is].EqualTo("ST1"))
     End Sub
+
+    <Test>
+    Public Sub AnOpeningStockIsFoundEditedAndDeletedWithItsStock()
+        Dim f As frmPersediaanAwal = DirectCast(App.OpenFromMenu("T1"), frmPersediaanAwal)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtSupp, "ST1")
+        App.PressKey(f.txtSupp, Keys.Enter)
+        AddItem(f.GridView1, "C6")
+        f.GridView1.SetRowCellValue(NewRow, "GD", "S1")
+        f.GridView1.SetRowCellValue(NewRow, "QTY", 3)
+        f.GridView1.UpdateCurrentRow()
+        App.Click(f.cmdSimpan)
+        Dim dStock As Double = Stock("C6", "S1")
+        f.Close()
+
+        f = DirectCast(App.OpenFromMenu("T1"), frmPersediaanAwal)
+        LookUp(f.cmdTabel, sFaktur)
+        Assert.That(f.txtSupp.Text, [Is].EqualTo("ST1"))
+        App.Click(f.cmdUbah)
+        DeleteLineAndDocument(f.GridView1, "C6", f.SimpleButton10, f.cmdSimpan, f.cmdHapus)
+        Assert.That(Stock("C6", "S1"), [Is].EqualTo(dStock - 3))
+        Assert.That(Value("TPERSEDIAANAWALA", "NO_FAKTUR='" & sFaktur & "'", "COUNT(*)"), [Is].EqualTo("0"))
+    End Sub
 #End Region
 
 #Region "Warehouse transfer"
@@ -251,6 +312,33 @@ Public Class StockTests
     End Sub
 
     <Test>
+    Public Sub AFoundTransferGivesBackItsStockWhenItsLineAndNoteAreDeleted()
+        QtyInStock("C6", "S2", 6)
+        Dim f As frmTransferAntarGudang = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
+        App.Click(f.cmdTambah)
+        Dim sNota As String = f.txtNota.Text
+        App.TypeInto(f.txtDrGD, "S2")
+        App.TypeInto(f.txtKeGD, "S1")
+        App.PressKey(f.txtKeGD, Keys.Enter)
+        AddItem(f.GridView1, "C6")
+        f.GridView1.SetRowCellValue(NewRow, "QTY", 4)
+        f.GridView1.UpdateCurrentRow()
+        App.Click(f.cmdSimpan)
+        Assert.That(Stock("C6", "S2"), [Is].EqualTo(2))
+        Dim dTarget As Double = Stock("C6", "S1")
+        f.Close()
+
+        f = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
+        LookUp(f.cmdTabel, sNota)
+        Assert.That(f.txtDrGD.Text & f.txtKeGD.Text, [Is].EqualTo("S2S1"))
+        App.Click(f.cmdUbah)
+        DeleteLineAndDocument(f.GridView1, "C6", f.SimpleButton10, f.cmdSimpan, f.cmdHapus)
+        Assert.That(Stock("C6", "S2"), [Is].EqualTo(6))
+        Assert.That(Stock("C6", "S1"), [Is].EqualTo(dTarget - 4))
+        Assert.That(Value("TTRANSFERGUDANGA", "NO_NOTA='" & sNota & "'", "COUNT(*)"), [Is].EqualTo("0"))
+    End Sub
+
+    <Test>
     Public Sub TransferRefusesMoreThanTheSourceWarehouseHolds()
         QtyInStock("C3", "S1", 2)
         Dim f As frmTransferAntarGudang = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
@@ -266,6 +354,23 @@ Public Class StockTests
         Assert.That(f.GridView1.UpdateCurrentRow(), [Is].False)
         StringAssert.StartsWith("Stock untuk barang Charger C3 tidak mencukupi", d.LastMessage)
         Assert.That(Value("TTRANSFERGUDANGB", "NO_NOTA='" & f.txtNota.Text & "' AND KODE='C3'", "QTY"), [Is].EqualTo("1"))
+    End Sub
+
+    <Test>
+    Public Sub ALockedTransferIsNeitherEditedNorDeletedWithoutAnAuthorisation()
+        Sql("INSERT INTO TTRANSFERGUDANGA (NO_NOTA,TGL,DR_GD,KE_GD,CABANG,LOCKED) VALUES ('TRF-LCK',NOW(),'S1','S2','00','Y')")
+        Dim sInfo As String = ""
+        d.OnDialog(Of frmAuthorized)(Sub(a)
+                                         sInfo &= a.lblInfo.Text & ";"
+                                         App.Click(a.SimpleButton1)
+                                     End Sub)
+        Dim f As frmTransferAntarGudang = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
+        LookUp(f.cmdTabel, "TRF-LCK")
+        App.Click(f.cmdUbah)
+        Assert.That(f.cmdSimpan.Enabled, [Is].False, "not opened for editing")
+        App.Click(f.cmdHapus)
+        Assert.That(sInfo, [Is].EqualTo("Transaction is Locked.;Transaction is Locked.;"))
+        Assert.That(Value("TTRANSFERGUDANGA", "NO_NOTA='TRF-LCK'", "COUNT(*)"), [Is].EqualTo("1"))
     End Sub
 
     <Test>
@@ -334,6 +439,32 @@ Public Class StockTests
         Dim sReport As String = ReportText()
         StringAssert.Contains("IMEIADJ00001", sReport)
         StringAssert.Contains("KELUAR", sReport)
+    End Sub
+
+    <Test>
+    Public Sub AFoundAdjustmentGivesBackItsStockWhenItsLineAndDocumentAreDeleted()
+        QtyInStock("C6", "S1", 5)
+        Dim dStock As Double = Stock("C6", "S1")
+        Dim f As frmAdjustmentStock = DirectCast(App.OpenFromMenu("T20"), frmAdjustmentStock)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.PressKey(f.dtTgl, Keys.Enter)
+        AddItem(f.GridView1, "C6")
+        f.GridView1.SetRowCellValue(NewRow, "GD", "S1")
+        f.GridView1.SetRowCellValue(NewRow, "MK", "MASUK")
+        f.GridView1.SetRowCellValue(NewRow, "QTY", 2)
+        f.GridView1.UpdateCurrentRow()
+        App.Click(f.cmdSimpan)
+        Assert.That(Stock("C6", "S1"), [Is].EqualTo(dStock + 2))
+        f.Close()
+
+        f = DirectCast(App.OpenFromMenu("T20"), frmAdjustmentStock)
+        LookUp(f.cmdTabel, sFaktur)
+        Assert.That(f.txtFaktur.Text, [Is].EqualTo(sFaktur))
+        App.Click(f.cmdUbah)
+        DeleteLineAndDocument(f.GridView1, "C6", f.SimpleButton10, f.cmdSimpan, f.cmdHapus)
+        Assert.That(Stock("C6", "S1"), [Is].EqualTo(dStock))
+        Assert.That(Value("TADJUSTMENTSTOCKA", "NO_FAKTUR='" & sFaktur & "'", "COUNT(*)"), [Is].EqualTo("0"))
     End Sub
 
     <Test>
@@ -419,6 +550,32 @@ Public Class StockTests
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton4)
         StringAssert.Contains("Charger C4", ReportText())
+    End Sub
+
+    <Test>
+    Public Sub ASerialCountIsFoundAndDeletedWithItsSerials()
+        Sql("INSERT INTO TSTOCKOPNAMEA (NO_FAKTUR,TGL,TIPE,TIPE_GD,GD,CABANG) VALUES ('SO-DEL-1',NOW(),'1','1','S1','00')")
+        Sql("INSERT INTO TSTOCKOPNAMEB (NO_FAKTUR,SN,GD,KLP,KODE) VALUES ('SO-DEL-1','IMEIOPNDEL01','S1','ST','P3')")
+        d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton4))
+        Dim f As frmStockOpname = DirectCast(App.OpenFromMenu("BarButtonItem130"), frmStockOpname)
+        LookUp(f.cmdTabel, "SO-DEL-1")
+        Assert.That(f.txtGD.Text, [Is].EqualTo("S1"))
+        d.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+        Assert.That(Value("TSTOCKOPNAMEA", "NO_FAKTUR='SO-DEL-1'", "COUNT(*)") & Value("TSTOCKOPNAMEB", "NO_FAKTUR='SO-DEL-1'", "COUNT(*)"), [Is].EqualTo("00"))
+    End Sub
+
+    <Test>
+    Public Sub AQuantityCountIsFoundAndDeletedWithItsLines()
+        Sql("INSERT INTO TSTOCKOPNAMEA (NO_FAKTUR,TGL,TIPE,TIPE_GD,GD,CABANG) VALUES ('SO-DEL-2',NOW(),'2','1','S2','00')")
+        Sql("INSERT INTO TSTOCKOPNAMEB2 (NO_FAKTUR,SN,KLP,KODE,NAMA,GD,TRACKING,QTY_SYSTEM,QTY_FISIK,SELISIH,URUT) VALUES ('SO-DEL-2','BRC4','ST','C4','Charger C4','S2','2',3,1,2,1)")
+        d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton1))
+        Dim f As frmStockOpname2 = DirectCast(App.OpenFromMenu("BarButtonItem130"), frmStockOpname2)
+        LookUp(f.cmdTabel, "SO-DEL-2")
+        Assert.That(f.GridView2.RowCount, [Is].GreaterThanOrEqualTo(1))
+        d.Answer(DialogResult.Yes)
+        App.Click(f.cmdHapus)
+        Assert.That(Value("TSTOCKOPNAMEA", "NO_FAKTUR='SO-DEL-2'", "COUNT(*)") & Value("TSTOCKOPNAMEB2", "NO_FAKTUR='SO-DEL-2'", "COUNT(*)"), [Is].EqualTo("00"))
     End Sub
 #End Region
 #Region "Serial numbers"
@@ -555,6 +712,24 @@ Public Class StockTests
         End Try
     End Sub
     <Test>
+    Public Sub AFoundBundleWithPacksIsNotDeleted()
+        Sql("INSERT INTO TBUNDLEA (NO_FAKTUR,TGL,SUPP,NSUPP,GD,USER_NAME) VALUES ('BND-DEL-1',NOW(),'ST1','Supplier Stock','S1','ADMIN')")
+        Sql("INSERT INTO TBUNDLEB (NO_FAKTUR,KLP,KODE,NAMA,BARCODE,QTY,HARGA_BELI,HARGA,TOTAL) VALUES ('BND-DEL-1','BND','B0001','Kabel Data','BNDDEL000001',1,100,150,100)")
+        Sql("UPDATE MSYSTEM SET AD8=1")
+        Try
+            App.Start()
+            Dim f As frmProsesBundle = DirectCast(App.OpenFromMenu("BarButtonItem231"), frmProsesBundle)
+            LookUp(f.cmdTabel, "BND-DEL-1")
+            Assert.That(f.GridView1.GetRowCellValue(0, "BARCODE"), [Is].EqualTo("BNDDEL000001"))
+            d.Answer(DialogResult.Yes, DialogResult.Yes)
+            App.Click(f.cmdHapus)
+            Assert.That(d.LastMessage, [Is].EqualTo("Hapus Barang dahulu."))
+            Assert.That(Value("TBUNDLEA", "NO_FAKTUR='BND-DEL-1'", "COUNT(*)"), [Is].EqualTo("1"))
+        Finally
+            Sql("UPDATE MSYSTEM SET AD8=0")
+        End Try
+    End Sub
+    <Test>
     Public Sub BarcodeLabelsPrintEachCopyWithItsPrice()
         Sql("UPDATE MBARANG SET CENTANG='0'")
         Sql("UPDATE MBARANG SET CENTANG='1',QTY_CETAK=2,HJUAL=35000 WHERE KLP='ST' AND KODE='C4'")
@@ -575,6 +750,24 @@ Public Class StockTests
             Sql("UPDATE MSYSTEM SET AD9=0")
             Sql("UPDATE MBARANG SET CENTANG='0' WHERE KLP='ST' AND KODE='C4'")
         End Try
+    End Sub
+
+    <Test>
+    Public Sub PriceCheckShowsTheNameAndPriceOfAScannedBarcode()
+        Sql("UPDATE MBARANG SET HJUAL=35000 WHERE KLP='ST' AND KODE='C4'")
+        Dim sShown As String = ""
+        d.OnDialog(Of frmCekHargaBarcode)(Sub(c) c.BeginInvoke(Sub()
+                                                                   For Each sBarcode As String In {"BRC4", "NOBARCODE"}
+                                                                       App.TypeInto(c.txtCari, sBarcode)
+                                                                       App.PressKey(c.txtCari, Keys.Enter)
+                                                                       sShown &= c.txtNama.Text & "/" & c.txtHJual.Value & ";"
+                                                                   Next
+                                                                   App.PressKey(c.txtCari, Keys.Escape)
+                                                               End Sub))
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        App.Click(f.cmdHargaBarang)
+        f.Close()
+        Assert.That(sShown, [Is].EqualTo("Charger C4/35000;/0;"), "an unknown barcode clears the price")
     End Sub
 #End Region
 #Region "Logistics"
@@ -615,6 +808,31 @@ Public Class StockTests
             Dim sReport As String = ReportText()
             StringAssert.Contains("AWB-77", sReport)
             StringAssert.Contains("LIMA PULUH DUA RIBU", sReport)
+        Finally
+            Sql("UPDATE MSYSTEM SET AD7=0")
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub AFoundLogisticsInvoiceIsDeletedAfterItsLine()
+        Sql("INSERT INTO TLOGISTIKA (NO_FAKTUR,TGL,TGL_INPUT,PENGIRIM,PENERIMA,NETTO,USER_NAME) VALUES ('INV-LOG-2',NOW(),NOW(),'LP1','LP2',5000,'ADMIN')")
+        Sql("INSERT INTO TLOGISTIKB (NO_FAKTUR,JENIS_BARANG,KG,TARIF,JUMLAH) VALUES ('INV-LOG-2','Paket',1,5000,5000)")
+        Sql("UPDATE MSYSTEM SET AD7=1")
+        Try
+            App.Start()
+            Dim f As frmLogistik = DirectCast(App.OpenFromMenu("BarButtonItem227"), frmLogistik)
+            LookUp(f.cmdTabel, "INV-LOG-2")
+            Assert.That(f.txtPengirim.Text, [Is].EqualTo("LP1"))
+            App.Click(f.cmdUbah)
+            d.Answer(DialogResult.Yes)
+            d.OnDialog(Of frmLogistikInput)(Sub(b) App.Click(b.cmdKeluar)) ' the new row that takes the focus asks for a line
+            Dim ed As ButtonEdit = DirectCast(EditCell(f.GridView1, 0, f.GridColumn9), ButtonEdit)
+            ed.PerformClick(ed.Properties.Buttons(0))
+            Assert.That(Value("TLOGISTIKB", "NO_FAKTUR='INV-LOG-2'", "COUNT(*)"), [Is].EqualTo("0"))
+            App.Click(f.cmdSimpan)
+            d.Answer(DialogResult.Yes)
+            App.Click(f.cmdHapus)
+            Assert.That(Value("TLOGISTIKA", "NO_FAKTUR='INV-LOG-2'", "COUNT(*)"), [Is].EqualTo("0"))
         Finally
             Sql("UPDATE MSYSTEM SET AD7=0")
         End Try
