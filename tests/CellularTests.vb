@@ -53,6 +53,8 @@ Public Class LicenceTests
 
     <Test>
     Public Sub ALicenceForAnotherDriveIsRefused()
+        ' The program's start has connected before (CELLULAR closes that connection after a refusal).
+        CELLULAR.OpenConnection()
         TestSetup.WriteLicence(CELLULAR.GetDriveSerialNumber("C") + 1)
         Assert.That(CELLULAR.OpenConnection(), [Does].StartWith("0;Lisensi telah berubah"))
         Using d As New Dialogs()
