@@ -448,9 +448,6 @@ Partial Public Class frmAdjustmentStock
         txtNamaToko.Text = GetFieldValue("MCABANG", "KODE='" & SqlStr(txtToko.Text) & "'", "NAMA", "").ToString
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-    End Sub
-
     ''' <summary>Screen output: the report is previewed, not printed, after the serial choice.</summary>
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         panelMedia.Visible = False
