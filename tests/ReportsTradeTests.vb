@@ -203,12 +203,7 @@ Public Class ReportsTradeTests
 
     <Test>
     Public Sub SupplierSalesRecapTotalsTheSalesBySupplier()
-        Dim fMain = App.FindForm(Of frmUtama)()
-        ' No menu item opens this report (see the part's notes); it opens as the menu opens the others.
-        Global.QuaviFen.My.MyProject.Forms.frmLapRekapJualSupplier.MdiParent = fMain
-        Global.QuaviFen.My.MyProject.Forms.frmLapRekapJualSupplier.Show()
-        Dim f = Global.QuaviFen.My.MyProject.Forms.frmLapRekapJualSupplier
-        f.dtTgl_d.DateTime = Reports.Dari : f.dtTgl_s.DateTime = Reports.Sampai
+        Dim f = Reports.Open(Of frmLapRekapJualSupplier)("BarButtonItem79")
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("125,000"), "the counted items: the serials have their own report")
     End Sub

@@ -94,4 +94,28 @@ Partial Public Class frmUtama
         End With
     End Sub
 
+    Private Sub BarButtonItem77_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem77.ItemClick
+        With My.Forms.frmSinkronisasi
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub BarButtonItem78_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem78.ItemClick
+        With My.Forms.frmMonitorSaldoEfektif
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub BarButtonItem79_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem79.ItemClick
+        With My.Forms.frmLapRekapJualSupplier
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
 End Class

@@ -93,6 +93,7 @@ Partial Class frmUtama
         Me.BarButtonItem15 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem16 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem252 = New DevExpress.XtraBars.BarButtonItem()
+        Me.BarButtonItem79 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem236 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarSubItem15 = New DevExpress.XtraBars.BarSubItem()
         Me.L20 = New DevExpress.XtraBars.BarButtonItem()
@@ -259,6 +260,7 @@ Partial Class frmUtama
         Me.BarButtonItem206 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem203 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarSubItem26 = New DevExpress.XtraBars.BarSubItem()
+        Me.BarButtonItem78 = New DevExpress.XtraBars.BarButtonItem()
         Me.UUser = New DevExpress.XtraBars.BarButtonItem()
         Me.ULevel = New DevExpress.XtraBars.BarButtonItem()
         Me.UDesignReport = New DevExpress.XtraBars.BarButtonItem()
@@ -274,6 +276,7 @@ Partial Class frmUtama
         Me.BarButtonItem218 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem226 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem240 = New DevExpress.XtraBars.BarButtonItem()
+        Me.BarButtonItem77 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem102 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem104 = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem221 = New DevExpress.XtraBars.BarButtonItem()
@@ -486,9 +489,9 @@ Partial Class frmUtama
         '
         'RibbonControl
         '
-        Me.RibbonControl.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.M1, Me.M2, Me.M3, Me.M4, Me.M5, Me.M13, Me.BarButtonItem233, Me.T2, Me.BarButtonItem197, Me.T20, Me.BarButtonItem231, Me.BarButtonItem227, Me.T9, Me.T10, Me.BarButtonItem130, Me.L5A, Me.L5B, Me.L5, Me.L6, Me.L1, Me.L2, Me.L3, Me.L4, Me.BarButtonItem131, Me.BarButtonItem230, Me.BarButtonItem144, Me.BarButtonItem145, Me.BarButtonItem251, Me.L9, Me.BarButtonItem232, Me.BarButtonItem228, Me.BarButtonItem229, Me.BarSubItem1, Me.BarButtonItem40, Me.BarButtonItem39, Me.BarButtonItem8, Me.BarButtonItem250, Me.BarButtonItem22, Me.BarButtonItem23, Me.L7, Me.BarButtonItem157, Me.M6, Me.M7, Me.T3, Me.T4, Me.T18, Me.BarButtonItem9, Me.BarButtonItem70, Me.BarButtonItem10, Me.BarButtonItem71, Me.BarButtonItem225, Me.BarButtonItem249, Me.BarButtonItem11, Me.BarSubItem14, Me.BarButtonItem103, Me.M8, Me.BarButtonItem82, Me.M9, Me.M10, Me.M14, Me.BarButtonItem244, Me.BarButtonItem238, Me.T5, Me.T25, Me.T6, Me.BarButtonItem146, Me.T19, Me.BarButtonItem148, Me.BarButtonItem141, Me.BarButtonItem143, Me.BarSubItem32, Me.BarButtonItem137, Me.BarButtonItem138, Me.BarSubItem29, Me.TF6, Me.BarButtonItem12, Me.BarButtonItem73, Me.BarButtonItem13, Me.BarButtonItem74, Me.BarButtonItem237, Me.BarButtonItem14, Me.BarButtonItem147, Me.BarButtonItem15, Me.BarButtonItem16, Me.BarButtonItem252, Me.BarButtonItem236, Me.BarSubItem15, Me.L20, Me.L21, Me.BarSubItem2, Me.L8, Me.L11, Me.L10, Me.BarSubItem3, Me.L22, Me.L23, Me.L19, Me.T7, Me.T8, Me.T21, Me.T22, Me.BarButtonItem159, Me.BarButtonItem160, Me.BarButtonItem155, Me.BarButtonItem163, Me.BarButtonItem161, Me.BarButtonItem162, Me.BarButtonItem156, Me.BarButtonItem164, Me.BarButtonItem18, Me.BarButtonItem19, Me.BarButtonItem20, Me.BarButtonItem21, Me.BarSubItem16, Me.BarButtonItem83, Me.BarButtonItem84, Me.BarButtonItem85, Me.BarSubItem30, Me.BarButtonItem86, Me.BarButtonItem87, Me.BarButtonItem88, Me.BarSubItem31, Me.BarButtonItem167, Me.BarButtonItem168, Me.BarButtonItem169, Me.BarButtonItem185, Me.BarButtonItem165, Me.BarButtonItem171, Me.BarButtonItem202, Me.BarButtonItem179, Me.BarButtonItem172, Me.BarSubItem33, Me.BarButtonItem173, Me.BarButtonItem174, Me.BarButtonItem175, Me.BarButtonItem186, Me.BarButtonItem166, Me.BarButtonItem177, Me.BarButtonItem201, Me.BarButtonItem180, Me.BarButtonItem178, Me.BarSubItem34, Me.M15, Me.TS1, Me.TS2, Me.TS3, Me.TS6, Me.TS7, Me.TS8, Me.TS5, Me.TS4, Me.TS4B, Me.BarButtonItem112, Me.BarButtonItem115, Me.BarButtonItem113, Me.BarButtonItem114, Me.BarButtonItem116, Me.BarButtonItem117, Me.BarButtonItem152, Me.BarButtonItem153, Me.BarButtonItem154, Me.BarButtonItem151, Me.BarButtonItem149, Me.BarButtonItem150, Me.BarSubItem21, Me.L24, Me.BarButtonItem135, Me.BarButtonItem136, Me.BarButtonItem133, Me.BarButtonItem246, Me.M11, Me.T12, Me.T13, Me.T15, Me.T16, Me.T23, Me.T24, Me.BarButtonItem245, Me.BarButtonItem106, Me.BarButtonItem107, Me.BarButtonItem108, Me.BarButtonItem109, Me.BarButtonItem93, Me.BarButtonItem94, Me.L13, Me.BarButtonItem24, Me.BarButtonItem69, Me.BarButtonItem25, Me.BarButtonItem26, Me.BarButtonItem27, Me.BarButtonItem30, Me.BarButtonItem31, Me.L14, Me.BarButtonItem32, Me.BarButtonItem72, Me.BarButtonItem224, Me.BarButtonItem33, Me.BarButtonItem34, Me.BarButtonItem35, Me.BarButtonItem36, Me.BarButtonItem37, Me.L15, Me.L16A, Me.L16B, Me.L17A, Me.BarSubItem18, Me.BarButtonItem110, Me.BarButtonItem111, Me.BarButtonItem124, Me.BarSubItem17, Me.L12, Me.T1, Me.T11, Me.T14, Me.BarButtonItem139, Me.BarButtonItem140, Me.BarButtonItem219, Me.BarButtonItem220, Me.BarSubItem13, Me.T26, Me.L18A, Me.L18B, Me.BarButtonItem142, Me.BarButtonItem222, Me.BarButtonItem200, Me.BarButtonItem187, Me.BarButtonItem210, Me.BarButtonItem188, Me.BarButtonItem189, Me.BarButtonItem209, Me.BarButtonItem191, Me.BarButtonItem192, Me.BarButtonItem193, Me.BarButtonItem194, Me.BarButtonItem212, Me.BarButtonItem213, Me.BarButtonItem223, Me.BarButtonItem207, Me.BarButtonItem208, Me.BarButtonItem195, Me.BarButtonItem196, Me.BarButtonItem211, Me.BarButtonItem215, Me.BarButtonItem214, Me.BarButtonItem216, Me.BarButtonItem217, Me.BarButtonItem204, Me.BarButtonItem205, Me.BarButtonItem206, Me.BarButtonItem203, Me.BarSubItem26, Me.UUser, Me.ULevel, Me.UDesignReport, Me.BarButtonItem41, Me.BarButtonItem6, Me.BarButtonItem67, Me.BarButtonItem68, Me.BarButtonItem125, Me.BarButtonItem126, Me.BarEditItem2, Me.BarButtonItem7, Me.BarButtonItem38, Me.BarButtonItem218, Me.BarButtonItem226, Me.BarButtonItem240, Me.BarButtonItem102, Me.BarButtonItem104, Me.BarButtonItem221, Me.BarButtonItem75, Me.BarButtonItem248, Me.BarButtonItem235, Me.BarSubItem22, Me.BarButtonItem184, Me.BarButtonItem181, Me.BarButtonItem199, Me.BarSubItem23, Me.BarButtonItem100, Me.BarButtonItem132, Me.BarButtonItem234, Me.BarSubItem24, Me.BarButtonItem134, Me.BarButtonItem176, Me.BarButtonItem247, Me.BarSubItem25, Me.BarButtonItem101, Me.BarButtonItem127, Me.BarButtonItem128, Me.BarButtonItem129, Me.BarButtonItem105, Me.BarButtonItem198, Me.BarButtonItem170, Me.BarButtonItem158, Me.BarButtonItem76, Me.BarButtonItem2, Me.BarButtonItem28, Me.lblUser, Me.lblServer, Me.lblCompany, Me.lblTanggal, Me.L17B})
+        Me.RibbonControl.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.M1, Me.M2, Me.M3, Me.M4, Me.M5, Me.M13, Me.BarButtonItem233, Me.T2, Me.BarButtonItem197, Me.T20, Me.BarButtonItem231, Me.BarButtonItem227, Me.T9, Me.T10, Me.BarButtonItem130, Me.L5A, Me.L5B, Me.L5, Me.L6, Me.L1, Me.L2, Me.L3, Me.L4, Me.BarButtonItem131, Me.BarButtonItem230, Me.BarButtonItem144, Me.BarButtonItem145, Me.BarButtonItem251, Me.L9, Me.BarButtonItem232, Me.BarButtonItem228, Me.BarButtonItem229, Me.BarSubItem1, Me.BarButtonItem40, Me.BarButtonItem39, Me.BarButtonItem8, Me.BarButtonItem250, Me.BarButtonItem22, Me.BarButtonItem23, Me.L7, Me.BarButtonItem157, Me.M6, Me.M7, Me.T3, Me.T4, Me.T18, Me.BarButtonItem9, Me.BarButtonItem70, Me.BarButtonItem10, Me.BarButtonItem71, Me.BarButtonItem225, Me.BarButtonItem249, Me.BarButtonItem11, Me.BarSubItem14, Me.BarButtonItem103, Me.M8, Me.BarButtonItem82, Me.M9, Me.M10, Me.M14, Me.BarButtonItem244, Me.BarButtonItem238, Me.T5, Me.T25, Me.T6, Me.BarButtonItem146, Me.T19, Me.BarButtonItem148, Me.BarButtonItem141, Me.BarButtonItem143, Me.BarSubItem32, Me.BarButtonItem137, Me.BarButtonItem138, Me.BarSubItem29, Me.TF6, Me.BarButtonItem12, Me.BarButtonItem73, Me.BarButtonItem13, Me.BarButtonItem74, Me.BarButtonItem237, Me.BarButtonItem14, Me.BarButtonItem147, Me.BarButtonItem15, Me.BarButtonItem16, Me.BarButtonItem252, Me.BarButtonItem79, Me.BarButtonItem236, Me.BarSubItem15, Me.L20, Me.L21, Me.BarSubItem2, Me.L8, Me.L11, Me.L10, Me.BarSubItem3, Me.L22, Me.L23, Me.L19, Me.T7, Me.T8, Me.T21, Me.T22, Me.BarButtonItem159, Me.BarButtonItem160, Me.BarButtonItem155, Me.BarButtonItem163, Me.BarButtonItem161, Me.BarButtonItem162, Me.BarButtonItem156, Me.BarButtonItem164, Me.BarButtonItem18, Me.BarButtonItem19, Me.BarButtonItem20, Me.BarButtonItem21, Me.BarSubItem16, Me.BarButtonItem83, Me.BarButtonItem84, Me.BarButtonItem85, Me.BarSubItem30, Me.BarButtonItem86, Me.BarButtonItem87, Me.BarButtonItem88, Me.BarSubItem31, Me.BarButtonItem167, Me.BarButtonItem168, Me.BarButtonItem169, Me.BarButtonItem185, Me.BarButtonItem165, Me.BarButtonItem171, Me.BarButtonItem202, Me.BarButtonItem179, Me.BarButtonItem172, Me.BarSubItem33, Me.BarButtonItem173, Me.BarButtonItem174, Me.BarButtonItem175, Me.BarButtonItem186, Me.BarButtonItem166, Me.BarButtonItem177, Me.BarButtonItem201, Me.BarButtonItem180, Me.BarButtonItem178, Me.BarSubItem34, Me.M15, Me.TS1, Me.TS2, Me.TS3, Me.TS6, Me.TS7, Me.TS8, Me.TS5, Me.TS4, Me.TS4B, Me.BarButtonItem112, Me.BarButtonItem115, Me.BarButtonItem113, Me.BarButtonItem114, Me.BarButtonItem116, Me.BarButtonItem117, Me.BarButtonItem152, Me.BarButtonItem153, Me.BarButtonItem154, Me.BarButtonItem151, Me.BarButtonItem149, Me.BarButtonItem150, Me.BarSubItem21, Me.L24, Me.BarButtonItem135, Me.BarButtonItem136, Me.BarButtonItem133, Me.BarButtonItem246, Me.M11, Me.T12, Me.T13, Me.T15, Me.T16, Me.T23, Me.T24, Me.BarButtonItem245, Me.BarButtonItem106, Me.BarButtonItem107, Me.BarButtonItem108, Me.BarButtonItem109, Me.BarButtonItem93, Me.BarButtonItem94, Me.L13, Me.BarButtonItem24, Me.BarButtonItem69, Me.BarButtonItem25, Me.BarButtonItem26, Me.BarButtonItem27, Me.BarButtonItem30, Me.BarButtonItem31, Me.L14, Me.BarButtonItem32, Me.BarButtonItem72, Me.BarButtonItem224, Me.BarButtonItem33, Me.BarButtonItem34, Me.BarButtonItem35, Me.BarButtonItem36, Me.BarButtonItem37, Me.L15, Me.L16A, Me.L16B, Me.L17A, Me.BarSubItem18, Me.BarButtonItem110, Me.BarButtonItem111, Me.BarButtonItem124, Me.BarSubItem17, Me.L12, Me.T1, Me.T11, Me.T14, Me.BarButtonItem139, Me.BarButtonItem140, Me.BarButtonItem219, Me.BarButtonItem220, Me.BarSubItem13, Me.T26, Me.L18A, Me.L18B, Me.BarButtonItem142, Me.BarButtonItem222, Me.BarButtonItem200, Me.BarButtonItem187, Me.BarButtonItem210, Me.BarButtonItem188, Me.BarButtonItem189, Me.BarButtonItem209, Me.BarButtonItem191, Me.BarButtonItem192, Me.BarButtonItem193, Me.BarButtonItem194, Me.BarButtonItem212, Me.BarButtonItem213, Me.BarButtonItem223, Me.BarButtonItem207, Me.BarButtonItem208, Me.BarButtonItem195, Me.BarButtonItem196, Me.BarButtonItem211, Me.BarButtonItem215, Me.BarButtonItem214, Me.BarButtonItem216, Me.BarButtonItem217, Me.BarButtonItem204, Me.BarButtonItem205, Me.BarButtonItem206, Me.BarButtonItem203, Me.BarSubItem26, Me.BarButtonItem78, Me.UUser, Me.ULevel, Me.UDesignReport, Me.BarButtonItem41, Me.BarButtonItem6, Me.BarButtonItem67, Me.BarButtonItem68, Me.BarButtonItem125, Me.BarButtonItem126, Me.BarEditItem2, Me.BarButtonItem7, Me.BarButtonItem38, Me.BarButtonItem218, Me.BarButtonItem226, Me.BarButtonItem240, Me.BarButtonItem77, Me.BarButtonItem102, Me.BarButtonItem104, Me.BarButtonItem221, Me.BarButtonItem75, Me.BarButtonItem248, Me.BarButtonItem235, Me.BarSubItem22, Me.BarButtonItem184, Me.BarButtonItem181, Me.BarButtonItem199, Me.BarSubItem23, Me.BarButtonItem100, Me.BarButtonItem132, Me.BarButtonItem234, Me.BarSubItem24, Me.BarButtonItem134, Me.BarButtonItem176, Me.BarButtonItem247, Me.BarSubItem25, Me.BarButtonItem101, Me.BarButtonItem127, Me.BarButtonItem128, Me.BarButtonItem129, Me.BarButtonItem105, Me.BarButtonItem198, Me.BarButtonItem170, Me.BarButtonItem158, Me.BarButtonItem76, Me.BarButtonItem2, Me.BarButtonItem28, Me.lblUser, Me.lblServer, Me.lblCompany, Me.lblTanggal, Me.L17B})
         Me.RibbonControl.Location = New System.Drawing.Point(0, 0)
-        Me.RibbonControl.MaxItemId = 302
+        Me.RibbonControl.MaxItemId = 305
         Me.RibbonControl.Name = "RibbonControl"
         Me.RibbonControl.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.MENU1, Me.MENU2, Me.MENU3, Me.MENU4, Me.MENU_SERVICE, Me.MENU5, Me.MENU6, Me.MENU_GL, Me.MENU7, Me.MenuHelp})
         Me.RibbonControl.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemComboBox1})
@@ -1010,6 +1013,12 @@ Partial Class frmUtama
         Me.BarButtonItem252.Id = 85
         Me.BarButtonItem252.Name = "BarButtonItem252"
         '
+        'BarButtonItem79
+        '
+        Me.BarButtonItem79.Caption = "Laporan Rekap Penjualan Supplier"
+        Me.BarButtonItem79.Id = 304
+        Me.BarButtonItem79.Name = "BarButtonItem79"
+        '
         'BarButtonItem236
         '
         Me.BarButtonItem236.Caption = "Kirim Expedisi Nota Penjualan"
@@ -1020,7 +1029,7 @@ Partial Class frmUtama
         '
         Me.BarSubItem15.Caption = "Lap. Penjualan"
         Me.BarSubItem15.Id = 87
-        Me.BarSubItem15.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem12), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem73), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem13), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem74), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem237), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem14), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem147), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem15), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem16), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem252), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem236)})
+        Me.BarSubItem15.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem12), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem73), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem13), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem74), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem237), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem14), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem147), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem15), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem16), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem252), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem79), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem236)})
         Me.BarSubItem15.Name = "BarSubItem15"
         '
         'L20
@@ -2022,6 +2031,12 @@ Partial Class frmUtama
         Me.BarSubItem26.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem195), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem196), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem211), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem215), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem214), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem216), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem217), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem204), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem205), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem206), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem203)})
         Me.BarSubItem26.Name = "BarSubItem26"
         '
+        'BarButtonItem78
+        '
+        Me.BarButtonItem78.Caption = "Monitor Saldo Efektif"
+        Me.BarButtonItem78.Id = 303
+        Me.BarButtonItem78.Name = "BarButtonItem78"
+        '
         'UUser
         '
         Me.UUser.Caption = "Master User"
@@ -2112,6 +2127,12 @@ Partial Class frmUtama
         Me.BarButtonItem240.Caption = "Import Shopee"
         Me.BarButtonItem240.Id = 266
         Me.BarButtonItem240.Name = "BarButtonItem240"
+        '
+        'BarButtonItem77
+        '
+        Me.BarButtonItem77.Caption = "Sinkron Data ke Server"
+        Me.BarButtonItem77.Id = 302
+        Me.BarButtonItem77.Name = "BarButtonItem77"
         '
         'BarButtonItem102
         '
@@ -2710,6 +2731,7 @@ Partial Class frmUtama
         'RibbonPageGroup21
         '
         Me.RibbonPageGroup21.ItemLinks.Add(Me.BarSubItem26)
+        Me.RibbonPageGroup21.ItemLinks.Add(Me.BarButtonItem78)
         Me.RibbonPageGroup21.Name = "RibbonPageGroup21"
         Me.RibbonPageGroup21.ShowCaptionButton = False
         Me.RibbonPageGroup21.Text = "Laporan"
@@ -2749,6 +2771,7 @@ Partial Class frmUtama
         Me.RibbonPageGroup4.ItemLinks.Add(Me.BarButtonItem218)
         Me.RibbonPageGroup4.ItemLinks.Add(Me.BarButtonItem226)
         Me.RibbonPageGroup4.ItemLinks.Add(Me.BarButtonItem240)
+        Me.RibbonPageGroup4.ItemLinks.Add(Me.BarButtonItem77)
         Me.RibbonPageGroup4.Name = "RibbonPageGroup4"
         Me.RibbonPageGroup4.ShowCaptionButton = False
         Me.RibbonPageGroup4.Text = "Data"
