@@ -58,11 +58,12 @@ Public Class TestSetup
         Return d.FullName
     End Function
 
-    ''' <summary>Drops and creates the test database, then loads db/*.sql in name order with the mariadb client.</summary>
-    Public Shared Sub CreateDatabase()
-        RunClient("", "DROP DATABASE IF EXISTS `" & DbName & "`; CREATE DATABASE `" & DbName & "` CHARACTER SET utf8mb4;")
+    ''' <summary>Drops and creates the test database (or another of that name on the test server), then loads db/*.sql in name order with the mariadb client.</summary>
+    Public Shared Sub CreateDatabase(Optional ByVal sName As String = Nothing)
+        sName = If(sName, DbName)
+        RunClient("", "DROP DATABASE IF EXISTS `" & sName & "`; CREATE DATABASE `" & sName & "` CHARACTER SET utf8mb4;")
         For Each sFile As String In Directory.GetFiles(Path.Combine(RootFolder(), "db"), "*.sql").OrderBy(Function(f) f, StringComparer.Ordinal)
-            RunClient(DbName, File.ReadAllText(sFile), sFile)
+            RunClient(sName, File.ReadAllText(sFile), sFile)
         Next
     End Sub
 
