@@ -24,9 +24,9 @@ Public Class frmLapKartuPiutang
             sSQL = sSQL & "SELECT A.PELANGGAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,'' AS VOUCHER,SUM(B.TOTAL) AS DEBET,0 AS KREDIT FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.PELANGGAN='" & SqlStr(txtPelanggan.Text) & "' " & vbCrLf
             sSQL = sSQL & "GROUP BY A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.PELANGGAN" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            sSQL = sSQL & "SELECT A.PELANGGAN,D.TGL,A.JTGL,A.NO_FAKTUR,A.REF,IFNULL(C.VOUCHER,'') AS VOUCHER,0 AS DEBET,C.BAYAR+C.DISC AS KREDIT FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TPENERIMAANB C ON A.NO_FAKTUR=C.NO_FAKTUR INNER JOIN TPENERIMAANA D ON C.VOUCHER=D.VOUCHER WHERE A.PELANGGAN='" & SqlStr(txtPelanggan.Text) & "' " & vbCrLf
+            sSQL = sSQL & "SELECT DISTINCT A.PELANGGAN,D.TGL,A.JTGL,A.NO_FAKTUR,A.REF,IFNULL(C.VOUCHER,'') AS VOUCHER,0 AS DEBET,C.BAYAR+C.DISC AS KREDIT FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TPENERIMAANB C ON A.NO_FAKTUR=C.NO_FAKTUR INNER JOIN TPENERIMAANA D ON C.VOUCHER=D.VOUCHER WHERE A.PELANGGAN='" & SqlStr(txtPelanggan.Text) & "' " & vbCrLf
             sSQL = sSQL & ")T1 " & vbCrLf
-            sSQL = sSQL & "WHERE DATE(T1.TGL)<'" & dtTgl_d.DateTime & "'" & vbCrLf
+            sSQL = sSQL & "WHERE DATE(T1.TGL)<'" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
             If bAdaToko = True Then sSQL = sSQL & "AND T1.TOKO='" & SqlStr(txtToko.Text) & "'" & vbCrLf
 
             Dim ds As New DataSet
@@ -56,6 +56,7 @@ Public Class frmLapKartuPiutang
         Try
             ' Clears the previous run first, so the table holds only rows written by this call.
             ExecuteSQL("DELETE FROM LKARTUPIUTANG")
+            SaldoAwal()
             sSQL = "SELECT * FROM (" & vbCrLf
             sSQL = sSQL & "SELECT DISTINCT A.PELANGGAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,'' AS VOUCHER,A.SALDO AS DEBET,0 AS KREDIT FROM TPIUTANGDAGANGAWAL A WHERE A.PELANGGAN='" & SqlStr(txtPelanggan.Text) & "' " & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -108,7 +109,7 @@ Public Class frmLapKartuPiutang
             sSQL = sSQL & "ORDER BY T1.TGL" & vbCrLf
 
             Dim ds As New DataSet
-            Dim Hingga As Double = 0
+            Dim Hingga As Double = CDbl(GetFieldValue("LKARTUPIUTANG", "VOUCHER='AWAL'", "SALDO"))
             ds = GetDataSet("LKARTUPIUTANG", sSQL)
             frmProgress.PB.Text = CStr(0)
             frmProgress.PB.Properties.Step = 1
@@ -122,9 +123,9 @@ Public Class frmLapKartuPiutang
                 For i As Integer = 0 To ds.Tables("LKARTUPIUTANG").Rows.Count - 1
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
-                    ' The running balance starts at 0 on each run, so SALDO covers only rows
-                    ' inside the date range. Debit adds and credit subtracts: a sale of 1,000,000
-                    ' followed by a payment of 400,000 gives 1,000,000 and then 600,000.
+                    ' The running balance starts at the opening balance (the AWAL row). Debit adds
+                    ' and credit subtracts: from 0, a sale of 1,000,000 followed by a payment of
+                    ' 400,000 gives 1,000,000 and then 600,000.
                     Hingga += CDbl(ds.Tables("LKARTUPIUTANG").Rows(i).Item("DEBET")) - CDbl(ds.Tables("LKARTUPIUTANG").Rows(i).Item("KREDIT"))
                     sSQL = "INSERT INTO LKARTUPIUTANG(TGL,JTGL,BUKTI,REF,VOUCHER,DEBET,KREDIT,SALDO) VALUES ("
                     sSQL = sSQL & "'" & Format(CDate(ds.Tables("LKARTUPIUTANG").Rows(i).Item("TGL").ToString), "yyyy/MM/dd") & "',"
