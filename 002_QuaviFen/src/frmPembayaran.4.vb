@@ -103,8 +103,7 @@ Partial Public Class frmPembayaran
     End Sub
 
     ''' <summary>
-    ''' Prints the slip with the total paid; SimpleButton2 is identical except that it totals
-    ''' SALDO_HUTANG, the outstanding balance.
+    ''' Previews the slip with the total paid; SimpleButton2 is identical except that it prints it.
     ''' </summary>
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         Dim sVoucher As String = txtVoucher.Text
@@ -159,7 +158,7 @@ Partial Public Class frmPembayaran
         Dim ds As DataSet = New DataSet
         Dim dTotalBayar As Double = 0
         '' S A L D O
-        ds = GetDataSet("TPEMBAYARANB", "SELECT IFNULL(SUM(SALDO_HUTANG),0) AS SALDO FROM TPEMBAYARANB WHERE VOUCHER='" & SqlText(txtVoucher.Text) & "'")
+        ds = GetDataSet("TPEMBAYARANB", "SELECT IFNULL(SUM(BAYAR),0) AS SALDO FROM TPEMBAYARANB WHERE VOUCHER='" & SqlText(txtVoucher.Text) & "'")
         dTotalBayar = CDbl(ds.Tables("TPEMBAYARANB").Rows(0)("SALDO"))
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         Dim sNames() As String = {"NamaPerusahaan", "Terbilang"}
