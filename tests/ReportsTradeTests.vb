@@ -161,6 +161,7 @@ Public Class ReportsTradeTests
         Dim f = Reports.Open(Of frmLapPembelian)("BarButtonItem9")
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(Reports.LineOf(s, "RB-001"), [Does].Contain("CV SUMBER REPORT").And.Contain("3,100,000").And.Contain("1,000,000").And.Contain("BELUM LUNAS"))
+        Assert.That(s, [Does].Not.Contain("TIDAK"), "grouped by nothing (Blank), the rows stand under no caption")
     End Sub
 
     <Test>
