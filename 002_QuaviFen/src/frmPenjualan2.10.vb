@@ -162,6 +162,12 @@ Partial Public Class frmPenjualan2
             ' The item prompt only fills the new-item row. Existing lines are not replaced from
             ' here.
             If .IsNewItemRow(.FocusedRowHandle) = False Then Exit Sub
+            ' With MSYSTEM's "Tipe Input Barang Penjualan" at "Tipe Form" (1) the line is entered
+            ' in frmPenjualanInput, which saves it to this invoice.
+            If GetFieldValue("MSYSTEM", "", "TIPE_INPUT_BARANG_JUAL", "").ToString = "1" Then
+                frmPenjualanInput.ShowDialog()
+                Exit Sub
+            End If
             If bAdaToko = True Then
                 sAdaToko = txtToko.Text
             End If

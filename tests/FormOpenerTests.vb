@@ -1,0 +1,75 @@
+''' <summary>
+''' Forms that other forms of the program open. The fixture seeds a warehouse, a customer, a
+''' salesman and a phone counted by serial (FO-IMEI-01..02 in opening stock).
+''' </summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class FormOpenerTests
+    Private d As Dialogs
+
+    <OneTimeSetUp>
+    Public Sub Data()
+        ServiceTests.RunSQL(
+            "INSERT INTO MGUDANG(KODE,NAMA,CABANG,TIPE) VALUES('FG','Gudang FO','00','0')",
+            "INSERT INTO MSUPPLIER(KODE,NAMA) VALUES('FOP','Pemasok FO')",
+            "INSERT INTO MPELANGGAN(KODE,NAMA,AL1,SALESMAN,TERM,AKTIF,TIPE) VALUES('FOC','Toko FO','Jl. FO','FOS',0,1,'1')",
+            "INSERT INTO MSALESMAN(KODE,NAMA,AKTIF) VALUES('FOS','Fajar',1)",
+            "INSERT INTO MKLPBARANG(KODE,NAMA) VALUES('FOK','Ponsel FO')",
+            "INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,AKTIF) VALUES('FOK','F0001','Phone FO','PF-1','1','UNIT',2500000,1)",
+            "INSERT INTO TPERSEDIAANAWALA(NO_FAKTUR,TGL,CABANG,SUPP) VALUES('FOAW-1',NOW() - INTERVAL 2 DAY,'00','FOP')",
+            "INSERT INTO TPERSEDIAANAWALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,SISA_T2,INPOS) VALUES('FOAW-1','FOK','F0001',1,'Phone FO','FG',2,1800000,3600000,2,'2000030001')")
+        For i As Integer = 1 To 2
+            ServiceTests.RunSQL("INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'FOAW-1',RECNUM,KLP,KODE,'FO-IMEI-0" & i & "','200003000" & i & "' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='FOAW-1'")
+            ModuleProject.UpdateStatusAkhirSN("FO-IMEI-0" & i)
+        Next
+        ServiceTests.RunSQL("CALL sp_HitungStock('00','FOK','F0001')")
+        App.Start()
+    End Sub
+
+    <SetUp>
+    Public Sub Buka()
+        d = New Dialogs()
+    End Sub
+
+    <TearDown>
+    Public Sub Tutup()
+        TutupJendela()
+        d.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub ALineEnteredInTheSalesInputFormLandsOnTheOpenInvoiceWithItsSerial()
+        ' Parameter System's "Tipe Input Barang Penjualan" set to "Tipe Form".
+        ServiceTests.RunSQL("UPDATE MSYSTEM SET TIPE_INPUT_BARANG_JUAL=1")
+        Try
+            Dim f = Menu(Of frmPenjualan2)("T5")
+            App.Click(f.cmdTambah)
+            Dim sFaktur = f.txtFaktur.Text
+            App.TypeInto(f.txtPelanggan, "FOC")
+            App.PressKey(f.txtPelanggan, Keys.Enter)
+            App.TypeInto(f.txtSalesman, "FOS")
+            App.PressKey(f.txtSalesman, Keys.Enter)
+            d.OnDialog(Of frmPromptBarang)(Sub(p) Pilih(p.GridView1, "KODE", "F0001", p.cmdOK))
+            d.OnDialog(Of frmNewSN)(Sub(sn)
+                                        App.TypeInto(sn.txtSerial, "FO-IMEI-02")
+                                        App.PressKey(sn.txtSerial, Keys.Enter)
+                                        App.Click(sn.cmdClose)
+                                    End Sub)
+            d.OnDialog(Of frmPenjualanInput)(Sub(i)
+                                                 App.PressKey(i.txtNamaBarang, Keys.F1)
+                                                 App.TypeInto(i.txtGD_d, "FG")
+                                                 App.TypeInto(i.txtQty, "1")
+                                                 i.cboLevelHarga.SelectedIndex = 0
+                                                 App.PressKey(i.cboLevelHarga, Keys.Enter)
+                                                 App.Click(i.cmdKeluar)
+                                             End Sub)
+            App.PressKey(Sel(f.GridView1, BarisBaru, "NAMA"), Keys.F1)
+
+            Assert.That(d.Answered.OfType(Of frmPenjualanInput)().Count(), [Is].EqualTo(1), String.Join("|", d.Messages))
+            Assert.That(ServiceTests.Scalar("SELECT CONCAT(KODE,'/',GD,'/',QTY,'/',HARGA) FROM TJUALB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("F0001/FG/1/2500000"), String.Join("|", d.Messages))
+            Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(C.SN) FROM TJUALC C INNER JOIN TJUALB B ON C.RECNUM_BARANG=B.RECNUM WHERE B.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("FO-IMEI-02"))
+            Assert.That(f.GridView1.GetRowCellValue(0, "NAMA"), [Is].EqualTo("Phone FO"))
+        Finally
+            ServiceTests.RunSQL("UPDATE MSYSTEM SET TIPE_INPUT_BARANG_JUAL=0")
+        End Try
+    End Sub
+End Class
