@@ -214,7 +214,7 @@ Partial Public Class frmNewSN
         txtKode.Text = snKode
         XtraTabControl1.SelectedTabPageIndex = 0
         Select Case sn_Form
-            Case sForm.TBELI, sForm.TTERIMACABANG, sForm.TRETUR_JUAL_MODIF, sForm.TPRODUKSI, sForm.TPRODUKSI_DETIL
+            Case sForm.TBELI, sForm.TBELIC, sForm.TTERIMACABANG, sForm.TRETUR_JUAL_MODIF, sForm.TPRODUKSI, sForm.TPRODUKSI_DETIL
                 XtraTabPage2.PageVisible = True
             Case Else
                 XtraTabPage2.PageVisible = False
