@@ -116,7 +116,6 @@ Partial Class frMPERKIRAAN
         Me.GroupControl2.Size = New System.Drawing.Size(640, 82)
         Me.GroupControl2.TabIndex = 158
         Me.GroupControl2.Text = "Upload Perkiraaan"
-        Me.GroupControl2.Visible = False
         '
         'LabelControl21
         '
