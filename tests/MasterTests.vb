@@ -633,7 +633,7 @@ Public Class MasterTests
     ''' <summary>
     ''' Types the path into the next file dialog's name box and presses its Save or Open button.
     ''' </summary>
-    Private Shared Sub JawabFileDialog(ByVal sPath As String)
+    Friend Shared Sub JawabFileDialog(ByVal sPath As String)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().FullName.Contains("CommonDialog"))

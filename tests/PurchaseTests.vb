@@ -80,6 +80,28 @@ Friend Module Layar
         End Get
     End Property
 
+    ''' <summary>
+    ''' A new purchase (T3) from the supplier with a line of the item group, picked from the item prompt;
+    ''' the serial dialog that the line opens is filled by isiSerial and closed. Not saved.
+    ''' </summary>
+    Public Function BarisBeli(ByVal d As Dialogs, ByVal sSupp As String, ByVal sKlp As String, ByVal isiSerial As Action(Of frmNewSN)) As frmPembelian
+        Dim p = Menu(Of frmPembelian)("T3")
+        App.Click(p.cmdTambah)
+        App.TypeInto(p.txtSupp, sSupp)
+        App.PressKey(p.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", sKlp, pb.cmdOK))
+        d.OnDialog(Of frmNewSN)(Sub(sn)
+                                    isiSerial(sn)
+                                    sn.Close()
+                                End Sub)
+        Dim ed = DirectCast(Sel(p.GridView1, BarisBaru, "NAMA"), ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+        Tunggu()
+        p.GridView1.UpdateCurrentRow()
+        Tunggu()
+        Return p
+    End Function
+
     ''' <summary>The text of the report preview that opened last.</summary>
     Public Function Pratinjau() As String
         Dim f = Application.OpenForms.OfType(Of frmReportRibbon)().LastOrDefault()
@@ -136,23 +158,12 @@ Public Class PurchaseTests
 
     ''' <summary>A purchase invoice: header, one serial-tracked line with the serials scanned in, saved.</summary>
     Private Function Beli(ByVal sKlp As String, ByVal ParamArray sSerial() As String) As String
-        Dim p = Menu(Of frmPembelian)("T3")
-        App.Click(p.cmdTambah)
-        App.TypeInto(p.txtSupp, "PF1")
-        App.PressKey(p.txtSupp, Keys.Enter)
-        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", sKlp, pb.cmdOK))
-        d.OnDialog(Of frmNewSN)(Sub(sn)
-                                    For Each s In sSerial
-                                        App.TypeInto(sn.txtSerial, s)
-                                        App.PressKey(sn.txtSerial, Keys.Enter)
-                                    Next
-                                    sn.Close()
-                                End Sub)
-        Dim ed = DirectCast(Sel(p.GridView1, BarisBaru, "NAMA"), ButtonEdit)
-        ed.PerformClick(ed.Properties.Buttons(0))
-        Tunggu()
-        p.GridView1.UpdateCurrentRow()
-        Tunggu()
+        Dim p = BarisBeli(d, "PF1", sKlp, Sub(sn)
+                                              For Each s In sSerial
+                                                  App.TypeInto(sn.txtSerial, s)
+                                                  App.PressKey(sn.txtSerial, Keys.Enter)
+                                              Next
+                                          End Sub)
         App.Click(p.cmdSimpan)
         Return p.txtFaktur.Text
     End Function
