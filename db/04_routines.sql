@@ -263,6 +263,29 @@ CREATE PROCEDURE `sp_createSNTUKARTAMBAH2` (BUKTI varchar(20), ADA_NOMOR varchar
   WHERE B.NO_FAKTUR=BUKTI AND B.TRACKING='1' AND B.TIPE_BARANG<>'M';
 
 -- ---------------------------------------------------------------------------------------------
+-- Triggers
+-- ---------------------------------------------------------------------------------------------
+
+-- An incoming line starts with all of its quantity unsold: ProsesHPP_T2 (ModuleProject.18.vb)
+-- costs sales FIFO from these lines' SISA_T2 and lowers it.
+DROP TRIGGER IF EXISTS `TPERSEDIAANAWALB_SISA_T2`;
+CREATE TRIGGER `TPERSEDIAANAWALB_SISA_T2` BEFORE INSERT ON TPERSEDIAANAWALB FOR EACH ROW SET NEW.SISA_T2=NEW.QTY;
+-- A purchase line's shares of the invoice's discount, freight and other costs (HDISC, HONGKOS,
+-- HLAIN2), which its cost takes in, start at 0: the grid's save writes them NULL, and
+-- frmPembelian's HitungHPP spreads them only over the lines saved before.
+DROP TRIGGER IF EXISTS `TBELIB_SISA_T2`;
+CREATE TRIGGER `TBELIB_SISA_T2` BEFORE INSERT ON TBELIB FOR EACH ROW
+  SET NEW.SISA_T2=NEW.QTY, NEW.HDISC=IFNULL(NEW.HDISC,0), NEW.HONGKOS=IFNULL(NEW.HONGKOS,0), NEW.HLAIN2=IFNULL(NEW.HLAIN2,0);
+DROP TRIGGER IF EXISTS `TADJUSTMENTSTOCKB_SISA_T2`;
+CREATE TRIGGER `TADJUSTMENTSTOCKB_SISA_T2` BEFORE INSERT ON TADJUSTMENTSTOCKB FOR EACH ROW SET NEW.SISA_T2=NEW.QTY;
+DROP TRIGGER IF EXISTS `TTERIMARETURB_SISA_T2`;
+CREATE TRIGGER `TTERIMARETURB_SISA_T2` BEFORE INSERT ON TTERIMARETURB FOR EACH ROW SET NEW.SISA_T2=NEW.QTY;
+DROP TRIGGER IF EXISTS `TTUKARTAMBAHB_SISA_T2`;
+CREATE TRIGGER `TTUKARTAMBAHB_SISA_T2` BEFORE INSERT ON TTUKARTAMBAHB FOR EACH ROW SET NEW.SISA_T2=NEW.QTY;
+DROP TRIGGER IF EXISTS `TRETURJUALB_SISA_T2`;
+CREATE TRIGGER `TRETURJUALB_SISA_T2` BEFORE INSERT ON TRETURJUALB FOR EACH ROW SET NEW.SISA_T2=NEW.QTY;
+
+-- ---------------------------------------------------------------------------------------------
 -- Views
 -- ---------------------------------------------------------------------------------------------
 -- Header and line of each document side by side, in the shape of the views that the code creates
