@@ -130,7 +130,7 @@ Partial Public Class frmNewSN
                 End If
                 frmTukarTambah.RefreshGrid(txtNoFaktur.Text, "")
             Case sForm.TADJUSTMENTSTOCKC
-                ' Adjustment serials are not saved here, and only the grid is refreshed.
+                Call UpdateGridAdjustmentStock()
                 frmAdjustmentStock.RefreshGrid(txtNoFaktur.Text, "")
             Case sForm.TTERIMARETURC
                 Call UpdateGridTerimaRetur()
