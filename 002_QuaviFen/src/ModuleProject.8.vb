@@ -169,6 +169,8 @@ Partial Module ModuleProject
                 Case 15 : sTable = "TTERIMARETURA" : sKey = "NO_FAKTUR"
                 Case 16 : sTable = "TGANTIRETURA" : sKey = "NO_FAKTUR"
             End Select
+            ' A code with no table (12, or one outside 1 to 16) is a document without a lock flag.
+            If sTable = "" Then Return False
             ' Returns True when the user must not edit. A record that is not locked, or any
             ' exception, ends with the default False.
             If CELLULAR.bValidFieldValue(sTable, sKey & "='" & MySqlHelper.EscapeString(If(sBukti, "")) & "' AND LOCKED='Y'") Then
