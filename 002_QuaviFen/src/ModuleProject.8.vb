@@ -173,7 +173,9 @@ Partial Module ModuleProject
             If sTable = "" Then Return False
             ' Returns True when the user must not edit. A record that is not locked, or any
             ' exception, ends with the default False.
-            If CELLULAR.bValidFieldValue(sTable, sKey & "='" & MySqlHelper.EscapeString(If(sBukti, "")) & "' AND LOCKED='Y'") Then
+            ' A document that frmLockTransaksi lists in MLOCKTRANSAKSI is locked as well.
+            If CELLULAR.bValidFieldValue(sTable, sKey & "='" & MySqlHelper.EscapeString(If(sBukti, "")) & "' AND LOCKED='Y'") OrElse
+                ModuleSales.GetDataSetParam("MLOCKTRANSAKSI", "SELECT 1 FROM MLOCKTRANSAKSI WHERE JTRANS=@p0 AND BUKTI=@p1", JTrans, sBukti).Tables(0).Rows.Count > 0 Then
                 ' With bLabelAja set, the call only reports the locked state and never prompts.
                 If bLabelAja = True Then Return True
                 Dim bAuth(2) As Boolean
