@@ -43,12 +43,18 @@ Public Class StockLockTests
         d.Dispose()
     End Sub
 
-    ''' <summary>Picks the item of that group in the goods prompt that the new row's name cell opens.</summary>
-    Private Sub NewLine(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal sKlp As String)
+    ''' <summary>
+    ''' Picks the item of that group in the goods prompt that the new row's name cell opens; with a
+    ''' quantity, types it and leaves the row.
+    ''' </summary>
+    Private Sub NewLine(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal sKlp As String, Optional ByVal iQty As Integer = 0)
         d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", sKlp, pb.cmdOK))
         Dim ed = DirectCast(Sel(view, BarisBaru, "NAMA"), ButtonEdit)
         ed.PerformClick(ed.Properties.Buttons(0))
         Tunggu()
+        If iQty = 0 Then Return
+        view.SetRowCellValue(view.FocusedRowHandle, "QTY", iQty)
+        view.UpdateCurrentRow()
     End Sub
 
     <Test>
@@ -57,9 +63,7 @@ Public Class StockLockTests
         App.Click(p.cmdTambah)
         App.TypeInto(p.txtSupp, "LK1")
         App.PressKey(p.txtSupp, Keys.Enter)
-        NewLine(p.GridView1, "LKB")
-        p.GridView1.SetRowCellValue(p.GridView1.FocusedRowHandle, "QTY", 4)
-        p.GridView1.UpdateCurrentRow()
+        NewLine(p.GridView1, "LKB", 4)
         App.Click(p.cmdSimpan)
 
         Dim j = Menu(Of frmPenjualan2)("T5")
@@ -69,9 +73,7 @@ Public Class StockLockTests
         App.PressKey(j.txtPelanggan, Keys.Enter)
         App.TypeInto(j.txtSalesman, "LKS")
         App.PressKey(j.txtSalesman, Keys.Enter)
-        NewLine(j.GridView1, "LKB")
-        j.GridView1.SetRowCellValue(j.GridView1.FocusedRowHandle, "QTY", 2)
-        j.GridView1.UpdateCurrentRow()
+        NewLine(j.GridView1, "LKB", 2)
         App.Click(j.cmdSimpan)
         Assert.That(Nilai("SELECT CONCAT(QTY,'/',TOTAL,'/',HPP) FROM TJUALB WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo("2/80000/50000"), String.Join(" | ", d.Messages))
 
