@@ -27,6 +27,36 @@ Public Class PrintTests
         TutupJendela()
     End Sub
 
+    Private Shared Function Preview() As frmReportRibbon
+        Return App.WaitFor(Function() App.FindForm(Of frmReportRibbon)(), "the report preview")
+    End Function
+
+    <Test>
+    Public Sub SupplierListPrintedFromItsPreviewLandsInThePrintFolderWithItsBalance()
+        App.Click(Menu(Of frMSUPPLIER)("M7").cmdCetak)
+        Dim p As frmReportRibbon = Preview()
+        p.BarButtonItem1.PerformClick()
+        Assert.That(Reports.LineOf(Cetakan("MSUPPLIER"), "PS1"), [Does].Contain("CV CETAK").And.EndWith(" 1,250,000"))
+        App.PressKey(p.PrintControl1, Keys.Escape)
+        Assert.That(p.IsDisposed, "Escape closes the preview")
+    End Sub
+
+    <Test>
+    Public Sub SalesInvoicePrintedFromItsPreviewCountsItsPrint()
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,NETTO,JFORM,CABANG,ICETAK) VALUES('PJ-0001',NOW(),NOW(),NOW(),0,'PC1',150000,'1','00',0)")
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL) VALUES('PJ-0001','PKL','00001',2,'Kabel Cetak','PG1',3,'PCS',50000,150000)")
+        Dim f = Menu(Of frmPenjualan2)("T5")
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", "PJ-0001"))
+        App.Click(f.cmdTabel)
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton9)
+        App.Click(f.SimpleButton1)
+        App.Click(f.SimpleButton5)
+        Preview().BarButtonItem1.PerformClick()
+        Assert.That(Cetakan("FPenjualan"), [Does].Contain("PJ-0001").And.Contain("Kabel Cetak"), String.Join("|", d.Messages))
+        Assert.That(Nilai("SELECT ICETAK FROM TJUALA WHERE NO_FAKTUR='PJ-0001'"), [Is].EqualTo(1))
+    End Sub
+
     <Test>
     Public Sub CustomerListPrintsEachCustomersBalance()
         Dim s As String = Reports.Preview(Menu(Of frMPELANGGAN)("M10").cmdCetak)

@@ -89,6 +89,8 @@ Namespace DevExpress.XtraPrinting
         End Property
         Public ReadOnly Property Links As New List(Of PrintableComponentLink)
         Public ReadOnly Property Pages As PageList
+        ''' <summary>The print file's name: that of the report whose document this is.</summary>
+        Friend DocumentName As String = ""
 
         Friend Event DocumentChanged As EventHandler
 
@@ -98,6 +100,11 @@ Namespace DevExpress.XtraPrinting
 
         Friend Sub OnDocumentChanged()
             RaiseEvent DocumentChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>Prints the document to a file in the print folder.</summary>
+        Public Sub Print()
+            TextPages.PrintOut(Me, DocumentName)
         End Sub
     End Class
 

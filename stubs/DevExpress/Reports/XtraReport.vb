@@ -241,6 +241,7 @@ Namespace DevExpress.XtraReports.UI
                     Concat(body.Skip(above)).
                     Concat(RenderBand(pageFooter, pageRows, pageRows.LastOrDefault(), n, c)).ToList(), i + 1, bodies.Count))
             Next
+            PrintingSystem.DocumentName = Name
             Pages.Replace(document)
         End Sub
 
@@ -343,7 +344,7 @@ Namespace DevExpress.XtraReports.UI
         <Extension()>
         Public Sub Print(report As XtraReport)
             If report.Pages.Count = 0 Then report.CreateDocument()
-            TextPages.PrintOut(report.PrintingSystem, report.Name)
+            report.PrintingSystem.Print()
         End Sub
 
         <Extension()>
