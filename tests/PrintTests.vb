@@ -62,4 +62,16 @@ Public Class PrintTests
         Dim s As String = Reports.Preview(Menu(Of frMPELANGGAN)("M10").cmdCetak)
         Assert.That(Reports.LineOf(s, "PC1"), [Does].Contain("TOKO BERSALDO").And.EndWith(" 255,000"))
     End Sub
+
+    <Test>
+    Public Sub CashMutationReportPrintsOpeningAndClosingBalancesFromItsData()
+        CELLULAR.ExecuteSQL("INSERT INTO MTIPEBAYAR(KODE,NAMA,TIPE) VALUES('PK','KAS CETAK','1')")
+        CELLULAR.ExecuteSQL("INSERT INTO TKAS(NO_FAKTUR,CABANG,JFORM,TGL,TIPE_BAYAR,NILAI) VALUES('PKM-1','00','1','2019-02-10','PK',300000),('PKK-1','00','2','2019-03-06','PK',50000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TKASDETIL(NO_FAKTUR,JFORM,PERINCIAN,NILAI,TGL_INPUT) VALUES('PKM-1','1','MODAL',300000,'2019-02-10'),('PKK-1','2','BENSIN',50000,'2019-03-06')")
+        Dim f = Reports.Open(Of frmLapMutasiKas)("L17A")
+        App.TypeInto(f.txtTipeBayar_d, "PK")
+        Dim s As String = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "Saldo awal"), [Does].EndWith(" 300,000"))
+        Assert.That(Reports.LineOf(s, "Saldo akhir"), [Does].EndWith(" 250,000"))
+    End Sub
 End Class
