@@ -107,6 +107,8 @@ Public NotInheritable Class App
             If SendKey(target, WM_KEYDOWN, key) Then SendKey(target, WM_CHAR, AscW(ch))
             If target.IsDisposed Then Exit For
             SendKey(target, WM_KEYUP, key)
+            ' The next key goes where the focus is now (a grid's cell hands it to the editor that it opened).
+            If Not target.Focused AndAlso target.FindForm() IsNot Nothing Then target = If(FocusedIn(target.FindForm()), target)
         Next
         Application.DoEvents()
     End Sub

@@ -324,11 +324,12 @@ Namespace DevExpress.XtraGrid
             End Select
         End Sub
 
-        ''' <summary>A typed character opens the focused cell's editor and goes into it.</summary>
+        ''' <summary>A typed character opens the focused cell's editor, unless its key opened it
+        ''' already (Mono's table begins editing on the key's KeyDown), and goes into it.</summary>
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             Dim v = View
             v?.RaiseKeyPress(e)
-            If e.Handled OrElse v Is Nothing OrElse Char.IsControl(e.KeyChar) OrElse v.IsEditing Then Return
+            If e.Handled OrElse v Is Nothing OrElse Char.IsControl(e.KeyChar) Then Return
             v.ShowEditor()
             Dim text = TryCast(v.ActiveEditor, TextEdit)
             If text Is Nothing Then Return
