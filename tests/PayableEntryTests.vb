@@ -5,6 +5,12 @@ Imports QuaviFen
 Public Class PayableEntryTests
     Private d As Dialogs
 
+    <OneTimeSetUp>
+    Public Sub MasterData()
+        ExecuteSQLParam("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA,TIPE) VALUES ('E9','00','Gudang PE','0')")
+        ExecuteSQLParam("UPDATE MSYSTEM SET GD1='E9',GD2='E9'")
+    End Sub
+
     <SetUp>
     Public Sub StartProgram()
         d = New Dialogs()
@@ -18,8 +24,26 @@ Public Class PayableEntryTests
     End Sub
 
     <Test>
+    Public Sub TheSuppliersPayableEqualsTheSavedInvoice()
+        ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AKTIF,TERM,HUTANG) VALUES ('PE1','Supplier PE','Jl. PE',1,30,1)")
+        ExecuteSQLParam("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,HBELI,AKTIF) VALUES ('PEA','00001','Charger PE','','2','PCS',52750,1)")
+        Dim p As frmPembelian = DirectCast(App.OpenFromMenu("T3"), frmPembelian)
+        App.Click(p.cmdTambah)
+        App.TypeInto(p.txtSupp, "PE1")
+        App.PressKey(p.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PEA", pb.cmdOK))
+        Dim ed = DirectCast(Sel(p.GridView1, BarisBaru, "NAMA"), DevExpress.XtraEditors.ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+        Tunggu()
+        p.GridView1.UpdateCurrentRow()
+        App.Click(p.cmdSimpan)
+        Dim dNetto = Nilai("SELECT NETTO FROM TBELIA WHERE NO_FAKTUR=@p0", p.txtFaktur.Text)
+        Assert.That(dNetto, [Is].GreaterThan(0), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT SALDO_HUTANG FROM MSUPPLIER WHERE KODE='PE1'"), [Is].EqualTo(dNetto))
+    End Sub
+
+    <Test>
     Public Sub TwoSerialsScannedIntoTheStockCountKeepAllTheirCharacters()
-        ExecuteSQLParam("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA,TIPE) VALUES ('E9','00','Gudang PE','0')")
         d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton4))
         Dim f As frmStockOpname = DirectCast(App.OpenFromMenu("BarButtonItem130"), frmStockOpname)
         App.Click(f.cmdTambah)

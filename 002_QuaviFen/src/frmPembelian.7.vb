@@ -355,11 +355,11 @@ Partial Public Class frmPembelian
             ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, sKLP, sKode)
             If bNewRecord Then ExecuteSQLParam("UPDATE TBELIB SET STOCK_KOSONG=@p0 WHERE RECNUM=@p1", sStockKosong, sRecnumBarang)
         End If
-        UpdateBatasKreditSupplier(txtSupp.Text)
 
         bEdit = True
         HitungTotal()
         SimpanData()
+        UpdateBatasKreditSupplier(txtSupp.Text)
     End Sub
 
     ''' <summary>Writes the focused line back through the grid's adapter; the grid is reloaded either way.</summary>
