@@ -43,6 +43,21 @@ Public Class PayableEntryTests
     End Sub
 
     <Test>
+    Public Sub ADownPaymentReceivedIntoAThreeLetterPaymentTypeKeepsIt()
+        ExecuteSQLParam("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AKTIF,TIPE) VALUES ('PE1','Pelanggan PE','Jl. PE',1,'1')")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('KAS','Kas PE','1'),('U8','Uang Muka PE','6')")
+        Dim f As frmUangMukaJual = DirectCast(App.OpenFromMenu("BarButtonItem107"), frmUangMukaJual)
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtPelanggan, "PE1")
+        App.TypeInto(f.txtTipeBayar, "U8")
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "KAS"))
+        App.PressKey(f.txtTipeBayar2, Keys.Enter)
+        App.TypeInto(f.txtSaldo, "150000")
+        App.Click(f.cmdSimpan)
+        Assert.That(Nilai("SELECT TIPE_BAYAR2 FROM TUMJUAL WHERE NO_FAKTUR=@p0", f.txtFaktur.Text), [Is].EqualTo("KAS"), String.Join(" | ", d.Messages))
+    End Sub
+
+    <Test>
     Public Sub TwoSerialsScannedIntoTheStockCountKeepAllTheirCharacters()
         d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton4))
         Dim f As frmStockOpname = DirectCast(App.OpenFromMenu("BarButtonItem130"), frmStockOpname)
