@@ -12,13 +12,12 @@ Public Class PayableEntryTests
     End Sub
 
     <SetUp>
-    Public Sub StartProgram()
+    Public Sub Buka()
         d = New Dialogs()
-        App.Start()
     End Sub
 
     <TearDown>
-    Public Sub CloseDialogs()
+    Public Sub Tutup()
         TutupJendela()
         d.Dispose()
     End Sub
@@ -27,7 +26,7 @@ Public Class PayableEntryTests
     Public Sub TheSuppliersPayableEqualsTheSavedInvoice()
         ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AKTIF,TERM,HUTANG) VALUES ('PE1','Supplier PE','Jl. PE',1,30,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,HBELI,AKTIF) VALUES ('PEA','00001','Charger PE','','2','PCS',52750,1)")
-        Dim p As frmPembelian = DirectCast(App.OpenFromMenu("T3"), frmPembelian)
+        Dim p = Menu(Of frmPembelian)("T3")
         App.Click(p.cmdTambah)
         App.TypeInto(p.txtSupp, "PE1")
         App.PressKey(p.txtSupp, Keys.Enter)
@@ -46,7 +45,7 @@ Public Class PayableEntryTests
     Public Sub ADownPaymentReceivedIntoAThreeLetterPaymentTypeKeepsIt()
         ExecuteSQLParam("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AKTIF,TIPE) VALUES ('PE1','Pelanggan PE','Jl. PE',1,'1')")
         ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('KAS','Kas PE','1'),('U8','Uang Muka PE','6')")
-        Dim f As frmUangMukaJual = DirectCast(App.OpenFromMenu("BarButtonItem107"), frmUangMukaJual)
+        Dim f = Menu(Of frmUangMukaJual)("BarButtonItem107")
         App.Click(f.cmdTambah)
         App.TypeInto(f.txtPelanggan, "PE1")
         App.TypeInto(f.txtTipeBayar, "U8")
@@ -60,7 +59,7 @@ Public Class PayableEntryTests
     <Test>
     Public Sub TwoSerialsScannedIntoTheStockCountKeepAllTheirCharacters()
         d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton4))
-        Dim f As frmStockOpname = DirectCast(App.OpenFromMenu("BarButtonItem130"), frmStockOpname)
+        Dim f = Menu(Of frmStockOpname)("BarButtonItem130")
         App.Click(f.cmdTambah)
         f.cboTipeGudang.SelectedIndex = 1
         App.TypeInto(f.txtGD, "E9")
