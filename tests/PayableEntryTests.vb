@@ -1,0 +1,74 @@
+Imports QuaviFen
+
+''' <summary>Figures that a saved entry leaves behind: the supplier's payable, a payment type's code, scanned serials.</summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
+Public Class PayableEntryTests
+    Private d As Dialogs
+
+    <OneTimeSetUp>
+    Public Sub MasterData()
+        ExecuteSQLParam("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA,TIPE) VALUES ('E9','00','Gudang PE','0')")
+        ExecuteSQLParam("UPDATE MSYSTEM SET GD1='E9',GD2='E9'")
+    End Sub
+
+    <SetUp>
+    Public Sub Buka()
+        d = New Dialogs()
+    End Sub
+
+    <TearDown>
+    Public Sub Tutup()
+        TutupJendela()
+        d.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub TheSuppliersPayableEqualsTheSavedInvoice()
+        ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AKTIF,TERM,HUTANG) VALUES ('PE1','Supplier PE','Jl. PE',1,30,1)")
+        ExecuteSQLParam("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,HBELI,AKTIF) VALUES ('PEA','00001','Charger PE','','2','PCS',52750,1)")
+        Dim p = Menu(Of frmPembelian)("T3")
+        App.Click(p.cmdTambah)
+        App.TypeInto(p.txtSupp, "PE1")
+        App.PressKey(p.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PEA", pb.cmdOK))
+        Dim ed = DirectCast(Sel(p.GridView1, BarisBaru, "NAMA"), DevExpress.XtraEditors.ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+        Tunggu()
+        p.GridView1.UpdateCurrentRow()
+        App.Click(p.cmdSimpan)
+        Dim dNetto = Nilai("SELECT NETTO FROM TBELIA WHERE NO_FAKTUR=@p0", p.txtFaktur.Text)
+        Assert.That(dNetto, [Is].GreaterThan(0), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT SALDO_HUTANG FROM MSUPPLIER WHERE KODE='PE1'"), [Is].EqualTo(dNetto))
+    End Sub
+
+    <Test>
+    Public Sub ADownPaymentReceivedIntoAThreeLetterPaymentTypeKeepsIt()
+        ExecuteSQLParam("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AKTIF,TIPE) VALUES ('PE1','Pelanggan PE','Jl. PE',1,'1')")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('KAS','Kas PE','1'),('U8','Uang Muka PE','6')")
+        Dim f = Menu(Of frmUangMukaJual)("BarButtonItem107")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtPelanggan, "PE1")
+        App.TypeInto(f.txtTipeBayar, "U8")
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "KAS"))
+        App.PressKey(f.txtTipeBayar2, Keys.Enter)
+        App.TypeInto(f.txtSaldo, "150000")
+        App.Click(f.cmdSimpan)
+        Assert.That(Nilai("SELECT TIPE_BAYAR2 FROM TUMJUAL WHERE NO_FAKTUR=@p0", f.txtFaktur.Text), [Is].EqualTo("KAS"), String.Join(" | ", d.Messages))
+    End Sub
+
+    <Test>
+    Public Sub TwoSerialsScannedIntoTheStockCountKeepAllTheirCharacters()
+        d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton4))
+        Dim f = Menu(Of frmStockOpname)("BarButtonItem130")
+        App.Click(f.cmdTambah)
+        f.cboTipeGudang.SelectedIndex = 1
+        App.TypeInto(f.txtGD, "E9")
+        App.PressKey(f.txtGD, Keys.Enter)
+        For Each sSN In {"IMEIPE000001", "IMEIPE000002"}
+            App.TypeInto(f.grdGrid, sSN)
+            App.PressKey(f.GridView1.ActiveEditor, Keys.Enter)
+        Next
+        Assert.That(Baris("SELECT SN FROM TSTOCKOPNAMEC WHERE NO_FAKTUR=@p0 ORDER BY RECNUM", f.txtFaktur.Text).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()),
+                    [Is].EqualTo({"IMEIPE000001", "IMEIPE000002"}), String.Join(" | ", d.Messages))
+    End Sub
+End Class
