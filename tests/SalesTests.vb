@@ -318,9 +318,7 @@ Public Class SalesTests
     <Test>
     Public Sub PosCashSaleSettlesTheBillTakesStockAndTheImei()
         Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
-        ' No menu item of the main window opens this till (see the report); it is shown as the menu shows frmPOS2.
-        Dim f As frmPOS = Global.QuaviFen.My.MyProject.Forms.frmPOS
-        f.Show()
+        Dim f As frmPOS = DirectCast(App.OpenFromMenu("BarButtonItem80"), frmPOS)
         App.Click(f.cmdTambah)
         Dim sInv As String = f.LabelControl6.Text
         App.TypeInto(f.txtQty, "2")
@@ -344,11 +342,13 @@ Public Class SalesTests
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-03").And.Contain("100,000"))
         Assert.That(f.LabelControl6.Text, [Is].Empty)
+        Dim s As String = Reports.Preview(DirectCast(App.OpenFromMenu("L20"), frmLapPOS).SimpleButton1)
+        Assert.That(Reports.LineOf(s, sInv), [Does].Contain("ADMIN").And.Contain("BAYAR"))
+        Assert.That(s, [Does].Contain("2,100,000"))
     End Sub
     <Test>
     Public Sub PosItemEditChangesTheQuantityOnlyWithinTheStock()
-        Dim f As frmPOS = Global.QuaviFen.My.MyProject.Forms.frmPOS
-        f.Show()
+        Dim f As frmPOS = DirectCast(App.OpenFromMenu("BarButtonItem80"), frmPOS)
         App.Click(f.cmdTambah)
         Dim sInv As String = f.LabelControl6.Text
         App.TypeInto(f.txtBarcode, "899001")

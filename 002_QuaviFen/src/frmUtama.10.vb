@@ -118,4 +118,12 @@ Partial Public Class frmUtama
         End With
     End Sub
 
+    ''' <summary>The older till (TPOSA/TPOSB, listed by "Laporan POS") opens as T25 opens frmPOS2, outside the main window.</summary>
+    Private Sub BarButtonItem80_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem80.ItemClick
+        With My.Forms.frmPOS
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
 End Class
