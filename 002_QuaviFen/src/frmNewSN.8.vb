@@ -228,7 +228,7 @@ Partial Public Class frmNewSN
         End Select
 
         Select Case sn_Form
-            Case sForm.TBELI, sForm.TTERIMACABANG, sForm.TRETUR_JUAL_MODIF, sForm.TTRANSFERGUDANGC
+            Case sForm.TBELI, sForm.TBELIC, sForm.TTERIMACABANG, sForm.TRETUR_JUAL_MODIF, sForm.TTRANSFERGUDANGC
                 XtraTabPage4.PageVisible = True
             Case Else
                 XtraTabPage4.PageVisible = False
@@ -257,7 +257,7 @@ Partial Public Class frmNewSN
         End Select
 
         Select Case sn_Form
-            Case sForm.TBELI, sForm.TTERIMACABANG
+            Case sForm.TBELI, sForm.TBELIC, sForm.TTERIMACABANG
                 cmdPrompt.Enabled = False
             Case Else
                 cmdPrompt.Enabled = True
