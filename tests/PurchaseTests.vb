@@ -189,6 +189,24 @@ Public Class PurchaseTests
     End Sub
 
     <Test>
+    Public Sub ARangeOfSerialsIsBookedIntoAPurchaseLine()
+        Dim dStock = Stock("PFH")
+        Dim p = BarisBeli(d, "PF1", "PFH", Sub(sn)
+                                              App.PressKey(sn.txtSerial, Keys.F7)
+                                              App.TypeInto(sn.txtPrefiksRange, "35PFR")
+                                              App.TypeInto(sn.txtDariRange, "201")
+                                              App.TypeInto(sn.txtSampaiRange, "203")
+                                              App.Click(sn.SimpleButton2)
+                                          End Sub)
+        Dim sFaktur = p.txtFaktur.Text
+        Assert.That(Baris("SELECT SN FROM TBELIC WHERE NO_FAKTUR=@p0 ORDER BY SN", sFaktur).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()),
+                    [Is].EqualTo({"35PFR201", "35PFR202", "35PFR203"}), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT COUNT(*) FROM STATUS_SN WHERE BUKTI=@p0 AND SN LIKE '35PFR20_' AND MK='M' AND JFORM='2' AND GD='PFG'", sFaktur), [Is].EqualTo(3))
+        Assert.That(Nilai("SELECT QTY FROM TBELIB WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(3))
+        Assert.That(Stock("PFH"), [Is].EqualTo(dStock + 3))
+    End Sub
+
+    <Test>
     Public Sub ALineWhoseStockIsGoneIsNotDeleted()
         Dim sFaktur = Beli("PFA")
         Dim dStock = Stock("PFA")
