@@ -124,6 +124,18 @@ Public Class frmPenjualanInput
 
             End If
 
+            ' As frmPenjualan2's grid does for a new line: a counted line (tracking "2") is costed
+            ' FIFO into its HPP, stock is recounted for tracking "1", "2" and "4", and the
+            ' customer's balance for every line.
+            If txtTracking.Text = "2" Then
+                ExecuteSQLParam("UPDATE TJUALB SET HPP=@p0 WHERE RECNUM=@p1", ProsesHPP_T2(CDbl(txtQty.Value), txtKlpBarang.Text, txtKodeBarang.Text),
+                                GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "'", "MAX(RECNUM)", "").ToString)
+            End If
+            If txtTracking.Text = "1" Or txtTracking.Text = "2" Or txtTracking.Text = "4" Then
+                ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, txtKlpBarang.Text, txtKodeBarang.Text)
+            End If
+            UpdateBatasKreditPelanggan(frmPenjualan2.txtPelanggan.Text)
+
             ' The name is cleared before the level is reset to 0. The level change then calls
             ' IsiHargaLevel with an empty name, and the price and total are zeroed afterwards.
             txtNamaBarang.Text = ""
