@@ -44,10 +44,10 @@ Public Class PrintFiguresTests
         Dim sVoucher As String = f.txtVoucher.Text
         App.Click(f.cmdSimpan)
         Try
-            ' The down payment's number typed in and left with Enter gives the line its payment type.
+            ' The down payment picked from its prompt (F1): the program's own numbers are longer than the field takes.
             Baris(f, "RJ-001", Sub(pd)
-                                   App.TypeInto(pd.txtFakturUM, "RUJ-001")
-                                   App.PressKey(pd.txtFakturUM, Keys.Enter)
+                                   d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "RUJ-001"))
+                                   App.PressKey(pd.txtFakturUM, Keys.F1)
                                End Sub, "100000")
             Baris(f, "RJ-K01", Sub(pd) App.TypeInto(pd.txtTipeBayar, "RK"), "50000")
             App.Click(f.cmdSimpan)

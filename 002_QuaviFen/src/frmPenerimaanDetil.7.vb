@@ -28,7 +28,7 @@ Partial Public Class frmPenerimaanDetil
                 {"NO_FAKTUR DESC"}, {150, 100, 100, 200, 120, 120, 120}, {True, True, True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
 
                 ' Setting the text raises EditValueChanged, which loads the remaining amount and
-                ' locks the payment type.
+                ' fills and locks the payment type.
                 txtFakturUM.Text = sValues(0)
             End If
         End If
@@ -45,9 +45,10 @@ Partial Public Class frmPenerimaanDetil
                 txtNominalUM.Value = CDbl(txtNominalUM.Value) - iSaldoNota
 
                 ' Once a down payment is chosen, the payment type is locked and its picker button
-                ' is hidden.
+                ' is hidden; the type is filled as on leaving the field, which a pick need not do.
                 txtTipeBayar.Properties.ReadOnly = True
                 txtTipeBayar.Properties.Buttons(0).Visible = False
+                txtFakturUM_LostFocus(sender, e)
             Else
                 ' An empty number resets the amount to 0 and unlocks the payment type.
                 txtNominalUM.Value = 0
