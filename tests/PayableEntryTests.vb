@@ -57,6 +57,37 @@ Public Class PayableEntryTests
     End Sub
 
     <Test>
+    Public Sub ADownPaymentPickedIntoASupplierPaymentKeepsItsPaymentTypeAndPrints()
+        Dim sFolder As String = FolderCetak
+        ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AKTIF,TERM,HUTANG) VALUES ('PE2','Supplier PE2','Jl. PE',1,30,1)")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('U8','Uang Muka PE','6')")
+        ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,SALDO) VALUES ('PE-AWAL-1','00',CURDATE(),CURDATE(),'PE2',300000)")
+        ExecuteSQLParam("INSERT INTO TUMBELI (NO_FAKTUR,CABANG,TGL,SUPP,TIPE_BAYAR,NILAI) VALUES ('DP-2026/12-000001','00',CURDATE(),'PE2','U8',200000)")
+        Dim p = Menu(Of frmPembayaran)("T12")
+        App.Click(p.cmdTambah)
+        App.Click(p.cmdSimpan)
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "PE-AWAL-1"))
+        d.OnDialog(Of frmPembayaranDetil)(Sub(pd)
+                                               App.TypeInto(pd.txtSupp, "PE2")
+                                               App.PressKey(pd.txtFaktur, Keys.F1)
+                                               d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "DP-2026/12-000001"))
+                                               App.PressKey(pd.txtFakturUM, Keys.F1)
+                                               App.TypeInto(pd.txtBayar, "200000")
+                                               App.Click(pd.cmdSimpan)
+                                               If pd.Visible Then App.Click(pd.cmdKeluar)
+                                           End Sub)
+        p.GridView1.FocusedRowHandle = BarisBaru
+        p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NAMA")
+        p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NO_FAKTUR")
+        Tunggu()
+        App.Click(p.cmdSimpan)
+        Assert.That(Nilai("SELECT TIPE_BAYAR FROM TPEMBAYARANB WHERE UANG_MUKA='DP-2026/12-000001'"), [Is].EqualTo("U8"), String.Join(" | ", d.Messages))
+        App.Click(p.cmdCetak)
+        App.Click(p.SimpleButton2)
+        Assert.That(Cetakan("FPembayaran"), [Does].Contain("PE-AWAL-1"))
+    End Sub
+
+    <Test>
     Public Sub TwoSerialsScannedIntoTheStockCountKeepAllTheirCharacters()
         d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton4))
         Dim f = Menu(Of frmStockOpname)("BarButtonItem130")

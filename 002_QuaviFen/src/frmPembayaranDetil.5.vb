@@ -155,10 +155,11 @@ Partial Public Class frmPembayaranDetil
                 txtNominalUM.Value = CDbl(GetFieldValue("TUMBELI", "NO_FAKTUR='" & EscapeSqlText(txtFakturUM.Text) & "'", "NILAI", ""))
                 Dim sum As Double = GetFieldValue("TPEMBAYARANB", "UANG_MUKA='" & EscapeSqlText(txtFakturUM.Text) & "'", "IFNULL(SUM(BAYAR),0)", "")
                 txtNominalUM.Value = txtNominalUM.Value - sum
-                ' While a down payment is set, the payment type cannot be edited, because
-                ' LostFocus copies it from the down payment.
+                ' While a down payment is set, the payment type cannot be edited: it is copied
+                ' from the down payment as on leaving the field, which a pick need not do.
                 txtTipeBayar.Properties.ReadOnly = True
                 txtTipeBayar.Properties.Buttons(0).Visible = False
+                txtFakturUM_LostFocus(sender, e)
             Else
                 txtNominalUM.Value = 0
                 txtTipeBayar.Properties.ReadOnly = False
