@@ -78,7 +78,7 @@ Public Class frmMonitorSaldoEfektif
 
             ' Checks rows already saved in MONITOR_SALDO, so an account cannot be listed twice.
             ' Unsaved rows in the grid are not checked.
-            If bValidFieldValue("MONITOR_SALDO", "PERKIRAAN='" & MySqlHelper.EscapeString(sValues(0) & "") & "'") = True Then
+            If bValidFieldValue("MONITOR_SALDO", "PERKIRAAN='" & MySqlHelper.EscapeString(sValues(1) & "") & "'") = True Then
                 MsgBox("Perkiraan sudah ada", vbInformation)
                 Exit Sub
             End If
@@ -87,10 +87,10 @@ Public Class frmMonitorSaldoEfektif
             If GridView6.IsNewItemRow(GridView6.FocusedRowHandle) = True Then
                 bPromptGrid = True
                 GridView6.AddNewRow()
-                GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("PERKIRAAN"), sValues(0))
+                GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("PERKIRAAN"), sValues(1))
                 ' Trim removes leading and trailing spaces, so the stored description carries no
                 ' indentation.
-                GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("KET"), sValues(2).Trim())
+                GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("KET"), sValues(0).Trim())
                 ' PLAFON and SALDO start at 0. The limit is typed in afterwards, and SALDO changes
                 ' only through the F9 recalculation.
                 GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("PLAFON"), "0")
@@ -100,8 +100,8 @@ Public Class frmMonitorSaldoEfektif
                 ' the grid so the new RECNUM appears.
                 GridView6.UpdateCurrentRow()
             Else
-                GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("PERKIRAAN"), sValues(0))
-                GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("KET"), sValues(2).Trim())
+                GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("PERKIRAAN"), sValues(1))
+                GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("KET"), sValues(0).Trim())
                 GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("PLAFON"), "0")
                 GridView6.SetRowCellValue(GridView6.FocusedRowHandle, GridView6.Columns("SALDO"), "0")
             End If
