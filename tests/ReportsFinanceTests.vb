@@ -180,6 +180,18 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub CashMovementRecapPrintsOpeningAndClosingBalancesFromItsData()
+        CELLULAR.ExecuteSQL("INSERT INTO MTIPEBAYAR (KODE,CABANG,NAMA,TIPE) VALUES ('RR','00','KAS REKAP','1')")
+        CELLULAR.ExecuteSQL("INSERT INTO TKAS (NO_FAKTUR,CABANG,JFORM,TGL,TIPE_BAYAR,NILAI) VALUES ('RRM-1','00','1','2019-02-10','RR',300000),('RRK-1','00','2','2019-03-06','RR',50000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TKASDETIL (NO_FAKTUR,JFORM,PERINCIAN,NILAI,TGL_INPUT) VALUES ('RRM-1','1','MODAL',300000,'2019-02-10'),('RRK-1','2','BENSIN',50000,'2019-03-06')")
+        Dim f = Reports.Open(Of frmLapMutasiKas)("L17A")
+        App.TypeInto(f.txtTipeBayar_d, "RR")
+        f.cboTipe.SelectedIndex = 1
+        ' Opening, in, out, closing: the opening row is no money in.
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RR "), [Does].Match(" 300,000 +0 +50,000 +250,000$"))
+    End Sub
+
+    <Test>
     Public Sub BankMovementReportListsTheBankReceipts()
         ' No menu item opens this report (see the part's notes); it opens as the menu opens the others.
         Dim f = Global.QuaviFen.My.MyProject.Forms.frmLapMutasiBank
