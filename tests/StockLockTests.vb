@@ -101,6 +101,7 @@ Public Class StockLockTests
         App.Click(f.cmdSimpan)
         Assert.That(Nilai("SELECT MK FROM STATUS_SN WHERE SN='35LK0000000001'"), [Is].EqualTo("K"), String.Join(" | ", d.Messages))
         Assert.That(Nilai("SELECT STOCK FROM MGUDANGDETIL WHERE KLP='LKH' AND KODE='00001' AND GD='LKG'"), [Is].EqualTo(1))
+        Assert.That(Nilai("SELECT IFNULL(SISA_T2,0) FROM TADJUSTMENTSTOCKB WHERE KLP='LKH' AND MK='KELUAR'"), [Is].EqualTo(0), "an outgoing line is no cost layer")
     End Sub
 
     <Test>
