@@ -128,8 +128,7 @@ Public Class frmPenjualanInput
             ' FIFO into its HPP, stock is recounted for tracking "1", "2" and "4", and the
             ' customer's balance for every line.
             If txtTracking.Text = "2" Then
-                ExecuteSQLParam("UPDATE TJUALB SET HPP=@p0 WHERE RECNUM=@p1", ProsesHPP_T2(CDbl(txtQty.Value), txtKlpBarang.Text, txtKodeBarang.Text),
-                                GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "'", "MAX(RECNUM)", "").ToString)
+                ExecuteSQLParam("UPDATE TJUALB SET HPP=@p0 WHERE NO_FAKTUR=@p1 ORDER BY RECNUM DESC LIMIT 1", ProsesHPP_T2(CDbl(txtQty.Value), txtKlpBarang.Text, txtKodeBarang.Text), frmPenjualan2.txtFaktur.Text)
             End If
             If txtTracking.Text = "1" Or txtTracking.Text = "2" Or txtTracking.Text = "4" Then
                 ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, txtKlpBarang.Text, txtKodeBarang.Text)
