@@ -44,68 +44,55 @@ Public Class FormOpenerTests
 
     <Test>
     Public Sub ALineEnteredInTheSalesInputFormLandsOnTheOpenInvoiceWithItsSerial()
-        ' Parameter System's "Tipe Input Barang Penjualan" set to "Tipe Form".
-        ServiceTests.RunSQL("UPDATE MSYSTEM SET TIPE_INPUT_BARANG_JUAL=1")
-        Try
-            Dim f = Menu(Of frmPenjualan2)("T5")
-            App.Click(f.cmdTambah)
-            Dim sFaktur = f.txtFaktur.Text
-            App.TypeInto(f.txtPelanggan, "FOC")
-            App.PressKey(f.txtPelanggan, Keys.Enter)
-            App.TypeInto(f.txtSalesman, "FOS")
-            App.PressKey(f.txtSalesman, Keys.Enter)
-            d.OnDialog(Of frmPromptBarang)(Sub(p) Pilih(p.GridView1, "KODE", "F0001", p.cmdOK))
-            d.OnDialog(Of frmNewSN)(Sub(sn)
-                                        App.TypeInto(sn.txtSerial, "FO-IMEI-02")
-                                        App.PressKey(sn.txtSerial, Keys.Enter)
-                                        App.Click(sn.cmdClose)
-                                    End Sub)
-            d.OnDialog(Of frmPenjualanInput)(Sub(i)
-                                                 App.PressKey(i.txtNamaBarang, Keys.F1)
-                                                 App.TypeInto(i.txtGD_d, "FG")
-                                                 App.TypeInto(i.txtQty, "1")
-                                                 i.cboLevelHarga.SelectedIndex = 0
-                                                 App.PressKey(i.cboLevelHarga, Keys.Enter)
-                                                 App.Click(i.cmdKeluar)
-                                             End Sub)
-            App.PressKey(Sel(f.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        d.OnDialog(Of frmNewSN)(Sub(sn)
+                                    App.TypeInto(sn.txtSerial, "FO-IMEI-02")
+                                    App.PressKey(sn.txtSerial, Keys.Enter)
+                                    App.Click(sn.cmdClose)
+                                End Sub)
+        Dim f = LineThroughTheInputForm("FOC", "F0001", "1")
 
-            Assert.That(d.Answered.OfType(Of frmPenjualanInput)().Count(), [Is].EqualTo(1), String.Join("|", d.Messages))
-            Assert.That(ServiceTests.Scalar("SELECT CONCAT(KODE,'/',GD,'/',QTY,'/',HARGA) FROM TJUALB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("F0001/FG/1/2500000"), String.Join("|", d.Messages))
-            Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(C.SN) FROM TJUALC C INNER JOIN TJUALB B ON C.RECNUM_BARANG=B.RECNUM WHERE B.NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("FO-IMEI-02"))
-            Assert.That(f.GridView1.GetRowCellValue(0, "NAMA"), [Is].EqualTo("Phone FO"))
-        Finally
-            ServiceTests.RunSQL("UPDATE MSYSTEM SET TIPE_INPUT_BARANG_JUAL=0")
-        End Try
+        Assert.That(d.Answered.OfType(Of frmPenjualanInput)().Count(), [Is].EqualTo(1), String.Join("|", d.Messages))
+        Assert.That(ServiceTests.Scalar("SELECT CONCAT(KODE,'/',GD,'/',QTY,'/',HARGA) FROM TJUALB WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("F0001/FG/1/2500000"), String.Join("|", d.Messages))
+        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(C.SN) FROM TJUALC C INNER JOIN TJUALB B ON C.RECNUM_BARANG=B.RECNUM WHERE B.NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("FO-IMEI-02"))
+        Assert.That(f.GridView1.GetRowCellValue(0, "NAMA"), [Is].EqualTo("Phone FO"))
     End Sub
 
     <Test>
     Public Sub ACountedLineEnteredInTheSalesInputFormTakesItsStockAndCost()
+        Dim f = LineThroughTheInputForm("FOD", "F0002", "2")
+
+        Assert.That(ServiceTests.Scalar("SELECT CONCAT(QTY,'/',TOTAL,'/',HPP) FROM TJUALB WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("2/90000/60000"), String.Join("|", d.Messages))
+        Assert.That(ServiceTests.Scalar("SELECT CONCAT(B.SISA_T2,'/',G.STOCK) FROM TBELIB B INNER JOIN MGUDANGDETIL G ON B.KLP=G.KLP AND B.KODE=G.KODE AND B.GD=G.GD WHERE B.NO_FAKTUR='FOBL-1'"), [Is].EqualTo("5/5"))
+        Assert.That(ServiceTests.Scalar("SELECT SALDO_PIUTANG FROM MPELANGGAN WHERE KODE='FOD'"), [Is].EqualTo("90000"))
+    End Sub
+
+    ''' <summary>
+    ''' With Parameter System's "Tipe Input Barang Penjualan" at "Tipe Form", opens a new sales
+    ''' invoice for the customer from the menu (T5) and enters a line of the item from warehouse FG
+    ''' through frmPenjualanInput, which the new row's F1 opens; returns the invoice's form.
+    ''' </summary>
+    Private Function LineThroughTheInputForm(ByVal sPelanggan As String, ByVal sKode As String, ByVal sQty As String) As frmPenjualan2
         ServiceTests.RunSQL("UPDATE MSYSTEM SET TIPE_INPUT_BARANG_JUAL=1")
         Try
             Dim f = Menu(Of frmPenjualan2)("T5")
             App.Click(f.cmdTambah)
-            Dim sFaktur = f.txtFaktur.Text
-            App.TypeInto(f.txtPelanggan, "FOD")
+            App.TypeInto(f.txtPelanggan, sPelanggan)
             App.PressKey(f.txtPelanggan, Keys.Enter)
             App.TypeInto(f.txtSalesman, "FOS")
             App.PressKey(f.txtSalesman, Keys.Enter)
-            d.OnDialog(Of frmPromptBarang)(Sub(p) Pilih(p.GridView1, "KODE", "F0002", p.cmdOK))
+            d.OnDialog(Of frmPromptBarang)(Sub(p) Pilih(p.GridView1, "KODE", sKode, p.cmdOK))
             d.OnDialog(Of frmPenjualanInput)(Sub(i)
                                                  App.PressKey(i.txtNamaBarang, Keys.F1)
                                                  App.TypeInto(i.txtGD_d, "FG")
-                                                 App.TypeInto(i.txtQty, "2")
+                                                 App.TypeInto(i.txtQty, sQty)
                                                  i.cboLevelHarga.SelectedIndex = 0
                                                  App.PressKey(i.cboLevelHarga, Keys.Enter)
                                                  App.Click(i.cmdKeluar)
                                              End Sub)
             App.PressKey(Sel(f.GridView1, BarisBaru, "NAMA"), Keys.F1)
-
-            Assert.That(ServiceTests.Scalar("SELECT CONCAT(QTY,'/',TOTAL,'/',HPP) FROM TJUALB WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("2/90000/60000"), String.Join("|", d.Messages))
-            Assert.That(ServiceTests.Scalar("SELECT CONCAT(B.SISA_T2,'/',G.STOCK) FROM TBELIB B INNER JOIN MGUDANGDETIL G ON B.KLP=G.KLP AND B.KODE=G.KODE AND B.GD=G.GD WHERE B.NO_FAKTUR='FOBL-1'"), [Is].EqualTo("5/5"))
-            Assert.That(ServiceTests.Scalar("SELECT SALDO_PIUTANG FROM MPELANGGAN WHERE KODE='FOD'"), [Is].EqualTo("90000"))
+            Return f
         Finally
             ServiceTests.RunSQL("UPDATE MSYSTEM SET TIPE_INPUT_BARANG_JUAL=0")
         End Try
-    End Sub
+    End Function
 End Class
