@@ -192,6 +192,24 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub ListsPrintTheProgramsDocumentNumbersWhole()
+        ' GetAutoNumber's numbers: 17 characters with a two-letter prefix, 18 for the till's.
+        CELLULAR.ExecuteSQL("INSERT INTO TKAS (NO_FAKTUR,CABANG,JFORM,TGL,TIPE_BAYAR,NILAI) VALUES ('KD-2019/03-000001','00','1','2019-03-12','RK',70000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TKASDETIL (NO_FAKTUR,JFORM,PERINCIAN,NILAI,TGL_INPUT) VALUES ('KD-2019/03-000001','1','SETORAN',70000,'2019-03-12')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPOSA (INV,TGL,KASIR,STATUS,TOTAL_QTY,TOTAL_HARGA,TOTAL_BAYAR) VALUES ('POS-2019/03-000001','2019-03-12 10:00','ADMIN','BAYAR',1,40000,40000)")
+        Try
+            Dim f = Reports.Open(Of frmLapMutasiKas)("L17A")
+            Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("KD-2019/03-000001"))
+            Dim r = Reports.Open(Of frmLapRekapPOS)("L21")
+            Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "POS-2019/03-000001 "), [Does].Contain("40,000"))
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TKASDETIL WHERE NO_FAKTUR='KD-2019/03-000001'")
+            CELLULAR.ExecuteSQL("DELETE FROM TKAS WHERE NO_FAKTUR='KD-2019/03-000001'")
+            CELLULAR.ExecuteSQL("DELETE FROM TPOSA WHERE INV='POS-2019/03-000001'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub BankMovementReportListsTheBankReceipts()
         ' No menu item opens this report (see the part's notes); it opens as the menu opens the others.
         Dim f = Global.QuaviFen.My.MyProject.Forms.frmLapMutasiBank
