@@ -403,7 +403,7 @@ Public Class ReportsTradeTests
     <Test>
     Public Sub PurchaseProfitReportsFollowEachSerialFromPurchaseToSale()
         Dim f = Reports.Open(Of frmLapLabaRugiPembelian)("BarButtonItem142")
-        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "SAMSUNG A10              359000000000002"), [Does].Contain("RJ-001").And.Contain("500,000"))
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "SAMSUNG A10         359000000000002"), [Does].Contain("RJ-001").And.Contain("500,000"))
         Dim g = Reports.Open(Of frmLapLabaRugiPembelian2)("BarButtonItem222")
         Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("359000000000002"))
     End Sub
