@@ -179,6 +179,19 @@ Namespace DevExpress.XtraEditors
             Appearance.ApplyTo(Me)
             If Appearance.Options.UseTextOptions Then TextAlign = Appearance.GetContentAlignment()
         End Sub
+
+        ''' <summary>A line of text taller than the label (AutoSizeMode None) is drawn cut to the label's bounds,
+        ''' where a Label under Mono draws none.</summary>
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            If AutoSize OrElse Font.Height <= ClientSize.Height Then
+                MyBase.OnPaint(e)
+                Return
+            End If
+            Dim a = CInt(TextAlign)
+            Dim flags = If((a And &H444) <> 0, TextFormatFlags.Right, If((a And &H222) <> 0, TextFormatFlags.HorizontalCenter, TextFormatFlags.Left)) Or
+                If((a And &H70) <> 0, TextFormatFlags.VerticalCenter, If((a And &H700) <> 0, TextFormatFlags.Bottom, TextFormatFlags.Top))
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, flags)
+        End Sub
     End Class
 
     ''' <summary>Image settings of a SimpleButton; its image is the button's Image.</summary>
