@@ -1,6 +1,6 @@
 Imports QuaviFen
 
-''' <summary>Figures that a saved entry leaves behind: the supplier's payable, a payment type's code, scanned serials.</summary>
+''' <summary>Figures that a saved entry leaves behind: the supplier's payable, a payment type's code and balance, scanned serials.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA), NonParallelizable>
 Public Class PayableEntryTests
     Private d As Dialogs
@@ -85,6 +85,33 @@ Public Class PayableEntryTests
         App.Click(p.cmdCetak)
         App.Click(p.SimpleButton2)
         Assert.That(Cetakan("FPembayaran"), [Does].Contain("PE-AWAL-1"))
+    End Sub
+
+    <Test>
+    Public Sub ABankPickedWithThePaymentTypesButtonPaysASupplierAtTheFirstSimpan()
+        ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AKTIF,TERM,HUTANG) VALUES ('PE3','Supplier PE3','Jl. PE',1,30,1)")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('B1','BANK BCA','2')")
+        ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','PE-BANK-1',NOW(),'B1',9600000)")
+        ExecuteSQLParam("INSERT INTO TKASDETIL (JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT) VALUES ('1','PE-BANK-1','Setoran',9600000,NOW())")
+        ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,SALDO) VALUES ('PE-AWAL-3','00',CURDATE(),CURDATE(),'PE3',1500000)")
+        Dim p = Menu(Of frmPembayaran)("T12")
+        App.Click(p.cmdTambah)
+        App.Click(p.cmdSimpan)
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "PE-AWAL-3"))
+        d.OnDialog(Of frmPembayaranDetil)(Sub(pd)
+                                               App.TypeInto(pd.txtSupp, "PE3")
+                                               App.PressKey(pd.txtFaktur, Keys.F1)
+                                               d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "B1"))
+                                               App.Click(pd.txtTipeBayar.Controls.OfType(Of Button)().First())
+                                               App.TypeInto(pd.txtBayar, "1000000")
+                                               App.Click(pd.cmdSimpan)
+                                               If pd.Visible Then App.Click(pd.cmdKeluar)
+                                           End Sub)
+        p.GridView1.FocusedRowHandle = BarisBaru
+        p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NAMA")
+        p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NO_FAKTUR")
+        Tunggu()
+        Assert.That(Nilai("SELECT BAYAR FROM TPEMBAYARANB WHERE NO_FAKTUR='PE-AWAL-3' AND TIPE_BAYAR='B1'"), [Is].EqualTo(1000000), String.Join(" | ", d.Messages))
     End Sub
 
     <Test>

@@ -411,11 +411,19 @@ Namespace DevExpress.XtraEditors
                     .Width = If(eb.Width > 0, eb.Width, 20),
                     .Text = ButtonText(eb), .Image = eb.Image, .Enabled = eb.Enabled,
                     .TabStop = False, .Tag = eb, .FlatStyle = FlatStyle.Flat}
-                AddHandler b.Click, Sub(s, e) OnEditorButtonClick(DirectCast(DirectCast(s, Button).Tag, EditorButton))
+                AddHandler b.Click, AddressOf OnButtonControlClick
                 Controls.Add(b)
                 fButtonControls.Add(b)
             Next
             MaskBox.BringToFront()
+        End Sub
+
+        ''' <summary>A click on a button focuses the editor before its handler runs, and the editor holds the focus
+        ''' after it: where the handler's dialog took the focus and gave it to no control, it comes back here.</summary>
+        Private Sub OnButtonControlClick(sender As Object, e As EventArgs)
+            Focus()
+            OnEditorButtonClick(DirectCast(DirectCast(sender, Button).Tag, EditorButton))
+            If FindForm()?.ActiveControl Is MaskBox AndAlso Not Application.OpenForms.Cast(Of Form)().Any(Function(f) f.ContainsFocus) Then Focus()
         End Sub
 
         Private Shared Function ButtonText(button As EditorButton) As String
