@@ -63,23 +63,11 @@ Public Class PayableEntryTests
         ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('U8','Uang Muka PE','6')")
         ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,SALDO) VALUES ('PE-AWAL-1','00',CURDATE(),CURDATE(),'PE2',300000)")
         ExecuteSQLParam("INSERT INTO TUMBELI (NO_FAKTUR,CABANG,TGL,SUPP,TIPE_BAYAR,NILAI) VALUES ('DP-2026/12-000001','00',CURDATE(),'PE2','U8',200000)")
-        Dim p = Menu(Of frmPembayaran)("T12")
-        App.Click(p.cmdTambah)
-        App.Click(p.cmdSimpan)
-        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "PE-AWAL-1"))
-        d.OnDialog(Of frmPembayaranDetil)(Sub(pd)
-                                               App.TypeInto(pd.txtSupp, "PE2")
-                                               App.PressKey(pd.txtFaktur, Keys.F1)
-                                               d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "DP-2026/12-000001"))
-                                               App.PressKey(pd.txtFakturUM, Keys.F1)
-                                               App.TypeInto(pd.txtBayar, "200000")
-                                               App.Click(pd.cmdSimpan)
-                                               If pd.Visible Then App.Click(pd.cmdKeluar)
-                                           End Sub)
-        p.GridView1.FocusedRowHandle = BarisBaru
-        p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NAMA")
-        p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NO_FAKTUR")
-        Tunggu()
+        Dim p = BayarHutangAwal("PE2", "PE-AWAL-1", Sub(pd)
+                                                        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "DP-2026/12-000001"))
+                                                        App.PressKey(pd.txtFakturUM, Keys.F1)
+                                                        App.TypeInto(pd.txtBayar, "200000")
+                                                    End Sub)
         App.Click(p.cmdSimpan)
         Assert.That(Nilai("SELECT TIPE_BAYAR FROM TPEMBAYARANB WHERE UANG_MUKA='DP-2026/12-000001'"), [Is].EqualTo("U8"), String.Join(" | ", d.Messages))
         App.Click(p.cmdCetak)
@@ -94,16 +82,28 @@ Public Class PayableEntryTests
         ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','PE-BANK-1',NOW(),'B1',9600000)")
         ExecuteSQLParam("INSERT INTO TKASDETIL (JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT) VALUES ('1','PE-BANK-1','Setoran',9600000,NOW())")
         ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,SALDO) VALUES ('PE-AWAL-3','00',CURDATE(),CURDATE(),'PE3',1500000)")
+        BayarHutangAwal("PE3", "PE-AWAL-3", Sub(pd)
+                                                d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "B1"))
+                                                App.Click(pd.txtTipeBayar.Controls.OfType(Of Button)().First())
+                                                App.TypeInto(pd.txtBayar, "1000000")
+                                            End Sub)
+        Assert.That(Nilai("SELECT BAYAR FROM TPEMBAYARANB WHERE NO_FAKTUR='PE-AWAL-3' AND TIPE_BAYAR='B1'"), [Is].EqualTo(1000000), String.Join(" | ", d.Messages))
+    End Sub
+
+    ''' <summary>
+    ''' KEUANGAN > Hutang > Pembayaran from the menu: a new payment whose line pays the supplier's opening
+    ''' invoice, picked with F1, the rest of the line filled by isi and saved in frmPembayaranDetil; returns the
+    ''' payment form with the line in its grid.
+    ''' </summary>
+    Private Function BayarHutangAwal(ByVal sSupp As String, ByVal sFaktur As String, ByVal isi As Action(Of frmPembayaranDetil)) As frmPembayaran
         Dim p = Menu(Of frmPembayaran)("T12")
         App.Click(p.cmdTambah)
         App.Click(p.cmdSimpan)
-        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "PE-AWAL-3"))
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", sFaktur))
         d.OnDialog(Of frmPembayaranDetil)(Sub(pd)
-                                               App.TypeInto(pd.txtSupp, "PE3")
+                                               App.TypeInto(pd.txtSupp, sSupp)
                                                App.PressKey(pd.txtFaktur, Keys.F1)
-                                               d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "B1"))
-                                               App.Click(pd.txtTipeBayar.Controls.OfType(Of Button)().First())
-                                               App.TypeInto(pd.txtBayar, "1000000")
+                                               isi(pd)
                                                App.Click(pd.cmdSimpan)
                                                If pd.Visible Then App.Click(pd.cmdKeluar)
                                            End Sub)
@@ -111,8 +111,8 @@ Public Class PayableEntryTests
         p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NAMA")
         p.GridView1.FocusedColumn = p.GridView1.Columns.ColumnByFieldName("NO_FAKTUR")
         Tunggu()
-        Assert.That(Nilai("SELECT BAYAR FROM TPEMBAYARANB WHERE NO_FAKTUR='PE-AWAL-3' AND TIPE_BAYAR='B1'"), [Is].EqualTo(1000000), String.Join(" | ", d.Messages))
-    End Sub
+        Return p
+    End Function
 
     <Test>
     Public Sub TwoSerialsScannedIntoTheStockCountKeepAllTheirCharacters()
