@@ -116,13 +116,14 @@ Public Class ReportsTradeTests
         Dim f = Reports.Open(Of frmLapPenjualan)("BarButtonItem12")
         f.cboSN.SelectedIndex = 1
         Dim s = Reports.Preview(f.SimpleButton1)
-        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("TOKO REPORT JAYA").And.Contain("2,050,000").And.Contain("500,000").And.Contain("BELUM LUNAS"))
+        Dim sFaktur As String = Reports.LineOf(s, "RJ-001")
+        Assert.That(sFaktur, [Does].Contain("TOKO REPORT JAYA").And.Contain("2,050,000").And.Contain("500,000").And.Contain("BELUM LUNAS"))
         Assert.That(s, [Does].Contain("359000000000002"), "the serial under its line")
         Assert.That(s, [Does].Not.Contain("RJ-K01"), "canvasser sales have their own report")
         Dim sTotal As String = Reports.LineOf(s, "Grand Total")
         Assert.That(sTotal, [Does].Contain("2,050,000").And.Contain("500,000"))
         For Each sAngka As String In {" 2,050,000", " 500,000"}
-            Assert.That(sTotal.IndexOf(sAngka), [Is].EqualTo(Reports.LineOf(s, "RJ-001").IndexOf(sAngka)), sAngka & " ends in the column of the figure it sums")
+            Assert.That(sTotal.IndexOf(sAngka), [Is].EqualTo(sFaktur.IndexOf(sAngka)), sAngka & " ends in the column of the figure it sums")
         Next
     End Sub
 
@@ -301,8 +302,9 @@ Public Class ReportsTradeTests
         App.TypeInto(f.txtKlpBarang, "RAC")
         App.TypeInto(f.txtKodeBarang, "R0001")
         Dim s = Reports.Preview(f.SimpleButton1)
-        Assert.That(Reports.LineOf(s, "04/03/2019"), [Does].Contain("RB-001").And.EndWith("10"))
-        Dim nSaldo As Integer = Reports.LineOf(s, "04/03/2019").Length
+        Dim sBaris As String = Reports.LineOf(s, "04/03/2019")
+        Assert.That(sBaris, [Does].Contain("RB-001").And.EndWith("10"))
+        Dim nSaldo As Integer = sBaris.Length
         Assert.That(Reports.LineOf(s, "Saldo awal"), [Does].EndWith(" 0").And.Length.EqualTo(nSaldo), "its figure under Saldo")
         Assert.That(Reports.LineOf(s, "Saldo akhir"), [Does].EndWith(" 4").And.Length.EqualTo(nSaldo))
     End Sub
