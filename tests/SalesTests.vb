@@ -234,12 +234,22 @@ Public Class SalesTests
 
     <Test>
     Public Sub PosSaleTakesGoodsAndAnImeiAndIsPaidInCash()
+        ' Both tills' tables end at the same number, so a till counting only its own would give the other's next number too.
+        Dim sLast As String = "POS-" & Now.Year & "/" & Now.Month.ToString("00") & "-000900"
+        Sql("INSERT INTO TPOSA(INV) VALUES('" & sLast & "')")
+        Sql("INSERT INTO TPOS2A(INV) VALUES('" & sLast & "')")
+        ' A sale of three chargers started on the other till, Point Of Sales.
+        Dim p As frmPOS = DirectCast(App.OpenFromMenu("BarButtonItem80"), frmPOS)
+        App.Click(p.cmdTambah)
+        App.TypeInto(p.txtQty, "3")
+        App.TypeInto(p.txtBarcode, "899001")
+        App.PressKey(p.txtBarcode, Keys.Enter)
         Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
         Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
         dDialogs.OnDialog(Of frmPOS2Tambah)(Sub(t) App.Click(t.SimpleButton2))
         App.Click(f.cmdTambah)
         Dim sInv As String = f.lblInvoice.Text
-        Assert.That(sInv, [Is].Not.Empty)
+        Assert.That(sInv, [Is].Not.Empty.And.Not.EqualTo(p.LabelControl6.Text))
         Scan(f, "899001")
         Scan(f, "S-IMEI-02")
         Assert.That(f.lblTotal.Text, [Is].EqualTo("2,050,000.00"))
@@ -253,7 +263,9 @@ Public Class SalesTests
         Assert.That(Value("SELECT GROUP_CONCAT(CONCAT(KODE,'x',QTY,'=',TOTAL,' hpp ',HPP) ORDER BY RECNUM) FROM TPOS2B WHERE INV='" & sInv & "'"), [Is].EqualTo("00001x1=50000 hpp 30000,00002x1=2000000 hpp 0"))
         Assert.That(Value("SELECT CONCAT(MK,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-02'"), [Is].EqualTo("K/" & sInv))
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 1))
-        Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-02").And.Contain("50,000"))
+        Dim sReceipt As String = IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single())
+        Assert.That(sReceipt, Does.Contain(sInv).And.Contain("S-IMEI-02").And.Contain("50,000").And.Not.Contain("150,000"))
+        Assert.That({Reports.LineOf(sReceipt, "Sub Total"), Reports.LineOf(sReceipt, "Total")}, Has.All.Contain("2,050,000"))
         Assert.That(f.lblInvoice.Text, [Is].Empty)
     End Sub
     <Test>

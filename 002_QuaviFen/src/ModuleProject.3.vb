@@ -16,7 +16,8 @@ Partial Module ModuleProject
             Dim sField As String = ""
             ' Sets the prefix, table and number column for each type. A type not listed here
             ' leaves all three empty. The count is read from the table, so types that share a
-            ' prefix but not a table are counted separately.
+            ' prefix but not a table are counted separately; only the two tills (POS and POS2)
+            ' count over both their tables, so that a POS number names one sale of either.
             Select Case TipeTransaksi
                 Case eJTrans.PEMBELIAN
                     sCode = "PI"
@@ -232,7 +233,8 @@ Partial Module ModuleProject
                     sField = "NO_FAKTUR"
             End Select
             ' Sales keep a counter row in MAUTO_NUMBER for each code, month and year. Every other
-            ' type takes the next count from the highest number already saved in its table.
+            ' type takes the next count from the highest number already saved in its table, the
+            ' two tills from the highest in TPOSA and TPOS2A together.
             Select Case TipeTransaksi
                 Case eJTrans.PENJUALAN
                     ' On the first sale of a month, the counter is seeded with the highest count
@@ -307,7 +309,7 @@ EndTrans:
                         ' Three-letter codes shift every position by one: the year is at 5 to 8,
                         ' the month at 10 to 11 and the store at 13 to 14.
                         Case eJTrans.POS, eJTrans.STOCKOPNAME, eJTrans.POS2
-                            DS = GetDataSet(sTabel, "SELECT IFNULL(MAX(RIGHT(" & sField & ",6)),0)+1 AS KODE FROM " & sTabel & " WHERE RIGHT(" & sField & ",6) REGEXP '^-?[0-9]+$' AND SUBSTRING(" & sField & ",5,4)='" & dTGL.Year & "' AND SUBSTRING(" & sField & ",10,2)='" & dTGL.Month.ToString("00") & "'" & IIf(bMultiToko = True, " AND SUBSTRING(" & sField & ",13,2)='" & sToko & "'", ""))
+                            DS = GetDataSet(sTabel, "SELECT IFNULL(MAX(RIGHT(" & sField & ",6)),0)+1 AS KODE FROM " & IIf(sCode = "POS", "(SELECT INV FROM TPOSA UNION ALL SELECT INV FROM TPOS2A) P", sTabel) & " WHERE RIGHT(" & sField & ",6) REGEXP '^-?[0-9]+$' AND SUBSTRING(" & sField & ",5,4)='" & dTGL.Year & "' AND SUBSTRING(" & sField & ",10,2)='" & dTGL.Month.ToString("00") & "'" & IIf(bMultiToko = True, " AND SUBSTRING(" & sField & ",13,2)='" & sToko & "'", ""))
                         Case eJTrans.PENJUALAN
                             DS = GetDataSet(sTabel, "SELECT IFNULL(MAX(RIGHT(" & sField & ",6)),0)+1 AS KODE FROM " & sTabel & " WHERE RIGHT(" & sField & ",6) REGEXP '^-?[0-9]+$' AND SUBSTRING(" & sField & ",4,4)='" & dTGL.Year & "' AND SUBSTRING(" & sField & ",9,2)='" & dTGL.Month.ToString("00") & "' AND JFORM=1" & IIf(bMultiToko = True, " AND SUBSTRING(" & sField & ",12,2)='" & sToko & "'", ""))
                         ' CASHINVOICE shares TJUALA with sales, and JFORM=2 keeps its count apart.
