@@ -307,6 +307,15 @@ Public Class ReportsTradeTests
         Dim nSaldo As Integer = sBaris.Length
         Assert.That(Reports.LineOf(s, "Saldo awal"), [Does].EndWith(" 0").And.Length.EqualTo(nSaldo), "its figure under Saldo")
         Assert.That(Reports.LineOf(s, "Saldo akhir"), [Does].EndWith(" 4").And.Length.EqualTo(nSaldo))
+        ' April, when nothing moved: the card closes at its opening balance, under this item's name.
+        f = Reports.Open(Of frmLapKartuStock)("L3")
+        f.dtTgl_d.DateTime = New Date(2019, 4, 1) : f.dtTgl_s.DateTime = New Date(2019, 4, 30)
+        App.TypeInto(f.txtKlpBarang, "RAC")
+        App.TypeInto(f.txtKodeBarang, "R0001")
+        s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "Saldo awal"), [Does].EndWith(" 4"))
+        Assert.That(Reports.LineOf(s, "Saldo akhir"), [Does].EndWith(" 4"))
+        Assert.That(Reports.LineOf(s, "CASING A10").Trim(), [Is].EqualTo("CASING A10"))
     End Sub
 
     <Test>

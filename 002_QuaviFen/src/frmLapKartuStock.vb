@@ -7,13 +7,14 @@ Imports BELREVEX.CELLULAR
 ''' </summary>
 Public Class frmLapKartuStock
     ''' <summary>
-    ''' Label for the item on the report. It is set to the P/N text when P/N is filled, then
-    ''' replaced by the item NAMA from MBARANG when createTempTable finds rows.
+    ''' Label for the item on the report. It is set to the P/N text when P/N is filled, else to the
+    ''' chosen item's name, then replaced by the item NAMA from MBARANG when createTempTable finds
+    ''' rows.
     ''' </summary>
     Dim sBarang As String = ""
     ''' <summary>
-    ''' Closing balance after the last row in the range. createTempTable resets it to 0, so it stays
-    ''' 0 when the range has no movements.
+    ''' Closing balance after the last row in the range. When the range has no movements it is the
+    ''' opening balance.
     ''' </summary>
     Dim dAkhir As Double = 0.0
     ''' <summary>
@@ -181,7 +182,7 @@ Public Class frmLapKartuStock
     ''' </summary>
     Private Sub createTempTable()
         Try
-            ' Reset first so a run that finds no rows reports a closing balance of 0, not the
+            ' Reset first so a run that fails before its balance is known does not report the
             ' previous run's value.
             dAkhir = 0.0
             ExecuteSQL("DELETE FROM LKartuStock")
@@ -282,6 +283,7 @@ Public Class frmLapKartuStock
                 sBarang = txtPN.Text
             Else
                 If txtKodeBarang.Text <> "" Then
+                    sBarang = txtNamaBarang.Text
                     sSQL = sSQL & vbCrLf & "AND T1.KLP='" & SqlText(txtKlpBarang.Text) & "' AND T1.KODE='" & SqlText(txtKodeBarang.Text) & "' "
                 Else
                     ' Group only: the match is on the group's INISIAL as a prefix. Every group
@@ -322,10 +324,11 @@ Public Class frmLapKartuStock
             frmProgress.Show()
             Dim DS As New DataSet
             DS = GetDataSet("KartuStock", sSQL)
+            ' With no rows the closing balance is the opening one.
+            Dim nStock As Double = SaldoAwal()
+            dAkhir = nStock
             If DS.Tables("KartuStock").Rows.Count > 0 Then
-                ' The opening balance is needed only when there are rows. The name and unit shown
-                ' on the report come from the first row's KLP/KODE.
-                Dim nStock As Double = SaldoAwal()
+                ' The name and unit shown on the report come from the first row's KLP/KODE.
                 sBarang = GetFieldValue("MBARANG", "KLP='" & SqlText(DS.Tables("KartuStock").Rows(0)("KLP").ToString) & "' AND KODE='" & SqlText(DS.Tables("KartuStock").Rows(0)("KODE").ToString) & "'", "NAMA", "")
                 Dim sSatuan As String = GetFieldValue("MBARANG", "KLP='" & SqlText(DS.Tables("KartuStock").Rows(0)("KLP").ToString) & "' AND KODE='" & SqlText(DS.Tables("KartuStock").Rows(0)("KODE").ToString) & "'", "SATUAN", "")
                 frmProgress.PB.Properties.Maximum = DS.Tables("KartuStock").Rows.Count
