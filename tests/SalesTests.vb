@@ -341,6 +341,7 @@ Public Class SalesTests
         Assert.That(Value("SELECT CONCAT(MK,'/',BUKTI) FROM STATUS_SN WHERE SN='S-IMEI-03'"), [Is].EqualTo("K/" & sInv))
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 2))
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sInv).And.Contain("S-IMEI-03").And.Contain("100,000"))
+        Assert.That(IO.File.ReadAllLines(IO.Directory.GetFiles(sPrintDir).Single()).Max(Function(l) l.Length), [Is].AtMost(32), "the receipt's lines fit its 32 columns")
         Assert.That(f.LabelControl6.Text, [Is].Empty)
         Dim s As String = Reports.Preview(DirectCast(App.OpenFromMenu("L20"), frmLapPOS).SimpleButton1)
         Assert.That(Reports.LineOf(s, sInv), [Does].Contain("ADMIN").And.Contain("BAYAR"))
