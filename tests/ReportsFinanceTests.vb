@@ -10,6 +10,7 @@ Public Class ReportsFinanceTests
         Dim f = Reports.Open(Of frmLapHutangDagang)("BarButtonItem24")
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(Reports.LineOf(s, "RB-001"), [Does].Contain("3,100,000").And.Contain("1,000,000").And.Contain("2,100,000"))
+        Assert.That(Reports.LineOf(s, "RB-001").Length, [Is].AtMost(Reports.LineOf(s, "Hal ").Length), "the line fits the page")
     End Sub
 
     <Test>
