@@ -285,7 +285,8 @@ Public Class SalesTests
                                                 End Sub)
         App.Click(f.cmdEditBarang)
         Assert.That(dDialogs.Messages, Has.Member("Qty harus diisi."))
-        Assert.That(Value("SELECT CONCAT(KODE,'x',QTY,'=',TOTAL) FROM TPOS2B WHERE INV='" & sInv & "'"), [Is].EqualTo("00001x3=150000"))
+        Assert.That(Value("SELECT CONCAT(KODE,'x',QTY,'=',TOTAL,'/',HPP) FROM TPOS2B WHERE INV='" & sInv & "'"), [Is].EqualTo("00001x3=150000/90000"))
+        Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 3))
         Assert.That(f.lblTotal.Text, [Is].EqualTo("150,000.00"))
 
         dDialogs.Answer(DialogResult.Yes)

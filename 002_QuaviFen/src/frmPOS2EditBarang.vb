@@ -43,8 +43,14 @@ Public Class frmPOS2EditBarang
                 Exit Sub
             End If
 
+            Dim rLama As DataRow = GetDataSetParam("TPOS2B", "SELECT QTY,TRACKING FROM TPOS2B WHERE RECNUM=@p0", txtRecnum.Text).Tables(0).Rows(0)
+            If rLama("TRACKING").ToString = "2" Then
+                ProsesHPP_T2Edit(CDbl(rLama("QTY")), txtKLP.Text, txtKode.Text)
+                ExecuteSQLParam("UPDATE TPOS2B SET HPP=@p0 WHERE RECNUM=@p1", ProsesHPP_T2(txtQty.Value, txtKLP.Text, txtKode.Text), txtRecnum.Text)
+            End If
             sSQL = "UPDATE TPOS2B SET QTY=" & txtQty.Value & ",NILAI_DISC=" & txtNilaiDisc.Value & ",TOTAL=" & txtTotal.Value & " WHERE RECNUM='" & SqlText(txtRecnum.Text) & "'"
             ExecuteSQL(sSQL)
+            ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, txtKLP.Text, txtKode.Text)
 
             frmPOS2.RefreshGrid()
 
