@@ -228,6 +228,7 @@ Public Class CELLULAR
     Public Shared sCONNECTSTRING As String = ""
     Public Shared CN As MySqlConnection
     Public Shared bKoneksi As Boolean
+    Private Shared bEksekusiOK As Boolean = False
 
     Public Shared bTrial As Boolean = False
 
@@ -416,7 +417,7 @@ Public Class CELLULAR
             cmd.Dispose()
             da.Dispose()
             dst = Nothing
-            CN.Close()
+            If CN IsNot Nothing Then CN.Close()
         End Try
     End Function
 
@@ -575,7 +576,7 @@ Public Class CELLULAR
             If myDR IsNot Nothing Then myDR.Close()
             myCmd.Dispose()
             If myDR IsNot Nothing Then myDR.Dispose()
-            CN.Close()
+            If CN IsNot Nothing Then CN.Close()
 
         End Try
 
@@ -585,6 +586,7 @@ Public Class CELLULAR
     '=========================================================================================================================
     Public Shared Sub ExecuteSQL(ByVal sSQL As String)
         Dim cmd As New MySqlCommand
+        bEksekusiOK = False
         Try
             If Not CekLicense() Then
                 MsgBox("Lisensi telah berubah." & vbCrLf & "Silahkan masukkan kode lisensi yang baru.")
@@ -604,13 +606,14 @@ Public Class CELLULAR
             cmd.CommandText = sSQL
             cmd.CommandTimeout = 0
             cmd.ExecuteNonQuery()
+            bEksekusiOK = True
 
         Catch ex As Exception
             MsgBox(ex.Message)
             Exit Sub
         Finally
             cmd.Dispose()
-            CN.Close()
+            If CN IsNot Nothing Then CN.Close()
         End Try
     End Sub
 
@@ -653,6 +656,7 @@ Public Class CELLULAR
             sSQL = sSQL & "NAME = '" & MySqlHelper.EscapeString(sName) & "';" & vbCrLf
 
             ExecuteSQL(sSQL)
+            If Not bEksekusiOK Then Return False
 
             Return True
 
@@ -731,6 +735,7 @@ Public Class CELLULAR
             End If
 
             sSQL = "SELECT " & sFieldImage & " FROM " & sTable & " " & sWhere & " "
+            CN.Close()
             dst = GetDataSet(sTable, sSQL)
 
             If dst.Tables(sTable).Rows.Count > 0 AndAlso dst.Tables(sTable).Rows(0).Item(sFieldImage).ToString <> "" Then
@@ -776,6 +781,7 @@ Public Class CELLULAR
             newImage.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             newImage.DrawImage(Srce, New Rectangle(0, 0, myWidth, myHeight), New Rectangle(0, 0, Srce.Width, Srce.Height), GraphicsUnit.Pixel)
             newImage.Dispose()
+            Srce.Dispose()
 
             Return New1
 
