@@ -404,7 +404,7 @@ Partial Class CheckTglJualdariBeli
         'GridColumn11
         '
         Me.GridColumn11.Caption = "Tgl. Beli"
-        Me.GridColumn11.DisplayFormat.FormatString = "dd/MM/yyyy hh:mm"
+        Me.GridColumn11.DisplayFormat.FormatString = "dd/MM/yyyy HH:mm"
         Me.GridColumn11.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.GridColumn11.FieldName = "TGL_BELI"
         Me.GridColumn11.Name = "GridColumn11"
@@ -437,7 +437,7 @@ Partial Class CheckTglJualdariBeli
         'GridColumn3
         '
         Me.GridColumn3.Caption = "Tgl. Jual"
-        Me.GridColumn3.DisplayFormat.FormatString = "dd/MM/yyyy hh:mm"
+        Me.GridColumn3.DisplayFormat.FormatString = "dd/MM/yyyy HH:mm"
         Me.GridColumn3.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.GridColumn3.FieldName = "TGL_JUAL"
         Me.GridColumn3.Name = "GridColumn3"
