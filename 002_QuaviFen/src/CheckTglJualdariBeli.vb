@@ -41,6 +41,7 @@ Public Class CheckTglJualdariBeli
             daRetail.Fill(dtRetail)
             GridControl1.DataSource = dtRetail
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -55,6 +56,7 @@ Public Class CheckTglJualdariBeli
             daRetail2.Fill(dtRetail2)
             grdGrid.DataSource = (dtRetail2)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub createTempTable()
@@ -71,9 +73,9 @@ Public Class CheckTglJualdariBeli
             ' always counted.
             sSQL += "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" &
                 dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "'"
-            ' Grouping by C.SN gives one row per IMEI, even when the same IMEI was sold more than
-            ' once in the range.
-            sSQL += "GROUP BY C.SN ORDER BY A.NO_FAKTUR " & vbCrLf
+            ' Every sale of an IMEI in the range is read. The later-sale check below keeps only
+            ' the last sale of each IMEI.
+            sSQL += " ORDER BY A.NO_FAKTUR " & vbCrLf
 
             Dim dTglBeli As Date
             Dim sFakturBeli = ""
@@ -226,7 +228,7 @@ Public Class CheckTglJualdariBeli
                                                                           "' AND SN_RETUR='" &
                                                                           Esc(dtHis.Tables("HISTORIS").Rows(0)("SN").ToString) & "'", "SN", "").ToString &
                                 " [" & GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & Esc(dtHis.Tables("HISTORIS").Rows(i)("BUKTI").ToString) &
-                                                     "' AND SN='" &
+                                                     "' AND SN_RETUR='" &
                                                      Esc(dtHis.Tables("HISTORIS").Rows(0)("SN").ToString) & "'", "NAMA", "").ToString & "]"
                         End If
                     End If
@@ -236,7 +238,7 @@ Public Class CheckTglJualdariBeli
                                                                           "' AND SN_RETUR='" &
                                                                           Esc(dtHis.Tables("HISTORIS").Rows(0)("SN").ToString) & "'", "SN", "").ToString &
                                 " [" & GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & Esc(dtHis.Tables("HISTORIS").Rows(i)("BUKTI").ToString) &
-                                                     "' AND SN='" &
+                                                     "' AND SN_RETUR='" &
                                                      Esc(dtHis.Tables("HISTORIS").Rows(0)("SN").ToString) & "'", "NAMA", "").ToString & "]"
                         End If
                     End If
