@@ -3,8 +3,9 @@ Imports BELREVEX.CELLULAR
 Partial Module ModulGlobal
     Sub CekDatabase2()
 
-        ' Any exception from a check jumps to the Catch, which does nothing. The checks after the
-        ' failing one, the stored procedure section and the Close are then skipped on this run.
+        ' Any exception from a check jumps to the Catch, which closes the progress form and
+        ' shows the error. The checks after the failing one and the stored procedure section are
+        ' then skipped on this run.
         ' Every step here is guarded, so it can run again on the next start.
         Try
             frmProgress3.Show()
@@ -455,7 +456,8 @@ Partial Module ModulGlobal
 
             frmProgress3.Close()
         Catch ex As Exception
-
+            frmProgress3.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "CekDatabase2")
         End Try
     End Sub
 End Module
