@@ -519,11 +519,11 @@ Partial Module ModulGlobal
         If Not bValidFieldValue("information_schema.ROUTINES", "ROUTINE_SCHEMA='" & GetSetting(sID & CL, "Database", "Database") & "' AND SPECIFIC_NAME='GET_SHIFTF4'") Then
             ' The function returns the current ISHIFT_F4 and then raises the stored value by one.
             ' For example, a stored 7 returns 7 and leaves 8. The SELECT errors if MSYSTEM has
-            ' more than one row and yields NULL if it has none, and the UPDATE raises every row. A
-            ' function that changes data and declares none of DETERMINISTIC, NO SQL or READS SQL
-            ' DATA is refused on a server with binary logging on, unless
-            ' log_bin_trust_function_creators is set.
+            ' more than one row and yields NULL if it has none, and the UPDATE raises every row. It
+            ' is declared DETERMINISTIC so that a server with binary logging on accepts it without
+            ' log_bin_trust_function_creators.
             sSQL = "CREATE FUNCTION `GET_SHIFTF4`() RETURNS DOUBLE" & vbCrLf
+            sSQL &= "DETERMINISTIC MODIFIES SQL DATA" & vbCrLf
             sSQL &= "BEGIN" & vbCrLf
             sSQL &= "  Declare dNumber DOUBLE;" & vbCrLf
             sSQL &= "  " & vbCrLf
