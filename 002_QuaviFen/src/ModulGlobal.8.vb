@@ -14,12 +14,11 @@ Imports BELREVEX.CELLULAR
 Partial Module ModulGlobal
 
     ''' <summary>
-    ''' The procedure must already exist. Without IF EXISTS the DROP fails, a message is shown and
-    ''' False is returned before CREATE runs.
+    ''' The procedure is dropped if it exists and then created again.
     ''' </summary>
     Private Function sp_hitungStock() As Boolean
         Try
-            ExecuteSQL("DROP PROCEDURE `sp_HitungStock`;")
+            ExecuteSQL("DROP PROCEDURE IF EXISTS `sp_HitungStock`;")
         Catch ex As Exception
             MsgBox(ex.Message)
             Return False
@@ -216,9 +215,9 @@ Partial Module ModulGlobal
             sourceFile.Read(buffer, 0, buffer.Length)
             sourceFile.Close()
             ftpRequest.ContentLength = buffer.Length
-            Dim requestStream As Stream = ftpRequest.GetRequestStream()
-            requestStream.Write(buffer, 0, buffer.Length)
-            requestStream.Close()
+            Using requestStream As Stream = ftpRequest.GetRequestStream()
+                requestStream.Write(buffer, 0, buffer.Length)
+            End Using
             Dim res As FtpWebResponse = ftpRequest.GetResponse()
             MessageBox.Show(res.StatusDescription, "File selesai di upload")
             res.Close()
