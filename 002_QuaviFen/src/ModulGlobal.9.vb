@@ -62,6 +62,7 @@ Partial Module ModulGlobal
             MySqlOutputStream.Close()
             FileBackupDatabase.Close()
             MySqlDumpProcess.Close()
+            Return True
         Catch ex As MySqlException
             MessageBox.Show(ex.Message)
         Catch ex As Exception
@@ -88,7 +89,7 @@ Partial Module ModulGlobal
                     PrintLine(1, Chr(27) & Chr(112) & Chr(0) & Chr(25) & Chr(250))
                     FileClose(1)
                     ' Shell returns without waiting for the print command to finish.
-                    Shell("print /d:com1 open.txt", AppWinStyle.Hide)
+                    Shell("print /d:com1 """ & System.AppDomain.CurrentDomain.BaseDirectory & "open.txt""", AppWinStyle.Hide)
                 Case ePort.LPT1
                     Dim strFreeFile As Integer
                     strFreeFile = FreeFile()
@@ -102,7 +103,7 @@ Partial Module ModulGlobal
                     FileOpen(1, System.AppDomain.CurrentDomain.BaseDirectory & "open.txt", OpenMode.Output)
                     PrintLine(1, Chr(27) & Chr(112) & Chr(0) & Chr(25) & Chr(250))
                     FileClose(1)
-                    Shell("print /d:usb open.txt", AppWinStyle.Hide)
+                    Shell("print /d:usb """ & System.AppDomain.CurrentDomain.BaseDirectory & "open.txt""", AppWinStyle.Hide)
             End Select
         Catch ex As Exception
         End Try
@@ -118,7 +119,7 @@ Partial Module ModulGlobal
             Dim bits As Integer = CInt(GetFieldValue("msystem", "", "pd_databits", ""))
             Dim sbits As String = GetFieldValue("msystem", "", "pd_stopbits", "").ToString
             Dim par As System.IO.Ports.Parity = New System.IO.Ports.Parity
-            Dim sb As System.IO.Ports.StopBits = New System.IO.Ports.StopBits
+            Dim sb As System.IO.Ports.StopBits = IO.Ports.StopBits.One
 
             ' Parity is stored as a code from 0 to 4. Any other code leaves Parity.None.
             Select Case parity
@@ -133,10 +134,10 @@ Partial Module ModulGlobal
                 Case "4"
                     par = IO.Ports.Parity.Space
             End Select
-            ' An unknown stop-bit code leaves StopBits.None, the same value as code 0.
+            ' An unknown stop-bit code leaves StopBits.One, the same value as code 0.
             Select Case sbits
                 Case "0"
-                    sb = IO.Ports.StopBits.None
+                    sb = IO.Ports.StopBits.One
                 Case "1"
                     sb = IO.Ports.StopBits.One
                 Case "2"
@@ -192,7 +193,7 @@ Partial Module ModulGlobal
             Result = ""
             '//Loop 10 times getting random characters
             For Loopy = 1 To 10
-                Dim ix As Integer = MyRandomizer.Next(0, 35)
+                Dim ix As Integer = MyRandomizer.Next(0, NewAndFresh.Length)
                 MySB.Append(NewAndFresh.Substring(ix, 1))
                 Result += NewAndFresh.Substring(ix, 1)
 
@@ -241,7 +242,7 @@ Partial Module ModulGlobal
             n = InStrRev(Txt, "(")
             m = InStr(Mid(Txt, n + 1), ")")
 
-            StrTmp = EvalueExpression(Mid(Txt, n + 1, m - 1))
+            StrTmp = CDbl(EvalueExpression(Mid(Txt, n + 1, m - 1))).ToString(Globalization.CultureInfo.InvariantCulture)
             Txt = Txt.Substring(0, n - 1) + StrTmp + Mid(Txt, n + m + 1)
             j -= 1
         End While
@@ -272,7 +273,7 @@ Partial Module ModulGlobal
                     ' Any character with a code below 48 other than "." counts as an operator.
                     ' Operators are applied strictly left to right with no precedence. Example:
                     ' "2+3*4" becomes "5*4", which gives 20.
-                    If (Tmp2 < 48 And Not Tmp2 = 46) Or Tmp = Len(A) Then
+                    If (Tmp2 < 48 And Not Tmp2 = 46 And Tmp > 1) Or Tmp = Len(A) Then
                         If StartAdd Then
                             If Tmp = Len(A) Then
                                 N3 = Val(Mid(A, i))
@@ -285,12 +286,12 @@ Partial Module ModulGlobal
                             Else
                                 ' The computed left part replaces the first operation, and the
                                 ' scan restarts on the shorter string.
-                                A = Trim(Res & Mid(A, Tmp))
+                                A = Trim(CDbl(Res).ToString(Globalization.CultureInfo.InvariantCulture) & Mid(A, Tmp))
                                 StartAdd = False
                             End If
                             Exit For
                         Else
-                            N1 = A.Substring(0, Tmp - 1)
+                            N1 = Double.Parse(A.Substring(0, Tmp - 1), Globalization.CultureInfo.InvariantCulture)
                             Signe = Tmp2
                             i = Tmp + 1
                             StartAdd = True
