@@ -230,7 +230,7 @@ Partial Module ModulGlobal
                 OdbcCon_Builder2.ConnectionString = "DSN=" & sID & CL
                 da2.SelectCommand.Connection.ConnectionString = OdbcCon_Builder2.ConnectionString
 
-                rp2.FilterString = sFilter
+                rp2.FilterString = sFilter2
                 rp2.PrintingSystem.ShowMarginsWarning = False
                 rp2.PrinterName = DefaultPrinterName()
                 ' sFormulaName2 defaults to Nothing, so it must be passed whenever sReportPath2 is
@@ -359,7 +359,7 @@ Partial Module ModulGlobal
                 ' series view. A view whose diagram does not match the cast class throws, and the
                 ' chart is not shown.
                 If sView.ToString.Contains("3D") Then
-                    If sView.ToString.Contains("Doughnut") Then
+                    If sView.ToString.Contains("Doughnut") OrElse sView.ToString.Contains("Pie") OrElse sView.ToString.Contains("Funnel") Then
 
                         Dim diagram As SimpleDiagram3D
                         diagram = CType(frmChart.CC.Diagram, SimpleDiagram3D)
