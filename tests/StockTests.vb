@@ -661,6 +661,16 @@ Public Class StockTests
         Assert.That(d.LastMessage, [Is].EqualTo("Proses Completed"))
         Assert.That(Value("STATUS_SN", "SN='IMEIIDX00002'", "CONCAT(MK,GD)"), [Is].EqualTo("MS2"))
     End Sub
+    <Test>
+    Public Sub ReindexKeepsASerialFromASupplierWithAnApostropheInItsName()
+        Sql("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AKTIF) VALUES ('ST9','CV D''Jaya','Jl. Sembilan',1)")
+        SerialInStock("IMEIAPOS0001", "P1", "S1")
+        Sql("UPDATE TPERSEDIAANAWALA SET SUPP='ST9' WHERE NO_FAKTUR='IMEIAPOS0001'")
+        Dim r As frmReIndexImei = DirectCast(App.OpenFromMenu("BarButtonItem132"), frmReIndexImei)
+        App.TypeInto(r.txtSN, "IMEIAPOS0001")
+        App.PressKey(r.txtSN, Keys.Enter)
+        Assert.That(Value("STATUS_SN", "SN='IMEIAPOS0001'", "CONCAT(BUKTI,'/',NRELASI)"), [Is].EqualTo("IMEIAPOS0001/CV D'Jaya"), String.Join(" | ", d.Messages))
+    End Sub
 #End Region
 #Region "Bundles"
     <Test>
