@@ -396,6 +396,19 @@ Public Class ServiceTests
     End Sub
 
     <Test>
+    Public Sub ReindexingKeepsADeviceWhoseFaultHasAnApostrophe()
+        Using d As New Dialogs()
+            TakeIn(d, "SVSN0013").Close()
+            CELLULAR.ExecuteSQL("UPDATE TSERVICEB SET KERUSAKAN1='LCD can''t light' WHERE SN='SVSN0013'")
+            Dim f As frmReIndexImeiService = CType(App.OpenFromMenu("BarButtonItem133"), frmReIndexImeiService)
+            App.TypeInto(f.txtSN, "SVSN0013")
+            f.SimpleButton3.PerformClick()
+            Assert.That(Scalar("SELECT CONCAT(JFORM,'|',KERUSAKAN1) FROM STATUS_SERVICE WHERE SN='SVSN0013'"), [Is].EqualTo("S1|LCD can't light"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+
+    <Test>
     Public Sub RecountingTheCostOfReturnedSpareParts()
         Using d As New Dialogs()
             Dim fBack As frmPengembalianService = GiveBack(d, "SVSN0011")

@@ -3,9 +3,12 @@ Imports BELREVEX.CELLULAR
 Partial Module ModuleProject
     Public Sub UpdateStatusAkhirService(ByVal sSN As String)
         Try
+            ' GetQueryStatusService escapes the serial itself, so it is given the serial as typed.
+            Dim sSNAsli As String = sSN
+            sSN = SqlTextStatusSN(sSN)
             ExecuteSQL("DELETE FROM STATUS_SERVICE WHERE SN='" & sSN & "'")
 
-            sSQL = GetQueryStatusService(sSN, True, True)
+            sSQL = GetQueryStatusService(sSNAsli, True, True)
             Dim dsSN As New DataSet
             dsSN = GetDataSet("SN", sSQL)
             If dsSN.Tables("SN").Rows.Count > 0 Then
@@ -13,16 +16,17 @@ Partial Module ModuleProject
                 sSQL = "SELECT * FROM TSERVICEB WHERE SN='" & sSN & "' ORDER BY INPOS DESC LIMIT 1"
                 Dim dsNamaBarang As New DataSet
                 dsNamaBarang = GetDataSet("SN", sSQL)
-                If dsNamaBarang.Tables("SN").Rows.Count > 0 Then sNamaBarang = dsNamaBarang.Tables("SN").Rows(0)("NAMA").ToString
+                If dsNamaBarang.Tables("SN").Rows.Count > 0 Then sNamaBarang = SqlTextStatusSN(dsNamaBarang.Tables("SN").Rows(0)("NAMA").ToString)
 
                 sSQL = "INSERT INTO STATUS_SERVICE(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE,NAMA,MILIK,LOKASI)" & vbCrLf
-                sSQL = sSQL & "SELECT TB1.SN,TB1.MK,TB1.INPOS,TB1.JFORM,TB1.NFORM,TB1.BUKTI,TB1.REF,TB1.TGL,TB1.RELASI,TB1.NRELASI,TB1.GD,TB1.GD2,TB1.HARGA,TB1.KET,TB1.KLP,TB1.KODE,'" & sNamaBarang & "' AS NAMA,'N' AS MILIK,TB1.LOKASI FROM(" & GetQueryStatusService(sSN, True, True) & ") TB1"
+                sSQL = sSQL & "SELECT TB1.SN,TB1.MK,TB1.INPOS,TB1.JFORM,TB1.NFORM,TB1.BUKTI,TB1.REF,TB1.TGL,TB1.RELASI,TB1.NRELASI,TB1.GD,TB1.GD2,TB1.HARGA,TB1.KET,TB1.KLP,TB1.KODE,'" & sNamaBarang & "' AS NAMA,'N' AS MILIK,TB1.LOKASI FROM(" & GetQueryStatusService(sSNAsli, True, True) & ") TB1"
 
                 Call ExecuteSQL(sSQL)
                 sSQL = "SELECT * FROM TSERVICEB WHERE SN='" & sSN & "' ORDER BY INPOS DESC LIMIT 1"
                 Dim ds As New DataSet
                 ds = GetDataSet("TSERVICEB", sSQL)
                 If ds.Tables("TSERVICEB").Rows.Count > 0 Then
+                    EscSqlBaris(ds.Tables("TSERVICEB").Rows(0))
                     sSQL = "UPDATE STATUS_SERVICE SET KLP='" & ds.Tables("TSERVICEB").Rows(0)("KLP").ToString & "',KODE='" & ds.Tables("TSERVICEB").Rows(0)("KODE").ToString & "',NAMA='" & ds.Tables("TSERVICEB").Rows(0)("NAMA").ToString & "',"
                     sSQL = sSQL & "SUPP='" & ds.Tables("TSERVICEB").Rows(0)("SUPP").ToString & "',FAKTUR_BELI='" & ds.Tables("TSERVICEB").Rows(0)("FAKTUR_BELI").ToString & "',"
                     sSQL = sSQL & "TGL_BELI='" & CDate(ds.Tables("TSERVICEB").Rows(0)("TGL_BELI")).ToString("yyyy/MM/dd") & "',THN_BELI='" & ds.Tables("TSERVICEB").Rows(0)("THN_BELI").ToString & "',"
@@ -51,10 +55,11 @@ Partial Module ModuleProject
                     Dim dsSwap As New DataSet
                     dsSwap = GetDataSet("TSWAPSTOCKSERVICE", sSQL)
                     If dsSwap.Tables("TSWAPSTOCKSERVICE").Rows.Count > 0 Then
-                        sSQL = "SELECT * FROM TSERVICEB WHERE SN='" & dsSwap.Tables("TSWAPSTOCKSERVICE").Rows(0)("SN").ToString & "' ORDER BY INPOS DESC LIMIT 1"
+                        sSQL = "SELECT * FROM TSERVICEB WHERE SN='" & SqlTextStatusSN(dsSwap.Tables("TSWAPSTOCKSERVICE").Rows(0)("SN").ToString) & "' ORDER BY INPOS DESC LIMIT 1"
                         Dim dsSB As New DataSet
                         dsSB = GetDataSet("TSERVICEB", sSQL)
                         If dsSB.Tables("TSERVICEB").Rows.Count > 0 Then
+                            EscSqlBaris(dsSB.Tables("TSERVICEB").Rows(0))
                             sSQL = "UPDATE STATUS_SERVICE SET KLP='" & dsSB.Tables("TSERVICEB").Rows(0)("KLP").ToString & "',KODE='" & dsSB.Tables("TSERVICEB").Rows(0)("KODE").ToString & "',NAMA='" & dsSB.Tables("TSERVICEB").Rows(0)("NAMA").ToString & "',"
                             sSQL = sSQL & "SUPP='" & dsSB.Tables("TSERVICEB").Rows(0)("SUPP").ToString & "',FAKTUR_BELI='" & dsSB.Tables("TSERVICEB").Rows(0)("FAKTUR_BELI").ToString & "',"
                             sSQL = sSQL & "TGL_BELI='" & CDate(dsSB.Tables("TSERVICEB").Rows(0)("TGL_BELI")).ToString("yyyy/MM/dd") & "',THN_BELI='" & dsSB.Tables("TSERVICEB").Rows(0)("THN_BELI").ToString & "',"
@@ -91,10 +96,11 @@ Partial Module ModuleProject
                     Dim dsSwap As New DataSet
                     dsSwap = GetDataSet("TKEMBALISERVICEB", sSQL)
                     If dsSwap.Tables("TKEMBALISERVICEB").Rows.Count > 0 Then
-                        sSQL = "SELECT * FROM TSERVICEB WHERE SN='" & dsSwap.Tables("TKEMBALISERVICEB").Rows(0)("SN").ToString & "' ORDER BY INPOS DESC LIMIT 1"
+                        sSQL = "SELECT * FROM TSERVICEB WHERE SN='" & SqlTextStatusSN(dsSwap.Tables("TKEMBALISERVICEB").Rows(0)("SN").ToString) & "' ORDER BY INPOS DESC LIMIT 1"
                         Dim dsSB As New DataSet
                         dsSB = GetDataSet("TSERVICEB", sSQL)
                         If dsSB.Tables("TSERVICEB").Rows.Count > 0 Then
+                            EscSqlBaris(dsSB.Tables("TSERVICEB").Rows(0))
                             sSQL = "UPDATE STATUS_SERVICE SET KLP='" & dsSB.Tables("TSERVICEB").Rows(0)("KLP").ToString & "',KODE='" & dsSB.Tables("TSERVICEB").Rows(0)("KODE").ToString & "',NAMA='" & dsSB.Tables("TSERVICEB").Rows(0)("NAMA").ToString & "',"
                             sSQL = sSQL & "SUPP='" & dsSB.Tables("TSERVICEB").Rows(0)("SUPP").ToString & "',FAKTUR_BELI='" & dsSB.Tables("TSERVICEB").Rows(0)("FAKTUR_BELI").ToString & "',"
                             sSQL = sSQL & "TGL_BELI='" & CDate(dsSB.Tables("TSERVICEB").Rows(0)("TGL_BELI")).ToString("yyyy/MM/dd") & "',THN_BELI='" & dsSB.Tables("TSERVICEB").Rows(0)("THN_BELI").ToString & "',"
@@ -172,6 +178,7 @@ Partial Module ModuleProject
                 Dim dsPel As New DataSet
                 dsPel = GetDataSet("TSERVICEB", sSQL)
                 If dsPel.Tables("TSERVICEB").Rows.Count > 0 Then
+                    EscSqlBaris(dsPel.Tables("TSERVICEB").Rows(0))
                     sSQL = "UPDATE STATUS_SERVICE SET PELANGGAN='" & dsPel.Tables("TSERVICEB").Rows(0)("PELANGGAN").ToString & "',NPELANGGAN='" & dsPel.Tables("TSERVICEB").Rows(0)("NPELANGGAN").ToString & "' WHERE SN='" & sSN & "' "
                     Call ExecuteSQL(sSQL)
                 End If
@@ -214,8 +221,8 @@ Partial Module ModuleProject
                         Dim sKode As String = GetFieldValue("STATUS_SERVICE", "SN='" & sSNLama & "'", "KODE", "").ToString
                         Dim sInpos As String = GetFieldValue("TKEMBALISERVICEB", "NO_FAKTUR='" & dsSN.Tables("SN").Rows(0)("BUKTI").ToString & "' AND SN2='" & sSN & "'", "INPOS2", "").ToString
                         Dim DTGL As Date = CDate(GetFieldValue("TKEMBALISERVICEA", "NO_FAKTUR='" & dsSN.Tables("SN").Rows(0)("BUKTI").ToString & "'", "TGL", ""))
-                        Dim sRelasi As String = GetFieldValue("STATUS_SERVICE", "SN='" & sSNLama & "'", "RELASI", "").ToString
-                        Dim sNRelasi As String = GetFieldValue("STATUS_SERVICE", "SN='" & sSNLama & "'", "NRELASI", "").ToString
+                        Dim sRelasi As String = SqlTextStatusSN(GetFieldValue("STATUS_SERVICE", "SN='" & sSNLama & "'", "RELASI", "").ToString)
+                        Dim sNRelasi As String = SqlTextStatusSN(GetFieldValue("STATUS_SERVICE", "SN='" & sSNLama & "'", "NRELASI", "").ToString)
                         Dim sGD As String = GetFieldValue("STATUS_SERVICE", "SN='" & sSNLama & "'", "GD", "").ToString
                         If sGD = "" Then
                             sSQL = "SELECT A.GD FROM TSERVICEA A INNER JOIN TSERVICEB B ON A.NO_ORDER=B.NO_ORDER WHERE B.SN='" & sSNLama & "' ORDER BY B.RECNUM DESC LIMIT 1"
@@ -245,5 +252,11 @@ Partial Module ModuleProject
         Catch ex As Exception
             MsgBox("Error at Procedure : UpdateStatusAkhirService" & vbCrLf & ex.Message)
         End Try
+    End Sub
+
+    Private Sub EscSqlBaris(ByVal dr As DataRow)
+        For Each col As DataColumn In dr.Table.Columns
+            If col.DataType Is GetType(String) AndAlso Not col.ReadOnly AndAlso Not IsDBNull(dr(col)) Then dr(col) = SqlTextStatusSN(dr(col).ToString)
+        Next
     End Sub
 End Module
