@@ -30,10 +30,10 @@ Partial Module ModuleProject
                 ' not deducted. The deduction is the price drop HARGA_LAMA minus HARGA. For
                 ' example, bought at 1,000,000 and refunded to 900,000 gives 1,000,000 - 100,000 =
                 ' 900,000.
-                sSQL = "SELECT (B.HARGA_LAMA-B.HARGA) AS HARGA,C.INPOS FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SN & "' AND C.INPOS>'" & EscapeSqlText(dsTemp.Tables("HARGA").Rows(0)("INPOS").ToString) & "' "
+                sSQL = "SELECT COALESCE(SUM(B.HARGA_LAMA-B.HARGA),0) AS HARGA FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SN & "' AND C.INPOS>'" & EscapeSqlText(dsTemp.Tables("HARGA").Rows(0)("INPOS").ToString) & "' "
                 Dim dsTemp2 As DataSet = New DataSet
                 dsTemp2 = GetDataSet("REFUND", sSQL)
-                ' Only the first refund row returned is deducted.
+                ' The total drop of all such refunds is deducted.
                 If dsTemp2.Tables("REFUND").Rows.Count > 0 Then
                     HARGA -= CDbl(dsTemp2.Tables("REFUND").Rows(0)("HARGA"))
                 End If
