@@ -30,6 +30,7 @@ Partial Module ModuleProject
         sSQL += "    UNION ALL" & vbCrLf
         sSQL += "    SELECT A.TGL FROM TBELIA A INNER JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP=sKLP AND B.KODE=sKODE AND IFNULL(B.STOCK_KOSONG,'N')='Y'" & vbCrLf
         sSQL += "    ) T1 ORDER BY T1.TGL DESC LIMIT 1);" & vbCrLf
+        sSQL += "    IF TGL IS NULL THEN SET TGL='1000-01-01'; END IF;" & vbCrLf
         sSQL += "" & vbCrLf
         ' Dropping first keeps CREATE from failing when a table from an earlier call is still open
         ' on the same connection.
