@@ -146,27 +146,27 @@ Module ModuleProject
                         Select Case dsHPP.Tables("HPP").Rows(N).Item("JFORM").ToString
                             Case "1"
                                 'STOK AWAL -  UPDATE TPERSEDIAANAWALB SET SISA_T2=IFNULL(SISA_T2,0)-QTY
-                                sSQL = "UPDATE TPERSEDIAANAWALB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TPERSEDIAANAWALB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "2"
                                 'PEMBELIAN TUNAI - KREDIT  - UPDATE TBELIB SET SISA_T2=IFNULL(SISA_T2,0)-QTY
-                                sSQL = "UPDATE TBELIB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TBELIB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "3"
                                 'PENYESUAIAN MASUK (MASUK)  -  UPDATE TADJUSTMENTSTOCKB SET SISA_T2=IFNULL(SISA_T2,0)-QTY
-                                sSQL = "UPDATE TADJUSTMENTSTOCKB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TADJUSTMENTSTOCKB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "4"
                                 'TERIMA RETUR   -  UPDATE TTERIMARETURB SET SISA_T2=IFNULL(SISA_T2,0)-QTY
-                                sSQL = "UPDATE TTERIMARETURB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TTERIMARETURB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "5"
                                 'TAMBAHAN BARANG - UPDATE TTUKARTAMBAHB SET SISA_T2=IFNULL(SISA_T2,0)-QTY
-                                sSQL = "UPDATE TTUKARTAMBAHB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TTUKARTAMBAHB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "6"
                                 'RETUR PENJUALAN - UPDATE TRETURJUALB SET SISA_T2=IFNULL(SISA_T2,0)-QTY
-                                sSQL = "UPDATE TRETURJUALB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TRETURJUALB SET SISA_T2=IFNULL(SISA_T2,0)-" & SUB_QTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & dsHPP.Tables("HPP").Rows(N).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                         End Select
                         Exit For
