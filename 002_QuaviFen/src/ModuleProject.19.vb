@@ -281,9 +281,9 @@ Partial Module ModuleProject
             If DS.Tables("TJUALB").Rows.Count > 0 Then
                 RetVal = DS.Tables("TJUALB").Rows(0).Item("HARGA")
             Else
-                ' The fallback reads HPP as stored, without dividing by QTY, from any sale line of
+                ' The fallback reads HPP divided by QTY, from any sale line of
                 ' the item.
-                RetVal = GetFieldValue("TJUALB", "KLP='" & EscapeSqlValue(KLP) & "' AND KODE='" & EscapeSqlValue(KODE) & "'", "IFNULL(HPP,0)", "")
+                RetVal = GetFieldValue("TJUALB", "KLP='" & EscapeSqlValue(KLP) & "' AND KODE='" & EscapeSqlValue(KODE) & "'", "IFNULL(HPP/QTY,0)", "")
             End If
             Return RetVal
         Catch ex As Exception
