@@ -79,7 +79,7 @@ Partial Module ModuleProject
             Else
                 dBtsLimit = CDbl(GetFieldValue("MPELANGGAN", "KODE='" & sKODE & "'", "IFNULL(KREDIT_LIMIT,0)", ""))
             End If
-            ExecuteSQL("UPDATE MPELANGGAN SET SALDO_PIUTANG=" & CDbl(LDS.Tables("SALDO").Rows(0)("SALDO")) & ",BATAS_KREDIT=" & dBtsLimit & " WHERE KODE='" & sKODE & "'")
+            ExecuteSQL("UPDATE MPELANGGAN SET SALDO_PIUTANG=" & CDbl(LDS.Tables("SALDO").Rows(0)("SALDO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",BATAS_KREDIT=" & dBtsLimit.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE KODE='" & sKODE & "'")
 
         Catch ex As Exception
             ' Errors are only shown, not rethrown. A failure before the UPDATE leaves
@@ -143,7 +143,7 @@ Partial Module ModuleProject
             Else
                 dBtsLimit = CDbl(GetFieldValue("MSUPPLIER", "KODE='" & sKODE & "'", "IFNULL(KREDIT_LIMIT,0)", ""))
             End If
-            ExecuteSQL("UPDATE MSUPPLIER SET SALDO_HUTANG=" & CDbl(LDS.Tables("SALDO").Rows(0)("SALDO")) & ",BATAS_KREDIT=" & dBtsLimit & " WHERE KODE='" & sKODE & "'")
+            ExecuteSQL("UPDATE MSUPPLIER SET SALDO_HUTANG=" & CDbl(LDS.Tables("SALDO").Rows(0)("SALDO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",BATAS_KREDIT=" & dBtsLimit.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE KODE='" & sKODE & "'")
 
         Catch ex As Exception
             MsgBox(ex.Message)
