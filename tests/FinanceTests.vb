@@ -242,9 +242,19 @@ Public Class FinanceTests
 
     <Test>
     Public Sub LedgerPostingBooksTheOpeningPayable()
+        ' A sales return priced like no sale line: the cost recount that the posting runs first
+        ' takes its cost from the customer's last sale of the item (2 at 60,000 each).
+        ExecuteSQLParam("INSERT INTO MBARANG (KLP,KODE,NAMA,TRACKING,SATUAN,AKTIF) VALUES ('FNK','F0001','Charger FN','2','PCS',1)")
+        ExecuteSQLParam("INSERT INTO TPERSEDIAANAWALA (NO_FAKTUR,TGL,CABANG,SUPP) VALUES ('FN-AW-1',NOW() - INTERVAL 3 DAY,'00','FN1')")
+        ExecuteSQLParam("INSERT INTO TPERSEDIAANAWALB (NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,NILAI_DISC,TOTAL,SISA_T2,INPOS) VALUES ('FN-AW-1','FNK','F0001',2,'Charger FN','FG',10,60000,0,600000,10,'2000020001')")
+        ExecuteSQLParam("INSERT INTO TJUALA (NO_FAKTUR,TGL,PELANGGAN) VALUES ('FN-J-1',NOW() - INTERVAL 2 DAY,'FNC')")
+        ExecuteSQLParam("INSERT INTO TJUALB (NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,INPOS) VALUES ('FN-J-1','FNK','F0001',2,'Charger FN','FG',2,100000,200000,'2001020001')")
+        ExecuteSQLParam("INSERT INTO TRETURJUALA (NO_FAKTUR,TGL,PELANGGAN) VALUES ('FN-R-1',NOW() - INTERVAL 1 DAY,'FNC')")
+        ExecuteSQLParam("INSERT INTO TRETURJUALB (NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,INPOS) VALUES ('FN-R-1','FNK','F0001',2,'Charger FN','FG',1,95000,95000,'2002020001')")
         Dim f = Menu(Of frmPostingGL)("BarButtonItem207")
         App.Click(f.SimpleButton1)
         Assert.That(d.LastMessage, [Is].EqualTo("Proses Posting selesai."))
+        Assert.That(Nilai("SELECT HPP FROM TRETURJUALB WHERE NO_FAKTUR='FN-R-1'"), [Is].EqualTo(60000), String.Join(" | ", d.Messages))
         Dim b = Baris("SELECT CABANG,DEBET,KREDIT FROM TNERACATRADING WHERE NOBUK='AP-FN-1' AND ID_TRANSAKSI='A1'")
         Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
         Assert.That(b.Rows(0)("CABANG"), [Is].EqualTo("001"))

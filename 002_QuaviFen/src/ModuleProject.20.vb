@@ -140,19 +140,19 @@ Partial Module ModuleProject
             KODE = MySqlHelper.EscapeString(KODE)
             ' HPP on the sale line is divided by QTY to give a unit cost. Example: HPP 3,000,000
             ' for QTY 2 gives 1,500,000. QTY 0 gives NULL in MySQL, which IFNULL turns into 0.
-            sSQL = "SELECT IFNULL(B.HPP/B.QTY,0) AS HARGA FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.PELANGGAN='" & PELANGGAN & "' AND B.KLP='" & KLP & "' AND B.KODE='" & KODE & "' AND B.HARGA=" & HARGA & " ORDER BY A.TGL DESC LIMIT 1"
+            sSQL = "SELECT IFNULL(B.HPP/B.QTY,0) AS HARGA FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.PELANGGAN='" & PELANGGAN & "' AND B.KLP='" & KLP & "' AND B.KODE='" & KODE & "' AND B.HARGA=" & HARGA.ToString(System.Globalization.CultureInfo.InvariantCulture) & " ORDER BY A.TGL DESC LIMIT 1"
             Dim DS As New DataSet
             DS = GetDataSet("TJUALB", sSQL)
             If DS.Tables("TJUALB").Rows.Count > 0 Then
                 HPP = CDbl(DS.Tables("TJUALB").Rows(0)("HARGA"))
             Else
-                sSQL = "SELECT IFNULL(B.HPP/B.QTY,0) AS HARGA FROM TJUALB WHERE A.PELANGGAN='" & PELANGGAN & "' AND B.KLP='" & KLP & "' AND B.KODE='" & KODE & "' ORDER BY RECNUM DESC LIMIT 1"
+                sSQL = "SELECT IFNULL(B.HPP/B.QTY,0) AS HARGA FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.PELANGGAN='" & PELANGGAN & "' AND B.KLP='" & KLP & "' AND B.KODE='" & KODE & "' ORDER BY B.RECNUM DESC LIMIT 1"
                 Dim DS2 As New DataSet
                 DS2 = GetDataSet("TJUALB", sSQL)
                 If DS2.Tables("TJUALB").Rows.Count > 0 Then
-                    HPP = CDbl(DS.Tables("TJUALB").Rows(0)("HARGA"))
+                    HPP = CDbl(DS2.Tables("TJUALB").Rows(0)("HARGA"))
                 Else
-                    HPP = CDbl(GetFieldValue("TJUALB", "KLP='" & KLP & "' AND KODE='" & KODE & "'", "IFNULL(B.HPP/B.QTY,0)", ""))
+                    HPP = CDbl(GetFieldValue("TJUALB", "KLP='" & KLP & "' AND KODE='" & KODE & "'", "IFNULL(HPP/QTY,0)", ""))
                 End If
             End If
             Return HPP
