@@ -293,8 +293,11 @@ Public Class ReportsFinanceTests
 
     <Test>
     Public Sub LedgerReportsRunTheBalanceOfEachAccount()
+        CELLULAR.ExecuteSQL("UPDATE MSUPPLIER SET AC_HUTANGAWAL='41010000' WHERE KODE='RS1'")
         Dim f = Reports.Open(Of frmLapBukuBesar)("BarButtonItem196")
         Dim s = Reports.Preview(f.SimpleButton1)
+        CELLULAR.ExecuteSQL("UPDATE MSUPPLIER SET AC_HUTANGAWAL='' WHERE KODE='RS1'")
+        Assert.That(Reports.LineOf(s, "02/03/2019 RHA-001"), [Does].EndWith(" 500,000"), "the opening payable's own side is a debit")
         Assert.That(Reports.LineOf(s, "15/03/2019 RKG-001"), [Does].Contain("KAS KELUAR - ONGKIR CASING").And.EndWith("-75,000"))
         Assert.That(Reports.LineOf(s, "31/03/2019 RJU-001"), [Does].EndWith("-2,475,000"), "the balance runs down the account")
         Dim n = Reports.Open(Of frmLapNeracaPercobaan)("BarButtonItem195")
