@@ -268,15 +268,15 @@ Partial Module ModuleProject
                         End Select
 
                     Case "M2"
-                        ' M2 and N2 write to TPOTONGNOTA2B instead, keyed on SN rather than
-                        ' SN_RETUR.
+                        ' M2 writes to TGANTIUANGB and N2 to TPOTONGNOTA2B, keyed on SN rather
+                        ' than SN_RETUR.
                         Dim JFORM1 As String = ""
                         JFORM1 = DS3.Tables("SN").Rows(last - 1)("JFORM").ToString
 
                         Select Case JFORM1
                             Case "K1"
                                 ExecuteSQL("UPDATE STATUS_SN SET MK='K' WHERE SN='" & MySqlHelper.EscapeString(SN_LAMA) & "'")
-                                ExecuteSQL("UPDATE TPOTONGNOTA2B SET MK_RETUR='K' WHERE NO_FAKTUR='" & BUKTI & "' AND SN='" & MySqlHelper.EscapeString(SN) & "'")
+                                ExecuteSQL("UPDATE TGANTIUANGB SET MK_RETUR='K' WHERE NO_FAKTUR='" & BUKTI & "' AND SN='" & MySqlHelper.EscapeString(SN) & "'")
                             Case Else
                                 Exit Sub
                         End Select

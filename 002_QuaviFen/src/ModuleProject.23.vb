@@ -11,7 +11,7 @@ Partial Module ModuleProject
         Try
 
            
-            ExecuteSQL_MULTI(CON_STRING_MULTI, "DELETE FROM STATUS_SN WHERE SN='" & sSN & "'")
+            ExecuteSQL_MULTI(CON_STRING_MULTI, "DELETE FROM STATUS_SN WHERE SN='" & sSN.Replace("\", "\\").Replace("'", "''") & "'")
 
             Dim DS_SN_STATUS As New DataSet
             DS_SN_STATUS = GetDataSet_MULTI(CON_STRING_MULTI, "SN", GetQueryStatusSN(sSN, True, True, True))
@@ -19,23 +19,23 @@ Partial Module ModuleProject
                 Select Case DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString
                     Case "9" 'Cuma refund
                         Dim ds_refund As New DataSet
-                        ds_refund = GetDataSet("REFUND", GetQueryStatusSN(sSN, True, True, False))
+                        ds_refund = GetDataSet_MULTI(CON_STRING_MULTI, "REFUND", GetQueryStatusSN(sSN, True, True, False))
                         If ds_refund.Tables("REFUND").Rows.Count > 0 Then
                             CELLULAR.sSQL = "INSERT INTO STATUS_SN(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE) VALUES (" & vbCrLf
-                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString & "',"
+                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & ds_refund.Tables("REFUND").Rows(0)("MK").ToString & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("INPOS").ToString & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NFORM").ToString & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "',"
-                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("REF").ToString & "',"
+                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("REF").ToString.Replace("'", "''") & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & CDate(DS_SN_STATUS.Tables("SN").Rows(0)("TGL")).ToString("yyyy/MM/dd") & "',"
-                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("RELASI").ToString & "',"
-                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NRELASI").ToString & "',"
+                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("RELASI").ToString.Replace("'", "''") & "',"
+                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NRELASI").ToString.Replace("'", "''") & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("GD").ToString & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("GD2").ToString & "',"
-                            CELLULAR.sSQL = CELLULAR.sSQL & CDbl(DS_SN_STATUS.Tables("SN").Rows(0)("HARGA")) & ","
-                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KET").ToString & "',"
+                            CELLULAR.sSQL = CELLULAR.sSQL & CDbl(DS_SN_STATUS.Tables("SN").Rows(0)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KET").ToString.Replace("'", "`") & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KLP").ToString & "',"
                             CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KODE").ToString & "')"
                             ExecuteSQL_MULTI(CON_STRING_MULTI, CELLULAR.sSQL)
@@ -49,34 +49,34 @@ Partial Module ModuleProject
                             ExecuteSQL_MULTI(CON_STRING_MULTI, CELLULAR.sSQL)
                         End If
                         CELLULAR.sSQL = "INSERT INTO STATUS_SN(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE,KERUSAKAN) VALUES (" & vbCrLf
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("MK").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("INPOS").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NFORM").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("REF").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("REF").ToString.Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & CDate(DS_SN_STATUS.Tables("SN").Rows(0)("TGL")).ToString("yyyy/MM/dd") & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("RELASI").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NRELASI").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("RELASI").ToString.Replace("'", "''") & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NRELASI").ToString.Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("GD").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("GD2").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & CDbl(DS_SN_STATUS.Tables("SN").Rows(0)("HARGA")) & ","
+                        CELLULAR.sSQL = CELLULAR.sSQL & CDbl(DS_SN_STATUS.Tables("SN").Rows(0)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KET").ToString.Replace("'", "`") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KLP").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KODE").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KERUSAKAN").ToString & "')"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KERUSAKAN").ToString.Replace("'", "''") & "')"
                         ExecuteSQL_MULTI(CON_STRING_MULTI, CELLULAR.sSQL)
                     Case "L1", "M1", "M2", "N2"
                         FixImeiDiGantiService_MULTI(CON_STRING_MULTI, DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString, DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString)
 
                         Dim vMKGanti As String = ""
                         If DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString = "L1" Then
-                            vMKGanti = GetFieldValue_MULTI(CON_STRING_MULTI, "TGANTIRETUR2B", "NO_FAKTUR='" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "' AND SN_RETUR='" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString & "'", "MK_RETUR", "").ToString
+                            vMKGanti = GetFieldValue_MULTI(CON_STRING_MULTI, "TGANTIRETUR2B", "NO_FAKTUR='" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "' AND SN_RETUR='" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "'", "MK_RETUR", "").ToString
                         ElseIf DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString = "M2" Then
-                            vMKGanti = GetFieldValue_MULTI(CON_STRING_MULTI, "TGANTIUANGB", "NO_FAKTUR='" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "' AND SN='" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString & "'", "MK_RETUR", "").ToString
+                            vMKGanti = GetFieldValue_MULTI(CON_STRING_MULTI, "TGANTIUANGB", "NO_FAKTUR='" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "' AND SN='" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "'", "MK_RETUR", "").ToString
                         ElseIf DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString = "N2" Then
-                            vMKGanti = GetFieldValue_MULTI(CON_STRING_MULTI, "TPOTONGNOTA2B", "NO_FAKTUR='" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "' AND SN='" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString & "'", "MK_RETUR", "").ToString
+                            vMKGanti = GetFieldValue_MULTI(CON_STRING_MULTI, "TPOTONGNOTA2B", "NO_FAKTUR='" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "' AND SN='" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "'", "MK_RETUR", "").ToString
                         End If
                         Select Case DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString
                             Case "M1", "M2", "N2", "L1"
@@ -86,39 +86,39 @@ Partial Module ModuleProject
                         End Select
 
                         CELLULAR.sSQL = "INSERT INTO STATUS_SN(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE,KERUSAKAN) VALUES (" & vbCrLf
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & vMKGanti & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("INPOS").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NFORM").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("REF").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("REF").ToString.Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & CDate(DS_SN_STATUS.Tables("SN").Rows(0)("TGL")).ToString("yyyy/MM/dd") & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("RELASI").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NRELASI").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("RELASI").ToString.Replace("'", "''") & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NRELASI").ToString.Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("GD").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("GD2").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & CDbl(DS_SN_STATUS.Tables("SN").Rows(0)("HARGA")) & ","
+                        CELLULAR.sSQL = CELLULAR.sSQL & CDbl(DS_SN_STATUS.Tables("SN").Rows(0)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KET").ToString.Replace("'", "`") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KLP").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KODE").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KERUSAKAN").ToString & "')"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KERUSAKAN").ToString.Replace("'", "''") & "')"
                         ExecuteSQL_MULTI(CON_STRING_MULTI, CELLULAR.sSQL)
                     Case Else
                         CELLULAR.sSQL = "INSERT INTO STATUS_SN(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE) VALUES (" & vbCrLf
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("MK").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("INPOS").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("JFORM").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NFORM").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("BUKTI").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("REF").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("REF").ToString.Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & CDate(DS_SN_STATUS.Tables("SN").Rows(0)("TGL")).ToString("yyyy/MM/dd") & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("RELASI").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NRELASI").ToString & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("RELASI").ToString.Replace("'", "''") & "',"
+                        CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("NRELASI").ToString.Replace("'", "''") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("GD").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("GD2").ToString & "',"
-                        CELLULAR.sSQL = CELLULAR.sSQL & CDbl(DS_SN_STATUS.Tables("SN").Rows(0)("HARGA")) & ","
+                        CELLULAR.sSQL = CELLULAR.sSQL & CDbl(DS_SN_STATUS.Tables("SN").Rows(0)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KET").ToString.Replace("'", "`") & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KLP").ToString & "',"
                         CELLULAR.sSQL = CELLULAR.sSQL & "'" & DS_SN_STATUS.Tables("SN").Rows(0)("KODE").ToString & "')"
@@ -159,7 +159,7 @@ Partial Module ModuleProject
                         Select Case dsSTTS_SN.Tables("SN").Rows(vPS - 1)("JFORM").ToString
                             Case "K1"
                                 ExecuteSQL_MULTI(CON_STRING_MULTI, "UPDATE STATUS_SN SET MK='K' WHERE SN='" & vSN & "'")
-                                ExecuteSQL_MULTI(CON_STRING_MULTI, "UPDATE TPOTONGNOTA2A SET MK_RETUR='K' WHERE NO_FAKTUR='" & BUKTI & "' AND SN_RETUR='" & SN & "'")
+                                ExecuteSQL_MULTI(CON_STRING_MULTI, "UPDATE TGANTIUANGB SET MK_RETUR='K' WHERE NO_FAKTUR='" & BUKTI & "' AND SN='" & SN & "'")
                         End Select
                     Case "N2"
                         Select Case dsSTTS_SN.Tables("SN").Rows(vPS - 1)("JFORM").ToString
