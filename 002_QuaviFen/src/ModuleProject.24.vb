@@ -42,8 +42,8 @@ Partial Module ModuleProject
             sSQL += "UNION ALL" & vbCrLf
             sSQL += "SELECT B.NAMA,A.NO_FAKTUR AS VOUCHER,A.NO_FAKTUR,A.TGL,A.TIPE_BAYAR2 AS TIPE_BAYAR,A.NILAI AS DEBET,0 AS KREDIT,CONCAT('TERIMA UANG MUKA dari ',B.NAMA) AS KET FROM TUMJUAL A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE " & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
-            ' A transfer credits its destination type and, in the next branch, debits its source
-            ' type.
+            ' A transfer credits its source type TIPE_BAYAR_D and, in the next branch, debits its
+            ' destination type TIPE_BAYAR_S.
             sSQL += "SELECT A.KET AS NAMA,A.NO_FAKTUR AS VOUCHER,A.NO_FAKTUR,A.TGL,A.TIPE_BAYAR_D AS TIPE_BAYAR,0 AS DEBET,A.NILAI AS KREDIT,CONCAT('TRANSFER KAS/BANK ',A.KET) AS KET FROM TTRANSFER_TIPEBAYAR A " & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
             sSQL += "SELECT A.KET AS NAMA,A.NO_FAKTUR AS VOUCHER,A.NO_FAKTUR,A.TGL,A.TIPE_BAYAR_S AS TIPE_BAYAR,A.NILAI AS DEBET,0 AS KREDIT,CONCAT('TRANSFER KAS/BANK ',A.KET) AS KET FROM TTRANSFER_TIPEBAYAR A " & vbCrLf
@@ -96,9 +96,8 @@ Partial Module ModuleProject
                     ExecuteSQL("INSERT INTO INPOS_TB(BATAS,URUT) VALUES ('" & EscapeSqlValue(TIPE_BAYAR) & "','" & Result & "')")
                 End If
             Else
-                ' The first number for a type takes its month prefix from the current clock rather
-                ' than from TGL.
-                Result = Now.Year.ToString & Now.Month.ToString("00") & "0001"
+                ' The first number for a type takes its month prefix from TGL.
+                Result = TGL.Year.ToString & TGL.Month.ToString("00") & "0001"
                 ExecuteSQL("INSERT INTO INPOS_TB(BATAS,URUT) VALUES ('" & EscapeSqlValue(TIPE_BAYAR) & "','" & Result & "')")
             End If
             Return Result
