@@ -119,7 +119,7 @@ Partial Module ModuleProject
                             If Not bValidFieldValue("KARTUSN", "SN='" & vsn & "'") Then
                                 vSQLKS = "INSERT INTO KartuSN(KLP,KODE,SN,GD,STATUS,TUKAR_BELI,HARGA_BELI) VALUES ('" & vklp & "','" & vkode & "','" & vsn & "','" & vGD & "','" & vURUT & "','" & vNF & "'," & vHARGA & ")"
                             Else
-                                vSQLKS = "UPDATE KARTUSN SET STATUS='" & vURUT & "',HARGA_BELI=" & vHARGA & ",BELI='" & vNF & "',GD='" & vGD & "' WHERE SN='" & vsn & "'"
+                                vSQLKS = "UPDATE KARTUSN SET STATUS='" & vURUT & "',HARGA_BELI=" & vHARGA & ",TUKAR_BELI='" & vNF & "',GD='" & vGD & "' WHERE SN='" & vsn & "'"
                             End If
                         Case "7" 'tukar customer sn
                             vSQLKS = "UPDATE KARTUSN SET STATUS='" & vURUT & "',TUKAR_JUAL='" & vNF & "',GD='" & vGD & "' WHERE SN='" & vsn & "'"
