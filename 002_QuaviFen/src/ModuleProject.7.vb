@@ -122,8 +122,8 @@ Partial Module ModuleProject
 
                     If GetFieldValue("KARTUSN", "SN='" & sSN & "'", "REFUND_JUAL", "").ToString <> "" Then
                         sNota = GetFieldValue("KARTUSN", "SN='" & sSN & "'", "REFUND_JUAL", "").ToString
-                        sRef = GetFieldValue("TREFUNDJUALA", "NO_FAKTUR='" & sNota & "'", "REF", "").ToString
-                        sKet = GetFieldValue("TREFUNDJUALA", "NO_FAKTUR='" & sNota & "'", "KET", "").ToString
+                        sRef = GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & sNota & "'", "REF", "").ToString
+                        sKet = GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & sNota & "'", "KET", "").ToString
                         sSupp = GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & sNota & "'", "PELANGGAN", "").ToString
                         sTgl = Format(CDate(GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & sNota & "'", "TGL", "").ToString), "dd/MM/yyyy").ToString
                         sNamaPlg = GetFieldValue("MPELANGGAN", "KODE='" & sSupp & "'", "NAMA", "").ToString
