@@ -67,6 +67,7 @@ Partial Module ModuleProject
             CONST_CONNECTION &= "Database=" & GetSetting(CELLULAR.sID & CELLULAR.CL, "Database", "Database") & ""
             oCon = New MySqlConnection(CONST_CONNECTION)
             oCon.Open()
+            Try
 
             ' AUTO_INCREMENT numbers the copied keys 1, 2, 3 ... in insertion order, so stepping
             ' to the next or previous document is just ID + 1 or ID - 1.
@@ -136,6 +137,10 @@ Partial Module ModuleProject
             oCon.Close()
 
             Return sResultFaktur
+            Finally
+                CELLULAR.ExecuteSQL_Single(oCon, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
+                oCon.Close()
+            End Try
         Catch ex As Exception
             Return ""
         End Try
