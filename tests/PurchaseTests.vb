@@ -228,6 +228,22 @@ Public Class PurchaseTests
         End Try
     End Sub
 
+    <Test>
+    Public Sub ALinePastTheSuppliersLimitIsRefusedWithoutAnAuthorization()
+        ExecuteSQLParam("INSERT INTO MSUPPLIER (KODE,NAMA,AKTIF,TERM,HUTANG,KREDIT_LIMIT,BATAS_KREDIT) VALUES ('PF9','Supplier Limit PF',1,30,1,100000,30000)")
+        ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,SUPP,TGL,JTGL,SALDO,CABANG) VALUES ('PF9-A1','PF9',CURDATE(),CURDATE(),30000,@p0),('PF9-A2','PF9',CURDATE(),CURDATE(),40000,@p0)", ModulGlobal.sToko)
+        Dim sInfo = ""
+        d.OnDialog(Of frmAuthorized)(Sub(a)
+                                         sInfo = a.lblInfo.Text
+                                         App.Click(a.SimpleButton1)
+                                     End Sub)
+        Dim p = BarisBeli(d, "PF9", "PFA", Sub(sn)
+                                           End Sub)
+        ' Both open payables, 30,000 and 40,000, count: with the line's 50,000 that is 120,000 against a limit of 100,000.
+        Assert.That(sInfo, [Does].Contain("OVER LIMIT").And.Contain(Format(120000, "#,##0.00")), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT COUNT(*) FROM TBELIB WHERE NO_FAKTUR=@p0", p.txtFaktur.Text), [Is].EqualTo(0), "closing the authorization leaves the line out")
+    End Sub
+
     ''' <summary>A payment voucher: its header, then one line that pays part of an invoice from cash.</summary>
     Private Function Bayar(ByVal sFaktur As String, ByVal dBayar As Double) As frmPembayaran
         Dim p = Menu(Of frmPembayaran)("T12")

@@ -224,6 +224,21 @@ Public Class SalesTests
         Assert.That(dDialogs.Answered.OfType(Of frmAuthorized)().Count(), [Is].EqualTo(1))
         Assert.That(f.cmdSimpan.Enabled, [Is].False)
     End Sub
+    <Test>
+    Public Sub SalesLinePastTheCreditLimitOfAllOpenInvoicesWantsAnAuthorization()
+        Sql("INSERT INTO MPELANGGAN(KODE,NAMA,AL1,SALESMAN,TERM,AKTIF,TIPE,KREDIT_LIMIT,BATAS_KREDIT) VALUES('SC09','Toko Limit','Jl. Sembilan','SS1',0,1,'1',500000,20000)")
+        Sql("INSERT INTO TPIUTANGDAGANGAWAL(NO_FAKTUR,PELANGGAN,TGL,JTGL,SALDO,CABANG) VALUES('SPA-1','SC09',CURDATE(),CURDATE() + INTERVAL 30 DAY,300000,'" & ModulGlobal.sToko & "'),('SPA-2','SC09',CURDATE(),CURDATE() + INTERVAL 30 DAY,180000,'" & ModulGlobal.sToko & "')")
+        Dim sInfo As String = ""
+        dDialogs.OnDialog(Of frmAuthorized)(Sub(a)
+                                                sInfo = a.lblInfo.Text
+                                                App.Click(a.SimpleButton1)
+                                            End Sub)
+        Dim f As frmPenjualan2 = NewInvoice("SC09")
+        AddSaleLine(f, "00001", 1)
+        ' Both open invoices, 300,000 and 180,000, count: with the line's 50,000 that is 530,000 against a limit of 500,000.
+        Assert.That(sInfo, Does.Contain("OVER LIMIT").And.Contain(Format(530000, "#,##0.00")), String.Join(" | ", dDialogs.Messages))
+        Assert.That(Value("SELECT COUNT(*) FROM TJUALB WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("0"))
+    End Sub
     ' ---- point of sale 2 (frmPOS2) ----------------------------------------------------------------
 
     ''' <summary>Types a barcode or IMEI into the new line of the till and presses Enter.</summary>

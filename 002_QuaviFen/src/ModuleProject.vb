@@ -44,7 +44,9 @@ Partial Module ModuleProject
 
             Dim dSaldoPiutang As Double = 0
 
-            If dsBayar.Tables("BAYAR").Rows.Count > 0 Then dSaldoPiutang = dsBayar.Tables("BAYAR").Rows(0).Item("SALDO")
+            For Each drBayar As DataRow In dsBayar.Tables("BAYAR").Rows
+                dSaldoPiutang += CDbl(drBayar.Item("SALDO"))
+            Next
 
             ' Return balance is NETTO minus the credit-note amount DK applied to it. For example,
             ' 800 - 300 = 500 still to be offset.
@@ -54,8 +56,8 @@ Partial Module ModuleProject
             sSQL = sSQL & "UNION ALL" & vbCrLf
             ' Refund notes have no due date, so their own date fills JTGL to match the column
             ' shape of the first SELECT.
-            sSQL = sSQL & "SELECT A.NO_NOTA AS NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,SUM(TREFUNDJUALB.TOTAL) AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB ON A.NO_NOTA=TREFUNDJUALB.NO_NOTA LEFT JOIN TNOTAKREDITB B ON A.NO_NOTA=B.NO_FAKTUR WHERE A.CABANG='" & sTokoSql & "' AND A.PELANGGAN='" & snKodeSql & "'" & vbCrLf
-            sSQL = sSQL & "GROUP BY A.NO_NOTA,A.REF,A.TGL,TREFUNDJUALB.TOTAL" & vbCrLf
+            sSQL = sSQL & "SELECT A.NO_NOTA AS NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,R.TOTAL AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TREFUNDJUALA A INNER JOIN (SELECT NO_NOTA,SUM(TOTAL) AS TOTAL FROM TREFUNDJUALB GROUP BY NO_NOTA) R ON A.NO_NOTA=R.NO_NOTA LEFT JOIN TNOTAKREDITB B ON A.NO_NOTA=B.NO_FAKTUR WHERE A.CABANG='" & sTokoSql & "' AND A.PELANGGAN='" & snKodeSql & "'" & vbCrLf
+            sSQL = sSQL & "GROUP BY A.NO_NOTA,A.REF,A.TGL,R.TOTAL" & vbCrLf
             sSQL = sSQL & ") TBA WHERE (TBA.NETTO-TBA.DK) > 0 " & vbCrLf
 
             Dim dsRetur As New DataSet
@@ -63,7 +65,9 @@ Partial Module ModuleProject
 
             Dim dSaldoRetur As Double = 0
 
-            If dsRetur.Tables("RETUR").Rows.Count > 0 Then dSaldoRetur = dsRetur.Tables("RETUR").Rows(0).Item("SALDO")
+            For Each drRetur As DataRow In dsRetur.Tables("RETUR").Rows
+                dSaldoRetur += CDbl(drRetur.Item("SALDO"))
+            Next
 
             ' Projected balance is open invoices minus open returns plus this transaction. For
             ' example, 5,000 - 1,000 + 2,000 = 6,000; against a limit of 5,500 that is 500 over.
@@ -107,6 +111,7 @@ Partial Module ModuleProject
                         Return bAuthorized
                     Else
                         bAuthorized = False
+                        Return True
                     End If
                 Else
                     ' Users at an authorized level only get a warning, and the customer
@@ -163,14 +168,16 @@ Partial Module ModuleProject
 
             Dim dSaldoHutang As Double = 0
 
-            If dsBayar.Tables("BAYAR").Rows.Count > 0 Then dSaldoHutang = dsBayar.Tables("BAYAR").Rows(0).Item("SALDO")
+            For Each drBayar As DataRow In dsBayar.Tables("BAYAR").Rows
+                dSaldoHutang += CDbl(drBayar.Item("SALDO"))
+            Next
 
             sSQL = "SELECT TBA.NO_FAKTUR,TBA.REF,TBA.TGL,TBA.JTGL,(TBA.NETTO-TBA.DK) AS SALDO FROM (" & vbCrLf
             sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.JTGL,A.NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TRETURBELIA A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.CABANG='" & sTokoSql & "' AND A.SUPP='" & sKodeSql & "'" & vbCrLf
             sSQL = sSQL & "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.JTGL,A.NETTO" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            sSQL = sSQL & "SELECT A.NO_NOTA AS NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,SUM(TREFUNDBELIB.TOTAL) AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB ON A.NO_NOTA=TREFUNDBELIB.NO_NOTA LEFT JOIN TNOTADEBETB B ON A.NO_NOTA=B.NO_FAKTUR WHERE A.CABANG='" & sTokoSql & "' AND A.SUPP='" & sKodeSql & "'" & vbCrLf
-            sSQL = sSQL & "GROUP BY A.NO_NOTA,A.REF,A.TGL,TREFUNDBELIB.TOTAL" & vbCrLf
+            sSQL = sSQL & "SELECT A.NO_NOTA AS NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,R.TOTAL AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TREFUNDBELIA A INNER JOIN (SELECT NO_NOTA,SUM(TOTAL) AS TOTAL FROM TREFUNDBELIB GROUP BY NO_NOTA) R ON A.NO_NOTA=R.NO_NOTA LEFT JOIN TNOTADEBETB B ON A.NO_NOTA=B.NO_FAKTUR WHERE A.CABANG='" & sTokoSql & "' AND A.SUPP='" & sKodeSql & "'" & vbCrLf
+            sSQL = sSQL & "GROUP BY A.NO_NOTA,A.REF,A.TGL,R.TOTAL" & vbCrLf
             sSQL = sSQL & ") TBA WHERE (TBA.NETTO-TBA.DK) > 0 " & vbCrLf
 
             Dim dsRetur As New DataSet
@@ -178,7 +185,9 @@ Partial Module ModuleProject
 
             Dim dSaldoRetur As Double = 0
 
-            If dsRetur.Tables("RETUR").Rows.Count > 0 Then dSaldoRetur = dsRetur.Tables("RETUR").Rows(0).Item("SALDO")
+            For Each drRetur As DataRow In dsRetur.Tables("RETUR").Rows
+                dSaldoRetur += CDbl(drRetur.Item("SALDO"))
+            Next
 
             Dim dPiutangAkhir As Double = (dSaldoHutang - dSaldoRetur) + dTOTAL
 
@@ -207,7 +216,8 @@ Partial Module ModuleProject
                         frmAuthorized.lblInfo.Text = sSQL
                         frmAuthorized.ShowDialog()
 
-                        Return False
+                        ' Callers reject the line on True, so only a granted authorization lets it pass.
+                        Return Not bAuthorized
 
                     End If
                 Else
