@@ -425,8 +425,8 @@ Partial Public Class frMBARANG
     ''' <summary>
     ''' Finds the next free five-digit item code within the group in txtKlp. Only all-digit codes
     ''' count toward the maximum. An empty group gives IFNULL(0)+1 = 1, which becomes "00001". If
-    ''' the highest code is 00041, the result is 00042. Any exception is swallowed, so txtKode and
-    ''' txtBarcode keep their previous values.
+    ''' the highest code is 00041, the result is 00042. Any exception is passed on to the caller,
+    ''' and txtKode and txtBarcode keep their previous values.
     ''' </summary>
     Private Sub AutoKode()
 
@@ -462,7 +462,7 @@ Partial Public Class frMBARANG
             ' The barcode defaults to group plus code, e.g. "001" + "00042" gives "00100042".
             txtBarcode.Text = txtKlp.Text + txtKode.Text
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
