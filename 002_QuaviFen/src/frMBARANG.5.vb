@@ -335,7 +335,7 @@ Partial Public Class frMBARANG
             ' NAMA joins the product name, inisial and value with spaces. For example, "Kabel",
             ' "M" and 50 give "Kabel M 50".
             sSQL = "INSERT INTO MPECAHAN(KLP,KODE,NAMA,PECAHAN,HPP,INISIAL) VALUES (" & vbCrLf
-            sSQL = sSQL & "'" & SqlText(txtKlp.Text) & "','" & SqlText(txtKode.Text) & "','" & SqlText(txtNama.Text & " " & txtInisial.Text & " " & txtNilaiPecahan.Value.ToString) & "'," & txtNilaiPecahan.Value & "," & txtHPP.Value & ",'" & SqlText(txtInisial.Text) & "')" & vbCrLf
+            sSQL = sSQL & "'" & SqlText(txtKlp.Text) & "','" & SqlText(txtKode.Text) & "','" & SqlText(txtNama.Text & " " & txtInisial.Text & " " & txtNilaiPecahan.Value.ToString) & "'," & txtNilaiPecahan.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlText(txtInisial.Text) & "')" & vbCrLf
             ExecuteSQL(sSQL)
             RefreshGridPecahan()
             txtNilaiPecahan.Value = 0
@@ -345,7 +345,7 @@ Partial Public Class frMBARANG
             ' hidden with fractions still stored.
             txtTracking.Properties.ReadOnly = True
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -378,6 +378,7 @@ Partial Public Class frMBARANG
 
                 Dim cn As New MySql.Data.MySqlClient.MySqlConnection(constring)
                 cn.Open()
+                Try
                 ' ID numbers rows in the order MBARANG returns them, so next and previous mean the
                 ' neighbouring ID in that order, not an order by KLP or KODE.
                 sSQL = "CREATE TEMPORARY TABLE NAVIGATION(ID INT NOT NULL AUTO_INCREMENT,KLP VARCHAR(20) NULL,KODE VARCHAR(20) NULL,PRIMARY KEY(ID))" & vbCrLf
@@ -413,10 +414,16 @@ Partial Public Class frMBARANG
                 End If
                 sSQL = "DROP TABLE NAVIGATION"
                 ExecuteSQL_Single(cn, sSQL)
-                cn.Close()
+                Finally
+                    Try
+                        ExecuteSQL_Single(cn, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
+                    Finally
+                        cn.Close()
+                    End Try
+                End Try
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -481,7 +488,7 @@ Partial Public Class frMBARANG
         txtKelBrg.Text = ""
         txtKodeBrg.Text = ""
 
-        PanelRefreshStock.Location = New Drawing.Point(Me.Width / 2 - PanelCetak.Width / 2, Me.Height / 2 - PanelCetak.Height / 2)
+        PanelRefreshStock.Location = New Drawing.Point(Me.Width / 2 - PanelRefreshStock.Width / 2, Me.Height / 2 - PanelRefreshStock.Height / 2)
         PanelRefreshStock.Visible = True
     End Sub
 End Class
