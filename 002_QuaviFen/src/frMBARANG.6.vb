@@ -74,6 +74,7 @@ Partial Public Class frMBARANG
                 PanelRefreshStock.Visible = False
             End If
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
 
@@ -175,6 +176,11 @@ Partial Public Class frMBARANG
         Dim row As DataRowView = _
             CType(editor.Properties.GetDataSourceRowByKeyValue(editor.EditValue), _
             DataRowView)
+        If row Is Nothing Then
+            TextEdit1.Text = ""
+            TextEdit2.Text = ""
+            Exit Sub
+        End If
         TextEdit1.Text = row("INISIAL").ToString()
         TextEdit2.Text = row("KODE").ToString()
     End Sub
