@@ -356,7 +356,7 @@ Public Class frMGUDANG
         Dim dsBuff As New DataSet
         ' Only codes made entirely of digits, with an optional leading minus, count toward the
         ' next number. With no such code IFNULL gives 0, so the first code is 1.
-        dsBuff = GetDataSet("MGUDANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MGUDANG WHERE KODE REGEXP '^-?[0-9]+$'")
+        dsBuff = GetDataSet("MGUDANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MGUDANG WHERE KODE REGEXP '^-?[0-9]+$'")
         ' The "00" format pads to the field's two characters. For example, a highest code of "07"
         ' gives 8, shown as "08".
         txtKode.Text = CInt(dsBuff.Tables("MGUDANG").Rows(0).Item("KODE")).ToString("00")
