@@ -233,9 +233,11 @@ Public Class MasterTests
     <Test>
     Public Sub KaryawanDitambahDariMasterLaluDiubahDanDihapusDariPenjualan()
         ' The employee window is both in the master menu (M15) and in the sales group (BarButtonItem82).
+        CELLULAR.ExecuteSQL("INSERT INTO MKARYAWAN(KODE,NAMA,TGL_MASUK) VALUES('999','BUDI LAMA',CURDATE()),('1000','CITRA LAMA',CURDATE())")
         Dim f = Menu(Of frMKARYAWAN)("M15")
         f.cmdTambah.PerformClick()
         Dim sKode As String = f.txtKode.Text
+        Assert.That(sKode, [Is].EqualTo("1001"), "the next code after 999 and 1000")
         f.txtNama.Text = "ANDI TEKNISI"
         f.txtTelp.Text = "0811"
         f.cmdSimpan.PerformClick()
@@ -244,6 +246,7 @@ Public Class MasterTests
         f.Close()
         f = Menu(Of frMKARYAWAN)("BarButtonItem82")
         CariUbahHapus(f, f.txtNama, "MKARYAWAN", "KODE", "NAMA", "KODE", sKode, "ANDI KASIR")
+        CariUbahHapus(f, f.txtNama, "MKARYAWAN", "KODE", "NAMA", "KODE", "999", "BUDI BARU")
     End Sub
 
     <Test>

@@ -85,10 +85,14 @@ Public Class frMKARYAWAN
         Me.txtAL1.Text = DS.Tables("MKARYAWAN").Rows(0).Item("AL1").ToString
         Me.txtAL2.Text = DS.Tables("MKARYAWAN").Rows(0).Item("AL2").ToString
         Me.txtTelp.Text = DS.Tables("MKARYAWAN").Rows(0).Item("TELP").ToString
-        ' CDate throws on a NULL date. The catch then shows the error, and the later fields and
-        ' bEdit stay unset.
+        ' CDate throws on a NULL start date. The catch then shows the error, and the later fields and
+        ' bEdit stay unset. A NULL exit date leaves the exit date empty.
         Me.dtTglMasuk.Text = CDate(DS.Tables("MKARYAWAN").Rows(0).Item("TGL_MASUK"))
-        Me.dtTglKeluar.Text = CDate(DS.Tables("MKARYAWAN").Rows(0).Item("TGL_KELUAR"))
+        If IsDBNull(DS.Tables("MKARYAWAN").Rows(0).Item("TGL_KELUAR")) Then
+          Me.dtTglKeluar.Text = ""
+        Else
+          Me.dtTglKeluar.Text = CDate(DS.Tables("MKARYAWAN").Rows(0).Item("TGL_KELUAR"))
+        End If
         Me.txtKet1.Text = DS.Tables("MKARYAWAN").Rows(0).Item("KET1").ToString
         Me.txtKet2.Text = DS.Tables("MKARYAWAN").Rows(0).Item("KET2").ToString
         Me.txtKet3.Text = DS.Tables("MKARYAWAN").Rows(0).Item("KET3").ToString
@@ -99,6 +103,8 @@ Public Class frMKARYAWAN
         Me.cmdHapus.Enabled = True
         ' Makes the next save an UPDATE keyed on KODE and skips the duplicate-code check.
         Me.bEdit = True
+        ' KODE is the WHERE key of the UPDATE, so it must not change for a loaded record.
+        Me.txtKode.Properties.ReadOnly = True
       Else
         Call ClearForm()
       End If
@@ -297,7 +303,7 @@ Public Class frMKARYAWAN
 
     ' The next code is the highest all-digit KODE plus one. Codes with letters are left out by the
     ' REGEXP, and an empty table gives IFNULL(NULL,0)+1 = 1.
-    DS = GetDataSet("MKARYAWAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MKARYAWAN WHERE KODE REGEXP '^-?[0-9]+$'")
+    DS = GetDataSet("MKARYAWAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MKARYAWAN WHERE KODE REGEXP '^-?[0-9]+$'")
     ' Pads to three digits, so 7 becomes "007" and 13 becomes "013".
     Me.txtKode.Text = CInt(DS.Tables("MKARYAWAN").Rows(0).Item("KODE")).ToString("000")
     Me.txtKode.Focus()
