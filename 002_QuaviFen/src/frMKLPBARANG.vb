@@ -4,6 +4,7 @@ Imports ModuleProject.eJTrans
 Imports ModulGlobal
 Imports DevExpress.XtraEditors
 Imports MySql.Data.MySqlClient
+Imports System.Globalization
 
 Public Class frMKLPBARANG
 #Region "Deklarasi Data Source"
@@ -159,11 +160,11 @@ Public Class frMKLPBARANG
                 ' Apostrophes in the name are turned into backticks before escaping, so the stored
                 ' name holds no single quote.
                 sSQL &= "'" & SqlText(Me.txtKode.Text) & "','" & SqlText(Me.txtInisial.Text) & "','" & SqlText(Me.txtNama.Text.Replace("'", "`")) & "','" & SqlText(Me.txtStn.Text) & "'," &
-                Me.txtStdBeli.Value & "," & Me.txtStdJual.Value & "," & Me.txtMinJual.Value & "," & nSubIndex & "," & (txtTracking.SelectedIndex + 1) & ",'" & rbDisc.SelectedIndex & "','" & Me.txtDisc.Value & "')"
+                Me.txtStdBeli.Value.ToString(CultureInfo.InvariantCulture) & "," & Me.txtStdJual.Value.ToString(CultureInfo.InvariantCulture) & "," & Me.txtMinJual.Value.ToString(CultureInfo.InvariantCulture) & "," & nSubIndex & "," & (txtTracking.SelectedIndex + 1) & ",'" & rbDisc.SelectedIndex & "','" & Me.txtDisc.Value.ToString(CultureInfo.InvariantCulture) & "')"
                 ExecuteSQL(sSQL)
             Else
                 sSQL = "UPDATE MKLPBARANG SET INISIAL='" & SqlText(Me.txtInisial.Text) & "',NAMA='" & SqlText(Me.txtNama.Text.Replace("'", "`")) & "',SATUAN='" & SqlText(Me.txtStn.Text) & "',BELI=" &
-                Me.txtStdBeli.Value & ",JUAL=" & Me.txtStdJual.Value & ",MIN_JUAL=" & Me.txtMinJual.Value & ",SUB_INDEX=" & nSubIndex & ",TRACKING=" & (txtTracking.SelectedIndex + 1) & ",JDISC='" & rbDisc.SelectedIndex & "',DISC='" & Me.txtDisc.Value & "'" &
+                Me.txtStdBeli.Value.ToString(CultureInfo.InvariantCulture) & ",JUAL=" & Me.txtStdJual.Value.ToString(CultureInfo.InvariantCulture) & ",MIN_JUAL=" & Me.txtMinJual.Value.ToString(CultureInfo.InvariantCulture) & ",SUB_INDEX=" & nSubIndex & ",TRACKING=" & (txtTracking.SelectedIndex + 1) & ",JDISC='" & rbDisc.SelectedIndex & "',DISC='" & Me.txtDisc.Value.ToString(CultureInfo.InvariantCulture) & "'" &
                 " WHERE KODE='" & SqlText(Me.txtKode.Text) & "'"
                 ExecuteSQL(sSQL)
                 ' Only the update path needs this reset; the insert path already runs with bEdit
@@ -173,7 +174,7 @@ Public Class frMKLPBARANG
 
             ' Runs after both insert and update. It overwrites the discount type and value on
             ' every MBARANG row whose KLP equals this group code.
-            sSQL = "UPDATE MBARANG SET JDISC='" & rbDisc.SelectedIndex & "',DISC='" & Me.txtDisc.Value & "'" &
+            sSQL = "UPDATE MBARANG SET JDISC='" & rbDisc.SelectedIndex & "',DISC='" & Me.txtDisc.Value.ToString(CultureInfo.InvariantCulture) & "'" &
                 " WHERE KLP='" & SqlText(Me.txtKode.Text) & "'"
             ExecuteSQL(sSQL)
 
@@ -282,7 +283,7 @@ Public Class frMKLPBARANG
     End Sub
 
     Private Sub txtMinJual_KeyDown(sender As Object, e As KeyEventArgs) Handles txtMinJual.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = 13 AndAlso cmdSimpan.Enabled Then
             SimpanData()
         End If
     End Sub
@@ -445,7 +446,8 @@ Public Class frMKLPBARANG
     End Sub
 
     Private Sub LookUpEdit1_EditValueChanged(sender As Object, e As EventArgs) Handles LookUpEdit1.EditValueChanged
-        TextEdit1.Text = LookUpEdit1.GetColumnValue("KODE").ToString
+        Dim oKode As Object = LookUpEdit1.GetColumnValue("KODE")
+        If oKode IsNot Nothing Then TextEdit1.Text = oKode.ToString
     End Sub
 
     Private Sub LookUpEdit1_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles LookUpEdit1.ButtonClick
@@ -456,6 +458,5 @@ Public Class frMKLPBARANG
 
     Private Sub TextEdit1_EditValueChanged(sender As Object, e As EventArgs) Handles TextEdit1.EditValueChanged
         LookUpEdit1.Text = GetFieldValue("MSATUAN", "KODE='" & SqlText(TextEdit1.Text) & "'", "NAMA", "").ToString
-        LookUpEdit1.Reset()
     End Sub
 End Class
