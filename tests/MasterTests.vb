@@ -441,6 +441,16 @@ Public Class MasterTests
         f.txtNilai.Value = 10
         App.PressKey(f.txtNilai, Keys.Enter)
         Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H1' AND KLP='902' AND KODE='00001'", "CONCAT(NAMA_HARGA,'|',STD_JUAL,'|',BARCODE)"), [Is].EqualTo("GROSIR|180000|BC-CHG"))
+        f.txtNilai.Value = 0
+        dlg.Answer(DialogResult.Yes)
+        f.SimpleButton1.PerformClick()
+        Assert.That(Ada("MKLPHARGA", "KODE_HARGA='H1' AND KLP='902' AND KODE='00001'"), [Is].True, "a reset refused for its value keeps the group")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('915','00002','KABEL','PN-KBL','2','UNT',50000,'BC-KBL')")
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPHARGA(KODE_HARGA,NAMA_HARGA,KLP,KODE,NAMA,STD_JUAL,BARCODE) VALUES('H0','LAIN','915','00002','KABEL',50000,'BC-KBL')")
+        f.txtNilai.Value = 10
+        dlg.Answer(DialogResult.Yes)
+        f.SimpleButton2.PerformClick()
+        Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H1' AND KLP='915' AND KODE='00002'", "CONCAT(STD_JUAL,'|',BARCODE)"), [Is].EqualTo("45000|BC-KBL"), "an item of another price group is added")
         Dim gv = f.GridView6
         gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).First(Function(r) gv.GetRowCellValue(r, "KODE").ToString() = "00001" AndAlso gv.GetRowCellValue(r, "KLP").ToString() = "902")
         gv.SetRowCellValue(gv.FocusedRowHandle, "STD_JUAL", 175000)

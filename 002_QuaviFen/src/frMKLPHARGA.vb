@@ -140,7 +140,7 @@ Public Class frMKLPHARGA
                             ' The SQL text carries the fraction, not the percent. For example,
                             ' txtNilai 10 gives "HJUAL+(HJUAL*0.1)", so an HJUAL of 20000 is
                             ' stored as 22000.
-                            sNilai = "HJUAL+(HJUAL*" & txtNilai.Value / 100 & ")"
+                            sNilai = "HJUAL+(HJUAL*" & (txtNilai.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         Else
                             ' A fixed amount is added as a literal. For example, txtNilai 500
                             ' gives "HJUAL+500", so 20000 becomes 20500.
@@ -148,7 +148,7 @@ Public Class frMKLPHARGA
                         End If
                     Else
                         If cboBerdasarkan.SelectedIndex = 0 Then
-                            sNilai = "HJUAL-(HJUAL*" & txtNilai.Value / 100 & ")"
+                            sNilai = "HJUAL-(HJUAL*" & (txtNilai.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         Else
                             sNilai = "HJUAL-" & txtNilai.Value & ""
                         End If
@@ -366,7 +366,6 @@ Public Class frMKLPHARGA
         If MsgBox("Apakah kel. Harga ini akan di reset???", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = MsgBoxResult.Yes Then
             ' Reset removes every row of the group first and then rebuilds it from MBARANG using
             ' the same price formulas as SimpanData.
-            ExecuteSQL("DELETE FROM MKLPHARGA WHERE KODE_HARGA='" & MySqlHelper.EscapeString(txtKode.Text) & "'")
             Dim sNilai As String = "HJUAL"
             If CheckEdit1.Checked Then
                 If txtNilai.Value <= 0 Then
@@ -376,13 +375,13 @@ Public Class frMKLPHARGA
                 Else
                     If cboTipe.SelectedIndex = 0 Then
                         If cboBerdasarkan.SelectedIndex = 0 Then
-                            sNilai = "HJUAL+(HJUAL*" & txtNilai.Value / 100 & ")"
+                            sNilai = "HJUAL+(HJUAL*" & (txtNilai.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         Else
                             sNilai = "HJUAL+" & txtNilai.Value & ""
                         End If
                     Else
                         If cboBerdasarkan.SelectedIndex = 0 Then
-                            sNilai = "HJUAL-(HJUAL*" & txtNilai.Value / 100 & ")"
+                            sNilai = "HJUAL-(HJUAL*" & (txtNilai.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         Else
                             sNilai = "HJUAL-" & txtNilai.Value & ""
                         End If
@@ -393,6 +392,7 @@ Public Class frMKLPHARGA
             ' list exactly: code, name, KLP, KODE, NAMA, MIN_JUAL, FAKTOR, price, BARCODE.
             sSQL = "INSERT INTO MKLPHARGA " & _
                         "SELECT '" & MySqlHelper.EscapeString(txtKode.Text) & "','" & MySqlHelper.EscapeString(txtNama.Text.Replace("'", "`")) & "',KLP,KODE,NAMA,MIN_JUAL,0," & sNilai & " AS JUAL,BARCODE FROM MBARANG"
+            ExecuteSQL("DELETE FROM MKLPHARGA WHERE KODE_HARGA='" & MySqlHelper.EscapeString(txtKode.Text) & "'")
             ExecuteSQL(sSQL)
             RefreshGrid()
         End If
@@ -408,10 +408,10 @@ Public Class frMKLPHARGA
                     Exit Sub
                 End If
             End If
-            ' A product counts as present when any MKLPHARGA row has its KLP and KODE, whatever
-            ' its KODE_HARGA. Only products with no such row are returned.
+            ' A product counts as present when an MKLPHARGA row of this KODE_HARGA has its KLP
+            ' and KODE. Only products with no such row are returned.
             sSQL = "SELECT A.KLP,A.KODE,A.NAMA,A.MIN_JUAL,A.HJUAL,A.BARCODE FROM MBARANG A LEFT JOIN MKLPHARGA B " & _
-                   "ON A.KLP=B.KLP AND A.KODE=B.KODE WHERE IFNULL(B.KLP,'')=''"
+                   "ON A.KLP=B.KLP AND A.KODE=B.KODE AND B.KODE_HARGA='" & MySqlHelper.EscapeString(txtKode.Text) & "' WHERE IFNULL(B.KLP,'')=''"
             Dim DS As DataSet = New DataSet
             DS = CELLULAR.GetDataSet("BARANG", sSQL)
             If DS.Tables("BARANG").Rows.Count > 0 Then
@@ -442,11 +442,11 @@ Public Class frMKLPHARGA
                     End If
                     ' Each missing product is inserted with its own statement; the values are
                     ' escaped text and the computed price.
-                    sSQL = "INSERT INTO MKLPHARGA(KODE_HARGA,NAMA_HARGA,KLP,KODE,NAMA,MIN_JUAL,FAKTOR,STD_JUAL) VALUES (" & vbCrLf
+                    sSQL = "INSERT INTO MKLPHARGA(KODE_HARGA,NAMA_HARGA,KLP,KODE,NAMA,MIN_JUAL,FAKTOR,STD_JUAL,BARCODE) VALUES (" & vbCrLf
                     sSQL += "'" & MySqlHelper.EscapeString(txtKode.Text) & "','" & MySqlHelper.EscapeString(txtNama.Text.Replace("'", "`")) & "'," & vbCrLf
                     sSQL += "'" & MySqlHelper.EscapeString(DS.Tables("BARANG").Rows(i).Item("KLP").ToString) & "','" & MySqlHelper.EscapeString(DS.Tables("BARANG").Rows(i).Item("KODE").ToString) & "'," & vbCrLf
                     sSQL += "'" & MySqlHelper.EscapeString(DS.Tables("BARANG").Rows(i).Item("NAMA").ToString) & "','" & CDbl(DS.Tables("BARANG").Rows(i).Item("MIN_JUAL")) & "',0," & vbCrLf
-                    sSQL += "'" & dHJual & "')" & vbCrLf
+                    sSQL += "'" & dHJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & MySqlHelper.EscapeString(DS.Tables("BARANG").Rows(i).Item("BARCODE").ToString) & "')" & vbCrLf
                     ExecuteSQL(sSQL)
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
