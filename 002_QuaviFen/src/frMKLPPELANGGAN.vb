@@ -86,15 +86,13 @@ Public Class frMKLPPELANGGAN
                 ' "True"/"False" string is converted to Boolean on assignment.
                 CheckEdit1.Checked = IIf(dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("OWN_COMPANY").ToString = "0", "False", "True")
 
-                ' The company boxes are filled from the row only when the flag is set.
-                If CheckEdit1.Checked Then
-                    txtNamaPerusahaan.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("NAMA_PERUSAHAAN").ToString
-                    txtAL1.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("ALAMAT_PERUSAHAAN").ToString
-                    txtAL2.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("ALAMAT_PERUSAHAAN2").ToString
-                    txtTelp.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("TELP_PERUSAHAAN").ToString
-                    txtFax.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("FAX_PERUSAHAAN").ToString
-                    txtFooter.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("FOOTER").ToString
-                End If
+                ' The company boxes are always filled from the row, whatever the flag.
+                txtNamaPerusahaan.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("NAMA_PERUSAHAAN").ToString
+                txtAL1.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("ALAMAT_PERUSAHAAN").ToString
+                txtAL2.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("ALAMAT_PERUSAHAAN2").ToString
+                txtTelp.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("TELP_PERUSAHAAN").ToString
+                txtFax.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("FAX_PERUSAHAAN").ToString
+                txtFooter.Text = dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("FOOTER").ToString
 
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
@@ -172,7 +170,7 @@ Public Class frMKLPPELANGGAN
         Try
             ' The dot is added before any other check and stays in the box even when validation
             ' fails. The duplicate check and SUB_INDEX both see the initial with its dot.
-            If txtInisial.Text.EndsWith(".") = False Then
+            If txtInisial.Text <> "" AndAlso txtInisial.Text.EndsWith(".") = False Then
                 txtInisial.Text = txtInisial.Text + "."
             End If
 
@@ -182,8 +180,8 @@ Public Class frMKLPPELANGGAN
                 Return False
             End If
 
-            ' Duplicates are checked only for new records; on edit KODE is read-only and the row
-            ' keeps its own initial.
+            ' KODE duplicates are checked only for new records; on edit KODE is read-only. The
+            ' initial is checked against the other rows.
             If bEdit = False Then
                 If bValidFieldValue("MKLPPELANGGAN", "KODE='" & MySqlHelper.EscapeString(txtKode.Text) & "'") Then
                     MsgBox("Kode sudah ada.", MsgBoxStyle.Information, "Pesan")
@@ -198,12 +196,10 @@ Public Class frMKLPPELANGGAN
                 Return False
             End If
 
-            If bEdit = False Then
-                If bValidFieldValue("MKLPPELANGGAN", "INISIAL='" & MySqlHelper.EscapeString(txtInisial.Text) & "'") Then
-                    MsgBox("Inisial sudah ada.", MsgBoxStyle.Information, "Pesan")
-                    txtInisial.Focus()
-                    Return False
-                End If
+            If bValidFieldValue("MKLPPELANGGAN", "INISIAL='" & MySqlHelper.EscapeString(txtInisial.Text) & "' AND KODE<>'" & MySqlHelper.EscapeString(txtKode.Text) & "'") Then
+                MsgBox("Inisial sudah ada.", MsgBoxStyle.Information, "Pesan")
+                txtInisial.Focus()
+                Return False
             End If
 
             If txtNama.Text = "" Then
@@ -330,7 +326,7 @@ Public Class frMKLPPELANGGAN
         ' Takes the highest all-digit KODE plus one, so codes with letters never take part. With
         ' "001" to "012" stored the next is 13, shown as "013"; with none stored, IFNULL gives 0
         ' and the first code is "001".
-        dsLokal = GetDataSet("MKLPPELANGGAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MKLPPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
+        dsLokal = GetDataSet("MKLPPELANGGAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MKLPPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
 
         ' The "000" format pads to at least three digits and never cuts a longer number.
         txtKode.Text = CInt(dsLokal.Tables("MKLPPELANGGAN").Rows(0).Item("KODE")).ToString("000")
