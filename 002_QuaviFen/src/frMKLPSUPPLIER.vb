@@ -121,7 +121,7 @@ Public Class frMKLPSUPPLIER
         Try
             ' This must happen before the split in SimpanData, because the level count depends on
             ' the trailing dot.
-            If Not txtInisial.Text.EndsWith(".") Then
+            If txtInisial.Text <> "" AndAlso Not txtInisial.Text.EndsWith(".") Then
                 txtInisial.Text = txtInisial.Text & "."
             End If
             If txtKode.Text = "" Then
@@ -292,7 +292,7 @@ Public Class frMKLPSUPPLIER
     Private Sub cmdTabel_Click(sender As Object, e As EventArgs) Handles cmdTabel.Click
         ' Top-level rows have SUB_INDEX 2. Each deeper level adds three spaces of indent. A
         ' SUB_INDEX outside 2 to 7 gives a NULL name.
-        If ShowPrompt("Prompt Kelompok Supplier", "SELECT CASE WHEN SUB_INDEX=2 THEN NAMA WHEN SUB_INDEX=3 THEN '   ' + NAMA WHEN SUB_INDEX=4 THEN '      ' + NAMA WHEN SUB_INDEX=5 THEN '         ' + NAMA WHEN SUB_INDEX=6 THEN '            ' + NAMA WHEN SUB_INDEX=7 THEN '               ' + NAMA END AS NAMA,INISIAL,KODE AS KODE2,SUB_INDEX FROM MKLPSUPPLIER",
+        If ShowPrompt("Prompt Kelompok Supplier", "SELECT CASE WHEN SUB_INDEX=2 THEN NAMA WHEN SUB_INDEX=3 THEN CONCAT('   ', NAMA) WHEN SUB_INDEX=4 THEN CONCAT('      ', NAMA) WHEN SUB_INDEX=5 THEN CONCAT('         ', NAMA) WHEN SUB_INDEX=6 THEN CONCAT('            ', NAMA) WHEN SUB_INDEX=7 THEN CONCAT('               ', NAMA) END AS NAMA,INISIAL,KODE AS KODE2,SUB_INDEX FROM MKLPSUPPLIER",
            "MKLPSUPPLIER", New String() {"Kel. Supplier", "Inisial", "Kode", "Index"}, False, New String() {"INISIAL", "SUB_INDEX"}, New Integer() {200, 100, 60, 0}, New Boolean() {True, True, True, False}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
             RefreshData(sValues(2))
             cmdTambah.Focus()
