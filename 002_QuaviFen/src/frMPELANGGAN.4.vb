@@ -257,6 +257,7 @@ Partial Public Class frMPELANGGAN
 
             Dim CnStr As New MySql.Data.MySqlClient.MySqlConnection(sConString)
             CnStr.Open()
+            Try
             ' AUTO_INCREMENT numbers the customers 1, 2, 3 in the order the INSERT's SELECT yields
             ' them. Next and Previous step through that order, not sorted by code.
             sSQL = "CREATE TEMPORARY TABLE NAVIGATION(ID INT NOT NULL AUTO_INCREMENT,KODE VARCHAR(20) NULL,PRIMARY KEY(ID))" & vbCrLf
@@ -293,10 +294,13 @@ Partial Public Class frMPELANGGAN
             End If
             sSQL = "DROP TABLE NAVIGATION"
             ExecuteSQL_Single(CnStr, sSQL)
-            CnStr.Close()
+            Finally
+                ExecuteSQL_Single(CnStr, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
+                CnStr.Close()
+            End Try
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Pesan")
         End Try
     End Sub
 
