@@ -111,7 +111,7 @@ Public Class frMSALESMAN
                 ' CABANG comes from the branch field only when bAdaToko is set; otherwise the
                 ' current sToko is stored. Quotes in name and address become backticks before
                 ' escaping.
-                sSQL = sSQL & "'" & IIf(bAdaToko, MySqlHelper.EscapeString(txtToko.Text), sToko) & "','" & MySqlHelper.EscapeString(txtKode.Text) & "','" & MySqlHelper.EscapeString(txtNama.Text.Replace("'", "`")) & "','" & MySqlHelper.EscapeString(txtAL1.Text.Replace("'", "`")) & "','" & MySqlHelper.EscapeString(txtAL2.Text.Replace("'", "`")) & "','" & MySqlHelper.EscapeString(txtTelp.Text) & "','" & MySqlHelper.EscapeString(txtGD.Text) & "'," & IIf(chkAktif.Checked, 1, 0) & ",'" & txtMarkLR.Value & "')"
+                sSQL = sSQL & "'" & IIf(bAdaToko, MySqlHelper.EscapeString(txtToko.Text), sToko) & "','" & MySqlHelper.EscapeString(txtKode.Text) & "','" & MySqlHelper.EscapeString(txtNama.Text.Replace("'", "`")) & "','" & MySqlHelper.EscapeString(txtAL1.Text.Replace("'", "`")) & "','" & MySqlHelper.EscapeString(txtAL2.Text.Replace("'", "`")) & "','" & MySqlHelper.EscapeString(txtTelp.Text) & "','" & MySqlHelper.EscapeString(txtGD.Text) & "'," & IIf(chkAktif.Checked, 1, 0) & ",'" & Convert.ToString(txtMarkLR.Value, System.Globalization.CultureInfo.InvariantCulture) & "')"
                 ExecuteSQL(sSQL)
             Else
                 sSQL = "UPDATE MSALESMAN SET " & _
@@ -122,7 +122,7 @@ Public Class frMSALESMAN
                        "TELP='" & MySqlHelper.EscapeString(txtTelp.Text) & "'," & _
                        "GD='" & MySqlHelper.EscapeString(txtGD.Text) & "'," & _
                        "AKTIF=" & IIf(chkAktif.Checked, 1, 0) & "," & _
-                       "MARK_LR='" & txtMarkLR.Value & "' " & _
+                       "MARK_LR='" & Convert.ToString(txtMarkLR.Value, System.Globalization.CultureInfo.InvariantCulture) & "' " & _
                        "WHERE KODE='" & MySqlHelper.EscapeString(txtKode.Text) & "'"
                 ExecuteSQL(sSQL)
                 ' Only the update branch needs the reset, because an insert already runs with
@@ -286,7 +286,7 @@ Public Class frMSALESMAN
         ' Only codes made entirely of digits count, so codes with letters never affect numbering.
         ' An empty table gives IFNULL 0 + 1 = 1, shown as "001"; if the highest numeric code is
         ' "041", the next is 42, shown as "042".
-        adaDs1 = GetDataSet("MSALESMAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MSALESMAN WHERE KODE REGEXP '^-?[0-9]+$'")
+        adaDs1 = GetDataSet("MSALESMAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MSALESMAN WHERE KODE REGEXP '^-?[0-9]+$'")
 
         txtKode.Text = CType(adaDs1.Tables("MSALESMAN").Rows(0).Item("KODE"), Integer).ToString("000")
 
