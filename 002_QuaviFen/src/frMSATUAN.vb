@@ -275,6 +275,7 @@ Public Class frMSATUAN
                           {True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
 
             ' The prompt query lists NAMA then KODE, so index 1 is taken as the code.
+            setTombol(True)
             RefreshData(sValues(1))
             cmdTambah.Focus()
 
