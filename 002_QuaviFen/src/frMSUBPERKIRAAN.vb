@@ -66,6 +66,7 @@ Public Class frMSUBPERKIRAAN
             If ds.Tables("MSUBPERKIRAAN").Rows.Count > 0 Then
                 txtKode.Text = ds.Tables("MSUBPERKIRAAN").Rows(0)("KODE").ToString
                 txtNama.Text = ds.Tables("MSUBPERKIRAAN").Rows(0)("NAMA").ToString
+                setTombol(True)
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
                 ' Marks the loaded record so that Simpan updates it by KODE.
@@ -203,7 +204,7 @@ Public Class frMSUBPERKIRAAN
         ' Next code is the highest all-digit KODE plus one, padded to five digits to match the
         ' field's MaxLength of 5. With 00042 as the highest, this gives 00043. On an empty table,
         ' IFNULL yields 0, so the first code is 00001.
-        ds = GetDataSet("MSUBPERKIRAAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MSUBPERKIRAAN WHERE KODE REGEXP '^-?[0-9]+$'")
+        ds = GetDataSet("MSUBPERKIRAAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MSUBPERKIRAAN WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CInt(ds.Tables("MSUBPERKIRAAN").Rows(0)("KODE")).ToString("00000")
         txtKode.Focus()
     End Sub
