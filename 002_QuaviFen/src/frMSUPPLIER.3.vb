@@ -12,6 +12,10 @@ Partial Public Class frMSUPPLIER
         Return MySqlHelper.EscapeString(If(sValue, ""))
     End Function
 
+    Private Function SqlNum(ByVal dValue As Decimal) As String
+        Return dValue.ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Private Sub SimpanData()
         Try
             If DataIsValid() = False Then Exit Sub
@@ -33,8 +37,8 @@ Partial Public Class frMSUPPLIER
                 ' HUTANG is stored as the combo index plus one, so the first item is saved as 1.
                 ' In the INSERT it is unquoted; in the UPDATE it is quoted. A new supplier is
                 ' always saved with AKTIF=1. Only the edit path reads chkAktif.
-                sSQL &= "" & cboHutang.SelectedIndex + 1 & "," & txtTerms.Value & "," & _
-                    txtDisc.Value & "," & txtKreditLimit.Value & "," & txtBatasKredit.Value & ",1,'" & _
+                sSQL &= "" & cboHutang.SelectedIndex + 1 & "," & SqlNum(txtTerms.Value) & "," & _
+                    SqlNum(txtDisc.Value) & "," & SqlNum(txtKreditLimit.Value) & "," & SqlNum(txtBatasKredit.Value) & ",1,'" & _
                     SqlText(CStr(IIf(bAdaToko, txtToko.Text, sToko))) & "')"
                 ExecuteSQL(sSQL)
             Else
@@ -42,8 +46,8 @@ Partial Public Class frMSUPPLIER
                     "',AL1='" & SqlText(txtAL1.Text.Replace("'", "`")) & "',AL2='" & SqlText(txtAL2.Text.Replace("'", "`")) & "',TELP='" & SqlText(txtTelp.Text) & "',"
                 sSQL &= "FAX='" & SqlText(txtFax.Text) & "',HP='" & SqlText(txtHP.Text) & "',EMAIL='" & SqlText(txtEmail.Text) & "',NPWP='" & SqlText(txtNPWP.Text) & "',NOSERI='" & SqlText(txtNoSeri.Text) & _
                     "',KLP='" & SqlText(txtKlp.Text) & "',HUTANG='" & cboHutang.SelectedIndex + 1 & _
-                    "',TERM=" & txtTerms.Value & ",DISC=" & txtDisc.Value & ",KREDIT_LIMIT=" & txtKreditLimit.Value & _
-                    ",BATAS_KREDIT=" & txtBatasKredit.Value & ",CABANG='" & SqlText(CStr(IIf(bAdaToko, txtToko.Text, sToko))) & "',AKTIF=" & IIf(chkAktif.Checked, 1, 0) & " "
+                    "',TERM=" & SqlNum(txtTerms.Value) & ",DISC=" & SqlNum(txtDisc.Value) & ",KREDIT_LIMIT=" & SqlNum(txtKreditLimit.Value) & _
+                    ",BATAS_KREDIT=" & SqlNum(txtBatasKredit.Value) & ",CABANG='" & SqlText(CStr(IIf(bAdaToko, txtToko.Text, sToko))) & "',AKTIF=" & IIf(chkAktif.Checked, 1, 0) & " "
                 sSQL &= "WHERE KODE='" & SqlText(txtKode.Text) & "'"
                 ExecuteSQL(sSQL)
                 ' bEdit is cleared only after the UPDATE succeeds. If it throws, the Catch leaves
