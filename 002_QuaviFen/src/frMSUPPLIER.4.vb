@@ -57,6 +57,7 @@ Partial Public Class frMSUPPLIER
                 sConnString = sConnString & "Database=" & GetSetting(sID & CL, "Database", "Database", "") & ""
                 CNX = New MySqlConnection(sConnString)
                 CNX.Open()
+                Try
                 ' The temporary table exists only on this connection, so every statement that
                 ' touches NAVIGATION must go through CNX and not the shared connection.
                 sSQL = "CREATE TEMPORARY TABLE NAVIGATION(ID INT NOT NULL AUTO_INCREMENT,KODE VARCHAR(20) NULL,PRIMARY KEY(ID))" & vbCrLf
@@ -93,10 +94,16 @@ Partial Public Class frMSUPPLIER
                 ' This refreshes the debt panel for the supplier now in txtKode. At the first or
                 ' last record that is still the same supplier.
                 ShowPopUpHutang()
-                CNX.Close()
+                Finally
+                    Try
+                        ExecuteSQL_Single(CNX, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
+                    Finally
+                        CNX.Close()
+                    End Try
+                End Try
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub cmdNext_Click(sender As Object, e As EventArgs) Handles cmdNext.Click
@@ -155,8 +162,8 @@ Partial Public Class frMSUPPLIER
             ' debt, KREDIT and DISC lower it, and T2 sums them per invoice.
             sSQL = sSQL & "SELECT A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,'' AS VOUCHER,A.SALDO AS AWAL,0 AS DEBET,0 AS KREDIT,0 AS DISC FROM THUTANGDAGANGAWAL A WHERE A.SUPP='" & MySqlHelper.EscapeString(txtKode.Text) & "' " & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
-            ' Payments against opening balances match on NO_FAKTUR alone, not on supplier.
-            sSQL = sSQL & "SELECT A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,IFNULL(C.VOUCHER,'') AS VOUCHER,0 AS AWAL,0 AS DEBET,C.BAYAR AS KREDIT,C.DISC AS DISC FROM THUTANGDAGANGAWAL A INNER JOIN TPEMBAYARANB C ON A.NO_FAKTUR=C.NO_FAKTUR INNER JOIN TPEMBAYARANA D ON C.VOUCHER=D.VOUCHER WHERE A.SUPP='" & MySqlHelper.EscapeString(txtKode.Text) & "'" & vbCrLf
+            ' Payments against opening balances match on NO_FAKTUR and supplier.
+            sSQL = sSQL & "SELECT A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,IFNULL(C.VOUCHER,'') AS VOUCHER,0 AS AWAL,0 AS DEBET,C.BAYAR AS KREDIT,C.DISC AS DISC FROM THUTANGDAGANGAWAL A INNER JOIN TPEMBAYARANB C ON A.NO_FAKTUR=C.NO_FAKTUR AND A.SUPP=C.SUPP INNER JOIN TPEMBAYARANA D ON C.VOUCHER=D.VOUCHER WHERE A.SUPP='" & MySqlHelper.EscapeString(txtKode.Text) & "'" & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
             sSQL = sSQL & "SELECT A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,'' AS VOUCHER,0 AS AWAL,A.NETTO AS DEBET,0 AS KREDIT,0 AS DISC FROM TBELIA A WHERE A.SUPP='" & MySqlHelper.EscapeString(txtKode.Text) & "' " & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
@@ -206,7 +213,7 @@ Partial Public Class frMSUPPLIER
             sSQL += "ORDER BY T3.TGL DESC" & vbCrLf
 
             daTrading = New MySqlDataAdapter(sSQL, CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             GridControl2.DataSource = dtTrading
