@@ -201,7 +201,7 @@ Public Class frMTIPEBAYAR
         Dim ds As New DataSet
         ' Only all-digit codes, with an optional leading minus, count toward the next code. An
         ' empty table gives 0 + 1, shown as "01". A largest code of 07 gives "08".
-        ds = GetDataSet("MTIPEBAYAR", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MTIPEBAYAR WHERE KODE REGEXP '^-?[0-9]+$'")
+        ds = GetDataSet("MTIPEBAYAR", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MTIPEBAYAR WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CType(ds.Tables("MTIPEBAYAR").Rows(0)("KODE"), Integer).ToString("00")
         txtKode.Focus()
     End Sub
@@ -227,7 +227,7 @@ Public Class frMTIPEBAYAR
     Private Sub cmdTabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTabel.Click
         ' The list leaves out types linked to the current user in MLOGIN_TIPEBAYAR. The query
         ' selects NAMA then KODE, so sValues(1) holds KODE.
-        If ShowPrompt("Prompt Tipe Bayar", "SELECT A.NAMA,A.KODE FROM MTIPEBAYAR A LEFT JOIN MLOGIN_TIPEBAYAR B ON A.KODE=B.KODE AND B.UID='" & EscapeSql(sUserName) & "' WHERE B.KODE IS NULL", "MTIPEBAYAR", New String() {"Kode", "Nama"}, False, New String() {}, New Integer() {300, 100}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
+        If ShowPrompt("Prompt Tipe Bayar", "SELECT A.NAMA,A.KODE FROM MTIPEBAYAR A LEFT JOIN MLOGIN_TIPEBAYAR B ON A.KODE=B.KODE AND B.UID='" & EscapeSql(sUserName) & "' WHERE B.KODE IS NULL", "MTIPEBAYAR", New String() {"Nama", "Kode"}, False, New String() {}, New Integer() {300, 100}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
             RefreshData(sValues(1))
             cmdTambah.Focus()
         End If
