@@ -37,7 +37,7 @@ Public Class frmAbout
 
     End Sub
 
-    Private Sub pictureEdit2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pictureEdit2.MouseDown
+    Private Sub pictureEdit2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pictureEdit2.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             If Not MouseIsDown Then
                 MouseIsDown = True
