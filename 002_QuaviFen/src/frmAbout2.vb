@@ -52,7 +52,7 @@ Public Class frmAbout2
     ''' <summary>
     ''' These coordinates are relative to the picture, so the saved point is in picture space.
     ''' </summary>
-    Private Sub pictureEdit2_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pictureEdit2.MouseDown
+    Private Sub pictureEdit2_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pictureEdit2.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' cek dulu status perlu di drag atau tidak
             If MouseIsDown = False Then
