@@ -484,6 +484,24 @@ Public Class StockTests
         Assert.That(f.GridView1.UpdateCurrentRow(), [Is].False)
         Assert.That(d.LastMessage, [Is].EqualTo("Masuk/Keluar tidak boleh kosong."))
     End Sub
+
+    <Test>
+    Public Sub AnAdjustmentWhoseCloseIsRefusedForAZeroLineStaysLocked()
+        Sql("INSERT INTO TADJUSTMENTSTOCKA (NO_FAKTUR,TGL,CABANG) VALUES ('ADJ-NOL',NOW(),'00')")
+        Sql("INSERT INTO TADJUSTMENTSTOCKB (NO_FAKTUR,KLP,KODE,NAMA,GD,MK,QTY,TRACKING) VALUES ('ADJ-NOL','ST','C5','Charger C5','S1','MASUK',0,2)")
+        Dim f As frmAdjustmentStock = DirectCast(App.OpenFromMenu("T20"), frmAdjustmentStock)
+        Try
+            LookUp(f.cmdTabel, "ADJ-NOL")
+            App.Click(f.cmdUbah)
+            f.Close()
+            StringAssert.Contains("tidak ada Qty", d.LastMessage)
+            Assert.That(f.IsDisposed, [Is].False)
+            Assert.That(Value("LOCKED", "BUKTI='ADJ-NOL'", "USERNAME"), [Is].EqualTo("ADMIN"))
+        Finally
+            Sql("UPDATE TADJUSTMENTSTOCKB SET QTY=1 WHERE NO_FAKTUR='ADJ-NOL'")
+            f.Close()
+        End Try
+    End Sub
 #End Region
 #Region "Stock count"
     <Test>

@@ -336,9 +336,9 @@ Partial Public Class frmAdjustmentStock
     End Sub
     Private Sub frmPersediaanAwal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
-            UNLOCKED(eJTrans.PersediaanBarang, txtFaktur.Text)
             ' The close is cancelled while any line has zero or negative quantity.
-            If Not CekQtyNol() Then e.Cancel = True
+            If Not CekQtyNol() Then e.Cancel = True : Exit Sub
+            UNLOCKED(eJTrans.PersediaanBarang, txtFaktur.Text)
         End If
     End Sub
     ''' <summary>
