@@ -306,8 +306,8 @@ Partial Public Class frmAdjustmentStock
     End Sub
 
     Private Sub GridView1_FocusedColumnChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles GridView1.FocusedColumnChanged
-        ' Any failure is skipped. If the price lookup fails, dHARGA_PersediaanAwal stays 0 and 0
-        ' is written as the price.
+        ' Any failure is skipped. If the price lookup fails, the error is shown and no price is
+        ' written.
         On Error Resume Next
         Dim sSQL As String
         Dim dsHarga As DataSet
@@ -338,9 +338,15 @@ Partial Public Class frmAdjustmentStock
                     sSQL = "SELECT A.TGL,B.HARGA FROM TBELIA A INNER JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR " &
                            "WHERE B.KLP='" & SqlStr(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString) & "' AND B.KODE='" & SqlStr(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString) & "' " &
                            "ORDER BY A.TGL DESC LIMIT 1"
+                    Err.Clear()
                     dsHarga = New DataSet
                     dsHarga = GetDataSet("HARGA", sSQL)
                     If dsHarga.Tables("HARGA").Rows.Count > 0 Then dHARGA_PersediaanAwal = dsHarga.Tables("HARGA").Rows(0).Item("HARGA")
+                    If Err.Number <> 0 Then
+                        MsgBox(Err.Description, MsgBoxStyle.Information, "Pesan")
+                        Err.Clear()
+                        Exit Sub
+                    End If
                     GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.ColumnByFieldName("HARGA"), dHARGA_PersediaanAwal)
                 Else
                     GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.ColumnByFieldName("HARGA"), "0")
