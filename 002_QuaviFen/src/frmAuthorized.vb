@@ -180,7 +180,7 @@ Public Class frmAuthorized
 
             result = ""
             For i = 1 To 9
-                Dim index As Integer = RandomIndex(8)
+                Dim index As Integer = RandomIndex(chars.Length)
                 builder.Append(chars.Substring(index, 1))
                 result = result & chars.Substring(index, 1)
             Next
