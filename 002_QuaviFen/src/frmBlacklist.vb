@@ -16,7 +16,7 @@ Public Class frmBlacklist
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -39,7 +39,7 @@ Public Class frmBlacklist
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
             RefreshGrid()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
