@@ -203,9 +203,9 @@ Public Class frmCabang
 
         Dim MyData As New DataSet
         ' Takes the highest all-digit KODE plus one, so codes with letters are ignored. With "01",
-        ' "07" and "AB" stored, MAX gives "07" and the next code is 8. An empty table gives 0+1 =
+        ' "07" and "AB" stored, MAX gives 7 and the next code is 8. An empty table gives 0+1 =
         ' 1.
-        MyData = GetDataSet("MCABANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MCABANG WHERE KODE REGEXP '^-?[0-9]+$'")
+        MyData = GetDataSet("MCABANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MCABANG WHERE KODE REGEXP '^-?[0-9]+$'")
         ' "00" pads to two digits, so 8 becomes "08". Past 99 the code shows three digits, for
         ' example "100".
         txtKode.Text = CInt(MyData.Tables("MCABANG").Rows(0).Item("KODE")).ToString("00")
