@@ -59,7 +59,11 @@ Public Class frmCekHargaBarcode
                 ' screen.
                 txtCari.Text = ""
             Catch ex As Exception
-
+                txtNama.Text = ""
+                txtHJual.Value = 0
+                PictureEdit1.Image = Nothing
+                txtCari.Text = ""
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub
