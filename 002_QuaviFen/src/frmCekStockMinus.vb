@@ -253,9 +253,9 @@ Public Class frmCekStockMinus
             ' The per-document pass compares each B row's QTY with the number of C rows whose
             ' RECNUM_BARANG equals that row's RECNUM. Example: RECNUM 15 with QTY 2 and one
             ' matching C row is reported as 2 against 1.
-            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TPERSEDIAANAWALB ORDER BY RECNUM"
+            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TPERSEDIAANAWALB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
@@ -294,9 +294,9 @@ Public Class frmCekStockMinus
     End Sub
     Private Sub CekDetailPembelian(ByVal sProses As String)
         Try
-            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TBELIB ORDER BY RECNUM"
+            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TBELIB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
@@ -333,9 +333,9 @@ Public Class frmCekStockMinus
     End Sub
     Private Sub CekDetailReturJual(ByVal sProses As String)
         Try
-            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TRETURJUALB ORDER BY RECNUM"
+            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TRETURJUALB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
@@ -371,9 +371,9 @@ Public Class frmCekStockMinus
     End Sub
     Private Sub CekDetailTerimaRetur(ByVal sProses As String)
         Try
-            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TTERIMARETURB ORDER BY RECNUM"
+            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TTERIMARETURB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
@@ -411,9 +411,9 @@ Public Class frmCekStockMinus
     End Sub
     Private Sub CekDetailPenjualan(ByVal sProses As String)
         Try
-            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TJUALB ORDER BY RECNUM"
+            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TJUALB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
@@ -450,9 +450,9 @@ Public Class frmCekStockMinus
     End Sub
     Private Sub CekDetailReturBeli(ByVal sProses As String)
         Try
-            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TRETURBELIB ORDER BY RECNUM"
+            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TRETURBELIB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
@@ -489,9 +489,9 @@ Public Class frmCekStockMinus
     End Sub
     Private Sub CekDetailGantiRetur(ByVal sProses As String)
         Try
-            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TGANTIRETURB ORDER BY RECNUM"
+            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TGANTIRETURB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
@@ -530,9 +530,9 @@ Public Class frmCekStockMinus
         Try
             ' NO_NOTA is aliased to NO_FAKTUR so the loop below reads the same column name as the
             ' other transaction types.
-            sSQL = "SELECT NO_NOTA AS  NO_FAKTUR,QTY,RECNUM FROM TTRANSFERGUDANGB ORDER BY RECNUM"
+            sSQL = "SELECT NO_NOTA AS  NO_FAKTUR,QTY,RECNUM FROM TTRANSFERGUDANGB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
@@ -569,9 +569,9 @@ Public Class frmCekStockMinus
     End Sub
     Private Sub CekDetailAdjustmentStock(ByVal sProses As String)
         Try
-            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TADJUSTMENTSTOCKB ORDER BY RECNUM"
+            sSQL = "SELECT NO_FAKTUR,QTY,RECNUM FROM TADJUSTMENTSTOCKB WHERE KLP=@p0 AND KODE=@p1 ORDER BY RECNUM"
             Dim dsBr As New DataSet
-            dsBr = GetDataSet("BARANG", sSQL)
+            dsBr = GetDataSetParam("BARANG", sSQL, txtKlpBarang.Text, txtKodeBarang.Text)
             If dsBr.Tables("BARANG").Rows.Count > 0 Then
                 For i As Integer = 0 To dsBr.Tables("BARANG").Rows.Count - 1
                     Dim sNoFaktur As String = dsBr.Tables("BARANG").Rows(i)("NO_FAKTUR").ToString
