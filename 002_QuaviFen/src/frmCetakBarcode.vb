@@ -203,7 +203,7 @@ Public Class frmCetakBarcode
         Dim sKODE As String = GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "KODE_BRG").ToString
         Dim sRECNUM As String = GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "RECNUM").ToString
 
-        Dim dQTY As Double = GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "QTY")
+        Dim dQTY As Double = Val(Convert.ToString(GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "QTY")))
         'Update cell value to databases
         SaveGridData()
     End Sub
@@ -228,15 +228,15 @@ Public Class frmCetakBarcode
     ''' Expands each checked item into QTY identical rows, so the report prints one label per row.
     ''' Every copy keeps QTY itself, so a rerun folds the copies back into one group and rewrites
     ''' the same count. For example, QTY 3 gives 3 rows, and printing again still gives 3, not 9.
-    ''' Neither the select nor the delete filters on KODE, so checked rows of every list are
-    ''' rewritten, and they take the KODE, KET, NAMA, BARCODE and HARGA of the first row found.
+    ''' The select, the lookup and the delete are limited to the current list's KODE, so only its
+    ''' checked rows are rewritten, and they take the KET, NAMA, BARCODE and HARGA of the first row found.
     ''' </summary>
     Private Sub InsertData()
         Try
-            sSQL = "SELECT KODE,KLP_BRG,KODE_BRG,QTY FROM MBARCODE WHERE CENTANG=1 " & _
+            sSQL = "SELECT KODE,KLP_BRG,KODE_BRG,QTY FROM MBARCODE WHERE CENTANG=1 AND KODE=@p0 " & _
                    "GROUP BY KODE,KLP_BRG,KODE_BRG,QTY"
             Dim DS As New DataSet
-            DS = GetDataSet("MBARCODE", sSQL)
+            DS = GetDataSetParam("MBARCODE", sSQL, txtKode.Text)
 
             If DS.Tables("MBARCODE").Rows.Count > 0 Then
                 frmProgress.Show()
@@ -256,7 +256,7 @@ Public Class frmCetakBarcode
                     Dim dHARGA As Double = 0
 
 
-                    Dim dsISI As DataSet = GetDataSet("ISI", "SELECT * FROM MBARCODE WHERE KLP_BRG='" & SqlText(sKLP) & "' AND KODE_BRG='" & SqlText(sKODE) & "'")
+                    Dim dsISI As DataSet = GetDataSetParam("ISI", "SELECT * FROM MBARCODE WHERE KODE=@p0 AND KLP_BRG='" & SqlText(sKLP) & "' AND KODE_BRG='" & SqlText(sKODE) & "'", txtKode.Text)
                     If dsISI.Tables("ISI").Rows.Count > 0 Then
                         dKODE = dsISI.Tables("ISI").Rows(0).Item("KODE").ToString
                         dKET = dsISI.Tables("ISI").Rows(0).Item("KET").ToString
@@ -266,7 +266,7 @@ Public Class frmCetakBarcode
 
                         ' The delete must come before the inserts so the item ends with exactly
                         ' QTY rows, not QTY plus the old ones.
-                        ExecuteSQL("DELETE FROM MBARCODE WHERE KLP_BRG='" & SqlText(sKLP) & "' AND KODE_BRG='" & SqlText(sKODE) & "'")
+                        ExecuteSQLParam("DELETE FROM MBARCODE WHERE KODE=@p0 AND KLP_BRG='" & SqlText(sKLP) & "' AND KODE_BRG='" & SqlText(sKODE) & "'", txtKode.Text)
 
 
                         ' A fractional QTY is truncated: 2.5 gives copies 1 and 2. A QTY of 0 or
@@ -289,7 +289,8 @@ Public Class frmCetakBarcode
             End If
 
         Catch ex As Exception
-
+            frmProgress.Close()
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -623,10 +624,10 @@ Public Class frmCetakBarcode
                         End If
                     End If
 
-                    sSQL = "INSERT INTO MBARCODE(KODE,KET,NAMA,BARCODE,HARGA,CENTANG,QTY) VALUES ("
-                    sSQL += "'" & SqlText(txtKode.Text) & "','" & SqlText(txtNamaKlp.Text) & "','" & SqlText(DS.Tables("MBARANG").Rows(i).Item("NAMA").ToString) & "',"
-                    sSQL += "'" & SqlText(sBARCODE) & "'," & CDbl(DS.Tables("MBARANG").Rows(i).Item("JUAL")) & ",0,1)"
-                    ExecuteSQL(sSQL)
+                    sSQL = "INSERT INTO MBARCODE(KODE,KET,NAMA,BARCODE,HARGA,KLP_BRG,KODE_BRG,CENTANG,QTY) VALUES ("
+                    sSQL += "'" & SqlText(txtKode.Text) & "','" & SqlText(txtNama.Text) & "','" & SqlText(DS.Tables("MBARANG").Rows(i).Item("NAMA").ToString) & "',"
+                    sSQL += "'" & SqlText(sBARCODE) & "'," & CDbl(DS.Tables("MBARANG").Rows(i).Item("JUAL")) & ",@p0,@p1,0,1)"
+                    ExecuteSQLParam(sSQL, DS.Tables("MBARANG").Rows(i).Item("KLP").ToString, DS.Tables("MBARANG").Rows(i).Item("KODE").ToString)
 
                     ' Shows the rows still to go, counting down from the total to 1.
                     frmProgress.lblInfo.Text = DS.Tables("MBARANG").Rows.Count - i
@@ -782,12 +783,12 @@ Public Class frmCetakBarcode
         End If
     End Sub
     ''' <summary>
-    ''' This UPDATE has no WHERE, so it sets CENTANG on every row of MBARCODE across all lists, not
-    ''' just the one on screen.
+    ''' This UPDATE is limited by KODE, so it sets CENTANG only on the rows of the list on
+    ''' screen.
     ''' </summary>
     Private Sub CheckEdit1_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckEdit1.CheckedChanged
-        sSQL = "UPDATE MBARCODE SET CENTANG='" & IIf(CheckEdit1.Checked, "1", "0") & "' "
-        ExecuteSQL(sSQL)
+        sSQL = "UPDATE MBARCODE SET CENTANG='" & IIf(CheckEdit1.Checked, "1", "0") & "' WHERE KODE=@p0 "
+        ExecuteSQLParam(sSQL, txtKode.Text)
         RefreshGrid(CBool(txtKode.Text))
     End Sub
     ''' <summary>
@@ -795,7 +796,12 @@ Public Class frmCetakBarcode
     ''' </summary>
     Private Sub SimpleButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton8.Click
         If txtKode.Text = "" Then Exit Sub
-        Call InsertData()
+        Try
+            Call InsertData()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+            Exit Sub
+        End Try
 
         Dim sSRW As String = ""
         ' The report filter uses bracketed field names and doubles quotes itself, because it is a
