@@ -80,7 +80,7 @@ Public Class frmDaftarImeiBeliGrid
                 Dim sTemp = GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim ds As New DataSet
                 ds = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sTemp) & "%'")
-                If ds.Tables("MKLPBARANG").Rows.Count > 0 Then
+                If sTemp <> "" AndAlso ds.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL &= " AND B.KLP IN ( "
                     For i As Integer = 0 To ds.Tables("MKLPBARANG").Rows.Count - 1
                         sSQL &= "'" & ds.Tables("MKLPBARANG").Rows(i)("KODE") & "'"
@@ -89,6 +89,9 @@ Public Class frmDaftarImeiBeliGrid
                         End If
                     Next
                     sSQL &= ")" & vbCrLf
+                Else
+                    sSQL &= " AND B.KLP = @klp " & vbCrLf
+                    params.Add(New MySqlParameter("@klp", txtKlpBarang.Text))
                 End If
             End If
             ' A "%" in the "from" P/N turns it into a LIKE pattern. In the range case the "to" P/N
@@ -126,7 +129,7 @@ Public Class frmDaftarImeiBeliGrid
             sSQL += "ORDER BY B.NAMA "
             daRetail = New MySqlDataAdapter(sSQL, CN)
             daRetail.SelectCommand.Parameters.AddRange(params.ToArray())
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             ' A new DataTable is built on every run and replaces the grid's data source, so no
             ' rows carry over between searches.
             dtRetail = New DataTable
@@ -212,6 +215,7 @@ Public Class frmDaftarImeiBeliGrid
 
     Private Sub txtFaktur_s_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtFaktur_s.KeyDown
         If e.KeyCode = Keys.Enter Then
+            dtTgl_d.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt Faktur", "SELECT A.NO_FAKTUR,A.REF,A.TGL,B.NAMA,A.NETTO FROM TBELIA A INNER JOIN MSUPPLIER B ON A.SUPP=B.KODE " & IIf(Not bAdaToko, "", "WHERE A.TOKO='" & sToko & "' "), "TBELIA", {"No. Faktur", "Ref", "Tanggal", "Supplier", "Netto"}, IIf(Not bAdaToko, False, True), {"TGL DESC", "NO_FAKTUR DESC"}, {150, 100, 100, 200, 100}, {True, True, True, True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
                 txtFaktur_s.Text = sValues(0)
@@ -322,7 +326,7 @@ Public Class frmDaftarImeiBeliGrid
             End If
         End If
         If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", {"Kode", "Daftar Gudang"}, True, {"KODE"}, {100, 230}, {True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-            txtGD.Text = sValues(0)
+            txtGD.Text = sValues(2)
         End If
     End Sub
 
@@ -344,7 +348,7 @@ Public Class frmDaftarImeiBeliGrid
                 End If
             End If
             If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", {"Kode", "Daftar Gudang"}, True, {"KODE"}, {100, 230}, {True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-                txtGD.Text = sValues(0)
+                txtGD.Text = sValues(2)
             End If
         End If
     End Sub
