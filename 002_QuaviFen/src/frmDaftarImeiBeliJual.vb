@@ -23,9 +23,6 @@ Public Class frmDaftarImeiBeliJual
 
     Private Sub PROSES()
         frmProgress2.Show()
-        ' The work table is shared and keyed by UID. Only this user's earlier result is cleared,
-        ' so other users' reports are left alone.
-        ExecuteSQL("DELETE FROM LDAFTARIMEI_BELI_JUAL WHERE UID='" & sUserName & "'")
 
         ' This check applies only on a single-branch setup with MSYSTEM.MLOGIN_GD = "0" and a user
         ' other than ADMINISTRATOR. The chosen warehouse passes if the user has a row for it or a
@@ -36,6 +33,7 @@ Public Class frmDaftarImeiBeliJual
                     If sUserName.ToUpper <> "ADMINISTRATOR" Then
                         If bValidFieldValue("MLOGIN_GD", "UID='" & sUserName & "' AND GD='" & MySqlHelper.EscapeString(txtGD.Text) & "'") = False Then
                             If bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & sUserName & "'") = False Then
+                                frmProgress2.Close()
                                 MsgBox("Gudang tidak terdaftar untuk user '" & sUserName & "'", MsgBoxStyle.Information, "Perhatian")
                                 txtGD.Focus()
                                 Exit Sub
@@ -45,6 +43,10 @@ Public Class frmDaftarImeiBeliJual
                 End If
             End If
         End If
+
+        ' The work table is shared and keyed by UID. Only this user's earlier result is cleared,
+        ' so other users' reports are left alone.
+        ExecuteSQL("DELETE FROM LDAFTARIMEI_BELI_JUAL WHERE UID='" & sUserName & "'")
 
         ' SORT joins invoice, dd/mm/yyyy date and supplier name, e.g. "<faktur> - 05/03/2024 -
         ' <supplier>". The grid groups and sorts on this field, so one group header is shown per
@@ -87,7 +89,7 @@ PROSES_LANJUT2:
                 Dim rsx As New DataSet
                 rsx = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInis) & "%'")
                 If rsx.Tables("MKLPBARANG").Rows.Count > 0 Then
-                    sSQL = sSQL + " AND A.KLP IN ( "
+                    sSQL = sSQL + " AND B.KLP IN ( "
                     For i As Integer = 0 To rsx.Tables("MKLPBARANG").Rows.Count - 1
                         sSQL = sSQL & "'" & MySqlHelper.EscapeString(rsx.Tables("MKLPBARANG").Rows(i).Item("KODE").ToString) & "'"
                         ' A comma goes after every code except the last, giving e.g. IN
