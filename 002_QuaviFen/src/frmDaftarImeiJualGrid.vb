@@ -397,7 +397,7 @@ lanjut2:
         If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", New String() {"Kode", "Daftar Gudang"},
                   True, New String() {"KODE"}, New Integer() {100, 230},
                    New Boolean() {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
-            txtGD.Text = sValues(0)
+            txtGD.Text = sValues(2)
         End If
     End Sub
 
@@ -423,7 +423,7 @@ lanjut2:
             If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", New String() {"Kode", "Daftar Gudang"},
                       True, New String() {"KODE"}, New Integer() {100, 230},
                        New Boolean() {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
-                txtGD.Text = sValues(0)
+                txtGD.Text = sValues(2)
             End If
         End If
     End Sub
