@@ -10,6 +10,13 @@ Public Class frmDiscTransaksi
         Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(sValue)
     End Function
 
+    Private Function NilaiDbl(ByVal oValue As Object) As Double
+        If oValue Is Nothing OrElse IsDBNull(oValue) Then Return 0
+        Dim dHasil As Double
+        If Double.TryParse(oValue.ToString, dHasil) Then Return dHasil
+        Return 0
+    End Function
+
     ''' <summary>
     ''' Loads the three discount pairs for one line, picking the table from ModulGlobal.JFormDisc.
     ''' If no row matches or any error occurs, the fields stay at the zeros set below.
@@ -47,12 +54,12 @@ Public Class frmDiscTransaksi
             Dim oDs As New DataSet
             oDs = GetDataSet("DISC", sSQL)
             If oDs.Tables("DISC").Rows.Count > 0 Then
-                txtDiscPersen.Value = CDbl(oDs.Tables("DISC").Rows(0).Item("DISC1"))
-                txtDisc.Value = CDbl(oDs.Tables("DISC").Rows(0).Item("NILAI_DISC1"))
-                txtDiscPersen2.Value = CDbl(oDs.Tables("DISC").Rows(0).Item("DISC2"))
-                txtDisc2.Value = CDbl(oDs.Tables("DISC").Rows(0).Item("NILAI_DISC2"))
-                txtDiscPersen3.Value = CDbl(oDs.Tables("DISC").Rows(0).Item("DISC3"))
-                txtDisc3.Value = CDbl(oDs.Tables("DISC").Rows(0).Item("NILAI_DISC3"))
+                txtDiscPersen.Value = NilaiDbl(oDs.Tables("DISC").Rows(0).Item("DISC1"))
+                txtDisc.Value = NilaiDbl(oDs.Tables("DISC").Rows(0).Item("NILAI_DISC1"))
+                txtDiscPersen2.Value = NilaiDbl(oDs.Tables("DISC").Rows(0).Item("DISC2"))
+                txtDisc2.Value = NilaiDbl(oDs.Tables("DISC").Rows(0).Item("NILAI_DISC2"))
+                txtDiscPersen3.Value = NilaiDbl(oDs.Tables("DISC").Rows(0).Item("DISC3"))
+                txtDisc3.Value = NilaiDbl(oDs.Tables("DISC").Rows(0).Item("NILAI_DISC3"))
             End If
             ' The total comes only from the stored amounts, not from the percentages, so these
             ' amounts must already be per unit.
