@@ -397,6 +397,35 @@ Public Class SalesTests
         Assert.That(dDialogs.Messages, Has.Some.StartsWith("Persedian tidak mencukupi."))
         Assert.That(Value("SELECT CONCAT(QTY,'=',TOTAL_GRID) FROM TPOSB WHERE INV='" & sInv & "'"), [Is].EqualTo("4=200000"))
     End Sub
+    <Test>
+    Public Sub PosItemEditBelowCostAndMinimumIsSavedAfterOneAuthorization()
+        ' A cable of its own, bought at 40,000 and sold at no less than 45,000, by a cashier.
+        Sql("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,BARCODE,TRACKING,SATUAN,HJUAL,HJUAL2,HJUAL3,HBELI,MIN_JUAL,AKTIF) VALUES('SLS','00003','Kabel Data','KD-1','899003','2','PCS',50000,50000,50000,40000,45000,1)")
+        Sql("INSERT INTO TPERSEDIAANAWALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,SISA_T2,INPOS) VALUES('SAW-1','SLS','00003',2,'Kabel Data','SG1',5,40000,200000,5,'2000010003')")
+        Sql("CALL sp_HitungStock('00','SLS','00003')")
+        ModulGlobal.iLevelUser = "KASIR"
+        Dim f As frmPOS = DirectCast(App.OpenFromMenu("BarButtonItem80"), frmPOS)
+        App.Click(f.cmdTambah)
+        Dim sInv As String = f.LabelControl6.Text
+        App.TypeInto(f.txtBarcode, "899003")
+        App.PressKey(f.txtBarcode, Keys.Enter)
+        dDialogs.OnDialog(Of frmAuthorized)(Sub(a)
+                                                a.txtPassword.Text = "admin"
+                                                a.SimpleButton2.PerformClick()
+                                            End Sub)
+        dDialogs.OnDialog(Of frmEditPOS)(Sub(d)
+                                             App.TypeInto(d.txtHarga, "30000")
+                                             App.Click(d.SimpleButton1)
+                                             App.Click(d.SimpleButton1)
+                                             If d.Visible Then d.Close()
+                                         End Sub)
+        f.GridView1.FocusedRowHandle = 0
+        f.GridView1.FocusedColumn = f.GridColumn4
+        f.grdGrid.Controls.OfType(Of DataGridView)().First().BeginEdit(True)
+        Dim ed As DevExpress.XtraEditors.ButtonEdit = DirectCast(f.GridView1.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+        Assert.That(Value("SELECT HARGA FROM TPOSB WHERE INV='" & sInv & "'"), [Is].EqualTo("30000"))
+    End Sub
     ' ---- sales return (frmReturPenjualan) ----------------------------------------------------------
 
     <Test>

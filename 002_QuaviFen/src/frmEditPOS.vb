@@ -77,6 +77,7 @@ Public Class frmEditPOS
         Try
 
             'if user input dibawah harga HPP maka authorized
+            Dim bAuthAwal As Boolean = bAuthorized
             Dim dHPP As Double = CELLULAR.GetFieldValue("MBARANG", "KLP='" & SqlText(txtKlp.Text) & "' AND KODE='" & SqlText(txtKode.Text) & "'", "HBELI", "")
             If dHPP > Convert.ToDouble(txtHarga.Value) Then
                 Dim bAuthAdmin(2) As Boolean
@@ -114,7 +115,7 @@ Public Class frmEditPOS
                 If CELLULAR.GetFieldValue("MSYSTEM", "", "AUTHORIZED2", "").ToString.ToUpper <> "" Then bAuthAdmin(1) = iLevelUser.ToUpper = CELLULAR.GetFieldValue("MSYSTEM", "", "AUTHORIZED2", "").ToString.ToUpper
                 If CELLULAR.GetFieldValue("MSYSTEM", "", "AUTHORIZED3", "").ToString.ToUpper <> "" Then bAuthAdmin(2) = iLevelUser.ToUpper = CELLULAR.GetFieldValue("MSYSTEM", "", "AUTHORIZED3", "").ToString.ToUpper
                 If Not bAuthAdmin(0) And Not bAuthAdmin(1) And Not bAuthAdmin(2) Then
-                    If Not bAuthorized Then
+                    If Not bAuthorized And Not bAuthAwal Then
                         ' Unlike the cost check, this check exempts only the ADMINISTRATOR user
                         ' name, not the ADMIN level.
                         If sUserName.ToUpper <> "ADMINISTRATOR" Then
@@ -152,10 +153,10 @@ Public Class frmEditPOS
             Dim dHPP_T2 As Double = ProsesHPP_T2(Convert.ToDouble(txtQty.Value), txtKlp.Text, txtKode.Text)
 
 
-            CELLULAR.sSQL = "UPDATE TPOSB SET QTY=" & txtQty.Value & "," &
-                    "HARGA=" & txtHarga.Value & "," &
-                    "TOTAL_GRID=" & txtTotal.Value & "," &
-                    "HPP_T2='" & dHPP_T2 & "' " &
+            CELLULAR.sSQL = "UPDATE TPOSB SET QTY=" & Convert.ToDecimal(txtQty.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                    "HARGA=" & Convert.ToDecimal(txtHarga.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                    "TOTAL_GRID=" & Convert.ToDecimal(txtTotal.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                    "HPP_T2='" & dHPP_T2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' " &
                     "WHERE ID='" & SqlText(Me.sEditPOS.ID) & "'"
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
 
