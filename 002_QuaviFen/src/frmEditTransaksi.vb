@@ -154,14 +154,14 @@ Public Class frmEditTransaksi
             Case sForm.TREFUNDBELIB, sForm.TREFUNDJUALB
                 ' HARGA receives the new price from txtDisc, and HARGA_LAMA receives the old one.
                 ' Refund tables are keyed by NO_NOTA, not NO_FAKTUR.
-                sSQL = "UPDATE " & sEditForm.ToString & " SET HARGA_LAMA=" & txtHarga.Value & ",HARGA=" & txtDisc.Value & ",TOTAL=" & txtTotal.Value & " WHERE NO_NOTA='" & SqlText(sEdit.FAKTUR) & "' AND RECNUM='" & SqlText(sEdit.RECNUM) & "' "
+                sSQL = "UPDATE " & sEditForm.ToString & " SET HARGA_LAMA=" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HARGA=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_NOTA='" & SqlText(sEdit.FAKTUR) & "' AND RECNUM='" & SqlText(sEdit.RECNUM) & "' "
                 ExecuteSQL(sSQL)
             Case sForm.TTRANSFERGUDANGB
                 ' Transfers carry no discount, so both discount columns are forced to zero.
                 sSQL = "UPDATE " & sEditForm.ToString & " SET HARGA=" & txtHarga.Value & ",DISC=0,NILAI_DISC=0,TOTAL=" & txtTotal.Value & " WHERE NO_NOTA='" & SqlText(sEdit.FAKTUR) & "' AND RECNUM='" & SqlText(sEdit.RECNUM) & "' "
                 ExecuteSQL(sSQL)
             Case Else
-                sSQL = "UPDATE " & sEditForm.ToString & " SET HARGA=" & txtHarga.Value & ",DISC=" & txtDisc.Value & ",NILAI_DISC=" & txtNilaiDisc.Value & ",TOTAL=" & txtTotal.Value & " WHERE NO_FAKTUR='" & SqlText(sEdit.FAKTUR) & "' AND RECNUM='" & SqlText(sEdit.RECNUM) & "' "
+                sSQL = "UPDATE " & sEditForm.ToString & " SET HARGA=" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=" & txtNilaiDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & SqlText(sEdit.FAKTUR) & "' AND RECNUM='" & SqlText(sEdit.RECNUM) & "' "
                 ExecuteSQL(sSQL)
         End Select
         txtHarga.Focus()
