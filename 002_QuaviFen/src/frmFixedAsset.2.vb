@@ -90,7 +90,9 @@ Partial Public Class frmFixedAsset
         txtNamaToko.Text = ""
         txtToko.Text = ""
         txtACCBiaya.Text = ""
+        txtBagianBiaya.Text = ""
         txtACCAkum.Text = ""
+        txtBagianAkum.Text = ""
 
         dtTgl.Text = ""
         txtNilaiPerolehan.Value = 0
@@ -166,7 +168,7 @@ Partial Public Class frmFixedAsset
             ' Each call builds a new adapter and table, so any unsaved grid edits are dropped.
             daTrading = New MySqlDataAdapter("SELECT * FROM TFIXEDULANGB WHERE KODE=@KODE", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@KODE", If(sKey, ""))
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
 
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
