@@ -199,6 +199,8 @@ Partial Public Class frmFixedAsset
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.FixedAsset, txtKodeAktiva.Text)
@@ -206,9 +208,9 @@ Partial Public Class frmFixedAsset
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
 
     Private Sub frmFixedAsset_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -376,6 +378,7 @@ Partial Public Class frmFixedAsset
     Private Sub cmdHapus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHapus.Click
         If LockTransaksi(8, txtKodeAktiva.Text, dtTgl.DateTime, True, False) = True Then Exit Sub
         If cekPermission(iLevelUser, "GL-T2", eTipeProses.Delete, "") = False Then Exit Sub
+        If bFakturLocked(eJTrans.FixedAsset, txtKodeAktiva.Text) = True Then Exit Sub
         ' Two confirmations are required before anything is deleted.
         If MsgBox("KODE '" & txtKodeAktiva.Text & "' akan di hapus?", vbQuestion + vbYesNo, "Perhatian") = vbYes Then
             If MsgBox("Anda yakin ingin menghapus data di atas?", vbQuestion + vbYesNo, "Perhatian") = vbYes Then
