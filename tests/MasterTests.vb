@@ -767,6 +767,9 @@ Public Class MasterTests
                                                f.txtKlpBarang.Text = "905"
                                                f.txtKodeBarang.Text = "00001"
                                                Assert.That(f.txtNamaBarang.Text, [Is].EqualTo("POWERBANK"))
+                                               f.txtKlpGanti.Text = "999"
+                                               f.SimpleButton2.PerformClick()
+                                               Assert.That(dlg.LastMessage, [Is].EqualTo("Cari Kelompok ganti dahulu"), "a group that is not in the master")
                                                f.txtKlpGanti.Text = "906"
                                                Assert.That(f.txtKodeGanti.Text, [Is].EqualTo("00002"), "the next free code in the new group")
                                                f.SimpleButton2.PerformClick()

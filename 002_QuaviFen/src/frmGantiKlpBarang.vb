@@ -151,7 +151,7 @@ Public Class frmGantiKlpBarang
             MsgBox("Cari barang yang ingin diganti kelompoknya dahulu", vbInformation, "Error")
             txtKodeBarang.Focus()
         Else
-            If txtKlpGanti.Text = "" Then
+            If txtKlpGanti.Text = "" Or txtKodeGanti.Text = "" Then
                 MsgBox("Cari Kelompok ganti dahulu", vbInformation, "Error")
                 txtKlpGanti.Focus()
             Else
@@ -245,7 +245,7 @@ Public Class frmGantiKlpBarang
             ' Example: numeric codes 00007 and 00012 plus a code A001 give 12 + 1 = 13, shown as
             ' "00013". A group with no numeric codes gives IFNULL 0 + 1 = 1, shown as "00001".
             ' Codes that start with a minus sign also match the pattern.
-            dsKode = GetDataSet("MBARANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MBARANG WHERE KLP='" & EscapeSql(txtKlpGanti.Text) & "' AND KODE REGEXP '^-?[0-9]+$'")
+            dsKode = GetDataSet("MBARANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MBARANG WHERE KLP='" & EscapeSql(txtKlpGanti.Text) & "' AND KODE REGEXP '^-?[0-9]+$'")
             If dsKode.Tables("MBARANG").Rows.Count > 0 Then
                 ' The "00000" format pads but never truncates, so 99999 + 1 gives the six-digit
                 ' "100000", longer than the editors' MaxLength of 5.
