@@ -163,7 +163,7 @@ Partial Public Class frmGantiRetur
                                               "WHERE NO_FAKTUR=@NO_FAKTUR " & sSearch & " " & _
                                               "ORDER BY RECNUM", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", sKey)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading
@@ -208,7 +208,7 @@ Partial Public Class frmGantiRetur
         sSQL = sSQL & "UNION ALL" & vbCrLf
         ' The line has no trailing space, so the vbCrLf that follows is what separates it from
         ' GROUP BY.
-        sSQL = sSQL & "Select DISTINCT 'Piutang' AS TIPE,A.CABANG,A.PELANGGAN,A.TGL,A.TGL AS JTGL,A.NO_NOTA AS NO_FAKTUR,A.REF,(-1 * C.HARGA_LAMA-C.HARGA) AS NETTO,SUM(IFNULL(B.DK,0)) AS BAYAR,0 AS DISC FROM TREFUNDJUALA A LEFT JOIN TREFUNDJUALB C ON A.NO_NOTA=C.NO_NOTA LEFT JOIN TNOTAKREDITB B ON A.NO_NOTA=B.NO_FAKTUR" & vbCrLf
+        sSQL = sSQL & "Select DISTINCT 'Piutang' AS TIPE,A.CABANG,A.PELANGGAN,A.TGL,A.TGL AS JTGL,A.NO_NOTA AS NO_FAKTUR,A.REF,(-1 * (C.HARGA_LAMA-C.HARGA)) AS NETTO,SUM(IFNULL(B.DK,0)) AS BAYAR,0 AS DISC FROM TREFUNDJUALA A LEFT JOIN TREFUNDJUALB C ON A.NO_NOTA=C.NO_NOTA LEFT JOIN TNOTAKREDITB B ON A.NO_NOTA=B.NO_FAKTUR" & vbCrLf
         sSQL = sSQL & "GROUP BY A.CABANG,A.PELANGGAN,A.TGL,A.NO_NOTA,A.REF,C.HARGA_LAMA,C.HARGA" & vbCrLf
 
         sSQL = sSQL & ") T2" & vbCrLf
