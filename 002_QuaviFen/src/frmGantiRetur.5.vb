@@ -140,8 +140,11 @@ Partial Public Class frmGantiRetur
     ''' </summary>
     Private Sub frmPenjualan_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text = "" Then Exit Sub
+        If Not CekQtyNol() Then
+            e.Cancel = True
+            Exit Sub
+        End If
         UNLOCKED(eJTrans.GantiRetur, txtFaktur.Text)
-        If Not CekQtyNol() Then e.Cancel = True
     End Sub
     ''' <summary>
     ''' Returns False when any item row has QTY&lt;=0 or when the query throws. Only the first
