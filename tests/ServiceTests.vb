@@ -493,6 +493,37 @@ Public Class ServiceTests
         End Using
     End Sub
     <Test>
+    Public Sub EditedReplacementLinesAreCheckedAndBooked()
+        RunSQL(
+            "DELETE FROM TGANTIRETURA WHERE NO_FAKTUR='SVGR-0B'", "DELETE FROM TGANTIRETURB WHERE NO_FAKTUR='SVGR-0B'", "DELETE FROM TGANTIRETURC WHERE NO_FAKTUR='SVGR-0B'",
+            "INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN) VALUES ('SV1','SP009','Baterai A','','2','PCS')",
+            "INSERT INTO TGANTIRETURA (NO_FAKTUR,TGL,TGL2,JTGL,PELANGGAN,SALESMAN,REF,NETTO,USER_NAME) VALUES ('SVGR-0B',NOW(),NOW(),NOW(),'VP1','V1','GR-2',1510000,'ADMIN')",
+            "INSERT INTO TGANTIRETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (47111,'SVGR-0B','SV1','SV001','HP Service A','V2',1,'UNIT',1450000,1450000,1)," &
+            "(47112,'SVGR-0B','SV1','SP009','Baterai A','V2',5,'PCS',10000,50000,2),(47113,'SVGR-0B','SV1','SP009','Baterai A','V2',1,'PCS',10000,10000,2)")
+        ModuleProject.UpdateBatasKreditPelanggan("VP1")
+        Dim dSaldo As Double = CDbl(Scalar("SELECT SALDO_PIUTANG FROM MPELANGGAN WHERE KODE='VP1'"))
+        Using d As New Dialogs()
+            Dim f As frmGantiRetur = CType(App.OpenFromMenu("T22"), frmGantiRetur)
+            StepTo(f.txtFaktur, f.cmdNext, "SVGR-0B")
+            f.cmdUbah.PerformClick()
+            f.GridView1.FocusedRowHandle = 0
+            f.GridView1.SetRowCellValue(0, "HARGA", 1550000)
+            f.GridView1.UpdateCurrentRow()
+            Assert.That(CDbl(Scalar("SELECT SALDO_PIUTANG FROM MPELANGGAN WHERE KODE='VP1'")), [Is].EqualTo(dSaldo + 100000), "a serial line's new price reaches the customer's balance: " & String.Join("|", d.Messages))
+            f.GridView1.FocusedRowHandle = 2
+            f.GridView1.SetRowCellValue(2, "QTY", 2)
+            f.GridView1.UpdateCurrentRow()
+            Assert.That(d.LastMessage, [Does].StartWith("Persedian tidak mencukupi."), "the added unit is not in stock")
+            f.GridView1.CancelUpdateCurrentRow()
+            f.GridView1.SetRowCellValue(2, "GD", "ZZ")
+            f.GridView1.UpdateCurrentRow()
+            f.GridView1.CancelUpdateCurrentRow()
+            Assert.That(Scalar("SELECT GROUP_CONCAT(CONCAT(QTY,GD) ORDER BY RECNUM) FROM TGANTIRETURB WHERE NO_FAKTUR='SVGR-0B'"), [Is].EqualTo("1V2,5V2,1V2"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+
+    <Test>
     Public Sub ServiceUnitComesBackFromTheSupplier()
         RunSQL(
             "DELETE FROM TRETURBELI2A WHERE NO_FAKTUR='SVRB-0A'", "DELETE FROM TRETURBELI2B WHERE NO_FAKTUR='SVRB-0A'", "DELETE FROM TRETURBELI2C WHERE NO_FAKTUR='SVRB-0A'", "DELETE FROM STATUS_SN WHERE SN='SVRB0001'",

@@ -68,6 +68,7 @@ Partial Public Class frmGantiRetur
                             If BELREVEX.CELLULAR.GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString() = "0" Then
                                 If BELREVEX.CELLULAR.bValidFieldValue("MLOGIN_GD", "GD='" & SqlText(View.GetRowCellValue(e.RowHandle, "GD").ToString) & "' AND UID='" & SqlText(sUserName) & "'") = False Then
                                     If BELREVEX.CELLULAR.bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & SqlText(sUserName) & "'") = False Then
+                                        e.Valid = False
                                         MsgBox("Gudang tidak terdaftar di Master User untuk user '" & sUserName & "'.", MsgBoxStyle.Information, "Pesan")
                                         GridView1.FocusedColumn = GridView1.Columns("GD")
                                         Exit Sub
@@ -75,6 +76,7 @@ Partial Public Class frmGantiRetur
                                 End If
                             Else
                                 If BELREVEX.CELLULAR.bValidFieldValue("MGUDANG", "KODE='" & SqlText(View.GetRowCellValue(e.RowHandle, "GD").ToString) & "'") = False Then
+                                    e.Valid = False
                                     MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
                                     GridView1.FocusedColumn = GridView1.Columns("GD")
                                     Exit Sub
@@ -84,6 +86,7 @@ Partial Public Class frmGantiRetur
                             ' With multiple branches the warehouse must exist in MGUDANG. When
                             ' bAdaToko is False it must also belong to branch sToko.
                             If BELREVEX.CELLULAR.bValidFieldValue("MGUDANG", "KODE='" & SqlText(View.GetRowCellValue(e.RowHandle, "GD").ToString) & "' " & IIf(bAdaToko = True, "", "AND CABANG='" & SqlText(sToko) & "'") & "") = False Then
+                                e.Valid = False
                                 MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
                                 GridView1.FocusedColumn = GridView1.Columns("GD")
                                 Exit Sub
@@ -113,7 +116,7 @@ Partial Public Class frmGantiRetur
         If GridView1.IsNewItemRow(e.RowHandle) Then
             HargaBaru = View.GetRowCellValue(e.RowHandle, "HARGA")
         Else
-            HargaBaru = CDbl(View.GetRowCellValue(e.RowHandle, "HARGA")) - CDbl(BELREVEX.CELLULAR.GetFieldValue("TGANTIRETURB", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND KLP='" & SqlText(View.GetRowCellValue(e.RowHandle, "KLP").ToString) & "' AND KODE='" & SqlText(View.GetRowCellValue(e.RowHandle, "KODE").ToString) & "'", "HARGA", ""))
+            HargaBaru = CDbl(View.GetRowCellValue(e.RowHandle, "HARGA")) - CDbl(BELREVEX.CELLULAR.GetFieldValue("TGANTIRETURB", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM='" & SqlText(View.GetRowCellValue(e.RowHandle, "RECNUM").ToString) & "'", "HARGA", ""))
         End If
 
         If BatasKreditPelanggan(txtPelanggan.Text, HargaBaru) = False Then
@@ -183,7 +186,7 @@ Partial Public Class frmGantiRetur
             ' means 3 are needed, so the row is rejected.
             If View.GetRowCellValue(e.RowHandle, "TRACKING").ToString = "2" Then
                 stock = GetStock(View.GetRowCellValue(e.RowHandle, "KLP").ToString, View.GetRowCellValue(e.RowHandle, "KODE").ToString, View.GetRowCellValue(e.RowHandle, "GD").ToString)
-                Dim oldQty As Double = BELREVEX.CELLULAR.GetFieldValue("TGANTIRETURB", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND KLP='" & SqlText(View.GetRowCellValue(e.RowHandle, "KLP").ToString) & "' AND KODE='" & SqlText(View.GetRowCellValue(e.RowHandle, "KODE").ToString) & "'", "QTY", "")
+                Dim oldQty As Double = BELREVEX.CELLULAR.GetFieldValue("TGANTIRETURB", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM='" & SqlText(View.GetRowCellValue(e.RowHandle, "RECNUM").ToString) & "'", "QTY", "")
                 NewQty = CDbl(View.GetRowCellValue(e.RowHandle, "QTY")) - oldQty
                 If (stock - NewQty) < 0 Then
                     e.Valid = False
@@ -270,6 +273,7 @@ Partial Public Class frmGantiRetur
                     BELREVEX.CELLULAR.sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TGANTIRETURC WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlText(nRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga & " "
                     BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
                 End If
+                UpdateBatasKreditPelanggan(txtPelanggan.Text)
             ElseIf nTrack = "2" Then
                 If bBaru = True Then
                     ''''''''''''''HPP'''''''''''''''''''''''
