@@ -19,12 +19,12 @@ Partial Public Class frmGantiRetur
         sSQL += "GROUP BY B.KLP,B.KODE,MBarang.NAMA,MBarang.PN,B.TRACKING,MBarang.MIN_JUAL,B.SATUAN" & vbCrLf
         sSQL += ") T1 " & vbCrLf
         sSQL += "LEFT JOIN" & vbCrLf
-        ' Replacements are totalled per KLP and KODE only, then matched back to every return row
-        ' with the same item.
-        sSQL += "(SELECT IFNULL(SUM(B.QTY),0) AS QTY,B.KLP,B.KODE FROM TGantiReturA A INNER JOIN TGantiReturB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
+        ' Replacements are totalled per KLP, KODE, TRACKING and SATUAN, then matched back to the
+        ' return row with the same item, tracking number and unit.
+        sSQL += "(SELECT IFNULL(SUM(B.QTY),0) AS QTY,B.KLP,B.KODE,B.TRACKING,B.SATUAN FROM TGantiReturA A INNER JOIN TGantiReturB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
         sSQL += "WHERE A.PELANGGAN='" & txtPelanggan.Text.Replace("\", "\\").Replace("'", "''") & "' " & vbCrLf
-        sSQL += "GROUP BY B.KLP,B.KODE " & vbCrLf
-        sSQL += ") T2 ON T1.KLP=T2.KLP AND T1.KODE=T2.KODE" & vbCrLf
+        sSQL += "GROUP BY B.KLP,B.KODE,B.TRACKING,B.SATUAN " & vbCrLf
+        sSQL += ") T2 ON T1.KLP=T2.KLP AND T1.KODE=T2.KODE AND T1.TRACKING<=>T2.TRACKING AND T1.SATUAN<=>T2.SATUAN" & vbCrLf
 
         ' The LEFT JOIN leaves T2.QTY null for items never replaced, so IFNULL counts them as 0
         ' replaced. Items with nothing left to replace are dropped.
