@@ -197,6 +197,7 @@ Partial Public Class frmGantiRetur2
 
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -378,8 +379,8 @@ Partial Public Class frmGantiRetur2
             JFormDisc = eJTrans.GantiRetur
             frm.txtFaktur.Text = txtFaktur.Text
             frm.txtBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
-            ' CDbl throws if HARGA or QTY is null. The empty Catch then ends the method without
-            ' opening the dialog.
+            ' CDbl throws if HARGA or QTY is null. The Catch then shows the error and ends the
+            ' method without opening the dialog.
             frm.txtTotal.Value = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA"))
             frm.txtQty.Value = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "QTY"))
             frm.txtRecnum.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
@@ -395,6 +396,7 @@ Partial Public Class frmGantiRetur2
 
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
