@@ -641,6 +641,27 @@ Public Class ServiceTests
         End Using
     End Sub
     <Test>
+    Public Sub NewPricesOfAReplacementKeepItsSpareParts()
+        RunSQL(
+            "DELETE FROM TGANTIRETUR2A WHERE NO_FAKTUR='SVGS-0B'", "DELETE FROM TGANTIRETUR2B WHERE NO_FAKTUR='SVGS-0B'",
+            "INSERT INTO TGANTIRETUR2A (NO_FAKTUR,TGL,TGL2,JTGL,PELANGGAN,SALESMAN,REF,NETTO,USER_NAME) VALUES ('SVGS-0B',NOW(),NOW(),NOW(),'VP1','V1','GS-2',100000,'ADMIN')",
+            "INSERT INTO TGANTIRETUR2B (RECNUM,NO_FAKTUR,SN_RETUR,KLP_RETUR,KODE_RETUR,NAMA_RETUR,GD_RETUR,HARGA_RETUR,SN,KLP,KODE,NAMA,GD,HARGA,SELISIH,TOTAL_SP,TOTAL) VALUES " &
+            "(47121,'SVGS-0B','SVGS0011','SV1','SV001','HP Service A','V2',0,'SVGS0012','SV1','SV001','HP Service A','V2',0,0,100000,100000)")
+        Using d As New Dialogs()
+            Dim f As frmGantiRetur2 = CType(App.OpenFromMenu("BarButtonItem162"), frmGantiRetur2)
+            StepTo(f.txtFaktur, f.cmdNext, "SVGS-0B")
+            f.cmdUbah.PerformClick()
+            ClickCellButton(f.grdGrid, 0, "GridColumn1")
+            Dim i As frmGantiRetur2Input = App.FindForm(Of frmGantiRetur2Input)()
+            i.SimpleButton3.PerformClick()
+            App.TypeInto(i.txtHarga2, "50000")
+            i.SimpleButton1.PerformClick()
+            f.cmdSimpan.PerformClick()
+            Assert.That(Scalar("SELECT CONCAT(B.TOTAL,'|',A.NETTO) FROM TGANTIRETUR2A A INNER JOIN TGANTIRETUR2B B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='SVGS-0B'"), [Is].EqualTo("150000|150000"), "the line's spare parts stay in its total: " & String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+    <Test>
     Public Sub SparePartsOfAReturnedDevice()
         Using d As New Dialogs()
             Dim f As frmPengembalianService = GiveBack(d, "SVSN0012", False)

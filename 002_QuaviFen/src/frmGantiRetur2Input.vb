@@ -26,6 +26,7 @@ Public Class frmGantiRetur2Input
         txtKodeGanti.Text = ""
         txtSNPengganti.Text = ""
         txtHarga2.Value = 0
+        txtHargaModal.Value = 0
 
         txtSNLama.Focus()
         Me.Close()
@@ -61,6 +62,7 @@ Public Class frmGantiRetur2Input
             txtKodeGanti.Text = ""
             txtSNPengganti.Text = ""
             txtHarga2.Value = 0
+            txtHargaModal.Value = 0
 
             txtSNLama.Focus()
             Me.Close()
@@ -311,9 +313,9 @@ Public Class frmGantiRetur2Input
             sSQL = "UPDATE TGANTIRETUR2B SET HARGA_MODAL='" & txtHargaModal.Value & "',HARGA_RETUR='" & txtHarga.Value & "',HARGA='" & txtHarga2.Value & "' WHERE RECNUM='" & SqlText(txtRecnum.Text) & "'"
             ExecuteSQL(sSQL)
 
-            ' SELISIH is recomputed from the stored HARGA and HARGA_RETUR, so it must run after
-            ' the price update above.
-            ExecuteSQL("UPDATE TGANTIRETUR2B SET SELISIH=HARGA-HARGA_RETUR WHERE RECNUM='" & SqlText(txtRecnum.Text) & "'")
+            ' SELISIH and TOTAL are recomputed from the stored HARGA and HARGA_RETUR, so this must run
+            ' after the price update above.
+            ExecuteSQL("UPDATE TGANTIRETUR2B SET SELISIH=HARGA-HARGA_RETUR,TOTAL=(HARGA-HARGA_RETUR)+TOTAL_SP WHERE RECNUM='" & SqlText(txtRecnum.Text) & "'")
 
             txtSNLama.Text = ""
             txtNoFaktur.Text = ""
@@ -341,6 +343,7 @@ Public Class frmGantiRetur2Input
     End Sub
 
     Private Sub SimpanData()
+        Dim TRANS As MySqlTransaction = Nothing
         Try
 
             If txtSNLama.Text = "" Then
@@ -467,7 +470,6 @@ Public Class frmGantiRetur2Input
 
             CON = New MySqlConnection(CONNECTION_STRING)
             CON.Open()
-            Dim TRANS As MySqlTransaction
             TRANS = CON.BeginTransaction()
             Dim bCek As Boolean = True 'untuk pengecekan dalam trsansaksi apakah ada jika ada kesalahan insert / update database
             'di awal diberikan TRUE. Jika bernilai FALSE maka akan terjadi rollback
@@ -558,6 +560,7 @@ Public Class frmGantiRetur2Input
                 txtKodeGanti.Text = ""
                 txtSNPengganti.Text = ""
                 txtHarga2.Value = 0
+                txtHargaModal.Value = 0
 
                 txtSNLama.Focus()
             Else
@@ -569,7 +572,14 @@ Public Class frmGantiRetur2Input
             frmGantiRetur2.RefreshGrid(frmGantiRetur2.txtFaktur.Text, "")
 
         Catch ex As Exception
-
+            If TRANS IsNot Nothing AndAlso CON IsNot Nothing AndAlso CON.State = ConnectionState.Open Then
+                Try
+                    TRANS.Rollback()
+                Catch
+                End Try
+                CON.Close()
+            End If
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
 
