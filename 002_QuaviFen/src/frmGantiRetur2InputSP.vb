@@ -46,7 +46,7 @@ Public Class frmGantiRetur2InputSP
             ' Parts are listed by RECNUM_SN alone, while the totals also filter on NO_FAKTUR.
             daTrading = New MySqlDataAdapter("SELECT * FROM TGANTIRETUR2C WHERE RECNUM_SN=@RECNUM_SN", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@RECNUM_SN", txtRecnum.Text)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             GridControl1.DataSource = dtTrading
@@ -103,9 +103,10 @@ Public Class frmGantiRetur2InputSP
         Dim DTS As New DataSet
         DTS = GetDataSet("HARGA", sSQL)
         If DTS.Tables("HARGA").Rows.Count > 0 Then
-            ' In this form, TOTAL is recomputed only by the Close button; closing with Escape
-            ' leaves it as it was.
+            ' TOTAL is recomputed here as well as by the Close button, so closing with Escape
+            ' keeps it in step with TOTAL_SP.
             sSQL = "UPDATE TGANTIRETUR2B SET TOTAL_SP=" & CDbl(DTS.Tables("HARGA").Rows(0)("HARGA")) &
+                ",TOTAL=(HARGA-HARGA_RETUR)+" & CDbl(DTS.Tables("HARGA").Rows(0)("HARGA")) &
                 " WHERE NO_FAKTUR='" &
                 MySqlHelper.EscapeString(frmGantiRetur2.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
             ExecuteSQL(sSQL)
