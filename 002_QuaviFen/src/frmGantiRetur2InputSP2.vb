@@ -259,9 +259,10 @@ Public Class frmGantiRetur2InputSP2
                 End If
             End If
             ' The result is True only when every check is reached. An early Exit Function, or an
-            ' exception caught below without a message, leaves it False, and nothing is saved.
+            ' exception caught below, leaves it False, and nothing is saved.
             DataIsValid = True
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
 
