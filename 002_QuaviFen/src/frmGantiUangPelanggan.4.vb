@@ -144,7 +144,7 @@ Partial Public Class frmGantiUangPelanggan
             'hitung netto
             dblT = GetFieldValue("TGANTIUANGB", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'", "IFNULL(SUM(NILAI_RETUR),0)", "")
             'DO UPDATE SQL
-            ExecuteSQL("UPDATE TGANTIUANGA SET NETTO=" & dblT & " WHERE NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'")
+            ExecuteSQL("UPDATE TGANTIUANGA SET NETTO=" & dblT.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
