@@ -40,7 +40,7 @@ Partial Public Class frmGantiUangPelanggan
                 PanelCetak.Visible = False
             ElseIf cmdTambah.Enabled Then
                 Me.Close()
-            ElseIf cmdCetak.Enabled Then
+            Else
                 Batal()
                 cmdCetak.Enabled = False
             End If
@@ -474,7 +474,7 @@ Partial Public Class frmGantiUangPelanggan
                     End If
                     If column.FieldName = "QTY" Then
                         ' QTY that is empty or below 1, such as 0.5, is set to 1.
-                        If IsDBNull(gridView.GetRowCellValue(e.RowHandle, "QTY")) Or CDbl(gridView.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
+                        If IsDBNull(gridView.GetRowCellValue(e.RowHandle, "QTY")) OrElse CDbl(gridView.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
                             gridView.SetRowCellValue(e.RowHandle, "QTY", 1)
                         End If
                     End If
