@@ -85,10 +85,10 @@ Partial Public Class frmGantiUangPelanggan
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         Dim sParamName1() As String = {"lblJudul", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         ' Both user names are cut to their first three letters and upper-cased, so creator "admin"
-        ' and current user "kasir" give ADM/KAS. Names shorter than three characters make
-        ' Substring throw. sKota reads as "<city> , <day> <month name> <year>", with the day not
+        ' and current user "kasir" give ADM/KAS. Names shorter than three characters are
+        ' used whole. sKota reads as "<city> , <day> <month name> <year>", with the day not
         ' zero-padded.
-        Dim sParamValue1() As String = {GetFieldValue("MSYSTEM", "", "JF8", "").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
+        Dim sParamValue1() As String = {GetFieldValue("MSYSTEM", "", "JF8", "").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
 
         ' This layout is always printed on half continuous form, whatever cboTipeKertas shows.
         ShowReportRibbon(Application.StartupPath & "\Report\FGantiUang.repx", "[NO_FAKTUR] = '" & txtFaktur.Text & "'", sParamName1, sParamValue1, "Print Faktur Ganti Uang Service", False, True, "", "", Nothing, Nothing, eJTrans.GantiUang, txtFaktur.Text, False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
@@ -103,7 +103,7 @@ Partial Public Class frmGantiUangPelanggan
         cmdCetak.Focus()
 
         Dim sParamName2() As String = {"sSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        Dim sParamValue2() As String = {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
+        Dim sParamValue2() As String = {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
 
         ' Paper index 0 selects half continuous form, and any other index selects full continuous
         ' form. The sSN parameter is always passed empty.
@@ -120,7 +120,7 @@ Partial Public Class frmGantiUangPelanggan
         cmdCetak.Focus()
 
         Dim sParamName2() As String = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        Dim sParamValue2() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
+        Dim sParamValue2() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
 
         Dim sParamName3() As String = {}
         Dim sParamValue3() As String = {}
@@ -139,7 +139,7 @@ Partial Public Class frmGantiUangPelanggan
         cmdCetak.Focus()
 
         Dim sParamName2() As String = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        Dim sParamValue2() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
+        Dim sParamValue2() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
 
         ShowReportRibbon(Application.StartupPath & "\Report\FRefundPenjualan.repx", "[NO_FAKTUR] = '" & sFaktur & "'", sParamName2, sParamValue2, "Print Faktur Refund Penjualan", bPrint, False, "", "", Nothing, Nothing, eJTrans.GantiUang, txtFaktur.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
         bPrint = False
@@ -148,7 +148,7 @@ Partial Public Class frmGantiUangPelanggan
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
         Dim sParamName1() As String = {"lblJudul", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        Dim sParamValue1() As String = {GetFieldValue("MSYSTEM", "", "JF8", "").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
+        Dim sParamValue1() As String = {GetFieldValue("MSYSTEM", "", "JF8", "").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TGANTIUANGA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
 
         ' This is the same call as in SimpleButton1, except that the sixth argument is True.
         ShowReportRibbon(Application.StartupPath & "\Report\FGantiUang.repx", "[NO_FAKTUR] = '" & txtFaktur.Text & "'", sParamName1, sParamValue1, "Print Faktur Ganti Uang Service", True, True, "", "", Nothing, Nothing, eJTrans.GantiUang, txtFaktur.Text, False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
@@ -383,7 +383,7 @@ Partial Public Class frmGantiUangPelanggan
             ' continue on the same row.
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
