@@ -91,9 +91,9 @@ Public Class frmGantiUangPelangganInput
         If CELLULAR.bValidFieldValue("TRETURBELI2C", "SN='" + SqlText(txtSNLama.Text) + "' AND IFNULL(IMEI_TERIMA,'')=''") Then
             sSQL = "SELECT C.SN,B.NAMA,A.NO_FAKTUR AS BUKTI,B.GD,B.HARGA,C.KERUSAKAN,B.KLP,B.KODE FROM TRETURJUAL2A A" & vbCrLf
             sSQL += "INNER JOIN TRETURJUAL2B B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
-            sSQL += "INNER JOIN TRETURJUAL2C C ON B.RECNUM=C.RECNUM_BARANG WHERE A.PELANGGAN='" & SqlText(frmGantiUangPelanggan.txtPelanggan.Text) & "' AND IFNULL(C.IMEI_GANTI,'')=''" & vbCrLf
+            sSQL += "INNER JOIN TRETURJUAL2C C ON B.RECNUM=C.RECNUM_BARANG WHERE A.PELANGGAN='" & SqlText(frmGantiUangPelanggan.txtPelanggan.Text) & "' AND IFNULL(C.IMEI_GANTI,'')='' AND C.SN=@p0" & vbCrLf
             Dim ds As New DataSet
-            ds = GetDataSet("TRETURBELI2C", sSQL)
+            ds = GetDataSetParam("TRETURBELI2C", sSQL, txtSNLama.Text)
             If ds.Tables("TRETURBELI2C").Rows.Count > 0 Then
                 txtNoFaktur.Text = ds.Tables("TRETURBELI2C").Rows(0)("BUKTI").ToString
                 txtKlpRetur.Text = ds.Tables("TRETURBELI2C").Rows(0)("KLP").ToString
@@ -160,6 +160,7 @@ Public Class frmGantiUangPelangganInput
     End Sub
 
     Private Sub SimpanData()
+        Dim trans As MySqlTransaction = Nothing
         Try
             If txtSNLama.Text = "" Then
                 MsgBox("Imei Retur tidak boleh kosong.", MsgBoxStyle.Information, "Pesan")
@@ -197,7 +198,6 @@ Public Class frmGantiUangPelangganInput
 
             CON = New MySqlConnection(CONNECTION_STRING)
             CON.Open()
-            Dim trans As MySqlTransaction
             trans = CON.BeginTransaction()
             Dim Ok As Boolean = True
             ' MK is either empty or a whole "MK='M'," assignment with its trailing comma, because
@@ -256,7 +256,14 @@ Public Class frmGantiUangPelangganInput
             frmGantiUangPelanggan.RefreshGrid(frmGantiUangPelanggan.txtFaktur.Text, "")
 
         Catch ex As Exception
-
+            If trans IsNot Nothing Then
+                Try
+                    trans.Rollback()
+                Catch
+                End Try
+                If CON IsNot Nothing Then CON.Close()
+            End If
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Pesan")
         End Try
     End Sub
 
