@@ -278,6 +278,20 @@ Public Class FinanceTests
     End Sub
 
     <Test>
+    Public Sub GeneratedCreditNoteCoversARefundNotaOfTwoLinesOnce()
+        ExecuteSQLParam("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AKTIF) VALUES ('FC1','Pelanggan FN',1)")
+        ExecuteSQLParam("INSERT INTO TREFUNDJUALA (NO_NOTA,TGL,PELANGGAN) VALUES ('RJ-FN-1',NOW(),'FC1')")
+        ExecuteSQLParam("INSERT INTO TREFUNDJUALB (NO_NOTA,QTY,HARGA_LAMA,HARGA) VALUES ('RJ-FN-1',1,20000,18500),('RJ-FN-1',1,10000,9000)")
+        Dim f = Menu(Of frmGenerateKeuangan)("T26")
+        App.Click(f.CheckEdit6)
+        App.TypeInto(f.txtTipeBayar6, "Y1")
+        App.Click(f.SimpleButton1)
+        Dim b = Baris("SELECT DK FROM TNOTAKREDITB WHERE NO_FAKTUR='RJ-FN-1'")
+        Assert.That(b.Rows.Count, [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(b.Rows(0)("DK"), [Is].EqualTo(2500))
+    End Sub
+
+    <Test>
     Public Sub HeldProfitIsKeptForTheMonth()
         Dim f = Menu(Of frmProsesLRDitahan)("BarButtonItem223")
         App.Click(f.SimpleButton1)

@@ -23,6 +23,16 @@ Public Class frmGenerateKeuangan
     End Function
 
     ''' <summary>
+    ''' Runs a voucher's detail insert. When it fails, the voucher's header in sTabelA is removed
+    ''' again, so the document stays eligible for the next run, and False is returned.
+    ''' </summary>
+    Private Function DetilTersimpan(ByVal sSQLDetil As String, ByVal sTabelA As String, ByVal sVoucher As String) As Boolean
+        If ExecuteSQLParam(sSQLDetil) >= 0 Then Return True
+        ExecuteSQLParam("DELETE FROM " & sTabelA & " WHERE CABANG=@p0 AND VOUCHER=@p1", sToko, sVoucher)
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Every ticked module is validated before any generation starts, so an empty or unknown
     ''' payment type stops the run before any insert. Ticking chkALL has already ticked all six
     ''' module boxes through its handler, so these same checks also cover the all-modules branch.
@@ -121,7 +131,7 @@ Public Class frmGenerateKeuangan
 
         ' Each module has its own Try block. An error in one module is shown in a message box and
         ' the following modules still run.
-        If chkALL.Checked = True Then
+        If chkALL.Checked = True AndAlso CheckEdit0.Checked AndAlso CheckEdit1.Checked AndAlso CheckEdit2.Checked AndAlso CheckEdit3.Checked AndAlso CheckEdit5.Checked AndAlso CheckEdit6.Checked Then
             Pembelian()
             Penjualan()
             ReturPembelian()
@@ -205,8 +215,8 @@ Public Class frmGenerateKeuangan
                     ' NETTO fills both SALDO_HUTANG and BAYAR, with DISC and BIAYA at 0, so the
                     ' whole invoice is settled. For example, NETTO 250000 gives a balance of
                     ' 250000 and a payment of 250000.
-                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TBELIA").Rows(i).Item("SUPP").ToString) & "','" & SqlText(DsData.Tables("TBELIA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TBELIA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TBELIA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar1.Text) & "'," & CDbl(DsData.Tables("TBELIA").Rows(i).Item("NETTO")) & ",0," & CDbl(DsData.Tables("TBELIA").Rows(i).Item("NETTO")) & ",0,'')" & vbCrLf
-                    ExecuteSQL(sSQL)
+                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TBELIA").Rows(i).Item("SUPP").ToString) & "','" & SqlText(DsData.Tables("TBELIA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TBELIA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TBELIA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar1.Text) & "'," & CDbl(DsData.Tables("TBELIA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0," & CDbl(DsData.Tables("TBELIA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'')" & vbCrLf
+                    If Not DetilTersimpan(sSQL, "TPembayaranA", NoVoucher) Then Continue For
 
                     ' Counted only after both inserts return, so Jumlah is the number of vouchers
                     ' fully written.
@@ -266,8 +276,8 @@ Public Class frmGenerateKeuangan
                     ExecuteSQL(sSQL)
 
                     sSQL = "INSERT INTO TPENERIMAANB(VOUCHER,PELANGGAN,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_PIUTANG,DISC,BAYAR,BIAYA,KET) VALUES" & vbCrLf
-                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TJUALA").Rows(i).Item("PELANGGAN").ToString) & "','" & SqlText(DsData.Tables("TJUALA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TJUALA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TJUALA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar2.Text) & "'," & CDbl(DsData.Tables("TJUALA").Rows(i).Item("NETTO")) & ",0," & CDbl(DsData.Tables("TJUALA").Rows(i).Item("NETTO")) & ",0,'')" & vbCrLf
-                    ExecuteSQL(sSQL)
+                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TJUALA").Rows(i).Item("PELANGGAN").ToString) & "','" & SqlText(DsData.Tables("TJUALA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TJUALA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TJUALA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar2.Text) & "'," & CDbl(DsData.Tables("TJUALA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0," & CDbl(DsData.Tables("TJUALA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'')" & vbCrLf
+                    If Not DetilTersimpan(sSQL, "TPENERIMAANA", NoVoucher) Then Continue For
 
                     Jumlah += 1
                     MemoEdit1.Text = MemoEdit1.Text & Jumlah & ". " & DsData.Tables("TJUALA").Rows(i).Item("NO_FAKTUR").ToString & "  -->  " & NoVoucher & "  :  succes" & vbCrLf
@@ -322,8 +332,8 @@ Public Class frmGenerateKeuangan
 
                     sSQL = "INSERT INTO TNotaDebetB(VOUCHER,SUPP,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_HUTANG,DK,KET) VALUES" & vbCrLf
                     ' DK receives NETTO, the same amount as SALDO_HUTANG.
-                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TRETURBELIA").Rows(i).Item("SUPP").ToString) & "','" & SqlText(DsData.Tables("TRETURBELIA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TRETURBELIA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TRETURBELIA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar3.Text) & "'," & CDbl(DsData.Tables("TRETURBELIA").Rows(i).Item("NETTO")) & "," & CDbl(DsData.Tables("TRETURBELIA").Rows(i).Item("NETTO")) & ",'')" & vbCrLf
-                    ExecuteSQL(sSQL)
+                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TRETURBELIA").Rows(i).Item("SUPP").ToString) & "','" & SqlText(DsData.Tables("TRETURBELIA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TRETURBELIA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TRETURBELIA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar3.Text) & "'," & CDbl(DsData.Tables("TRETURBELIA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & CDbl(DsData.Tables("TRETURBELIA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'')" & vbCrLf
+                    If Not DetilTersimpan(sSQL, "TNotaDebetA", NoVoucher) Then Continue For
 
                     Jumlah += 1
                     MemoEdit1.Text = MemoEdit1.Text & Jumlah & ". " & DsData.Tables("TRETURBELIA").Rows(i).Item("NO_FAKTUR").ToString & "  -->  " & NoVoucher & "  :  succes" & vbCrLf
@@ -375,8 +385,8 @@ Public Class frmGenerateKeuangan
 
                     sSQL = "INSERT INTO TNotaKreditB(VOUCHER,PELANGGAN,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_PIUTANG,DK,KET) VALUES" & vbCrLf
                     ' DK receives NETTO, the same amount as SALDO_PIUTANG.
-                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TRETURJUALA").Rows(i).Item("PELANGGAN").ToString) & "','" & SqlText(DsData.Tables("TRETURJUALA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TRETURJUALA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TRETURJUALA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar4.Text) & "'," & CDbl(DsData.Tables("TRETURJUALA").Rows(i).Item("NETTO")) & "," & CDbl(DsData.Tables("TRETURJUALA").Rows(i).Item("NETTO")) & ",'')" & vbCrLf
-                    ExecuteSQL(sSQL)
+                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TRETURJUALA").Rows(i).Item("PELANGGAN").ToString) & "','" & SqlText(DsData.Tables("TRETURJUALA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TRETURJUALA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TRETURJUALA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar4.Text) & "'," & CDbl(DsData.Tables("TRETURJUALA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & CDbl(DsData.Tables("TRETURJUALA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'')" & vbCrLf
+                    If Not DetilTersimpan(sSQL, "TNotaKreditA", NoVoucher) Then Continue For
 
                     Jumlah += 1
                     MemoEdit1.Text = MemoEdit1.Text & Jumlah & ". " & DsData.Tables("TRETURJUALA").Rows(i).Item("NO_FAKTUR").ToString & "  -->  " & NoVoucher & "  :  succes" & vbCrLf
@@ -412,11 +422,11 @@ Public Class frmGenerateKeuangan
             MemoEdit1.Update()
 
             ' NO_NOTA is aliased as NO_FAKTUR so that the loop, the KET text and the detail insert
-            ' read the same column name as the other modules. NETTO comes from TREFUNDBELIB as
-            ' HARGA_LAMA minus HARGA. For example, an old price of 15000 and a new price of 12000
-            ' give 3000.
-            sSQL = "SELECT A.NO_NOTA AS NO_FAKTUR,A.TGL,A.SUPP,MSupplier.NAMA,(C.HARGA_LAMA-C.HARGA) NETTO FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB C ON A.NO_NOTA=C.NO_NOTA INNER JOIN MSupplier ON A.SUPP=MSupplier.KODE LEFT JOIN TNotaDebetB B ON A.NO_NOTA=B.NO_FAKTUR WHERE IFNULL(B.NO_FAKTUR,'')=''" & vbCrLf
-            sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' "
+            ' read the same column name as the other modules. NETTO is the sum over the
+            ' TREFUNDBELIB lines of HARGA_LAMA minus HARGA. For example, an old price of 15000 and
+            ' a new price of 12000 give 3000.
+            sSQL = "SELECT A.NO_NOTA AS NO_FAKTUR,A.TGL,A.SUPP,MSupplier.NAMA,SUM(C.HARGA_LAMA-C.HARGA) NETTO FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB C ON A.NO_NOTA=C.NO_NOTA INNER JOIN MSupplier ON A.SUPP=MSupplier.KODE LEFT JOIN TNotaDebetB B ON A.NO_NOTA=B.NO_FAKTUR WHERE IFNULL(B.NO_FAKTUR,'')=''" & vbCrLf
+            sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY A.NO_NOTA,A.TGL,A.SUPP,MSupplier.NAMA "
 
             Dim DsData As New DataSet
             DsData = GetDataSet("TREFUNDBELIA", sSQL)
@@ -432,8 +442,8 @@ Public Class frmGenerateKeuangan
                     ExecuteSQL(sSQL)
 
                     sSQL = "INSERT INTO TNotaDebetB(VOUCHER,SUPP,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_HUTANG,DK,KET) VALUES" & vbCrLf
-                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TREFUNDBELIA").Rows(i).Item("SUPP").ToString) & "','" & SqlText(DsData.Tables("TREFUNDBELIA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TREFUNDBELIA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TREFUNDBELIA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar5.Text) & "'," & CDbl(DsData.Tables("TREFUNDBELIA").Rows(i).Item("NETTO")) & "," & CDbl(DsData.Tables("TREFUNDBELIA").Rows(i).Item("NETTO")) & ",'')" & vbCrLf
-                    ExecuteSQL(sSQL)
+                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TREFUNDBELIA").Rows(i).Item("SUPP").ToString) & "','" & SqlText(DsData.Tables("TREFUNDBELIA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TREFUNDBELIA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TREFUNDBELIA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar5.Text) & "'," & CDbl(DsData.Tables("TREFUNDBELIA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & CDbl(DsData.Tables("TREFUNDBELIA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'')" & vbCrLf
+                    If Not DetilTersimpan(sSQL, "TNotaDebetA", NoVoucher) Then Continue For
 
                     Jumlah += 1
                     MemoEdit1.Text = MemoEdit1.Text & Jumlah & ". " & DsData.Tables("TREFUNDBELIA").Rows(i).Item("NO_FAKTUR").ToString & "  -->  " & NoVoucher & "  :  succes" & vbCrLf
@@ -468,10 +478,10 @@ Public Class frmGenerateKeuangan
             MemoEdit1.ScrollToCaret()
             MemoEdit1.Update()
 
-            ' As in RefundPembelian, NO_NOTA is aliased as NO_FAKTUR, and NETTO is HARGA_LAMA
-            ' minus HARGA from TREFUNDJUALB. For example, 20000 minus 18500 gives 1500.
-            sSQL = "SELECT A.NO_NOTA AS NO_FAKTUR,A.TGL,A.PELANGGAN,MPELANGGAN.NAMA,(C.HARGA_LAMA-C.HARGA) NETTO FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB C ON A.NO_NOTA=C.NO_NOTA INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE LEFT JOIN TNotaKreditB B ON A.NO_NOTA=B.NO_FAKTUR WHERE IFNULL(B.NO_FAKTUR,'')=''" & vbCrLf
-            sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' "
+            ' As in RefundPembelian, NO_NOTA is aliased as NO_FAKTUR, and NETTO is the sum of
+            ' HARGA_LAMA minus HARGA over the TREFUNDJUALB lines. For example, 20000 minus 18500 gives 1500.
+            sSQL = "SELECT A.NO_NOTA AS NO_FAKTUR,A.TGL,A.PELANGGAN,MPELANGGAN.NAMA,SUM(C.HARGA_LAMA-C.HARGA) NETTO FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB C ON A.NO_NOTA=C.NO_NOTA INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE LEFT JOIN TNotaKreditB B ON A.NO_NOTA=B.NO_FAKTUR WHERE IFNULL(B.NO_FAKTUR,'')=''" & vbCrLf
+            sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY A.NO_NOTA,A.TGL,A.PELANGGAN,MPELANGGAN.NAMA "
 
             Dim DsData As New DataSet
             DsData = GetDataSet("TREFUNDJUALA", sSQL)
@@ -485,8 +495,8 @@ Public Class frmGenerateKeuangan
                     ExecuteSQL(sSQL)
 
                     sSQL = "INSERT INTO TNotaKreditB(VOUCHER,PELANGGAN,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_PIUTANG,DK,KET) VALUES" & vbCrLf
-                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TREFUNDJUALA").Rows(i).Item("PELANGGAN").ToString) & "','" & SqlText(DsData.Tables("TREFUNDJUALA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TREFUNDJUALA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TREFUNDJUALA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar6.Text) & "'," & CDbl(DsData.Tables("TREFUNDJUALA").Rows(i).Item("NETTO")) & "," & CDbl(DsData.Tables("TREFUNDJUALA").Rows(i).Item("NETTO")) & ",'')" & vbCrLf
-                    ExecuteSQL(sSQL)
+                    sSQL = sSQL & "('" & NoVoucher & "','" & SqlText(DsData.Tables("TREFUNDJUALA").Rows(i).Item("PELANGGAN").ToString) & "','" & SqlText(DsData.Tables("TREFUNDJUALA").Rows(i).Item("NAMA").ToString) & "','" & SqlText(DsData.Tables("TREFUNDJUALA").Rows(i).Item("NO_FAKTUR").ToString) & "','" & CDate(DsData.Tables("TREFUNDJUALA").Rows(i).Item("TGL")).ToString("yyyy/MM/dd") & "','" & SqlText(txtTipeBayar6.Text) & "'," & CDbl(DsData.Tables("TREFUNDJUALA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & CDbl(DsData.Tables("TREFUNDJUALA").Rows(i).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'')" & vbCrLf
+                    If Not DetilTersimpan(sSQL, "TNotaKreditA", NoVoucher) Then Continue For
 
                     Jumlah += 1
                     MemoEdit1.Text = MemoEdit1.Text & Jumlah & ". " & DsData.Tables("TREFUNDJUALA").Rows(i).Item("NO_FAKTUR").ToString & "  -->  " & NoVoucher & "  :  succes" & vbCrLf
