@@ -108,6 +108,7 @@ Public Class frmGiro
                     txtBank.Text = .Rows(0)("BANK").ToString
                     txtKet.Text = .Rows(0)("KET").ToString
                     txtNominal.Value = CDbl(.Rows(0)("NOMINAL"))
+                    setTombol(True)
                     cmdUbah.Enabled = True
                     cmdHapus.Enabled = True
                     ' A record is loaded but the fields stay read-only. Ubah must be pressed
@@ -163,6 +164,10 @@ Public Class frmGiro
                 MsgBox("Bank tidak boleh kosong", MsgBoxStyle.Information)
                 txtBank.Focus()
                 Exit Sub
+            ElseIf GetDataSetParam("MTIPEBAYAR", "SELECT KODE FROM MTIPEBAYAR WHERE KODE=@p0", txtBank.Text).Tables("MTIPEBAYAR").Rows.Count = 0 Then
+                MsgBox("Salah pengisian di kolom bank", MsgBoxStyle.Information)
+                txtBank.Focus()
+                Exit Sub
             ElseIf bValidFieldValue("MLOGIN_TIPEBAYAR", "KODE='" & SqlText(txtBank.Text) & "' AND UID='" & SqlText(sUserName) & "'") = True Then
                 MsgBox("Bank tidak terdaftar untuk user anda.", MsgBoxStyle.Information, "Pesan")
                 txtBank.Focus()
@@ -180,11 +185,11 @@ Public Class frmGiro
                 sSQL = sSQL & "'" & dtJtgl.DateTime.ToString("yyyy/MM/dd") & "','" & SqlText(txtKet.Text) & "','" & SqlText(txtBank.Text) & "',"
                 ' NAMA stores the name shown at save time. The table prompt lists this stored
                 ' name, not a lookup.
-                sSQL = sSQL & "'" & SqlText(txtRelasi.Text) & "','" & SqlText(txtNamaRelasi.Text) & "'," & txtNominal.Value & ")"
+                sSQL = sSQL & "'" & SqlText(txtRelasi.Text) & "','" & SqlText(txtNamaRelasi.Text) & "'," & txtNominal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 ExecuteSQL(sSQL)
             Else
                 sSQL = "UPDATE TGIRO SET JFORM='" & cboTipeGiro.SelectedIndex & "',TGL='" & dtTgl.DateTime.ToString("yyyy/MM/dd") & "',JTGL='" & dtJtgl.DateTime.ToString("yyyy/MM/dd") & "',"
-                sSQL = sSQL & "KET='" & SqlText(txtKet.Text) & "',BANK='" & SqlText(txtBank.Text) & "',RELASI='" & SqlText(txtRelasi.Text) & "',NAMA='" & SqlText(txtNamaRelasi.Text) & "',NOMINAL=" & txtNominal.Value
+                sSQL = sSQL & "KET='" & SqlText(txtKet.Text) & "',BANK='" & SqlText(txtBank.Text) & "',RELASI='" & SqlText(txtRelasi.Text) & "',NAMA='" & SqlText(txtNamaRelasi.Text) & "',NOMINAL=" & txtNominal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 sSQL = sSQL & " WHERE NO_GIRO='" & SqlText(txtNoGiro.Text) & "'"
                 ExecuteSQL(sSQL)
             End If
@@ -419,7 +424,7 @@ Public Class frmGiro
     End Sub
 
     Private Sub txtNominal_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNominal.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso cmdSimpan.Enabled = True Then
             ' Enter on the amount is the last step of the Enter chain (number, dates, type, owner,
             ' bank, note, amount) and saves at once.
             SimpanData()
