@@ -14,11 +14,12 @@ Public Class frmGiro2
         Try
             sSQL = "SELECT *,(SELECT NAMA FROM MTIPEBAYAR WHERE KODE=BANK) AS NAMA_BANK,NAMA AS TERIMA,0 AS NILAI_CAIR FROM TGIRO WHERE JFORM=1"
             daRetail = New MySql.Data.MySqlClient.MySqlDataAdapter(sSQL, cn)
-            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -44,7 +45,8 @@ Public Class frmGiro2
     End Sub
 
     Private Sub frmLapInfoGiro_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
-        ' Each activation reloads a new table, so rows not yet saved are dropped.
+        ' Each activation reloads a new table, except while a row is still being edited.
+        If GridView6.IsEditing OrElse GridView6.FocusedRowModified Then Exit Sub
         RefreshGrid()
     End Sub
 

@@ -188,6 +188,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return rowHandle = GridControl.NewItemRowHandle
         End Function
 
+        ''' <summary>True while the focused row has changes that are not posted yet.</summary>
+        Public ReadOnly Property FocusedRowModified As Boolean
+            Get
+                Return If(_focusedRowHandle = GridControl.NewItemRowHandle, _newRow, _editRow) IsNot Nothing
+            End Get
+        End Property
+
         ' ---- binding -------------------------------------------------------------------------
 
         ''' <summary>Binds the view to the grid's list, dropping any row being typed, and focuses
