@@ -17,6 +17,7 @@ Public Class frmGridFaktur
     Dim daRetail As MySqlDataAdapter
     Dim cbRetail As MySqlCommandBuilder
     Public fKeuangan As eKeuangan
+    Dim bInsertGagal As Boolean
 
     Private Sub RefreshGrid()
         Try
@@ -49,6 +50,7 @@ Public Class frmGridFaktur
     End Sub
 
     Private Sub ExecuteInsert(sql As String, ParamArray nameValues() As Object)
+        bInsertGagal = False
         Try
             Dim cmd As MySqlCommand = New MySqlDataAdapter(sql, CN).SelectCommand
             ' Arguments come in name/value pairs. With 12 arguments, i runs 0, 2, …, 10. With an
@@ -68,6 +70,7 @@ Public Class frmGridFaktur
                 If opened Then conn.Close()
             End Try
         Catch ex As Exception
+            bInsertGagal = True
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -225,6 +228,7 @@ Public Class frmGridFaktur
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@SUPP AS SUPP,@NAMA AS NAMA,NO_FAKTUR,TGL,@TIPE_BAYAR AS TIPE_BAYAR,SALDO AS SALDO_HUTANG,0 AS DISC,BAYAR,0 AS BIAYA,@KET AS KET,0 AS DISC1,0 AS DISC2,0 AS DISC3,0 AS DISC4,0 AS DISC5 FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
                 ExecuteInsert(sSQL, "@VOUCHER", frmPembayaran.txtVoucher.Text, "@SUPP", frmPembayaranDetil.txtSupp.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID)
+                If bInsertGagal Then Exit Sub
                 ' The detail form is closed before the parent reloads its grid for the same
                 ' voucher.
                 frmPembayaranDetil.Close()
@@ -234,6 +238,7 @@ Public Class frmGridFaktur
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@PELANGGAN AS PELANGGAN,@NAMA AS NAMA,NO_FAKTUR,TGL,@TIPE_BAYAR AS TIPE_BAYAR,SALDO AS SALDO_PIUTANG,0 AS DISC,BAYAR,0 AS BIAYA,@KET AS KET,0 AS DISC1,0 AS DISC2,0 AS DISC3,0 AS DISC4,0 AS DISC5 FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
                 ExecuteInsert(sSQL, "@VOUCHER", frmPenerimaan.txtVoucher.Text, "@PELANGGAN", frmPenerimaanDetil.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID)
+                If bInsertGagal Then Exit Sub
                 frmPenerimaanDetil.Close()
                 frmPenerimaan.RefreshGrid(frmPenerimaan.txtVoucher.Text)
             Case eKeuangan.TNOTADEBETB
@@ -241,6 +246,7 @@ Public Class frmGridFaktur
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@SUPP AS SUPP,@NAMA AS NAMA,NO_FAKTUR,TGL,@TIPE_BAYAR AS TIPE_BAYAR,SALDO AS SALDO_HUTANG,BAYAR AS DK,@KET AS KET FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
                 ExecuteInsert(sSQL, "@VOUCHER", frmNotaDebet.txtVoucher.Text, "@SUPP", frmNotaDebetDetil.txtSupp.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID)
+                If bInsertGagal Then Exit Sub
                 frmNotaDebetDetil.Close()
                 frmNotaDebet.RefreshGrid(frmNotaDebet.txtVoucher.Text)
             Case eKeuangan.TNOTAKREDITB
@@ -248,6 +254,7 @@ Public Class frmGridFaktur
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@PELANGGAN AS PELANGGAN,@NAMA AS NAMA,NO_FAKTUR,TGL,@TIPE_BAYAR AS TIPE_BAYAR,SALDO AS SALDO_PIUTANG,BAYAR AS DK,@KET AS KET FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
                 ExecuteInsert(sSQL, "@VOUCHER", frmNotaKredit.txtVoucher.Text, "@PELANGGAN", frmNotaKreditDetil.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID)
+                If bInsertGagal Then Exit Sub
                 frmNotaKreditDetil.Close()
                 frmNotaKredit.RefreshGrid(frmNotaKredit.txtVoucher.Text)
             Case eKeuangan.TTAGIHANB
@@ -257,6 +264,7 @@ Public Class frmGridFaktur
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@PELANGGAN AS PELANGGAN,@NAMA AS NAMA,NO_FAKTUR,TGL,'' AS REF,SALDO FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
                 ExecuteInsert(sSQL, "@VOUCHER", frmTagihanCollector.txtVoucher.Text, "@PELANGGAN", frmTagihanInput.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@RANDOM_ID", RANDOM_ID)
+                If bInsertGagal Then Exit Sub
                 frmTagihanInput.Close()
                 frmTagihanCollector.RefreshGrid(frmTagihanCollector.txtVoucher.Text)
 
