@@ -76,6 +76,7 @@ Public Class frmHistorisDeleteKeuangan
             txtSN.SelectionStart = 0
             txtSN.SelectionLength = txtSN.Text.Length
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
