@@ -75,6 +75,7 @@ Public Class frmHistorisDeleteSN
             ' Selecting the whole text lets the next typed value replace the previous search.
             txtSN.Focus() : txtSN.SelectionStart = 0 : txtSN.SelectionLength = txtSN.Text.Length
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
