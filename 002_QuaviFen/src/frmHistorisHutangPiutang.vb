@@ -19,7 +19,7 @@ Public Class frmHistorisHutangPiutang
     ''' derived total becomes 0.
     ''' </summary>
     Private Sub RefreshGrid(Optional ByVal bClear As Boolean = False)
-        ' Any exception is discarded without a message, so a failed load can leave the grid and
+        ' Any exception is shown in a message. A failed load can still leave the grid and
         ' totals partly updated.
         Try
             If txtSN.Text = "" Then
@@ -51,7 +51,7 @@ Public Class frmHistorisHutangPiutang
                     sSQL = "SELECT '' AS VOUCHER,'' AS TGL,'' AS NAMA,0 AS DISC,0 AS BAYAR"
                 End If
                 daRetail = New MySqlDataAdapter(sSQL, CN)
-                cbRetail = New MySqlCommandBuilder(rsDA)
+                cbRetail = New MySqlCommandBuilder(daRetail)
                 dtRetail = New DataTable
                 daRetail.Fill(dtRetail)
                 grdGrid.DataSource = dtRetail
@@ -84,7 +84,7 @@ Public Class frmHistorisHutangPiutang
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -396,7 +396,7 @@ Public Class frmHistorisHutangPiutang
                         txtRelasi.Text = DS.Tables("AC").Rows(0).Item("NRELASI").ToString
                         txtNetto.Value = CDbl(DS.Tables("AC").Rows(0).Item("NETTO"))
 
-                        ' Totals are cleared before the reload so that a load that fails silently
+                        ' Totals are cleared before the reload so that a load that fails
                         ' does not leave the previous invoice's figures.
                         txtTotalBayar.Value = 0
                         txtSisa.Value = 0
