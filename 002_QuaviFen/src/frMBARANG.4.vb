@@ -433,7 +433,7 @@ Partial Public Class frMBARANG
         Try
             Dim sKode As String = ""
             Dim xSet As New DataSet
-            xSet = GetDataSet("MBARANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MBARANG WHERE KLP='" + MySqlHelper.EscapeString(txtKlp.Text) + "' AND KODE REGEXP '^-?[0-9]+$'")
+            xSet = GetDataSet("MBARANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MBARANG WHERE KLP='" + MySqlHelper.EscapeString(txtKlp.Text) + "' AND KODE REGEXP '^-?[0-9]+$'")
             ' Past 99999 the next number no longer fits five digits. The loop then takes the
             ' lowest unused code from 00001 upward instead.
             If CInt(xSet.Tables("MBARANG").Rows(0).Item("KODE")) > 99999 Then

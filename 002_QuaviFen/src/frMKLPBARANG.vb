@@ -355,7 +355,7 @@ Public Class frMKLPBARANG
         Dim MyDs As New DataSet
         ' Next code is the highest purely numeric KODE plus one, e.g. "007" and "012" give 13. On
         ' an empty table IFNULL gives 0+1 = 1.
-        MyDs = GetDataSet("MKLPBARANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MKLPBARANG WHERE KODE REGEXP '^-?[0-9]+$'")
+        MyDs = GetDataSet("MKLPBARANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MKLPBARANG WHERE KODE REGEXP '^-?[0-9]+$'")
         ' Zero-padded to three digits to match the 3-character code field, e.g. 13 becomes "013".
         txtKode.Text = CInt(MyDs.Tables("MKLPBARANG").Rows(0).Item("KODE")).ToString("000")
         txtKode.Focus()

@@ -255,7 +255,7 @@ Public Class frMKLPSUPPLIER
         Dim myDataset As DataSet = New DataSet
         ' Only all-digit codes count toward the next code. If the highest is 7, the next is "008".
         ' An empty table gives "001".
-        myDataset = GetDataSet("MKLPSUPPLIER", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MKLPSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
+        myDataset = GetDataSet("MKLPSUPPLIER", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MKLPSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CInt(myDataset.Tables("MKLPSUPPLIER").Rows(0).Item("KODE")).ToString("000")
 
         txtKode.Focus()

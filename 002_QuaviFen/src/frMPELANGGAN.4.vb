@@ -76,7 +76,7 @@ Partial Public Class frMPELANGGAN
         Dim ds As New DataSet
         ' Only purely numeric codes (an optional leading minus allowed) count toward the next
         ' number. An empty table gives 0+1, so the new code is "00001".
-        ds = GetDataSet("MPELANGGAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
+        ds = GetDataSet("MPELANGGAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
         Dim kd As String = ""
         ' The next number is zero-padded to five digits. For example, a highest code of 00042
         ' gives "00043". Once it reaches 99999 or more, kd stays empty and the code field is left

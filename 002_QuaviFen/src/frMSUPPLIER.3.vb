@@ -396,7 +396,7 @@ Partial Public Class frMSUPPLIER
         ' leading minus sign also counts as numeric. Codes with letters are ignored. For example,
         ' a maximum of "00042" gives 43, shown as "00043". An empty table gives IFNULL 0 + 1,
         ' shown as "00001". A value over five digits, such as 123456, is shown unpadded.
-        oData = GetDataSet("MSUPPLIER", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
+        oData = GetDataSet("MSUPPLIER", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CInt(oData.Tables("MSUPPLIER").Rows(0).Item("KODE")).ToString("00000")
         txtKode.Focus()
     End Sub

@@ -367,7 +367,7 @@ Public Class frmCetakBarcode
         Dim ds As New DataSet
         ' Only integer-looking codes are considered, so the +1 is arithmetic. An empty table gives
         ' IFNULL(NULL,0)+1 = 1, which shows as 00001. A largest code of 00042 gives 00043.
-        ds = GetDataSet("MBARCODE", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MBARCODE WHERE KODE REGEXP '^-?[0-9]+$'")
+        ds = GetDataSet("MBARCODE", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MBARCODE WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CInt(ds.Tables("MBARCODE").Rows(0).Item("KODE")).ToString("00000")
 
         txtNama.Focus()

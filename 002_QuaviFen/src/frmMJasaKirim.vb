@@ -202,7 +202,7 @@ Public Class frmMJasaKirim
         ' Next code is the highest all-digit code plus one, zero-padded to three digits. An empty
         ' table gives IFNULL 0, so the first code is 001. A highest numeric code of 041 gives 42,
         ' shown as 042.
-        cDataSet = GetDataSet("MJASAKIRIM", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MJASAKIRIM WHERE KODE REGEXP '^-?[0-9]+$'")
+        cDataSet = GetDataSet("MJASAKIRIM", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MJASAKIRIM WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CInt(cDataSet.Tables("MJASAKIRIM").Rows(0).Item("KODE")).ToString("000")
 
         txtNama.Focus()

@@ -354,7 +354,7 @@ Public Class frmPromptGudang
         ' Only codes made of digits, with an optional leading minus, count toward the next number,
         ' so letter codes never affect numbering. The result is padded to two digits: a highest
         ' code of "07" gives "08", and an empty table gives 0+1 = "01".
-        dsTemp = GetDataSet("MGUDANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MGUDANG WHERE KODE REGEXP '^-?[0-9]+$'")
+        dsTemp = GetDataSet("MGUDANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MGUDANG WHERE KODE REGEXP '^-?[0-9]+$'")
         Me.txtKode.Text = CType(dsTemp.Tables("MGUDANG").Rows(0).Item("KODE"), Integer).ToString("00")
 
         Me.txtKode.Focus()

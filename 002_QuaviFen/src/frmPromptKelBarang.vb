@@ -286,7 +286,7 @@ Public Class frmPromptKelBarang
         ' The next code is the highest all-digit KODE plus one, zero-padded to three digits: "041"
         ' gives "042", and an empty table gives "001". MAX compares the codes as text, which only
         ' matches numeric order while they all have the same width.
-        ds = GetDataSet("MKLPBARANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MKLPBARANG WHERE KODE REGEXP '^-?[0-9]+$'")
+        ds = GetDataSet("MKLPBARANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MKLPBARANG WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CInt(ds.Tables("MKLPBARANG").Rows(0)("KODE")).ToString("000")
         txtKode.Focus()
     End Sub

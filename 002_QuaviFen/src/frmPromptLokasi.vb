@@ -215,7 +215,7 @@ Public Class frmPromptLokasi
         bEdit = False
         Dim Data As New Data.DataSet
         ' Only all-digit codes count toward the maximum. With none, IFNULL gives 0+1 = 1.
-        Data = GetDataSet("MKLPSUPPLIER", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MKLPSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
+        Data = GetDataSet("MKLPSUPPLIER", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MKLPSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
         ' The value is padded to at least three digits: 7 becomes "007", and a maximum of "041"
         ' gives "042".
         txtKode.Text = CInt(Data.Tables("MKLPSUPPLIER").Rows(0).Item("KODE")).ToString("000")

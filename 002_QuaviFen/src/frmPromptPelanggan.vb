@@ -505,7 +505,7 @@ Public Class frmPromptPelanggan
         ' Only all-digit codes, with an optional leading minus, count toward the maximum, so codes
         ' containing letters never affect numbering. On an empty table IFNULL gives 0, so the
         ' first code is 00001.
-        MS = GetDataSet("MPELANGGAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
+        MS = GetDataSet("MPELANGGAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
 
         Dim ssTemp As String = ""
 

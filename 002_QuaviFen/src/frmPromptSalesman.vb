@@ -249,10 +249,10 @@ Public Class frmPromptSalesman
         bEdit = False
 
         Dim rs As New DataSet
-        ' Takes MAX(KODE) over codes made only of digits (an optional leading minus is allowed)
+        ' Takes the numeric MAX(KODE) over codes made only of digits (an optional leading minus is allowed)
         ' and adds one. IFNULL turns an empty result into 0, so the first code is 1 and shows as
         ' "001"; a result of 42 shows as "042".
-        rs = GetDataSet("MSALESMAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MSALESMAN WHERE KODE REGEXP '^-?[0-9]+$'")
+        rs = GetDataSet("MSALESMAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MSALESMAN WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CInt(rs.Tables("MSALESMAN").Rows(0).Item("KODE")).ToString("000")
         txtKode.Focus()
     End Sub

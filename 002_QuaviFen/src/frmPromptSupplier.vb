@@ -330,7 +330,7 @@ Public Class frmPromptSupplier
 
         ' Only codes made entirely of digits (with an optional leading minus) count toward the
         ' maximum, so other codes do not affect the numbering. An empty table gives 0 + 1 = 1.
-        oDS = GetDataSet("MSUPPLIER", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
+        oDS = GetDataSet("MSUPPLIER", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
         ' Zero-padded to five digits: a maximum of "00041" gives "00042". The code can still be
         ' overwritten; DataIsValid rejects duplicates.
         txtKode.Text = CInt(oDS.Tables("MSUPPLIER").Rows(0).Item("KODE")).ToString("00000")

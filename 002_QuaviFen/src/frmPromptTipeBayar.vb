@@ -204,7 +204,7 @@ Public Class frmPromptTipeBayar
         Dim MyData As New DataSet
         ' Only purely numeric codes count toward the next code. An empty table gives
         ' IFNULL(NULL,0)+1 = 1, shown as "01". A highest code of "07" gives 8, shown as "08".
-        MyData = GetDataSet("MTIPEBAYAR", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MTIPEBAYAR WHERE KODE REGEXP '^-?[0-9]+$'")
+        MyData = GetDataSet("MTIPEBAYAR", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MTIPEBAYAR WHERE KODE REGEXP '^-?[0-9]+$'")
         txtKode.Text = CInt(MyData.Tables("MTIPEBAYAR").Rows(0).Item("KODE")).ToString("00")
         txtKode.Focus()
     End Sub

@@ -326,7 +326,7 @@ Public Class frmPromptWilayah
         ' The next code is the highest all-digit KODE plus one, padded to three digits. For
         ' example, if the highest is 12, the new code is "013". With no all-digit codes, IFNULL
         ' yields 0, so the first code is "001". Codes with letters are left out of the count.
-        MyData = GetDataSet("MKLPPELANGGAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MKLPPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
+        MyData = GetDataSet("MKLPPELANGGAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MKLPPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
 
         txtKode.Text = CInt(MyData.Tables("MKLPPELANGGAN").Rows(0).Item("KODE")).ToString("000")
 

@@ -337,7 +337,7 @@ Public Class frmSinkronisasi
         Dim sRes As String
         Try
             Dim DS As New DataSet
-            DS = Database.GetDataSet_MULTI(SINK_CON_STRING, "MSUPPLIER", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
+            DS = Database.GetDataSet_MULTI(SINK_CON_STRING, "MSUPPLIER", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MSUPPLIER WHERE KODE REGEXP '^-?[0-9]+$'")
             sRes = CInt(DS.Tables("MSUPPLIER").Rows(0)("KODE")).ToString("00000")
         Catch ex As Exception
             sRes = ""
@@ -352,7 +352,7 @@ Public Class frmSinkronisasi
         Dim sRes As String
         Try
             Dim DS As New DataSet
-            DS = Database.GetDataSet_MULTI(SINK_CON_STRING, "MPELANGGAN", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
+            DS = Database.GetDataSet_MULTI(SINK_CON_STRING, "MPELANGGAN", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MPELANGGAN WHERE KODE REGEXP '^-?[0-9]+$'")
             sRes = CInt(DS.Tables("MPELANGGAN").Rows(0)("KODE")).ToString("00000")
         Catch ex As Exception
             sRes = ""
@@ -367,7 +367,7 @@ Public Class frmSinkronisasi
         Dim sRes As String
         Try
             Dim DS As New DataSet
-            DS = Database.GetDataSet_MULTI(SINK_CON_STRING, "MKLPBARANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MKLPBARANG WHERE KODE REGEXP '^-?[0-9]+$'")
+            DS = Database.GetDataSet_MULTI(SINK_CON_STRING, "MKLPBARANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MKLPBARANG WHERE KODE REGEXP '^-?[0-9]+$'")
             sRes = CInt(DS.Tables("MKLPBARANG").Rows(0)("KODE")).ToString("000")
         Catch ex As Exception
             sRes = ""
@@ -386,7 +386,7 @@ Public Class frmSinkronisasi
             Dim sKD As String = ""
 
             Dim DS2 As New DataSet
-            DS2 = Database.GetDataSet_MULTI(SINK_CON_STRING, "MBARANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MBARANG WHERE KLP='" & EscSql(KLP) & "' AND KODE REGEXP '^-?[0-9]+$'")
+            DS2 = Database.GetDataSet_MULTI(SINK_CON_STRING, "MBARANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MBARANG WHERE KLP='" & EscSql(KLP) & "' AND KODE REGEXP '^-?[0-9]+$'")
             If CInt(DS2.Tables("MBARANG").Rows(0)("KODE")) > 99999 Then
                 For a As Integer = 1 To 99999
                     sKD = a.ToString("00000")
@@ -409,7 +409,7 @@ Public Class frmSinkronisasi
         Dim sRes As String
         Try
             Dim DS As New DataSet
-            DS = Database.GetDataSet_MULTI(SINK_CON_STRING, "MGUDANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MGUDANG WHERE KODE REGEXP '^-?[0-9]+$'")
+            DS = Database.GetDataSet_MULTI(SINK_CON_STRING, "MGUDANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MGUDANG WHERE KODE REGEXP '^-?[0-9]+$'")
             sRes = CInt(DS.Tables("MGUDANG").Rows(0)("KODE")).ToString("00")
         Catch ex As Exception
             sRes = ""

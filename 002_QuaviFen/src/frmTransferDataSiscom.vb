@@ -155,7 +155,7 @@ Public Class frmTransferDataSiscom
                     ' New item code is the highest all-digit KODE in this group plus one, padded
                     ' to five digits. With "00041" as the highest, the new code is "00042"; a
                     ' group with no numeric codes starts at "00001".
-                    sKODE = CInt(GetFieldValue("MBARANG", "KLP='" & SqlText(sKLP) & "' AND KODE REGEXP '^-?[0-9]+$'", "IFNULL(MAX(KODE),0)+1", "")).ToString("00000")
+                    sKODE = CInt(GetFieldValue("MBARANG", "KLP='" & SqlText(sKLP) & "' AND KODE REGEXP '^-?[0-9]+$'", "IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1", "")).ToString("00000")
                     sSQL = "INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,BELI,JUAL,MIN_JUAL,MIN_STOCK,MAX_STOCK,KET,BARCODE,HBELI,HJUAL,HJUAL2,HJUAL3,HJUAL4,AKTIF,JMARKUP,MARKUP,POIN,JDISC,DISC) VALUES("
                     sSQL = sSQL + "'" & SqlText(sKLP) & "',"
                     sSQL = sSQL + "'" & SqlText(sKODE) & "',"
@@ -310,7 +310,7 @@ Public Class frmTransferDataSiscom
                     sKLP = GetFieldValue("MBARANG", "NAMA='" & SqlText(sNAMA) & "'", "KLP", "").ToString()
                     sKODE = GetFieldValue("MBARANG", "NAMA='" & SqlText(sNAMA) & "'", "KODE", "").ToString()
                 Else
-                    sKODE = CInt(GetFieldValue("MBARANG", "KLP='" & SqlText(sKLP) & "' AND KODE REGEXP '^-?[0-9]+$'", "IFNULL(MAX(KODE),0)+1", "")).ToString("00000")
+                    sKODE = CInt(GetFieldValue("MBARANG", "KLP='" & SqlText(sKLP) & "' AND KODE REGEXP '^-?[0-9]+$'", "IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1", "")).ToString("00000")
                     sSQL = "INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,BELI,JUAL,MIN_JUAL,MIN_STOCK,MAX_STOCK,KET,BARCODE,HBELI,HJUAL,HJUAL2,HJUAL3,HJUAL4,AKTIF,JMARKUP,MARKUP,POIN,JDISC,DISC) VALUES("
                     sSQL = sSQL + "'" & SqlText(sKLP) & "',"
                     sSQL = sSQL + "'" & SqlText(sKODE) & "',"

@@ -26,7 +26,7 @@ Public Class frmUploadDataBarang
             Dim j As Integer
             Dim ds As New DataSet
 
-            ds = BELREVEX.CELLULAR.GetDataSet("MBARANG", "SELECT IFNULL(MAX(KODE),0)+1 AS KODE FROM MBARANG WHERE KLP='" & EscapeSqlText(KLP) & "'" & " AND KODE REGEXP '^-?[0-9]+$'")
+            ds = BELREVEX.CELLULAR.GetDataSet("MBARANG", "SELECT IFNULL(MAX(CAST(KODE AS SIGNED)),0)+1 AS KODE FROM MBARANG WHERE KLP='" & EscapeSqlText(KLP) & "'" & " AND KODE REGEXP '^-?[0-9]+$'")
 
             ' One lookup per candidate, so the cost grows with the number of codes in the group.
             ' If all 99999 are taken, the loop ends with sKode left at 99999.
