@@ -25,7 +25,7 @@ Public Class FormMBarcode
             End If
             sSQL = sSQL & "ORDER BY NAMA" & vbCrLf
             daRetail = New MySql.Data.MySqlClient.MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             GridControl1.DataSource = dtRetail

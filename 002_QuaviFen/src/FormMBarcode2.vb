@@ -9,7 +9,7 @@ Public Class FormMBarcode2
         Try
             CELLULAR.sSQL = "SELECT KODE,NAMA,BARCODE,HARGA,QTY_CETAK,CENTANG FROM MBARCODE2 ORDER BY NAMA" & vbCrLf
             daRetail = New MySqlDataAdapter(CELLULAR.sSQL, CELLULAR.CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             GridControl1.DataSource = dtRetail

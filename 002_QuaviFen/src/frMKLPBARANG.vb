@@ -30,7 +30,7 @@ Public Class frMKLPBARANG
             Dim sSQL As String = "SELECT NAMA,KODE FROM MSATUAN"
 
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             LookUpEdit1.Properties.DataSource = dtRetail

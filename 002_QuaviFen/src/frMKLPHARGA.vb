@@ -29,7 +29,7 @@ Public Class frMKLPHARGA
             daRetail = New MySqlDataAdapter(sSQL, CN)
             daRetail.SelectCommand.Parameters.AddWithValue("@KODE_HARGA", txtKode.Text)
             daRetail.SelectCommand.Parameters.AddWithValue("@CARI", txtCari.Text)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
 
             daRetail.Fill(dtRetail)

@@ -80,7 +80,7 @@ Partial Public Class frMPELANGGAN
             ' One parameter feeds every branch of the union, and the customer code is never
             ' concatenated into the SQL.
             daTrading.SelectCommand.Parameters.AddWithValue("@PELANGGAN", txtKode.Text)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             GridControl2.DataSource = dtTrading

@@ -120,7 +120,7 @@ Partial Public Class frmAdjustmentStock
             daTrading = New MySql.Data.MySqlClient.MySqlDataAdapter("SELECT * FROM TADJUSTMENTSTOCKB WHERE NO_FAKTUR=@NO_FAKTUR" & sSearch, CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", sKey)
             If sSearch <> "" Then daTrading.SelectCommand.Parameters.AddWithValue("@CARI", "%" & txtSearch.Text & "%")
-            cbTrading = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbTrading = New MySql.Data.MySqlClient.MySqlCommandBuilder(daTrading)
 
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)

@@ -11,7 +11,7 @@ Public Class frmBlacklist
     Private Sub RefreshGrid()
         Try
             daRetail = New MySql.Data.MySqlClient.MySqlDataAdapter("SELECT * FROM MBLACKLIST ORDER BY KODE", CELLULAR.CN)
-            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

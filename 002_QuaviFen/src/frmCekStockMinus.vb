@@ -22,7 +22,7 @@ Public Class frmCekStockMinus
         Try
             sSQL = "SELECT URUT,PROSES FROM LCEKMINUS GROUP BY URUT,PROSES ORDER BY URUT "
             daRetail = New MySql.Data.MySqlClient.MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail
@@ -41,7 +41,7 @@ Public Class frmCekStockMinus
         Try
             sSQL = "SELECT * FROM LCEKMINUS WHERE IFNULL(ERROR_KET,'')<>''"
             daRetail2 = New MySql.Data.MySqlClient.MySqlDataAdapter(sSQL, CN)
-            cbRetail2 = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbRetail2 = New MySql.Data.MySqlClient.MySqlCommandBuilder(daRetail2)
             dtRetail2 = New DataTable
             daRetail2.Fill(dtRetail2)
             GridControl1.DataSource = dtRetail2

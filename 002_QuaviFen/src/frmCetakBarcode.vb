@@ -156,7 +156,7 @@ Public Class frmCetakBarcode
             sSQL += "ORDER BY NAMA "
 
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
 
             daRetail.Fill(dtRetail)

@@ -194,7 +194,7 @@ PROSES_LANJUT3:
         Try
             sSQL = "SELECT * FROM LDAFTARIMEI_BELI_JUAL WHERE UID='" & sUserName & "'"
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             GridControl1.DataSource = dtRetail

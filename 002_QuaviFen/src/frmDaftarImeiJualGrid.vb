@@ -145,7 +145,7 @@ lanjut2:
             daRetail = New MySqlDataAdapter(sSQL, CN)
             ' A new adapter and table are built on every refresh, so the grid always shows a fresh
             ' result set rather than an edited one.
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
 

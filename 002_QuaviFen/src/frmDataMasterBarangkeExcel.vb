@@ -59,7 +59,7 @@ Public Class frmDataMasterBarangkeExcel
             For i As Integer = 0 To klpValues.Count - 1
                 daRetail.SelectCommand.Parameters.AddWithValue("@KLPIN" & i.ToString, klpValues(i))
             Next
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

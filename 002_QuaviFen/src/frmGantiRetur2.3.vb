@@ -241,7 +241,7 @@ Partial Public Class frmGantiRetur2
     Public Sub RefreshGrid(ByVal sKey As String, Optional ByVal sSearch As String = "")
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TGANTIRETUR2B WHERE NO_FAKTUR='" & SqlText(sKey) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable()
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

@@ -134,7 +134,7 @@ Partial Public Class frmGantiUangPelanggan
             ' sSearch goes into the WHERE clause as it is, without escaping. It must be empty or a
             ' complete condition starting with AND.
             daTrading = New MySqlDataAdapter("SELECT * FROM TGANTIUANGB WHERE NO_FAKTUR='" & EscapeSql(sKey) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

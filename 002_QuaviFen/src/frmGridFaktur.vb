@@ -40,7 +40,7 @@ Public Class frmGridFaktur
             If txtCari.Text <> "" Then
                 daRetail.SelectCommand.Parameters.AddWithValue("@CARI", "%" & txtCari.Text & "%")
             End If
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             gridFaktur.DataSource = dtRetail

@@ -66,7 +66,7 @@ Public Class frmHistorisDeleteKeuangan
             ' Newest deletions come first, and the No. column follows this order.
             sSQL = sSQL & "ORDER BY TGL_DELETE DESC"
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             ' A new table each time replaces the grid contents rather than appending to them.
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)

@@ -69,7 +69,7 @@ Public Class frmHistorisDeleteSN
             daRetail = New MySqlDataAdapter(CELLULAR.sSQL, CELLULAR.CN)
             ' @CARI is bound in every mode. The date branch has no @CARI in its SQL.
             daRetail.SelectCommand.Parameters.AddWithValue("@CARI", txtSN.Text)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable : daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail
             ' Selecting the whole text lets the next typed value replace the previous search.

@@ -79,7 +79,7 @@ Public Class frmHistorisTransaksi
             ' The grid is rebound only after Fill succeeds. On an error the message is shown and
             ' the previous rows stay on screen.
             daRetail = New MySql.Data.MySqlClient.MySqlDataAdapter(sQuery(), CN)
-            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbRetail = New MySql.Data.MySqlClient.MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

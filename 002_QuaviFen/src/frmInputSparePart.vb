@@ -45,7 +45,7 @@ Public Class frmInputSparePart
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM " & txtTable.Text & "C WHERE RECNUM_SN=@RECNUM_SN", CELLULAR.CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@RECNUM_SN", txtRecnum.Text)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             GridControl1.DataSource = dtTrading

@@ -193,7 +193,7 @@ Partial Public Class frmJurnalBerulang
             daTrading = New MySqlDataAdapter("SELECT * FROM TFIXEDULANGB WHERE KODE=@KODE", CN)
             ' A Nothing key is sent as an empty string, so the parameter is never null.
             daTrading.SelectCommand.Parameters.AddWithValue("@KODE", If(sKey, ""))
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

@@ -125,7 +125,7 @@ Partial Public Class frmJurnalUmum
             daTrading.SelectCommand.Parameters.AddWithValue("@VOUCHER", sKey)
             ' A fresh adapter and table are built on every refresh. SaveGridData writes through
             ' daTrading and dtTrading, so they must stay the pair bound to the grid.
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             Me.grdGrid.DataSource = dtTrading

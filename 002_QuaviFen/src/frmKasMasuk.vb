@@ -19,7 +19,7 @@ Public Class frmKasMasuk
         Try
             BELREVEX.CELLULAR.sSQL = "SELECT * FROM TKASDETIL WHERE JFORM=1 AND NO_FAKTUR='" & MySqlHelper.EscapeString(sKey) & "' ORDER BY RECNUM"
             daRetail = New MySqlDataAdapter(BELREVEX.CELLULAR.sSQL, BELREVEX.CELLULAR.CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

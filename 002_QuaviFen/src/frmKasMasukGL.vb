@@ -154,7 +154,7 @@ Public Class frmKasMasukGL
         Try
             daTrading = New MySql.Data.MySqlClient.MySqlDataAdapter("SELECT * FROM TKASB WHERE NO_FAKTUR=@NO_FAKTUR", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", sKey)
-            cbTrading = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbTrading = New MySql.Data.MySqlClient.MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

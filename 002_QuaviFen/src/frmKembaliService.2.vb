@@ -172,7 +172,7 @@ Partial Public Class frmKembaliService
             ' The detail query is parameterised, unlike the header query above.
             daTrading = New MySqlDataAdapter("SELECT * FROM TKEMBALISERVICEB WHERE NO_FAKTUR=@NO_FAKTUR", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", sKey)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
 

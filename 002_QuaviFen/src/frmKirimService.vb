@@ -141,7 +141,7 @@ Public Class frmKirimService
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TKIRIMSERVICEB WHERE NO_NOTA=@NO_NOTA", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_NOTA", sKey)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

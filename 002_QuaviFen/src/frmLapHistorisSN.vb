@@ -252,7 +252,7 @@ Public Class frmLapHistorisSN
             ' the new table.
             daRetail = New MySqlDataAdapter(sSQL, CN)
             daRetail.SelectCommand.Parameters.AddWithValue("@UserName", sUserName)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

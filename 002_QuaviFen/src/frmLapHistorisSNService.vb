@@ -113,7 +113,7 @@ Public Class frmLapHistorisSNService
             createTempTable()
             CELLULAR.sSQL = "SELECT * FROM HISTORISSN ORDER BY INPOS"
             daRetail = New MySqlDataAdapter(CELLULAR.sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

@@ -188,7 +188,7 @@ Public Class frmLapJatuhTempo
             ' When the code has no match in MSALESMAN the name is empty, so the filter compares
             ' SALESMAN with an empty string.
             daRetail.SelectCommand.Parameters.AddWithValue("@SALESMAN", txtNamaSalesman.Text)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

@@ -60,7 +60,7 @@ Public Class frmLapPenjualanKirimExpedisi
             daRetail.SelectCommand.Parameters.AddWithValue("@FAKTUR_S", txtFaktur_s.Text)
             daRetail.SelectCommand.Parameters.AddWithValue("@PELANGGAN_D", txtPelanggan_d.Text)
             daRetail.SelectCommand.Parameters.AddWithValue("@PELANGGAN_S", txtPelanggan_s.Text)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

@@ -63,7 +63,7 @@ Public Class frmLevel
             ' TAMPILKAN TOOLBAR UNTUK TRANSAKSI
             '----------------------------------------------------------
             daRetail = New MySqlDataAdapter("SELECT * FROM MLEVEL WHERE LVL='" & SqlText(sKey) & "' AND TIPE='Transaksi' " & x & " ORDER BY MODUL,KET", CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             ' Rows come grouped by MODUL and then sorted by KET. In MySQL's ascending order, a
             ' NULL MODUL sorts first.
@@ -75,7 +75,7 @@ Public Class frmLevel
             ' TAMPILKAN TOOLBAR UNTUK LAPORAN
             '----------------------------------------------------------
             daRetail1 = New MySqlDataAdapter("SELECT * FROM MLEVEL WHERE LVL='" & SqlText(sKey) & "' AND TIPE='Laporan' " & x & " ORDER BY MODUL,KET", CN)
-            cbRetail1 = New MySqlCommandBuilder(rsDA)
+            cbRetail1 = New MySqlCommandBuilder(daRetail1)
             dtRetail1 = New DataTable
             daRetail1.Fill(dtRetail1)
 
@@ -85,7 +85,7 @@ Public Class frmLevel
             ' TAMPILKAN TOOLBAR UNTUK MASTER
             '----------------------------------------------------------
             daRetail2 = New MySqlDataAdapter("SELECT * FROM MLEVEL WHERE LVL='" & SqlText(sKey) & "' AND TIPE='Master' " & x & " ORDER BY MODUL,KET", CN)
-            cbRetail2 = New MySqlCommandBuilder(rsDA)
+            cbRetail2 = New MySqlCommandBuilder(daRetail2)
             dtRetail2 = New DataTable
             daRetail2.Fill(dtRetail2)
 
@@ -95,7 +95,7 @@ Public Class frmLevel
             ' TAMPILKAN TOOLBAR UNTUK MENU
             '----------------------------------------------------------
             daRetail4 = New MySqlDataAdapter("SELECT * FROM MLEVEL WHERE LVL='" & SqlText(sKey) & "' AND TIPE='MENU' " & x & " ORDER BY MODUL,KET", CN)
-            cbRetail4 = New MySqlCommandBuilder(rsDA)
+            cbRetail4 = New MySqlCommandBuilder(daRetail4)
             dtRetail4 = New DataTable
             daRetail4.Fill(dtRetail4)
 
@@ -105,7 +105,7 @@ Public Class frmLevel
             ' TAMPILKAN TOOLBAR UNTUK UTILITY
             '----------------------------------------------------------
             daRetail3 = New MySqlDataAdapter("SELECT * FROM MLEVEL WHERE LVL='" & SqlText(sKey) & "' AND TIPE='Utility' " & x & " ORDER BY MODUL,KET", CN)
-            cbRetail3 = New MySqlCommandBuilder(rsDA)
+            cbRetail3 = New MySqlCommandBuilder(daRetail3)
             dtRetail3 = New DataTable
             daRetail3.Fill(dtRetail3)
 

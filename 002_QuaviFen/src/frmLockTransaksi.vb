@@ -32,7 +32,7 @@ Public Class frmLockTransaksi
         ' Each call builds a fresh adapter and table, so the grid shows the table as it stands
         ' after every lock or unlock. Rows are ordered by type code, then number.
         daRetail = New MySqlDataAdapter("SELECT * FROM MLOCKTRANSAKSI ORDER BY JTRANS,BUKTI", CN)
-        cbRetail = New MySqlCommandBuilder(rsDA)
+        cbRetail = New MySqlCommandBuilder(daRetail)
         dtRetail = New DataTable
         daRetail.Fill(dtRetail)
         grdGrid.DataSource = dtRetail

@@ -22,7 +22,7 @@ Public Class frmMonitorSaldoEfektif
     Public Sub RefreshGrid()
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM MONITOR_SALDO ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
 

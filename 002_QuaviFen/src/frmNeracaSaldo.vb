@@ -17,7 +17,7 @@ Public Class frmNeracaSaldo
         Try
 
             daTrading = New MySqlDataAdapter("SELECT * FROM TNERACASALDO ORDER BY PERKIRAAN", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

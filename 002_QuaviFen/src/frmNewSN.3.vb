@@ -121,7 +121,7 @@ Partial Public Class frmNewSN
             End Select
 
             daTrading = New MySqlDataAdapter(sSQL, CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
 
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)

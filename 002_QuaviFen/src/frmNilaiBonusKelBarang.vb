@@ -16,7 +16,7 @@ Public Class frmNilaiBonusKelBarang
             ' gets 15); any other level has no CASE branch and yields a NULL name.
             CELLULAR.sSQL = "SELECT CASE WHEN SUB_INDEX=2 THEN NAMA WHEN SUB_INDEX=3 THEN CONCAT('   ',NAMA) WHEN SUB_INDEX=4 THEN CONCAT('      ',NAMA) WHEN SUB_INDEX=5 THEN CONCAT('         ',NAMA) WHEN SUB_INDEX=6 THEN CONCAT('            ',NAMA) WHEN SUB_INDEX=7 THEN CONCAT('               ',NAMA) END AS NAMA,INISIAL,KODE,NILAI_BONUS FROM MKLPBARANG"
             daRetail = New MySqlDataAdapter(CELLULAR.sSQL, CELLULAR.CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

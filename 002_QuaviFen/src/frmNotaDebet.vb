@@ -124,7 +124,7 @@ Public Class frmNotaDebet
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TNOTADEBETB WHERE VOUCHER=@VOUCHER", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@VOUCHER", sKey)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

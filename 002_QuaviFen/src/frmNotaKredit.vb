@@ -118,7 +118,7 @@ Public Class frmNotaKredit
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TNOTAKREDITB WHERE VOUCHER=@VOUCHER", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@VOUCHER", sKey)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
 
             daTrading.Fill(dtTrading)

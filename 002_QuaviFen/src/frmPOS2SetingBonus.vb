@@ -12,7 +12,7 @@ Public Class frmPOS2SetingBonus
             ' TGL_S is today still shows, whatever time of day it ends.
             sSQL = "SELECT * FROM TBONUS_POS WHERE '" & Now.ToString("yyyy/MM/dd") & "'>=DATE(TGL_D) AND '" & Now.ToString("yyyy/MM/dd") & "'<=DATE(TGL_S)"
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
 
             dtRetail = New DataTable
             ' A fresh table is filled on every call, so the grid shows only what this query

@@ -25,7 +25,7 @@ Public Class frmPelangganPerUserInput
             sSQL = sSQL & "ORDER BY NWILAYAH,NAMA "
 
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
 

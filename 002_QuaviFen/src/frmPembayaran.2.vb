@@ -135,7 +135,7 @@ Partial Public Class frmPembayaran
     Public Sub RefreshGrid(ByVal sKey As String)
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TPEMBAYARANB WHERE VOUCHER='" & EscapeSqlValue(sKey) & "'", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
 
             daTrading.Fill(dtTrading)

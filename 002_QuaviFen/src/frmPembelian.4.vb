@@ -220,7 +220,7 @@ Partial Public Class frmPembelian
     Public Sub RefreshGrid(ByVal sKey As String, Optional ByVal sSearch As String = "")
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TBELIB WHERE NO_FAKTUR='" + EscapeSql(sKey) + "' " + sSearch + " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading
@@ -242,7 +242,7 @@ Partial Public Class frmPembelian
             ' Serial numbers are tied to an item line through RECNUM_BARANG, which holds that
             ' line's RECNUM.
             da2Trading = New MySqlDataAdapter("SELECT * FROM TBELIC WHERE RECNUM_BARANG='" + EscapeSql(sRecnumBarang) + "' ORDER BY RECNUM", CN)
-            cb2Trading = New MySqlCommandBuilder(rsDA)
+            cb2Trading = New MySqlCommandBuilder(da2Trading)
             dt2Trading = New DataTable
             da2Trading.Fill(dt2Trading)
             GridControl1.DataSource = dt2Trading
@@ -255,7 +255,7 @@ Partial Public Class frmPembelian
         Try
             sSQL = "SELECT * FROM LPRINT_BARCODE WHERE NO_FAKTUR='" + EscapeSql(txtFaktur.Text) + "' "
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
 

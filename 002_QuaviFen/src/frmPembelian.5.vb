@@ -15,7 +15,7 @@ Partial Public Class frmPembelian
                 Exit Sub
             End If
             daTrading = New MySqlDataAdapter(QueryPiutang(False), BELREVEX.CELLULAR.CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             GridControl2.DataSource = dtTrading

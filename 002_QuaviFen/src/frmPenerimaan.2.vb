@@ -117,7 +117,7 @@ Partial Public Class frmPenerimaan
     Public Sub RefreshGrid(ByVal sKey As String)
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TPENERIMAANB WHERE VOUCHER='" & SqlText(sKey) & "'", CELLULAR.CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

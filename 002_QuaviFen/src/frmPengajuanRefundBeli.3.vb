@@ -110,7 +110,7 @@ Partial Public Class frmPengajuanRefundBeli
             ' sSearch is pasted into the WHERE clause as SQL text. It must be empty or a whole
             ' condition that starts with AND.
             daTrading = New MySqlDataAdapter("SELECT * FROM TPENGAJUANREFUNDBELIB WHERE NO_NOTA='" & SqlText(sKey) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

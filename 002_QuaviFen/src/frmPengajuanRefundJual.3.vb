@@ -144,7 +144,7 @@ Partial Public Class frmPengajuanRefundJual
             daTrading = New MySqlDataAdapter("SELECT * FROM TPENGAJUANREFUNDJUALB " & _
                                     "WHERE NO_NOTA='" & SqlEsc(sKey) & "' " & sSearch & " " & _
                                     "ORDER BY RECNUM", CELLULAR.CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New System.Data.DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

@@ -140,7 +140,7 @@ Public Class frmPengambilanPoin
     Public Sub RefreshGrid(ByVal sKey As String)
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TAMBILPOINB WHERE NO_FAKTUR='" & SqlText(sKey) & "'", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
 

@@ -170,7 +170,7 @@ Partial Public Class frmPengembalianService
             ' replace the grid's data source.
             daTrading = New MySqlDataAdapter("SELECT * FROM TPENGEMBALIANSERVICEB WHERE NO_FAKTUR=@NO_FAKTUR", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", If(sKey, ""))
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

@@ -198,7 +198,7 @@ Partial Public Class frmPengerjaanService
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TKERJASERVICEB WHERE NO_KERJA=@NO_KERJA", BELREVEX.CELLULAR.CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_KERJA", If(sKey, ""))
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

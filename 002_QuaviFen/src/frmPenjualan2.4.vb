@@ -208,7 +208,7 @@ Partial Public Class frmPenjualan2
     Public Sub RefreshGrid(ByVal sKey As String, Optional ByVal sSearch As String = "")
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TJUALB WHERE NO_FAKTUR='" & EscapeSql(sKey) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

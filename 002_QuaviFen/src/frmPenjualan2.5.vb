@@ -88,7 +88,7 @@ Partial Public Class frmPenjualan2
         Try
             If bDariNavigasi Then Exit Sub
             daTrading = New MySql.Data.MySqlClient.MySqlDataAdapter(QueryPiutang(), CN)
-            cbTrading = New MySql.Data.MySqlClient.MySqlCommandBuilder(rsDA)
+            cbTrading = New MySql.Data.MySqlClient.MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable()
             daTrading.Fill(dtTrading)
             GridControl2.DataSource = dtTrading

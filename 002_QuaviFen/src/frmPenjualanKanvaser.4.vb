@@ -144,7 +144,7 @@ Partial Public Class frmPenjualanKanvaser
             ' sSearch is placed inside the WHERE clause as it is, so it must be empty or a
             ' complete condition that starts with AND or OR.
             daTrading = New MySqlDataAdapter("SELECT * FROM TJUALB WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(If(sKey, "")) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
 
@@ -197,7 +197,7 @@ Partial Public Class frmPenjualanKanvaser
             ' This reuses the adapter and table fields that RefreshGrid fills. After it runs they
             ' hold the receivables list, not the item lines.
             daTrading = New MySqlDataAdapter(QueryPiutang(), CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
 

@@ -161,7 +161,7 @@ Partial Public Class frmPersediaanAwal
             ' escaped.
             daTrading = New MySqlDataAdapter("SELECT * FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='" + SqlEsc(sKey) + "' " + sSearch + " ORDER BY RECNUM", CN)
 
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
 
@@ -193,7 +193,7 @@ Partial Public Class frmPersediaanAwal
         Try
             da2Trading = New MySqlDataAdapter("SELECT * FROM TPERSEDIAANAWALC WHERE RECNUM_BARANG='" + SqlEsc(sRecnumBarang) + "' ORDER BY RECNUM", CN)
 
-            cb2Trading = New MySqlCommandBuilder(rsDA)
+            cb2Trading = New MySqlCommandBuilder(da2Trading)
             dt2Trading = New DataTable
             da2Trading.Fill(dt2Trading)
 

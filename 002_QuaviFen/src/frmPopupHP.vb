@@ -61,7 +61,7 @@ Public Class frmPopupHP
         ' An empty result closes the form here, so no grid is filled and no sound plays.
         If dsPopup.Tables("POPUP").Rows.Count > 0 Then
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             ' The view groups on TIPE, so Hutang and Piutang each get their own NETTO sum.

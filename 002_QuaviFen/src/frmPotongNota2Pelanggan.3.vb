@@ -69,7 +69,7 @@ Partial Public Class frmPotongNota2Pelanggan
             daTrading = New MySqlDataAdapter("SELECT * FROM " & _
                                             "TPOTONGNOTA2B WHERE NO_FAKTUR=@NO_FAKTUR " & sSearch & " ORDER BY RECNUM", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", sKey)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

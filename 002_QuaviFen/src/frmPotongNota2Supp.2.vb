@@ -113,7 +113,7 @@ Partial Public Class frmPotongNota2Supp
         Try
             Dim sKeyAman As String = Replace(Replace(sKey, "\", "\\"), "'", "''")
             daTrading = New MySqlDataAdapter("SELECT * FROM TPOTONGNOTA1B WHERE NO_FAKTUR='" & sKeyAman & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

@@ -52,7 +52,7 @@ Public Class frmProsesBarang
             ' A new adapter and table are built on each refresh. SaveGridData reuses this adapter,
             ' so its SELECT must stay a single-table query.
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
 

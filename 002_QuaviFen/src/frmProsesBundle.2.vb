@@ -15,7 +15,7 @@ Partial Public Class frmProsesBundle
             sSQL = "SELECT * FROM TBUNDLEB WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(If(sKey, "")) & "'"
 
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
 
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)

@@ -37,7 +37,7 @@ Partial Public Class frmProsesBundle
             sSQL = "SELECT * FROM LPRINT_BARCODE WHERE NO_FAKTUR=@NO_FAKTUR "
             daRetail = New MySqlDataAdapter(sSQL, CN)
             daRetail.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", txtFaktur.Text)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             GridControl3.DataSource = dtRetail

@@ -10,7 +10,7 @@ Public Class frmProsesLRDitahan
         Try
             sSQL = "SELECT * FROM TLR_DITAHAN ORDER BY BLN"
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

@@ -20,7 +20,7 @@ Public Class frmProsesPelanggan
             daRetail = New MySqlDataAdapter(sSQL, CN)
             ' The adapter builds its SQL from a single-table SELECT of A.*, which lets a command
             ' builder generate the UPDATE for edited rows.
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

@@ -14,7 +14,7 @@ Public Class frmProsesReindexImeiService
         Try
             sSQL = "SELECT * FROM LREINDEX_IMEI"
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

@@ -19,7 +19,7 @@ Public Class frmProsesSupplier
             daRetail = New MySqlDataAdapter(sSQL, CN)
             If bCari Then daRetail.SelectCommand.Parameters.AddWithValue("@CARI", "%" & txtCari.Text & "%")
 
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
 
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)

@@ -22,7 +22,7 @@ Public Class frmReIndexImei
         Try
             sSQL = "SELECT * FROM LREINDEX_IMEI"
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
 
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)

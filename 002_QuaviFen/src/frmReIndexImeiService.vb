@@ -12,7 +12,7 @@ Public Class frmReIndexImeiService
         Try
             sSQL = "SELECT * FROM LREINDEX_IMEI"
             daRetail = New MySqlDataAdapter(sSQL, cn)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

@@ -237,7 +237,7 @@ Partial Public Class frmRefundPembelian
             ' sSearch is appended to the WHERE clause unescaped, so it must be empty or start with
             ' " AND ".
             daTrading = New MySqlDataAdapter("SELECT * FROM TREFUNDBELIB WHERE NO_NOTA='" & SqlText(sKey) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

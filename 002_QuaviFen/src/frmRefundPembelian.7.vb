@@ -248,7 +248,7 @@ Partial Public Class frmRefundPembelian
                                        "ORDER BY RECNUM", cn)
             ' The line key is passed as a query parameter, not joined into the SQL text.
             da2Trading.SelectCommand.Parameters.AddWithValue("@RECNUM_BARANG", sRecnumBarang)
-            cb2Trading = New MySqlCommandBuilder(rsDA)
+            cb2Trading = New MySqlCommandBuilder(da2Trading)
             dt2Trading = New DataTable
 
             da2Trading.Fill(dt2Trading)

@@ -182,7 +182,7 @@ Partial Public Class frmRefundPenjualan
         Try
 
             daTrading = New MySqlDataAdapter("SELECT * FROM TREFUNDJUALB WHERE NO_NOTA='" & MySqlHelper.EscapeString(If(sKey, "")) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

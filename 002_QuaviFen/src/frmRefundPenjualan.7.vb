@@ -287,7 +287,7 @@ Partial Public Class frmRefundPenjualan
             ' The serial query is parameterised and filters only by the line's RECNUM_BARANG.
             da2Trading = New MySqlDataAdapter("SELECT * FROM TREFUNDJUALC WHERE RECNUM_BARANG=@RECNUM_BARANG ORDER BY RECNUM", CN)
             da2Trading.SelectCommand.Parameters.AddWithValue("@RECNUM_BARANG", sRecnumBarang)
-            cb2Trading = New MySqlCommandBuilder(rsDA)
+            cb2Trading = New MySqlCommandBuilder(da2Trading)
             dt2Trading = New DataTable
             da2Trading.Fill(dt2Trading)
             GridControl1.DataSource = dt2Trading

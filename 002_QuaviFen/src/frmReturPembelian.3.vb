@@ -277,7 +277,7 @@ Partial Public Class frmReturPembelian
                                   "ORDER BY RECNUM", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", sKey)
 
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
 
             daTrading.Fill(dtTrading)

@@ -244,7 +244,7 @@ Partial Public Class frmReturPenjualan
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TRETURJUALB WHERE NO_FAKTUR=@faktur " & sSearch & " ORDER BY RECNUM", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@faktur", If(sKey, ""))
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

@@ -14,7 +14,7 @@ Partial Public Class frmReturPenjualan2
             ' AND.
             daTrading = New MySqlDataAdapter("SELECT * FROM TRETURJUAL2B WHERE NO_FAKTUR=@faktur " & sSearch & " ORDER BY RECNUM", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@faktur", sKey)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

@@ -19,7 +19,7 @@ Partial Public Class frmSNJual
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", frmPenjualan2.txtFaktur.Text)
             daTrading.SelectCommand.Parameters.AddWithValue("@RECNUM_BARANG", txtRecnumBarang.Text)
             daTrading.SelectCommand.Parameters.AddWithValue("@SN", IIf(txtCariSN.Text.Contains("%"), txtCariSN.Text, "%" & txtCariSN.Text & "%"))
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

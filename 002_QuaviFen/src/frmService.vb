@@ -151,7 +151,7 @@ Public Class frmService
     Public Sub RefreshGrid(ByVal sKey As String)
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TSERVICEB WHERE NO_ORDER='" & MySqlHelper.EscapeString(sKey) & "'", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
 

@@ -25,7 +25,7 @@ Partial Public Class frmSettingAkunMaster
             ' turns the missing name into an empty KET, so the grid shows a blank rather than a
             ' null.
             daRetail1 = New MySqlDataAdapter("SELECT A.KODE,A.NAMA,A.SUB_PERKIRAAN,IFNULL(B.NAMA,'') AS KET FROM MGUDANG A LEFT JOIN MSUBPERKIRAAN B ON A.SUB_PERKIRAAN=B.KODE ORDER BY A.KODE", CN)
-            cbRetail1 = New MySqlCommandBuilder(rsDA)
+            cbRetail1 = New MySqlCommandBuilder(daRetail1)
             dtRetail1 = New DataTable
             daRetail1.Fill(dtRetail1)
             GridControl1.DataSource = dtRetail1
@@ -89,7 +89,7 @@ Partial Public Class frmSettingAkunMaster
             ' The indented rows appear in INISIAL order, not KODE order.
             sSQL = sSQL + "ORDER BY A.INISIAL"
             daRetail2 = New MySqlDataAdapter(sSQL, CN)
-            cbRetail2 = New MySqlCommandBuilder(rsDA)
+            cbRetail2 = New MySqlCommandBuilder(daRetail2)
             dtRetail2 = New DataTable
             daRetail2.Fill(dtRetail2)
             GridControl2.DataSource = dtRetail2
@@ -134,7 +134,7 @@ Partial Public Class frmSettingAkunMaster
             sSQL = sSQL + "ORDER BY A.KODE" & vbCrLf
 
             daRetail3 = New MySqlDataAdapter(sSQL, CN)
-            cbRetail3 = New MySqlCommandBuilder(rsDA)
+            cbRetail3 = New MySqlCommandBuilder(daRetail3)
             dtRetail3 = New DataTable
             daRetail3.Fill(dtRetail3)
             GridControl3.DataSource = dtRetail3
@@ -178,7 +178,7 @@ Partial Public Class frmSettingAkunMaster
             sSQL = sSQL + "ORDER BY A.KODE" & vbCrLf
 
             daRetail4 = New MySqlDataAdapter(sSQL, CN)
-            cbRetail4 = New MySqlCommandBuilder(rsDA)
+            cbRetail4 = New MySqlCommandBuilder(daRetail4)
             dtRetail4 = New DataTable
             daRetail4.Fill(dtRetail4)
             GridControl4.DataSource = dtRetail4

@@ -31,7 +31,7 @@ Partial Public Class frmSettingAkunMaster
             ' The table order by KODE is also what the NO_TIPEBAYAR numbering follows.
             sSQL += "ORDER BY A.KODE" & vbCrLf
             daRetail5 = New MySqlDataAdapter(sSQL, CN)
-            cbRetail5 = New MySqlCommandBuilder(rsDA)
+            cbRetail5 = New MySqlCommandBuilder(daRetail5)
             dtRetail5 = New DataTable
             daRetail5.Fill(dtRetail5)
             GridControl5.DataSource = dtRetail5

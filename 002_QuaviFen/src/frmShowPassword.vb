@@ -33,7 +33,7 @@ Public Class frmShowPassword
         End If
 
         Dim rsDAbrg As New MySqlDataAdapter("SELECT * FROM MLOGINtemp", CN)
-        Dim rsCMDbrg As New MySqlCommandBuilder(rsDA)
+        Dim rsCMDbrg As New MySqlCommandBuilder(rsDAbrg)
         Dim rsDTbrg As New DataTable
         rsDAbrg.Fill(rsDTbrg)
         gridTransaksi.DataSource = rsDTbrg

@@ -9,7 +9,7 @@ Public Class frmSparePart
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TPENGEMBALIANSERVICEC WHERE RECNUM_SN=@RECNUM_SN", BELREVEX.CELLULAR.CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@RECNUM_SN", If(sRecnum, ""))
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             GridControl1.DataSource = dtTrading

@@ -72,7 +72,7 @@ Public Class frmTabelTransaksi
             Call sQuery()
             sSQL = "SELECT * FROM LTABELTRANSAKSI"
             daRetail = New MySqlDataAdapter(sSQL, CN)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail

@@ -142,7 +142,7 @@ Partial Public Class frmTagihanCollector
     Public Sub RefreshGrid(ByVal sKey As String)
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TTAGIHANB WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(sKey) & "'", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

@@ -86,7 +86,7 @@ Partial Public Class frmTerimaRetur
             ' connector such as AND.
             daTrading = New MySqlDataAdapter("SELECT * FROM TTERIMARETURB WHERE NO_FAKTUR=@NO_FAKTUR " & sSearch & " ORDER BY RECNUM", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", sKey)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
 
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)

@@ -123,7 +123,7 @@ Partial Public Class frmTerimaRetur
             ' come in RECNUM order.
             da2Trading = New MySqlDataAdapter("SELECT * FROM TTERIMARETURC WHERE RECNUM_BARANG=@RECNUM_BARANG ORDER BY RECNUM", CN)
             da2Trading.SelectCommand.Parameters.AddWithValue("@RECNUM_BARANG", sRecnumBarang)
-            cb2Trading = New MySqlCommandBuilder(rsDA)
+            cb2Trading = New MySqlCommandBuilder(da2Trading)
 
             dt2Trading = New DataTable
             da2Trading.Fill(dt2Trading)

@@ -203,7 +203,7 @@ Partial Public Class frmTerimaRetur2
             ' sSearch is appended as-is after the NO_FAKTUR filter, so it must be empty or start
             ' with an operator such as AND.
             daTrading = New MySqlDataAdapter("SELECT * FROM TTERIMARETUR2B WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(sKey) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
 

@@ -48,7 +48,7 @@ Public Class frmTerimaRetur2InputSP
             ' txtRecnum must be filled before the form loads, since Load fills the grid from it.
             daTrading = New MySqlDataAdapter("SELECT * FROM TTERIMARETUR2C " & _
                 "WHERE RECNUM_SN='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             GridControl1.DataSource = dtTrading

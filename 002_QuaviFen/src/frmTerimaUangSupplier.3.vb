@@ -149,7 +149,7 @@ Partial Public Class frmTerimaUangSupplier
             ' sKey is escaped, but sSearch is added as it stands after the WHERE clause. Callers
             ' must pass either nothing or a clause that starts with AND and is already escaped.
             daTrading = New MySqlDataAdapter("SELECT * FROM TTERIMAUANGB WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(If(sKey, "")) & "' " & sSearch & " ORDER BY RECNUM", CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading

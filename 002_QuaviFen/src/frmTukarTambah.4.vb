@@ -221,14 +221,14 @@ Partial Public Class frmTukarTambah
         Try
 
             daTrading = New MySqlDataAdapter("SELECT * FROM TTUKARTAMBAHB WHERE TIPE_BARANG='M' AND NO_FAKTUR='" & MySqlHelper.EscapeString(If(sKey, "")) & "' " & sSearch, CN)
-            cbTrading = New MySqlCommandBuilder(rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading
             GridView1.FocusedRowHandle = iLastRow
 
             daTrading2 = New MySqlDataAdapter("SELECT * FROM TTUKARTAMBAHB WHERE TIPE_BARANG='K' AND NO_FAKTUR='" & MySqlHelper.EscapeString(If(sKey, "")) & "' " & sSearch, CN)
-            cbTrading2 = New MySqlCommandBuilder(rsDA)
+            cbTrading2 = New MySqlCommandBuilder(daTrading2)
             dtTrading2 = New DataTable
             daTrading2.Fill(dtTrading2)
             GridControl1.DataSource = dtTrading2

@@ -24,7 +24,7 @@ Public Class frmUpdateHPPElektrik
                 daRetail.SelectCommand.Parameters.AddWithValue("@KLP", txtKlpBarang.Text)
                 daRetail.SelectCommand.Parameters.AddWithValue("@KODE", txtKodeBarang.Text)
             End If
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             ' A new table is made on each refresh, and saving writes this same table, so it must
             ' stay the grid's data source.
             dtRetail = New DataTable

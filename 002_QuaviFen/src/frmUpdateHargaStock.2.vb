@@ -27,7 +27,7 @@ Partial Public Class frmUpdateHargaStock
             ' refresh.
             daRetail.SelectCommand.Parameters.AddWithValue("@HARGA", txtHarga.Value)
             daRetail.SelectCommand.Parameters.AddWithValue("@UID", sUserName)
-            cbRetail = New MySqlCommandBuilder(rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail
