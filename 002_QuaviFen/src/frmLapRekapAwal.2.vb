@@ -65,9 +65,9 @@ Partial Public Class frmLapRekapAwal
         Else
             If Not bAdaToko Then sSQL = sSQL + "AND CABANG='" + EscapeSql(sToko) + "' "
         End If
-        ' The warehouse prompt writes sValues(0) into txtGD. That value is looked up by KODE in
-        ' txtGD_EditValueChanged.
-        If (ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", {"Kode", "Daftar Gudang"}, True, {"KODE"}, {100, 230}, {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "")) Then txtGD.Text = sValues(0)
+        ' The warehouse prompt writes sValues(2), its KODE column, into txtGD. That value is looked
+        ' up by KODE in txtGD_EditValueChanged.
+        If (ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", {"Kode", "Daftar Gudang"}, True, {"KODE"}, {100, 230}, {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "")) Then txtGD.Text = sValues(2)
     End Sub
 
     Private Sub txtGD_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGD.KeyDown
@@ -94,7 +94,7 @@ Partial Public Class frmLapRekapAwal
             Else
                 If Not bAdaToko Then sSQL = sSQL + "AND CABANG='" + EscapeSql(sToko) + "' "
             End If
-            If (ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", {"Kode", "Daftar Gudang"}, True, {"KODE"}, {100, 230}, {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "")) Then txtGD.Text = sValues(0)
+            If (ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", {"Kode", "Daftar Gudang"}, True, {"KODE"}, {100, 230}, {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "")) Then txtGD.Text = sValues(2)
         End If
     End Sub
 

@@ -281,7 +281,7 @@ Public Class frmLapTukarSNBeli
         End If
 
         If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", New String() {"Kode", "Daftar Gudang"}, True, New String() {"KODE"}, New Integer() {100, 230}, New Boolean() {True, True}, ModulGlobal.enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-            txtGD.Text = sValues(0)
+            txtGD.Text = sValues(2)
         End If
     End Sub
 
@@ -306,7 +306,7 @@ Public Class frmLapTukarSNBeli
             End If
 
             If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", New String() {"Kode", "Daftar Gudang"}, True, New String() {"KODE"}, New Integer() {100, 230}, New Boolean() {True, True}, ModulGlobal.enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-                txtGD.Text = sValues(0)
+                txtGD.Text = sValues(2)
             End If
         End If
     End Sub
