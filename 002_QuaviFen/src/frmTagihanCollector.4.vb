@@ -78,13 +78,13 @@ Partial Public Class frmTagihanCollector
                 bPromptGrid = True
                 GridView1.AddNewRow()
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("SUPP"), sValues(1))
-                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("NAMA"), sValues(2))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("NAMA"), sValues(0))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("NO_FAKTUR"), txtVoucher.Text)
                 bPromptGrid = True
                 GridView1.UpdateCurrentRow()
             Else
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("SUPP"), sValues(1))
-                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("NAMA"), sValues(2))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("NAMA"), sValues(0))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("NO_FAKTUR"), txtVoucher.Text)
             End If
             GridView1.FocusedColumn = GridView1.Columns.Item("NAMA")
