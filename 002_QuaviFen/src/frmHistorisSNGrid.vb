@@ -123,13 +123,13 @@ Public Class frmHistorisSNGrid
                     If sJform = "K1" Then
                         If dsTemp.Tables("HISTORIS").Rows(0)("SN").ToString <> GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & sBuktiEsc & "'", "SN", "").ToString Then
                             sSNGanti = "IMEI Ganti : " & GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & sBuktiEsc & "' AND SN_RETUR='" & sSNEsc & "'", "SN", "").ToString &
-                            " [" & GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & sBuktiEsc & "' AND SN='" & sSNEsc & "'", "NAMA", "").ToString & "]"
+                            " [" & GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & sBuktiEsc & "' AND SN_RETUR='" & sSNEsc & "'", "NAMA", "").ToString & "]"
                         End If
                     End If
                     If sJform = "L1" Then
                         If dsTemp.Tables("HISTORIS").Rows(0)("SN").ToString <> GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & sBuktiEsc & "'", "SN", "").ToString Then
                             sSNGanti = "IMEI Ganti : " & GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & sBuktiEsc & "' AND SN_RETUR='" & sSNEsc & "'", "SN", "").ToString &
-                            " [" & GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & sBuktiEsc & "' AND SN='" & sSNEsc & "'", "NAMA", "").ToString & "]"
+                            " [" & GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & sBuktiEsc & "' AND SN_RETUR='" & sSNEsc & "'", "NAMA", "").ToString & "]"
                         End If
                     End If
 

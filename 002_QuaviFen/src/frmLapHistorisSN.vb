@@ -96,13 +96,13 @@ Public Class frmLapHistorisSN
                     ' note names the serial that replaced it together with its item name.
                     If sJenis = "K1" Then
                         If dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString <> GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "'", "SN", "").ToString Then
-                            sKet = "IMEI Ganti : " & GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "' AND SN_RETUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString) & "'", "SN", "").ToString & " [" & GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "' AND SN='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString) & "'", "NAMA", "").ToString & "]"
+                            sKet = "IMEI Ganti : " & GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "' AND SN_RETUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString) & "'", "SN", "").ToString & " [" & GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "' AND SN_RETUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString) & "'", "NAMA", "").ToString & "]"
                         End If
                     End If
                     ' Same rule as K1, read from TGANTIRETUR2B instead of TTERIMARETUR2B.
                     If sJenis = "L1" Then
                         If dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString <> GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "'", "SN", "").ToString Then
-                            sKet = "IMEI Ganti : " & GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "' AND SN_RETUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString) & "'", "SN", "").ToString & " [" & GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "' AND SN='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString) & "'", "NAMA", "").ToString & "]"
+                            sKet = "IMEI Ganti : " & GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "' AND SN_RETUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString) & "'", "SN", "").ToString & " [" & GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("BUKTI").ToString) & "' AND SN_RETUR='" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(0).Item("SN").ToString) & "'", "NAMA", "").ToString & "]"
                         End If
                     End If
 
