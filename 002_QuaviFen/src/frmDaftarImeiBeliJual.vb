@@ -88,7 +88,7 @@ PROSES_LANJUT2:
                 sInis = GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim rsx As New DataSet
                 rsx = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInis) & "%'")
-                If rsx.Tables("MKLPBARANG").Rows.Count > 0 Then
+                If sInis <> "" AndAlso rsx.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL = sSQL + " AND B.KLP IN ( "
                     For i As Integer = 0 To rsx.Tables("MKLPBARANG").Rows.Count - 1
                         sSQL = sSQL & "'" & MySqlHelper.EscapeString(rsx.Tables("MKLPBARANG").Rows(i).Item("KODE").ToString) & "'"
@@ -99,6 +99,8 @@ PROSES_LANJUT2:
                         End If
                     Next
                     sSQL = sSQL + ")" + vbCrLf
+                Else
+                    sSQL = sSQL + " AND B.KLP = @p0 " & vbCrLf
                 End If
             End If
         End If
@@ -139,7 +141,7 @@ PROSES_LANJUT3:
         End If
 
         Dim rsIMEI As New DataSet
-        rsIMEI = GetDataSet("SN", sSQL)
+        rsIMEI = GetDataSetParam("SN", sSQL, txtKlpBarang.Text)
         If rsIMEI.Tables("SN").Rows.Count > 0 Then
             Dim sFakturJual, sTglJual, sCustomer, sNCustomer, sHargaJual As String
             sFakturJual = "" : sTglJual = "" : sCustomer = "" : sNCustomer = "" : sHargaJual = ""

@@ -89,9 +89,7 @@ lanjut:
                 Dim ds As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSql(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim dt As New DataSet
                 dt = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSql(ds) & "%'")
-                ' If no group matches the prefix, no group filter is added and all groups are
-                ' listed.
-                If dt.Tables("MKLPBARANG").Rows.Count > 0 Then
+                If ds <> "" AndAlso dt.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL = sSQL & " AND B.KLP IN ( "
                     ' Builds a quoted list with commas only between items, e.g. three codes give
                     ' 'A','B','C'.
@@ -102,6 +100,8 @@ lanjut:
                         End If
                     Next
                     sSQL = sSQL & ")" & vbCrLf
+                Else
+                    sSQL = sSQL & " AND B.KLP = @klp " & vbCrLf
                 End If
             End If
 
@@ -143,6 +143,7 @@ lanjut2:
             sSQL = sSQL & "ORDER BY B.NAMA "
 
             daRetail = New MySqlDataAdapter(sSQL, CN)
+            daRetail.SelectCommand.Parameters.AddWithValue("@klp", txtKlpBarang.Text)
             ' A new adapter and table are built on every refresh, so the grid always shows a fresh
             ' result set rather than an edited one.
             cbRetail = New MySqlCommandBuilder(daRetail)
