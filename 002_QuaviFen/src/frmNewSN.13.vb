@@ -83,11 +83,11 @@ Partial Public Class frmNewSN
                     If DS_.Tables("TGL").Rows.Count > 0 Then tgl_beli = DS_.Tables("TGL").Rows(0).Item("INPOS").ToString
                     Dim kurang_retur As Double = 0
                     Dim DS_refundbeli As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlText(txtSerial.Text) & "' AND C.INPOS>'" & SqlText(tgl_beli) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlText(txtSerial.Text) & "' AND C.INPOS>'" & SqlText(tgl_beli) & "' "
                     DS_refundbeli = GetDataSet("BELI", sSQL)
-                    ' Only the first refund row is used. Example: HPP 2,000,000 with a refund of
-                    ' HARGA_LAMA 2,000,000 and HARGA 1,900,000 gives kurang_retur 100,000 and hpp
-                    ' 1,900,000, so a price of 1,950,000 passes without authorization.
+                    ' The drops of all those refunds are added up. Example: HPP 2,000,000 with a
+                    ' refund of HARGA_LAMA 2,000,000 and HARGA 1,900,000 gives kurang_retur 100,000
+                    ' and hpp 1,900,000, so a price of 1,950,000 passes without authorization.
                     If DS_refundbeli.Tables("BELI").Rows.Count > 0 Then kurang_retur = CDbl(DS_refundbeli.Tables("BELI").Rows(0).Item("TOTAL"))
                     hpp = hpp - kurang_retur
                     If snHarga < hpp Then

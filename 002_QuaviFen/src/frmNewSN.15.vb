@@ -90,8 +90,8 @@ Partial Public Class frmNewSN
                     Dim dsBayar As New DataSet
                     ' A supplier refund after the latest purchase lowers the cost. For example,
                     ' cost 1,000,000 with HARGA_LAMA 1,000,000 and HARGA 950,000 gives 50,000 off,
-                    ' so the cost becomes 950,000. Only the first refund row is used.
-                    CELLULAR.sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG "
+                    ' so the cost becomes 950,000. The drops of all such refunds are added up.
+                    CELLULAR.sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG "
                     CELLULAR.sSQL += "WHERE C.SN='" + sSN + "' AND C.INPOS>'" + MySqlHelper.EscapeString(sNOFAK) + "' "
                     dsBayar = CELLULAR.GetDataSet("BELI", CELLULAR.sSQL)
                     If dsBayar.Tables("BELI").Rows.Count > 0 Then
