@@ -58,10 +58,10 @@ Partial Public Class frmLapKomisiSales
                     End If
                     Dim nrefund_beli As Double = 0
                     Dim dv As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dsn.Tables("SN").Rows(i).Item("SN").ToString) & "' AND C.INPOS>'" & SqlStr(tgl) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dsn.Tables("SN").Rows(i).Item("SN").ToString) & "' AND C.INPOS>'" & SqlStr(tgl) & "' "
                     dv = GetDataSet("BELI", sSQL)
                     If dv.Tables("BELI").Rows.Count > 0 Then
-                        ' Only the first matching refund row is taken, as HARGA_LAMA minus HARGA.
+                        ' All matching refunds are summed, each as HARGA_LAMA minus HARGA.
                         nrefund_beli = dv.Tables("BELI").Rows(0).Item("TOTAL")
                     End If
                     ' A purchase refund lowers the cost of this serial.
@@ -78,7 +78,7 @@ Partial Public Class frmLapKomisiSales
                     End If
                     Dim nrefund_jual As Double = 0
                     Dim dw As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dsn.Tables("SN").Rows(i).Item("SN").ToString) & "' AND C.INPOS>'" & SqlStr(tgl1) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dsn.Tables("SN").Rows(i).Item("SN").ToString) & "' AND C.INPOS>'" & SqlStr(tgl1) & "' "
                     dw = GetDataSet("JUAL", sSQL)
                     If dw.Tables("JUAL").Rows.Count > 0 Then
                         nrefund_jual = dw.Tables("JUAL").Rows(0).Item("TOTAL")

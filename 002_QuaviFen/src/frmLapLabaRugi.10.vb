@@ -212,10 +212,10 @@ Partial Public Class frmLapLabaRugi
                     Dim MyDataset1 As New DataSet
                     ' IFNULL makes the difference 0 when either price is NULL. INPOS is compared
                     ' as text against the cutoff string.
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(myDataset.Tables("SN").Rows(xx)("SN").ToString) & "' AND C.INPOS>'" & MySqlHelper.EscapeString(sTglInPos) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(myDataset.Tables("SN").Rows(xx)("SN").ToString) & "' AND C.INPOS>'" & MySqlHelper.EscapeString(sTglInPos) & "' "
                     MyDataset1 = GetDataSet("BELI", sSQL)
                     If MyDataset1.Tables("BELI").Rows.Count > 0 Then
-                        ' Only the first returned row's HARGA_LAMA-HARGA is applied to this serial
+                        ' The sum of HARGA_LAMA-HARGA over those refunds is applied to this serial
                         ' number.
                         DblTotalRefund = MyDataset1.Tables("BELI").Rows(0)("TOTAL")
                     End If
@@ -237,7 +237,7 @@ Partial Public Class frmLapLabaRugi
                     'Get Total refund
                     Dim DblTotalRefundJual As Double = 0
                     Dim MyDataset2 As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(myDataset.Tables("SN").Rows(xx)("SN").ToString) & "' AND C.INPOS>'" & MySqlHelper.EscapeString(sTglInPosJual) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(myDataset.Tables("SN").Rows(xx)("SN").ToString) & "' AND C.INPOS>'" & MySqlHelper.EscapeString(sTglInPosJual) & "' "
                     MyDataset2 = GetDataSet("JUAL", sSQL)
                     If MyDataset2.Tables("JUAL").Rows.Count > 0 Then
                         DblTotalRefundJual = MyDataset2.Tables("JUAL").Rows(0)("TOTAL")

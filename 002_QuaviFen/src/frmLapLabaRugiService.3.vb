@@ -34,10 +34,10 @@ Partial Public Class frmLapLabaRugiService
                     Dim D2 As New DataSet
                     ' Counts purchase refunds only when their INPOS sorts after the item's latest
                     ' purchase INPOS. INPOS is compared as quoted text.
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SN & "' AND C.INPOS>'" & MySqlHelper.EscapeString(TGLBELI) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SN & "' AND C.INPOS>'" & MySqlHelper.EscapeString(TGLBELI) & "' "
                     D2 = GetDataSet("BELI", sSQL)
                     If D2.Tables("BELI").Rows.Count > 0 Then
-                        ' Takes TOTAL from the first returned refund row. With no row, HargaBeli
+                        ' TOTAL sums every returned refund. With no refund it is 0, HargaBeli
                         ' stays 0 and the update leaves HPP_SN as it was.
                         HargaBeli = CDbl(D2.Tables("BELI").Rows(0)("TOTAL"))
                     End If
@@ -55,7 +55,7 @@ Partial Public Class frmLapLabaRugiService
                     End If
                     Dim HargaJual As Double = 0
                     Dim D4 As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SN & "' AND C.INPOS>'" & MySqlHelper.EscapeString(TGLJUAL) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SN & "' AND C.INPOS>'" & MySqlHelper.EscapeString(TGLJUAL) & "' "
                     D4 = GetDataSet("JUAL", sSQL)
                     If D4.Tables("JUAL").Rows.Count > 0 Then
                         HargaJual = CDbl(D4.Tables("JUAL").Rows(0)("TOTAL"))

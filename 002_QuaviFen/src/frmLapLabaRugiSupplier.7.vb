@@ -168,9 +168,9 @@ Partial Public Class frmLapLabaRugiSupplier
                     End If
                     Dim dTotal_refund_beli As Double = 0
                     Dim TZ As New DataSet
-                    ' IFNULL gives 0 when either price is null. Only the first returned row is
+                    ' IFNULL gives 0 when there is no refund. All returned refunds are summed and
                     ' used.
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlText(DS.Tables("SN").Rows(zz)("SN").ToString) & "' AND C.INPOS>'" & SqlText(sTgl_beli) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlText(DS.Tables("SN").Rows(zz)("SN").ToString) & "' AND C.INPOS>'" & SqlText(sTgl_beli) & "' "
                     TZ = GetDataSet("BELI", sSQL)
                     If TZ.Tables("BELI").Rows.Count > 0 Then
                         dTotal_refund_beli = CDbl(TZ.Tables("BELI").Rows(0)("TOTAL"))
@@ -189,7 +189,7 @@ Partial Public Class frmLapLabaRugiSupplier
                     End If
                     Dim dTotal_refund_jual As Double = 0
                     Dim TZ1 As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlText(DS.Tables("SN").Rows(zz)("SN").ToString) & "' AND C.INPOS>'" & SqlText(sTgl_jual) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlText(DS.Tables("SN").Rows(zz)("SN").ToString) & "' AND C.INPOS>'" & SqlText(sTgl_jual) & "' "
                     TZ1 = GetDataSet("JUAL", sSQL)
                     If TZ1.Tables("JUAL").Rows.Count > 0 Then
                         dTotal_refund_jual = CDbl(TZ1.Tables("JUAL").Rows(0)("TOTAL"))

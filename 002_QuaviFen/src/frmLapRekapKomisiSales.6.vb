@@ -31,12 +31,12 @@ Partial Public Class frmLapRekapKomisiSales
                     End If
                     Dim cHargaRefundBeli As Double = 0
                     Dim dsRefundBeli As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG " & _
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG " & _
                            "WHERE C.SN='" & MySqlHelper.EscapeString(dsHitungUlang.Tables("SN").Rows(v).Item("SN").ToString) & "' " & _
                            "AND C.INPOS>'" & MySqlHelper.EscapeString(sTglReturBeli) & "' "
                     dsRefundBeli = GetDataSet("BELI", sSQL)
                     If dsRefundBeli.Tables("BELI").Rows.Count > 0 Then
-                        ' Only the first returned row is applied; IFNULL makes TOTAL 0 rather than
+                        ' All returned refunds are summed; IFNULL makes TOTAL 0 rather than
                         ' NULL, so CDbl does not receive DBNull.
                         cHargaRefundBeli = CDbl(dsRefundBeli.Tables("BELI").Rows(0).Item("TOTAL"))
                     End If
@@ -57,7 +57,7 @@ Partial Public Class frmLapRekapKomisiSales
                     End If
                     Dim cHargaRefundJual As Double = 0
                     Dim dsRefundJual As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG " & _
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG " & _
                            "WHERE C.SN='" & MySqlHelper.EscapeString(dsHitungUlang.Tables("SN").Rows(v).Item("SN").ToString) & "' " & _
                            "AND C.INPOS>'" & MySqlHelper.EscapeString(sTglReturJual) & "' "
                     dsRefundJual = GetDataSet("JUAL", sSQL)

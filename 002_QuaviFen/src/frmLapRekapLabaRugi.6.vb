@@ -161,7 +161,7 @@ Partial Public Class frmLapRekapLabaRugi
                     ' A refund's amount is the old price minus the new price. IFNULL turns a null
                     ' difference into 0. For example, HARGA_LAMA 1,500,000 and HARGA 1,400,000
                     ' give TOTAL 100,000.
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' AND C.INPOS>'" & SqlStr(Tgl1) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' AND C.INPOS>'" & SqlStr(Tgl1) & "' "
                     dBeli = GetDataSet("BELI", sSQL)
                     If dBeli.Tables("BELI").Rows.Count > 0 Then
                         TotalRefund = CDbl(dBeli.Tables("BELI").Rows(0)("TOTAL"))
@@ -184,7 +184,7 @@ Partial Public Class frmLapRekapLabaRugi
 
                     Dim TotalRefund_1 As Double = 0
                     Dim dBeli_1 As New DataSet
-                    sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' AND C.INPOS>'" & SqlStr(Tgl1_1) & "' "
+                    sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' AND C.INPOS>'" & SqlStr(Tgl1_1) & "' "
                     dBeli_1 = GetDataSet("JUAL", sSQL)
                     If dBeli_1.Tables("JUAL").Rows.Count > 0 Then
                         TotalRefund_1 = CDbl(dBeli_1.Tables("JUAL").Rows(0)("TOTAL"))

@@ -39,7 +39,7 @@ Partial Public Class frmLapRekapLabaRugiService
                         ' IFNULL makes TOTAL 0 when either price is null. For example, HARGA_LAMA
                         ' 1,000,000 and HARGA 900,000 give TOTAL 100,000, and HPP_SN drops by
                         ' 100,000.
-                        sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' AND C.INPOS>'" & TanggalBeli.Replace("\", "\\").Replace("'", "''") & "' "
+                        sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' AND C.INPOS>'" & TanggalBeli.Replace("\", "\\").Replace("'", "''") & "' "
                         dsJumlahBeli = GetDataSet("BELI", sSQL)
                         If dsJumlahBeli.Tables("BELI").Rows.Count > 0 Then
                             JumlahBeli = dsJumlahBeli.Tables("BELI").Rows(0)("TOTAL")
@@ -59,7 +59,7 @@ Partial Public Class frmLapRekapLabaRugiService
 
                         Dim JumlahJual As Double = 0
                         Dim dsJumlahJual As New DataSet
-                        sSQL = "SELECT IFNULL(B.HARGA_LAMA-B.HARGA,0) AS TOTAL,C.SN FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' AND C.INPOS>'" & TanggalJual.Replace("\", "\\").Replace("'", "''") & "' "
+                        sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' AND C.INPOS>'" & TanggalJual.Replace("\", "\\").Replace("'", "''") & "' "
                         dsJumlahJual = GetDataSet("JUAL", sSQL)
                         If dsJumlahJual.Tables("JUAL").Rows.Count > 0 Then
                             JumlahJual = dsJumlahJual.Tables("JUAL").Rows(0)("TOTAL")
