@@ -177,12 +177,12 @@ Public Class frmPromptPelanggan
                 ' The KLP column takes luWilayah and SALESMAN takes luSalesman. The hidden txtKlp
                 ' and txtSalesman editors are not written.
                 sSQL = sSQL & "'" & SqlStr(txtFax.Text) & "','" & SqlStr(txtHP.Text) & "','" & SqlStr(txtEmail.Text) & "','" & SqlStr(txtNPWP.Text) & "','" & SqlStr(luSalesman.Text) & "','" & SqlStr(luWilayah.Text) & "',"
-                sSQL = sSQL & cboPiutang.SelectedIndex + 1 & "," & txtTerms.Value & "," & txtDisc.Value & "," & txtKreditLimit.Value & "," & txtBatasKredit.Value & ",'" & SqlStr(txtKlpHarga.Text) & "',1)"
+                sSQL = sSQL & cboPiutang.SelectedIndex + 1 & "," & txtTerms.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtKreditLimit.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtBatasKredit.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlStr(txtKlpHarga.Text) & "',1)"
 
                 ExecuteSQL(sSQL)
             Else
                 sSQL = "UPDATE MPELANGGAN SET NAMA='" & SqlStr(txtNama.Text) & "',KONTAK='" & SqlStr(txtKontak.Text) & "',AL1='" & SqlStr(txtAL1.Text) & "',AL2='" & SqlStr(txtAL2.Text) & "',TELP='" & SqlStr(txtTelp.Text) & "',"
-                sSQL = sSQL & "FAX='" & SqlStr(txtFax.Text) & "',HP='" & SqlStr(txtHP.Text) & "',EMAIL='" & SqlStr(txtEmail.Text) & "',NPWP='" & SqlStr(txtNPWP.Text) & "',SALESMAN='" & SqlStr(luSalesman.Text) & "',KLP='" & SqlStr(luWilayah.Text) & "',PIUTANG='" & cboPiutang.SelectedIndex + 1 & "',TERM=" & txtTerms.Value & ",DISC=" & txtDisc.Value & ",KREDIT_LIMIT=" & txtKreditLimit.Value & ",BATAS_KREDIT=" & txtBatasKredit.Value & ",KLP_HARGA='" & SqlStr(txtKlpHarga.Text) & "', "
+                sSQL = sSQL & "FAX='" & SqlStr(txtFax.Text) & "',HP='" & SqlStr(txtHP.Text) & "',EMAIL='" & SqlStr(txtEmail.Text) & "',NPWP='" & SqlStr(txtNPWP.Text) & "',SALESMAN='" & SqlStr(luSalesman.Text) & "',KLP='" & SqlStr(luWilayah.Text) & "',PIUTANG='" & cboPiutang.SelectedIndex + 1 & "',TERM=" & txtTerms.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KREDIT_LIMIT=" & txtKreditLimit.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",BATAS_KREDIT=" & txtBatasKredit.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KLP_HARGA='" & SqlStr(txtKlpHarga.Text) & "', "
                 ' KODE is read-only while editing, so it appears only in the WHERE clause.
                 sSQL = sSQL & "AKTIF=" & IIf(chkAktif.Checked, 1, 0) & " WHERE KODE='" & SqlStr(txtKode.Text) & "'"
 

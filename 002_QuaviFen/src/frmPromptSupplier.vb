@@ -140,11 +140,11 @@ Public Class frmPromptSupplier
                 sSQL = sSQL + "'" & SqlText(txtFax.Text) & "','" & SqlText(txtHP.Text) & "','" & SqlText(txtEmail.Text) & "','" & SqlText(txtNPWP.Text) & "','" & SqlText(txtNoSeri.Text) & "','" & SqlText(luLokasi.Text) & "',"
                 ' A blank Hutang choice (index -1) is saved as 0. New rows are always written with
                 ' AKTIF = 1.
-                sSQL = sSQL + "" & cboHutang.SelectedIndex + 1 & "," & txtTerms.Value & "," & txtDisc.Value & "," & txtKreditLimit.Value & "," & txtBatasKredit.Value & ",1)"
+                sSQL = sSQL + "" & cboHutang.SelectedIndex + 1 & "," & txtTerms.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtKreditLimit.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtBatasKredit.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                 ExecuteSQL(sSQL)
             Else
                 sSQL = "UPDATE MSUPPLIER SET NAMA='" & SqlText(txtNama.Text) & "',KONTAK='" & SqlText(txtKontak.Text) & "',AL1='" & SqlText(txtAL1.Text) & "',AL2='" & SqlText(txtAL2.Text) & "',TELP='" & SqlText(txtTelp.Text) & "',"
-                sSQL = sSQL + "FAX='" & SqlText(txtFax.Text) & "',HP='" & SqlText(txtHP.Text) & "',EMAIL='" & SqlText(txtEmail.Text) & "',NPWP='" & SqlText(txtNPWP.Text) & "',NOSERI='" & SqlText(txtNoSeri.Text) & "',KLP='" & SqlText(luLokasi.Text) & "',HUTANG='" & cboHutang.SelectedIndex + 1 & "',TERM=" & txtTerms.Value & ",DISC=" & txtDisc.Value & ",KREDIT_LIMIT=" & txtKreditLimit.Value & ",BATAS_KREDIT=" & txtBatasKredit.Value & " "
+                sSQL = sSQL + "FAX='" & SqlText(txtFax.Text) & "',HP='" & SqlText(txtHP.Text) & "',EMAIL='" & SqlText(txtEmail.Text) & "',NPWP='" & SqlText(txtNPWP.Text) & "',NOSERI='" & SqlText(txtNoSeri.Text) & "',KLP='" & SqlText(luLokasi.Text) & "',HUTANG='" & cboHutang.SelectedIndex + 1 & "',TERM=" & txtTerms.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KREDIT_LIMIT=" & txtKreditLimit.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",BATAS_KREDIT=" & txtBatasKredit.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                 sSQL = sSQL + "WHERE KODE='" & SqlText(txtKode.Text) & "'"
                 ExecuteSQL(sSQL)
                 bEdit = False
