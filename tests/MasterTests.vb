@@ -480,6 +480,22 @@ Public Class MasterTests
             Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='" & c.Kode & "' AND KLP='912' AND KODE='00001'", "STD_JUAL"), [Is].EqualTo(c.Harga), c.Kode)
             App.PressKey(f.txtNama, Keys.Escape)
         Next
+        ' A fractional amount on a machine whose culture writes a decimal comma.
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Try
+            f.cmdTambah.PerformClick()
+            f.txtKode.Text = "H6"
+            f.txtNama.Text = "HARGA H6"
+            f.CheckEdit1.Checked = True
+            f.cboTipe.SelectedIndex = 0
+            f.cboBerdasarkan.SelectedIndex = 1
+            f.txtNilai.Value = 500.5D
+            App.PressKey(f.txtNilai, Keys.Enter)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        End Try
+        Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H6' AND KLP='912' AND KODE='00001'", "STD_JUAL"), [Is].EqualTo("20500.5"))
     End Sub
 
     <Test>

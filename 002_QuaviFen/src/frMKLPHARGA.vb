@@ -144,13 +144,13 @@ Public Class frMKLPHARGA
                         Else
                             ' A fixed amount is added as a literal. For example, txtNilai 500
                             ' gives "HJUAL+500", so 20000 becomes 20500.
-                            sNilai = "HJUAL+" & txtNilai.Value & ""
+                            sNilai = "HJUAL+" & txtNilai.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         End If
                     Else
                         If cboBerdasarkan.SelectedIndex = 0 Then
                             sNilai = "HJUAL-(HJUAL*" & (txtNilai.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         Else
-                            sNilai = "HJUAL-" & txtNilai.Value & ""
+                            sNilai = "HJUAL-" & txtNilai.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         End If
                     End If
                 End If
@@ -377,13 +377,13 @@ Public Class frMKLPHARGA
                         If cboBerdasarkan.SelectedIndex = 0 Then
                             sNilai = "HJUAL+(HJUAL*" & (txtNilai.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         Else
-                            sNilai = "HJUAL+" & txtNilai.Value & ""
+                            sNilai = "HJUAL+" & txtNilai.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         End If
                     Else
                         If cboBerdasarkan.SelectedIndex = 0 Then
                             sNilai = "HJUAL-(HJUAL*" & (txtNilai.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         Else
-                            sNilai = "HJUAL-" & txtNilai.Value & ""
+                            sNilai = "HJUAL-" & txtNilai.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         End If
                     End If
                 End If
