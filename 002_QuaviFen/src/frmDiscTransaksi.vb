@@ -126,7 +126,7 @@ Public Class frmDiscTransaksi
             Case eJTrans.FakturPembelian
                 ' NILAI_DISC is the per-unit sum times QTY. For example, discounts of 10 + 4.5
                 ' with QTY 3 give 43.5.
-                sSQL = "UPDATE TBELIB SET DISC1=" & txtDiscPersen.Value & ",NILAI_DISC1=" & txtDisc.Value & ",DISC2=" & txtDiscPersen2.Value & ",NILAI_DISC2=" & txtDisc2.Value & ",DISC3=" & txtDiscPersen3.Value & ",NILAI_DISC3=" & txtDisc3.Value & ",NILAI_DISC=QTY*" & txtDisc.Value + txtDisc2.Value + txtDisc3.Value & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TBELIB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
                 ' This must run after the update above, because TOTAL reads the NILAI_DISC just
                 ' written.
@@ -136,7 +136,7 @@ Public Class frmDiscTransaksi
                 Call frmPembelian.RefreshGrid(txtFaktur.Text, "")
                 Call frmPembelian.HitungTotal()
             Case eJTrans.FakturPenjualan
-                sSQL = "UPDATE TJUALB SET DISC1=" & txtDiscPersen.Value & ",NILAI_DISC1=" & txtDisc.Value & ",DISC2=" & txtDiscPersen2.Value & ",NILAI_DISC2=" & txtDisc2.Value & ",DISC3=" & txtDiscPersen3.Value & ",NILAI_DISC3=" & txtDisc3.Value & ",NILAI_DISC=QTY*" & txtDisc.Value + txtDisc2.Value + txtDisc3.Value & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TJUALB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
                 Dim hppn As Double = 0
                 ' Tax is added only when DEFAULT_PPN is "2". It is read back from the row after
@@ -144,7 +144,7 @@ Public Class frmDiscTransaksi
                 ' HPPN is 100.
                 If GetFieldValue("MSYSTEM", "", "DEFAULT_PPN", "").ToString = "2" Then
                     hppn = CInt(GetFieldValue("MSYSTEM", "", "PPN_JUAL", "")) / 100 * CDbl(GetFieldValue("TJUALB", "RECNUM='" & SqlStr(txtRecnum.Text) & "'", "(HARGA*QTY)-NILAI_DISC", ""))
-                    ExecuteSQL("UPDATE TJUALB SET HPPN='" & hppn & "' WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'")
+                    ExecuteSQL("UPDATE TJUALB SET HPPN='" & hppn.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'")
                 End If
 
                 ' IFNULL keeps TOTAL from becoming NULL when HPPN was never set, for example when
@@ -155,7 +155,7 @@ Public Class frmDiscTransaksi
                 Call frmPenjualan2.RefreshGrid(txtFaktur.Text, "")
                 Call frmPenjualan2.HitungTotal()
             Case eJTrans.ReturPembelian
-                sSQL = "UPDATE TRETURBELIB SET DISC1=" & txtDiscPersen.Value & ",NILAI_DISC1=" & txtDisc.Value & ",DISC2=" & txtDiscPersen2.Value & ",NILAI_DISC2=" & txtDisc2.Value & ",DISC3=" & txtDiscPersen3.Value & ",NILAI_DISC3=" & txtDisc3.Value & ",NILAI_DISC=QTY*" & txtDisc.Value + txtDisc2.Value + txtDisc3.Value & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TRETURBELIB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
                 sSQL = "UPDATE TRETURBELIB SET TOTAL=(HARGA*QTY)-NILAI_DISC WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
@@ -163,7 +163,7 @@ Public Class frmDiscTransaksi
                 Call frmReturPembelian.RefreshGrid(txtFaktur.Text, "")
                 Call frmReturPembelian.HitungTotal()
             Case eJTrans.ReturPenjualan
-                sSQL = "UPDATE TRETURJUALB SET DISC1=" & txtDiscPersen.Value & ",NILAI_DISC1=" & txtDisc.Value & ",DISC2=" & txtDiscPersen2.Value & ",NILAI_DISC2=" & txtDisc2.Value & ",DISC3=" & txtDiscPersen3.Value & ",NILAI_DISC3=" & txtDisc3.Value & ",NILAI_DISC=QTY*" & txtDisc.Value + txtDisc2.Value + txtDisc3.Value & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TRETURJUALB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
                 sSQL = "UPDATE TRETURJUALB SET TOTAL=(HARGA*QTY)-NILAI_DISC WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
@@ -171,7 +171,7 @@ Public Class frmDiscTransaksi
                 Call frmReturPenjualan.RefreshGrid(txtFaktur.Text, "")
                 Call frmReturPenjualan.HitungTotal()
             Case eJTrans.TerimaRetur
-                sSQL = "UPDATE TTERIMARETURB SET DISC1=" & txtDiscPersen.Value & ",NILAI_DISC1=" & txtDisc.Value & ",DISC2=" & txtDiscPersen2.Value & ",NILAI_DISC2=" & txtDisc2.Value & ",DISC3=" & txtDiscPersen3.Value & ",NILAI_DISC3=" & txtDisc3.Value & ",NILAI_DISC=QTY*" & txtDisc.Value + txtDisc2.Value + txtDisc3.Value & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TTERIMARETURB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
                 sSQL = "UPDATE TTERIMARETURB SET TOTAL=(HARGA*QTY)-NILAI_DISC WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
@@ -179,7 +179,7 @@ Public Class frmDiscTransaksi
                 Call frmTerimaRetur.RefreshGrid(txtFaktur.Text, "")
                 Call frmTerimaRetur.HitungTotal()
             Case eJTrans.GantiRetur
-                sSQL = "UPDATE TGANTIRETURB SET DISC1=" & txtDiscPersen.Value & ",NILAI_DISC1=" & txtDisc.Value & ",DISC2=" & txtDiscPersen2.Value & ",NILAI_DISC2=" & txtDisc2.Value & ",DISC3=" & txtDiscPersen3.Value & ",NILAI_DISC3=" & txtDisc3.Value & ",NILAI_DISC=QTY*" & txtDisc.Value + txtDisc2.Value + txtDisc3.Value & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TGANTIRETURB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
                 sSQL = "UPDATE TGANTIRETURB SET TOTAL=(HARGA*QTY)-NILAI_DISC WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)

@@ -158,7 +158,7 @@ Public Class frmEditTransaksi
                 ExecuteSQL(sSQL)
             Case sForm.TTRANSFERGUDANGB
                 ' Transfers carry no discount, so both discount columns are forced to zero.
-                sSQL = "UPDATE " & sEditForm.ToString & " SET HARGA=" & txtHarga.Value & ",DISC=0,NILAI_DISC=0,TOTAL=" & txtTotal.Value & " WHERE NO_NOTA='" & SqlText(sEdit.FAKTUR) & "' AND RECNUM='" & SqlText(sEdit.RECNUM) & "' "
+                sSQL = "UPDATE " & sEditForm.ToString & " SET HARGA=" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC=0,NILAI_DISC=0,TOTAL=" & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_NOTA='" & SqlText(sEdit.FAKTUR) & "' AND RECNUM='" & SqlText(sEdit.RECNUM) & "' "
                 ExecuteSQL(sSQL)
             Case Else
                 sSQL = "UPDATE " & sEditForm.ToString & " SET HARGA=" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=" & txtNilaiDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & SqlText(sEdit.FAKTUR) & "' AND RECNUM='" & SqlText(sEdit.RECNUM) & "' "
