@@ -45,19 +45,19 @@ Partial Module ModuleProject
                     If SISA >= BebanQTY Then
                         Select Case DS.Tables("HPP").Rows(I).Item("JFORM").ToString
                             Case "1"
-                                sSQL = "UPDATE TPERSEDIAANAWALB SET SISA_T2=IFNULL(SISA_T2,0)-" & BebanQTY & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TPERSEDIAANAWALB SET SISA_T2=IFNULL(SISA_T2,0)-" & BebanQTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "2"
-                                sSQL = "UPDATE TBELIB SET SISA_T2=IFNULL(SISA_T2,0)-" & BebanQTY & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TBELIB SET SISA_T2=IFNULL(SISA_T2,0)-" & BebanQTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "3"
-                                sSQL = "UPDATE TADJUSTMENTSTOCKB SET SISA_T2=IFNULL(SISA_T2,0)-" & BebanQTY & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TADJUSTMENTSTOCKB SET SISA_T2=IFNULL(SISA_T2,0)-" & BebanQTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "4"
-                                sSQL = "UPDATE TTERIMARETURB SET SISA_T2=IFNULL(SISA_T2,0)-" & BebanQTY & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TTERIMARETURB SET SISA_T2=IFNULL(SISA_T2,0)-" & BebanQTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Case "5"
-                                sSQL = "UPDATE TTUKARTAMBAHB SET SISA_T2=IFNULL(SISA_T2,0)+" & BebanQTY & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE TTUKARTAMBAHB SET SISA_T2=IFNULL(SISA_T2,0)+" & BebanQTY.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & DS.Tables("HPP").Rows(I).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                         End Select
                         Exit For

@@ -115,10 +115,7 @@ Partial Public Class frmHitungUlangHPP
                             ' Outgoing adjustments still pass through ProsesHPP_T2 in sequence,
                             ' but no HPP is stored for them.
                             If STB <> "TADJUSTMENTSTOCKB" Then
-                                ' The Double is turned into text with the current culture's number
-                                ' format. The statement therefore needs a culture that uses a
-                                ' point as decimal separator.
-                                sSQL = "UPDATE " & STB & " SET HPP=" & HPP & " WHERE RECNUM='" & SqlText(DT.Tables("MTRANS").Rows(M)("RECNUM").ToString) & "' "
+                                sSQL = "UPDATE " & STB & " SET HPP=" & HPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlText(DT.Tables("MTRANS").Rows(M)("RECNUM").ToString) & "' "
                                 ExecuteSQL(sSQL)
                             End If
                             frmProgress.PB.PerformStep()
@@ -161,7 +158,7 @@ Partial Public Class frmHitungUlangHPP
 
                             ' Stored as a line total. For example, a return of 2 at 12,000 gives
                             ' 24,000.
-                            sSQL = "UPDATE TRETURJUALB SET HPP=QTY*" & COGS & " WHERE RECNUM='" & SqlText(DT.Tables("MTRANS").Rows(M)("RECNUM").ToString) & "' "
+                            sSQL = "UPDATE TRETURJUALB SET HPP=QTY*" & COGS.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlText(DT.Tables("MTRANS").Rows(M)("RECNUM").ToString) & "' "
                             ExecuteSQL(sSQL)
 
                             frmProgress.lblInfo.Text = DT.Tables("MTRANS").Rows(M)("NO_FAKTUR").ToString

@@ -96,7 +96,7 @@ Partial Public Class frmPenjualan2
             ElseIf sTracking = "2" Then
                 If bNewRow = True Then
                     Dim dHPPBarang As Double = ProsesHPP_T2(dQty, sKLP, sKode)
-                    sSQL = "UPDATE TJUALB SET HPP=" & dHPPBarang & " WHERE RECNUM='" & SqlStr(sRecnum) & "' "
+                    sSQL = "UPDATE TJUALB SET HPP=" & dHPPBarang.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(sRecnum) & "' "
                     ExecuteSQL(sSQL)
                 Else
                     ' Cost is recalculated only when the quantity changed, so a price-only edit
@@ -108,7 +108,7 @@ Partial Public Class frmPenjualan2
                             sSQL = "UPDATE TJUALB SET HPP=0 WHERE RECNUM='" & SqlStr(sRecnum) & "' "
                             ExecuteSQL(sSQL)
                             Dim dHPPBarang As Double = ProsesHPP_T2(dQty, sKLP, sKode)
-                            sSQL = "UPDATE TJUALB SET HPP=" & dHPPBarang & " WHERE RECNUM='" & SqlStr(sRecnum) & "' "
+                            sSQL = "UPDATE TJUALB SET HPP=" & dHPPBarang.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(sRecnum) & "' "
                             ExecuteSQL(sSQL)
                         End If
                     End If

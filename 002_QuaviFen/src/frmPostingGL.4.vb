@@ -284,10 +284,10 @@ Partial Public Class frmPostingGL
                                 ' TPOSB rows are keyed by ID and store into HPP_T2. The other
                                 ' tables are keyed by RECNUM and store into HPP.
                                 If DSX.Tables("MTRANS").Rows(i).Item("JFORM").ToString = "3" Then
-                                    sSQL = "UPDATE " & sform & " SET HPP_T2=" & Harga & " WHERE ID='" & EscapeSqlText(DSX.Tables("MTRANS").Rows(i).Item("RECNUM").ToString) & "' "
+                                    sSQL = "UPDATE " & sform & " SET HPP_T2=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE ID='" & EscapeSqlText(DSX.Tables("MTRANS").Rows(i).Item("RECNUM").ToString) & "' "
                                     ExecuteSQL(sSQL)
                                 Else
-                                    sSQL = "UPDATE " & sform & " SET HPP=" & Harga & " WHERE RECNUM='" & EscapeSqlText(DSX.Tables("MTRANS").Rows(i).Item("RECNUM").ToString) & "' "
+                                    sSQL = "UPDATE " & sform & " SET HPP=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & EscapeSqlText(DSX.Tables("MTRANS").Rows(i).Item("RECNUM").ToString) & "' "
                                     ExecuteSQL(sSQL)
                                 End If
 
@@ -319,7 +319,7 @@ Partial Public Class frmPostingGL
                                 ' HPP is computed in SQL as the row's QTY times the unit value
                                 ' from GetHPPReturJual. For example, QTY 3 and 50,000 give
                                 ' 150,000.
-                                sSQL = "UPDATE TRETURJUALB SET HPP=QTY*" & GetHPPReturJual(DSX.Tables("MTRANS").Rows(i).Item("PELANGGAN").ToString, DSX.Tables("MTRANS").Rows(i).Item("KLP").ToString, DSX.Tables("MTRANS").Rows(i).Item("KODE").ToString, DSX.Tables("MTRANS").Rows(i).Item("HARGA")) & " WHERE RECNUM='" & EscapeSqlText(DSX.Tables("MTRANS").Rows(i).Item("RECNUM").ToString) & "' "
+                                sSQL = "UPDATE TRETURJUALB SET HPP=QTY*" & GetHPPReturJual(DSX.Tables("MTRANS").Rows(i).Item("PELANGGAN").ToString, DSX.Tables("MTRANS").Rows(i).Item("KLP").ToString, DSX.Tables("MTRANS").Rows(i).Item("KODE").ToString, DSX.Tables("MTRANS").Rows(i).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & EscapeSqlText(DSX.Tables("MTRANS").Rows(i).Item("RECNUM").ToString) & "' "
                                 ExecuteSQL(sSQL)
                                 frmProgress.lblInfo.Text = DSX.Tables("MTRANS").Rows(i).Item("NO_FAKTUR").ToString
                                 frmProgress.lblInfo.Update()
