@@ -707,7 +707,7 @@ Public Class CELLULAR
             Return False
 
         Finally
-            CN.Close()
+            If CN IsNot Nothing Then CN.Close()
 
         End Try
     End Function
@@ -759,7 +759,7 @@ Public Class CELLULAR
             Return Nothing
 
         Finally
-            CN.Close()
+            If CN IsNot Nothing Then CN.Close()
 
         End Try
 
