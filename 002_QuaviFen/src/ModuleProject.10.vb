@@ -10,7 +10,7 @@ Partial Module ModuleProject
     Public Sub UpdateStatusAkhirSN(ByVal sSN As String)
         Try
             '----hapus terlebih dahulu dan insert ulang untuk menyimpan status terakhir
-            ExecuteSQL("DELETE FROM STATUS_SN WHERE SN='" & sSN & "'")
+            ExecuteSQL("DELETE FROM STATUS_SN WHERE SN='" & sSN.Replace("\", "\\").Replace("'", "''") & "'")
             Dim dSt As New DataSet
             dSt = GetDataSet("SN", GetQueryStatusSN(sSN, True, True, True))
             If dSt.Tables("SN").Rows.Count > 0 Then
@@ -20,7 +20,7 @@ Partial Module ModuleProject
                         dRt = GetDataSet("REFUND", GetQueryStatusSN(sSN, True, True, False))
                         If dRt.Tables("REFUND").Rows.Count > 0 Then
                             sSQL = "INSERT INTO STATUS_SN(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE) VALUES (" & vbCrLf
-                            sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("SN").ToString & "',"
+                            sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("SN").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                             sSQL = sSQL & "'" & dRt.Tables("REFUND").Rows(0).Item("MK").ToString & "',"
                             sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("INPOS").ToString & "',"
                             sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("JFORM").ToString & "',"
@@ -49,7 +49,7 @@ Partial Module ModuleProject
                             ExecuteSQL(sSQL)
                         End If
                         sSQL = "INSERT INTO STATUS_SN(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE,KERUSAKAN) VALUES (" & vbCrLf
-                        sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("SN").ToString & "',"
+                        sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("SN").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                         sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("MK").ToString & "',"
                         sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("INPOS").ToString & "',"
                         sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("JFORM").ToString & "',"
@@ -73,13 +73,13 @@ Partial Module ModuleProject
                         FixImeiDiGantiService(dSt.Tables("SN").Rows(0).Item("SN").ToString, dSt.Tables("SN").Rows(0).Item("BUKTI").ToString)
                         Dim sMK As String = ""
                         If dSt.Tables("SN").Rows(0).Item("JFORM").ToString = "L1" Then
-                            sMK = GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & dSt.Tables("SN").Rows(0).Item("BUKTI").ToString & "' AND SN_RETUR='" & dSt.Tables("SN").Rows(0).Item("SN").ToString & "'", "MK_RETUR", "").ToString
+                            sMK = GetFieldValue("TGANTIRETUR2B", "NO_FAKTUR='" & dSt.Tables("SN").Rows(0).Item("BUKTI").ToString & "' AND SN_RETUR='" & dSt.Tables("SN").Rows(0).Item("SN").ToString.Replace("\", "\\").Replace("'", "''") & "'", "MK_RETUR", "").ToString
 
                         ElseIf dSt.Tables("SN").Rows(0).Item("JFORM").ToString = "M2" Then
-                            sMK = GetFieldValue("TGANTIUANGB", "NO_FAKTUR='" & dSt.Tables("SN").Rows(0).Item("BUKTI").ToString & "' AND SN='" & dSt.Tables("SN").Rows(0).Item("SN").ToString & "'", "MK_RETUR", "").ToString
+                            sMK = GetFieldValue("TGANTIUANGB", "NO_FAKTUR='" & dSt.Tables("SN").Rows(0).Item("BUKTI").ToString & "' AND SN='" & dSt.Tables("SN").Rows(0).Item("SN").ToString.Replace("\", "\\").Replace("'", "''") & "'", "MK_RETUR", "").ToString
 
                         ElseIf dSt.Tables("SN").Rows(0).Item("JFORM").ToString = "N2" Then
-                            sMK = GetFieldValue("TPOTONGNOTA2B", "NO_FAKTUR='" & dSt.Tables("SN").Rows(0).Item("BUKTI").ToString & "' AND SN='" & dSt.Tables("SN").Rows(0).Item("SN").ToString & "'", "MK_RETUR", "").ToString
+                            sMK = GetFieldValue("TPOTONGNOTA2B", "NO_FAKTUR='" & dSt.Tables("SN").Rows(0).Item("BUKTI").ToString & "' AND SN='" & dSt.Tables("SN").Rows(0).Item("SN").ToString.Replace("\", "\\").Replace("'", "''") & "'", "MK_RETUR", "").ToString
 
                         End If
                         Select Case dSt.Tables("SN").Rows(0).Item("JFORM").ToString
@@ -89,7 +89,7 @@ Partial Module ModuleProject
                                 End If
                         End Select
                         sSQL = "INSERT INTO STATUS_SN(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE,KERUSAKAN) VALUES (" & vbCrLf
-                        sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("SN").ToString & "',"
+                        sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("SN").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                         sSQL = sSQL & "'" & sMK & "',"
                         sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("INPOS").ToString & "',"
                         sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("JFORM").ToString & "',"
@@ -110,7 +110,7 @@ Partial Module ModuleProject
 
                     Case Else
                         sSQL = "INSERT INTO STATUS_SN(SN,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,GD2,HARGA,KET,KLP,KODE) VALUES (" & vbCrLf
-                        sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("SN").ToString & "',"
+                        sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("SN").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                         sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("MK").ToString & "',"
                         sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("INPOS").ToString & "',"
                         sSQL = sSQL & "'" & dSt.Tables("SN").Rows(0).Item("JFORM").ToString & "',"
