@@ -192,7 +192,7 @@ Partial Public Class frmLapHutangDagangDetil
         sSQL = sSQL + "SELECT TT1.NO_FAKTUR FROM(" & vbCrLf
         ' The paid amount counts payments plus payment discounts. For example, NETTO 1,000,000
         ' covered by 950,000 paid and a 50,000 discount counts as settled.
-        sSQL = sSQL + "SELECT Z.NO_FAKTUR,Z.SALDO,IFNULL(SUM(Y.BAYAR),0)+IFNULL(SUM(Y.DISC),0) AS BAYAR FROM THutangDagangAwal Z LEFT JOIN TPembayaranB Y ON Z.NO_FAKTUR=Y.NO_FAKTUR " + sBayar + vbCrLf
+        sSQL = sSQL + "SELECT Z.NO_FAKTUR,Z.SALDO,IFNULL(SUM(Y.BAYAR),0)+IFNULL(SUM(Y.DISC),0) AS BAYAR FROM THutangDagangAwal Z LEFT JOIN TPembayaranB Y ON Z.NO_FAKTUR=Y.NO_FAKTUR AND Z.SUPP=Y.SUPP " + sBayar + vbCrLf
         sSQL = sSQL + "GROUP BY Z.NO_FAKTUR,Z.SALDO" & vbCrLf
         sSQL = sSQL + ") TT1 " & vbCrLf
 

@@ -215,7 +215,7 @@ Partial Public Class frmLapHutangDagangDetil
             ' all of TPembayaranB, not only those inside the date range.
             sSQL = "UPDATE LHUTANGDAGANGDETIL SET LUNAS='Y' WHERE NO_FAKTUR IN (" & vbCrLf
             sSQL &= "SELECT TT1.NO_FAKTUR FROM(" & vbCrLf
-            sSQL &= "SELECT Z.NO_FAKTUR,Z.SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM THutangDagangAwal Z LEFT JOIN TPembayaranB Y ON Z.NO_FAKTUR=Y.NO_FAKTUR " & sWhere & vbCrLf
+            sSQL &= "SELECT Z.NO_FAKTUR,Z.SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM THutangDagangAwal Z LEFT JOIN TPembayaranB Y ON Z.NO_FAKTUR=Y.NO_FAKTUR AND Z.SUPP=Y.SUPP " & sWhere & vbCrLf
             sSQL &= "GROUP BY Z.NO_FAKTUR,Z.SALDO" & vbCrLf
             sSQL &= ") TT1 " & vbCrLf
             sSQL &= "WHERE TT1.BAYAR + TT1.DISC >= TT1.SALDO " & vbCrLf

@@ -97,7 +97,7 @@ Public Class frmLapJatuhTempo
 
         '********************************************************************************************** HUTANG DAGANG
         'HUTANG DAGANG AWAL
-        sSQL = sSQL & "Select DISTINCT 'Hutang' AS TIPE,A.CABANG,A.SUPP,'' AS SALESMAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.SALDO AS NETTO,SUM(IFNULL(B.BAYAR,0))+SUM(IFNULL(B.DISC,0)) AS BAYAR FROM THutangDagangAwal A LEFT JOIN TPembayaranB B ON A.NO_FAKTUR=B.NO_FAKTUR " & Kriteria1 & " " & vbCrLf
+        sSQL = sSQL & "Select DISTINCT 'Hutang' AS TIPE,A.CABANG,A.SUPP,'' AS SALESMAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.SALDO AS NETTO,SUM(IFNULL(B.BAYAR,0))+SUM(IFNULL(B.DISC,0)) AS BAYAR FROM THutangDagangAwal A LEFT JOIN TPembayaranB B ON A.NO_FAKTUR=B.NO_FAKTUR AND A.SUPP=B.SUPP " & Kriteria1 & " " & vbCrLf
         sSQL = sSQL & "GROUP BY A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.SALDO" & vbCrLf
 
         ' UNION ALL keeps every row from each source, so invoices from different tables are never

@@ -27,7 +27,7 @@ Public Class frmLapUmurHutang
             sSQL += "GROUP BY A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,C.BAYAR" & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
             ' Opening balances use the stored SALDO as their value.
-            sSQL += "SELECT A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,DATEDIFF('" & Format(dtTgl.DateTime(), "yyyy/MM/dd") & "',A.JTGL) AS UMUR,A.SALDO AS NILAI,IFNULL(C.BAYAR,0)+IFNULL(C.DISC,0) AS BAYAR FROM THUTANGDAGANGAWAL A LEFT JOIN TPEMBAYARANB C ON A.NO_FAKTUR=C.NO_FAKTUR " & vbCrLf
+            sSQL += "SELECT A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,DATEDIFF('" & Format(dtTgl.DateTime(), "yyyy/MM/dd") & "',A.JTGL) AS UMUR,A.SALDO AS NILAI,IFNULL(C.BAYAR,0)+IFNULL(C.DISC,0) AS BAYAR FROM THUTANGDAGANGAWAL A LEFT JOIN TPEMBAYARANB C ON A.NO_FAKTUR=C.NO_FAKTUR AND A.SUPP=C.SUPP " & vbCrLf
             sSQL += "GROUP BY A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,A.SALDO,C.BAYAR" & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
             ' For purchase returns, the settled part comes from debit note amounts (DK).

@@ -48,7 +48,7 @@ Partial Public Class frmPembayaranDetil
             sSQL = sSQL & "UNION ALL" & vbCrLf
             ' The SALDO of opening balances lands in the NETTO column, because UNION takes column
             ' names from its first SELECT. The outer TBA.NETTO therefore covers all three sources.
-            sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.JTGL,A.SALDO,SUM(IFNULL(B.DISC,0)) AS DISC,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.BIAYA,0)) AS BIAYA FROM THUTANGDAGANGAWAL A LEFT JOIN TPEMBAYARANB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & IIf(bAdaToko, EscapeSqlText(frmPembayaran.txtToko.Text), sToko) & "' AND ", "") & " A.SUPP='" & EscapeSqlText(txtSupp.Text) & "'" & vbCrLf
+            sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.JTGL,A.SALDO,SUM(IFNULL(B.DISC,0)) AS DISC,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.BIAYA,0)) AS BIAYA FROM THUTANGDAGANGAWAL A LEFT JOIN TPEMBAYARANB B ON A.NO_FAKTUR=B.NO_FAKTUR AND A.SUPP=B.SUPP WHERE " & IIf(bMultiToko, "A.CABANG='" & IIf(bAdaToko, EscapeSqlText(frmPembayaran.txtToko.Text), sToko) & "' AND ", "") & " A.SUPP='" & EscapeSqlText(txtSupp.Text) & "'" & vbCrLf
             sSQL = sSQL & "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.JTGL,A.SALDO" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
             sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.JTGL,A.NETTO,SUM(IFNULL(B.DISC,0)) AS DISC,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.BIAYA,0)) AS BIAYA FROM TTERIMARETURA A LEFT JOIN TPEMBAYARANB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & IIf(bAdaToko, EscapeSqlText(frmPembayaran.txtToko.Text), sToko) & "' AND ", "") & " A.SUPP='" & EscapeSqlText(txtSupp.Text) & "'" & vbCrLf

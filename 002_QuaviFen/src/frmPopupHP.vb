@@ -14,7 +14,7 @@ Public Class frmPopupHP
         ' Only documents due today by the client clock are kept. IFNULL makes a document with no
         ' payment rows count as BAYAR 0. Discounts count as paid: NETTO 1,000,000 with BAYAR
         ' 600,000 and DISC 50,000 leaves 350,000.
-        sSQL = sSQL & "Select DISTINCT 'Hutang' AS TIPE,A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.SALDO AS NETTO,SUM(IFNULL(B.BAYAR,0))+SUM(IFNULL(B.DISC,0)) AS BAYAR FROM THutangDagangAwal A LEFT JOIN TPembayaranB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE DATE(A.JTGL)='" & Format(Now, "yyyy/MM/dd") & "' " & vbCrLf
+        sSQL = sSQL & "Select DISTINCT 'Hutang' AS TIPE,A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.SALDO AS NETTO,SUM(IFNULL(B.BAYAR,0))+SUM(IFNULL(B.DISC,0)) AS BAYAR FROM THutangDagangAwal A LEFT JOIN TPembayaranB B ON A.NO_FAKTUR=B.NO_FAKTUR AND A.SUPP=B.SUPP WHERE DATE(A.JTGL)='" & Format(Now, "yyyy/MM/dd") & "' " & vbCrLf
         sSQL = sSQL & "GROUP BY A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.SALDO" & vbCrLf
         sSQL = sSQL & "UNION ALL" & vbCrLf
         sSQL = sSQL & "Select DISTINCT 'Hutang' AS TIPE,A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.NETTO,SUM(IFNULL(B.BAYAR,0))+SUM(IFNULL(B.DISC,0)) AS BAYAR FROM TBeliA A LEFT JOIN TPembayaranB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE DATE(A.JTGL)='" & Format(Now, "yyyy/MM/dd") & "'" & vbCrLf
