@@ -431,10 +431,10 @@ Partial Public Class frmPembelian
 
     Private Sub frmPembelian_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
-            UNLOCKED(eJTrans.FakturPembelian, txtFaktur.Text)
             ' An empty invoice number means nothing is loaded, so there is nothing to unlock or
             ' check. Any line with no quantity keeps the form open.
-            If CekQtyNol() = False Then e.Cancel = True
+            If CekQtyNol() = False Then e.Cancel = True : Exit Sub
+            UNLOCKED(eJTrans.FakturPembelian, txtFaktur.Text)
         End If
     End Sub
 

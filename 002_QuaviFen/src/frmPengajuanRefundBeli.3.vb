@@ -376,9 +376,6 @@ Partial Public Class frmPengajuanRefundBeli
 
     Private Sub frmPengajuanRefundBeli_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtNota.Text <> "" Then
-            ' The lock for this note is released before the quantity check runs.
-            UNLOCKED(eJTrans.PengajuanRefundBeli, txtNota.Text)
-
             ' Any line with zero or negative quantity blocks closing. Only the first such line is
             ' named in the message.
             sSQL = "SELECT * FROM TPENGAJUANREFUNDBELIB WHERE NO_NOTA='" & SqlText(txtNota.Text) & "' AND QTY<=0"
@@ -393,6 +390,7 @@ Partial Public Class frmPengajuanRefundBeli
                 Exit Sub
             End If
             bFormValid = False
+            UNLOCKED(eJTrans.PengajuanRefundBeli, txtNota.Text)
         End If
     End Sub
 

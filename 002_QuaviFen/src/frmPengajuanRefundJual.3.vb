@@ -420,9 +420,6 @@ Partial Public Class frmPengajuanRefundJual
     Private Sub frmPengajuanRefundJual_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' With no number there is no lock to release and no lines to check.
         If txtNota.Text = "" Then Exit Sub
-        ' The lock is released before the quantity check, so it stays released even when closing
-        ' is then cancelled.
-        UNLOCKED(ModuleProject.eJTrans.PengajuanRefundJual, txtNota.Text)
         'CEK APAKAH ADA QTY=0
         CELLULAR.sSQL = "SELECT * FROM TPENGAJUANREFUNDJUALB " & _
                "WHERE NO_NOTA='" & SqlEsc(txtNota.Text) & "' AND QTY<=0"
@@ -435,6 +432,7 @@ Partial Public Class frmPengajuanRefundJual
             e.Cancel = True
         Else
             bFormValid = False
+            UNLOCKED(ModuleProject.eJTrans.PengajuanRefundJual, txtNota.Text)
         End If
     End Sub
 End Class

@@ -176,8 +176,8 @@ Partial Public Class frmPenjualan2
     End Sub
     Private Sub frmPenjualan_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
+            If Not CekQtyNol() Then e.Cancel = True : Exit Sub
             UNLOCKED(eJTrans.FakturPenjualan, txtFaktur.Text)
-            If Not CekQtyNol() Then e.Cancel = True
         End If
     End Sub
 

@@ -53,8 +53,6 @@ Partial Public Class frmPenjualanKanvaser
     ''' </summary>
     Private Sub frmPenjualan_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
-            ModuleProject.UNLOCKED(ModuleProject.eJTrans.FakturPenjualan, txtFaktur.Text)
-
             sSQL = "SELECT * FROM TJUALB WHERE NO_FAKTUR='" & SqlLiteralText(txtFaktur.Text) & "' AND QTY<=0"
             Dim dsRec As New DataSet
             dsRec = GetDataSet("TJUALB", sSQL)
@@ -65,6 +63,7 @@ Partial Public Class frmPenjualanKanvaser
                 e.Cancel = True
             Else
                 bFormValid = False
+                ModuleProject.UNLOCKED(ModuleProject.eJTrans.FakturPenjualan, txtFaktur.Text)
             End If
         End If
     End Sub

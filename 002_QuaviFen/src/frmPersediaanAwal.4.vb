@@ -447,10 +447,9 @@ Partial Public Class frmPersediaanAwal
         ' Only runs when a document number is shown. Any item line with QTY <= 0 cancels the
         ' close.
         If txtFaktur.Text <> "" Then
-            UNLOCKED(eJTrans.PersediaanBarang, txtFaktur.Text)
-
             'cek karena kalo ditinggal,pengurangan saldo harus bawa jumlah awal
             If Not CekQtyNol() Then e.Cancel = True : Exit Sub
+            UNLOCKED(eJTrans.PersediaanBarang, txtFaktur.Text)
 
         End If
 

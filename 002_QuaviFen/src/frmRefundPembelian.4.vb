@@ -201,8 +201,8 @@ Partial Public Class frmRefundPembelian
     ''' </summary>
     Private Sub frmRefundPembelian_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Me.txtNota.Text <> "" Then
+            If CekQtyNol() = False Then e.Cancel = True : Exit Sub
             UNLOCKED(eJTrans.RefundPembelian, Me.txtNota.Text)
-            If CekQtyNol() = False Then e.Cancel = True
         End If
     End Sub
 

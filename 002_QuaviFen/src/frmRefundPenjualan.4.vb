@@ -243,9 +243,9 @@ Partial Public Class frmRefundPenjualan
     ''' </summary>
     Private Sub frmRefundPenjualan_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not txtNota.Text = "" Then
-            UNLOCKED(eJTrans.RefundPenjualan, txtNota.Text)
+            If CekQtyNol() = False Then e.Cancel = True : Exit Sub 'apabila ada qty = 0, batal close form tidak bisa
 
-            If CekQtyNol() = False Then e.Cancel = True 'apabila ada qty = 0, batal close form tidak bisa
+            UNLOCKED(eJTrans.RefundPenjualan, txtNota.Text)
         End If
     End Sub
 

@@ -316,13 +316,12 @@ Partial Public Class frmReturPembelian
         ' No check runs when no invoice number is present. The close is only cancelled when a
         ' stored line has QTY<=0.
         If txtFaktur.Text <> "" Then
-            UNLOCKED(eJTrans.ReturPembelian, txtFaktur.Text)
-
             ' cek qty-nya
             If CekQtyNol() = False Then
                 e.Cancel = True
                 Exit Sub
             End If
+            UNLOCKED(eJTrans.ReturPembelian, txtFaktur.Text)
         End If
     End Sub
 

@@ -329,8 +329,8 @@ Partial Public Class frmReturPembelian2
 
     Private Sub frmReturPembelian_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
+            If CekQtyNol() = False Then e.Cancel = True : Exit Sub
             UNLOCKED(eJTrans.ReturPembelian, txtFaktur.Text)
-            If CekQtyNol() = False Then e.Cancel = True
         End If
     End Sub
 

@@ -322,10 +322,11 @@ Partial Public Class frmReturPenjualan
     Private Sub frmReturPenjualan_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only acts when an invoice number is present. A zero-quantity line keeps the form open.
         If txtFaktur.Text <> "" Then
-            UNLOCKED(eJTrans.ReturPenjualan, txtFaktur.Text)
             If CekQtyNol() = False Then
                 e.Cancel = True
+                Exit Sub
             End If
+            UNLOCKED(eJTrans.ReturPenjualan, txtFaktur.Text)
         End If
     End Sub
     ''' <summary>

@@ -410,14 +410,13 @@ Partial Public Class frmReturPenjualan2
     End Sub
 
     Private Sub frmReturPenjualan_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The lock is released before the qty check, so it stays released even when closing is
-        ' then cancelled.
         If txtFaktur.Text <> "" Then
-            UNLOCKED(eJTrans.ReturPenjualan2, txtFaktur.Text)
-
             If Not CekQtyNol() Then
                 e.Cancel = True
+                Exit Sub
             End If
+
+            UNLOCKED(eJTrans.ReturPenjualan2, txtFaktur.Text)
         End If
     End Sub
 

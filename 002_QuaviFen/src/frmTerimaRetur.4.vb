@@ -447,12 +447,13 @@ Partial Public Class frmTerimaRetur
 
     Private Sub frmPembelian_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
-            UNLOCKED(eJTrans.TerimaRetur, txtFaktur.Text)
-
             ' Closing is cancelled while any line has a quantity of zero or less.
             If Not CekQtyNol() Then
                 e.Cancel = True
+                Exit Sub
             End If
+
+            UNLOCKED(eJTrans.TerimaRetur, txtFaktur.Text)
         End If
     End Sub
 

@@ -207,9 +207,6 @@ Partial Public Class frmTransferAntarGudang
         ' Only a numbered transfer is checked. Any detail row with zero or negative QTY cancels
         ' the close and names the first such item.
         If Not txtNota.Text = "" Then
-            ' The lock is released before the quantity check, so it is released even when the
-            ' close is then cancelled.
-            Call UNLOCKED(eJTrans.TransferGudang, txtNota.Text)
             sSQL = "SELECT * FROM TTRANSFERGUDANGB WHERE NO_NOTA='" & EscapeSql(txtNota.Text) & "' AND QTY<=0"
             Dim myds As New DataSet
             myds = GetDataSet("TTRANSFERGUDANGB", sSQL)
@@ -219,6 +216,7 @@ Partial Public Class frmTransferAntarGudang
                 e.Cancel = True
             Else
                 bFormValid = False
+                Call UNLOCKED(eJTrans.TransferGudang, txtNota.Text)
             End If
         End If
     End Sub

@@ -274,9 +274,7 @@ Partial Public Class frmTukarTambah
 
     Private Sub frmPembelian_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
-            Call UNLOCKED(ModuleProject.eJTrans.FakturPembelian, txtFaktur.Text)
-            ' Any item row with QTY zero or below blocks closing. The lock is released above
-            ' before this check, so it stays released even when closing is cancelled.
+            ' Any item row with QTY zero or below blocks closing.
             sSQL = "SELECT * FROM TTUKARTAMBAHB WHERE NO_FAKTUR='" & SqlValue(txtFaktur.Text) & "' AND QTY<=0"
             Dim ds As New DataSet
             ds = GetDataSet("TTUKARTAMBAHB", sSQL)
@@ -288,6 +286,7 @@ Partial Public Class frmTukarTambah
                 Exit Sub
             Else
                 bFormValid = False
+                Call UNLOCKED(ModuleProject.eJTrans.FakturPembelian, txtFaktur.Text)
             End If
         End If
     End Sub
