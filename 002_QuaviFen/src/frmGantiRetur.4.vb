@@ -365,6 +365,8 @@ Partial Public Class frmGantiRetur
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.GantiRetur, txtFaktur.Text)
@@ -372,9 +374,9 @@ Partial Public Class frmGantiRetur
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
 
         ' Auto refresh stops on every cancel path.
         Timer1.Enabled = False

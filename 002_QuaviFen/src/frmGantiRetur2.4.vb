@@ -188,6 +188,8 @@ Partial Public Class frmGantiRetur2
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.GantiRetur, txtFaktur.Text)
@@ -195,11 +197,11 @@ Partial Public Class frmGantiRetur2
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' These lines run even when the user answers No, so navigation is re-enabled and the
-        ' auto-refresh timer stops either way.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
+        ' These lines run even when the user answers No, so the auto-refresh timer stops either
+        ' way.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

@@ -265,7 +265,7 @@ Partial Public Class frmGantiUangPelanggan
     Private Sub Batal()
         If cmdSimpan.Enabled Then
             ' The confirmation is asked only while saving is still possible. Choosing No keeps the
-            ' entry, but the navigation buttons and timer below are reset either way.
+            ' entry, but the timer below is reset either way.
             If MsgBox("Data belum tersimpan." & vbCrLf & "Apakah perubahan data ingin dibatalkan?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = MsgBoxResult.Yes Then
                 ' The lock is released before ClearForm empties the invoice number it needs.
                 UNLOCKED(eJTrans.GantiUang, txtFaktur.Text)
@@ -273,6 +273,8 @@ Partial Public Class frmGantiUangPelanggan
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.GantiUang, txtFaktur.Text)
@@ -280,10 +282,10 @@ Partial Public Class frmGantiUangPelanggan
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
 
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

@@ -239,6 +239,8 @@ Partial Public Class frmJurnalUmum
                 setTombol(True)
                 ClearForm()
                 Me.cmdTambah.Focus()
+                Me.cmdPrev.Enabled = True
+                Me.cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.JurnalUmum, Me.txtVoucher.Text)
@@ -246,9 +248,9 @@ Partial Public Class frmJurnalUmum
             setTombol(True)
             ClearForm()
             Me.cmdTambah.Focus()
+            Me.cmdPrev.Enabled = True
+            Me.cmdNext.Enabled = True
         End If
-        Me.cmdPrev.Enabled = True
-        Me.cmdNext.Enabled = True
     End Sub
 
     Private Sub HitungTotal()

@@ -256,6 +256,8 @@ Public Class frmKasKeluarGL
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
 
             End If
         Else
@@ -264,10 +266,9 @@ Public Class frmKasKeluarGL
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
 
     End Sub
 

@@ -302,6 +302,7 @@ Public Class frmKasMasukGL
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True : cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(ModuleProject.eJTrans.KasMasuk, txtFaktur.Text)
@@ -309,8 +310,8 @@ Public Class frmKasMasukGL
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True : cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True : cmdNext.Enabled = True
     End Sub
 
     Private Sub txtNO_FAKTUR_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFaktur.KeyDown

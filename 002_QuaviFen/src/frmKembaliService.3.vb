@@ -129,6 +129,8 @@ Partial Public Class frmKembaliService
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             ' The lock is released and the form reset in both the add and edit cases.
@@ -137,10 +139,9 @@ Partial Public Class frmKembaliService
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' Navigation is enabled again whichever branch ran above.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
     Sub HitungTotal()
         Dim ds As New DataSet()

@@ -268,6 +268,8 @@ Public Class frmKirimService
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(ModuleProject.eJTrans.KirimService, txtNoNota.Text)
@@ -275,10 +277,9 @@ Public Class frmKirimService
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' Navigation is re-enabled even when the user answers No, although editing continues.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
 
     'EVENT KEY DOWN

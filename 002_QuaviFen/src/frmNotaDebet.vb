@@ -248,6 +248,8 @@ Public Class frmNotaDebet
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(ModuleProject.eJTrans.NotaDebet, txtVoucher.Text)
@@ -255,9 +257,9 @@ Public Class frmNotaDebet
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
 
     Private Sub txtVoucher_KeyDown(sender As Object, e As KeyEventArgs) Handles txtVoucher.KeyDown

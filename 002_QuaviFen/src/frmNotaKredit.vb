@@ -229,7 +229,7 @@ Public Class frmNotaKredit
     End Function
     ''' <summary>
     ''' The voucher lock is released before the form is reset. If the user declines, nothing is
-    ''' released or cleared, but Prev and Next are still re-enabled below.
+    ''' released or cleared.
     ''' </summary>
     Private Sub Batal()
         If cmdSimpan.Enabled = True Then
@@ -240,6 +240,8 @@ Public Class frmNotaKredit
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.NotaKredit, txtVoucher.Text)
@@ -247,9 +249,9 @@ Public Class frmNotaKredit
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
     Private Sub txtVoucher_KeyDown(sender As Object, e As KeyEventArgs) Handles txtVoucher.KeyDown
         If e.KeyCode = Keys.Enter Then

@@ -265,6 +265,8 @@ Partial Public Class frmPembayaran
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
                 Call UNLOCKED(eJTrans.Pembayaran, txtVoucher.Text)
@@ -273,10 +275,10 @@ Partial Public Class frmPembayaran
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
         End If
 
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
 
     Private Sub txtVoucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVoucher.KeyDown

@@ -221,7 +221,7 @@ Partial Public Class frmPengajuanRefundBeli
 
     Private Sub Batal()
         ' Confirmation is asked only while Save is enabled, meaning there are unsaved changes. The
-        ' lines below that re-enable navigation and stop the timer run even when the answer is No.
+        ' lines below that stop the timer run even when the answer is No.
         If cmdSimpan.Enabled Then
             If MsgBox("Data belum tersimpan." & vbCrLf & "Apakah perubahan data ingin dibatalkan?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = MsgBoxResult.Yes Then
                 ' The record lock is released before the form is cleared, while txtNota still
@@ -231,6 +231,8 @@ Partial Public Class frmPengajuanRefundBeli
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.PengajuanRefundBeli, txtNota.Text)
@@ -238,9 +240,9 @@ Partial Public Class frmPengajuanRefundBeli
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

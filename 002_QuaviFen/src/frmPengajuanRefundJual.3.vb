@@ -260,6 +260,8 @@ Partial Public Class frmPengajuanRefundJual
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(ModuleProject.eJTrans.PengajuanRefundJual, txtNota.Text)
@@ -267,10 +269,10 @@ Partial Public Class frmPengajuanRefundJual
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
         ' These run whether or not the cancel was confirmed.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

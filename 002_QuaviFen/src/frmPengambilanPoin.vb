@@ -248,6 +248,8 @@ Public Class frmPengambilanPoin
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.Pembayaran, txtFaktur.Text)
@@ -256,11 +258,9 @@ Public Class frmPengambilanPoin
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-
-        ' These run even when the user answers No and stays in the unsaved voucher.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
     
     Private Sub txtVoucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFaktur.KeyDown

@@ -127,6 +127,8 @@ Partial Public Class frmPengembalianService
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.PengembalianService, txtFaktur.Text)
@@ -134,9 +136,9 @@ Partial Public Class frmPengembalianService
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
     Public Sub HitungTotal()
         Dim dTS As New DataSet

@@ -129,6 +129,8 @@ Partial Public Class frmPengerjaanService
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.Pembayaran, txtNoKerja.Text)
@@ -136,10 +138,9 @@ Partial Public Class frmPengerjaanService
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' Record navigation is re-enabled even when the user chooses not to cancel.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
 
     Private Sub txtToko_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtToko.KeyDown

@@ -20,6 +20,8 @@ Partial Public Class frmPenjualan2
                     setTombol(True)
                     ClearForm()
                     cmdTambah.Focus()
+                    cmdPrev.Enabled = True
+                    cmdNext.Enabled = True
                 Else
                     Exit Sub
                 End If
@@ -30,9 +32,9 @@ Partial Public Class frmPenjualan2
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

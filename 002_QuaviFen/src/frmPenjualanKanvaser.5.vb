@@ -215,6 +215,8 @@ Partial Public Class frmPenjualanKanvaser
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.FakturPenjualan, txtFaktur.Text)
@@ -222,11 +224,10 @@ Partial Public Class frmPenjualanKanvaser
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' These lines run even when the user answers No. Navigation stays enabled and the refresh
-        ' timer stops either way.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
+        ' These lines run even when the user answers No. The refresh timer stops either way.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

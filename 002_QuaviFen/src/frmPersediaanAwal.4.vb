@@ -308,9 +308,8 @@ Partial Public Class frmPersediaanAwal
 
     ''' <summary>
     ''' When Simpan is enabled, the user must confirm before the document is unlocked and the form
-    ''' cleared. Answering No keeps the edit but still runs the Prev/Next and timer lines at the
-    ''' end. A failed CekQtyNol exits before them, leaving the document locked and the form in edit
-    ''' mode.
+    ''' cleared. Answering No keeps the edit but still runs the timer lines at the end. A failed
+    ''' CekQtyNol exits before them, leaving the document locked and the form in edit mode.
     ''' </summary>
     Private Sub Batal()
         If cmdSimpan.Enabled = True Then
@@ -324,6 +323,8 @@ Partial Public Class frmPersediaanAwal
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.PersediaanBarang, txtFaktur.Text)
@@ -331,9 +332,9 @@ Partial Public Class frmPersediaanAwal
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
 
         Timer1.Enabled = False
         AutoRefresh.Visible = False

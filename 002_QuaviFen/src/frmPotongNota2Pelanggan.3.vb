@@ -226,6 +226,8 @@ Partial Public Class frmPotongNota2Pelanggan
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.PotongNota2, txtFaktur.Text)
@@ -233,11 +235,10 @@ Partial Public Class frmPotongNota2Pelanggan
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' Navigation and the timer are reset on both paths, including when the user answers No to
-        ' the prompt.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
+        ' The timer is reset on both paths, including when the user answers No to the prompt.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

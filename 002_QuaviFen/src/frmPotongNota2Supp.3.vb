@@ -146,6 +146,8 @@ Partial Public Class frmPotongNota2Supp
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.PotongNota1, txtFaktur.Text)
@@ -153,10 +155,10 @@ Partial Public Class frmPotongNota2Supp
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
 
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

@@ -38,6 +38,8 @@ Partial Public Class frmRefundPembelian
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.RefundPembelian, txtNota.Text)
@@ -45,11 +47,11 @@ Partial Public Class frmRefundPembelian
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
         ' This runs when the user answers No as well. It is skipped only when the zero-quantity
         ' check fails.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

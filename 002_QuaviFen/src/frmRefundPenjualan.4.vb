@@ -28,6 +28,8 @@ Partial Public Class frmRefundPenjualan
                 ClearForm()
 
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
 
             End If
         Else
@@ -38,9 +40,9 @@ Partial Public Class frmRefundPenjualan
             ClearForm()
 
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

@@ -141,6 +141,8 @@ Partial Public Class frmReturPembelian2
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             ' Nothing is pending save, so the quantity check is not needed before releasing the
@@ -150,10 +152,10 @@ Partial Public Class frmReturPembelian2
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
 
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

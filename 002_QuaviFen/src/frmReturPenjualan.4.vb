@@ -141,6 +141,8 @@ Partial Public Class frmReturPenjualan
                     setTombol(True)
                     ClearForm()
                     cmdTambah.Focus()
+                    cmdPrev.Enabled = True
+                    cmdNext.Enabled = True
                 Else
                     Exit Sub
                 End If
@@ -151,11 +153,11 @@ Partial Public Class frmReturPenjualan
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' This is also reached when the user answers No, so navigation is re-enabled and Timer1 is
-        ' stopped even though editing goes on.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
+        ' This is also reached when the user answers No, so Timer1 is stopped even though editing
+        ' goes on.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

@@ -199,6 +199,8 @@ Partial Public Class frmReturPenjualan2
                 Call ClearForm()
 
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
 
             End If
         Else
@@ -211,10 +213,10 @@ Partial Public Class frmReturPenjualan2
             Call ClearForm()
 
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
 
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
 
         ' Stops the auto-refresh timer so it does not fire on the cleared form.
         Timer1.Enabled = False

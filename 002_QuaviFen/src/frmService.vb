@@ -279,6 +279,8 @@ Public Class frmService
                 setTombol(True)
                 ClearForm()
                 Me.cmdTambah.Focus()
+                Me.cmdPrev.Enabled = True
+                Me.cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(ModuleProject.eJTrans.Pembayaran, Me.txtNoOrder.Text)
@@ -286,10 +288,9 @@ Public Class frmService
             setTombol(True)
             ClearForm()
             Me.cmdTambah.Focus()
+            Me.cmdPrev.Enabled = True
+            Me.cmdNext.Enabled = True
         End If
-
-        Me.cmdPrev.Enabled = True
-        Me.cmdNext.Enabled = True
     End Sub
     Private Sub txtNO_ORDER_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNoOrder.KeyDown
         If e.KeyCode = Keys.Enter Then

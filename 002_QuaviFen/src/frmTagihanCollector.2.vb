@@ -303,6 +303,8 @@ Partial Public Class frmTagihanCollector
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.Pembayaran, txtVoucher.Text)
@@ -310,11 +312,9 @@ Partial Public Class frmTagihanCollector
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-
-        ' Prev and next are re-enabled whatever the answer to the prompt.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
 
     End Sub
 #End Region

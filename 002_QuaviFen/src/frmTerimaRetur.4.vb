@@ -256,6 +256,8 @@ Partial Public Class frmTerimaRetur
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.TerimaRetur, txtFaktur.Text)
@@ -263,12 +265,12 @@ Partial Public Class frmTerimaRetur
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
 
         End If
 
-        ' These resets run even when the user answered No or the quantity check failed.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
+        ' These resets run even when the user answered No.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

@@ -31,6 +31,8 @@ Partial Public Class frmTerimaRetur2
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.TerimaRetur, txtFaktur.Text)
@@ -38,12 +40,11 @@ Partial Public Class frmTerimaRetur2
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
 
-        ' These lines run even when the user answers No, so navigation is re-enabled and the timer
-        ' stops in either case.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
+        ' These lines run even when the user answers No, so the timer stops in either case.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

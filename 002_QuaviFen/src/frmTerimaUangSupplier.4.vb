@@ -117,7 +117,7 @@ Partial Public Class frmTerimaUangSupplier
 
     ''' <summary>
     ''' The edit lock is released using the number still in txtFaktur, so it must run before
-    ''' ClearForm. The navigation buttons and the auto-refresh timer are reset whatever the answer.
+    ''' ClearForm. The auto-refresh timer is reset whatever the answer.
     ''' </summary>
     ''' <summary>
     ''' Writes the receipt header to TTERIMAUANGA: the first save inserts it with its creator and
@@ -141,6 +141,8 @@ Partial Public Class frmTerimaUangSupplier
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.TerimaUang, txtFaktur.Text)
@@ -148,9 +150,9 @@ Partial Public Class frmTerimaUangSupplier
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

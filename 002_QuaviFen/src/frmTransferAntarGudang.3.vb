@@ -358,6 +358,8 @@ Partial Public Class frmTransferAntarGudang
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.TransferGudang, txtNota.Text)
@@ -365,12 +367,11 @@ Partial Public Class frmTransferAntarGudang
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' These lines run whatever the answer was, so navigation is re-enabled and the auto
-        ' refresh stops even when the edit continues.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
-
+        ' These lines run whatever the answer was, so the auto refresh stops even when the edit
+        ' continues.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

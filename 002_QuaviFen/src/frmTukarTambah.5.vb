@@ -114,6 +114,8 @@ Partial Public Class frmTukarTambah
                 Call setTombol(True)
                 Call ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             Call UNLOCKED(ModuleProject.eJTrans.FakturPembelian, txtFaktur.Text)
@@ -121,11 +123,11 @@ Partial Public Class frmTukarTambah
             Call setTombol(True)
             Call ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        ' These lines run whether or not the user confirmed the cancel, so navigation is
-        ' re-enabled and auto-refresh stops even after answering No.
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
+        ' These lines run whether or not the user confirmed the cancel, so auto-refresh stops
+        ' even after answering No.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub
