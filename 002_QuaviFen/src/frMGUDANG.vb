@@ -241,7 +241,7 @@ Public Class frMGUDANG
             If cboTipe.Visible Then
                 cboTipe.Focus()
             Else
-                SimpanData()
+                If cmdSimpan.Enabled Then SimpanData()
             End If
         End If
     End Sub
@@ -253,7 +253,7 @@ Public Class frMGUDANG
             If bAdaToko Then
                 txtToko.Focus()
             Else
-                SimpanData()
+                If cmdSimpan.Enabled Then SimpanData()
             End If
         End If
     End Sub

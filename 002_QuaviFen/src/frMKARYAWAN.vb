@@ -227,7 +227,7 @@ Public Class frMKARYAWAN
   End Sub
 
   Private Sub txtKet3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtKet3.KeyDown
-    If e.KeyCode = Keys.Enter Then
+    If e.KeyCode = Keys.Enter AndAlso Me.cmdSimpan.Enabled Then
       Call SimpanData()
     End If
   End Sub
@@ -399,7 +399,7 @@ Public Class frMKARYAWAN
                       enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
                 txtToko.Text = sValues(1)
             End If
-        ElseIf e.KeyCode = Keys.Enter Then
+        ElseIf e.KeyCode = Keys.Enter AndAlso cmdSimpan.Enabled Then
             ' Enter on the branch field saves, like Enter on txtKet3.
             SimpanData()
         End If

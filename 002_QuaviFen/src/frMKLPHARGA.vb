@@ -214,7 +214,7 @@ Public Class frMKLPHARGA
     Private Sub CheckEdit1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckEdit1.KeyDown
         If e.KeyCode = Keys.Enter Then
             If Not CheckEdit1.Checked Then
-                SimpanData()
+                If cmdSimpan.Enabled Then SimpanData()
             Else
                 cboTipe.Focus()
             End If
@@ -227,7 +227,7 @@ Public Class frMKLPHARGA
         If e.KeyCode = Keys.Enter Then txtNilai.Focus()
     End Sub
     Private Sub txtNilai_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNilai.KeyDown
-        If e.KeyCode = Keys.Enter Then SimpanData()
+        If e.KeyCode = Keys.Enter AndAlso cmdSimpan.Enabled Then SimpanData()
     End Sub
     Private Sub frMKLPHARGA_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()

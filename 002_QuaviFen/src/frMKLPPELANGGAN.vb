@@ -257,7 +257,7 @@ Public Class frMKLPPELANGGAN
     Private Sub txtFooter_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFooter.KeyDown
         ' Only Ctrl+Enter saves from the footer; plain Enter is not handled here.
         If e.Control And e.KeyCode = Keys.Enter Then
-            SimpanData()
+            If cmdSimpan.Enabled Then SimpanData()
         End If
     End Sub
 
@@ -419,7 +419,7 @@ Public Class frMKLPPELANGGAN
             If CheckEdit1.Checked Then
                 txtNamaPerusahaan.Focus()
             Else
-                SimpanData()
+                If cmdSimpan.Enabled Then SimpanData()
             End If
         End If
     End Sub

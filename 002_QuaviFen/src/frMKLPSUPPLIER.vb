@@ -180,7 +180,7 @@ Public Class frMKLPSUPPLIER
 
     Private Sub txtNama_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNama.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SimpanData()
+            If cmdSimpan.Enabled Then SimpanData()
         End If
     End Sub
 

@@ -61,7 +61,7 @@ Partial Public Class frMPERKIRAAN
     ''' </summary>
     Private Sub cboSubPerkiraan_KeyDown(sender As Object, e As KeyEventArgs) Handles cboSubPerkiraan.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SimpanData()
+            If cmdSimpan.Enabled Then SimpanData()
         End If
     End Sub
 

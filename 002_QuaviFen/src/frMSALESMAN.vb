@@ -204,7 +204,7 @@ Public Class frMSALESMAN
     Private Sub txtMarkLR_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMarkLR.KeyDown
         ' Enter on the markup ends the chain and saves. The branch field is not part of the Enter
         ' order.
-        If e.KeyCode = Keys.Enter Then SimpanData()
+        If e.KeyCode = Keys.Enter AndAlso cmdSimpan.Enabled Then SimpanData()
     End Sub
 #End Region
 
@@ -359,7 +359,7 @@ Public Class frMSALESMAN
     End Sub
     Private Sub txtGD_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGD.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SimpanData()
+            If cmdSimpan.Enabled Then SimpanData()
         ElseIf e.KeyCode = Keys.F1 Then
             ' F1 opens the same prompt as the field's button, and Enter saves directly.
             If ShowPrompt("Prompt Gudang", "SELECT NAMA,KODE FROM MGUDANG", "MGUDANG", New String() {"Daftar Gudang", "Kode"}, False, New String() {"KODE"}, New Integer() {300, 100}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then

@@ -179,7 +179,7 @@ Public Class frMSATUAN
 
     Private Sub txtNama_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNama.KeyDown
 
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso cmdSimpan.Enabled Then
             SimpanData()
         End If
 

@@ -139,7 +139,7 @@ Public Class frMSUBPERKIRAAN
 
     Private Sub txtNama_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNama.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SimpanData()
+            If cmdSimpan.Enabled Then SimpanData()
         End If
     End Sub
 

@@ -136,7 +136,7 @@ Public Class frMTIPEBAYAR
 
     Private Sub RadioGroup1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RadioGroup1.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SimpanData()
+            If cmdSimpan.Enabled Then SimpanData()
         End If
     End Sub
     Private Sub frMTIPEBAYAR_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
