@@ -137,6 +137,7 @@ Public Class frmPotongNota2PelangganInput
     ''' as replaced and updates STATUS_SN, and commits only if all three statements succeed.
     ''' </summary>
     Private Sub SimpanData()
+        Dim myTrans As MySqlTransaction = Nothing
         Try
             If txtSNLama.Text = "" Then
                 MsgBox("Imei Retur tidak boleh kosong.", MsgBoxStyle.Information, "Pesan")
@@ -168,7 +169,7 @@ Public Class frmPotongNota2PelangganInput
                     sINPOS = GetINPOS(txtSNLama.Text)
                     CON = New MySqlConnection(CONNECTION_STRING)
                     CON.Open()
-                    Dim myTrans As MySqlTransaction = CON.BeginTransaction
+                    myTrans = CON.BeginTransaction
                     Dim BHasil As Boolean = True
                     Statuss = ""
                     PindahGudang = ""
@@ -233,7 +234,13 @@ Public Class frmPotongNota2PelangganInput
                 End If
             End If
         Catch ex As Exception
-
+            If myTrans IsNot Nothing Then
+                Try
+                    myTrans.Rollback()
+                Catch
+                End Try
+                If CON IsNot Nothing Then CON.Close()
+            End If
         End Try
     End Sub
 

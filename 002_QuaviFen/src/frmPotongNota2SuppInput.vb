@@ -144,6 +144,7 @@ Public Class frmPotongNota2SuppInput
     ''' succeed.
     ''' </summary>
     Private Sub SimpanData()
+        Dim MyTrans As MySql.Data.MySqlClient.MySqlTransaction = Nothing
         Try
             Dim INPOS As String
             If txtSNLama.Text = "" Then
@@ -176,7 +177,6 @@ Public Class frmPotongNota2SuppInput
             INPOS = GetINPOS(txtSNLama.Text)
             CON = New MySql.Data.MySqlClient.MySqlConnection(CONNECTION_STRING)
             CON.Open()
-            Dim MyTrans As MySql.Data.MySqlClient.MySqlTransaction
             MyTrans = CON.BeginTransaction
             ' Any failed statement clears this flag, which sends all three writes to rollback
             ' instead of commit.
@@ -228,6 +228,13 @@ Public Class frmPotongNota2SuppInput
             ' The parent grid is refreshed whether or not the commit happened.
             frmPotongNota2Supp.RefreshGrid(frmPotongNota2Supp.txtFaktur.Text, "")
         Catch ex As Exception
+            If MyTrans IsNot Nothing Then
+                Try
+                    MyTrans.Rollback()
+                Catch
+                End Try
+                If CON IsNot Nothing Then CON.Close()
+            End If
         End Try
     End Sub
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click

@@ -262,6 +262,7 @@ Public Class frmTerimaRetur2Input
         SimpanData()
     End Sub
     Private Sub SimpanData()
+        Dim trans As MySqlTransaction = Nothing
         Try
             If txtSNLama.Text = "" Then
                 MsgBox("Imei Retur tidak boleh kosong.", MsgBoxStyle.Information, "Pesan")
@@ -406,7 +407,7 @@ Public Class frmTerimaRetur2Input
             CON = New MySqlConnection(CONNECTION_STRING)
             CON.Open()
             'START TRANSACTION   
-            Dim trans As MySqlTransaction = CON.BeginTransaction()
+            trans = CON.BeginTransaction()
             ' Every statement runs even after an earlier one fails. This flag collects the
             ' failures, and commit or rollback is decided once at the end.
             Dim sukses As Boolean = True
@@ -484,6 +485,13 @@ Public Class frmTerimaRetur2Input
             PanelControl1.Visible = False
             frmTerimaRetur2.RefreshGrid(frmTerimaRetur2.txtFaktur.Text, "")
         Catch ex As Exception
+            If trans IsNot Nothing Then
+                Try
+                    trans.Rollback()
+                Catch
+                End Try
+                If CON IsNot Nothing Then CON.Close()
+            End If
         End Try
     End Sub
     ''' <summary>

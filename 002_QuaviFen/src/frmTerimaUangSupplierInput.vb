@@ -146,6 +146,7 @@ Public Class frmTerimaUangSupplierInput
     End Sub
 
     Private Sub SimpanData()
+        Dim MyTrans As MySqlTransaction = Nothing
         Try
             If txtSNLama.Text = "" Then
                 MsgBox("Imei Retur tidak boleh kosong.", MsgBoxStyle.Information, "Pesan")
@@ -180,7 +181,7 @@ Public Class frmTerimaUangSupplierInput
             CON.Open()
             ' Each of the three statements that follow clears bSuccess if it fails. MyTrans is
             ' committed only when all three succeed; otherwise it is rolled back.
-            Dim MyTrans As MySqlTransaction = CON.BeginTransaction()
+            MyTrans = CON.BeginTransaction()
             Dim bSuccess As Boolean = True
 
             ' REF_RETUR and TGL_RETUR are looked up from the return header by txtNoFaktur, so
@@ -246,6 +247,13 @@ Public Class frmTerimaUangSupplierInput
             ' Refreshes the parent grid after either a commit or a rollback.
             frmTerimaUangSupplier.RefreshGrid(frmTerimaUangSupplier.txtFaktur.Text, "")
         Catch ex As Exception
+            If MyTrans IsNot Nothing Then
+                Try
+                    MyTrans.Rollback()
+                Catch
+                End Try
+                If CON IsNot Nothing Then CON.Close()
+            End If
         End Try
     End Sub
 
