@@ -132,10 +132,6 @@ Partial Module ModuleProject
                 End If
             End If
 
-            CELLULAR.sSQL = "DROP TABLE NAVIGATION"
-            CELLULAR.ExecuteSQL_Single(oCon, CELLULAR.sSQL)
-            oCon.Close()
-
             Return sResultFaktur
             Finally
                 CELLULAR.ExecuteSQL_Single(oCon, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")

@@ -412,14 +412,9 @@ Partial Public Class frMBARANG
 
                     End If
                 End If
-                sSQL = "DROP TABLE NAVIGATION"
-                ExecuteSQL_Single(cn, sSQL)
                 Finally
-                    Try
-                        ExecuteSQL_Single(cn, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
-                    Finally
-                        cn.Close()
-                    End Try
+                    ExecuteSQL_Single(cn, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
+                    cn.Close()
                 End Try
             End If
         Catch ex As Exception

@@ -292,8 +292,6 @@ Partial Public Class frMPELANGGAN
                     End If
                 End If
             End If
-            sSQL = "DROP TABLE NAVIGATION"
-            ExecuteSQL_Single(CnStr, sSQL)
             Finally
                 ExecuteSQL_Single(CnStr, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
                 CnStr.Close()

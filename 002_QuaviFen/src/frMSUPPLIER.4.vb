@@ -89,17 +89,12 @@ Partial Public Class frMSUPPLIER
 
                     End If
                 End If
-                sSQL = "DROP TABLE NAVIGATION"
-                ExecuteSQL_Single(CNX, sSQL)
                 ' This refreshes the debt panel for the supplier now in txtKode. At the first or
                 ' last record that is still the same supplier.
                 ShowPopUpHutang()
                 Finally
-                    Try
-                        ExecuteSQL_Single(CNX, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
-                    Finally
-                        CNX.Close()
-                    End Try
+                    ExecuteSQL_Single(CNX, "DROP TEMPORARY TABLE IF EXISTS NAVIGATION")
+                    CNX.Close()
                 End Try
             End If
         Catch ex As Exception
