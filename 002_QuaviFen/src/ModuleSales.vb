@@ -4,7 +4,7 @@ Imports MySql.Data.MySqlClient
 ''' What the sales forms share: ExecuteSQL and GetDataSet with their values passed as parameters
 ''' (@p0, @p1 ... take the values in the order given; both open CELLULAR's connection the way
 ''' ExecuteSQL does, so the same licence check runs first), the serial recount of a document, the
-''' serial dialog of a sale and the line edit dialog.
+''' serial dialog of a sale and the line edit dialog; the input dialogs' rollback after a failed save.
 ''' </summary>
 Module ModuleSales
     ''' <summary>Returns the number of rows the statement matched, or -1 when it did not run.</summary>
@@ -21,6 +21,16 @@ Module ModuleSales
             CN.Close()
         End Try
     End Function
+
+    ''' <summary>After a save failed: rolls its open transaction back and closes its connection.</summary>
+    Public Sub BatalkanTransaksi(ByVal oTrans As MySqlTransaction, ByVal oCon As MySqlConnection)
+        If oTrans Is Nothing Then Return
+        Try
+            oTrans.Rollback()
+        Catch
+        End Try
+        If oCon IsNot Nothing Then oCon.Close()
+    End Sub
 
     ''' <summary>The rows land in a table named sTable; Nothing when the query did not run.</summary>
     Public Function GetDataSetParam(ByVal sTable As String, ByVal sQuery As String, ByVal ParamArray oValues() As Object) As DataSet

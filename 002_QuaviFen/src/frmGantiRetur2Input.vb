@@ -572,13 +572,7 @@ Public Class frmGantiRetur2Input
             frmGantiRetur2.RefreshGrid(frmGantiRetur2.txtFaktur.Text, "")
 
         Catch ex As Exception
-            If TRANS IsNot Nothing AndAlso CON IsNot Nothing AndAlso CON.State = ConnectionState.Open Then
-                Try
-                    TRANS.Rollback()
-                Catch
-                End Try
-                CON.Close()
-            End If
+            BatalkanTransaksi(TRANS, CON)
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 

@@ -256,13 +256,7 @@ Public Class frmGantiUangPelangganInput
             frmGantiUangPelanggan.RefreshGrid(frmGantiUangPelanggan.txtFaktur.Text, "")
 
         Catch ex As Exception
-            If trans IsNot Nothing Then
-                Try
-                    trans.Rollback()
-                Catch
-                End Try
-                If CON IsNot Nothing Then CON.Close()
-            End If
+            BatalkanTransaksi(trans, CON)
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Pesan")
         End Try
     End Sub

@@ -234,13 +234,7 @@ Public Class frmPotongNota2PelangganInput
                 End If
             End If
         Catch ex As Exception
-            If myTrans IsNot Nothing Then
-                Try
-                    myTrans.Rollback()
-                Catch
-                End Try
-                If CON IsNot Nothing Then CON.Close()
-            End If
+            BatalkanTransaksi(myTrans, CON)
         End Try
     End Sub
 

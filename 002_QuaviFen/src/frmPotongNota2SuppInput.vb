@@ -228,13 +228,7 @@ Public Class frmPotongNota2SuppInput
             ' The parent grid is refreshed whether or not the commit happened.
             frmPotongNota2Supp.RefreshGrid(frmPotongNota2Supp.txtFaktur.Text, "")
         Catch ex As Exception
-            If MyTrans IsNot Nothing Then
-                Try
-                    MyTrans.Rollback()
-                Catch
-                End Try
-                If CON IsNot Nothing Then CON.Close()
-            End If
+            BatalkanTransaksi(MyTrans, CON)
         End Try
     End Sub
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click

@@ -485,13 +485,7 @@ Public Class frmTerimaRetur2Input
             PanelControl1.Visible = False
             frmTerimaRetur2.RefreshGrid(frmTerimaRetur2.txtFaktur.Text, "")
         Catch ex As Exception
-            If trans IsNot Nothing Then
-                Try
-                    trans.Rollback()
-                Catch
-                End Try
-                If CON IsNot Nothing Then CON.Close()
-            End If
+            BatalkanTransaksi(trans, CON)
         End Try
     End Sub
     ''' <summary>

@@ -247,13 +247,7 @@ Public Class frmTerimaUangSupplierInput
             ' Refreshes the parent grid after either a commit or a rollback.
             frmTerimaUangSupplier.RefreshGrid(frmTerimaUangSupplier.txtFaktur.Text, "")
         Catch ex As Exception
-            If MyTrans IsNot Nothing Then
-                Try
-                    MyTrans.Rollback()
-                Catch
-                End Try
-                If CON IsNot Nothing Then CON.Close()
-            End If
+            BatalkanTransaksi(MyTrans, CON)
         End Try
     End Sub
 
