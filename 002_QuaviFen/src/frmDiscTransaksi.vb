@@ -122,11 +122,12 @@ Public Class frmDiscTransaksi
                 sSQL = "SELECT * FROM TGANTIRETURC WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(txtRecnum.Text) & "'"
         End Select
 
+        ' The discount columns of the line, the same for every document kind. NILAI_DISC is the
+        ' per-unit sum times QTY. For example, discounts of 10 + 4.5 with QTY 3 give 43.5.
+        Dim sSetDisc As String = "DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
         Select Case ModulGlobal.JFormDisc
             Case eJTrans.FakturPembelian
-                ' NILAI_DISC is the per-unit sum times QTY. For example, discounts of 10 + 4.5
-                ' with QTY 3 give 43.5.
-                sSQL = "UPDATE TBELIB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TBELIB SET " & sSetDisc
                 ExecuteSQL(sSQL)
                 ' This must run after the update above, because TOTAL reads the NILAI_DISC just
                 ' written.
@@ -136,7 +137,7 @@ Public Class frmDiscTransaksi
                 Call frmPembelian.RefreshGrid(txtFaktur.Text, "")
                 Call frmPembelian.HitungTotal()
             Case eJTrans.FakturPenjualan
-                sSQL = "UPDATE TJUALB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TJUALB SET " & sSetDisc
                 ExecuteSQL(sSQL)
                 Dim hppn As Double = 0
                 ' Tax is added only when DEFAULT_PPN is "2". It is read back from the row after
@@ -155,7 +156,7 @@ Public Class frmDiscTransaksi
                 Call frmPenjualan2.RefreshGrid(txtFaktur.Text, "")
                 Call frmPenjualan2.HitungTotal()
             Case eJTrans.ReturPembelian
-                sSQL = "UPDATE TRETURBELIB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TRETURBELIB SET " & sSetDisc
                 ExecuteSQL(sSQL)
                 sSQL = "UPDATE TRETURBELIB SET TOTAL=(HARGA*QTY)-NILAI_DISC WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
@@ -163,7 +164,7 @@ Public Class frmDiscTransaksi
                 Call frmReturPembelian.RefreshGrid(txtFaktur.Text, "")
                 Call frmReturPembelian.HitungTotal()
             Case eJTrans.ReturPenjualan
-                sSQL = "UPDATE TRETURJUALB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TRETURJUALB SET " & sSetDisc
                 ExecuteSQL(sSQL)
                 sSQL = "UPDATE TRETURJUALB SET TOTAL=(HARGA*QTY)-NILAI_DISC WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
@@ -171,7 +172,7 @@ Public Class frmDiscTransaksi
                 Call frmReturPenjualan.RefreshGrid(txtFaktur.Text, "")
                 Call frmReturPenjualan.HitungTotal()
             Case eJTrans.TerimaRetur
-                sSQL = "UPDATE TTERIMARETURB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TTERIMARETURB SET " & sSetDisc
                 ExecuteSQL(sSQL)
                 sSQL = "UPDATE TTERIMARETURB SET TOTAL=(HARGA*QTY)-NILAI_DISC WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
@@ -179,7 +180,7 @@ Public Class frmDiscTransaksi
                 Call frmTerimaRetur.RefreshGrid(txtFaktur.Text, "")
                 Call frmTerimaRetur.HitungTotal()
             Case eJTrans.GantiRetur
-                sSQL = "UPDATE TGANTIRETURB SET DISC1=" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC1=" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC2=" & txtDiscPersen2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC2=" & txtDisc2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",DISC3=" & txtDiscPersen3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC3=" & txtDisc3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=QTY*" & (txtDisc.Value + txtDisc2.Value + txtDisc3.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
+                sSQL = "UPDATE TGANTIRETURB SET " & sSetDisc
                 ExecuteSQL(sSQL)
                 sSQL = "UPDATE TGANTIRETURB SET TOTAL=(HARGA*QTY)-NILAI_DISC WHERE RECNUM='" & SqlStr(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
