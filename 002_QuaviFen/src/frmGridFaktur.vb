@@ -17,7 +17,6 @@ Public Class frmGridFaktur
     Dim daRetail As MySqlDataAdapter
     Dim cbRetail As MySqlCommandBuilder
     Public fKeuangan As eKeuangan
-    Dim bInsertGagal As Boolean
 
     Private Sub RefreshGrid()
         Try
@@ -49,8 +48,8 @@ Public Class frmGridFaktur
         End Try
     End Sub
 
-    Private Sub ExecuteInsert(sql As String, ParamArray nameValues() As Object)
-        bInsertGagal = False
+    ''' <summary>False when the statement failed; the error has been shown.</summary>
+    Private Function ExecuteInsert(sql As String, ParamArray nameValues() As Object) As Boolean
         Try
             Dim cmd As MySqlCommand = New MySqlDataAdapter(sql, CN).SelectCommand
             ' Arguments come in name/value pairs. With 12 arguments, i runs 0, 2, …, 10. With an
@@ -69,11 +68,12 @@ Public Class frmGridFaktur
             Finally
                 If opened Then conn.Close()
             End Try
+            Return True
         Catch ex As Exception
-            bInsertGagal = True
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Each posted row edit (tick or BAYAR) is written back at once.
@@ -227,8 +227,7 @@ Public Class frmGridFaktur
                 sSQL = "INSERT INTO TPEMBAYARANB(VOUCHER,SUPP,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_HUTANG,DISC,BAYAR,BIAYA,KET,DISC1,DISC2,DISC3,DISC4,DISC5)" & vbCrLf
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@SUPP AS SUPP,@NAMA AS NAMA,NO_FAKTUR,TGL,@TIPE_BAYAR AS TIPE_BAYAR,SALDO AS SALDO_HUTANG,0 AS DISC,BAYAR,0 AS BIAYA,@KET AS KET,0 AS DISC1,0 AS DISC2,0 AS DISC3,0 AS DISC4,0 AS DISC5 FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
-                ExecuteInsert(sSQL, "@VOUCHER", frmPembayaran.txtVoucher.Text, "@SUPP", frmPembayaranDetil.txtSupp.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID)
-                If bInsertGagal Then Exit Sub
+                If Not ExecuteInsert(sSQL, "@VOUCHER", frmPembayaran.txtVoucher.Text, "@SUPP", frmPembayaranDetil.txtSupp.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID) Then Exit Sub
                 ' The detail form is closed before the parent reloads its grid for the same
                 ' voucher.
                 frmPembayaranDetil.Close()
@@ -237,24 +236,21 @@ Public Class frmGridFaktur
                 sSQL = "INSERT INTO TPENERIMAANB(VOUCHER,PELANGGAN,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_PIUTANG,DISC,BAYAR,BIAYA,KET,DISC1,DISC2,DISC3,DISC4,DISC5)" & vbCrLf
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@PELANGGAN AS PELANGGAN,@NAMA AS NAMA,NO_FAKTUR,TGL,@TIPE_BAYAR AS TIPE_BAYAR,SALDO AS SALDO_PIUTANG,0 AS DISC,BAYAR,0 AS BIAYA,@KET AS KET,0 AS DISC1,0 AS DISC2,0 AS DISC3,0 AS DISC4,0 AS DISC5 FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
-                ExecuteInsert(sSQL, "@VOUCHER", frmPenerimaan.txtVoucher.Text, "@PELANGGAN", frmPenerimaanDetil.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID)
-                If bInsertGagal Then Exit Sub
+                If Not ExecuteInsert(sSQL, "@VOUCHER", frmPenerimaan.txtVoucher.Text, "@PELANGGAN", frmPenerimaanDetil.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID) Then Exit Sub
                 frmPenerimaanDetil.Close()
                 frmPenerimaan.RefreshGrid(frmPenerimaan.txtVoucher.Text)
             Case eKeuangan.TNOTADEBETB
                 sSQL = "INSERT INTO TNOTADEBETB(VOUCHER,SUPP,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_HUTANG,DK,KET)" & vbCrLf
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@SUPP AS SUPP,@NAMA AS NAMA,NO_FAKTUR,TGL,@TIPE_BAYAR AS TIPE_BAYAR,SALDO AS SALDO_HUTANG,BAYAR AS DK,@KET AS KET FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
-                ExecuteInsert(sSQL, "@VOUCHER", frmNotaDebet.txtVoucher.Text, "@SUPP", frmNotaDebetDetil.txtSupp.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID)
-                If bInsertGagal Then Exit Sub
+                If Not ExecuteInsert(sSQL, "@VOUCHER", frmNotaDebet.txtVoucher.Text, "@SUPP", frmNotaDebetDetil.txtSupp.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID) Then Exit Sub
                 frmNotaDebetDetil.Close()
                 frmNotaDebet.RefreshGrid(frmNotaDebet.txtVoucher.Text)
             Case eKeuangan.TNOTAKREDITB
                 sSQL = "INSERT INTO TNOTAKREDITB(VOUCHER,PELANGGAN,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_PIUTANG,DK,KET)" & vbCrLf
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@PELANGGAN AS PELANGGAN,@NAMA AS NAMA,NO_FAKTUR,TGL,@TIPE_BAYAR AS TIPE_BAYAR,SALDO AS SALDO_PIUTANG,BAYAR AS DK,@KET AS KET FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
-                ExecuteInsert(sSQL, "@VOUCHER", frmNotaKredit.txtVoucher.Text, "@PELANGGAN", frmNotaKreditDetil.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID)
-                If bInsertGagal Then Exit Sub
+                If Not ExecuteInsert(sSQL, "@VOUCHER", frmNotaKredit.txtVoucher.Text, "@PELANGGAN", frmNotaKreditDetil.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@TIPE_BAYAR", txtTipeBayar.Text, "@KET", txtKet.Text, "@RANDOM_ID", RANDOM_ID) Then Exit Sub
                 frmNotaKreditDetil.Close()
                 frmNotaKredit.RefreshGrid(frmNotaKredit.txtVoucher.Text)
             Case eKeuangan.TTAGIHANB
@@ -263,8 +259,7 @@ Public Class frmGridFaktur
                 ' invoice number into FAKTUR, and REF is always blank.
                 sSQL += "SELECT @VOUCHER AS VOUCHER,@PELANGGAN AS PELANGGAN,@NAMA AS NAMA,NO_FAKTUR,TGL,'' AS REF,SALDO FROM LGRIDFAKTUR WHERE CENTANG=1 AND RANDOM_ID=@RANDOM_ID " & vbCrLf
 
-                ExecuteInsert(sSQL, "@VOUCHER", frmTagihanCollector.txtVoucher.Text, "@PELANGGAN", frmTagihanInput.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@RANDOM_ID", RANDOM_ID)
-                If bInsertGagal Then Exit Sub
+                If Not ExecuteInsert(sSQL, "@VOUCHER", frmTagihanCollector.txtVoucher.Text, "@PELANGGAN", frmTagihanInput.txtPelanggan.Text, "@NAMA", LabelControl6.Text, "@RANDOM_ID", RANDOM_ID) Then Exit Sub
                 frmTagihanInput.Close()
                 frmTagihanCollector.RefreshGrid(frmTagihanCollector.txtVoucher.Text)
 
