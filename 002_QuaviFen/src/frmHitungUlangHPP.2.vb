@@ -87,9 +87,9 @@ Partial Public Class frmHitungUlangHPP
                     ' to HPP_SN and the "N" result to HPP_SN2.
                     Dim _HPP_N As Double = GetHPPSN(_SN, _INPOS, "Y")
                     Dim _HPP_N2 As Double = GetHPPSN(_SN, _INPOS, "N")
-                    ' The Double values become text through the current culture, so the SQL stays
-                    ' valid only where the decimal separator is a period.
-                    sSQL = "UPDATE TJUALC SET HARGA_SN=" & _HARGA & ",HPP_SN=" & _HPP_N & ",HPP_SN2=" & _HPP_N2 & " " & _
+                    ' The Double values become text through the invariant culture, so the SQL
+                    ' always uses a period as the decimal separator.
+                    sSQL = "UPDATE TJUALC SET HARGA_SN=" & _HARGA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN=" & _HPP_N.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN2=" & _HPP_N2.ToString(System.Globalization.CultureInfo.InvariantCulture) & " " & _
                     "WHERE RECNUM='" & MySqlHelper.EscapeString(dsSN.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'"
                     ExecuteSQL(sSQL)
                     ' Shows the rows still left after this one: with 40 rows it counts 39 down to
@@ -134,7 +134,7 @@ Partial Public Class frmHitungUlangHPP
                     lblInfo.Text = dsSN_tk.Tables("SN").Rows(i).Item("NO_FAKTUR").ToString + " : " + dsSN_tk.Tables("SN").Rows(i).Item("NAMA").ToString + " - " + dsSN_tk.Tables("SN").Rows(i).Item("SN").ToString : lblInfo.Update()
                     Dim _HARGA As Double = dsSN_tk.Tables("SN").Rows(i).Item("HARGA")
                     ' Trade-ins store only the "Y" cost, in HPP_SN; HPP_SN2 is not touched.
-                    ExecuteSQL("UPDATE TTUKARTAMBAHC SET HARGA_SN=" & _HARGA & ",HPP_SN=" & GetHPPSN(dsSN_tk.Tables("SN").Rows(i).Item("SN").ToString, dsSN_tk.Tables("SN").Rows(i).Item("INPOS").ToString, "Y") & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsSN_tk.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TTUKARTAMBAHC SET HARGA_SN=" & _HARGA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN=" & GetHPPSN(dsSN_tk.Tables("SN").Rows(i).Item("SN").ToString, dsSN_tk.Tables("SN").Rows(i).Item("INPOS").ToString, "Y").ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsSN_tk.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
                     lblPersen.Text = dsSN_tk.Tables("SN").Rows.Count() - 1 - i : lblPersen.Update()
                     If i = flagPB Then
                         flagPB = flagPB + 10
@@ -173,7 +173,7 @@ Partial Public Class frmHitungUlangHPP
 
                     lblInfo.Text = dsSN_rj.Tables("SN").Rows(i).Item("NO_FAKTUR").ToString + " : " + dsSN_rj.Tables("SN").Rows(i).Item("NAMA").ToString + " - " + dsSN_rj.Tables("SN").Rows(i).Item("SN").ToString : lblInfo.Update()
                     Dim _HARGA As Double = dsSN_rj.Tables("SN").Rows(i).Item("HARGA")
-                    ExecuteSQL("UPDATE TRETURJUALC SET HARGA_SN=" & _HARGA & ",HPP_SN=" & GetHPPSN(dsSN_rj.Tables("SN").Rows(i).Item("SN").ToString, dsSN_rj.Tables("SN").Rows(i).Item("INPOS").ToString, "Y") & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsSN_rj.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TRETURJUALC SET HARGA_SN=" & _HARGA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN=" & GetHPPSN(dsSN_rj.Tables("SN").Rows(i).Item("SN").ToString, dsSN_rj.Tables("SN").Rows(i).Item("INPOS").ToString, "Y").ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsSN_rj.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
                     lblPersen.Text = dsSN_rj.Tables("SN").Rows.Count() - 1 - i : lblPersen.Update()
                     If i = flagPB Then
                         flagPB = flagPB + 10
@@ -208,7 +208,7 @@ Partial Public Class frmHitungUlangHPP
 
                     lblInfo.Text = dsSN_Gr.Tables("SN").Rows(i).Item("NO_FAKTUR").ToString + " : " + dsSN_Gr.Tables("SN").Rows(i).Item("NAMA").ToString + " - " + dsSN_Gr.Tables("SN").Rows(i).Item("SN").ToString : lblInfo.Update()
                     Dim _HARGA As Double = dsSN_Gr.Tables("SN").Rows(i).Item("HARGA")
-                    ExecuteSQL("UPDATE TGANTIRETURC SET HARGA_SN=" & _HARGA & ",HPP_SN=" & GetHPPSN(dsSN_Gr.Tables("SN").Rows(i).Item("SN").ToString, dsSN_Gr.Tables("SN").Rows(i).Item("INPOS").ToString, "Y") & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsSN_Gr.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TGANTIRETURC SET HARGA_SN=" & _HARGA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN=" & GetHPPSN(dsSN_Gr.Tables("SN").Rows(i).Item("SN").ToString, dsSN_Gr.Tables("SN").Rows(i).Item("INPOS").ToString, "Y").ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsSN_Gr.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
                     lblPersen.Text = dsSN_Gr.Tables("SN").Rows.Count() - 1 - i : lblPersen.Update()
                     If i = flagPB Then
                         flagPB = flagPB + 10
@@ -246,7 +246,7 @@ Partial Public Class frmHitungUlangHPP
                     ' The update matches on NO_FAKTUR alone, so every swap row sharing an invoice
                     ' number gets this row's price and cost, and the last such row in NO_FAKTUR
                     ' order decides the stored values.
-                    ExecuteSQL("UPDATE TTUKARSNJUAL SET HARGA_SN=" & _HARGA & ",HPP_SN2=" & GetHPPSN(dsImei2Jual.Tables("SN").Rows(i).Item("SN2").ToString, dsImei2Jual.Tables("SN").Rows(i).Item("INPOS3").ToString, "Y") & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(dsImei2Jual.Tables("SN").Rows(i).Item("NO_FAKTUR").ToString) & "'")
+                    ExecuteSQL("UPDATE TTUKARSNJUAL SET HARGA_SN=" & _HARGA.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN2=" & GetHPPSN(dsImei2Jual.Tables("SN").Rows(i).Item("SN2").ToString, dsImei2Jual.Tables("SN").Rows(i).Item("INPOS3").ToString, "Y").ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(dsImei2Jual.Tables("SN").Rows(i).Item("NO_FAKTUR").ToString) & "'")
                     lblPersen.Text = dsImei2Jual.Tables("SN").Rows.Count() - 1 - i : lblPersen.Update()
                     If i = flagPB Then
                         flagPB = flagPB + 10
@@ -260,9 +260,9 @@ Partial Public Class frmHitungUlangHPP
             If RadioGroup1.SelectedIndex = 0 Then
                 sSQL = sSQL & "DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             Else
-                ' In IMEI mode this pass matches B.SN, while the cost it computes and stores is
-                ' for SN_RETUR.
-                sSQL = sSQL & "B.SN='" & MySqlHelper.EscapeString(txtIMEI.Text) & "' " & vbCrLf
+                ' In IMEI mode this pass matches B.SN_RETUR, the IMEI whose cost it computes
+                ' and stores.
+                sSQL = sSQL & "B.SN_RETUR='" & MySqlHelper.EscapeString(txtIMEI.Text) & "' " & vbCrLf
             End If
             sSQL = sSQL & "ORDER BY B.RECNUM"
             Dim dsGantiService As New DataSet
@@ -283,11 +283,11 @@ Partial Public Class frmHitungUlangHPP
                     ' Service replacements use the purchase price after refund instead of
                     ' GetHPPSN, and store it only in HPP_RETUR and STATUS_SN.
                     Dim _HPP_Retur As Double = GetHargaBeli_SN_SetelahRefund(dsGantiService.Tables("SN").Rows(i).Item("SN_RETUR").ToString, dsGantiService.Tables("SN").Rows(i).Item("INPOS_RETUR").ToString)
-                    ExecuteSQL("UPDATE TGANTIRETUR2B SET HPP_RETUR=" & _HPP_Retur & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsGantiService.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TGANTIRETUR2B SET HPP_RETUR=" & _HPP_Retur.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsGantiService.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
                     ' Every STATUS_SN row for this returned IMEI with JFORM 'L1' gets the new
                     ' cost, whatever its date, so one service replacement reprices all of that
                     ' IMEI's 'L1' status rows.
-                    ExecuteSQL("UPDATE STATUS_SN SET HARGA=" & _HPP_Retur & " WHERE SN='" & MySqlHelper.EscapeString(dsGantiService.Tables("SN").Rows(i).Item("SN_RETUR").ToString) & "' AND JFORM='L1'")
+                    ExecuteSQL("UPDATE STATUS_SN SET HARGA=" & _HPP_Retur.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & MySqlHelper.EscapeString(dsGantiService.Tables("SN").Rows(i).Item("SN_RETUR").ToString) & "' AND JFORM='L1'")
                     lblPersen.Text = dsGantiService.Tables("SN").Rows.Count() - 1 - i : lblPersen.Update()
                     If i = flagPB Then
                         flagPB = flagPB + 10
@@ -324,7 +324,7 @@ Partial Public Class frmHitungUlangHPP
                     lblInfo.Text = dsPos_sn.Tables("SN").Rows(i).Item("NO_FAKTUR").ToString + " : " + dsPos_sn.Tables("SN").Rows(i).Item("NAMA").ToString + " - " + dsPos_sn.Tables("SN").Rows(i).Item("SN").ToString : lblInfo.Update()
                     Dim _HARGA As Double = dsPos_sn.Tables("SN").Rows(i).Item("HARGA")
                     ' Point-of-sale lines get only HPP_SN; no price is written.
-                    ExecuteSQL("UPDATE TPOS2B SET HPP_SN=" & GetHPPSN(dsPos_sn.Tables("SN").Rows(i).Item("SN").ToString, dsPos_sn.Tables("SN").Rows(i).Item("INPOS").ToString, "Y") & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsPos_sn.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TPOS2B SET HPP_SN=" & GetHPPSN(dsPos_sn.Tables("SN").Rows(i).Item("SN").ToString, dsPos_sn.Tables("SN").Rows(i).Item("INPOS").ToString, "Y").ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & MySqlHelper.EscapeString(dsPos_sn.Tables("SN").Rows(i).Item("RECNUM").ToString) & "'")
                     lblPersen.Text = dsPos_sn.Tables("SN").Rows.Count() - 1 - i : lblPersen.Update()
                     If i = flagPB Then
                         flagPB = flagPB + 10
