@@ -105,10 +105,10 @@ Partial Public Class frmHitungUlangHPP
                             ' POS lines store their cost in HPP_T2 and are keyed by ID. The other
                             ' forms use HPP and RECNUM.
                             If ds2.Tables("MTRANS").Rows(t1).Item("JFORM").ToString = "3" Then
-                                sSQL = "UPDATE " & sTable & " SET HPP_T2=" & hpp & " WHERE ID='" & ds2.Tables("MTRANS").Rows(t1).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE " & sTable & " SET HPP_T2=" & hpp.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE ID='" & ds2.Tables("MTRANS").Rows(t1).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             Else
-                                sSQL = "UPDATE " & sTable & " SET HPP=" & hpp & " WHERE RECNUM='" & ds2.Tables("MTRANS").Rows(t1).Item("RECNUM").ToString & "' "
+                                sSQL = "UPDATE " & sTable & " SET HPP=" & hpp.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & ds2.Tables("MTRANS").Rows(t1).Item("RECNUM").ToString & "' "
                                 ExecuteSQL(sSQL)
                             End If
                             frmProgress.PB.PerformStep()
@@ -136,7 +136,7 @@ Partial Public Class frmHitungUlangHPP
                         For t1 = 0 To ds1.Tables("MTRANS").Rows.Count - 1
                             ' The unit value is multiplied by the row's QTY inside MySQL. For
                             ' example, QTY 3 and a unit value of 1500 give HPP 4500.
-                            sSQL = "UPDATE TRETURJUALB SET HPP=QTY*" & GetHPPReturJual(ds1.Tables("MTRANS").Rows(t1).Item("KLP").ToString, ds1.Tables("MTRANS").Rows(t1).Item("KODE").ToString, CDbl(ds1.Tables("MTRANS").Rows(t1).Item("HARGA"))) & " WHERE RECNUM='" & ds1.Tables("MTRANS").Rows(t1).Item("RECNUM").ToString & "' "
+                            sSQL = "UPDATE TRETURJUALB SET HPP=QTY*" & Convert.ToString(GetHPPReturJual(ds1.Tables("MTRANS").Rows(t1).Item("KLP").ToString, ds1.Tables("MTRANS").Rows(t1).Item("KODE").ToString, CDbl(ds1.Tables("MTRANS").Rows(t1).Item("HARGA"))), System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & ds1.Tables("MTRANS").Rows(t1).Item("RECNUM").ToString & "' "
                             ExecuteSQL(sSQL)
                             frmProgress.lblInfo.Text = ds1.Tables("MTRANS").Rows(t1).Item("NO_FAKTUR").ToString
                             frmProgress.lblInfo.Update()
