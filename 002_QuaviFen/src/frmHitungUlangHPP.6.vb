@@ -152,15 +152,16 @@ Partial Public Class frmHitungUlangHPP
                     Dim pembelianTOTAL_nilai As Double = 0
                     Dim pembelianHPPN_nilai As Double = 0
                     For i As Integer = 0 To .Rows.Count - 1
+                        frmProgress.PB.Position = i
                         frmProgress.PB.Update()
                         ' Shows how many invoices remain after this one, followed by its number.
                         ' With 5 invoices the count runs 4, 3, 2, 1, 0.
                         frmProgress.lblInfo.Text = (.Rows.Count - 1 - i) & ". " & .Rows(i).Item("NO_FAKTUR").ToString
                         frmProgress.lblInfo.Update()
 
-                        ' Invoices for which GetFieldCount on TBELIB returns 1 or less are
+                        ' Invoices for which GetFieldCount on TBELIB returns less than 1 are
                         ' skipped, and their lines are not updated.
-                        If GetFieldCount("TBELIB", "NO_FAKTUR='" & EscapeSqlText(.Rows(i).Item("NO_FAKTUR").ToString) & "'", "NAMA") <= 1 Then Continue For
+                        If GetFieldCount("TBELIB", "NO_FAKTUR='" & EscapeSqlText(.Rows(i).Item("NO_FAKTUR").ToString) & "'", "NAMA") < 1 Then Continue For
                         pembelianPPN_nilai = .Rows(i).Item("PPN")
                         sSQL = "" & _
                         "SELECT QTY,TOTAL,RECNUM " & _
@@ -175,7 +176,7 @@ Partial Public Class frmHitungUlangHPP
                                     ' For example, TOTAL 2,500,000 with PPN 10 gives 2,500,000 *
                                     ' 0.10 = 250,000.
                                     pembelianHPPN_nilai = pembelianTOTAL_nilai * (pembelianPPN_nilai / 100)
-                                    ExecuteSQL("UPDATE TBELIB SET HPPN='" & pembelianHPPN_nilai & "' WHERE RECNUM='" & EscapeSqlText(.Rows(n).Item("RECNUM").ToString) & "' ")
+                                    ExecuteSQL("UPDATE TBELIB SET HPPN='" & pembelianHPPN_nilai.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE RECNUM='" & EscapeSqlText(.Rows(n).Item("RECNUM").ToString) & "' ")
                                 Next
                             End If
                         End With
@@ -208,12 +209,13 @@ Partial Public Class frmHitungUlangHPP
                     Dim penjualanTOTAL_nilai As Double = 0
                     Dim penjualanHPPN_nilai As Double = 0
                     For i As Integer = 0 To .Rows.Count - 1
+                        frmProgress.PB.Position = i
                         frmProgress.PB.Update()
                         frmProgress.lblInfo.Text = (.Rows.Count - 1 - i) & ". " & .Rows(i).Item("NO_FAKTUR").ToString
                         frmProgress.lblInfo.Update()
 
                         ' Same skip rule as purchases, counted on TJUALB.
-                        If GetFieldCount("TJUALB", "NO_FAKTUR='" & EscapeSqlText(.Rows(i).Item("NO_FAKTUR").ToString) & "'", "NAMA") <= 1 Then Continue For
+                        If GetFieldCount("TJUALB", "NO_FAKTUR='" & EscapeSqlText(.Rows(i).Item("NO_FAKTUR").ToString) & "'", "NAMA") < 1 Then Continue For
                         penjualanPPN_nilai = .Rows(i).Item("PPN")
                         sSQL = "" & _
                         "SELECT QTY,TOTAL,RECNUM " & _
@@ -226,7 +228,7 @@ Partial Public Class frmHitungUlangHPP
                                 For n As Integer = 0 To .Rows.Count - 1
                                     penjualanTOTAL_nilai = .Rows(n).Item("TOTAL")
                                     penjualanHPPN_nilai = penjualanTOTAL_nilai * (penjualanPPN_nilai / 100)
-                                    ExecuteSQL("UPDATE TJUALB SET HPPN='" & penjualanHPPN_nilai & "' WHERE RECNUM='" & EscapeSqlText(.Rows(n).Item("RECNUM").ToString) & "' ")
+                                    ExecuteSQL("UPDATE TJUALB SET HPPN='" & penjualanHPPN_nilai.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE RECNUM='" & EscapeSqlText(.Rows(n).Item("RECNUM").ToString) & "' ")
                                 Next
                             End If
                         End With
