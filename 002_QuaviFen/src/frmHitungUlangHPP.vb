@@ -48,8 +48,8 @@ Partial Public Class frmHitungUlangHPP
                 sSQL = sSQL & "AND B.KLP='" & EscapeSql(txtKlpBarang.Text) & "' " & vbCrLf
             End If
             If txtKodeBarang.Text <> "" Then
-                ' When an item code is given, the group condition is applied together with it.
-                sSQL = sSQL & "AND B.KLP='" & EscapeSql(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSql(txtKodeBarang.Text) & "' " & vbCrLf
+                ' When an item code is given, it is applied together with any group condition above.
+                sSQL = sSQL & "AND B.KODE='" & EscapeSql(txtKodeBarang.Text) & "' " & vbCrLf
             End If
 
             ' Invoices whose four charges sum to zero are skipped, so their stored per-line values
@@ -102,6 +102,7 @@ Partial Public Class frmHitungUlangHPP
 
         Catch ex As Exception
             ' Any error ends the loop. Invoices updated before it keep their new values.
+            If frmProgress.Visible Then frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
