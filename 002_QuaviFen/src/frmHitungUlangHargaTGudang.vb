@@ -55,7 +55,7 @@ Public Class frmHitungUlangHargaTGudang
                 Dim hb As Double = GetHargaModalAkhir(rs.Tables("TAB1").Rows(j)("KLP").ToString, rs.Tables("TAB1").Rows(j)("KODE").ToString, inpos)
                 ' HARGA is written from hb, and TOTAL is computed by MySQL from each row's own QTY
                 ' at update time.
-                sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & hb & "',TOTAL=QTY*" & hb & " WHERE RECNUM='" & SqlText(recn) & "' "
+                sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & hb.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',TOTAL=QTY*" & hb.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlText(recn) & "' "
                 ExecuteSQL(sSQL)
                 '-------------------------------------progress bar 
                 frmProgress.lblInfo.Text = rs.Tables("TAB1").Rows(j)("NO_NOTA").ToString
