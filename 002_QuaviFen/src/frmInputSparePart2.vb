@@ -275,9 +275,9 @@ Public Class frmInputSparePart2
             sSQL = sSQL & "VALUES ('" & SqlText(frmInputSparePart.txtFaktur.Text) & "','" & SqlText(sRecnumSP) & "','" & SqlText(txtKLP.Text) & "','" &
                           SqlText(txtKODE.Text) & "','" & SqlText(GetFieldValue("MBARANG", "KLP='" & SqlText(txtKLP.Text) & "' AND KODE='" & SqlText(txtKODE.Text) & "'",
                                                                "TRACKING", "").ToString) & "'," &
-                     "'" & txtSparePart.Text.Replace("\", "\\").Replace("'", "''") & " " & txtNamaSP2.Text.Replace("\", "\\").Replace("'", "''") & "','" & SqlText(txtGD.Text) & "'," & txtQty.Value & ",'" &
+                     "'" & txtSparePart.Text.Replace("\", "\\").Replace("'", "''") & " " & txtNamaSP2.Text.Replace("\", "\\").Replace("'", "''") & "','" & SqlText(txtGD.Text) & "'," & txtQty.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" &
                          SqlText(GetFieldValue("MBARANG", "KLP='" & SqlText(txtKLP.Text) & "' AND KODE='" & SqlText(txtKODE.Text) & "'", "SATUAN", "").ToString) & "'," &
-                          txtHarga.Value & "," & txtTotal.Value & ",'" & SqlText(GetINPOS(txtKLP.Text & "." & txtKODE.Text).ToString) & "')" & vbCrLf
+                          txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlText(GetINPOS(txtKLP.Text & "." & txtKODE.Text).ToString) & "')" & vbCrLf
 
 
             ExecuteSQL(sSQL)
