@@ -201,6 +201,8 @@ keluar:
                 setTombol(True)
                 ClearForm()
                 cmdTambah.Focus()
+                cmdPrev.Enabled = True
+                cmdNext.Enabled = True
             End If
         Else
             UNLOCKED(eJTrans.FixedAsset, txtKodeAktiva.Text)
@@ -208,9 +210,9 @@ keluar:
             setTombol(True)
             ClearForm()
             cmdTambah.Focus()
+            cmdPrev.Enabled = True
+            cmdNext.Enabled = True
         End If
-        cmdPrev.Enabled = True
-        cmdNext.Enabled = True
     End Sub
 
 
@@ -405,6 +407,7 @@ keluar:
     Private Sub cmdHapus_Click(sender As Object, e As EventArgs) Handles cmdHapus.Click
         If LockTransaksi(8, txtKodeAktiva.Text, dtTgl.DateTime, True, False) Then Exit Sub
         If cekPermission(iLevelUser, "GL-T4", eTipeProses.cMenghapus, "") = False Then Exit Sub
+        If bFakturLocked(eJTrans.FixedAsset, txtKodeAktiva.Text) = True Then Exit Sub
         If MsgBox("KODE '" & txtKodeAktiva.Text & "' akan di hapus?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = vbYes Then
             If MsgBox("Anda yakin ingin menghapus data di atas?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = vbYes Then
                 ' Detail rows in TFIXEDULANGB are removed before the header row in TFIXEDULANGA
