@@ -192,10 +192,12 @@ Partial Public Class frmJurnalBerulang
                 ' Each period is the start date moved forward I - 1 months, so row 1 is the start
                 ' date itself.
                 sSQL = sSQL & "'" & SqlText(txtKodeAktiva.Text) & "','" & dtDari.DateTime.AddMonths(I - 1).ToString("yyyy/MM/dd") & "','" & _
-                    txtNilaiBuku.Value & "','" & nAkum & "','" & nNilai & "','"
+                    txtNilaiBuku.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & _
+                    nAkum.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & _
+                    nNilai.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','"
                 ' The percentage is the remaining book value as a share of cost. With 900,000 of
                 ' 1,200,000 it stores 75. Rows with zero book value store 0.
-                sSQL = sSQL & IIf(nNilai = 0, 0, nNilai / txtNilaiPerolehan.Value * 100) & "')"
+                sSQL = sSQL & Convert.ToString(IIf(nNilai = 0, 0, nNilai / txtNilaiPerolehan.Value * 100), System.Globalization.CultureInfo.InvariantCulture) & "')"
                 ExecuteSQL(sSQL)
             Next
 
@@ -204,7 +206,7 @@ Partial Public Class frmJurnalBerulang
             If dtTglJual.DateTime > dtDari.DateTime Then
                 ' Rows whose period falls more than one month after the sale date are deleted. A
                 ' sale on the 15th keeps rows up to the 15th of the following month.
-                sSQL = "DELETE FROM TFIXEDULANGB WHERE DATE(PERIOD)>'"
+                sSQL = "DELETE FROM TFIXEDULANGB WHERE KODE='" & SqlText(txtKodeAktiva.Text) & "' AND DATE(PERIOD)>'"
                 sSQL = sSQL & dtTglJual.DateTime.AddMonths(1).ToString("yyyy/MM/dd") & "' "
                 ExecuteSQL(sSQL)
             End If
