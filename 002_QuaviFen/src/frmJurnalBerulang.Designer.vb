@@ -295,7 +295,7 @@ Partial Class frmJurnalBerulang
         Me.AKUMULASI.OptionsColumn.FixedWidth = True
         Me.AKUMULASI.OptionsColumn.ReadOnly = True
         Me.AKUMULASI.OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Equals
-        Me.AKUMULASI.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "DISC", "{0:#,##0}")})
+        Me.AKUMULASI.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "AKUM", "{0:#,##0}")})
         Me.AKUMULASI.Visible = True
         Me.AKUMULASI.VisibleIndex = 3
         Me.AKUMULASI.Width = 200
@@ -315,7 +315,7 @@ Partial Class frmJurnalBerulang
         Me.NILAI_BUKU.OptionsColumn.AllowFocus = False
         Me.NILAI_BUKU.OptionsColumn.FixedWidth = True
         Me.NILAI_BUKU.OptionsColumn.ReadOnly = True
-        Me.NILAI_BUKU.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "BAYAR", "{0:#,##0}")})
+        Me.NILAI_BUKU.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "NILAI_BUKU", "{0:#,##0}")})
         Me.NILAI_BUKU.Visible = True
         Me.NILAI_BUKU.VisibleIndex = 4
         Me.NILAI_BUKU.Width = 200
