@@ -13,6 +13,7 @@ Public Class frmJurnalUmumInput
     ''' the dialog.
     ''' </summary>
     Dim bEdit As Boolean = False
+    Dim sOldAccount As String = ""
 
     ''' <summary>
     ''' KeyPreview is on, so the form sees Escape before the focused editor does and closes from any
@@ -52,6 +53,10 @@ Public Class frmJurnalUmumInput
         Return value.Replace("\", "\\").Replace("'", "''")
     End Function
 
+    Private Function SqlNumber(ByVal value As Object) As String
+        Return Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Private Sub RefreshData()
         Try
             sSQL = "SELECT * FROM TJURNALUMUMB "
@@ -66,7 +71,10 @@ Public Class frmJurnalUmumInput
             ds = GetDataSet("TJURNALUMUMB", sSQL)
             If ds.Tables("TJURNALUMUMB").Rows.Count > 0 Then
                 txtAccount1.Text = ds.Tables("TJURNALUMUMB").Rows(0)("PERKIRAAN").ToString
+                sOldAccount = txtAccount1.Text
                 txtKet.Text = ds.Tables("TJURNALUMUMB").Rows(0)("KET").ToString
+                txtAccount2.Text = ds.Tables("TJURNALUMUMB").Rows(0)("SUB_PERKIRAAN").ToString
+                txtNamaAccount2.Text = ds.Tables("TJURNALUMUMB").Rows(0)("KET2").ToString
                 txtDC.Text = ds.Tables("TJURNALUMUMB").Rows(0)("DC").ToString
                 ' A line keeps its amount in only one of DEBET or KREDIT, chosen by DC. Any DC
                 ' other than "D" reads KREDIT.
@@ -91,6 +99,8 @@ Public Class frmJurnalUmumInput
 
     Private Sub ClearForm()
         txtAccount1.Text = ""
+        txtAccount2.Text = ""
+        txtNamaAccount2.Text = ""
 
         txtDC.Text = ""
         txtKet.Text = ""
@@ -192,7 +202,7 @@ Public Class frmJurnalUmumInput
                 ' The amount goes into the column matching DC and the other gets 0. For example,
                 ' DC "C" with 150000 stores DEBET 0 and KREDIT 150000. If DC is neither "D" nor
                 ' "C", both columns are 0.
-                sSQL = sSQL & "'" & SqlText(frmJurnalUmum.txtVoucher.Text) & "','" & SqlText(txtAccount1.Text) & "','" & SqlText(txtKet.Text) & "','" & SqlText(txtAccount2.Text) & "','" & SqlText(txtNamaAccount2.Text) & "','" & SqlText(txtDC.Text) & "'," & IIf(txtDC.Text = "D", txtJumlah.Value, 0) & "," & IIf(txtDC.Text = "C", txtJumlah.Value, 0) & ")"
+                sSQL = sSQL & "'" & SqlText(frmJurnalUmum.txtVoucher.Text) & "','" & SqlText(txtAccount1.Text) & "','" & SqlText(txtKet.Text) & "','" & SqlText(txtAccount2.Text) & "','" & SqlText(txtNamaAccount2.Text) & "','" & SqlText(txtDC.Text) & "'," & SqlNumber(IIf(txtDC.Text = "D", txtJumlah.Value, 0)) & "," & SqlNumber(IIf(txtDC.Text = "C", txtJumlah.Value, 0)) & ")"
                 Call ExecuteSQL(sSQL)
 
                 If txtAccount2.Visible Then
@@ -202,18 +212,18 @@ Public Class frmJurnalUmumInput
                     sSQL = "INSERT INTO TSUBPERKIRAAN(CABANG,NCABANG,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET_BB,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                     ' The date is sent as a yyyy/MM/dd text literal.
                     sSQL = sSQL & "'" & SqlText(frmJurnalUmum.txtToko.Text) & "','" & SqlText(frmJurnalUmum.txtNamaToko.Text) & "','" & frmJurnalUmum.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & SqlText(frmJurnalUmum.txtVoucher.Text) & "','" & SqlText(frmJurnalUmum.txtRef.Text) & "'," & vbCrLf
-                    sSQL = sSQL & "'" & SqlText(txtAccount1.Text) & "','" & SqlText(txtNamaAccount1.Text) & "','" & SqlText(txtKet.Text) & "','" & SqlText(txtAccount2.Text) & "','" & SqlText(txtNamaAccount2.Text) & "','" & SqlText(txtDC.Text) & "'," & IIf(txtDC.Text = "D", txtJumlah.Value, 0) & "," & IIf(txtDC.Text = "C", txtJumlah.Value, 0) & ")"
+                    sSQL = sSQL & "'" & SqlText(txtAccount1.Text) & "','" & SqlText(txtNamaAccount1.Text) & "','" & SqlText(txtKet.Text) & "','" & SqlText(txtAccount2.Text) & "','" & SqlText(txtNamaAccount2.Text) & "','" & SqlText(txtDC.Text) & "'," & SqlNumber(IIf(txtDC.Text = "D", txtJumlah.Value, 0)) & "," & SqlNumber(IIf(txtDC.Text = "C", txtJumlah.Value, 0)) & ")"
                     Call ExecuteSQL(sSQL)
                 End If
 
             Else
-                sSQL = "UPDATE TJURNALUMUMB SET PERKIRAAN='" & SqlText(txtAccount1.Text) & "',KET='" & SqlText(txtKet.Text) & "',SUB_PERKIRAAN='" & SqlText(txtAccount2.Text) & "',KET2='" & SqlText(txtNamaAccount2.Text) & "',DC='" & SqlText(txtDC.Text) & "',DEBET=" & IIf(txtDC.Text = "D", txtJumlah.Value, 0) & ",KREDIT=" & IIf(txtDC.Text = "C", txtJumlah.Value, 0) & " WHERE RECNUM=" & sRecordNumber & ""
+                sSQL = "UPDATE TJURNALUMUMB SET PERKIRAAN='" & SqlText(txtAccount1.Text) & "',KET='" & SqlText(txtKet.Text) & "',SUB_PERKIRAAN='" & SqlText(txtAccount2.Text) & "',KET2='" & SqlText(txtNamaAccount2.Text) & "',DC='" & SqlText(txtDC.Text) & "',DEBET=" & SqlNumber(IIf(txtDC.Text = "D", txtJumlah.Value, 0)) & ",KREDIT=" & SqlNumber(IIf(txtDC.Text = "C", txtJumlah.Value, 0)) & " WHERE RECNUM=" & sRecordNumber & ""
                 Call ExecuteSQL(sSQL)
                 If txtAccount2.Visible Then
-                    ' Sub-ledger rows are matched by voucher number and account code, not by
-                    ' RECNUM. Every row of this voucher with this account gets the new sub-account
-                    ' and amounts.
-                    sSQL = "UPDATE TSUBPERKIRAAN SET SUB_PERKIRAAN='" & SqlText(txtAccount2.Text) & "',KET2='" & SqlText(txtNamaAccount2.Text) & "',DEBET=" & IIf(txtDC.Text = "D", txtJumlah.Value, 0) & ",KREDIT=" & IIf(txtDC.Text = "C", txtJumlah.Value, 0) & " WHERE NOBUK='" & SqlText(frmJurnalUmum.txtVoucher.Text) & "' AND PERKIRAAN='" & SqlText(txtAccount1.Text) & "' "
+                    ' Sub-ledger rows are matched by voucher number and the line's previously saved
+                    ' account code, not by RECNUM. Every row of this voucher with that account gets
+                    ' the new account, sub-account and amounts.
+                    sSQL = "UPDATE TSUBPERKIRAAN SET PERKIRAAN='" & SqlText(txtAccount1.Text) & "',NPERKIRAAN='" & SqlText(txtNamaAccount1.Text) & "',SUB_PERKIRAAN='" & SqlText(txtAccount2.Text) & "',KET2='" & SqlText(txtNamaAccount2.Text) & "',DEBET=" & SqlNumber(IIf(txtDC.Text = "D", txtJumlah.Value, 0)) & ",KREDIT=" & SqlNumber(IIf(txtDC.Text = "C", txtJumlah.Value, 0)) & " WHERE NOBUK='" & SqlText(frmJurnalUmum.txtVoucher.Text) & "' AND PERKIRAAN='" & SqlText(sOldAccount) & "' "
                     Call ExecuteSQL(sSQL)
                 End If
             End If
