@@ -192,7 +192,7 @@ Public Class frmKasInput
                 sSQL = "INSERT INTO TKASB(NO_FAKTUR,PERKIRAAN,KET,BAGIAN,NAMA_BAGIAN,JUMLAH) VALUES ("
                 ' The line is tied to the voucher number on the open parent form, so that form
                 ' must already have its number filled in.
-                sSQL = sSQL & "'" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtFaktur.Text, frmKasKeluarGL.txtFaktur.Text))) & "','" & EscapeSql(txtAccount1.Text) & "','" & EscapeSql(txtKet.Text) & "','" & EscapeSql(txtAccount2.Text) & "','" & EscapeSql(txtNamaAccount2.Text) & "'," & txtJumlah.Value & ")"
+                sSQL = sSQL & "'" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtFaktur.Text, frmKasKeluarGL.txtFaktur.Text))) & "','" & EscapeSql(txtAccount1.Text) & "','" & EscapeSql(txtKet.Text) & "','" & EscapeSql(txtAccount2.Text) & "','" & EscapeSql(txtNamaAccount2.Text) & "'," & Convert.ToString(txtJumlah.Value, System.Globalization.CultureInfo.InvariantCulture) & ")"
                 ExecuteSQL(sSQL)
                 If txtAccount2.Visible = True Then
                     Dim snormal As String = GetFieldValue("MPERKIRAAN", "KODE='" & EscapeSql(txtAccount1.Text) & "'", "SALDO_NORMAL", "").ToString
@@ -207,11 +207,11 @@ Public Class frmKasInput
                     ' example, 150000 on a Kredit account gives DEBET 0 and KREDIT 150000.
                     sSQL = "INSERT INTO TSUBPERKIRAAN(CABANG,NCABANG,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET_BB,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                     sSQL = sSQL & "'" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtToko.Text, frmKasKeluarGL.txtToko.Text))) & "','" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtNamaToko.Text, frmKasKeluarGL.txtNamaToko.Text))) & "','" & IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.dtTgl.DateTime.ToString("yyyy/MM/dd"), frmKasKeluarGL.dtTgl.DateTime.ToString("yyyy/MM/dd")) & "','" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtFaktur.Text, frmKasKeluarGL.txtFaktur.Text))) & "','" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtRef.Text, frmKasKeluarGL.txtRef.Text))) & "'," & "" & vbCrLf
-                    sSQL = sSQL & "'" & EscapeSql(txtAccount1.Text) & "','" & EscapeSql(txtNamaAccount1.Text) & "','" & EscapeSql(txtKet.Text) & "','" & EscapeSql(txtAccount2.Text) & "','" & EscapeSql(txtNamaAccount2.Text) & "','" & snormal & "'," & IIf(snormal = "D", txtJumlah.Value, 0) & "," & IIf(snormal = "C", txtJumlah.Value, 0) & ")"
+                    sSQL = sSQL & "'" & EscapeSql(txtAccount1.Text) & "','" & EscapeSql(txtNamaAccount1.Text) & "','" & EscapeSql(txtKet.Text) & "','" & EscapeSql(txtAccount2.Text) & "','" & EscapeSql(txtNamaAccount2.Text) & "','" & snormal & "'," & Convert.ToString(IIf(snormal = "D", txtJumlah.Value, 0), System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(IIf(snormal = "C", txtJumlah.Value, 0), System.Globalization.CultureInfo.InvariantCulture) & ")"
                     ExecuteSQL(sSQL)
                 End If
             Else
-                sSQL = "UPDATE TKASB SET KET='" & EscapeSql(txtKet.Text) & "',BAGIAN='" & EscapeSql(txtAccount2.Text) & "',NAMA_BAGIAN='" & EscapeSql(txtNamaAccount2.Text) & "',JUMLAH=" & txtJumlah.Value & " WHERE RECNUM=" & sRecordNumber & ""
+                sSQL = "UPDATE TKASB SET KET='" & EscapeSql(txtKet.Text) & "',BAGIAN='" & EscapeSql(txtAccount2.Text) & "',NAMA_BAGIAN='" & EscapeSql(txtNamaAccount2.Text) & "',JUMLAH=" & Convert.ToString(txtJumlah.Value, System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM=" & sRecordNumber & ""
                 ExecuteSQL(sSQL)
                 If txtAccount2.Visible = True Then
                     Dim snormal As String = GetFieldValue("MPERKIRAAN", "KODE='" & EscapeSql(txtAccount1.Text) & "'", "SALDO_NORMAL", "").ToString
@@ -222,7 +222,7 @@ Public Class frmKasInput
                     End If
                     ' This matches every sub-ledger row with this voucher number and account, not
                     ' one row by record number.
-                    sSQL = "UPDATE TSUBPERKIRAAN SET SUB_PERKIRAAN='" & EscapeSql(txtAccount2.Text) & "',KET2='" & EscapeSql(txtNamaAccount2.Text) & "',DEBET=" & IIf(snormal = "D", txtJumlah.Value, 0) & ",KREDIT=" & IIf(snormal = "C", txtJumlah.Value, 0) & " WHERE NOBUK='" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtFaktur.Text, frmKasKeluarGL.txtFaktur.Text))) & "' AND PERKIRAAN='" & EscapeSql(txtAccount1.Text) & "' "
+                    sSQL = "UPDATE TSUBPERKIRAAN SET KET_BB='" & EscapeSql(txtKet.Text) & "',SUB_PERKIRAAN='" & EscapeSql(txtAccount2.Text) & "',KET2='" & EscapeSql(txtNamaAccount2.Text) & "',DEBET=" & Convert.ToString(IIf(snormal = "D", txtJumlah.Value, 0), System.Globalization.CultureInfo.InvariantCulture) & ",KREDIT=" & Convert.ToString(IIf(snormal = "C", txtJumlah.Value, 0), System.Globalization.CultureInfo.InvariantCulture) & " WHERE NOBUK='" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtFaktur.Text, frmKasKeluarGL.txtFaktur.Text))) & "' AND PERKIRAAN='" & EscapeSql(txtAccount1.Text) & "' "
                     ExecuteSQL(sSQL)
                 End If
             End If
