@@ -52,7 +52,7 @@ Public Class frmKasInputGrid
         ' JFORM "1" or "2" follows Trans, and the date and payment type are taken from whichever
         ' voucher form matches Trans.
         sSQL = "INSERT INTO TKASDETIL(JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT,INPOS_TB) " _
-                & "VALUES ('" & IIf(Trans = eTrans.KasMasuk, "1", "2") & "','" & SqlText(NoFaktur) & "','" & SqlText(txtKet.Text) & "'," & txtNilai.Value & ",'" _
+                & "VALUES ('" & IIf(Trans = eTrans.KasMasuk, "1", "2") & "','" & SqlText(NoFaktur) & "','" & SqlText(txtKet.Text) & "'," & txtNilai.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" _
                 & IIf(Trans = eTrans.KasMasuk, frmKasMasuk.dtTgl.DateTime.ToString("yyyy/MM/dd"), frmKasKeluar.dtTgl.DateTime.ToString("yyyy/MM/dd")) & "','" _
                 & GetInposTB(IIf(Trans = eTrans.KasMasuk, frmKasMasuk.txtTipeBayar.Text, frmKasKeluar.txtTipeBayar.Text), IIf(Trans = eTrans.KasMasuk, frmKasMasuk.dtTgl.DateTime, frmKasKeluar.dtTgl.DateTime)) & "')"
         ExecuteSQL(sSQL)
@@ -63,7 +63,7 @@ Public Class frmKasInputGrid
         Dim ds As New DataSet
         ds = GetDataSet("TKAS", sSQL)
         If ds.Tables("TKAS").Rows.Count > 0 Then
-            sSQL = "UPDATE TKAS SET NILAI=" & CDbl(ds.Tables("TKAS").Rows(0).Item("NILAI")) & " WHERE JFORM='" & IIf(Trans = eTrans.KasMasuk, "1", "2") & "' AND NO_FAKTUR='" & SqlText(NoFaktur) & "'"
+            sSQL = "UPDATE TKAS SET NILAI=" & CDbl(ds.Tables("TKAS").Rows(0).Item("NILAI")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE JFORM='" & IIf(Trans = eTrans.KasMasuk, "1", "2") & "' AND NO_FAKTUR='" & SqlText(NoFaktur) & "'"
             ExecuteSQL(sSQL)
         End If
 
