@@ -836,6 +836,7 @@ Public Class frmKasKeluarGL
             End If
 
         Catch ex As Exception
+            lblNamaPerkiraan.Text = ""
         End Try
     End Sub
 
