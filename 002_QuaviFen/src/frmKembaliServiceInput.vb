@@ -176,6 +176,7 @@ Public Class frmKembaliServiceInput
 
         Dim bSuccess As Boolean = True
 
+        Try
         ' Only a new entry writes anything. In edit mode the save only refreshes the header grid.
         If bEdit = False Then
             Dim sInPos As String = GetINPOS(txtSN.Text)
@@ -192,7 +193,7 @@ Public Class frmKembaliServiceInput
             ' GD is first set to the target warehouse and is always overwritten later in the MK M
             ' branch. MILIK_SENDIRI is Y only when STATUS_SN MK is M. Numeric values go into the
             ' text unquoted.
-            sSQL = sSQL & "'" & EscapeSql(frmKembaliService.txtFaktur.Text) & "','" & EscapeSql(txtKLP.Text) & "','" & EscapeSql(txtKODE.Text) & "','" & EscapeSql(txtKeGD.Text) & "','" & EscapeSql(txtSN.Text) & "','" & EscapeSql(txtSNGanti.Text) & "','" & EscapeSql(txtTipeBarang.Text) & "','" & EscapeSql(txtKeGD.Text) & "'," & txtNilaiHPP.Value & "," & txtBiaya.Value & ",'" & EscapeSql(sInPos) & "','" & EscapeSql(sInPos2) & "','" & IIf(sMK = "M", "Y", "N") & "')"
+            sSQL = sSQL & "'" & EscapeSql(frmKembaliService.txtFaktur.Text) & "','" & EscapeSql(txtKLP.Text) & "','" & EscapeSql(txtKODE.Text) & "','" & EscapeSql(txtKeGD.Text) & "','" & EscapeSql(txtSN.Text) & "','" & EscapeSql(txtSNGanti.Text) & "','" & EscapeSql(txtTipeBarang.Text) & "','" & EscapeSql(txtKeGD.Text) & "'," & txtNilaiHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtBiaya.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSql(sInPos) & "','" & EscapeSql(sInPos2) & "','" & IIf(sMK = "M", "Y", "N") & "')"
             If bExecuteSQL(sSQL, True, False) = False Then bSuccess = False
 
             If sMK = "M" Then
@@ -352,7 +353,14 @@ Public Class frmKembaliServiceInput
             Call ClearForm()
             txtSN.Focus()
         Else
+            MyTrans.Rollback()
+            CON.Close()
         End If
+        Catch
+            ' Closing the connection rolls back any transaction still open on it.
+            If CON.State <> ConnectionState.Closed Then CON.Close()
+            Throw
+        End Try
 
         ' The header grid is reloaded for both new and edit saves.
         Call frmKembaliService.RefreshGrid(frmKembaliService.txtFaktur.Text)
