@@ -21,7 +21,7 @@ Public Class frmKodeVerifikasi
             For i = 1 To txtJumlahKode.Value
                 strKode = ""
                 For ll = 1 To 8
-                    Dim val1 As Integer = NextSecureIndex(rg, 35)
+                    Dim val1 As Integer = NextSecureIndex(rg, charSet.Length)
                     strPw.Append(charSet.Substring(val1, 1))
                     strKode &= charSet.Substring(val1, 1)
                 Next
@@ -42,7 +42,7 @@ Public Class frmKodeVerifikasi
     Private Shared Function NextSecureIndex(rng As RandomNumberGenerator, maxValue As Integer) As Integer
         Dim bytes(3) As Byte
         ' Only values below the largest multiple of maxValue are kept, so every index is equally
-        ' likely. For 35: 4294967295 Mod 35 = 10, so limit = 4294967285 = 35 * 122713351.
+        ' likely. For 36: 4294967295 Mod 36 = 3, so limit = 4294967292 = 36 * 119304647.
         Dim limit As UInteger = UInteger.MaxValue - (UInteger.MaxValue Mod CUInt(maxValue))
         Dim value As UInteger
         Do
