@@ -282,7 +282,7 @@ Public Class frmLapAktivaTetap
         Dim sWhere As String
         ' This is the report's own filter, so it shows only the rows inserted below under the same
         ' user name.
-        sWhere = "[UID]='" & sUserName & "' "
+        sWhere = "[UID]='" & Replace(sUserName, "'", "''") & "' "
 
         ' LFIXEDULANG is shared and keyed by UID. Clearing this user's rows first keeps a previous
         ' run from mixing into the new one, and leaves other users' rows untouched.
