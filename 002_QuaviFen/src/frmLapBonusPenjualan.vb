@@ -82,9 +82,13 @@ Public Class frmLapBonusPenjualan
         ' stay in.
         If cboHargaNol.SelectedIndex = 1 Then sKriteria += " And HARGA = 0 " & vbCrLf
 
-        ' Only the start ref decides whether the filter is added; txtRef_s is used as the upper
-        ' bound as it stands.
-        If txtRef.Text <> "" Then sKriteria = sKriteria & " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' "
+        ' Only the start ref decides whether the filter is added. A start ref alone gives an exact
+        ' match; otherwise txtRef_s is used as the upper bound.
+        If txtRef.Text <> "" And txtRef_s.Text = "" Then
+            sKriteria = sKriteria & " AND REF = '" & SqlStr(txtRef.Text) & "' "
+        ElseIf txtRef.Text <> "" Then
+            sKriteria = sKriteria & " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' "
+        End If
         ' sTemp is the SQL expression stored in SORT1, the report's grouping key. Cases follow the
         ' rgTotal item values 0 to 7. Any other index falls back to PELANGGAN.
         sTemp = "PELANGGAN"
