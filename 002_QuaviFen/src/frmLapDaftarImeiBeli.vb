@@ -2,6 +2,7 @@ Imports DevExpress.XtraEditors.Controls
 Imports BELREVEX.CELLULAR
 
 Public Class frmLapDaftarImeiBeli
+    Private bGagalSN As Boolean = False
 
     ''' <summary>
     ''' The warehouse access check is skipped in any of these cases: multi-branch mode,
@@ -130,6 +131,7 @@ Public Class frmLapDaftarImeiBeli
         ' This must run before ShowReportRibbon so the report sees serial rows refreshed for the
         ' chosen range.
         adaSN()
+        If bGagalSN Then frmProgress2.Close() : Exit Sub
         ' sFields and sValues pair up by position. RangeTgl is shown as "dd/MM/yyyy - dd/MM/yyyy".
         ' This local sValues hides the shared one that the prompts fill.
         Dim sFields As String() = {"RangeTgl", "NamaPerusahaan"}
@@ -140,9 +142,10 @@ Public Class frmLapDaftarImeiBeli
     ''' <summary>
     ''' Before the preview, this calls sp_createSNBELI once for every purchase invoice that matches
     ''' the same filters. That refreshes the serial rows the report reads. Any exception inside is
-    ''' caught and dropped, so the preview opens either way.
+    ''' caught and shown, and the preview is then not opened.
     ''' </summary>
     Private Sub adaSN()
+        bGagalSN = False
         Try
             Dim Filternya As String = ""
             Dim dtSN As DataSet
@@ -152,7 +155,7 @@ Public Class frmLapDaftarImeiBeli
                 Filternya &= "WHERE DATE(TGL) Between '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(Me.dtTgl_s.DateTime, "yyyy/MM/dd") & "' "
             End If
             If Me.cboKriteria.SelectedIndex = 1 Then
-                Filternya &= "WHERE DATE(TGL) Between '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(Me.dtTgl_s.DateTime, "yyyy/MM/dd") & "' "
+                Filternya &= "WHERE DATE(JTGL) Between '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(Me.dtTgl_s.DateTime, "yyyy/MM/dd") & "' "
             End If
             If Me.txtSupp_d.Text <> "" And Me.txtSupp_s.Text = "" Then
                 Filternya &= "AND SUPP = '" & SqlText(Me.txtSupp_d.Text) & "' "
@@ -186,7 +189,13 @@ Public Class frmLapDaftarImeiBeli
                 End If
             End If
             If Me.txtPN_d.Text <> "" Then
-                Filternya &= " AND PN BETWEEN '" & SqlText(Me.txtPN_d.Text) & "' AND '" & SqlText(Me.txtPN_s.Text) & "' "
+                If Me.txtPN_d.Text.Contains("%") Then
+                    Filternya &= " AND PN LIKE '" & SqlText(Me.txtPN_d.Text) & "' "
+                ElseIf Me.txtPN_s.Text = "" Then
+                    Filternya &= " AND PN = '" & SqlText(Me.txtPN_d.Text) & "' "
+                Else
+                    Filternya &= " AND PN BETWEEN '" & SqlText(Me.txtPN_d.Text) & "' AND '" & SqlText(Me.txtPN_s.Text) & "' "
+                End If
             End If
             If Me.txtGD.Text <> "" Then
                 Filternya &= " AND GD = '" & SqlText(Me.txtGD.Text) & "' "
@@ -226,6 +235,9 @@ Public Class frmLapDaftarImeiBeli
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            bGagalSN = True
+            MsgBox(ex.Message, MsgBoxStyle.Information, "Perhatian")
         End Try
     End Sub
 
