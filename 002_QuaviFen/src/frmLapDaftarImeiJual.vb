@@ -1,6 +1,7 @@
 Imports BELREVEX.CELLULAR
 
 Public Class frmLapDaftarImeiJual
+    Private bGagalSN As Boolean = False
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         frmProgress2.Show()
 
@@ -92,6 +93,7 @@ Public Class frmLapDaftarImeiJual
         If txtGD.Text <> "" Then sClause = sClause & " And [GD]='" & FilterStr(txtGD.Text) & "' "
         'IMEI
         adaSN()
+        If bGagalSN Then frmProgress2.Close() : Exit Sub
 
 
         ' The names and values are paired by position: RangeTgl gets the date range text and
@@ -110,10 +112,11 @@ Public Class frmLapDaftarImeiJual
     ''' Builds the serial-number records for every matching invoice before the report opens, because
     ''' the report only reads records that already exist. Its WHERE clause goes to the database, not
     ''' to the report, so it uses SqlStr, DATE() and quoted dates instead of the report's #
-    ''' literals. Any exception ends the work silently and the preview still opens with whatever
-    ''' records were built.
+    ''' literals. Any exception ends the work, closes the progress form, shows the error and
+    ''' keeps the preview from opening.
     ''' </summary>
     Private Sub adaSN()
+        bGagalSN = False
         Try
             Dim sClause As String = ""
             ' JFORM=1 is always the first condition, so every later clause can begin with And.
@@ -156,10 +159,16 @@ Public Class frmLapDaftarImeiJual
                 End If
             End If
 
-            ' Here the part number is always a BETWEEN on both boxes. The report filter instead
-            ' switches to LIKE or equality, so the two sets of rows can differ.
+            ' The part number follows the report filter: LIKE with a %, equality with only a start
+            ' value, otherwise a BETWEEN on both boxes.
             If Me.txtPN_d.Text <> "" Then
-                sClause = sClause & " And PN Between '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
+                If Me.txtPN_d.Text.Contains("%") Then
+                    sClause = sClause & " And PN LIKE '" & SqlStr(txtPN_d.Text) & "' " & vbCrLf
+                ElseIf Me.txtPN_s.Text = "" Then
+                    sClause = sClause & " And PN='" & SqlStr(txtPN_d.Text) & "' " & vbCrLf
+                Else
+                    sClause = sClause & " And PN Between '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
+                End If
             End If
             If txtGD.Text <> "" Then sClause = sClause & " And GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
 
@@ -190,7 +199,9 @@ Public Class frmLapDaftarImeiJual
                 frmProgress.Close()
             End If
         Catch ex As Exception
-
+            frmProgress.Close()
+            bGagalSN = True
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     ''' <summary>
@@ -451,7 +462,7 @@ Public Class frmLapDaftarImeiJual
 
     Private Sub txtGD_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtGD.ButtonClick
         ' Warehouses with TIPE '1' are left out. A null TIPE counts as '0' and is kept.
-        If ShowPrompt("Prompt PN", "SELECT KODE,NAMA FROM MGUDANG WHERE IFNULL(TIPE,'0')<>'1'", "MGUDANG", _
+        If ShowPrompt("Prompt Gudang", "SELECT KODE,NAMA FROM MGUDANG WHERE IFNULL(TIPE,'0')<>'1'", "MGUDANG", _
                       New String() {"Kode", "Daftar Gudang"}, True, _
                       New String() {"KODE"}, New Integer() {100, 230}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") _
            Then txtGD.Text = sValues(0)
