@@ -5,6 +5,7 @@ Partial Public Class frmLapGLLabaRugi
 
   Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
     Dim x As String = "[UID]='" & Replace(sUserName, "'", "''") & "' "
+    Dim sUID As String = Replace(sUserName, "'", "''")
     ' Full print (index 1) restricts the report to rows marked TAMPIL='Y' further down.
     If cboCetakPenuh.SelectedIndex = 1 Then
       x += "AND [TAMPIL]='Y'  "
@@ -26,12 +27,12 @@ Partial Public Class frmLapGLLabaRugi
 
     ' Dividing happens before rounding, so 1,234,567 becomes 1234.567 and then 1234.57. It must
     ' come after the processing step fills the table.
-    If CheckEdit1.Checked Then ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1=NILAI1/1000,NILAI2=NILAI2/1000,NILAI3=NILAI3/1000")
+    If CheckEdit1.Checked Then ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1=NILAI1/1000,NILAI2=NILAI2/1000,NILAI3=NILAI3/1000 WHERE UID='" & sUID & "'")
 
     If cboCetakPenuh.SelectedIndex = 1 Then
       ' IFNULL turns missing parent levels into strings, so each row always yields six values for
       ' the IN list below.
-      sSQL = "SELECT PERKIRAAN,IFNULL(LEVEL1,'') AS LEVEL1,IFNULL(LEVEL2,'') AS LEVEL2,IFNULL(LEVEL3,'') AS LEVEL3,IFNULL(LEVEL4,'') AS LEVEL4,IFNULL(LEVEL5,'') AS LEVEL5,IFNULL(LEVEL6,'') AS LEVEL6 FROM LLABARUGI_GL WHERE TIPE=1 " & IIf(RadioGroup1.SelectedIndex = 0, "AND NILAI1<>0 OR NILAI2<>0 OR NILAI3<>0", "AND THN<>0")
+      sSQL = "SELECT PERKIRAAN,IFNULL(LEVEL1,'') AS LEVEL1,IFNULL(LEVEL2,'') AS LEVEL2,IFNULL(LEVEL3,'') AS LEVEL3,IFNULL(LEVEL4,'') AS LEVEL4,IFNULL(LEVEL5,'') AS LEVEL5,IFNULL(LEVEL6,'') AS LEVEL6 FROM LLABARUGI_GL WHERE UID='" & sUID & "' AND TIPE=1 " & IIf(RadioGroup1.SelectedIndex = 0, "AND (NILAI1<>0 OR NILAI2<>0 OR NILAI3<>0)", "AND THN<>0")
       Dim RS As New DataSet
       RS = GetDataSet("LLABARUGI_GL", sSQL)
       If RS.Tables("LLABARUGI_GL").Rows.Count > 0 Then
@@ -46,18 +47,18 @@ Partial Public Class frmLapGLLabaRugi
 
           ' Marks every ancestor heading of an account that has values, so the account prints
           ' under its parent rows.
-          ExecuteSQL("UPDATE LLABARUGI_GL SET TAMPIL='Y' WHERE PERKIRAAN IN ('" & Replace(sLevel1, "'", "''") & "','" & Replace(sLevel2, "'", "''") & "','" & Replace(sLevel3, "'", "''") & "','" & Replace(sLevel4, "'", "''") & "','" & Replace(sLevel5, "'", "''") & "','" & Replace(sLevel6, "'", "''") & "')")
+          ExecuteSQL("UPDATE LLABARUGI_GL SET TAMPIL='Y' WHERE UID='" & sUID & "' AND PERKIRAAN IN ('" & Replace(sLevel1, "'", "''") & "','" & Replace(sLevel2, "'", "''") & "','" & Replace(sLevel3, "'", "''") & "','" & Replace(sLevel4, "'", "''") & "','" & Replace(sLevel5, "'", "''") & "','" & Replace(sLevel6, "'", "''") & "')")
         Next
         ' Marks the accounts themselves only after their parents, so both end up shown.
-        ExecuteSQL("UPDATE LLABARUGI_GL SET TAMPIL='Y' WHERE " & IIf(RadioGroup1.SelectedIndex = 0, "NILAI1<>0 OR NILAI2<>0 OR NILAI3<>0", "THN<>0"))
-        ExecuteSQL("UPDATE LLABARUGI_GL SET TAMPIL='Y' WHERE PERKIRAAN='SEPARATOR'")
+        ExecuteSQL("UPDATE LLABARUGI_GL SET TAMPIL='Y' WHERE UID='" & sUID & "' AND (" & IIf(RadioGroup1.SelectedIndex = 0, "NILAI1<>0 OR NILAI2<>0 OR NILAI3<>0", "THN<>0") & ")")
+        ExecuteSQL("UPDATE LLABARUGI_GL SET TAMPIL='Y' WHERE UID='" & sUID & "' AND PERKIRAAN='SEPARATOR'")
       End If
     End If
 
-    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1=ROUND(NILAI1,2)")
+    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1=ROUND(NILAI1,2) WHERE UID='" & sUID & "'")
     ' Runs after the marking above and overrides it. A TIPE 1 row whose rounded NILAI1 is zero is
     ' always hidden in both modes; for example, 0.004 rounds to 0.
-    ExecuteSQL("UPDATE LLABARUGI_GL SET TAMPIL='N' WHERE NILAI1=0 AND TIPE=1")
+    ExecuteSQL("UPDATE LLABARUGI_GL SET TAMPIL='N' WHERE UID='" & sUID & "' AND NILAI1=0 AND TIPE=1")
     Dim NamaField As String() = {"NamaPerusahaan", "RangeTgl", "sTAHUN", "BLN_INI", "THN_LALU", "THN_INI", "lblDalamRibuan", "sAWAL"}
     ' These values pair by position with NamaField, so both arrays must keep the same order and
     ' length. When January is selected, BLN_INI becomes December of the previous year.
