@@ -107,7 +107,7 @@ Partial Public Class frmLapGLLabaRugi
                 sSQL = sSQL & "UNION ALL" & vbCrLf
                 ' Detail side of the same vouchers. This is the mirror of the header, so JKAS='K'
                 ' goes to debit and anything else to credit.
-                sSQL = sSQL & "SELECT 'KAS KELUAR GL' AS KET_BB,A.TGL,A.NO_FAKTUR,A.REF,CASE WHEN MPERKIRAAN.SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC,CASE WHEN A.JKAS='K' THEN SUM(B.JUMLAH) ELSE 0 END AS DEBET,CASE WHEN A.JKAS='K' THEN 0 ELSE SUM(B.JUMLAH) END AS KREDIT,A.PERKIRAAN,'' AS SUB_PERKIRAAN,'' AS KET2 FROM TKASA A INNER JOIN TKASB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPERKIRAAN ON B.PERKIRAAN=MPERKIRAAN.KODE WHERE YEAR(A.TGL)<='" & CInt(cboTahun.Text) & "' AND B.PERKIRAAN='" & FKODE & "' GROUP BY A.NO_FAKTUR,A.PERKIRAAN,MPERKIRAAN.KET,A.REF,A.TGL,MPERKIRAAN.SALDO_NORMAL" & vbCrLf
+                sSQL = sSQL & "SELECT 'KAS KELUAR GL' AS KET_BB,A.TGL,A.NO_FAKTUR,A.REF,CASE WHEN MPERKIRAAN.SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC,CASE WHEN A.JKAS='K' THEN SUM(B.JUMLAH) ELSE 0 END AS DEBET,CASE WHEN A.JKAS='K' THEN 0 ELSE SUM(B.JUMLAH) END AS KREDIT,B.PERKIRAAN,'' AS SUB_PERKIRAAN,'' AS KET2 FROM TKASA A INNER JOIN TKASB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPERKIRAAN ON B.PERKIRAAN=MPERKIRAAN.KODE WHERE YEAR(A.TGL)<='" & CInt(cboTahun.Text) & "' AND B.PERKIRAAN='" & FKODE & "' GROUP BY A.NO_FAKTUR,B.PERKIRAAN,MPERKIRAAN.KET,A.REF,A.TGL,MPERKIRAAN.SALDO_NORMAL" & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
                 sSQL = sSQL & "SELECT 'JURNAL UMUM' AS KET_BB,A.TGL,A.VOUCHER AS NO_FAKTUR,A.REF,B.DC,B.DEBET,B.KREDIT,B.PERKIRAAN,'' AS SUB_PERKIRAAN,'' AS KET2 FROM TJURNALUMUMA A INNER JOIN TJURNALUMUMB B ON A.VOUCHER=B.VOUCHER INNER JOIN MPERKIRAAN ON B.PERKIRAAN=MPERKIRAAN.KODE WHERE YEAR(A.TGL)<='" & CInt(cboTahun.Text) & "' AND B.PERKIRAAN='" & FKODE & "'" & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -159,7 +159,7 @@ Partial Public Class frmLapGLLabaRugi
                 If FTIPE = "1" Then
                     ' MySQL evaluates single-table SET assignments left to right. THN therefore
                     ' sums the NILAI1 and BLN values just assigned, and must stay after them.
-                    sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(FKET) & "',NILAI1='" & FNILAI1 & "',BLN1='" & FBLN1 & "',BLN2='" & FBLN2 & "',BLN3='" & FBLN3 & "',BLN4='" & FBLN4 & "',BLN5='" & FBLN5 & "',BLN6='" & FBLN6 & "',BLN7='" & FBLN7 & "',BLN8='" & FBLN8 & "',BLN9='" & FBLN9 & "',BLN10='" & FBLN10 & "',BLN11='" & FBLN11 & "',BLN12='" & FBLN12 & "',THN=NILAI1+BLN1+BLN2+BLN3+BLN4+BLN5+BLN6+BLN7+BLN8+BLN9+BLN10+BLN11+BLN12 WHERE UID='" & sUid & "' AND PERKIRAAN='" & FKODE & "' "
+                    sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(FKET) & "',NILAI1='" & SqlNum(FNILAI1) & "',BLN1='" & SqlNum(FBLN1) & "',BLN2='" & SqlNum(FBLN2) & "',BLN3='" & SqlNum(FBLN3) & "',BLN4='" & SqlNum(FBLN4) & "',BLN5='" & SqlNum(FBLN5) & "',BLN6='" & SqlNum(FBLN6) & "',BLN7='" & SqlNum(FBLN7) & "',BLN8='" & SqlNum(FBLN8) & "',BLN9='" & SqlNum(FBLN9) & "',BLN10='" & SqlNum(FBLN10) & "',BLN11='" & SqlNum(FBLN11) & "',BLN12='" & SqlNum(FBLN12) & "',THN=NILAI1+BLN1+BLN2+BLN3+BLN4+BLN5+BLN6+BLN7+BLN8+BLN9+BLN10+BLN11+BLN12 WHERE UID='" & sUid & "' AND PERKIRAAN='" & FKODE & "' "
                     ExecuteSQL(sSQL)
                 End If
                 frmProgress.PB.PerformStep()
@@ -231,7 +231,7 @@ Partial Public Class frmLapGLLabaRugi
                     FTTOT1 = (FTNILAI1 + FTBLN1 + FTBLN2 + FTBLN3 + FTBLN4 + FTBLN5 + FTBLN6 + FTBLN7 + FTBLN8 + FTBLN9 + FTBLN10 + FTBLN11 + FTBLN12)
                     ' The row is found by its URUT1/URUT2 pair. Every row of this user sharing
                     ' that pair gets the same values.
-                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & FTNILAI1 & "',BLN1='" & FTBLN1 & "',BLN2='" & FTBLN2 & "',BLN3='" & FTBLN3 & "',BLN4='" & FTBLN4 & "',BLN5='" & FTBLN5 & "',BLN6='" & FTBLN6 & "',BLN7='" & FTBLN7 & "',BLN8='" & FTBLN8 & "',BLN9='" & FTBLN9 & "',BLN10='" & FTBLN10 & "',BLN11='" & FTBLN11 & "',BLN12='" & FTBLN12 & "',THN='" & FTTOT1 & "' WHERE UID='" & sUid & "' AND URUT1='" & FURUTAN & "' AND URUT2='" & FURUTAN2 & "'")
+                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(FTNILAI1) & "',BLN1='" & SqlNum(FTBLN1) & "',BLN2='" & SqlNum(FTBLN2) & "',BLN3='" & SqlNum(FTBLN3) & "',BLN4='" & SqlNum(FTBLN4) & "',BLN5='" & SqlNum(FTBLN5) & "',BLN6='" & SqlNum(FTBLN6) & "',BLN7='" & SqlNum(FTBLN7) & "',BLN8='" & SqlNum(FTBLN8) & "',BLN9='" & SqlNum(FTBLN9) & "',BLN10='" & SqlNum(FTBLN10) & "',BLN11='" & SqlNum(FTBLN11) & "',BLN12='" & SqlNum(FTBLN12) & "',THN='" & SqlNum(FTTOT1) & "' WHERE UID='" & sUid & "' AND URUT1='" & FURUTAN & "' AND URUT2='" & FURUTAN2 & "'")
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
                     frmProgress.lblInfo.Text = FNPERKIRAAN
@@ -241,5 +241,9 @@ Partial Public Class frmLapGLLabaRugi
             frmProgress.Close()
         End If
     End Sub
+
+    Private Function SqlNum(ByVal v As Double) As String
+        Return v.ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
 End Class
