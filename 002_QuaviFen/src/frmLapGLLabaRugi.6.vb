@@ -154,9 +154,11 @@ Partial Public Class frmLapGLLabaRugi
 
         Catch ex As Exception
             ' Any failure shows the message and returns 0, which looks the same as having no
-            ' stock. Rows already inserted stay in the tables, so a failure in the second step
+            ' stock. Rows this step inserted are cleared again, but a failure in the second step
             ' leaves the serial rows from the first step behind.
             MsgBox(ex.Message)
+            ExecuteSQL("DELETE FROM LPERSEDIAANAKHIR WHERE UID='" & sUID & "'")
+            ExecuteSQL("DELETE FROM LPERSEDIAANAKHIRTemp WHERE UID='" & sUID & "'")
             Return 0
         End Try
 
@@ -194,7 +196,7 @@ Partial Public Class frmLapGLLabaRugi
             ' Only received transfers (USER_TERIMA filled) move stock. The destination gains
             ' quantity together with its cost, and the source loses quantity in the MINUS branch
             ' further down.
-            sSQL = sSQL & "SELECT A.CABANG,A.TGL,'PLUS' AS MK,A.KE_GD,CASE WHEN B.TRACKING='4' THEN SUM(B.TOTAL) ELSE SUM(B.QTY) END AS QTY,B.KLP,B.KODE,B.NAMA,B.TRACKING,CASE WHEN B.TRACKING='4' THEN 0 ELSE SUM(B.QTY) END AS QTY_HPP,B.TOTAL AS JUMLAH FROM TTRANSFERGUDANGA A INNER JOIN TTRANSFERGUDANGB B ON A.NO_NOTA=B.NO_NOTA WHERE IFNULL(A.USER_TERIMA,'')<>'' AND B.TRACKING IN ('2','4')" & vbCrLf
+            sSQL = sSQL & "SELECT A.CABANG,A.TGL,'PLUS' AS MK,A.KE_GD,CASE WHEN B.TRACKING='4' THEN SUM(B.TOTAL) ELSE SUM(B.QTY) END AS QTY,B.KLP,B.KODE,B.NAMA,B.TRACKING,CASE WHEN B.TRACKING='4' THEN 0 ELSE SUM(B.QTY) END AS QTY_HPP,SUM(B.TOTAL) AS JUMLAH FROM TTRANSFERGUDANGA A INNER JOIN TTRANSFERGUDANGB B ON A.NO_NOTA=B.NO_NOTA WHERE IFNULL(A.USER_TERIMA,'')<>'' AND B.TRACKING IN ('2','4')" & vbCrLf
             sSQL = sSQL & "GROUP BY A.TGL,A.CABANG,A.KE_GD,B.KLP,B.KODE,B.NAMA" & vbCrLf
             sSQL = sSQL & "" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
