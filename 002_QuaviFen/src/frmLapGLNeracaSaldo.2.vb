@@ -74,7 +74,7 @@ Partial Public Class frmLapGLNeracaSaldo
                     ' the year text is not numeric.
                     nilairp1 = HitungPersediaanAwal(cboTahun.Text & "/" & (cboBulan.SelectedIndex + 1) & "/" & System.DateTime.DaysInMonth(CInt(cboTahun.Text), cboBulan.SelectedIndex + 1))
                     If sTipe = "1" Then
-                        sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(sKtg) & "',NILAI1='" & nilairp1 & "',NILAI2='0',NILAI3='0' WHERE UID='" & sUid & "' AND PERKIRAAN='" & sKodeSql & "' "
+                        sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(sKtg) & "',NILAI1='" & nilairp1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='0',NILAI3='0' WHERE UID='" & sUid & "' AND PERKIRAAN='" & sKodeSql & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -154,7 +154,7 @@ Partial Public Class frmLapGLNeracaSaldo
 
 
                     If sTipe = "1" Then
-                        sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(sKtg) & "',NILAI1='" & nilairp1 & "',NILAI2='" & nilaidollar1 & "',NILAI3='" & nilaidollar2 & "' WHERE UID='" & sUid & "' AND PERKIRAAN='" & sKodeSql & "' "
+                        sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(sKtg) & "',NILAI1='" & nilairp1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & nilaidollar1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & nilaidollar2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUid & "' AND PERKIRAAN='" & sKodeSql & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -198,7 +198,7 @@ Partial Public Class frmLapGLNeracaSaldo
                     Dim nTotal3 As Double = GetFieldValue("LNERACASALDO_GL", "UID='" & sUid & "' AND TIPE=1 AND LEVEL" & I_LEVEL & " BETWEEN '" & DARI & "' AND '" & SAMPAI & "'", "SUM(IFNULL(NILAI3,0))", "")
                     ' All total rows share PERKIRAAN='TOTAL', so the row is found by URUT1 and
                     ' URUT2. Any other row with the same pair is overwritten too.
-                    ExecuteSQL("UPDATE LNERACASALDO_GL SET NILAI1='" & nTotal & "',NILAI2='" & nTotal2 & "',NILAI3='" & nTotal3 & "' WHERE UID='" & sUid & "' AND URUT1='" & URUT1 & "' AND URUT2='" & URUT2 & "'")
+                    ExecuteSQL("UPDATE LNERACASALDO_GL SET NILAI1='" & nTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & nTotal2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & nTotal3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUid & "' AND URUT1='" & URUT1 & "' AND URUT2='" & URUT2 & "'")
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
                     frmProgress.lblInfo.Text = PERKIRAAN
@@ -211,7 +211,7 @@ Partial Public Class frmLapGLNeracaSaldo
             Dim TotalAktiva As Double = GetFieldValue("LNERACASALDO_GL", "UID='" & sUid & "' AND NPERKIRAAN='TOTAL AKTIVA'", "NILAI1", "")
             Dim TotalPasiva As Double = GetFieldValue("LNERACASALDO_GL", "UID='" & sUid & "' AND NPERKIRAAN='TOTAL PASIVA'", "NILAI1", "")
             ' BALANCE holds aktiva minus pasiva in NILAI1 only. For example, 500 and 500 give 0.
-            sSQL = "UPDATE LNERACASALDO_GL SET NILAI1='" & TotalAktiva - TotalPasiva & "' WHERE NPERKIRAAN='BALANCE' AND UID='" & sUid & "' "
+            sSQL = "UPDATE LNERACASALDO_GL SET NILAI1='" & (TotalAktiva - TotalPasiva).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NPERKIRAAN='BALANCE' AND UID='" & sUid & "' "
             ExecuteSQL(sSQL)
             frmProgress.Close()
 
