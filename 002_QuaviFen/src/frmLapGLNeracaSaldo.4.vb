@@ -15,7 +15,7 @@ Partial Public Class frmLapGLNeracaSaldo
             ' Only the current user's row for the retained earnings account is overwritten.
             CELLULAR.sSQL = "UPDATE LNERACASALDO_GL SET " &
                             "NPERKIRAAN='" & MySqlHelper.EscapeString(CELLULAR.GetFieldValue("MPERKIRAAN", "KODE='" & MySqlHelper.EscapeString(sL_R) & "'", "KET", "").ToString) & "'," &
-                            "NILAI1='" & dNilai & "'," &
+                            "NILAI1='" & dNilai.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," &
                             "NILAI2='0'," &
                             "NILAI3='0' " &
                             "WHERE UID='" & MySqlHelper.EscapeString(sUserName) & "' AND " &
