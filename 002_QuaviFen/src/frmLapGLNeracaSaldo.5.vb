@@ -23,11 +23,11 @@ Partial Public Class frmLapGLNeracaSaldo
         sAcc_LR_Berjalan = GetFieldValue("MSYSTEM", "", "LR_BERJALAN", "").ToString
 
         ExecuteSQL("DELETE FROM LLABARUGI_BERJALAN WHERE UID='" & sUserName & "'")
-        sSQL = "INSERT INTO LLABARUGI_BERJALAN(UID,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,KEUANGAN,SALDO_NORMAL,SUB_PERKIRAAN,DARI,SAMPAI,URUT1,URUT2,BLN1,BLN2,BLN3,BLN4,BLN5,BLN6,BLN7,BLN8,BLN9,BLN10,BLN11,BLN12,THN,KET1,KET2,KET3,KET4,KET5,KET6,BLN_LALU,BLN_SKRG,TOTAL_GROUP) " & vbCrLf
-        sSQL = sSQL & "SELECT '" & sUserName & "' AS UID,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,KEUANGAN,SALDO_NORMAL,SUB_PERKIRAAN,DARI,SAMPAI,URUT1,URUT2,0 AS BLN1,0 AS BLN2,0 AS BLN3,BLN4,BLN5,BLN6,BLN7,BLN8,BLN9,BLN10,BLN11,BLN12,THN,KET1,KET2,KET3,KET4,KET5,KET6,BLN_LALU,BLN_SKRG,TOTAL_GROUP FROM MFORMLABARUGI " & vbCrLf
+        sSQL = "INSERT INTO LLABARUGI_BERJALAN(UID,KODE,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,KEUANGAN,SALDO_NORMAL,SUB_PERKIRAAN,DARI,SAMPAI,URUT1,URUT2,BLN1,BLN2,BLN3,BLN4,BLN5,BLN6,BLN7,BLN8,BLN9,BLN10,BLN11,BLN12,THN,KET1,KET2,KET3,KET4,KET5,KET6,BLN_LALU,BLN_SKRG,TOTAL_GROUP) " & vbCrLf
+        sSQL = sSQL & "SELECT '" & sUserName & "' AS UID,KODE,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,KEUANGAN,SALDO_NORMAL,SUB_PERKIRAAN,DARI,SAMPAI,URUT1,URUT2,0 AS BLN1,0 AS BLN2,0 AS BLN3,BLN4,BLN5,BLN6,BLN7,BLN8,BLN9,BLN10,BLN11,BLN12,THN,KET1,KET2,KET3,KET4,KET5,KET6,BLN_LALU,BLN_SKRG,TOTAL_GROUP FROM MFORMLABARUGI " & vbCrLf
         ExecuteSQL(sSQL)
         'Menghitung Laba Rugi Berjalan
-        sSQL = "SELECT *,CASE WHEN SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC FROM LLABARUGI_BERJALAN WHERE TIPE=1 OR KODE='TOTAL' ORDER BY URUT1,URUT2"
+        sSQL = "SELECT *,CASE WHEN SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC FROM LLABARUGI_BERJALAN WHERE UID='" & sUserName & "' AND (TIPE=1 OR KODE='TOTAL') ORDER BY URUT1,URUT2"
         Dim DS As New DataSet
         Dim sKode As String, sKet As String, sTipe As String, sDC As String, sItem As String, sLevel As String, sLevelItem As String
         Dim dNilai1 As Double, dNilai2 As Double, dNilai3 As Double, dUrut1 As Double, dUrut2 As Double
@@ -54,6 +54,7 @@ Partial Public Class frmLapGLNeracaSaldo
                 sTipe = DS.Tables("LR").Rows(x)("TIPE").ToString
                 sDC = DS.Tables("LR").Rows(x)("DC").ToString
                 sLevelItem = DS.Tables("LR").Rows(x)("I_LEVEL").ToString
+                sItem = DS.Tables("LR").Rows(x)("LEVEL1").ToString
                 dUrut1 = DS.Tables("LR").Rows(x)("URUT1")
                 dUrut2 = DS.Tables("LR").Rows(x)("URUT2")
                 'Perkiraan Khusus
@@ -62,7 +63,7 @@ Partial Public Class frmLapGLNeracaSaldo
                     dNilai1 = HitungPersediaanAwal(dtHitung.AddDays(-1).ToString("yyyy/MM/dd")) '(Bulan Sebelumnya)
                     If sTipe = "1" Then
                         'simpan nilai pertama 2
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(sKet) & "',NILAI1='" & dNilai1 & "',NILAI2='" & dNilai2 & "',NILAI3='" & dNilai3 & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKode & "' "
+                        sSQL = "UPDATE LLABARUGI_BERJALAN SET BLN1='" & dNilai1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN2='0',BLN3='0' WHERE UID='" & sUserName & "' AND KODE='" & sKode & "' "
                         ExecuteSQL(sSQL)
                     End If
                     frmProgress.PB.PerformStep()
@@ -73,7 +74,7 @@ Partial Public Class frmLapGLNeracaSaldo
                     dNilai1 = GetFieldValue("TBELIA", "YEAR(TGL)=" & CInt(cboTahun.Text) & " AND MONTH(TGL)=" & cboBulan.SelectedIndex + 1 & "", "IFNULL(SUM(NETTO),0)", "") 'Ambil dari Pembelian
                     If sTipe = "1" Then
                         'simpan nilai pertama 2
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(sKet) & "',NILAI1='" & dNilai1 & "',NILAI2='" & dNilai2 & "',NILAI3='" & dNilai3 & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKode & "' "
+                        sSQL = "UPDATE LLABARUGI_BERJALAN SET BLN1='" & dNilai1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN2='0',BLN3='0' WHERE UID='" & sUserName & "' AND KODE='" & sKode & "' "
                         ExecuteSQL(sSQL)
                     End If
                     frmProgress.PB.PerformStep()
@@ -84,7 +85,7 @@ Partial Public Class frmLapGLNeracaSaldo
                     dNilai1 = HitungPersediaanAwal(cboTahun.Text & "/" & cboBulan.SelectedIndex + 1 & "/" & Date.DaysInMonth(cboTahun.Text, cboBulan.SelectedIndex + 1) & "") '(Bulan Ini)
                     If sTipe = "1" Then
                         'simpan nilai pertama 2
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(sKet) & "',NILAI1='" & dNilai1 * -1 & "',NILAI2='" & dNilai2 & "',NILAI3='" & dNilai3 & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKode & "' "
+                        sSQL = "UPDATE LLABARUGI_BERJALAN SET BLN1='" & (dNilai1 * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN2='0',BLN3='0' WHERE UID='" & sUserName & "' AND KODE='" & sKode & "' "
                         ExecuteSQL(sSQL)
                     End If
                     frmProgress.PB.PerformStep()
@@ -127,7 +128,7 @@ Partial Public Class frmLapGLNeracaSaldo
                         dNilai1 = 0 : dNilai2 = 0 : dNilai3 = 0
                     End If
                     'simpan ke LLABARUGI_BERJALAN
-                    sSQL = "UPDATE LLABARUGI_BERJALAN SET BLN1='" & dNilai1 & "',BLN2='" & dNilai2 & "',BLN3='" & dNilai3 & "' WHERE UID='" & sUserName & "' AND KODE='" & sKode & "' "
+                    sSQL = "UPDATE LLABARUGI_BERJALAN SET BLN1='" & dNilai1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN2='" & dNilai2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN3='" & dNilai3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND KODE='" & sKode & "' "
                     ExecuteSQL(sSQL)
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
@@ -160,7 +161,7 @@ Partial Public Class frmLapGLNeracaSaldo
                 dNilai2 = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & iLevel & " BETWEEN '" & iDari & "' AND '" & iSampai & "'", "SUM(IFNULL(NILAI2,0))", "")
                 dNilai3 = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & iLevel & " BETWEEN '" & iDari & "' AND '" & iSampai & "'", "SUM(IFNULL(NILAI3,0))", "")
                 'Update LLABARUGI
-                ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dNilai1 & "',NILAI2='" & dNilai2 & "',NILAI3='" & dNilai3 & "' WHERE URUT1='" & iUrut1 & "' AND URUT2='" & iUrut2 & "'")
+                ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dNilai1 & "',NILAI2='" & dNilai2 & "',NILAI3='" & dNilai3 & "' WHERE UID='" & sUserName & "' AND URUT1='" & iUrut1 & "' AND URUT2='" & iUrut2 & "'")
                 frmProgress.PB.PerformStep()
                 frmProgress.PB.Update()
                 frmProgress.lblInfo.Text = sKet
@@ -177,10 +178,10 @@ Partial Public Class frmLapGLNeracaSaldo
         dLabaSebelumPajak = dLaba + dDiluarUsaha
         dTotalPajak = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND NPERKIRAAN='TOTAL PAJAK'", "IFNULL(NILAI1,0)", "")
         dLabaBersih = dLabaSebelumPajak - dTotalPajak
-        ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLKPenjualan & "' WHERE NPERKIRAAN='LABA KOTOR PENJUALAN'")
-        ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba & "' WHERE NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
-        ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLabaSebelumPajak & "' WHERE NPERKIRAAN='LABA SEBELUM PAJAK'")
-        ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLabaBersih & "' WHERE NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
+        ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLKPenjualan & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
+        ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
+        ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLabaSebelumPajak & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
+        ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLabaBersih & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
 
         'Proses Hitung LR Berjalan Laba (Rugi) Tahun Berjalan
         sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(GetFieldValue("MPERKIRAAN", "KODE='" & sAcc_LR_Berjalan & "'", "KET", "").ToString) & "',NILAI1='" & dLabaBersih & "',NILAI2='0',NILAI3='0' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sAcc_LR_Berjalan & "' "
