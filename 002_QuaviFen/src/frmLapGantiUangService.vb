@@ -12,16 +12,16 @@ Public Class frmLapGantiUangService
         ' With only the first customer code filled, the filter is an exact match rather than a
         ' range.
         If txtPelanggan.Text <> "" And txtPelanggan_s.Text = "" Then
-            sFilter = sFilter & "AND [PELANGGAN] = '" & txtPelanggan.Text & "' "
+            sFilter = sFilter & "AND [PELANGGAN] = '" & Replace(txtPelanggan.Text, "'", "''") & "' "
         ElseIf txtPelanggan.Text <> "" Or txtPelanggan_s.Text <> "" Then
-            sFilter = sFilter & "AND [PELANGGAN] >= '" & txtPelanggan.Text & "' AND [PELANGGAN] <= '" & txtPelanggan_s.Text & "' "
+            sFilter = sFilter & "AND [PELANGGAN] >= '" & Replace(txtPelanggan.Text, "'", "''") & "' AND [PELANGGAN] <= '" & Replace(txtPelanggan_s.Text, "'", "''") & "' "
         End If
         ' Unlike the customer filter, a lone first invoice number is open-ended: every invoice
         ' from it upward is included.
         If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-            sFilter = sFilter & " AND [NO_FAKTUR] >='" & txtFaktur_d.Text & "' "
+            sFilter = sFilter & " AND [NO_FAKTUR] >='" & Replace(txtFaktur_d.Text, "'", "''") & "' "
         ElseIf txtFaktur_d.Text <> "" Or txtFaktur_s.Text <> "" Then
-            sFilter = sFilter & " AND [NO_FAKTUR] >='" & txtFaktur_d.Text & "' AND [NO_FAKTUR] <='" & txtFaktur_s.Text & "' "
+            sFilter = sFilter & " AND [NO_FAKTUR] >='" & Replace(txtFaktur_d.Text, "'", "''") & "' AND [NO_FAKTUR] <='" & Replace(txtFaktur_s.Text, "'", "''") & "' "
         End If
 
         Dim ParamName() As String = {"RangeTgl", "NamaPerusahaan"}
