@@ -1,6 +1,7 @@
 Imports BELREVEX.CELLULAR
 Public Class frmLapHistorisBarang
     Dim sBarang As String = ""
+    Dim bGagal As Boolean = False
 
     ''' <summary>
     ''' Escapes backslash and single quote for a MySQL string literal, so O'Neil\ becomes O''Neil\\.
@@ -12,6 +13,7 @@ Public Class frmLapHistorisBarang
     End Function
 
     Private Sub createTempTable()
+        bGagal = False
         Try
             ' Clears the previous run before refilling; otherwise rows from an earlier preview
             ' would be reported again. Both bounds of every BETWEEN are inclusive, and DATE()
@@ -203,7 +205,7 @@ Public Class frmLapHistorisBarang
                     sSQL += "AND T2.URUT='B1' " & vbCrLf
             End Select
             If bAdaToko And txtToko.Text <> "" Then
-                sSQL += "AND T2.TOKO='" & SqlText(txtToko.Text) & "' " & vbCrLf
+                sSQL += "AND T2.CABANG='" & SqlText(txtToko.Text) & "' " & vbCrLf
             End If
             ' TGL is already a plain date in every branch, so rows sort by day and then by source
             ' tag, with A1 before B1 and so on.
@@ -217,8 +219,8 @@ Public Class frmLapHistorisBarang
 
             frmProgress.Show()
 
-            ' With no rows nothing is inserted, and sBarang keeps the name from the previous
-            ' preview, or "" on the first one.
+            ' With no rows nothing is inserted, and sBarang is left empty.
+            sBarang = ""
             If D.Tables("HISTORIS").Rows.Count > 0 Then
                 ' The item name for the report is taken from the first row only, so a PN pattern
                 ' that matches several items still shows one name.
@@ -240,14 +242,15 @@ Public Class frmLapHistorisBarang
                     sSQL += "'" & SqlText(D.Tables("HISTORIS").Rows(I).Item("REF").ToString) & "',"
                     sSQL += "'" & SqlText(D.Tables("HISTORIS").Rows(I).Item("NAMA").ToString) & "',"
                     sSQL += "'" & SqlText(D.Tables("HISTORIS").Rows(I).Item("GD").ToString) & "',"
-                    sSQL += "" & CDbl(D.Tables("HISTORIS").Rows(I).Item("QTY").ToString) & ","
+                    sSQL += "" & CDbl(D.Tables("HISTORIS").Rows(I).Item("QTY").ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     sSQL += "'" & SqlText(D.Tables("HISTORIS").Rows(I).Item("SATUAN").ToString) & "',"
                     ' HARGA, DISKON and NETTO get the row values only when bHideHPP is True;
                     ' otherwise they are written as 0. PM is always 0.
-                    sSQL += "" & IIf(bHideHPP, CDbl(D.Tables("HISTORIS").Rows(I).Item("HARGA")), 0) & ","
-                    sSQL += "" & IIf(bHideHPP, CDbl(D.Tables("HISTORIS").Rows(I).Item("DISC")), 0) & ",0,"
-                    ' NETTO is QTY * HARGA - DISC; for example 3 * 10000 - 1500 = 28500.
-                    sSQL += "" & IIf(bHideHPP, CDbl(D.Tables("HISTORIS").Rows(I).Item("QTY")) * CDbl(D.Tables("HISTORIS").Rows(I).Item("HARGA")) - CDbl(D.Tables("HISTORIS").Rows(I).Item("DISC")), 0) & ","
+                    sSQL += "" & CDbl(IIf(bHideHPP, CDbl(D.Tables("HISTORIS").Rows(I).Item("HARGA")), 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL += "" & CDbl(IIf(bHideHPP, CDbl(D.Tables("HISTORIS").Rows(I).Item("DISC")), 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,"
+                    ' NETTO is QTY * HARGA - DISC; for example 3 * 10000 - 1500 = 28500. Transfer
+                    ' rows (F1, F2) already carry a net HARGA, so their DISC is not subtracted.
+                    sSQL += "" & CDbl(IIf(bHideHPP, CDbl(D.Tables("HISTORIS").Rows(I).Item("QTY")) * CDbl(D.Tables("HISTORIS").Rows(I).Item("HARGA")) - CDbl(IIf(D.Tables("HISTORIS").Rows(I).Item("URUT").ToString = "F1" OrElse D.Tables("HISTORIS").Rows(I).Item("URUT").ToString = "F2", 0, CDbl(D.Tables("HISTORIS").Rows(I).Item("DISC")))), 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     sSQL += "" & I & ")"
                     ExecuteSQL(sSQL)
                 Next
@@ -255,8 +258,10 @@ Public Class frmLapHistorisBarang
 
             frmProgress.Close()
         Catch ex As Exception
-            ' A failure only shows the message. The caller still opens the report on whatever rows
-            ' were inserted before the error.
+            ' A failure closes the progress form, shows the message and marks the run as failed,
+            ' so the caller does not open the report.
+            bGagal = True
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -295,6 +300,7 @@ Public Class frmLapHistorisBarang
         ' This must run before the report opens: it fills LHistorisBarang and sets sBarang, which
         ' goes into the parameters below.
         createTempTable()
+        If bGagal Then Exit Sub
         Dim EParam() As String = {"RangeTgl", _
                               "NamaPerusahaan", _
                           "Label3"}
