@@ -53,8 +53,8 @@ Public Class frmLapHistorisSN
             frmProgress.PB.Properties.Minimum = 0
             frmProgress.Show()
 
-            ' When no rows come back, nothing is inserted and sBarang keeps the value from the
-            ' previous search.
+            ' When no rows come back, nothing is inserted and sBarang stays empty.
+            sBarang = ""
             If dsHistoris.Tables("HISTORIS").Rows.Count > 0 Then
                 ' The group and code come from the first row's serial, so every inserted row
                 ' carries the unit (SATUAN) of that one item.
@@ -136,15 +136,16 @@ Public Class frmLapHistorisSN
                     ' followed by a sale therefore stores 1 and then -1.
                     sSQL = sSQL & "'" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("GD").ToString) & "'," & IIf(dsHistoris.Tables("HISTORIS").Rows(i).Item("MK").ToString = "M", "1", "-1") & ","
                     sSQL = sSQL & "'" & SqlEsc(sSatuan) & "',"
-                    ' Doubles are concatenated with the current culture's number formatting. The
-                    ' statement expects a period as the decimal separator.
-                    sSQL = sSQL & dHarga & "," & dDisc & "," & dNetto & ",'" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("NFORM").ToString) & "','" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("INPOS").ToString) & "','" & SqlEsc(sUserName) & "','" & SqlEsc(sKet) & "')"
+                    ' Doubles are formatted with the invariant culture because the statement
+                    ' expects a period as the decimal separator.
+                    sSQL = sSQL & dHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & dDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & dNetto.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("NFORM").ToString) & "','" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("INPOS").ToString) & "','" & SqlEsc(sUserName) & "','" & SqlEsc(sKet) & "')"
                     ExecuteSQL(sSQL)
                 Next
             End If
-            frmProgress.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            frmProgress.Close()
         End Try
     End Sub
     Private Sub createTempTableService()
@@ -184,9 +185,9 @@ Public Class frmLapHistorisSN
                     sSQL = sSQL & "'" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("NRELASI").ToString) & "',"
                     sSQL = sSQL & "'" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("GD").ToString) & "'," & IIf(dsHistoris.Tables("HISTORIS").Rows(i).Item("MK").ToString = "M", "1", "-1") & ","
                     sSQL = sSQL & "'" & SqlEsc(sSatuan) & "',"
-                    sSQL = sSQL & IIf(bHideHPP, CDbl(dsHistoris.Tables("HISTORIS").Rows(i).Item("HARGA")), 0) & ","
-                    sSQL = sSQL & IIf(bHideHPP, CDbl(dsHistoris.Tables("HISTORIS").Rows(i).Item("DISC")), 0) & ","
-                    sSQL = sSQL & IIf(bHideHPP, CDbl(dsHistoris.Tables("HISTORIS").Rows(i).Item("HARGA")) - CDbl(dsHistoris.Tables("HISTORIS").Rows(i).Item("DISC")), 0) & ",'"
+                    sSQL = sSQL & CDbl(IIf(bHideHPP, CDbl(dsHistoris.Tables("HISTORIS").Rows(i).Item("HARGA")), 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(IIf(bHideHPP, CDbl(dsHistoris.Tables("HISTORIS").Rows(i).Item("DISC")), 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(IIf(bHideHPP, CDbl(dsHistoris.Tables("HISTORIS").Rows(i).Item("HARGA")) - CDbl(dsHistoris.Tables("HISTORIS").Rows(i).Item("DISC")), 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'"
                     sSQL = sSQL & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("NFORM").ToString) & "','" & SqlEsc(dsHistoris.Tables("HISTORIS").Rows(i).Item("INPOS").ToString) & "','" & SqlEsc(sUserName) & "')"
                     ExecuteSQL(sSQL)
                 Next
@@ -206,7 +207,7 @@ Public Class frmLapHistorisSN
             txtSN.Focus()
             Exit Sub
         End If
-        If txtGD_d.Text = "" And txtGD_d.Text = "" Then
+        If txtGD_d.Text = "" And txtGD_s.Text = "" Then
             sRangeGD = "Semua Gudang"
         ElseIf txtGD_d.Text = txtGD_s.Text Then
             sRangeGD = "Gudang " & txtGD_d.Text & " [" & GetFieldValue("MGUDANG", "KODE='" & SqlEsc(txtGD_d.Text) & "'", "NAMA", "").ToString & "]"
@@ -261,7 +262,7 @@ Public Class frmLapHistorisSN
             txtSN.SelectionStart = 0
             txtSN.SelectionLength = txtSN.Text.Length
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
