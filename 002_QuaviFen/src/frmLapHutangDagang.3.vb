@@ -130,7 +130,11 @@ Partial Public Class frmLapHutangDagang
             End If
             ' The reference range applies only when the start reference has text.
             If txtRef.Text <> "" Then
-                sSQL &= "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                If txtRef_s.Text = "" Then
+                    sSQL &= "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND 'ZZZ' " & vbCrLf
+                Else
+                    sSQL &= "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                End If
             End If
             ' Rows are appended; nothing here clears LHUTANGDAGANG first.
             ExecuteSQL(sSQL)
@@ -156,14 +160,13 @@ Partial Public Class frmLapHutangDagang
             sSQL &= "ON LHUTANGDAGANG.BUKTI=A.NO_FAKTUR SET LHUTANGDAGANG.DEBET=A.BAYAR"
             ExecuteSQL(sSQL)
 
-            ' Runs after the debit notes and only touches rows with no payment, e.g. AWAL 1000
-            ' plus DEBET 200 gives 1200; rows with a payment keep the value set before DEBET was
-            ' filled.
-            sSQL = "UPDATE LHUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE KREDIT=0"
+            ' Runs after the debit notes and recomputes every row, e.g. AWAL 1000 plus DEBET 200
+            ' gives 1200.
+            sSQL = "UPDATE LHUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT-DISC"
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
