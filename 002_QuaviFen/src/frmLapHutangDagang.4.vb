@@ -144,9 +144,9 @@ Partial Public Class frmLapHutangDagang
                 sSQL = sSQL & "AND TA.NO_FAKTUR BETWEEN '" & MySqlHelper.EscapeString(txtFaktur_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtFaktur_s.Text) & "'" & vbCrLf
             End If
             ' The reference filter is applied only when a lower bound is given. An empty upper
-            ' reference is not widened to 'ZZZ' as the supplier and invoice bounds are.
+            ' reference is widened to 'ZZZ' as the supplier and invoice bounds are.
             If txtRef.Text <> "" Then
-                sSQL = sSQL & "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                sSQL = sSQL & "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
 
