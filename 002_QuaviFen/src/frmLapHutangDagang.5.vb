@@ -12,6 +12,7 @@ Partial Public Class frmLapHutangDagang
     End Function
 
     Private Sub NewSaldoAwal()
+        Dim TBL As String = ""
         Try
             Dim u2 As String = ""
             ' Every table that uses u2 must have TGL and SUPP columns. Only documents dated
@@ -43,7 +44,7 @@ Partial Public Class frmLapHutangDagang
             frmProgress2.lblInfo.Text = "[SALDO AWAL PEMBAYARAN] : Create Temporary Table" : frmProgress2.lblInfo.Update()
             ' Later statements use TBL & "A" and TBL & "B", so TemporaryTable must create both
             ' tables.
-            Dim TBL As String = "TEMPTABLE_" & Now.ToString("mmss")
+            TBL = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             TemporaryTable(TBL)
             frmProgress2.lblInfo.Text = "[SALDO AWAL PEMBAYARAN] : Insert Temporary Table A" : frmProgress2.lblInfo.Update()
             sSQL = "INSERT INTO " & TBL & "A(NO_FAKTUR,TGL,JTGL,REF,RELASI,NRELASI,NETTO)"
@@ -97,16 +98,16 @@ Partial Public Class frmLapHutangDagang
             sSQL += "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NETTO" & vbCrLf
             sSQL += ") T1 " & vbCrLf
             ' A row is kept only while one of the two balance formulas is nonzero.
-            sSQL += "WHERE ((T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0)" & vbCrLf
+            sSQL += "WHERE ((T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (T1.BAYAR+T1.DISC-T1.BIAYA-T1.NETTO)<>0)" & vbCrLf
             If txtFaktur_s.Text = "" Then
                 sSQL += "AND T1.NO_FAKTUR BETWEEN '" & SqlValue(txtFaktur_d.Text) & "' AND 'ZZZ'" & vbCrLf
             Else
                 sSQL += "AND T1.NO_FAKTUR BETWEEN '" & SqlValue(txtFaktur_d.Text) & "' AND '" & SqlValue(txtFaktur_s.Text) & "'" & vbCrLf
             End If
-            ' The reference filter applies only when the lower bound is filled, and the upper
-            ' bound is used as typed.
+            ' The reference filter applies only when the lower bound is filled, and an empty
+            ' upper bound runs to 'ZZZ'.
             If txtRef.Text <> "" Then
-                sSQL += "AND T1.REF BETWEEN '" & SqlValue(txtRef.Text) & "' AND '" & SqlValue(txtRef_s.Text) & "' " & vbCrLf
+                sSQL += "AND T1.REF BETWEEN '" & SqlValue(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlValue(txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
 
@@ -121,10 +122,9 @@ Partial Public Class frmLapHutangDagang
                 sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.SUPP AS RELASI,B.NAMA AS NRELASI,A.NETTO FROM("
                 sSQL += "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO FROM TRETURBELIA " & u2 & vbCrLf
                 sSQL += "UNION ALL" & vbCrLf
-                ' Refunds are picked by a date window from one year before the start date through
-                ' the start date, both inclusive. They do not go through u2, so the supplier range
-                ' does not limit them.
-                sSQL += "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.SUPP,SUM(F2.TOTAL) AS NETTO FROM TREFUNDBELIA F1 INNER JOIN TREFUNDBELIB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL) BETWEEN '" & dtTgl_d.DateTime.AddYears(-1).ToString("yyyy/MM/dd") & "' AND '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.SUPP" & vbCrLf
+                ' Refunds are grouped per note and then go through u2 like the other sources, so
+                ' the start date and the supplier range limit them.
+                sSQL += "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO FROM (SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.SUPP,SUM(F2.TOTAL) AS NETTO FROM TREFUNDBELIA F1 INNER JOIN TREFUNDBELIB F2 ON F1.NO_NOTA=F2.NO_NOTA GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.SUPP) R " & u2 & vbCrLf
                 sSQL += "UNION ALL" & vbCrLf
                 ' Negative rows from TTERIMARETUR2A are flipped to positive, matching the positive
                 ' NETTO of the other debit-note sources.
@@ -160,7 +160,7 @@ Partial Public Class frmLapHutangDagang
                     sSQL += "AND T1.NO_FAKTUR BETWEEN '" & SqlValue(txtFaktur_d.Text) & "' AND '" & SqlValue(txtFaktur_s.Text) & "'" & vbCrLf
                 End If
                 If txtRef.Text <> "" Then
-                    sSQL += "AND T1.REF BETWEEN '" & SqlValue(txtRef.Text) & "' AND '" & SqlValue(txtRef_s.Text) & "' " & vbCrLf
+                    sSQL += "AND T1.REF BETWEEN '" & SqlValue(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlValue(txtRef_s.Text)) & "' " & vbCrLf
                 End If
                 ExecuteSQL(sSQL)
 
@@ -169,7 +169,13 @@ Partial Public Class frmLapHutangDagang
                 sSQL = "DROP TABLE " & TBL & "B" : ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
-            Exit Sub
+            frmProgress2.Hide()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If TBL <> "" Then
+                sSQL = "DROP TABLE IF EXISTS " & TBL & "A" : ExecuteSQL(sSQL)
+                sSQL = "DROP TABLE IF EXISTS " & TBL & "B" : ExecuteSQL(sSQL)
+            End If
         End Try
     End Sub
 End Class
