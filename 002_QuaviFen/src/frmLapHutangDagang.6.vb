@@ -13,6 +13,7 @@ Partial Public Class frmLapHutangDagang
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub NewTempTable()
+        Dim pRandom As String = ""
         Try
             Dim strCriteria As String = ""
             ' DATE(TGL) drops the time part, so the end date counts as a whole day even though
@@ -50,9 +51,9 @@ Partial Public Class frmLapHutangDagang
 
             frmProgress2.lblInfo.Text = "[OUTSTANDING PEMBAYARAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
-            ' The name is built from minutes and seconds only, so it repeats every hour. The
+            ' The name carries a new GUID on each run, so runs do not share tables. The
             ' queries below use it with the suffixes "A" and "B".
-            Dim pRandom As String = "TEMPTABLE_" & Now.ToString("mmss")
+            pRandom = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             TemporaryTable(pRandom)
 
             frmProgress2.lblInfo.Text = "[OUTSTANDING PEMBAYARAN] : Insert Temporary Table A"
@@ -134,7 +135,7 @@ Partial Public Class frmLapHutangDagang
 
             If txtRef.Text <> "" Then
                 ' The reference range is applied only when a lower bound is entered.
-                sSQL = sSQL + "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                sSQL = sSQL + "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
             End If
 
             ExecuteSQL(sSQL)
@@ -157,9 +158,10 @@ Partial Public Class frmLapHutangDagang
                 sSQL = sSQL + "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO FROM TRETURBELIA " & strCriteria & vbCrLf
                 sSQL = sSQL + "UNION ALL" & vbCrLf
                 ' Refund totals are summed from their detail lines. This part filters on date
-                ' only, with TGL qualified by F1.
+                ' and supplier, with TGL and SUPP qualified by F1.
                 sSQL = sSQL + "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.SUPP,SUM(F2.TOTAL) AS NETTO FROM TREFUNDBELIA F1 INNER JOIN TREFUNDBELIB F2 ON F1.NO_NOTA=F2.NO_NOTA " & _
                     "WHERE DATE(F1.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & _
+                    "AND F1.SUPP BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND '" & If(txtSupp_s.Text = "", "ZZZ", SqlText(txtSupp_s.Text)) & "' " & _
                     "GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.SUPP" & vbCrLf
                 sSQL = sSQL + "UNION ALL" & vbCrLf
                 sSQL = sSQL + "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO*-1 AS NETTO FROM TTERIMARETUR2A " & strCriteria & " AND NETTO<0 " & vbCrLf
@@ -206,7 +208,7 @@ Partial Public Class frmLapHutangDagang
                 End If
 
                 If txtRef.Text <> "" Then
-                    sSQL = sSQL + "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                    sSQL = sSQL + "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
                 End If
                 ExecuteSQL(sSQL)
 
@@ -220,6 +222,12 @@ Partial Public Class frmLapHutangDagang
             End If
 
         Catch ex As System.Exception
+            MsgBox(ex.Message, vbCritical, "Error")
+        Finally
+            If pRandom <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & pRandom & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & pRandom & "B")
+            End If
         End Try
     End Sub
 
@@ -227,9 +235,9 @@ Partial Public Class frmLapHutangDagang
         Dim strSelect As String
 
         '-- Bersih-Kan Tabel Transaksi Laporan Jika Proses Refresh / Tombol View di Klik
-        ExecuteSQL("DELETE FROM LHUTANGDAGANG")
+        ExecuteSQL("DELETE FROM LHUTANGDAGANG WHERE UID='" & SqlText(sUserName) & "'")
 
-        ' The DELETE above removes rows for every UID, not only sUserName. Index 3 runs
+        ' The DELETE above removes only the rows of sUserName. Index 3 runs
         ' NewSaldoAwal first and NewTempTable second, and both write into LHUTANGDAGANG. If the
         ' prompt is refused, the report opens with no rows.
         If cboBatasan.SelectedIndex = 1 Then
