@@ -230,7 +230,7 @@ Partial Public Class frmLapHutangDagangDetil
         sSQL = sSQL + "SELECT TT1.NO_NOTA FROM(" & vbCrLf
         ' For refunds, the paid amount is the sum of debit note DK values, and no date filter is
         ' applied.
-        sSQL = sSQL + "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL(SUM(Y.DK),0) AS BAYAR FROM TRefundBeliB Z LEFT JOIN TNotaDebetB Y ON Z.NO_NOTA=Y.NO_FAKTUR " & vbCrLf
+        sSQL = sSQL + "SELECT Z.NO_NOTA,IFNULL(SUM((Z.HARGA_LAMA-Z.HARGA)*Z.QTY),0) AS SALDO,IFNULL((SELECT SUM(Y.DK) FROM TNotaDebetB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS BAYAR FROM TRefundBeliB Z " & vbCrLf
         sSQL = sSQL + "GROUP BY Z.NO_NOTA" & vbCrLf
         sSQL = sSQL + ") TT1 " & vbCrLf
 
