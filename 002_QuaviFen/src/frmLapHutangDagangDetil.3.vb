@@ -120,7 +120,7 @@ Partial Public Class frmLapHutangDagangDetil
                             dSisaVoucher = dSisa
                             bAwal = True
                         Else
-                            If sLama = x.Tables("LHUTANGDAGANGDETIL").Rows(i)("NO_FAKTUR").ToString Then
+                            If cboPerincian.SelectedIndex = 1 Then
                                 dDisc1 = CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC1"))
                                 dDisc2 = CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC2"))
                                 dDisc3 = CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC3"))
@@ -161,37 +161,37 @@ Partial Public Class frmLapHutangDagangDetil
                     sSQL &= "'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("REF").ToString) & "',"
                     sSQL &= "'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("SUPP").ToString) & "',"
                     sSQL &= "'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("SUPPLIER").ToString) & "',"
-                    sSQL &= dQty & ","
+                    sSQL &= SqlNum(dQty) & ","
                     ' AWAL, RETUR and REFUND get the starting balance only when JTRANS matches
                     ' that column. Otherwise they get 0, so each row feeds exactly one of the
                     ' three.
-                    sSQL &= IIf(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("JTRANS").ToString <> "AWAL", 0, dSisaLama) & ","
-                    sSQL &= dSisaLama & ","
+                    sSQL &= SqlNum(CDbl(IIf(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("JTRANS").ToString <> "AWAL", 0, dSisaLama))) & ","
+                    sSQL &= SqlNum(dSisaLama) & ","
                     sSQL &= "'" & Format(CDate(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("TGL_BAYAR").ToString), "yyyy/MM/dd") & "',"
                     sSQL &= "'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("TIPE_BAYAR").ToString) & "',"
                     sSQL &= "'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("BAYAR_VIA").ToString) & "',"
-                    sSQL &= IIf(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("JTRANS").ToString <> "RETUR", 0, dSisaLama) & ","
-                    sSQL &= IIf(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("JTRANS").ToString <> "REFUND", 0, dSisaLama) & ","
-                    sSQL &= dPot & ","
+                    sSQL &= SqlNum(CDbl(IIf(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("JTRANS").ToString <> "RETUR", 0, dSisaLama))) & ","
+                    sSQL &= SqlNum(CDbl(IIf(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("JTRANS").ToString <> "REFUND", 0, dSisaLama))) & ","
+                    sSQL &= SqlNum(dPot) & ","
                     sSQL &= "'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("VOUCHER").ToString) & "',"
-                    sSQL &= dBayar & ","
-                    sSQL &= dSisaVoucher & ","
-                    sSQL &= dDisc1 & ","
-                    sSQL &= dDisc2 & ","
-                    sSQL &= dDisc3 & ","
-                    sSQL &= dDisc4 & ","
+                    sSQL &= SqlNum(dBayar) & ","
+                    sSQL &= SqlNum(dSisaVoucher) & ","
+                    sSQL &= SqlNum(dDisc1) & ","
+                    sSQL &= SqlNum(dDisc2) & ","
+                    sSQL &= SqlNum(dDisc3) & ","
+                    sSQL &= SqlNum(dDisc4) & ","
                     ' Every row starts as not settled. The UPDATE after the loop sets LUNAS to 'Y'
                     ' for fully paid invoices.
-                    sSQL &= dDisc5 & "," & dTotalFaktur & ",'N'"
+                    sSQL &= SqlNum(dDisc5) & "," & SqlNum(dTotalFaktur) & ",'N'"
                     If cboPerincian.SelectedIndex = 0 Then
                         sSQL &= ",'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("BRG").ToString) & "',"
                         ' NAMA_GD is always written empty here.
                         sSQL &= "'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("GD").ToString) & "','',"
-                        sSQL &= CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("QTY2")) & ","
+                        sSQL &= SqlNum(CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("QTY2"))) & ","
                         sSQL &= "'" & SqlStr(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("SATUAN").ToString) & "',"
-                        sSQL &= CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("HARGA")) & ","
-                        sSQL &= CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC")) & ","
-                        sSQL &= CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("JUMLAH")) & ""
+                        sSQL &= SqlNum(CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("HARGA"))) & ","
+                        sSQL &= SqlNum(CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC"))) & ","
+                        sSQL &= SqlNum(CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("JUMLAH"))) & ""
                     End If
                     sSQL &= ")"
                     dSisaLama -= CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC1")) + CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC2")) + CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC3")) + CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC4")) + CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("DISC5")) + CDbl(x.Tables("LHUTANGDAGANGDETIL").Rows(i)("BAYAR"))
@@ -233,7 +233,7 @@ Partial Public Class frmLapHutangDagangDetil
             sSQL &= "WHERE TT1.BAYAR + TT1.DISC >= TT1.NETTO " & vbCrLf
             sSQL &= "UNION ALL" & vbCrLf
             sSQL &= "SELECT TT1.NO_NOTA FROM(" & vbCrLf
-            sSQL &= "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM TRefundBeliB Z LEFT JOIN TPembayaranB Y ON Z.NO_NOTA=Y.NO_FAKTUR " & vbCrLf
+            sSQL &= "SELECT Z.NO_NOTA,IFNULL(SUM((Z.HARGA_LAMA-Z.HARGA)*Z.QTY),0) AS SALDO,IFNULL(MAX(Y.BAYAR),0) AS BAYAR,IFNULL(MAX(Y.DISC),0) AS DISC FROM TRefundBeliB Z LEFT JOIN (SELECT NO_FAKTUR,SUM(BAYAR) AS BAYAR,SUM(DISC) AS DISC FROM TPembayaranB GROUP BY NO_FAKTUR) Y ON Z.NO_NOTA=Y.NO_FAKTUR " & vbCrLf
             sSQL &= "GROUP BY Z.NO_NOTA" & vbCrLf
             sSQL &= ") TT1 " & vbCrLf
             sSQL &= "WHERE TT1.BAYAR + TT1.DISC >= TT1.SALDO " & vbCrLf
@@ -249,6 +249,7 @@ Partial Public Class frmLapHutangDagangDetil
         Catch ex As Exception
             ' Any failure in querying, converting or inserting ends the routine with a message
             ' box. No rethrow follows.
+            frmProgress.Close()
             MsgBox(ex.Message)
 
         End Try
@@ -261,6 +262,10 @@ Partial Public Class frmLapHutangDagangDetil
     ''' </summary>
     Private Function SqlStr(ByVal sValue As String) As String
         Return Replace(Replace(sValue, "\", "\\"), "'", "''")
+    End Function
+
+    Private Function SqlNum(ByVal dValue As Double) As String
+        Return dValue.ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
 #End Region
