@@ -212,7 +212,7 @@ Partial Public Class frmLapHutangDagangDetil
                                 ' AWAL gets the remaining balance only when this first payment is
                                 ' also the last one; otherwise it stays 0, so only the invoice's
                                 ' final row carries a nonzero AWAL.
-                                sSQL = sSQL & "AWAL=" & IIf(Y = MyDS_Proses.Tables("LHUTANGDAGANGDETIL").Rows.Count - 1, nSaldo, 0) & ",POT_HARGA=" & nPotHarga & ",VOUCHER='" & sVoucher & "',BAYAR=" & nBayar & ",SISA=" & nSaldo & ",DISC1=" & nDisc1 & ",DISC2=" & nDisc2 & ",DISC3=" & nDisc3 & ",DISC4=" & nDisc4 & ",DISC5=" & nDisc5 & " WHERE NO_FAKTUR='" & sNoFaktur & "' "
+                                sSQL = sSQL & "AWAL=" & SqlNum(CDbl(IIf(Y = MyDS_Proses.Tables("LHUTANGDAGANGDETIL").Rows.Count - 1, nSaldo, 0))) & ",POT_HARGA=" & SqlNum(nPotHarga) & ",VOUCHER='" & sVoucher & "',BAYAR=" & SqlNum(nBayar) & ",SISA=" & SqlNum(nSaldo) & ",DISC1=" & SqlNum(nDisc1) & ",DISC2=" & SqlNum(nDisc2) & ",DISC3=" & SqlNum(nDisc3) & ",DISC4=" & SqlNum(nDisc4) & ",DISC5=" & SqlNum(nDisc5) & " WHERE NO_FAKTUR='" & sNoFaktur & "' "
                                 ExecuteSQL(sSQL)
                             Else
                                 sSQL = "INSERT INTO LHUTANGDAGANGDETIL(SORT1,SORT2,TOKO,NO_FAKTUR,TGL,JTGL,REF,SUPP,SUPPLIER,QTY,AWAL,SALDO," + vbCrLf
@@ -222,8 +222,8 @@ Partial Public Class frmLapHutangDagangDetil
                                 ' SALDO 1000 with payments 300 and 700 gives a first row with SISA
                                 ' 700 and AWAL 0, then a second row with SALDO 700, SISA 0 and
                                 ' AWAL 0.
-                                sSQL = sSQL & "SELECT SORT1,SORT2,TOKO,NO_FAKTUR,TGL,JTGL,REF,SUPP,SUPPLIER,0 AS QTY," & IIf(Y = MyDS_Proses.Tables("LHUTANGDAGANGDETIL").Rows.Count - 1, nSaldo - nBayar - nPotHarga, 0) & " AS AWAL," & nSaldo & " AS SALDO, " & vbCrLf
-                                sSQL += "'" & dTglBayar.ToString("yyyy/MM/dd") & "' AS TGL_BAYAR,'" & sTipeBayar & "' AS TIPE_BAYAR,'" & sBayarVia & "' AS BAYAR_VIA," & nRetur & " AS RETUR," & nRefund & " AS REFUND," & nPotHarga & " AS POT_HARGA,'" & sVoucher & "' AS VOUCHER," & nBayar & " AS BAYAR,'" & sLunas & "' AS LUNAS," & (nSaldo - nBayar - nPotHarga) & " AS SISA," & nDisc1 & " AS DISC1," & nDisc2 & " AS DISC2," & nDisc3 & " AS DISC3," & nDisc4 & " AS DISC4," & nDisc5 & " AS DISC5," & nTotFaktur & " AS TOTAL_FAKTUR " & vbCrLf
+                                sSQL = sSQL & "SELECT SORT1,SORT2,TOKO,NO_FAKTUR,TGL,JTGL,REF,SUPP,SUPPLIER,0 AS QTY," & SqlNum(CDbl(IIf(Y = MyDS_Proses.Tables("LHUTANGDAGANGDETIL").Rows.Count - 1, nSaldo - nBayar - nPotHarga, 0))) & " AS AWAL," & SqlNum(nSaldo) & " AS SALDO, " & vbCrLf
+                                sSQL += "'" & dTglBayar.ToString("yyyy/MM/dd") & "' AS TGL_BAYAR,'" & sTipeBayar & "' AS TIPE_BAYAR,'" & sBayarVia & "' AS BAYAR_VIA," & SqlNum(nRetur) & " AS RETUR," & SqlNum(nRefund) & " AS REFUND," & SqlNum(nPotHarga) & " AS POT_HARGA,'" & sVoucher & "' AS VOUCHER," & SqlNum(nBayar) & " AS BAYAR,'" & sLunas & "' AS LUNAS," & SqlNum(nSaldo - nBayar - nPotHarga) & " AS SISA," & SqlNum(nDisc1) & " AS DISC1," & SqlNum(nDisc2) & " AS DISC2," & SqlNum(nDisc3) & " AS DISC3," & SqlNum(nDisc4) & " AS DISC4," & SqlNum(nDisc5) & " AS DISC5," & SqlNum(nTotFaktur) & " AS TOTAL_FAKTUR " & vbCrLf
                                 ' LIMIT 1 copies the header from just one existing row of the
                                 ' invoice, so each payment adds exactly one row even after earlier
                                 ' payments have already been inserted.
@@ -252,6 +252,8 @@ Partial Public Class frmLapHutangDagangDetil
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
