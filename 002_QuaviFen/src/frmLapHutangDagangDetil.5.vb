@@ -208,16 +208,16 @@ Partial Public Class frmLapHutangDagangDetil
                             If b = 0 Then
                                 sSQL = "INSERT INTO LHUTANGDAGANGDETIL(SORT1,SORT2,TOKO,NO_FAKTUR,TGL,JTGL,REF,SUPP,SUPPLIER,QTY,AWAL,SALDO," & vbCrLf
                                 sSQL += "TGL_BAYAR,TIPE_BAYAR,BAYAR_VIA,RETUR,REFUND,POT_HARGA,VOUCHER,BAYAR,LUNAS,SISA,DISC1,DISC2,DISC3,DISC4,DISC5,TOTAL_FAKTUR) VALUES (" & vbCrLf
-                                sSQL += "'" & MySqlHelper.EscapeString(vSort1) & "','" & MySqlHelper.EscapeString(vSort2) & "','" & MySqlHelper.EscapeString(vToko) & "','" & MySqlHelper.EscapeString(vFaktur) & "','" & vTgl.ToString("yyyy/MM/dd") & "','" & vJTGL.ToString("yyyy/MM/dd") & "','" & MySqlHelper.EscapeString(vRef) & "','" & MySqlHelper.EscapeString(vSupp) & "','" & MySqlHelper.EscapeString(vNamaSupp) & "'," & vQty & ","
+                                sSQL += "'" & MySqlHelper.EscapeString(vSort1) & "','" & MySqlHelper.EscapeString(vSort2) & "','" & MySqlHelper.EscapeString(vToko) & "','" & MySqlHelper.EscapeString(vFaktur) & "','" & vTgl.ToString("yyyy/MM/dd") & "','" & vJTGL.ToString("yyyy/MM/dd") & "','" & MySqlHelper.EscapeString(vRef) & "','" & MySqlHelper.EscapeString(vSupp) & "','" & MySqlHelper.EscapeString(vNamaSupp) & "'," & SqlNum(vQty) & ","
                                 ' AWAL carries the remaining balance only on an invoice's last row
                                 ' and 0 on the others. For example, SALDO 1,000,000 with rows
                                 ' paying 300,000, then 200,000 plus 50,000 discount, gives AWAL 0
                                 ' and then 450,000.
-                                sSQL &= IIf(b = dsAwal.Tables("LHUTANGDAGANGDETIL").Rows.Count - 1, vAwal - vBayar - vPotHarga, 0)
+                                sSQL &= SqlNum(CDbl(IIf(b = dsAwal.Tables("LHUTANGDAGANGDETIL").Rows.Count - 1, vAwal - vBayar - vPotHarga, 0)))
                                 ' SALDO is the balance before this row's payment, and SISA is the
                                 ' balance after it.
-                                sSQL += "," & vAwal & "," & vbCrLf
-                                sSQL += "'" & vTgl_Bayar.ToString("yyyy/MM/dd") & "','" & MySqlHelper.EscapeString(vTipe_Bayar) & "','" & MySqlHelper.EscapeString(vBayar_Via) & "'," & vRetur & "," & vRefund & "," & vPotHarga & ",'" & MySqlHelper.EscapeString(vVoucher) & "'," & vBayar & ",'" & MySqlHelper.EscapeString(vLunas) & "'," & vAwal - vBayar - vPotHarga & "," & vDisc1 & "," & vDisc2 & "," & vDisc3 & "," & vDisc4 & "," & vDisc5 & "," & vTotalFaktur & ") " & vbCrLf
+                                sSQL += "," & SqlNum(vAwal) & "," & vbCrLf
+                                sSQL += "'" & vTgl_Bayar.ToString("yyyy/MM/dd") & "','" & MySqlHelper.EscapeString(vTipe_Bayar) & "','" & MySqlHelper.EscapeString(vBayar_Via) & "'," & SqlNum(vRetur) & "," & SqlNum(vRefund) & "," & SqlNum(vPotHarga) & ",'" & MySqlHelper.EscapeString(vVoucher) & "'," & SqlNum(vBayar) & ",'" & MySqlHelper.EscapeString(vLunas) & "'," & SqlNum(vAwal - vBayar - vPotHarga) & "," & SqlNum(vDisc1) & "," & SqlNum(vDisc2) & "," & SqlNum(vDisc3) & "," & SqlNum(vDisc4) & "," & SqlNum(vDisc5) & "," & SqlNum(vTotalFaktur) & ") " & vbCrLf
                                 ExecuteSQL(sSQL)
                                 vAwal = vAwal - vBayar - vPotHarga
 
@@ -227,9 +227,9 @@ Partial Public Class frmLapHutangDagangDetil
                                 ' Later rows copy the header fields from the first inserted row
                                 ' and set QTY to 0, so an invoice's quantity is counted once.
                                 sSQL += "SELECT SORT1,SORT2,TOKO,NO_FAKTUR,TGL,JTGL,REF,SUPP,SUPPLIER,0 AS QTY,"
-                                sSQL &= IIf(b = dsAwal.Tables("LHUTANGDAGANGDETIL").Rows.Count - 1, vAwal - vBayar - vPotHarga, 0)
-                                sSQL += " AS AWAL," & vAwal & " AS SALDO, " & vbCrLf
-                                sSQL += "'" & vTgl_Bayar.ToString("yyyy/MM/dd") & "' AS TGL_BAYAR,'" & MySqlHelper.EscapeString(vTipe_Bayar) & "' AS TIPE_BAYAR,'" & MySqlHelper.EscapeString(vBayar_Via) & "' AS BAYAR_VIA," & vRetur & " AS RETUR," & vRefund & " AS REFUND," & vPotHarga & " AS POT_HARGA,'" & MySqlHelper.EscapeString(vVoucher) & "' AS VOUCHER," & vBayar & " AS BAYAR,'" & MySqlHelper.EscapeString(vLunas) & "' AS LUNAS," & vAwal - vBayar - vPotHarga & " AS SISA," & vDisc1 & " AS DISC1," & vDisc2 & " AS DISC2," & vDisc3 & " AS DISC3," & vDisc4 & " AS DISC4," & vDisc5 & " AS DISC5," & vTotalFaktur & " AS TOTAL_FAKTUR " & vbCrLf
+                                sSQL &= SqlNum(CDbl(IIf(b = dsAwal.Tables("LHUTANGDAGANGDETIL").Rows.Count - 1, vAwal - vBayar - vPotHarga, 0)))
+                                sSQL += " AS AWAL," & SqlNum(vAwal) & " AS SALDO, " & vbCrLf
+                                sSQL += "'" & vTgl_Bayar.ToString("yyyy/MM/dd") & "' AS TGL_BAYAR,'" & MySqlHelper.EscapeString(vTipe_Bayar) & "' AS TIPE_BAYAR,'" & MySqlHelper.EscapeString(vBayar_Via) & "' AS BAYAR_VIA," & SqlNum(vRetur) & " AS RETUR," & SqlNum(vRefund) & " AS REFUND," & SqlNum(vPotHarga) & " AS POT_HARGA,'" & MySqlHelper.EscapeString(vVoucher) & "' AS VOUCHER," & SqlNum(vBayar) & " AS BAYAR,'" & MySqlHelper.EscapeString(vLunas) & "' AS LUNAS," & SqlNum(vAwal - vBayar - vPotHarga) & " AS SISA," & SqlNum(vDisc1) & " AS DISC1," & SqlNum(vDisc2) & " AS DISC2," & SqlNum(vDisc3) & " AS DISC3," & SqlNum(vDisc4) & " AS DISC4," & SqlNum(vDisc5) & " AS DISC5," & SqlNum(vTotalFaktur) & " AS TOTAL_FAKTUR " & vbCrLf
                                 ' LIMIT 1 takes any single row for this invoice as the source of
                                 ' the header fields. The b = 0 insert must have run first or
                                 ' nothing is copied.
@@ -258,7 +258,8 @@ Partial Public Class frmLapHutangDagangDetil
             End If
 
         Catch ex As Exception
-
+            frmProgress.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
