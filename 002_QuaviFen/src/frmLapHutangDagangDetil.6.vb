@@ -15,8 +15,7 @@ Partial Public Class frmLapHutangDagangDetil
 
     ''' <summary>
     ''' Fills the opening-balance rows: documents dated before the start date that are still
-    ''' outstanding. Any failing statement jumps to the empty Catch, so the later statements are
-    ''' skipped without notice and the tables stay partly filled.
+    ''' outstanding. Any failing statement stops the later statements and its message is shown.
     ''' </summary>
     Private Sub NewSaldoAwal()
         Try
@@ -51,10 +50,10 @@ Partial Public Class frmLapHutangDagangDetil
                 sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO FROM TTERIMARETUR2A " & sWhere & " AND NETTO>0 " & vbCrLf
             End If
             sSQL = sSQL & ") A" & vbCrLf
-            ' Payments of every date count here, not only those before the start date. Example:
-            ' netto 1000 with payments of 600 and 400 gives BAYAR 1000, so the row drops out at
-            ' the NETTO>BAYAR test.
-            sSQL = sSQL & "LEFT JOIN TPEMBAYARANB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
+            ' Only payments dated up to the end date count here. Example: netto 1000 with a
+            ' payment of 600 before and 400 after the end date gives BAYAR 600, so the row
+            ' stays at the NETTO>BAYAR test.
+            sSQL = sSQL & "LEFT JOIN (SELECT NO_FAKTUR,BAYAR,DISC,BIAYA FROM TPEMBAYARANB WHERE DATE(TGL_A)<='" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "') B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
             ' Rows with a blank number, a blank supplier or a zero amount are dropped. A blank
             ' number would otherwise match every blank-numbered line in the joined table.
             sSQL = sSQL & "WHERE A.NO_FAKTUR<>'' AND A.NETTO<>0 AND A.SUPP<>''" & vbCrLf
@@ -102,7 +101,7 @@ Partial Public Class frmLapHutangDagangDetil
                 sSQL = sSQL & "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.SUPP,A.NETTO AS NETTO,IFNULL(SUM(B.DK),0) AS BAYAR,0 AS DISC,0 AS BIAYA FROM(" & vbCrLf
                 sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO AS NETTO FROM TRETURBELIA " & sWhere & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
-                sSQL = sSQL & "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.SUPP,SUM(F2.TOTAL) AS NETTO FROM TREFUNDBELIA F1 INNER JOIN TREFUNDBELIB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.SUPP" & vbCrLf
+                sSQL = sSQL & "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.SUPP,SUM(F2.TOTAL) AS NETTO FROM TREFUNDBELIA F1 INNER JOIN TREFUNDBELIB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND F1.SUPP BETWEEN '" & SqlEscape(txtSupp_d.Text) & "' AND '" & If(txtSupp_s.Text = "", "ZZZ", SqlEscape(txtSupp_s.Text)) & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.SUPP" & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
                 ' Negative amounts are flipped so that the NETTO>BAYAR test works. For example,
                 ' -150 becomes 150 here and is shown as -150 in the output.
@@ -110,7 +109,7 @@ Partial Public Class frmLapHutangDagangDetil
                 sSQL = sSQL & "UNION ALL" & vbCrLf
                 sSQL = sSQL & "SELECT NO_FAKTUR,TGL,TGL AS JTGL,REF,SUPP,NETTO AS NETTO FROM TTERIMAUANGA " & sWhere & vbCrLf
                 sSQL = sSQL & ") A" & vbCrLf
-                sSQL = sSQL & "LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
+                sSQL = sSQL & "LEFT JOIN (SELECT NO_FAKTUR,DK FROM TNOTADEBETB WHERE DATE(TGL_A)<='" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "') B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
                 sSQL = sSQL & "WHERE A.NO_FAKTUR<>'' AND A.NETTO<>0 AND A.SUPP<>''" & vbCrLf
                 sSQL = sSQL & "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.SUPP,A.NETTO" & vbCrLf
                 sSQL = sSQL & ") T1 " & vbCrLf
@@ -139,13 +138,13 @@ Partial Public Class frmLapHutangDagangDetil
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
     ''' <summary>
     ''' Same layout as NewSaldoAwal, limited to documents dated within the period. Errors are
-    ''' swallowed in the same way.
+    ''' shown in the same way.
     ''' </summary>
     Private Sub NewTempTable()
         Try
@@ -228,9 +227,8 @@ Partial Public Class frmLapHutangDagangDetil
             sSQL = sSQL & "FROM LTEMPHUTANGD TA " & vbCrLf
 
             sSQL = sSQL & "LEFT JOIN "
-            ' The detail join has no date limit, so payment lines from outside the period are
-            ' still listed under the document.
-            sSQL = sSQL & "TPEMBAYARANB TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
+            ' The detail join is limited to the same period as the payments above.
+            sSQL = sSQL & "(SELECT * FROM TPEMBAYARANB WHERE DATE(TGL_A) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "') TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
 
             ExecuteSQL(sSQL)
 
@@ -242,7 +240,7 @@ Partial Public Class frmLapHutangDagangDetil
                 sSQL = sSQL & "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.SUPP,A.NETTO AS NETTO,IFNULL(SUM(B.DK),0) AS BAYAR,0 AS DISC,0 AS BIAYA FROM(" & vbCrLf
                 sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO AS NETTO FROM TRETURBELIA " & sWhere & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
-                sSQL = sSQL & "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.SUPP,SUM(F2.TOTAL) AS NETTO FROM TREFUNDBELIA F1 INNER JOIN TREFUNDBELIB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.SUPP" & vbCrLf
+                sSQL = sSQL & "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.SUPP,SUM(F2.TOTAL) AS NETTO FROM TREFUNDBELIA F1 INNER JOIN TREFUNDBELIB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' AND F1.SUPP BETWEEN '" & SqlEscape(txtSupp_d.Text) & "' AND '" & If(txtSupp_s.Text = "", "ZZZ", SqlEscape(txtSupp_s.Text)) & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.SUPP" & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
                 sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO*-1 FROM TTERIMARETUR2A " & sWhere & " AND NETTO<0 " & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -292,7 +290,7 @@ Partial Public Class frmLapHutangDagangDetil
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
