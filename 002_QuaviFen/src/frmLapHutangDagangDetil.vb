@@ -58,9 +58,9 @@ Partial Public Class frmLapHutangDagangDetil
             If chkKecuali.Checked = False Then
                 ' Backslashes and single quotes are doubled before the text goes into the LIKE
                 ' literal. The % on each side matches the text anywhere in REF.
-                sSQL += "WHERE A.REF LIKE '%" & Replace(Replace(txtRef.Text, "\", "\\"), "'", "''") & "%' " & vbCrLf
+                sSQL += IIf(sFilter = "", "WHERE", "AND") & " A.REF LIKE '%" & Replace(Replace(txtRef.Text, "\", "\\"), "'", "''") & "%' " & vbCrLf
             Else
-                sSQL += "WHERE A.REF NOT LIKE '%" & Replace(Replace(txtRef.Text, "\", "\\"), "'", "''") & "%' " & vbCrLf
+                sSQL += IIf(sFilter = "", "WHERE", "AND") & " A.REF NOT LIKE '%" & Replace(Replace(txtRef.Text, "\", "\\"), "'", "''") & "%' " & vbCrLf
             End If
         End If
         sSQL += "GROUP BY A.SUPP,A.CABANG,A.TGL,A.REF,A.NO_FAKTUR,A.NETTO,A.JTGL,E.TGL,E.TIPE_BAYAR,E.DISC,E.BAYAR,E.DISC1,E.DISC2,E.DISC3,E.DISC4,E.DISC5,E.VOUCHER" & IIf(cboPerincian.SelectedIndex = 1, "", ",B.NAMA,B.GD,B.QTY,B.SATUAN,B.HARGA,B.NILAI_DISC,B.TOTAL ") & vbCrLf
