@@ -154,7 +154,7 @@ Public Class frmLapJurnalBerulang
         frmProgress2.Show()
         ' The report filter keeps only the rows written under this user's UID, so several users
         ' can run the report at once without seeing each other's rows.
-        Dim sKriteria As String = "[UID]='" & sUserName & "' "
+        Dim sKriteria As String = "[UID]='" & Replace(sUserName, "'", "''") & "' "
         ' Clears only this user's earlier rows, so the report shows the current run alone and
         ' other users' rows are left as they are.
         ExecuteSQL("DELETE FROM LFIXEDULANG WHERE UID='" & SqlText(sUserName) & "'")
