@@ -2,6 +2,7 @@ Imports BELREVEX.CELLULAR
 Public Class frmLapKartuPiutang
     Dim sBarang As String = ""
     Dim Akhir As String = ""
+    Dim bGagalTemp As Boolean = False
 
     Private Function SqlStr(ByVal sValue As String) As String
         ' Null becomes an empty string. Backslashes are doubled because MySQL treats them as
@@ -53,6 +54,7 @@ Public Class frmLapKartuPiutang
     ''' payment, return, refund or credit note, each carrying the balance up to that row.
     ''' </summary>
     Private Sub createTempTable()
+        bGagalTemp = False
         Try
             ' Clears the previous run first, so the table holds only rows written by this call.
             ExecuteSQL("DELETE FROM LKARTUPIUTANG")
@@ -133,9 +135,9 @@ Public Class frmLapKartuPiutang
                     sSQL = sSQL & "'" & SqlStr(ds.Tables("LKARTUPIUTANG").Rows(i).Item("NO_FAKTUR").ToString) & "',"
                     sSQL = sSQL & "'" & SqlStr(ds.Tables("LKARTUPIUTANG").Rows(i).Item("REF").ToString) & "',"
                     sSQL = sSQL & "'" & SqlStr(ds.Tables("LKARTUPIUTANG").Rows(i).Item("VOUCHER").ToString) & "',"
-                    sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(i).Item("DEBET")) & ","
-                    sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(i).Item("KREDIT")) & ","
-                    sSQL = sSQL & CStr(Hingga) & ")"
+                    sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(i).Item("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(i).Item("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & Hingga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     ExecuteSQL(sSQL)
                     ' Keeps the last balance as text, so 600000 becomes "600,000.00". When there
                     ' are no rows it keeps its previous value.
@@ -144,6 +146,8 @@ Public Class frmLapKartuPiutang
             End If
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
+            bGagalTemp = True
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -158,6 +162,7 @@ Public Class frmLapKartuPiutang
         End If
 
         createTempTable()
+        If bGagalTemp Then Exit Sub
 
         ' Names and values are paired by position, so both arrays must keep the same order.
         Dim xParam() As String = {"NamaPelanggan", "RangeTgl", "NamaPerusahaan"}
@@ -224,7 +229,7 @@ Public Class frmLapKartuPiutang
         End If
     End Sub
 
-    Private Sub dtTgl_s_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub dtTgl_s_KeyDown(sender As Object, e As KeyEventArgs) Handles dtTgl_s.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtToko.Focus()
         End If
