@@ -65,7 +65,11 @@ Public Class frmLapKartuStock
             sSQL = sSQL & vbCrLf & "UNION ALL"
             sSQL = sSQL & vbCrLf & "SELECT B.INPOS,'J1' AS URUT,A.CABANG,B.KLP,B.KODE,A.NO_FAKTUR AS BUKTI,A.TGL,B.GD,0 AS DEBET,CASE WHEN B.TRACKING='4' THEN B.TOTAL ELSE B.QTY END AS KREDIT,CONCAT('[ADJUSTMENT STOCK] <-> ', A.NO_FAKTUR, '  ') AS KET FROM TADJUSTMENTSTOCKA A INNER JOIN TADJUSTMENTSTOCKB B on A.NO_FAKTUR=B.NO_FAKTUR where B.MK='KELUAR' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT B.INPOS,'K1' AS URUT,A.CABANG,B.KLP,B.KODE,A.NO_FAKTUR AS BUKTI,A.TGL,B.GD,CASE WHEN B.TRACKING='4' THEN B.TOTAL ELSE B.QTY END AS DEBET,0 AS KREDIT,CONCAT('[TERIMA RETUR] ', A.NO_FAKTUR, '  ', MSUPPLIER.NAMA) AS KET FROM TTERIMARETURA A INNER JOIN TTERIMARETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE "
+            sSQL = sSQL & vbCrLf & "SELECT B.INPOS,'K1' AS URUT,A.CABANG,B.KLP,B.KODE,A.NO_FAKTUR AS BUKTI,A.TGL,B.GD,CASE WHEN B.TRACKING='4' THEN B.TOTAL ELSE B.QTY END AS DEBET,0 AS KREDIT,CONCAT('[TERIMA RETUR] ', A.NO_FAKTUR, '  ', MSUPPLIER.NAMA) AS KET FROM TTERIMARETURA A INNER JOIN TTERIMARETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.TRACKING IN ('2','4') "
+            sSQL = sSQL & vbCrLf & "UNION ALL"
+            sSQL = sSQL & vbCrLf & "SELECT T1.INPOS,T1.URUT,T1.CABANG,T1.KLP,T1.KODE,T1.BUKTI,T1.TGL,T1.GD,SUM(T1.DEBET) AS DEBET,T1.KREDIT,T1.KET FROM(SELECT B.INPOS,'K1' AS URUT,A.CABANG,B.KLP,B.KODE,A.NO_FAKTUR AS BUKTI,A.TGL,B.GD,1 AS DEBET,0 AS KREDIT,CONCAT('[TERIMA RETUR] ', A.NO_FAKTUR, '  ', MSUPPLIER.NAMA) AS KET FROM TTERIMARETURA A INNER JOIN TTERIMARETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE INNER JOIN TTERIMARETURC C ON B.RECNUM=C.RECNUM_BARANG WHERE B.TRACKING='1' AND C.GANTI_BARANG='') T1 GROUP BY T1.INPOS,T1.URUT,T1.CABANG,T1.KLP,T1.KODE,T1.BUKTI,T1.TGL,T1.GD,T1.KET"
+            sSQL = sSQL & vbCrLf & "UNION ALL"
+            sSQL = sSQL & vbCrLf & "SELECT T1.INPOS,T1.URUT,T1.CABANG,T1.KLP,T1.KODE,T1.BUKTI,T1.TGL,T1.GD,SUM(T1.DEBET) AS DEBET,T1.KREDIT,T1.KET FROM(SELECT B.INPOS,'K1' AS URUT,A.CABANG,C.GANTI_KLP AS KLP,C.GANTI_KODE AS KODE,A.NO_FAKTUR AS BUKTI,A.TGL,B.GD,1 AS DEBET,0 AS KREDIT,CONCAT('[TERIMA RETUR] ', A.NO_FAKTUR, '  ', MSUPPLIER.NAMA) AS KET FROM TTERIMARETURA A INNER JOIN TTERIMARETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE INNER JOIN TTERIMARETURC C ON B.RECNUM=C.RECNUM_BARANG WHERE B.TRACKING='1' AND C.GANTI_BARANG<>'') T1 GROUP BY T1.INPOS,T1.URUT,T1.CABANG,T1.KLP,T1.KODE,T1.BUKTI,T1.TGL,T1.GD,T1.KET"
             sSQL = sSQL & vbCrLf & "UNION ALL"
             sSQL = sSQL & vbCrLf & "SELECT B.INPOS,'L1' AS URUT,A.CABANG,B.KLP,B.KODE,A.NO_FAKTUR AS BUKTI,A.TGL,B.GD,0 AS DEBET,CASE WHEN B.TRACKING='4' THEN B.TOTAL ELSE B.QTY END AS KREDIT,CONCAT('[GANTI RETUR] ', A.NO_FAKTUR, '  ', MPELANGGAN.NAMA) AS KET FROM TGANTIRETURA A INNER JOIN TGANTIRETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE "
             sSQL = sSQL & vbCrLf & "UNION ALL"
@@ -86,6 +90,8 @@ Public Class frmLapKartuStock
             ' keeps invoices with no customer. IFNULL keeps KET from becoming NULL, since CONCAT
             ' with a NULL returns NULL.
             sSQL = sSQL & vbCrLf & "SELECT B.INPOS,'O1' AS URUT,'00' AS CABANG,B.KLP,B.KODE,A.INV AS BUKTI,A.TGL,B.GD,0 AS DEBET,B.QTY AS KREDIT,CONCAT('[POINT OF SALES] ', A.INV, '  ', IFNULL(MPELANGGAN.NAMA,'')) AS KET FROM TPOSA A INNER JOIN TPOSB B ON A.INV=B.INV LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE A.STATUS='BAYAR' "
+            sSQL = sSQL & vbCrLf & "UNION ALL"
+            sSQL = sSQL & vbCrLf & "SELECT B.INPOS_BARANG AS INPOS,'O2' AS URUT,'00' AS CABANG,B.KLP,B.KODE,A.INV AS BUKTI,A.TGL,B.GD,0 AS DEBET,B.QTY AS KREDIT,CONCAT('[POINT OF SALES] ', A.INV, '  ', IFNULL(MPELANGGAN.NAMA,'')) AS KET FROM TPOS2A A INNER JOIN TPOS2B B ON A.INV=B.INV LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE A.STATUS='BAYAR' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
             sSQL = sSQL & vbCrLf & "SELECT B.INPOS,'K1' AS URUT,'' AS CABANG,B.KLP,B.KODE,A.NO_FAKTUR AS BUKTI,A.TGL,B.GD,CASE WHEN B.TRACKING='4' THEN B.TOTAL ELSE B.QTY END AS DEBET,0 AS KREDIT,CONCAT('[TERIMA SERVICE SUPPLIER] ', A.NO_FAKTUR, '  ', MSUPPLIER.NAMA) AS KET FROM TTERIMARETUR2A A INNER JOIN TTERIMARETUR2C B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE "
             sSQL = sSQL & vbCrLf & "UNION ALL"
@@ -124,12 +130,12 @@ Public Class frmLapKartuStock
             ' drops the time part on both sides.
             sSQL = sSQL & vbCrLf & "WHERE DATE(T1.TGL)<'" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' "
             ' A P/N filter takes priority over group and item code. A P/N that contains % is used
-            ' as the whole pattern; otherwise it is wrapped in %...%.
+            ' as the whole pattern; otherwise the P/N must match exactly.
             If txtPN.Text <> "" Then
                 If txtPN.Text.Contains("%") Then
                     sSQL = sSQL & vbCrLf & "AND MBARANG.PN LIKE '" & SqlText(txtPN.Text) & "' "
                 Else
-                    sSQL = sSQL & vbCrLf & "AND MBARANG.PN LIKE '%" & SqlText(txtPN.Text) & "%' "
+                    sSQL = sSQL & vbCrLf & "AND MBARANG.PN = '" & SqlText(txtPN.Text) & "' "
                 End If
             Else
                 ' Group plus item code applies only when the item code is filled; group alone
@@ -185,6 +191,7 @@ Public Class frmLapKartuStock
             ' Reset first so a run that fails before its balance is known does not report the
             ' previous run's value.
             dAkhir = 0.0
+            sBarang = ""
             ExecuteSQL("DELETE FROM LKartuStock")
             ' INPOS NULL becomes 0 so rows without a position sort first within their date instead
             ' of failing the sort or the insert.
@@ -343,9 +350,9 @@ Public Class frmLapKartuStock
                     ' ''.
                     sSQL = "INSERT INTO LKartuStock(TGL,DEBET,KREDIT,STOCK,SATUAN,BUKTI,REF,KET,URUT,GD) VALUES ("
                     sSQL = sSQL & "'" & Format(CDate(DS.Tables("KartuStock").Rows(a)("TGL").ToString), "yyyy/MM/dd") & "',"
-                    sSQL = sSQL & CDbl(DS.Tables("KartuStock").Rows(a)("DEBET").ToString) & ","
-                    sSQL = sSQL & CDbl(DS.Tables("KartuStock").Rows(a)("KREDIT").ToString) & ","
-                    sSQL = sSQL & nStock & ","
+                    sSQL = sSQL & CDbl(DS.Tables("KartuStock").Rows(a)("DEBET").ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(DS.Tables("KartuStock").Rows(a)("KREDIT").ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & nStock.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     sSQL = sSQL & "'" & SqlText(sSatuan) & "',"
                     sSQL = sSQL & "'" & SqlText(DS.Tables("KartuStock").Rows(a)("BUKTI").ToString) & "',"
                     sSQL = sSQL & "'','" & SqlText(DS.Tables("KartuStock").Rows(a)("KET").ToString) & "','" & SqlText(DS.Tables("KartuStock").Rows(a)("INPOS").ToString) & "','" & SqlText(DS.Tables("KartuStock").Rows(a)("GD").ToString) & "')"
@@ -413,46 +420,47 @@ Public Class frmLapKartuStock
     Private Sub DataIsValid()
         Try
             sSQL = "SELECT T1.* FROM("
-            ' STABEL and SRECNUM name the table and key column that the UPDATE targets. They are
-            ' spliced into the UPDATE unescaped, so they must stay fixed literals in this query.
-            sSQL = sSQL & vbCrLf & "SELECT 'TPERSEDIAANAWALB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TPERSEDIAANAWALA A INNER JOIN TPERSEDIAANAWALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            ' STABEL, SRECNUM and SKOLOM name the table, key column and position column that the
+            ' UPDATE targets. They are spliced into the UPDATE unescaped, so they must stay fixed
+            ' literals in this query.
+            sSQL = sSQL & vbCrLf & "SELECT 'TPERSEDIAANAWALB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TPERSEDIAANAWALA A INNER JOIN TPERSEDIAANAWALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT 'TBELIB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TBELIA A INNER JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TBELIB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TBELIA A INNER JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT 'TTRANSFERGUDANGB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TTRANSFERGUDANGA A INNER JOIN TTRANSFERGUDANGB B ON A.NO_NOTA=B.NO_NOTA WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TTRANSFERGUDANGB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TTRANSFERGUDANGA A INNER JOIN TTRANSFERGUDANGB B ON A.NO_NOTA=B.NO_NOTA WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT 'TJUALB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TJUALB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT 'TRETURJUALB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TRETURJUALB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT 'TRETURBELIB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TRETURBELIA A INNER JOIN TRETURBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TRETURBELIB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TRETURBELIA A INNER JOIN TRETURBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT 'TADJUSTMENTSTOCKB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TADJUSTMENTSTOCKA A INNER JOIN TADJUSTMENTSTOCKB B on A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TADJUSTMENTSTOCKB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TADJUSTMENTSTOCKA A INNER JOIN TADJUSTMENTSTOCKB B on A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT 'TTERIMARETURB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TTERIMARETURA A INNER JOIN TTERIMARETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TTERIMARETURB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TTERIMARETURA A INNER JOIN TTERIMARETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
-            sSQL = sSQL & vbCrLf & "SELECT 'TGANTIRETURB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,B.INPOS,B.RECNUM FROM TGANTIRETURA A INNER JOIN TGANTIRETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TGANTIRETURB' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.RECNUM FROM TGANTIRETURA A INNER JOIN TGANTIRETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             sSQL = sSQL & vbCrLf & "UNION ALL"
             ' POS detail rows are keyed by ID rather than RECNUM.
-            sSQL = sSQL & vbCrLf & "SELECT 'TPOSB' AS STABEL,'ID' AS SRECNUM,A.TGL,B.INPOS,B.ID AS RECNUM FROM TPOSA A INNER JOIN TPOSB B ON A.INV=B.INV LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE A.STATUS='BAYAR' AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & vbCrLf & "SELECT 'TPOSB' AS STABEL,'ID' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,B.INPOS,B.ID AS RECNUM FROM TPOSA A INNER JOIN TPOSB B ON A.INV=B.INV LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE A.STATUS='BAYAR' AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             Select Case sVersi
                 Case eVersi.Service, eVersi.Lengkap
                     sSQL = sSQL & vbCrLf & "UNION ALL"
-                    sSQL = sSQL & vbCrLf & "SELECT 'TPOTONGNOTASERVICE' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,A.INPOS,A.RECNUM FROM TPOTONGNOTASERVICE A LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE A.STOCK='Y' AND A.KLP='" & SqlText(txtKlpBarang.Text) & "' AND A.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+                    sSQL = sSQL & vbCrLf & "SELECT 'TPOTONGNOTASERVICE' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,A.INPOS,A.RECNUM FROM TPOTONGNOTASERVICE A LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE WHERE A.STOCK='Y' AND A.KLP='" & SqlText(txtKlpBarang.Text) & "' AND A.KODE='" & SqlText(txtKodeBarang.Text) & "' "
                     sSQL = sSQL & vbCrLf & "UNION ALL"
-                    sSQL = sSQL & vbCrLf & "SELECT 'TPOTONGNOTASERVICE2' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,A.INPOS,A.RECNUM FROM TPOTONGNOTASERVICE2 A LEFT JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE A.STOCK='Y' AND A.KLP='" & SqlText(txtKlpBarang.Text) & "' AND A.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+                    sSQL = sSQL & vbCrLf & "SELECT 'TPOTONGNOTASERVICE2' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,A.INPOS,A.RECNUM FROM TPOTONGNOTASERVICE2 A LEFT JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE WHERE A.STOCK='Y' AND A.KLP='" & SqlText(txtKlpBarang.Text) & "' AND A.KODE='" & SqlText(txtKodeBarang.Text) & "' "
                     sSQL = sSQL & vbCrLf & "UNION ALL"
-                    sSQL = sSQL & vbCrLf & "SELECT 'TSWAPSTOCKSERVICE' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,A.INPOS,A.RECNUM FROM TSWAPSTOCKSERVICE A LEFT JOIN MPELANGGAN ON A.TERIMA=MPELANGGAN.KODE WHERE IFNULL(KIRIM,'N')='N' AND A.KLP='" & SqlText(txtKlpBarang.Text) & "' AND A.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+                    sSQL = sSQL & vbCrLf & "SELECT 'TSWAPSTOCKSERVICE' AS STABEL,'RECNUM' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,A.INPOS,A.RECNUM FROM TSWAPSTOCKSERVICE A LEFT JOIN MPELANGGAN ON A.TERIMA=MPELANGGAN.KODE WHERE IFNULL(KIRIM,'N')='N' AND A.KLP='" & SqlText(txtKlpBarang.Text) & "' AND A.KODE='" & SqlText(txtKodeBarang.Text) & "' "
                     sSQL = sSQL & vbCrLf & "UNION ALL"
-                    sSQL = sSQL & vbCrLf & "SELECT 'TSWAPSTOCKSERVICE' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,A.INPOS3 AS INPOS,A.RECNUM FROM TSWAPSTOCKSERVICE A LEFT JOIN MPELANGGAN ON A.TERIMA=MPELANGGAN.KODE WHERE A.KLP='" & SqlText(txtKlpBarang.Text) & "' AND A.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+                    sSQL = sSQL & vbCrLf & "SELECT 'TSWAPSTOCKSERVICE' AS STABEL,'RECNUM' AS SRECNUM,'INPOS3' AS SKOLOM,A.TGL,A.INPOS3 AS INPOS,A.RECNUM FROM TSWAPSTOCKSERVICE A LEFT JOIN MPELANGGAN ON A.TERIMA=MPELANGGAN.KODE WHERE A.KLP='" & SqlText(txtKlpBarang.Text) & "' AND A.KODE='" & SqlText(txtKodeBarang.Text) & "' "
                     sSQL = sSQL & vbCrLf & "UNION ALL"
-                    sSQL = sSQL & vbCrLf & "SELECT 'TKEMBALISERVICEB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,A.INPOS,B.RECNUM FROM TKEMBALISERVICEA A LEFT JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE INNER JOIN TKEMBALISERVICEB B on A.NO_FAKTUR=B.NO_FAKTUR WHERE B.MILIK_SENDIRI='Y' AND IFNULL(B.SN2,'')='' AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+                    sSQL = sSQL & vbCrLf & "SELECT 'TKEMBALISERVICEA' AS STABEL,'NO_FAKTUR' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,A.INPOS,A.NO_FAKTUR AS RECNUM FROM TKEMBALISERVICEA A LEFT JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE INNER JOIN TKEMBALISERVICEB B on A.NO_FAKTUR=B.NO_FAKTUR WHERE B.MILIK_SENDIRI='Y' AND IFNULL(B.SN2,'')='' AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
                     sSQL = sSQL & vbCrLf & "UNION ALL"
-                    sSQL = sSQL & vbCrLf & "SELECT 'TKEMBALISERVICEB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,A.INPOS,B.RECNUM FROM TKEMBALISERVICEA A LEFT JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE INNER JOIN TKEMBALISERVICEB B on A.NO_FAKTUR=B.NO_FAKTUR WHERE B.MILIK_SENDIRI='Y' AND IFNULL(B.SN2,'')<>'' AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+                    sSQL = sSQL & vbCrLf & "SELECT 'TKEMBALISERVICEA' AS STABEL,'NO_FAKTUR' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,A.INPOS,A.NO_FAKTUR AS RECNUM FROM TKEMBALISERVICEA A LEFT JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE INNER JOIN TKEMBALISERVICEB B on A.NO_FAKTUR=B.NO_FAKTUR WHERE B.MILIK_SENDIRI='Y' AND IFNULL(B.SN2,'')<>'' AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
                     sSQL = sSQL & vbCrLf & "UNION ALL"
-                    sSQL = sSQL & vbCrLf & "SELECT 'TKEMBALISERVICEB' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,A.INPOS2 AS INPOS,B.RECNUM FROM TKEMBALISERVICEA A LEFT JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE INNER JOIN TKEMBALISERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.MILIK_SENDIRI='Y' AND IFNULL(B.SN2,'')<>'' AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+                    sSQL = sSQL & vbCrLf & "SELECT 'TKEMBALISERVICEA' AS STABEL,'NO_FAKTUR' AS SRECNUM,'INPOS2' AS SKOLOM,A.TGL,A.INPOS2 AS INPOS,A.NO_FAKTUR AS RECNUM FROM TKEMBALISERVICEA A LEFT JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE INNER JOIN TKEMBALISERVICEB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.MILIK_SENDIRI='Y' AND IFNULL(B.SN2,'')<>'' AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
                     sSQL = sSQL & vbCrLf & "UNION ALL"
-                    sSQL = sSQL & vbCrLf & "SELECT 'TPENGEMBALIANSERVICEC' AS STABEL,'RECNUM' AS SRECNUM,A.TGL,A.INPOS,B.RECNUM FROM TPENGEMBALIANSERVICEA A LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE INNER JOIN TPENGEMBALIANSERVICEC B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
+                    sSQL = sSQL & vbCrLf & "SELECT 'TPENGEMBALIANSERVICEA' AS STABEL,'NO_FAKTUR' AS SRECNUM,'INPOS' AS SKOLOM,A.TGL,A.INPOS,A.NO_FAKTUR AS RECNUM FROM TPENGEMBALIANSERVICEA A LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE INNER JOIN TPENGEMBALIANSERVICEC B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' "
             End Select
             ' IFNULL(...,'')='' picks up both NULL and empty INPOS. The ORDER BY makes older rows
             ' get their positions first.
@@ -469,9 +477,9 @@ Public Class frmLapKartuStock
                 For a As Integer = 0 To DS.Tables("VALID").Rows.Count - 1
                     Dim dTgl As Date = CDate(DS.Tables("VALID").Rows(a)("TGL"))
                     Dim nInpos As Double = CDbl(GetInpos2(txtKlpBarang.Text, txtKodeBarang.Text, dTgl)) + 1
-                    ' The new position is written as a quoted string, matched on the key column
-                    ' named by the row.
-                    sSQL = "UPDATE " & DS.Tables("VALID").Rows(a)("STABEL").ToString & " SET INPOS='" & nInpos.ToString & "' WHERE " & DS.Tables("VALID").Rows(a)("SRECNUM").ToString & "='" & SqlText(DS.Tables("VALID").Rows(a)("RECNUM").ToString) & "' "
+                    ' The new position is written as a quoted string into the position column
+                    ' named by the row, matched on the key column named by the row.
+                    sSQL = "UPDATE " & DS.Tables("VALID").Rows(a)("STABEL").ToString & " SET " & DS.Tables("VALID").Rows(a)("SKOLOM").ToString & "='" & nInpos.ToString & "' WHERE " & DS.Tables("VALID").Rows(a)("SRECNUM").ToString & "='" & SqlText(DS.Tables("VALID").Rows(a)("RECNUM").ToString) & "' "
                     ExecuteSQL(sSQL)
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
