@@ -121,7 +121,7 @@ Public Class frmLapKasGL
         Dim sCriteria As String
 
         ' The report is filtered to the rows this user writes into LKAS_GL below.
-        sCriteria = "[UID]='" & sUserName & "' "
+        sCriteria = "[UID]='" & Replace(sUserName, "'", "''") & "' "
 
         ' Clears only this user's earlier rows, so repeated previews don't pile up and other
         ' users' report rows stay untouched.
