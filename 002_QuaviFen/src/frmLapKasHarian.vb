@@ -4,6 +4,7 @@ Imports DevExpress.XtraReports
 
 Public Class frmLapKasHarian
     Dim sBarang As String = ""
+    Dim bTempTableOk As Boolean = False
 
     ''' <summary>
     ''' Backslashes are doubled as well as quotes, because MySQL treats a backslash inside a quoted
@@ -15,6 +16,7 @@ Public Class frmLapKasHarian
     End Function
 
     Private Sub createTempTable()
+        bTempTableOk = False
         Try
             Dim sFieldSales As String
             sFieldSales = GetFieldValue("MSYSTEM", "", "TIPE_BAYAR", "").ToString
@@ -24,13 +26,13 @@ Public Class frmLapKasHarian
             CELLULAR.ExecuteSQL("DELETE FROM LKASHARIAN")
 
             CELLULAR.sSQL = "SELECT * FROM (" &
-                "SELECT A.TGL,A.CABANG,B.TIPE_BAYAR,'PEMBAYARAN HUTANG' AS TRANS,B.NO_FAKTUR,B.SUPP AS RELASI,MSupplier.NAMA,0 AS DEBET,B.BAYAR AS KREDIT,B.VOUCHER + ' ' + B.KET AS KET,B.DISC AS POT FROM TPembayaranA A INNER JOIN TPembayaranB B ON A.VOUCHER=B.VOUCHER INNER JOIN MSupplier ON B.SUPP=MSupplier.KODE " & vbCrLf
+                "SELECT A.TGL,A.CABANG,B.TIPE_BAYAR,'PEMBAYARAN HUTANG' AS TRANS,B.NO_FAKTUR,B.SUPP AS RELASI,MSupplier.NAMA,0 AS DEBET,B.BAYAR AS KREDIT,CONCAT(B.VOUCHER,' ',B.KET) AS KET,B.DISC AS POT FROM TPembayaranA A INNER JOIN TPembayaranB B ON A.VOUCHER=B.VOUCHER INNER JOIN MSupplier ON B.SUPP=MSupplier.KODE " & vbCrLf
             CELLULAR.sSQL += "UNION ALL" & vbCrLf
-            CELLULAR.sSQL += "SELECT A.TGL,A.CABANG,B.TIPE_BAYAR,'NOTA DEBET' AS TRANS,B.NO_FAKTUR,B.SUPP AS RELASI,MSupplier.NAMA,B.DK AS DEBET,0 AS KREDIT,B.VOUCHER + ' ' + B.KET AS KET,0 AS POT FROM TNotaDebetA A INNER JOIN TNotaDebetB B ON A.VOUCHER=B.VOUCHER INNER JOIN MSupplier ON B.SUPP=MSupplier.KODE " & vbCrLf
+            CELLULAR.sSQL += "SELECT A.TGL,A.CABANG,B.TIPE_BAYAR,'NOTA DEBET' AS TRANS,B.NO_FAKTUR,B.SUPP AS RELASI,MSupplier.NAMA,B.DK AS DEBET,0 AS KREDIT,CONCAT(B.VOUCHER,' ',B.KET) AS KET,0 AS POT FROM TNotaDebetA A INNER JOIN TNotaDebetB B ON A.VOUCHER=B.VOUCHER INNER JOIN MSupplier ON B.SUPP=MSupplier.KODE " & vbCrLf
             CELLULAR.sSQL += "UNION ALL" & vbCrLf
-            CELLULAR.sSQL += "SELECT A.TGL,A.CABANG,B.TIPE_BAYAR,'PENERIMAAN PIUTANG' AS TRANS,B.NO_FAKTUR,B.PELANGGAN AS RELASI,MPelanggan.NAMA,B.BAYAR AS DEBET,0 AS KREDIT,B.VOUCHER + ' ' + B.KET AS KET,B.DISC AS POT FROM TPenerimaanA A INNER JOIN TPenerimaanB B ON A.VOUCHER=B.VOUCHER INNER JOIN MPelanggan ON B.PELANGGAN=MPelanggan.KODE  " & vbCrLf
+            CELLULAR.sSQL += "SELECT A.TGL,A.CABANG,B.TIPE_BAYAR,'PENERIMAAN PIUTANG' AS TRANS,B.NO_FAKTUR,B.PELANGGAN AS RELASI,MPelanggan.NAMA,B.BAYAR AS DEBET,0 AS KREDIT,CONCAT(B.VOUCHER,' ',B.KET) AS KET,B.DISC AS POT FROM TPenerimaanA A INNER JOIN TPenerimaanB B ON A.VOUCHER=B.VOUCHER INNER JOIN MPelanggan ON B.PELANGGAN=MPelanggan.KODE  " & vbCrLf
             CELLULAR.sSQL += "UNION ALL" & vbCrLf
-            CELLULAR.sSQL += "SELECT A.TGL,A.CABANG,B.TIPE_BAYAR,'NOTA KREDIT' AS TRANS,B.NO_FAKTUR,B.PELANGGAN AS RELASI,MPelanggan.NAMA,0 AS DEBET,B.DK AS KREDIT,B.VOUCHER + ' ' + B.KET AS KET,0 AS POT FROM TNotaKreditA A INNER JOIN TNotaKreditB B ON A.VOUCHER=B.VOUCHER INNER JOIN MPelanggan ON B.PELANGGAN=MPelanggan.KODE  " & vbCrLf
+            CELLULAR.sSQL += "SELECT A.TGL,A.CABANG,B.TIPE_BAYAR,'NOTA KREDIT' AS TRANS,B.NO_FAKTUR,B.PELANGGAN AS RELASI,MPelanggan.NAMA,0 AS DEBET,B.DK AS KREDIT,CONCAT(B.VOUCHER,' ',B.KET) AS KET,0 AS POT FROM TNotaKreditA A INNER JOIN TNotaKreditB B ON A.VOUCHER=B.VOUCHER INNER JOIN MPelanggan ON B.PELANGGAN=MPelanggan.KODE  " & vbCrLf
             CELLULAR.sSQL += "UNION ALL" & vbCrLf
             ' Cash movements are summed per voucher. JFORM 1 goes to debit as cash in, and JFORM 2
             ' goes to credit as cash out.
@@ -79,18 +81,20 @@ Public Class frmLapKasHarian
                     CELLULAR.sSQL += "'" & EscapeSql(dsBar.Tables("KAS").Rows(i)("NO_FAKTUR").ToString) & "',"
                     CELLULAR.sSQL += "'" & EscapeSql(dsBar.Tables("KAS").Rows(i)("RELASI").ToString) & "',"
                     CELLULAR.sSQL += "'" & EscapeSql(dsBar.Tables("KAS").Rows(i)("NAMA").ToString) & "',"
-                    CELLULAR.sSQL += CDbl(dsBar.Tables("KAS").Rows(i)("DEBET")) & ","
-                    CELLULAR.sSQL += CDbl(dsBar.Tables("KAS").Rows(i)("KREDIT")) & ","
+                    CELLULAR.sSQL += CDbl(dsBar.Tables("KAS").Rows(i)("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    CELLULAR.sSQL += CDbl(dsBar.Tables("KAS").Rows(i)("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     CELLULAR.sSQL += "'" & EscapeSql(dsBar.Tables("KAS").Rows(i)("KET").ToString) & "',"
-                    CELLULAR.sSQL += CDbl(dsBar.Tables("KAS").Rows(i)("POT")) & ")"
+                    CELLULAR.sSQL += CDbl(dsBar.Tables("KAS").Rows(i)("POT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 Next
             End If
             frmProgress.Close()
+            bTempTableOk = True
         Catch ex As Exception
+            frmProgress.Close()
 
-            ' Errors are only shown here. The caller still opens the report with whatever
-            ' LKASHARIAN holds at this point.
+            ' Errors are only shown here. The caller does not open the report when
+            ' LKASHARIAN could not be filled.
             MsgBox(ex.Message)
         End Try
 
@@ -98,6 +102,7 @@ Public Class frmLapKasHarian
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim sPar1 As String = ""
         createTempTable()
+        If Not bTempTableOk Then Exit Sub
         ' A type with no rows in the range keeps "0.00".
         Dim vHutang As String = "0.00"
         Dim vNotaDebet As String = "0.00"
@@ -240,6 +245,8 @@ Public Class frmLapKasHarian
     End Sub
 
     Private Sub txtToko_EditValueChanged(sender As Object, e As EventArgs) Handles txtToko.EditValueChanged
-        txtNamaToko.Text = GetFieldValue("MCABANG", "KODE='" & EscapeSql(txtToko.Text) & "'", "NAMA", "").ToString
+        Dim sNama As String = GetFieldValue("MCABANG", "KODE='" & EscapeSql(txtToko.Text) & "'", "NAMA", "").ToString
+        If sNama = "" Then sNama = GetFieldValue("MSYSTEM", "KODE_PERUSAHAAN='" & EscapeSql(txtToko.Text) & "'", "NAMA_PERUSAHAAN", "").ToString
+        txtNamaToko.Text = sNama
     End Sub
 End Class
