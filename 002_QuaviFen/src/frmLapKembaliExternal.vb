@@ -51,7 +51,11 @@ Public Class frmLapKembaliExternal
             ' With only a group, every group whose INISIAL starts with this group's INISIAL is
             ' included, not just this group.
             Dim strInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-            sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlStr(strInisial) & "%')" & vbCrLf
+            If bValidFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'") Then
+                sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlStr(strInisial) & "%')" & vbCrLf
+            Else
+                sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' " & vbCrLf
+            End If
         End If
 
         ExecuteSQL(sSQL)
@@ -75,9 +79,9 @@ Public Class frmLapKembaliExternal
 
     Private Sub frmLapKembaliExternal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is on, so this runs before the focused control's own KeyDown. Enter becomes
-        ' Tab to move to the next field.
+        ' Tab to move to the next field, except in the group box, which handles Enter itself.
         If e.KeyCode = Windows.Forms.Keys.Escape Then Me.Close()
-        If e.KeyCode = Windows.Forms.Keys.Enter Then
+        If e.KeyCode = Windows.Forms.Keys.Enter AndAlso Not txtKlpBarang.ContainsFocus Then
             SendKeys.Send("{TAB}")
             Exit Sub
         End If
