@@ -2,7 +2,10 @@ Imports BELREVEX
 Imports DevExpress.XtraReports.UI
 Imports MySql.Data.MySqlClient
 Public Class frmLapKerjaTeknisi
+    Private bTempTableOk As Boolean
+
     Private Sub createTempTable()
+        bTempTableOk = False
         Try
 
             ' The table is refilled from scratch on every preview, and the report reads only what
@@ -62,10 +65,10 @@ Public Class frmLapKerjaTeknisi
                     CELLULAR.sSQL += "AND A.STATUS_BARANG='2' " & vbCrLf
             End Select
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
+            bTempTableOk = True
 
         Catch ex As Exception
-            ' On failure only the message is shown. The caller goes on and previews whatever the
-            ' table holds.
+            ' On failure only the message is shown. The caller then skips the preview.
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -74,6 +77,10 @@ Public Class frmLapKerjaTeknisi
 
         frmProgress2.Show()
         createTempTable()
+        If Not bTempTableOk Then
+            frmProgress2.Close()
+            Exit Sub
+        End If
 
         Dim sFields = {"RangeTgl", "NamaPerusahaan"}
         ' This local sValues hides the one ShowPrompt fills. Its values pair with sFields by
