@@ -79,24 +79,24 @@ Partial Public Class frmLapKomisiSales
                     sSQL = sSQL & "'" & DsTemp.Tables("TKas").Rows(ii).Item("BRG").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                     sSQL = sSQL & "'',"
                     sSQL = sSQL & "'',"
-                    sSQL = sSQL & CStr(CDbl(DsTemp.Tables("TKas").Rows(ii).Item("QTY"))) & ","
+                    sSQL = sSQL & CDbl(DsTemp.Tables("TKas").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     ' Cash-out rows (TRACKING 4) are stored negative, so a NILAI of 50000 becomes
                     ' -50000 and report totals net cash in against cash out.
                     If CDbl(DsTemp.Tables("TKas").Rows(ii).Item("TRACKING").ToString) = 4 Then
-                        sSQL = sSQL & CStr(CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HARGA")) * -1) & ","
+                        sSQL = sSQL & (CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HARGA")) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     Else
-                        sSQL = sSQL & CStr(CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HARGA"))) & ","
+                        sSQL = sSQL & CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     End If
-                    sSQL = sSQL & CStr(CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HPP"))) & ","
+                    sSQL = sSQL & CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HPP")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     sSQL = sSQL & "'',"
                     sSQL = sSQL & "0,'',"
                     ' RECNUM goes into KODE, followed by zeros for LAIN2 and HARGA_BELI_SN.
                     sSQL = sSQL & "'" & DsTemp.Tables("TKas").Rows(ii).Item("RECNUM").ToString & "',0,0,"
                     ' HARGA_JUAL_SN gets the same signed amount as HARGA, with QTY_SN fixed at 1.
                     If CDbl(DsTemp.Tables("TKas").Rows(ii).Item("TRACKING").ToString) = 4 Then
-                        sSQL = sSQL & CStr(CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HARGA")) * -1) & ",1)"
+                        sSQL = sSQL & (CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HARGA")) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                     Else
-                        sSQL = sSQL & CStr(CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HARGA"))) & ",1)"
+                        sSQL = sSQL & CDbl(DsTemp.Tables("TKas").Rows(ii).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                     End If
                     ' Each row is inserted separately, so an error mid-loop keeps the rows already
                     ' written.
