@@ -72,7 +72,7 @@ Public Class frmHistorisSN
             daRetail = New MySqlDataAdapter(SQL, cn)
             ' Nothing is sent as an empty string, so the parameter always holds a string value.
             daRetail.SelectCommand.Parameters.AddWithValue("@SN", If(SN, ""))
-            cbRetail = New MySqlCommandBuilder(ModulGlobal.rsDA)
+            cbRetail = New MySqlCommandBuilder(daRetail)
             dtRetail = New DataTable
             ' Each call builds a new DataTable, so rows from a previous SN are never mixed in.
             daRetail.Fill(dtRetail)
