@@ -27,9 +27,8 @@ Partial Public Class frmHitungUlangHPP
             sSQL += "AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' " & vbCrLf
         End If
         If txtKodeBarang.Text <> "" Then
-            ' An item code is always matched together with its group, so a code typed without a
-            ' group matches only rows whose KLP is empty.
-            sSQL += "AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' " & vbCrLf
+            ' The item code is applied together with any group condition above.
+            sSQL += "AND B.KODE='" & SqlText(txtKodeBarang.Text) & "' " & vbCrLf
         End If
         ' This narrows only which items are picked. Once an item is picked, all of its outgoing
         ' lines are recosted, including those that already have an HPP.
