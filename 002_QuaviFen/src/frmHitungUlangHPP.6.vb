@@ -237,7 +237,7 @@ Partial Public Class frmHitungUlangHPP
             End With
             frmProgress.Close()
         Catch ex As Exception
-
+            If frmProgress.Visible Then frmProgress.Close()
         End Try
     End Sub
 
