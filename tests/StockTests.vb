@@ -899,6 +899,28 @@ Public Class StockTests
     End Sub
 
     <Test>
+    Public Sub CostRecountCostsTheSalesOfAnItemCodeGivenWithoutItsGroup()
+        QtyInStock("C4", "S1", 4)
+        Sql("INSERT INTO TJUALA (NO_FAKTUR,TGL,PELANGGAN) VALUES ('SI-HPP-2',NOW(),'LP1')")
+        Sql("INSERT INTO TJUALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING,INPOS,HPP) VALUES ('SI-HPP-2','ST','C4','Charger C4','S1',2,300,600,2,'ZZZZ',0)")
+        Dim f As frmHitungUlangHPP = DirectCast(App.OpenFromMenu("BarButtonItem102"), frmHitungUlangHPP)
+        f.ImageComboBoxEdit1.SelectedIndex = 1
+        App.TypeInto(f.txtKodeBarang, "C4")
+        App.Click(f.SimpleButton1)
+        Assert.That(Value("TJUALB", "NO_FAKTUR='SI-HPP-2'", "HPP"), [Is].EqualTo("200"))
+    End Sub
+
+    <Test>
+    Public Sub VatRecountFillsTheVatOfAOneLineInvoice()
+        Sql("INSERT INTO TBELIA (NO_FAKTUR,TGL,SUPP,PPN) VALUES ('PB-PPN-1',NOW(),'ST1',10)")
+        Sql("INSERT INTO TBELIB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING) VALUES ('PB-PPN-1','ST','C6','Charger C6','S1',2,500,1000,2)")
+        Dim f As frmHitungUlangHPP = DirectCast(App.OpenFromMenu("BarButtonItem102"), frmHitungUlangHPP)
+        f.CheckEdit1.Checked = True
+        App.Click(f.SimpleButton1)
+        Assert.That(Value("TBELIB", "NO_FAKTUR='PB-PPN-1'", "HPPN"), [Is].EqualTo("100"))
+    End Sub
+
+    <Test>
     Public Sub TransferPriceRecountFillsZeroPricesWithTheLatestCost()
         QtyInStock("C5", "S1", 4)
         Sql("INSERT INTO TTRANSFERGUDANGA (NO_NOTA,TGL,DR_GD,KE_GD) VALUES ('TRF-NOL',NOW(),'S1','S2')")
