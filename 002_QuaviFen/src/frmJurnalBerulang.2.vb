@@ -109,6 +109,8 @@ Partial Public Class frmJurnalBerulang
         txtToko.Text = ""
         txtACC_DB.Text = ""
         txtACC_CR.Text = ""
+        txtBagianDB.Text = ""
+        txtBagianCR.Text = ""
         dtTgl.Text = ""
         txtNilaiPerolehan.Value = 0
         txtBulan.Value = 0
