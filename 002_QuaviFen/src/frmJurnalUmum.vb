@@ -671,9 +671,10 @@ Partial Public Class frmJurnalUmum
 
     Private Sub GridView1_ValidateRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
         ' A detail line needs a stored header, so an unsaved header is validated and saved first.
-        ' If validation fails, this returns without changing e.Valid.
+        ' If validation fails, the row is rejected.
         If Not bValidFieldValue("TJURNALUMUMA", "VOUCHER='" & SqlText(Me.txtVoucher.Text) & "'") Then
             If Not DataIsValid() Then
+                e.Valid = False
                 Exit Sub
             Else
                 SimpanData()
