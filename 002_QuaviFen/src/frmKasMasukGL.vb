@@ -725,7 +725,10 @@ Public Class frmKasMasukGL
     ''' </summary>
     Private Sub GridView1_ValidateRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
         If bValidFieldValue("TKASA", "NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "'") = False Then
-            If DataIsValid() = False Then Exit Sub
+            If DataIsValid() = False Then
+                e.Valid = False
+                Exit Sub
+            End If
             SimpanData()
         End If
 
@@ -926,7 +929,7 @@ Public Class frmKasMasukGL
         End If
     End Sub
     ''' <summary>
-    ''' Shows the focused line's account name below the grid. Lookup errors are ignored.
+    ''' Shows the focused line's account name below the grid. A failed lookup clears it.
     ''' </summary>
     Private Sub GridView1_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged
         Try
@@ -936,7 +939,7 @@ Public Class frmKasMasukGL
                 lblNamaPerkiraan.Text = ""
             End If
         Catch ex As Exception
-
+            lblNamaPerkiraan.Text = ""
         End Try
 
     End Sub
