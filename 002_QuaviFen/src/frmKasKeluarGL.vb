@@ -128,7 +128,7 @@ Public Class frmKasKeluarGL
         Try
             daTrading = New MySqlDataAdapter("SELECT * FROM TKASB WHERE NO_FAKTUR=@NO_FAKTUR", CN)
             daTrading.SelectCommand.Parameters.AddWithValue("@NO_FAKTUR", sKey)
-            cbTrading = New MySqlCommandBuilder(ModulGlobal.rsDA)
+            cbTrading = New MySqlCommandBuilder(daTrading)
             dtTrading = New DataTable
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading
@@ -645,7 +645,10 @@ Public Class frmKasKeluarGL
 
     Private Sub GridView1_ValidateRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
         If Not bValidFieldValue("TKASA", "NO_FAKTUR='" & Me.txtFaktur.Text & "'") Then
-            If Not DataIsValid() Then Exit Sub
+            If Not DataIsValid() Then
+                e.Valid = False
+                Exit Sub
+            End If
             SimpanData()
         End If
 
