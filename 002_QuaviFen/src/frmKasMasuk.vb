@@ -389,6 +389,7 @@ Public Class frmKasMasuk
         cmdCetak.Enabled = False
         ClearForm()
         bEdit = False
+        txtToko.Enabled = True
         dtTgl.DateTime = Now
         ' The number is taken from the date set just above. That line must run first.
         txtFaktur.Text = GetAutoNumber(eJTrans.KasMasuk, dtTgl.DateTime, "")
@@ -544,11 +545,11 @@ Public Class frmKasMasuk
             Dim ds As New DataSet
             ds = BELREVEX.CELLULAR.GetDataSet("TKAS", BELREVEX.CELLULAR.sSQL)
             If ds.Tables("TKAS").Rows.Count > 0 Then
-                BELREVEX.CELLULAR.sSQL = "UPDATE TKAS SET NILAI=" & CStr(CDbl(ds.Tables("TKAS").Rows(0).Item("NILAI"))) & " WHERE JFORM=1 AND NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'"
+                BELREVEX.CELLULAR.sSQL = "UPDATE TKAS SET NILAI=" & CDbl(ds.Tables("TKAS").Rows(0).Item("NILAI")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE JFORM=1 AND NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'"
                 BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
         End Try
         ' The grid is reloaded even when the delete or update above raised an error.
         RefreshGrid(txtFaktur.Text)
