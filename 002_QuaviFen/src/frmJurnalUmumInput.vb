@@ -222,8 +222,8 @@ Public Class frmJurnalUmumInput
                 If txtAccount2.Visible Then
                     ' Sub-ledger rows are matched by voucher number and the line's previously saved
                     ' account code, not by RECNUM. Every row of this voucher with that account gets
-                    ' the new account, sub-account and amounts.
-                    sSQL = "UPDATE TSUBPERKIRAAN SET PERKIRAAN='" & SqlText(txtAccount1.Text) & "',NPERKIRAAN='" & SqlText(txtNamaAccount1.Text) & "',SUB_PERKIRAAN='" & SqlText(txtAccount2.Text) & "',KET2='" & SqlText(txtNamaAccount2.Text) & "',DEBET=" & SqlNumber(IIf(txtDC.Text = "D", txtJumlah.Value, 0)) & ",KREDIT=" & SqlNumber(IIf(txtDC.Text = "C", txtJumlah.Value, 0)) & " WHERE NOBUK='" & SqlText(frmJurnalUmum.txtVoucher.Text) & "' AND PERKIRAAN='" & SqlText(sOldAccount) & "' "
+                    ' the new account, description, sub-account and amounts.
+                    sSQL = "UPDATE TSUBPERKIRAAN SET PERKIRAAN='" & SqlText(txtAccount1.Text) & "',NPERKIRAAN='" & SqlText(txtNamaAccount1.Text) & "',KET_BB='" & SqlText(txtKet.Text) & "',SUB_PERKIRAAN='" & SqlText(txtAccount2.Text) & "',KET2='" & SqlText(txtNamaAccount2.Text) & "',DEBET=" & SqlNumber(IIf(txtDC.Text = "D", txtJumlah.Value, 0)) & ",KREDIT=" & SqlNumber(IIf(txtDC.Text = "C", txtJumlah.Value, 0)) & " WHERE NOBUK='" & SqlText(frmJurnalUmum.txtVoucher.Text) & "' AND PERKIRAAN='" & SqlText(sOldAccount) & "' "
                     Call ExecuteSQL(sSQL)
                 End If
             End If
