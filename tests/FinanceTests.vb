@@ -228,6 +228,23 @@ Public Class FinanceTests
     End Sub
 
     <Test>
+    Public Sub RecurringJournalClosedEarlyTrimsOnlyItsOwnSchedule()
+        ExecuteSQLParam("INSERT INTO TFIXEDULANGB (KODE,PERIOD,BIAYA) VALUES ('JB-FN-LAIN',DATE_ADD(NOW(),INTERVAL 2 YEAR),50000)")
+        Dim f = Menu(Of frmJurnalBerulang)("BarButtonItem194")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtKodeAktiva, "JB-FN2")
+        App.TypeInto(f.txtACC_DB, "19020100")
+        App.TypeInto(f.txtACC_CR, "11010000")
+        App.TypeInto(f.txtNilaiPerolehan, "1200000")
+        App.TypeInto(f.txtBulan, "12")
+        App.Click(f.chkTglJual)
+        f.dtTglJual.DateTime = f.dtDari.DateTime.AddMonths(2)
+        App.PressKey(f.txtNilaiBuku, Keys.Enter)
+        Assert.That(Nilai("SELECT COUNT(*) FROM TFIXEDULANGB WHERE KODE='JB-FN2'"), [Is].InRange(1, 11), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT COUNT(*) FROM TFIXEDULANGB WHERE KODE='JB-FN-LAIN'"), [Is].EqualTo(1))
+    End Sub
+
+    <Test>
     Public Sub TrialBalanceOpeningLinesKeepDebitAndCreditEven()
         Dim f = Menu(Of frmNeracaSaldo)("BarButtonItem191")
         Dim dNetto = f.txtNetto.Value
