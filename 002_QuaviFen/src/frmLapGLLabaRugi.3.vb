@@ -52,7 +52,7 @@ Partial Public Class frmLapGLLabaRugi
                     dNILAI1 = HitungPersediaanAwal(CDate(cboTahun.Text & "/" & cboBulan.SelectedIndex + 1 & "/1").AddDays(-1).ToString("yyyy/MM/dd"))
 
                     If sTIPE = "1" Then
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & dNILAI1 & "',NILAI2='" & dNILAI2 & "',NILAI3='" & dNILAI3 & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
+                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -66,7 +66,7 @@ Partial Public Class frmLapGLLabaRugi
                     dNILAI1 = GetFieldValue("QRY_FBELIDETIL", "YEAR(TGL)=" & cboTahun.Text & " AND MONTH(TGL)=" & cboBulan.SelectedIndex + 1 & "", "IFNULL(SUM(TOTAL),0)", "")
 
                     If sTIPE = "1" Then
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & dNILAI1 & "',NILAI2='" & dNILAI2 & "',NILAI3='" & dNILAI3 & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
+                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -80,7 +80,7 @@ Partial Public Class frmLapGLLabaRugi
                     dNILAI1 = HitungPersediaanAwal(cboTahun.Text & "/" & cboBulan.SelectedIndex + 1 & "/" & DateTime.DaysInMonth(cboTahun.Text, cboBulan.SelectedIndex + 1))
 
                     If sTIPE = "1" Then
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & (dNILAI1 * -1) & "',NILAI2='" & dNILAI2 & "',NILAI3='" & dNILAI3 & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
+                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1 * -1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -133,7 +133,7 @@ Partial Public Class frmLapGLLabaRugi
                     End If
 
                     If sTIPE = "1" Then
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & dNILAI1 & "',NILAI2='" & dNILAI2 & "',NILAI3='" & dNILAI3 & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
+                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -171,7 +171,7 @@ LBLNxt:
                     Dim dTotal2 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & iLevelTotal & " BETWEEN '" & sDari & "' AND '" & sSampai & "'", "SUM(IFNULL(NILAI2,0))", "")
                     Dim dTotal3 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & iLevelTotal & " BETWEEN '" & sDari & "' AND '" & sSampai & "'", "SUM(IFNULL(NILAI3,0))", "")
 
-                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dTotal1 & "',NILAI2='" & dTotal2 & "',NILAI3='" & dTotal3 & "' WHERE UID='" & sUserName & "' AND URUT1='" & sUrut1 & "' AND URUT2='" & sUrut2 & "'")
+                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dTotal1) & "',NILAI2='" & SqlNum(dTotal2) & "',NILAI3='" & SqlNum(dTotal3) & "' WHERE UID='" & sUserName & "' AND URUT1='" & sUrut1 & "' AND URUT2='" & sUrut2 & "'")
 
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
@@ -192,10 +192,10 @@ LBLNxt:
             Dim dTOTAL_PAJAK As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND NPERKIRAAN='TOTAL PAJAK'", "IFNULL(NILAI1,0)", "")
             Dim dLABA_SETELAH_PAJAK As Double = dLABA_SEBELUM_PAJAK - dTOTAL_PAJAK
 
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLABA_KOTOR & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLABA_BERSIH & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLABA_SEBELUM_PAJAK & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLABA_SETELAH_PAJAK & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_KOTOR) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_BERSIH) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_SEBELUM_PAJAK) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_SETELAH_PAJAK) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
 
             frmProgress.Close()
         End If
