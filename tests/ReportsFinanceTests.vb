@@ -294,10 +294,16 @@ Public Class ReportsFinanceTests
     <Test>
     Public Sub LedgerReportsRunTheBalanceOfEachAccount()
         CELLULAR.ExecuteSQL("UPDATE MSUPPLIER SET AC_HUTANGAWAL='41010000' WHERE KODE='RS1'")
+        CELLULAR.ExecuteSQL("UPDATE MKLPBARANG SET AC_TERIMARETUR='67010000' WHERE KODE='RAC'")
+        CELLULAR.ExecuteSQL("INSERT INTO TTERIMARETUR2A (NO_FAKTUR,TGL,JTGL,SUPP,REF,NETTO) VALUES ('RTR-009','2019-02-20','2019-02-20','RS1','',100000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TTERIMARETUR2B (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING) VALUES ('RTR-009','RAC','R0001','CASING A10','R1',1,100000,100000,2)")
         Dim f = Reports.Open(Of frmLapBukuBesar)("BarButtonItem196")
         Dim s = Reports.Preview(f.SimpleButton1)
         CELLULAR.ExecuteSQL("UPDATE MSUPPLIER SET AC_HUTANGAWAL='' WHERE KODE='RS1'")
+        CELLULAR.ExecuteSQL("UPDATE MKLPBARANG SET AC_TERIMARETUR='' WHERE KODE='RAC'")
+        CELLULAR.ExecuteSQL("DELETE A,B FROM TTERIMARETUR2A A INNER JOIN TTERIMARETUR2B B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='RTR-009'")
         Assert.That(Reports.LineOf(s, "02/03/2019 RHA-001"), [Does].EndWith(" 500,000"), "the opening payable's own side is a debit")
+        Assert.That(Reports.LineOf(s, "6701.0000"), [Does].EndWith(" 100,000"), "a service-return receipt before the period opens its cost account as a debit")
         Assert.That(Reports.LineOf(s, "15/03/2019 RKG-001"), [Does].Contain("KAS KELUAR - ONGKIR CASING").And.EndWith("-75,000"))
         Assert.That(Reports.LineOf(s, "31/03/2019 RJU-001"), [Does].EndWith("-2,475,000"), "the balance runs down the account")
         Dim n = Reports.Open(Of frmLapNeracaPercobaan)("BarButtonItem195")
@@ -336,6 +342,14 @@ Public Class ReportsFinanceTests
         y.RadioGroup1.SelectedIndex = 1
         y.cboTahun.SelectedIndex = y.cboTahun.Properties.Items.IndexOf(y.cboTahun.Properties.Items.GetItem(2019))
         Assert.That(Reports.Preview(y.SimpleButton1), [Does].Contain("Tahun : 2019").And.Contain("KAS BESAR"), "the year's detail")
+        CELLULAR.ExecuteSQL("INSERT INTO TKASA (NO_FAKTUR,CABANG,JKAS,TGL,REF,TIPE_BAYAR,PERKIRAAN,USER_NAME,ICETAK) VALUES ('RKG-009','00','K','2019-03-16','KG-9','RK','11010000','ADMIN',0)")
+        CELLULAR.ExecuteSQL("INSERT INTO TKASB (RECNUM,NO_FAKTUR,PERKIRAAN,KET,BAGIAN,NAMA_BAGIAN,JUMLAH) VALUES (9009,'RKG-009','82010000','LEMBUR','','',50000)")
+        Dim g = Reports.Open(Of frmLapGLLabaRugi)("BarButtonItem205")
+        g.RadioGroup1.SelectedIndex = 1
+        g.cboTahun.SelectedIndex = g.cboTahun.Properties.Items.IndexOf(g.cboTahun.Properties.Items.GetItem(2019))
+        s = Reports.Preview(g.SimpleButton1)
+        CELLULAR.ExecuteSQL("DELETE A,B FROM TKASA A INNER JOIN TKASB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='RKG-009'")
+        Assert.That(Reports.LineOf(s, "82010000"), [Does].EndWith(" 450"), "the year's detail takes salaries paid by journal and by cash voucher, in thousands")
     End Sub
 
     <Test>
