@@ -177,7 +177,7 @@ Partial Public Class frmLapGLNeracaSaldo
                 ' Every fetched row is queried, but only TIPE 1 rows are written here. TOTAL rows
                 ' keep their zeros until the second pass.
                 If sLevel = "1" Then
-                    sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & sNKode & "',NILAI1='" & CStr(BLN0) & "',BLN1='" & CStr(BLN1) & "',BLN2='" & CStr(BLN2) & "',BLN3='" & CStr(BLN3) & "',BLN4='" & CStr(BLN4) & "',BLN5='" & CStr(BLN5) & "',BLN6='" & CStr(BLN6) & "',BLN7='" & CStr(BLN7) & "',BLN8='" & CStr(BLN8) & "',BLN9='" & CStr(BLN9) & "',BLN10='" & CStr(BLN10) & "',BLN11='" & CStr(BLN11) & "',BLN12='" & CStr(BLN12) & "',"
+                    sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & sNKode & "',NILAI1='" & BLN0.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN1='" & BLN1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN2='" & BLN2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN3='" & BLN3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN4='" & BLN4.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN5='" & BLN5.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN6='" & BLN6.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN7='" & BLN7.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN8='" & BLN8.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN9='" & BLN9.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN10='" & BLN10.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN11='" & BLN11.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN12='" & BLN12.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',"
                     ' MySQL applies single-table UPDATE assignments left to right, so THN adds up
                     ' the NILAI1 and BLN values set earlier in this same statement, not the zeros
                     ' from the insert.
@@ -234,11 +234,11 @@ Partial Public Class frmLapGLNeracaSaldo
 
                     ' The row is found by UID and the URUT1/URUT2 pair alone. Any other row of
                     ' this user sharing that pair is overwritten too.
-                    ExecuteSQL("UPDATE LNERACASALDO_GL SET NILAI1='" & CStr(NILAI1) & _
-                    "',BLN1='" & CStr(TBLN1) & "',BLN2='" & CStr(TBLN2) & "',BLN3='" & CStr(TBLN3) & "',BLN4='" & CStr(TBLN4) & _
-                    "',BLN5='" & CStr(TBLN5) & "',BLN6='" & CStr(TBLN6) & "',BLN7='" & CStr(TBLN7) & "',BLN8='" & CStr(TBLN8) & _
-                    "',BLN9='" & CStr(TBLN9) & "',BLN10='" & CStr(TBLN10) & "',BLN11='" & CStr(TBLN11) & "',BLN12='" & CStr(TBLN12) & _
-                    "',THN='" & CStr(THN) & "' WHERE UID='" & sUid & "' AND URUT1='" & CStr(Ur) & "' AND URUT2='" & CStr(Ur2) & "'")
+                    ExecuteSQL("UPDATE LNERACASALDO_GL SET NILAI1='" & NILAI1.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                    "',BLN1='" & TBLN1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN2='" & TBLN2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN3='" & TBLN3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN4='" & TBLN4.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                    "',BLN5='" & TBLN5.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN6='" & TBLN6.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN7='" & TBLN7.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN8='" & TBLN8.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                    "',BLN9='" & TBLN9.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN10='" & TBLN10.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN11='" & TBLN11.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',BLN12='" & TBLN12.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                    "',THN='" & THN.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUid & "' AND URUT1='" & CStr(Ur) & "' AND URUT2='" & CStr(Ur2) & "'")
 
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
