@@ -74,7 +74,7 @@ Partial Public Class frmLapGLNeracaSaldo
                         ' of the prior year.
                         dNilaiBerjalan1 = HitungPersediaanAwal(dTglAwal.AddDays(-1).ToString("yyyy/MM/dd"))
                         If sTIPE = "1" Then
-                            sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sKetSql & "',NILAI1='" & dNilaiBerjalan1 & "',NILAI2='" & dNilaiBerjalan2 & "',NILAI3='" & dNilaiBerjalan3 & "' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sKodeSql & "' "
+                            sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sKetSql & "',NILAI1='" & dNilaiBerjalan1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dNilaiBerjalan2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dNilaiBerjalan3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sKodeSql & "' "
                             ExecuteSQL(sSQL)
                         End If
                         frmProgress.PB.PerformStep()
@@ -86,7 +86,7 @@ Partial Public Class frmLapGLNeracaSaldo
                         ' IFNULL gives 0 when there are none.
                         dNilaiBerjalan1 = CDbl(GetFieldValue("QRY_FBELIDETIL", "YEAR(TGL)='" & sTahun & "' AND MONTH(TGL)=" & CStr(cboBulan.SelectedIndex + 1), "IFNULL(SUM(TOTAL),0)", ""))
                         If sTIPE = "1" Then
-                            sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sKetSql & "',NILAI1='" & dNilaiBerjalan1 & "',NILAI2='" & dNilaiBerjalan2 & "',NILAI3='" & dNilaiBerjalan3 & "' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sKodeSql & "' "
+                            sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sKetSql & "',NILAI1='" & dNilaiBerjalan1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dNilaiBerjalan2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dNilaiBerjalan3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sKodeSql & "' "
                             ExecuteSQL(sSQL)
                         End If
                         frmProgress.PB.PerformStep()
@@ -100,7 +100,7 @@ Partial Public Class frmLapGLNeracaSaldo
                         If sTIPE = "1" Then
                             ' The closing value is stored negated. The TOTAL sums that include
                             ' this row therefore subtract it rather than add it.
-                            sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sKetSql & "',NILAI1='" & dNilaiBerjalan1 * -1 & "',NILAI2='" & dNilaiBerjalan2 & "',NILAI3='" & dNilaiBerjalan3 & "' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sKodeSql & "' "
+                            sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sKetSql & "',NILAI1='" & (dNilaiBerjalan1 * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dNilaiBerjalan2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dNilaiBerjalan3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sKodeSql & "' "
                             ExecuteSQL(sSQL)
                         End If
                         frmProgress.PB.PerformStep()
@@ -184,7 +184,7 @@ Partial Public Class frmLapGLNeracaSaldo
                         ' Rows that are not TIPE=1 are never written here. They keep the zeros
                         ' from the initial insert until the totals pass.
                         If sTIPE = "1" Then
-                            sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sKetSql & "',NILAI1='" & dNilaiBerjalan1 & "',NILAI2='" & dNilaiBerjalan2 & "',NILAI3='" & dNilaiBerjalan3 & "' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sKodeSql & "' "
+                            sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sKetSql & "',NILAI1='" & dNilaiBerjalan1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dNilaiBerjalan2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dNilaiBerjalan3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sKodeSql & "' "
                             ExecuteSQL(sSQL)
                         End If
                         frmProgress.PB.PerformStep()
@@ -221,7 +221,7 @@ Partial Public Class frmLapGLNeracaSaldo
                     Dim SumTot3 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUID & "' AND TIPE=1 AND LEVEL" & CStr(iLevelTotal) & " BETWEEN '" & sLevelDari & "' AND '" & sLevelSmp & "'", "SUM(IFNULL(NILAI3,0))", "")
                     ' The TOTAL row is found by its URUT1/URUT2 pair. If that pair is not unique
                     ' for this UID, every matching row gets the same sums.
-                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SumTot1 & "',NILAI2='" & SumTot2 & "',NILAI3='" & SumTot3 & "' WHERE UID='" & sUID & "' AND URUT1='" & iUrut1 & "' AND URUT2='" & iUrut2 & "'")
+                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SumTot1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & SumTot2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & SumTot3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND URUT1='" & iUrut1 & "' AND URUT2='" & iUrut2 & "'")
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
                     frmProgress.lblInfo.Text = sTotNo
@@ -244,15 +244,15 @@ Partial Public Class frmLapGLNeracaSaldo
             Dim Lab_Lama_Pjk As Double = Lab_Lama_BO + dTot_PBD
             Dim dTot_PJK As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUID & "' AND NPERKIRAAN='TOTAL PAJAK'", "IFNULL(NILAI1,0)", "")
             Dim Lab_Berjalan As Double = Lab_Lama_Pjk - dTot_PJK
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & Lab_Harga_Pj & "' WHERE UID='" & sUID & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & Lab_Lama_BO & "' WHERE UID='" & sUID & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & Lab_Lama_Pjk & "' WHERE UID='" & sUID & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & Lab_Berjalan & "' WHERE UID='" & sUID & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & Lab_Harga_Pj.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & Lab_Lama_BO.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & Lab_Lama_Pjk.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & Lab_Berjalan.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUID & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
 
             Dim sPerkiraanLabaSql As String = MySqlHelper.EscapeString(sPerkiraanLaba)
             ' This only updates an existing row. If LNERACASALDO_GL has no row for this UID and
             ' the LR_BERJALAN account, nothing is written.
-            sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(GetFieldValue("MPERKIRAAN", "KODE='" & sPerkiraanLabaSql & "'", "KET", "").ToString) & "',NILAI1='" & Lab_Berjalan & "',NILAI2='0',NILAI3='0' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sPerkiraanLabaSql & "' "
+            sSQL = "UPDATE LNERACASALDO_GL SET NPERKIRAAN='" & MySqlHelper.EscapeString(GetFieldValue("MPERKIRAAN", "KODE='" & sPerkiraanLabaSql & "'", "KET", "").ToString) & "',NILAI1='" & Lab_Berjalan.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='0',NILAI3='0' WHERE UID='" & sUID & "' AND PERKIRAAN='" & sPerkiraanLabaSql & "' "
             ExecuteSQL(sSQL)
         Catch ex As Exception
             ' Any error stops the remaining steps and only shows the message. Rows already written
