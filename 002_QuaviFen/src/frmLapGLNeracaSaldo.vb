@@ -25,6 +25,7 @@ Partial Public Class frmLapGLNeracaSaldo
             Exit Sub
         End If
         Dim sWhereBase As String = ""
+        Dim sWhereUid As String = "UID='" & Replace(sUserName, "'", "''") & "'"
         ' The report rows are filtered to the current user's rows in the trial balance table.
         ' Single quotes are doubled so the name stays inside the SQL string literal.
         sWhereBase = "[UID]='" & Replace(sUserName, "'", "''") & "' "
@@ -46,11 +47,11 @@ Partial Public Class frmLapGLNeracaSaldo
         ' rounded figures are therefore in thousands, e.g. 1234567 becomes 1234.567 and then
         ' 1234.57.
         If CheckEdit1.Checked Then
-            CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET NILAI1=NILAI1/1000,NILAI2=NILAI2/1000,NILAI3=NILAI3/1000")
+            CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET NILAI1=NILAI1/1000,NILAI2=NILAI2/1000,NILAI3=NILAI3/1000 WHERE " & sWhereUid)
         End If
 
         If cboCetakPenuh.SelectedIndex = 1 Then
-            CELLULAR.sSQL = "SELECT PERKIRAAN,IFNULL(LEVEL1,'') AS LEVEL1,IFNULL(LEVEL2,'') AS LEVEL2,IFNULL(LEVEL3,'') AS LEVEL3,IFNULL(LEVEL4,'') AS LEVEL4,IFNULL(LEVEL5,'') AS LEVEL5,IFNULL(LEVEL6,'') AS LEVEL6 FROM LNERACASALDO_GL WHERE TIPE=1 " & IIf(RadioGroup1.SelectedIndex = 0, "AND (NILAI1<>0 OR NILAI2<>0 OR NILAI3<>0)", "AND THN<>0")
+            CELLULAR.sSQL = "SELECT PERKIRAAN,IFNULL(LEVEL1,'') AS LEVEL1,IFNULL(LEVEL2,'') AS LEVEL2,IFNULL(LEVEL3,'') AS LEVEL3,IFNULL(LEVEL4,'') AS LEVEL4,IFNULL(LEVEL5,'') AS LEVEL5,IFNULL(LEVEL6,'') AS LEVEL6 FROM LNERACASALDO_GL WHERE " & sWhereUid & " AND TIPE=1 " & IIf(RadioGroup1.SelectedIndex = 0, "AND (NILAI1<>0 OR NILAI2<>0 OR NILAI3<>0)", "AND THN<>0")
             Dim MyData As New DataSet
             MyData = CELLULAR.GetDataSet("LNERACASALDO_GL", CELLULAR.sSQL)
             If MyData.Tables("LNERACASALDO_GL").Rows.Count > 0 Then
@@ -65,23 +66,23 @@ Partial Public Class frmLapGLNeracaSaldo
 
                     ' Marks every ancestor account of this row as shown, so the parent headings
                     ' print above the detail line.
-                    CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='Y' WHERE PERKIRAAN IN ('" & Replace(sLevel1, "'", "''") & "','" & Replace(sLevel2, "'", "''") & "','" & Replace(sLevel3, "'", "''") & "','" & Replace(sLevel4, "'", "''") & "','" & Replace(sLevel5, "'", "''") & "','" & Replace(sLevel6, "'", "''") & "')")
+                    CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='Y' WHERE " & sWhereUid & " AND PERKIRAAN IN ('" & Replace(sLevel1, "'", "''") & "','" & Replace(sLevel2, "'", "''") & "','" & Replace(sLevel3, "'", "''") & "','" & Replace(sLevel4, "'", "''") & "','" & Replace(sLevel5, "'", "''") & "','" & Replace(sLevel6, "'", "''") & "')")
                 Next
                 ' Marks the rows themselves as shown. This uses the same value test as the query
                 ' above.
-                CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='Y' WHERE " & IIf(RadioGroup1.SelectedIndex = 0, "NILAI1<>0 OR NILAI2<>0 OR NILAI3<>0", "THN<>0"))
+                CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='Y' WHERE " & sWhereUid & " AND " & IIf(RadioGroup1.SelectedIndex = 0, "(NILAI1<>0 OR NILAI2<>0 OR NILAI3<>0)", "THN<>0"))
             End If
         End If
         ' Separator and balance rows are always shown, whatever their values.
-        CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='Y' WHERE PERKIRAAN='SEPARATOR'")
-        CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='Y' WHERE NPERKIRAAN='BALANCE'")
+        CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='Y' WHERE " & sWhereUid & " AND PERKIRAAN='SEPARATOR'")
+        CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='Y' WHERE " & sWhereUid & " AND NPERKIRAAN='BALANCE'")
 
-        CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET NILAI1=ROUND(NILAI1,2)")
+        CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET NILAI1=ROUND(NILAI1,2) WHERE " & sWhereUid)
 
         ' Runs after all the TAMPIL='Y' updates and after rounding, so it overrides them. Detail
         ' rows (TIPE=1) whose rounded current value is zero are hidden, e.g. 0.004 becomes 0 and
         ' the row is hidden.
-        CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='N' WHERE NILAI1=0 AND TIPE=1")
+        CELLULAR.ExecuteSQL("UPDATE LNERACASALDO_GL SET TAMPIL='N' WHERE " & sWhereUid & " AND NILAI1=0 AND TIPE=1")
 
 
         Dim sParam() As String = {"NamaPerusahaan", "RangeTgl", "sTAHUN", "BLN_INI", "THN_LALU", "THN_INI", "lblDalamRibuan", "sAWAL"}
