@@ -353,6 +353,29 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub YearlyTrialBalanceCreditsThePayableOfAServiceReturnReceipt()
+        CELLULAR.ExecuteSQL("INSERT INTO MSUPPLIER (KODE,CABANG,NAMA,AC_HUTANG) VALUES ('RS9','00','CV RETUR REPORT','21010000')")
+        CELLULAR.ExecuteSQL("UPDATE MKLPBARANG SET AC_TERIMARETUR='67010000' WHERE KODE='RHP'")
+        CELLULAR.ExecuteSQL("INSERT INTO TTERIMARETUR2A (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,REF,NETTO) VALUES ('RTR-001','00','2019-03-10','2019-03-10','RS9','',1150000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TTERIMARETUR2B (NO_FAKTUR,KLP,KODE,QTY,HARGA,TOTAL) VALUES ('RTR-001','RHP','RH001',1,1150000,1150000)")
+        CELLULAR.ExecuteSQL("INSERT INTO MFORMNERACA (KODE,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,SALDO_NORMAL,URUT1,URUT2,TOTAL_GROUP) VALUES ('21010000','HUTANG RETUR','1','2','20000000','21010000','1',2,1,'N'),('67010000','TERIMA RETUR SERVICE','1','2','60000000','67010000','0',3,1,'N')")
+        Try
+            Dim y = Reports.Open(Of frmLapGLNeracaSaldo)("BarButtonItem206")
+            y.RadioGroup1.SelectedIndex = 1
+            y.cboTahun.SelectedIndex = y.cboTahun.Properties.Items.IndexOf(y.cboTahun.Properties.Items.GetItem(2019))
+            Dim s = Reports.Preview(y.SimpleButton1)
+            Assert.That(Reports.LineOf(s, "21010000"), [Does].Contain("-1,150"), "the payable is credited, in thousands")
+            Assert.That(Reports.LineOf(s, "67010000"), [Does].Contain("1,150").And.Not.Contain("-1,150"), "the return-receipt cost is debited")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM MFORMNERACA WHERE KODE IN ('21010000','67010000')")
+            CELLULAR.ExecuteSQL("DELETE FROM TTERIMARETUR2B WHERE NO_FAKTUR='RTR-001'")
+            CELLULAR.ExecuteSQL("DELETE FROM TTERIMARETUR2A WHERE NO_FAKTUR='RTR-001'")
+            CELLULAR.ExecuteSQL("UPDATE MKLPBARANG SET AC_TERIMARETUR='' WHERE KODE='RHP'")
+            CELLULAR.ExecuteSQL("DELETE FROM MSUPPLIER WHERE KODE='RS9'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub TransactionProfitReportGivesTheProfitOfEachSale()
         Dim f = Reports.Open(Of frmLapTRLabaRugi)("BarButtonItem203")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RJ-001"), [Does].Contain("2,050,000").And.Contain("540,000"))
