@@ -87,7 +87,7 @@ Partial Public Class frmLapHutangDagangDetil
             ' One output row per payment line. A document with no payment still gets one row, with
             ' an empty voucher and zero BAYAR.
             sSQL = sSQL & "LEFT JOIN "
-            sSQL = sSQL & "TPEMBAYARANB TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
+            sSQL = sSQL & "(SELECT * FROM TPEMBAYARANB WHERE DATE(TGL_A)<='" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "') TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
 
             ExecuteSQL(sSQL)
 
@@ -134,7 +134,7 @@ Partial Public Class frmLapHutangDagangDetil
                 sSQL = sSQL & "FROM LTEMPHUTANGD TA " & vbCrLf
 
                 sSQL = sSQL & "LEFT JOIN "
-                sSQL = sSQL & "TNOTADEBETB TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
+                sSQL = sSQL & "(SELECT * FROM TNOTADEBETB WHERE DATE(TGL_A)<='" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "') TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
@@ -286,7 +286,7 @@ Partial Public Class frmLapHutangDagangDetil
                 sSQL = sSQL & "FROM LTEMPHUTANGD TA " & vbCrLf
 
                 sSQL = sSQL & "LEFT JOIN "
-                sSQL = sSQL & "TNOTADEBETB TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
+                sSQL = sSQL & "(SELECT * FROM TNOTADEBETB WHERE DATE(TGL_A) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "') TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
