@@ -148,7 +148,7 @@ Partial Public Class frmLapHutangDagang
             End If
 
             If txtRef.Text <> "" Then
-                sSQL += "AND T4.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                sSQL += "AND T4.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
             End If
 
             'ADA CABANG
@@ -199,20 +199,20 @@ Partial Public Class frmLapHutangDagang
                     If sBukti <> dsTemp.Tables("LHUTANGDAGANG").Rows(i)("BUKTI").ToString Then
                         dKredit = 0
                         dKredit = CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("AWAL")) + CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DEBET")) - CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("KREDIT")) - CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DISC"))
-                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("AWAL")) & ","
-                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DEBET")) & ","
-                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("KREDIT")) & ","
-                        sSQL += "" & dKredit & ",'" & MySqlHelper.EscapeString(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("SORT1").ToString) & "','','',"
-                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DISC")) & ""
+                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("AWAL")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL += "" & dKredit.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("SORT1").ToString) & "','','',"
+                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         sSQL += ")"
                     Else
                         dKredit = dKredit - CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("KREDIT")) - CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DISC"))
                         ' Repeat rows of the same invoice store AWAL and DEBET as 0, and their own
                         ' DEBET is not added to the running balance.
                         sSQL += "0,0,"
-                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("KREDIT")) & ","
-                        sSQL += "" & dKredit & ",'" & MySqlHelper.EscapeString(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("SORT1").ToString) & "','','',"
-                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DISC")) & ""
+                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL += "" & dKredit.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("SORT1").ToString) & "','','',"
+                        sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         sSQL += ")"
                     End If
                     ExecuteSQL(sSQL)
@@ -221,6 +221,7 @@ Partial Public Class frmLapHutangDagang
             End If
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
