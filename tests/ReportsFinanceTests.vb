@@ -59,6 +59,32 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub PayablesReportKeepsTheReferencesFromTheOneTyped()
+        Dim f = Reports.Open(Of frmLapHutangDagang)("BarButtonItem24")
+        App.TypeInto(f.txtRef, "SJ-7")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RB-001"), [Does].Contain("2,100,000"), "RB-001 is SJ-77")
+    End Sub
+
+    <Test>
+    Public Sub PayablesDetailOpeningBalanceKeepsAnInvoicePaidAfterThePeriod()
+        CELLULAR.ExecuteSQL("INSERT INTO TBELIA (NO_FAKTUR,CABANG,TGL,TGL2,TERM,JTGL,SUPP,REF,NETTO,USER_NAME) VALUES ('RB-008','00','2019-03-06','2019-03-06',0,'2019-03-06','RS1','SJ-78',200000,'ADMIN')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPEMBAYARANA (VOUCHER,CABANG,TGL,TIPE_BAYAR,REF,USER_NAME) VALUES ('RPB-008','00','2019-05-07','RK','BY-8','ADMIN')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPEMBAYARANB (RECNUM,VOUCHER,NO_FAKTUR,SUPP,TGL,TIPE_BAYAR,BAYAR,TOTAL,SALDO) VALUES (9008,'RPB-008','RB-008','RS1','2019-05-07','RK',200000,200000,200000)")
+        Try
+            Dim f = Reports.Open(Of frmLapHutangDagangDetil)("BarButtonItem69")
+            f.cboBatasan.SelectedIndex = 1
+            f.dtTgl_d.DateTime = New Date(2019, 4, 1)
+            f.dtTgl_s.DateTime = New Date(2019, 4, 30)
+            Dim s = Reports.Preview(f.SimpleButton1)
+            Assert.That(s, [Does].Contain("RB-008").And.Not.Contain("RPB-008"), "still open on 30 April; paid on 7 May")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TPEMBAYARANB WHERE VOUCHER='RPB-008'")
+            CELLULAR.ExecuteSQL("DELETE FROM TPEMBAYARANA WHERE VOUCHER='RPB-008'")
+            CELLULAR.ExecuteSQL("DELETE FROM TBELIA WHERE NO_FAKTUR='RB-008'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ReceivablesDetailListsTheReceiptsOfEachInvoice()
         Dim f = Reports.Open(Of frmLapPiutangDagangDetil)("BarButtonItem72")
         Dim s = Reports.Preview(f.SimpleButton1)
