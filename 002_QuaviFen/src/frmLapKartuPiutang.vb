@@ -39,9 +39,9 @@ Public Class frmLapKartuPiutang
                 sSQL = sSQL & "'',"
                 sSQL = sSQL & "'',"
                 sSQL = sSQL & "'AWAL',"
-                sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(0).Item("DEBET")) & ","
-                sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(0).Item("KREDIT")) & ","
-                sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(0).Item("SALDO")) & ")"
+                sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(0).Item("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(0).Item("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sSQL = sSQL & CDbl(ds.Tables("LKARTUPIUTANG").Rows(0).Item("SALDO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
