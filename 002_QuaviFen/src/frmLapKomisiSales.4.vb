@@ -746,9 +746,9 @@ Partial Public Class frmLapKomisiSales
                         ' becomes 0.1. With LABA_RUGI 300,000 and TOTAL_POIN 6,000, KOMISI is
                         ' (300,000 - 6,000) * 0.1 = 29,400. A negative LABA_RUGI gives a negative
                         ' KOMISI.
-                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=(LABA_RUGI-TOTAL_POIN)*" & CDec(CDec(txtKomisi.Value) / 100) & " "
+                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=(LABA_RUGI-TOTAL_POIN)*" & CDec(CDec(txtKomisi.Value) / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     Else
-                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=LABA_RUGI*" & CDec(CDec(txtKomisi.Value) / 100) & " "
+                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=LABA_RUGI*" & CDec(CDec(txtKomisi.Value) / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     End If
                     CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 Case 1
@@ -756,9 +756,9 @@ Partial Public Class frmLapKomisiSales
                         ' Per-unit mode: txtKomisi is an amount per unit, and points are
                         ' subtracted once per row. With QTY 3, an amount of 5,000 and TOTAL_POIN
                         ' 6,000, KOMISI is 15,000 - 6,000 = 9,000.
-                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=(QTY*" & txtKomisi.Value & ")-TOTAL_POIN "
+                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=(QTY*" & txtKomisi.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")-TOTAL_POIN "
                     Else
-                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=QTY*" & txtKomisi.Value & " "
+                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=QTY*" & txtKomisi.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     End If
                     CELLULAR.ExecuteSQL(CELLULAR.sSQL)
             End Select
