@@ -152,6 +152,9 @@ Public Class ReportsTradeTests
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("SAMSUNG A10"))
         Assert.That(Reports.LineOf(s, "Grand Total"), [Does].EndWith(" 3"))
+        Dim g = Reports.Open(Of frmLapBonusPenjualan)("BarButtonItem138")
+        App.TypeInto(g.txtRef, "PO-9")
+        Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("RJ-001"), "a start ref alone")
     End Sub
 
     <Test>
