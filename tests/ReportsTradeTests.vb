@@ -322,6 +322,22 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub StockCardOpensLessTheSalesOfTheSecondTill()
+        CELLULAR.ExecuteSQL("INSERT INTO TPOS2A (INV,TGL,STATUS) VALUES ('RPT-001','2019-03-29 10:00:00','BAYAR')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPOS2B (INV,KLP,KODE,NAMA,GD,QTY,SATUAN,INPOS_BARANG) VALUES ('RPT-001','RAC','R0001','CASING A10','R1',1,'PCS','20190329000001')")
+        Try
+            Dim f = Reports.Open(Of frmLapKartuStock)("L3")
+            f.dtTgl_d.DateTime = New Date(2019, 4, 1) : f.dtTgl_s.DateTime = New Date(2019, 4, 30)
+            App.TypeInto(f.txtKlpBarang, "RAC")
+            App.TypeInto(f.txtKodeBarang, "R0001")
+            Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "Saldo awal"), [Does].EndWith(" 3"), "four at the end of March, less one sold on 29 March")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TPOS2B WHERE INV='RPT-001'")
+            CELLULAR.ExecuteSQL("DELETE FROM TPOS2A WHERE INV='RPT-001'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ItemHistoryListsTheDocumentsOfAnItem()
         Dim f = Reports.Open(Of frmLapHistorisBarang)("L4")
         App.TypeInto(f.txtKlpBarang, "RAC")
