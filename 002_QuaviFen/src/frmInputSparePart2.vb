@@ -294,7 +294,7 @@ Public Class frmInputSparePart2
                 ' MySQL applies single-table UPDATE assignments left to right, so TOTAL already
                 ' uses the new TOTAL_SP. With a spare-part sum of 37,500.00 and NILAI_RETUR of
                 ' 10,000.00, TOTAL becomes 47,500.00.
-                sSQL = "UPDATE " & frmInputSparePart.txtTable.Text & "B SET TOTAL_SP=" & CDbl(DS.Tables("HARGA").Rows(0)("HARGA")) & "," &
+                sSQL = "UPDATE " & frmInputSparePart.txtTable.Text & "B SET TOTAL_SP=" & CDbl(DS.Tables("HARGA").Rows(0)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
                         "TOTAL=TOTAL_SP+NILAI_RETUR " &
                         "WHERE NO_FAKTUR='" & SqlText(frmInputSparePart.txtFaktur.Text) & "' AND RECNUM='" & SqlText(frmInputSparePart.txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
