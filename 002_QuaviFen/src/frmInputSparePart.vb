@@ -13,7 +13,7 @@ Public Class frmInputSparePart
             ' MySQL applies SET assignments left to right, so TOTAL adds the new TOTAL_SP. For
             ' example, parts 150,000 and NILAI_RETUR 1,000,000 give TOTAL 1,150,000. Swapping the
             ' two assignments would use the old TOTAL_SP.
-            CELLULAR.sSQL = "UPDATE " & txtTable.Text & "B SET TOTAL_SP=" & CDbl(rs.Tables("HARGA").Rows(0).Item("HARGA")) & ",TOTAL=TOTAL_SP+NILAI_RETUR WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
+            CELLULAR.sSQL = "UPDATE " & txtTable.Text & "B SET TOTAL_SP=" & CDbl(rs.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=TOTAL_SP+NILAI_RETUR WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
         Else
             CELLULAR.sSQL = "UPDATE " & txtTable.Text & "B SET TOTAL_SP=0,TOTAL=NILAI_RETUR WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
@@ -112,7 +112,7 @@ Public Class frmInputSparePart
         Dim rs As New DataSet
         rs = CELLULAR.GetDataSet("HARGA", CELLULAR.sSQL)
         If rs.Tables("HARGA").Rows.Count > 0 Then
-            CELLULAR.sSQL = "UPDATE " & txtTable.Text & "B SET TOTAL_SP=" & CDbl(rs.Tables("HARGA").Rows(0).Item("HARGA")) & ",TOTAL=TOTAL_SP+NILAI_RETUR WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
+            CELLULAR.sSQL = "UPDATE " & txtTable.Text & "B SET TOTAL_SP=" & CDbl(rs.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=TOTAL_SP+NILAI_RETUR WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
         Else
             CELLULAR.sSQL = "UPDATE " & txtTable.Text & "B SET TOTAL_SP=0,TOTAL=NILAI_RETUR WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
