@@ -220,13 +220,13 @@ Public Class frmKembaliServiceInput
                         sSQL = sSQL & "VALUES ('" & EscapeSql(txtSNGanti.Text) & "','" & EscapeSql(txtKLP.Text) & "','" & EscapeSql(txtKODE.Text) & "','" & EscapeSql(txtTipeBarang.Text) & "','K','" & EscapeSql(sInPos2) & "','S6B','Service Kembali - Swap','" & EscapeSql(frmKembaliService.txtFaktur.Text) & "',"
                         sSQL = sSQL & "'','" & frmKembaliService.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                         sSQL = sSQL & "'" & EscapeSql(frmKembaliService.txtSupp.Text) & "','" & EscapeSql(frmKembaliService.txtNamaSupp.Text) & "','" & EscapeSql(txtKeGD.Text) & "','" & EscapeSql(txtNamaKeGD.Text) & "',"
-                        sSQL = sSQL & "'',''," & txtNilaiHPP.Value & ",'" & EscapeSql(frmKembaliService.txtKet.Text) & "','Y',3)"
+                        sSQL = sSQL & "'',''," & txtNilaiHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSql(frmKembaliService.txtKet.Text) & "','Y',3)"
                         If bExecuteSQL(sSQL, True, False) = False Then bSuccess = False
                     Else
                         'Ubah Status_Service Penganti menjadi K & Lokasi = 3
                         sSQL = "UPDATE STATUS_SERVICE SET MK='K',INPOS='" & EscapeSql(sInPos2) & "',JFORM='S6B',NFORM='Service Kembali - Swap',BUKTI='" & EscapeSql(frmKembaliService.txtFaktur.Text) & "',REF='" & EscapeSql(frmKembaliService.txtRef.Text) & "',"
                         sSQL = sSQL & "TGL='" & frmKembaliService.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmKembaliService.txtSupp.Text) & "',NRELASI='" & EscapeSql(frmKembaliService.txtNamaSupp.Text) & "',"
-                        sSQL = sSQL & "HARGA=" & txtNilaiHPP.Value & ",KET='" & EscapeSql(frmKembaliService.txtKet.Text) & "',GD='" & EscapeSql(txtKeGD.Text) & "',MILIK='Y',LOKASI=3 WHERE SN='" & EscapeSql(txtSNGanti.Text) & "'"
+                        sSQL = sSQL & "HARGA=" & txtNilaiHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSql(frmKembaliService.txtKet.Text) & "',GD='" & EscapeSql(txtKeGD.Text) & "',MILIK='Y',LOKASI=3 WHERE SN='" & EscapeSql(txtSNGanti.Text) & "'"
                         If bExecuteSQL(sSQL, True, False) = False Then bSuccess = False
                     End If
 
@@ -244,13 +244,13 @@ Public Class frmKembaliServiceInput
                         sSQL = sSQL & "VALUES ('" & EscapeSql(txtSNGanti.Text) & "','" & EscapeSql(txtKLP.Text) & "','" & EscapeSql(txtKODE.Text) & "','M','" & EscapeSql(sInPos2) & "','S6B','Service Kembali - Swap','" & EscapeSql(frmKembaliService.txtFaktur.Text) & "',"
                         sSQL = sSQL & "'','" & frmKembaliService.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                         sSQL = sSQL & "'" & EscapeSql(frmKembaliService.txtSupp.Text) & "','" & EscapeSql(frmKembaliService.txtNamaSupp.Text) & "','" & EscapeSql(txtKeGD.Text) & "','" & EscapeSql(txtNamaKeGD.Text) & "',"
-                        sSQL = sSQL & "'',''," & txtNilaiHPP.Value & ",'" & EscapeSql(frmKembaliService.txtKet.Text) & "','N')"
+                        sSQL = sSQL & "'',''," & txtNilaiHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSql(frmKembaliService.txtKet.Text) & "','N')"
                         If bExecuteSQL(sSQL, True, False) = False Then bSuccess = False
                     Else
                         'Ubah Status_SN Pengganti-nya
                         sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & EscapeSql(sInPos) & "',JFORM='S6B',NFORM='Service Kembali - Swap',BUKTI='" & EscapeSql(frmKembaliService.txtFaktur.Text) & "',REF='',"
                         sSQL = sSQL & "TGL='" & frmKembaliService.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmKembaliService.txtSupp.Text) & "',NRELASI='" & EscapeSql(frmKembaliService.txtNamaSupp.Text) & "',GD='" & EscapeSql(txtKeGD.Text) & "',NGD='" & EscapeSql(txtNamaKeGD.Text) & "',"
-                        sSQL = sSQL & "GD2='',NGD2='',HARGA=" & txtNilaiHPP.Value & ",KET='" & EscapeSql(frmKembaliService.txtKet.Text) & "',KLP='" & EscapeSql(txtKLP.Text) & "',KODE='" & EscapeSql(txtKODE.Text) & "' WHERE SN='" & EscapeSql(txtSNGanti.Text) & "'"
+                        sSQL = sSQL & "GD2='',NGD2='',HARGA=" & txtNilaiHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSql(frmKembaliService.txtKet.Text) & "',KLP='" & EscapeSql(txtKLP.Text) & "',KODE='" & EscapeSql(txtKODE.Text) & "' WHERE SN='" & EscapeSql(txtSNGanti.Text) & "'"
                         If bExecuteSQL(sSQL, True, False) = False Then bSuccess = False
                     End If
 
@@ -280,13 +280,13 @@ Public Class frmKembaliServiceInput
                         sSQL = sSQL & "VALUES ('" & EscapeSql(txtSNGanti.Text) & "','" & EscapeSql(txtKLP.Text) & "','" & EscapeSql(txtKODE.Text) & "','" & EscapeSql(txtTipeBarang.Text) & "','M','" & EscapeSql(sInPos2) & "','S6B','Service Kembali - Swap','" & EscapeSql(frmKembaliService.txtFaktur.Text) & "',"
                         sSQL = sSQL & "'','" & frmKembaliService.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                         sSQL = sSQL & "'" & EscapeSql(frmKembaliService.txtSupp.Text) & "','" & EscapeSql(frmKembaliService.txtNamaSupp.Text) & "','" & EscapeSql(txtKeGD.Text) & "','" & EscapeSql(txtNamaKeGD.Text) & "',"
-                        sSQL = sSQL & "'',''," & txtNilaiHPP.Value & ",'" & EscapeSql(frmKembaliService.txtKet.Text) & "','N',3)"
+                        sSQL = sSQL & "'',''," & txtNilaiHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSql(frmKembaliService.txtKet.Text) & "','N',3)"
                         If bExecuteSQL(sSQL, True, False) = False Then bSuccess = False
                     Else
                         'Ubah Status_Service Penganti menjadi M & Lokasi = 3
                         sSQL = "UPDATE STATUS_SERVICE SET MK='M',INPOS='" & EscapeSql(sInPos2) & "',JFORM='S6B',NFORM='Service Kembali - Swap',BUKTI='" & EscapeSql(frmKembaliService.txtFaktur.Text) & "',REF='" & EscapeSql(frmKembaliService.txtRef.Text) & "',"
                         sSQL = sSQL & "TGL='" & frmKembaliService.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmKembaliService.txtSupp.Text) & "',NRELASI='" & EscapeSql(frmKembaliService.txtNamaSupp.Text) & "',"
-                        sSQL = sSQL & "HARGA=" & txtNilaiHPP.Value & ",KET='" & EscapeSql(frmKembaliService.txtKet.Text) & "',GD='" & EscapeSql(txtKeGD.Text) & "',MILIK='N',LOKASI=3 WHERE SN='" & EscapeSql(txtSNGanti.Text) & "'"
+                        sSQL = sSQL & "HARGA=" & txtNilaiHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSql(frmKembaliService.txtKet.Text) & "',GD='" & EscapeSql(txtKeGD.Text) & "',MILIK='N',LOKASI=3 WHERE SN='" & EscapeSql(txtSNGanti.Text) & "'"
                         If bExecuteSQL(sSQL, True, False) = False Then bSuccess = False
                     End If
 
