@@ -495,6 +495,7 @@ Public Class frmKirimService
         cmdNext.Enabled = False
 
         LockedControl(True)
+        txtToko.Enabled = True
         ' ClearForm runs before the defaults below, because it blanks the date, print count and
         ' number.
         ClearForm()
