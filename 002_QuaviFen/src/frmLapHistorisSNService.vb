@@ -34,8 +34,9 @@ Public Class frmLapHistorisSNService
             frmProgress.PB.Properties.PercentView = True
             frmProgress.PB.Properties.Minimum = 0
             frmProgress.Show()
+            sBarang = ""
             If ds.Tables("HISTORIS").Rows.Count > 0 Then
-                ' sBarang is assigned only when at least one row exists. The print button later
+                ' sBarang is named only when a row exists, and stays empty otherwise. The print button later
                 ' passes it to the report, so this method has to run before the report parameters
                 ' are built.
                 sBarang = GetNamaBarangService(txtSN.Text)
@@ -64,6 +65,7 @@ Public Class frmLapHistorisSNService
             End If
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -78,7 +80,7 @@ Public Class frmLapHistorisSNService
             MsgBox("Cari Serial Number dahulu..")
             txtSN.Focus()
         Else
-            If txtGD_d.Text = "" And txtGD_d.Text = "" Then
+            If txtGD_d.Text = "" And txtGD_s.Text = "" Then
                 namaGD = "Semua Gudang"
             ElseIf txtGD_d.Text = txtGD_s.Text Then
                 namaGD = "Gudang " & txtGD_d.Text & " [" & GetFieldValue("MGUDANG", "KODE='" & MySqlHelper.EscapeString(txtGD_d.Text) & "'", "NAMA", "").ToString & "]"
@@ -118,6 +120,7 @@ Public Class frmLapHistorisSNService
             daRetail.Fill(dtRetail)
             grdGrid.DataSource = dtRetail
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
