@@ -37,6 +37,7 @@ Public Class ServiceReportTests
     Public Sub ExternalServiceReports()
         Assert.That(ServiceTests.Preview("BarButtonItem117"), [Does].Contain("SVRP0002").And.Contain("Service Center").And.Contain("Pelanggan Service"))
         Assert.That(ServiceTests.Preview("BarButtonItem152"), [Does].Contain("SVRP0002").And.Contain("75,000"))
+        Assert.That(ServiceTests.Preview("BarButtonItem152", Sub(f) CType(f, frmLapKembaliExternal).txtKlpBarang.Text = "SVX"), [Does].Not.Contain("SVRP0002"), "an unknown group matches no group")
     End Sub
 
     <Test>
