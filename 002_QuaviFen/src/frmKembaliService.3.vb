@@ -403,6 +403,7 @@ Partial Public Class frmKembaliService
         cmdPrev.Enabled = False
         cmdNext.Enabled = False
         LockedControl(True)
+        txtToko.Enabled = True
         ClearForm()
 
         ' bEdit = False makes the backdating limit count from today.
