@@ -524,6 +524,7 @@ Public Class frmService
         Me.cmdNext.Enabled = False
 
         LockedControl(True)
+        Me.txtToko.Enabled = True
 
         ClearForm()
         Me.bEdit = False
