@@ -325,6 +325,7 @@ Partial Public Class frmPengembalianService
         cmdPrev.Enabled = False
         cmdNext.Enabled = False
         LockedControl(True)
+        txtToko.Enabled = True
         ClearForm()
         ' Marking the form as new makes DataIsValid count back-dating from today.
         bEdit = False
