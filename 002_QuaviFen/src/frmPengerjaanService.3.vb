@@ -342,6 +342,7 @@ Partial Public Class frmPengerjaanService
         setTombol(False)
         cmdUbah.Enabled = False : cmdHapus.Enabled = False : cmdCetak.Enabled = False : cmdPrev.Enabled = False : cmdNext.Enabled = False
         LockedControl(True)
+        txtToko.Enabled = True
         ClearForm()
         bEdit = False
         dtTgl.DateTime = Now
