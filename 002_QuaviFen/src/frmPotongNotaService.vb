@@ -319,6 +319,7 @@ Public Class frmPotongNotaService
 
         ClearForm()
         Me.bEdit = False
+        txtToko.Enabled = True
 
         ' The date is set before numbering because GetAutoNumber takes it.
         dtTgl.DateTime = Now
