@@ -55,9 +55,11 @@ Public Class frmLapGantiServicePelanggan
             sCriteria = sCriteria & " AND [KLP] = '" & CriteriaText(txtKlpBarang.Text) & "' AND [KODE] = '" & CriteriaText(txtKodeBarang.Text) & "' "
         Else
             ' A group alone expands to every group whose INISIAL starts with the chosen group's
-            ' INISIAL. Example: INISIAL EL matches the groups EL and ELA. If no rows come back, no
-            ' group clause is added.
-            If txtKlpBarang.Text <> "" Then
+            ' INISIAL. Example: INISIAL EL matches the groups EL and ELA. A code that is no group
+            ' matches only itself.
+            If txtKlpBarang.Text <> "" AndAlso Not CELLULAR.bValidFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'") Then
+                sCriteria = sCriteria & " AND [KLP] = '" & CriteriaText(txtKlpBarang.Text) & "' "
+            ElseIf txtKlpBarang.Text <> "" Then
                 Dim sInisial As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim oData As DataSet = New DataSet
                 oData = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sInisial) & "%'")
