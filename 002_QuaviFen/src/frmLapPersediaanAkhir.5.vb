@@ -109,7 +109,7 @@ Partial Public Class frmLapPersediaanAkhir
         ' This filter goes to the report rather than to SQL here, hence the bracketed column
         ' names. It drops zero-quantity lines and keeps only this user's rows.
         Dim sFilterTambahan As String = "[QTY]<>0 "
-        sFilterTambahan &= "AND [UID]='" & sUserName & "' "
+        sFilterTambahan &= "AND [UID]='" & Replace(sUserName, "'", "''") & "' "
 
         ' Index 1 limits the report to items whose purchase price is zero.
         If cboHargaNol.SelectedIndex = 1 Then
