@@ -110,7 +110,7 @@ Partial Public Class frmLapPersediaanAkhir2
         ' This is the report's filter expression with bracketed field names. QTY<>0 leaves out
         ' zero-stock rows, and UID keeps only the rows built for this user.
         Dim sWhere As String = "[QTY]<>0 "
-        sWhere = sWhere & "AND [UID]='" & sUserName & "' "
+        sWhere = sWhere & "AND [UID]='" & Replace(sUserName, "'", "''") & "' "
 
         If bMultiCabang = False Then
             If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then
