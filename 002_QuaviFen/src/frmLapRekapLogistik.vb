@@ -147,7 +147,7 @@ Public Class frmLapRekapLogistik
         ExecuteSQL(sSQL)
 
         ' The report reads only rows with this user's UID, the same UID written by the insert.
-        Dim sFilter As String = "[UID]='" & sUserName & "' "
+        Dim sFilter As String = "[UID]='" & Replace(sUserName, "'", "''") & "' "
         Dim stnama() As String = {"RangeTgl", "NamaPerusahaan"}
         ' The values pair by position with the names in stnama. The first is the date range and
         ' the second is the company name.
