@@ -134,7 +134,7 @@ Public Class frmLapStockBundle
         End If
 
         ' The report shows only this user's rows still marked 'M'.
-        Dim stCrit As String = "[UID]='" & sUserName & "' AND [MK]='M' "
+        Dim stCrit As String = "[UID]='" & Replace(sUserName, "'", "''") & "' AND [MK]='M' "
         Dim stField As String() = {"NamaPerusahaan", "sTGL"}
         Dim stValue As String() = {GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString, "Sampai Tanggal : " & dtTgl.DateTime.ToString("dd/MM/yyyy")}
         ShowReportRibbon(Application.StartupPath & "\Report\LBundle.repx", stCrit, stField, stValue, "Print Laporan Bundle", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1.0, eTipeKertas.HalfContinousForm, "", "", Nothing)
