@@ -194,7 +194,7 @@ Public Class frmLapTransferGudangMarkUP
         ' company name.
         Dim sValueParams() As String = {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
         'limit data per User ID
-        sFilter = "[UID]='" & sUserName & "' "
+        sFilter = "[UID]='" & Replace(sUserName, "'", "''") & "' "
         ' Index 1 ("2. Detail") selects LTransferGudangMarkUP2.repx, and any other choice selects
         ' the base file. The S/N argument is False only when "1. Tidak" is selected. The [UID]
         ' filter keeps the report to the rows this user just built.
