@@ -164,7 +164,7 @@ Partial Public Class frmLapPenjualan
             If chkKecuali.Checked = True Then
                 sWHERE += " AND REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbNewLine
             Else
-                sWHERE += " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' "
+                sWHERE += " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
             End If
         End If
 
