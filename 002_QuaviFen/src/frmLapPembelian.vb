@@ -154,8 +154,8 @@ LOMP3:
         End If
 
         If txtRef.Text <> ("") Then
-            ' txtRef_s is used as typed, even when it is empty.
-            sKriteria = sKriteria & " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' "
+            ' A start ref alone gives an exact match.
+            sKriteria = sKriteria & " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
         End If
 
         ' The chosen expression is stored as SORT1 for the report to group on. Index 0 gives every
