@@ -98,9 +98,9 @@ Public Class frmLapReturPembelian
         If cboHargaNol.SelectedIndex = 1 Then
             sSQL += " AND [HARGA] = 0 "
         End If
-        ' The reference range is applied only when the lower box is filled, and it always uses
-        ' both boxes as the bounds.
-        If txtRef.Text <> "" Then sSQL += " AND [REF] BETWEEN ('" & FilterStr(txtRef.Text) & "', '" & FilterStr(txtRef_s.Text) & "') "
+        ' The reference range is applied only when the lower box is filled; the lower box alone
+        ' gives an exact match.
+        If txtRef.Text <> "" Then sSQL += " AND [REF] BETWEEN ('" & FilterStr(txtRef.Text) & "', '" & FilterStr(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
         ' Serial-number data is created before the report opens so that the preview can read it.
         ' The same choice is passed below as the serial-number flag.
         If cboSN.SelectedIndex = 1 Then
@@ -175,7 +175,7 @@ Public Class frmLapReturPembelian
                 sSQL += " AND HARGA = 0 "
             End If
             If txtRef.Text <> "" Then
-                sSQL += " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' "
+                sSQL += " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
             End If
             Dim ds As DataSet
             ds = New DataSet
