@@ -106,10 +106,10 @@ Public Class frmLapReturPenjualan
         ' drop zero-price rows.
         If cboHargaNol.SelectedIndex = 1 Then SQLKriteria += " AND [HARGA] = 0 "
 
-        ' Only the start reference decides whether this filter applies. The end reference is used
-        ' as typed, even when it is empty.
+        ' Only the start reference decides whether this filter applies. A start reference alone
+        ' gives an exact match.
         If txtRef.Text <> "" Then
-            SQLKriteria += " AND [REF] BETWEEN ('" & FilterText(txtRef.Text) & "', '" & FilterText(txtRef_s.Text) & "') "
+            SQLKriteria += " AND [REF] BETWEEN ('" & FilterText(txtRef.Text) & "', '" & FilterText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
         End If
 
         ' Runs before the report is opened so the serial-number data exists when the report reads
@@ -186,7 +186,7 @@ Public Class frmLapReturPenjualan
             End If
 
             If txtRef.Text <> "" Then
-                SQLKriteria += " AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' "
+                SQLKriteria += " AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
             End If
 
             Dim ds1 As New DataSet
