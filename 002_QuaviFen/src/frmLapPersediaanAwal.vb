@@ -72,7 +72,7 @@ Public Class frmLapPersediaanAwal
         ' The reference range applies only when the first box is filled, and both bounds are
         ' inclusive.
         If txtRef.Text <> "" Then
-            sKondisi = sKondisi & " AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' "
+            sKondisi = sKondisi & " AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
         End If
 
         ' sTotal is a raw SQL expression copied into SORT1, and the report groups on that column.
