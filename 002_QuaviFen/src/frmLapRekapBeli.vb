@@ -214,7 +214,7 @@ NEXT_LINE01:
 
         ' The reference range is applied only when its lower bound is filled.
         If txtRef.Text <> "" Then
-            sSQL = sSQL & " AND A.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+            sSQL = sSQL & " AND A.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' " & vbCrLf
         End If
 
         ' The store filter applies only when the store feature is on.
