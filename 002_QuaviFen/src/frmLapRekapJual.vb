@@ -161,7 +161,7 @@ Partial Public Class frmLapRekapJual
             sSQL &= " AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
         End If
         If txtRef.Text <> "" Then
-            sSQL &= " AND A.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(txtRef_s.Text) & "' " & vbCrLf
+            sSQL &= " AND A.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' " & vbCrLf
         End If
         If bAdaToko = True And txtToko.Text <> "" Then
             sSQL &= "AND A.TOKO='" & EscapeSqlText(txtToko.Text) & "' " & vbCrLf
