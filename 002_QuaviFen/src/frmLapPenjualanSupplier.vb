@@ -150,7 +150,7 @@ Partial Public Class frmLapPenjualanSupplier
             If chkKecuali.Checked = True Then
                 sWhere = sWhere & " AND T1.REF NOT LIKE '%" & EscapeSql(txtRef.Text) & "%' " & vbCrLf
             Else
-                sWhere = sWhere & " AND T1.REF BETWEEN '" & EscapeSql(txtRef.Text) & "' AND '" & EscapeSql(txtRef_s.Text) & "' "
+                sWhere = sWhere & " AND T1.REF BETWEEN '" & EscapeSql(txtRef.Text) & "' AND '" & EscapeSql(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
             End If
         End If
         If txtKet.Text <> "" Then
