@@ -203,7 +203,7 @@ Partial Public Class frmLapRekapJualSupplier
         End If
 
         If txtRef.Text <> ("") Then
-            sSQL = sSQL & " AND A.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(txtRef_s.Text) & "' " & vbCrLf
+            sSQL = sSQL & " AND A.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' " & vbCrLf
         End If
 
         ' The store filter is used only when stores are enabled, matching the controls shown on
