@@ -162,9 +162,9 @@ Partial Public Class frmLapRekapReturBeli
 
         If txtGD.Text <> "" Then sSQL &= "AND B.GD='" & SqlText(txtGD.Text) & "' " & vbCrLf
 
-        ' The reference range applies only when its lower bound is filled, and the upper bound is
-        ' used as typed.
-        If txtRef.Text <> "" Then sSQL &= " AND A.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+        ' The reference range applies only when its lower bound is filled; the lower bound alone
+        ' gives an exact match.
+        If txtRef.Text <> "" Then sSQL &= " AND A.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' " & vbCrLf
 
         ' The store filter applies only when bAdaToko is set, matching the store fields that the
         ' Load handler shows.
