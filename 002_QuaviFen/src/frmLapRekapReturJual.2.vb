@@ -171,7 +171,7 @@ Partial Public Class frmLapRekapReturJual
         End If
         ' The reference range is applied only when its start box is filled.
         If txtRef.Text <> "" Then
-            sSQL += " AND A.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+            sSQL += " AND A.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' " & vbCrLf
         End If
         ' The branch filter is used only when branches are enabled.
         If bAdaToko = True And txtToko.Text <> "" Then
