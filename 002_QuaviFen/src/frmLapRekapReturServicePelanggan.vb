@@ -108,10 +108,10 @@ Partial Public Class frmLapRekapReturServicePelanggan
         If txtGD.Text <> "" Then
             sSQL = sSQL & "AND B.GD='" & SqlText(txtGD.Text) & "' " & vbCrLf
         End If
-        ' The reference filter applies only when the lower reference is filled. The upper value is
-        ' used exactly as typed.
+        ' The reference filter applies only when the lower reference is filled. The lower reference
+        ' alone gives an exact match.
         If txtRef.Text <> "" Then
-            sSQL = sSQL & " AND A.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+            sSQL = sSQL & " AND A.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' " & vbCrLf
         End If
         ' The branch filter is applied only when branches are enabled. This matches the Load
         ' handler, which shows the branch fields only in that case.
