@@ -160,10 +160,10 @@ Partial Public Class frmLapRekapReturServiceSupp
             sSQL = sSQL & "AND B.GD='" & EscapeSql(txtGD.Text) & "' " & vbCrLf
         End If
 
-        ' The reference range is applied only when its first box is filled. The second box is then
-        ' used as it is, even when blank.
+        ' The reference range is applied only when its first box is filled. The first box alone
+        ' gives an exact match.
         If txtRef.Text <> "" Then
-            sSQL = sSQL & " AND A.REF BETWEEN '" & EscapeSql(txtRef.Text) & "' AND '" & EscapeSql(txtRef_s.Text) & "' " & vbCrLf
+            sSQL = sSQL & " AND A.REF BETWEEN '" & EscapeSql(txtRef.Text) & "' AND '" & EscapeSql(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' " & vbCrLf
         End If
 
         ' The store filter applies only when stores are in use, which matches the controls shown
