@@ -111,9 +111,9 @@ Public Class frmLapReturServicePelanggan
         ' zero-price lines are not excluded.
         If cboHargaNol.SelectedIndex = 1 Then sWhere = sWhere & " AND [HARGA] = 0 "
 
-        ' The reference range is applied only when the lower field is filled, and the upper field
-        ' is used as it stands.
-        If txtRef.Text <> "" Then sWhere = sWhere & " AND [REF] BETWEEN ('" & CriteriaText(txtRef.Text) & "', '" & CriteriaText(txtRef_s.Text) & "') "
+        ' The reference range is applied only when the lower field is filled; the lower field
+        ' alone gives an exact match.
+        If txtRef.Text <> "" Then sWhere = sWhere & " AND [REF] BETWEEN ('" & CriteriaText(txtRef.Text) & "', '" & CriteriaText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
 
         ' Serial numbers are generated before the report opens so that they exist when the report
         ' reads its data. The same choice is passed on to ShowReportRibbon below.
@@ -196,7 +196,7 @@ Public Class frmLapReturServicePelanggan
             If txtGD.Text <> "" Then sWhere = sWhere & " AND GD = '" & SqlText(txtGD.Text) & "' "
             If cboHargaNol.SelectedIndex = 1 Then sWhere = sWhere & " AND HARGA = 0 "
 
-            If txtRef.Text <> "" Then sWhere = sWhere & " AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' "
+            If txtRef.Text <> "" Then sWhere = sWhere & " AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
 
             'Proses create 
             Dim dsE As New DataSet
