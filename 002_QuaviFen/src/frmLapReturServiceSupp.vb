@@ -119,9 +119,9 @@ Public Class frmLapReturServiceSupp
         End If
 
         ' The reference range is applied only when the first reference is filled; its upper bound
-        ' comes from txtRef_s.
+        ' comes from txtRef_s, or is the first reference when txtRef_s is empty.
         If txtRef.Text <> "" Then
-            myFilter = myFilter & " AND [REF] BETWEEN ('" & EscFilter(txtRef.Text) & "', '" & EscFilter(txtRef_s.Text) & "') "
+            myFilter = myFilter & " AND [REF] BETWEEN ('" & EscFilter(txtRef.Text) & "', '" & EscFilter(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
         End If
 
         ' Serial numbers are generated before the report is opened so that the preview reads the
@@ -209,7 +209,7 @@ Public Class frmLapReturServiceSupp
             End If
 
             If txtRef.Text <> "" Then
-                sFilter = sFilter & " AND REF BETWEEN '" & EscSql(txtRef.Text) & "' AND '" & EscSql(txtRef_s.Text) & "' "
+                sFilter = sFilter & " AND REF BETWEEN '" & EscSql(txtRef.Text) & "' AND '" & EscSql(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
             End If
 
             Dim BeliSet As DataSet = New DataSet()
