@@ -5,6 +5,7 @@ Partial Public Class frmLapPiutangDagang
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub NewSaldoAwal()
+        Dim sTbl As String = ""
         Try
             Dim sqlFilterFaktur As String = ""
             Dim sqlSortBy As String
@@ -26,7 +27,7 @@ Partial Public Class frmLapPiutangDagang
             If txtRef.Text = "" Then
                 sqlFilterFaktur += "AND REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & "ZZZ" & "'" & vbCrLf
             Else
-                sqlFilterFaktur += "AND REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(txtRef_s.Text) & "'" & vbCrLf
+                sqlFilterFaktur += "AND REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", EscapeSqlText(txtRef_s.Text)) & "'" & vbCrLf
             End If
             ' Customer name is the sort key when rgTotal has no index from 0 to 6. Each key is raw
             ' SQL on alias T1, so it only works inside the final SELECTs.
@@ -52,9 +53,9 @@ Partial Public Class frmLapPiutangDagang
             frmProgress2.Show()
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
-            ' The table name comes from the clock's minute and second. The "A" and "B" suffixes
-            ' below must match the tables TemporaryTable prepares for this name.
-            Dim sTbl As String = "TEMPTABLE_" & Now.ToString("mmss")
+            ' The table name carries a new GUID on each run, so runs do not share tables. The
+            ' "A" and "B" suffixes below must match the tables TemporaryTable prepares for this name.
+            sTbl = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             TemporaryTable(sTbl)
 
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Insert Temporary Table A"
@@ -141,7 +142,7 @@ Partial Public Class frmLapPiutangDagang
                 sSQL += "AND T1.NO_FAKTUR BETWEEN '" & EscapeSqlText(txtFaktur_d.Text) & "' AND '" & EscapeSqlText(txtFaktur_s.Text) & "'" & vbCrLf
             End If
             If txtRef.Text <> "" Then
-                sSQL += "AND T1.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(txtRef_s.Text) & "' " & vbCrLf
+                sSQL += "AND T1.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", EscapeSqlText(txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
 
@@ -184,7 +185,7 @@ Partial Public Class frmLapPiutangDagang
                 If txtRef.Text = "" Then
                     sSQL += "AND REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & "ZZZ" & "'" & vbCrLf
                 Else
-                    sSQL += "AND REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(txtRef_s.Text) & "'" & vbCrLf
+                    sSQL += "AND REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", EscapeSqlText(txtRef_s.Text)) & "'" & vbCrLf
                 End If
                 sSQL += ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE LEFT JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
                 ExecuteSQL(sSQL)
@@ -222,7 +223,7 @@ Partial Public Class frmLapPiutangDagang
                     sSQL += "AND T1.NO_FAKTUR BETWEEN '" & EscapeSqlText(txtFaktur_d.Text) & "' AND '" & EscapeSqlText(txtFaktur_s.Text) & "'" & vbCrLf
                 End If
                 If txtRef.Text <> "" Then
-                    sSQL += "AND T1.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(txtRef_s.Text) & "' " & vbCrLf
+                    sSQL += "AND T1.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", EscapeSqlText(txtRef_s.Text)) & "' " & vbCrLf
                 End If
                 ExecuteSQL(sSQL)
 
@@ -235,6 +236,11 @@ Partial Public Class frmLapPiutangDagang
             End If
         Catch ex As Exception
 
+        Finally
+            If sTbl <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTbl & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTbl & "B")
+            End If
         End Try
 
     End Sub
