@@ -14,6 +14,7 @@ Partial Public Class frmLapPiutangDagang
     End Function
 
     Private Sub NewTempTable()
+        Dim sTemp As String = ""
         Try
             Dim sKondisi As String = ""
             ' DATE() drops the time of day, so documents from any hour of the last day are
@@ -35,7 +36,7 @@ Partial Public Class frmLapPiutangDagang
                 ' reference is entered.
                 sKondisi &= "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
             Else
-                sKondisi &= "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "'" & vbCrLf
+                sKondisi &= "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "'" & vbCrLf
             End If
 
             ' The customer-name lookup stays in effect when rgTotal has no selection or an index
@@ -63,8 +64,8 @@ Partial Public Class frmLapPiutangDagang
             frmProgress2.Show()
             frmProgress2.lblInfo.Text = "[OUTSTANDING PENERIMAAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
-            ' This is the base name; the queries below add the suffixes A and B to it.
-            Dim sTemp As String = "TEMPTABLE_" & Now.ToString("mmss")
+            ' This is the base name, new on each run; the queries below add the suffixes A and B.
+            sTemp = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             TemporaryTable(sTemp)
 
             frmProgress2.lblInfo.Text = "[OUTSTANDING PENERIMAAN] : Insert Temporary Table A"
@@ -158,7 +159,7 @@ Partial Public Class frmLapPiutangDagang
                 sSQL &= "AND T1.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND '" & SqlText(txtFaktur_s.Text) & "'" & vbCrLf
             End If
             If txtRef.Text <> "" Then
-                sSQL &= "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                sSQL &= "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
 
@@ -208,7 +209,7 @@ Partial Public Class frmLapPiutangDagang
                 If txtRef.Text = "" Then
                     sSQL &= "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
                 Else
-                    sSQL &= "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "'" & vbCrLf
+                    sSQL &= "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "'" & vbCrLf
                 End If
                 sSQL &= ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE LEFT JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
                 ExecuteSQL(sSQL)
@@ -260,14 +261,13 @@ Partial Public Class frmLapPiutangDagang
                     sSQL &= "AND T1.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND '" & SqlText(txtFaktur_s.Text) & "'" & vbCrLf
                 End If
                 If txtRef.Text <> "" Then
-                    sSQL &= "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                    sSQL &= "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
                 End If
                 ExecuteSQL(sSQL)
 
 
                 frmProgress2.lblInfo.Text = "[OUTSTANDING NOTA KREDIT] : Clear Temporary Table"
                 frmProgress2.lblInfo.Update()
-                ' The tables are dropped only when cboTransaksi is at index 0.
                 sSQL = "DROP TABLE " & sTemp & "A"
                 ExecuteSQL(sSQL)
 
@@ -279,6 +279,11 @@ Partial Public Class frmLapPiutangDagang
 
         Catch ex As Exception
 
+        Finally
+            If sTemp <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTemp & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTemp & "B")
+            End If
         End Try
 
     End Sub
