@@ -40,7 +40,7 @@ Partial Public Class frmLapPiutangDagang2
             If txtRef.Text = "" Then
                 sPelanggan += "AND REF BETWEEN '" + SqlText(txtRef.Text) + "' AND 'ZZZ'" + vbCrLf
             Else
-                sPelanggan += "AND REF BETWEEN '" + SqlText(txtRef.Text) + "' AND '" + SqlText(txtRef_s.Text) + "'" + vbCrLf
+                sPelanggan += "AND REF BETWEEN '" + SqlText(txtRef.Text) + "' AND '" + If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) + "'" + vbCrLf
             End If
 
             ' This default stays in force when no grouping is selected, for example when the index
@@ -73,7 +73,7 @@ Partial Public Class frmLapPiutangDagang2
             '===CREATE TEMPORARY TABLE===================================================================================================
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
-            sTempTable = "TEMPTABLE_" + Now.ToString("mmss")
+            sTempTable = "TEMPTABLE_" + Guid.NewGuid().ToString("N")
             ' Every later statement appends "A" (documents) or "B" (payment lines) to this name.
             TemporaryTable(sTempTable)
 
@@ -156,7 +156,7 @@ Partial Public Class frmLapPiutangDagang2
                 sSQL += "AND T1.NO_FAKTUR BETWEEN '" + SqlText(txtFaktur_d.Text) + "' AND '" + SqlText(txtFaktur_s.Text) + "'" + vbCrLf
             End If
             If txtRef.Text <> "" Then
-                sSQL += "AND T1.REF BETWEEN '" + SqlText(txtRef.Text) + "' AND '" + SqlText(txtRef_s.Text) + "' " + vbCrLf
+                sSQL += "AND T1.REF BETWEEN '" + SqlText(txtRef.Text) + "' AND '" + If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) + "' " + vbCrLf
             End If
             ExecuteSQL(sSQL)
 
@@ -205,7 +205,7 @@ Partial Public Class frmLapPiutangDagang2
                 If txtRef.Text = "" Then
                     sSQL += "AND REF BETWEEN '" + SqlText(txtRef.Text) + "' AND 'ZZZ'" + vbCrLf
                 Else
-                    sSQL += "AND REF BETWEEN '" + SqlText(txtRef.Text) + "' AND '" + SqlText(txtRef_s.Text) + "'" + vbCrLf
+                    sSQL += "AND REF BETWEEN '" + SqlText(txtRef.Text) + "' AND '" + If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) + "'" + vbCrLf
                 End If
                 sSQL += ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE LEFT JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
                 ExecuteSQL(sSQL)
@@ -248,7 +248,7 @@ Partial Public Class frmLapPiutangDagang2
                     sSQL += "AND T1.NO_FAKTUR BETWEEN '" + SqlText(txtFaktur_d.Text) + "' AND '" + SqlText(txtFaktur_s.Text) + "'" + vbCrLf
                 End If
                 If txtRef.Text <> "" Then
-                    sSQL += "AND T1.REF BETWEEN '" + SqlText(txtRef.Text) + "' AND '" + SqlText(txtRef_s.Text) + "' " + vbCrLf
+                    sSQL += "AND T1.REF BETWEEN '" + SqlText(txtRef.Text) + "' AND '" + If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) + "' " + vbCrLf
                 End If
                 ExecuteSQL(sSQL)
 
@@ -261,6 +261,11 @@ Partial Public Class frmLapPiutangDagang2
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
+        Finally
+            If sTempTable <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " + sTempTable + "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " + sTempTable + "B")
+            End If
         End Try
 
     End Sub
