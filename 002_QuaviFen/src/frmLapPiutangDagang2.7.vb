@@ -5,6 +5,7 @@ Partial Public Class frmLapPiutangDagang2
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub NewTempTable()
+        Dim sTempName As String = ""
         Try
             Dim sWhere As String = ""
             'Filter Data
@@ -24,7 +25,7 @@ Partial Public Class frmLapPiutangDagang2
             If txtRef.Text = "" Then
                 sWhere += "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
             Else
-                sWhere += "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "'" & vbCrLf
+                sWhere += "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "'" & vbCrLf
             End If
             'Sorting Pada Report
             Dim sOrder As String
@@ -54,8 +55,8 @@ Partial Public Class frmLapPiutangDagang2
             frmProgress2.lblInfo.Update()
 
             ' The queries below use this prefix with an A and a B suffix as table names. The name
-            ' comes from minutes and seconds only, so it repeats every hour.
-            Dim sTempName As String = "TEMPTABLE_" & Now.ToString("mmss")
+            ' carries a new GUID on each run, so runs do not share tables.
+            sTempName = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             TemporaryTable(sTempName)
             frmProgress2.lblInfo.Text = "[OUTSTANDING PENERIMAAN] : Insert Temporary Table A"
             frmProgress2.lblInfo.Update()
@@ -146,7 +147,7 @@ Partial Public Class frmLapPiutangDagang2
                 sSQL += "AND T1.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND '" & SqlText(txtFaktur_s.Text) & "'" & vbCrLf
             End If
             If txtRef.Text <> "" Then
-                sSQL += "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                sSQL += "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
             '===FAKTUR===================================================
@@ -192,7 +193,7 @@ Partial Public Class frmLapPiutangDagang2
                 If txtRef.Text = "" Then
                     sSQL += "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
                 Else
-                    sSQL += "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "'" & vbCrLf
+                    sSQL += "AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "'" & vbCrLf
                 End If
                 sSQL += ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE LEFT JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
                 ExecuteSQL(sSQL)
@@ -242,7 +243,7 @@ Partial Public Class frmLapPiutangDagang2
                     sSQL += "AND T1.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND '" & SqlText(txtFaktur_s.Text) & "'" & vbCrLf
                 End If
                 If txtRef.Text <> "" Then
-                    sSQL += "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                    sSQL += "AND T1.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
                 End If
                 ExecuteSQL(sSQL)
                 frmProgress2.lblInfo.Text = "[OUTSTANDING NOTA KREDIT] : Clear Temporary Table"
@@ -257,6 +258,11 @@ Partial Public Class frmLapPiutangDagang2
             End If
         Catch ex As Exception
 
+        Finally
+            If sTempName <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTempName & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTempName & "B")
+            End If
         End Try
     End Sub
 
