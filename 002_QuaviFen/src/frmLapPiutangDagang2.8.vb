@@ -35,7 +35,7 @@ Partial Public Class frmLapPiutangDagang2
 
         ' The report shows only rows tagged with the current user name. The date and due-date
         ' range are not part of this criteria string.
-        Dim sKriteriaDetail = "[UID]='" & sUserName & "' "
+        Dim sKriteriaDetail = "[UID]='" & Replace(sUserName, "'", "''") & "' "
         ' Indices 2 and 3 keep rows with a nonzero final balance, 4 keeps fully settled rows, and
         ' 0 and 1 add no balance condition.
         If cboBatasan.SelectedIndex = 2 Then
