@@ -19,8 +19,9 @@ Partial Public Class frmLapPiutangDagangDetil
     ''' items and runs only when the first transaction option is chosen.
     ''' </summary>
     Private Sub NewSaldoAwal()
-        ' An exception ends the run at the failing step. Later steps, including the DROP
-        ' statements, are skipped, and nothing is shown.
+        ' An exception ends the run at the failing step. Later steps are skipped and nothing is
+        ' shown, but Finally still drops the work tables.
+        Dim eTemp As String = ""
         Try
             Dim S_Where As String = ""
             ' Only items dated strictly before the start date count, and DATE() drops the time
@@ -36,15 +37,12 @@ Partial Public Class frmLapPiutangDagangDetil
 
             frmProgress2.Show()
 
-            Dim eTemp As String
-
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
 
-            ' The base name comes from the minutes and seconds of the clock; for example, 14:07:35
-            ' gives TEMPTABLE_0735. The statements below expect tables with suffixes A, B and C to
-            ' exist under this name.
-            eTemp = "TEMPTABLE_" & Now.ToString("mmss")
+            ' The base name carries a new GUID on each run, so runs do not share tables. The
+            ' statements below expect tables with suffixes A, B and C to exist under this name.
+            eTemp = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             TemporaryTable(eTemp)
 
             '=========================================================================================================================
@@ -260,6 +258,12 @@ Partial Public Class frmLapPiutangDagangDetil
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
+        Finally
+            If eTemp <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & eTemp & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & eTemp & "B")
+                ExecuteSQL("DROP TABLE IF EXISTS " & eTemp & "C")
+            End If
         End Try
     End Sub
 
