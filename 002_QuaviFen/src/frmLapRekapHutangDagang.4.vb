@@ -19,6 +19,7 @@ Partial Public Class frmLapRekapHutangDagang
     End Function
 
     Private Sub NewTempTable()
+        Dim TempTable As String = ""
         Try
             Dim sWhere As String = ""
 
@@ -100,9 +101,9 @@ Partial Public Class frmLapRekapHutangDagang
             frmProgress2.lblInfo.Text = "[SALDO AWAL PEMBAYARAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
 
-            ' The A and B work tables below share this prefix, taken from the current minute and
-            ' second.
-            Dim TempTable As String = "TEMPTABLE_" & Now.ToString("mmss")
+            ' The A and B work tables below share this prefix, which carries a new GUID on each
+            ' run.
+            TempTable = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
 
             TemporaryTable(TempTable)
 
@@ -185,7 +186,7 @@ Partial Public Class frmLapRekapHutangDagang
 
             ' The reference filter applies only when the lower bound is filled in.
             If txtRef.Text <> "" Then
-                sSQL = sSQL & "AND T1.REF BETWEEN '" & EscapeSqlValue(txtRef.Text) & "' AND '" & EscapeSqlValue(txtRef_s.Text) & "' " & vbCrLf
+                sSQL = sSQL & "AND T1.REF BETWEEN '" & EscapeSqlValue(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", EscapeSqlValue(txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
 
@@ -255,14 +256,14 @@ Partial Public Class frmLapRekapHutangDagang
             End If
 
             If txtRef.Text <> "" Then
-                sSQL = sSQL & "AND T1.REF BETWEEN '" & EscapeSqlValue(txtRef.Text) & "' AND '" & EscapeSqlValue(txtRef_s.Text) & "' " & vbCrLf
+                sSQL = sSQL & "AND T1.REF BETWEEN '" & EscapeSqlValue(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", EscapeSqlValue(txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
 
             frmProgress2.lblInfo.Text = "[SALDO AWAL NOTA DEBET] : Clear Temporary Table"
             frmProgress2.lblInfo.Update()
 
-            ' The work tables are dropped only here, after both phases have used them.
+            ' The work tables are dropped here, after both phases have used them.
             sSQL = "DROP TABLE " & TempTable & "A"
             ExecuteSQL(sSQL)
 
@@ -270,6 +271,11 @@ Partial Public Class frmLapRekapHutangDagang
             ExecuteSQL(sSQL)
         Catch ex As Exception
 
+        Finally
+            If TempTable <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & TempTable & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & TempTable & "B")
+            End If
         End Try
     End Sub
 
@@ -299,7 +305,7 @@ Partial Public Class frmLapRekapHutangDagang
         Dim x As String = System.Windows.Forms.Application.StartupPath & "\Report\LRekapHutangDagang.repx"
         ' Limits the report to rows written with this user's UID, matching the UID inserted by the
         ' queries above.
-        Dim y As String = "[UID]='" & sUserName & "'"
+        Dim y As String = "[UID]='" & Replace(sUserName, "'", "''") & "'"
         ShowReportRibbon(x, y, ReportParam, ReportValue, "Print Rekap Hutang Dagang", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
 
     End Sub
