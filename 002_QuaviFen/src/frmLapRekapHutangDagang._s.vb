@@ -9,6 +9,7 @@ Partial Public Class frmLapRekapHutangDagang
     ''' first, then debit notes, each through the same pair of work tables.
     ''' </summary>
     Private Sub NewSaldoAwal()
+        Dim TEMPTABLE As String = ""
         Try
             Dim WHERE_DF As String = ""
             ' The comparison is strict, so documents dated on the start date are not in the
@@ -87,8 +88,8 @@ Partial Public Class frmLapRekapHutangDagang
             frmProgress2.Show()
             frmProgress2.lblInfo.Text = "[SALDO AWAL PEMBAYARAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
-            ' The name uses only minutes and seconds, e.g. 14:07:32 gives TEMPTABLE_0732.
-            Dim TEMPTABLE As String = "TEMPTABLE_" & Now.ToString("mmss")
+            ' The name carries a new GUID on each run, so runs do not share tables.
+            TEMPTABLE = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             ' The statements below use TEMPTABLE & "A" and TEMPTABLE & "B", so both tables must
             ' exist after this call.
             TemporaryTable(TEMPTABLE)
@@ -134,7 +135,7 @@ Partial Public Class frmLapRekapHutangDagang
             ' dd/MM/yyyy form. For numbers starting with 'PS-', payments go to DEBET and AKHIR is
             ' payments plus NETTO. For other numbers they go to KREDIT and AKHIR is
             ' NETTO-BAYAR-DISC+BIAYA, e.g. 1000-600-50+10 = 360.
-            sSQL += "SELECT '" & sUserName & "' AS UID," & SORT1 & " AS GROUP1," & SORT2 & " AS GROUP2," & SORT3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PS-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS DEBET,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PS-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS KREDIT,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PS-' THEN (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA) ELSE (T1.BAYAR-T1.DISC+T1.BIAYA+T1.NETTO) END AS AKHIR," & GROUP1 & " AS SORT1," & GROUP2 & " AS SORT2," & GROUP3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
+            sSQL += "SELECT '" & MySqlHelper.EscapeString(sUserName) & "' AS UID," & SORT1 & " AS GROUP1," & SORT2 & " AS GROUP2," & SORT3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PS-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS DEBET,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PS-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS KREDIT,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PS-' THEN (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA) ELSE (T1.BAYAR-T1.DISC+T1.BIAYA+T1.NETTO) END AS AKHIR," & GROUP1 & " AS SORT1," & GROUP2 & " AS SORT2," & GROUP3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
             sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NRELASI,A.NETTO,B.FAKTUR_POT_NOTA,IFNULL(SUM(B.BAYAR),0) AS BAYAR,IFNULL(SUM(B.DISC),0) AS DISC,IFNULL(SUM(B.BIAYA),0) AS BIAYA " & vbCrLf
             sSQL += "FROM " & TEMPTABLE & "A A" & vbCrLf
             ' The LEFT JOIN keeps documents with no payments, and IFNULL turns their missing sums
@@ -152,10 +153,10 @@ Partial Public Class frmLapRekapHutangDagang
                 sSQL += "AND T1.NO_FAKTUR BETWEEN '" & MySqlHelper.EscapeString(txtFaktur_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtFaktur_s.Text) & "'" & vbCrLf
             End If
 
-            ' The reference filter applies only when the lower field is filled, and the upper
-            ' field is used as entered.
+            ' The reference filter applies only when the lower field is filled, and an empty
+            ' upper field runs to 'ZZZ'.
             If txtRef.Text <> "" Then
-                sSQL += "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                sSQL += "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
             End If
 
             Call ExecuteSQL(sSQL)
@@ -199,7 +200,7 @@ Partial Public Class frmLapRekapHutangDagang
             sSQL = "INSERT INTO LHUTANGDAGANG(UID,GROUP1,GROUP2,GROUP3,BUKTI,REF,TGL,JTGL,RELASI,NAMA,AWAL,DEBET,KREDIT,AKHIR,SORT1,SORT2,SORT3,DISC)" & vbCrLf
             ' Debit notes reduce the payable, so AWAL is negated and AKHIR is BAYAR-NETTO. For
             ' example, NETTO 500 and BAYAR 200 give AWAL -500 and AKHIR -300.
-            sSQL += "SELECT '" & sUserName & "' AS UID," & SORT1 & " AS GROUP1," & SORT2 & " AS GROUP2," & SORT3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO*-1 AS AWAL,T1.BAYAR AS DEBET,0 AS KREDIT,T1.BAYAR-T1.NETTO AS AKHIR," & GROUP1 & " AS SORT1," & GROUP2 & " AS SORT2," & GROUP3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
+            sSQL += "SELECT '" & MySqlHelper.EscapeString(sUserName) & "' AS UID," & SORT1 & " AS GROUP1," & SORT2 & " AS GROUP2," & SORT3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO*-1 AS AWAL,T1.BAYAR AS DEBET,0 AS KREDIT,T1.BAYAR-T1.NETTO AS AKHIR," & GROUP1 & " AS SORT1," & GROUP2 & " AS SORT2," & GROUP3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
             sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NRELASI,A.NETTO,IFNULL(SUM(B.BAYAR),0) AS BAYAR,IFNULL(SUM(B.DISC),0) AS DISC,IFNULL(SUM(B.BIAYA),0) AS BIAYA " & vbCrLf
             sSQL += "FROM " & TEMPTABLE & "A A" & vbCrLf
             sSQL += "LEFT JOIN " & TEMPTABLE & "B B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
@@ -216,7 +217,7 @@ Partial Public Class frmLapRekapHutangDagang
             End If
 
             If txtRef.Text <> "" Then
-                sSQL += "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                sSQL += "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
             End If
 
             Call ExecuteSQL(sSQL)
@@ -230,6 +231,11 @@ Partial Public Class frmLapRekapHutangDagang
 
         Catch ex As Exception
 
+        Finally
+            If TEMPTABLE <> "" Then
+                Call ExecuteSQL("DROP TABLE IF EXISTS " & TEMPTABLE & "A")
+                Call ExecuteSQL("DROP TABLE IF EXISTS " & TEMPTABLE & "B")
+            End If
         End Try
 
     End Sub
