@@ -9,6 +9,7 @@ Partial Public Class frmLapRekapPiutangDagang
     ''' credit notes less their settlements. Both passes share one pair of scratch tables.
     ''' </summary>
     Private Sub NewSaldoAwal()
+        Dim sTemp As String = ""
         Try
             Dim sWhere As String = ""
             ' Source documents are taken strictly before the start date. Payments below are taken
@@ -28,7 +29,7 @@ Partial Public Class frmLapRekapPiutangDagang
             If txtRef.Text = "" Then
                 sWhere &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
             Else
-                sWhere &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "'" & vbCrLf
+                sWhere &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "'" & vbCrLf
             End If
 
             ' With no box checked, this level is the constant empty string, so it neither splits
@@ -114,9 +115,9 @@ Partial Public Class frmLapRekapPiutangDagang
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
 
-            ' The name comes from the current minute and second only. For example, 14:07:32 gives
-            ' TEMPTABLE_0732, and the A and B tables used below append to it.
-            Dim sTemp As String = "TEMPTABLE_" & Now.ToString("mmss")
+            ' The name carries a new GUID on each run, so runs do not share tables, and the A and
+            ' B tables used below append to it.
+            sTemp = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             TemporaryTable(sTemp)
 
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Insert Temporary Table A"
@@ -215,7 +216,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 sSQL &= "AND T1.NO_FAKTUR BETWEEN '" & MySqlHelper.EscapeString(txtFaktur_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtFaktur_s.Text) & "'" & vbCrLf
             End If
             If txtRef.Text <> "" Then
-                sSQL &= "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                sSQL &= "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
 
@@ -268,7 +269,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 If txtRef.Text = "" Then
                     sSQL &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
                 Else
-                    sSQL &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "'" & vbCrLf
+                    sSQL &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "'" & vbCrLf
                 End If
                 sSQL &= ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE INNER JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
                 ExecuteSQL(sSQL)
@@ -313,7 +314,7 @@ Partial Public Class frmLapRekapPiutangDagang
                     sSQL &= "AND T1.NO_FAKTUR BETWEEN '" & MySqlHelper.EscapeString(txtFaktur_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtFaktur_s.Text) & "'" & vbCrLf
                 End If
                 If txtRef.Text <> "" Then
-                    sSQL &= "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                    sSQL &= "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
                 End If
                 ExecuteSQL(sSQL)
 
@@ -325,6 +326,11 @@ Partial Public Class frmLapRekapPiutangDagang
             sSQL = "DROP TABLE " & sTemp & "B"
             ExecuteSQL(sSQL)
         Catch ex As Exception
+        Finally
+            If sTemp <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTemp & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTemp & "B")
+            End If
         End Try
     End Sub
 End Class
