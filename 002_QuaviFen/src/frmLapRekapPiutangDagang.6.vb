@@ -8,6 +8,7 @@ Partial Public Class frmLapRekapPiutangDagang
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub NewTempTable()
+        Dim sTemp As String = ""
         Try
             Dim sFilter As String = ""
 
@@ -28,7 +29,7 @@ Partial Public Class frmLapRekapPiutangDagang
             If txtRef.Text = "" Then
                 sFilter &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
             Else
-                sFilter &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "'" & vbCrLf
+                sFilter &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "'" & vbCrLf
             End If
 
             ' The default "''" is a constant expression, so a level with no option checked neither
@@ -125,9 +126,9 @@ Partial Public Class frmLapRekapPiutangDagang
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Create Temporary Table"
             frmProgress2.lblInfo.Update()
 
-            ' The name uses only the current minutes and seconds. The A and B tables used below
-            ' are expected to exist once TemporaryTable returns.
-            Dim sTemp As String = "TEMPTABLE_" & Now.ToString("mmss")
+            ' The name carries a new GUID on each run, so runs do not share tables. The A and B
+            ' tables used below are expected to exist once TemporaryTable returns.
+            sTemp = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
             TemporaryTable(sTemp)
 
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Insert Temporary Table A"
@@ -185,7 +186,7 @@ Partial Public Class frmLapRekapPiutangDagang
             ' balance sign. Example with NETTO 1000, BAYAR 400, DISC 50 and BIAYA 10: an ordinary
             ' invoice gets AKHIR 1000-400-50+10 = 560, while a "PP-" row gets 400-50+10-1000 =
             ' -640.
-            sSQL &= "SELECT '" & sUserName & "' AS UID," & sGroup1 & " AS GROUP1," & sGroup2 & " AS GROUP2," & sGroup3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,0 AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' THEN T1.BAYAR ELSE T1.NETTO END AS DEBET,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.BAYAR ELSE T1.NETTO END AS KREDIT,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA ELSE T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO END AS AKHIR," & sSort1 & " AS SORT1," & sSort2 & " AS SORT2," & sSort3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
+            sSQL &= "SELECT '" & MySqlHelper.EscapeString(sUserName) & "' AS UID," & sGroup1 & " AS GROUP1," & sGroup2 & " AS GROUP2," & sGroup3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,0 AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' THEN T1.BAYAR ELSE T1.NETTO END AS DEBET,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.BAYAR ELSE T1.NETTO END AS KREDIT,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA ELSE T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO END AS AKHIR," & sSort1 & " AS SORT1," & sSort2 & " AS SORT2," & sSort3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
             sSQL &= "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NRELASI,A.SALESMAN,A.NSALESMAN,A.NETTO,B.FAKTUR_POT_NOTA,IFNULL(SUM(B.BAYAR),0) AS BAYAR,IFNULL(SUM(B.DISC),0) AS DISC,IFNULL(SUM(B.BIAYA),0) AS BIAYA " & vbCrLf
             sSQL &= "FROM " & sTemp & "A A" & vbCrLf
             sSQL &= "LEFT JOIN " & sTemp & "B B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
@@ -224,7 +225,7 @@ Partial Public Class frmLapRekapPiutangDagang
             ' The reference range is applied again on the outer rows only when a lower reference
             ' is given.
             If txtRef.Text <> "" Then
-                sSQL &= "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                sSQL &= "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
             End If
             ExecuteSQL(sSQL)
 
@@ -271,7 +272,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 If txtRef.Text = "" Then
                     sSQL &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
                 Else
-                    sSQL &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "'" & vbCrLf
+                    sSQL &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "'" & vbCrLf
                 End If
                 ' Both joins here are inner joins, unlike the invoice section. A row is kept only
                 ' if its customer code and its salesman code, including the empty salesman given
@@ -295,7 +296,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 ' For credit notes, applied amounts go to DEBET and the note value to KREDIT, so
                 ' the balance is negative while the note is open. Example: NETTO 300 with 100
                 ' applied gives AKHIR 100-300 = -200.
-                sSQL &= "SELECT '" & sUserName & "' AS UID," & sGroup1 & " AS GROUP1," & sGroup2 & " AS GROUP2," & sGroup3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,0 AS AWAL,T1.BAYAR AS DEBET,T1.NETTO AS KREDIT,T1.BAYAR-T1.NETTO AS AKHIR," & sSort1 & " AS SORT1," & sSort2 & " AS SORT2," & sSort3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
+                sSQL &= "SELECT '" & MySqlHelper.EscapeString(sUserName) & "' AS UID," & sGroup1 & " AS GROUP1," & sGroup2 & " AS GROUP2," & sGroup3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,0 AS AWAL,T1.BAYAR AS DEBET,T1.NETTO AS KREDIT,T1.BAYAR-T1.NETTO AS AKHIR," & sSort1 & " AS SORT1," & sSort2 & " AS SORT2," & sSort3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
                 sSQL &= "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NRELASI,A.SALESMAN,A.NSALESMAN,A.NETTO,IFNULL(SUM(B.BAYAR),0) AS BAYAR,IFNULL(SUM(B.DISC),0) AS DISC,IFNULL(SUM(B.BIAYA),0) AS BIAYA " & vbCrLf
                 sSQL &= "FROM " & sTemp & "A A" & vbCrLf
                 sSQL &= "LEFT JOIN " & sTemp & "B B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
@@ -318,7 +319,7 @@ Partial Public Class frmLapRekapPiutangDagang
                     sSQL &= "AND T1.NO_FAKTUR BETWEEN '" & MySqlHelper.EscapeString(txtFaktur_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtFaktur_s.Text) & "'" & vbCrLf
                 End If
                 If txtRef.Text <> "" Then
-                    sSQL &= "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                    sSQL &= "AND T1.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
                 End If
                 ExecuteSQL(sSQL)
 
@@ -333,6 +334,11 @@ Partial Public Class frmLapRekapPiutangDagang
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
+        Finally
+            If sTemp <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTemp & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & sTemp & "B")
+            End If
         End Try
     End Sub
 End Class
