@@ -133,14 +133,14 @@ Partial Public Class frmLapRekapAwal
         sSQL = sSQL & "INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE" & vbCrLf
         sSQL = sSQL & "INNER JOIN TPERSEDIAANAWALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
         sSQL = sSQL & "INNER JOIN MBARANG ON B.KLP=MBARANG.KLP AND B.KODE=MBARANG.KODE" & vbCrLf
-        ' When both supplier boxes are empty, the range runs from '' up to 'ZZZ'.
-        If txtSupp_d.Text = "" And txtSupp_s.Text = "" Then
+        ' When the upper supplier box is empty, the range runs from the lower box up to 'ZZZ'.
+        If txtSupp_s.Text = "" Then
             sSQL = sSQL & "WHERE (A.SUPP BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL = sSQL & "WHERE (A.SUPP BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND '" & SqlText(txtSupp_s.Text) & "') " & vbCrLf
         End If
-        ' Invoice numbers follow the same rule: both boxes empty means '' up to 'ZZZ'.
-        If txtFaktur_d.Text = "" And txtFaktur_s.Text = "" Then
+        ' Invoice numbers follow the same rule: an empty upper box means up to 'ZZZ'.
+        If txtFaktur_s.Text = "" Then
             sSQL = sSQL & "AND (A.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL = sSQL & "AND (A.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND '" & SqlText(txtFaktur_s.Text) & "') " & vbCrLf
@@ -215,7 +215,7 @@ Partial Public Class frmLapRekapAwal
 
         ' The reference range applies only when its lower box is filled.
         If txtRef.Text <> "" Then
-            sSQL = sSQL & " AND A.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+            sSQL = sSQL & " AND A.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
         End If
 
         ' The store filter applies only when the store feature is on; Load hides the store fields
