@@ -4,11 +4,12 @@ Partial Public Class frmLapGLLabaRugi
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub ProsesStandard()
+        Dim sUid As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(sUserName)
 
-        ExecuteSQL("DELETE FROM LLABARUGI_GL WHERE UID='" & sUserName & "'")
+        ExecuteSQL("DELETE FROM LLABARUGI_GL WHERE UID='" & sUid & "'")
 
         sSQL = "INSERT INTO LLABARUGI_GL(UID,PERKIRAAN,NPERKIRAAN,TIPE,TOTAL_GROUP,DC,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,DARI,SAMPAI,NILAI1,NILAI2,NILAI3,URUT1,URUT2,TAMPIL) " & vbCrLf
-        sSQL += "SELECT '" & sUserName & "',KODE,KET,TIPE,TOTAL_GROUP,CASE WHEN SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,DARI,SAMPAI,0 AS NILAI1,0 AS NILAI2,0 AS NILAI3,URUT1,URUT2,'N' FROM MFORMLABARUGI"
+        sSQL += "SELECT '" & sUid & "',KODE,KET,TIPE,TOTAL_GROUP,CASE WHEN SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC,I_LEVEL,LEVEL1,LEVEL2,LEVEL3,LEVEL4,LEVEL5,LEVEL6,DARI,SAMPAI,0 AS NILAI1,0 AS NILAI2,0 AS NILAI3,URUT1,URUT2,'N' FROM MFORMLABARUGI"
 
         ExecuteSQL(sSQL)
 
@@ -52,7 +53,7 @@ Partial Public Class frmLapGLLabaRugi
                     dNILAI1 = HitungPersediaanAwal(CDate(cboTahun.Text & "/" & cboBulan.SelectedIndex + 1 & "/1").AddDays(-1).ToString("yyyy/MM/dd"))
 
                     If sTIPE = "1" Then
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
+                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUid & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -66,7 +67,7 @@ Partial Public Class frmLapGLLabaRugi
                     dNILAI1 = GetFieldValue("QRY_FBELIDETIL", "YEAR(TGL)=" & cboTahun.Text & " AND MONTH(TGL)=" & cboBulan.SelectedIndex + 1 & "", "IFNULL(SUM(TOTAL),0)", "")
 
                     If sTIPE = "1" Then
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
+                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUid & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -80,7 +81,7 @@ Partial Public Class frmLapGLLabaRugi
                     dNILAI1 = HitungPersediaanAwal(cboTahun.Text & "/" & cboBulan.SelectedIndex + 1 & "/" & DateTime.DaysInMonth(cboTahun.Text, cboBulan.SelectedIndex + 1))
 
                     If sTIPE = "1" Then
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1 * -1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
+                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1 * -1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUid & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -133,7 +134,7 @@ Partial Public Class frmLapGLLabaRugi
                     End If
 
                     If sTIPE = "1" Then
-                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
+                        sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sNPERKIRAAN & "',NILAI1='" & SqlNum(dNILAI1) & "',NILAI2='" & SqlNum(dNILAI2) & "',NILAI3='" & SqlNum(dNILAI3) & "' WHERE UID='" & sUid & "' AND PERKIRAAN='" & sNO_PERKIRAAN & "' "
                         ExecuteSQL(sSQL)
                     End If
 
@@ -145,7 +146,7 @@ Partial Public Class frmLapGLLabaRugi
 LBLNxt:
             Next
 
-            sSQL = "SELECT NPERKIRAAN,I_LEVEL,DARI,SAMPAI,URUT1,URUT2 FROM LLABARUGI_GL WHERE UID='" & sUserName & "' AND PERKIRAAN='TOTAL' ORDER BY URUT1,URUT2"
+            sSQL = "SELECT NPERKIRAAN,I_LEVEL,DARI,SAMPAI,URUT1,URUT2 FROM LLABARUGI_GL WHERE UID='" & sUid & "' AND PERKIRAAN='TOTAL' ORDER BY URUT1,URUT2"
 
             Dim DT As New DataSet
             DT = GetDataSet("TOTAL", sSQL)
@@ -167,11 +168,11 @@ LBLNxt:
                     Dim sUrut1 As Integer = DT.Tables("TOTAL").Rows(bb).Item("URUT1")
                     Dim sUrut2 As Integer = DT.Tables("TOTAL").Rows(bb).Item("URUT2")
 
-                    Dim dTotal1 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & iLevelTotal & " BETWEEN '" & sDari & "' AND '" & sSampai & "'", "SUM(IFNULL(NILAI1,0))", "")
-                    Dim dTotal2 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & iLevelTotal & " BETWEEN '" & sDari & "' AND '" & sSampai & "'", "SUM(IFNULL(NILAI2,0))", "")
-                    Dim dTotal3 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & iLevelTotal & " BETWEEN '" & sDari & "' AND '" & sSampai & "'", "SUM(IFNULL(NILAI3,0))", "")
+                    Dim dTotal1 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUid & "' AND TIPE=1 AND LEVEL" & iLevelTotal & " BETWEEN '" & sDari & "' AND '" & sSampai & "'", "SUM(IFNULL(NILAI1,0))", "")
+                    Dim dTotal2 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUid & "' AND TIPE=1 AND LEVEL" & iLevelTotal & " BETWEEN '" & sDari & "' AND '" & sSampai & "'", "SUM(IFNULL(NILAI2,0))", "")
+                    Dim dTotal3 As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUid & "' AND TIPE=1 AND LEVEL" & iLevelTotal & " BETWEEN '" & sDari & "' AND '" & sSampai & "'", "SUM(IFNULL(NILAI3,0))", "")
 
-                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dTotal1) & "',NILAI2='" & SqlNum(dTotal2) & "',NILAI3='" & SqlNum(dTotal3) & "' WHERE UID='" & sUserName & "' AND URUT1='" & sUrut1 & "' AND URUT2='" & sUrut2 & "'")
+                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dTotal1) & "',NILAI2='" & SqlNum(dTotal2) & "',NILAI3='" & SqlNum(dTotal3) & "' WHERE UID='" & sUid & "' AND URUT1='" & sUrut1 & "' AND URUT2='" & sUrut2 & "'")
 
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
@@ -182,20 +183,20 @@ LBLNxt:
 
             End If
 
-            Dim dPENJUALAN As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND NPERKIRAAN='TOTAL PENJUALAN'", "IFNULL(NILAI1,0)", "")
-            Dim dHPP As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND NPERKIRAAN='TOTAL HARGA POKOK PENJUALAN'", "IFNULL(NILAI1,0)", "")
+            Dim dPENJUALAN As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUid & "' AND NPERKIRAAN='TOTAL PENJUALAN'", "IFNULL(NILAI1,0)", "")
+            Dim dHPP As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUid & "' AND NPERKIRAAN='TOTAL HARGA POKOK PENJUALAN'", "IFNULL(NILAI1,0)", "")
             Dim dLABA_KOTOR As Double = dPENJUALAN - dHPP
-            Dim dBIAYA_OPERASIONAL As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND NPERKIRAAN='TOTAL BIAYA OPERASIONAL'", "IFNULL(NILAI1,0)", "")
+            Dim dBIAYA_OPERASIONAL As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUid & "' AND NPERKIRAAN='TOTAL BIAYA OPERASIONAL'", "IFNULL(NILAI1,0)", "")
             Dim dLABA_BERSIH As Double = dLABA_KOTOR - dBIAYA_OPERASIONAL
-            Dim dPENDAPATAN_DILUAR_USAHA As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND NPERKIRAAN='TOTAL PENDAPATAN/BIAYA DILUAR USAHA'", "IFNULL(NILAI1,0)", "")
+            Dim dPENDAPATAN_DILUAR_USAHA As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUid & "' AND NPERKIRAAN='TOTAL PENDAPATAN/BIAYA DILUAR USAHA'", "IFNULL(NILAI1,0)", "")
             Dim dLABA_SEBELUM_PAJAK As Double = dLABA_BERSIH + dPENDAPATAN_DILUAR_USAHA
-            Dim dTOTAL_PAJAK As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND NPERKIRAAN='TOTAL PAJAK'", "IFNULL(NILAI1,0)", "")
+            Dim dTOTAL_PAJAK As Double = GetFieldValue("LLABARUGI_GL", "UID='" & sUid & "' AND NPERKIRAAN='TOTAL PAJAK'", "IFNULL(NILAI1,0)", "")
             Dim dLABA_SETELAH_PAJAK As Double = dLABA_SEBELUM_PAJAK - dTOTAL_PAJAK
 
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_KOTOR) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_BERSIH) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_SEBELUM_PAJAK) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_SETELAH_PAJAK) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_KOTOR) & "' WHERE UID='" & sUid & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_BERSIH) & "' WHERE UID='" & sUid & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_SEBELUM_PAJAK) & "' WHERE UID='" & sUid & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & SqlNum(dLABA_SETELAH_PAJAK) & "' WHERE UID='" & sUid & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
 
             frmProgress.Close()
         End If
