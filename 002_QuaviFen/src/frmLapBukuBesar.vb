@@ -32,7 +32,7 @@ Public Class frmLapBukuBesar
             ' along but never changes the sign. The code is rebuilt as four characters, a dot and
             ' the next four, so '11010001' becomes '1101.0001' and anything past the eighth
             ' character is dropped.
-            sSQL &= "SELECT '" & sUserName & "' AS UID,'' AS CABANG,'' AS NCABANG,T1.NO_FAKTUR AS VOUCHER,CONCAT(SUBSTRING(T1.PERKIRAAN,1,4),'.',SUBSTRING(T1.PERKIRAAN,5,4)) AS PERKIRAAN,MPERKIRAAN.KET AS KET,'' AS SUB_PERKIRAAN,'' AS KET2,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.KET_BB AS KET3,0 AS AWAL,T1.DEBET,T1.KREDIT,"
+            sSQL &= "SELECT '" & SqlText(sUserName) & "' AS UID,'' AS CABANG,'' AS NCABANG,T1.NO_FAKTUR AS VOUCHER,CONCAT(SUBSTRING(T1.PERKIRAAN,1,4),'.',SUBSTRING(T1.PERKIRAAN,5,4)) AS PERKIRAAN,MPERKIRAAN.KET AS KET,'' AS SUB_PERKIRAAN,'' AS KET2,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.KET_BB AS KET3,0 AS AWAL,T1.DEBET,T1.KREDIT,"
             sSQL &= "T1.DEBET-T1.KREDIT AS AKHIR FROM(" & vbCrLf
 
             '---------- Neraca Saldo
@@ -121,7 +121,7 @@ Public Class frmLapBukuBesar
                 createSaldoAwal()
             End If
             sSQL = "INSERT INTO LBUKUBESAR(UID,CABANG,NCABANG,VOUCHER,PERKIRAAN,KET,SUB_PERKIRAAN,KET2,BUKTI,REF,TGL,KET3,AWAL,DEBET,KREDIT,AKHIR)" & vbCrLf
-            sSQL &= "SELECT '" & sUserName & "' AS UID,'' AS CABANG,'' AS NCABANG,T1.NO_FAKTUR AS VOUCHER,CONCAT(SUBSTRING(T1.PERKIRAAN,1,4),'.',SUBSTRING(T1.PERKIRAAN,5,4)) AS PERKIRAAN,MPERKIRAAN.KET,T1.SUB_PERKIRAAN,T1.KET2,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,UPPER(T1.KET_BB) AS KET3,0 AS AWAL,T1.DEBET,T1.KREDIT,T1.DEBET-T1.KREDIT AS AKHIR FROM(" & vbCrLf
+            sSQL &= "SELECT '" & SqlText(sUserName) & "' AS UID,'' AS CABANG,'' AS NCABANG,T1.NO_FAKTUR AS VOUCHER,CONCAT(SUBSTRING(T1.PERKIRAAN,1,4),'.',SUBSTRING(T1.PERKIRAAN,5,4)) AS PERKIRAAN,MPERKIRAAN.KET,T1.SUB_PERKIRAAN,T1.KET2,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,UPPER(T1.KET_BB) AS KET3,0 AS AWAL,T1.DEBET,T1.KREDIT,T1.DEBET-T1.KREDIT AS AKHIR FROM(" & vbCrLf
 
             sSQL &= vbCrLf
             ' The condition bounds A.TGL inclusively at both ends. stringGL_TRADING must return
@@ -190,11 +190,11 @@ Public Class frmLapBukuBesar
     ''' </summary>
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         frmProgress2.Show()
-        Dim sKriteria As String = "[UID]='" & sUserName & "' "
+        Dim sKriteria As String = "[UID]='" & Replace(sUserName, "'", "''") & "' "
 
         ' This delete must come first. createTempTable only inserts, so a rerun without it would
         ' add a second copy of every row.
-        ExecuteSQL("DELETE FROM LBUKUBESAR WHERE UID='" & sUserName & "'")
+        ExecuteSQL("DELETE FROM LBUKUBESAR WHERE UID='" & SqlText(sUserName) & "'")
         Call createTempTable()
 
         ' stFormula and stValue are parallel arrays: the name at index i receives the value at the
