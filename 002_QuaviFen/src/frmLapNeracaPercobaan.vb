@@ -168,7 +168,7 @@ Public Class frmLapNeracaPercobaan
         frmProgress2.Show()
         Dim CRIT As String
         ' The report shows only the rows stamped with this user name.
-        CRIT = "[UID]='" & sUserName & "' "
+        CRIT = "[UID]='" & Replace(sUserName, "'", "''") & "' "
         ' This deletes the rows of every user, not only the current one.
         ExecuteSQL("DELETE FROM LNERACAPERCOBAAN")
         ' Both build steps report their own errors with a message box and return. The preview
