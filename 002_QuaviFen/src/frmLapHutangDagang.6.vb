@@ -267,7 +267,7 @@ Partial Public Class frmLapHutangDagang
 
         ' This is a report filter, not SQL. Indexes 2 and 3 keep open rows, index 4 keeps settled
         ' ones, and other indexes add nothing.
-        strSelect = "[UID]='" & sUserName & "' "
+        strSelect = "[UID]='" & Replace(sUserName, "'", "''") & "' "
 
         If cboBatasan.SelectedIndex = 2 Then
             strSelect = strSelect + "AND [AKHIR]<>0 "
