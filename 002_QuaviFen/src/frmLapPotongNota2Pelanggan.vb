@@ -79,7 +79,7 @@ Public Class frmLapPotongNota2Pelanggan
         ExecuteSQL(sSQL)
         Dim sFilter, sField() As String, sValue() As String
         ' The report reads only the rows inserted under this user's UID.
-        sFilter = "[UID]='" & sUserName & "' "
+        sFilter = "[UID]='" & Replace(sUserName, "'", "''") & "' "
         ' ReDim (1) gives two slots, 0 and 1, one for each value passed to the report.
         ReDim sField(1) : ReDim sValue(1)
         sField(0) = "RangeTgl" : sValue(0) = dtTgl_d.DateTime.ToString("dd/MM/yyyy") & " s.d " & dtTgl_s.DateTime.ToString("dd/MM/yyyy")
