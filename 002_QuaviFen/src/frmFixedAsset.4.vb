@@ -222,9 +222,9 @@ Partial Public Class frmFixedAsset
                 ' Period N is dated N-1 months after the start date, so the first row falls on the
                 ' start date itself.
                 sSQL += "'" & SqlText(txtKodeAktiva.Text) & "','" & dtDari.DateTime.AddMonths(iPeriod - 1).ToString("yyyy/MM/dd") & "'," _
-                    & "'" & txtNilaiBuku.Value & "','" & dAkum & "'," _
-                    & "'" & dNilBuku & "','" _
-                    & IIf(dNilBuku = 0, 0, dNilBuku / txtNilaiPerolehan.Value * 100) & "')"
+                    & "'" & txtNilaiBuku.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & dAkum.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," _
+                    & "'" & dNilBuku.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" _
+                    & Convert.ToString(IIf(dNilBuku = 0, 0, dNilBuku / txtNilaiPerolehan.Value * 100), System.Globalization.CultureInfo.InvariantCulture) & "')"
                 ExecuteSQL(sSQL)
             Next
             ' Only a sale date later than the start trims the schedule; checking the box defaults
