@@ -1008,13 +1008,13 @@ Partial Public Class frmLapRekapKomisiSales
                     ' Profit share: txtKomisi is a percentage. Example: 2.5 gives a factor of
                     ' 0.025, so LABA_RUGI 200,000 yields KOMISI 5,000. Negative LABA_RUGI from
                     ' returns or cash payments yields negative commission.
-                    sSQL = "UPDATE LTRLABARUGI SET KOMISI=LABA_RUGI*" & CDec(txtKomisi.Value / 100) & " "
+                    sSQL = "UPDATE LTRLABARUGI SET KOMISI=LABA_RUGI*" & CDec(txtKomisi.Value / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     Call ExecuteSQL(sSQL)
                 Case 1
                     ' Amount per unit: txtKomisi 10,000 with QTY 3 gives 30,000, and a negated
                     ' return line with QTY -2 gives -20,000. Serial rows count 1 each. Cash rows
                     ' have QTY 1, so each cash entry, receipt or payment, earns one unit amount.
-                    sSQL = "UPDATE LTRLABARUGI SET KOMISI=QTY*" & CDec(txtKomisi.Value) & " "
+                    sSQL = "UPDATE LTRLABARUGI SET KOMISI=QTY*" & CDec(txtKomisi.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     Call ExecuteSQL(sSQL)
             End Select
 
