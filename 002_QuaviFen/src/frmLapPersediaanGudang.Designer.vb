@@ -338,7 +338,7 @@ Partial Class frmLapPersediaanGudang
         'GridColumn3
         '
         Me.GridColumn3.Caption = "Tgl."
-        Me.GridColumn3.DisplayFormat.FormatString = "dd/MM/yyyy hh:mm"
+        Me.GridColumn3.DisplayFormat.FormatString = "dd/MM/yyyy HH:mm"
         Me.GridColumn3.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.GridColumn3.FieldName = "TGL"
         Me.GridColumn3.Name = "GridColumn3"
