@@ -365,9 +365,10 @@ Public Class frmLapKartuStock
                 ' Kept for the report's Akhir parameter.
                 dAkhir = nStock
             End If
-            frmProgress.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            frmProgress.Close()
         End Try
     End Sub
     ''' <summary>
