@@ -558,6 +558,7 @@ Partial Public Class frmJurnalUmum
         If Not cekPermission(ModulGlobal.iLevelUser, "GL-T3", CType(2, BELREVEX.CELLULAR.eTipeProses), "") Then
             Exit Sub
         End If
+        If bFakturLocked(eJTrans.JurnalUmum, Me.txtVoucher.Text) Then Exit Sub
 
         ' Two confirmations are required before anything is deleted.
         If MsgBox("VOUCHER '" & Me.txtVoucher.Text & "' akan di hapus?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = MsgBoxResult.Yes Then
