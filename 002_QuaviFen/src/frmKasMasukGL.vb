@@ -614,6 +614,7 @@ Public Class frmKasMasukGL
     Private Sub cmdHapus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHapus.Click
         If LockTransaksi(ModuleProject.Trans.TKASMASUK, txtFaktur.Text, dtTgl.DateTime, True, False) Then Exit Sub
         If cekPermission(ModulGlobal.iLevelUser, "GL-T5", eTipeProses.Transaksi_HAPUS, "") = False Then Exit Sub
+        If bFakturLocked(ModuleProject.eJTrans.KasMasuk, txtFaktur.Text) = True Then Exit Sub
         If MsgBox("NO_FAKTUR '" & txtFaktur.Text & "' akan di hapus?", _
                     MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = MsgBoxResult.Yes Then
             If MsgBox("Anda yakin ingin menghapus data di atas?", _
