@@ -552,6 +552,7 @@ Public Class frmKasKeluarGL
             Exit Sub
         End If
         If Not cekPermission(iLevelUser, "GL-T6", eTipeProses.HAPUS, "") Then Return
+        If bFakturLocked(eJTrans.KasKeluar, txtFaktur.Text) Then Exit Sub
 
         If MsgBox("NO_FAKTUR '" & Me.txtFaktur.Text & "' akan di hapus?", vbYesNo + vbQuestion, "Perhatian") = vbYes Then
             If MsgBox("Anda yakin ingin menghapus data di atas?", vbYesNo + vbQuestion, "Perhatian") = vbYes Then
