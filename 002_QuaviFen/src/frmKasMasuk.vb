@@ -466,6 +466,7 @@ Public Class frmKasMasuk
     End Sub
     Private Sub cmdHapus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHapus.Click
         If Not cekPermission(iLevelUser, "T23", eTipeProses.DELETE, "") Then Exit Sub
+        If bFakturLocked(eJTrans.KasMasuk, txtFaktur.Text) Then Exit Sub
         If MsgBox("No Faktur '" & txtFaktur.Text & "' akan di hapus?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = MsgBoxResult.Yes Then
             If MsgBox("Anda yakin ingin menghapus data di atas?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = MsgBoxResult.Yes Then
 
