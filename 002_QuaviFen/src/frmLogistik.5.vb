@@ -253,7 +253,7 @@ Partial Public Class frmLogistik
     sSQL = sSQL & "SELECT '" & EscSql(sUserName) & "' AS UID,A.NO_FAKTUR,A.REF,A.TGL,A.PENGIRIM,A.NPENGIRIM,A.AL_PENGIRIM,A.PENERIMA,A.NPENERIMA,A.AL_PENERIMA,A.KET,A.FORKLIFT,A.PACKING,A.ANGKUTAN,A.ADM,A.NETTO,A.ICETAK,B.KLP,B.KODE,B.TRACKING,B.NAMA,B.KET_NAMA,B.AWB_SMU,B.AWB_NO,B.FLIGHT,B.TGL_BERANGKAT,B.TUJUAN,B.NTUJUAN,B.COLLI,B.KG,B.VOL,B.TARIF,B.JUMLAH,B.RECNUM FROM TLOGISTIKA A INNER JOIN TLOGISTIKB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
     sSQL = sSQL & "WHERE A.NO_FAKTUR='" & EscSql(Me.txtFaktur.Text) & "' " & vbCrLf
     ExecuteSQL(sSQL)
-    Dim vFilter As String = "[UID]='" & sUserName & "' "
+    Dim vFilter As String = "[UID]='" & Replace(sUserName, "'", "''") & "' "
     Dim vField() As String = {"KOTA", "TERBILANG", "FOOTER1", "FOOTER2", "KOP_BAWAH", "NAMA_PERUSAHAAN", "USER_NAME"}
     ' Each vValue entry must match vField by position. KOTA becomes the city, a comma and the date
     ' in dd-MM-yyyy format. TERBILANG is built from txtJumlah.
@@ -281,7 +281,7 @@ Partial Public Class frmLogistik
     sSQL = sSQL & "SELECT '" & EscSql(sUserName) & "' AS UID,A.NO_FAKTUR,A.REF,A.TGL,A.PENGIRIM,A.NPENGIRIM,A.AL_PENGIRIM,A.PENERIMA,A.NPENERIMA,A.AL_PENERIMA,A.KET,A.FORKLIFT,A.PACKING,A.ANGKUTAN,A.ADM,A.NETTO,A.ICETAK,B.KLP,B.KODE,B.TRACKING,B.NAMA,B.KET_NAMA,B.AWB_SMU,B.AWB_NO,B.FLIGHT,B.TGL_BERANGKAT,B.TUJUAN,B.NTUJUAN,B.COLLI,B.KG,B.VOL,B.TARIF,B.JUMLAH,B.RECNUM FROM TLOGISTIKA A INNER JOIN TLOGISTIKB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
     sSQL = sSQL & "WHERE A.NO_FAKTUR='" & EscSql(Me.txtFaktur.Text) & "' " & vbCrLf
     ExecuteSQL(sSQL)
-    Dim vFilter As String = "[UID]='" & sUserName & "' "
+    Dim vFilter As String = "[UID]='" & Replace(sUserName, "'", "''") & "' "
     Dim vField() As String = {"KOTA", "TERBILANG", "FOOTER1", "FOOTER2", "KOP_BAWAH", "NAMA_PERUSAHAAN", "USER_NAME"}
     Dim vValue() As String = {GetFieldValue("MSYSTEM", "", "KOTA", "").ToString & ",  " & Me.dtTgl.DateTime.ToString("dd-MM-yyyy"), TERBILANG(Me.txtJumlah.Value), GetFieldValue("MSYSTEM", "", "FOOTER_LOGISTIK1", "").ToString, GetFieldValue("MSYSTEM", "", "FOOTER_LOGISTIK2", "").ToString, GetFieldValue("MSYSTEM", "", "KOP_BAWAH_LOGISTIK", "").ToString, GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString, sUserName}
     ShowReportRibbon(Application.StartupPath & "\Report\FLOGISTIK.repx", vFilter, vField, vValue, "Print Faktur Logistik", True, True, "", "", Nothing, Nothing, eJTrans.Logistik, Me.txtFaktur.Text, False, 1, IIf(Me.cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
