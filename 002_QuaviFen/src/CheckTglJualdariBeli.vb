@@ -372,7 +372,7 @@ Public Class CheckTglJualdariBeli
         ' is chosen it also adds a fixed TGL_BELI lower bound, so the printout can hold fewer rows
         ' than the grid.
         ShowReportRibbon(Application.StartupPath & "\Report\LCheck_IMEI.repx",
-                        "[UID]='" & sUserName & "' " &
+                        "[UID]='" & sUserName.Replace("'", "''") & "' " &
                 IIf(Not txtUser.Text = "", "AND [USER_JUAL]='" & txtUser.Text.Replace("'", "''") & "' AND [TGL_BELI]>#2018-01-01# ", ""),
                         sFld, sVal,
                          "Print Laporan Check IMEI", False,
