@@ -2,7 +2,6 @@ Imports DevExpress.XtraEditors.Controls
 Imports BELREVEX.CELLULAR
 
 Public Class frmLapDaftarImeiBeli
-    Private bGagalSN As Boolean = False
 
     ''' <summary>
     ''' The warehouse access check is skipped in any of these cases: multi-branch mode,
@@ -130,8 +129,7 @@ Public Class frmLapDaftarImeiBeli
         End If
         ' This must run before ShowReportRibbon so the report sees serial rows refreshed for the
         ' chosen range.
-        adaSN()
-        If bGagalSN Then frmProgress2.Close() : Exit Sub
+        If Not adaSN() Then frmProgress2.Close() : Exit Sub
         ' sFields and sValues pair up by position. RangeTgl is shown as "dd/MM/yyyy - dd/MM/yyyy".
         ' This local sValues hides the shared one that the prompts fill.
         Dim sFields As String() = {"RangeTgl", "NamaPerusahaan"}
@@ -144,8 +142,7 @@ Public Class frmLapDaftarImeiBeli
     ''' the same filters. That refreshes the serial rows the report reads. Any exception inside is
     ''' caught and shown, and the preview is then not opened.
     ''' </summary>
-    Private Sub adaSN()
-        bGagalSN = False
+    Private Function adaSN() As Boolean
         Try
             Dim Filternya As String = ""
             Dim dtSN As DataSet
@@ -236,10 +233,11 @@ Public Class frmLapDaftarImeiBeli
             End If
         Catch ex As Exception
             frmProgress.Close()
-            bGagalSN = True
             MsgBox(ex.Message, MsgBoxStyle.Information, "Perhatian")
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' Values spliced into MySQL statements are escaped with MySqlHelper.EscapeString, which

@@ -1,7 +1,6 @@
 Imports BELREVEX.CELLULAR
 
 Public Class frmLapDaftarImeiJual
-    Private bGagalSN As Boolean = False
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         frmProgress2.Show()
 
@@ -92,8 +91,7 @@ Public Class frmLapDaftarImeiJual
 
         If txtGD.Text <> "" Then sClause = sClause & " And [GD]='" & FilterStr(txtGD.Text) & "' "
         'IMEI
-        adaSN()
-        If bGagalSN Then frmProgress2.Close() : Exit Sub
+        If Not adaSN() Then frmProgress2.Close() : Exit Sub
 
 
         ' The names and values are paired by position: RangeTgl gets the date range text and
@@ -115,8 +113,7 @@ Public Class frmLapDaftarImeiJual
     ''' literals. Any exception ends the work, closes the progress form, shows the error and
     ''' keeps the preview from opening.
     ''' </summary>
-    Private Sub adaSN()
-        bGagalSN = False
+    Private Function adaSN() As Boolean
         Try
             Dim sClause As String = ""
             ' JFORM=1 is always the first condition, so every later clause can begin with And.
@@ -200,10 +197,11 @@ Public Class frmLapDaftarImeiJual
             End If
         Catch ex As Exception
             frmProgress.Close()
-            bGagalSN = True
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form from any focused control.
     ''' </summary>

@@ -1,7 +1,6 @@
 Imports BELREVEX.CELLULAR
 Public Class frmLapHistorisBarang
     Dim sBarang As String = ""
-    Dim bGagal As Boolean = False
 
     ''' <summary>
     ''' Escapes backslash and single quote for a MySQL string literal, so O'Neil\ becomes O''Neil\\.
@@ -12,8 +11,7 @@ Public Class frmLapHistorisBarang
         Return sValue.Replace("\", "\\").Replace("'", "''")
     End Function
 
-    Private Sub createTempTable()
-        bGagal = False
+    Private Function createTempTable() As Boolean
         Try
             ' Clears the previous run before refilling; otherwise rows from an earlier preview
             ' would be reported again. Both bounds of every BETWEEN are inclusive, and DATE()
@@ -257,14 +255,15 @@ Public Class frmLapHistorisBarang
             End If
 
             frmProgress.Close()
+            Return True
         Catch ex As Exception
-            ' A failure closes the progress form, shows the message and marks the run as failed,
-            ' so the caller does not open the report.
-            bGagal = True
+            ' A failure closes the progress form, shows the message and returns False, so the
+            ' caller does not open the report.
             frmProgress.Close()
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         ' Group and code must both be filled before a preview, even when a PN is given.
         If txtKlpBarang.Text.Trim = "" Then
@@ -299,8 +298,7 @@ Public Class frmLapHistorisBarang
         End If
         ' This must run before the report opens: it fills LHistorisBarang and sets sBarang, which
         ' goes into the parameters below.
-        createTempTable()
-        If bGagal Then Exit Sub
+        If Not createTempTable() Then Exit Sub
         Dim EParam() As String = {"RangeTgl", _
                               "NamaPerusahaan", _
                           "Label3"}

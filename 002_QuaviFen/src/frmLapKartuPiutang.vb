@@ -2,7 +2,6 @@ Imports BELREVEX.CELLULAR
 Public Class frmLapKartuPiutang
     Dim sBarang As String = ""
     Dim Akhir As String = ""
-    Dim bGagalTemp As Boolean = False
 
     Private Function SqlStr(ByVal sValue As String) As String
         ' Null becomes an empty string. Backslashes are doubled because MySQL treats them as
@@ -53,8 +52,7 @@ Public Class frmLapKartuPiutang
     ''' Rebuilds LKARTUPIUTANG for the chosen customer and date range, with one row per sale,
     ''' payment, return, refund or credit note, each carrying the balance up to that row.
     ''' </summary>
-    Private Sub createTempTable()
-        bGagalTemp = False
+    Private Function createTempTable() As Boolean
         Try
             ' Clears the previous run first, so the table holds only rows written by this call.
             ExecuteSQL("DELETE FROM LKARTUPIUTANG")
@@ -145,12 +143,13 @@ Public Class frmLapKartuPiutang
                 Next
             End If
             frmProgress.Close()
+            Return True
         Catch ex As Exception
             frmProgress.Close()
-            bGagalTemp = True
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim sAdaToko As String = ""
@@ -161,8 +160,7 @@ Public Class frmLapKartuPiutang
             Exit Sub
         End If
 
-        createTempTable()
-        If bGagalTemp Then Exit Sub
+        If Not createTempTable() Then Exit Sub
 
         ' Names and values are paired by position, so both arrays must keep the same order.
         Dim xParam() As String = {"NamaPelanggan", "RangeTgl", "NamaPerusahaan"}

@@ -4,7 +4,6 @@ Imports DevExpress.XtraReports
 
 Public Class frmLapKasHarian
     Dim sBarang As String = ""
-    Dim bTempTableOk As Boolean = False
 
     ''' <summary>
     ''' Backslashes are doubled as well as quotes, because MySQL treats a backslash inside a quoted
@@ -15,8 +14,7 @@ Public Class frmLapKasHarian
         Return sValue.Replace("\", "\\").Replace("'", "''")
     End Function
 
-    Private Sub createTempTable()
-        bTempTableOk = False
+    Private Function createTempTable() As Boolean
         Try
             Dim sFieldSales As String
             sFieldSales = GetFieldValue("MSYSTEM", "", "TIPE_BAYAR", "").ToString
@@ -89,20 +87,20 @@ Public Class frmLapKasHarian
                 Next
             End If
             frmProgress.Close()
-            bTempTableOk = True
+            Return True
         Catch ex As Exception
             frmProgress.Close()
 
             ' Errors are only shown here. The caller does not open the report when
             ' LKASHARIAN could not be filled.
             MsgBox(ex.Message)
+            Return False
         End Try
 
-    End Sub
+    End Function
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim sPar1 As String = ""
-        createTempTable()
-        If Not bTempTableOk Then Exit Sub
+        If Not createTempTable() Then Exit Sub
         ' A type with no rows in the range keeps "0.00".
         Dim vHutang As String = "0.00"
         Dim vNotaDebet As String = "0.00"

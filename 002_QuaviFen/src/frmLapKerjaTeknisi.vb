@@ -2,10 +2,7 @@ Imports BELREVEX
 Imports DevExpress.XtraReports.UI
 Imports MySql.Data.MySqlClient
 Public Class frmLapKerjaTeknisi
-    Private bTempTableOk As Boolean
-
-    Private Sub createTempTable()
-        bTempTableOk = False
+    Private Function createTempTable() As Boolean
         Try
 
             ' The table is refilled from scratch on every preview, and the report reads only what
@@ -65,19 +62,19 @@ Public Class frmLapKerjaTeknisi
                     CELLULAR.sSQL += "AND A.STATUS_BARANG='2' " & vbCrLf
             End Select
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
-            bTempTableOk = True
+            Return True
 
         Catch ex As Exception
             ' On failure only the message is shown. The caller then skips the preview.
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim sSort As String = ""
 
         frmProgress2.Show()
-        createTempTable()
-        If Not bTempTableOk Then
+        If Not createTempTable() Then
             frmProgress2.Close()
             Exit Sub
         End If
