@@ -30,7 +30,7 @@ Partial Public Class frmLapKomisiSales
                 Case 0
                     SORT = "MPELANGGAN.NAMA"
                 Case 1
-                    SORT = "(SELECT TOP 1 A.NAMA FROM MKLPPELANGGAN A INNER JOIN MPELANGGAN B ON A.KODE=B.KLP WHERE B.KODE=A.PELANGGAN)"
+                    SORT = "(SELECT K.NAMA FROM MKLPPELANGGAN K INNER JOIN MPELANGGAN P ON K.KODE=P.KLP WHERE P.KODE=A.PELANGGAN LIMIT 1)"
                 Case 2
                     SORT = "A.SALESMAN"
                 Case 3
@@ -145,7 +145,7 @@ Partial Public Class frmLapKomisiSales
             ' not applied. RECNUM is fixed at 1, so the refund pass's update by BUKTI and RECNUM
             ' covers every row of that document. The price has no discount taken off. Only HPP_SN
             ' is wrapped in IFNULL, so a null cost leaves the whole price as LABA_RUGI.
-            sSQL = sSQL & "SELECT " & SORT & " AS SORT1,A.NO_FAKTUR,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,'' AS SALESMAN,A.KLP,A.KODE,A.NAMA,A.GD,1 AS QTY,MBARANG.SATUAN,A.HARGA,0 AS DISC,A.HARGA AS TOTAL,1 AS RECNUM,SN_LAMA AS SN,A.HARGA AS HARGA_SN,IFNULL(A.HPP_SN,0) AS HPP_SN,A.HARGA-IFNULL(A.HPP_SN,0) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'1' AS TRACKING FROM TTUKARSNJUAL A" & vbCrLf
+            sSQL = sSQL & "SELECT " & Replace(SORT, "A.SALESMAN", "''") & " AS SORT1,A.NO_FAKTUR,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,'' AS SALESMAN,A.KLP,A.KODE,A.NAMA,A.GD,1 AS QTY,MBARANG.SATUAN,A.HARGA,0 AS DISC,A.HARGA AS TOTAL,1 AS RECNUM,SN_LAMA AS SN,A.HARGA AS HARGA_SN,IFNULL(A.HPP_SN,0) AS HPP_SN,A.HARGA-IFNULL(A.HPP_SN,0) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'1' AS TRACKING FROM TTUKARSNJUAL A" & vbCrLf
             sSQL = sSQL & "INNER JOIN MBARANG ON A.KLP=MBARANG.KLP AND A.KODE=MBARANG.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
@@ -207,11 +207,11 @@ Partial Public Class frmLapKomisiSales
                     ' the TGL of the report row. JTRANS 1 is a purchase refund and 2 is a sale
                     ' refund, both valued as HARGA_LAMA minus HARGA. JTRANS 3 is a sale return,
                     ' valued at the return line's HARGA.
-                    sSQL = sSQL & "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(I)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    sSQL = sSQL & "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(I)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
-                    sSQL = sSQL & "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(I)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    sSQL = sSQL & "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(I)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
-                    sSQL = sSQL & "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(I)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    sSQL = sSQL & "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(I)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL = sSQL & ") T1" & vbCrLf
                     ' INPOS decides the processing order. The order matters because a return stops
                     ' the loop and discards any refunds counted before it.
@@ -247,13 +247,13 @@ Partial Public Class frmLapKomisiSales
                                 NFAKTURRETUR = DSRefund.Tables("REFUND").Rows(J)("NO_FAKTUR").ToString
 
                                 '[UPDATE RETUR]
-                                sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & RETUR & ",RETUR_KET='" & MySqlHelper.EscapeString(NFAKTURRETUR) & "',HPP_SN=" & CDbl(DS.Tables("SN").Rows(I)("HARGA_SN")) & ",LABA_RUGI=0 WHERE BUKTI='" & sBukti & "' AND RECNUM='" & sRecnum & "'"
+                                sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & RETUR.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",RETUR_KET='" & MySqlHelper.EscapeString(NFAKTURRETUR) & "',HPP_SN=" & CDbl(DS.Tables("SN").Rows(I)("HARGA_SN")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",LABA_RUGI=0 WHERE BUKTI='" & sBukti & "' AND RECNUM='" & sRecnum & "'"
                                 ExecuteSQL(sSQL)
                                 Exit For
                             End If
 
                             '[UPDATE REFUND]
-                            sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & BELI & ",REFUND_JUAL=" & JUAL & ",REFUND_KET='" & MySqlHelper.EscapeString(NFAKTUR) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & JUAL & ")-(HPP_SN+" & BELI & ") WHERE BUKTI='" & sBukti & "' AND RECNUM='" & sRecnum & "'"
+                            sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & BELI.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_JUAL=" & JUAL.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_KET='" & MySqlHelper.EscapeString(NFAKTUR) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & JUAL.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")-(HPP_SN+" & BELI.ToString(System.Globalization.CultureInfo.InvariantCulture) & ") WHERE BUKTI='" & sBukti & "' AND RECNUM='" & sRecnum & "'"
                             ExecuteSQL(sSQL)
 
                             ' This keeps the progress form painting. Other UI events, including
@@ -262,8 +262,8 @@ Partial Public Class frmLapKomisiSales
                         Next
                     End If
                 Next
-                frmProgress.Close()
             End If
+            frmProgress.Close()
 
             '[LABA KOTOR]
             sSQL = "INSERT INTO LTRLABARUGI(SORT1,BUKTI,REF,TGL,RELASI,NRELASI,SALESMAN,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,DISC,TOTAL,RECNUM,SN,HARGA_SN,HPP_SN,LABA_RUGI,DETIL,TRACKING,REFUND_KET,REFUND_BELI,REFUND_JUAL,RETUR_KET,RETUR)" & vbCrLf
@@ -371,8 +371,8 @@ Partial Public Class frmLapKomisiSales
             ' Cashier sales are keyed by INV, and the line ID serves as RECNUM. The price is not
             ' reduced by discount columns. KASIR fills the SALESMAN column. Neither the salesman
             ' filter nor the reference filter is applied to this branch.
-            sSQL = sSQL & "SELECT " & SORT & " AS SORT1,A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.KASIR AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.UNIT AS SATUAN,B.HARGA,B.TOTAL_DISC AS DISC,B.TOTAL_GRID,B.ID AS RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP_T2,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA,0)-IFNULL(B.HPP_T2,0))*B.QTY AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TPOSA A" & vbCrLf
-            sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
+            sSQL = sSQL & "SELECT " & Replace(Replace(Replace(SORT, "A.SALESMAN", "A.KASIR"), "A.NO_FAKTUR", "A.INV"), "A.REF", "''") & " AS SORT1,A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.KASIR AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.UNIT AS SATUAN,B.HARGA,B.TOTAL_DISC AS DISC,B.TOTAL_GRID,B.ID AS RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP_T2,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA,0)-IFNULL(B.HPP_T2,0))*B.QTY AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TPOSA A" & vbCrLf
+            sSQL = sSQL & "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TPOSB B ON A.INV=B.INV" & vbCrLf
             sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtPelanggan_d.Text <> "" Then sSQL = sSQL & "AND A.PELANGGAN='" & sPelanggan & "' " & vbCrLf
@@ -452,8 +452,9 @@ Partial Public Class frmLapKomisiSales
             End If
             sSQL = sSQL & "UNION ALL" & vbCrLf
 
-            ' Unlike the goods-return branch, the service return amounts here are not negated.
-            sSQL = sSQL & "SELECT " & SORT & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0)*B.HARGA AS HPP_SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.HARGA) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
+            ' The service return quantity and amounts here are negated, so a return reduces sales,
+            ' cost and profit.
+            sSQL = sSQL & "SELECT " & SORT & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,(CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END)*-1 AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)*-1 AS HARGA_SN,(IFNULL(B.HPP,0)*B.HARGA)*-1 AS HPP_SN,((IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.HARGA))*-1 AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
@@ -510,6 +511,7 @@ Partial Public Class frmLapKomisiSales
             End If
 
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
