@@ -97,6 +97,8 @@ Partial Public Class frmLapKomisiSales
             End If
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
