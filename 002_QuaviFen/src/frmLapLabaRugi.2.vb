@@ -179,9 +179,9 @@ Partial Public Class frmLapLabaRugi
         If txtRef.Text <> "" Then
             ' NOT LIKE also leaves out rows whose REF is NULL.
             If chkKecuali.Checked Then
-                sWhere = sWhere & "AND A.[REF] NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
+                sWhere = sWhere & "AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
             Else
-                sWhere = sWhere & "AND A.[REF] LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
+                sWhere = sWhere & "AND A.REF LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
             End If
         End If
     End Function
