@@ -58,9 +58,9 @@ Partial Public Class frmLapLabaRugi
         If txtRef.Text <> "" Then
             ' chkKecuali turns the reference filter into an exclusion.
             If chkKecuali.Checked = True Then
-                sWhr = sWhr + "AND A.[REF] NOT LIKE '%" & EscapeSqlTextLR(txtRef.Text) & "%' " & vbCrLf
+                sWhr = sWhr + "AND A.`REF` NOT LIKE '%" & EscapeSqlTextLR(txtRef.Text) & "%' " & vbCrLf
             Else
-                sWhr = sWhr + "AND A.[REF] LIKE '%" & EscapeSqlTextLR(txtRef.Text) & "%' " & vbCrLf
+                sWhr = sWhr + "AND A.`REF` LIKE '%" & EscapeSqlTextLR(txtRef.Text) & "%' " & vbCrLf
             End If
         End If
 
@@ -70,8 +70,8 @@ Partial Public Class frmLapLabaRugi
 
     Private Sub CreateTempTable2()
         Try
-            ' Options 0 to 2 all sort under the fixed label. Option 5 sorts as dd/mm/yyyy text, so
-            ' rows order by day before month or year.
+            ' Options 0 to 2 all sort under the fixed label. Option 5 sorts as yyyy/mm/dd text, so
+            ' rows order by year, then month, then day.
             Dim sSortBY1 As String = "'KAS MASUK'"
             Select Case rgTotal.SelectedIndex
                 Case 0
@@ -85,7 +85,7 @@ Partial Public Class frmLapLabaRugi
                 Case 4
                     sSortBY1 = "A.REF"
                 Case 5
-                    sSortBY1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    sSortBY1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
 
             Dim sSortBY2 As String = "'KAS KELUAR'"
@@ -101,7 +101,7 @@ Partial Public Class frmLapLabaRugi
                 Case 4
                     sSortBY2 = "A.REF"
                 Case 5
-                    sSortBY2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    sSortBY2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
 
 
@@ -155,23 +155,23 @@ Partial Public Class frmLapLabaRugi
                     ' SN and GD are left empty for cash rows.
                     sSQL = sSQL & "'" & "" & "',"
                     sSQL = sSQL & "'" & "" & "',"
-                    sSQL = sSQL & CDbl(ds3.Tables("TKas").Rows(i).Item("QTY")) & ","
+                    sSQL = sSQL & CDbl(ds3.Tables("TKas").Rows(i).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     'MINUS KAS KELUAR UNTUK ATURAN NILAI LABA RUGI 
                     If CDbl(ds3.Tables("TKas").Rows(i).Item("TRACKING").ToString) = 4 Then
-                        sSQL = sSQL & (CDbl(ds3.Tables("TKas").Rows(i).Item("HARGA")) * -1) & ","
+                        sSQL = sSQL & (CDbl(ds3.Tables("TKas").Rows(i).Item("HARGA")) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     Else
-                        sSQL = sSQL & CDbl(ds3.Tables("TKas").Rows(i).Item("HARGA")) & ","
+                        sSQL = sSQL & CDbl(ds3.Tables("TKas").Rows(i).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     End If
-                    sSQL = sSQL & CDbl(ds3.Tables("TKas").Rows(i).Item("HPP")) & ","
+                    sSQL = sSQL & CDbl(ds3.Tables("TKas").Rows(i).Item("HPP")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     sSQL = sSQL & "'" & "" & "',"
                     sSQL = sSQL & "0,'',"
                     ' RECNUM goes into KODE. LAIN2 and HARGA_BELI_SN are set to 0.
                     sSQL = sSQL & "'" & ds3.Tables("TKas").Rows(i).Item("RECNUM").ToString & "',0,0,"
                     'MINUS KAS KELUAR UNTUK ATURAN NILAI LABA RUGI 
                     If CDbl(ds3.Tables("TKas").Rows(i).Item("TRACKING").ToString) = 4 Then
-                        sSQL = sSQL & (CDbl(ds3.Tables("TKas").Rows(i).Item("HARGA")) * -1) & ",1)"
+                        sSQL = sSQL & (CDbl(ds3.Tables("TKas").Rows(i).Item("HARGA")) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                     Else
-                        sSQL = sSQL & CDbl(ds3.Tables("TKas").Rows(i).Item("HARGA")) & ",1)"
+                        sSQL = sSQL & CDbl(ds3.Tables("TKas").Rows(i).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                     End If
                     ExecuteSQL(sSQL)
                 Next
