@@ -33,7 +33,7 @@ Partial Public Class frmLapLabaRugi
                 Case 0
                     sortdate = "MPELANGGAN.NAMA"
                 Case 1
-                    sortdate = "(SELECT TOP 1 A.NAMA FROM MKLPPELANGGAN A INNER JOIN MPELANGGAN B ON A.KODE=B.KLP WHERE B.KODE=A.PELANGGAN)"
+                    sortdate = "(SELECT K.NAMA FROM MKLPPELANGGAN K INNER JOIN MPELANGGAN P ON K.KODE=P.KLP WHERE P.KODE=A.PELANGGAN LIMIT 1)"
                 Case 2
                     sortdate = "A.SALESMAN"
                 Case 3
@@ -250,7 +250,7 @@ Partial Public Class frmLapLabaRugi
                                 ' Example: HARGA_SN 1,000,000, HPP_SN 900,000, refund_jual 50,000,
                                 ' refund_beli 20,000 gives (1,000,000+50,000)-(900,000+20,000) =
                                 ' 130,000.
-                                sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & refund_beli & ",REFUND_JUAL=" & refund_jual & ",REFUND_KET='" & MySqlHelper.EscapeString(refund_inv) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & refund_jual & ")-(HPP_SN+" & refund_beli & ") WHERE BUKTI='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("BUKTI").ToString) & "' AND RECNUM='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("RECNUM").ToString) & "'"
+                                sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & refund_beli.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_JUAL=" & refund_jual.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_KET='" & MySqlHelper.EscapeString(refund_inv) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & refund_jual.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")-(HPP_SN+" & refund_beli.ToString(System.Globalization.CultureInfo.InvariantCulture) & ") WHERE BUKTI='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("BUKTI").ToString) & "' AND RECNUM='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("RECNUM").ToString) & "'"
                                 ExecuteSQL(sSQL)
                             End If
                             ' Keeps the form and progress bar repainting during the long
@@ -260,8 +260,8 @@ Partial Public Class frmLapLabaRugi
                     End If
                 Next
 
-                frmProgress.Close()
             End If
+            frmProgress.Close()
 
             'PENJUALAN PAKET
             sSQL = "INSERT INTO LTRLABARUGI(SORT1,BUKTI,REF,TGL,RELASI,NRELASI,SALESMAN,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,DISC,TOTAL,RECNUM,SN,HARGA_SN,HPP_SN,LABA_RUGI,DETIL,TRACKING,REFUND_KET,REFUND_BELI,REFUND_JUAL,RETUR_KET,RETUR)" & vbCrLf
@@ -387,7 +387,7 @@ Partial Public Class frmLapLabaRugi
             ' deduction. Cost comes from HPP_T2. Example: HARGA 20,000, HPP_T2 15,000, QTY 4 gives
             ' profit 20,000.
             sSQL = sSQL & "SELECT " & sortdate & " AS SORT1,A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.KASIR AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.UNIT AS SATUAN,B.HARGA,B.TOTAL_DISC AS DISC,B.TOTAL_GRID,B.ID AS RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP_T2,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA,0)-IFNULL(B.HPP_T2,0))*B.QTY AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TPOSA A" & vbCrLf
-            sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
+            sSQL = sSQL & "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TPOSB B ON A.INV=B.INV" & vbCrLf
             ' The salesman and reference filters are not applied to point-of-sale rows. The
             ' invoice filter matches the INV number instead.
@@ -480,9 +480,9 @@ Partial Public Class frmLapLabaRugi
             End If
             'RETUR
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            ' Unlike the package return branch, quantities and amounts in this return branch keep
-            ' the same sign as the sale branch above.
-            sSQL = sSQL & "SELECT " & sortdate & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0)*B.HARGA AS HPP_SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.HARGA) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
+            ' Quantities and amounts in this return branch are negated, so a return reverses
+            ' the commission sale branch above.
+            sSQL = sSQL & "SELECT " & sortdate & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,(CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END)*-1 AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)*-1 AS HARGA_SN,(IFNULL(B.HPP,0)*B.HARGA)*-1 AS HPP_SN,((IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.HARGA))*-1 AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
@@ -550,6 +550,7 @@ Partial Public Class frmLapLabaRugi
         Catch ex As Exception
             ' Any failure stops all remaining steps and only shows the message. Rows already
             ' written by earlier statements stay in the table.
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
