@@ -141,9 +141,13 @@ Partial Public Class frmLapLabaRugi
                 If txtKlpBarang.Text <> "" Then
                     ' The group's INISIAL is looked up first. The filter then matches every
                     ' MKLPBARANG code whose INISIAL starts with it, so sibling groups are
-                    ' included.
+                    ' included. An empty INISIAL matches the typed group alone.
                     Dim sTmp As String = GetFieldValue("MKLPBARANG", "KODE='" + EscapeSqlValue(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
-                    sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    If sTmp = "" Then
+                        sSQL = sSQL + "AND B.KLP='" + EscapeSqlValue(txtKlpBarang.Text) + "' " + vbCrLf
+                    Else
+                        sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    End If
                 End If
             End If
             ' In exclude mode, any REF containing the text is removed and txtRef_s is ignored.
@@ -226,7 +230,11 @@ Partial Public Class frmLapLabaRugi
             Else
                 If txtKlpBarang.Text <> "" Then
                     Dim sTmp As String = GetFieldValue("MKLPBARANG", "KODE='" + EscapeSqlValue(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
-                    sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    If sTmp = "" Then
+                        sSQL = sSQL + "AND B.KLP='" + EscapeSqlValue(txtKlpBarang.Text) + "' " + vbCrLf
+                    Else
+                        sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    End If
                 End If
             End If
             If chkKecuali.Checked = True Then
@@ -320,7 +328,11 @@ Partial Public Class frmLapLabaRugi
             Else
                 If txtKlpBarang.Text <> "" Then
                     Dim sTmp As String = GetFieldValue("MKLPBARANG", "KODE='" + EscapeSqlValue(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
-                    sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    If sTmp = "" Then
+                        sSQL = sSQL + "AND B.KLP='" + EscapeSqlValue(txtKlpBarang.Text) + "' " + vbCrLf
+                    Else
+                        sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    End If
                 End If
             End If
             If chkKecuali.Checked = True Then
@@ -402,7 +414,11 @@ Partial Public Class frmLapLabaRugi
             Else
                 If txtKlpBarang.Text <> "" Then
                     Dim sTmp As String = GetFieldValue("MKLPBARANG", "KODE='" + EscapeSqlValue(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
-                    sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    If sTmp = "" Then
+                        sSQL = sSQL + "AND B.KLP='" + EscapeSqlValue(txtKlpBarang.Text) + "' " + vbCrLf
+                    Else
+                        sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    End If
                 End If
             End If
             If chkKecuali.Checked = True Then
@@ -479,7 +495,11 @@ Partial Public Class frmLapLabaRugi
             Else
                 If txtKlpBarang.Text <> "" Then
                     Dim sTmp As String = GetFieldValue("MKLPBARANG", "KODE='" + EscapeSqlValue(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
-                    sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    If sTmp = "" Then
+                        sSQL = sSQL + "AND B.KLP='" + EscapeSqlValue(txtKlpBarang.Text) + "' " + vbCrLf
+                    Else
+                        sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    End If
                 End If
             End If
             If chkKecuali.Checked = True Then
@@ -559,7 +579,11 @@ Partial Public Class frmLapLabaRugi
             Else
                 If txtKlpBarang.Text <> "" Then
                     Dim sTmp As String = GetFieldValue("MKLPBARANG", "KODE='" + EscapeSqlValue(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
-                    sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    If sTmp = "" Then
+                        sSQL = sSQL + "AND B.KLP='" + EscapeSqlValue(txtKlpBarang.Text) + "' " + vbCrLf
+                    Else
+                        sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    End If
                 End If
             End If
             If chkKecuali.Checked = True Then
@@ -640,7 +664,11 @@ Partial Public Class frmLapLabaRugi
             Else
                 If txtKlpBarang.Text <> "" Then
                     Dim sTmp As String = GetFieldValue("MKLPBARANG", "KODE='" + EscapeSqlValue(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
-                    sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    If sTmp = "" Then
+                        sSQL = sSQL + "AND B.KLP='" + EscapeSqlValue(txtKlpBarang.Text) + "' " + vbCrLf
+                    Else
+                        sSQL = sSQL + "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + EscapeSqlValue(sTmp) + "%')" + vbCrLf
+                    End If
                 End If
             End If
 
