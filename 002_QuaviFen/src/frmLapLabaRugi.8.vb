@@ -15,7 +15,7 @@ Partial Public Class frmLapLabaRugi
             sSQL += "WHERE B.TRACKING='3'" & vbCrLf
             sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-                sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+                sSQL += "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
                 If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                     If sUserName.ToUpper() <> "ADMINISTRATOR" Then
@@ -23,38 +23,38 @@ Partial Public Class frmLapLabaRugi
                     End If
                 End If
             Else
-                sSQL += "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+                sSQL += "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
             End If
             If txtSalesman.Text <> "" Then
-                sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
+                sSQL += "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
             End If
             If txtGD.Text <> "" Then
-                sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                sSQL += "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
             End If
             If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
             ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
             End If
             If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                 If txtPN_d.Text.Contains("%") Then
-                    sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                    sSQL += " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                 Else
-                    sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                    sSQL += " AND Z.PN='" & SqlStr(txtPN_d.Text) & "' "
                 End If
             ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
 
             Else
                 If txtPN_d.Text.Contains("%") Then
-                    sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                    sSQL += " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                 Else
-                    sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                    sSQL += " AND Z.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
                 End If
             End If
             If txtKodeBarang.Text <> "" Then
-                sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                sSQL += "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
             ElseIf txtKlpBarang.Text <> "" Then
-                Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')" & vbCrLf
             End If
             sSQL += "UNION ALL" & vbCrLf
@@ -68,13 +68,13 @@ Partial Public Class frmLapLabaRugi
             End If
             If chkKecuali.Checked = True Then
                 If txtRef.Text <> "" Then
-                    sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                    sSQL += " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                 End If
             Else
                 If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                    sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                 ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                    sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                 End If
             End If
             sSQL += "UNION ALL" & vbCrLf
@@ -146,7 +146,7 @@ Partial Public Class frmLapLabaRugi
             End If
         End If
         sSQL += "UNION ALL" & vbCrLf
-        sSQL += "SELECT " & sSort1 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0)*B.HARGA AS HPP_SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.HARGA) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
+        sSQL += "SELECT " & sSort1 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.QTY) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
         sSQL += "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
         sSQL += "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
         sSQL += "INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
