@@ -61,7 +61,7 @@ Partial Public Class frmLapLabaRugi
                 ' is computed from the already raised HARGA_SN. With HARGA_SN 1000, HPP_SN 700 and
                 ' MARK_LR 10, the row ends at 1100 and 400. Swapping the two assignments would
                 ' leave LABA_RUGI at the old 300.
-                sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN+(HARGA_SN*(" & CDbl(dsSales.Tables("MSALESMAN").Rows(i).Item("MARK_LR")) & "/100)),LABA_RUGI=HARGA_SN-HPP_SN WHERE SALESMAN='" & SqlText(dsSales.Tables("MSALESMAN").Rows(i).Item("NAMA").ToString) & "'"
+                sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN+(HARGA_SN*(" & CDbl(dsSales.Tables("MSALESMAN").Rows(i).Item("MARK_LR")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "/100)),LABA_RUGI=HARGA_SN-HPP_SN WHERE SALESMAN='" & SqlText(dsSales.Tables("MSALESMAN").Rows(i).Item("NAMA").ToString) & "'"
                 ExecuteSQL(sSQL)
             Next
         End If
@@ -75,10 +75,10 @@ Partial Public Class frmLapLabaRugi
                     ' MARKUP as a flat amount. With HPP_SN 500 and MARKUP 20, the percentage
                     ' branch gives 600 and the flat branch gives 520, so LABA_RUGI drops by 100 or
                     ' by 20.
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN+(HPP_SN*(" & CDbl(dtKelompok.Tables("MBARANG").Rows(i).Item("MARKUP")) & "/100)),LABA_RUGI=HARGA_SN-HPP_SN WHERE KLP='" & SqlText(dtKelompok.Tables("MBARANG").Rows(i).Item("KLP").ToString) & "' AND KODE='" & SqlText(dtKelompok.Tables("MBARANG").Rows(i).Item("KODE").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN+(HPP_SN*(" & CDbl(dtKelompok.Tables("MBARANG").Rows(i).Item("MARKUP")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "/100)),LABA_RUGI=HARGA_SN-HPP_SN WHERE KLP='" & SqlText(dtKelompok.Tables("MBARANG").Rows(i).Item("KLP").ToString) & "' AND KODE='" & SqlText(dtKelompok.Tables("MBARANG").Rows(i).Item("KODE").ToString) & "' "
                     ExecuteSQL(sSQL)
                 Else
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN+" & CDbl(dtKelompok.Tables("MBARANG").Rows(i).Item("MARKUP")) & ",LABA_RUGI=HARGA_SN-HPP_SN WHERE KLP='" & SqlText(dtKelompok.Tables("MBARANG").Rows(i).Item("KLP").ToString) & "' AND KODE='" & SqlText(dtKelompok.Tables("MBARANG").Rows(i).Item("KODE").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN+" & CDbl(dtKelompok.Tables("MBARANG").Rows(i).Item("MARKUP")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",LABA_RUGI=HARGA_SN-HPP_SN WHERE KLP='" & SqlText(dtKelompok.Tables("MBARANG").Rows(i).Item("KLP").ToString) & "' AND KODE='" & SqlText(dtKelompok.Tables("MBARANG").Rows(i).Item("KODE").ToString) & "' "
                     ExecuteSQL(sSQL)
                 End If
             Next
