@@ -14,8 +14,8 @@ Public Class frmLapLabaRugiPembelian
     End Function
 
     Private Sub CreateTempTable()
-        ' Any exception ends the fill without a message. The preview still runs over whatever rows
-        ' were written up to that point.
+        ' Any exception ends the fill, closes the progress window and shows the error. The preview
+        ' still runs over whatever rows were written up to that point.
         Try
             ' Rows from the previous run are removed first, so the table holds only this run's
             ' serials.
@@ -47,7 +47,11 @@ Public Class frmLapLabaRugiPembelian
                 ' INISIAL is included. For example, INISIAL HP also takes a group whose INISIAL is
                 ' HP1.
                 Dim sInisialKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSql(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSql(sInisialKlp) & "%')" & vbCrLf
+                If Not bValidFieldValue("MKLPBARANG", "KODE='" & EscapeSql(txtKlpBarang.Text) & "'") Then
+                    sSQL = sSQL & "AND B.KLP='" & EscapeSql(txtKlpBarang.Text) & "'" & vbCrLf
+                Else
+                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSql(sInisialKlp) & "%')" & vbCrLf
+                End If
             End If
 
             Dim DS As New DataSet
@@ -134,6 +138,8 @@ Public Class frmLapLabaRugiPembelian
             End If
 
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Laba/Rugi Pembelian")
         End Try
     End Sub
     ''' <summary>
