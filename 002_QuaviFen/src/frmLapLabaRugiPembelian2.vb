@@ -127,7 +127,8 @@ Public Class frmLapLabaRugiPembelian2
                 frmProgress.Close()
             End If
         Catch ex As Exception
-            Exit Sub
+            frmProgress.Close()
+            Throw
         End Try
     End Sub
     Private Sub frmLapLabaRugiPembelian2_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
@@ -148,7 +149,13 @@ Public Class frmLapLabaRugiPembelian2
         frmProgress2.Show()
         ' The temporary table must be filled before the report opens, because the report reads
         ' those rows.
-        CreateTempTable()
+        Try
+            CreateTempTable()
+        Catch ex As Exception
+            frmProgress2.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Print Laba/Rugi Pembelian 2")
+            Exit Sub
+        End Try
 
         Dim Fields(1) As String, Values(1) As String
         Fields(0) = "RangeTgl"
