@@ -70,7 +70,7 @@ Partial Public Class frmLapLabaRugiService
     Private Sub txtPelanggan_d_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPelanggan_d.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter moves through the fields in this order: customer range, salesman, warehouse,
-            ' invoice range, date range, then txtPN.
+            ' invoice range, date range, then txtPN_d.
             txtPelanggan_s.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             ' Prompt kode pelanggan
@@ -196,9 +196,9 @@ Partial Public Class frmLapLabaRugiService
 
     Private Sub dtTgl_s_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtTgl_s.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' The date range hands focus to txtPN. The part-number range then continues from
+            ' The date range hands focus to txtPN_d. The part-number range then continues from
             ' txtPN_d to txtPN_s and on to txtKlpBarang.
-            txtPN.Focus()
+            txtPN_d.Focus()
         End If
     End Sub
 #End Region
