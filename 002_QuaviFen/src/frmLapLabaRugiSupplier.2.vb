@@ -22,15 +22,16 @@ Partial Public Class frmLapLabaRugiSupplier
                 Case 4
                     xOrder2 = "TempA.REF"
                 Case 5
-                    xOrder2 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                    xOrder2 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             End Select
 
             ' This runs first, so if a later step fails the report table is left empty.
             CELLULAR.ExecuteSQL("DELETE FROM LLabaRugi")
 
-            ' TEMPORARY makes TempA visible only to this connection. This CREATE fails if TempA is
-            ' still present, so the DROP at the end must run.
-            CELLULAR.sSQL = "CREATE TEMPORARY TABLE TempA(TRACKING int NULL,CUST nvarchar(50) NULL,PELANGGAN nvarchar(50) NULL,SALESMAN nvarchar(50) NULL,NO_FAKTUR nvarchar(50) NULL," & vbCrLf
+            ' TEMPORARY makes TempA visible only to this connection. A TempA left on the
+            ' connection by an earlier failed run is dropped before the CREATE.
+            CELLULAR.sSQL = "DROP TEMPORARY TABLE IF EXISTS TempA;" & vbCrLf
+            CELLULAR.sSQL = CELLULAR.sSQL & "CREATE TEMPORARY TABLE TempA(TRACKING int NULL,CUST nvarchar(50) NULL,PELANGGAN nvarchar(50) NULL,SALESMAN nvarchar(50) NULL,NO_FAKTUR nvarchar(50) NULL," & vbCrLf
             CELLULAR.sSQL = CELLULAR.sSQL & "REF nvarchar(50) NULL,TGL datetime NULL,BRG nvarchar(50) NULL,SN nvarchar(50) NULL,GD nvarchar(50) NULL," & vbCrLf
             CELLULAR.sSQL = CELLULAR.sSQL & "QTY int NULL,HARGA float NULL,PENDAPATAN float NULL,HPP float NULL,LABARUGI float NULL,LAIN2 float NULL," & vbCrLf
             CELLULAR.sSQL = CELLULAR.sSQL & "PN nvarchar(50) NULL,SORT1 nvarchar(50) NULL,SORT2 nvarchar(50) NULL,SORT3 nvarchar(50) NULL,HARGA_BELI float NULL," & vbCrLf
