@@ -24,7 +24,7 @@ Partial Public Class frmLapLabaRugiSupplier
                 Case 0 'Nama Pelanggan
                     sSQL0 = "MPELANGGAN.NAMA"
                 Case 1 'Nama Kelompok
-                    sSQL0 = "(SELECT TOP 1 A.NAMA FROM MKLPPELANGGAN A INNER JOIN MPELANGGAN B ON A.KODE=B.KLP WHERE B.KODE=A.PELANGGAN)"
+                    sSQL0 = "(SELECT K.NAMA FROM MKLPPELANGGAN K INNER JOIN MPELANGGAN P ON K.KODE=P.KLP WHERE P.KODE=A.PELANGGAN LIMIT 1)"
                 Case 2 'Nama SALESMAN
                     sSQL0 = "A.SALESMAN"
                 Case 3 'No Faktur
@@ -249,12 +249,12 @@ Partial Public Class frmLapLabaRugiSupplier
                                 ' HARGA read from the return lines is not used.
                                 sReturHarga = CDbl(ds.Tables("SN").Rows(j).Item("HARGA_SN"))
                                 sReturFaktur = ds_.Tables("REFUND").Rows(ii).Item("NO_FAKTUR").ToString
-                                sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & sReturHarga & ",RETUR_KET='" & MySqlHelper.EscapeString(sReturFaktur) & "',HPP_SN=" & CDbl(ds.Tables("SN").Rows(j).Item("HARGA_SN")) & ",LABA_RUGI=0 WHERE BUKTI='" & sBukti & "' AND RECNUM='" & sRecnum & "'"
+                                sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & sReturHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",RETUR_KET='" & MySqlHelper.EscapeString(sReturFaktur) & "',HPP_SN=" & CDbl(ds.Tables("SN").Rows(j).Item("HARGA_SN")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",LABA_RUGI=0 WHERE BUKTI='" & sBukti & "' AND RECNUM='" & sRecnum & "'"
                                 ExecuteSQL(sSQL)
                                 Exit For
                             End If
                             'baru Exit dlm kondisi
-                            sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & sBeli & ",REFUND_JUAL=" & sJual & ",REFUND_KET='" & MySqlHelper.EscapeString(sReff) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & sJual & ")-(HPP_SN+" & sBeli & ") WHERE BUKTI='" & sBukti & "' AND RECNUM='" & sRecnum & "'"
+                            sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & sBeli.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_JUAL=" & sJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_KET='" & MySqlHelper.EscapeString(sReff) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & sJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")-(HPP_SN+" & sBeli.ToString(System.Globalization.CultureInfo.InvariantCulture) & ") WHERE BUKTI='" & sBukti & "' AND RECNUM='" & sRecnum & "'"
                             ' This is written once per refund row with running totals, so the last
                             ' write holds the full sums. The formula reads the stored HARGA_SN and
                             ' HPP_SN rather than LABA_RUGI, so repeated writes do not compound.
@@ -267,8 +267,8 @@ Partial Public Class frmLapLabaRugiSupplier
                         Next
                     End If
                 Next
-                frmProgress.Close()
             End If
+            frmProgress.Close()
 
             '----------------------------------------------------
             'JASA SERVICES (TIDAK TERKAIT DENGAN IMEI)
@@ -392,7 +392,7 @@ Partial Public Class frmLapLabaRugiSupplier
             sSQL += "UNION ALL" & vbCrLf
             'SEVICE POS
             sSQL += "SELECT " & sSQL0 & " AS SORT1,A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.KASIR AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.UNIT AS SATUAN,B.HARGA,B.TOTAL_DISC AS DISC,B.TOTAL_GRID,B.ID AS RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP_T2,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA,0)-IFNULL(B.HPP_T2,0))*B.QTY AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TPOSA A" & vbCrLf
-            sSQL += "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
+            sSQL += "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL += "INNER JOIN TPOSB B ON A.INV=B.INV" & vbCrLf
             sSQL += "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtPelanggan_d.Text <> "" Then
@@ -447,7 +447,7 @@ Partial Public Class frmLapLabaRugiSupplier
             sSQL = "INSERT INTO LTRLABARUGI(SORT1,BUKTI,REF,TGL,RELASI,NRELASI,SALESMAN,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,DISC,TOTAL,RECNUM,SN,HARGA_SN,HPP_SN,LABA_RUGI,DETIL,TRACKING,REFUND_KET,REFUND_BELI,REFUND_JUAL,RETUR_KET,RETUR)" & vbCrLf
             ' Stock-tracked lines are selected by TRACKING '4' but stored as TRACKING '2', so in
             ' the report they fall together with the non-serial lines.
-            sSQL += "SELECT " & sSQL0 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0)*B.HARGA AS HPP_SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.HARGA) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TJUALA A" & vbCrLf
+            sSQL += "SELECT " & sSQL0 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.QTY) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TJUALA A" & vbCrLf
             sSQL += "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL += "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL += "INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
@@ -483,7 +483,7 @@ Partial Public Class frmLapLabaRugiSupplier
                 End If
             End If
             sSQL += "UNION ALL" & vbCrLf
-            sSQL += "SELECT " & sSQL0 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0)*B.HARGA AS HPP_SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.HARGA) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
+            sSQL += "SELECT " & sSQL0 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,(CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END)*-1 AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)*-1 AS HARGA_SN,(IFNULL(B.HPP,0)*B.QTY)*-1 AS HPP_SN,((IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.QTY))*-1 AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
             sSQL += "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL += "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL += "INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
@@ -545,6 +545,7 @@ Partial Public Class frmLapLabaRugiSupplier
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
+            frmProgress.Close()
             ' The shown code opens no transaction, so after an error the table keeps whatever the
             ' earlier statements wrote.
             MsgBox(ex.Message)
