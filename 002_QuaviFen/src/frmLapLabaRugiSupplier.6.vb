@@ -59,6 +59,7 @@ Partial Public Class frmLapLabaRugiSupplier
             frmProgress.Close()
 
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(Err.Description, MsgBoxStyle.Exclamation, "ProsesGetSupplier")
         End Try
     End Sub
@@ -108,9 +109,9 @@ Partial Public Class frmLapLabaRugiSupplier
         If txtSupp_d.Text = "" And txtSupp_s.Text = "" Then
         Else
             If txtSupp_d.Text <> "" And txtSupp_s.Text = "" Then
-                sFilter = sFilter & "AND [SUPPLIER]='" & txtSupp_d.Text & "' "
+                sFilter = sFilter & "AND [SUPPLIER]='" & Replace(txtSupp_d.Text, "'", "''") & "' "
             Else
-                sFilter = sFilter & "AND [SUPPLIER] BETWEEN ('" & txtSupp_d.Text & "','" & txtSupp_s.Text & "') "
+                sFilter = sFilter & "AND [SUPPLIER] BETWEEN ('" & Replace(txtSupp_d.Text, "'", "''") & "','" & Replace(txtSupp_s.Text, "'", "''") & "') "
             End If
         End If
 
