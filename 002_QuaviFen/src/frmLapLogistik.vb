@@ -133,7 +133,7 @@ Public Class frmLapLogistik
     End Sub
     Private Sub txtFaktur_d_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFaktur_d.ButtonClick
         sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,A.NPENGIRIM,A.NPENERIMA,A.NETTO,A.ICETAK,A.USER_NAME,IFNULL(A.USER_EDIT,A.USER_NAME) AS USER_EDIT FROM TLOGISTIKA A "
-        If bONLINE Then sSQL += "AND A.TGL >= NOW()-INTERVAL 3 MONTH "
+        If bONLINE Then sSQL += "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
         If ShowPrompt("Prompt Logistik", sSQL, "TLOGISTIKA", {"No. Faktur", "Ref", "Tanggal", "Pengirim", "Penerima", "Netto", "Cetak", "User", "User Edit"}, True, {"BUKTI DESC"}, {120, 120, 100, 200, 200, 100, 60, 100, 100}, {True, True, True, True, True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Logistik, "", "") Then
             ' Index 0 is NO_FAKTUR, selected under the alias BUKTI.
             txtFaktur_d.Text = sValues(0)
@@ -144,7 +144,7 @@ Public Class frmLapLogistik
             txtFaktur_s.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,A.NPENGIRIM,A.NPENERIMA,A.NETTO,A.ICETAK,A.USER_NAME,IFNULL(A.USER_EDIT,A.USER_NAME) AS USER_EDIT FROM TLOGISTIKA A "
-            If bONLINE Then sSQL += "AND A.TGL >= NOW()-INTERVAL 3 MONTH "
+            If bONLINE Then sSQL += "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
             If ShowPrompt("Prompt Logistik", sSQL, "TLOGISTIKA", {"No. Faktur", "Ref", "Tanggal", "Pengirim", "Penerima", "Netto", "Cetak", "User", "User Edit"}, True, {"BUKTI DESC"}, {120, 120, 100, 200, 200, 100, 60, 100, 100}, {True, True, True, True, True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Logistik, "", "") Then
                 txtFaktur_d.Text = sValues(0)
             End If
@@ -152,7 +152,7 @@ Public Class frmLapLogistik
     End Sub
     Private Sub txtFaktur_s_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFaktur_s.ButtonClick
         sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,A.NPENGIRIM,A.NPENERIMA,A.NETTO,A.ICETAK,A.USER_NAME,IFNULL(A.USER_EDIT,A.USER_NAME) AS USER_EDIT FROM TLOGISTIKA A "
-        If bONLINE Then sSQL += "AND A.TGL >= NOW()-INTERVAL 3 MONTH "
+        If bONLINE Then sSQL += "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
         If ShowPrompt("Prompt Logistik", sSQL, "TLOGISTIKA", {"No. Faktur", "Ref", "Tanggal", "Pengirim", "Penerima", "Netto", "Cetak", "User", "User Edit"}, True, {"BUKTI DESC"}, {120, 120, 100, 200, 200, 100, 60, 100, 100}, {True, True, True, True, True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Logistik, "", "") Then
             txtFaktur_s.Text = sValues(0)
         End If
@@ -162,7 +162,7 @@ Public Class frmLapLogistik
             dtTgl_d.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,A.NPENGIRIM,A.NPENERIMA,A.NETTO,A.ICETAK,A.USER_NAME,IFNULL(A.USER_EDIT,A.USER_NAME) AS USER_EDIT FROM TLOGISTIKA A "
-            If bONLINE Then sSQL += "AND A.TGL >= NOW()-INTERVAL 3 MONTH "
+            If bONLINE Then sSQL += "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
             If ShowPrompt("Prompt Logistik", sSQL, "TLOGISTIKA", {"No. Faktur", "Ref", "Tanggal", "Pengirim", "Penerima", "Netto", "Cetak", "User", "User Edit"}, True, {"BUKTI DESC"}, {120, 120, 100, 200, 200, 100, 60, 100, 100}, {True, True, True, True, True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Logistik, "", "") Then
                 txtFaktur_s.Text = sValues(0)
             End If
