@@ -132,7 +132,7 @@ Public Class frmLapMinimalStock
                 sSQL = sSQL & "AND CABANG='" & SqlText(sToko) & "' "
             End If
         End If
-        If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", New String() {"Daftar Gudang", "Kode"}, True, New String() {"KODE"}, New Integer() {300, 100}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then txtGD.Text = sValues(1)
+        If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", New String() {"Daftar Gudang", "Kode"}, True, New String() {"KODE"}, New Integer() {300, 100}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then txtGD.Text = sValues(2)
     End Sub
 
     ''' <summary>
@@ -158,7 +158,7 @@ Public Class frmLapMinimalStock
             End If
             If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", New String() {"Daftar Gudang", "Kode"},
                           True, New String() {"KODE"}, New Integer() {300, 100}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then _
-            txtGD.Text = sValues(1)
+            txtGD.Text = sValues(2)
         End If
     End Sub
 
