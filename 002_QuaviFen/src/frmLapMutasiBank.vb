@@ -320,6 +320,7 @@ Public Class frmLapMutasiBank
             End If
             Dim ds As New DataSet
             ds = GetDataSet("MTIPEBAYAR", sSQL)
+            Dim dTotalAwal As Double = 0
             If ds.Tables("MTIPEBAYAR").Rows.Count > 0 Then
                 For a As Integer = 0 To ds.Tables("MTIPEBAYAR").Rows.Count - 1
                     Dim dsTipeBayar As String = ds.Tables("MTIPEBAYAR").Rows(a).Item("KODE").ToString
@@ -327,6 +328,7 @@ Public Class frmLapMutasiBank
                     ' The opening balance is computed for every type, even when the second option
                     ' later ignores it.
                     Dim dSaldoAwal As Double = GetSaldoAwal(dsTipeBayar)
+                    dTotalAwal += dSaldoAwal
 
                     ' Index 0 is "1. Dengan Saldo Awal". An opening row is written, dated the day
                     ' before the start date so it sorts ahead of the period's rows.
@@ -400,8 +402,8 @@ Public Class frmLapMutasiBank
             End If
 
             Dim tipebayar As String = ""
-            Dim dDebet As Double = 0
-            Dim dKredit As Double = 0
+            Dim dDebet As Double = dTotalAwal
+            Dim dKredit As Double = GetSaldoAkhir()
             ' The header shows "Semua Tipe Bayar" when no from code is entered. Otherwise it shows
             ' only the from type's name, even when a to code widens the range.
             If txtTipeBayar_d.Text = "" Then
