@@ -189,10 +189,10 @@ Public Class frmLapMutasiKas
             sSQL = "DELETE FROM LKasBank" & vbCrLf
             ExecuteSQL(sSQL)
 
-            sSQL = "SELECT * FROM MTIPEBAYAR WHERE 1=1 " & vbCrLf
+            sSQL = "SELECT * FROM MTIPEBAYAR A WHERE NOT EXISTS (SELECT 1 FROM MLOGIN_TIPEBAYAR B WHERE B.KODE=A.KODE AND B.UID='" & SqlText(sUserName) & "') " & vbCrLf
             ' With only the first code set, one type is reported. With both set, the range is
             ' inclusive and compared as text, so '10' sorts before '2'. With only the second code
-            ' set, or neither, every type is reported.
+            ' set, or neither, every type open to the current user is reported.
             If txtTipeBayar_d.Text <> "" And txtTipeBayar_s.Text = "" Then
                 sSQL = sSQL & "AND KODE='" & SqlText(txtTipeBayar_d.Text) & "'" & vbCrLf
             ElseIf txtTipeBayar_d.Text <> "" And txtTipeBayar_s.Text <> "" Then
@@ -218,9 +218,9 @@ Public Class frmLapMutasiKas
                         ' date, so it sorts ahead of the period rows.
                         sSQL = sSQL & "" & IIf(dSaldoAwal >= 0, "'D'", "'K'") & ",'" & SqlText(sTipeBayar) & "','" & SqlText(sNamaTipeBayar) & "','',"
                         sSQL = sSQL & "'-','-','" & dtTgl_d.DateTime.AddDays(-1).ToString("yyyy/MM/dd") & "',"
-                        sSQL = sSQL & "" & IIf(dSaldoAwal >= 0, dSaldoAwal, 0) & ","
-                        sSQL = sSQL & "" & IIf(dSaldoAwal < 0, dSaldoAwal * -1, 0) & ","
-                        sSQL = sSQL & "" & IIf(dSaldoAwal >= 0, dSaldoAwal, dSaldoAwal * -1) & ",'SALDO AWAL')" & vbCrLf
+                        sSQL = sSQL & "" & CDbl(IIf(dSaldoAwal >= 0, dSaldoAwal, 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL = sSQL & "" & CDbl(IIf(dSaldoAwal < 0, dSaldoAwal * -1, 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL = sSQL & "" & CDbl(IIf(dSaldoAwal >= 0, dSaldoAwal, dSaldoAwal * -1)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'SALDO AWAL')" & vbCrLf
                         ExecuteSQL(sSQL)
                     Else
                         ' With the second option only the start date is reported. This overwrites
@@ -237,15 +237,15 @@ Public Class frmLapMutasiKas
                     sSQL = sSQL & "SELECT CASE WHEN T1.DEBET=0 THEN 'K' ELSE 'D' END AS TIPE,T1.TIPE_BAYAR,T2.NAMA AS NAMA_KASBANK,T1.NAMA,T1.VOUCHER,T1.NO_FAKTUR,T1.TGL AS TGL,T1.DEBET,T1.KREDIT,(T1.DEBET-T1.KREDIT) AS AKHIR,T1.KET FROM(" & vbCrLf
                     ' DATE() drops the time part and BETWEEN is inclusive. Example: 01/03 to 15/03
                     ' includes an entry at 15/03 23:59.
-                    sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,B.TIPE_BAYAR,0 AS DEBET,(B.BAYAR+B.BIAYA) AS KREDIT,CONCAT('PEMBAYARAN ke ',B.NAMA,' untuk Nota [',B.NO_FAKTUR,']') AS KET FROM TPembayaranA A INNER JOIN TPembayaranB B ON A.VOUCHER=B.VOUCHER WHERE IFNULL(B.UANG_MUKA,'')='' AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
+                    sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,B.TIPE_BAYAR,0 AS DEBET,(B.BAYAR-B.DISC+B.BIAYA) AS KREDIT,CONCAT('PEMBAYARAN ke ',B.NAMA,' untuk Nota [',B.NO_FAKTUR,']') AS KET FROM TPembayaranA A INNER JOIN TPembayaranB B ON A.VOUCHER=B.VOUCHER WHERE IFNULL(B.UANG_MUKA,'')='' AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
-                    sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,C.TIPE_BAYAR,0 AS DEBET,(B.BAYAR+B.BIAYA) AS KREDIT,CONCAT('PEMBAYARAN ke ',B.NAMA,' untuk Nota [',B.NO_FAKTUR,'] potong dari Uang Muka [',B.UANG_MUKA,']') AS KET FROM TPembayaranA A INNER JOIN TPembayaranB B ON A.VOUCHER=B.VOUCHER INNER JOIN TUMBELI C ON IFNULL(B.UANG_MUKA,'')=C.NO_FAKTUR WHERE IFNULL(B.UANG_MUKA,'')<>'' AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
+                    sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,C.TIPE_BAYAR,0 AS DEBET,(B.BAYAR-B.DISC+B.BIAYA) AS KREDIT,CONCAT('PEMBAYARAN ke ',B.NAMA,' untuk Nota [',B.NO_FAKTUR,'] potong dari Uang Muka [',B.UANG_MUKA,']') AS KET FROM TPembayaranA A INNER JOIN TPembayaranB B ON A.VOUCHER=B.VOUCHER INNER JOIN TUMBELI C ON IFNULL(B.UANG_MUKA,'')=C.NO_FAKTUR WHERE IFNULL(B.UANG_MUKA,'')<>'' AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
                     sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,B.TIPE_BAYAR,B.DK AS DEBET,0 AS KREDIT,CASE WHEN B.KET='' THEN CONCAT('[NOTA DEBET] ', B.NO_FAKTUR, ' ', B.NAMA) ELSE B.KET END AS KET FROM TNotaDebetA A INNER JOIN TNotaDebetB B ON A.VOUCHER=B.VOUCHER WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
-                    sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,B.TIPE_BAYAR,(B.BAYAR+B.BIAYA) AS DEBET,0 AS KREDIT,CONCAT('PENERIMAAN dari ',B.NAMA,' Nota [',B.NO_FAKTUR,']') AS KET FROM TPenerimaanA A INNER JOIN TPenerimaanB B ON A.VOUCHER=B.VOUCHER WHERE IFNULL(B.UANG_MUKA,'')='' AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
+                    sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,B.TIPE_BAYAR,(B.BAYAR-B.DISC+B.BIAYA) AS DEBET,0 AS KREDIT,CONCAT('PENERIMAAN dari ',B.NAMA,' Nota [',B.NO_FAKTUR,']') AS KET FROM TPenerimaanA A INNER JOIN TPenerimaanB B ON A.VOUCHER=B.VOUCHER WHERE IFNULL(B.UANG_MUKA,'')='' AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
-                    sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,C.TIPE_BAYAR,(B.BAYAR+B.BIAYA) AS DEBET,0 AS KREDIT,CONCAT('Nota [',B.NO_FAKTUR,'] di POTONG dari UANG MUKA ',B.NAMA,' [',B.UANG_MUKA,']') AS KET FROM TPenerimaanA A INNER JOIN TPenerimaanB B ON A.VOUCHER=B.VOUCHER INNER JOIN TUMJUAL C ON IFNULL(B.UANG_MUKA,'')=C.NO_FAKTUR WHERE IFNULL(B.UANG_MUKA,'')<>'' AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
+                    sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,C.TIPE_BAYAR,(B.BAYAR-B.DISC+B.BIAYA) AS DEBET,0 AS KREDIT,CONCAT('Nota [',B.NO_FAKTUR,'] di POTONG dari UANG MUKA ',B.NAMA,' [',B.UANG_MUKA,']') AS KET FROM TPenerimaanA A INNER JOIN TPenerimaanB B ON A.VOUCHER=B.VOUCHER INNER JOIN TUMJUAL C ON IFNULL(B.UANG_MUKA,'')=C.NO_FAKTUR WHERE IFNULL(B.UANG_MUKA,'')<>'' AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
                     sSQL = sSQL & "SELECT B.NAMA,B.VOUCHER,B.NO_FAKTUR,IFNULL(B.TGL_INPUT,A.TGL) AS TGL,B.TIPE_BAYAR,0 AS DEBET,B.DK AS KREDIT,CASE WHEN B.KET='' THEN CONCAT('[NOTA KREDIT] ', B.NO_FAKTUR, ' ', B.NAMA) ELSE B.KET END AS KET FROM TNotaKreditA A INNER JOIN TNotaKreditB B ON A.VOUCHER=B.VOUCHER WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
