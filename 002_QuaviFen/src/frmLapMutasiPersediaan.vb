@@ -484,7 +484,7 @@ Public Class frmLapMutasiPersediaan
                     If txtPN_d.Text.Contains("%") Then
                         sSQL = sSQL & "AND MBARANG.PN LIKE '" & SqlEscape(txtPN_d.Text) & "' " & vbCrLf
                     Else
-                        sSQL = sSQL & "AND MBARANG.PN >= '" & SqlEscape(txtPN_d.Text) & "' AND MBARANG.PN <= '" & SqlEscape(txtPN_s.Text) & "' " & vbCrLf
+                        sSQL = sSQL & "AND MBARANG.PN >= '" & SqlEscape(txtPN_d.Text) & "' AND MBARANG.PN <= '" & SqlEscape(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                     End If
                 End If
                 If txtGD.Text <> "" Then
@@ -509,7 +509,7 @@ Public Class frmLapMutasiPersediaan
                     If txtPN_d.Text.Contains("%") Then
                         sSQL = sSQL & "AND MBARANG.PN LIKE '" & SqlEscape(txtPN_d.Text) & "' " & vbCrLf
                     Else
-                        sSQL = sSQL & "AND MBARANG.PN >= '" & SqlEscape(txtPN_d.Text) & "' AND MBARANG.PN <= '" & SqlEscape(txtPN_s.Text) & "' " & vbCrLf
+                        sSQL = sSQL & "AND MBARANG.PN >= '" & SqlEscape(txtPN_d.Text) & "' AND MBARANG.PN <= '" & SqlEscape(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                     End If
 
                     If txtGD.Text <> "" Then
@@ -540,6 +540,10 @@ Public Class frmLapMutasiPersediaan
                         End If
                     End If
                 End If
+            End If
+
+            If bAdaToko AndAlso txtToko.Text <> "" Then
+                sSQL = sSQL & "AND T2.CABANG='" & SqlEscape(txtToko.Text) & "' " & vbCrLf
             End If
 
             ' CABANG and NAMA are part of the key, so the same P/N and warehouse can yield several
