@@ -122,13 +122,12 @@ Public Class frmLapNeracaPercobaan
             sSQL = sSQL & "UNION ALL" & vbCrLf
             sSQL = sSQL & "SELECT A.CABANG,A.NCABANG,B.PERKIRAAN,MPERKIRAAN.KET,'' AS SUB_PERKIRAAN,'' AS KET2,A.TGL,B.DC,0 AS AWAL,B.DEBET,B.KREDIT,B.DEBET-B.KREDIT AS AKHIR FROM TJURNALUMUMA A INNER JOIN TJURNALUMUMB B ON A.VOUCHER=B.VOUCHER INNER JOIN MPERKIRAAN ON B.PERKIRAAN=MPERKIRAAN.KODE" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            ' Both the ACC_DB and ACC_CR postings pick their side from the account's SALDO_NORMAL,
-            ' not from which column they came from. A value of 0 gives a debit and 1 gives a
-            ' credit; any other value posts zero on both sides. Each TFIXEDULANGB period row
+            ' The ACC_DB posting is always a debit and the ACC_CR posting is always a credit,
+            ' whatever the account's SALDO_NORMAL. Each TFIXEDULANGB period row
             ' repeats the posting, dated by its PERIOD.
-            sSQL = sSQL & "SELECT T1.*,T1.DEBET-T1.KREDIT AS AKHIR FROM (SELECT A.CABANG,A.NCABANG,ACC_DB AS PERKIRAAN,MPERKIRAAN.KET,'' AS SUB_PERKIRAAN,'' AS KET2,B.PERIOD AS TGL,CASE WHEN MPERKIRAAN.SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC,0 AS AWAL,CASE WHEN MPERKIRAAN.SALDO_NORMAL=0 THEN A.NILAI ELSE 0 END AS DEBET,CASE WHEN MPERKIRAAN.SALDO_NORMAL=1 THEN A.NILAI ELSE 0 END AS KREDIT FROM TFIXEDULANGA A INNER JOIN TFIXEDULANGB B ON A.KODE=B.KODE INNER JOIN MPERKIRAAN ON A.ACC_DB=MPERKIRAAN.KODE) T1" & vbCrLf
+            sSQL = sSQL & "SELECT T1.*,T1.DEBET-T1.KREDIT AS AKHIR FROM (SELECT A.CABANG,A.NCABANG,ACC_DB AS PERKIRAAN,MPERKIRAAN.KET,'' AS SUB_PERKIRAAN,'' AS KET2,B.PERIOD AS TGL,'D' AS DC,0 AS AWAL,A.NILAI AS DEBET,0 AS KREDIT FROM TFIXEDULANGA A INNER JOIN TFIXEDULANGB B ON A.KODE=B.KODE INNER JOIN MPERKIRAAN ON A.ACC_DB=MPERKIRAAN.KODE) T1" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            sSQL = sSQL & "SELECT T1.*,T1.DEBET-T1.KREDIT AS AKHIR FROM (SELECT A.CABANG,A.NCABANG,ACC_CR AS PERKIRAAN,MPERKIRAAN.KET,'' AS SUB_PERKIRAAN,'' AS KET2,B.PERIOD AS TGL,CASE WHEN MPERKIRAAN.SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC,0 AS AWAL,CASE WHEN MPERKIRAAN.SALDO_NORMAL=0 THEN A.NILAI ELSE 0 END AS DEBET,CASE WHEN MPERKIRAAN.SALDO_NORMAL=1 THEN A.NILAI ELSE 0 END AS KREDIT FROM TFIXEDULANGA A INNER JOIN TFIXEDULANGB B ON A.KODE=B.KODE INNER JOIN MPERKIRAAN ON A.ACC_CR=MPERKIRAAN.KODE) T1" & vbCrLf
+            sSQL = sSQL & "SELECT T1.*,T1.DEBET-T1.KREDIT AS AKHIR FROM (SELECT A.CABANG,A.NCABANG,ACC_CR AS PERKIRAAN,MPERKIRAAN.KET,'' AS SUB_PERKIRAAN,'' AS KET2,B.PERIOD AS TGL,'C' AS DC,0 AS AWAL,0 AS DEBET,A.NILAI AS KREDIT FROM TFIXEDULANGA A INNER JOIN TFIXEDULANGB B ON A.KODE=B.KODE INNER JOIN MPERKIRAAN ON A.ACC_CR=MPERKIRAAN.KODE) T1" & vbCrLf
             sSQL = sSQL & ") T1 INNER JOIN MPERKIRAAN ON T1.PERKIRAAN=MPERKIRAAN.KODE " & vbCrLf
             sSQL = sSQL & "WHERE DATE(T1.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtAccount1.Text <> "" And txtAccount2.Text = "" Then
@@ -142,18 +141,17 @@ Public Class frmLapNeracaPercobaan
             ' Runs only when "Ya" (index 0) is chosen. The combo starts on "Tidak", so this is off
             ' by default.
             If cboSubPerkiraan.SelectedIndex = 0 Then
-                ' This insert does not set UID.
-                sSQL = "INSERT INTO LNERACAPERCOBAAN(CABANG,NCABANG,PERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,AWAL,DEBET,KREDIT,AKHIR)" & vbCrLf
-                ' The month and year come from the hidden cboBulan and txtTahun controls, not from
-                ' the date range. Index 0 (JANUARI) maps to MONTH 1. KET2 is indented six spaces
+                ' This insert stamps each row with the current user name.
+                sSQL = "INSERT INTO LNERACAPERCOBAAN(UID,CABANG,NCABANG,PERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,AWAL,DEBET,KREDIT,AKHIR)" & vbCrLf
+                ' The rows come from the chosen date range. KET2 is indented six spaces
                 ' under its account, and PERKIRAAN is kept unformatted.
-                sSQL = sSQL & "SELECT CABANG,NCABANG,PERKIRAAN,KET,SUB_PERKIRAAN,CONCAT('      ',SUB_PERKIRAAN,'  /  ',KET2) AS KET2,'',0,SUM(DEBET) AS DEBET,SUM(KREDIT) AS KREDIT,SUM(DEBET-KREDIT) AS AKHIR FROM TSUBPERKIRAAN WHERE MONTH(TGL)='" & (cboBulan.SelectedIndex + 1) & "' AND YEAR(TGL)='" & SqlText(txtTahun.Text) & "' " & vbCrLf
+                sSQL = sSQL & "SELECT '" & SqlText(sUserName) & "',CABANG,NCABANG,PERKIRAAN,NPERKIRAAN AS KET,SUB_PERKIRAAN,CONCAT('      ',SUB_PERKIRAAN,'  /  ',KET2) AS KET2,'',0,SUM(DEBET) AS DEBET,SUM(KREDIT) AS KREDIT,SUM(DEBET-KREDIT) AS AKHIR FROM TSUBPERKIRAAN WHERE DATE(TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtAccount1.Text <> "" And txtAccount2.Text = "" Then
                     sSQL = sSQL & "AND PERKIRAAN='" & SqlText(txtAccount1.Text) & "'" & vbCrLf
                 ElseIf txtAccount1.Text <> "" And txtAccount2.Text <> "" Then
                     sSQL = sSQL & "AND PERKIRAAN BETWEEN '" & SqlText(txtAccount1.Text) & "' AND '" & SqlText(txtAccount2.Text) & "'" & vbCrLf
                 End If
-                sSQL = sSQL & "GROUP BY CABANG,NCABANG,PERKIRAAN,KET,SUB_PERKIRAAN,KET2" & vbCrLf
+                sSQL = sSQL & "GROUP BY CABANG,NCABANG,PERKIRAAN,NPERKIRAAN,SUB_PERKIRAAN,KET2" & vbCrLf
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
@@ -161,7 +159,7 @@ Public Class frmLapNeracaPercobaan
         End Try
     End Sub
     ''' <summary>
-    ''' LNERACAPERCOBAAN is emptied first and then filled by two appending steps. Running a step
+    ''' The current user's rows in LNERACAPERCOBAAN are deleted first and then filled by two appending steps. Running a step
     ''' twice, or skipping the delete, would double the totals.
     ''' </summary>
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
@@ -169,8 +167,8 @@ Public Class frmLapNeracaPercobaan
         Dim CRIT As String
         ' The report shows only the rows stamped with this user name.
         CRIT = "[UID]='" & Replace(sUserName, "'", "''") & "' "
-        ' This deletes the rows of every user, not only the current one.
-        ExecuteSQL("DELETE FROM LNERACAPERCOBAAN")
+        ' This deletes only the rows of the current user.
+        ExecuteSQL("DELETE FROM LNERACAPERCOBAAN WHERE UID='" & SqlText(sUserName) & "'")
         ' Both build steps report their own errors with a message box and return. The preview
         ' still opens afterwards with whatever rows were inserted.
         createTempTable1()
