@@ -41,12 +41,12 @@ Public Class frmLapNotaDebet
             ' year-first text so groups order by calendar. Day-first text would put day 01 of a
             ' later month before day 05 of an earlier one.
             sGGroup1 = sGGab1 : sGGroup2 = sGGab2 : sGGroup3 = sGGab3
-            If CheckEdit1.Checked Then sGGroup1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
-            If CheckEdit8.Checked Then sGGroup2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
-            If CheckEdit15.Checked Then sGGroup3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
-            If CheckEdit4.Checked Then sGGroup1 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
-            If CheckEdit11.Checked Then sGGroup2 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
-            If CheckEdit18.Checked Then sGGroup3 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
+            If sGGab1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')" Then sGGroup1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+            If sGGab2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')" Then sGGroup2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+            If sGGab3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')" Then sGGroup3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+            If sGGab1 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then sGGroup1 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
+            If sGGab2 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then sGGroup2 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
+            If sGGab3 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then sGGroup3 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
 
             ' Cleared first so rows from an earlier preview do not mix into this one.
             ExecuteSQL("DELETE FROM LHutangDagangDetil")
@@ -79,10 +79,10 @@ Public Class frmLapNotaDebet
             ' Debit-note lines are totalled per voucher and invoice and matched to a note by
             ' NO_FAKTUR. A note paid through several vouchers yields one row per voucher. DISC and
             ' BIAYA here are always 0.
-            sSQL = sSQL & "LEFT JOIN (SELECT TA.VOUCHER,TA.REF,TA.TGL AS TGL_BAYAR,TB.SUPP,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR," & vbCrLf
+            sSQL = sSQL & "LEFT JOIN (SELECT TA.VOUCHER,TA.REF,TA.TGL AS TGL_BAYAR,TA.TOKO,TB.SUPP,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR," & vbCrLf
             sSQL = sSQL & "0 AS DISC,0 AS BIAYA,IFNULL(SUM(TB.DK),0) AS BAYAR FROM TNOTADEBETA TA " & vbCrLf
             sSQL = sSQL & "INNER JOIN TNOTADEBETB TB ON TA.VOUCHER=TB.VOUCHER" & vbCrLf
-            sSQL = sSQL & "GROUP BY TA.VOUCHER,TA.REF,TA.TGL,TB.SUPP,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR)" & vbCrLf
+            sSQL = sSQL & "GROUP BY TA.VOUCHER,TA.REF,TA.TGL,TA.TOKO,TB.SUPP,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR)" & vbCrLf
             sSQL = sSQL & "B ON A.NO_NOTA=B.NO_FAKTUR " & vbCrLf
             sSQL = sSQL & "LEFT JOIN MTIPEBAYAR ON MTIPEBAYAR.KODE=B.TIPE_BAYAR " & vbCrLf
             ' Notes with a zero or negative total are left out.
@@ -114,8 +114,12 @@ Public Class frmLapNotaDebet
             If Replace(txtTipeBayar.Text, "'", "''") <> "" Then
                 sSQL = sSQL & "AND IFNULL(B.TIPE_BAYAR,'')='" & Replace(txtTipeBayar.Text, "'", "''") & "' " & vbCrLf
             End If
+            If Replace(txtToko.Text, "'", "''") <> "" Then
+                sSQL = sSQL & "AND IFNULL(B.TOKO,'')='" & Replace(txtToko.Text, "'", "''") & "' " & vbCrLf
+            End If
             ExecuteSQL(sSQL)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
