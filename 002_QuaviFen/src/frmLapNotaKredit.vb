@@ -16,7 +16,7 @@ Public Class frmLapNotaKredit
 
     ''' <summary>
     ''' Fills LHutangDagangDetil with one row per credit note and payment pair, which the report
-    ''' then reads. Errors are caught and dropped, so the preview runs on whatever the table holds
+    ''' then reads. Errors are caught and shown, and the preview runs on whatever the table holds
     ''' at that point, which may be empty after the delete.
     ''' </summary>
     Private Sub CreateTempTable()
@@ -140,7 +140,7 @@ Public Class frmLapNotaKredit
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
