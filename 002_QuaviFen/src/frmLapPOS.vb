@@ -45,6 +45,9 @@ Public Class frmLapPOS
             Next
             StrHeader = StrHeader & ")"
         End If
+        If txtKodeBarang.Text <> "" Then
+            StrHeader = StrHeader & " AND [KODE]='" & Replace(txtKodeBarang.Text, "'", "''") & "' "
+        End If
         ' Index 3 is "Semua" in the designer's item order (Input, Void, Bayar, Semua). Reordering
         ' that list changes which choice skips the status filter.
         If cboStatus.SelectedIndex <> 3 Then
