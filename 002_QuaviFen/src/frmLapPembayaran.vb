@@ -18,7 +18,10 @@ Public Class frmLapPembayaran
         Return sValue.Replace("\", "\\").Replace("'", "''")
     End Function
 
+    Private bGagalBuatTabel As Boolean
+
     Private Sub CreateTempTable()
+        bGagalBuatTabel = False
         Try
 
             Dim sGroup1, sGroup2, sGroup3, sGroup4, sGroup5, sGroup6 As String
@@ -86,22 +89,22 @@ Public Class frmLapPembayaran
             sGroup4 = sGroup1
             sGroup5 = sGroup2
             sGroup6 = sGroup3
-            If CheckEdit1.Checked Then
+            If sGroup1 = "DATE_FORMAT(A.JTGL,'%d/%m/%Y')" Then
                 sGroup4 = "DATE_FORMAT(A.JTGL,'%Y/%m/%d')"
             End If
-            If CheckEdit8.Checked Then
+            If sGroup2 = "DATE_FORMAT(A.JTGL,'%d/%m/%Y')" Then
                 sGroup5 = "DATE_FORMAT(A.JTGL,'%Y/%m/%d')"
             End If
-            If CheckEdit15.Checked Then
+            If sGroup3 = "DATE_FORMAT(A.JTGL,'%d/%m/%Y')" Then
                 sGroup6 = "DATE_FORMAT(A.JTGL,'%Y/%m/%d')"
             End If
-            If CheckEdit4.Checked Then
+            If sGroup1 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then
                 sGroup4 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
             End If
-            If CheckEdit11.Checked Then
+            If sGroup2 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then
                 sGroup5 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
             End If
-            If CheckEdit18.Checked Then
+            If sGroup3 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then
                 sGroup6 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
             End If
 
@@ -168,7 +171,8 @@ Public Class frmLapPembayaran
 
             ExecuteSQL(sSQL)
         Catch ex As Exception
-
+            bGagalBuatTabel = True
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Laporan Pembayaran")
         End Try
     End Sub
 
@@ -179,6 +183,10 @@ Public Class frmLapPembayaran
         ' The report file reads LHutangDagangDetil, so the table must be filled before the preview
         ' opens.
         Call CreateTempTable()
+        If bGagalBuatTabel Then
+            frmProgress2.Close()
+            Exit Sub
+        End If
 
         ' The report reads these names and values by matching index, so both arrays must stay the
         ' same length and order.
