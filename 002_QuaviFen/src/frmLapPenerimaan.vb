@@ -16,8 +16,8 @@ Public Class frmLapPenerimaan
     End Function
 
     Private Sub CreateTempTable()
-        ' Every error is swallowed. If a step fails after the DELETE, the report still opens on an
-        ' empty table.
+        ' Every error is shown in a message box. If a step fails after the DELETE, the report still
+        ' opens on an empty table.
         Try
             Dim sGroup1 As String
             Dim sGroup2 As String
@@ -88,27 +88,27 @@ Public Class frmLapPenerimaan
             sGroup2 = sSort2
             sGroup3 = sSort3
 
-            If CheckEdit1.Checked Then
+            If sSort1 = "DATE_FORMAT(A.JTGL,'%d/%m/%Y')" Then
                 sGroup1 = "DATE_FORMAT(A.JTGL,'%Y/%m/%d')"
             End If
 
-            If CheckEdit8.Checked Then
+            If sSort2 = "DATE_FORMAT(A.JTGL,'%d/%m/%Y')" Then
                 sGroup2 = "DATE_FORMAT(A.JTGL,'%Y/%m/%d')"
             End If
 
-            If CheckEdit15.Checked Then
+            If sSort3 = "DATE_FORMAT(A.JTGL,'%d/%m/%Y')" Then
                 sGroup3 = "DATE_FORMAT(A.JTGL,'%Y/%m/%d')"
             End If
 
-            If CheckEdit4.Checked Then
+            If sSort1 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then
                 sGroup1 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
             End If
 
-            If CheckEdit11.Checked Then
+            If sSort2 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then
                 sGroup2 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
             End If
 
-            If CheckEdit18.Checked Then
+            If sSort3 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then
                 sGroup3 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
             End If
 
@@ -200,6 +200,7 @@ Public Class frmLapPenerimaan
 
             ExecuteSQL(sSQL)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region
