@@ -185,6 +185,10 @@ Public Class frmLapPenjualanDetil
             '------------------------------Filter Gudang------------------------------
         End If
 
+        If bAdaToko And txtToko.Text <> "" Then
+            sFilter = sFilter & " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TJUALA WHERE CABANG='" & MySqlHelper.EscapeString(txtToko.Text) & "') " & vbCrLf
+        End If
+
         ' Only "2. Ya" adds a filter. "1. Tidak" keeps zero and nonzero prices alike.
         If cboHargaNol.SelectedIndex = 1 Then
             sFilter = sFilter & " And HARGA = 0 " & vbCrLf
