@@ -86,9 +86,11 @@ Public Class frmLapPenjualanKanvaser
                 sSudah += ")" & vbCrLf
             End If
         End If
-        ' The PN range applies only when the lower box is filled, and the upper box is used as the
-        ' second bound as it stands.
-        If txtPN_d.Text <> "" Then
+        ' The PN range applies only when the lower box is filled. Lower only matches exactly, and
+        ' both filled means an inclusive range.
+        If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+            sSudah += " And PN = '" & EscapeSql(txtPN_d.Text) & "' " & vbCrLf
+        ElseIf txtPN_d.Text <> "" Then
             sSudah += " And PN Between '" & EscapeSql(txtPN_d.Text) & "' AND '" & EscapeSql(txtPN_s.Text) & "' " & vbCrLf
         End If
         If txtGD.Text <> "" Then
