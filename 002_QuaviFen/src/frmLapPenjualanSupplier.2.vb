@@ -36,6 +36,7 @@ Partial Public Class frmLapPenjualanSupplier
             Next
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(Err.Description, MsgBoxStyle.Exclamation, "ProsesGetSupplier")
         End Try
     End Sub
