@@ -79,7 +79,7 @@ Public Class frmLapPenjualanTerlaris2
         sSQL = sSQL & ") T" & vbCrLf
         ' A count of 0 or less adds no LIMIT, and the report heading then reads "SEMUA BARANG".
         ' With the default of 10, the statement ends in "LIMIT 10".
-        sSQL = sSQL & "GROUP BY T.KLP,T.KODE,T.NAMA,T.SATUAN,T.JUAL,T.MIN_JUAL " & IIf(txtJumlah.Value > 0, "LIMIT " & txtJumlah.Value & "", "") & vbCrLf
+        sSQL = sSQL & "GROUP BY T.KLP,T.KODE,T.NAMA,T.SATUAN,T.JUAL,T.MIN_JUAL ORDER BY SUM(T.QTY) DESC " & IIf(txtJumlah.Value > 0, "LIMIT " & txtJumlah.Value & "", "") & vbCrLf
 
         ExecuteSQL(sSQL)
 
