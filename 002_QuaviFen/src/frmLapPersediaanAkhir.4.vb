@@ -197,14 +197,14 @@ Partial Public Class frmLapPersediaanAkhir
                                     ExecuteSQL(sSQL)
                                 End If
                             End If
-
-                            frmProgress.PB.PerformStep()
-                            frmProgress.PB.Update()
-                            ' Shows how many pairs are still to go, followed by the item name.
-                            frmProgress.lblInfo.Text = CStr(DTT.Tables("TEMP").Rows.Count - 1 - brs) & ". " & DTT.Tables("TEMP").Rows(brs)("NAMA").ToString
-                            frmProgress.lblInfo.Update()
                         End If
                     End If
+
+                    frmProgress.PB.PerformStep()
+                    frmProgress.PB.Update()
+                    ' Shows how many pairs are still to go, followed by the item name.
+                    frmProgress.lblInfo.Text = CStr(DTT.Tables("TEMP").Rows.Count - 1 - brs) & ". " & DTT.Tables("TEMP").Rows(brs)("NAMA").ToString
+                    frmProgress.lblInfo.Update()
                 Next
                 frmProgress.Close()
             End If
