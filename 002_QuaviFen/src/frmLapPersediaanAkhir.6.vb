@@ -130,7 +130,7 @@ Partial Public Class frmLapPersediaanAkhir
                 If txtPN_d.Text.Contains("%") Then
                     Str = Str & "AND MBARANG.PN LIKE '" & SqlStr(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    Str = Str & "AND MBARANG.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
+                    Str = Str & "AND MBARANG.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 ' A code entered in txtKodeBarang fills this name box through its lookup, so the
