@@ -89,7 +89,7 @@ Partial Public Class frmLapPersediaanAkhir2
         End If
         CreateTempTable2()
 
-        If txtGD_d.Text = "" And txtGD_d.Text = "" Then
+        If txtGD_d.Text = "" And txtGD_s.Text = "" Then
             sGD_d = "Semua Gudang"
         ElseIf txtGD_d.Text = txtGD_s.Text Then
             sGD_d = "Gudang " & txtGD_d.Text & " [" & GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtGD_d.Text) & "'", "NAMA", "").ToString & "]"
@@ -134,6 +134,12 @@ Partial Public Class frmLapPersediaanAkhir2
             End If
         End If
 
+        sSQL = "UPDATE LPERSEDIAANAKHIR SET MERAH='Y' WHERE DATEDIFF(NOW(),TGL)>60"
+        ExecuteSQL(sSQL)
+
+        sSQL = "UPDATE LPERSEDIAANAKHIR SET BUKTI='',RELASI='',TGL='' WHERE UID='" & SqlStr(sUserName) & "'"
+        ExecuteSQL(sSQL)
+
         ' Fills RELASI for rows that have none, looking up the supplier from each row's SN and
         ' INPOS. There is one UPDATE per row, matched by SN.
         sSQL = "SELECT SN,INPOS FROM LPERSEDIAANAKHIR WHERE RELASI=''"
@@ -146,12 +152,6 @@ Partial Public Class frmLapPersediaanAkhir2
                 ExecuteSQL("UPDATE LPERSEDIAANAKHIR SET RELASI='" & SqlStr(sRelasi) & "' WHERE SN='" & SqlStr(dsSN.Tables("RELASI").Rows(ln)("SN").ToString) & "'")
             Next
         End If
-
-        sSQL = "UPDATE LPERSEDIAANAKHIR SET BUKTI='',RELASI='',TGL='' WHERE UID='" & SqlStr(sUserName) & "'"
-        ExecuteSQL(sSQL)
-
-        sSQL = "UPDATE LPERSEDIAANAKHIR SET MERAH='Y' WHERE DATEDIFF(NOW(),TGL)>60"
-        ExecuteSQL(sSQL)
 
         ' The header shows today, or the picked date for a backdated run, formatted dd/MM/yyyy.
         Dim dTglReport As DateTime = Now
