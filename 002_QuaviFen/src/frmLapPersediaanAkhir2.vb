@@ -152,12 +152,12 @@ Partial Public Class frmLapPersediaanAkhir2
                 ' group's INISIAL.
                 Dim oS As String = GetFieldValue("MKLPBARANG", "KODE='" & sqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim oDs As New DataSet
-                oDs = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & oS & "%'")
+                oDs = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sqlText(oS) & "%'")
                 ' When no group matches, no group condition is added and every group is reported.
                 If oDs.Tables("MKLPBARANG").Rows.Count > 0 Then
                     oSQLx = oSQLx & " AND T1.KLP IN ( "
                     For c As Integer = 0 To oDs.Tables("MKLPBARANG").Rows.Count - 1
-                        oSQLx = oSQLx & "'" & oDs.Tables("MKLPBARANG").Rows(c)("KODE") & "'"
+                        oSQLx = oSQLx & "'" & sqlText(oDs.Tables("MKLPBARANG").Rows(c)("KODE").ToString) & "'"
                         ' A comma goes between codes but not after the last one.
                         If Not c = oDs.Tables("MKLPBARANG").Rows.Count - 1 Then oSQLx = oSQLx & ","
                     Next
