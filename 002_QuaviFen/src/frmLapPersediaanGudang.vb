@@ -57,6 +57,7 @@ Public Class frmLapPersediaanGudang
             daRetail.Fill(dtRetail)
             GridControl1.DataSource = dtRetail
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
         Call frmProgress2.Close()
     End Sub
