@@ -205,9 +205,9 @@ Partial Public Class frmLapPiutangDagang
             Else
                 sSQL = sSQL & "AND TA.NO_FAKTUR BETWEEN '" & EscText(txtFaktur_d.Text) & "' AND '" & EscText(txtFaktur_s.Text) & "'" & vbCrLf
             End If
-            ' Applies only when the lower reference is filled. txtRef_s is used as typed, with no
-            ' 'ZZZ' default.
-            If txtRef.Text <> "" Then sSQL = sSQL & "AND TA.REF BETWEEN '" & EscText(txtRef.Text) & "' AND '" & EscText(txtRef_s.Text) & "' " & vbCrLf
+            ' Applies only when the lower reference is filled. An empty txtRef_s uses 'ZZZ' as the
+            ' ceiling of the range.
+            If txtRef.Text <> "" Then sSQL = sSQL & "AND TA.REF BETWEEN '" & EscText(txtRef.Text) & "' AND '" & EscText(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
             ExecuteSQL(sSQL)
 
             ' Payments are cut off at the end date dtTgl_s, while documents are cut off before the
@@ -227,7 +227,7 @@ Partial Public Class frmLapPiutangDagang
             sSQL = sSQL & "ON LPIUTANGDAGANG.BUKTI=A.NO_FAKTUR SET LPIUTANGDAGANG.DEBET=A.BAYAR"
             ExecuteSQL(sSQL)
 
-            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE KREDIT=0"
+            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT-DISC"
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
