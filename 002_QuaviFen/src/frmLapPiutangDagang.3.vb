@@ -212,10 +212,14 @@ Partial Public Class frmLapPiutangDagang
             Else
                 sSQL = sSQL & "AND TA.NO_FAKTUR BETWEEN '" & MySqlHelper.EscapeString(txtFaktur_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtFaktur_s.Text) & "'" & vbCrLf
             End If
-            ' Applied only when the lower reference is filled in. Unlike the customer and invoice
-            ' ranges, txtRef_s has no default upper bound.
+            ' Applied only when the lower reference is filled in. As with the customer and invoice
+            ' ranges, a blank txtRef_s becomes 'ZZZ'.
             If txtRef.Text <> "" Then
-                sSQL = sSQL & "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                If txtRef_s.Text = "" Then
+                    sSQL = sSQL & "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND 'ZZZ' " & vbCrLf
+                Else
+                    sSQL = sSQL & "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                End If
             End If
             ExecuteSQL(sSQL)
 
