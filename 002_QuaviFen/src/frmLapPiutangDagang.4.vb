@@ -44,11 +44,11 @@ Partial Public Class frmLapPiutangDagang
                 Case 4
                     sqlSortBy = "T1.REF"
                 Case 5
-                    ' date_format yields text, so SORT1 orders by day first, then month, then
-                    ' year.
-                    sqlSortBy = "date_format(T1.TGL,'%d/%m/%Y')"
+                    ' date_format yields text, so SORT1 orders by year first, then month, then
+                    ' day.
+                    sqlSortBy = "date_format(T1.TGL,'%Y/%m/%d')"
                 Case 6
-                    sqlSortBy = "date_format(T1.JTGL,'%d/%m/%Y')"
+                    sqlSortBy = "date_format(T1.JTGL,'%Y/%m/%d')"
             End Select
             frmProgress2.Show()
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Create Temporary Table"
@@ -112,10 +112,11 @@ Partial Public Class frmLapPiutangDagang
             frmProgress2.lblInfo.Update()
             sSQL = "INSERT INTO LPIUTANGDAGANG(UID,BUKTI,REF,TGL,JTGL,RELASI,NAMA,AWAL,DEBET,KREDIT,AKHIR,SORT1,SORT2,SORT3,DISC,UMUR)" & vbCrLf
             ' Documents whose number starts with "PP-" put their settlements in DEBET and add them
-            ' to the balance. All others put them in KREDIT and subtract them. For a non-PP-
-            ' invoice with NETTO 1000, BAYAR 300, DISC 50 and BIAYA 10, AKHIR is 1000-300-50+10 =
-            ' 660. UMUR counts days from the document date to today, not to the report dates.
-            sSQL += "SELECT '" & EscapeSqlText(sUserName) & "' AS UID,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS DEBET,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS KREDIT,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA) ELSE (T1.BAYAR-T1.DISC+T1.BIAYA+T1.NETTO) END AS AKHIR," & sqlSortBy & " AS SORT1,'' AS SORT2,IFNULL(T1.NSALESMAN,'') AS SORT3,T1.DISC,DATEDIFF(DATE(NOW()),DATE(T1.TGL)) AS UMUR FROM(" & vbCrLf
+            ' to the balance. All others put their payments in KREDIT, as NewTempTable does, and
+            ' subtract them and the discounts in DISC. For a non-PP- invoice with NETTO 1000, BAYAR
+            ' 300, DISC 50 and BIAYA 10, AKHIR is 1000-300-50+10 = 660. UMUR counts days from the
+            ' document date to today, not to the report dates.
+            sSQL += "SELECT '" & EscapeSqlText(sUserName) & "' AS UID,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS DEBET,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.BAYAR ELSE 0 END AS KREDIT,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA) ELSE (T1.BAYAR-T1.DISC+T1.BIAYA+T1.NETTO) END AS AKHIR," & sqlSortBy & " AS SORT1,'' AS SORT2,IFNULL(T1.NSALESMAN,'') AS SORT3,T1.DISC,DATEDIFF(DATE(NOW()),DATE(T1.TGL)) AS UMUR FROM(" & vbCrLf
             ' The left join plus IFNULL gives documents without any settlement zero totals instead
             ' of NULL.
             sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NRELASI,A.SALESMAN,A.NSALESMAN,A.NETTO,B.FAKTUR_POT_NOTA,IFNULL(SUM(B.BAYAR),0) AS BAYAR,IFNULL(SUM(B.DISC),0) AS DISC,IFNULL(SUM(B.BIAYA),0) AS BIAYA " & vbCrLf
@@ -126,7 +127,7 @@ Partial Public Class frmLapPiutangDagang
             sSQL += "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.SALESMAN,A.NETTO" & vbCrLf
             sSQL += ") T1 " & vbCrLf
             ' FLOOR rounds down, so a leftover between 0 and 1 counts as zero in the first test.
-            sSQL += "WHERE FLOOR(T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR FLOOR(T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0" & vbCrLf
+            sSQL += "WHERE (FLOOR(T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR FLOOR(T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0)" & vbCrLf
             If txtSalesman.Text <> "" And bMenuLogistik = False Then
                 ' chkKecuali turns the salesman filter into an exclusion.
                 If chkKecuali.Checked Then
