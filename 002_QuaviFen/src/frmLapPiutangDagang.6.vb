@@ -4,10 +4,10 @@ Partial Public Class frmLapPiutangDagang
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
-        ' The table is emptied on every run before any branch below. If the user answers No to a
-        ' prompt for criteria 1 or 3, nothing is rebuilt, and the report still opens on the
-        ' emptied table.
-        ExecuteSQL("DELETE FROM LPIUTANGDAGANG")
+        ' The current user's rows are emptied on every run before any branch below. If the user
+        ' answers No to a prompt for criteria 1 or 3, nothing is rebuilt, and the report is not
+        ' opened.
+        ExecuteSQL("DELETE FROM LPIUTANGDAGANG WHERE UID='" & Replace(sUserName, "'", "''") & "'")
         ' Criteria 1 and 3 ask for confirmation before rebuilding the opening balance. Criterion 3
         ' then also builds the temp table, in that order. Every other index, including -1 for no
         ' selection, only builds the temp table.
@@ -15,6 +15,8 @@ Partial Public Class frmLapPiutangDagang
             If MsgBox("Dibutuhkan waktu agak lama untuk menampilkan Saldo Awal." & vbCrLf & _
                           "Apakah ingin tetap dilanjutkan?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = MsgBoxResult.Yes Then
                 NewSaldoAwal()
+            Else
+                Exit Sub
             End If
         ElseIf cboBatasan.SelectedIndex = 2 Then
             NewTempTable()
@@ -23,6 +25,8 @@ Partial Public Class frmLapPiutangDagang
                           "Apakah ingin tetap dilanjutkan?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = MsgBoxResult.Yes Then
                 NewSaldoAwal()
                 NewTempTable()
+            Else
+                Exit Sub
             End If
         ElseIf cboBatasan.SelectedIndex = 4 Then
             NewTempTable()
