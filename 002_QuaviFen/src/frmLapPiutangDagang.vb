@@ -151,7 +151,7 @@ Partial Public Class frmLapPiutangDagang
                 sSQL &= "AND ((T4.AWAL+T4.DEBET)-(T4.KREDIT+T4.DISC))<>0" & vbCrLf
             End If
 
-            If txtRef.Text <> "" Then sSQL &= "AND T4.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(txtRef_s.Text) & "' " & vbCrLf
+            If txtRef.Text <> "" Then sSQL &= "AND T4.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", EscapeSqlText(txtRef_s.Text)) & "' " & vbCrLf
             If bAdaToko = True And txtToko.Text <> "" Then sSQL &= "AND T4.CABANG='" & EscapeSqlText(txtToko.Text) & "'" & vbCrLf
 
             sSQL &= "ORDER BY T4.BUKTI,T4.TGL" & vbCrLf
@@ -188,11 +188,11 @@ Partial Public Class frmLapPiutangDagang
                     If sBukti <> MyData.Tables("LPIUTANGDAGANG").Rows(i)("BUKTI").ToString Then
                         mySaldo = 0
                         mySaldo = CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("AWAL")) + CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DEBET")) - CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("KREDIT")) - CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DISC"))
-                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("AWAL")) & ","
-                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DEBET")) & ","
-                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("KREDIT")) & ","
-                        sSQL &= mySaldo & ",'" & EscapeSqlText(MyData.Tables("LPIUTANGDAGANG").Rows(i)("SORT1").ToString) & "','','',"
-                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DISC")) & ""
+                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("AWAL")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL &= mySaldo.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSqlText(MyData.Tables("LPIUTANGDAGANG").Rows(i)("SORT1").ToString) & "','','',"
+                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         sSQL &= ")"
                     Else
                         ' Later rows of the same BUKTI only subtract KREDIT and DISC. Their AWAL
@@ -200,9 +200,9 @@ Partial Public Class frmLapPiutangDagang
                         ' example, KREDIT 100,000 and DISC 0 leave 580,000.
                         mySaldo = mySaldo - CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("KREDIT")) - CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DISC"))
                         sSQL &= "0,0,"
-                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("KREDIT")) & ","
-                        sSQL &= mySaldo & ",'" & EscapeSqlText(MyData.Tables("LPIUTANGDAGANG").Rows(i)("SORT1").ToString) & "','','',"
-                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DISC")) & ""
+                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL &= mySaldo.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSqlText(MyData.Tables("LPIUTANGDAGANG").Rows(i)("SORT1").ToString) & "','','',"
+                        sSQL &= CDbl(MyData.Tables("LPIUTANGDAGANG").Rows(i)("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         sSQL &= ")"
                     End If
 
@@ -213,7 +213,7 @@ Partial Public Class frmLapPiutangDagang
             'BUANG DATA YANG SUDAH DIBAYAR SEBELUM TANGGAL REPORT 
             If chkBeforePeriode.Checked Then
                 ' This runs on the whole of LPIUTANGDAGANG. For any document dated before dtTgl_d
-                ' whose payments plus discounts, of any date, reach its SALDO or NETTO, rows of
+                ' whose payments or credit notes plus discounts, of any date, reach its SALDO or NETTO, rows of
                 ' both periods are dropped.
                 sSQL = "DELETE FROM LPIUTANGDAGANG WHERE BUKTI IN (" & vbCrLf
                 sSQL &= "SELECT TT1.NO_FAKTUR FROM(" & vbCrLf
@@ -233,7 +233,7 @@ Partial Public Class frmLapPiutangDagang
 
                 sSQL &= "UNION ALL" & vbCrLf
                 sSQL &= "SELECT TT1.NO_FAKTUR FROM(" & vbCrLf
-                sSQL &= "SELECT Z.NO_FAKTUR,Z.NETTO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM TRETURJUALA Z LEFT JOIN TPENERIMAANB Y ON Z.NO_FAKTUR=Y.NO_FAKTUR " & vbCrLf
+                sSQL &= "SELECT Z.NO_FAKTUR,Z.NETTO,IFNULL(SUM(Y.DK),0) AS BAYAR,0 AS DISC FROM TRETURJUALA Z LEFT JOIN TNOTAKREDITB Y ON Z.NO_FAKTUR=Y.NO_FAKTUR " & vbCrLf
                 sSQL &= "WHERE DATE(Z.TGL)<'" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
                 sSQL &= "GROUP BY Z.NO_FAKTUR,Z.NETTO" & vbCrLf
                 sSQL &= ") TT1 " & vbCrLf
@@ -241,7 +241,7 @@ Partial Public Class frmLapPiutangDagang
 
                 sSQL &= "UNION ALL" & vbCrLf
                 sSQL &= "SELECT TT1.NO_NOTA FROM(" & vbCrLf
-                sSQL &= "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM TREFUNDJUALA X INNER JOIN TREFUNDJUALB Z ON X.NO_NOTA=Z.NO_NOTA LEFT JOIN TPENERIMAANB Y ON Z.NO_NOTA=Y.NO_FAKTUR " & vbCrLf
+                sSQL &= "SELECT Z.NO_NOTA,IFNULL(SUM(Z.TOTAL),0) AS SALDO,IFNULL((SELECT SUM(Y.BAYAR) FROM TPENERIMAANB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS BAYAR,IFNULL((SELECT SUM(Y.DISC) FROM TPENERIMAANB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS DISC FROM TREFUNDJUALA X INNER JOIN TREFUNDJUALB Z ON X.NO_NOTA=Z.NO_NOTA " & vbCrLf
                 sSQL &= "WHERE DATE(X.TGL)<'" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
                 sSQL &= "GROUP BY Z.NO_NOTA" & vbCrLf
                 sSQL &= ") TT1 " & vbCrLf
@@ -252,6 +252,7 @@ Partial Public Class frmLapPiutangDagang
 
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
