@@ -188,7 +188,7 @@ Partial Public Class frmLapPiutangDagang2
             End If
 
             If txtRef.Text <> "" Then
-                sSQL = sSQL + "AND T4.REF BETWEEN '" + SqlStr(txtRef.Text) + "' AND '" + SqlStr(txtRef_s.Text) + "' " + vbCrLf
+                sSQL = sSQL + "AND T4.REF BETWEEN '" + SqlStr(txtRef.Text) + "' AND '" + If(txtRef_s.Text = "", "ZZZ", SqlStr(txtRef_s.Text)) + "' " + vbCrLf
             End If
 
             If bAdaToko And txtToko.Text <> "" Then
@@ -241,18 +241,18 @@ Partial Public Class frmLapPiutangDagang2
 
                         iSaldo = CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("AWAL")) + CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DEBET")) - CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("KREDIT")) - CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DISC"))
 
-                        sSQL = sSQL + CStr(CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("AWAL"))) + ","
-                        sSQL = sSQL + CStr(CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DEBET"))) + ","
-                        sSQL = sSQL + CStr(CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("KREDIT"))) + ","
-                        sSQL = sSQL + CStr(iSaldo) + ",'" + SqlStr(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("SORT1").ToString) + "','','',"
-                        sSQL = sSQL + CStr(CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DISC"))) & ""
+                        sSQL = sSQL + CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("AWAL")).ToString(System.Globalization.CultureInfo.InvariantCulture) + ","
+                        sSQL = sSQL + CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) + ","
+                        sSQL = sSQL + CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) + ","
+                        sSQL = sSQL + iSaldo.ToString(System.Globalization.CultureInfo.InvariantCulture) + ",'" + SqlStr(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("SORT1").ToString) + "','','',"
+                        sSQL = sSQL + CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         sSQL = sSQL + ")"
                     Else
                         iSaldo = iSaldo - CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("KREDIT")) - CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DISC"))
                         sSQL = sSQL + "0,0,"
-                        sSQL = sSQL + CStr(CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("KREDIT"))) + ","
-                        sSQL = sSQL + CStr(iSaldo) + ",'" + SqlStr(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("SORT1").ToString) + "','','',"
-                        sSQL = sSQL + CStr(CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DISC"))) & ""
+                        sSQL = sSQL + CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) + ","
+                        sSQL = sSQL + iSaldo.ToString(System.Globalization.CultureInfo.InvariantCulture) + ",'" + SqlStr(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("SORT1").ToString) + "','','',"
+                        sSQL = sSQL + CDbl(dsLap.Tables("LPIUTANGDAGANG").Rows(i).Item("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         sSQL = sSQL + ")"
                     End If
                     ExecuteSQL(sSQL)
@@ -294,7 +294,7 @@ Partial Public Class frmLapPiutangDagang2
                 sSQL = sSQL + "UNION ALL" + vbCrLf
                 sSQL = sSQL + "SELECT TT1.NO_NOTA FROM(" + vbCrLf
                 ' A refund's balance is the sum of HARGA_LAMA - HARGA over its detail lines.
-                sSQL = sSQL + "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM TREFUNDJUALA X INNER JOIN TREFUNDJUALB Z ON X.NO_NOTA=Z.NO_NOTA LEFT JOIN TPENERIMAANB Y ON Z.NO_NOTA=Y.NO_FAKTUR " + vbCrLf
+                sSQL = sSQL + "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL((SELECT SUM(Y.BAYAR) FROM TPENERIMAANB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS BAYAR,IFNULL((SELECT SUM(Y.DISC) FROM TPENERIMAANB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS DISC FROM TREFUNDJUALA X INNER JOIN TREFUNDJUALB Z ON X.NO_NOTA=Z.NO_NOTA " + vbCrLf
                 sSQL = sSQL + "WHERE DATE(X.TGL)<'" + Format(dtTgl_d.DateTime, "yyyy/MM/dd") + "'" + vbCrLf
                 sSQL = sSQL + "GROUP BY Z.NO_NOTA" + vbCrLf
                 sSQL = sSQL + ") TT1 " + vbCrLf
@@ -304,6 +304,7 @@ Partial Public Class frmLapPiutangDagang2
             End If
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
 
