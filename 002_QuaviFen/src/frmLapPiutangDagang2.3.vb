@@ -179,9 +179,9 @@ Partial Public Class frmLapPiutangDagang2
             Else
                 sSQL = sSQL & "AND TA.PELANGGAN BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND '" & SqlText(txtSupp_s.Text) & "'" & vbCrLf
             End If
-            ' When a salesman is entered, rows with a blank SALESMAN (refunds, POS, advances,
-            ' service notes) are left out.
-            If txtSalesman.Text <> "" Then sSQL = sSQL & "AND TA.SALESMAN='" & SqlText(txtSalesman.Text) & "'" & vbCrLf
+            ' When a salesman is entered without the except box, rows with a blank SALESMAN
+            ' (refunds, POS, advances, service notes) are left out.
+            If txtSalesman.Text <> "" Then sSQL = sSQL & "AND TA.SALESMAN" & If(chkKecuali.Checked, "<>", "=") & "'" & SqlText(txtSalesman.Text) & "'" & vbCrLf
 
             If txtFaktur_s.Text = "" Then
                 sSQL = sSQL & "AND TA.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND 'ZZZ'" & vbCrLf
@@ -189,7 +189,7 @@ Partial Public Class frmLapPiutangDagang2
                 sSQL = sSQL & "AND TA.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND '" & SqlText(txtFaktur_s.Text) & "'" & vbCrLf
             End If
             If txtRef.Text <> "" Then
-                sSQL = sSQL & "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                sSQL = sSQL & "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
             End If
 
             ExecuteSQL(sSQL)
@@ -209,10 +209,9 @@ Partial Public Class frmLapPiutangDagang2
             sSQL = sSQL & "ON LPIUTANGDAGANG.BUKTI=A.NO_FAKTUR SET LPIUTANGDAGANG.DEBET=A.BAYAR"
             ExecuteSQL(sSQL)
 
-            ' Only rows with no payment amount are recalculated. A row already reduced by payments
-            ' keeps its earlier AKHIR. For example, AWAL 1000, DEBET 200 and KREDIT 0 give AKHIR
-            ' 1200.
-            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE KREDIT=0"
+            ' Every row is recalculated with payments, discounts and credit notes. For example,
+            ' AWAL 1000, DEBET 200 and KREDIT 0 give AKHIR 1200.
+            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT-DISC"
             ExecuteSQL(sSQL)
 
 
