@@ -204,8 +204,8 @@ Partial Public Class frmLapPiutangDagang2
             Else
                 sSQL = sSQL + "AND TA.NO_FAKTUR BETWEEN '" & sqlText(txtFaktur_d.Text) & "' AND '" & sqlText(txtFaktur_s.Text) & "'" & vbCrLf
             End If
-            ' An empty upper reference bound is not replaced by 'ZZZ', unlike the other ranges.
-            If txtRef.Text <> "" Then sSQL = sSQL + "AND TA.REF BETWEEN '" & sqlText(txtRef.Text) & "' AND '" & sqlText(txtRef_s.Text) & "' " & vbCrLf
+            ' An empty upper reference bound is replaced by 'ZZZ', like the other ranges.
+            If txtRef.Text <> "" Then sSQL = sSQL + "AND TA.REF BETWEEN '" & sqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", sqlText(txtRef_s.Text)) & "' " & vbCrLf
 
             ExecuteSQL(sSQL)
 
