@@ -68,6 +68,7 @@ Partial Public Class frmLapPiutangDagang2
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 End Class
