@@ -9,15 +9,15 @@ Partial Public Class frmLapPiutangDagang2
 
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
 
-        ' Empties the whole report table, not just this user's rows, before any rebuild. If the
-        ' user declines the opening-balance prompt below, nothing is refilled and the report opens
-        ' on an empty table.
-        ExecuteSQL("DELETE FROM LPIUTANGDAGANG")
+        ' Empties only this user's rows in the report table before any rebuild. If the user
+        ' declines the opening-balance prompt below, nothing is refilled and the report is not
+        ' opened.
+        ExecuteSQL("DELETE FROM LPIUTANGDAGANG WHERE UID='" & Replace(sUserName, "'", "''") & "'")
 
         ' Balance filter choices: 1 builds opening balances only, 3 builds opening balances and
         ' then the detail table, and every other index builds only the detail table.
         If cboBatasan.SelectedIndex = 1 Then
-            If MsgBox("Dibutuhkan waktu agak lama untuk menampilkan Saldo Awal." & vbCrLf & "Apakah ingin tetap dilanjutkan?", vbQuestion + vbYesNo, "Perhatian") = MsgBoxResult.Yes Then NewSaldoAwal()
+            If MsgBox("Dibutuhkan waktu agak lama untuk menampilkan Saldo Awal." & vbCrLf & "Apakah ingin tetap dilanjutkan?", vbQuestion + vbYesNo, "Perhatian") = MsgBoxResult.Yes Then NewSaldoAwal() Else Exit Sub
         ElseIf cboBatasan.SelectedIndex = 2 Then
             NewTempTable()
         ElseIf cboBatasan.SelectedIndex = 3 Then
@@ -26,6 +26,8 @@ Partial Public Class frmLapPiutangDagang2
                 ' confirmation; answering No skips both.
                 NewSaldoAwal()
                 NewTempTable()
+            Else
+                Exit Sub
             End If
         ElseIf cboBatasan.SelectedIndex = 4 Then
             NewTempTable()
