@@ -225,7 +225,7 @@ Partial Public Class frmLapPiutangDagangDetil
         sSQL = sSQL & "UNION ALL" & vbCrLf
         sSQL = sSQL & "SELECT TT1.NO_NOTA FROM(" & vbCrLf
         ' The refund status list has no date criterion, so refunds are selected by status alone.
-        sSQL = sSQL & "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL(SUM(Y.DK),0) AS BAYAR FROM TRefundJualB Z LEFT JOIN TNOTAKREDITB Y ON Z.NO_NOTA=Y.NO_FAKTUR " & vbCrLf
+        sSQL = sSQL & "SELECT Z.NO_NOTA,IFNULL(SUM((Z.HARGA_LAMA-Z.HARGA)*Z.QTY),0) AS SALDO,IFNULL((SELECT SUM(Y.DK) FROM TNOTAKREDITB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS BAYAR FROM TRefundJualB Z " & vbCrLf
         sSQL = sSQL & "GROUP BY Z.NO_NOTA" & vbCrLf
         sSQL = sSQL & ") TT1 " & vbCrLf
         If cboBatasan.SelectedIndex = 1 Then
