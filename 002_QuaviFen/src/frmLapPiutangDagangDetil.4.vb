@@ -19,7 +19,7 @@ Partial Public Class frmLapPiutangDagangDetil
 
     Private Sub createTempTable_OLD(ByVal bPast As Boolean)
         Try
-            sSQL = "SELECT T1.JTRANS,S.NAMA AS SORT1,T1.CABANG,T1.NO_FAKTUR,T1.TGL,T1.JTGL,T1.REF AS REF,T1.PELANGGAN,S.NAMA + ' - ' + S.KONTAK AS NAMA_PELANGGAN,T1.QTY,T1.AWAL,T1.SALDO,T1.TGL_BAYAR," + vbCrLf
+            sSQL = "SELECT T1.JTRANS,S.NAMA AS SORT1,T1.CABANG,T1.NO_FAKTUR,T1.TGL,T1.JTGL,T1.REF AS REF,T1.PELANGGAN,CONCAT(S.NAMA,' - ',S.KONTAK) AS NAMA_PELANGGAN,T1.QTY,T1.AWAL,T1.SALDO,T1.TGL_BAYAR," + vbCrLf
             ' Only the discount columns are wrapped in IFNULL. SALDO, BAYAR, POT_HARGA and QTY are
             ' assigned straight to Double below, so a NULL in any of them throws and ends the
             ' report through the Catch. The item columns are selected unless cboPerincian is at
@@ -57,7 +57,7 @@ Partial Public Class frmLapPiutangDagangDetil
             If cboKriteria.SelectedIndex = 1 Then
                 sSQL += " AND DATE(T1.JTGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " + vbCrLf
             End If
-            sSQL += "ORDER BY T1.NO_FAKTUR" + vbCrLf
+            sSQL += "ORDER BY T1.NO_FAKTUR,T1.VOUCHER" + vbCrLf
 
 
             Dim OleDbDA11 As New DataSet
@@ -127,7 +127,7 @@ Partial Public Class frmLapPiutangDagangDetil
                         ' Example: SALDO 1,000,000, first voucher DISC1 10,000 and BAYAR 400,000
                         ' gives SISA 590,000. A second voucher paying 590,000 then shows SALDO
                         ' 590,000 and SISA 0. This needs the rows of one voucher to be next to
-                        ' each other, but the ORDER BY sorts only by invoice number.
+                        ' each other, so the ORDER BY sorts by voucher within each invoice.
                         If sVoucher <> OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("VOUCHER").ToString Then
                             disc1 = OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("DISC1")
                             disc2 = OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("DISC2")
@@ -201,27 +201,27 @@ Partial Public Class frmLapPiutangDagangDetil
                     sSQL += "'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("REF").ToString) & "',"
                     sSQL += "'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("PELANGGAN").ToString) & "',"
                     sSQL += "'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("NAMA_PELANGGAN").ToString) & "',"
-                    sSQL += qtyawal & ","
+                    sSQL += NumInv(qtyawal) & ","
                     ' AWAL, RETUR and REFUND receive the current balance only on rows whose JTRANS
                     ' names that kind of entry, while SALDO always receives it.
-                    sSQL += "" & IIf(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("JTRANS").ToString <> "AWAL", 0, awal) & ","
-                    sSQL += awal & ","
+                    sSQL += "" & IIf(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("JTRANS").ToString <> "AWAL", "0", NumInv(awal)) & ","
+                    sSQL += NumInv(awal) & ","
                     sSQL += "'" & Format(CDate(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("TGL_BAYAR").ToString), "yyyy/MM/dd") & "',"
                     sSQL += "'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("TIPE_BAYAR").ToString) & "',"
                     sSQL += "'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("BAYAR_VIA").ToString) & "',"
-                    sSQL += "" & IIf(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("JTRANS").ToString <> "RETUR", 0, awal) & ","
-                    sSQL += "" & IIf(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("JTRANS").ToString <> "REFUND", 0, awal) & ","
-                    sSQL += "" & pot & ","
+                    sSQL += "" & IIf(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("JTRANS").ToString <> "RETUR", "0", NumInv(awal)) & ","
+                    sSQL += "" & IIf(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("JTRANS").ToString <> "REFUND", "0", NumInv(awal)) & ","
+                    sSQL += "" & NumInv(pot) & ","
                     sSQL += "'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("VOUCHER").ToString) & "',"
-                    sSQL += "" & bayar & ","
-                    sSQL += "" & akhir & ","
-                    sSQL += "" & disc1 & ","
-                    sSQL += "" & disc2 & ","
-                    sSQL += "" & disc3 & ","
-                    sSQL += "" & disc4 & ","
+                    sSQL += "" & NumInv(bayar) & ","
+                    sSQL += "" & NumInv(akhir) & ","
+                    sSQL += "" & NumInv(disc1) & ","
+                    sSQL += "" & NumInv(disc2) & ","
+                    sSQL += "" & NumInv(disc3) & ","
+                    sSQL += "" & NumInv(disc4) & ","
                     ' Bfr is non-zero only on an invoice's first row. LUNAS always starts as 'N'
                     ' and is changed only by the update after the loop.
-                    sSQL += "" & disc5 & "," & Bfr & ",'N'"
+                    sSQL += "" & NumInv(disc5) & "," & NumInv(Bfr) & ",'N'"
 
                     If cboPerincian.SelectedIndex = 0 Then
                         sSQL += ",'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("BRG").ToString) & "',"
@@ -283,8 +283,8 @@ Partial Public Class frmLapPiutangDagangDetil
             sSQL += "SELECT TT1.NO_NOTA FROM(" + vbCrLf
             ' This branch takes no date filter, so refund notes are checked whatever period is
             ' chosen.
-            sSQL += "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM TRefundJualB Z LEFT JOIN TPenerimaanB Y ON Z.NO_NOTA=Y.NO_FAKTUR " + vbCrLf
-            sSQL += "GROUP BY Z.NO_NOTA" + vbCrLf
+            sSQL += "SELECT Z.NO_NOTA,Z.SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM (SELECT NO_NOTA,IFNULL(SUM(HARGA_LAMA-HARGA),0) AS SALDO FROM TRefundJualB GROUP BY NO_NOTA) Z LEFT JOIN TPenerimaanB Y ON Z.NO_NOTA=Y.NO_FAKTUR " + vbCrLf
+            sSQL += "GROUP BY Z.NO_NOTA,Z.SALDO" + vbCrLf
             sSQL += ") TT1 " + vbCrLf
             sSQL += "WHERE TT1.BAYAR + TT1.DISC >= TT1.SALDO " + vbCrLf
             sSQL += "UNION ALL" + vbCrLf
@@ -298,8 +298,13 @@ Partial Public Class frmLapPiutangDagangDetil
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Private Function NumInv(ByVal d As Double) As String
+        Return d.ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
 End Class
