@@ -221,7 +221,7 @@ Partial Public Class frmLapPiutangDagangDetil
                                 ' AWAL keeps the remaining balance only on the invoice's last
                                 ' payment row and is 0 on the others, so each invoice's opening
                                 ' balance is counted once.
-                                sSQL += "AWAL=" & IIf(b = DS2.Tables("LPIUTANGDETIL").Rows.Count - 1, dSaldoAwal, 0) & ",POT_HARGA=" & POT_HARGA & ",VOUCHER='" & SqlText(VOUCHER) & "',BAYAR=" & BAYAR & ",SISA=" & dSaldoAwal & ",DISC1=" & DISC1 & ",DISC2=" & DISC2 & ",DISC3=" & DISC3 & ",DISC4=" & DISC4 & ",DISC5=" & DISC5 & " WHERE NO_FAKTUR='" & SqlText(NO_FAKTUR) & "' "
+                                sSQL += "AWAL=" & NumInv(IIf(b = DS2.Tables("LPIUTANGDETIL").Rows.Count - 1, dSaldoAwal, 0)) & ",POT_HARGA=" & NumInv(POT_HARGA) & ",VOUCHER='" & SqlText(VOUCHER) & "',BAYAR=" & NumInv(BAYAR) & ",SISA=" & NumInv(dSaldoAwal) & ",DISC1=" & NumInv(DISC1) & ",DISC2=" & NumInv(DISC2) & ",DISC3=" & NumInv(DISC3) & ",DISC4=" & NumInv(DISC4) & ",DISC5=" & NumInv(DISC5) & " WHERE NO_FAKTUR='" & SqlText(NO_FAKTUR) & "' "
                                 ExecuteSQL(sSQL)
                             Else
                                 sSQL = "INSERT INTO LPIUTANGDETIL(SORT1,SORT2,TOKO,NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,NAMA_PELANGGAN,QTY,AWAL,SALDO," & vbCrLf
@@ -257,7 +257,8 @@ Partial Public Class frmLapPiutangDagangDetil
             End If
 
         Catch ex As Exception
-
+            frmProgress.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
