@@ -268,6 +268,8 @@ Partial Public Class frmLapPiutangDagangDetil
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try
     End Sub
