@@ -65,7 +65,7 @@ Partial Public Class frmLapPiutangDagangDetil
             End If
             sSQL = "INSERT INTO LPIUTANGDETIL(SORT1,SORT2,TOKO,NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,NAMA_PELANGGAN,QTY,AWAL,SALDO,TGL_BAYAR,TIPE_BAYAR," & vbCrLf
             sSQL += "BAYAR_VIA,RETUR,REFUND,POT_HARGA,VOUCHER,BAYAR,LUNAS,SISA,DISC1,DISC2,DISC3,DISC4,DISC5,TOTAL_FAKTUR)" & vbCrLf
-            sSQL += "SELECT T1.* FROM(" & vbCrLf
+            sSQL += "SELECT TA.* FROM (SELECT T1.* FROM(" & vbCrLf
             sSQL += "SELECT A.CABANG,A.PELANGGAN,A.SALESMAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.NETTO AS AWAL,0 AS DEBET,0 AS KREDIT,0 AS DISC" & vbCrLf
             ' Grouping by header columns yields one row per invoice, so NETTO is not multiplied by
             ' its line count. The inner join drops invoices that have no detail lines.
@@ -154,7 +154,13 @@ Partial Public Class frmLapPiutangDagangDetil
             Else
                 sSQL += "AND TA.NO_FAKTUR BETWEEN '" & MySqlHelper.EscapeString(txtFaktur_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtFaktur_s.Text) & "'" & vbCrLf
             End If
-            If txtRef.Text <> "" Then sSQL += "AND TA.REF='" & MySqlHelper.EscapeString(txtRef.Text) & "'" & vbCrLf
+            If txtRef.Text <> "" Then
+                If chkKecuali.Checked = False Then
+                    sSQL += "AND TA.REF LIKE '%" & MySqlHelper.EscapeString(txtRef.Text) & "%' " & vbCrLf
+                Else
+                    sSQL += "AND TA.REF NOT LIKE '%" & MySqlHelper.EscapeString(txtRef.Text) & "%' " & vbCrLf
+                End If
+            End If
             ExecuteSQL(sSQL)
             ' Payments count up to and including the end date, while opening rows stop before the
             ' start date. Invoices with no payment rows keep their existing KREDIT and DISC.
@@ -168,10 +174,9 @@ Partial Public Class frmLapPiutangDagangDetil
             sSQL = "UPDATE LPIUTANGDAGANG INNER JOIN (SELECT B1.NO_FAKTUR,SUM(B1.DK) AS BAYAR FROM TNOTAKREDITA A1 INNER JOIN TNOTAKREDITB B1 ON A1.VOUCHER=B1.VOUCHER WHERE DATE(A1.TGL)<='" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY B1.NO_FAKTUR) A " & vbCrLf
             sSQL += "ON LPIUTANGDAGANG.BUKTI=A.NO_FAKTUR SET LPIUTANGDAGANG.DEBET=A.BAYAR"
             ExecuteSQL(sSQL)
-            ' Only rows without payments are recomputed here, and DISC is added rather than
-            ' subtracted. Rows that have both payments and credit notes keep the AKHIR from the
-            ' earlier step.
-            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE KREDIT=0"
+            ' Every row is recomputed here, so credit notes, payments and discounts all count
+            ' in AKHIR.
+            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT-DISC"
             ExecuteSQL(sSQL)
         Catch ex As Exception
             ' Errors are only shown. Statements that already ran are not undone, because no
