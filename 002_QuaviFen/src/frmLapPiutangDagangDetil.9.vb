@@ -68,6 +68,7 @@ Partial Public Class frmLapPiutangDagangDetil
             sSQL &= ") ENGINE=InnoDB DEFAULT CHARSET=latin1;" & vbCrLf
             Call ExecuteSQL(sSQL)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 End Class
