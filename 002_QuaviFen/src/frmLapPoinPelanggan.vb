@@ -16,7 +16,7 @@ Public Class frmLapPoinPelanggan
     ''' replacement points (TERIMA). It then adds one negative 'AMBIL POIN' row per customer for
     ''' redeemed points.
     ''' </summary>
-    Private Sub CreateTempTable()
+    Private Function CreateTempTable() As Boolean
         Try
             ' Clears rows left by the previous preview, so the report reads only this run's rows.
             Call ExecuteSQL("DELETE FROM LPOIN")
@@ -226,11 +226,12 @@ Public Class frmLapPoinPelanggan
             Call ExecuteSQL(sSQL)
 
         Catch ex As Exception
-            ' On failure only a message is shown. The caller still opens the report over whatever
-            ' LPOIN holds at that point.
+            ' On failure a message is shown and the caller does not open the report.
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
 
     Private Sub frmLapPoinSupplier_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
@@ -387,7 +388,7 @@ Public Class frmLapPoinPelanggan
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         ' LPOIN must be filled before the report opens because the report reads from it.
-        Call CreateTempTable()
+        If Not CreateTempTable() Then Exit Sub
         ' RangeTgl is shown as dd/MM/yyyy - dd/MM/yyyy, for example 01/03/2024 - 15/03/2024.
         ' NamaPerusahaan comes from MSYSTEM.
         ShowReportRibbon(Application.StartupPath & "\Report\LPoinPelanggan.repx", "", New String() {"RangeTgl", "NamaPerusahaan"}, New String() {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}, "Print Laporan Poin Pelanggan", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1.0, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
