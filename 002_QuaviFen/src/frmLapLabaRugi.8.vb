@@ -62,9 +62,9 @@ Partial Public Class frmLapLabaRugi
             sSQL += "WHERE A.JFORM='1' AND A.LINK_LR=0" & vbCrLf
             sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
             ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
             End If
             If chkKecuali.Checked = True Then
                 If txtRef.Text <> "" Then
@@ -82,19 +82,19 @@ Partial Public Class frmLapLabaRugi
             sSQL += "WHERE B.TRACKING='3' " & vbCrLf
             sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
             ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
             End If
             If chkKecuali.Checked = True Then
                 If txtRef.Text <> "" Then
-                    sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                    sSQL += " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                 End If
             Else
                 If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                    sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                 ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                    sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                 End If
             End If
             ExecuteSQL(sSQL)
@@ -107,7 +107,7 @@ Partial Public Class frmLapLabaRugi
         sSQL += "WHERE B.TRACKING='4'" & vbCrLf
         sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
         If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-            sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+            sSQL += "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
         ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
             If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                 If sUserName.ToUpper() <> "ADMINISTRATOR" Then
@@ -115,34 +115,34 @@ Partial Public Class frmLapLabaRugi
                 End If
             End If
         Else
-            sSQL += "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+            sSQL += "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
         End If
         If txtSalesman.Text <> "" Then
-            sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
+            sSQL += "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
         End If
         If txtGD.Text <> "" Then
-            sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+            sSQL += "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
         End If
         If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-            sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+            sSQL += "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
         ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-            sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+            sSQL += "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
         End If
         If txtKodeBarang.Text <> "" Then
-            sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+            sSQL += "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
         ElseIf txtKlpBarang.Text <> "" Then
-            Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+            Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
             sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')" & vbCrLf
         End If
         If chkKecuali.Checked = True Then
             If txtRef.Text <> "" Then
-                sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                sSQL += " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
             End If
         Else
             If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                sSQL += " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
             ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                sSQL += " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
             End If
         End If
         sSQL += "UNION ALL" & vbCrLf
@@ -153,7 +153,7 @@ Partial Public Class frmLapLabaRugi
         sSQL += "WHERE B.TRACKING='4'" & vbCrLf
         sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
         If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-            sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+            sSQL += "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
         ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
             If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                 If sUserName.ToUpper() <> "ADMINISTRATOR" Then
@@ -161,34 +161,34 @@ Partial Public Class frmLapLabaRugi
                 End If
             End If
         Else
-            sSQL += "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+            sSQL += "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
         End If
         If txtSalesman.Text <> "" Then
-            sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
+            sSQL += "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
         End If
         If txtGD.Text <> "" Then
-            sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+            sSQL += "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
         End If
         If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-            sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+            sSQL += "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
         ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-            sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+            sSQL += "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
         End If
         If txtKodeBarang.Text <> "" Then
-            sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+            sSQL += "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
         ElseIf txtKlpBarang.Text <> "" Then
-            Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+            Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
             sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')" & vbCrLf
         End If
         If chkKecuali.Checked = True Then
             If txtRef.Text <> "" Then
-                sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                sSQL += " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
             End If
         Else
             If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                sSQL += " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
             ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                sSQL += " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
             End If
         End If
         ExecuteSQL(sSQL)
@@ -199,19 +199,19 @@ Partial Public Class frmLapLabaRugi
             sSQL += "WHERE A.JFORM='2' AND A.LINK_LR=0" & vbCrLf
             sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
             ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
             End If
             If chkKecuali.Checked = True Then
                 If txtRef.Text <> "" Then
-                    sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                    sSQL += " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                 End If
             Else
                 If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                    sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                 ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                    sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                 End If
             End If
             ExecuteSQL(sSQL)
