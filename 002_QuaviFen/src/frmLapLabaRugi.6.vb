@@ -28,8 +28,8 @@ Partial Public Class frmLapLabaRugi
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
                 End If
-                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
+                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
                     sSQL = sSQL & "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
@@ -75,50 +75,50 @@ Partial Public Class frmLapLabaRugi
                 sSQL = sSQL & "INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-                    sSQL = sSQL & "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
                     If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                         If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                     End If
                 Else
-                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
                 End If
-                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
+                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN='" & SqlStr(txtPN_d.Text) & "' "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND Z.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL = sSQL & "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL = sSQL & " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                     End If
                 End If
             Else
@@ -130,50 +130,50 @@ Partial Public Class frmLapLabaRugi
                 sSQL = sSQL & "INNER JOIN TJUALC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-                    sSQL = sSQL & "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
                     If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                         If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                     End If
                 Else
-                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
                 End If
-                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
+                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN='" & SqlStr(txtPN_d.Text) & "' "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND Z.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL = sSQL & "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL = sSQL & " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -185,50 +185,50 @@ Partial Public Class frmLapLabaRugi
                 sSQL = sSQL & "INNER JOIN TTUKARTAMBAHC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE B.TIPE_BARANG='K' AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-                    sSQL = sSQL & "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
                     If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                         If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                     End If
                 Else
-                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
                 End If
-                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
+                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN='" & SqlStr(txtPN_d.Text) & "' "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND Z.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL = sSQL & "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL = sSQL & " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -240,50 +240,50 @@ Partial Public Class frmLapLabaRugi
                 sSQL = sSQL & "INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-                    sSQL = sSQL & "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
                     If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                         If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                     End If
                 Else
-                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
                 End If
-                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
+                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN='" & SqlStr(txtPN_d.Text) & "' "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND Z.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL = sSQL & "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL = sSQL & " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -295,50 +295,50 @@ Partial Public Class frmLapLabaRugi
                 sSQL = sSQL & "INNER JOIN TGANTIRETURC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-                    sSQL = sSQL & "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
                     If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                         If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                     End If
                 Else
-                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
                 End If
-                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
+                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN='" & SqlStr(txtPN_d.Text) & "' "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND Z.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL = sSQL & "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL = sSQL & " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -347,50 +347,50 @@ Partial Public Class frmLapLabaRugi
                 sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-                    sSQL = sSQL & "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
                     If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                         If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                     End If
                 Else
-                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
                 End If
-                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL = sSQL & "AND A.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
+                If txtGD.Text <> "" Then sSQL = sSQL & "AND A.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.NO_FAKTUR BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND MBARANG.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND MBARANG.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND MBARANG.PN='" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND MBARANG.PN='" & SqlStr(txtPN_d.Text) & "' "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL = sSQL & " AND MBARANG.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL = sSQL & " AND MBARANG.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                     Else
-                        sSQL = sSQL & " AND MBARANG.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND MBARANG.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL = sSQL & "AND A.KLP='" & txtKlpBarang.Text & "' AND A.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL = sSQL & "AND A.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND A.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND A.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF NOT LIKE '%" & SqlStr(txtRef.Text) & "%' " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL = sSQL & " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF='" & SqlStr(txtRef.Text) & "' " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL = sSQL & " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL = sSQL & " AND A.REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(txtRef_s.Text) & "' " & vbCrLf
                     End If
                 End If
             End If
@@ -402,39 +402,39 @@ Partial Public Class frmLapLabaRugi
             sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
             sSQL = sSQL & "WHERE B.TRACKING='1' " & IIf(cboTransaksi.SelectedIndex = 2, "AND B.QTY<0 ", "") & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
-                sSQL = sSQL & "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
+                sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
                 If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
                     If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                 End If
             Else
-                sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & txtPelanggan_d.Text & "' AND '" & txtPelanggan_s.Text & "' " & vbCrLf
+                sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
             End If
-            If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-            If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+            If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
+            If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
             If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                sSQL = sSQL & "AND A.INV='" & txtFaktur_d.Text & "' " & vbCrLf
+                sSQL = sSQL & "AND A.INV='" & SqlStr(txtFaktur_d.Text) & "' " & vbCrLf
             ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                sSQL = sSQL & "AND A.INV BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                sSQL = sSQL & "AND A.INV BETWEEN '" & SqlStr(txtFaktur_d.Text) & "' AND '" & SqlStr(txtFaktur_s.Text) & "' " & vbCrLf
             End If
             If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                 If txtPN_d.Text.Contains("%") Then
-                    sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                    sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                 Else
-                    sSQL = sSQL & " AND Z.PN='" & txtPN_d.Text & "' "
+                    sSQL = sSQL & " AND Z.PN='" & SqlStr(txtPN_d.Text) & "' "
                 End If
             ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
             Else
                 If txtPN_d.Text.Contains("%") Then
-                    sSQL = sSQL & " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                    sSQL = sSQL & " AND Z.PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
                 Else
-                    sSQL = sSQL & " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                    sSQL = sSQL & " AND Z.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
                 End If
             End If
             If txtKodeBarang.Text <> "" Then
-                sSQL = sSQL & "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
             ElseIf txtKlpBarang.Text <> "" Then
-                Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
             End If
             ExecuteSQL(sSQL)
