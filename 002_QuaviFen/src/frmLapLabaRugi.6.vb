@@ -53,7 +53,7 @@ Partial Public Class frmLapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
                     Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
+                    sSQL = sSQL & IIf(sINISIAL = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')") & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
@@ -108,7 +108,7 @@ Partial Public Class frmLapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
                     Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
+                    sSQL = sSQL & IIf(sINISIAL = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')") & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
@@ -163,7 +163,7 @@ Partial Public Class frmLapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
                     Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
+                    sSQL = sSQL & IIf(sINISIAL = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')") & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
@@ -218,7 +218,7 @@ Partial Public Class frmLapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
                     Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
+                    sSQL = sSQL & IIf(sINISIAL = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')") & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
@@ -273,7 +273,7 @@ Partial Public Class frmLapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
                     Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
+                    sSQL = sSQL & IIf(sINISIAL = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')") & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
@@ -328,7 +328,7 @@ Partial Public Class frmLapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
                     Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
+                    sSQL = sSQL & IIf(sINISIAL = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')") & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
@@ -380,7 +380,7 @@ Partial Public Class frmLapLabaRugi
                     sSQL = sSQL & "AND A.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND A.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
                     Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND A.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
+                    sSQL = sSQL & IIf(sINISIAL = "", "AND A.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND A.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')") & vbCrLf
                 End If
                 If chkKecuali.Checked = True Then
                     If txtRef.Text <> "" Then
@@ -435,7 +435,7 @@ Partial Public Class frmLapLabaRugi
                 sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
             ElseIf txtKlpBarang.Text <> "" Then
                 Dim sINISIAL As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')" & vbCrLf
+                sSQL = sSQL & IIf(sINISIAL = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sINISIAL & "%')") & vbCrLf
             End If
             ExecuteSQL(sSQL)
         Catch ex As Exception
