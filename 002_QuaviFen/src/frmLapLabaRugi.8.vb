@@ -55,7 +55,7 @@ Partial Public Class frmLapLabaRugi
                 sSQL += "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
             ElseIf txtKlpBarang.Text <> "" Then
                 Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')" & vbCrLf
+                sSQL += IIf(sKlp = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')") & vbCrLf
             End If
             sSQL += "UNION ALL" & vbCrLf
             sSQL += "SELECT 'KAS MASUK' AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,'KAS MASUK' AS RELASI,'KAS MASUK' AS NRELASI,'' AS SALESMAN,'' AS KLP,'' AS KODE,B.PERINCIAN AS NAMA,'' AS GD,1 AS QTY,'' AS SATUAN,B.NILAI AS HARGA,0 AS DISC,B.NILAI AS TOTAL,B.RECNUM,'' AS SN,B.NILAI AS HARGA_SN,0 AS HPP_SN,B.NILAI AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'3' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TKAS A INNER JOIN TKASDETIL B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
@@ -132,7 +132,7 @@ Partial Public Class frmLapLabaRugi
             sSQL += "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
         ElseIf txtKlpBarang.Text <> "" Then
             Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-            sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')" & vbCrLf
+            sSQL += IIf(sKlp = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')") & vbCrLf
         End If
         If chkKecuali.Checked = True Then
             If txtRef.Text <> "" Then
@@ -178,7 +178,7 @@ Partial Public Class frmLapLabaRugi
             sSQL += "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' AND B.KODE='" & SqlStr(txtKodeBarang.Text) & "' " & vbCrLf
         ElseIf txtKlpBarang.Text <> "" Then
             Dim sKlp As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-            sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')" & vbCrLf
+            sSQL += IIf(sKlp = "", "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sKlp & "%')") & vbCrLf
         End If
         If chkKecuali.Checked = True Then
             If txtRef.Text <> "" Then
