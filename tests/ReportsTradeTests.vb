@@ -437,6 +437,15 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub ProfitReportOfASalesmanLeavesOutTheSerialSwaps()
+        Dim f = Reports.Open(Of frmLapLabaRugi)("L18A")
+        App.TypeInto(f.txtSalesman, "RSL")
+        Dim s = Reports.Preview(f.SimpleButton1)
+        Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("540,000"))
+        Assert.That(Reports.LineOf(s, "RTJ-001"), [Is].Empty, "a serial swap has no salesman")
+    End Sub
+
+    <Test>
     Public Sub PurchaseProfitReportsFollowEachSerialFromPurchaseToSale()
         Dim f = Reports.Open(Of frmLapLabaRugiPembelian)("BarButtonItem142")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "SAMSUNG A10         359000000000002"), [Does].Contain("RJ-001").And.Contain("500,000"))
