@@ -446,6 +446,17 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub ProfitReportTakesBackAReturnedTracking4LineAtItsCost()
+        CELLULAR.ExecuteSQL("INSERT INTO TRETURJUALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,HPP,TRACKING) VALUES ('RRJ-001','RAC','R0002','ONGKOS REPORT','R1',2,'PCS',30000,60000,10000,4)")
+        Try
+            Dim f = Reports.Open(Of frmLapLabaRugi)("L18A")
+            Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "Grand Total"), [Does].EndWith("1,565,000"), "1,605,000 less the 40,000 profit of the returned line")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TRETURJUALB WHERE NO_FAKTUR='RRJ-001' AND TRACKING=4")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub PurchaseProfitReportsFollowEachSerialFromPurchaseToSale()
         Dim f = Reports.Open(Of frmLapLabaRugiPembelian)("BarButtonItem142")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "SAMSUNG A10         359000000000002"), [Does].Contain("RJ-001").And.Contain("500,000"))
