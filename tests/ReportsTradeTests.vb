@@ -457,6 +457,22 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub ProfitReportOfReturnsLeavesOutTheTillSales()
+        CELLULAR.ExecuteSQL("INSERT INTO TPOS2A (INV,TGL,STATUS,PELANGGAN,SALESMAN) VALUES ('RPT-002','2019-03-29 10:00:00','BAYAR','RP1','RSL')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPOS2B (INV,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TRACKING,SN) VALUES ('RPT-002','RHP','R0001','SAMSUNG A10','R1',1,'UNIT',2000000,1,'359000000000009')")
+        Try
+            Dim f = Reports.Open(Of frmLapLabaRugi)("L18A")
+            f.cboTransaksi.SelectedIndex = 2
+            Dim s = Reports.Preview(f.SimpleButton1)
+            Assert.That(s, [Does].Contain("RRJ-001"))
+            Assert.That(Reports.LineOf(s, "RPT-002"), [Is].Empty, "sales returns only")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TPOS2B WHERE INV='RPT-002'")
+            CELLULAR.ExecuteSQL("DELETE FROM TPOS2A WHERE INV='RPT-002'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub PurchaseProfitReportsFollowEachSerialFromPurchaseToSale()
         Dim f = Reports.Open(Of frmLapLabaRugiPembelian)("BarButtonItem142")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "SAMSUNG A10         359000000000002"), [Does].Contain("RJ-001").And.Contain("500,000"))
