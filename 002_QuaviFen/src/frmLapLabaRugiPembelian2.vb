@@ -50,7 +50,11 @@ Public Class frmLapLabaRugiPembelian2
                 Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 ' A group alone selects every group whose INISIAL starts with the chosen group's
                 ' INISIAL, so related groups are included along with the chosen one.
-                sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlStr(sInisial) & "%')" & vbCrLf
+                If Not bValidFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'") Then
+                    sSQL = sSQL & "AND B.KLP='" & SqlStr(txtKlpBarang.Text) & "'" & vbCrLf
+                Else
+                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlStr(sInisial) & "%')" & vbCrLf
+                End If
             End If
             Dim ds As New DataSet
             ds = GetDataSet("TBELI", sSQL)
