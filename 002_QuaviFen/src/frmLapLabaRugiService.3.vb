@@ -43,7 +43,7 @@ Partial Public Class frmLapLabaRugiService
                     End If
                     ' Subtracts from the stored HPP_SN rather than setting a new value, so each
                     ' run lowers it again.
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & CStr(HargaBeli) & " WHERE SN='" & SN & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & HargaBeli.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SN & "' "
                     ExecuteSQL(sSQL)
 
                     Dim TGLJUAL As String = ""
@@ -60,7 +60,7 @@ Partial Public Class frmLapLabaRugiService
                     If D4.Tables("JUAL").Rows.Count > 0 Then
                         HargaJual = CDbl(D4.Tables("JUAL").Rows(0)("TOTAL"))
                     End If
-                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & CStr(HargaJual) & " WHERE SN='" & SN & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & HargaJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SN & "' "
                     ExecuteSQL(sSQL)
                     ' Must run after both price updates, since it reads the reduced HARGA_SN and
                     ' HPP_SN. For example, 1,200,000 - 1,000,000 gives a LABA_RUGI of 200,000.
@@ -72,7 +72,8 @@ Partial Public Class frmLapLabaRugiService
             End If
             frmProgress.Close()
         Catch ex As Exception
-
+            frmProgress.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
