@@ -176,7 +176,7 @@ Partial Public Class frmLapLabaRugiSupplier
                         dTotal_refund_beli = CDbl(TZ.Tables("BELI").Rows(0)("TOTAL"))
                     End If
                     ' Subtracts from the stored value; it does not rebuild it from the purchase.
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & dTotal_refund_beli & " WHERE SN='" & SqlText(DS.Tables("SN").Rows(zz)("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & dTotal_refund_beli.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SqlText(DS.Tables("SN").Rows(zz)("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     Dim sTgl_jual As String = ""
@@ -194,7 +194,7 @@ Partial Public Class frmLapLabaRugiSupplier
                     If TZ1.Tables("JUAL").Rows.Count > 0 Then
                         dTotal_refund_jual = CDbl(TZ1.Tables("JUAL").Rows(0)("TOTAL"))
                     End If
-                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & dTotal_refund_jual & " WHERE SN='" & SqlText(DS.Tables("SN").Rows(zz)("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & dTotal_refund_jual.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SqlText(DS.Tables("SN").Rows(zz)("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     ' Must run after both updates above so the profit reflects both refunds.
@@ -210,7 +210,8 @@ Partial Public Class frmLapLabaRugiSupplier
             End If
             frmProgress.Close()
         Catch ex As Exception
-
+            frmProgress.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
