@@ -18,8 +18,8 @@ Partial Public Class frmLapLabaRugiSupplier
             '----------------------------------------------------
             Dim sSQL0 As String = "MPELANGGAN.NAMA"
             ' The chosen grouping is pasted as a raw SQL expression into every SELECT below as
-            ' SORT1. Each SELECT evaluates it against its own alias A. Option 5 yields day-first
-            ' text, so sorting on SORT1 orders by day of month before month and year.
+            ' SORT1. Each SELECT evaluates it against its own alias A. Option 5 yields year-first
+            ' text, so sorting on SORT1 keeps the days in date order.
             Select Case rgTotal.SelectedIndex
                 Case 0 'Nama Pelanggan
                     sSQL0 = "MPELANGGAN.NAMA"
@@ -32,7 +32,7 @@ Partial Public Class frmLapLabaRugiSupplier
                 Case 4 'No Referensi
                     sSQL0 = "A.REF"
                 Case 5
-                    sSQL0 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    sSQL0 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
 
             ' The escaped copies are what go into the SQL literals. The emptiness checks below
