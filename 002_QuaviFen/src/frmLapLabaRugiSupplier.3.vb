@@ -133,7 +133,7 @@ Partial Public Class frmLapLabaRugiSupplier
         Try
             Dim k1 As String = "'KAS MASUK'"
             ' SORT1 is the grouping key chosen by rgTotal. Options 0 to 2 use a fixed label, 3
-            ' groups by invoice, 4 by reference, and 5 by date as dd/mm/yyyy text.
+            ' groups by invoice, 4 by reference, and 5 by date as yyyy/mm/dd text.
             Select Case rgTotal.SelectedIndex
                 Case 0
                     k1 = "'KAS MASUK'"
@@ -146,7 +146,7 @@ Partial Public Class frmLapLabaRugiSupplier
                 Case 4
                     k1 = "A.REF"
                 Case 5
-                    k1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    k1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
             Dim k2 As String = "'KAS KELUAR'"
             Select Case rgTotal.SelectedIndex
@@ -161,7 +161,7 @@ Partial Public Class frmLapLabaRugiSupplier
                 Case 4
                     k2 = "A.REF"
                 Case 5
-                    k2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    k2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
             'DFTunai / DFKredit
             sSQL = ""
