@@ -30,7 +30,7 @@ Partial Public Class frmLapLabaRugiSupplier
                     SORT1 = "A.REF"
                     NCUST = "A.REF"
                 Case 5
-                    SORT1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    SORT1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
                     NCUST = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
                 Case 6
                     SORT1 = "MPELANGGAN.NAMA"
