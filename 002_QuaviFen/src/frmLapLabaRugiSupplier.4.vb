@@ -206,15 +206,13 @@ Partial Public Class frmLapLabaRugiSupplier
                     Dim sBukti As String = MySqlHelper.EscapeString(ds.Tables("SN").Rows(j).Item("BUKTI").ToString)
                     Dim sRecnum As String = MySqlHelper.EscapeString(ds.Tables("SN").Rows(j).Item("RECNUM").ToString)
                     sSQL = "SELECT * FROM(" & vbCrLf
-                    ' Only refunds and returns for the same serial dated after the sale day count.
-                    ' DATE() drops the time, so a sale at 10:30 and a refund later that same day
-                    ' compare as midnight against 10:30, and the refund is skipped. A refund on
-                    ' the next day matches. Only SN is compared here, not the item code.
-                    sSQL += "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND DATE(A.TGL)>'" & CDate(ds.Tables("SN").Rows(j).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    ' Only refunds and returns for the same serial dated after the sale's time
+                    ' count, so one later that same day matches. SN alone is compared, not the item.
+                    sSQL += "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND A.TGL>'" & CDate(ds.Tables("SN").Rows(j).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL += "UNION ALL" & vbCrLf
-                    sSQL += "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND DATE(A.TGL)>'" & CDate(ds.Tables("SN").Rows(j).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    sSQL += "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND A.TGL>'" & CDate(ds.Tables("SN").Rows(j).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL += "UNION ALL" & vbCrLf
-                    sSQL += "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND DATE(A.TGL)>'" & CDate(ds.Tables("SN").Rows(j).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    sSQL += "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' AND A.TGL>'" & CDate(ds.Tables("SN").Rows(j).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL += ") T1" & vbCrLf
                     ' Rows from all three sources are handled in INPOS order, and the first return
                     ' ('3') ends the handling. Any refund placed after a return in INPOS order is
