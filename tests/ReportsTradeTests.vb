@@ -473,6 +473,17 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub SupplierProfitReportTakesBackAReturnOfAStockTrackedItem()
+        CELLULAR.ExecuteSQL("UPDATE TRETURJUALB SET TRACKING=4 WHERE NO_FAKTUR='RRJ-001'")
+        Try
+            Dim f = Reports.Open(Of frmLapLabaRugiSupplier)("BarButtonItem200")
+            Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RRJ-001"), [Does].Contain("-25,000").And.Contain("-15,000"))
+        Finally
+            CELLULAR.ExecuteSQL("UPDATE TRETURJUALB SET TRACKING=2 WHERE NO_FAKTUR='RRJ-001'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub PurchaseProfitReportsFollowEachSerialFromPurchaseToSale()
         Dim f = Reports.Open(Of frmLapLabaRugiPembelian)("BarButtonItem142")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "SAMSUNG A10         359000000000002"), [Does].Contain("RJ-001").And.Contain("500,000"))
