@@ -66,12 +66,12 @@ Public Class frmLapNotaKredit
             sSort1 = sGroup1 : sSort2 = sGroup2 : sSort3 = sGroup3
             ' Dates shown as dd/mm/yyyy do not sort by time as text: "02/01/2024" sorts before
             ' "15/12/2023". Date levels therefore get a yyyy/mm/dd key instead.
-            If CheckEdit1.Checked Then sSort1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
-            If CheckEdit8.Checked Then sSort2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
-            If CheckEdit15.Checked Then sSort3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
-            If CheckEdit4.Checked Then sSort1 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
-            If CheckEdit11.Checked Then sSort2 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
-            If CheckEdit18.Checked Then sSort3 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
+            If sGroup1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')" Then sSort1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+            If sGroup2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')" Then sSort2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+            If sGroup3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')" Then sSort3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+            If sGroup1 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then sSort1 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
+            If sGroup2 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then sSort2 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
+            If sGroup3 = "DATE_FORMAT(B.TGL_BAYAR,'%d/%m/%Y')" Then sSort3 = "DATE_FORMAT(B.TGL_BAYAR,'%Y/%m/%d')"
 
             ' ====== HAPUS DATA ======
             ExecuteSQL("DELETE FROM LHutangDagangDetil")
