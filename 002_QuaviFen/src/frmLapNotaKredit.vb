@@ -101,10 +101,10 @@ Public Class frmLapNotaKredit
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON MPELANGGAN.KODE=A.PELANGGAN" & vbCrLf
             ' Payments are summed per voucher and invoice. A note paid by several vouchers yields
             ' one row per voucher.
-            sSQL = sSQL & "LEFT JOIN (SELECT TA.VOUCHER,TA.REF,TA.TGL AS TGL_BAYAR,TB.PELANGGAN,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR," & vbCrLf
+            sSQL = sSQL & "LEFT JOIN (SELECT TA.VOUCHER,TA.REF,TA.TGL AS TGL_BAYAR,TA.TOKO,TB.PELANGGAN,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR," & vbCrLf
             sSQL = sSQL & "0 AS DISC,0 AS BIAYA,IFNULL(SUM(TB.DK),0) AS BAYAR FROM TNOTAKREDITA TA " & vbCrLf
             sSQL = sSQL & "INNER JOIN TNOTAKREDITB TB ON TA.VOUCHER=TB.VOUCHER" & vbCrLf
-            sSQL = sSQL & "GROUP BY TA.VOUCHER,TA.REF,TA.TGL,TB.PELANGGAN,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR)" & vbCrLf
+            sSQL = sSQL & "GROUP BY TA.VOUCHER,TA.REF,TA.TGL,TA.TOKO,TB.PELANGGAN,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR)" & vbCrLf
             sSQL = sSQL & "B ON A.NO_NOTA=B.NO_FAKTUR " & vbCrLf
             sSQL = sSQL & "LEFT JOIN MTIPEBAYAR ON MTIPEBAYAR.KODE=B.TIPE_BAYAR " & vbCrLf
             ' Notes with a zero or negative total are left out.
@@ -136,6 +136,7 @@ Public Class frmLapNotaKredit
             ' excluded. DATE() drops the time part, which makes both ends inclusive.
             sSQL = sSQL & "AND DATE(B.TGL_BAYAR) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtTipeBayar.Text <> "" Then sSQL = sSQL & "AND IFNULL(B.TIPE_BAYAR,'')='" & EscapeSql(txtTipeBayar.Text) & "' " & vbCrLf
+            If txtToko.Text <> "" Then sSQL = sSQL & "AND IFNULL(B.TOKO,'')='" & EscapeSql(txtToko.Text) & "' " & vbCrLf
 
             ExecuteSQL(sSQL)
 
