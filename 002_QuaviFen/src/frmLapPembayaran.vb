@@ -130,10 +130,10 @@ Public Class frmLapPembayaran
             ' Payment lines are summed per voucher and invoice. An invoice paid over several
             ' vouchers gives one row per voucher, and each of those rows repeats the invoice NETTO
             ' as SALDO.
-            sSQL = sSQL & "LEFT JOIN (SELECT TA.VOUCHER,TA.REF,TA.TGL AS TGL_BAYAR,TB.SUPP,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR," & vbCrLf
+            sSQL = sSQL & "LEFT JOIN (SELECT TA.VOUCHER,TA.REF,TA.TGL AS TGL_BAYAR,TA.TOKO,TB.SUPP,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR," & vbCrLf
             sSQL = sSQL & "IFNULL(SUM(TB.DISC),0) AS DISC,IFNULL(SUM(TB.BIAYA),0) AS BIAYA,IFNULL(SUM(TB.BAYAR),0) AS BAYAR FROM TPEMBAYARANA TA " & vbCrLf
             sSQL = sSQL & "INNER JOIN TPEMBAYARANB TB ON TA.VOUCHER=TB.VOUCHER" & vbCrLf
-            sSQL = sSQL & "GROUP BY TA.VOUCHER,TA.REF,TA.TGL,TB.SUPP,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR)" & vbCrLf
+            sSQL = sSQL & "GROUP BY TA.VOUCHER,TA.REF,TA.TGL,TA.TOKO,TB.SUPP,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR)" & vbCrLf
             sSQL = sSQL & "B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
             sSQL = sSQL & "LEFT JOIN MTIPEBAYAR ON MTIPEBAYAR.KODE=B.TIPE_BAYAR " & vbCrLf
             ' Invoices with zero or negative NETTO never reach the report.
@@ -167,6 +167,9 @@ Public Class frmLapPembayaran
 
             If txtTipeBayar.Text <> "" Then
                 sSQL = sSQL & "AND IFNULL(B.TIPE_BAYAR,'')='" & SqlValue(txtTipeBayar.Text) & "' " & vbCrLf
+            End If
+            If txtToko.Text <> "" Then
+                sSQL = sSQL & "AND IFNULL(B.TOKO,'')='" & SqlValue(txtToko.Text) & "' " & vbCrLf
             End If
 
             ExecuteSQL(sSQL)
