@@ -338,9 +338,9 @@ Public Class frmLapMutasiBank
                         ' 'K', DEBET 0, KREDIT 250000, AKHIR 250000. A zero balance counts as 'D'.
                         sSQL &= "" & IIf(dSaldoAwal >= 0, "'D'", "'K'") & ",'" & dsTipeBayar & "','" & EscapeSql(sNamaTipeBayar) & "','',"
                         sSQL &= "'-','-','" & dtTgl_d.DateTime.AddDays(-1).ToString("yyyy/MM/dd") & "'," & _
-                                IIf(dSaldoAwal >= 0, dSaldoAwal, 0) & "," & _
-                                IIf(dSaldoAwal < 0, dSaldoAwal * -1, 0) & "," & _
-                                IIf(dSaldoAwal >= 0, dSaldoAwal, dSaldoAwal * -1) & ",'SALDO AWAL')" & vbCrLf
+                                CDbl(IIf(dSaldoAwal >= 0, dSaldoAwal, 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                                CDbl(IIf(dSaldoAwal < 0, dSaldoAwal * -1, 0)).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                                CDbl(IIf(dSaldoAwal >= 0, dSaldoAwal, dSaldoAwal * -1)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'SALDO AWAL')" & vbCrLf
                         ExecuteSQL(sSQL)
                     Else
                         ' The second option overwrites the end date with the start date, so the
