@@ -201,6 +201,7 @@ Public Class frmLapMutasiKas
 
             Dim dsTipeBayar As New DataSet
             dsTipeBayar = GetDataSet("MTIPEBAYAR", sSQL)
+            Dim dAwal As Double = 0 : Dim dSaldoMutasi As Double = 0
             If dsTipeBayar.Tables("MTIPEBAYAR").Rows.Count > 0 Then
                 For I As Integer = 0 To dsTipeBayar.Tables("MTIPEBAYAR").Rows.Count - 1
                     Dim sTipeBayar As String = dsTipeBayar.Tables("MTIPEBAYAR").Rows(I).Item("KODE").ToString
@@ -209,6 +210,7 @@ Public Class frmLapMutasiKas
                     ' The opening balance is computed for every type, even when the second option
                     ' will not use it.
                     Dim dSaldoAwal As Double = GetSaldoAwal(sTipeBayar)
+                    dAwal += dSaldoAwal
 
                     If cboBatasan.SelectedIndex = 0 Then
                         sSQL = "INSERT INTO LKasBank(SORT4,TIPE_BAYAR,NAMA_TIPEBAYAR,NAMA,VOUCHER,NO_FAKTUR,TGL,DEBET,KREDIT,AKHIR,KET) VALUES (" & vbCrLf
@@ -279,7 +281,7 @@ Public Class frmLapMutasiKas
                 Next
             End If
             Dim sTipe As String = ""
-            Dim dAwal As Double = 0 : Dim dSaldoMutasi As Double = 0
+            dSaldoMutasi = CDbl(CELLULAR.GetFieldValue("LKasBank", "IFNULL(KET,'')<>'SALDO AWAL'", "IFNULL(SUM(DEBET-KREDIT),0) AS MUTASI", "MUTASI"))
             If txtTipeBayar_d.Text = "" Then
                 sTipe = "Semua Tipe Bayar"
             Else
