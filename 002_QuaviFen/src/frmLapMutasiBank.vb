@@ -285,6 +285,7 @@ Public Class frmLapMutasiBank
             If txtTipeBayar_d.Text <> "" Then
                 sSQL &= "AND T1.TIPE_BAYAR='" & EscapeSql(txtTipeBayar_d.Text) & "'" & vbCrLf
             End If
+            sSQL &= "AND NOT EXISTS (SELECT 1 FROM MLOGIN_TIPEBAYAR B WHERE B.KODE=T1.TIPE_BAYAR AND B.UID='" & EscapeSql(sUserName) & "')" & vbCrLf
 
             Dim dsAkhir As New DataSet
             dsAkhir = GetDataSet("AKHIR", sSQL)
@@ -310,9 +311,9 @@ Public Class frmLapMutasiBank
             sSQL = "DELETE FROM LKasBank" & vbCrLf
             ExecuteSQL(sSQL)
 
-            sSQL = "SELECT * FROM MTIPEBAYAR WHERE TIPE='2' " & vbCrLf
+            sSQL = "SELECT * FROM MTIPEBAYAR A WHERE TIPE='2' AND NOT EXISTS (SELECT 1 FROM MLOGIN_TIPEBAYAR B WHERE B.KODE=A.KODE AND B.UID='" & EscapeSql(sUserName) & "') " & vbCrLf
             ' Only a from code gives an exact match. Both codes give an inclusive text range, so
-            ' 01 to 05 includes 03. With no from code, every TIPE 2 type is listed.
+            ' 01 to 05 includes 03. With no from code, every TIPE 2 type open to the current user is listed.
             If txtTipeBayar_d.Text <> "" And txtTipeBayar_s.Text = "" Then
                 sSQL &= "AND KODE='" & EscapeSql(txtTipeBayar_d.Text) & "'" & vbCrLf
             ElseIf txtTipeBayar_d.Text <> "" And txtTipeBayar_s.Text <> "" Then
