@@ -219,6 +219,30 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub CashMovementRecapTakesTheDiscountOffAPayment()
+        CELLULAR.ExecuteSQL("INSERT INTO MTIPEBAYAR (KODE,CABANG,NAMA,TIPE) VALUES ('RD','00','KAS DISKON','1')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPEMBAYARANA (VOUCHER,CABANG,TGL,TIPE_BAYAR,REF,USER_NAME) VALUES ('RPB-007','00','2019-03-08','RD','BY-7','ADMIN')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPEMBAYARANB (RECNUM,VOUCHER,NO_FAKTUR,SUPP,NAMA,TGL,TIPE_BAYAR,BAYAR,TOTAL,SALDO,DISC,BIAYA,KET) VALUES (9007,'RPB-007','RB-007','RS1','CV SUMBER REPORT','2019-03-08','RD',200000,200000,200000,20000,0,'')")
+        Try
+            Dim f = Reports.Open(Of frmLapMutasiKas)("L17A")
+            App.TypeInto(f.txtTipeBayar_d, "RD")
+            f.cboTipe.SelectedIndex = 1
+            ' Opening, in, out, closing: 200,000 paid less 20,000 discount.
+            Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RD "), [Does].Match(" 0 +0 +180,000 +-180,000$"))
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TPEMBAYARANB WHERE VOUCHER='RPB-007'")
+            CELLULAR.ExecuteSQL("DELETE FROM TPEMBAYARANA WHERE VOUCHER='RPB-007'")
+            CELLULAR.ExecuteSQL("DELETE FROM MTIPEBAYAR WHERE KODE='RD'")
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub TrialBalanceCreditsTheCreditAccountOfARecurringEntry()
+        Dim n = Reports.Open(Of frmLapNeracaPercobaan)("BarButtonItem195")
+        Assert.That(Reports.LineOf(Reports.Preview(n.SimpleButton1), "1101.0000"), [Does].EndWith("-2,475,000"), "RFA-001 and RFU-001 credit KAS BESAR")
+    End Sub
+
+    <Test>
     Public Sub ListsPrintTheProgramsDocumentNumbersWhole()
         ' GetAutoNumber's numbers: 17 characters with a two-letter prefix, 18 for the till's.
         CELLULAR.ExecuteSQL("INSERT INTO TKAS (NO_FAKTUR,CABANG,JFORM,TGL,TIPE_BAYAR,NILAI) VALUES ('KD-2019/03-000001','00','1','2019-03-12','RK',70000)")
