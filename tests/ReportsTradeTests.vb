@@ -366,6 +366,13 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub StockMovementReportTakesALonePartNumberAsItself()
+        Dim f = Reports.Open(Of frmLapMutasiPersediaan)("L6")
+        App.TypeInto(f.txtPN_d, "CSA10")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "CASING A10"), [Does].Contain("10"))
+    End Sub
+
+    <Test>
     Public Sub StockReportsListTheSerialsInStock()
         Dim f = Reports.Open(Of frmLapPersediaanAkhir)("L5A")
         f.cboSN.SelectedIndex = 1
