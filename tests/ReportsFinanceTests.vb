@@ -243,6 +243,18 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub TrialBalanceListsTheSubAccountsOfThePeriod()
+        CELLULAR.ExecuteSQL("INSERT INTO TSUBPERKIRAAN (CABANG,NCABANG,TGL,NOBUK,PERKIRAAN,NPERKIRAAN,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES ('00','','2019-03-31','RJU-001','82010000','BIAYA GAJI','S01','GAJI TOKO','D',400000,0)")
+        Try
+            Dim n = Reports.Open(Of frmLapNeracaPercobaan)("BarButtonItem195")
+            n.cboSubPerkiraan.SelectedIndex = 0
+            Assert.That(Reports.LineOf(Reports.Preview(n.SimpleButton1), "82010000"), [Does].Contain("S01").And.EndWith("400,000"))
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TSUBPERKIRAAN WHERE NOBUK='RJU-001'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ListsPrintTheProgramsDocumentNumbersWhole()
         ' GetAutoNumber's numbers: 17 characters with a two-letter prefix, 18 for the till's.
         CELLULAR.ExecuteSQL("INSERT INTO TKAS (NO_FAKTUR,CABANG,JFORM,TGL,TIPE_BAYAR,NILAI) VALUES ('KD-2019/03-000001','00','1','2019-03-12','RK',70000)")
