@@ -148,6 +148,7 @@ LOMP3:
             End If
         End If
 
+        If bAdaToko And txtToko.Text <> "" Then sKriteria = sKriteria & " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TBELIA WHERE CABANG='" & SqlStr(txtToko.Text) & "') "
         ' Index 1 is "2. Ya" in cboHargaNol.
         If cboHargaNol.SelectedIndex = 1 Then
             sKriteria = sKriteria & " AND HARGA = 0 "
