@@ -132,6 +132,7 @@ Public Class frmLapPembelianDetil
                 End If
             End If
         End If
+        If bAdaToko And txtToko.Text <> "" Then sCriteria2 &= " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TBELIA WHERE CABANG='" & SqlText(txtToko.Text) & "') "
         ' Index 1 ("2. Ya") keeps only zero-price lines. Index 0 adds no price filter.
         If cboHargaNol.SelectedIndex = 1 Then
             sCriteria2 &= " AND HARGA = 0 "
