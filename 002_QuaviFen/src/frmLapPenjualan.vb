@@ -154,6 +154,7 @@ Partial Public Class frmLapPenjualan
 
         End If
 
+        If bAdaToko And txtToko.Text <> "" Then sWHERE += " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TJUALA WHERE CABANG='" & SqlStr(txtToko.Text) & "') " & vbNewLine
         If cboHargaNol.SelectedIndex = 1 Then
             sWHERE += " And HARGA = 0 " & vbNewLine
         End If
