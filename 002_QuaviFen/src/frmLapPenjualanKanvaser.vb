@@ -96,6 +96,7 @@ Public Class frmLapPenjualanKanvaser
         If txtGD.Text <> "" Then
             sSudah += " And GD='" & EscapeSql(txtGD.Text) & "' " & vbCrLf
         End If
+        If bAdaToko And txtToko.Text <> "" Then sSudah += " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TJUALA WHERE CABANG='" & EscapeSql(txtToko.Text) & "') " & vbCrLf
         ' Only "2. Ya" adds a condition, which restricts the report to zero-price lines. "1.
         ' Tidak" adds nothing, so zero-price lines are not removed.
         If cboHargaNol.SelectedIndex = 1 Then
