@@ -140,6 +140,7 @@ Partial Public Class frmLapPenjualanSupplier
         End If
 
         If txtGD.Text <> "" Then sWhere = sWhere & " And T1.GD='" & EscapeSql(txtGD.Text) & "' " & vbCrLf
+        If bAdaToko And txtToko.Text <> "" Then sWhere = sWhere & " AND T1.NO_FAKTUR IN (SELECT NO_FAKTUR FROM TJUALA WHERE CABANG='" & EscapeSql(txtToko.Text) & "') " & vbCrLf
         ' Index 1 keeps only zero-price lines. Other indexes apply no price filter.
         If cboHargaNol.SelectedIndex = 1 Then
             sWhere = sWhere & " And T1.HARGA = 0 " & vbCrLf
