@@ -62,9 +62,10 @@ Public Class frmLapPenjualanTerlaris2
             sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & MySqlHelper.EscapeString(txtPelanggan_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtPelanggan_s.Text) & "' " & vbCrLf
         End If
 
-        ' Salesman and customer filters apply only to the invoice branch. Point-of-sale receipts
-        ' below are filtered by date and warehouse only.
+        ' Salesman, customer and store filters apply only to the invoice branch. Point-of-sale
+        ' receipts below are filtered by date and warehouse only.
         If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN = '" & MySqlHelper.EscapeString(txtSalesman.Text) & "'" & vbCrLf
+        If bAdaToko And txtToko.Text <> "" Then sSQL = sSQL & "AND A.CABANG = '" & MySqlHelper.EscapeString(txtToko.Text) & "'" & vbCrLf
         If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD = '" & MySqlHelper.EscapeString(txtGD.Text) & "'" & vbCrLf
 
         sSQL = sSQL & "GROUP BY B.KLP,B.KODE,B.NAMA,C.SATUAN,C.JUAL,C.MIN_JUAL" & vbCrLf
