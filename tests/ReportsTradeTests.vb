@@ -144,6 +144,9 @@ Public Class ReportsTradeTests
         Assert.That(s, [Does].Contain("LAPORAN PENJUALAN KANVASER"))
         Assert.That(Reports.LineOf(s, "RJ-K01"), [Does].Contain("75,000"))
         Assert.That(s, [Does].Not.Contain("RJ-001"))
+        Dim g = Reports.Open(Of frmLapPenjualanKanvaser)("BarButtonItem15")
+        App.TypeInto(g.txtPN_d, "CSA10")
+        Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("RJ-K01"), "a lower part number alone")
     End Sub
 
     <Test>
@@ -287,6 +290,9 @@ Public Class ReportsTradeTests
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(Reports.LineOf(s, "RPOS-001"), [Does].Contain("ADMIN"))
         Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("25,000"))
+        Dim g = Reports.Open(Of frmLapPOS)("L20")
+        App.TypeInto(g.txtKodeBarang, "R0002")
+        Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("LAPORAN POINT OF SALES").And.Not.Contain("RPOS-001"), "a bill without the chosen item")
     End Sub
 
     <Test>
