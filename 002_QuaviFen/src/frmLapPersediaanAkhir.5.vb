@@ -120,7 +120,7 @@ Partial Public Class frmLapPersediaanAkhir
         ' supplier name looked up from their SN and INPOS. The progress form appears only when
         ' there is at least one such row.
         If BELREVEX.CELLULAR.GetFieldValue("MSYSTEM", "", "FILL_SUPP_PERSEDIAAN_AKHIR", "").ToString = "0" Then
-            BELREVEX.CELLULAR.sSQL = "SELECT SN,INPOS FROM LPERSEDIAANAKHIR WHERE RELASI=''"
+            BELREVEX.CELLULAR.sSQL = "SELECT SN,INPOS FROM LPERSEDIAANAKHIR WHERE RELASI='' AND UID='" & SqlEscape(sUserName) & "'"
             Dim ds As DataSet
 
             ds = BELREVEX.CELLULAR.GetDataSet("RELASI", BELREVEX.CELLULAR.sSQL)
@@ -137,8 +137,9 @@ Partial Public Class frmLapPersediaanAkhir
 
                     ' One UPDATE per row, matched by SN. The loop costs one round trip per
                     ' empty row.
-                    BELREVEX.CELLULAR.ExecuteSQL("UPDATE LPERSEDIAANAKHIR SET RELASI='" & SqlEscape(sNamaSupp) & "' WHERE SN='" & SqlEscape(ds.Tables("RELASI").Rows(i).Item("SN").ToString) & "'")
+                    BELREVEX.CELLULAR.ExecuteSQL("UPDATE LPERSEDIAANAKHIR SET RELASI='" & SqlEscape(sNamaSupp) & "' WHERE SN='" & SqlEscape(ds.Tables("RELASI").Rows(i).Item("SN").ToString) & "' AND UID='" & SqlEscape(sUserName) & "'")
 
+                    frmProgress3.PB.PerformStep()
                     frmProgress3.PB.Update()
                     frmProgress3.lblInfo.Text = i + 1 & " of " & ds.Tables("RELASI").Rows.Count
                 Next
@@ -148,7 +149,7 @@ Partial Public Class frmLapPersediaanAkhir
         ' DATEDIFF(NOW(),TGL) counts whole days from TGL to the server's current date. It does
         ' not count to the chosen cutoff date. For example, TGL 61 days ago gives 61 and is
         ' flagged, while exactly 60 days is not.
-        BELREVEX.CELLULAR.sSQL = "UPDATE LPERSEDIAANAKHIR SET MERAH='Y' WHERE DATEDIFF(NOW(),TGL)>60"
+        BELREVEX.CELLULAR.sSQL = "UPDATE LPERSEDIAANAKHIR SET MERAH='Y' WHERE DATEDIFF(NOW(),TGL)>60 AND UID='" & SqlEscape(sUserName) & "'"
         BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
 
         ' The header shows today's date, or dtTgl when back-dated, formatted as dd/MM/yyyy.
