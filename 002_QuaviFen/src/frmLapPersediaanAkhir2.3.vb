@@ -134,7 +134,7 @@ Partial Public Class frmLapPersediaanAkhir2
             End If
         End If
 
-        sSQL = "UPDATE LPERSEDIAANAKHIR SET MERAH='Y' WHERE DATEDIFF(NOW(),TGL)>60"
+        sSQL = "UPDATE LPERSEDIAANAKHIR SET MERAH='Y' WHERE DATEDIFF(NOW(),TGL)>60 AND UID='" & SqlStr(sUserName) & "'"
         ExecuteSQL(sSQL)
 
         sSQL = "UPDATE LPERSEDIAANAKHIR SET BUKTI='',RELASI='',TGL='' WHERE UID='" & SqlStr(sUserName) & "'"
@@ -142,14 +142,14 @@ Partial Public Class frmLapPersediaanAkhir2
 
         ' Fills RELASI for rows that have none, looking up the supplier from each row's SN and
         ' INPOS. There is one UPDATE per row, matched by SN.
-        sSQL = "SELECT SN,INPOS FROM LPERSEDIAANAKHIR WHERE RELASI=''"
+        sSQL = "SELECT SN,INPOS FROM LPERSEDIAANAKHIR WHERE RELASI='' AND UID='" & SqlStr(sUserName) & "'"
         Dim dsSN As DataSet = GetDataSet("RELASI", sSQL)
         If dsSN.Tables("RELASI").Rows.Count > 0 Then
             Dim sRelasi As String = ""
             For ln = 0 To dsSN.Tables("RELASI").Rows.Count - 1
                 sRelasi = GetNamaSupplier_SN(dsSN.Tables("RELASI").Rows(ln)("SN").ToString, _
                                              dsSN.Tables("RELASI").Rows(ln)("INPOS").ToString)
-                ExecuteSQL("UPDATE LPERSEDIAANAKHIR SET RELASI='" & SqlStr(sRelasi) & "' WHERE SN='" & SqlStr(dsSN.Tables("RELASI").Rows(ln)("SN").ToString) & "'")
+                ExecuteSQL("UPDATE LPERSEDIAANAKHIR SET RELASI='" & SqlStr(sRelasi) & "' WHERE SN='" & SqlStr(dsSN.Tables("RELASI").Rows(ln)("SN").ToString) & "' AND UID='" & SqlStr(sUserName) & "'")
             Next
         End If
 
