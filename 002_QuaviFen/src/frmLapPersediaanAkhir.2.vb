@@ -114,12 +114,12 @@ Partial Public Class frmLapPersediaanAkhir
             sSQL = sSQL & "LEFT JOIN MSUPPLIER ON T1.RELASI=MSUPPLIER.KODE WHERE T1.MK IN ('M','K') " & vbCrLf
             ' Only one item filter applies, in this order: part number, name, item code, group. A
             ' PN containing % is used as a LIKE pattern and txtPN_s is ignored. Otherwise it is a
-            ' BETWEEN range, and an empty upper bound then matches no rows.
+            ' BETWEEN range, and an empty upper bound matches the lower one exactly.
             If txtPN_d.Text <> "" Then
                 If txtPN_d.Text.Contains("%") = True Then
                     sSQL = sSQL & "AND MBARANG.PN LIKE '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtPN_s.Text) & "' " & vbCrLf
+                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtNamaBarang.Text <> "" Then
@@ -223,7 +223,7 @@ Partial Public Class frmLapPersediaanAkhir
                 If txtPN_d.Text.Contains("%") = True Then
                     sSQL = sSQL & "AND MBARANG.PN LIKE '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtPN_s.Text) & "' " & vbCrLf
+                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtNamaBarang.Text <> "" Then
