@@ -352,7 +352,7 @@ Partial Public Class frmLapPersediaanAkhir
                 If txtPN_d.Text.Contains("%") = True Then
                     s += "AND MBARANG.PN LIKE '" & SqlStr(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    s += "AND MBARANG.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
+                    s += "AND MBARANG.PN BETWEEN '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtNamaBarang.Text <> "" Then
