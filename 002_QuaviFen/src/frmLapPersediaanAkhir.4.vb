@@ -65,7 +65,7 @@ Partial Public Class frmLapPersediaanAkhir
                 If txtPN_d.Text.Contains("%") = True Then
                     SQLT = SQLT & "AND MBARANG.PN LIKE '" & SqlEscape(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    SQLT = SQLT & "AND MBARANG.PN BETWEEN '" & SqlEscape(txtPN_d.Text) & "' AND '" & SqlEscape(txtPN_s.Text) & "' " & vbCrLf
+                    SQLT = SQLT & "AND MBARANG.PN BETWEEN '" & SqlEscape(txtPN_d.Text) & "' AND '" & SqlEscape(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             ElseIf txtKodeBarang.Text <> "" Then
                 SQLT = SQLT & "AND T1.KLP='" & SqlEscape(txtKlpBarang.Text) & "' AND T1.KODE='" & SqlEscape(txtKodeBarang.Text) & "' " & vbCrLf
