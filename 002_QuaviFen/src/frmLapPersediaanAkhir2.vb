@@ -140,7 +140,7 @@ Partial Public Class frmLapPersediaanAkhir2
                 If txtPN_d.Text.Contains("%") Then
                     oSQLx = oSQLx & "AND MBARANG.PN LIKE '" & sqlText(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    oSQLx = oSQLx & "AND MBARANG.PN BETWEEN '" & sqlText(txtPN_d.Text) & "' AND '" & sqlText(txtPN_s.Text) & "' " & vbCrLf
+                    oSQLx = oSQLx & "AND MBARANG.PN BETWEEN '" & sqlText(txtPN_d.Text) & "' AND '" & sqlText(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
 
             ElseIf txtKodeBarang.Text <> "" Then
