@@ -326,7 +326,7 @@ Partial Public Class frmLapPersediaanAkhir2
                 If txtPN_d.Text.Contains("%") = True Then
                     sSQL = sSQL & "AND MBARANG.PN LIKE '" & EscapeSql(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & EscapeSql(txtPN_d.Text) & "' AND '" & EscapeSql(txtPN_s.Text) & "' " & vbCrLf
+                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & EscapeSql(txtPN_d.Text) & "' AND '" & EscapeSql(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtNamaBarang.Text <> "" Then
