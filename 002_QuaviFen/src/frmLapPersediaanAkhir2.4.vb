@@ -82,7 +82,7 @@ Partial Public Class frmLapPersediaanAkhir2
                 If txtPN_d.Text.Contains("%") Then
                     sSQL += "AND MBARANG.PN LIKE '" + SqlText(txtPN_d.Text) + "' " + vbCrLf
                 Else
-                    sSQL += "AND MBARANG.PN BETWEEN '" + SqlText(txtPN_d.Text) + "' AND '" + SqlText(txtPN_s.Text) + "' " + vbCrLf
+                    sSQL += "AND MBARANG.PN BETWEEN '" + SqlText(txtPN_d.Text) + "' AND '" + SqlText(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) + "' " + vbCrLf
                 End If
             Else
                 If txtNamaBarang.Text <> "" Then
