@@ -39,7 +39,7 @@ Partial Public Class frmLapPersediaanAkhir2
             ' 1,000,000 over QTY_HPP 10 averages 100,000; MARKUP 10 gives 110,000 as a percent or
             ' 100,010 as a flat amount. Only rows that carry QTY_HPP (opening stock, purchases,
             ' sales returns, inbound transfers, adjustments and exchanges) feed the average.
-            Dim sHPP As String = "CASE WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
+            Dim sHPP As String = "CASE WHEN T1.QTY_HPP=0 THEN 0 WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
 
             Dim sSQL As String = ""
 
