@@ -41,7 +41,7 @@ Partial Public Class frmLapPersediaanAkhir
             ' percent when JMARKUP is 0 and a flat amount otherwise. Example: JUMLAH 1,000,000
             ' over QTY_HPP 10 gives 100,000; a MARKUP of 10 makes it 110,000 as a percent or
             ' 100,010 as a flat amount.
-            Dim sHarga As String = "CASE WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) " & _
+            Dim sHarga As String = "CASE WHEN T1.QTY_HPP=0 THEN 0 WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) " & _
             "ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
 
             'HARGA RPT PER FAKTUR
