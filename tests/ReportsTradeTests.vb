@@ -389,6 +389,17 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub StockReportsFilterByOnePartNumber()
+        Dim f = Reports.Open(Of frmLapPersediaanAkhir)("L5A")
+        f.cboSN.SelectedIndex = 1
+        App.TypeInto(f.txtPN_d, "SMA10")
+        Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("359000000000001").And.Not.Contain("CASING A10"))
+        Dim g = Reports.Open(Of frmLapPersediaanAkhir2)("L5B")
+        App.TypeInto(g.txtPN_d, "SMA10")
+        Assert.That(Reports.LineOf(Reports.Preview(g.SimpleButton1), "SAMSUNG A10"), [Does].Contain(" 2 "))
+    End Sub
+
+    <Test>
     Public Sub StockFormatReportListsTheSerialsInStock()
         Dim f = Reports.Open(Of frmLapFormatPersediaan)("BarButtonItem145")
         f.cboSN.SelectedIndex = 1
