@@ -29,7 +29,7 @@ Partial Public Class frmLapPiutangDagang
                 sKondisi &= "AND PELANGGAN BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND '" & SqlText(txtSupp_s.Text) & "'" & vbCrLf
             End If
             If txtSalesman.Text <> "" Then
-                If Not bMenuLogistik Then sKondisi &= "AND SALESMAN='" & SqlText(txtSalesman.Text) & "'" & vbCrLf
+                If Not bMenuLogistik AndAlso Not chkKecuali.Checked Then sKondisi &= "AND SALESMAN='" & SqlText(txtSalesman.Text) & "'" & vbCrLf
             End If
             If txtRef.Text = "" Then
                 ' Rows with a NULL REF never satisfy BETWEEN, so they are excluded even when no
@@ -133,15 +133,15 @@ Partial Public Class frmLapPiutangDagang
             sSQL &= "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.SALESMAN,A.NETTO" & vbCrLf
             sSQL &= ") T1 WHERE 1=1 " & vbCrLf
             ' Index 0 adds no filter, and index 4 keeps settled rows. Every other index keeps rows
-            ' with a remaining balance. Both forms of the AKHIR balance are tested because its
-            ' sign depends on the PP- prefix. FLOOR drops fractions before the comparison.
+            ' with a remaining balance. Each row is tested with the form of the AKHIR balance that
+            ' its PP- prefix gives. FLOOR drops fractions before the comparison.
             Select Case cboBatasan.SelectedIndex
 
                 Case 0 'SEMUA
                 Case 4 'LUNAS
-                    sSQL &= "AND (FLOOR(T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<=0 OR FLOOR(T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<=0) " & vbCrLf
+                    sSQL &= "AND CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN FLOOR(T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<=0 ELSE FLOOR(T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)>=0 END " & vbCrLf
                 Case Else
-                    sSQL &= "AND (FLOOR(T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR FLOOR(T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0)" & vbCrLf
+                    sSQL &= "AND CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN FLOOR(T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 ELSE FLOOR(T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0 END" & vbCrLf
 
             End Select
             If txtSalesman.Text <> "" Then
@@ -278,6 +278,8 @@ Partial Public Class frmLapPiutangDagang
 
 
         Catch ex As Exception
+            frmProgress2.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         Finally
             If sTemp <> "" Then
