@@ -19,7 +19,7 @@ Partial Public Class frmLapPiutangDagang
             Else
                 sqlFilterFaktur += "AND PELANGGAN BETWEEN '" & EscapeSqlText(txtSupp_d.Text) & "' AND '" & EscapeSqlText(txtSupp_s.Text) & "'" & vbCrLf
             End If
-            If txtSalesman.Text <> "" And bMenuLogistik = False Then
+            If txtSalesman.Text <> "" And bMenuLogistik = False And Not chkKecuali.Checked Then
                 sqlFilterFaktur += "AND SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
             End If
             ' With an empty lower bound the range runs from '' to 'ZZZ'. Rows whose REF is NULL
@@ -127,7 +127,7 @@ Partial Public Class frmLapPiutangDagang
             sSQL += "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.SALESMAN,A.NETTO" & vbCrLf
             sSQL += ") T1 " & vbCrLf
             ' FLOOR rounds down, so a leftover between 0 and 1 counts as zero in the first test.
-            sSQL += "WHERE (FLOOR(T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR FLOOR(T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0)" & vbCrLf
+            sSQL += "WHERE (FLOOR(T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' AND FLOOR(T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0))" & vbCrLf
             If txtSalesman.Text <> "" And bMenuLogistik = False Then
                 ' chkKecuali turns the salesman filter into an exclusion.
                 If chkKecuali.Checked Then
@@ -236,6 +236,8 @@ Partial Public Class frmLapPiutangDagang
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
+            frmProgress2.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         Finally
             If sTbl <> "" Then
