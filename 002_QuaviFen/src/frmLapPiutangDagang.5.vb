@@ -55,9 +55,9 @@ Partial Public Class frmLapPiutangDagang
                 Case 4
                     sField = "T1.REF"
                 Case 5
-                    sField = "date_format(T1.TGL,'%d/%m/%Y')"
+                    sField = "date_format(T1.TGL,'%Y/%m/%d')"
                 Case 6
-                    sField = "date_format(T1.JTGL,'%d/%m/%Y')"
+                    sField = "date_format(T1.JTGL,'%Y/%m/%d')"
 
             End Select
 
