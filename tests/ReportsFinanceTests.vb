@@ -44,6 +44,20 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub ReceivablesReportExceptingASalesmanKeepsTheOthers()
+        Dim bOld As Boolean = ModulGlobal.bMenuLogistik
+        ModulGlobal.bMenuLogistik = False ' a shop without the logistics menu filters on the salesman
+        Try
+            Dim f = Reports.Open(Of frmLapPiutangDagang)("BarButtonItem32")
+            App.TypeInto(f.txtSalesman, "RS2")
+            f.chkKecuali.Checked = True
+            Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RJ-001"), [Does].Contain("1,550,000"), "RJ-001 is RSL's")
+        Finally
+            ModulGlobal.bMenuLogistik = bOld
+        End Try
+    End Sub
+
+    <Test>
     Public Sub PayablesAndReceivablesRecapsTotalEachParty()
         Dim h = Reports.Open(Of frmLapRekapHutangDagang)("BarButtonItem25")
         Assert.That(Reports.LineOf(Reports.Preview(h.SimpleButton1), "RS1"), [Does].Contain("CV SUMBER REPORT"))
