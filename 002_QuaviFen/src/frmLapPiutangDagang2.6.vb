@@ -32,7 +32,7 @@ Partial Public Class frmLapPiutangDagang2
             Else
                 sPelanggan += "AND PELANGGAN BETWEEN '" + SqlText(txtSupp_d.Text) + "' AND '" + SqlText(txtSupp_s.Text) + "'" + vbCrLf
             End If
-            If txtSalesman.Text <> "" Then
+            If txtSalesman.Text <> "" AndAlso Not chkKecuali.Checked Then
                 sPelanggan += "AND SALESMAN='" + SqlText(txtSalesman.Text) + "' " + vbCrLf
             End If
             ' With a blank reference this is BETWEEN '' AND 'ZZZ'. Rows whose REF is NULL never
@@ -60,9 +60,9 @@ Partial Public Class frmLapPiutangDagang2
                 Case 4 'NO REFERENSI
                     sRelasi = "T1.REF"
                 Case 5 'NO TANGGAL
-                    sRelasi = "date_format(T1.TGL,'%d/%m/%Y')"
+                    sRelasi = "date_format(T1.TGL,'%Y/%m/%d')"
                 Case 6 'JATUH TEMPO
-                    sRelasi = "date_format(T1.JTGL,'%d/%m/%Y')"
+                    sRelasi = "date_format(T1.JTGL,'%Y/%m/%d')"
             End Select
 
             frmProgress2.Show()
@@ -121,11 +121,12 @@ Partial Public Class frmLapPiutangDagang2
             frmProgress2.lblInfo.Update()
             sSQL = "INSERT INTO LPIUTANGDAGANG(UID,BUKTI,REF,TGL,JTGL,RELASI,NAMA,AWAL,DEBET,KREDIT,AKHIR,SORT1,SORT2,SORT3,DISC,UMUR)" + vbCrLf
             ' Documents prefixed 'PP-' get their payments as DEBET and added to the balance. All
-            ' other documents get them as KREDIT and subtracted. Example for a non-PP document:
+            ' other documents get their payments as KREDIT, as the period pass does, and subtract
+            ' them and the discounts in DISC. Example for a non-PP document:
             ' NETTO 1,000,000, BAYAR 600,000, DISC 50,000, BIAYA 10,000 gives AKHIR
             ' 1,000,000-600,000-50,000+10,000 = 360,000.
             sSQL += "SELECT '" + SqlText(sUserName) + "' AS UID,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS DEBET," _
-                    & "CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS KREDIT," _
+                    & "CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.BAYAR ELSE 0 END AS KREDIT," _
                     & "CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA) ELSE (T1.BAYAR-T1.DISC+T1.BIAYA+T1.NETTO) END AS AKHIR," _
                     & "" + sRelasi + " AS SORT1,'' AS SORT2,IFNULL(T1.NSALESMAN,'') AS SORT3,T1.DISC," _
                     & "DATEDIFF(DATE(NOW()),DATE(T1.TGL)) AS UMUR FROM(" + vbCrLf
@@ -141,7 +142,7 @@ Partial Public Class frmLapPiutangDagang2
             sSQL += "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.SALESMAN,A.NETTO" + vbCrLf
             sSQL += ") T1 " + vbCrLf
             ' Only documents with a non-zero remaining amount are written.
-            sSQL += "WHERE ((T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0)" + vbCrLf
+            sSQL += "WHERE ((T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' AND (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO)<>0))" + vbCrLf
             If txtSalesman.Text <> "" Then
                 ' When checked, the chosen salesman is excluded instead of selected.
                 If chkKecuali.Checked = True Then
@@ -182,7 +183,7 @@ Partial Public Class frmLapPiutangDagang2
                 sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.PELANGGAN AS RELASI,B.NAMA AS NRELASI,A.SALESMAN,C.NAMA AS NSALESMAN,A.NETTO FROM("
                 sSQL += "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,SALESMAN,NETTO FROM TRETURJUALA " + sPelanggan + vbCrLf
                 sSQL += "UNION ALL" + vbCrLf
-                sSQL += "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,'' AS SALESMAN,SUM(F2.TOTAL) AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" + dtTgl_d.DateTime.AddYears(-1).ToString("yyyy/MM/dd") + "' "
+                sSQL += "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,'' AS SALESMAN,SUM(F2.TOTAL) AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" + dtTgl_d.DateTime.ToString("yyyy/MM/dd") + "' "
 
                 If txtSupp_s.Text = "" Then
                     sSQL += "AND F1.PELANGGAN BETWEEN '" + SqlText(txtSupp_d.Text) + "' AND 'ZZZ' "
@@ -261,6 +262,7 @@ Partial Public Class frmLapPiutangDagang2
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If sTempTable <> "" Then
                 ExecuteSQL("DROP TABLE IF EXISTS " + sTempTable + "A")
