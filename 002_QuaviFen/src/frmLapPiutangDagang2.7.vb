@@ -17,7 +17,7 @@ Partial Public Class frmLapPiutangDagang2
             Else
                 sWhere += "AND PELANGGAN BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND '" & SqlText(txtSupp_s.Text) & "'" & vbCrLf
             End If
-            If txtSalesman.Text <> "" Then
+            If txtSalesman.Text <> "" AndAlso Not chkKecuali.Checked Then
                 sWhere += "AND SALESMAN='" & SqlText(txtSalesman.Text) & "'" & vbCrLf
             End If
             ' With no reference given the range is '' to 'ZZZ'. Rows whose REF is NULL never pass
@@ -44,9 +44,9 @@ Partial Public Class frmLapPiutangDagang2
                 Case 4
                     sOrder = "T1.REF"
                 Case 5
-                    sOrder = "date_format(T1.TGL,'%d/%m/%Y')"
+                    sOrder = "date_format(T1.TGL,'%Y/%m/%d')"
                 Case 6
-                    sOrder = "date_format(T1.JTGL,'%d/%m/%Y')"
+                    sOrder = "date_format(T1.JTGL,'%Y/%m/%d')"
             End Select
             frmProgress2.Show()
             frmProgress2.lblInfo.Text = "[OUTSTANDING PENERIMAAN] : Create Temporary Table"
@@ -128,9 +128,9 @@ Partial Public Class frmLapPiutangDagang2
             Select Case cboBatasan.SelectedIndex
                 Case 0
                 Case 4
-                    sSQL += "AND ((T1.NETTO+T1.ONGKOS_JUAL-T1.BAYAR-T1.DISC+T1.BIAYA)<=0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO+T1.ONGKOS_JUAL)<=0) " & vbCrLf
+                    sSQL += "AND ((SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' AND (T1.NETTO+T1.ONGKOS_JUAL-T1.BAYAR-T1.DISC+T1.BIAYA)<=0) OR (SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' AND (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO+T1.ONGKOS_JUAL)<=0)) " & vbCrLf
                 Case Else
-                    sSQL += "AND ((T1.NETTO+T1.ONGKOS_JUAL-T1.BAYAR-T1.DISC+T1.BIAYA)<>0 OR (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO+T1.ONGKOS_JUAL)<>0)" & vbCrLf
+                    sSQL += "AND ((SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' AND (T1.NETTO+T1.ONGKOS_JUAL-T1.BAYAR-T1.DISC+T1.BIAYA)<>0) OR (SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' AND (T1.BAYAR-T1.DISC+T1.BIAYA-T1.NETTO+T1.ONGKOS_JUAL)<>0))" & vbCrLf
             End Select
             If txtSalesman.Text <> "" Then
                 If chkKecuali.Checked = True Then
@@ -257,7 +257,7 @@ Partial Public Class frmLapPiutangDagang2
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If sTempName <> "" Then
                 ExecuteSQL("DROP TABLE IF EXISTS " & sTempName & "A")
