@@ -57,9 +57,9 @@ Partial Public Class frmLapPiutangDagang2
                 Case 4
                     sORDER = "TA.REF"
                 Case 5
-                    sORDER = "date_format(TA.TGL,'%d/%m/%Y')"
+                    sORDER = "date_format(TA.TGL,'%Y/%m/%d')"
                 Case 6
-                    sORDER = "date_format(TA.JTGL,'%d/%m/%Y')"
+                    sORDER = "date_format(TA.JTGL,'%Y/%m/%d')"
             End Select
 
             sSQL = "INSERT INTO LPIUTANGDAGANG(BUKTI,REF,TGL,JTGL,RELASI,NAMA,AWAL,DEBET,KREDIT,AKHIR,SORT1,SORT2,SORT3,DISC,UMUR)" & vbCrLf
