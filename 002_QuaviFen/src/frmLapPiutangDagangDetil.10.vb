@@ -19,8 +19,8 @@ Partial Public Class frmLapPiutangDagangDetil
     ''' items and runs only when the first transaction option is chosen.
     ''' </summary>
     Private Sub NewSaldoAwal()
-        ' An exception ends the run at the failing step. Later steps are skipped and nothing is
-        ' shown, but Finally still drops the work tables.
+        ' An exception ends the run at the failing step. Later steps are skipped, the error is
+        ' shown, and Finally still drops the work tables.
         Dim eTemp As String = ""
         Try
             Dim S_Where As String = ""
@@ -258,6 +258,7 @@ Partial Public Class frmLapPiutangDagangDetil
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If eTemp <> "" Then
                 ExecuteSQL("DROP TABLE IF EXISTS " & eTemp & "A")
