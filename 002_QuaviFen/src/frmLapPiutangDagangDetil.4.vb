@@ -227,11 +227,11 @@ Partial Public Class frmLapPiutangDagangDetil
                         sSQL += ",'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("BRG").ToString) & "',"
                         ' NAMA_GD is always written empty.
                         sSQL += "'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("GD").ToString) & "','',"
-                        sSQL += "" & CDbl(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("QTY2")) & ","
+                        sSQL += "" & NumInv(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("QTY2")) & ","
                         sSQL += "'" & MySqlHelper.EscapeString(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("SATUAN").ToString) & "',"
-                        sSQL += "" & CDbl(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("HARGA")) & ","
-                        sSQL += "" & CDbl(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("DISC")) & ","
-                        sSQL += "" & CDbl(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("JUMLAH")) & ""
+                        sSQL += "" & NumInv(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("HARGA")) & ","
+                        sSQL += "" & NumInv(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("DISC")) & ","
+                        sSQL += "" & NumInv(OleDbDA11.Tables("LPIUTANGDETIL").Rows(vRow)("JUMLAH")) & ""
                     End If
 
                     sSQL += ")"
@@ -256,7 +256,7 @@ Partial Public Class frmLapPiutangDagangDetil
             End If
             ' An invoice counts as settled when all receipts against it in TPenerimaanB, payments
             ' plus discounts, reach its amount. The amount is SALDO for opening balances, NETTO
-            ' for sales, returns and replacements, and the summed HARGA_LAMA - HARGA for refund
+            ' for sales, returns and replacements, and the summed (HARGA_LAMA-HARGA)*QTY for refund
             ' notes. Example: SALDO 1,000,000 with BAYAR 700,000 + 250,000 and DISC 50,000 gives
             ' 1,000,000 >= 1,000,000, so LUNAS becomes 'Y'. The date filter limits which invoices
             ' are checked, not which receipts count.
@@ -283,7 +283,7 @@ Partial Public Class frmLapPiutangDagangDetil
             sSQL += "SELECT TT1.NO_NOTA FROM(" + vbCrLf
             ' This branch takes no date filter, so refund notes are checked whatever period is
             ' chosen.
-            sSQL += "SELECT Z.NO_NOTA,Z.SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM (SELECT NO_NOTA,IFNULL(SUM(HARGA_LAMA-HARGA),0) AS SALDO FROM TRefundJualB GROUP BY NO_NOTA) Z LEFT JOIN TPenerimaanB Y ON Z.NO_NOTA=Y.NO_FAKTUR " + vbCrLf
+            sSQL += "SELECT Z.NO_NOTA,Z.SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM (SELECT NO_NOTA,IFNULL(SUM((HARGA_LAMA-HARGA)*QTY),0) AS SALDO FROM TRefundJualB GROUP BY NO_NOTA) Z LEFT JOIN TPenerimaanB Y ON Z.NO_NOTA=Y.NO_FAKTUR " + vbCrLf
             sSQL += "GROUP BY Z.NO_NOTA,Z.SALDO" + vbCrLf
             sSQL += ") TT1 " + vbCrLf
             sSQL += "WHERE TT1.BAYAR + TT1.DISC >= TT1.SALDO " + vbCrLf
