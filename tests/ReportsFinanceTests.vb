@@ -58,6 +58,21 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub ReceivablesReportLeavesOutTheExcludedSalesmanAlone()
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALA (NO_FAKTUR,CABANG,TGL,JTGL,PELANGGAN,SALESMAN,REF,ONGKOS,NETTO,USER_NAME) VALUES ('RJ-009','00','2019-03-11','2019-03-11','RP1','RS2','PO-8',0,100000,'ADMIN')")
+        Try
+            Dim g = Reports.Open(Of frmLapPiutangDagang2)("BarButtonItem224")
+            App.TypeInto(g.txtSalesman, "RS2")
+            g.chkKecuali.Checked = True
+            Dim s = Reports.Preview(g.SimpleButton1)
+            Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("2,050,000"), "RSL's sale stays")
+            Assert.That(s, [Does].Not.Contain("RJ-009"))
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TJUALA WHERE NO_FAKTUR='RJ-009'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub PayablesAndReceivablesRecapsTotalEachParty()
         Dim h = Reports.Open(Of frmLapRekapHutangDagang)("BarButtonItem25")
         Assert.That(Reports.LineOf(Reports.Preview(h.SimpleButton1), "RS1"), [Does].Contain("CV SUMBER REPORT"))
