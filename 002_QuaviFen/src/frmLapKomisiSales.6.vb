@@ -65,7 +65,7 @@ Partial Public Class frmLapKomisiSales
                         nrefund_beli = dv.Tables("BELI").Rows(0).Item("TOTAL")
                     End If
                     ' A purchase refund lowers the cost of this serial.
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & nrefund_beli & " WHERE SN='" & SqlStr(dsn.Tables("SN").Rows(i).Item("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & nrefund_beli.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SqlStr(dsn.Tables("SN").Rows(i).Item("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     'JUAL
@@ -84,7 +84,7 @@ Partial Public Class frmLapKomisiSales
                         nrefund_jual = dw.Tables("JUAL").Rows(0).Item("TOTAL")
                     End If
                     ' A sale refund lowers the selling price of this serial.
-                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & nrefund_jual & " WHERE SN='" & SqlStr(dsn.Tables("SN").Rows(i).Item("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & nrefund_jual.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SqlStr(dsn.Tables("SN").Rows(i).Item("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     ' Must run after both adjustments so profit uses the refunded cost and price.
