@@ -38,9 +38,8 @@ Partial Public Class frmLapKomisiSales
                 Case 4
                     SORT = "A.REF"
                 Case 5
-                    ' SORT1 holds text in day/month/year form, so sorting on it orders by day
-                    ' before month or year.
-                    SORT = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    ' SORT1 holds text in year/month/day form, so sorting on it orders by date.
+                    SORT = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
 
             ' The escaped copies go inside quoted literals, while the raw Text is what decides
