@@ -15,7 +15,7 @@ Partial Public Class frmLapKomisiSales
                 Case 2 : sSortir = "TempA.SALESMAN"
                 Case 3 : sSortir = "TempA.NO_FAKTUR"
                 Case 4 : sSortir = "TempA.REF"
-                Case 5 : sSortir = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                Case 5 : sSortir = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             End Select
 
             ' LLabaRugi is emptied before refilling, so every run replaces the previous report
