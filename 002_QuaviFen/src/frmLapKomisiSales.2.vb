@@ -12,14 +12,14 @@ Partial Public Class frmLapKomisiSales
             Dim js1,js2 As String
             js1 = "'KAS MASUK'"
             ' Indexes 0-2 use a fixed section label as the sort key, 3-5 use the invoice,
-            ' reference or dd/mm/yyyy date text.
+            ' reference or yyyy/mm/dd date text.
             Select Case rgTotal.SelectedIndex
                 Case 0 : js1 = "'KAS MASUK'"
                 Case 1 : js1 = "'KAS MASUK'"
                 Case 2 : js1 = "'KAS MASUK'"
                 Case 3 : js1 = "A.NO_FAKTUR"
                 Case 4 : js1 = "A.REF"
-                Case 5 : js1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                Case 5 : js1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
             js2 = "'KAS KELUAR'"
             Select Case rgTotal.SelectedIndex
@@ -28,7 +28,7 @@ Partial Public Class frmLapKomisiSales
                 Case 2 : js2 = "'KAS KELUAR'"
                 Case 3 : js2 = "A.NO_FAKTUR"
                 Case 4 : js2 = "A.REF"
-                Case 5 : js2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                Case 5 : js2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
             ' With both boxes unchecked the query stays empty.
             sSQL = ""
