@@ -14,13 +14,13 @@ Partial Public Class frmLapLabaRugi
 
         Try
             ' The chosen expression is spliced into the SELECT as SORT1. Any other index keeps the
-            ' customer default. Case 5 stores the date as dd/mm/yyyy text.
+            ' customer default. Case 5 stores the date as yyyy/mm/dd text.
             Dim sSort As String = "TempA.PELANGGAN"
             Select Case rgTotal.SelectedIndex
                 Case 0
                     sSort = "TempA.PELANGGAN"
                 Case 1
-                    sSort = "(SELECT TOP 1 A.NAMA FROM MKLPPELANGGAN A INNER JOIN MPELANGGAN B ON A.KODE=B.KLP WHERE B.KODE=TempA.CUST)"
+                    sSort = "(SELECT A.NAMA FROM MKLPPELANGGAN A INNER JOIN MPELANGGAN B ON A.KODE=B.KLP WHERE B.KODE=TempA.CUST LIMIT 1)"
                 Case 2
                     sSort = "TempA.SALESMAN"
                 Case 3
@@ -28,16 +28,16 @@ Partial Public Class frmLapLabaRugi
                 Case 4
                     sSort = "TempA.REF"
                 Case 5
-                    sSort = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                    sSort = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             End Select
 
 
             ExecuteSQL("DELETE FROM LLabaRugi")
 
             ' A temporary table is visible only to its own MySQL session. This needs ExecuteSQL to
-            ' run both batches on one connection. TempA is dropped only if the second batch runs
-            ' to its end.
-            sSQL = "CREATE TEMPORARY TABLE TempA(TRACKING int NULL,CUST nvarchar(50) NULL,PELANGGAN nvarchar(50) NULL,SALESMAN nvarchar(50) NULL,NO_FAKTUR nvarchar(50) NULL," & vbCrLf
+            ' run both batches on one connection. A TempA left by a run that failed is dropped
+            ' first.
+            sSQL = "DROP TEMPORARY TABLE IF EXISTS TempA;" & vbCrLf & "CREATE TEMPORARY TABLE TempA(TRACKING int NULL,CUST nvarchar(50) NULL,PELANGGAN nvarchar(50) NULL,SALESMAN nvarchar(50) NULL,NO_FAKTUR nvarchar(50) NULL," & vbCrLf
             sSQL = sSQL & "REF nvarchar(50) NULL,TGL datetime NULL,BRG nvarchar(50) NULL,SN nvarchar(50) NULL,GD nvarchar(50) NULL," & vbCrLf
             sSQL = sSQL & "QTY int NULL,HARGA float NULL,PENDAPATAN float NULL,HPP float NULL,LABARUGI float NULL,LAIN2 float NULL," & vbCrLf
             sSQL = sSQL & "PN nvarchar(50) NULL,SORT1 nvarchar(50) NULL,SORT2 nvarchar(50) NULL,SORT3 nvarchar(50) NULL,HARGA_BELI float NULL," & vbCrLf
