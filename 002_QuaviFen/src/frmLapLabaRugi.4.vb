@@ -41,7 +41,7 @@ Partial Public Class frmLapLabaRugi
                 Case 4
                     sortdate = "A.REF"
                 Case 5
-                    sortdate = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    sortdate = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
 
             ' The table is emptied before each run, so rows from a previous filter never mix with
@@ -144,7 +144,7 @@ Partial Public Class frmLapLabaRugi
             sSQL = sSQL & "UNION ALL" & vbCrLf
             ' Serial exchanges have no salesman join, so SALESMAN is blank and the salesman filter
             ' is not applied. The old serial (SN_LAMA) is reported, and price has no discount.
-            sSQL = sSQL & "SELECT " & sortdate & " AS SORT1,A.NO_FAKTUR,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,'' AS SALESMAN,A.KLP,A.KODE,A.NAMA,A.GD,1 AS QTY,MBARANG.SATUAN,A.HARGA,0 AS DISC,A.HARGA AS TOTAL,1 AS RECNUM,SN_LAMA AS SN,A.HARGA AS HARGA_SN,IFNULL(A.HPP_SN,0) AS HPP_SN,A.HARGA-IFNULL(A.HPP_SN,0) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'1' AS TRACKING FROM TTUKARSNJUAL A" & vbCrLf
+            sSQL = sSQL & "SELECT " & Replace(sortdate, "A.SALESMAN", "''") & " AS SORT1,A.NO_FAKTUR,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,'' AS SALESMAN,A.KLP,A.KODE,A.NAMA,A.GD,1 AS QTY,MBARANG.SATUAN,A.HARGA,0 AS DISC,A.HARGA AS TOTAL,1 AS RECNUM,SN_LAMA AS SN,A.HARGA AS HARGA_SN,IFNULL(A.HPP_SN,0) AS HPP_SN,A.HARGA-IFNULL(A.HPP_SN,0) AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'1' AS TRACKING FROM TTUKARSNJUAL A" & vbCrLf
             sSQL = sSQL & "INNER JOIN MBARANG ON A.KLP=MBARANG.KLP AND A.KODE=MBARANG.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
@@ -204,15 +204,13 @@ Partial Public Class frmLapLabaRugi
                     frmProgress.lblInfo.Update()
 
                     sSQL = "SELECT * FROM(" & vbCrLf
-                    ' The date test compares a date-only value with the sale's full timestamp. So
-                    ' a refund or return counts only when it falls on a later calendar day than
-                    ' the sale. Same-day entries never match, because midnight is not greater than
-                    ' the sale time.
-                    sSQL = sSQL & "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    ' A refund or return counts when its time is later than the sale's, so
+                    ' same-day entries match too.
+                    sSQL = sSQL & "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
-                    sSQL = sSQL & "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    sSQL = sSQL & "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL = sSQL & "UNION ALL" & vbCrLf
-                    sSQL = sSQL & "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                    sSQL = sSQL & "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                     sSQL = sSQL & ") T1" & vbCrLf
                     ' Rows are walked in INPOS order. Refunds before the first return are
                     ' totalled, and the walk stops at that return.
@@ -241,7 +239,7 @@ Partial Public Class frmLapLabaRugi
                                 retur_inv = DS2.Tables("REFUND").Rows(j)("NO_FAKTUR").ToString
                                 ' A return clears any refunds already totalled for this serial and
                                 ' sets cost equal to price, so the row's profit is exactly 0.
-                                sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & retur & ",RETUR_KET='" & MySqlHelper.EscapeString(retur_inv) & "',HPP_SN=" & CDbl(DS.Tables("SN").Rows(i)("HARGA_SN")) & ",LABA_RUGI=0 WHERE BUKTI='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("BUKTI").ToString) & "' AND RECNUM='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("RECNUM").ToString) & "'"
+                                sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & retur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",RETUR_KET='" & MySqlHelper.EscapeString(retur_inv) & "',HPP_SN=" & CDbl(DS.Tables("SN").Rows(i)("HARGA_SN")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",LABA_RUGI=0 WHERE BUKTI='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("BUKTI").ToString) & "' AND RECNUM='" & MySqlHelper.EscapeString(DS.Tables("SN").Rows(i)("RECNUM").ToString) & "'"
                                 ExecuteSQL(sSQL)
                                 Exit For
                             Else
@@ -386,7 +384,7 @@ Partial Public Class frmLapLabaRugi
             ' Point-of-sale rows use the cashier as salesman and the gross price with no discount
             ' deduction. Cost comes from HPP_T2. Example: HARGA 20,000, HPP_T2 15,000, QTY 4 gives
             ' profit 20,000.
-            sSQL = sSQL & "SELECT " & sortdate & " AS SORT1,A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.KASIR AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.UNIT AS SATUAN,B.HARGA,B.TOTAL_DISC AS DISC,B.TOTAL_GRID,B.ID AS RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP_T2,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA,0)-IFNULL(B.HPP_T2,0))*B.QTY AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TPOSA A" & vbCrLf
+            sSQL = sSQL & "SELECT " & Replace(Replace(Replace(sortdate, "A.SALESMAN", "A.KASIR"), "A.NO_FAKTUR", "A.INV"), "A.REF", "''") & " AS SORT1,A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.KASIR AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.UNIT AS SATUAN,B.HARGA,B.TOTAL_DISC AS DISC,B.TOTAL_GRID,B.ID AS RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP_T2,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA,0)-IFNULL(B.HPP_T2,0))*B.QTY AS LABA_RUGI,'" & IIf(cboDetil.SelectedIndex = 0, "Y", "N") & "' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TPOSA A" & vbCrLf
             sSQL = sSQL & "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TPOSB B ON A.INV=B.INV" & vbCrLf
             ' The salesman and reference filters are not applied to point-of-sale rows. The
