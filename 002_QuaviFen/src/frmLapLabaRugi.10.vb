@@ -220,7 +220,7 @@ Partial Public Class frmLapLabaRugi
                         DblTotalRefund = MyDataset1.Tables("BELI").Rows(0)("TOTAL")
                     End If
                     'Update Refund Harga Beli
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & DblTotalRefund & " WHERE SN='" & MySqlHelper.EscapeString(myDataset.Tables("SN").Rows(xx)("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & DblTotalRefund.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & MySqlHelper.EscapeString(myDataset.Tables("SN").Rows(xx)("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     'Get tgl jual terupdate
@@ -243,7 +243,7 @@ Partial Public Class frmLapLabaRugi
                         DblTotalRefundJual = MyDataset2.Tables("JUAL").Rows(0)("TOTAL")
                     End If
                     'Update Refund Harga Jual
-                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & DblTotalRefundJual & " WHERE SN='" & MySqlHelper.EscapeString(myDataset.Tables("SN").Rows(xx)("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & DblTotalRefundJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & MySqlHelper.EscapeString(myDataset.Tables("SN").Rows(xx)("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     'Update LR Sn
@@ -256,7 +256,8 @@ Partial Public Class frmLapLabaRugi
             End If
             frmProgress.Close()
         Catch ex As Exception
-
+            frmProgress.Close()
+            MsgBox(ex.Message)
         End Try
 
     End Sub
