@@ -442,6 +442,14 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub SalesCommissionReportKeepsWalkInCashierSales()
+        Dim f = Reports.Open(Of frmLapKomisiSales)("L22")
+        f.txtKomisi.Value = 10
+        f.rgTotal.SelectedIndex = 3
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RPOS-001"), [Is].Not.Empty, "a walk-in cashier sale")
+    End Sub
+
+    <Test>
     Public Sub ProfitReportsGiveTheProfitOfEachInvoice()
         Dim f = Reports.Open(Of frmLapLabaRugi)("L18A")
         Dim s = Reports.Preview(f.SimpleButton1)
