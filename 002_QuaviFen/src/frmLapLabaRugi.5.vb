@@ -36,8 +36,8 @@ Partial Public Class frmLapLabaRugi
                 Nama2 = "A.REF"
             Case 5
                 ' Groups on formatted text, so each calendar day becomes one group.
-                Nama = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                Nama2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                Nama = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                Nama2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         End Select
 
         Hitung_Tracking1(Nama)
