@@ -30,8 +30,8 @@ Partial Public Class frmLapLabaRugiService
                     sField = "A.REF"
                     sField1 = "A.REF"
                 Case 5
-                    sField = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                    sField1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    sField = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                    sField1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             End Select
 
             'DETIL TRANSAKSI--------------------------------------------------------------------------------------
