@@ -11,13 +11,16 @@ Imports DevExpress.Export
 Imports DevExpress.XtraPrintingLinks
 
 Public Class frmLapPoinSupplier
+    Private bTempTableOk As Boolean
+
     ''' <summary>
     ''' Rebuilds LPOIN from scratch for the current filters, and the preview reads that table.
-    ''' Failures are only shown in a message box, so the caller carries on even if LPOIN is left
-    ''' empty or stale.
+    ''' Failures are shown in a message box and leave bTempTableOk False, so the caller can skip
+    ''' the preview.
     ''' </summary>
     Private Sub CreateTempTable()
         Try
+            bTempTableOk = False
             ' Rows from any earlier run are removed first. Without this, totals from the previous
             ' filters would be merged into the new report.
             ExecuteSQL("DELETE FROM LPOIN")
@@ -56,9 +59,9 @@ Public Class frmLapPoinSupplier
                 ' group's INISIAL, so subgroups are included.
                 Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim DSKel As New DataSet
-                DSKel = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInisial) & "%'")
-                ' If the lookup finds no groups, no KLP condition is added at all. The report then
-                ' covers every group.
+                DSKel = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInisial) & "%' AND EXISTS(SELECT 1 FROM MKLPBARANG K WHERE K.KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "')")
+                ' If the lookup finds no groups, for example for an unknown group code, only the
+                ' typed group code is matched.
                 If DSKel.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL += " AND B.KLP IN ( "
                     For i As Integer = 0 To DSKel.Tables("MKLPBARANG").Rows.Count - 1
@@ -66,6 +69,8 @@ Public Class frmLapPoinSupplier
                         If i <> DSKel.Tables("MKLPBARANG").Rows.Count - 1 Then sSQL += ","
                     Next
                     sSQL += ")" & vbCrLf
+                Else
+                    sSQL += " AND B.KLP = '" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "' " & vbCrLf
                 End If
             End If
             ' A '%' in the first P/N switches to a LIKE match, and the second P/N is then ignored.
@@ -108,7 +113,7 @@ Public Class frmLapPoinSupplier
             ElseIf txtKlpBarang.Text <> "" Then
                 Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim DSKel As New DataSet
-                DSKel = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInisial) & "%'")
+                DSKel = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInisial) & "%' AND EXISTS(SELECT 1 FROM MKLPBARANG K WHERE K.KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "')")
                 If DSKel.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL += " AND B.KLP IN ( "
                     For i As Integer = 0 To DSKel.Tables("MKLPBARANG").Rows.Count - 1
@@ -116,6 +121,8 @@ Public Class frmLapPoinSupplier
                         If i <> DSKel.Tables("MKLPBARANG").Rows.Count - 1 Then sSQL += ","
                     Next
                     sSQL += ")" & vbCrLf
+                Else
+                    sSQL += " AND B.KLP = '" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "' " & vbCrLf
                 End If
             End If
             If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
@@ -154,7 +161,7 @@ Public Class frmLapPoinSupplier
             ElseIf txtKlpBarang.Text <> "" Then
                 Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim DSKel As New DataSet
-                DSKel = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInisial) & "%'")
+                DSKel = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInisial) & "%' AND EXISTS(SELECT 1 FROM MKLPBARANG K WHERE K.KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "')")
                 If DSKel.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL += " AND B.KLP IN ( "
                     For i As Integer = 0 To DSKel.Tables("MKLPBARANG").Rows.Count - 1
@@ -162,6 +169,8 @@ Public Class frmLapPoinSupplier
                         If i <> DSKel.Tables("MKLPBARANG").Rows.Count - 1 Then sSQL += ","
                     Next
                     sSQL += ")" & vbCrLf
+                Else
+                    sSQL += " AND B.KLP = '" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "' " & vbCrLf
                 End If
             End If
             If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
@@ -189,6 +198,7 @@ Public Class frmLapPoinSupplier
             ' left out of the report.
             sSQL += ") T2 WHERE (T2.BELI+T2.RETUR+T2.TERIMA)>0" & vbCrLf
             ExecuteSQL(sSQL)
+            bTempTableOk = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -370,6 +380,7 @@ Public Class frmLapPoinSupplier
         ' LPOIN must be rebuilt before the report opens, because the report reads its data from
         ' that table.
         CreateTempTable()
+        If Not bTempTableOk Then Exit Sub
         ' The report layout is loaded from the Report folder next to the executable. RangeTgl is
         ' shown as dd/MM/yyyy, while the SQL uses yyyy/MM/dd.
         ShowReportRibbon(Application.StartupPath & "\Report\LPoinSupplier.repx", "", New String() {"RangeTgl", "NamaPerusahaan"}, New String() {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}, "Print Laporan Poin Supplier", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
