@@ -147,7 +147,11 @@ Public Class frmLapRefundPembelian
                 End If
             End If
 
-            If txtPN_d.Text <> "" Then
+            If txtPN_d.Text.Contains("%") Then
+                sSQL &= " AND PN LIKE '" & EscSQL(txtPN_d.Text) & "' "
+            ElseIf txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+                sSQL &= " AND PN='" & EscSQL(txtPN_d.Text) & "' "
+            ElseIf txtPN_s.Text <> "" Then
                 sSQL &= " And PN BETWEEN '" & EscSQL(txtPN_d.Text) & "' AND '" & EscSQL(txtPN_s.Text) & "' " & vbCrLf
             End If
 
@@ -357,7 +361,7 @@ Public Class frmLapRefundPembelian
         End If
     End Sub
 
-    Private Sub txtToko_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtToko_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtToko.KeyDown
         If e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {200, 100, 200}, New Boolean() {True, True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
                 txtToko.Text = sValues(1)
