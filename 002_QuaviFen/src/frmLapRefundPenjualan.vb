@@ -100,7 +100,12 @@ Public Class frmLapRefundPenjualan
         ' Index 1 is "2. Ya". Serials are created before the preview so that the report can show
         ' them.
         If cboSN.SelectedIndex = 1 Then
-            CreateSN()
+            Try
+                CreateSN()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
+            End Try
         End If
 
         Dim zParamater() As String = {"RangeTgl", "NamaPerusahaan"}
@@ -149,9 +154,15 @@ Public Class frmLapRefundPenjualan
                 End If
             End If
 
-            ' Here a start part number always gives a BETWEEN, even when the end is empty or the
-            ' start contains %. This differs from the report filter.
-            If txtPN_d.Text <> "" Then
+            ' With an end value, a start part number always gives a BETWEEN, even when the start
+            ' contains %. This differs from the report filter.
+            If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+                If txtPN_d.Text.Contains("%") Then
+                    sCriteria &= " AND PN LIKE '" & SqlText(txtPN_d.Text) & "' "
+                Else
+                    sCriteria &= " AND PN='" & SqlText(txtPN_d.Text) & "' "
+                End If
+            ElseIf txtPN_d.Text <> "" Then
                 sCriteria &= " And PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' " & vbCrLf
             End If
 
@@ -172,15 +183,15 @@ Public Class frmLapRefundPenjualan
             ' triggers the procedure only once.
             CELLULAR.sSQL = "SELECT NO_NOTA FROM qry_frefundjual " & sCriteria & " GROUP BY NO_NOTA"
             ds = CELLULAR.GetDataSet("REFUND", CELLULAR.sSQL)
-            ' Invoices are processed one at a time. An exception stops the remaining invoices, is
-            ' ignored, and the preview in SimpleButton1_Click still follows.
+            ' Invoices are processed one at a time. An exception stops the remaining invoices and
+            ' is passed to SimpleButton1_Click, which shows it and skips the preview.
             If ds.Tables("REFUND").Rows.Count > 0 Then
                 For i As Integer = 0 To ds.Tables("REFUND").Rows.Count - 1
                     CELLULAR.ExecuteSQL("call sp_createSNREFUNDJUAL('" & ds.Tables("REFUND").Rows(i).Item("NO_NOTA").ToString & "','N')")
                 Next
             End If
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
