@@ -70,7 +70,7 @@ Partial Public Class frmLapRekapBeli
         End If
 
         If ShowPrompt("Prompt Gudang", sSQL, "MGUDANG", {"Nama", "Alamat", "Kode"}, True, {"KODE"}, {250, 230, 100}, {True, True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-            txtGD.Text = sValues(0)
+            txtGD.Text = sValues(2)
         End If
     End Sub
 
