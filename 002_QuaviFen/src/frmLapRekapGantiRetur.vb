@@ -113,9 +113,9 @@ Partial Public Class frmLapRekapGantiRetur
         sSQL &= "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
         sSQL &= "INNER JOIN TGANTIRETURB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
         sSQL &= "INNER JOIN MBARANG ON B.KLP=MBARANG.KLP AND B.KODE=MBARANG.KODE" & vbCrLf
-        ' With both customer boxes empty, the upper bound is the literal 'ZZZ', so only codes that
+        ' With the end customer box empty, the upper bound is the literal 'ZZZ', so only codes that
         ' sort at or below it pass.
-        If txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
+        If txtPelanggan_s.Text = "" Then
             sSQL &= "WHERE (A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL &= "WHERE (A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "') " & vbCrLf
@@ -173,6 +173,7 @@ Partial Public Class frmLapRekapGantiRetur
             End If
         End If
         If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
+        If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
         ' The store condition is used only when stores are enabled, which matches the store boxes
         ' that Load shows only in that case.
         If bAdaToko And txtToko.Text <> "" Then sSQL = sSQL & "AND A.TOKO='" & SqlStr(txtToko.Text) & "' " & vbCrLf
