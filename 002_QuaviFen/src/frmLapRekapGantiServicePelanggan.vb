@@ -118,7 +118,7 @@ Partial Public Class frmLapRekapGantiServicePelanggan
         ' DISC_BAPAK lands in DISC and HPPN in PPN. SORT4 comes last in both lists, and any new
         ' column must be added at the same position in both.
         sSQL = "INSERT INTO LREKAPJUAL(SORT1,SORT2,SORT3,QTY,SATUAN,GROSS,DISC,PPN,ONGKOS,LAIN2,NETTO,SORT4)" & vbCrLf
-        sSQL = sSQL & "SELECT T1.SORT1,T1.SORT2,T1.SORT3,T1.QTY AS QTY,'' AS SATUAN,T1.GROSS AS GROSS,T1.DISC_BAPAK AS DISC_BAPAK,T1.HPPN AS HPPN,T1.ONGKOS AS ONGKOS,T1.LAIN2 AS LAIN2,T1.NETTO,T1.SORT4 FROM(" & vbCrLf
+        sSQL = sSQL & "SELECT T1.SORT1,T1.SORT2,T1.SORT3,SUM(T1.QTY) AS QTY,'' AS SATUAN,SUM(T1.GROSS) AS GROSS,T1.DISC_BAPAK AS DISC_BAPAK,T1.HPPN AS HPPN,T1.ONGKOS AS ONGKOS,T1.LAIN2 AS LAIN2,SUM(T1.NETTO) AS NETTO,T1.SORT4 FROM(" & vbCrLf
         ' Each detail line counts as QTY 1. GROSS and NETTO both take B.TOTAL, while discount,
         ' tax, fee and other costs are fixed at 0.
         sSQL = sSQL & "SELECT A.NO_FAKTUR,B.NAMA," & Baris1 & " AS SORT1," & Baris2 & " AS SORT2," & Baris3 & " AS SORT3,1 AS QTY,'' AS SATUAN,B.TOTAL AS GROSS,0 AS DISC_BAPAK,0 AS HPPN,0 AS ONGKOS,0 AS LAIN2,B.TOTAL AS NETTO," & Baris4 & " AS SORT4 FROM TGANTIRETUR2A A" & vbCrLf
@@ -127,12 +127,15 @@ Partial Public Class frmLapRekapGantiServicePelanggan
         sSQL = sSQL & "INNER JOIN TGANTIRETUR2B B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
         ' Inner joins drop any detail line whose customer, salesman or item row is absent.
         sSQL = sSQL & "INNER JOIN MBARANG ON B.KLP=MBARANG.KLP AND B.KODE=MBARANG.KODE" & vbCrLf
-        ' With both customer fields empty, the range runs up to 'ZZZ' instead of to an empty upper
+        ' With the "to" customer field empty, the range runs up to 'ZZZ' instead of to an empty upper
         ' bound.
-        If txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
+        If txtPelanggan_s.Text = "" Then
             sSQL = sSQL & "WHERE (A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL = sSQL & "WHERE (A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "') " & vbCrLf
+        End If
+        If txtSalesman.Text <> "" Then
+            sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
         End If
         ' Only "from" filled means an exact invoice match. Both empty means no invoice condition.
         ' Any other combination becomes a BETWEEN on the two texts.
@@ -202,11 +205,11 @@ Partial Public Class frmLapRekapGantiServicePelanggan
         ' The filters above go inside the derived table T1, so they must all be appended before
         ' this closing parenthesis.
         sSQL = sSQL & ") T1" & vbCrLf
-        ' Grouping by NO_FAKTUR and NETTO as well as the sort keys merges detail lines of one
-        ' invoice that share all four sort values and the same total. For example, two lines of
-        ' one invoice, each with TOTAL 50000 and the same keys, become a single row with QTY 1 and
-        ' NETTO 50000. Columns outside this list are taken from one of the merged rows.
-        sSQL = sSQL + "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.NETTO,T1.SORT4" & vbCrLf
+        ' Grouping by NO_FAKTUR as well as the sort keys merges detail lines of one
+        ' invoice that share all four sort values, summing QTY, GROSS and NETTO. For example, two lines of
+        ' one invoice, each with TOTAL 50000 and the same keys, become a single row with QTY 2 and
+        ' NETTO 100000. Other columns outside this list are taken from one of the merged rows.
+        sSQL = sSQL + "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.SORT4" & vbCrLf
         ExecuteSQL(sSQL)
 
         '' Tampilkan di layar report datanya masing2
