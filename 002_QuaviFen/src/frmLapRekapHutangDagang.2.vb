@@ -194,7 +194,7 @@ Partial Public Class frmLapRekapHutangDagang
 
             ' The reference filter is added only when txtRef has text.
             If txtRef.Text <> "" Then
-                sSQL = sSQL & "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                sSQL = sSQL & "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
             End If
 
             Call ExecuteSQL(sSQL)
@@ -221,16 +221,15 @@ Partial Public Class frmLapRekapHutangDagang
             sSQL = sSQL & "ON LHUTANGDAGANG.BUKTI=A.NO_FAKTUR SET LHUTANGDAGANG.DEBET=A.BAYAR"
             Call ExecuteSQL(sSQL)
 
-            ' Only rows with KREDIT=0 are recomputed here, so a row with both a payment and a
-            ' debit note keeps the AKHIR from the earlier step, which has no DEBET in it.
-            sSQL = "UPDATE LHUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE KREDIT=0"
+            ' All rows are recomputed here, so AKHIR includes the debit notes loaded above.
+            sSQL = "UPDATE LHUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT-DISC"
             Call ExecuteSQL(sSQL)
 
 
         Catch ex As Exception
-            ' Any exception ends the method without a message, and the later statements are
+            ' Any exception is passed on to the caller, and the later statements are
             ' skipped.
-            Exit Sub
+            Throw
         End Try
     End Sub
 
