@@ -207,7 +207,11 @@ Partial Public Class frmLapRekapHutangDagang
 
             ' The reference range applies only when a start reference is entered.
             If txtRef.Text <> "" Then
-                sSQL += "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                If txtRef_s.Text = "" Then
+                    sSQL += "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND 'ZZZ' " & vbCrLf
+                Else
+                    sSQL += "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                End If
             End If
 
             ExecuteSQL(sSQL)
@@ -232,11 +236,15 @@ Partial Public Class frmLapRekapHutangDagang
             sSQL += "ON LHUTANGDAGANG.BUKTI=A.NO_FAKTUR AND LHUTANGDAGANG.AWAL=0 SET LHUTANGDAGANG.DEBET=A.BAYAR"
             ExecuteSQL(sSQL)
 
+            sSQL = "UPDATE LHUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT-DISC WHERE AWAL=0 AND AKHIR>0"
+            ExecuteSQL(sSQL)
+
             ' For negative balances the discount is added back instead. For example, DEBET 0,
             ' KREDIT 500 and DISC 20 give AKHIR -480.
             sSQL = "UPDATE LHUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE AWAL=0 AND AKHIR<0"
             ExecuteSQL(sSQL)
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -282,6 +290,7 @@ Partial Public Class frmLapRekapHutangDagang
             sSQL += ") ENGINE=InnoDB DEFAULT CHARSET=latin1;" & vbCrLf
             ExecuteSQL(sSQL)
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
