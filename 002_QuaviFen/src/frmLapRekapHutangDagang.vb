@@ -36,9 +36,9 @@ Partial Public Class frmLapRekapHutangDagang
             ElseIf CheckEdit3.Checked Then
                 sSort1 = "T4.REF"
             ElseIf CheckEdit4.Checked Then
-                sSort1 = "date_format(T4.TGL,'%d/%m/%Y')"
+                sSort1 = "date_format(T4.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit5.Checked Then
-                sSort1 = "date_format(T4.JTGL,'%d/%m/%Y')"
+                sSort1 = "date_format(T4.JTGL,'%Y/%m/%d')"
             End If
 
             'SORT 2
@@ -219,10 +219,10 @@ Partial Public Class frmLapRekapHutangDagang
                 sSQL += "AND ((T4.AWAL+T4.DEBET)-(T4.KREDIT+T4.DISC))<>0" & vbCrLf
             End If
 
-            ' The reference range applies only when a start reference is given. The upper bound is
-            ' used exactly as typed.
+            ' The reference range applies only when a start reference is given. An empty upper
+            ' bound means no upper limit up to 'ZZZ'.
             If txtRef.Text <> "" Then
-                sSQL += "AND T4.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                sSQL += "AND T4.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", SqlText(txtRef_s.Text)) & "' " & vbCrLf
             End If
 
             ' The branch filter applies only when branches are enabled and one is entered.
@@ -274,20 +274,20 @@ Partial Public Class frmLapRekapHutangDagang
                     If sBuktiLama <> MyData.Tables("LHUTANGDAGANG").Rows(K).Item("BUKTI").ToString Then
                         dAmount_Sisa = 0
                         dAmount_Sisa = CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("AWAL")) + CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("DEBET")) - CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("KREDIT")) - CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("DISC"))
-                        sSQL += CStr(CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("AWAL"))) & ","
-                        sSQL += CStr(CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("DEBET"))) & ","
-                        sSQL += CStr(CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("KREDIT"))) & ","
-                        sSQL += CStr(dAmount_Sisa) & ","
+                        sSQL += CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("AWAL")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL += CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL += CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL += dAmount_Sisa.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     Else
                         dAmount_Sisa = dAmount_Sisa - CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("KREDIT")) - CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("DISC"))
                         sSQL += "0,0,"
-                        sSQL += CStr(CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("KREDIT"))) & ","
-                        sSQL += CStr(dAmount_Sisa) & ","
+                        sSQL += CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        sSQL += dAmount_Sisa.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     End If
                     sSQL += "'" & SqlText(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("SORT1").ToString) & "',"
                     sSQL += "'" & SqlText(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("SORT2").ToString) & "',"
                     sSQL += "'" & SqlText(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("SORT3").ToString) & "',"
-                    sSQL += CStr(CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("DISC"))) & ""
+                    sSQL += CDbl(MyData.Tables("LHUTANGDAGANG").Rows(K).Item("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                     sSQL += ")"
                     ExecuteSQL(sSQL)
 
@@ -326,7 +326,7 @@ Partial Public Class frmLapRekapHutangDagang
 
                 sSQL += "SELECT TT1.NO_NOTA FROM(" & vbCrLf
                 ' A refund's amount is the sum of old price minus new price over its detail lines.
-                sSQL += "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM TREFUNDBELIA X INNER JOIN TREFUNDBELIB Z ON X.NO_NOTA=Z.NO_NOTA LEFT JOIN TPEMBAYARANB Y ON Z.NO_NOTA=Y.NO_FAKTUR " & vbCrLf
+                sSQL += "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL((SELECT SUM(Y.BAYAR) FROM TPEMBAYARANB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS BAYAR,IFNULL((SELECT SUM(Y.DISC) FROM TPEMBAYARANB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS DISC FROM TREFUNDBELIA X INNER JOIN TREFUNDBELIB Z ON X.NO_NOTA=Z.NO_NOTA " & vbCrLf
                 sSQL += "WHERE DATE(X.TGL)<'" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
                 sSQL += "GROUP BY Z.NO_NOTA" & vbCrLf
                 sSQL += ") TT1 " & vbCrLf
