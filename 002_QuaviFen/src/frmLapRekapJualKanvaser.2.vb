@@ -105,10 +105,10 @@ Partial Public Class frmLapRekapJualKanvaser
         ' DATE() drops the time part, so sales at any hour on the end day are included.
         sSQL = sSQL & "AND (DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "') " & vbCrLf
 
-        ' An item code takes precedence, and the group filter applies only when no item code is
-        ' given.
+        ' An item code takes precedence and is matched together with its group, and the group
+        ' prefix filter applies only when no item code is given.
         If txtKodeBarang.Text <> "" Then
-            sSQL = sSQL & " AND B.KODE = '" & SqlText(txtKodeBarang.Text) & "' AND B.KODE = '" & SqlText(txtKodeBarang.Text) & "' "
+            sSQL = sSQL & " AND B.KLP = '" & SqlText(txtKlpBarang.Text) & "' AND B.KODE = '" & SqlText(txtKodeBarang.Text) & "' "
         Else
             ' The group filter matches every group whose INISIAL starts with the chosen group's
             ' INISIAL, so groups sharing that prefix are included too.
@@ -119,9 +119,11 @@ Partial Public Class frmLapRekapJualKanvaser
         End If
 
         ' The part-number range applies only when a start value is given. Both bounds are
-        ' inclusive.
-        If txtPN_d.Text <> "" Then sSQL &= " AND MBARANG.PN >= '" & SqlText(txtPN_d.Text) & "' AND MBARANG.PN <= '" & SqlText(txtPN_s.Text) & "' "
+        ' inclusive, and an empty end value leaves the range open above.
+        If txtPN_d.Text <> "" Then sSQL &= " AND MBARANG.PN >= '" & SqlText(txtPN_d.Text) & "' "
+        If txtPN_d.Text <> "" And txtPN_s.Text <> "" Then sSQL &= " AND MBARANG.PN <= '" & SqlText(txtPN_s.Text) & "' "
 
+        If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlText(txtSalesman.Text) & "' " & vbCrLf
         If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlText(txtGD.Text) & "' " & vbCrLf
         ' The branch filter applies only when bAdaToko is set and a branch is entered.
         If bAdaToko = True Then
@@ -156,13 +158,13 @@ Partial Public Class frmLapRekapJualKanvaser
                 sSQL &= "'" & SqlText(oDS.Tables("TJUALA").Rows(a).Item("SORT3").ToString) & "',"
                 ' CDbl throws on a NULL value. A NULL in any numeric column stops the loop,
                 ' leaving only the earlier rows in LREKAPJUAL.
-                sSQL &= CStr(CDbl(oDS.Tables("TJUALA").Rows(a).Item("QTY"))) & ","
+                sSQL &= CDbl(oDS.Tables("TJUALA").Rows(a).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 sSQL &= "'" & SqlText(oDS.Tables("TJUALA").Rows(a).Item("SATUAN").ToString) & "',"
-                sSQL &= CStr(CDbl(oDS.Tables("TJUALA").Rows(a).Item("TOTAL"))) & ","
-                sSQL &= CStr(CDbl(oDS.Tables("TJUALA").Rows(a).Item("DISC"))) & ","
-                sSQL &= CStr(CDbl(oDS.Tables("TJUALA").Rows(a).Item("ONGKOS"))) & ","
-                sSQL &= CStr(CDbl(oDS.Tables("TJUALA").Rows(a).Item("LAIN2"))) & ","
-                sSQL &= CStr(CDbl(oDS.Tables("TJUALA").Rows(a).Item("NETTO"))) & ","
+                sSQL &= CDbl(oDS.Tables("TJUALA").Rows(a).Item("TOTAL")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sSQL &= CDbl(oDS.Tables("TJUALA").Rows(a).Item("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sSQL &= CDbl(oDS.Tables("TJUALA").Rows(a).Item("ONGKOS")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sSQL &= CDbl(oDS.Tables("TJUALA").Rows(a).Item("LAIN2")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sSQL &= CDbl(oDS.Tables("TJUALA").Rows(a).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 sSQL &= "'" & SqlText(oDS.Tables("TJUALA").Rows(a).Item("SORT4").ToString) & "')"
                 BELREVEX.CELLULAR.ExecuteSQL(sSQL)
             Next
@@ -328,8 +330,8 @@ Partial Public Class frmLapRekapJualKanvaser
 
     Private Sub txtBrg_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtKodeBarang.ButtonClick
         ' The prompt columns are NAMA, PN, KLP, KODE, so indexes 2, 3 and 0 give the group, code
-        ' and name. Picking an item also fills the group field, though the query ignores the group
-        ' whenever an item code is set.
+        ' and name. Picking an item also fills the group field, and the query matches the item on
+        ' both its group and its code.
         If ShowPrompt("Prompt Barang", "SELECT NAMA,PN,KLP,KODE FROM MBARANG", "MBARANG", {"Nama", "PN", "Kelompok", "Kode"}, False, {"NAMA"}, {230, 150, 100, 120}, {True, True, True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") = True Then
             txtKlpBarang.Text = sValues(2)
             txtKodeBarang.Text = sValues(3)
