@@ -59,16 +59,16 @@ Partial Public Class frmLapRekapKomisiSales
                     SSQL = SSQL + "'" & QuoteSqlText(DSTemp.Tables("TKas").Rows(i).Item("BRG").ToString) & "',"
                     SSQL = SSQL + "'',"
                     SSQL = SSQL + "'',"
-                    SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("QTY")) & ","
+                    SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     ' TRACKING 4 only comes from the cash-out SELECT, so cash out is stored
                     ' negative. For example, NILAI 50000 is inserted as HARGA -50000 and cash in
                     ' stays positive.
                     If DSTemp.Tables("TKas").Rows(i).Item("TRACKING").ToString = 4 Then
-                        SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("HARGA")) * -1 & ","
+                        SSQL = SSQL & (CDbl(DSTemp.Tables("TKas").Rows(i).Item("HARGA")) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     Else
-                        SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("HARGA")) & ","
+                        SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     End If
-                    SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("HPP")) & ","
+                    SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("HPP")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     ' The values must follow the INSERT column list. Here they are PN '', then
                     ' HARGA_BELI 0 and KLP '', then RECNUM into KODE, then LAIN2 and HARGA_BELI_SN
                     ' as 0.
@@ -78,9 +78,9 @@ Partial Public Class frmLapRekapKomisiSales
                     ' HARGA_JUAL_SN gets the same signed amount as HARGA, and QTY_SN is fixed at
                     ' 1.
                     If DSTemp.Tables("TKas").Rows(i).Item("TRACKING").ToString = 4 Then
-                        SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("HARGA")) * -1 & ",1)"
+                        SSQL = SSQL & (CDbl(DSTemp.Tables("TKas").Rows(i).Item("HARGA")) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                     Else
-                        SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("HARGA")) & ",1)"
+                        SSQL = SSQL & CDbl(DSTemp.Tables("TKas").Rows(i).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                     End If
                     ExecuteSQL(SSQL)
                 Next
