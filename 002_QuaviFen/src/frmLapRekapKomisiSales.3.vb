@@ -264,11 +264,11 @@ Partial Public Class frmLapRekapKomisiSales
                         ' TGL are matched, tagged by JTRANS 1, 2 or 3. A refund amount is
                         ' HARGA_LAMA - HARGA, the price difference, and it is negative when the
                         ' new price is higher.
-                        sSQL = sSQL & "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(.Rows(I).Item("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(.Rows(I).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                        sSQL = sSQL & "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(.Rows(I).Item("SN").ToString) & "' AND A.TGL>'" & CDate(.Rows(I).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                         sSQL = sSQL & "UNION ALL" & vbCrLf
-                        sSQL = sSQL & "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(.Rows(I).Item("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(.Rows(I).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                        sSQL = sSQL & "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(.Rows(I).Item("SN").ToString) & "' AND A.TGL>'" & CDate(.Rows(I).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                         sSQL = sSQL & "UNION ALL" & vbCrLf
-                        sSQL = sSQL & "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(.Rows(I).Item("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(.Rows(I).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                        sSQL = sSQL & "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & MySqlHelper.EscapeString(.Rows(I).Item("SN").ToString) & "' AND A.TGL>'" & CDate(.Rows(I).Item("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                         sSQL = sSQL & ") T1" & vbCrLf
                         sSQL = sSQL & "ORDER BY T1.INPOS" & vbCrLf
                         Dim MyRef As New DataSet
@@ -329,9 +329,9 @@ Partial Public Class frmLapRekapKomisiSales
                             Next
                         End If
                     Next
-                    frmProgress.Close()
                 End With
             End If
+            frmProgress.Close()
 
             'tanpa tracking menampung semua transaksi
             sSQL = "INSERT INTO LTRLABARUGI(SORT1,SORT2,SORT3,SORT4,BUKTI,REF,TGL,RELASI,NRELASI,SALESMAN,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,DISC,TOTAL,RECNUM,SN,HARGA_SN,HPP_SN,LABA_RUGI,DETIL,TRACKING,REFUND_KET,REFUND_BELI,REFUND_JUAL,RETUR_KET,RETUR)" & vbCrLf
@@ -444,11 +444,11 @@ Partial Public Class frmLapRekapKomisiSales
             sSQL = sSQL & "UNION ALL" & vbCrLf
 
             ' POS sales use B.HARGA as it stands. TOTAL_DISC only fills DISC and is not taken off
-            ' HARGA_SN or LABA_RUGI. The inner join keeps only sales whose PELANGGAN matches a
-            ' customer record. The cashier fills SALESMAN, and the salesman filter is not applied
+            ' HARGA_SN or LABA_RUGI. The left join also keeps sales with no matching customer
+            ' record. The cashier fills SALESMAN, and the salesman filter is not applied
             ' to this branch.
             sSQL = sSQL & "SELECT " & sSort1 & " AS SORT1, " & sSort2 & " AS SORT2, " & sSort3 & " AS SORT3, " & sSort4 & " AS SORT4,T1.* FROM(SELECT A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.KASIR AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.UNIT AS SATUAN,B.HARGA,B.TOTAL_DISC AS DISC,B.TOTAL_GRID,B.ID AS RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP_T2,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA,0)-IFNULL(B.HPP_T2,0))*B.QTY AS LABA_RUGI,'N' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TPOSA A" & vbCrLf
-            sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
+            sSQL = sSQL & "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TPOSB B ON A.INV=B.INV" & vbCrLf
             sSQL = sSQL & "LEFT JOIN MSALESMAN ON '00'=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
@@ -509,6 +509,7 @@ Partial Public Class frmLapRekapKomisiSales
         Catch ex As Exception
             ' An error only shows its message. The steps run as separate statements with no
             ' transaction, so rows written before the failure stay in LTRLABARUGI.
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
