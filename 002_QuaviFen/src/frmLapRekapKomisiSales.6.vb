@@ -79,6 +79,8 @@ Partial Public Class frmLapRekapKomisiSales
             End If
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
