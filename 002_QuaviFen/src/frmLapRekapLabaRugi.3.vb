@@ -237,14 +237,13 @@ Partial Public Class frmLapRekapLabaRugi
 
                         sSQL = "SELECT * FROM(" & vbCrLf
                         ' Collects, for one serial, purchase refunds ('1'), sale refunds ('2') and
-                        ' sale returns ('3'). DATE(A.TGL) compares as midnight of that day, so a
-                        ' document dated the same day as the sale never passes the > test against
-                        ' the sale's full timestamp.
-                        sSQL = sSQL & "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlEscape(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                        ' sale returns ('3') posted after the sale's time, so a document dated
+                        ' the same day as the sale is included as well.
+                        sSQL = sSQL & "SELECT '1' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlEscape(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                         sSQL = sSQL & "UNION ALL" & vbCrLf
-                        sSQL = sSQL & "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlEscape(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                        sSQL = sSQL & "SELECT '2' AS JTRANS,A.NO_NOTA AS NO_FAKTUR,A.TGL,B.HARGA_LAMA-B.HARGA AS HARGA,C.SN,C.INPOS FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlEscape(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                         sSQL = sSQL & "UNION ALL" & vbCrLf
-                        sSQL = sSQL & "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlEscape(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND DATE(A.TGL)>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
+                        sSQL = sSQL & "SELECT '3' AS JTRANS,A.NO_FAKTUR,A.TGL,B.HARGA AS HARGA,C.SN,C.INPOS FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlEscape(DS.Tables("SN").Rows(i)("SN").ToString) & "' AND A.TGL>'" & CDate(DS.Tables("SN").Rows(i)("TGL")).ToString("yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
                         sSQL = sSQL & ") T1" & vbCrLf
                         ' Ordered by INPOS so totals build up in posting order and a return cuts
                         ' off everything posted after it.
@@ -403,7 +402,7 @@ Partial Public Class frmLapRekapLabaRugi
             ' fills the SALESMAN column. HARGA_SN uses the undiscounted HARGA, while TOTAL takes
             ' TOTAL_GRID. These rows have no REF and no salesman filter.
             sSQL = sSQL & "SELECT " & sFieldSort1 & " AS SORT1, " & sFieldSort2 & " AS SORT2, " & sFieldSort3 & " AS SORT3, " & sFieldSort4 & " AS SORT4,T1.* FROM(SELECT A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.KASIR AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.UNIT AS SATUAN,B.HARGA,B.TOTAL_DISC AS DISC,B.TOTAL_GRID,B.ID AS RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP_T2,0)*B.QTY AS HPP_SN,(IFNULL(B.HARGA,0)-IFNULL(B.HPP_T2,0))*B.QTY AS LABA_RUGI,'N' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TPOSA A" & vbCrLf
-            sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
+            sSQL = sSQL & "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TPOSB B ON A.INV=B.INV" & vbCrLf
             sSQL = sSQL & "LEFT JOIN MSALESMAN ON '00'=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
@@ -467,6 +466,8 @@ Partial Public Class frmLapRekapLabaRugi
             ' Any failure only shows its message. Rows inserted or updated before the failing
             ' statement stay in LTRLABARUGI.
             MsgBox(ex.Message)
+        Finally
+            If frmProgress.Visible Then frmProgress.Close()
         End Try
     End Sub
 
