@@ -1005,7 +1005,7 @@ Partial Public Class frmLapRekapLabaRugi
                 ' TOTAL. There is no MSALESMAN join and no salesman filter, so A.SALESMAN goes in
                 ' as stored.
                 sSQL = sSQL & "SELECT " & gr1 & " AS SORT1," & gr5 & " AS SORT2," & gr9 & " AS SORT3," & gr13 & " AS SORT4,A.INV AS BUKTI,'' AS REF,A.TGL,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE A.PELANGGAN END AS RELASI,CASE WHEN IFNULL(A.PELANGGAN,'')='' THEN 'UMUM' ELSE MPELANGGAN.NAMA END AS NRELASI,A.SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,B.QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL AS TOTAL_GRID,B.RECNUM,'' AS SN,IFNULL(B.HARGA,0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0) AS HPP_SN,(IFNULL(B.HARGA,0)*B.QTY)-IFNULL(B.HPP,0) AS LABA_RUGI,'Y' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM(SELECT *,INV AS NO_FAKTUR,'' AS REF FROM TPOS2A) A" & vbCrLf
-                sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
+                sSQL = sSQL & "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
                 sSQL = sSQL & "INNER JOIN TPOS2B B ON A.INV=B.INV" & vbCrLf
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
@@ -1072,10 +1072,11 @@ Partial Public Class frmLapRekapLabaRugi
                 ExecuteSQL(sSQL)
             End If
 
-            ' Third pass: sale and return lines with B.TRACKING '4'. It runs whatever cboTransaksi
-            ' says, and its rows are written with TRACKING '2'. Only SORT1 takes a grouping value;
-            ' SORT2 to SORT4 are left out of the column list and get the table default. There is
-            ' no MBARANG join here, so the part-number filter does not reach these rows.
+            ' Third pass: sale and return lines with B.TRACKING '4'. Sale lines are skipped when
+            ' cboTransaksi picks returns only and return lines when it picks sales only, and its
+            ' rows are written with TRACKING '2'. Only SORT1 takes a grouping value;
+            ' SORT2 to SORT4 are left out of the column list and get the table default. The
+            ' part-number filter reads MBARANG through the Z alias, as in the passes above.
             sSQL = "INSERT INTO LTRLABARUGI(SORT1,BUKTI,REF,TGL,RELASI,NRELASI,SALESMAN,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,DISC,TOTAL,RECNUM,SN,HARGA_SN,HPP_SN,LABA_RUGI,DETIL,TRACKING,REFUND_KET,REFUND_BELI,REFUND_JUAL,RETUR_KET,RETUR)" & vbCrLf
             ' HARGA_SN is (HARGA − the three discounts) × QTY and HPP_SN is HPP × QTY, using B.QTY
             ' directly. Example: HARGA 50,000, discounts totalling 2,000, HPP 30,000 and QTY 4
@@ -1084,7 +1085,8 @@ Partial Public Class frmLapRekapLabaRugi
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
-            sSQL = sSQL & "WHERE B.TRACKING='4'" & vbCrLf
+            sSQL = sSQL & "LEFT JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
+            sSQL = sSQL & "WHERE B.TRACKING='4'" & IIf(cboTransaksi.SelectedIndex = 2, " AND 1=0", "") & vbCrLf
             sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
@@ -1115,12 +1117,28 @@ Partial Public Class frmLapRekapLabaRugi
                 End If
             End If
 
+            If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+                If txtPN_d.Text.Contains("%") Then
+                    sSQL = sSQL & " AND Z.PN LIKE '" & EscapeSqlText(txtPN_d.Text) & "' "
+                Else
+                    sSQL = sSQL & " AND Z.PN='" & EscapeSqlText(txtPN_d.Text) & "' "
+                End If
+            ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
+            Else
+                If txtPN_d.Text.Contains("%") Then
+                    sSQL = sSQL & " AND Z.PN LIKE '" & EscapeSqlText(txtPN_d.Text) & "' "
+                Else
+                    sSQL = sSQL & " AND Z.PN BETWEEN '" & EscapeSqlText(txtPN_d.Text) & "' AND '" & EscapeSqlText(txtPN_s.Text) & "' " & vbCrLf
+                End If
+            End If
+
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            sSQL = sSQL & "SELECT " & gr1 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN,IFNULL(B.HPP,0)*B.HARGA AS HPP_SN,(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.HARGA) AS LABA_RUGI,'Y' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
+            sSQL = sSQL & "SELECT " & gr1 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE,B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY*-1 END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN,IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY*-1 AS HARGA_SN,IFNULL(B.HPP,0)*B.QTY*-1 AS HPP_SN,((IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.QTY))*-1 AS LABA_RUGI,'Y' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
-            sSQL = sSQL & "WHERE B.TRACKING='4'" & vbCrLf
+            sSQL = sSQL & "LEFT JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
+            sSQL = sSQL & "WHERE B.TRACKING='4'" & IIf(cboTransaksi.SelectedIndex = 1, " AND 1=0", "") & vbCrLf
             sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
@@ -1148,6 +1166,20 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtKlpBarang.Text <> "" Then
                     Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                End If
+            End If
+            If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+                If txtPN_d.Text.Contains("%") Then
+                    sSQL = sSQL & " AND Z.PN LIKE '" & EscapeSqlText(txtPN_d.Text) & "' "
+                Else
+                    sSQL = sSQL & " AND Z.PN='" & EscapeSqlText(txtPN_d.Text) & "' "
+                End If
+            ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
+            Else
+                If txtPN_d.Text.Contains("%") Then
+                    sSQL = sSQL & " AND Z.PN LIKE '" & EscapeSqlText(txtPN_d.Text) & "' "
+                Else
+                    sSQL = sSQL & " AND Z.PN BETWEEN '" & EscapeSqlText(txtPN_d.Text) & "' AND '" & EscapeSqlText(txtPN_s.Text) & "' " & vbCrLf
                 End If
             End If
             ' The TRACKING '4' sale and return selects run together as one statement.
