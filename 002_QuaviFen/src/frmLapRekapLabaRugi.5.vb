@@ -41,7 +41,7 @@ Partial Public Class frmLapRekapLabaRugi
                 ' computed from the raised HARGA_SN. With HARGA_SN 800, MARK_LR 10 and HPP_SN 600,
                 ' the result is 880 and 280. Rows are matched on the salesman name, so two
                 ' MSALESMAN rows with the same NAMA raise the price twice.
-                sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN+" & "(HARGA_SN*" & "(" & CDbl(ds.Tables("MSALESMAN").Rows(b)("MARK_LR")) & "/100))," & "LABA_RUGI=HARGA_SN-HPP_SN WHERE SALESMAN='" & EscapeSqlText(ds.Tables("MSALESMAN").Rows(b)("NAMA").ToString()) & "'"
+                sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN+" & "(HARGA_SN*" & "(" & CDbl(ds.Tables("MSALESMAN").Rows(b)("MARK_LR")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "/100))," & "LABA_RUGI=HARGA_SN-HPP_SN WHERE SALESMAN='" & EscapeSqlText(ds.Tables("MSALESMAN").Rows(b)("NAMA").ToString()) & "'"
                 ExecuteSQL(sSQL)
             Next
         End If
@@ -56,7 +56,7 @@ Partial Public Class frmLapRekapLabaRugi
                 If ds.Tables("MBARANG").Rows(b)("JMARKUP").ToString = "0" Then
                     ' With HPP_SN 600 and MARKUP 5, the cost becomes 630 and profit is recomputed
                     ' from the new cost.
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN+" & "(HPP_SN*" & "(" & CDbl(ds.Tables("MBARANG").Rows(b)("MARKUP")) & "/100))," & "LABA_RUGI=HARGA_SN-HPP_SN WHERE KLP='" & EscapeSqlText(ds.Tables("MBARANG").Rows(b)("KLP").ToString()) & "' AND KODE='" & EscapeSqlText(ds.Tables("MBARANG").Rows(b)("KODE").ToString()) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN+" & "(HPP_SN*" & "(" & CDbl(ds.Tables("MBARANG").Rows(b)("MARKUP")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "/100))," & "LABA_RUGI=HARGA_SN-HPP_SN WHERE KLP='" & EscapeSqlText(ds.Tables("MBARANG").Rows(b)("KLP").ToString()) & "' AND KODE='" & EscapeSqlText(ds.Tables("MBARANG").Rows(b)("KODE").ToString()) & "' "
                     ExecuteSQL(sSQL)
                 Else
                     ' With HPP_SN 600 and MARKUP 5, the cost becomes 605, whatever the row's
