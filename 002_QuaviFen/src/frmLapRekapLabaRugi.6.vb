@@ -163,9 +163,9 @@ Partial Public Class frmLapRekapLabaRugi
                     ' give TOTAL 100,000.
                     sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' AND C.INPOS>'" & SqlStr(Tgl1) & "' "
                     dBeli = GetDataSet("BELI", sSQL)
-                    If dBeli.Tables("BELI").Rows.Count > 0 Then
-                        TotalRefund = CDbl(dBeli.Tables("BELI").Rows(0)("TOTAL"))
-                    End If
+                    For j As Integer = 0 To dBeli.Tables("BELI").Rows.Count - 1
+                        TotalRefund += CDbl(dBeli.Tables("BELI").Rows(j)("TOTAL"))
+                    Next
 
 
                     ' With no matching refund, TotalRefund is 0 and HPP_SN is left as it was.
@@ -186,9 +186,9 @@ Partial Public Class frmLapRekapLabaRugi
                     Dim dBeli_1 As New DataSet
                     sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' AND C.INPOS>'" & SqlStr(Tgl1_1) & "' "
                     dBeli_1 = GetDataSet("JUAL", sSQL)
-                    If dBeli_1.Tables("JUAL").Rows.Count > 0 Then
-                        TotalRefund_1 = CDbl(dBeli_1.Tables("JUAL").Rows(0)("TOTAL"))
-                    End If
+                    For j As Integer = 0 To dBeli_1.Tables("JUAL").Rows.Count - 1
+                        TotalRefund_1 += CDbl(dBeli_1.Tables("JUAL").Rows(j)("TOTAL"))
+                    Next
 
                     ' With no matching sales refund, TotalRefund_1 is 0 and HARGA_SN is left as it
                     ' was.
@@ -210,6 +210,8 @@ Partial Public Class frmLapRekapLabaRugi
 
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message)
 
         End Try
     End Sub
