@@ -104,7 +104,8 @@ Partial Public Class frmLapRekapLabaRugi
 
             ' A TEMPORARY table exists only on the connection that created it. This batch and the
             ' next ExecuteSQL must run on the same session.
-            sSQL = "CREATE TEMPORARY TABLE TempA(TRACKING int NULL,CUST nvarchar(50) NULL,PELANGGAN nvarchar(50) NULL,SALESMAN nvarchar(50) NULL,NO_FAKTUR nvarchar(50) NULL," & vbCrLf
+            sSQL = "DROP TEMPORARY TABLE IF EXISTS TempA;" & vbCrLf
+            sSQL += "CREATE TEMPORARY TABLE TempA(TRACKING int NULL,CUST nvarchar(50) NULL,PELANGGAN nvarchar(50) NULL,SALESMAN nvarchar(50) NULL,NO_FAKTUR nvarchar(50) NULL," & vbCrLf
             sSQL += "REF nvarchar(50) NULL,TGL datetime NULL,BRG nvarchar(50) NULL,SN nvarchar(50) NULL,GD nvarchar(50) NULL," & vbCrLf
             sSQL += "QTY int NULL,HARGA float NULL,PENDAPATAN float NULL,HPP float NULL,LABARUGI float NULL,LAIN2 float NULL," & vbCrLf
             sSQL += "PN nvarchar(50) NULL,SORT1 nvarchar(50) NULL,SORT2 nvarchar(50) NULL,SORT3 nvarchar(50) NULL,HARGA_BELI float NULL," & vbCrLf
@@ -186,15 +187,15 @@ Partial Public Class frmLapRekapLabaRugi
             sSQL += "SELECT " & Sort1 & " AS SORT1," & Sort2 & " AS SORT2," & Sort3 & " AS SORT3," & Sort4 & " AS SORT4,TempA.TRACKING,TempA.PELANGGAN,TempA.SALESMAN,TempA.NO_FAKTUR,TempA.REF,TempA.TGL,TempA.BRG,TempA.SN,TempA.GD,TempA.QTY,TempA.HARGA,TempA.HPP,TempA.PN,TempA.HARGA_BELI,TempA.KLP,TempA.KODE,TempA.LAIN2,TempA.HARGA_JUAL_SN,TempA.QTY_SN,TempA.BUKTI,CASE WHEN TempA.TRACKING=1 THEN IFNULL(TB2.HPP,0) ELSE TempA.HARGA_BELI_SN END AS HARGA_BELI_SN FROM TempA" & vbCrLf
             sSQL += "Left Join" & vbCrLf
             ' The serial cost comes from purchases, opening stock and received returns, each net
-            ' of discount. A serial found more than once across these sources gives one LLabaRugi
-            ' row per match.
-            sSQL += "(SELECT T1.HPP,T1.SN FROM(" & vbCrLf
+            ' of discount. A serial found more than once across these sources takes the cost of
+            ' its latest record.
+            sSQL += "(SELECT SUBSTRING_INDEX(GROUP_CONCAT(T1.HPP ORDER BY T1.TGL DESC),',',1)+0 AS HPP,T1.SN FROM(" & vbCrLf
             sSQL += "SELECT A2.TGL,B2.HARGA - (B2.HARGA * (B2.DISC / 100)) AS HPP,C2.SN FROM TBeliA A2 INNER JOIN TBeliB B2 ON A2.NO_FAKTUR=B2.NO_FAKTUR INNER JOIN TBeliC C2 ON B2.NO_FAKTUR=C2.NO_FAKTUR AND B2.KLP=C2.KLP AND B2.KODE=C2.KODE " & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
             sSQL += "SELECT A2.TGL,B2.HARGA - (B2.HARGA * (B2.DISC / 100)) AS HPP,C2.SN FROM TPersediaanAwalA A2 INNER JOIN TPersediaanAwalB B2 ON A2.NO_FAKTUR=B2.NO_FAKTUR INNER JOIN TPersediaanAwalC C2 ON B2.NO_FAKTUR=C2.NO_FAKTUR AND B2.KLP=C2.KLP AND B2.KODE=C2.KODE " & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
             sSQL += "SELECT A2.TGL,B2.HARGA - (B2.HARGA * (B2.DISC / 100)) AS HPP,C2.SN FROM TTerimaReturA A2 INNER JOIN TTerimaReturB B2 ON A2.NO_FAKTUR=B2.NO_FAKTUR INNER JOIN TTerimaReturC C2 ON B2.NO_FAKTUR=C2.NO_FAKTUR AND B2.KLP=C2.KLP AND B2.KODE=C2.KODE " & vbCrLf
-            sSQL += ") T1 ) TB2 on TempA.SN=TB2.SN;" & vbCrLf
+            sSQL += ") T1 GROUP BY T1.SN) TB2 on TempA.SN=TB2.SN;" & vbCrLf
 
             sSQL += vbCrLf
             ' The drop runs in the same batch so a later run can create TempA again on this
