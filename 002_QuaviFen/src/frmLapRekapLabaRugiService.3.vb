@@ -41,11 +41,11 @@ Partial Public Class frmLapRekapLabaRugiService
                         ' 100,000.
                         sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' AND C.INPOS>'" & TanggalBeli.Replace("\", "\\").Replace("'", "''") & "' "
                         dsJumlahBeli = GetDataSet("BELI", sSQL)
-                        If dsJumlahBeli.Tables("BELI").Rows.Count > 0 Then
-                            JumlahBeli = dsJumlahBeli.Tables("BELI").Rows(0)("TOTAL")
-                        End If
+                        For Each rowBeli As DataRow In dsJumlahBeli.Tables("BELI").Rows
+                            JumlahBeli += CDbl(rowBeli("TOTAL"))
+                        Next
 
-                        sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & JumlahBeli & " WHERE SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' "
+                        sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & JumlahBeli.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' "
                         ExecuteSQL(sSQL)
 
                         Dim TanggalJual As String = ""
@@ -61,10 +61,10 @@ Partial Public Class frmLapRekapLabaRugiService
                         Dim dsJumlahJual As New DataSet
                         sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDJUALB B INNER JOIN TREFUNDJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' AND C.INPOS>'" & TanggalJual.Replace("\", "\\").Replace("'", "''") & "' "
                         dsJumlahJual = GetDataSet("JUAL", sSQL)
-                        If dsJumlahJual.Tables("JUAL").Rows.Count > 0 Then
-                            JumlahJual = dsJumlahJual.Tables("JUAL").Rows(0)("TOTAL")
-                        End If
-                        sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & JumlahJual & " WHERE SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' "
+                        For Each rowJual As DataRow In dsJumlahJual.Tables("JUAL").Rows
+                            JumlahJual += CDbl(rowJual("TOTAL"))
+                        Next
+                        sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & JumlahJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & DSIDKan.Tables("SN").Rows(i)("SN").ToString.Replace("\", "\\").Replace("'", "''") & "' "
                         ExecuteSQL(sSQL)
 
                         ' This must run after both updates above, because it reads the adjusted
@@ -81,6 +81,8 @@ Partial Public Class frmLapRekapLabaRugiService
             End With
 
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
