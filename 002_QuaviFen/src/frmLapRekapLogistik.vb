@@ -247,7 +247,7 @@ Public Class frmLapRekapLogistik
     Private Sub txtFaktur_d_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFaktur_d.ButtonClick
         sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,A.NPENGIRIM,A.NPENERIMA,A.NETTO," & _
         "A.ICETAK,A.USER_NAME,IFNULL(A.USER_EDIT,A.USER_NAME) AS USER_EDIT FROM TLOGISTIKA A "
-        If bONLINE = True Then sSQL = sSQL & "AND A.TGL >= NOW()-INTERVAL 3 MONTH "
+        If bONLINE = True Then sSQL = sSQL & "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
 
         If ShowPrompt("Prompt Logistik", sSQL, "TLOGISTIKA", New String() {"No. Faktur", "Ref", "Tanggal", "Pengirim", "Penerima", "Netto", "Cetak", "User", "User Edit"}, True, _
                       New String() {"BUKTI DESC"}, _
@@ -264,7 +264,7 @@ Public Class frmLapRekapLogistik
         ElseIf e.KeyCode = Keys.F1 Then
             sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,A.NPENGIRIM,A.NPENERIMA,A.NETTO," & _
             "A.ICETAK,A.USER_NAME,IFNULL(A.USER_EDIT,A.USER_NAME) AS USER_EDIT FROM TLOGISTIKA A "
-            If bONLINE = True Then sSQL = sSQL & "AND A.TGL >= NOW()-INTERVAL 3 MONTH "
+            If bONLINE = True Then sSQL = sSQL & "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
 
             If ShowPrompt("Prompt Logistik", sSQL, "TLOGISTIKA", New String() {"No. Faktur", "Ref", "Tanggal", "Pengirim", "Penerima", "Netto", "Cetak", "User", "User Edit"}, True, _
                           New String() {"BUKTI DESC"}, _
@@ -279,7 +279,7 @@ Public Class frmLapRekapLogistik
     Private Sub txtFaktur_s_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFaktur_s.ButtonClick
         sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,A.NPENGIRIM,A.NPENERIMA,A.NETTO," & _
         "A.ICETAK,A.USER_NAME,IFNULL(A.USER_EDIT,A.USER_NAME) AS USER_EDIT FROM TLOGISTIKA A "
-        If bONLINE = True Then sSQL = sSQL & "AND A.TGL >= NOW()-INTERVAL 3 MONTH "
+        If bONLINE = True Then sSQL = sSQL & "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
 
         If ShowPrompt("Prompt Logistik", sSQL, "TLOGISTIKA", New String() {"No. Faktur", "Ref", "Tanggal", "Pengirim", "Penerima", "Netto", "Cetak", "User", "User Edit"}, True, _
                       New String() {"BUKTI DESC"}, _
@@ -295,7 +295,7 @@ Public Class frmLapRekapLogistik
         ElseIf e.KeyCode = Keys.F1 Then
             sSQL = "SELECT A.NO_FAKTUR AS BUKTI,A.REF,DATE_FORMAT(A.TGL,'%d/%m/%Y') AS TGL,A.NPENGIRIM,A.NPENERIMA,A.NETTO," & _
             "A.ICETAK,A.USER_NAME,IFNULL(A.USER_EDIT,A.USER_NAME) AS USER_EDIT FROM TLOGISTIKA A "
-            If bONLINE = True Then sSQL = sSQL & "AND A.TGL >= NOW()-INTERVAL 3 MONTH "
+            If bONLINE = True Then sSQL = sSQL & "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
             If ShowPrompt("Prompt Logistik", sSQL, "TLOGISTIKA", New String() {"No. Faktur", "Ref", "Tanggal", "Pengirim", "Penerima", "Netto", "Cetak", "User", "User Edit"}, True, _
                           New String() {"BUKTI DESC"}, _
                           New Integer() {120, 120, 100, 200, 200, 100, 60, 100, 100}, _
