@@ -253,7 +253,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 sSQL += "AND TA.PELANGGAN BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND '" & SqlText(txtSupp_s.Text) & "'" & vbCrLf
             End If
             If Not txtSalesman.Text = "" Then
-                sSQL += "AND TA.SALESMAN='" & SqlText(txtSalesman.Text) & "'" & vbCrLf
+                sSQL += "AND TA.SALESMAN" & If(chkKecuali.Checked, "<>", "=") & "'" & SqlText(txtSalesman.Text) & "'" & vbCrLf
             End If
 
             ' The invoice and reference ranges are applied only here, across all sources.
@@ -263,7 +263,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 sSQL += "AND TA.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND '" & SqlText(txtFaktur_s.Text) & "'" & vbCrLf
             End If
             If Not txtRef.Text = "" Then
-                sSQL += "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(txtRef_s.Text) & "' " & vbCrLf
+                sSQL += "AND TA.REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "' " & vbCrLf
             End If
 
             ExecuteSQL(sSQL)
@@ -289,10 +289,10 @@ Partial Public Class frmLapRekapPiutangDagang
             ' Only rows without payments are recomputed here. Rows with a KREDIT keep the AKHIR
             ' from the earlier step. For example, AWAL 500,000, DEBET 100,000, KREDIT 0 and DISC 0
             ' give 600,000.
-            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE KREDIT=0"
+            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT-DISC WHERE KREDIT=0"
             ExecuteSQL(sSQL)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 End Class
