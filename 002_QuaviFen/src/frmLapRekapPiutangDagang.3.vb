@@ -283,10 +283,10 @@ Partial Public Class frmLapRekapPiutangDagang
             Else
                 sSQL = sSQL & "AND TA.NO_FAKTUR BETWEEN '" & MySqlHelper.EscapeString(txtFaktur_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtFaktur_s.Text) & "'" & vbCrLf
             End If
-            ' The reference range applies only when the lower bound is filled, and the upper bound
-            ' is used as typed.
+            ' The reference range applies only when the lower bound is filled. As with invoices, an
+            ' empty upper reference bound becomes 'ZZZ'.
             If txtRef.Text <> "" Then
-                sSQL = sSQL & "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(txtRef_s.Text) & "' " & vbCrLf
+                sSQL = sSQL & "AND TA.REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & If(txtRef_s.Text = "", "ZZZ", MySqlHelper.EscapeString(txtRef_s.Text)) & "' " & vbCrLf
             End If
             BELREVEX.CELLULAR.ExecuteSQL(sSQL)
 
@@ -324,7 +324,7 @@ Partial Public Class frmLapRekapPiutangDagang
             sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE AWAL=0 AND AKHIR<0"
             BELREVEX.CELLULAR.ExecuteSQL(sSQL)
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
