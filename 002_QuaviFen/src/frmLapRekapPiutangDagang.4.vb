@@ -8,8 +8,8 @@ Partial Public Class frmLapRekapPiutangDagang
     ''' sTable is placed inside backtick quotes, so it must not contain a backtick.
     ''' </summary>
     Private Sub TemporaryTable(ByVal sTable As String)
-        ' Errors are swallowed. If creating the A table fails, the B table is never attempted and
-        ' the caller is not told.
+        ' Errors are passed on to the caller. A failing statement itself is shown and passed over
+        ' by ExecuteSQL.
         Try
             '------------------------------------------------------------------------------------------------------------------
             sSQL = "CREATE TABLE IF NOT EXISTS `" & sTable & "A` (" & vbCrLf
@@ -56,6 +56,7 @@ Partial Public Class frmLapRekapPiutangDagang
             Call ExecuteSQL(sSQL)
             '------------------------------------------------------------------------------------------------------------------
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
