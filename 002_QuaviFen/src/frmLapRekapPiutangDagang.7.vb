@@ -8,10 +8,10 @@ Partial Public Class frmLapRekapPiutangDagang
   ''' </summary>
   Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
 
-    ' This delete has no WHERE clause, so it removes every row in the table, not just this user's.
+    ' This delete removes only the current user's rows, so other users' rows stay in place.
     ' It must run before the rebuild steps below, or their rows would be added to those from an
     ' earlier run.
-    CELLULAR.ExecuteSQL("DELETE FROM LPIUTANGDAGANG")
+    CELLULAR.ExecuteSQL("DELETE FROM LPIUTANGDAGANG WHERE UID='" + SqlText(sUserName) + "'")
 
     ' Mapping of cboBatasan index to the steps run: 1 runs NewSaldoAwal only, 3 runs NewSaldoAwal
     ' then NewTempTable, and 2, 4, 0 or no selection (-1) run NewTempTable only. Keep this in step
