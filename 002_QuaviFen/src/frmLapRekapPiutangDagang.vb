@@ -136,7 +136,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 sSQL += "AND ((T4.AWAL+T4.DEBET)-(T4.KREDIT+T4.DISC))<>0" & vbCrLf
             End If
             If txtRef.Text <> "" Then
-                sSQL += "AND T4.REF BETWEEN '" & txtRef.Text.Replace("\", "\\").Replace("'", "''") & "' AND '" & txtRef_s.Text.Replace("\", "\\").Replace("'", "''") & "' " & vbCrLf
+                sSQL += "AND T4.REF BETWEEN '" & txtRef.Text.Replace("\", "\\").Replace("'", "''") & "' AND '" & If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text.Replace("\", "\\").Replace("'", "''")) & "' " & vbCrLf
             End If
             ' The branch filter applies only when bAdaToko is set and a branch is entered.
             If bAdaToko = True And txtToko.Text <> "" Then
@@ -235,7 +235,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 sSQL += "SELECT TT1.NO_NOTA FROM(" & vbCrLf
                 ' The refund amount here is SUM(HARGA_LAMA-HARGA), not the TOTAL used in the main
                 ' query.
-                sSQL += "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL(SUM(Y.BAYAR),0) AS BAYAR,IFNULL(SUM(Y.DISC),0) AS DISC FROM TREFUNDJUALA X INNER JOIN TREFUNDJUALB Z ON X.NO_NOTA=Z.NO_NOTA LEFT JOIN TPENERIMAANB Y ON Z.NO_NOTA=Y.NO_FAKTUR " & vbCrLf
+                sSQL += "SELECT Z.NO_NOTA,IFNULL(SUM(Z.HARGA_LAMA-Z.HARGA),0) AS SALDO,IFNULL((SELECT SUM(Y.BAYAR) FROM TPENERIMAANB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS BAYAR,IFNULL((SELECT SUM(Y.DISC) FROM TPENERIMAANB Y WHERE Y.NO_FAKTUR=Z.NO_NOTA),0) AS DISC FROM TREFUNDJUALA X INNER JOIN TREFUNDJUALB Z ON X.NO_NOTA=Z.NO_NOTA " & vbCrLf
                 sSQL += "WHERE DATE(X.TGL)<'" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "'" & vbCrLf
                 sSQL += "GROUP BY Z.NO_NOTA" & vbCrLf
                 sSQL += ") TT1 " & vbCrLf
@@ -246,6 +246,7 @@ Partial Public Class frmLapRekapPiutangDagang
             frmProgress.Close()
         Catch ex As Exception
             ' Each INSERT runs on its own, so rows written before an error stay in LPIUTANGDAGANG.
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
