@@ -23,7 +23,7 @@ Public Class frmLapRekapPotongNota2Supp
         ElseIf CheckEdit2.Checked = True Then
             sSortSN = "A.REF"
         ElseIf CheckEdit3.Checked = True Then
-            sSortSN = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSortSN = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit4.Checked = True Then
             sSortSN = "B.NAMA"
         End If
