@@ -98,12 +98,12 @@ Partial Public Class frmLapRekapReturBeli
         ' depends on this join.
         sSQL &= "INNER JOIN MBARANG ON B.KLP=MBARANG.KLP AND B.KODE=MBARANG.KODE" & vbCrLf
 
-        If txtSupp_d.Text = "" And txtSupp_s.Text = "" Then
+        If txtSupp_s.Text = "" Then
             sSQL &= "WHERE (A.SUPP BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL &= "WHERE (A.SUPP BETWEEN '" & SqlText(txtSupp_d.Text) & "' AND '" & SqlText(txtSupp_s.Text) & "') " & vbCrLf
         End If
-        If txtFaktur_d.Text = "" And txtFaktur_s.Text = "" Then
+        If txtFaktur_s.Text = "" Then
             sSQL &= "AND (A.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL &= "AND (A.NO_FAKTUR BETWEEN '" & SqlText(txtFaktur_d.Text) & "' AND '" & SqlText(txtFaktur_s.Text) & "') " & vbCrLf
