@@ -108,6 +108,9 @@ Partial Public Class frmLapRekapReturServicePelanggan
         If txtGD.Text <> "" Then
             sSQL = sSQL & "AND B.GD='" & SqlText(txtGD.Text) & "' " & vbCrLf
         End If
+        If txtSalesman.Text <> "" Then
+            sSQL = sSQL & "AND A.SALESMAN='" & SqlText(txtSalesman.Text) & "' " & vbCrLf
+        End If
         ' The reference filter applies only when the lower reference is filled. The lower reference
         ' alone gives an exact match.
         If txtRef.Text <> "" Then
