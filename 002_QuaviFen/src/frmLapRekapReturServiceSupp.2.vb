@@ -98,15 +98,15 @@ Partial Public Class frmLapRekapReturServiceSupp
         ' Items are keyed by KLP plus KODE. A detail row whose item is not in MBARANG is dropped
         ' by this inner join.
         sSQL = sSQL & "INNER JOIN MBARANG ON B.KLP=MBARANG.KLP AND B.KODE=MBARANG.KODE" & vbCrLf
-        ' When both supplier boxes are blank, the upper bound is the literal 'ZZZ'. Codes that
+        ' When the second supplier box is blank, the upper bound is the literal 'ZZZ'. Codes that
         ' sort after it are left out.
-        If txtSupp_d.Text = "" And txtSupp_s.Text = "" Then
+        If txtSupp_s.Text = "" Then
             sSQL = sSQL & "WHERE (A.SUPP BETWEEN '" & EscapeSql(txtSupp_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL = sSQL & "WHERE (A.SUPP BETWEEN '" & EscapeSql(txtSupp_d.Text) & "' AND '" & EscapeSql(txtSupp_s.Text) & "') " & vbCrLf
         End If
 
-        If txtFaktur_d.Text = "" And txtFaktur_s.Text = "" Then
+        If txtFaktur_s.Text = "" Then
             sSQL = sSQL & "AND (A.NO_FAKTUR BETWEEN '" & EscapeSql(txtFaktur_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL = sSQL & "AND (A.NO_FAKTUR BETWEEN '" & EscapeSql(txtFaktur_d.Text) & "' AND '" & EscapeSql(txtFaktur_s.Text) & "') " & vbCrLf
