@@ -78,9 +78,9 @@ Partial Public Class frmLapRekapTerimaRetur
         ElseIf CheckEdit27.Checked = True Then
             sSort = "A.REF"
         ElseIf CheckEdit28.Checked = True Then
-            ' The date is sorted as day-first text, and the same holds for the date grouping
-            ' options. Day 05 of a later month comes before day 20 of an earlier one.
-            sSort = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            ' The date is sorted as year-first text, so the order is chronological. The date
+            ' grouping options still use day-first text.
+            sSort = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit29.Checked = True Then
             sSort = "B.NAMA"
         ElseIf CheckEdit30.Checked = True Then
@@ -95,7 +95,7 @@ Partial Public Class frmLapRekapTerimaRetur
         sSQL = "INSERT INTO LREKAPBELI(SORT1,SORT2,SORT3,QTY,SATUAN,GROSS,DISC,ONGKOS,PPN,LAIN2,NETTO,SORT4)" + vbCrLf
         ' Column order must match the INSERT list: DISC_BAPAK fills DISC, HPPN fills PPN, and
         ' SATUAN is always written empty.
-        sSQL += "SELECT T1.SORT1,T1.SORT2,T1.SORT3,T1.QTY AS QTY,'' AS SATUAN,T1.GROSS AS GROSS,T1.DISC_BAPAK AS DISC_BAPAK,T1.ONGKOS AS ONGKOS,T1.HPPN AS PPN,T1.LAIN2 AS LAIN2,T1.NETTO,T1.SORT4 FROM(" + vbCrLf
+        sSQL += "SELECT T1.SORT1,T1.SORT2,T1.SORT3,SUM(T1.QTY) AS QTY,'' AS SATUAN,SUM(T1.GROSS) AS GROSS,SUM(T1.DISC_BAPAK) AS DISC_BAPAK,SUM(T1.ONGKOS) AS ONGKOS,SUM(T1.HPPN) AS PPN,SUM(T1.LAIN2) AS LAIN2,SUM(T1.NETTO) AS NETTO,T1.SORT4 FROM(" + vbCrLf
         ' NETTO is TOTAL minus discount plus tax, freight and other charges, with NULL charges
         ' counted as zero. For example, TOTAL 1000, HDISC 100, HPPN 90, HONGKOS 10 and HLAIN2 NULL
         ' gives 1000. A NULL TOTAL still makes NETTO NULL.
@@ -180,10 +180,10 @@ SKIP_PN:
         End If
 
         sSQL += ") T1" + vbCrLf
-        ' Lines of one invoice that share all sort keys and the same NETTO collapse into one row
-        ' here. No column is summed, so the outer SELECT list and this GROUP BY have to stay in
+        ' Lines of one invoice that share all sort keys are combined into one row here, with
+        ' quantity and amounts summed, so the outer SELECT list and this GROUP BY have to stay in
         ' step.
-        sSQL += "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.NETTO,T1.SORT4" + vbCrLf
+        sSQL += "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.SORT4" + vbCrLf
         ExecuteSQL(sSQL)
         ' This runs after the insert, so rows and quantities still reach the report, but every
         ' money column reads zero whenever bHideHPP is False.
