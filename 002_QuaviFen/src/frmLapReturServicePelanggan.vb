@@ -188,10 +188,22 @@ Public Class frmLapReturServicePelanggan
                     sWhere = sWhere & ")"
                 End If
             End If
-            ' This filter has no LIKE or exact-match case. Any filled lower part number gives
-            ' BETWEEN lower AND upper, with the upper field taken as it stands.
-            If txtPN_d.Text <> "" Then
-                sWhere = sWhere & " And PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' " & vbCrLf
+            ' The part number cases follow the report filter: LIKE when the lower value has %,
+            ' an exact match for a lower bound alone, otherwise BETWEEN lower AND upper.
+            If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+                If txtPN_d.Text.Contains("%") Then
+                    sWhere = sWhere & " AND PN LIKE '" & SqlText(txtPN_d.Text) & "' "
+                Else
+                    sWhere = sWhere & " AND PN='" & SqlText(txtPN_d.Text) & "' "
+                End If
+            ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
+                'kosong
+            Else
+                If txtPN_d.Text.Contains("%") Then
+                    sWhere = sWhere & " AND PN LIKE '" & SqlText(txtPN_d.Text) & "' "
+                Else
+                    sWhere = sWhere & " And PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' " & vbCrLf
+                End If
             End If
             If txtGD.Text <> "" Then sWhere = sWhere & " AND GD = '" & SqlText(txtGD.Text) & "' "
             If cboHargaNol.SelectedIndex = 1 Then sWhere = sWhere & " AND HARGA = 0 "
