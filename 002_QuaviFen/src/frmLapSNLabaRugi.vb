@@ -1,6 +1,8 @@
 Imports System.Data
 Imports BELREVEX.CELLULAR
 Public Class frmLapSNLabaRugi
+    Private bTempTableOk As Boolean = False
+
     Private Function SqlText(ByVal sValue As String) As String
         ' Backslashes are doubled as well as quotes because MySQL reads a backslash inside a
         ' string literal as an escape.
@@ -12,6 +14,7 @@ Public Class frmLapSNLabaRugi
     ''' order. An unknown or empty invoice number leaves the table empty.
     ''' </summary>
     Private Sub createTempTable()
+        bTempTableOk = False
         Try
             ' The whole table is cleared first, so it only ever holds the invoice from the latest
             ' run.
@@ -79,7 +82,7 @@ Public Class frmLapSNLabaRugi
                             End If
                         End With
                         sSQL = "INSERT INTO LSNLABARUGI(KLP,KODE,NAMA,PN,SN,MODAL,JUAL,LABA_RUGI,PERSEN,KET) VALUES (" & vbCrLf
-                        sSQL = sSQL & "'" & SqlText(sKlp) & "','" & SqlText(sKode) & "','" & SqlText(sNama) & "','" & SqlText(sPN) & "','" & SqlText(sSN) & "','" & dbMODAL & "','" & dbJUAL & "','" & dbLR & "','" & dbPersen & "','" & SqlText(sKet) & "') "
+                        sSQL = sSQL & "'" & SqlText(sKlp) & "','" & SqlText(sKode) & "','" & SqlText(sNama) & "','" & SqlText(sPN) & "','" & SqlText(sSN) & "','" & dbMODAL.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & dbJUAL.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & dbLR.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & dbPersen.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & SqlText(sKet) & "') "
                         ExecuteSQL(sSQL)
 
                         ' Shows how many rows are left after this one, counting down to 0.
@@ -93,8 +96,10 @@ Public Class frmLapSNLabaRugi
                     frmProgress.Close()
                 End If
             End With
+            bTempTableOk = True
         Catch ex As Exception
             ' Any failure stops the loop, and rows already inserted stay in the table.
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -103,6 +108,10 @@ Public Class frmLapSNLabaRugi
         Dim sHeader As String = ""
         ' The table is filled before the report preview opens.
         createTempTable()
+        If Not bTempTableOk Then
+            frmProgress2.Close()
+            Exit Sub
+        End If
         ShowReportRibbon(Application.StartupPath & "\Report\LSNLabaRugi.repx", sHeader, New String() {"NamaPerusahaan"}, New String() {GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}, "Print Laporan SN-Laba/Rugi", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1.0, eTipeKertas.HalfContinousForm, "", "", Nothing)
 
     End Sub
