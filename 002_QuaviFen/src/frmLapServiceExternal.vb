@@ -56,16 +56,22 @@ Public Class frmLapServiceExternal
             ElseIf Not txtFaktur_d.Text = "" And Not txtFaktur_s.Text = "" Then
                 sSQL = sSQL & "AND NO_NOTA BETWEEN '" & SqlEscape(txtFaktur_d.Text) & "' AND '" & SqlEscape(txtFaktur_s.Text) & "' " & vbCrLf
             End If
-            ' On any failure the message is shown and the caller still goes on to open the report.
+            ' On any failure the message is shown and the error is passed on, so the caller does not open the report.
             ExecuteSQL(sSQL)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         End Try
     End Sub
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim sCriteria As String = ""
         frmProgress2.Show()
-        createTempTable()
+        Try
+            createTempTable()
+        Catch
+            frmProgress2.Close()
+            Return
+        End Try
         Dim fieldNames() As String = {"RangeTgl", "NamaPerusahaan"}
         ' Values pair with fieldNames by position. RangeTgl reads as "dd/MM/yyyy s.d dd/MM/yyyy".
         Dim fieldValues() As String = {dtTgl_d.DateTime.ToString("dd/MM/yyyy") & " s.d " & dtTgl_s.DateTime.ToString("dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
