@@ -60,7 +60,11 @@ Public Class frmLapServiceSelesai
             ' group's INISIAL. Example: if the INISIAL is HP, the groups with INISIAL HP and HPX
             ' both match.
             Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-            sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(Inisial) & "%')" & vbCrLf
+            If Inisial <> "" Then
+                sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(Inisial) & "%')" & vbCrLf
+            Else
+                sSQL += "AND B.KLP='" & SqlText(txtKlpBarang.Text) & "'" & vbCrLf
+            End If
         End If
         ExecuteSQL(sSQL)
     End Sub
@@ -90,9 +94,10 @@ Public Class frmLapServiceSelesai
     Private Sub frmLapServiceSelesai_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
-        ElseIf e.KeyCode = Keys.Enter Then
+        ElseIf e.KeyCode = Keys.Enter AndAlso Not txtKlpBarang.ContainsFocus Then
             ' KeyPreview is set on the form, so Enter moves to the next field from any control.
-            ' This also fires alongside the per-field Enter handlers.
+            ' This also fires alongside the per-field Enter handlers, except the group field,
+            ' which moves focus itself.
             SendKeys.Send("{TAB}")
         End If
     End Sub
