@@ -37,6 +37,9 @@ Public Class frmLapSisaReturPelanggan
             ' DATE() drops the time part, so a return made late on the chosen day is still
             ' included.
             sSQL = sSQL & "AND DATE(A.TGL) <= '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
+            If bAdaToko And txtToko.Text <> "" Then
+                sSQL = sSQL & "AND A.CABANG = '" & EscapeSql(txtToko.Text) & "' " & vbCrLf
+            End If
 
             ' Only "from" filled gives an exact match, and both empty gives no filter. Otherwise
             ' this is an inclusive string range: "from" empty and "to" = 'C0010' becomes PELANGGAN
