@@ -124,7 +124,7 @@ Public Class frmLapSisaReturSupplier
                                 ' Each receipt row closes exactly one return row and sets its SISA
                                 ' to 0, whatever the receipt QTY is. For tracked items both sides
                                 ' hold one row per serial, so the counts line up.
-                                sSQL = "UPDATE LSISARETUR SET QTY_TERIMA=1,HARGA_TERIMA='" & CDbl(ds.Tables("TERIMA").Rows(j)("HARGA")) & "',SN_TERIMA='" & SqlStr(ds.Tables("TERIMA").Rows(j)("SN_TERIMA").ToString) & "',NO_TERIMA='" & SqlStr(ds.Tables("TERIMA").Rows(j)("NO_TERIMA").ToString) & "',SISA=0 " & vbCrLf
+                                sSQL = "UPDATE LSISARETUR SET QTY_TERIMA=1,HARGA_TERIMA='" & CDbl(ds.Tables("TERIMA").Rows(j)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "',SN_TERIMA='" & SqlStr(ds.Tables("TERIMA").Rows(j)("SN_TERIMA").ToString) & "',NO_TERIMA='" & SqlStr(ds.Tables("TERIMA").Rows(j)("NO_TERIMA").ToString) & "',SISA=0 " & vbCrLf
                                 sSQL += "WHERE ID='" & X & "'"
 
                                 ExecuteSQL(sSQL)
