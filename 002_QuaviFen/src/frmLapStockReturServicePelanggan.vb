@@ -8,6 +8,8 @@ Imports DevExpress.XtraEditors
 ''' </summary>
 Public Class frmLapStockReturServicePelanggan
 
+    Private bTempTableOk As Boolean = False
+
     ''' <summary>
     ''' Escapes a value for a single-quoted MySQL literal. Backslashes are doubled because MySQL
     ''' treats them as escapes by default, and quotes are doubled. Example: O'K\1 becomes O''K\\1.
@@ -90,10 +92,10 @@ Public Class frmLapStockReturServicePelanggan
                     End If
 
                     ' Only indices 1 and 3 reach this block, so the opening balance holds only
-                    ' units not yet replaced.
+                    ' units unreplaced by the end date.
                     Select Case cboBatasan.SelectedIndex
                         Case 1 To 3
-                            CELLULAR.sSQL &= "AND T1.IMEI_GANTI='' " & vbCrLf
+                            CELLULAR.sSQL &= "AND (T1.IMEI_GANTI='' OR DATE(IFNULL(T1.TGL_GANTI,T1.TGL))>'" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "') " & vbCrLf
                         Case 4
                             CELLULAR.sSQL &= "AND T1.IMEI_GANTI<>'' " & vbCrLf
                     End Select
@@ -143,13 +145,13 @@ Public Class frmLapStockReturServicePelanggan
                     End If
                 End If
 
-                ' Index 0 takes all units, 2 and 3 take only unreplaced ones, and 4 takes only
-                ' replaced ones.
+                ' Index 0 takes all units, 2 and 3 take only units unreplaced by the end date, and
+                ' 4 takes only units replaced by then.
                 Select Case cboBatasan.SelectedIndex
                     Case 1 To 3
-                        CELLULAR.sSQL &= "AND T1.IMEI_GANTI='' " & vbCrLf
+                        CELLULAR.sSQL &= "AND (T1.IMEI_GANTI='' OR DATE(IFNULL(T1.TGL_GANTI,T1.TGL))>'" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "') " & vbCrLf
                     Case 4
-                        CELLULAR.sSQL &= "AND T1.IMEI_GANTI<>'' " & vbCrLf
+                        CELLULAR.sSQL &= "AND T1.IMEI_GANTI<>'' AND DATE(IFNULL(T1.TGL_GANTI,T1.TGL))<='" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
                 End Select
 
                 Call CELLULAR.ExecuteSQL(CELLULAR.sSQL)
@@ -164,10 +166,11 @@ Public Class frmLapStockReturServicePelanggan
             ' This gives 1 - 0 = 1 for an outstanding unit and 1 - 1 = 0 for a replaced one.
             CELLULAR.sSQL = "UPDATE LSISARETURSERVICE SET SISA_RETUR=QTY_RETUR-QTY_TERIMA"
             Call CELLULAR.ExecuteSQL(CELLULAR.sSQL)
+            bTempTableOk = True
 
         Catch ex As Exception
-            ' Errors are only shown; the caller still previews whatever rows were written before
-            ' the failure.
+            ' Errors are shown and the caller does not preview the incomplete table.
+            bTempTableOk = False
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -180,12 +183,16 @@ Public Class frmLapStockReturServicePelanggan
         frmProgress2.Show()
 
         Call createTempTable()
+        If Not bTempTableOk Then
+            frmProgress2.Close()
+            Exit Sub
+        End If
 
         ' Field names and values are paired by position, so both arrays must keep the same order
         ' and length.
         Dim aField As String() = {"GD", "TGL", "NamaPerusahaan"}
         ' The names come from the read-only boxes that are filled when a code changes.
-        Dim aValue As String() = {IIf(Me.txtPelanggan_d.Text = "" And Me.txtPelanggan_s.Text = "", "Semua Pelanggan", "Dari Pelanggan : " & txtPelanggan_d.Text & " [" & Me.txtNamaPelanggan_d.Text & "] s.d " & txtPelanggan_s.Text & " [" & Me.txtNamaPelanggan_s.Text & "]"), "Sampai Tanggal : " & Format(dtTgl_d.DateTime, "dd/MM/yyyy"), CELLULAR.GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
+        Dim aValue As String() = {IIf(Me.txtPelanggan_d.Text = "" And Me.txtPelanggan_s.Text = "", "Semua Pelanggan", "Dari Pelanggan : " & txtPelanggan_d.Text & " [" & Me.txtNamaPelanggan_d.Text & "] s.d " & txtPelanggan_s.Text & " [" & Me.txtNamaPelanggan_s.Text & "]"), "Sampai Tanggal : " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), CELLULAR.GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
         ' The report layout is loaded from the Report folder beside the executable.
         ShowReportRibbon(Application.StartupPath & "\Report\LStockReturServicePelanggan.repx", "", aField, aValue, "Print Stock Retur Service Pelanggan", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
