@@ -176,7 +176,7 @@ Public Class frmLapStockReturServiceSupp
         Dim aFields(2) As String
         Dim aValues(2) As String
         aFields(0) = "GD" : aValues(0) = IIf(txtSupp_d.Text = "" And txtSupp_s.Text = "", "Semua Supplier", "Dari Supplier : " & txtSupp_d.Text & " [" & txtNamaSupp_d.Text & "] s.d " & txtSupp_s.Text & " [" & txtNamaSupp_s.Text & "]")
-        aFields(1) = "TGL" : aValues(1) = "Sampai Tanggal : " & Format(dtTgl_d.DateTime, "dd/MM/yyyy")
+        aFields(1) = "TGL" : aValues(1) = "Sampai Tanggal : " & Format(dtTgl_s.DateTime, "dd/MM/yyyy")
         aFields(2) = "NamaPerusahaan" : aValues(2) = GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString
 
         ShowReportRibbon(Application.StartupPath & "\Report\LStockReturServiceSupplier.repx", "",
