@@ -63,8 +63,8 @@ Public Class frmLapStockService2
                 Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim dt As New DataSet
                 dt = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sInisial) & "%'")
-                ' If no group matches, no group condition is added and every group is reported.
-                If dt.Tables("MKLPBARANG").Rows.Count > 0 Then
+                ' If the chosen group has no INISIAL or does not exist, only that exact group code is matched.
+                If sInisial <> "" AndAlso dt.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL &= " AND A.KLP IN ( "
                     For i As Integer = 0 To dt.Tables("MKLPBARANG").Rows.Count - 1
                         sSQL &= "'" & dt.Tables("MKLPBARANG").Rows(i).Item("KODE") & "'"
@@ -73,6 +73,8 @@ Public Class frmLapStockService2
                         If i <> dt.Tables("MKLPBARANG").Rows.Count - 1 Then sSQL &= ","
                     Next
                     sSQL &= ")"
+                Else
+                    sSQL &= " AND A.KLP='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "' " & vbCrLf
                 End If
             End If
         End If
