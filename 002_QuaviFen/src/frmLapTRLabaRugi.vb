@@ -1,5 +1,6 @@
 Imports BELREVEX.CELLULAR
 Public Class frmLapTRLabaRugi
+    Private bTempTableOk As Boolean
     ''' <summary>
     ''' Doubles backslashes and single quotes before a value is placed inside a quoted MySQL
     ''' literal. Nothing returns an empty string.
@@ -87,7 +88,9 @@ Public Class frmLapTRLabaRugi
 
             sSQL += ") T1 " & vbCrLf
             ExecuteSQL(sSQL)
+            bTempTableOk = True
         Catch ex As Exception
+            bTempTableOk = False
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -98,6 +101,10 @@ Public Class frmLapTRLabaRugi
         ' The temporary table must be filled before the report is opened, because the report reads
         ' from it.
         createTempTable()
+        If Not bTempTableOk Then
+            frmProgress2.Close()
+            Exit Sub
+        End If
         ' SN option "Ya" (index 0) passes True to the report.
         ShowReportRibbon(Application.StartupPath & "\Report\LTRLabaRugi.repx", sCrit, New String() {"NamaPerusahaan", "RangeTgl"}, New String() {GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString(), dtTgl_d.DateTime.ToString("dd/MM/yyyy") & " s.d " & dtTgl_s.DateTime.ToString("dd/MM/yyyy")}, "Print Laporan TR-Laba/Rugi", False, CBool(IIf(cboSN.SelectedIndex = 0, True, False)), "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
