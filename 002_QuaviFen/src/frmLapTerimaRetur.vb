@@ -87,13 +87,16 @@ Public Class frmLapTerimaRetur
         If txtGD.Text <> "" Then
             hWhere += " AND GD = '" & SqlText(txtGD.Text) & "' "
         End If
+        If bAdaToko = True And txtToko.Text <> "" Then
+            hWhere += " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TTERIMARETURA WHERE CABANG='" & SqlText(txtToko.Text) & "') "
+        End If
         If cboHargaNol.SelectedIndex = 1 Then
             hWhere += " AND HARGA = 0 "
         End If
         ' With an empty Ref this becomes LIKE '%%', which matches every non-null REF. In SQL, rows
-        ' whose REF is NULL never match a LIKE or NOT LIKE, so they are left out either way.
+        ' whose REF is NULL never match a LIKE or NOT LIKE, so they are left out whenever one is added.
         If chkKecuali.Checked = True Then
-            hWhere += " AND REF NOT LIKE '%" & SqlText(txtRef.Text) & "%' "
+            If txtRef.Text <> "" Then hWhere += " AND REF NOT LIKE '%" & SqlText(txtRef.Text) & "%' "
         Else
             hWhere += " AND REF LIKE '%" & SqlText(txtRef.Text) & "%' "
         End If
