@@ -9,6 +9,8 @@ Public Class frmLapTerimaServiceSupplier
             ' 23:59:59, so records stamped at any time on the last day still fall inside the
             ' range, while the start date counts from midnight.
             sWhere += " [TGL] Between(#" & Format(dtTgl_d.DateTime, "yyyy-MM-dd") & "#, #" & Format(dtTgl_s.DateTime, "yyyy-MM-dd 23:59:59") & "#) "
+        Else
+            sWhere += " [JTGL] Between(#" & Format(dtTgl_d.DateTime, "yyyy-MM-dd") & "#, #" & Format(dtTgl_s.DateTime, "yyyy-MM-dd 23:59:59") & "#) "
         End If
 
         ' Supplier rules: start only gives an exact match, both empty adds nothing, anything else
