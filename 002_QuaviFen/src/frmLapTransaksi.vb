@@ -2,6 +2,7 @@ Imports BELREVEX.CELLULAR
 
 Public Class frmLapTransaksi
     Dim sBarang As String = ""
+    Dim bTabelOk As Boolean = False
 
     ''' <summary>
     ''' This escapes text for a single-quoted MySQL literal, and Nothing becomes "". For example,
@@ -15,6 +16,7 @@ Public Class frmLapTransaksi
     Private Sub createTempTable()
         Dim I As Integer
 
+        bTabelOk = False
         Try
             ' The report reads LTRANSAKSI, so it is emptied before each run to keep rows from an
             ' earlier range out.
@@ -90,20 +92,22 @@ Public Class frmLapTransaksi
                     sSQL = sSQL & "'" & SqlText(ds.Tables("LTRANSAKSI").Rows(I).Item("RELASI").ToString) & "',"
                     sSQL = sSQL & "'" & SqlText(ds.Tables("LTRANSAKSI").Rows(I).Item("NAMA").ToString) & "',"
                     sSQL = sSQL & "'" & SqlText(ds.Tables("LTRANSAKSI").Rows(I).Item("NO_FAKTUR").ToString) & "',"
-                    sSQL = sSQL & CDbl(ds.Tables("LTRANSAKSI").Rows(I).Item("GROSS")) & ","
-                    sSQL = sSQL & CDbl(ds.Tables("LTRANSAKSI").Rows(I).Item("DISC")) & ","
-                    sSQL = sSQL & CDbl(ds.Tables("LTRANSAKSI").Rows(I).Item("LAIN2")) & ","
-                    sSQL = sSQL & CDbl(ds.Tables("LTRANSAKSI").Rows(I).Item("NETTO")) & ")"
+                    sSQL = sSQL & CDbl(ds.Tables("LTRANSAKSI").Rows(I).Item("GROSS")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(ds.Tables("LTRANSAKSI").Rows(I).Item("DISC")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(ds.Tables("LTRANSAKSI").Rows(I).Item("LAIN2")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(ds.Tables("LTRANSAKSI").Rows(I).Item("NETTO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     Call ExecuteSQL(sSQL)
                 Next
             End If
 
-            frmProgress.Close()
+            bTabelOk = True
             Exit Sub
         Catch ex As Exception
-            ' Errors are shown but not passed on, so the click handler still opens the preview
-            ' with whatever LTRANSAKSI holds.
+            ' Errors are shown and the flag stays False, so the click handler does not open the
+            ' preview.
             MsgBox(ex.Message)
+        Finally
+            frmProgress.Close()
         End Try
     End Sub
 
@@ -112,6 +116,7 @@ Public Class frmLapTransaksi
 
         Dim sWhere = ""
         createTempTable()
+        If Not bTabelOk Then Exit Sub
 
         ' sWhere stays empty because the rows were already filtered into LTRANSAKSI. RangeTgl is
         ' shown to the user as dd/MM/yyyy.
