@@ -164,7 +164,13 @@ Public Class frmLapTransferGudang
                 sTmp = sTmp + " AND KE_GD='" + SqlText(txtGD_ke.Text) + "' "
             End If
             If txtPN.Text <> "" Then
-                sTmp = sTmp + " AND PN BETWEEN '" + SqlText(txtPN.Text) + "' AND '" + SqlText(txtPN_s.Text) + "' "
+                If txtPN.Text.Contains("%") Then
+                    sTmp = sTmp + " AND PN LIKE '" + SqlText(txtPN.Text) + "' "
+                ElseIf txtPN_s.Text = "" Then
+                    sTmp = sTmp + " AND PN='" + SqlText(txtPN.Text) + "' "
+                Else
+                    sTmp = sTmp + " AND PN BETWEEN '" + SqlText(txtPN.Text) + "' AND '" + SqlText(txtPN_s.Text) + "' "
+                End If
             Else
                 If txtKodeBarang.Text <> "" Then
                     sTmp += " AND KLP='" + SqlText(txtKlpBarang.Text) + "' AND KODE='" + SqlText(txtKodeBarang.Text) + "' "
@@ -197,7 +203,7 @@ Public Class frmLapTransferGudang
                 Next
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Perhatian")
         End Try
     End Sub
     ''' <summary>
