@@ -81,10 +81,18 @@ Public Class frmLapTransferGudangMarkUP
         End If
         If Not txtGD_dr.Text = "" Then sSQL &= " AND A.DR_GD='" & SqlText(txtGD_dr.Text) & "' "
         If Not txtGD_ke.Text = "" Then sSQL &= " AND A.KE_GD='" & SqlText(txtGD_ke.Text) & "' "
+        If txtGD_dr.Text = "" And txtGD_ke.Text = "" And bMultiCabang = False Then
+            If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" And Not sUserName.ToUpper = "ADMINISTRATOR" Then
+                If Not bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & SqlText(sUserName) & "'") Then
+                    sSQL &= " AND (A.DR_GD IN (SELECT GD FROM MLOGIN_GD WHERE UID='" & SqlText(sUserName) & "') OR A.KE_GD IN (SELECT GD FROM MLOGIN_GD WHERE UID='" & SqlText(sUserName) & "')) "
+                End If
+            End If
+        End If
+        If bAdaToko And txtToko.Text <> "" Then sSQL &= " AND A.CABANG='" & SqlText(txtToko.Text) & "' "
         ' A P/N range takes precedence over the item code and group filters, which are then
         ' ignored.
         If txtPN.Text <> "" Then
-            sSQL &= " AND D.PN BETWEEN '" & SqlText(txtPN.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' "
+            sSQL &= " AND D.PN BETWEEN '" & SqlText(txtPN.Text) & "' AND '" & SqlText(If(txtPN_s.Text = "", txtPN.Text, txtPN_s.Text)) & "' "
         Else
             If txtKodeBarang.Text <> "" Then
                 ' The item code is matched together with its group, because MBARANG is keyed by
