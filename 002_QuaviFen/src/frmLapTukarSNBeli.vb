@@ -150,7 +150,7 @@ Public Class frmLapTukarSNBeli
 
     Private Sub txtSupp_d_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtSupp_d.ButtonClick
         If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MSUPPLIER", "MSUPPLIER", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {250, 100, 230}, New Boolean() {True, True, True}, ModulGlobal.enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-            txtSupp_d.Text = sValues(0)
+            txtSupp_d.Text = sValues(1)
         End If
     End Sub
 
@@ -159,14 +159,14 @@ Public Class frmLapTukarSNBeli
             txtSupp_s.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MSUPPLIER", "MSUPPLIER", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {250, 100, 230}, New Boolean() {True, True, True}, ModulGlobal.enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-                txtSupp_d.Text = sValues(0)
+                txtSupp_d.Text = sValues(1)
             End If
         End If
     End Sub
 
     Private Sub txtSupp_s_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtSupp_s.ButtonClick
         If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MSUPPLIER", "MSUPPLIER", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {250, 100, 230}, New Boolean() {True, True, True}, ModulGlobal.enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-            txtSupp_s.Text = sValues(0)
+            txtSupp_s.Text = sValues(1)
         End If
     End Sub
 
@@ -175,7 +175,7 @@ Public Class frmLapTukarSNBeli
             txtFaktur_d.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MSUPPLIER", "MSUPPLIER", New String() {"Nama", "Kode", "Alamat"}, False, New String() {"NAMA"}, New Integer() {250, 100, 230}, New Boolean() {True, True, True}, ModulGlobal.enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
-                txtSupp_s.Text = sValues(0)
+                txtSupp_s.Text = sValues(1)
             End If
         End If
     End Sub
