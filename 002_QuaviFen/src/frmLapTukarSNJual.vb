@@ -123,7 +123,7 @@ Public Class frmLapTukarSNJual
 
     Private Sub txtSupp_d_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtPelanggan_d.ButtonClick
         If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MPELANGGAN", "MPELANGGAN", {"Nama", "Kode", "Alamat"}, False, {"NAMA"}, {250, 100, 230}, {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
-            txtPelanggan_d.Text = sValues(0)
+            txtPelanggan_d.Text = sValues(1)
         End If
     End Sub
 
@@ -132,14 +132,14 @@ Public Class frmLapTukarSNJual
             txtPelanggan_s.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MPELANGGAN", "MPELANGGAN", {"Nama", "Kode", "Alamat"}, False, {"NAMA"}, {250, 100, 230}, {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
-                txtPelanggan_d.Text = sValues(0)
+                txtPelanggan_d.Text = sValues(1)
             End If
         End If
     End Sub
 
     Private Sub txtSupp_s_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtPelanggan_s.ButtonClick
         If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MPELANGGAN", "MPELANGGAN", {"Nama", "Kode", "Alamat"}, False, {"NAMA"}, {250, 100, 230}, {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
-            txtPelanggan_s.Text = sValues(0)
+            txtPelanggan_s.Text = sValues(1)
         End If
     End Sub
 
@@ -148,7 +148,7 @@ Public Class frmLapTukarSNJual
             txtFaktur_d.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MPELANGGAN", "MPELANGGAN", {"Nama", "Kode", "Alamat"}, False, {"NAMA"}, {250, 100, 230}, {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
-                txtPelanggan_s.Text = sValues(0)
+                txtPelanggan_s.Text = sValues(1)
             End If
         End If
     End Sub
