@@ -38,7 +38,7 @@ Public Class frmLapUMukaBeli
             End If
             ExecuteSQL(sSQL)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
