@@ -18,7 +18,7 @@ Public Class frmLapUMukaJual
     ''' produce several rows. An entry with no receipt gets one row with BAYAR 0 and TGL_BAYAR set
     ''' to the entry date.
     ''' </summary>
-    Private Sub CreateTempTable(Optional ByVal bSaldoAwal As Boolean = False)
+    Private Function CreateTempTable(Optional ByVal bSaldoAwal As Boolean = False) As Boolean
         Try
             sSQL = "INSERT INTO LUANGMUKA (NO_FAKTUR,REF,TGL,RELASI,TIPE_BAYAR,NILAI,KET,VOUCHER,TGL_BAYAR,BAYAR) " & vbCrLf
             sSQL &= "SELECT A.NO_FAKTUR,A.REF,A.TGL,B.NAMA AS RELASI,A.TIPE_BAYAR,A.NILAI,CONCAT(TRIM(A.KET),' ',A.KET2,' ',A.KET3,' ',A.KET4) AS KET," & vbCrLf
@@ -48,8 +48,11 @@ Public Class frmLapUMukaJual
             End If
             ExecuteSQL(sSQL)
         Catch ex As Exception
+            MsgBox("Gagal menyiapkan data laporan." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Perhatian")
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim sKriteria As String = ""
@@ -57,32 +60,33 @@ Public Class frmLapUMukaJual
         ' CreateTempTable only inserts, so the table is emptied first to keep rows from a previous
         ' preview out.
         ExecuteSQL("DELETE FROM LUANGMUKA")
+        Dim bOK As Boolean = True
         ' The indexes follow the order of the combo items: 1 opening balance, 2 outstanding, 3
         ' outstanding plus opening balance, 4 paid. Any other index, including -1 for typed text,
         ' falls through to all entries. If the user answers No, nothing is inserted and the report
         ' opens empty with no filter.
         If cboBatasan.SelectedIndex = 1 Then
             If MsgBox("Dibutuhkan waktu agak lama untuk menampilkan Saldo Awal." & vbCrLf & "Apakah ingin tetap dilanjutkan?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = MsgBoxResult.Yes Then
-                CreateTempTable(True)
+                bOK = CreateTempTable(True)
                 sKriteria &= "[LUNAS]='N'" & vbCrLf
             End If
         ElseIf cboBatasan.SelectedIndex = 2 Then
-            CreateTempTable()
+            bOK = CreateTempTable()
             sKriteria &= "[LUNAS]='N'" & vbCrLf
         ElseIf cboBatasan.SelectedIndex = 3 Then
             If MsgBox("Dibutuhkan waktu agak lama untuk menampilkan Saldo Awal." & vbCrLf & "Apakah ingin tetap dilanjutkan?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = MsgBoxResult.Yes Then
-                CreateTempTable(True)
                 ' Both passes fill the same table. Their date conditions (before dtTgl_d, and
                 ' dtTgl_d onward) do not overlap, so no entry is inserted twice.
-                CreateTempTable()
+                bOK = CreateTempTable(True) AndAlso CreateTempTable()
                 sKriteria &= "[LUNAS]='N'" & vbCrLf
             End If
         ElseIf cboBatasan.SelectedIndex = 4 Then
-            CreateTempTable()
+            bOK = CreateTempTable()
             sKriteria &= "[LUNAS]='Y'" & vbCrLf
         Else
-            CreateTempTable()
+            bOK = CreateTempTable()
         End If
+        If Not bOK Then frmProgress2.Close() : Exit Sub
         sSQL = "UPDATE LUANGMUKA INNER JOIN " & vbCrLf
         ' This runs after all inserts so the payment sum covers every receipt row of an entry.
         ' LUNAS is Y only when the sum equals NILAI exactly. For example, NILAI 1000 with payments
