@@ -23,8 +23,8 @@ Public Class frmLapUmurHutang
 
             ' For purchase invoices, value is the sum of line totals. Settled is payment plus
             ' discount, and 0 when no payment row exists.
-            sSQL += "SELECT A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,DATEDIFF('" & Format(dtTgl.DateTime(), "yyyy/MM/dd") & "',A.JTGL) AS UMUR,SUM(B.TOTAL) AS NILAI,IFNULL(C.BAYAR,0)+IFNULL(C.DISC,0) AS BAYAR FROM TBELIA A INNER JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR LEFT JOIN TPEMBAYARANB C ON A.NO_FAKTUR=C.NO_FAKTUR " & vbCrLf
-            sSQL += "GROUP BY A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,C.BAYAR" & vbCrLf
+            sSQL += "SELECT A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,DATEDIFF('" & Format(dtTgl.DateTime(), "yyyy/MM/dd") & "',A.JTGL) AS UMUR,SUM(B.TOTAL) AS NILAI,IFNULL(C.BAYAR,0)+IFNULL(C.DISC,0) AS BAYAR FROM TBELIA A INNER JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR LEFT JOIN (SELECT NO_FAKTUR,SUM(BAYAR) AS BAYAR,SUM(DISC) AS DISC FROM TPEMBAYARANB GROUP BY NO_FAKTUR) C ON A.NO_FAKTUR=C.NO_FAKTUR " & vbCrLf
+            sSQL += "GROUP BY A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,C.BAYAR,C.DISC" & vbCrLf
             sSQL += "UNION ALL" & vbCrLf
             ' Opening balances use the stored SALDO as their value.
             sSQL += "SELECT A.CABANG,A.SUPP,A.NO_FAKTUR,A.TGL,A.JTGL,DATEDIFF('" & Format(dtTgl.DateTime(), "yyyy/MM/dd") & "',A.JTGL) AS UMUR,A.SALDO AS NILAI,IFNULL(C.BAYAR,0)+IFNULL(C.DISC,0) AS BAYAR FROM THUTANGDAGANGAWAL A LEFT JOIN TPEMBAYARANB C ON A.NO_FAKTUR=C.NO_FAKTUR AND A.SUPP=C.SUPP " & vbCrLf
@@ -80,17 +80,18 @@ Public Class frmLapUmurHutang
                     sSQL += "'" & MySqlHelper.EscapeString(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("NAMA").ToString) & "',"
                     sSQL += "'" & MySqlHelper.EscapeString(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("NO_FAKTUR").ToString) & "',"
                     sSQL += "'" & Format(CDate(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("JTGL").ToString), "yyyy/MM/dd") & "',"
-                    sSQL += CStr(CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("SATU"))) & ","
-                    sSQL += CStr(CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("DUA"))) & ","
-                    sSQL += CStr(CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("TIGA"))) & ","
-                    sSQL += CStr(CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("EMPAT"))) & ","
-                    sSQL += CStr(CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("LIMA"))) & ")"
+                    sSQL += CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("SATU")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL += CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("DUA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL += CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("TIGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL += CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("EMPAT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL += CDbl(MyDataSet.Tables("LUMURHUTANG").Rows(i).Item("LIMA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     ExecuteSQL(sSQL)
                 Next
             End If
 
             frmProgress.Close()
         Catch ex As Exception
+            frmProgress.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
