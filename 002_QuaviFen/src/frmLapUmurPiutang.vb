@@ -7,7 +7,7 @@ Public Class frmLapUmurPiutang
         Return Replace(Replace(sText, "\", "\\"), "'", "''")
     End Function
 
-    Private Sub createTempTable()
+    Private Function createTempTable() As Boolean
         Try
             ' LUMURPIUTANG is emptied first, so the preview shows only the rows from this run.
             ExecuteSQL("DELETE FROM LUMURPIUTANG")
@@ -27,7 +27,7 @@ Public Class frmLapUmurPiutang
             ' UMUR is the number of days from the due date to the report date. A due date 45 days
             ' earlier gives 45, which falls in TIGA at interval 30. BAYAR adds the discount to the
             ' payment, so NILAI-BAYAR is what is still open.
-            sSQL = sSQL & "SELECT A.CABANG,A.PELANGGAN,A.NO_FAKTUR,A.TGL,A.JTGL,DATEDIFF('" & Format(dtTgl.DateTime, "yyyy/MM/dd") & "',A.JTGL) AS UMUR,SUM(B.TOTAL) AS NILAI,IFNULL(C.BAYAR,0)+IFNULL(C.DISC,0) AS BAYAR FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR LEFT JOIN TPENERIMAANB C ON A.NO_FAKTUR=C.NO_FAKTUR " & vbCrLf
+            sSQL = sSQL & "SELECT A.CABANG,A.PELANGGAN,A.NO_FAKTUR,A.TGL,A.JTGL,DATEDIFF('" & Format(dtTgl.DateTime, "yyyy/MM/dd") & "',A.JTGL) AS UMUR,SUM(B.TOTAL) AS NILAI,IFNULL(C.BAYAR,0)+IFNULL(C.DISC,0) AS BAYAR FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR LEFT JOIN (SELECT NO_FAKTUR,SUM(BAYAR) AS BAYAR,SUM(DISC) AS DISC FROM TPENERIMAANB GROUP BY NO_FAKTUR) C ON A.NO_FAKTUR=C.NO_FAKTUR " & vbCrLf
             sSQL = sSQL & "GROUP BY A.CABANG,A.PELANGGAN,A.NO_FAKTUR,A.TGL,A.JTGL,C.BAYAR" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
             ' Opening balances have no detail lines, so SALDO is taken as the value directly.
@@ -78,25 +78,26 @@ Public Class frmLapUmurPiutang
                     sSQL = sSQL & "'" & EscapeSql(DS.Tables("LUMURPIUTANG").Rows(nRow)("NAMA").ToString) & "',"
                     sSQL = sSQL & "'" & EscapeSql(DS.Tables("LUMURPIUTANG").Rows(nRow)("NO_FAKTUR").ToString) & "',"
                     sSQL = sSQL & "'" & Format(CDate(DS.Tables("LUMURPIUTANG").Rows(nRow)("JTGL").ToString), "yyyy/MM/dd") & "',"
-                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("SATU"))) & ","
-                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("DUA"))) & ","
-                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("TIGA"))) & ","
-                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("EMPAT"))) & ","
-                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("LIMA"))) & ")"
+                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("SATU"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("DUA"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("TIGA"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("EMPAT"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl((DS.Tables("LUMURPIUTANG").Rows(nRow)("LIMA"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     Call ExecuteSQL(sSQL)
                 Next
             End If
 
         Catch ex As Exception
-            ' The error is only shown as a message. The click handler still goes on to open the
-            ' report with whatever rows were inserted.
+            ' The error is shown as a message, and the click handler does not open the report.
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim AddSQL As String = ""
         frmProgress2.Show()
-        Call createTempTable()
+        If Not createTempTable() Then frmProgress2.Close() : Exit Sub
         ' Declaring (6) gives seven slots, indexes 0 to 6.
         Dim sFields(6), sValues(6) As String
         sFields(0) = "RangeTgl" : sValues(0) = dtTgl.Text
