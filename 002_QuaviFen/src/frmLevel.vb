@@ -532,7 +532,7 @@ Public Class frmLevel
         ExecuteSQL(sSQL)
 
         ' The reload makes the grids show the values now stored.
-        RefreshGrid(GridView1.GetFocusedRowCellValue("LVL").ToString)
+        RefreshGrid(Convert.ToString(GridView1.GetFocusedRowCellValue("LVL")))
     End Sub
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
         ' The single chkTransaksi box sets the value for all five Transaksi buttons. It starts
