@@ -85,9 +85,11 @@ Partial Public Class frmLogistik
 
         txtPengirim.Text = ""
         txtNamaPengirim.Text = ""
+        txtAlamatPengirim.Text = ""
 
         txtPenerima.Text = ""
         txtNamaPenerima.Text = ""
+        txtAlamatPenerima.Text = ""
 
         txtForklift.Value = 0
         txtPacking.Value = 0
