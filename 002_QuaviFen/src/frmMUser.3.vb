@@ -94,11 +94,11 @@ Partial Public Class frmMUser
                 End If
             End If
             If Not bEdit Then
-                sSQL = "INSERT INTO MLOGIN(UID,NAMA,PASS,LVL,HIDE_MENU,POPUP_HP,TIPE_USER,CABANG) VALUES("
-                sSQL = sSQL & "'" & SqlText(txtUserID.Text) & "','" & SqlText(txtNama.Text) & "','" & SqlText(PasswordTextBox.Text) & "','" & SqlText(txtLevel.Text) & "',0," & cboPopUp.SelectedIndex & ",'" & cboTipeUser.SelectedIndex & "','" & SqlText(txtToko.Text) & "')"
+                sSQL = "INSERT INTO MLOGIN(UID,NAMA,PASS,LVL,HIDE_MENU,POPUP_HP,TIPE_USER,CABANG,HARGA_HISTORIS_SN) VALUES("
+                sSQL = sSQL & "'" & SqlText(txtUserID.Text) & "','" & SqlText(txtNama.Text) & "','" & SqlText(PasswordTextBox.Text) & "','" & SqlText(txtLevel.Text) & "',0," & cboPopUp.SelectedIndex & ",'" & cboTipeUser.SelectedIndex & "','" & SqlText(txtToko.Text) & "'," & cboHargaHistorisSN.SelectedIndex & ")"
                 ExecuteSQL(sSQL)
             Else
-                sSQL = "UPDATE MLOGIN SET NAMA='" & SqlText(txtNama.Text) & "',LVL='" & SqlText(txtLevel.Text) & "',PASS='" & SqlText(PasswordTextBox.Text) & "',POPUP_HP=" & cboPopUp.SelectedIndex & ",TIPE_USER='" & cboTipeUser.SelectedIndex & "',CABANG='" & SqlText(txtToko.Text) & "'" &
+                sSQL = "UPDATE MLOGIN SET NAMA='" & SqlText(txtNama.Text) & "',LVL='" & SqlText(txtLevel.Text) & "',PASS='" & SqlText(PasswordTextBox.Text) & "',POPUP_HP=" & cboPopUp.SelectedIndex & ",HARGA_HISTORIS_SN=" & cboHargaHistorisSN.SelectedIndex & ",TIPE_USER='" & cboTipeUser.SelectedIndex & "',CABANG='" & SqlText(txtToko.Text) & "'" &
                     " WHERE UID='" & SqlText(txtUserID.Text) & "'"
 
                 ExecuteSQL(sSQL)
@@ -128,11 +128,13 @@ Partial Public Class frmMUser
             picField.Image = picDummy.Image
         End If
         Try
-            Dim ms As New System.IO.MemoryStream()
-            Dim bmpTemp As Bitmap = ResizeImage(picField.Image, 256, 256)
-            bmpTemp.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-            ImageData = ms.ToArray()
-            ms.Close()
+            Using ms As New System.IO.MemoryStream()
+                Using bmpTemp As Bitmap = ResizeImage(picField.Image, 256, 256)
+                    bmpTemp.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
+                ImageData = ms.ToArray()
+                ms.Close()
+            End Using
             com.Parameters.AddWithValue("@Gambar", ImageData)
             com.ExecuteNonQuery()
         Catch ex As Exception
@@ -365,7 +367,11 @@ Partial Public Class frmMUser
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            picField.Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+            Dim imgLama As System.Drawing.Image = picField.Image
+            Using imgFile As System.Drawing.Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+                picField.Image = New Bitmap(imgFile)
+            End Using
+            If imgLama IsNot Nothing AndAlso imgLama IsNot picDummy.Image Then imgLama.Dispose()
         End If
     End Sub
 
