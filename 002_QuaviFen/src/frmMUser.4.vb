@@ -105,13 +105,13 @@ Partial Public Class frmMUser
             End If
             If MsgBox("Anda yakin ingin menghapus data di atas?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Perhatian") = MsgBoxResult.Yes Then
                 ' The key is taken from the focused row. Any error, including having no focused
-                ' row, ends the delete without a message or a refresh.
+                ' row, ends the delete with a message and without a refresh.
                 CELLULAR.sSQL = "DELETE FROM MLOGIN_GD WHERE UID='" & EscapeSql(txtUserID.Text) & "' AND GD='" & EscapeSql(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString) & "' "
                 CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 RefreshGrid()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Perhatian")
         End Try
     End Sub
 
@@ -131,7 +131,8 @@ Partial Public Class frmMUser
                 RefreshGrid3()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Perhatian")
+            RefreshGrid3()
         End Try
     End Sub
 
@@ -150,7 +151,7 @@ Partial Public Class frmMUser
         b = ShowPrompt("Prompt Tipe Bayar",
                        "SELECT NAMA,KODE FROM MTIPEBAYAR",
                        "MTIPEBAYAR",
-                       {"Kode", "Nama"},
+                       {"Nama", "Kode"},
                        False,
                        {},
                        {300, 100},
@@ -174,7 +175,7 @@ Partial Public Class frmMUser
                 b = ShowPrompt("Prompt Tipe Bayar",
                                "SELECT NAMA,KODE FROM MTIPEBAYAR",
                                "MTIPEBAYAR",
-                               {"Kode", "Nama"},
+                               {"Nama", "Kode"},
                                False,
                                {},
                                {300, 100},
@@ -191,7 +192,7 @@ Partial Public Class frmMUser
             b = ShowPrompt("Prompt Tipe Bayar",
                                        "SELECT NAMA,KODE FROM MTIPEBAYAR",
                                        "MTIPEBAYAR",
-                                       {"Kode", "Nama"},
+                                       {"Nama", "Kode"},
                                        False,
                                        {},
                                        {300, 100},
@@ -222,7 +223,7 @@ Partial Public Class frmMUser
                 RefreshGrid2()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Perhatian")
         End Try
     End Sub
 
