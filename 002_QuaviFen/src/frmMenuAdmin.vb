@@ -65,7 +65,7 @@ Public Class frmMenuAdmin
                     Dim _HPP As Double = GetHargaBeli_SN_SetelahRefund(_SN, _INPOS)
                     ' TOTAL is QTY times the new price. For example, QTY 2 at 1500000 gives
                     ' 3000000.
-                    sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & _HPP & "',TOTAL='" & CDbl(_QTY) * _HPP & "' WHERE RECNUM='" & _RECNUM & "' "
+                    sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & _HPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',TOTAL='" & (CDbl(_QTY) * _HPP).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE RECNUM='" & _RECNUM & "' "
                     ExecuteSQL(sSQL)
                     frmProgress.lblInfo.Text = dsX.Tables("GD").Rows(i)("NAMA").ToString & " : " & _SN
                     frmProgress.lblInfo.Update()
@@ -76,6 +76,8 @@ Public Class frmMenuAdmin
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, vbCritical)
         End Try
     End Sub
     Private Sub HitungUlangHargaModalReturJual()        'Hitung Ulang Harga Modal Retur Jual di LP
@@ -107,6 +109,8 @@ Public Class frmMenuAdmin
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, vbCritical)
         End Try
     End Sub
 
@@ -169,7 +173,7 @@ Public Class frmMenuAdmin
                         ' the cost of the serial taken back (SN_RETUR).
                         Dim _HPP As Double = GetHargaBeli_SN_SetelahRefund(_SN, _INPOS)
                         Dim _RECNUM As String = dsX.Tables("SN").Rows(i)("RECNUM").ToString
-                        If _SN_RETUR = "868026039314980" Then
+                        If _SN_RETUR = "868026039314980" AndAlso Debugger.IsAttached Then
                             Debugger.Break()
                         End If
                         ' When no cost is found for the replacement serial, it falls back one step
@@ -268,6 +272,8 @@ Public Class frmMenuAdmin
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, vbCritical)
         End Try
     End Sub
 
