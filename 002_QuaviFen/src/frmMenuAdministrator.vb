@@ -21,7 +21,7 @@ Public Class frmMenuAdministrator
                 Dim inpos As String
                 ' The next URUT is read before the INPOS row is inserted, so the new position row
                 ' and the repaired sales line share the same number.
-                inpos = CELLULAR.GetFieldValue("INPOS", "BATAS='" & EscapeSql(sn) & "'", "MAX(URUT)+1", "").ToString
+                inpos = CELLULAR.GetFieldValue("INPOS", "BATAS='" & EscapeSql(sn) & "'", "IFNULL(MAX(URUT),0)+1", "").ToString
                 'INSERT INPOS
                 CELLULAR.ExecuteSQL("INSERT INTO INPOS(BATAS,URUT) VALUES ('" & EscapeSql(sn) & "','" & EscapeSql(inpos) & "')")
                 'UPDATE TJUALC
@@ -70,7 +70,7 @@ Public Class frmMenuAdministrator
                 ' Each transfer line is priced from the cost at its own INPOS.
                 Dim hargamodalakhir As Double = GetHargaModalAkhir(txtKLP.Text, txtKODE.Text, inpos)
                 'UPDATE HARGA MODAL DI TTRANSFERGUDANG
-                CELLULAR.sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & hargamodalakhir & "'WHERE RECNUM='" & EscapeSql(recnum) & "' "
+                CELLULAR.sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & hargamodalakhir.ToString(Globalization.CultureInfo.InvariantCulture) & "'WHERE RECNUM='" & EscapeSql(recnum) & "' "
                 CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 'PROGRESS BAR
                 frmProgress.lblInfo.Text = ds.Tables("TAB1").Rows(i).Item("NO_NOTA").ToString
