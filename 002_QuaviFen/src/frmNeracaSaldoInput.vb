@@ -52,11 +52,13 @@ Public Class frmNeracaSaldoInput
             dsGrid = GetDataSet("TNERACASALDO", sSQL)
             If dsGrid.Tables("TNERACASALDO").Rows.Count > 0 Then
                 ' Setting the account fires EditValueChanged, which selects the side from the
-                ' account's normal balance. The stored DC is written to txtDC afterwards, so it
+                ' account's normal balance. The stored DC is then applied to cboDC and txtDC, so it
                 ' replaces that value.
                 txtAccount1.Text = dsGrid.Tables("TNERACASALDO").Rows(0).Item("PERKIRAAN").ToString
                 txtKet.Text = dsGrid.Tables("TNERACASALDO").Rows(0).Item("KET_BB").ToString
-                txtDC.Text = dsGrid.Tables("TNERACASALDO").Rows(0).Item("DC").ToString
+                Dim sDC As String = dsGrid.Tables("TNERACASALDO").Rows(0).Item("DC").ToString
+                cboDC.SelectedIndex = IIf(sDC = "D", 0, IIf(sDC = "C", 1, -1))
+                txtDC.Text = sDC
                 ' Any DC other than "D", including empty, reads the amount from KREDIT.
                 If txtDC.Text = "D" Then
                     txtJumlah.Value = CDbl(dsGrid.Tables("TNERACASALDO").Rows(0).Item("DEBET"))
@@ -169,17 +171,19 @@ Public Class frmNeracaSaldoInput
                 ' Only one amount column is filled: with DC "C" and amount 1500, DEBET is 0 and
                 ' KREDIT is 1500. If DC is neither "D" nor "C", both are 0. The branch comes from
                 ' the frmNeracaSaldo form.
-                sSQL = sSQL & "'" & SqlText(frmNeracaSaldo.cboCabang.Text) & "','" & SqlText(frmNeracaSaldo.txtNamaCabang.Text) & "','" & dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "','','','" & SqlText(txtAccount1.Text) & "','" & SqlText(txtNamaAccount1.Text) & "','" & SqlText(txtKet.Text) & "','" & SqlText(txtDC.Text) & "'," & IIf(txtDC.Text = "D", txtJumlah.Value, 0) & "," & IIf(txtDC.Text = "C", txtJumlah.Value, 0) & ",'N')"
+                sSQL = sSQL & "'" & SqlText(frmNeracaSaldo.cboCabang.Text) & "','" & SqlText(frmNeracaSaldo.txtNamaCabang.Text) & "','" & dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "','','','" & SqlText(txtAccount1.Text) & "','" & SqlText(txtNamaAccount1.Text) & "','" & SqlText(txtKet.Text) & "','" & SqlText(txtDC.Text) & "'," & IIf(txtDC.Text = "D", txtJumlah.Value.ToString(System.Globalization.CultureInfo.InvariantCulture), "0") & "," & IIf(txtDC.Text = "C", txtJumlah.Value.ToString(System.Globalization.CultureInfo.InvariantCulture), "0") & ",'N')"
                 ExecuteSQL(sSQL)
             Else
                 ' CABANG, NCABANG and POSTING are not changed by an edit.
-                sSQL = "UPDATE TNERACASALDO SET PERKIRAAN='" & SqlText(txtAccount1.Text) & "',KET='" & SqlText(txtNamaAccount1.Text) & "',KET_BB='" & SqlText(txtKet.Text) & "',TGL='" & dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',DC='" & SqlText(txtDC.Text) & "',DEBET=" & IIf(txtDC.Text = "D", txtJumlah.Value, 0) & ",KREDIT=" & IIf(txtDC.Text = "C", txtJumlah.Value, 0) & " WHERE RECNUM=" & sRecordNumber & ""
+                sSQL = "UPDATE TNERACASALDO SET PERKIRAAN='" & SqlText(txtAccount1.Text) & "',KET='" & SqlText(txtNamaAccount1.Text) & "',KET_BB='" & SqlText(txtKet.Text) & "',TGL='" & dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',DC='" & SqlText(txtDC.Text) & "',DEBET=" & IIf(txtDC.Text = "D", txtJumlah.Value.ToString(System.Globalization.CultureInfo.InvariantCulture), "0") & ",KREDIT=" & IIf(txtDC.Text = "C", txtJumlah.Value.ToString(System.Globalization.CultureInfo.InvariantCulture), "0") & " WHERE RECNUM=" & sRecordNumber & ""
                 ExecuteSQL(sSQL)
             End If
             frmNeracaSaldo.RefreshGrid()
             ' A new entry keeps the dialog open for the next line, while an edit closes it.
             If bEdit = True Then
                 Me.Close()
+            Else
+                ClearForm()
             End If
 
         Catch ex As Exception
@@ -189,10 +193,8 @@ Public Class frmNeracaSaldoInput
     End Sub
 
     Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
-        ' ClearForm runs whatever SimpanData did, including after a validation message or an
-        ' error.
+        ' SimpanData clears the form only after a new line is saved.
         SimpanData()
-        ClearForm()
         txtAccount1.Focus()
     End Sub
     Private Sub txtKet_EditValueChanged(sender As Object, e As EventArgs) Handles txtKet.EditValueChanged
