@@ -137,6 +137,8 @@ Partial Public Class frmNewSN
     ''' if every step succeeded.
     ''' </summary>
     Private Sub InputSNPersediaanAwal()
+        Dim conSN As MySqlConnection = Nothing
+        Dim dbTrans As MySqlTransaction = Nothing
         Try
             If bValidFieldValue("TPERSEDIAANAWALC", "NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND SN='" & SqlText(txtSerial.Text) & "'") Then
                 'ERROR SN DOBEL IMEI DITOLAK
@@ -160,8 +162,9 @@ Partial Public Class frmNewSN
             End If
 
             CON = New MySqlConnection(CONNECTION_STRING)
+            conSN = CON
             CON.Open()
-            Dim dbTrans As MySqlTransaction = CON.BeginTransaction
+            dbTrans = CON.BeginTransaction
             ' The flag starts True for each serial. Any failed step below clears it.
             bValidTransaction = True
 
@@ -218,7 +221,14 @@ Partial Public Class frmNewSN
             ' The connection is closed on both the commit and the rollback path.
             CON.Close()
         Catch ex As Exception
-
+            If conSN IsNot Nothing Then
+                Try
+                    If dbTrans IsNot Nothing AndAlso dbTrans.Connection IsNot Nothing Then dbTrans.Rollback()
+                Catch
+                End Try
+                conSN.Close()
+            End If
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
