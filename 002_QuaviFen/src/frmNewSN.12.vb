@@ -104,6 +104,8 @@ Partial Public Class frmNewSN
             End If
             CON.Close()
         Catch ex As Exception
+            If CON IsNot Nothing Then CON.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -322,6 +324,8 @@ Partial Public Class frmNewSN
 
             CON.Close()
         Catch ex As Exception
+            If CON IsNot Nothing Then CON.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
