@@ -10,6 +10,7 @@ Partial Public Class frmNewSN
     ''' against HPP. Any failure plays the error sound, reselects the text and saves nothing.
     ''' </summary>
     Private Sub InputSNJual()
+        Dim conSN As MySqlConnection = Nothing
         Try
             ' The same unit cannot be added twice to one invoice within this RANDOM_ID session.
             If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND SN='" & SqlText(txtSerial.Text) & "'") = True Then
@@ -163,6 +164,7 @@ Partial Public Class frmNewSN
             End If
 
             CON = New MySqlConnection(CONNECTION_STRING)
+            conSN = CON
             CON.Open()
             Dim sqlTrans As MySqlTransaction = CON.BeginTransaction
             ' Reset for every serial. The work is committed only if this is still True after the
@@ -189,7 +191,8 @@ Partial Public Class frmNewSN
             End If
             CON.Close()
         Catch ex As Exception
-
+            If conSN IsNot Nothing Then conSN.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -198,6 +201,7 @@ Partial Public Class frmNewSN
     ''' chosen on frmReturPembelian.
     ''' </summary>
     Private Sub InputSNReturBeli()
+        Dim conSN As MySqlConnection = Nothing
         Try
             If bValidFieldValue("STATUS_SN", "SN='" & SqlText(txtSerial.Text) & "'") = True Then
                 If GetFieldValue("STATUS_SN", "SN='" & SqlText(txtSerial.Text) & "'", "MK", "").ToString = "M" Then
@@ -287,6 +291,7 @@ Partial Public Class frmNewSN
             End If
 
             CON = New MySqlConnection(CONNECTION_STRING)
+            conSN = CON
             CON.Open()
             Dim sqlTrans As MySqlTransaction = CON.BeginTransaction
             bValidTransaction = True
@@ -322,7 +327,8 @@ Partial Public Class frmNewSN
             End If
             CON.Close()
         Catch ex As Exception
-
+            If conSN IsNot Nothing Then conSN.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
