@@ -157,8 +157,16 @@ Partial Public Class frmNewSN
             ' commit and rollback.
             Dim myTrans As MySqlTransaction = CON.BeginTransaction
             bValidTransaction = True
-            Dim iDate As String = GetINPOS(txtSerial.Text)
-            If InsertTableSN(iDate, 0) Then
+            Dim iDate As String = ""
+            Dim bInserted As Boolean = False
+            Try
+                iDate = GetINPOS(txtSerial.Text)
+                bInserted = InsertTableSN(iDate, 0)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                bValidTransaction = False
+            End Try
+            If bInserted Then
                 Try
 
                 Catch ex As Exception
@@ -179,6 +187,7 @@ Partial Public Class frmNewSN
             End If
             CON.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -242,8 +251,16 @@ Partial Public Class frmNewSN
             CON.Open()
             Dim myTrans As MySqlTransaction = CON.BeginTransaction
             bValidTransaction = True
-            Dim iDate As String = GetINPOS(txtSerial.Text)
-            If InsertTableSN(iDate, 0) Then
+            Dim iDate As String = ""
+            Dim bInserted As Boolean = False
+            Try
+                iDate = GetINPOS(txtSerial.Text)
+                bInserted = InsertTableSN(iDate, 0)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                bValidTransaction = False
+            End Try
+            If bInserted Then
                 Try
                     Dim sKLP As String = snKLP
                     Dim sKode As String = snKode
@@ -286,7 +303,7 @@ Partial Public Class frmNewSN
             End If
             CON.Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
