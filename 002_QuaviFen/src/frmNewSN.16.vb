@@ -8,9 +8,10 @@ Partial Public Class frmNewSN
 #Region "Custom Function"
 
     Private Sub InputSNGantiRetur()
+        Dim oCon As MySqlConnection = Nothing
         Try
-            If bValidFieldValue("STATUS_SN", "SN='" + txtSerial.Text + "'") Then
-                If GetFieldValue("STATUS_SN", "SN='" + txtSerial.Text + "'", "MK", "").ToString = "M" Then
+            If bValidFieldValue("STATUS_SN", "SN='" + MySqlHelper.EscapeString(txtSerial.Text) + "'") Then
+                If GetFieldValue("STATUS_SN", "SN='" + MySqlHelper.EscapeString(txtSerial.Text) + "'", "MK", "").ToString = "M" Then
                     If Not bCtrl_F4 Then
                         If GetFieldValue("STATUS_SN", "SN='" + txtSerial.Text + "'", "GD", "").ToString <> snGD Then
                             fPlaySound(Application.StartupPath + "\Sound\Error.wav")
@@ -76,6 +77,7 @@ Partial Public Class frmNewSN
 
             CON = New MySql.Data.MySqlClient.MySqlConnection(CONNECTION_STRING)
             CON.Open()
+            oCon = CON
             Dim TRANS As MySqlTransaction
 
             TRANS = CON.BeginTransaction
@@ -84,9 +86,9 @@ Partial Public Class frmNewSN
             Dim sInpos As String = GetINPOS(txtSerial.Text)
             If InsertTableSN(sInpos, 0) Then
                 Try
-                    sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" + sInpos + "',JFORM='L',NFORM='Ganti Retur',BUKTI='" + txtNoFaktur.Text + "',REF='" + frmGantiRetur.txtRef.Text + "',"
-                    sSQL = sSQL + "TGL='" + frmGantiRetur.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',RELASI='" + frmGantiRetur.txtPelanggan.Text + "',NRELASI='" + frmGantiRetur.txtNamaPelanggan.Text + "',GD='" + snGD + "',NGD='" + GetFieldValue("MGUDANG", "KODE='" + snGD + "'", "NAMA", "").ToString + "',"
-                    sSQL = sSQL + "GD2='',NGD2='',HARGA=" + CStr(snHarga) + ",KET='" + frmGantiRetur.txtKet.Text + "' WHERE SN='" + txtSerial.Text + "'"
+                    sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" + sInpos + "',JFORM='L',NFORM='Ganti Retur',BUKTI='" + MySqlHelper.EscapeString(txtNoFaktur.Text) + "',REF='" + MySqlHelper.EscapeString(frmGantiRetur.txtRef.Text) + "',"
+                    sSQL = sSQL + "TGL='" + frmGantiRetur.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',RELASI='" + MySqlHelper.EscapeString(frmGantiRetur.txtPelanggan.Text) + "',NRELASI='" + MySqlHelper.EscapeString(frmGantiRetur.txtNamaPelanggan.Text) + "',GD='" + snGD + "',NGD='" + GetFieldValue("MGUDANG", "KODE='" + snGD + "'", "NAMA", "").ToString + "',"
+                    sSQL = sSQL + "GD2='',NGD2='',HARGA=" + CStr(snHarga) + ",KET='" + MySqlHelper.EscapeString(frmGantiRetur.txtKet.Text) + "' WHERE SN='" + MySqlHelper.EscapeString(txtSerial.Text) + "'"
                     If Not bExecuteSQL(sSQL, True, False) Then
                         bValidTransaction = False
                     End If
@@ -110,12 +112,15 @@ Partial Public Class frmNewSN
             CON.Close()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, vbExclamation)
+        Finally
+            If oCon IsNot Nothing Then oCon.Close()
         End Try
     End Sub
 
 
     Private Sub InputSNReturBeli2()
+        Dim oCon As MySqlConnection = Nothing
         Try
             '--------------------------------------- VALIDASI INPUT SERIAL NUMBER
             If bValidFieldValue("STATUS_SN", "SN='" + txtSerial.Text + "'") Then
@@ -203,6 +208,7 @@ Partial Public Class frmNewSN
 
             CON = New MySql.Data.MySqlClient.MySqlConnection(CONNECTION_STRING)
             CON.Open()
+            oCon = CON
             Dim TRANS As MySqlTransaction
 
             TRANS = CON.BeginTransaction
@@ -211,9 +217,9 @@ Partial Public Class frmNewSN
             Dim sInpos As String = GetINPOS(txtSerial.Text)
             If InsertTableSN(sInpos, 0) Then
                 Try
-                    sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" + sInpos + "',JFORM='A2',NFORM='Retur Pembelian 2',BUKTI='" + txtNoFaktur.Text + "',REF='" + frmReturPembelian2.txtRef.Text + "',"
-                    sSQL = sSQL + "TGL='" + frmReturPembelian2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',RELASI='" + frmReturPembelian2.txtSupp.Text + "',NRELASI='" + frmReturPembelian2.txtNamaSupp.Text + "',GD='" + snGD + "',NGD='" + GetFieldValue("MGUDANG", "KODE='" + snGD + "'", "NAMA", "").ToString + "',"
-                    sSQL = sSQL + "GD2='',NGD2='',HARGA=0,KET='" + frmReturPembelian2.txtKet.Text + "',KERUSAKAN='" + MemoEdit5.Text + "' WHERE SN='" + txtSerial.Text + "'"
+                    sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" + sInpos + "',JFORM='A2',NFORM='Retur Pembelian 2',BUKTI='" + MySqlHelper.EscapeString(txtNoFaktur.Text) + "',REF='" + MySqlHelper.EscapeString(frmReturPembelian2.txtRef.Text) + "',"
+                    sSQL = sSQL + "TGL='" + frmReturPembelian2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',RELASI='" + MySqlHelper.EscapeString(frmReturPembelian2.txtSupp.Text) + "',NRELASI='" + MySqlHelper.EscapeString(frmReturPembelian2.txtNamaSupp.Text) + "',GD='" + snGD + "',NGD='" + GetFieldValue("MGUDANG", "KODE='" + snGD + "'", "NAMA", "").ToString + "',"
+                    sSQL = sSQL + "GD2='',NGD2='',HARGA=0,KET='" + MySqlHelper.EscapeString(frmReturPembelian2.txtKet.Text) + "',KERUSAKAN='" + MySqlHelper.EscapeString(MemoEdit5.Text) + "' WHERE SN='" + MySqlHelper.EscapeString(txtSerial.Text) + "'"
                     If Not bExecuteSQL(sSQL, True, False) Then
                         bValidTransaction = False
                     End If
@@ -243,7 +249,9 @@ Partial Public Class frmNewSN
 
             CON.Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message, vbExclamation)
+        Finally
+            If oCon IsNot Nothing Then oCon.Close()
         End Try
     End Sub
 
