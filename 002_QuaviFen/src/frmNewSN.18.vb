@@ -48,7 +48,7 @@ Partial Public Class frmNewSN
                 ' This reads purchase invoices instead of STATUS_SN, limited to the supplier typed
                 ' on the purchase refund form.
                 Case sForm.TREFUNDBELIC
-                    sSQL = "SELECT C.SN,A.NO_FAKTUR,DATE_FORMAT(A.TGL,'%d/%m/%Y'),B.GD,B.HARGA,"
+                    sSQL = "SELECT C.SN,(SELECT NAMA FROM MBARANG WHERE KLP=B.KLP AND KODE=B.KODE) AS NAMA,A.NO_FAKTUR,DATE_FORMAT(A.TGL,'%d/%m/%Y'),B.GD,B.HARGA,"
                     sSQL += "(SELECT NAMA FROM MSUPPLIER WHERE KODE=A.SUPP) AS NRELASI FROM TBELIA A "
                     sSQL += "INNER JOIN TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR "
                     sSQL += "INNER JOIN TBELIC C ON B.RECNUM=C.RECNUM_BARANG " & _
@@ -68,7 +68,7 @@ Partial Public Class frmNewSN
                            "WHERE A.JFORM IN ('C','E','G','H','L') " & _
                            "AND A.KLP='" & EscapeSqlValue(snKLP) & "' AND A.KODE='" & EscapeSqlValue(snKode) & "'" & vbCrLf
                 Case sForm.TREFUNDJUALC
-                    sSQL = "SELECT C.SN,A.NO_FAKTUR,DATE_FORMAT(A.TGL,'%d/%m/%Y'),B.GD,B.HARGA,"
+                    sSQL = "SELECT C.SN,(SELECT NAMA FROM MBARANG WHERE KLP=B.KLP AND KODE=B.KODE) AS NAMA,A.NO_FAKTUR,DATE_FORMAT(A.TGL,'%d/%m/%Y'),B.GD,B.HARGA,"
                     sSQL += "(SELECT NAMA FROM MPELANGGAN WHERE KODE=A.PELANGGAN) AS NRELASI FROM TJUALA A "
                     sSQL += "INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR "
                     ' Only the customer on the sales refund form is filtered here, not the item.
