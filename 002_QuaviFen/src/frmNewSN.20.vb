@@ -168,7 +168,7 @@ Partial Public Class frmNewSN
 
                             '---Tambahan Jika Refund Belum ada History Refund Pembelian---
                             Dim dblHargaLama As Double = GetFieldValue("TREFUNDBELIB", "RECNUM='" & EscapeSqlValue(sRecnuMBARANG) & "'", "HARGA_LAMA-HARGA", "")
-                            Call InsertTHistoris_SN(txtSerial.Text, frmRefundPembelian.dtTgl.DateTime, txtNoFaktur.Text, frmRefundPembelian.txtRef.Text, frmRefundPembelian.txtNamaSupp.Text, dblHargaLama, sInPOS, False)
+                            Call InsertTHistoris_SN(cSN, frmRefundPembelian.dtTgl.DateTime, txtNoFaktur.Text, frmRefundPembelian.txtRef.Text, frmRefundPembelian.txtNamaSupp.Text, dblHargaLama, sInPOS, False)
 
 
                         Catch ex As Exception
