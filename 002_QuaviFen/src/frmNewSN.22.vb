@@ -15,7 +15,7 @@ Partial Public Class frmNewSN
 			Exit Sub
 		End If
 
-		Select Case cboTransaksiAutoloadRefund.SelectedIndex
+		Select Case cboTransaksiF9.SelectedIndex
 			Case 0
 				sSQL = "SELECT C.SN FROM TPERSEDIAANAWALA A INNER JOIN TPERSEDIAANAWALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TPERSEDIAANAWALC C ON B.RECNUM=C.RECNUM_BARANG " & _
 					   "WHERE B.KLP='" & snKLP & "' AND B.KODE='" & snKode & "' AND B.GD='" & snGD & "' "
@@ -181,6 +181,7 @@ Partial Public Class frmNewSN
 		If dsSN.Tables("SN").Rows.Count > 0 Then
 			PBDeleteALL.Position = 0
 			PBDeleteALL.Properties.Maximum = dsSN.Tables("SN").Rows.Count
+			Dim bSemuaTerhapus As Boolean = True
 			For i As Integer = 0 To dsSN.Tables("SN").Rows.Count - 1
 				PBDeleteALL.PerformStep()
 				PBDeleteALL.Update()
@@ -188,7 +189,7 @@ Partial Public Class frmNewSN
 				LabelControl15.Update()
 
 				txtSerial.Text = dsSN.Tables("SN").Rows(i)("SN").ToString
-				If Not DeleteSN_All() Then Continue For
+				If Not DeleteSN_All() Then bSemuaTerhapus = False : Continue For
 				If bStopDeleteAll = True Then
 					cmdDeleteAll.Enabled = True
 					cmdStop.Enabled = False
@@ -201,7 +202,7 @@ Partial Public Class frmNewSN
 			cmdStop.Enabled = False
 			MsgBox("Delete All Succes", MsgBoxStyle.Information)
 
-			If sn_Form = sForm.TJUALC Then
+			If sn_Form = sForm.TJUALC AndAlso bSemuaTerhapus Then
 				ExecuteSQL("UPDATE TJUALB SET QTY=0 WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoFaktur.Text) & "' AND TRACKING='1' " & IIf(bCtrl_F4, "", "AND KLP='" & snKLP & "' AND KODE='" & snKode & "'"))
 			End If
 		Else
@@ -300,6 +301,9 @@ Partial Public Class frmNewSN
 
 			Return bValid
 		Catch ex As Exception
+			MemoEdit1.Text += txtSerial.Text & " : " & ex.Message & vbCrLf
+			MemoEdit1.Update()
+			Return False
 		End Try
 	End Function
 
