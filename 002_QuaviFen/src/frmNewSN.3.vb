@@ -1,6 +1,7 @@
 Imports BELREVEX.CELLULAR
 Imports DevExpress.XtraEditors
 Imports MySql.Data.MySqlClient
+Imports System.Globalization
 
 Partial Public Class frmNewSN
     Inherits DevExpress.XtraEditors.XtraForm
@@ -130,6 +131,7 @@ Partial Public Class frmNewSN
             GridView1.MoveLast()
             GridView1.MoveNext()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -146,8 +148,8 @@ Partial Public Class frmNewSN
 
         sSQL = "UPDATE TPERSEDIAANAWALB" _
         & " SET QTY=" & jQTY & "" _
-        & ",NILAI_DISC=" & nilaiDISC & "" _
-        & ",TOTAL=" & total & "" _
+        & ",NILAI_DISC=" & nilaiDISC.ToString(CultureInfo.InvariantCulture) & "" _
+        & ",TOTAL=" & total.ToString(CultureInfo.InvariantCulture) & "" _
         & " WHERE NO_FAKTUR='" & sNoFaktur & "' AND RECNUM='" & sRecnuMBARANG & "'"
         ExecuteSQL(sSQL)
 
@@ -174,7 +176,7 @@ Partial Public Class frmNewSN
         Dim jPoin As Double = 0
         If bAdaPoin Then jPoin = CDbl(GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "POIN", "")) * jQTY
 
-        sSQL = "UPDATE TBELIB SET QTY=" & jQTY & ",NILAI_DISC=" & nilaiDisc & ",TOTAL=" & total & ",POIN='" & jPoin & "' WHERE NO_FAKTUR='" & sNoFaktur & "' AND RECNUM='" & sRecnuMBARANG & "'"
+        sSQL = "UPDATE TBELIB SET QTY=" & jQTY & ",NILAI_DISC=" & nilaiDisc.ToString(CultureInfo.InvariantCulture) & ",TOTAL=" & total.ToString(CultureInfo.InvariantCulture) & ",POIN='" & jPoin.ToString(CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & sNoFaktur & "' AND RECNUM='" & sRecnuMBARANG & "'"
         ExecuteSQL(sSQL)
 
         frmPembelian.HitungTotal()
