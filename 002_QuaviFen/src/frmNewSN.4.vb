@@ -46,7 +46,7 @@ Partial Public Class frmNewSN
                     Dim dPoin As Double = 0
                     If bAdaPoin = True Then dPoin = CDbl(CELLULAR.GetFieldValue("MBARANG", "KLP='" & dsData.Tables("TJUALB").Rows(i)("KLP").ToString & "' AND KODE='" & dsData.Tables("TJUALB").Rows(i)("KODE").ToString & "'", "POIN", "")) * dQTy
 
-                    CELLULAR.sSQL = "UPDATE TJUALB SET QTY=" & dQTy & ",NILAI_DISC=" & dNilaiDisc & ",TOTAL=" & dTotal & ",POIN='" & dPoin & "' WHERE RECNUM='" & dsData.Tables("TJUALB").Rows(i)("RECNUM").ToString & "'"
+                    CELLULAR.sSQL = "UPDATE TJUALB SET QTY=" & dQTy.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=" & dNilaiDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE RECNUM='" & dsData.Tables("TJUALB").Rows(i)("RECNUM").ToString & "'"
                     CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                     CELLULAR.ExecuteSQL("UPDATE MBARANG SET JUAL=" & dHarga & " WHERE KLP='" & dsData.Tables("TJUALB").Rows(i)("KLP").ToString & "' AND KODE='" & dsData.Tables("TJUALB").Rows(i)("KODE").ToString & "'")
 
