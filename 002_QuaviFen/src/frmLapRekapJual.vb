@@ -102,13 +102,13 @@ Partial Public Class frmLapRekapJual
         If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
             sSQL &= "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
         ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                    sSQL &= "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                End If
-            End If
         Else
             sSQL &= "AND (A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "') " & vbCrLf
+        End If
+        If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+            If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                sSQL &= "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+            End If
         End If
         If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
             sSQL &= "AND A.NO_FAKTUR='" & EscapeSqlText(txtFaktur_d.Text) & "' " & vbCrLf
@@ -125,7 +125,7 @@ Partial Public Class frmLapRekapJual
                 ' cek jika ada inisial barang sama
                 Dim StrInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim MyDataSet1 As New DataSet
-                MyDataSet1 = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(StrInisial) & "%'")
+                MyDataSet1 = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(StrInisial) & "%' AND '" & EscapeSqlText(StrInisial) & "'<>''")
                 If MyDataSet1.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL &= " AND B.KLP IN ( "
                     For i As Integer = 0 To MyDataSet1.Tables("MKLPBARANG").Rows.Count - 1
@@ -135,6 +135,8 @@ Partial Public Class frmLapRekapJual
                         End If
                     Next
                     sSQL &= ")" & vbCrLf
+                Else
+                    sSQL &= " AND B.KLP = '" & EscapeSqlText(txtKlpBarang.Text) & "' " & vbCrLf
                 End If
             End If
         End If
