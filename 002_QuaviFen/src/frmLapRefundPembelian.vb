@@ -43,7 +43,7 @@ Public Class frmLapRefundPembelian
             Else
                 Dim sLike As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & EscSQL(txtKlpBarang.Text) & "'", "INISIAL", "").ToString()
                 Dim dsTmp As New DataSet
-                dsTmp = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscSQL(sLike) & "%'")
+                dsTmp = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscSQL(sLike) & "%' AND '" & EscSQL(sLike) & "'<>''")
                 If dsTmp.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL &= " AND [KLP] IN ( "
                     For x As Integer = 0 To dsTmp.Tables("MKLPBARANG").Rows.Count - 1
@@ -51,6 +51,8 @@ Public Class frmLapRefundPembelian
                         If Not x = dsTmp.Tables("MKLPBARANG").Rows.Count - 1 Then sSQL &= ","
                     Next
                     sSQL &= ")"
+                Else
+                    sSQL &= " AND [KLP]='" & EscFilter(txtKlpBarang.Text) & "' "
                 End If
             End If
         End If
@@ -95,7 +97,14 @@ Public Class frmLapRefundPembelian
         ' Serial-number data is built before the preview opens, so the report reads rows that this
         ' same click has just produced. Moving this call after ShowReportRibbon would preview
         ' stale or missing serial data.
-        If cboSN.SelectedIndex = 1 Then CreateSN()
+        If cboSN.SelectedIndex = 1 Then
+            Try
+                CreateSN()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
+            End Try
+        End If
 
         ' bHideHPP True opens LRefundPembelian.repx; False opens LRefundPembelianTH.repx.
         ' Parameter names and values pair by position: RangeTgl gets the date span, NamaPerusahaan
@@ -108,8 +117,8 @@ Public Class frmLapRefundPembelian
     End Sub
 
     Private Sub CreateSN()
-        ' Any error here ends serial generation without a message, and the preview still opens
-        ' with whatever serial data exists.
+        ' An error here ends serial generation and is passed to SimpleButton1_Click, which shows
+        ' it and skips the preview.
         Try
 
             Dim sSQL As String = ""
@@ -135,7 +144,7 @@ Public Class frmLapRefundPembelian
                 Else
                     Dim sLike As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & EscSQL(txtKlpBarang.Text) & "'", "INISIAL", "").ToString()
                     Dim dsTmp As New DataSet
-                    dsTmp = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscSQL(sLike) & "%'")
+                    dsTmp = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscSQL(sLike) & "%' AND '" & EscSQL(sLike) & "'<>''")
                     If dsTmp.Tables("MKLPBARANG").Rows.Count > 0 Then
                         sSQL &= " AND KLP IN ( "
                         For x As Integer = 0 To dsTmp.Tables("MKLPBARANG").Rows.Count - 1
@@ -143,6 +152,8 @@ Public Class frmLapRefundPembelian
                             If Not x = dsTmp.Tables("MKLPBARANG").Rows.Count - 1 Then sSQL &= ","
                         Next
                         sSQL &= ")"
+                    Else
+                        sSQL &= " AND KLP='" & EscSQL(txtKlpBarang.Text) & "' "
                     End If
                 End If
             End If
@@ -185,6 +196,7 @@ Public Class frmLapRefundPembelian
             End If
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
