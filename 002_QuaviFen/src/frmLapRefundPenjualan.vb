@@ -50,8 +50,8 @@ Public Class frmLapRefundPenjualan
                 ' matches groups with initial "HPX".
                 Dim sInisial As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim dsKodeKlp As New DataSet
-                dsKodeKlp = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInisial & "%'")
-                ' When the prefix matches no group, no group condition is added at all.
+                dsKodeKlp = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInisial & "%' AND '" & SqlText(sInisial) & "'<>''")
+                ' A group with no INISIAL (an unknown code) matches that code alone.
                 If dsKodeKlp.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sCriteria &= " AND [KLP] IN ( "
                     ' Builds a comma-separated list and leaves out the comma after the last
@@ -63,6 +63,8 @@ Public Class frmLapRefundPenjualan
                         End If
                     Next
                     sCriteria &= ")"
+                Else
+                    sCriteria &= " AND [KLP]='" & CritText(txtKlpBarang.Text) & "' "
                 End If
             End If
         End If
@@ -140,7 +142,7 @@ Public Class frmLapRefundPenjualan
                 Else
                     Dim sInisial As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     Dim dsKodeKlp As New DataSet
-                    dsKodeKlp = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInisial & "%'")
+                    dsKodeKlp = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInisial & "%' AND '" & SqlText(sInisial) & "'<>''")
                     If dsKodeKlp.Tables("MKLPBARANG").Rows.Count > 0 Then
                         sCriteria &= " AND KLP IN ( "
                         For i As Integer = 0 To dsKodeKlp.Tables("MKLPBARANG").Rows.Count - 1
@@ -150,6 +152,8 @@ Public Class frmLapRefundPenjualan
                             End If
                         Next
                         sCriteria &= ")"
+                    Else
+                        sCriteria &= " AND KLP='" & SqlText(txtKlpBarang.Text) & "' "
                     End If
                 End If
             End If
