@@ -153,15 +153,15 @@ Partial Public Class frmLapRekapAwal
         Dim aValuesParams() As String
 
         ' A product code filters on both group and code. A group alone widens to every group whose
-        ' INISIAL starts with that group's INISIAL, so INISIAL "A" also takes "A1" and "AB". If no
-        ' group matches, no group filter is added.
+        ' INISIAL starts with that group's INISIAL, so INISIAL "A" also takes "A1" and "AB". A group
+        ' with no INISIAL (an unknown code) matches that code alone.
         If txtKodeBarang.Text <> "" Then
             sSQL = sSQL & " AND B.KLP = '" & SqlText(txtKlpBarang.Text) & "' AND B.KODE = '" & SqlText(txtKodeBarang.Text) & "' " & vbCrLf
         Else
             If txtKlpBarang.Text <> "" Then
                 Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString()
                 Dim oRs3 As New DataSet
-                oRs3 = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sInisial) & "%'")
+                oRs3 = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sInisial) & "%' AND '" & SqlText(sInisial) & "'<>''")
                 If oRs3.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL = sSQL & " AND B.KLP IN ( "
                     For X As Integer = 0 To oRs3.Tables("MKLPBARANG").Rows.Count - 1
@@ -172,6 +172,8 @@ Partial Public Class frmLapRekapAwal
                         End If
                     Next
                     sSQL = sSQL & ")" & vbCrLf
+                Else
+                    sSQL = sSQL & " AND B.KLP = '" & SqlText(txtKlpBarang.Text) & "' " & vbCrLf
                 End If
             End If
         End If
