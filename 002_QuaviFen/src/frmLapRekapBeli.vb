@@ -159,11 +159,11 @@ Partial Public Class frmLapRekapBeli
             sSQL = sSQL & " AND B.KLP = '" & SqlText(txtKlpBarang.Text) & "' AND B.KODE = '" & SqlText(txtKodeBarang.Text) & "' " & vbCrLf
         Else
             ' With only a group chosen, every group whose INISIAL starts with that group's INISIAL
-            ' is included. If the lookup returns no rows, no group filter is added.
+            ' is included. A group with no INISIAL (an unknown code) matches that code alone.
             If txtKlpBarang.Text <> "" Then
                 Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim rsTmp As New DataSet
-                rsTmp = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInisial & "%'")
+                rsTmp = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInisial & "%' AND '" & SqlText(sInisial) & "'<>''")
                 If rsTmp.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL = sSQL & " AND B.KLP IN ( "
                     ' Codes are joined with commas, with none after the last one.
@@ -172,6 +172,8 @@ Partial Public Class frmLapRekapBeli
                         If i <> rsTmp.Tables("MKLPBARANG").Rows.Count - 1 Then sSQL = sSQL & ","
                     Next
                     sSQL = sSQL & ")" & vbCrLf
+                Else
+                    sSQL = sSQL & " AND B.KLP = '" & SqlText(txtKlpBarang.Text) & "' " & vbCrLf
                 End If
             End If
         End If
