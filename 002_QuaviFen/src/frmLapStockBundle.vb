@@ -105,9 +105,8 @@ Public Class frmLapStockBundle
                 ' group's INISIAL, e.g. "AB" also matches "ABX".
                 Dim sStr1 As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim DS As New DataSet
-                DS = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sStr1) & "%'")
-                ' When no group matches, no KLP filter is added and bundles of every group are
-                ' listed.
+                DS = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sStr1) & "%' AND '" & SqlText(sStr1) & "'<>''")
+                ' A group with no INISIAL (an unknown code) matches that code alone.
                 If DS.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL += " AND B.KLP IN ( "
                     For i = 0 To DS.Tables("MKLPBARANG").Rows.Count - 1
@@ -118,6 +117,8 @@ Public Class frmLapStockBundle
                         End If
                     Next
                     sSQL += ")"
+                Else
+                    sSQL += " AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' "
                 End If
             End If
         End If
