@@ -35,7 +35,7 @@ Partial Public Class frmLapRekapJualSupplier
         ElseIf CheckEdit4.Checked = True Then
             sSort1 = "A.REF"
         ElseIf CheckEdit5.Checked = True Then
-            sSort1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit6.Checked = True Then
             sSort1 = "B.NAMA"
         ElseIf CheckEdit7.Checked = True Then
@@ -56,7 +56,7 @@ Partial Public Class frmLapRekapJualSupplier
         ElseIf CheckEdit13.Checked = True Then
             sSort2 = "A.REF"
         ElseIf CheckEdit14.Checked = True Then
-            sSort2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit15.Checked = True Then
             sSort2 = "B.NAMA"
         ElseIf CheckEdit16.Checked = True Then
@@ -77,7 +77,7 @@ Partial Public Class frmLapRekapJualSupplier
         ElseIf CheckEdit22.Checked = True Then
             sSort3 = "A.REF"
         ElseIf CheckEdit23.Checked = True Then
-            sSort3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit24.Checked = True Then
             sSort3 = "B.NAMA"
         ElseIf CheckEdit25.Checked = True Then
@@ -98,7 +98,7 @@ Partial Public Class frmLapRekapJualSupplier
         ElseIf CheckEdit31.Checked = True Then
             sSort4 = "A.REF"
         ElseIf CheckEdit32.Checked = True Then
-            sSort4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit33.Checked = True Then
             sSort4 = "B.NAMA"
         ElseIf CheckEdit34.Checked = True Then
@@ -127,18 +127,18 @@ Partial Public Class frmLapRekapJualSupplier
 
         ' With only the first box filled, the customer must match exactly. With both boxes filled,
         ' it is a range. With only the second filled, the range starts at ''. The per-user
-        ' customer list applies only when both boxes are empty, AD13 is "1" and the user is not
-        ' ADMINISTRATOR, checked case-insensitively.
+        ' customer list applies whenever AD13 is "1" and the user is not ADMINISTRATOR, checked
+        ' case-insensitively.
         If txtPelanggan_d.Text <> ("") And txtPelanggan_s.Text = ("") Then
             sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
         ElseIf txtPelanggan_d.Text = ("") And txtPelanggan_s.Text = ("") Then
-            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = ("1") Then
-                If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                    sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                End If
-            End If
         Else
             sSQL = sSQL & "AND (A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "') " & vbCrLf
+        End If
+        If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = ("1") Then
+            If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+            End If
         End If
 
         ' The invoice filter follows the same from/to rule as the customer filter, without the
@@ -159,10 +159,11 @@ Partial Public Class frmLapRekapJualSupplier
         Else
             If txtKlpBarang.Text <> ("") Then
                 ' A group alone widens to every group whose INISIAL starts with its INISIAL. For
-                ' example, "A1" also takes "A12". If nothing matches, no group filter is added.
+                ' example, "A1" also takes "A12". A group with no INISIAL (an unknown code) matches
+                ' that code alone.
                 Dim sKls As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 Dim ds As New DataSet
-                ds = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(sKls) & "%'")
+                ds = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(sKls) & "%' AND '" & EscapeSqlText(sKls) & "'<>''")
                 If ds.Tables("MKLPBARANG").Rows.Count > 0 Then
                     sSQL = sSQL & " AND B.KLP IN ( "
                     For i = 0 To ds.Tables("MKLPBARANG").Rows.Count - 1
@@ -172,6 +173,8 @@ Partial Public Class frmLapRekapJualSupplier
                         End If
                     Next
                     sSQL = sSQL & ")" & vbCrLf
+                Else
+                    sSQL = sSQL & " AND B.KLP = '" & EscapeSqlText(txtKlpBarang.Text) & "' " & vbCrLf
                 End If
             End If
         End If
