@@ -24,7 +24,7 @@ Partial Public Class frmLapRekapJual
         ElseIf CheckEdit4.Checked = True Then
             sSort1 = "A.REF"
         ElseIf CheckEdit5.Checked = True Then
-            sSort1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit6.Checked = True Then
             sSort1 = "B.NAMA"
         ElseIf CheckEdit7.Checked = True Then
@@ -43,7 +43,7 @@ Partial Public Class frmLapRekapJual
         ElseIf CheckEdit13.Checked = True Then
             sSort2 = "A.REF"
         ElseIf CheckEdit14.Checked = True Then
-            sSort2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit15.Checked = True Then
             sSort2 = "B.NAMA"
         ElseIf CheckEdit16.Checked = True Then
@@ -62,7 +62,7 @@ Partial Public Class frmLapRekapJual
         ElseIf CheckEdit22.Checked = True Then
             sSort3 = "A.REF"
         ElseIf CheckEdit23.Checked = True Then
-            sSort3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit24.Checked = True Then
             sSort3 = "B.NAMA"
         ElseIf CheckEdit25.Checked = True Then
@@ -81,7 +81,7 @@ Partial Public Class frmLapRekapJual
         ElseIf CheckEdit31.Checked = True Then
             sSort4 = "A.REF"
         ElseIf CheckEdit32.Checked = True Then
-            sSort4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit33.Checked = True Then
             sSort4 = "B.NAMA"
         ElseIf CheckEdit34.Checked = True Then
