@@ -35,7 +35,7 @@ Public Class frmLapRekapPotongNota2Supp
         ElseIf CheckEdit7.Checked = True Then
             sSortSN2 = "A.REF"
         ElseIf CheckEdit8.Checked = True Then
-            sSortSN2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSortSN2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit9.Checked = True Then
             sSortSN2 = "B.NAMA"
         End If
@@ -47,7 +47,7 @@ Public Class frmLapRekapPotongNota2Supp
         ElseIf CheckEdit12.Checked = True Then
             sSortSN3 = "A.REF"
         ElseIf CheckEdit13.Checked = True Then
-            sSortSN3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSortSN3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit14.Checked = True Then
             sSortSN3 = "B.NAMA"
         End If
