@@ -86,9 +86,9 @@ Partial Public Class frmLapRekapJualKanvaser
                                 "LEFT JOIN TJUALC C ON B.NO_FAKTUR=C.NO_FAKTUR AND B.KLP=C.KLP AND B.KODE=C.KODE " & vbCrLf & _
                                 "WHERE A.JFORM=2 " & vbCrLf
 
-        ' With both customer fields empty, the range runs from '' to 'ZZZ', so only customer codes
-        ' that sort at or below 'ZZZ' are included.
-        If txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
+        ' With the second customer field empty, the range runs from the first (or '') to 'ZZZ', so
+        ' only customer codes that sort at or below 'ZZZ' are included.
+        If txtPelanggan_s.Text = "" Then
             sSQL = sSQL & "AND (A.PELANGGAN >= '" & SqlText(txtPelanggan_d.Text) & "' AND A.PELANGGAN <= 'ZZZ') " & vbCrLf
         Else
             sSQL = sSQL & "AND (A.PELANGGAN >= '" & SqlText(txtPelanggan_d.Text) & "' AND A.PELANGGAN <= '" & SqlText(txtPelanggan_s.Text) & "') " & vbCrLf
@@ -111,10 +111,11 @@ Partial Public Class frmLapRekapJualKanvaser
             sSQL = sSQL & " AND B.KLP = '" & SqlText(txtKlpBarang.Text) & "' AND B.KODE = '" & SqlText(txtKodeBarang.Text) & "' "
         Else
             ' The group filter matches every group whose INISIAL starts with the chosen group's
-            ' INISIAL, so groups sharing that prefix are included too.
+            ' INISIAL, so groups sharing that prefix are included too. A group with no INISIAL (an
+            ' unknown code) matches that code alone.
             If txtKlpBarang.Text <> "" Then
                 Dim sInisialKlp As String = BELREVEX.CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sInisialKlp) & "%')" & vbCrLf
+                sSQL = sSQL & IIf(sInisialKlp = "", "AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' ", "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sInisialKlp) & "%')") & vbCrLf
             End If
         End If
 
