@@ -682,4 +682,14 @@ Public Class ReportsTradeTests
             CELLULAR.ExecuteSQL("DELETE FROM MLOGIN_GD WHERE UID='ADMIN' AND GD='R2'")
         End Try
     End Sub
+
+    <Test>
+    Public Sub CanvasserSalesRecapKeepsALowerPartNumberAndTheChosenSalesman()
+        Dim f = Reports.Open(Of frmLapRekapJualKanvaser)("BarButtonItem16")
+        App.TypeInto(f.txtPN_d, "CSA10")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "Grand Total"), [Does].Contain("75,000"), "a lower part number alone")
+        Dim g = Reports.Open(Of frmLapRekapJualKanvaser)("BarButtonItem16")
+        App.TypeInto(g.txtSalesman, "RS2")
+        Assert.That(Reports.Preview(g.SimpleButton1), [Does].Not.Contain("75,000"), "RJ-K01 is RSL's")
+    End Sub
 End Class
