@@ -692,4 +692,13 @@ Public Class ReportsTradeTests
         App.TypeInto(g.txtSalesman, "RS2")
         Assert.That(Reports.Preview(g.SimpleButton1), [Does].Not.Contain("75,000"), "RJ-K01 is RSL's")
     End Sub
+
+    <Test>
+    Public Sub PurchaseRefundSerialsFollowALowerPartNumber()
+        CELLULAR.ExecuteSQL("UPDATE TREFUNDBELIB SET SN='' WHERE NO_NOTA='RFB-001'")
+        Dim f = Reports.Open(Of frmLapRefundPembelian)("BarButtonItem22")
+        f.cboSN.SelectedIndex = 1
+        App.TypeInto(f.txtPN_d, "SMA10")
+        Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("359000000000003"))
+    End Sub
 End Class
