@@ -701,4 +701,16 @@ Public Class ReportsTradeTests
         App.TypeInto(f.txtPN_d, "SMA10")
         Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("359000000000003"))
     End Sub
+
+    <Test>
+    Public Sub CustomerRightsLimitTheSalesRecapForATypedCustomer()
+        CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET AD13='1'")
+        Try
+            Dim f = Reports.Open(Of frmLapRekapJual)("BarButtonItem13")
+            App.TypeInto(f.txtPelanggan_d, "RP1")
+            Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "Grand Total"), [Does].Not.Contain("2,125,000"), "RP1 is not ADMIN's in MLOGIN_CUST")
+        Finally
+            CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET AD13='0'")
+        End Try
+    End Sub
 End Class
