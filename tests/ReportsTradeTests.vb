@@ -713,4 +713,11 @@ Public Class ReportsTradeTests
             CELLULAR.ExecuteSQL("UPDATE MSYSTEM SET AD13='0'")
         End Try
     End Sub
+
+    <Test>
+    Public Sub AnUnknownItemGroupMatchesNoSale()
+        Dim f = Reports.Open(Of frmLapRekapJual)("BarButtonItem13")
+        App.TypeInto(f.txtKlpBarang, "RXX")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "Grand Total"), [Does].Not.Contain("2,125,000"))
+    End Sub
 End Class
