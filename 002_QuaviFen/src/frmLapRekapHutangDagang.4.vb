@@ -211,7 +211,7 @@ Partial Public Class frmLapRekapHutangDagang
             ' Refund notes are summed per note from their lines; this part filters by date only.
             sSQL = sSQL & "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.SUPP,SUM(F2.TOTAL) AS NETTO FROM TREFUNDBELIA F1 INNER JOIN TREFUNDBELIB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.SUPP" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO FROM TTERIMARETUR2A " & sWhere & " AND NETTO<0 " & vbCrLf
+            sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,SUPP,NETTO*-1 AS NETTO FROM TTERIMARETUR2A " & sWhere & " AND NETTO<0 " & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
             sSQL = sSQL & "SELECT NO_FAKTUR,TGL,TGL AS JTGL,REF,SUPP,NETTO FROM TTERIMAUANGA " & sWhere & vbCrLf
 
