@@ -52,9 +52,9 @@ Partial Public Class frmLapRekapHutangDagang
             ElseIf CheckEdit9.Checked Then
                 sSort2 = "T4.REF"
             ElseIf CheckEdit10.Checked Then
-                sSort2 = "date_format(T4.TGL,'%d/%m/%Y')"
+                sSort2 = "date_format(T4.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit11.Checked Then
-                sSort2 = "date_format(T4.JTGL,'%d/%m/%Y')"
+                sSort2 = "date_format(T4.JTGL,'%Y/%m/%d')"
             End If
 
             'SORT 3
@@ -68,9 +68,9 @@ Partial Public Class frmLapRekapHutangDagang
             ElseIf CheckEdit15.Checked Then
                 sSort3 = "T4.REF"
             ElseIf CheckEdit16.Checked Then
-                sSort3 = "date_format(T4.TGL,'%d/%m/%Y')"
+                sSort3 = "date_format(T4.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit17.Checked Then
-                sSort3 = "date_format(T4.JTGL,'%d/%m/%Y')"
+                sSort3 = "date_format(T4.JTGL,'%Y/%m/%d')"
             End If
 
             ' Criterion 0 filters on transaction date and 1 on due date. Any other index leaves
