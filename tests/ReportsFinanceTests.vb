@@ -471,4 +471,30 @@ Public Class ReportsFinanceTests
         Dim f = Reports.Open(Of frmLapTRLabaRugi)("BarButtonItem203")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RJ-001"), [Does].Contain("2,050,000").And.Contain("540,000"))
     End Sub
+
+    <Test>
+    Public Sub AgeingReportCountsAnInvoicePaidInPartsOnce()
+        CELLULAR.ExecuteSQL("INSERT INTO TPEMBAYARANB (RECNUM,VOUCHER,NO_FAKTUR,SUPP,TGL,TIPE_BAYAR,BAYAR,TOTAL,SALDO) VALUES (9051,'RPB-001','RB-001','RS1','2019-03-20','RK',100000,3100000,2100000),(9052,'RPB-001','RHA-001','RS1','2019-03-20','RK',100000,500000,500000),(9053,'RPB-001','RHA-001','RS1','2019-03-20','RK',50000,500000,400000)")
+        Try
+            Dim h = Reports.Open(Of frmLapUmurHutang)("BarButtonItem27")
+            h.dtTgl.DateTime = New Date(2019, 5, 15)
+            h.chkNoFaktur.Checked = True
+            Dim s = Reports.Preview(h.SimpleButton1)
+            Assert.That(Reports.LineOf(s, "RB-001"), [Does].Contain("2,000,000"), "3,100,000 less 1,000,000 and 100,000")
+            Assert.That(Reports.LineOf(s, "RHA-001"), [Does].Contain("350,000"), "500,000 less 100,000 and 50,000")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TPEMBAYARANB WHERE RECNUM IN (9051,9052,9053)")
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub PayablesRecapTakesANegativeServiceReturnAsADebitNote()
+        CELLULAR.ExecuteSQL("INSERT INTO TTERIMARETUR2A (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,REF,NETTO,USER_NAME) VALUES ('RST-001','00','2019-03-12','2019-03-12','RS1','ST-9',-70000,'ADMIN')")
+        Try
+            Dim h = Reports.Open(Of frmLapRekapHutangDagang)("BarButtonItem25")
+            Assert.That(Reports.LineOf(Reports.Preview(h.SimpleButton1), "RS1"), [Does].Contain("1,080,000").And.Contain("2,820,000"), "paid 1,000,000, returned 10,000 and 70,000")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TTERIMARETUR2A WHERE NO_FAKTUR='RST-001'")
+        End Try
+    End Sub
 End Class
