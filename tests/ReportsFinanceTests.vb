@@ -497,4 +497,17 @@ Public Class ReportsFinanceTests
             CELLULAR.ExecuteSQL("DELETE FROM TTERIMARETUR2A WHERE NO_FAKTUR='RST-001'")
         End Try
     End Sub
+
+    <Test>
+    Public Sub PayablesRecapCountsARefundOfTheStartDayOnce()
+        CELLULAR.ExecuteSQL("INSERT INTO TREFUNDBELIA (NO_NOTA,CABANG,TGL,SUPP,REF,USER_NAME) VALUES ('RFB-002','00','2019-03-01','RS1','RF-2','ADMIN')")
+        CELLULAR.ExecuteSQL("INSERT INTO TREFUNDBELIB (RECNUM,NO_NOTA,FAKTUR,KLP,KODE,GD,QTY,HARGA_LAMA,HARGA,TOTAL) VALUES (9052,'RFB-002','RB-001','RAC','R0001','R1',1,10000,5000,50000)")
+        Try
+            Dim h = Reports.Open(Of frmLapRekapHutangDagang)("BarButtonItem25")
+            Assert.That(Reports.LineOf(Reports.Preview(h.SimpleButton1), "RS1"), [Does].EndWith(" 2,840,000"), "2,890,000 less the refund of 50,000")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TREFUNDBELIB WHERE NO_NOTA='RFB-002'")
+            CELLULAR.ExecuteSQL("DELETE FROM TREFUNDBELIA WHERE NO_NOTA='RFB-002'")
+        End Try
+    End Sub
 End Class
