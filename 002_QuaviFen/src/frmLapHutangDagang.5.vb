@@ -36,9 +36,9 @@ Partial Public Class frmLapHutangDagang
                 Case 3
                     sOrder = "T1.REF"
                 Case 4
-                    sOrder = "date_format(T1.TGL,'%d/%m/%Y')"
+                    sOrder = "date_format(T1.TGL,'%Y/%m/%d')"
                 Case 5
-                    sOrder = "date_format(T1.JTGL,'%d/%m/%Y')"
+                    sOrder = "date_format(T1.JTGL,'%Y/%m/%d')"
             End Select
             frmProgress2.Show()
             frmProgress2.lblInfo.Text = "[SALDO AWAL PEMBAYARAN] : Create Temporary Table" : frmProgress2.lblInfo.Update()
