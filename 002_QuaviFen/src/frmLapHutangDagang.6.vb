@@ -40,11 +40,10 @@ Partial Public Class frmLapHutangDagang
                 Case 3
                     strGroup = "T1.REF"
                 Case 4
-                    ' These groups are text in day/month/year order, so they sort by day first:
-                    ' '02/01' comes before '15/12'.
-                    strGroup = "date_format(T1.TGL,'%d/%m/%Y')"
+                    ' Year first, so the groups sort in date order.
+                    strGroup = "date_format(T1.TGL,'%Y/%m/%d')"
                 Case 5
-                    strGroup = "date_format(T1.JTGL,'%d/%m/%Y')"
+                    strGroup = "date_format(T1.JTGL,'%Y/%m/%d')"
             End Select
 
             frmProgress2.Show()
