@@ -23,8 +23,8 @@ Partial Public Class frmLapRekapPiutangDagang
             End If
             If txtSalesman.Text <> "" Then
                 ' The salesman filter is not applied in the logistics menu, because logistics rows
-                ' have an empty salesman.
-                If bMenuLogistik = False Then sWhere &= "AND SALESMAN='" & MySqlHelper.EscapeString(txtSalesman.Text) & "' " & vbCrLf
+                ' have an empty salesman, nor when the salesman is excluded below.
+                If bMenuLogistik = False And chkKecuali.Checked = False Then sWhere &= "AND SALESMAN='" & MySqlHelper.EscapeString(txtSalesman.Text) & "' " & vbCrLf
             End If
             If txtRef.Text = "" Then
                 sWhere &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND 'ZZZ'" & vbCrLf
@@ -183,9 +183,10 @@ Partial Public Class frmLapRekapPiutangDagang
             ' table.
             sSQL = "INSERT INTO LPIUTANGDAGANG(UID,GROUP1,GROUP2,GROUP3,BUKTI,REF,TGL,JTGL,RELASI,NAMA,AWAL,DEBET,KREDIT,AKHIR,SORT1,SORT2,SORT3,DISC)" & vbCrLf
             ' For invoices whose number starts with "PP-", the payment total goes to DEBET and
-            ' adds to NETTO. For all others it goes to KREDIT and is subtracted. Example: NETTO
-            ' 1000, BAYAR 300, DISC 50, BIAYA 10 gives KREDIT 260 and AKHIR 1000-300-50+10 = 660.
-            sSQL &= "SELECT '" & MySqlHelper.EscapeString(sUserName) & "' AS UID," & SGroup1 & " AS GROUP1," & SGroup2 & " AS GROUP2," & SGroup3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS DEBET,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS KREDIT,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA) ELSE (T1.BAYAR-T1.DISC+T1.BIAYA+T1.NETTO) END AS AKHIR," & s1 & " AS SORT1," & s2 & " AS SORT2," & s3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
+            ' adds to NETTO. All others put their payments in KREDIT, as NewTempTable does, and
+            ' subtract them and the discounts in DISC. Example: NETTO 1000, BAYAR 300, DISC 50,
+            ' BIAYA 10 gives KREDIT 300 and AKHIR 1000-300-50+10 = 660.
+            sSQL &= "SELECT '" & MySqlHelper.EscapeString(sUserName) & "' AS UID," & SGroup1 & " AS GROUP1," & SGroup2 & " AS GROUP2," & SGroup3 & " AS GROUP3,T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO AS AWAL,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)='PP-' THEN T1.BAYAR-T1.DISC+T1.BIAYA ELSE 0 END AS DEBET,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN T1.BAYAR ELSE 0 END AS KREDIT,CASE WHEN SUBSTRING(T1.NO_FAKTUR,1,3)<>'PP-' THEN (T1.NETTO-T1.BAYAR-T1.DISC+T1.BIAYA) ELSE (T1.BAYAR-T1.DISC+T1.BIAYA+T1.NETTO) END AS AKHIR," & s1 & " AS SORT1," & s2 & " AS SORT2," & s3 & " AS SORT3,T1.DISC FROM(" & vbCrLf
             sSQL &= "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NRELASI,A.SALESMAN,A.NSALESMAN,A.NETTO,B.FAKTUR_POT_NOTA,IFNULL(SUM(B.BAYAR),0) AS BAYAR,IFNULL(SUM(B.DISC),0) AS DISC,IFNULL(SUM(B.BIAYA),0) AS BIAYA " & vbCrLf
             sSQL &= "FROM " & sTemp & "A A" & vbCrLf
             sSQL &= "LEFT JOIN " & sTemp & "B B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
@@ -241,9 +242,9 @@ Partial Public Class frmLapRekapPiutangDagang
                 'Refund Piutang
                 sSQL &= "UNION ALL" & vbCrLf
 
-                ' Refund notes use a cutoff one year before the start date. They take no REF or
-                ' salesman filter, and their line totals are summed per note.
-                sSQL &= "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,'' AS SALESMAN,SUM(F2.TOTAL) AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" & dtTgl_d.DateTime.AddYears(-1).ToString("yyyy/MM/dd") & "' "
+                ' Refund notes use the start date as cutoff, as the other sources do. They take no
+                ' REF or salesman filter, and their line totals are summed per note.
+                sSQL &= "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,'' AS SALESMAN,SUM(F2.TOTAL) AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' "
                 If txtSupp_s.Text = "" Then
                     sSQL &= "AND F1.PELANGGAN BETWEEN '" & MySqlHelper.EscapeString(txtSupp_d.Text) & "' AND 'ZZZ' "
                 Else
@@ -271,7 +272,7 @@ Partial Public Class frmLapRekapPiutangDagang
                 Else
                     sSQL &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "'" & vbCrLf
                 End If
-                sSQL &= ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE INNER JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
+                sSQL &= ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE LEFT JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
                 ExecuteSQL(sSQL)
 
                 frmProgress2.lblInfo.Text = "[SALDO AWAL NOTA KREDIT] : Insert Temporary Table B"
@@ -326,6 +327,8 @@ Partial Public Class frmLapRekapPiutangDagang
             sSQL = "DROP TABLE " & sTemp & "B"
             ExecuteSQL(sSQL)
         Catch ex As Exception
+            frmProgress2.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If sTemp <> "" Then
                 ExecuteSQL("DROP TABLE IF EXISTS " & sTemp & "A")
