@@ -21,8 +21,9 @@ Partial Public Class frmLapRekapPiutangDagang
             End If
             If txtSalesman.Text <> "" Then
                 ' The salesman test stays out of the shared filter when logistics rows are
-                ' included, because those rows have an empty salesman and would never match.
-                If bMenuLogistik = False Then
+                ' included, because those rows have an empty salesman and would never match, and
+                ' when the salesman is excluded, which the outer filters do.
+                If bMenuLogistik = False And chkKecuali.Checked = False Then
                     sFilter &= "AND SALESMAN='" & MySqlHelper.EscapeString(txtSalesman.Text) & "'" & vbCrLf
                 End If
             End If
@@ -274,10 +275,9 @@ Partial Public Class frmLapRekapPiutangDagang
                 Else
                     sSQL &= "AND REF BETWEEN '" & MySqlHelper.EscapeString(txtRef.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtRef_s.Text = "", "ZZZ", txtRef_s.Text)) & "'" & vbCrLf
                 End If
-                ' Both joins here are inner joins, unlike the invoice section. A row is kept only
-                ' if its customer code and its salesman code, including the empty salesman given
-                ' to refunds and TGANTIUANGA rows, exist in the master tables.
-                sSQL &= ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE INNER JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
+                ' As in the invoice section, the salesman join is LEFT, so refunds and TGANTIUANGA
+                ' rows, which carry an empty salesman, are kept.
+                sSQL &= ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE LEFT JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
                 ExecuteSQL(sSQL)
 
                 frmProgress2.lblInfo.Text = "[SALDO AWAL NOTA KREDIT] : Insert Temporary Table B"
@@ -334,6 +334,8 @@ Partial Public Class frmLapRekapPiutangDagang
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
+            frmProgress2.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If sTemp <> "" Then
                 ExecuteSQL("DROP TABLE IF EXISTS " & sTemp & "A")
