@@ -162,9 +162,9 @@ Partial Public Class frmLapPiutangDagang
                 sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.PELANGGAN AS RELASI,B.NAMA AS NRELASI,A.SALESMAN,C.NAMA AS NSALESMAN,A.NETTO FROM("
                 sSQL += "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,SALESMAN,NETTO FROM TRETURJUALA " & sqlFilterFaktur & vbCrLf
                 sSQL += "UNION ALL" & vbCrLf
-                ' Refunds carry no salesman and use TGL as due date. Their cutoff is one year
-                ' before the start date. The GROUP BY sums the refund lines into one row per note.
-                sSQL += "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,'' AS SALESMAN,SUM(F2.TOTAL) AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" & dtTgl_d.DateTime.AddYears(-1).ToString("yyyy/MM/dd") & "' "
+                ' Refunds carry no salesman and use TGL as due date. Their cutoff is the start date,
+                ' as for the other sources. The GROUP BY sums the refund lines into one row per note.
+                sSQL += "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,'' AS SALESMAN,SUM(F2.TOTAL) AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' "
                 If txtSupp_s.Text = "" Then
                     sSQL += "AND F1.PELANGGAN BETWEEN '" & EscapeSqlText(txtSupp_d.Text) & "' AND '" & "ZZZ" & "' "
                 Else
