@@ -510,4 +510,20 @@ Public Class ReportsFinanceTests
             CELLULAR.ExecuteSQL("DELETE FROM TREFUNDBELIA WHERE NO_NOTA='RFB-002'")
         End Try
     End Sub
+
+    <Test>
+    Public Sub ReceivablesRecapExceptingASalesmanKeepsTheOthers()
+        Dim bOld As Boolean = ModulGlobal.bMenuLogistik
+        ModulGlobal.bMenuLogistik = False ' a shop without the logistics menu filters on the salesman
+        Try
+            Dim r = Reports.Open(Of frmLapRekapPiutangDagang)("BarButtonItem33")
+            App.TypeInto(r.txtSalesman, "RS2")
+            r.chkKecuali.Checked = True
+            App.TypeInto(r.txtFaktur_d, "RJ-001")
+            App.TypeInto(r.txtFaktur_s, "RJ-001")
+            Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "RP1"), [Does].Contain("2,050,000").And.EndWith("1,550,000"), "RJ-001 is RSL's")
+        Finally
+            ModulGlobal.bMenuLogistik = bOld
+        End Try
+    End Sub
 End Class
