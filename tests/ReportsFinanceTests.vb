@@ -526,4 +526,22 @@ Public Class ReportsFinanceTests
             ModulGlobal.bMenuLogistik = bOld
         End Try
     End Sub
+
+    <Test>
+    Public Sub ReceivablesRecapOpensWithTheRefundsBeforeItsStart()
+        CELLULAR.ExecuteSQL("INSERT INTO TREFUNDJUALA (NO_NOTA,CABANG,TGL,PELANGGAN,NO_FAKTUR,REF,KET,USER_NAME,ICETAK) VALUES ('RFJ-009','00','2019-03-20','RP1','RJ-001','RF-9','','ADMIN',0)")
+        CELLULAR.ExecuteSQL("INSERT INTO TREFUNDJUALB (RECNUM,NO_NOTA,FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA_LAMA,HARGA,TOTAL,TRACKING,INPOS) VALUES (9009,'RFJ-009','RJ-001','RHP','R0001','SAMSUNG A10','R1',1,'UNIT',2000000,1960000,40000,1,'20190320000001')")
+        Try
+            Dim r = Reports.Open(Of frmLapRekapPiutangDagang)("BarButtonItem33")
+            r.dtTgl_d.DateTime = New Date(2019, 4, 1)
+            r.dtTgl_s.DateTime = New Date(2019, 4, 30)
+            r.cboBatasan.SelectedIndex = 1
+            App.TypeInto(r.txtFaktur_d, "RFJ-009")
+            App.TypeInto(r.txtFaktur_s, "RFJ-009")
+            Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "RP1"), [Does].EndWith("-40,000"), "refunded on 20 March and not yet settled")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TREFUNDJUALB WHERE NO_NOTA='RFJ-009'")
+            CELLULAR.ExecuteSQL("DELETE FROM TREFUNDJUALA WHERE NO_NOTA='RFJ-009'")
+        End Try
+    End Sub
 End Class
