@@ -544,4 +544,19 @@ Public Class ReportsFinanceTests
             CELLULAR.ExecuteSQL("DELETE FROM TREFUNDJUALA WHERE NO_NOTA='RFJ-009'")
         End Try
     End Sub
+
+    <Test>
+    Public Sub AgeingReportTakesAllTheReceiptsOfAnInvoice()
+        CELLULAR.ExecuteSQL("INSERT INTO TPENERIMAANA (VOUCHER,CABANG,TGL,TIPE_BAYAR,REF,KET,USER_NAME,ICETAK) VALUES ('RPN-009','00','2019-03-26','RB','TR-9','','ADMIN',0)")
+        CELLULAR.ExecuteSQL("INSERT INTO TPENERIMAANB (RECNUM,VOUCHER,NO_FAKTUR,PELANGGAN,NAMA,TGL,TGL_INPUT,TIPE_BAYAR,BAYAR,TOTAL,SALDO,DISC,BIAYA,KET) VALUES (9009,'RPN-009','RJ-001','RP1','TOKO REPORT JAYA','2019-03-26','2019-03-26','RB',300000,1550000,1550000,0,0,'')")
+        Try
+            Dim p = Reports.Open(Of frmLapUmurPiutang)("BarButtonItem35")
+            p.dtTgl.DateTime = New Date(2019, 5, 15)
+            p.chkNoFaktur.Checked = True
+            Assert.That(Reports.LineOf(Reports.Preview(p.SimpleButton1), "RJ-001"), [Does].Contain("1,250,000"), "2,050,000 less 500,000 and 300,000")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TPENERIMAANB WHERE VOUCHER='RPN-009'")
+            CELLULAR.ExecuteSQL("DELETE FROM TPENERIMAANA WHERE VOUCHER='RPN-009'")
+        End Try
+    End Sub
 End Class
