@@ -66,8 +66,8 @@ Partial Public Class frmLapPiutangDagangDetil
             End If
 
             ' Inner joins drop items whose customer or salesman code has no master row. Refunds
-            ' and money replacements use '' as salesman, so they pass only if MSALESMAN holds an
-            ' empty KODE.
+            ' and money replacements, which use '' as salesman, come in the credit-note pass,
+            ' whose salesman join is LEFT, as in the other receivables reports.
             sSQL += ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE INNER JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
             ExecuteSQL(sSQL)
 
@@ -179,7 +179,7 @@ Partial Public Class frmLapPiutangDagangDetil
                 sSQL += "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,SALESMAN,NETTO*-1 FROM TGANTIRETUR2A " & S_Where & " And NETTO<0 " & vbCrLf
                 sSQL += "UNION ALL" & vbCrLf
                 sSQL += "SELECT NO_FAKTUR,TGL,TGL AS JTGL,REF,PELANGGAN,'' AS SALESMAN,NETTO AS NETTO FROM TGANTIUANGA " & S_Where & vbCrLf
-                sSQL += ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE INNER JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
+                sSQL += ") A INNER JOIN MPELANGGAN B ON A.PELANGGAN=B.KODE LEFT JOIN MSALESMAN C ON A.SALESMAN=C.KODE"
                 ExecuteSQL(sSQL)
 
 
