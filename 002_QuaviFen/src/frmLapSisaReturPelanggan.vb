@@ -122,7 +122,7 @@ Public Class frmLapSisaReturPelanggan
                                 ' replacement yet. Any exception from this lookup or the update is
                                 ' swallowed, and the loop goes on with the next replacement.
                                 Dim id As Integer = GetFieldValue("LSISARETUR", "SUPP='" & EscapeSql(sSUPP) & "' AND KLP='" & EscapeSql(sKLP) & "' AND KODE='" & EscapeSql(sKODE) & "' AND QTY_TERIMA=0", "MIN(ID)", "")
-                                sSQL = "UPDATE LSISARETUR SET QTY_TERIMA=1,HARGA_TERIMA='" & CDbl(ds3.Tables("TERIMA").Rows(iLoop2).Item("HARGA")) & "',SN_TERIMA='" & EscapeSql(ds3.Tables("TERIMA").Rows(iLoop2).Item("SN_TERIMA").ToString) & "',NO_TERIMA='" & EscapeSql(ds3.Tables("TERIMA").Rows(iLoop2).Item("NO_TERIMA").ToString) & "',SISA=0 " & vbCrLf
+                                sSQL = "UPDATE LSISARETUR SET QTY_TERIMA=1,HARGA_TERIMA='" & CDbl(ds3.Tables("TERIMA").Rows(iLoop2).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "',SN_TERIMA='" & EscapeSql(ds3.Tables("TERIMA").Rows(iLoop2).Item("SN_TERIMA").ToString) & "',NO_TERIMA='" & EscapeSql(ds3.Tables("TERIMA").Rows(iLoop2).Item("NO_TERIMA").ToString) & "',SISA=0 " & vbCrLf
                                 sSQL = sSQL & "WHERE ID='" & id & "'"
                                 ExecuteSQL(sSQL)
                             Catch ex As Exception
