@@ -43,6 +43,7 @@ Public Class frmLapSisaReturSupplier
             ' Both passes cut off on the calendar date of TGL, inclusive, so everything dated on
             ' the chosen day counts whatever its time.
             sSQL += "AND DATE(A.TGL) <= '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
+            If bAdaToko And txtToko.Text <> "" Then sSQL += "AND A.CABANG = '" & SqlStr(txtToko.Text) & "' " & vbCrLf
             ' If only the first code is filled, suppliers must match it exactly. If both are
             ' empty, no supplier filter is added. Any other mix gives an inclusive range, so a
             ' lone second code takes every code up to it.
