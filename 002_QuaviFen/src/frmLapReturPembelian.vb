@@ -101,6 +101,15 @@ Public Class frmLapReturPembelian
         ' The reference range is applied only when the lower box is filled; the lower box alone
         ' gives an exact match.
         If txtRef.Text <> "" Then sSQL += " AND [REF] BETWEEN ('" & FilterStr(txtRef.Text) & "', '" & FilterStr(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
+        If bAdaToko And txtToko.Text <> "" Then
+            ' The report's rows carry no branch, so the branch's return numbers are listed.
+            Dim dsToko As DataSet = GetDataSetParam("TRETURBELIA", "SELECT NO_FAKTUR FROM TRETURBELIA WHERE CABANG=@p0", txtToko.Text)
+            sSQL += " AND [NO_FAKTUR] In (''"
+            For Each r As DataRow In dsToko.Tables("TRETURBELIA").Rows
+                sSQL += ", '" & FilterStr(r("NO_FAKTUR").ToString) & "'"
+            Next
+            sSQL += ") "
+        End If
         ' Serial-number data is created before the report opens so that the preview can read it.
         ' The same choice is passed below as the serial-number flag.
         If cboSN.SelectedIndex = 1 Then
@@ -123,7 +132,7 @@ Public Class frmLapReturPembelian
     ''' <summary>
     ''' Repeats the screen filters as a MySQL WHERE clause on qry_freturbeli, then calls
     ''' sp_createSNRETURBELI once for each matching invoice. Any exception is caught here and
-    ''' dropped, so the caller goes on to the preview either way.
+    ''' shown in a message, and the caller goes on to the preview either way.
     ''' </summary>
     Private Sub CreateSN()
         Try
@@ -163,10 +172,21 @@ Public Class frmLapReturPembelian
                     sSQL = sSQL & ")"
                 End If
             End If
-            If txtPN_d.Text <> "" Then
-                ' Here part numbers are always a BETWEEN range, with no LIKE or exact-match
-                ' branch.
-                sSQL += " And PN BETWEEN'" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
+            If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+                ' Part numbers follow the same LIKE, exact-match and range rules as the report
+                ' filter.
+                If txtPN_d.Text.Contains("%") Then
+                    sSQL += " AND PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
+                Else
+                    sSQL += " AND PN='" & SqlStr(txtPN_d.Text) & "' "
+                End If
+            ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
+            Else
+                If txtPN_d.Text.Contains("%") Then
+                    sSQL += " AND PN LIKE '" & SqlStr(txtPN_d.Text) & "' "
+                Else
+                    sSQL += " And PN BETWEEN'" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
+                End If
             End If
             If txtGD.Text <> "" Then
                 sSQL += " AND GD = '" & SqlStr(txtGD.Text) & "' "
@@ -176,6 +196,9 @@ Public Class frmLapReturPembelian
             End If
             If txtRef.Text <> "" Then
                 sSQL += " AND REF BETWEEN '" & SqlStr(txtRef.Text) & "' AND '" & SqlStr(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
+            End If
+            If bAdaToko And txtToko.Text <> "" Then
+                sSQL += " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TRETURBELIA WHERE CABANG='" & SqlStr(txtToko.Text) & "') "
             End If
             Dim ds As DataSet
             ds = New DataSet
@@ -189,6 +212,7 @@ Public Class frmLapReturPembelian
                 Next
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
