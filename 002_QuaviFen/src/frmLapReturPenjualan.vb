@@ -173,10 +173,16 @@ Public Class frmLapReturPenjualan
                 End If
             End If
 
-            ' Unlike the report filter, there is no LIKE or exact-match case for P/N here. Start
-            ' and end go straight into BETWEEN whenever a start is given.
+            ' As in the report filter, a start P/N with "%" is a LIKE pattern and a start alone is
+            ' an exact match. Start and end go into BETWEEN when both are given.
             If txtPN_d.Text <> "" Then
-                SQLKriteria += " And PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' " & vbCrLf
+                If txtPN_d.Text.Contains("%") Then
+                    SQLKriteria += " AND PN LIKE '" & SqlText(txtPN_d.Text) & "' "
+                ElseIf txtPN_s.Text = "" Then
+                    SQLKriteria += " AND PN = '" & SqlText(txtPN_d.Text) & "' "
+                Else
+                    SQLKriteria += " And PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' " & vbCrLf
+                End If
             End If
 
             If txtGD.Text <> "" Then SQLKriteria += " AND GD = '" & SqlText(txtGD.Text) & "' "
