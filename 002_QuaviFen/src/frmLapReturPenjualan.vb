@@ -111,6 +111,15 @@ Public Class frmLapReturPenjualan
         If txtRef.Text <> "" Then
             SQLKriteria += " AND [REF] BETWEEN ('" & FilterText(txtRef.Text) & "', '" & FilterText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
         End If
+        If bAdaToko And txtToko.Text <> "" Then
+            ' The report's rows carry no branch, so the branch's return numbers are listed.
+            Dim dsToko As DataSet = GetDataSetParam("TRETURJUALA", "SELECT NO_FAKTUR FROM TRETURJUALA WHERE CABANG=@p0", txtToko.Text)
+            SQLKriteria += " AND [NO_FAKTUR] In (''"
+            For Each r As DataRow In dsToko.Tables("TRETURJUALA").Rows
+                SQLKriteria += ", '" & FilterText(r("NO_FAKTUR").ToString) & "'"
+            Next
+            SQLKriteria += ") "
+        End If
 
         ' Runs before the report is opened so the serial-number data exists when the report reads
         ' it. CreateSN swallows its own errors, so the preview still opens.
@@ -193,6 +202,9 @@ Public Class frmLapReturPenjualan
 
             If txtRef.Text <> "" Then
                 SQLKriteria += " AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
+            End If
+            If bAdaToko And txtToko.Text <> "" Then
+                SQLKriteria += " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TRETURJUALA WHERE CABANG='" & SqlText(txtToko.Text) & "') "
             End If
 
             Dim ds1 As New DataSet
