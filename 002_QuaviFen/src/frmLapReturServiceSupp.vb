@@ -195,9 +195,15 @@ Public Class frmLapReturServiceSupp
                 End If
             End If
 
-            ' Here any first P/N gives a range to the second P/N, with no LIKE form.
+            ' The P/N clause follows the report filter: a % gives LIKE, a lone P/N an exact match.
             If txtPN_d.Text <> "" Then
-                sFilter = sFilter & " And PN BETWEEN'" & EscSql(txtPN_d.Text) & "' AND '" & EscSql(txtPN_s.Text) & "' " & vbCrLf
+                If txtPN_d.Text.Contains("%") Then
+                    sFilter = sFilter & " AND PN LIKE '" & EscSql(txtPN_d.Text) & "' "
+                ElseIf txtPN_s.Text = "" Then
+                    sFilter = sFilter & " AND PN = '" & EscSql(txtPN_d.Text) & "' "
+                Else
+                    sFilter = sFilter & " And PN BETWEEN'" & EscSql(txtPN_d.Text) & "' AND '" & EscSql(txtPN_s.Text) & "' " & vbCrLf
+                End If
             End If
 
             If txtGD.Text <> "" Then
@@ -216,7 +222,7 @@ Public Class frmLapReturServiceSupp
             ' GROUP BY gives one row per return invoice, so the procedure runs once per invoice
             ' even when it has many lines.
             sSQL = "SELECT NO_FAKTUR FROM qry_freturbeli2 " & sFilter & " GROUP BY NO_FAKTUR"
-            ' Any error from here on ends serial generation with no message, and the caller still
+            ' Any error from here on ends serial generation with a message, and the caller still
             ' opens the report.
             BeliSet = GetDataSet("RETUR", sSQL)
             If BeliSet.Tables("RETUR").Rows.Count > 0 Then
@@ -227,6 +233,7 @@ Public Class frmLapReturServiceSupp
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
