@@ -122,7 +122,7 @@ Public Class frmLapReturPenjualan
         End If
 
         ' Runs before the report is opened so the serial-number data exists when the report reads
-        ' it. CreateSN swallows its own errors, so the preview still opens.
+        ' it. CreateSN shows its own errors, and the preview still opens.
         If cboSN.SelectedIndex = 1 Then CreateSN()
 
         ' Names and values are paired by position and must stay the same length and order.
@@ -134,7 +134,7 @@ Public Class frmLapReturPenjualan
 
     ''' <summary>
     ''' Repeats the preview filters in MySQL syntax against qry_freturjual, then calls
-    ''' sp_createSNRETURJUAL once for each matching invoice. Any exception is swallowed so the
+    ''' sp_createSNRETURJUAL once for each matching invoice. Any exception is shown, and the
     ''' preview still runs.
     ''' </summary>
     Private Sub CreateSN()
@@ -222,7 +222,7 @@ Public Class frmLapReturPenjualan
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
