@@ -137,8 +137,8 @@ Public Class frmLapReturServicePelanggan
     End Sub
     ''' <summary>
     ''' Calls sp_createSNRETURJUAL2 once for every invoice in qry_freturjual2 that matches the
-    ''' form's filters. Any exception is caught and dropped, which ends the remaining calls without
-    ''' a message, and the preview still follows.
+    ''' form's filters. Any exception is caught and shown, which ends the remaining calls, and the
+    ''' preview still follows.
     ''' </summary>
     Private Sub CreateSN()
         Try
@@ -222,7 +222,7 @@ Public Class frmLapReturServicePelanggan
                 Next
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
