@@ -114,6 +114,15 @@ Public Class frmLapReturServicePelanggan
         ' The reference range is applied only when the lower field is filled; the lower field
         ' alone gives an exact match.
         If txtRef.Text <> "" Then sWhere = sWhere & " AND [REF] BETWEEN ('" & CriteriaText(txtRef.Text) & "', '" & CriteriaText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
+        If bAdaToko And txtToko.Text <> "" Then
+            ' The report's rows carry no branch, so the branch's return numbers are listed.
+            Dim dsToko As DataSet = GetDataSetParam("TRETURJUAL2A", "SELECT NO_FAKTUR FROM TRETURJUAL2A WHERE CABANG=@p0", txtToko.Text)
+            sWhere &= " AND [NO_FAKTUR] In (''"
+            For Each r As DataRow In dsToko.Tables("TRETURJUAL2A").Rows
+                sWhere &= ", '" & CriteriaText(r("NO_FAKTUR").ToString) & "'"
+            Next
+            sWhere &= ") "
+        End If
 
         ' Serial numbers are generated before the report opens so that they exist when the report
         ' reads its data. The same choice is passed on to ShowReportRibbon below.
@@ -209,6 +218,7 @@ Public Class frmLapReturServicePelanggan
             If cboHargaNol.SelectedIndex = 1 Then sWhere = sWhere & " AND HARGA = 0 "
 
             If txtRef.Text <> "" Then sWhere = sWhere & " AND REF BETWEEN '" & SqlText(txtRef.Text) & "' AND '" & SqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' "
+            If bAdaToko And txtToko.Text <> "" Then sWhere &= " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TRETURJUAL2A WHERE CABANG='" & SqlText(txtToko.Text) & "') "
 
             'Proses create 
             Dim dsE As New DataSet
