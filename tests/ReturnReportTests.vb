@@ -88,4 +88,10 @@ Public Class ReturnReportTests
         Assert.That(ServiceTests.Preview("BarButtonItem166", Sub(f) CType(f, frmLapStockReturServicePelanggan).dtTgl_d.DateTime = Now), [Does].Contain("SVRJ2-01"))
         Assert.That(ServiceTests.Preview("BarButtonItem165", Sub(f) CType(f, frmLapStockReturServiceSupp).dtTgl_d.DateTime = Now), [Does].Contain("SVRB2-01").And.Contain("MATI TOTAL"))
     End Sub
+
+    <Test>
+    Public Sub ReceivedReturnsExceptAnEmptyRefKeepTheirDocuments()
+        Assert.That(ServiceTests.Preview("BarButtonItem83", Sub(f) CType(f, frmLapTerimaRetur).chkKecuali.Checked = True), [Does].Contain("SVTR-01"))
+    End Sub
+
 End Class
