@@ -94,4 +94,11 @@ Public Class ReturnReportTests
         Assert.That(ServiceTests.Preview("BarButtonItem83", Sub(f) CType(f, frmLapTerimaRetur).chkKecuali.Checked = True), [Does].Contain("SVTR-01"))
     End Sub
 
+    <Test>
+    Public Sub ServiceReturnsReceivedByDueDateOfASupplier()
+        Assert.That(ServiceTests.Preview("BarButtonItem169", Sub(f)
+                                                                 CType(f, frmLapTerimaServiceSupplier).cboKriteria.SelectedIndex = 1
+                                                                 CType(f, frmLapTerimaServiceSupplier).txtSupp_d.Text = "V1"
+                                                             End Sub), [Does].Contain("SVTR2-01"))
+    End Sub
 End Class
