@@ -101,4 +101,19 @@ Public Class ReturnReportTests
                                                                  CType(f, frmLapTerimaServiceSupplier).txtSupp_d.Text = "V1"
                                                              End Sub), [Does].Contain("SVTR2-01"))
     End Sub
+
+    <Test>
+    Public Sub ReturnReportsKeepToTheChosenBranch()
+        ServiceTests.RunSQL("UPDATE TTERIMARETURA SET CABANG='01' WHERE NO_FAKTUR='SVTR-01'", "UPDATE TRETURBELI2A SET CABANG='01' WHERE NO_FAKTUR='SVRB2-01'")
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            For Each sToko As String In {"01", "00"}
+                Assert.That(ServiceTests.Preview("BarButtonItem83", Sub(f) CType(f, frmLapTerimaRetur).txtToko.Text = sToko).Contains("SVTR-01"), [Is].EqualTo(sToko = "01"), "receipts, branch " & sToko)
+                Assert.That(ServiceTests.Preview("BarButtonItem167", Sub(f) CType(f, frmLapReturServiceSupp).txtToko.Text = sToko).Contains("SVRB2-01"), [Is].EqualTo(sToko = "01"), "service returns, branch " & sToko)
+            Next
+        Finally
+            bAdaToko = bToko
+        End Try
+    End Sub
 End Class
