@@ -27,8 +27,8 @@ Public Class frmLapStockReturServiceSupp
             ExecuteSQL("DELETE FROM LSISARETURSERVICE")
 
             ' Indexes follow cboBatasan's items. 1 "Saldo Awal" and 3 "Out Standing + Saldo Awal"
-            ' add opening-balance rows: returns dated before the start date that are still
-            ' unreceived.
+            ' add opening-balance rows: returns dated before the start date that are unreceived
+            ' by the end date.
             Select Case cboBatasan.SelectedIndex
                 Case 1, 3
                     
@@ -84,7 +84,7 @@ Public Class frmLapStockReturServiceSupp
 
                     Select Case cboBatasan.SelectedIndex
                         Case 1, 2, 3
-                            sSQL += "AND T1.IMEI_TERIMA='' " & vbCrLf
+                            sSQL += "AND (T1.IMEI_TERIMA='' OR DATE(IFNULL(T1.TGL_TERIMA,T1.TGL))>'" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "') " & vbCrLf
                         Case 4
                             sSQL += "AND T1.IMEI_TERIMA<>'' " & vbCrLf
                     End Select
@@ -141,13 +141,13 @@ Public Class frmLapStockReturServiceSupp
                     End If
 
                 End If
-                ' "Semua" (index 0) adds no receipt filter. Indexes 2 and 3 keep unreceived units,
-                ' and 4 "Sudah Ganti" keeps received ones.
+                ' "Semua" (index 0) adds no receipt filter. Indexes 2 and 3 keep units unreceived by
+                ' the end date, and 4 "Sudah Ganti" keeps units received by then.
                 Select Case cboBatasan.SelectedIndex
                     Case 1, 2, 3
-                        sSQL += "AND T1.IMEI_TERIMA='' " & vbCrLf
+                        sSQL += "AND (T1.IMEI_TERIMA='' OR DATE(IFNULL(T1.TGL_TERIMA,T1.TGL))>'" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "') " & vbCrLf
                     Case 4
-                        sSQL += "AND T1.IMEI_TERIMA<>'' " & vbCrLf
+                        sSQL += "AND T1.IMEI_TERIMA<>'' AND DATE(IFNULL(T1.TGL_TERIMA,T1.TGL))<='" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
                 End Select
                 ExecuteSQL(sSQL)
             End If
