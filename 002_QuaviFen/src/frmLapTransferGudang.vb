@@ -86,6 +86,7 @@ Public Class frmLapTransferGudang
                 End If
             End If
         End If
+        If bAdaToko And txtToko.Text <> "" Then sTmp += " AND [CABANG]='" + FilterText(txtToko.Text) + "' "
         ' A '%' in the first P/N switches to LIKE. When the range end is also filled, it is then
         ' ignored.
         If txtPN.Text <> "" And txtPN_s.Text = "" Then
