@@ -76,9 +76,9 @@ Public Class frmLapStockReturServicePelanggan
                             Dim sInisialKlp As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                             Dim dsBrgM As New DataSet
                             dsBrgM = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlStr(sInisialKlp) & "%'")
-                            ' If no group matches, no group condition is added and all groups
-                            ' pass.
-                            If dsBrgM.Tables("MKLPBARANG").Rows.Count > 0 Then
+                            ' A group with no INISIAL, or one not in the master, matches only its
+                            ' own code.
+                            If sInisialKlp <> "" AndAlso dsBrgM.Tables("MKLPBARANG").Rows.Count > 0 Then
                                 CELLULAR.sSQL &= " AND T1.KLP_RETUR IN ( "
                                 With dsBrgM.Tables("MKLPBARANG")
                                     For i As Integer = 0 To .Rows.Count - 1
@@ -87,6 +87,8 @@ Public Class frmLapStockReturServicePelanggan
                                     Next
                                 End With
                                 CELLULAR.sSQL &= ") " & vbCrLf
+                            Else
+                                CELLULAR.sSQL &= " AND T1.KLP_RETUR = '" & SqlStr(Me.txtKlpBarang.Text) & "' " & vbCrLf
                             End If
                         End If
                     End If
@@ -132,7 +134,7 @@ Public Class frmLapStockReturServicePelanggan
                         Dim sInisialKlp As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                         Dim dsBrgM As New DataSet
                         dsBrgM = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlStr(sInisialKlp) & "%'")
-                        If dsBrgM.Tables("MKLPBARANG").Rows.Count > 0 Then
+                        If sInisialKlp <> "" AndAlso dsBrgM.Tables("MKLPBARANG").Rows.Count > 0 Then
                             CELLULAR.sSQL &= " AND T1.KLP_RETUR IN ( "
                             With dsBrgM.Tables("MKLPBARANG")
                                 For i As Integer = 0 To .Rows.Count - 1
@@ -141,6 +143,8 @@ Public Class frmLapStockReturServicePelanggan
                                 Next
                             End With
                             CELLULAR.sSQL &= ")" & vbCrLf
+                        Else
+                            CELLULAR.sSQL &= " AND T1.KLP_RETUR = '" & SqlStr(Me.txtKlpBarang.Text) & "' " & vbCrLf
                         End If
                     End If
                 End If
