@@ -69,7 +69,7 @@ Public Class frmLapStockReturServiceSupp
                         Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                         Dim dsTemp As New DataSet
                         dsTemp = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sInisial) & "%'")
-                        If dsTemp.Tables("MKLPBARANG").Rows.Count > 0 Then
+                        If sInisial <> "" AndAlso dsTemp.Tables("MKLPBARANG").Rows.Count > 0 Then
                             sSQL += " AND T1.KLP_RETUR IN ( "
                             For X As Integer = 0 To dsTemp.Tables("MKLPBARANG").Rows.Count - 1
                                 sSQL += "'" & dsTemp.Tables("MKLPBARANG").Rows(X).Item("KODE") & "'"
@@ -78,6 +78,8 @@ Public Class frmLapStockReturServiceSupp
                                 End If
                             Next
                             sSQL += ")" & vbCrLf
+                        Else
+                            sSQL = sSQL + " AND T1.KLP_RETUR = '" & SqlText(txtKlpBarang.Text) & "' " & vbCrLf
                         End If
 
                     End If
@@ -125,11 +127,12 @@ Public Class frmLapStockReturServiceSupp
                 ElseIf txtKlpBarang.Text <> "" Then
 
                     ' Without an item, the chosen group widens to every group whose INISIAL starts
-                    ' with its INISIAL. If no group matches, no group condition is added at all.
+                    ' with its INISIAL. A group with no INISIAL, or one not in the master, matches only
+                    ' its own code.
                     Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     Dim dsTemp As New DataSet
                     dsTemp = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sInisial) & "%'")
-                    If dsTemp.Tables("MKLPBARANG").Rows.Count > 0 Then
+                    If sInisial <> "" AndAlso dsTemp.Tables("MKLPBARANG").Rows.Count > 0 Then
                         sSQL += " AND T1.KLP_RETUR IN ( "
                         For X As Integer = 0 To dsTemp.Tables("MKLPBARANG").Rows.Count - 1
                             sSQL += "'" & dsTemp.Tables("MKLPBARANG").Rows(X).Item("KODE") & "'"
@@ -138,6 +141,8 @@ Public Class frmLapStockReturServiceSupp
                             End If
                         Next
                         sSQL += ")" & vbCrLf
+                    Else
+                        sSQL = sSQL + " AND T1.KLP_RETUR = '" & SqlText(txtKlpBarang.Text) & "' " & vbCrLf
                     End If
 
                 End If
