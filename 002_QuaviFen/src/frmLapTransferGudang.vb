@@ -111,11 +111,12 @@ Public Class frmLapTransferGudang
             If txtKlpBarang.Text <> "" Then
                 ' With only a group entered, the group's INISIAL is looked up. Every group whose
                 ' INISIAL starts with it is then included. For example, INISIAL AB also takes in
-                ' groups AB1 and ABX. If no group matches, no KLP condition is added.
+                ' groups AB1 and ABX. A group with no INISIAL, or one not in the master, matches
+                ' only its own code.
                 Dim sInisial As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" + SqlText(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
                 Dim dsKlpBrg As New DataSet
                 dsKlpBrg = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + sInisial + "%'")
-                If dsKlpBrg.Tables("MKLPBARANG").Rows.Count > 0 Then
+                If sInisial <> "" AndAlso dsKlpBrg.Tables("MKLPBARANG").Rows.Count > 0 Then
                     ' Example: codes 01 and 02 give " AND [KLP] IN ( '01','02')".
                     sTmp += " AND [KLP] IN ( "
                     For i As Integer = 0 To dsKlpBrg.Tables("MKLPBARANG").Rows.Count - 1
@@ -125,6 +126,8 @@ Public Class frmLapTransferGudang
                         End If
                     Next
                     sTmp += ")"
+                Else
+                    sTmp += " AND [KLP]='" + FilterText(txtKlpBarang.Text) + "' "
                 End If
             End If
         End If
@@ -180,7 +183,7 @@ Public Class frmLapTransferGudang
                         Dim sInisial As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" + SqlText(txtKlpBarang.Text) + "'", "INISIAL", "").ToString
                         Dim dsKlpBrg As New DataSet
                         dsKlpBrg = CELLULAR.GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" + sInisial + "%'")
-                        If dsKlpBrg.Tables("MKLPBARANG").Rows.Count > 0 Then
+                        If sInisial <> "" AndAlso dsKlpBrg.Tables("MKLPBARANG").Rows.Count > 0 Then
                             sTmp += " AND KLP IN ( "
                             For i As Integer = 0 To dsKlpBrg.Tables("MKLPBARANG").Rows.Count - 1
                                 sTmp = sTmp + "'" & dsKlpBrg.Tables("MKLPBARANG").Rows(i).Item("KODE") & "'"
@@ -189,6 +192,8 @@ Public Class frmLapTransferGudang
                                 End If
                             Next
                             sTmp += ")"
+                        Else
+                            sTmp += " AND KLP='" + SqlText(txtKlpBarang.Text) + "' "
                         End If
                     End If
                 End If
