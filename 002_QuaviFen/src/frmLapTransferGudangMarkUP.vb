@@ -101,15 +101,15 @@ Public Class frmLapTransferGudangMarkUP
             Else
                 ' A group filter also takes in every group whose INISIAL starts with the chosen
                 ' group's INISIAL. For example, a group with initial HP also matches groups with
-                ' initials HP1 and HPX. When the lookup finds no groups, no group condition is
-                ' added.
+                ' initials HP1 and HPX. A group with no INISIAL, or one not in the master,
+                ' matches only its own code.
                 If txtKlpBarang.Text <> "" Then
                     Dim sIni As String
                     sIni = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     Dim dsIni As New DataSet
                     dsIni = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlText(sIni) & "%'")
 
-                    If dsIni.Tables("MKLPBARANG").Rows.Count > 0 Then
+                    If sIni <> "" AndAlso dsIni.Tables("MKLPBARANG").Rows.Count > 0 Then
                         sSQL &= " AND B.KLP IN ( "
                         ' Builds the quoted IN list, with a comma after every code except the
                         ' last.
@@ -120,6 +120,8 @@ Public Class frmLapTransferGudangMarkUP
                             End If
                         Next
                         sSQL &= ")"
+                    Else
+                        sSQL &= " AND B.KLP='" & SqlText(txtKlpBarang.Text) & "' "
                     End If
                 End If
             End If
