@@ -81,8 +81,8 @@ Public Class frmLapTukarSNBeli
             Dim sInisial As String = GetFieldValue("MKLPBARANG", "KODE='" & SqlStr(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
             Dim DS As New DataSet
             DS = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & SqlStr(sInisial) & "%'")
-            ' When no group matches the prefix, no KLP filter is added at all.
-            If DS.Tables("MKLPBARANG").Rows.Count > 0 Then
+            ' A group with no INISIAL, or one not in the master, matches only its own code.
+            If sInisial <> "" AndAlso DS.Tables("MKLPBARANG").Rows.Count > 0 Then
                 sKriteria &= " AND [KLP] IN ( "
                 ' Builds a comma list such as 'A1','A2', leaving the comma off after the last row.
                 For i = 0 To DS.Tables("MKLPBARANG").Rows.Count - 1
@@ -90,6 +90,8 @@ Public Class frmLapTukarSNBeli
                     If Not i = DS.Tables("MKLPBARANG").Rows.Count - 1 Then sKriteria &= ","
                 Next
                 sKriteria &= ")"
+            Else
+                sKriteria &= " AND [KLP] = '" & FilterStr(txtKlpBarang.Text) & "' "
             End If
         End If
 
