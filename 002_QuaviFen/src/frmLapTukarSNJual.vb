@@ -48,9 +48,8 @@ Public Class frmLapTukarSNJual
             sHuruf = GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
             Dim oClosing As New DataSet
             oClosing = GetDataSet("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & MySqlHelper.EscapeString(sHuruf) & "%'")
-            ' If no group matches the prefix, no group filter is added and all groups are
-            ' reported.
-            If oClosing.Tables("MKLPBARANG").Rows.Count > 0 Then
+            ' A group with no INISIAL, or one not in the master, matches only its own code.
+            If sHuruf <> "" AndAlso oClosing.Tables("MKLPBARANG").Rows.Count > 0 Then
                 sWhere += " AND [KLP] IN ( "
                 For i As Integer = 0 To oClosing.Tables("MKLPBARANG").Rows.Count - 1
                     sWhere += "'" & oClosing.Tables("MKLPBARANG").Rows(i).Item("KODE") & "'"
@@ -61,6 +60,8 @@ Public Class frmLapTukarSNJual
                     End If
                 Next
                 sWhere += ")"
+            Else
+                sWhere += " AND [KLP] = '" & txtKlpBarang.Text & "' "
             End If
         End If
 
