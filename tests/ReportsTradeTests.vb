@@ -720,4 +720,16 @@ Public Class ReportsTradeTests
         App.TypeInto(f.txtKlpBarang, "RXX")
         Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "Grand Total"), [Does].Not.Contain("2,125,000"))
     End Sub
+
+    <Test>
+    Public Sub SerialSwapReportsTakeTheCodePickedInThePrompt()
+        Dim f = Reports.Open(Of frmLapTukarSNBeli)("BarButtonItem11")
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "RS1"))
+        App.PressKey(f.txtSupp_d, Keys.F1)
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RTB-001"), [Does].Contain("359000000000003"))
+        Dim j = Reports.Open(Of frmLapTukarSNJual)("BarButtonItem14")
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "RP1"))
+        App.PressKey(j.txtPelanggan_d, Keys.F1)
+        Assert.That(Reports.LineOf(Reports.Preview(j.SimpleButton1), "RTJ-001"), [Does].Contain("359000000000002"))
+    End Sub
 End Class
