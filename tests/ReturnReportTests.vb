@@ -116,4 +116,14 @@ Public Class ReturnReportTests
             bAdaToko = bToko
         End Try
     End Sub
+
+    <Test>
+    Public Sub OutstandingServiceReturnsKeepAUnitReplacedAfterTheEndDate()
+        ServiceTests.RunSQL(
+            "DELETE FROM TRETURJUAL2A WHERE NO_FAKTUR='SVRJ2-02'", "DELETE FROM TRETURJUAL2B WHERE NO_FAKTUR='SVRJ2-02'", "DELETE FROM TRETURJUAL2C WHERE NO_FAKTUR='SVRJ2-02'",
+            "INSERT INTO TRETURJUAL2A (NO_FAKTUR,TGL,JTGL,PELANGGAN,SALESMAN,REF,NETTO) VALUES ('SVRJ2-02',NOW(),NOW(),'VP1','V1','',1300000)",
+            "INSERT INTO TRETURJUAL2B (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING,SN) VALUES (47002,'SVRJ2-02','SV1','SV001','HP Service A','V2',1,'UNIT',1300000,1300000,1,'SVRR0018')",
+            "INSERT INTO TRETURJUAL2C (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,KERUSAKAN,INPOS,IMEI_GANTI,BUKTI_GANTI,TGL_GANTI) VALUES ('SVRJ2-02',47002,'SV1','SV001','SVRR0018','LAYAR PECAH','1','SVRR0019','SG-02',NOW() + INTERVAL 1 DAY)")
+        Assert.That(ServiceTests.Preview("BarButtonItem166", Sub(f) CType(f, frmLapStockReturServicePelanggan).dtTgl_d.DateTime = Now), [Does].Contain("SVRJ2-02"), "replaced only after the end date")
+    End Sub
 End Class
