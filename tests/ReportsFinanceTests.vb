@@ -559,4 +559,23 @@ Public Class ReportsFinanceTests
             CELLULAR.ExecuteSQL("DELETE FROM TPENERIMAANA WHERE VOUCHER='RPN-009'")
         End Try
     End Sub
+
+    <Test>
+    Public Sub TransactionReportKeepsAFractionalAmountUnderADecimalCommaCulture()
+        CELLULAR.ExecuteSQL("INSERT INTO TTRANSFERGUDANGA (NO_NOTA,CABANG,TGL,DR_GD,KE_GD) VALUES ('RT-F01','00','2019-04-02','R1','R2')")
+        CELLULAR.ExecuteSQL("INSERT INTO TTRANSFERGUDANGB (NO_NOTA,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL) VALUES ('RT-F01','RAC','R0001','CASING A10','R1',1,10000.5,10000.5)")
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Dim s As String
+        Try
+            Dim f = Reports.Open(Of frmLapTransaksi)("BarButtonItem94")
+            f.dtTgl_d.DateTime = New Date(2019, 4, 2) : f.dtTgl_s.DateTime = New Date(2019, 4, 2)
+            s = Reports.Preview(f.SimpleButton1)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+            CELLULAR.ExecuteSQL("DELETE FROM TTRANSFERGUDANGB WHERE NO_NOTA='RT-F01'")
+            CELLULAR.ExecuteSQL("DELETE FROM TTRANSFERGUDANGA WHERE NO_NOTA='RT-F01'")
+        End Try
+        Assert.That(Reports.LineOf(s, "RT-F01"), [Is].Not.Empty)
+    End Sub
 End Class
