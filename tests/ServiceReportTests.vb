@@ -73,4 +73,9 @@ Public Class ServiceReportTests
         Dim s As String = ServiceTests.Preview("BarButtonItem114", Sub(f) App.TypeInto(CType(f, frmLapHistorisSNService).txtSN, "SVRP0001"))
         Assert.That(s, [Does].Contain("SVRP0001").And.Contain("Service Masuk").And.Contain("Pengembalian Service"))
     End Sub
+
+    <Test>
+    Public Sub FinishedServiceReportKeepsToAnUnknownGroup()
+        Assert.That(ServiceTests.Preview("BarButtonItem153", Sub(f) CType(f, frmLapServiceSelesai).txtKlpBarang.Text = "SVX"), [Does].Not.Contain("SVRP0001"), "an unknown group matches no group")
+    End Sub
 End Class
