@@ -192,7 +192,7 @@ Public Class frmLapTransferGudangMarkUP
                 ' HargaBeli 1,100,000 give MARK_UP 150,000. When no earlier source was found,
                 ' HargaBeli is 0 and MARK_UP equals HARGA. The match on SN, NO_NOTA and UID
                 ' updates every row of this serial within the nota for this user.
-                sSQL = "UPDATE LTRANS_GD_BELI SET FAKTUR_BELI='" & SqlText(FBeli) & "',TGL_BELI='" & SqlText(TglBeli) & "',SUPP='" & SqlText(Supp) & "',NSUPP='" & SqlText(NSupp) & "',HARGA_BELI='" & HargaBeli & "',MARK_UP=HARGA-HARGA_BELI WHERE SN='" & SqlText(ds.Tables("SN").Rows(x)("SN").ToString) & "' AND NO_NOTA='" & SqlText(ds.Tables("SN").Rows(x)("NO_NOTA").ToString) & "' AND UID='" & SqlText(sUserName) & "' "
+                sSQL = "UPDATE LTRANS_GD_BELI SET FAKTUR_BELI='" & SqlText(FBeli) & "',TGL_BELI='" & SqlText(TglBeli) & "',SUPP='" & SqlText(Supp) & "',NSUPP='" & SqlText(NSupp) & "',HARGA_BELI='" & HargaBeli.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',MARK_UP=HARGA-HARGA_BELI WHERE SN='" & SqlText(ds.Tables("SN").Rows(x)("SN").ToString) & "' AND NO_NOTA='" & SqlText(ds.Tables("SN").Rows(x)("NO_NOTA").ToString) & "' AND UID='" & SqlText(sUserName) & "' "
                 ExecuteSQL(sSQL)
             Next
             frmProgress.Close()
