@@ -134,7 +134,9 @@ Public Class frmMJasaKirim
     Private Sub txtTelp_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtTelp.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter on the last field saves, the same as F12.
-            SimpanData()
+            If cmdSimpan.Enabled Then
+                SimpanData()
+            End If
         End If
     End Sub
 
@@ -233,6 +235,7 @@ Public Class frmMJasaKirim
                       New Boolean() {True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "")) Then
             ' sValues(1) is read as the code because the prompt query lists KODE second. Keep this
             ' index in step with the SELECT column order.
+            setTombol(True)
             RefreshData(sValues(1))
             cmdTambah.Focus()
         End If
