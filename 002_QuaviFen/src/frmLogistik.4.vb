@@ -129,7 +129,7 @@ Partial Public Class frmLogistik
         ' Setting Value fires txtJumlah_EditValueChanged, which refreshes the amount in words.
         txtJumlah.Value = qty + CDbl(txtForklift.Value) + CDbl(txtPacking.Value) + CDbl(txtAngkutan.Value) + CDbl(txtAdm.Value)
 
-        ExecuteSQL("UPDATE TLOGISTIKA SET NETTO='" & txtJumlah.Value & "' WHERE NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'")
+        ExecuteSQL("UPDATE TLOGISTIKA SET NETTO='" & txtJumlah.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'")
     End Sub
 
     Private Sub txtFaktur_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtFaktur.KeyDown
