@@ -98,7 +98,7 @@ Public Class frmMenuAdmin
                     Dim _SN As String = dsX.Tables("STATUS_SN").Rows(i)("SN").ToString
                     Dim _INPOS As String = dsX.Tables("STATUS_SN").Rows(i)("INPOS").ToString
                     Dim _HPP As String = GetHargaBeli_SN_SetelahRefund(_SN, _INPOS)
-                    sSQL = "UPDATE STATUS_SN SET HARGA='" & _HPP & "' WHERE SN='" & _SN & "' "
+                    sSQL = "UPDATE STATUS_SN SET HARGA='" & _HPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE SN='" & _SN & "' "
                     ExecuteSQL(sSQL)
                     frmProgress.lblInfo.Text = _SN
                     frmProgress.lblInfo.Update()
@@ -193,7 +193,7 @@ Public Class frmMenuAdmin
                             End If
                         End If
                         ' HPP_RETUR can still be written as 0 when neither lookup finds a cost.
-                        sSQL = "UPDATE TGANTIRETUR2B SET HPP_RETUR='" & _HPP & "' WHERE RECNUM='" & _RECNUM & "' "
+                        sSQL = "UPDATE TGANTIRETUR2B SET HPP_RETUR='" & _HPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE RECNUM='" & _RECNUM & "' "
                         ExecuteSQL(sSQL)
                         ' The status is refreshed for the returned serial, not for the one given
                         ' out, because the returned serial's zero cost is what this row repairs.
@@ -307,7 +307,7 @@ Public Class frmMenuAdmin
                     If bValidFieldValue("TBELIC", "SN='" & _SN & "' AND INPOS>'" & _INPOS & "'") Then Continue For
                     Dim _QTY As String = CDbl(dsX.Tables("GD").Rows(i)("QTY"))
                     Dim _HPP As Double = GetHargaBeli_SN_SetelahRefund(_SN, _INPOS)
-                    sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & _HPP & "',TOTAL='" & CDbl(_QTY) * _HPP & "' WHERE RECNUM='" & _RECNUM & "' "
+                    sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & _HPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',TOTAL='" & (CDbl(_QTY) * _HPP).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE RECNUM='" & _RECNUM & "' "
                     ExecuteSQL(sSQL)
                     frmProgress.lblInfo.Text = CStr(dsX.Tables("GD").Rows.Count - 1 - i) & " : " & _SN
                     frmProgress.lblInfo.Update()
