@@ -1077,4 +1077,15 @@ Public Class MasterTests
         Assert.That(Ada("MBARANG", "KLP='910' AND KODE='00001'"), [Is].False)
         Assert.That(Ada("MPECAHAN", "KLP='910' AND KODE='00001'"), [Is].False, "its fractions go with it")
     End Sub
+
+    <Test>
+    Public Sub UserKeepsTheHistoricalSerialPriceOption()
+        CELLULAR.ExecuteSQL("INSERT INTO MLOGIN(UID,NAMA,PASS,LVL,POPUP_HP,HARGA_HISTORIS_SN,TIPE_USER) VALUES('HSUSER','USER HARGA','x','ADMIN',0,0,0)")
+        Dim f = Menu(Of frmMUser)("UUser")
+        Cari(Sub() App.Click(f.cmdTabel), "UID", "HSUSER")
+        f.cmdUbah.PerformClick()
+        f.cboHargaHistorisSN.SelectedIndex = 1
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MLOGIN", "UID='HSUSER'", "HARGA_HISTORIS_SN"), [Is].EqualTo("1"), String.Join(" | ", dlg.Messages))
+    End Sub
 End Class
