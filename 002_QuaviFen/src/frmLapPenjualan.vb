@@ -55,16 +55,11 @@ Partial Public Class frmLapPenjualan
         ' box.
         If CheckEdit2.Checked = False Then
 
-            ' Only "from" filled gives an exact name match. Both empty restricts to the user's
-            ' MLOGIN_CUST customers when AD13 = "1". Otherwise it is a name range.
+            ' Only "from" filled gives an exact name match, both filled a name range. Below, with
+            ' AD13 = "1", every choice keeps to the user's MLOGIN_CUST customers.
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sWHERE += "AND PELANGGAN = '" & SqlStr(txtNamaPelanggan_d.Text) & "' " & vbNewLine
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sWHERE += "AND CUST IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & SqlStr(sUserName) & "') " & vbNewLine
-                    End If
-                End If
             Else
                 sWHERE += "AND PELANGGAN Between '" & SqlStr(txtNamaPelanggan_d.Text) & "' AND '" & SqlStr(txtNamaPelanggan_s.Text) & "' " & vbNewLine
             End If
@@ -72,15 +67,16 @@ Partial Public Class frmLapPenjualan
         Else
 
             If txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sWHERE += "AND CUST IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & SqlStr(sUserName) & "') " & vbNewLine
-                    End If
-                End If
             Else
                 sWHERE += "AND PELANGGAN <> '" & SqlStr(txtNamaPelanggan_d.Text) & "' " & vbNewLine
             End If
 
+        End If
+
+        If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+            If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                sWHERE += "AND CUST IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & SqlStr(sUserName) & "') " & vbNewLine
+            End If
         End If
 
         If txtSalesman.Text <> "" Then
