@@ -90,16 +90,17 @@ Public Class frmLapPenjualanDetil
         If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
             sFilter = sFilter & "AND PELANGGAN = '" & MySqlHelper.EscapeString(txtNamaPelanggan_d.Text) & "' " & vbCrLf
         Else
-            ' With no customer given and MSYSTEM.AD13 = "1", users other than ADMINISTRATOR see
-            ' only the customers listed for them in MLOGIN_CUST.
             If txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sFilter = sFilter & "AND CUST IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
-                End If
             Else
                 sFilter = sFilter & "AND PELANGGAN BETWEEN '" & MySqlHelper.EscapeString(txtNamaPelanggan_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtNamaPelanggan_s.Text) & "' " & vbCrLf
+            End If
+        End If
+
+        ' With MSYSTEM.AD13 = "1", users other than ADMINISTRATOR see only the customers listed
+        ' for them in MLOGIN_CUST, whatever customers are typed.
+        If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+            If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                sFilter = sFilter & "AND CUST IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
             End If
         End If
 
