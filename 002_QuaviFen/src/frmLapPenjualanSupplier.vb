@@ -58,25 +58,20 @@ Partial Public Class frmLapPenjualanSupplier
                 ' The assigned-customer list below compares T1.CUST, which holds the code.
                 sWhere = sWhere & "AND T1.PELANGGAN = '" & EscapeSql(txtNamaPelanggan_d.Text) & "' " & vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                'Pelanggan Binaan User
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sWhere = sWhere & "AND T1.CUST IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSql(sUserName) & "') " & vbCrLf
-                    End If
-                End If
             Else
                 sWhere = sWhere & "AND T1.PELANGGAN Between '" & EscapeSql(txtNamaPelanggan_d.Text) & "' AND '" & EscapeSql(txtNamaPelanggan_s.Text) & "' " & vbCrLf
             End If
         Else
             If txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                'Pelanggan Binaan User
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sWhere = sWhere & "AND T1.CUST IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSql(sUserName) & "') " & vbCrLf
-                    End If
-                End If
             Else
                 sWhere = sWhere & "AND T1.PELANGGAN <> '" & EscapeSql(txtNamaPelanggan_d.Text) & "' " & vbCrLf
+            End If
+        End If
+
+        'Pelanggan Binaan User
+        If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+            If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                sWhere = sWhere & "AND T1.CUST IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSql(sUserName) & "') " & vbCrLf
             End If
         End If
 
