@@ -22,11 +22,11 @@ Partial Public Class frmLapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                        If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
@@ -77,11 +77,11 @@ Partial Public Class frmLapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                        If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
@@ -132,11 +132,11 @@ Partial Public Class frmLapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                        If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
@@ -187,11 +187,11 @@ Partial Public Class frmLapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                        If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
@@ -242,11 +242,11 @@ Partial Public Class frmLapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                        If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
@@ -297,11 +297,11 @@ Partial Public Class frmLapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                        If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
@@ -349,11 +349,11 @@ Partial Public Class frmLapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                        If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND A.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
@@ -404,11 +404,11 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL & "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                End If
             Else
                 sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
             End If
             If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
             If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
