@@ -86,17 +86,16 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL + "AND A.PELANGGAN='" + EscapeSqlValue(txtPelanggan_d.Text) + "' " + vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                ' When both customer boxes are empty, MSYSTEM AD13 = "1" limits the rows to the
-                ' customers linked to the logged-in user in MLOGIN_CUST. The user ADMINISTRATOR is
-                ' exempt, compared case-insensitively. No restriction applies when a customer is
-                ' typed in.
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL + "AND A.PELANGGAN BETWEEN '" + EscapeSqlValue(txtPelanggan_d.Text) + "' AND '" + EscapeSqlValue(txtPelanggan_s.Text) + "' " + vbCrLf
+            End If
+            ' MSYSTEM AD13 = "1" limits the rows to the customers linked to the logged-in user in
+            ' MLOGIN_CUST, whatever customers are typed. The user ADMINISTRATOR is exempt,
+            ' compared case-insensitively.
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                    sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then
                 sSQL = sSQL + "AND A.SALESMAN='" + EscapeSqlValue(txtSalesman.Text) + "' " + vbCrLf
@@ -189,13 +188,13 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL + "AND A.PELANGGAN='" + EscapeSqlValue(txtPelanggan_d.Text) + "' " + vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL + "AND A.PELANGGAN BETWEEN '" + EscapeSqlValue(txtPelanggan_d.Text) + "' AND '" + EscapeSqlValue(txtPelanggan_s.Text) + "' " + vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                    sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then
                 sSQL = sSQL + "AND A.SALESMAN='" + EscapeSqlValue(txtSalesman.Text) + "' " + vbCrLf
@@ -287,13 +286,13 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL + "AND A.PELANGGAN='" + EscapeSqlValue(txtPelanggan_d.Text) + "' " + vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL + "AND A.PELANGGAN BETWEEN '" + EscapeSqlValue(txtPelanggan_d.Text) + "' AND '" + EscapeSqlValue(txtPelanggan_s.Text) + "' " + vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                    sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then
                 sSQL = sSQL + "AND A.SALESMAN='" + EscapeSqlValue(txtSalesman.Text) + "' " + vbCrLf
@@ -373,13 +372,13 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL + "AND A.PELANGGAN='" + EscapeSqlValue(txtPelanggan_d.Text) + "' " + vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL + "AND A.PELANGGAN BETWEEN '" + EscapeSqlValue(txtPelanggan_d.Text) + "' AND '" + EscapeSqlValue(txtPelanggan_s.Text) + "' " + vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                    sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then
                 sSQL = sSQL + "AND A.SALESMAN='" + EscapeSqlValue(txtSalesman.Text) + "' " + vbCrLf
@@ -454,13 +453,13 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL + "AND A.PELANGGAN='" + EscapeSqlValue(txtPelanggan_d.Text) + "' " + vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL + "AND A.PELANGGAN BETWEEN '" + EscapeSqlValue(txtPelanggan_d.Text) + "' AND '" + EscapeSqlValue(txtPelanggan_s.Text) + "' " + vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                    sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then
                 sSQL = sSQL + "AND A.SALESMAN='" + EscapeSqlValue(txtSalesman.Text) + "' " + vbCrLf
@@ -538,13 +537,13 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL + "AND A.PELANGGAN='" + EscapeSqlValue(txtPelanggan_d.Text) + "' " + vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL + "AND A.PELANGGAN BETWEEN '" + EscapeSqlValue(txtPelanggan_d.Text) + "' AND '" + EscapeSqlValue(txtPelanggan_s.Text) + "' " + vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                    sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then
                 sSQL = sSQL + "AND A.SALESMAN='" + EscapeSqlValue(txtSalesman.Text) + "' " + vbCrLf
@@ -626,13 +625,13 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL + "AND A.PELANGGAN='" + EscapeSqlValue(txtPelanggan_d.Text) + "' " + vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL + "AND A.PELANGGAN BETWEEN '" + EscapeSqlValue(txtPelanggan_d.Text) + "' AND '" + EscapeSqlValue(txtPelanggan_s.Text) + "' " + vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                    sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
+                End If
             End If
             If txtGD.Text <> "" Then
                 sSQL = sSQL + "AND B.GD='" + EscapeSqlValue(txtGD.Text) + "' " + vbCrLf
