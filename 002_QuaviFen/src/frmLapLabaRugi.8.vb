@@ -17,13 +17,13 @@ Partial Public Class frmLapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL += "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper() <> "ADMINISTRATOR" Then
-                        sSQL += "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                    End If
-                End If
             Else
                 sSQL += "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper() <> "ADMINISTRATOR" Then
+                    sSQL += "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then
                 sSQL += "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
@@ -109,13 +109,13 @@ Partial Public Class frmLapLabaRugi
         If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
             sSQL += "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
         ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                If sUserName.ToUpper() <> "ADMINISTRATOR" Then
-                    sSQL += "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                End If
-            End If
         Else
             sSQL += "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+        End If
+        If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+            If sUserName.ToUpper() <> "ADMINISTRATOR" Then
+                sSQL += "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
+            End If
         End If
         If txtSalesman.Text <> "" Then
             sSQL += "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
@@ -155,13 +155,13 @@ Partial Public Class frmLapLabaRugi
         If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
             sSQL += "AND A.PELANGGAN='" & SqlStr(txtPelanggan_d.Text) & "' " & vbCrLf
         ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                If sUserName.ToUpper() <> "ADMINISTRATOR" Then
-                    sSQL += "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
-                End If
-            End If
         Else
             sSQL += "AND A.PELANGGAN BETWEEN '" & SqlStr(txtPelanggan_d.Text) & "' AND '" & SqlStr(txtPelanggan_s.Text) & "' " & vbCrLf
+        End If
+        If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+            If sUserName.ToUpper() <> "ADMINISTRATOR" Then
+                sSQL += "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & sUserName & "') " & vbCrLf
+            End If
         End If
         If txtSalesman.Text <> "" Then
             sSQL += "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
