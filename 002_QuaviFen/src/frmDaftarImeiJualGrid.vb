@@ -57,15 +57,15 @@ Public Class frmDaftarImeiJualGrid
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL & "AND A.PELANGGAN = '" & EscapeSql(txtPelanggan_d.Text) & "' " & vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                ' The MLOGIN_CUST restriction is added only when both customer fields are empty
-                ' and AD13 is "1". ADMINISTRATOR always sees every customer.
-                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
-                    If sUserName.ToUpper <> "ADMINISTRATOR" Then
-                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSql(sUserName) & "') " & vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL & "AND (A.PELANGGAN BETWEEN '" & EscapeSql(txtPelanggan_d.Text) & "' AND '" & EscapeSql(txtPelanggan_s.Text) & "') " & vbCrLf
+            End If
+            ' With AD13 "1", the MLOGIN_CUST restriction holds whatever customers are typed.
+            ' ADMINISTRATOR always sees every customer.
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                    sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSql(sUserName) & "') " & vbCrLf
+                End If
             End If
 
             If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
