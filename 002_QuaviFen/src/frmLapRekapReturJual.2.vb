@@ -104,8 +104,8 @@ Partial Public Class frmLapRekapReturJual
         sSQL += "INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
         sSQL += "INNER JOIN MBARANG ON B.KLP=MBARANG.KLP AND B.KODE=MBARANG.KODE" & vbCrLf
         ' A WHERE clause is always written here because every later filter begins with AND. With
-        ' both customer boxes empty, 'ZZZ' is used as the upper bound.
-        If txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
+        ' the end customer box empty, 'ZZZ' is used as the upper bound.
+        If txtPelanggan_s.Text = "" Then
             sSQL += "WHERE (A.PELANGGAN BETWEEN '" & MySqlHelper.EscapeString(txtPelanggan_d.Text) & "' AND 'ZZZ') " & vbCrLf
         Else
             sSQL += "WHERE (A.PELANGGAN BETWEEN '" & MySqlHelper.EscapeString(txtPelanggan_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtPelanggan_s.Text) & "') " & vbCrLf
@@ -168,6 +168,9 @@ Partial Public Class frmLapRekapReturJual
 
         If txtGD.Text <> "" Then
             sSQL += "AND B.GD='" & MySqlHelper.EscapeString(txtGD.Text) & "' " & vbCrLf
+        End If
+        If txtSalesman.Text <> "" Then
+            sSQL += "AND A.SALESMAN='" & MySqlHelper.EscapeString(txtSalesman.Text) & "' " & vbCrLf
         End If
         ' The reference range is applied only when its start box is filled.
         If txtRef.Text <> "" Then
