@@ -105,7 +105,7 @@ Partial Public Class frmLapRekapGantiRetur
         sSQL = "INSERT INTO LREKAPJUAL(SORT1,SORT2,SORT3,QTY,SATUAN,GROSS,DISC,PPN,ONGKOS,LAIN2,NETTO,SORT4)" & vbCrLf
         ' INSERT fills columns by position, not by alias. DISC_BAPAK therefore lands in DISC and
         ' HPPN in PPN, so this list must stay in the same order as the INSERT column list above.
-        sSQL &= "SELECT T1.SORT1,T1.SORT2,T1.SORT3,T1.QTY AS QTY,'' AS SATUAN,T1.GROSS AS GROSS,T1.DISC_BAPAK AS DISC_BAPAK,T1.HPPN AS HPPN,T1.ONGKOS AS ONGKOS,T1.LAIN2 AS LAIN2,T1.NETTO,T1.SORT4 FROM(" & vbCrLf
+        sSQL &= "SELECT T1.SORT1,T1.SORT2,T1.SORT3,SUM(T1.QTY) AS QTY,'' AS SATUAN,SUM(T1.GROSS) AS GROSS,SUM(T1.DISC_BAPAK) AS DISC_BAPAK,SUM(T1.HPPN) AS HPPN,SUM(T1.ONGKOS) AS ONGKOS,SUM(T1.LAIN2) AS LAIN2,SUM(T1.NETTO) AS NETTO,T1.SORT4 FROM(" & vbCrLf
         ' NETTO is worked out per detail row as B.TOTAL - HDISC + HPPN + HONGKOS + HLAIN2, with
         ' each NULL counted as 0. For example, 100000 - 5000 + 9500 + 2000 + 0 = 106500.
         sSQL &= "SELECT A.NO_FAKTUR,B.NAMA," & sField1 & " AS SORT1," & sField2 & " AS SORT2," & sField3 & " AS SORT3,B.QTY,B.SATUAN,B.TOTAL AS GROSS,IFNULL(HDISC,0) AS DISC_BAPAK,IFNULL(HPPN,0) AS HPPN,IFNULL(HONGKOS,0) AS ONGKOS,IFNULL(HLAIN2,0) AS LAIN2,(B.TOTAL-IFNULL(HDISC,0)+IFNULL(HPPN,0)+IFNULL(HONGKOS,0)+IFNULL(HLAIN2,0)) AS NETTO," & sField4 & " AS SORT4 FROM TGANTIRETURA A" & vbCrLf
@@ -178,7 +178,7 @@ Partial Public Class frmLapRekapGantiRetur
         ' that Load shows only in that case.
         If bAdaToko And txtToko.Text <> "" Then sSQL = sSQL & "AND A.TOKO='" & SqlStr(txtToko.Text) & "' " & vbCrLf
         sSQL &= ") T1" & vbCrLf
-        sSQL &= "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.NETTO,T1.SORT4" & vbCrLf
+        sSQL &= "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.SORT4" & vbCrLf
         ExecuteSQL(sSQL)
         ' Parameter names and values are paired by index, so both arrays must keep the same order
         ' and length.
