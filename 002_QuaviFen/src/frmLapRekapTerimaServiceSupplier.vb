@@ -108,7 +108,7 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
         ExecuteSQL("DELETE FROM LREKAPBELI")
         ' The outer SELECT's column order must match this INSERT list, including SORT4 last.
         sSQL = "INSERT INTO LREKAPBELI(SORT1,SORT2,SORT3,QTY,SATUAN,GROSS,DISC,ONGKOS,PPN,LAIN2,NETTO,SORT4)" + vbCrLf
-        sSQL += "SELECT T1.SORT1,T1.SORT2,T1.SORT3,T1.QTY AS QTY,'' AS SATUAN,T1.GROSS AS GROSS,T1.DISC_BAPAK AS DISC_BAPAK,T1.ONGKOS AS ONGKOS,T1.HPPN AS PPN,T1.LAIN2 AS LAIN2,T1.NETTO,T1.SORT4 FROM(" + vbCrLf
+        sSQL += "SELECT T1.SORT1,T1.SORT2,T1.SORT3,SUM(T1.QTY) AS QTY,'' AS SATUAN,SUM(T1.GROSS) AS GROSS,T1.DISC_BAPAK AS DISC_BAPAK,T1.ONGKOS AS ONGKOS,T1.HPPN AS PPN,T1.LAIN2 AS LAIN2,SUM(T1.NETTO) AS NETTO,T1.SORT4 FROM(" + vbCrLf
         ' Each receipt line counts as QTY 1, and its B.TOTAL becomes both GROSS and NETTO.
         ' Discount, tax, freight and other charges are fixed at 0 because service receipts have
         ' none.
@@ -190,8 +190,8 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
         End If
         sSQL += ") T1" & vbCrLf
         ' NO_FAKTUR is in the GROUP BY, so lines from different receipts stay as separate rows
-        ' even when all four sort keys are equal.
-        sSQL += "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.NETTO,T1.SORT4" + vbCrLf
+        ' even when all four sort keys are equal; lines of one receipt that share them are summed.
+        sSQL += "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.SORT4" + vbCrLf
 
 
         ExecuteSQL(sSQL)
