@@ -31,7 +31,7 @@ Partial Public Class frmLapRekapGantiRetur
         ElseIf CheckEdit4.Checked Then
             sField1 = "A.REF"
         ElseIf CheckEdit5.Checked Then
-            sField1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sField1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit6.Checked Then
             sField1 = "B.NAMA"
         ElseIf CheckEdit7.Checked Then
@@ -51,7 +51,7 @@ Partial Public Class frmLapRekapGantiRetur
         ElseIf CheckEdit13.Checked Then
             sField2 = "A.REF"
         ElseIf CheckEdit14.Checked Then
-            sField2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sField2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit15.Checked Then
             sField2 = "B.NAMA"
         ElseIf CheckEdit16.Checked Then
@@ -71,7 +71,7 @@ Partial Public Class frmLapRekapGantiRetur
         ElseIf CheckEdit22.Checked Then
             sField3 = "A.REF"
         ElseIf CheckEdit23.Checked Then
-            sField3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sField3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit24.Checked Then
             sField3 = "B.NAMA"
         ElseIf CheckEdit25.Checked Then
@@ -91,7 +91,7 @@ Partial Public Class frmLapRekapGantiRetur
         ElseIf CheckEdit31.Checked Then
             sField4 = "A.REF"
         ElseIf CheckEdit32.Checked Then
-            sField4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sField4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit33.Checked Then
             sField4 = "B.NAMA"
         ElseIf CheckEdit34.Checked Then
