@@ -39,9 +39,9 @@ Partial Public Class frmLapRekapGantiServicePelanggan
         ElseIf CheckEdit4.Checked = True Then
             Baris1 = "A.REF"
         ElseIf CheckEdit5.Checked = True Then
-            ' This level holds text, not a date, so it compares day first. For example,
-            ' '05/02/...' comes before '10/01/...'.
-            Baris1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            ' This level holds text, not a date, written year first so that it sorts in date
+            ' order.
+            Baris1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit6.Checked = True Then
             Baris1 = "B.NAMA_RETUR"
         ElseIf CheckEdit7.Checked = True Then
@@ -61,7 +61,7 @@ Partial Public Class frmLapRekapGantiServicePelanggan
         ElseIf CheckEdit13.Checked = True Then
             Baris2 = "A.REF"
         ElseIf CheckEdit14.Checked = True Then
-            Baris2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            Baris2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit15.Checked = True Then
             Baris2 = "B.NAMA_RETUR"
         ElseIf CheckEdit16.Checked = True Then
@@ -81,7 +81,7 @@ Partial Public Class frmLapRekapGantiServicePelanggan
         ElseIf CheckEdit22.Checked = True Then
             Baris3 = "A.REF"
         ElseIf CheckEdit23.Checked = True Then
-            Baris3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            Baris3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit24.Checked = True Then
             Baris3 = "B.NAMA_RETUR"
         ElseIf CheckEdit25.Checked = True Then
@@ -101,7 +101,7 @@ Partial Public Class frmLapRekapGantiServicePelanggan
         ElseIf CheckEdit31.Checked = True Then
             Baris4 = "A.REF"
         ElseIf CheckEdit32.Checked = True Then
-            Baris4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            Baris4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit33.Checked = True Then
             Baris4 = "B.NAMA_RETUR"
         ElseIf CheckEdit34.Checked = True Then
