@@ -24,7 +24,7 @@ Partial Public Class frmLapRekapReturBeli
         ElseIf CheckEdit2.Checked = True Then
             s1 = "A.NO_FAKTUR"
         ElseIf CheckEdit3.Checked = True Then
-            s1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            s1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit4.Checked = True Then
             s1 = "B.NAMA"
         ElseIf CheckEdit5.Checked = True Then
@@ -40,7 +40,7 @@ Partial Public Class frmLapRekapReturBeli
         ElseIf CheckEdit9.Checked = True Then
             s2 = "A.NO_FAKTUR"
         ElseIf CheckEdit10.Checked = True Then
-            s2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            s2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit11.Checked = True Then
             s2 = "B.NAMA"
         ElseIf CheckEdit12.Checked = True Then
@@ -56,7 +56,7 @@ Partial Public Class frmLapRekapReturBeli
         ElseIf CheckEdit16.Checked = True Then
             s3 = "A.NO_FAKTUR"
         ElseIf CheckEdit17.Checked = True Then
-            s3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            s3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit18.Checked = True Then
             s3 = "B.NAMA"
         ElseIf CheckEdit19.Checked = True Then
@@ -72,7 +72,7 @@ Partial Public Class frmLapRekapReturBeli
         ElseIf CheckEdit23.Checked = True Then
             s4 = "A.NO_FAKTUR"
         ElseIf CheckEdit24.Checked = True Then
-            s4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            s4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit25.Checked = True Then
             s4 = "B.NAMA"
         ElseIf CheckEdit26.Checked = True Then
