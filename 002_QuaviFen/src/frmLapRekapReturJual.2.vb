@@ -28,7 +28,7 @@ Partial Public Class frmLapRekapReturJual
         ElseIf CheckEdit3.Checked = True Then
             sSort1 = "A.NO_FAKTUR"
         ElseIf CheckEdit4.Checked = True Then
-            sSort1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit5.Checked = True Then
             sSort1 = "B.NAMA"
         ElseIf CheckEdit6.Checked = True Then
@@ -46,7 +46,7 @@ Partial Public Class frmLapRekapReturJual
         ElseIf CheckEdit11.Checked = True Then
             sSort2 = "A.NO_FAKTUR"
         ElseIf CheckEdit12.Checked = True Then
-            sSort2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit13.Checked = True Then
             sSort2 = "B.NAMA"
         ElseIf CheckEdit14.Checked = True Then
@@ -64,7 +64,7 @@ Partial Public Class frmLapRekapReturJual
         ElseIf CheckEdit19.Checked = True Then
             sSort3 = "A.NO_FAKTUR"
         ElseIf CheckEdit20.Checked = True Then
-            sSort3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit21.Checked = True Then
             sSort3 = "B.NAMA"
         ElseIf CheckEdit22.Checked = True Then
@@ -82,7 +82,7 @@ Partial Public Class frmLapRekapReturJual
         ElseIf CheckEdit27.Checked = True Then
             sSort4 = "A.NO_FAKTUR"
         ElseIf CheckEdit28.Checked = True Then
-            sSort4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit29.Checked = True Then
             sSort4 = "B.NAMA"
         ElseIf CheckEdit30.Checked = True Then
