@@ -23,7 +23,7 @@ Partial Public Class frmLapRekapReturServiceSupp
         ElseIf CheckEdit2.Checked = True Then '--- Per No Faktur
             Sort1 = "A.NO_FAKTUR"
         ElseIf CheckEdit3.Checked = True Then '--- Per Tgl penerimaan
-            Sort1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            Sort1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit4.Checked = True Then '--- Per Kode barang
             Sort1 = "B.NAMA"
         ElseIf CheckEdit5.Checked = True Then '--- Per klp barang
@@ -40,7 +40,7 @@ Partial Public Class frmLapRekapReturServiceSupp
         ElseIf CheckEdit9.Checked = True Then '--- Per No Faktur
             Sort2 = "A.NO_FAKTUR"
         ElseIf CheckEdit10.Checked = True Then '--- Per Tgl penerimaan
-            Sort2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            Sort2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit11.Checked = True Then '--- Per Kode barang
             Sort2 = "B.NAMA"
         ElseIf CheckEdit12.Checked = True Then '--- Per klp barang
@@ -57,7 +57,7 @@ Partial Public Class frmLapRekapReturServiceSupp
         ElseIf CheckEdit16.Checked = True Then '--- Per No Faktur
             Sort3 = "A.NO_FAKTUR"
         ElseIf CheckEdit17.Checked = True Then '--- Per Tgl penerimaan
-            Sort3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            Sort3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit18.Checked = True Then '--- Per Kode barang
             Sort3 = "B.NAMA"
         ElseIf CheckEdit19.Checked = True Then '--- Per klp barang
@@ -74,7 +74,7 @@ Partial Public Class frmLapRekapReturServiceSupp
         ElseIf CheckEdit23.Checked = True Then '--- Per No Faktur
             Sort4 = "A.NO_FAKTUR"
         ElseIf CheckEdit24.Checked = True Then '--- Per Tgl penerimaan
-            Sort4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            Sort4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit25.Checked = True Then '--- Per Kode barang
             Sort4 = "B.NAMA"
         ElseIf CheckEdit26.Checked = True Then '--- Per klp barang
