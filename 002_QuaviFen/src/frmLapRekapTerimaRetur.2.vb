@@ -23,7 +23,7 @@ Partial Public Class frmLapRekapTerimaRetur
         ElseIf CheckEdit3.Checked = True Then
             sOpt1 = "A.REF"
         ElseIf CheckEdit4.Checked = True Then
-            sOpt1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sOpt1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit5.Checked = True Then
             sOpt1 = "B.NAMA"
         ElseIf CheckEdit6.Checked = True Then
@@ -41,7 +41,7 @@ Partial Public Class frmLapRekapTerimaRetur
         ElseIf CheckEdit11.Checked = True Then
             sOpt2 = "A.REF"
         ElseIf CheckEdit12.Checked = True Then
-            sOpt2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sOpt2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit13.Checked = True Then
             sOpt2 = "B.NAMA"
         ElseIf CheckEdit14.Checked = True Then
@@ -59,7 +59,7 @@ Partial Public Class frmLapRekapTerimaRetur
         ElseIf CheckEdit19.Checked = True Then
             sOpt3 = "A.REF"
         ElseIf CheckEdit20.Checked = True Then
-            sOpt3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sOpt3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit21.Checked = True Then
             sOpt3 = "B.NAMA"
         ElseIf CheckEdit22.Checked = True Then
@@ -78,8 +78,8 @@ Partial Public Class frmLapRekapTerimaRetur
         ElseIf CheckEdit27.Checked = True Then
             sSort = "A.REF"
         ElseIf CheckEdit28.Checked = True Then
-            ' The date is sorted as year-first text, so the order is chronological. The date
-            ' grouping options still use day-first text.
+            ' The date is sorted as year-first text, so the order is chronological, as in the
+            ' date grouping options.
             sSort = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit29.Checked = True Then
             sSort = "B.NAMA"
