@@ -32,9 +32,9 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
         ElseIf CheckEdit3.Checked Then
             sSort1 = "A.REF"
         ElseIf CheckEdit4.Checked Then
-            ' The date is grouped as dd/mm/yyyy text, so receipts with different times on one day
+            ' The date is grouped as yyyy/mm/dd text, which sorts in date order, so receipts with different times on one day
             ' fall in the same group.
-            sSort1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit5.Checked Then
             sSort1 = "B.NAMA_RETUR"
         ElseIf CheckEdit6.Checked Then
@@ -54,7 +54,7 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
         ElseIf CheckEdit11.Checked Then
             sSort2 = "A.REF"
         ElseIf CheckEdit12.Checked Then
-            sSort2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit13.Checked Then
             sSort2 = "B.NAMA_RETUR"
         ElseIf CheckEdit14.Checked Then
@@ -74,7 +74,7 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
         ElseIf CheckEdit19.Checked Then
             sSort3 = "A.REF"
         ElseIf CheckEdit20.Checked Then
-            sSort3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit21.Checked Then
             sSort3 = "B.NAMA_RETUR"
         ElseIf CheckEdit22.Checked Then
@@ -94,7 +94,7 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
         ElseIf CheckEdit27.Checked Then
             sSort4 = "A.REF"
         ElseIf CheckEdit28.Checked Then
-            sSort4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+            sSort4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
         ElseIf CheckEdit29.Checked Then
             sSort4 = "B.NAMA_RETUR"
         ElseIf CheckEdit30.Checked Then
