@@ -126,4 +126,28 @@ Public Class ReturnReportTests
             "INSERT INTO TRETURJUAL2C (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,KERUSAKAN,INPOS,IMEI_GANTI,BUKTI_GANTI,TGL_GANTI) VALUES ('SVRJ2-02',47002,'SV1','SV001','SVRR0018','LAYAR PECAH','1','SVRR0019','SG-02',NOW() + INTERVAL 1 DAY)")
         Assert.That(ServiceTests.Preview("BarButtonItem166", Sub(f) CType(f, frmLapStockReturServicePelanggan).dtTgl_d.DateTime = Now), [Does].Contain("SVRJ2-02"), "replaced only after the end date")
     End Sub
+
+    <Test>
+    Public Sub ReplacementRecapTakesAStartCustomerAloneAndTheChosenSalesman()
+        Dim setup = Function(sSalesman As String) New Action(Of Form)(Sub(f)
+                                                                         Dim r = CType(f, frmLapRekapGantiRetur)
+                                                                         r.txtFaktur_d.Text = "SVGR-01" : r.txtFaktur_s.Text = "SVGR-01"
+                                                                         r.txtPelanggan_d.Text = "VP1" : r.txtSalesman.Text = sSalesman
+                                                                     End Sub)
+        Assert.That(ServiceTests.Preview("BarButtonItem87", setup("V1")), [Does].Contain("1,450,000"), "a start customer alone")
+        Assert.That(ServiceTests.Preview("BarButtonItem87", setup("V9")), [Does].Not.Contain("1,450,000"), "another salesman's replacements")
+    End Sub
+
+    <Test>
+    Public Sub ServiceReplacementRecapSumsEqualLinesOfOneDocument()
+        ServiceTests.RunSQL("DELETE FROM TGANTIRETUR2A WHERE NO_FAKTUR='SVGR2-02'", "DELETE FROM TGANTIRETUR2B WHERE NO_FAKTUR='SVGR2-02'",
+            "INSERT INTO TGANTIRETUR2A (NO_FAKTUR,TGL,JTGL,PELANGGAN,SALESMAN,REF,NETTO) VALUES ('SVGR2-02',NOW(),NOW(),'VP1','V1','',1200000)",
+            "INSERT INTO TGANTIRETUR2B (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING,SN,SN_RETUR,NAMA_RETUR,NO_RETUR) VALUES " &
+            "('SVGR2-02','SV1','SV001','HP Service A','V2',1,600000,600000,1,'SVRR0021','','HP Service A',''),('SVGR2-02','SV1','SV001','HP Service A','V2',1,600000,600000,1,'SVRR0022','','HP Service A','')")
+        Dim s As String = ServiceTests.Preview("BarButtonItem186", Sub(f)
+                                                                       CType(f, frmLapRekapGantiServicePelanggan).txtFaktur_d.Text = "SVGR2-02"
+                                                                       CType(f, frmLapRekapGantiServicePelanggan).txtFaktur_s.Text = "SVGR2-02"
+                                                                   End Sub)
+        Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("1,200,000"), "two replacements of 600,000")
+    End Sub
 End Class
