@@ -169,7 +169,7 @@ Partial Public Class frmLapRekapReturBeli
         ' The store filter applies only when bAdaToko is set, matching the store fields that the
         ' Load handler shows.
         If bAdaToko = True Then
-            If txtToko.Text <> "" Then sSQL &= "AND A.TOKO='" & SqlText(txtToko.Text) & "' " & vbCrLf
+            If txtToko.Text <> "" Then sSQL &= "AND A.CABANG='" & SqlText(txtToko.Text) & "' " & vbCrLf
         End If
 
         sSQL &= ") T1" & vbCrLf
