@@ -178,7 +178,7 @@ Partial Public Class frmLapRekapReturJual
         End If
         ' The branch filter is used only when branches are enabled.
         If bAdaToko = True And txtToko.Text <> "" Then
-            sSQL += "AND A.TOKO='" & MySqlHelper.EscapeString(txtToko.Text) & "' " & vbCrLf
+            sSQL += "AND A.CABANG='" & MySqlHelper.EscapeString(txtToko.Text) & "' " & vbCrLf
         End If
 
         ' MySQL requires an alias on every derived table, hence T1.
