@@ -175,7 +175,7 @@ SKIP_PN:
         'Toko
         If bAdaToko = True Then
             If txtToko.Text <> "" Then
-                sSQL += "AND A.TOKO='" & MySqlHelper.EscapeString(txtToko.Text) & "' " + vbCrLf
+                sSQL += "AND A.CABANG='" & MySqlHelper.EscapeString(txtToko.Text) & "' " + vbCrLf
             End If
         End If
 
