@@ -186,7 +186,7 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
         ' The shop filter applies only when bAdaToko is set, matching the shop controls that are
         ' shown only in that case.
         If bAdaToko And txtToko.Text <> "" Then
-            sSQL += "AND A.TOKO='" & SqlText(txtToko.Text) & "' " & vbCrLf
+            sSQL += "AND A.CABANG='" & SqlText(txtToko.Text) & "' " & vbCrLf
         End If
         sSQL += ") T1" & vbCrLf
         ' NO_FAKTUR is in the GROUP BY, so lines from different receipts stay as separate rows
