@@ -170,7 +170,7 @@ Partial Public Class frmLapRekapReturServiceSupp
         ' on load.
         If bAdaToko = True Then
             If txtToko.Text <> "" Then
-                sSQL = sSQL & "AND A.TOKO='" & EscapeSql(txtToko.Text) & "' " & vbCrLf
+                sSQL = sSQL & "AND A.CABANG='" & EscapeSql(txtToko.Text) & "' " & vbCrLf
             End If
         End If
 
