@@ -119,7 +119,7 @@ Partial Public Class frmLapRekapReturServicePelanggan
         ' The branch filter is applied only when branches are enabled. This matches the Load
         ' handler, which shows the branch fields only in that case.
         If bAdaToko = True And txtToko.Text <> "" Then
-            sSQL = sSQL & "AND A.TOKO='" & SqlText(txtToko.Text) & "' " & vbCrLf
+            sSQL = sSQL & "AND A.CABANG='" & SqlText(txtToko.Text) & "' " & vbCrLf
         End If
         ' The derived table has to be closed with the alias T1 because the outer SELECT reads its
         ' columns through that alias.
