@@ -176,7 +176,7 @@ Partial Public Class frmLapRekapGantiRetur
         If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & SqlStr(txtSalesman.Text) & "' " & vbCrLf
         ' The store condition is used only when stores are enabled, which matches the store boxes
         ' that Load shows only in that case.
-        If bAdaToko And txtToko.Text <> "" Then sSQL = sSQL & "AND A.TOKO='" & SqlStr(txtToko.Text) & "' " & vbCrLf
+        If bAdaToko And txtToko.Text <> "" Then sSQL = sSQL & "AND A.CABANG='" & SqlStr(txtToko.Text) & "' " & vbCrLf
         sSQL &= ") T1" & vbCrLf
         sSQL &= "GROUP BY T1.NO_FAKTUR,T1.SORT1,T1.SORT2,T1.SORT3,T1.SORT4" & vbCrLf
         ExecuteSQL(sSQL)
