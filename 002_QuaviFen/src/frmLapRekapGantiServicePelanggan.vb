@@ -199,7 +199,7 @@ Partial Public Class frmLapRekapGantiServicePelanggan
         ' Kondisi utk db yang menggunakan toko
         If bAdaToko = True Then
             If txtToko.Text <> "" Then
-                sSQL = sSQL & "AND A.TOKO='" & SqlStr(txtToko.Text) & "' " & vbCrLf
+                sSQL = sSQL & "AND A.CABANG='" & SqlStr(txtToko.Text) & "' " & vbCrLf
             End If
         End If
         ' The filters above go inside the derived table T1, so they must all be appended before
