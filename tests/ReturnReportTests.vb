@@ -150,4 +150,22 @@ Public Class ReturnReportTests
                                                                    End Sub)
         Assert.That(Reports.LineOf(s, "Grand Total"), [Does].Contain("1,200,000"), "two replacements of 600,000")
     End Sub
+
+    <Test>
+    Public Sub ReplacementRecapKeepsToTheChosenBranch()
+        ServiceTests.RunSQL("UPDATE TGANTIRETURA SET CABANG='01' WHERE NO_FAKTUR='SVGR-01'")
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            For Each sToko As String In {"01", "00"}
+                Dim s As String = ServiceTests.Preview("BarButtonItem87", Sub(f)
+                                                                             Dim r = CType(f, frmLapRekapGantiRetur)
+                                                                             r.txtFaktur_d.Text = "SVGR-01" : r.txtFaktur_s.Text = "SVGR-01" : r.txtToko.Text = sToko
+                                                                         End Sub)
+                Assert.That(s.Contains("1,450,000"), [Is].EqualTo(sToko = "01"), "branch " & sToko)
+            Next
+        Finally
+            bAdaToko = bToko
+        End Try
+    End Sub
 End Class
