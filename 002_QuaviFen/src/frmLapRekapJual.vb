@@ -166,7 +166,7 @@ Partial Public Class frmLapRekapJual
             sSQL &= " AND A.REF BETWEEN '" & EscapeSqlText(txtRef.Text) & "' AND '" & EscapeSqlText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "' " & vbCrLf
         End If
         If bAdaToko = True And txtToko.Text <> "" Then
-            sSQL &= "AND A.TOKO='" & EscapeSqlText(txtToko.Text) & "' " & vbCrLf
+            sSQL &= "AND A.CABANG='" & EscapeSqlText(txtToko.Text) & "' " & vbCrLf
         End If
 
         sSQL &= ") TA GROUP BY TA.NO_FAKTUR,TA.NAMA" & vbCrLf
