@@ -212,7 +212,7 @@ Partial Public Class frmLapRekapJualSupplier
         ' The store filter is used only when stores are enabled, matching the controls shown on
         ' load.
         If bAdaToko = True And txtToko.Text <> ("") Then
-            sSQL = sSQL & "AND A.TOKO='" & EscapeSqlText(txtToko.Text) & "' " & vbCrLf
+            sSQL = sSQL & "AND A.CABANG='" & EscapeSqlText(txtToko.Text) & "' " & vbCrLf
         End If
 
         ' Rows are summed per invoice and item name. The SORT columns are carried along ungrouped,
