@@ -221,7 +221,7 @@ NEXT_LINE01:
 
         ' The store filter applies only when the store feature is on.
         If bAdaToko And txtToko.Text <> "" Then
-            sSQL = sSQL & "AND A.TOKO='" & SqlText(txtToko.Text) & "' " & vbCrLf
+            sSQL = sSQL & "AND A.CABANG='" & SqlText(txtToko.Text) & "' " & vbCrLf
         End If
 
         ' Closes the derived table T1 opened in the INSERT ... SELECT.
