@@ -223,7 +223,7 @@ Partial Public Class frmLapRekapAwal
         ' The store filter applies only when the store feature is on; Load hides the store fields
         ' otherwise.
         If bAdaToko = True And txtToko.Text <> "" Then
-            sSQL = sSQL & "AND A.TOKO='" & SqlText(txtToko.Text) & "' " & vbCrLf
+            sSQL = sSQL & "AND A.CABANG='" & SqlText(txtToko.Text) & "' " & vbCrLf
         End If
         ' Closes the derived table T1 that the INSERT ... SELECT reads from.
         sSQL = sSQL & ") T1" & vbCrLf
