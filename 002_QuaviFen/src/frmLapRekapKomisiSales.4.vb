@@ -124,6 +124,7 @@ Partial Public Class frmLapRekapKomisiSales
                 NamaSort1 = "A.REF"
                 NamaSort4 = "A.REF"
                 NamaSort2 = "A.REF"
+                NamaSort3 = NamaSort2
             ElseIf CheckEdit14.Checked = True Then
                 NamaSort1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
                 NamaSort4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
@@ -716,7 +717,7 @@ Partial Public Class frmLapRekapKomisiSales
                             & "'Y' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM(SELECT *,INV AS NO_FAKTUR,'' AS REF,'' AS SALESMAN FROM TPOSA) A" & vbCrLf
                 ' The CASE above labels rows whose customer code is blank as 'UMUM' in both RELASI
                 ' and NRELASI.
-                sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
+                sSQL = sSQL & "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
                 sSQL = sSQL & "INNER JOIN TPOSB B ON A.INV=B.INV" & vbCrLf
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
@@ -938,16 +939,17 @@ Partial Public Class frmLapRekapKomisiSales
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & Inisial & "%')" & vbCrLf
                 End If
             End If
-            ' Return lines with TRACKING='4' keep the same positive signs as sales here. They are
-            ' also taken when cboTransaksi excludes the other returns.
+            ' Return lines with TRACKING='4' take the negated signs of sales here. They are
+            ' taken only when cboTransaksi includes the other returns.
+            If cboTransaksi.SelectedIndex = 0 Then
             sSQL = sSQL & "UNION ALL" & vbCrLf
             'POS
             sSQL = sSQL & "SELECT " & Urut1 & " AS SORT1,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI," _
                         & "MPELANGGAN.NAMA AS NRELASI,MSALESMAN.NAMA AS SALESMAN,B.KLP,B.KODE," _
-                        & "B.NAMA,B.GD,CASE WHEN B.TRACKING=1 THEN 1 ELSE B.QTY END AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN," _
-                        & "IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY AS HARGA_SN," _
-                        & "IFNULL(B.HPP,0)*B.QTY AS HPP_SN," _
-                        & "(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)-(IFNULL(B.HPP,0)*B.QTY) AS LABA_RUGI," _
+                        & "B.NAMA,B.GD,B.QTY*-1 AS QTY,B.SATUAN,B.HARGA,B.NILAI_DISC AS DISC,B.TOTAL,B.RECNUM,'' AS SN," _
+                        & "(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY)*-1 AS HARGA_SN," _
+                        & "(IFNULL(B.HPP,0)*B.QTY)*-1 AS HPP_SN," _
+                        & "(IFNULL(B.HPP,0)*B.QTY)-(IFNULL(B.HARGA-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0)),0)*B.QTY) AS LABA_RUGI," _
                         & "'Y' AS DETIL,'2' AS TRACKING,'' AS REFUND_KET,0 AS REFUND_BELI,0 AS REFUND_JUAL,'' AS RETUR_KET,0 AS RETUR FROM TRETURJUALA A" & vbCrLf
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
@@ -975,6 +977,7 @@ Partial Public Class frmLapRekapKomisiSales
                     Dim Inisial = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & Inisial & "%')" & vbCrLf
                 End If
+            End If
             End If
             Call ExecuteSQL(sSQL)
             ' Cash payments are added only when CheckEdit36 is checked, with TRACKING '4' and
