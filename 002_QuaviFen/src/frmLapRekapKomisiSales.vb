@@ -20,7 +20,7 @@ Partial Public Class frmLapRekapKomisiSales
             ElseIf CheckEdit4.Checked Then
                 sSort1 = "TempA.REF"
             ElseIf CheckEdit5.Checked Then
-                sSort1 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                sSort1 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit6.Checked Then
                 sSort1 = "TempA.BRG"
             ElseIf CheckEdit7.Checked Then
@@ -41,7 +41,7 @@ Partial Public Class frmLapRekapKomisiSales
             ElseIf CheckEdit13.Checked Then
                 sSort2 = "TempA.REF"
             ElseIf CheckEdit14.Checked Then
-                sSort2 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                sSort2 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit15.Checked Then
                 sSort2 = "TempA.BRG"
             ElseIf CheckEdit16.Checked Then
@@ -62,7 +62,7 @@ Partial Public Class frmLapRekapKomisiSales
             ElseIf CheckEdit22.Checked Then
                 sSort3 = "TempA.REF"
             ElseIf CheckEdit23.Checked Then
-                sSort3 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                sSort3 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit24.Checked Then
                 sSort3 = "TempA.BRG"
             ElseIf CheckEdit25.Checked Then
@@ -83,7 +83,7 @@ Partial Public Class frmLapRekapKomisiSales
             ElseIf CheckEdit31.Checked Then
                 sSort4 = "TempA.REF"
             ElseIf CheckEdit32.Checked Then
-                sSort4 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                sSort4 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit33.Checked Then
                 sSort4 = "TempA.BRG"
             ElseIf CheckEdit34.Checked Then
