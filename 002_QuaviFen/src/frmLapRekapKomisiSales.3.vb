@@ -36,8 +36,8 @@ Partial Public Class frmLapRekapKomisiSales
             ElseIf CheckEdit4.Checked = True Then
                 sSort1 = "T1.REF"
             ElseIf CheckEdit5.Checked = True Then
-                ' The key is text in day/month/year form, giving one group per calendar day.
-                sSort1 = "DATE_FORMAT(T1.TGL,'%d/%m/%Y')"
+                ' The key is text in year/month/day form, giving one group per calendar day.
+                sSort1 = "DATE_FORMAT(T1.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit6.Checked = True Then
                 sSort1 = "T1.NAMA"
             ElseIf CheckEdit7.Checked = True Then
@@ -59,7 +59,7 @@ Partial Public Class frmLapRekapKomisiSales
             ElseIf CheckEdit13.Checked = True Then
                 sSort2 = "T1.REF"
             ElseIf CheckEdit14.Checked = True Then
-                sSort2 = "DATE_FORMAT(T1.TGL,'%d/%m/%Y')"
+                sSort2 = "DATE_FORMAT(T1.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit15.Checked = True Then
                 sSort2 = "T1.NAMA"
             ElseIf CheckEdit16.Checked = True Then
@@ -81,7 +81,7 @@ Partial Public Class frmLapRekapKomisiSales
             ElseIf CheckEdit22.Checked = True Then
                 sSort3 = "T1.REF"
             ElseIf CheckEdit23.Checked = True Then
-                sSort3 = "DATE_FORMAT(T1.TGL,'%d/%m/%Y')"
+                sSort3 = "DATE_FORMAT(T1.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit24.Checked = True Then
                 sSort3 = "T1.NAMA"
             ElseIf CheckEdit25.Checked = True Then
@@ -103,7 +103,7 @@ Partial Public Class frmLapRekapKomisiSales
             ElseIf CheckEdit31.Checked = True Then
                 sSort4 = "T1.REF"
             ElseIf CheckEdit32.Checked = True Then
-                sSort4 = "DATE_FORMAT(T1.TGL,'%d/%m/%Y')"
+                sSort4 = "DATE_FORMAT(T1.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit33.Checked = True Then
                 sSort4 = "T1.NAMA"
             ElseIf CheckEdit34.Checked = True Then
