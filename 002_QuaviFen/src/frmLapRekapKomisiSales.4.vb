@@ -64,11 +64,11 @@ Partial Public Class frmLapRekapKomisiSales
                 Urut2 = "A.REF"
                 Urut3 = "A.REF"
             ElseIf CheckEdit5.Checked = True Then
-                ' The key is day-first text. It is compared as a string, not as a date.
-                Urut1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                Urut4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                Urut2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                Urut3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                ' The key is year-first text, so as a string it sorts in date order.
+                Urut1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                Urut4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                Urut2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                Urut3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit6.Checked = True Then
                 ' Item name comes from the line table of each source: B in sales-type branches,
                 ' NAMA2 on the swap row, C in service returns.
@@ -126,9 +126,9 @@ Partial Public Class frmLapRekapKomisiSales
                 NamaSort2 = "A.REF"
                 NamaSort3 = NamaSort2
             ElseIf CheckEdit14.Checked = True Then
-                NamaSort1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                NamaSort4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                NamaSort2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                NamaSort1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                NamaSort4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                NamaSort2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
                 NamaSort3 = NamaSort2
             ElseIf CheckEdit15.Checked = True Then
                 NamaSort1 = "B.NAMA"
@@ -178,9 +178,9 @@ Partial Public Class frmLapRekapKomisiSales
                 NamaSort7 = "A.REF"
                 NamaSort8 = NamaSort7
             ElseIf CheckEdit23.Checked = True Then
-                NamaSort5 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                NamaSort6 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                NamaSort7 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                NamaSort5 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                NamaSort6 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                NamaSort7 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
                 NamaSort8 = NamaSort7
             ElseIf CheckEdit24.Checked = True Then
                 NamaSort5 = "B.NAMA"
@@ -232,9 +232,9 @@ Partial Public Class frmLapRekapKomisiSales
                 NamaSort11 = "A.REF"
                 NamaSort12 = NamaSort9
             ElseIf CheckEdit32.Checked = True Then
-                NamaSort9 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                NamaSort10 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                NamaSort11 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                NamaSort9 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                NamaSort10 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                NamaSort11 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
                 NamaSort12 = NamaSort9
             ElseIf CheckEdit33.Checked = True Then
                 NamaSort9 = "B.NAMA"
