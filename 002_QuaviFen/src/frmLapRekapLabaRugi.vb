@@ -27,7 +27,7 @@ Partial Public Class frmLapRekapLabaRugi
             ElseIf CheckEdit4.Checked = True Then
                 Sort1 = "TempA.REF"
             ElseIf CheckEdit5.Checked = True Then
-                Sort1 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                Sort1 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit6.Checked = True Then
                 Sort1 = "TempA.BRG"
             ElseIf CheckEdit7.Checked = True Then
@@ -48,7 +48,7 @@ Partial Public Class frmLapRekapLabaRugi
             ElseIf CheckEdit13.Checked = True Then
                 Sort2 = "TempA.REF"
             ElseIf CheckEdit14.Checked = True Then
-                Sort2 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                Sort2 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit15.Checked = True Then
                 Sort2 = "TempA.BRG"
             ElseIf CheckEdit16.Checked = True Then
@@ -69,7 +69,7 @@ Partial Public Class frmLapRekapLabaRugi
             ElseIf CheckEdit22.Checked = True Then
                 Sort3 = "TempA.REF"
             ElseIf CheckEdit23.Checked = True Then
-                Sort3 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                Sort3 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit24.Checked = True Then
                 Sort3 = "TempA.BRG"
             ElseIf CheckEdit25.Checked = True Then
@@ -90,7 +90,7 @@ Partial Public Class frmLapRekapLabaRugi
             ElseIf CheckEdit31.Checked = True Then
                 Sort4 = "TempA.REF"
             ElseIf CheckEdit32.Checked = True Then
-                Sort4 = "DATE_FORMAT(TempA.TGL,'%d/%m/%Y')"
+                Sort4 = "DATE_FORMAT(TempA.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit33.Checked = True Then
                 Sort4 = "TempA.BRG"
             ElseIf CheckEdit34.Checked = True Then
