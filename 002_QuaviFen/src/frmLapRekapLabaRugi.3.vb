@@ -40,7 +40,7 @@ Partial Public Class frmLapRekapLabaRugi
             ElseIf CheckEdit4.Checked = True Then
                 sFieldSort1 = "T1.REF"
             ElseIf CheckEdit5.Checked = True Then
-                sFieldSort1 = "DATE_FORMAT(T1.TGL,'%d/%m/%Y')"
+                sFieldSort1 = "DATE_FORMAT(T1.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit6.Checked = True Then
                 sFieldSort1 = "T1.NAMA"
             ElseIf CheckEdit7.Checked = True Then
@@ -60,7 +60,7 @@ Partial Public Class frmLapRekapLabaRugi
             ElseIf CheckEdit13.Checked = True Then
                 sFieldSort2 = "T1.REF"
             ElseIf CheckEdit14.Checked = True Then
-                sFieldSort2 = "DATE_FORMAT(T1.TGL,'%d/%m/%Y')"
+                sFieldSort2 = "DATE_FORMAT(T1.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit15.Checked = True Then
                 sFieldSort2 = "T1.NAMA"
             ElseIf CheckEdit16.Checked = True Then
@@ -80,7 +80,7 @@ Partial Public Class frmLapRekapLabaRugi
             ElseIf CheckEdit22.Checked = True Then
                 sFieldSort3 = "T1.REF"
             ElseIf CheckEdit23.Checked = True Then
-                sFieldSort3 = "DATE_FORMAT(T1.TGL,'%d/%m/%Y')"
+                sFieldSort3 = "DATE_FORMAT(T1.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit24.Checked = True Then
                 sFieldSort3 = "T1.NAMA"
             ElseIf CheckEdit25.Checked = True Then
@@ -100,7 +100,7 @@ Partial Public Class frmLapRekapLabaRugi
             ElseIf CheckEdit31.Checked = True Then
                 sFieldSort4 = "T1.REF"
             ElseIf CheckEdit32.Checked = True Then
-                sFieldSort4 = "DATE_FORMAT(T1.TGL,'%d/%m/%Y')"
+                sFieldSort4 = "DATE_FORMAT(T1.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit33.Checked = True Then
                 sFieldSort4 = "T1.NAMA"
             ElseIf CheckEdit34.Checked = True Then
