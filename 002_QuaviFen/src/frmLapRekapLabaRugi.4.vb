@@ -56,12 +56,12 @@ Partial Public Class frmLapRekapLabaRugi
                 gr2 = "A.REF"
                 gr4 = "A.REF"
             ElseIf CheckEdit5.Checked = True Then
-                ' Dates become dd/mm/yyyy text, giving one group per calendar day; the time part
+                ' Dates become yyyy/mm/dd text, giving one group per calendar day; the time part
                 ' of TGL is dropped.
-                gr1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr3 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr2 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr4 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                gr1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr3 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr2 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr4 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
             ElseIf CheckEdit6.Checked = True Then
                 ' Groups by item name. gr3 reads A.NAMA2 because the serial-swap query has only
                 ' the A alias.
@@ -117,9 +117,9 @@ Partial Public Class frmLapRekapLabaRugi
                 gr7 = "A.REF"
                 gr6 = "A.REF"
             ElseIf CheckEdit14.Checked = True Then
-                gr5 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr7 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr6 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                gr5 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr7 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr6 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
                 gr8 = gr6
             ElseIf CheckEdit15.Checked = True Then
                 gr5 = "B.NAMA"
@@ -171,9 +171,9 @@ Partial Public Class frmLapRekapLabaRugi
                 gr10 = "A.REF"
                 gr12 = gr10
             ElseIf CheckEdit23.Checked = True Then
-                gr9 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr11 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr10 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                gr9 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr11 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr10 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
                 gr12 = gr10
             ElseIf CheckEdit24.Checked = True Then
                 gr9 = "B.NAMA"
@@ -225,9 +225,9 @@ Partial Public Class frmLapRekapLabaRugi
                 gr14 = "A.REF"
                 gr16 = gr13
             ElseIf CheckEdit32.Checked = True Then
-                gr13 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr15 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
-                gr14 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                gr13 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr15 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
+                gr14 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
                 gr16 = gr13
             ElseIf CheckEdit33.Checked = True Then
                 gr13 = "B.NAMA"
