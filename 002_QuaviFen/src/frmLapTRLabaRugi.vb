@@ -30,7 +30,7 @@ Public Class frmLapTRLabaRugi
                 Case 3
                     sOrderBy1 = "A.REF"
                 Case 4
-                    sOrderBy1 = "DATE_FORMAT(A.TGL,'%d/%m/%Y')"
+                    sOrderBy1 = "DATE_FORMAT(A.TGL,'%Y/%m/%d')"
                 Case 5
                     sOrderBy1 = "B.NAMA"
             End Select
