@@ -61,7 +61,7 @@ Partial Public Class frmLapRekapLabaRugi
                 Else
                     ' With HPP_SN 600 and MARKUP 5, the cost becomes 605, whatever the row's
                     ' quantity or price.
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN+" & CDbl(ds.Tables("MBARANG").Rows(b)("MARKUP")) & "," & "LABA_RUGI=HARGA_SN-HPP_SN WHERE KLP='" & EscapeSqlText(ds.Tables("MBARANG").Rows(b)("KLP").ToString()) & "' AND KODE='" & EscapeSqlText(ds.Tables("MBARANG").Rows(b)("KODE").ToString()) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN+" & CDbl(ds.Tables("MBARANG").Rows(b)("MARKUP")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & "LABA_RUGI=HARGA_SN-HPP_SN WHERE KLP='" & EscapeSqlText(ds.Tables("MBARANG").Rows(b)("KLP").ToString()) & "' AND KODE='" & EscapeSqlText(ds.Tables("MBARANG").Rows(b)("KODE").ToString()) & "' "
                     ExecuteSQL(sSQL)
                 End If
             Next
