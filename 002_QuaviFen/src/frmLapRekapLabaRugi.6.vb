@@ -169,7 +169,7 @@ Partial Public Class frmLapRekapLabaRugi
 
 
                     ' With no matching refund, TotalRefund is 0 and HPP_SN is left as it was.
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & TotalRefund & " WHERE SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & TotalRefund.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     Dim Tgl1_1 As String = ""
@@ -192,7 +192,7 @@ Partial Public Class frmLapRekapLabaRugi
 
                     ' With no matching sales refund, TotalRefund_1 is 0 and HARGA_SN is left as it
                     ' was.
-                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & TotalRefund_1 & " WHERE SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & TotalRefund_1.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SqlStr(dSN.Tables("SN").Rows(i)("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     ' Must run after both updates above, because it reads the adjusted HARGA_SN
