@@ -42,7 +42,7 @@ Partial Public Class frmLapRekapKomisiSales
                     End If
                     ' The refund lowers cost by the price difference: HARGA_LAMA 1000000 and HARGA
                     ' 900000 reduce HPP_SN by 100000.
-                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & cHargaRefundBeli & " WHERE SN='" & MySqlHelper.EscapeString(dsHitungUlang.Tables("SN").Rows(v).Item("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HPP_SN=HPP_SN-" & cHargaRefundBeli.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & MySqlHelper.EscapeString(dsHitungUlang.Tables("SN").Rows(v).Item("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     'HITUNG ULANG HARGA JUAL
@@ -66,7 +66,7 @@ Partial Public Class frmLapRekapKomisiSales
                     End If
                     ' Selling price is lowered by the sale refund difference, just as cost is
                     ' lowered above.
-                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & cHargaRefundJual & " WHERE SN='" & MySqlHelper.EscapeString(dsHitungUlang.Tables("SN").Rows(v).Item("SN").ToString) & "' "
+                    sSQL = "UPDATE LTRLABARUGI SET HARGA_SN=HARGA_SN-" & cHargaRefundJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & MySqlHelper.EscapeString(dsHitungUlang.Tables("SN").Rows(v).Item("SN").ToString) & "' "
                     ExecuteSQL(sSQL)
 
                     ' Profit is recomputed only after both HPP_SN and HARGA_SN have been adjusted
