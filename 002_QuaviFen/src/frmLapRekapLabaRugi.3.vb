@@ -279,7 +279,7 @@ Partial Public Class frmLapRekapLabaRugi
                                     ' For then ignores any later rows for this serial.
                                     Retur = CDbl(DS.Tables("SN").Rows(i)("HARGA_SN"))
                                     NoRetur = DT.Tables("REFUND").Rows(j)("NO_FAKTUR").ToString
-                                    sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & Retur & ",RETUR_KET='" & SqlEscape(NoRetur) & "',HPP_SN=" & CDbl(DS.Tables("SN").Rows(i)("HARGA_SN")) & ",LABA_RUGI=0 WHERE BUKTI='" & SqlEscape(DS.Tables("SN").Rows(i)("BUKTI").ToString) & "' AND RECNUM='" & SqlEscape(DS.Tables("SN").Rows(i)("RECNUM").ToString) & "'"
+                                    sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & Retur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",RETUR_KET='" & SqlEscape(NoRetur) & "',HPP_SN=" & CDbl(DS.Tables("SN").Rows(i)("HARGA_SN")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",LABA_RUGI=0 WHERE BUKTI='" & SqlEscape(DS.Tables("SN").Rows(i)("BUKTI").ToString) & "' AND RECNUM='" & SqlEscape(DS.Tables("SN").Rows(i)("RECNUM").ToString) & "'"
                                     ExecuteSQL(sSQL)
                                     Exit For
                                 Else
@@ -287,7 +287,7 @@ Partial Public Class frmLapRekapLabaRugi
                                     ' refunds), using the stored columns. For example, HARGA_SN
                                     ' 950,000, HPP_SN 800,000, ReffJual 20,000 and ReffBeli 10,000
                                     ' gives 970,000 - 810,000 = 160,000.
-                                    sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & ReffBeli & ",REFUND_JUAL=" & ReffJual & ",REFUND_KET='" & SqlEscape(NoDoc) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & ReffJual & ")-(HPP_SN+" & ReffBeli & ") WHERE BUKTI='" & SqlEscape(DS.Tables("SN").Rows(i)("BUKTI").ToString) & "' AND RECNUM='" & SqlEscape(DS.Tables("SN").Rows(i)("RECNUM").ToString) & "'"
+                                    sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & ReffBeli.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_JUAL=" & ReffJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_KET='" & SqlEscape(NoDoc) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & ReffJual.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")-(HPP_SN+" & ReffBeli.ToString(System.Globalization.CultureInfo.InvariantCulture) & ") WHERE BUKTI='" & SqlEscape(DS.Tables("SN").Rows(i)("BUKTI").ToString) & "' AND RECNUM='" & SqlEscape(DS.Tables("SN").Rows(i)("RECNUM").ToString) & "'"
                                     ExecuteSQL(sSQL)
                                 End If
                                 ' Lets the progress form repaint during the long per-serial loop.
