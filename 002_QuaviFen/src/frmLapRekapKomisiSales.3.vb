@@ -309,7 +309,7 @@ Partial Public Class frmLapRekapKomisiSales
                                     dRetur = CDbl(MySet.Tables("SN").Rows(I).Item("HARGA_SN"))
                                     sRetur = MyRef.Tables("REFUND").Rows(K).Item("NO_FAKTUR").ToString
 
-                                    sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & dRetur & ",RETUR_KET='" & MySqlHelper.EscapeString(sRetur) & "',HPP_SN=" & CDbl(MySet.Tables("SN").Rows(I).Item("HARGA_SN")) & ",LABA_RUGI=0 WHERE BUKTI='" & MySqlHelper.EscapeString(MySet.Tables("SN").Rows(I).Item("BUKTI").ToString) & "' AND RECNUM='" & MySqlHelper.EscapeString(MySet.Tables("SN").Rows(I).Item("RECNUM").ToString) & "'"
+                                    sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=0,REFUND_JUAL=0,REFUND_KET='',RETUR=" & dRetur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",RETUR_KET='" & MySqlHelper.EscapeString(sRetur) & "',HPP_SN=" & CDbl(MySet.Tables("SN").Rows(I).Item("HARGA_SN")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",LABA_RUGI=0 WHERE BUKTI='" & MySqlHelper.EscapeString(MySet.Tables("SN").Rows(I).Item("BUKTI").ToString) & "' AND RECNUM='" & MySqlHelper.EscapeString(MySet.Tables("SN").Rows(I).Item("RECNUM").ToString) & "'"
                                     ExecuteSQL(sSQL)
                                     Exit For
                                 Else
@@ -320,7 +320,7 @@ Partial Public Class frmLapRekapKomisiSales
                                     ' example, HARGA_SN 950,000, HPP_SN 800,000, a sales refund of
                                     ' 20,000 and a purchase refund of 30,000 give (950,000 +
                                     ' 20,000) - (800,000 + 30,000) = 140,000.
-                                    sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & dRefundB & ",REFUND_JUAL=" & dRefundJ & ",REFUND_KET='" & MySqlHelper.EscapeString(sRefundBuktiB) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & dRefundJ & ")-(HPP_SN+" & dRefundB & ") WHERE BUKTI='" & MySqlHelper.EscapeString(MySet.Tables("SN").Rows(I).Item("BUKTI").ToString) & "' AND RECNUM='" & MySqlHelper.EscapeString(MySet.Tables("SN").Rows(I).Item("RECNUM").ToString) & "'"
+                                    sSQL = "UPDATE LTRLABARUGI SET REFUND_BELI=" & dRefundB.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_JUAL=" & dRefundJ.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",REFUND_KET='" & MySqlHelper.EscapeString(sRefundBuktiB) & "',RETUR=0,RETUR_KET='',LABA_RUGI=(HARGA_SN+" & dRefundJ.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")-(HPP_SN+" & dRefundB.ToString(System.Globalization.CultureInfo.InvariantCulture) & ") WHERE BUKTI='" & MySqlHelper.EscapeString(MySet.Tables("SN").Rows(I).Item("BUKTI").ToString) & "' AND RECNUM='" & MySqlHelper.EscapeString(MySet.Tables("SN").Rows(I).Item("RECNUM").ToString) & "'"
                                     ExecuteSQL(sSQL)
                                 End If
 
