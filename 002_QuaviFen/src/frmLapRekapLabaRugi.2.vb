@@ -48,14 +48,14 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "'" & DSX.Tables("TKas").Rows(i).Item("BRG").ToString.Replace("\", "\\").Replace("'", "''") & "',"
                     sSQL = sSQL & "'" & "" & "'" & ","
                     sSQL = sSQL & "'" & "" & "'" & ","
-                    sSQL = sSQL & CDbl(DSX.Tables("TKas").Rows(i).Item("QTY")) & ","
+                    sSQL = sSQL & CDbl(DSX.Tables("TKas").Rows(i).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     ' Cash out is stored as a negative amount, so 50000 becomes -50000.
                     If CDbl(DSX.Tables("TKas").Rows(i).Item("TRACKING").ToString) = 4 Then
-                        sSQL = sSQL & (CDbl(DSX.Tables("TKas").Rows(i).Item("HARGA")) * -1) & ","
+                        sSQL = sSQL & (CDbl(DSX.Tables("TKas").Rows(i).Item("HARGA")) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     Else
-                        sSQL = sSQL & CDbl(DSX.Tables("TKas").Rows(i).Item("HARGA")) & ","
+                        sSQL = sSQL & CDbl(DSX.Tables("TKas").Rows(i).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     End If
-                    sSQL = sSQL & CDbl(DSX.Tables("TKas").Rows(i).Item("HPP")) & ","
+                    sSQL = sSQL & CDbl(DSX.Tables("TKas").Rows(i).Item("HPP")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     sSQL = sSQL & "'" & "" & "'" & ","
                     sSQL = sSQL & 0 & "," & "'" & "'" & ","
                     sSQL = sSQL & "'" & DSX.Tables("TKas").Rows(i).Item("RECNUM").ToString & "',"
@@ -63,9 +63,9 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & 0 & ","
                     ' Uses the same sign rule as HARGA, so both amount columns agree.
                     If CDbl(DSX.Tables("TKas").Rows(i).Item("TRACKING").ToString) = 4 Then
-                        sSQL = sSQL & (CDbl(DSX.Tables("TKas").Rows(i).Item("HARGA")) * -1) & ",1)"
+                        sSQL = sSQL & (CDbl(DSX.Tables("TKas").Rows(i).Item("HARGA")) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                     Else
-                        sSQL = sSQL & CDbl(DSX.Tables("TKas").Rows(i).Item("HARGA")) & ",1)"
+                        sSQL = sSQL & CDbl(DSX.Tables("TKas").Rows(i).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1)"
                     End If
 
                     ExecuteSQL(sSQL)
