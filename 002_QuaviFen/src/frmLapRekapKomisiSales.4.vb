@@ -913,6 +913,7 @@ Partial Public Class frmLapRekapKomisiSales
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
+            sSQL = sSQL & "LEFT JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
             ' Source lines with TJUALB.TRACKING='4' are stored with report TRACKING '2'. The
             ' stored value does not repeat the source value.
             sSQL = sSQL & "WHERE B.TRACKING='4'" & vbCrLf
@@ -939,6 +940,20 @@ Partial Public Class frmLapRekapKomisiSales
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & Inisial & "%')" & vbCrLf
                 End If
             End If
+            If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+                If txtPN_d.Text.Contains("%") = True Then
+                    sSQL = sSQL & " AND Z.PN LIKE '" & SqlText(txtPN_d.Text) & "' "
+                Else
+                    sSQL = sSQL & " AND Z.PN='" & SqlText(txtPN_d.Text) & "' "
+                End If
+            ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
+            Else
+                If txtPN_d.Text.Contains("%") = True Then
+                    sSQL = sSQL & " AND Z.PN LIKE '" & SqlText(txtPN_d.Text) & "' "
+                Else
+                    sSQL = sSQL & " AND Z.PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' " & vbCrLf
+                End If
+            End If
             ' Return lines with TRACKING='4' take the negated signs of sales here. They are
             ' taken only when cboTransaksi includes the other returns.
             If cboTransaksi.SelectedIndex = 0 Then
@@ -954,6 +969,7 @@ Partial Public Class frmLapRekapKomisiSales
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
+            sSQL = sSQL & "LEFT JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
             sSQL = sSQL & "WHERE B.TRACKING='4'" & vbCrLf
             sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
             If txtPelanggan_d.Text <> "" Then
@@ -976,6 +992,20 @@ Partial Public Class frmLapRekapKomisiSales
                 If txtKlpBarang.Text <> "" Then
                     Dim Inisial = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & Inisial & "%')" & vbCrLf
+                End If
+            End If
+            If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
+                If txtPN_d.Text.Contains("%") = True Then
+                    sSQL = sSQL & " AND Z.PN LIKE '" & SqlText(txtPN_d.Text) & "' "
+                Else
+                    sSQL = sSQL & " AND Z.PN='" & SqlText(txtPN_d.Text) & "' "
+                End If
+            ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
+            Else
+                If txtPN_d.Text.Contains("%") = True Then
+                    sSQL = sSQL & " AND Z.PN LIKE '" & SqlText(txtPN_d.Text) & "' "
+                Else
+                    sSQL = sSQL & " AND Z.PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' " & vbCrLf
                 End If
             End If
             End If
