@@ -438,7 +438,7 @@ Public Class ReportsTradeTests
         Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("540,000").And.Contain("54,000"))
         Dim r = Reports.Open(Of frmLapRekapKomisiSales)("L23")
         r.txtKomisi.Value = 10
-        Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].Contain("1,105,000").And.EndWith("110,500"), "10% of the period's profit")
+        Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].Contain("1,130,000").And.EndWith("113,000"), "10% of the period's profit, the walk-in cashier sale's included")
     End Sub
 
     <Test>
