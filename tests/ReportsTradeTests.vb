@@ -732,4 +732,17 @@ Public Class ReportsTradeTests
         App.PressKey(j.txtPelanggan_d, Keys.F1)
         Assert.That(Reports.LineOf(Reports.Preview(j.SimpleButton1), "RTJ-001"), [Does].Contain("359000000000002"))
     End Sub
+
+    <Test>
+    Public Sub ProfitRecapsTakeBackAReturnedTracking4LineAtItsCost()
+        CELLULAR.ExecuteSQL("INSERT INTO TRETURJUALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,HPP,TRACKING) VALUES ('RRJ-001','RAC','R0002','ONGKOS REPORT','R1',2,'PCS',30000,60000,10000,4)")
+        Try
+            Dim r = Reports.Open(Of frmLapRekapLabaRugi)("L18B")
+            Assert.That(Reports.LineOf(Reports.Preview(r.SimpleButton1), "Grand Total"), [Does].EndWith("1,065,000"), "1,105,000 less the 40,000 profit of the returned line")
+            Dim k = Reports.Open(Of frmLapRekapKomisiSales)("L23")
+            Assert.That(Reports.LineOf(Reports.Preview(k.SimpleButton1), "Grand Total"), [Does].Contain("1,090,000"), "1,130,000 less the 40,000 profit of the returned line")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TRETURJUALB WHERE NO_FAKTUR='RRJ-001' AND TRACKING=4")
+        End Try
+    End Sub
 End Class
