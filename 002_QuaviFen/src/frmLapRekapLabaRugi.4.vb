@@ -275,27 +275,26 @@ Partial Public Class frmLapRekapLabaRugi
                 ' entries later in the day of dtTgl_s still count. MySQL reads the yyyy/MM/dd text
                 ' as a date.
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
-                ' Customer filter. A From value alone picks one customer. When both boxes are
-                ' empty and MSYSTEM.AD13 is "1", users other than ADMINISTRATOR see only their
-                ' customers from MLOGIN_CUST; otherwise no customer filter is added. Any other
-                ' combination falls to BETWEEN. For example, From empty and To C050 gives BETWEEN
-                ' '' AND 'C050'. This block is repeated in every query below.
+                ' Customer filter. A From value alone picks one customer, and both boxes empty
+                ' add no customer filter. Any other combination falls to BETWEEN. For example,
+                ' From empty and To C050 gives BETWEEN '' AND 'C050'. Whatever is typed, when
+                ' MSYSTEM.AD13 is "1", users other than ADMINISTRATOR see only their customers
+                ' from MLOGIN_CUST. This block is repeated in every query below.
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        ' The empty Then branch exempts ADMINISTRATOR. ToUpper makes that match
-                        ' case-insensitive.
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            ' The IN subquery matches only customers mapped to this login, so a
-                            ' login with no MLOGIN_CUST rows gets no lines from this query.
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    ' The empty Then branch exempts ADMINISTRATOR. ToUpper makes that match
+                    ' case-insensitive.
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        ' The IN subquery matches only customers mapped to this login, so a
+                        ' login with no MLOGIN_CUST rows gets no lines from this query.
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -356,15 +355,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -409,15 +407,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -461,15 +458,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -512,15 +508,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -563,15 +558,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -617,15 +611,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 ' The warehouse filter reads A.GD because this member has no B alias.
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND A.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -687,15 +680,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -742,15 +734,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -793,15 +784,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -850,15 +840,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -901,15 +890,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -956,15 +944,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -1012,15 +999,14 @@ Partial Public Class frmLapRekapLabaRugi
                 If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                     sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
                 ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                    Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                    If B_ = "1" Then
-                        If sUserName.ToUpper = "ADMINISTRATOR" Then
-                        Else
-                            sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                        End If
-                    End If
                 Else
                     sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+                End If
+                If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                    If sUserName.ToUpper = "ADMINISTRATOR" Then
+                    Else
+                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                    End If
                 End If
                 If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
@@ -1091,15 +1077,14 @@ Partial Public Class frmLapRekapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                If B_ = "1" Then
-                    If sUserName.ToUpper = "ADMINISTRATOR" Then
-                    Else
-                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper = "ADMINISTRATOR" Then
+                Else
+                    sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
             If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
@@ -1143,15 +1128,14 @@ Partial Public Class frmLapRekapLabaRugi
             If txtPelanggan_d.Text <> "" And txtPelanggan_s.Text = "" Then
                 sSQL = sSQL & "AND A.PELANGGAN='" & EscapeSqlText(txtPelanggan_d.Text) & "' " & vbCrLf
             ElseIf txtPelanggan_d.Text = "" And txtPelanggan_s.Text = "" Then
-                Dim B_ As String = GetFieldValue("MSYSTEM", "", "AD13", "").ToString
-                If B_ = "1" Then
-                    If sUserName.ToUpper = "ADMINISTRATOR" Then
-                    Else
-                        sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
-                    End If
-                End If
             Else
                 sSQL = sSQL & "AND A.PELANGGAN BETWEEN '" & EscapeSqlText(txtPelanggan_d.Text) & "' AND '" & EscapeSqlText(txtPelanggan_s.Text) & "' " & vbCrLf
+            End If
+            If GetFieldValue("MSYSTEM", "", "AD13", "").ToString = "1" Then
+                If sUserName.ToUpper = "ADMINISTRATOR" Then
+                Else
+                    sSQL = sSQL & "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" & EscapeSqlText(sUserName) & "') " & vbCrLf
+                End If
             End If
             If txtSalesman.Text <> "" Then sSQL = sSQL & "AND A.SALESMAN='" & EscapeSqlText(txtSalesman.Text) & "' " & vbCrLf
             If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & EscapeSqlText(txtGD.Text) & "' " & vbCrLf
