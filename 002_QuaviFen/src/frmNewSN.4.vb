@@ -67,7 +67,7 @@ Partial Public Class frmNewSN
             Dim dPoin As Double = 0
             If bAdaPoin = True Then dPoin = CDbl(CELLULAR.GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "POIN", "")) * dQTy
 
-            CELLULAR.sSQL = "UPDATE TJUALB SET HPP=0,QTY=" & dQTy & ",NILAI_DISC=" & dNilaiDisc & ",TOTAL=" & dTotal & ",POIN='" & dPoin & "' WHERE NO_FAKTUR='" & NoFakturSQL() & "' AND RECNUM='" & sRecnuMBARANG & "'"
+            CELLULAR.sSQL = "UPDATE TJUALB SET HPP=0,QTY=" & dQTy & ",NILAI_DISC=" & dNilaiDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & NoFakturSQL() & "' AND RECNUM='" & sRecnuMBARANG & "'"
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
 
 
@@ -168,7 +168,7 @@ Partial Public Class frmNewSN
             Dim dPoin As Double = 0
             If bAdaPoin = True Then dPoin = CDbl(CELLULAR.GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "POIN", "")) * dQTy
 
-            CELLULAR.sSQL = "UPDATE TRETURBELIB SET QTY=" & dQTy & ",NILAI_DISC=" & dNilaiDisc & ",TOTAL=" & dTotal & ",POIN='" & dPoin & "' WHERE NO_FAKTUR='" & NoFakturSQL() & "' AND RECNUM='" & sRecnuMBARANG & "'"
+            CELLULAR.sSQL = "UPDATE TRETURBELIB SET QTY=" & dQTy & ",NILAI_DISC=" & dNilaiDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & NoFakturSQL() & "' AND RECNUM='" & sRecnuMBARANG & "'"
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
 
             CELLULAR.sSQL = "CALL sp_HitungStock('" & sToko & "','" & snKLP & "','" & snKode & "')"
@@ -191,7 +191,7 @@ Partial Public Class frmNewSN
         Dim dPoin As Double = 0
         If bAdaPoin = True Then dPoin = CDbl(CELLULAR.GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "POIN", "")) * dQTy
 
-        CELLULAR.sSQL = "UPDATE TRETURJUALB SET QTY=" & dQTy & ",NILAI_DISC=" & dNilaiDisc & ",TOTAL=" & dTotal & ",POIN='" & dPoin & "' WHERE NO_FAKTUR='" & NoFakturSQL() & "' AND RECNUM='" & sRecnuMBARANG & "'"
+        CELLULAR.sSQL = "UPDATE TRETURJUALB SET QTY=" & dQTy & ",NILAI_DISC=" & dNilaiDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & NoFakturSQL() & "' AND RECNUM='" & sRecnuMBARANG & "'"
         CELLULAR.ExecuteSQL(CELLULAR.sSQL)
         frmReturPenjualan.HitungTotal()
 
