@@ -25,7 +25,7 @@ Partial Public Class frmNewSN
             dPoin = GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "POIN", "") * dQTY
         End If
 
-        sSQL = "UPDATE TTUKARTAMBAHB SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp & ",TOTAL=" & dTotal & " WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
+        sSQL = "UPDATE TTUKARTAMBAHB SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
         ExecuteSQL(sSQL)
 
         ''Update Total
@@ -71,7 +71,7 @@ Partial Public Class frmNewSN
         End If
 
         ' POIN is written as a quoted literal, unlike the other numeric columns.
-        sSQL = "UPDATE TTERIMARETURB SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp & ",TOTAL=" & dTotal & ",POIN='" & dPoin & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
+        sSQL = "UPDATE TTERIMARETURB SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
         ExecuteSQL(sSQL)
 
         ''Update Total
@@ -97,7 +97,7 @@ Partial Public Class frmNewSN
             dPoin = GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "POIN", "") * dQTY
         End If
 
-        sSQL = "UPDATE TGANTIRETURB SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp & ",TOTAL=" & dTotal & ",POIN='" & dPoin & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
+        sSQL = "UPDATE TGANTIRETURB SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
         ExecuteSQL(sSQL)
 
         ''Update Total
@@ -175,7 +175,7 @@ Partial Public Class frmNewSN
                 dPoin = GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "POIN", "") * dQTY
             End If
 
-            sSQL = "UPDATE TRETURBELI2B SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp & ",TOTAL=" & dTotal & ",POIN='" & dPoin & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
+            sSQL = "UPDATE TRETURBELI2B SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
             ExecuteSQL(sSQL)
 
             sSQL = "CALL sp_HitungStock('" & SqlText(sToko) & "','" & SqlText(snKLP) & "','" & SqlText(snKode) & "')"
@@ -203,7 +203,7 @@ Partial Public Class frmNewSN
             dPoin = GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "POIN", "") * dQTY
         End If
 
-        sSQL = "UPDATE TRETURJUAL2B SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp & ",TOTAL=" & dTotal & ",POIN='" & dPoin & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
+        sSQL = "UPDATE TRETURJUAL2B SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
         ExecuteSQL(sSQL)
 
         ''Update Total
