@@ -106,20 +106,20 @@ Public Class SalesTests
         AddLine(f.grdGrid, f.GridView1, sKode, iQty, sSerials)
     End Sub
 
-    Private Sub AddLine(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal view As GridView, ByVal sKode As String, ByVal iQty As Integer, ByVal sSerials() As String)
+    Private Sub AddLine(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal view As GridView, ByVal sKode As String, ByVal iQty As Integer, ByVal sSerials() As String, Optional ByVal isiSerial As Action(Of frmNewSN) = Nothing)
         ' Other classes' items share the code 00001: the line takes this class's group, SLS.
         dDialogs.OnDialog(Of frmPromptBarang)(Sub(p)
                                                   p.GridView1.FocusedRowHandle = Enumerable.Range(0, p.GridView1.RowCount).First(
                                                       Function(i) p.GridView1.GetRowCellValue(i, "KLP").ToString = "SLS" AndAlso p.GridView1.GetRowCellValue(i, "KODE").ToString = sKode)
                                                   App.Click(p.cmdOK)
                                               End Sub)
-        dDialogs.OnDialog(Of frmNewSN)(Sub(sn)
+        dDialogs.OnDialog(Of frmNewSN)(If(isiSerial, Sub(sn As frmNewSN)
                                            For Each s As String In sSerials
                                                App.TypeInto(sn.txtSerial, s)
                                                App.PressKey(sn.txtSerial, Keys.Enter)
                                            Next
                                            App.Click(sn.cmdClose)
-                                       End Sub)
+                                       End Sub))
         App.PressKey(EditCell(grid, view, NewRow, "NAMA"), Keys.F1)
         If iQty <> 1 Then
             EditCell(grid, view, view.FocusedRowHandle, "QTY").EditValue = iQty
@@ -723,5 +723,24 @@ Public Class SalesTests
         App.Click(f.cmdCetak)
         App.Click(f.SimpleButton2)
         Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(sPrintDir).Single()), Does.Contain(sVoucher).And.Contain("Toko Jaya").And.Contain("1,000,000"))
+    End Sub
+
+    <Test>
+    Public Sub AutoloadTakesTheSerialsOfTheChosenOpeningStockDocumentIntoTheSale()
+        Sql("INSERT INTO TPERSEDIAANAWALA(NO_FAKTUR,TGL,CABANG,SUPP) VALUES('SAW-F9',NOW() - INTERVAL 2 DAY,'00','SP1')")
+        Sql("INSERT INTO TPERSEDIAANAWALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,SISA_T2,INPOS) VALUES('SAW-F9','SLS','00002',1,'Phone X','SG1',1,1500000,1500000,1,'2000019000')")
+        Sql("INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-F9-01','2000019001' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SAW-F9'")
+        ModuleProject.UpdateStatusAkhirSN("S-F9-01")
+        Dim f As frmPenjualan2 = NewInvoice("SC01")
+        ' The F9 page's autoload, from an opening stock document.
+        AddLine(f.grdGrid, f.GridView1, "00002", 1, {}, Sub(sn)
+                                                            sn.XtraTabControl1.SelectedTabPage = sn.XtraTabPage5
+                                                            sn.cboTransaksiF9.SelectedIndex = 0
+                                                            dDialogs.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", "SAW-F9"))
+                                                            App.PressKey(sn.txtFakturF9, Keys.F1)
+                                                            App.Click(sn.cmdAutoloadF9)
+                                                            sn.Close()
+                                                        End Sub)
+        Assert.That(Value("SELECT GROUP_CONCAT(SN ORDER BY SN) FROM TJUALC WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("S-F9-01"), String.Join(" | ", dDialogs.Messages))
     End Sub
 End Class
