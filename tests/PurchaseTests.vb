@@ -633,4 +633,28 @@ Public Class PurchaseTests
         App.Click(f.SimpleButton1)
         Assert.That(Pratinjau(), [Does].Contain("35PF0000000111").And.Contain("PF-J-1"))
     End Sub
+
+    <Test>
+    Public Sub SerialsAddedToADiscountedLineKeepItsTotalsUnderADecimalCommaCulture()
+        Dim p = BarisBeli(d, "PF1", "PFH", Sub(sn)
+                                              App.TypeInto(sn.txtSerial, "35PF0000000131")
+                                              App.PressKey(sn.txtSerial, Keys.Enter)
+                                          End Sub)
+        ' The line's price and 12.5 % discount as its edit leaves them: the discount has cents.
+        ExecuteSQLParam("UPDATE TBELIB SET HARGA=1000001,DISC=12.5 WHERE NO_FAKTUR=@p0", p.txtFaktur.Text)
+        d.OnDialog(Of frmNewSN)(Sub(sn)
+                                    App.TypeInto(sn.txtSerial, "35PF0000000132")
+                                    App.PressKey(sn.txtSerial, Keys.Enter)
+                                    sn.Close()
+                                End Sub)
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Try
+            p.GridView1.FocusedRowHandle = 0
+            App.PressKey(p.grdGrid, Keys.F11)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        End Try
+        Assert.That(Nilai("SELECT CONCAT(QTY,'/',NILAI_DISC,'/',TOTAL) FROM TBELIB WHERE NO_FAKTUR=@p0", p.txtFaktur.Text), [Is].EqualTo("2/250000.25/1750001.75"), String.Join(" | ", d.Messages))
+    End Sub
 End Class
