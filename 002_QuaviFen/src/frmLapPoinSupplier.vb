@@ -11,16 +11,12 @@ Imports DevExpress.Export
 Imports DevExpress.XtraPrintingLinks
 
 Public Class frmLapPoinSupplier
-    Private bTempTableOk As Boolean
-
     ''' <summary>
     ''' Rebuilds LPOIN from scratch for the current filters, and the preview reads that table.
-    ''' Failures are shown in a message box and leave bTempTableOk False, so the caller can skip
-    ''' the preview.
+    ''' Failures are shown in a message box and return False, so the caller skips the preview.
     ''' </summary>
-    Private Sub CreateTempTable()
+    Private Function CreateTempTable() As Boolean
         Try
-            bTempTableOk = False
             ' Rows from any earlier run are removed first. Without this, totals from the previous
             ' filters would be merged into the new report.
             ExecuteSQL("DELETE FROM LPOIN")
@@ -198,11 +194,12 @@ Public Class frmLapPoinSupplier
             ' left out of the report.
             sSQL += ") T2 WHERE (T2.BELI+T2.RETUR+T2.TERIMA)>0" & vbCrLf
             ExecuteSQL(sSQL)
-            bTempTableOk = True
+            Return True
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' This only fires for keys pressed in child controls because the designer sets KeyPreview to
@@ -379,8 +376,7 @@ Public Class frmLapPoinSupplier
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         ' LPOIN must be rebuilt before the report opens, because the report reads its data from
         ' that table.
-        CreateTempTable()
-        If Not bTempTableOk Then Exit Sub
+        If Not CreateTempTable() Then Exit Sub
         ' The report layout is loaded from the Report folder next to the executable. RangeTgl is
         ' shown as dd/MM/yyyy, while the SQL uses yyyy/MM/dd.
         ShowReportRibbon(Application.StartupPath & "\Report\LPoinSupplier.repx", "", New String() {"RangeTgl", "NamaPerusahaan"}, New String() {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}, "Print Laporan Poin Supplier", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)

@@ -1,8 +1,6 @@
 Imports System.Data
 Imports BELREVEX.CELLULAR
 Public Class frmLapSNLabaRugi
-    Private bTempTableOk As Boolean = False
-
     Private Function SqlText(ByVal sValue As String) As String
         ' Backslashes are doubled as well as quotes because MySQL reads a backslash inside a
         ' string literal as an escape.
@@ -13,8 +11,7 @@ Public Class frmLapSNLabaRugi
     ''' Rebuilds LSNLABARUGI with one row per serial bought on the invoice in txtSN, in serial
     ''' order. An unknown or empty invoice number leaves the table empty.
     ''' </summary>
-    Private Sub createTempTable()
-        bTempTableOk = False
+    Private Function createTempTable() As Boolean
         Try
             ' The whole table is cleared first, so it only ever holds the invoice from the latest
             ' run.
@@ -96,19 +93,19 @@ Public Class frmLapSNLabaRugi
                     frmProgress.Close()
                 End If
             End With
-            bTempTableOk = True
+            Return True
         Catch ex As Exception
             ' Any failure stops the loop, and rows already inserted stay in the table.
             frmProgress.Close()
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         frmProgress2.Show()
         Dim sHeader As String = ""
         ' The table is filled before the report preview opens.
-        createTempTable()
-        If Not bTempTableOk Then
+        If Not createTempTable() Then
             frmProgress2.Close()
             Exit Sub
         End If

@@ -8,8 +8,6 @@ Imports DevExpress.XtraEditors
 ''' </summary>
 Public Class frmLapStockReturServicePelanggan
 
-    Private bTempTableOk As Boolean = False
-
     ''' <summary>
     ''' Escapes a value for a single-quoted MySQL literal. Backslashes are doubled because MySQL
     ''' treats them as escapes by default, and quotes are doubled. Example: O'K\1 becomes O''K\\1.
@@ -23,7 +21,7 @@ Public Class frmLapStockReturServicePelanggan
     ''' returns within the range. It then clears replacements dated after the end date and computes
     ''' the remainder.
     ''' </summary>
-    Private Sub createTempTable()
+    Private Function createTempTable() As Boolean
         Try
             ' The table is emptied first, so it holds only the rows of the current run.
             Call CELLULAR.ExecuteSQL("DELETE FROM LSISARETURSERVICE")
@@ -170,14 +168,14 @@ Public Class frmLapStockReturServicePelanggan
             ' This gives 1 - 0 = 1 for an outstanding unit and 1 - 1 = 0 for a replaced one.
             CELLULAR.sSQL = "UPDATE LSISARETURSERVICE SET SISA_RETUR=QTY_RETUR-QTY_TERIMA"
             Call CELLULAR.ExecuteSQL(CELLULAR.sSQL)
-            bTempTableOk = True
+            Return True
 
         Catch ex As Exception
             ' Errors are shown and the caller does not preview the incomplete table.
-            bTempTableOk = False
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Rebuilds the work table on every preview, then opens the report.
@@ -186,8 +184,7 @@ Public Class frmLapStockReturServicePelanggan
         Dim sUraianMasterBarang As String = ""
         frmProgress2.Show()
 
-        Call createTempTable()
-        If Not bTempTableOk Then
+        If Not createTempTable() Then
             frmProgress2.Close()
             Exit Sub
         End If

@@ -1,6 +1,5 @@
 Imports BELREVEX.CELLULAR
 Public Class frmLapTRLabaRugi
-    Private bTempTableOk As Boolean
     ''' <summary>
     ''' Doubles backslashes and single quotes before a value is placed inside a quoted MySQL
     ''' literal. Nothing returns an empty string.
@@ -10,7 +9,7 @@ Public Class frmLapTRLabaRugi
         Return sValue.Replace("\", "\\").Replace("'", "''")
     End Function
 
-    Private Sub createTempTable()
+    Private Function createTempTable() As Boolean
         Try
             ' Every run clears the whole table first, so rows from an earlier preview are not
             ' mixed into this one.
@@ -88,20 +87,19 @@ Public Class frmLapTRLabaRugi
 
             sSQL += ") T1 " & vbCrLf
             ExecuteSQL(sSQL)
-            bTempTableOk = True
+            Return True
         Catch ex As Exception
-            bTempTableOk = False
             MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         frmProgress2.Show()
         Dim sCrit As String = ""
         ' The temporary table must be filled before the report is opened, because the report reads
         ' from it.
-        createTempTable()
-        If Not bTempTableOk Then
+        If Not createTempTable() Then
             frmProgress2.Close()
             Exit Sub
         End If

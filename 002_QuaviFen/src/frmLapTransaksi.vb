@@ -2,7 +2,6 @@ Imports BELREVEX.CELLULAR
 
 Public Class frmLapTransaksi
     Dim sBarang As String = ""
-    Dim bTabelOk As Boolean = False
 
     ''' <summary>
     ''' This escapes text for a single-quoted MySQL literal, and Nothing becomes "". For example,
@@ -13,10 +12,9 @@ Public Class frmLapTransaksi
         Return sValue.Replace("\", "\\").Replace("'", "''")
     End Function
 
-    Private Sub createTempTable()
+    Private Function createTempTable() As Boolean
         Dim I As Integer
 
-        bTabelOk = False
         Try
             ' The report reads LTRANSAKSI, so it is emptied before each run to keep rows from an
             ' earlier range out.
@@ -100,23 +98,22 @@ Public Class frmLapTransaksi
                 Next
             End If
 
-            bTabelOk = True
-            Exit Sub
+            Return True
         Catch ex As Exception
-            ' Errors are shown and the flag stays False, so the click handler does not open the
+            ' Errors are shown and False is returned, so the click handler does not open the
             ' preview.
             MsgBox(ex.Message)
+            Return False
         Finally
             frmProgress.Close()
         End Try
-    End Sub
+    End Function
 
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
 
         Dim sWhere = ""
-        createTempTable()
-        If Not bTabelOk Then Exit Sub
+        If Not createTempTable() Then Exit Sub
 
         ' sWhere stays empty because the rows were already filtered into LTRANSAKSI. RangeTgl is
         ' shown to the user as dd/MM/yyyy.
