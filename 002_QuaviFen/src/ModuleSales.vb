@@ -52,6 +52,20 @@ Module ModuleSales
     End Function
 
     ''' <summary>
+    ''' A report filter clause for report rows that carry no branch: it keeps the documents of
+    ''' sTable (a header table with NO_FAKTUR and CABANG) saved for branch sCabang. The empty
+    ''' entry keeps the list valid when the branch has none.
+    ''' </summary>
+    Public Function FilterFakturCabang(ByVal sTable As String, ByVal sCabang As String) As String
+        Dim ds As DataSet = GetDataSetParam(sTable, "SELECT NO_FAKTUR FROM " & sTable & " WHERE CABANG=@p0", sCabang)
+        Dim sFilter As String = " AND [NO_FAKTUR] In (''"
+        For Each r As DataRow In ds.Tables(sTable).Rows
+            sFilter &= ", '" & r("NO_FAKTUR").ToString.Replace("'", "''") & "'"
+        Next
+        Return sFilter & ") "
+    End Function
+
+    ''' <summary>
     ''' The serial-tracked lines (TRACKING 1) of one document take as quantity the number of
     ''' serials stored for them; a line whose count differs gets that quantity, its discount and
     ''' its total rebuilt from it, and the item's stock is recounted for the session shop.

@@ -101,15 +101,8 @@ Public Class frmLapReturPembelian
         ' The reference range is applied only when the lower box is filled; the lower box alone
         ' gives an exact match.
         If txtRef.Text <> "" Then sSQL += " AND [REF] BETWEEN ('" & FilterStr(txtRef.Text) & "', '" & FilterStr(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
-        If bAdaToko And txtToko.Text <> "" Then
-            ' The report's rows carry no branch, so the branch's return numbers are listed.
-            Dim dsToko As DataSet = GetDataSetParam("TRETURBELIA", "SELECT NO_FAKTUR FROM TRETURBELIA WHERE CABANG=@p0", txtToko.Text)
-            sSQL += " AND [NO_FAKTUR] In (''"
-            For Each r As DataRow In dsToko.Tables("TRETURBELIA").Rows
-                sSQL += ", '" & FilterStr(r("NO_FAKTUR").ToString) & "'"
-            Next
-            sSQL += ") "
-        End If
+        ' The report's rows carry no branch, so the branch's return numbers are listed.
+        If bAdaToko And txtToko.Text <> "" Then sSQL += FilterFakturCabang("TRETURBELIA", txtToko.Text)
         ' Serial-number data is created before the report opens so that the preview can read it.
         ' The same choice is passed below as the serial-number flag.
         If cboSN.SelectedIndex = 1 Then

@@ -111,15 +111,8 @@ Public Class frmLapReturPenjualan
         If txtRef.Text <> "" Then
             SQLKriteria += " AND [REF] BETWEEN ('" & FilterText(txtRef.Text) & "', '" & FilterText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
         End If
-        If bAdaToko And txtToko.Text <> "" Then
-            ' The report's rows carry no branch, so the branch's return numbers are listed.
-            Dim dsToko As DataSet = GetDataSetParam("TRETURJUALA", "SELECT NO_FAKTUR FROM TRETURJUALA WHERE CABANG=@p0", txtToko.Text)
-            SQLKriteria += " AND [NO_FAKTUR] In (''"
-            For Each r As DataRow In dsToko.Tables("TRETURJUALA").Rows
-                SQLKriteria += ", '" & FilterText(r("NO_FAKTUR").ToString) & "'"
-            Next
-            SQLKriteria += ") "
-        End If
+        ' The report's rows carry no branch, so the branch's return numbers are listed.
+        If bAdaToko And txtToko.Text <> "" Then SQLKriteria += FilterFakturCabang("TRETURJUALA", txtToko.Text)
 
         ' Runs before the report is opened so the serial-number data exists when the report reads
         ' it. CreateSN shows its own errors, and the preview still opens.

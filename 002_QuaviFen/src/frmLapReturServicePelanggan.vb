@@ -114,15 +114,8 @@ Public Class frmLapReturServicePelanggan
         ' The reference range is applied only when the lower field is filled; the lower field
         ' alone gives an exact match.
         If txtRef.Text <> "" Then sWhere = sWhere & " AND [REF] BETWEEN ('" & CriteriaText(txtRef.Text) & "', '" & CriteriaText(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
-        If bAdaToko And txtToko.Text <> "" Then
-            ' The report's rows carry no branch, so the branch's return numbers are listed.
-            Dim dsToko As DataSet = GetDataSetParam("TRETURJUAL2A", "SELECT NO_FAKTUR FROM TRETURJUAL2A WHERE CABANG=@p0", txtToko.Text)
-            sWhere &= " AND [NO_FAKTUR] In (''"
-            For Each r As DataRow In dsToko.Tables("TRETURJUAL2A").Rows
-                sWhere &= ", '" & CriteriaText(r("NO_FAKTUR").ToString) & "'"
-            Next
-            sWhere &= ") "
-        End If
+        ' The report's rows carry no branch, so the branch's return numbers are listed.
+        If bAdaToko And txtToko.Text <> "" Then sWhere &= FilterFakturCabang("TRETURJUAL2A", txtToko.Text)
 
         ' Serial numbers are generated before the report opens so that they exist when the report
         ' reads its data. The same choice is passed on to ShowReportRibbon below.

@@ -123,15 +123,8 @@ Public Class frmLapReturServiceSupp
         If txtRef.Text <> "" Then
             myFilter = myFilter & " AND [REF] BETWEEN ('" & EscFilter(txtRef.Text) & "', '" & EscFilter(If(txtRef_s.Text = "", txtRef.Text, txtRef_s.Text)) & "') "
         End If
-        If bAdaToko And txtToko.Text <> "" Then
-            ' The report's rows carry no branch, so the branch's return numbers are listed.
-            Dim dsToko As DataSet = GetDataSetParam("TRETURBELI2A", "SELECT NO_FAKTUR FROM TRETURBELI2A WHERE CABANG=@p0", txtToko.Text)
-            myFilter &= " AND [NO_FAKTUR] In (''"
-            For Each r As DataRow In dsToko.Tables("TRETURBELI2A").Rows
-                myFilter &= ", '" & EscFilter(r("NO_FAKTUR").ToString) & "'"
-            Next
-            myFilter &= ") "
-        End If
+        ' The report's rows carry no branch, so the branch's return numbers are listed.
+        If bAdaToko And txtToko.Text <> "" Then myFilter &= FilterFakturCabang("TRETURBELI2A", txtToko.Text)
 
         ' Serial numbers are generated before the report is opened so that the preview reads the
         ' new values. This runs only for "2. Ya".
