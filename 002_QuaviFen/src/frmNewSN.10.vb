@@ -221,13 +221,8 @@ Partial Public Class frmNewSN
             ' The connection is closed on both the commit and the rollback path.
             CON.Close()
         Catch ex As Exception
-            If conSN IsNot Nothing Then
-                Try
-                    If dbTrans IsNot Nothing AndAlso dbTrans.Connection IsNot Nothing Then dbTrans.Rollback()
-                Catch
-                End Try
-                conSN.Close()
-            End If
+            BatalkanTransaksi(dbTrans, conSN)
+            If conSN IsNot Nothing Then conSN.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
