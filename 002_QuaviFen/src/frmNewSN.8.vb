@@ -52,7 +52,7 @@ Partial Public Class frmNewSN
                     sRecnuMBARANG = GetFieldValue("TRETURBELIB", "NO_FAKTUR='" & sNoFaktur & "' AND KLP='" & snKlpBrg & "' AND KODE='" & snKodeBrg & "' AND GD='" & snGD & "' ", "RECNUM", "").ToString
                 End If
                 If CheckEdit1.Checked Then
-                    sSQL = "UPDATE TRETURBELIC SET RECNUM_BARANG='" & sRecnuMBARANG & "' WHERE SN='" & snSN & "'"
+                    sSQL = "UPDATE TRETURBELIC SET RECNUM_BARANG='" & sRecnuMBARANG & "' WHERE NO_FAKTUR='" & sNoFaktur & "' AND SN='" & snSN & "'"
                     ExecuteSQL(sSQL)
                 Else
                     Dim nINPOS As String = GetINPOS(snSN)
