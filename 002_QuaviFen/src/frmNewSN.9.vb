@@ -23,7 +23,7 @@ Partial Public Class frmNewSN
         End If
 
         If GetFieldValue("MSYSTEM", "", "TRANSFER_GUDANG_SERAH_TERIMA", "").ToString = 0 Then
-            Dim sNoNota As String = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "BUKTI", "").ToString
+            Dim sNoNota As String = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "BUKTI", "").ToString
             If bValidFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & sNoNota & "'") Then
                 If GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & sNoNota & "'", "USER_TERIMA", "").ToString = "" Then
                     MsgBox("IMEI belum diterima oleh user yang dituju dari Transfer Gudang dengan No Nota : " & sNoNota & ".", MsgBoxStyle.Exclamation, "Perhatian")
@@ -35,7 +35,7 @@ Partial Public Class frmNewSN
         Select Case sn_Form
             Case sForm.TBELIC, sForm.TRETURJUALC
             Case Else
-                If bValidFieldValue(sn_Form.ToString, sFld & "='" & txtNoFaktur.Text & "' AND SN='" & txtSerial.Text & "'") Then
+                If bValidFieldValue(sn_Form.ToString, sFld & "='" & txtNoFaktur.Text.Replace("'", "''") & "' AND SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
                     fPlaySound(Application.StartupPath & "\Sound\Error.wav")
                     StatusSN(txtSerial.Text, "", False)
                     txtSerial.Focus()
@@ -45,7 +45,7 @@ Partial Public Class frmNewSN
                 End If
         End Select
 
-        If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "SERVICE", "").ToString.ToUpper = "Y" Then
+        If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "SERVICE", "").ToString.ToUpper = "Y" Then
             fPlaySound(Application.StartupPath & "\Sound\Error.wav")
             StatusSN(txtSerial.Text, "", False)
             txtSerial.Focus()
@@ -71,19 +71,19 @@ Partial Public Class frmNewSN
                 InputSNJual()
             Case sForm.TRETURBELIC
                 If bCtrl_F4 = True Then
-                    If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND SN='" & txtSerial.Text & "'") Then
+                    If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
                         MsgBox("Duplikat IMEI", MsgBoxStyle.Exclamation)
                         txtSerial.Focus()
                         txtSerial.SelectionStart = 0
                         txtSerial.SelectionLength = txtSerial.Text.Length
                         Exit Sub
                     Else
-                        If bValidFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'") Then
-                            If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "MK", "").ToString = "M" Then
-                                If bValidFieldValue("TBELIC", "SN='" & txtSerial.Text & "'") Then
+                        If bValidFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                            If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "MK", "").ToString = "M" Then
+                                If bValidFieldValue("TBELIC", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
                                     sSQL = "select * from(" & vbCrLf
-                                    sSQL &= "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text & "'"
-                                    sSQL &= ") T1 where T1.SUPP='" & frmReturPembelian.txtSupp.Text & "'" & vbCrLf
+                                    sSQL &= "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text.Replace("'", "''") & "'"
+                                    sSQL &= ") T1 where T1.SUPP='" & frmReturPembelian.txtSupp.Text.Replace("'", "''") & "'" & vbCrLf
                                     Dim dsCekSN As New DataSet
                                     dsCekSN = GetDataSet("SUPPLIER", sSQL)
                                     If dsCekSN.Tables("SUPPLIER").Rows.Count <= 0 Then
@@ -113,9 +113,9 @@ Partial Public Class frmNewSN
                         End If
                     End If
 
-                    snKLP = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KLP", "").ToString
-                    snKode = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KODE", "").ToString
-                    snGD = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "GD", "").ToString
+                    snKLP = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "KLP", "").ToString
+                    snKode = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "KODE", "").ToString
+                    snGD = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "GD", "").ToString
 
                     If sUserName.ToUpper <> "ADMINISTRATOR" Then
                         If Not bMultiCabang Then
@@ -150,8 +150,8 @@ Partial Public Class frmNewSN
                         End If
                     End If
 
-                    If bValidFieldValue("IMEITEMP", "SN='" & txtSerial.Text & "'") Then
-                        Dim sRandomID As String = GetFieldValue("IMEITEMP", "SN='" & txtSerial.Text & "'", "RANDOM_ID", "").ToString
+                    If bValidFieldValue("IMEITEMP", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                        Dim sRandomID As String = GetFieldValue("IMEITEMP", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "RANDOM_ID", "").ToString
                         If bValidFieldValue("MKOMPUTER", "RANDOM_ID='" & sRandomID & "'") Then
                             MsgBox("IMEI sudah diinput di komputer lain." & vbCrLf & _
                                "Komputer : '" & GetFieldValue("MKOMPUTER", "RANDOM_ID='" & sRandomID & "'", "KOMPUTER", "") & "'" & vbCrLf & _
@@ -163,8 +163,8 @@ Partial Public Class frmNewSN
                         End If
                     End If
 
-                    sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID) " & vbCrLf
-                    sSQL = sSQL & "VALUES (0,'" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & txtSerial.Text & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "') " & vbCrLf
+                    sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID,KERUSAKAN) " & vbCrLf
+                    sSQL = sSQL & "VALUES (0,'" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & txtSerial.Text.Replace("'", "''") & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "','" & MemoEdit5.Text.Replace("'", "''") & "') " & vbCrLf
                     Call ExecuteSQL(sSQL)
                     RefreshGrid(False)
                     txtSerial.Text = ""
@@ -203,19 +203,19 @@ Partial Public Class frmNewSN
                 InputSNGantiRetur()
             Case sForm.TRETURBELI2C
                 If bCtrl_F4 = True Then
-                    If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND SN='" & txtSerial.Text & "'") Then
+                    If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
                         MsgBox("Duplikat IMEI", MsgBoxStyle.Exclamation)
                         txtSerial.Focus()
                         txtSerial.SelectionStart = 0
                         txtSerial.SelectionLength = txtSerial.Text.Length
                         Exit Sub
                     Else
-                        If bValidFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'") Then
-                            If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "MK", "").ToString = "M" Then
-                                If bValidFieldValue("TBELIC", "SN='" & txtSerial.Text & "'") Then
+                        If bValidFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                            If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "MK", "").ToString = "M" Then
+                                If bValidFieldValue("TBELIC", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
                                     sSQL = "select * from(" & vbCrLf
-                                    sSQL &= "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text & "'"
-                                    sSQL &= ") T1 where T1.SUPP='" & frmReturPembelian2.txtSupp.Text & "'" & vbCrLf
+                                    sSQL &= "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text.Replace("'", "''") & "'"
+                                    sSQL &= ") T1 where T1.SUPP='" & frmReturPembelian2.txtSupp.Text.Replace("'", "''") & "'" & vbCrLf
                                     Dim dsCekSN As New DataSet
                                     dsCekSN = GetDataSet("SUPPLIER", sSQL)
                                     If dsCekSN.Tables("SUPPLIER").Rows.Count <= 0 Then
@@ -246,9 +246,9 @@ Partial Public Class frmNewSN
                     End If
 
 
-                    snKLP = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KLP", "").ToString
-                    snKode = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KODE", "").ToString
-                    snGD = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "GD", "").ToString
+                    snKLP = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "KLP", "").ToString
+                    snKode = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "KODE", "").ToString
+                    snGD = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "GD", "").ToString
 
                     If sUserName.ToUpper <> "ADMINISTRATOR" Then
                         If Not bMultiCabang Then
@@ -283,8 +283,8 @@ Partial Public Class frmNewSN
                         End If
                     End If
 
-                    If bValidFieldValue("IMEITEMP", "SN='" & txtSerial.Text & "'") Then
-                        Dim sRandomID As String = GetFieldValue("IMEITEMP", "SN='" & txtSerial.Text & "'", "RANDOM_ID", "").ToString
+                    If bValidFieldValue("IMEITEMP", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                        Dim sRandomID As String = GetFieldValue("IMEITEMP", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "RANDOM_ID", "").ToString
                         If bValidFieldValue("MKOMPUTER", "RANDOM_ID='" & sRandomID & "'") Then
                             MsgBox("IMEI sudah diinput di komputer lain." & vbCrLf & _
                                "Komputer : '" & GetFieldValue("MKOMPUTER", "RANDOM_ID='" & sRandomID & "'", "KOMPUTER", "") & "'" & vbCrLf & _
@@ -297,7 +297,7 @@ Partial Public Class frmNewSN
                     End If
 
                     sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID,KERUSAKAN) " & vbCrLf
-                    sSQL = sSQL & "VALUES (0,'" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & txtSerial.Text & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "','" & MemoEdit5.Text & "') " & vbCrLf
+                    sSQL = sSQL & "VALUES (0,'" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & txtSerial.Text.Replace("'", "''") & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "','" & MemoEdit5.Text.Replace("'", "''") & "') " & vbCrLf
                     Call ExecuteSQL(sSQL)
                     RefreshGrid(False)
                     txtSerial.Text = ""
