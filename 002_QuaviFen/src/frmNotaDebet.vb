@@ -478,6 +478,7 @@ Public Class frmNotaDebet
             cmdPrev.Enabled = False
             cmdNext.Enabled = False
             LockedControl(True)
+            txtToko.Enabled = True
             ' ClearForm empties dtTgl and lblCetak, so those fields are refilled after it, not
             ' before.
             ClearForm()
@@ -663,7 +664,7 @@ Public Class frmNotaDebet
     End Sub
     Private Sub DeleteGrid()
         'Cek Jumlah Data Dulu
-        If GridView1.RowCount <= 1 Then Exit Sub
+        If GridView1.RowCount < 1 Then Exit Sub
         'Cek Jika Baris Kosong
         If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then
             Exit Sub
@@ -890,7 +891,7 @@ Public Class frmNotaDebet
                 bPromptGrid = True
                 GridView1.AddNewRow()
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SUPP"), sValues(1))
-                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(2))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("VOUCHER"), txtVoucher.Text)
                 bPromptGrid = True
 
@@ -900,7 +901,7 @@ Public Class frmNotaDebet
 
             Else
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SUPP"), sValues(1))
-                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(2))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("VOUCHER"), txtVoucher.Text)
             End If
             GridView1.FocusedColumn = GridView1.Columns("NAMA")
