@@ -135,7 +135,7 @@ Public Class frmNotaDebetDetil
         sSQL = sSQL & "UNION ALL" & vbCrLf
         ' These rows are taken only when NETTO is negative and are then negated, so they carry a
         ' positive NETTO like the other branches. For example, NETTO -250,000 becomes 250,000.
-        sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO*-1 AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMARETUR2A A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmPenerimaan.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "' AND A.NETTO<0" & vbCrLf
+        sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO*-1 AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMARETUR2A A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "' AND A.NETTO<0" & vbCrLf
         sSQL = sSQL & "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.NETTO" & vbCrLf
         sSQL = sSQL & "UNION ALL" & vbCrLf
         sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMAUANGA A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.TOKO='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
@@ -146,7 +146,7 @@ Public Class frmNotaDebetDetil
             Case eVersi.CABANG, eVersi.CABANG_ONLINE
                 sSQL = sSQL & "UNION ALL" & vbCrLf
                 sSQL = sSQL & "SELECT TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.NETTO,SUM(TA.DK) AS DK FROM(" & vbCrLf
-                sSQL = sSQL & "SELECT A.NO_FAKTUR,'' AS REF,A.TGL,A.TGL AS JTGL,IFNULL(A.NILAI_PR,0) AS NETTO,IFNULL(B.DK,0) AS DK FROM TPOTONGNOTASERVICE2 A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaKredit.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
+                sSQL = sSQL & "SELECT A.NO_FAKTUR,'' AS REF,A.TGL,A.TGL AS JTGL,IFNULL(A.NILAI_PR,0) AS NETTO,IFNULL(B.DK,0) AS DK FROM TPOTONGNOTASERVICE2 A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
                 sSQL = sSQL & ") TA WHERE TA.NETTO>0 GROUP BY TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.NETTO " & vbCrLf
         End Select
         ' Documents whose NETTO equals their posted DK are fully settled and are left out of the
@@ -255,7 +255,7 @@ Public Class frmNotaDebetDetil
             ' The date is written as yyyy/MM/dd HH:mm:ss, a delimiter form MySQL accepts for
             ' DATETIME values.
             sSQL = sSQL & "'" & SqlStr(frmNotaDebet.txtVoucher.Text) & "','" & SqlStr(txtSupp.Text) & "','" & SqlStr(txtNamaSupp.Text) & "','" & SqlStr(txtFaktur.Text) & "','" & Format(dtTgl.DateTime, "yyyy/MM/dd HH:mm:ss") & "',"
-            sSQL = sSQL & "'" & SqlStr(txtTipeBayar.Text) & "'," & txtSaldo.Value & "," & txtDK.Value & ",'" & SqlStr(txtKet.Text) & "','" & frmNotaDebet.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & SqlStr(frmNotaDebet.txtRef.Text) & "','" & frmNotaDebet.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & SqlStr(CStr(GetInposTB(txtTipeBayar.Text, frmNotaDebet.dtTgl.DateTime))) & "')"
+            sSQL = sSQL & "'" & SqlStr(txtTipeBayar.Text) & "'," & txtSaldo.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtDK.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlStr(txtKet.Text) & "','" & frmNotaDebet.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & SqlStr(frmNotaDebet.txtRef.Text) & "','" & frmNotaDebet.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & SqlStr(CStr(GetInposTB(txtTipeBayar.Text, frmNotaDebet.dtTgl.DateTime))) & "')"
             ExecuteSQL(sSQL)
         End If
 
@@ -329,7 +329,7 @@ Public Class frmNotaDebetDetil
                 sSQL = sSQL & ") TB1 LEFT JOIN TNOTADEBETB B ON TB1.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
                 sSQL = sSQL & "GROUP BY TB1.NO_FAKTUR,TB1.REF,TB1.TGL,TB1.JTGL" & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
-                sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO*-1 AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMARETUR2A A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmPenerimaan.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "' AND A.NETTO<0" & vbCrLf
+                sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO*-1 AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMARETUR2A A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "' AND A.NETTO<0" & vbCrLf
                 sSQL = sSQL & "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.NETTO" & vbCrLf
                 sSQL = sSQL & "UNION ALL" & vbCrLf
                 sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMAUANGA A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.TOKO='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
@@ -338,7 +338,7 @@ Public Class frmNotaDebetDetil
                     Case eVersi.CABANG, eVersi.CABANG_ONLINE
                         sSQL = sSQL & "UNION ALL" & vbCrLf
                         sSQL = sSQL & "SELECT TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.NETTO,SUM(TA.DK) AS DK FROM(" & vbCrLf
-                        sSQL = sSQL & "SELECT A.NO_FAKTUR,'' AS REF,A.TGL,A.TGL AS JTGL,IFNULL(A.NILAI_PR,0) AS NETTO,IFNULL(B.DK,0) AS DK FROM TPOTONGNOTASERVICE2 A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaKredit.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
+                        sSQL = sSQL & "SELECT A.NO_FAKTUR,'' AS REF,A.TGL,A.TGL AS JTGL,IFNULL(A.NILAI_PR,0) AS NETTO,IFNULL(B.DK,0) AS DK FROM TPOTONGNOTASERVICE2 A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
                         sSQL = sSQL & ") TA WHERE TA.NETTO>0 GROUP BY TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.NETTO " & vbCrLf
                 End Select
                 sSQL = sSQL & ") TBA WHERE (TBA.NETTO-TBA.DK) <> 0 " & vbCrLf
@@ -364,7 +364,7 @@ Public Class frmNotaDebetDetil
             sSQL = sSQL & ") TB1 LEFT JOIN TNOTADEBETB B ON TB1.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
             sSQL = sSQL & "GROUP BY TB1.NO_FAKTUR,TB1.REF,TB1.TGL,TB1.JTGL" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO*-1 AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMARETUR2A A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmPenerimaan.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "' AND A.NETTO<0" & vbCrLf
+            sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO*-1 AS NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMARETUR2A A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "' AND A.NETTO<0" & vbCrLf
             sSQL = sSQL & "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.NETTO" & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
             sSQL = sSQL & "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO,SUM(IFNULL(B.DK,0)) AS DK FROM TTERIMAUANGA A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.TOKO='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
@@ -373,7 +373,7 @@ Public Class frmNotaDebetDetil
                 Case eVersi.CABANG, eVersi.CABANG_ONLINE
                     sSQL = sSQL & "UNION ALL" & vbCrLf
                     sSQL = sSQL & "SELECT TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.NETTO,SUM(TA.DK) AS DK FROM(" & vbCrLf
-                    sSQL = sSQL & "SELECT A.NO_FAKTUR,'' AS REF,A.TGL,A.TGL AS JTGL,IFNULL(A.NILAI_PR,0) AS NETTO,IFNULL(B.DK,0) AS DK FROM TPOTONGNOTASERVICE2 A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaKredit.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
+                    sSQL = sSQL & "SELECT A.NO_FAKTUR,'' AS REF,A.TGL,A.TGL AS JTGL,IFNULL(A.NILAI_PR,0) AS NETTO,IFNULL(B.DK,0) AS DK FROM TPOTONGNOTASERVICE2 A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
                     sSQL = sSQL & ") TA WHERE TA.NETTO>0 GROUP BY TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.NETTO " & vbCrLf
             End Select
             sSQL = sSQL & ") TBA WHERE (TBA.NETTO-TBA.DK) <> 0 " & vbCrLf
@@ -452,15 +452,15 @@ Public Class frmNotaDebetDetil
                     Case eVersi.CABANG, eVersi.CABANG_ONLINE
                         sSQL = sSQL & "UNION ALL" & vbCrLf
                         sSQL = sSQL & "SELECT TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.NETTO,SUM(TA.DK) AS DK FROM(" & vbCrLf
-                        sSQL = sSQL & "SELECT A.NO_FAKTUR,'' AS REF,A.TGL,A.TGL AS JTGL,IFNULL(A.NILAI_PR,0) AS NETTO,IFNULL(B.DK,0) AS DK FROM TPOTONGNOTASERVICE2 A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaKredit.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
-                        sSQL = sSQL & ") TA WHERE TA.NETTO>0 " & vbCrLf
+                        sSQL = sSQL & "SELECT A.NO_FAKTUR,'' AS REF,A.TGL,A.TGL AS JTGL,IFNULL(A.NILAI_PR,0) AS NETTO,IFNULL(B.DK,0) AS DK FROM TPOTONGNOTASERVICE2 A LEFT JOIN TNOTADEBETB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlStr(CStr(IIf(bAdaToko, frmNotaDebet.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlStr(txtSupp.Text) & "'" & vbCrLf
+                        sSQL = sSQL & ") TA WHERE TA.NETTO>0 GROUP BY TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.NETTO " & vbCrLf
                 End Select
                 sSQL = sSQL & ") TBA WHERE (TBA.NETTO-TBA.DK) <> 0 " & vbCrLf
                 ExecuteSQL(sSQL)
                 frmGridFaktur.fKeuangan = frmGridFaktur.eKeuangan.TNOTADEBETB
                 frmGridFaktur.ShowDialog()
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
             End Try
         End If
     End Sub
