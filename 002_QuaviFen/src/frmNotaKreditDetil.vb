@@ -93,9 +93,10 @@ Public Class frmNotaKreditDetil
                 ' A NULL in SALDO_PIUTANG or DK makes CDbl throw, and the Catch below reports it.
                 txtSaldo.Value = CDbl(MyData.Tables("TNOTAKREDITB").Rows(0).Item("SALDO_PIUTANG"))
                 txtDK.Value = CDbl(MyData.Tables("TNOTAKREDITB").Rows(0).Item("DK"))
-                ' An existing line opens read-only and in edit mode, where saving only rewrites
-                ' KET.
+                ' An existing line opens read-only apart from KET, and in edit mode, where saving
+                ' only rewrites KET.
                 ControlLocked(False)
+                txtKet.Properties.ReadOnly = False
                 bEdit = True
             Else
                 ClearForm()
@@ -482,7 +483,7 @@ Public Class frmNotaKreditDetil
             frmGridFaktur.fKeuangan = frmGridFaktur.eKeuangan.TNOTAKREDITB
             frmGridFaktur.ShowDialog()
         Catch ex As Exception
-
+            MsgBox(ex.Message, vbCritical + vbOKOnly, "Error")
         End Try
 
     End Sub
