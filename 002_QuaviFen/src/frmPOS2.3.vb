@@ -88,6 +88,7 @@ Partial Public Class frmPOS2
         lblInvoice.Text = ""
         lblTgl.Text = ""
         lblStatus.Text = ""
+        lblCetak.Text = ""
         ' The total is reset to a fixed "0.00" rather than a formatted zero.
         lblTotal.Text = "0.00"
         lblPelanggan.Text = ""
