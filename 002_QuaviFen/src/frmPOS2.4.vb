@@ -127,7 +127,7 @@ Partial Public Class frmPOS2
                 .ShowDialog()
             End With
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
     End Sub
 
