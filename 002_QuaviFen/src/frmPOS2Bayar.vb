@@ -89,8 +89,10 @@ Public Class frmPOS2Bayar
             sSQL = "UPDATE TPOS2A SET STATUS='BAYAR',DISC_PERSEN_FAKTUR='" & txtDiscPersen.Value & "',DISC_NILAI_FAKTUR='" & txtDiscNilai.Value & "'," & vbCrLf
             sSQL = sSQL & "PPN='" & txtPPnPersen.Value & "',NILAI_PPN='" & txtPPnNilai.Value & "',TOTAL='" & txtTotalInv.Value & "'," & vbCrLf
             sSQL = sSQL & "NAMA_UMUM='" & SqlText(txtNama.Text) & "',AL1_UMUM='" & SqlText(txtAL1.Text) & "',AL2_UMUM='" & SqlText(txtAL2.Text) & "',TELP_UMUM='" & SqlText(txtTelp.Text) & "',BAYAR='" & txtTotalBayar.Value & "',KEMBALI='" & txtKembalian.Value & "' WHERE INV='" & SqlText(frmPOS2.lblInvoice.Text) & "'"
-            ExecuteSQL(sSQL)
+            If ExecuteSQLParam(sSQL) < 0 Then Exit Sub
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Perhatian")
+            Exit Sub
         End Try
 
         'Print Report
@@ -125,9 +127,9 @@ Public Class frmPOS2Bayar
 
     Private Sub txtPPnPersen_EditValueChanged(sender As Object, e As EventArgs) Handles txtPPnPersen.EditValueChanged
         If txtTotalInv.Value > 0 Then
-            ' PPn here is a percentage of the current invoice total, unlike the load step, which
-            ' uses the subtotal or the line amounts.
-            txtPPnNilai.Value = txtTotalInv.Value * (txtPPnPersen.Value / 100)
+            ' PPn here is a percentage of the subtotal, as in the load step when the line amounts
+            ' are not used.
+            txtPPnNilai.Value = txtSubTotal.Value * (txtPPnPersen.Value / 100)
             HitungTotal()
         End If
     End Sub
@@ -136,6 +138,7 @@ Public Class frmPOS2Bayar
         ' Total invoice = (subtotal - discount value) + PPn value. For example, 100,000 - 10,000 +
         ' 10,000 = 100,000.
         txtTotalInv.Value = (txtSubTotal.Value - txtDiscNilai.Value) + txtPPnNilai.Value
+        txtKembalian.Value = txtTotalBayar.Value - txtTotalInv.Value
     End Sub
 
     ''' <summary>
