@@ -80,7 +80,7 @@ Public Class frmPOS2EditBarang
                 ' With a fixed discount, DISC is a unit price, e.g. qty 3 at 10,000 with DISC
                 ' 9,000 gives 30,000 - 27,000 = 3,000.
                 DiscValue = harga - (Disc * Qty)
-                Disc = (Disc / (DiscValue / Qty)) * 100
+                Disc = (DiscValue / harga) * 100
             End If
 
             txtDisc.Value = Disc
