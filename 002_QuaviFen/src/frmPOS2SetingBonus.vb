@@ -20,6 +20,7 @@ Public Class frmPOS2SetingBonus
             daRetail.Fill(dtRetail)
             GridControl1.DataSource = dtRetail
         Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, "Error")
         End Try
     End Sub
     Private Sub SetIconToolbar()
