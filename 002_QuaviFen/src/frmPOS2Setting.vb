@@ -169,7 +169,7 @@ Public Class frmPOS2Setting
             Me.txtGD9.Focus()
             Exit Sub
         End If
-        If Not bValidFieldValue("MGUDANG", "KODE='" & SqlText(Me.txtGD9.Text) & "'") Then
+        If Not bValidFieldValue("MGUDANG", "KODE='" & SqlText(Me.txtGD9.Text) & "' AND IFNULL(TIPE,'0')='0'") Then
             MsgBox("Salah kode pengisian di kolom Gudang Default.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Pesan")
             Me.txtGD9.Focus()
             Exit Sub
