@@ -99,9 +99,10 @@ Public Class frmPOS2Tambah
 
     ''' <summary>
     ''' The designer sets KeyPreview, so these keys reach the form even while a child editor has
-    ''' focus.
+    ''' focus; the keypad digits are left to a code box that takes typing.
     ''' </summary>
     Private Sub frmPOS2Tambah_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If (txtPelangganUmum.ContainsFocus OrElse txtSalesman.ContainsFocus) AndAlso Not txtPelangganUmum.Properties.ReadOnly AndAlso e.KeyCode <> Keys.Escape Then Exit Sub
         Select Case e.KeyCode
             Case Keys.NumPad1 : PilihTipePelanggan(1)
             Case Keys.NumPad2 : PilihTipePelanggan(2)
