@@ -357,7 +357,11 @@ Partial Public Class frmParameterSystem
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             ' The image shown here is the one UpdateGambar scales and writes to MSYSTEM.
-            PictureEdit7.Image = Image.FromFile(OpenFileDialog1.FileName)
+            Dim oldImage As Image = PictureEdit7.Image
+            Using img As Image = Image.FromFile(OpenFileDialog1.FileName)
+                PictureEdit7.Image = New Bitmap(img)
+            End Using
+            If oldImage IsNot Nothing AndAlso oldImage IsNot PictureEdit6.Image Then oldImage.Dispose()
         End If
     End Sub
 
@@ -381,13 +385,15 @@ Partial Public Class frmParameterSystem
         If PictureEdit7.Image Is Nothing Then PictureEdit7.Image = PictureEdit6.Image
         Dim Str_Image() As Byte
         Try
-            Dim ms As New MemoryStream
+            Using ms As New MemoryStream
             ' Every stored logo is scaled to 120 x 70 and saved as JPEG, whatever the size or
             ' format of the source. Any transparency in a PNG or GIF is lost.
-            Dim bmpReSize As Bitmap = ResizeImage(PictureEdit7.Image, 120, 70)
-            bmpReSize.Save(ms, Drawing.Imaging.ImageFormat.Jpeg)
+            Using bmpReSize As Bitmap = ResizeImage(PictureEdit7.Image, 120, 70)
+                bmpReSize.Save(ms, Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
             Str_Image = ms.ToArray()
             ms.Close()
+            End Using
             commandImage.Parameters.AddWithValue("@Gambar", Str_Image)
             commandImage.ExecuteNonQuery()
         Catch ex As Exception
