@@ -340,11 +340,14 @@ Partial Public Class frmPembayaran
 
     ''' <summary>
     ''' A detail row needs a stored voucher header. If the header is not in TPEMBAYARANA yet, it is
-    ''' saved first. If the header fails DataIsValid, nothing more is checked here.
+    ''' saved first. If the header fails DataIsValid, the row is rejected and nothing more is checked here.
     ''' </summary>
     Private Sub GridView1_ValidateRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
         If Not bValidFieldValue("TPEMBAYARANA", "VOUCHER='" & EscapeSql(txtVoucher.Text) & "'") Then
-            If Not DataIsValid() Then Exit Sub
+            If Not DataIsValid() Then
+                e.Valid = False
+                Exit Sub
+            End If
 
             SimpanData()
 
