@@ -55,10 +55,11 @@ Partial Public Class frmPembayaran
     Private Sub reLookFaktur_KeyDown(sender As Object, e As KeyEventArgs) Handles reLookFaktur.KeyDown
         If e.KeyCode = Keys.F1 Then
             frmPembayaranDetil.ShowDialog()
+            grdGrid.Focus()
         ElseIf e.KeyCode = Keys.Enter Then
             frmPembayaranDetil.ShowDialog()
+            grdGrid.Focus()
         End If
-        grdGrid.Focus()
     End Sub
 
     Private Sub repLookSupp_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repLookSupp.ButtonClick
@@ -88,6 +89,13 @@ Partial Public Class frmPembayaran
     Private Sub repLookSupp_KeyDown(sender As Object, e As KeyEventArgs) Handles repLookSupp.KeyDown
         '---------------------------------------------------------------------------------------------------------------------------------
         If e.KeyCode = Keys.F1 Then
+            If Not bValidFieldValue("TPEMBAYARANA", "VOUCHER='" & SqlText(txtVoucher.Text) & "'") Then
+                If DataIsValid() = False Then
+                    Exit Sub
+                Else
+                    SimpanData()
+                End If
+            End If
 
 
             'Mppn ke detil proses
