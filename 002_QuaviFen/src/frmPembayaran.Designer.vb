@@ -255,7 +255,7 @@ Partial Class frmPembayaran
         Me.SALDO.OptionsColumn.FixedWidth = True
         Me.SALDO.OptionsColumn.ReadOnly = True
         Me.SALDO.OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Equals
-        Me.SALDO.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "QTY", "{0:#,##0}")})
+        Me.SALDO.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "SALDO_HUTANG", "{0:#,##0}")})
         Me.SALDO.Width = 164
         '
         'GridColumn2
