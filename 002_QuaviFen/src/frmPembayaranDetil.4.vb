@@ -41,7 +41,7 @@ Partial Public Class frmPembayaranDetil
                     sSQL &= "UNION ALL" & vbCrLf
                     ' This table has no due date here, so TGL also fills JTGL. Only rows with
                     ' positive NETTO are listed, and only in these two versions.
-                    sSQL &= "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO,SUM(IFNULL(B.DISC,0)) AS DISC,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.BIAYA,0)) AS BIAYA,MSUPPLIER.NAMA AS NSUPPLIER FROM TTERIMARETUR2A A INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE LEFT JOIN TPEMBAYARANB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlText(CStr(IIf(bAdaToko, frmPenerimaan.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlText(txtSupp.Text) & "' AND A.NETTO>0" & vbCrLf
+                    sSQL &= "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO,SUM(IFNULL(B.DISC,0)) AS DISC,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.BIAYA,0)) AS BIAYA,MSUPPLIER.NAMA AS NSUPPLIER FROM TTERIMARETUR2A A INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE LEFT JOIN TPEMBAYARANB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlText(CStr(IIf(bAdaToko, frmPembayaran.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlText(txtSupp.Text) & "' AND A.NETTO>0" & vbCrLf
                     sSQL &= "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.NETTO" & vbCrLf
                 End If
                 ' Fully settled documents (balance exactly zero) are dropped. Negative balances
@@ -71,7 +71,7 @@ Partial Public Class frmPembayaranDetil
             sSQL &= "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.JTGL,A.NETTO" & vbCrLf
             If sVersi = eVersi.Trading_ZENVENIA Or sVersi = eVersi.Trading_Telvatra Then
                 sSQL &= "UNION ALL" & vbCrLf
-                sSQL &= "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO,SUM(IFNULL(B.DISC,0)) AS DISC,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.BIAYA,0)) AS BIAYA,MSUPPLIER.NAMA AS NSUPPLIER FROM TTERIMARETUR2A A INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE LEFT JOIN TPEMBAYARANB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlText(CStr(IIf(bAdaToko, frmPenerimaan.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlText(txtSupp.Text) & "' AND A.NETTO>0" & vbCrLf
+                sSQL &= "SELECT A.NO_FAKTUR,A.REF,A.TGL,A.TGL AS JTGL,A.NETTO,SUM(IFNULL(B.DISC,0)) AS DISC,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.BIAYA,0)) AS BIAYA,MSUPPLIER.NAMA AS NSUPPLIER FROM TTERIMARETUR2A A INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE LEFT JOIN TPEMBAYARANB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bMultiToko, "A.CABANG='" & SqlText(CStr(IIf(bAdaToko, frmPembayaran.txtToko.Text, sToko))) & "' AND ", "") & " A.SUPP='" & SqlText(txtSupp.Text) & "' AND A.NETTO>0" & vbCrLf
                 sSQL &= "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.NETTO" & vbCrLf
             End If
             sSQL &= ") TBA WHERE ((TBA.NETTO-TBA.DISC)-TBA.BAYAR + TBA.BIAYA) <> 0 " & vbCrLf
