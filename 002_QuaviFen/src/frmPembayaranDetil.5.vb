@@ -63,6 +63,7 @@ Partial Public Class frmPembayaranDetil
             frmGridFaktur.fKeuangan = frmGridFaktur.eKeuangan.TPEMBAYARANB
             frmGridFaktur.ShowDialog()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -166,6 +167,8 @@ Partial Public Class frmPembayaranDetil
                 txtTipeBayar.Properties.Buttons(0).Visible = True
             End If
         Catch ex As Exception
+            txtNominalUM.Value = 0
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
