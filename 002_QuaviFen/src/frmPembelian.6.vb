@@ -157,10 +157,10 @@ Partial Public Class frmPembelian
 
         Dim iPPN As Integer = CInt(GetFieldValue("MSYSTEM", "", "DEFAULT_PPN", ""))
         ' NILAI_DISC is the sum of the per-unit discounts times QTY, and MySQL applies the SET
-        ' items left to right, so TOTAL already uses the new NILAI_DISC. With discounts 2000 and
+        ' items left to right, so TOTAL is set first from the previous NILAI_DISC. With discounts 2000 and
         ' 500, QTY 4 and HARGA 50000, that gives NILAI_DISC 10000 and TOTAL 190000. With
-        ' DEFAULT_PPN 2 the stored TOTAL is the base instead of HARGA*QTY.
-        ExecuteSQL("UPDATE TBELIB SET NILAI_DISC=(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0))*QTY,TOTAL=" & IIf(iPPN = 2, "TOTAL", "(HARGA*QTY)") & "-NILAI_DISC WHERE NO_FAKTUR='" & Esc(txtFaktur.Text) & "'")
+        ' DEFAULT_PPN 2 the base is the stored TOTAL plus the previous NILAI_DISC instead of HARGA*QTY.
+        ExecuteSQL("UPDATE TBELIB SET TOTAL=" & IIf(iPPN = 2, "TOTAL+IFNULL(NILAI_DISC,0)", "(HARGA*QTY)") & "-(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0))*QTY,NILAI_DISC=(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0))*QTY WHERE NO_FAKTUR='" & Esc(txtFaktur.Text) & "'")
         HitungTotal()
         RefreshGrid(txtFaktur.Text, "")
         ' An existing header means this save must reject any line left at QTY 0 or less, which
