@@ -210,6 +210,7 @@ Partial Public Class frmPembelian
                         If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then
                             If Not bValidFieldValue("MLOGIN_GD", "GD='" & Replace(View.GetRowCellValue(e.RowHandle, "GD").ToString, "'", "''") & "' AND UID='" & Replace(sUserName, "'", "''") & "'") Then
                                 If Not bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & Replace(sUserName, "'", "''") & "'") Then
+                                    e.Valid = False
                                     MsgBox("Gudang tidak terdaftar di Master User untuk user '" & sUserName & "'.", 64, "Pesan")
                                     GridView1.FocusedColumn = GridView1.Columns("GD")
                                     Exit Sub
@@ -217,6 +218,7 @@ Partial Public Class frmPembelian
                             End If
                         Else
                             If Not bValidFieldValue("MGUDANG", "KODE='" & Replace(View.GetRowCellValue(e.RowHandle, "GD").ToString, "'", "''") & "'") Then
+                                e.Valid = False
                                 MsgBox("Salah pengisian di kolom gudang.", 64, "Pesan")
                                 GridView1.FocusedColumn = GridView1.Columns("GD")
                                 Exit Sub
@@ -225,6 +227,7 @@ Partial Public Class frmPembelian
                     Else
                         ' When bAdaToko is false, the warehouse must also belong to branch sToko.
                         If Not bValidFieldValue("MGUDANG", "KODE='" & Replace(View.GetRowCellValue(e.RowHandle, "GD").ToString, "'", "''") & "' " & IIf(bAdaToko, "", "AND CABANG='" & Replace(sToko, "'", "''") & "'") & "") Then
+                            e.Valid = False
                             MsgBox("Salah pengisian di kolom gudang.", 64, "Pesan")
                             GridView1.FocusedColumn = GridView1.Columns("GD")
                             Exit Sub
@@ -235,10 +238,10 @@ Partial Public Class frmPembelian
             If oWK.FieldName = "QTY" Then
                 ' An empty QTY or one below 1 becomes 1, so 0.5 becomes 1. HARGA below 1 becomes
                 ' 0.
-                If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) Or View.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then View.SetRowCellValue(e.RowHandle, "QTY", 1)
+                If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) OrElse View.GetRowCellValue(e.RowHandle, "QTY").ToString = "" OrElse View.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then View.SetRowCellValue(e.RowHandle, "QTY", 1)
             End If
             If oWK.FieldName = "HARGA" Then
-                If IsDBNull(View.GetRowCellValue(e.RowHandle, "HARGA")) Or View.GetRowCellValue(e.RowHandle, "HARGA").ToString < 1 Then View.SetRowCellValue(e.RowHandle, "HARGA", 0)
+                If IsDBNull(View.GetRowCellValue(e.RowHandle, "HARGA")) OrElse View.GetRowCellValue(e.RowHandle, "HARGA").ToString = "" OrElse View.GetRowCellValue(e.RowHandle, "HARGA").ToString < 1 Then View.SetRowCellValue(e.RowHandle, "HARGA", 0)
             End If
         Next
 
