@@ -56,8 +56,8 @@ Partial Public Class frmPembelian
         }
         ' parValue must match parField index by index. The sUser value is the first three letters
         ' of the invoice's stored user, then "/", then the first three letters of the current
-        ' user, all in upper case. Example: "admin" and "kasir" give "ADM/KAS". Both names need at
-        ' least three characters, because Substring(0, 3) throws on shorter ones.
+        ' user, all in upper case. Example: "admin" and "kasir" give "ADM/KAS". A shorter name is
+        ' used whole, and a missing one gives an empty part.
         Dim parValue() As String = {
             "",
             AttributToko.sNama,
@@ -65,7 +65,7 @@ Partial Public Class frmPembelian
             AttributToko.sAlamat2,
             AttributToko.sTelp,
             AttributToko.sFax,
-            GetFieldValue("TBELIA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper,
+            Microsoft.VisualBasic.Left(GetFieldValue("TBELIA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
             AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
         }
         ' This is the name used for every print type except Faktur and TandaTerima. When bHideHPP
@@ -102,7 +102,7 @@ Partial Public Class frmPembelian
                     AttributToko.sAlamat2,
                     AttributToko.sTelp,
                     AttributToko.sFax,
-                    GetFieldValue("TBELIA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper,
+                    Microsoft.VisualBasic.Left(GetFieldValue("TBELIA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
                     AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year,
                     GetFieldValue("MSYSTEM", "", "FOOTER_SERVICE", "").ToString
                 }
@@ -143,7 +143,7 @@ Partial Public Class frmPembelian
             AttributToko.sAlamat2,
             AttributToko.sTelp,
             AttributToko.sFax,
-            GetFieldValue("TBELIA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper,
+            Microsoft.VisualBasic.Left(GetFieldValue("TBELIA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
             AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
             }
             ' This runs before the report opens, so anything it writes for this invoice is in
@@ -310,6 +310,7 @@ Partial Public Class frmPembelian
             End If
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub repEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repEdit.ButtonClick
@@ -343,6 +344,7 @@ Partial Public Class frmPembelian
             GridView1.Focus()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
