@@ -56,11 +56,11 @@ Partial Public Class frmPembelian
                 Dim hppn As Double = IIf(txtPpn.Value > 0, Convert.ToDouble(txtPpn.Value) / q, 0)
                 Dim hlain2 As Double = IIf(txtLain2.Value > 0, Convert.ToDouble(txtLain2.Value) / q, 0)
 
-                sSQL = "UPDATE TBELIB SET HDISC=QTY * " & hdisc & ",HONGKOS=QTY * " & hongkos & ",HPPN=QTY * " & hppn & ",HLAIN2=QTY * " & hlain2 & " WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
+                sSQL = "UPDATE TBELIB SET HDISC=QTY * " & hdisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HONGKOS=QTY * " & hongkos.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPPN=QTY * " & hppn.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HLAIN2=QTY * " & hlain2.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
                 ExecuteSQL(sSQL)
                 ' Must run after the shares are written, because it reads them back from the same
                 ' rows.
-                sSQL = "UPDATE TBELIB SET HPP=TOTAL - (HDISC + HONGKOS + HPPN + HLAIN2) WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
+                sSQL = "UPDATE TBELIB SET HPP=TOTAL - HDISC + HONGKOS + HPPN + HLAIN2 WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
                 ExecuteSQL(sSQL)
             Else
                 sSQL = "UPDATE TBELIB SET HPP=TOTAL WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
