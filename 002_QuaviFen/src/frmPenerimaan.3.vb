@@ -213,9 +213,10 @@ Partial Public Class frmPenerimaan
                 Exit Sub
             End If
         End If
-        ' This check runs after the lock is taken, so an empty voucher still ends up locked.
+        ' This check runs after the lock is taken, so an empty voucher releases it before leaving.
         If GridView1.RowCount < 1 Then
             MsgBox("Tidak ada detil yang bisa di cetak.", MsgBoxStyle.Information, "Message")
+            If sUserName.ToUpper <> "ADMINISTRATOR" Then UNLOCKED(ModuleProject.eJTrans.Penerimaan, txtVoucher.Text)
             Exit Sub
         End If
         panelMedia.Visible = True
