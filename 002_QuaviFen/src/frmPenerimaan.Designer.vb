@@ -298,7 +298,7 @@ Partial Class frmPenerimaan
         Me.SALDO.OptionsColumn.FixedWidth = True
         Me.SALDO.OptionsColumn.ReadOnly = True
         Me.SALDO.OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Equals
-        Me.SALDO.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "QTY", "{0:#,##0}")})
+        Me.SALDO.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "SALDO_PIUTANG", "{0:#,##0}")})
         Me.SALDO.Width = 164
         'DISC
         Me.DISC.AppearanceCell.BackColor = System.Drawing.Color.LemonChiffon
