@@ -102,7 +102,7 @@ Partial Public Class frmPenerimaanDetil
             dtJTGL.DateTime = CDate(GetFieldValue("TJUALA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "JTGL", "").ToString)
         ElseIf bValidFieldValue("TPIUTANGDAGANGAWAL", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'") Then
             dtTgl.DateTime = CDate(GetFieldValue("TPIUTANGDAGANGAWAL", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "TGL", "").ToString)
-            dtJTGL.DateTime = CDate(GetFieldValue("TPIUTANGDAGANGAWAL", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "TGL", "").ToString)
+            dtJTGL.DateTime = CDate(GetFieldValue("TPIUTANGDAGANGAWAL", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "JTGL", "").ToString)
         ElseIf bValidFieldValue("TGantiReturA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'") Then
             dtTgl.DateTime = CDate(GetFieldValue("TGantiReturA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "TGL", "").ToString)
             dtJTGL.DateTime = CDate(GetFieldValue("TGantiReturA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "JTGL", "").ToString)
