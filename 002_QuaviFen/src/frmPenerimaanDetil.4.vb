@@ -151,7 +151,7 @@ Partial Public Class frmPenerimaanDetil
         Dim inpos_tb As String = ""
         If txtTipeBayar.Text <> "" Then inpos_tb = GetInposTB(txtTipeBayar.Text, dtTgl.DateTime)
         If txtFakturUM.Text <> "" Then
-            inpos_tb = GetInposTB(GetFieldValue("TUMBELI", "NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "'", "TIPE_BAYAR", "").ToString, dtTgl.DateTime)
+            inpos_tb = GetInposTB(GetFieldValue("TUMJUAL", "NO_FAKTUR='" & SqlStr(txtFakturUM.Text) & "'", "TIPE_BAYAR", "").ToString, dtTgl.DateTime)
         End If
         ' When editing, only the note is changed. Amounts, payment type and references stay as
         ' they were first inserted.
