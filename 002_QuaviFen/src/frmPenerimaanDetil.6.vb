@@ -218,6 +218,7 @@ Partial Public Class frmPenerimaanDetil
                     frmGridFaktur.fKeuangan = frmGridFaktur.eKeuangan.TPENERIMAANB
                     frmGridFaktur.ShowDialog()
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
 
                 End Try
 
@@ -308,7 +309,7 @@ Partial Public Class frmPenerimaanDetil
         sSQL &= "LEFT JOIN" & vbCrLf
         sSQL &= "(SELECT UANG_MUKA, BAYAR FROM TPENERIMAANB WHERE UANG_MUKA<>'' AND PELANGGAN='" & EscapeSqlText(txtPelanggan.Text) & "'" & vbCrLf
         sSQL &= ") TB ON TA.NO_FAKTUR=TB.UANG_MUKA" & vbCrLf
-        sSQL &= "GROUP BY TA.NO_FAKTUR,TA.REF,TA.TGL,TA.PELANGGAN,TA.PELANGGAN" & vbCrLf
+        sSQL &= "GROUP BY TA.NO_FAKTUR,TA.REF,TA.TGL,TA.PELANGGAN,TA.TIPE_BAYAR,TA.SALDO" & vbCrLf
         sSQL &= ") T1 WHERE T1.NILAI>0" & vbCrLf
         If ShowPrompt("Prompt Uang Muka Penjualan",
                             sSQL, "TUMJUAL",
