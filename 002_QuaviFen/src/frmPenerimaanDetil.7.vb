@@ -36,7 +36,7 @@ Partial Public Class frmPenerimaanDetil
 
     Private Sub txtFakturUM_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFakturUM.EditValueChanged
         Try
-            If txtFakturUM.Text <> "" Then
+            If bValidFieldValue("TUMJUAL", "NO_FAKTUR='" & SqlText(txtFakturUM.Text) & "'") Then
 
                 ' This repeats the prompt's arithmetic for the chosen number. Here the payments
                 ' are summed without a customer filter.
@@ -50,7 +50,7 @@ Partial Public Class frmPenerimaanDetil
                 txtTipeBayar.Properties.Buttons(0).Visible = False
                 txtFakturUM_LostFocus(sender, e)
             Else
-                ' An empty number resets the amount to 0 and unlocks the payment type.
+                ' An empty or unknown number resets the amount to 0 and unlocks the payment type.
                 txtNominalUM.Value = 0
                 txtTipeBayar.Properties.ReadOnly = False
                 txtTipeBayar.Properties.Buttons(0).Visible = True
