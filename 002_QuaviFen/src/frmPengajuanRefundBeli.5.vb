@@ -273,9 +273,9 @@ Partial Public Class frmPengajuanRefundBeli
         panelMedia.Visible = True
         cmdCetak.Focus()
         Dim sFieldNames() As String = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        ' sUser is the first three letters of the note's creator and of the current user,
+        ' sUser is up to the first three letters of the note's creator and of the current user,
         ' upper-cased. For example "admin" and "kasir" give "ADM/KAS".
-        Dim sFieldValues() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, GetFieldValue("TPENGAJUANREFUNDBELIA", "NO_NOTA='" & SqlEsc(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year}
+        Dim sFieldValues() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TPENGAJUANREFUNDBELIA", "NO_NOTA='" & SqlEsc(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year}
 
         ShowReportRibbon(Application.StartupPath & "\Report\FPengajuanRefundBeli.repx", "[NO_NOTA] = '" & sNota & "'",
               sFieldNames, sFieldValues, "Print Faktur Refund Pembelian", bPrint, True, "", "", Nothing, Nothing, eJTrans.PengajuanRefundBeli, txtNota.Text, False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
@@ -312,7 +312,7 @@ Partial Public Class frmPengajuanRefundBeli
         End If
 
         Dim sFieldNames() As String = {"ListingSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        Dim sFieldValues() As String = {sListingSN, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, GetFieldValue("TPENGAJUANREFUNDBELIA", "NO_NOTA='" & SqlEsc(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year}
+        Dim sFieldValues() As String = {sListingSN, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TPENGAJUANREFUNDBELIA", "NO_NOTA='" & SqlEsc(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year}
         Dim sMemberSubReportFieldNames() As String = {"ListingSN"}
         Dim sMemberSubReportFieldValues() As String = {sListingSN}
         ShowReportRibbon(Application.StartupPath & "\Report\FPengajuanRefundBeli.repx", "[NO_NOTA] = '" & sNota & "'",
