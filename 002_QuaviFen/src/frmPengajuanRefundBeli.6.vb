@@ -20,7 +20,7 @@ Partial Public Class frmPengajuanRefundBeli
                    AttributToko.sAlamat2 _
           , AttributToko.sTelp, _
           AttributToko.sFax, _
-                  GetFieldValue("TPENGAJUANREFUNDBELIA", "NO_NOTA='" & Replace(txtNota.Text, "'", "''") & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper() & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year}
+                  Microsoft.VisualBasic.Left(GetFieldValue("TPENGAJUANREFUNDBELIA", "NO_NOTA='" & Replace(txtNota.Text, "'", "''") & "'", "USER_NAME", "").ToString, 3).ToUpper() & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year}
         ' bPrint is set only by SimpleButton2 and cleared right after this report, so it applies
         ' to one print.
         ShowReportRibbon(Application.StartupPath & "\Report\FPengajuanRefundBeli.repx", "[NO_NOTA] = '" & sNota & "'", s, v, "Print Faktur Refund Pembelian", bPrint, False, "", "", Nothing, Nothing, eJTrans.PengajuanRefundBeli, txtNota.Text, False, 1.0, eTipeKertas.HalfContinousForm, "", "", Nothing)
@@ -102,6 +102,7 @@ Partial Public Class frmPengajuanRefundBeli
             End If
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -148,6 +149,7 @@ Partial Public Class frmPengajuanRefundBeli
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
