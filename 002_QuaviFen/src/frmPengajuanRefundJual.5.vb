@@ -293,10 +293,10 @@ Partial Public Class frmPengajuanRefundJual
         cmdCetak.Focus()
         Dim var_list As String() = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         ' sUser is the first three letters of the creating user and of the current user,
-        ' upper-cased. For example, "admin" and "kasir" give "ADM/KAS". Both names must be at
-        ' least three characters long.
+        ' upper-cased. For example, "admin" and "kasir" give "ADM/KAS". A shorter name is used
+        ' whole.
         Dim val_list As String() = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
-                                    GetFieldValue("TPENGAJUANREFUNDJUALA", "NO_NOTA='" & SqlText(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, _
+                                    Microsoft.VisualBasic.Left(GetFieldValue("TPENGAJUANREFUNDJUALA", "NO_NOTA='" & SqlText(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, _
                                     (AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year)}
         ShowReportRibbon(Application.StartupPath & "\Report\FPengajuanRefundJual.repx", "[NO_NOTA] = '" & snNota & "'", var_list, val_list, "Print Faktur Refund Penjualan", bPrint, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.PengajuanRefundJual, txtNota.Text, False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
         bPrint = False
@@ -337,7 +337,7 @@ Partial Public Class frmPengajuanRefundJual
 
         Dim var_list As String() = {"ListingSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim val_list As String() = {sText, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
-                                    GetFieldValue("TPENGAJUANREFUNDJUALA", "NO_NOTA='" & SqlText(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, _
+                                    Microsoft.VisualBasic.Left(GetFieldValue("TPENGAJUANREFUNDJUALA", "NO_NOTA='" & SqlText(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, _
                                     (AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year)}
 
         ' The same listing is passed to the list report as its ListingSN parameter.
