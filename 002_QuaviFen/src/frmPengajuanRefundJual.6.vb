@@ -28,9 +28,9 @@ Partial Public Class frmPengajuanRefundJual
         cmdCetak.Focus()
 
         Dim sParam() As String = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        ' Both the stored USER_NAME and the current user name must have at least three characters,
-        ' or Substring throws. For example, "kasir" and "admin" give "KAS/ADM".
-        Dim sValue() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, GetFieldValue("TPENGAJUANREFUNDJUALA", "NO_NOTA='" & EscapeSql(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & ModulGlobal.sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year}
+        ' The first three characters of the stored USER_NAME and of the current user name are used,
+        ' or the whole name when it is shorter. For example, "kasir" and "admin" give "KAS/ADM".
+        Dim sValue() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TPENGAJUANREFUNDJUALA", "NO_NOTA='" & EscapeSql(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(ModulGlobal.sUserName, 3).ToUpper, AttributToko.sKota & " , " & Now.Day & " " & GetNamaBulan(Now.Month) & " " & Now.Year}
         ShowReportRibbon(Application.StartupPath & "\Report\" & "FPengajuanRefundJual.repx", "[NO_NOTA] = '" & sNota & "'", sParam, sValue, "Print Faktur Refund Penjualan", bPrint, False, "", "", Nothing, Nothing, eJTrans.PengajuanRefundJual, txtNota.Text, False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
         ' bPrint is set only by SimpleButton2, so clearing it makes that choice apply to this one
         ' report.
@@ -95,8 +95,8 @@ Partial Public Class frmPengajuanRefundJual
             ModulGlobal.snKLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
             ModulGlobal.snKode = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
             ModulGlobal.snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
-            ' CDbl fails on a null price. Any failure in this method ends it silently through the
-            ' empty Catch.
+            ' CDbl fails on a null price. Any failure in this method ends it and its message is
+            ' shown.
             ModulGlobal.snHarga = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA"))
             If bDariForm = True Then
                 bDariForm = False : bDariFormKey = False
@@ -118,7 +118,7 @@ Partial Public Class frmPengajuanRefundJual
 
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -162,7 +162,7 @@ Partial Public Class frmPengajuanRefundJual
             End With
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
