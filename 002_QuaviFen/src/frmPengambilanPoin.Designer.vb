@@ -314,7 +314,7 @@ Partial Class frmPengambilanPoin
         Me.POIN.OptionsColumn.AllowFocus = False
         Me.POIN.OptionsColumn.FixedWidth = True
         Me.POIN.OptionsColumn.ReadOnly = True
-        Me.POIN.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "BAYAR", "{0:#,##0}")})
+        Me.POIN.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "POIN", "{0:#,##0}")})
         Me.POIN.Visible = True
         Me.POIN.VisibleIndex = 2
         Me.POIN.Width = 120
