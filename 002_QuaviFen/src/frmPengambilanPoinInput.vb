@@ -1,15 +1,19 @@
 Imports BELREVEX.CELLULAR
 
 Public Class frmPengambilanPoinInput
+    Private bSudahAktif As Boolean
+
     Private Sub cmdKeluar_Click(sender As Object, e As EventArgs) Handles cmdKeluar.Click
         Me.Close()
     End Sub
 
     ''' <summary>
     ''' Activated fires each time the form regains focus, not only when it first opens, so these
-    ''' fields are cleared on every reactivation.
+    ''' fields are cleared only on the first activation after the form is shown.
     ''' </summary>
     Private Sub frmPengambilanPoinInput_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If bSudahAktif Then Exit Sub
+        bSudahAktif = True
         txtPelanggan.Text = ""
         txtTotalPoin.Value = 0
         txtAmbilPoin.Value = 0
@@ -20,6 +24,10 @@ Public Class frmPengambilanPoinInput
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
+    End Sub
+
+    Private Sub frmPengambilanPoinInput_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Not Me.Visible Then bSudahAktif = False
     End Sub
 
     Private Sub frmPengambilanPoinInput_Load(sender As Object, e As EventArgs) Handles Me.Load
