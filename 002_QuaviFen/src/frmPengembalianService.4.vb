@@ -105,7 +105,10 @@ Partial Public Class frmPengembalianService
         ' validated and saved before the row is accepted.
         If Not CELLULAR.bValidFieldValue("TPENGEMBALIANSERVICEA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'") Then
             'jika dataheader blum disave maka save header dulu
-            If Not DataIsValid() Then Exit Sub
+            If Not DataIsValid() Then
+                e.Valid = False
+                Exit Sub
+            End If
             SimpanData()
         End If
         Dim view As ColumnView = CType(sender, ColumnView)
