@@ -138,7 +138,8 @@ Public Class frmPengembalianServiceInput
 
             Return True
         Catch ex As Exception
-            ' Any exception fails validation with no message, so nothing is saved.
+            ' Any exception fails validation with a message, so nothing is saved.
+            MsgBox(ex.Message, vbOKOnly + vbCritical, "Error")
             Return False
         End Try
     End Function
@@ -172,7 +173,7 @@ Public Class frmPengembalianServiceInput
             Dim ds As New DataSet
             ds = GetDataSet("HARGA", sSQL)
             If ds.Tables("HARGA").Rows.Count > 0 Then
-                sSQL = "UPDATE TPENGEMBALIANSERVICEB SET HARGA=" & CDbl(ds.Tables("HARGA").Rows(0).Item("HARGA")) & " WHERE NO_FAKTUR='" & SqlEsc(frmPengembalianService.txtFaktur.Text) & "' AND RECNUM='" & iRecnum & "'"
+                sSQL = "UPDATE TPENGEMBALIANSERVICEB SET HARGA=" & CDbl(ds.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & SqlEsc(frmPengembalianService.txtFaktur.Text) & "' AND RECNUM='" & iRecnum & "'"
                 ExecuteSQL(sSQL)
             End If
         Else
@@ -200,10 +201,10 @@ Public Class frmPengembalianServiceInput
                     sSQL = sSQL & "'" & SqlEsc(frmPengembalianService.txtFaktur.Text) & "'," & iRecnum & ",'" & SqlEsc(ds.Tables("SP").Rows(i).Item("KLP").ToString) & "'," + vbCrLf
                     sSQL = sSQL & "'" & SqlEsc(ds.Tables("SP").Rows(i).Item("KODE").ToString) & "','" & SqlEsc(ds.Tables("SP").Rows(i).Item("TRACKING").ToString) & "'," + vbCrLf
                     sSQL = sSQL & "'" & SqlEsc(ds.Tables("SP").Rows(i).Item("NAMA").ToString) & "','" & SqlEsc(ds.Tables("SP").Rows(i).Item("TEKS").ToString) & "'," + vbCrLf
-                    sSQL = sSQL & "'" & SqlEsc(ds.Tables("SP").Rows(i).Item("GD").ToString) & "'," & CDbl(ds.Tables("SP").Rows(i).Item("QTY")) & "," + vbCrLf
-                    sSQL = sSQL & "'" & SqlEsc(ds.Tables("SP").Rows(i).Item("SATUAN").ToString) & "'," & CDbl(ds.Tables("SP").Rows(i).Item("HARGA")) & "," + vbCrLf
+                    sSQL = sSQL & "'" & SqlEsc(ds.Tables("SP").Rows(i).Item("GD").ToString) & "'," & CDbl(ds.Tables("SP").Rows(i).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," + vbCrLf
+                    sSQL = sSQL & "'" & SqlEsc(ds.Tables("SP").Rows(i).Item("SATUAN").ToString) & "'," & CDbl(ds.Tables("SP").Rows(i).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," + vbCrLf
                     ' Each part gets its own INPOS keyed by KLP.KODE.
-                    sSQL = sSQL & CDbl(ds.Tables("SP").Rows(i).Item("TOTAL")) & ",'Y','" & GetINPOS(ds.Tables("SP").Rows(i).Item("KLP").ToString & "." & ds.Tables("SP").Rows(i).Item("KODE").ToString) & "') "
+                    sSQL = sSQL & CDbl(ds.Tables("SP").Rows(i).Item("TOTAL")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'Y','" & GetINPOS(ds.Tables("SP").Rows(i).Item("KLP").ToString & "." & ds.Tables("SP").Rows(i).Item("KODE").ToString) & "') "
                     ExecuteSQL(sSQL)
                     ' Stock is recalculated for this store after each part row, one call per part.
                     ExecuteSQL("CALL sp_HitungStock('" & sToko & "','" & SqlEsc(ds.Tables("SP").Rows(i).Item("KLP").ToString) & "','" & SqlEsc(ds.Tables("SP").Rows(i).Item("KODE").ToString) & "')")
@@ -212,6 +213,7 @@ Public Class frmPengembalianServiceInput
 
             Return True
         Catch ex As Exception
+            MsgBox(ex.Message, vbOKOnly + vbCritical, "Error")
             Return False
         End Try
     End Function
