@@ -34,10 +34,10 @@ Partial Public Class frmPengerjaanService
 
     Private Sub GridView1_ValidateRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
         ' The order header is saved before the first line is accepted, so lines always have a
-        ' TKERJASERVICEA row for this NO_ORDER. If the header fails DataIsValid, the line checks
-        ' below are skipped.
+        ' TKERJASERVICEA row for this NO_ORDER. If the header fails DataIsValid, the line is
+        ' rejected and the line checks below are skipped.
         If Not (bValidFieldValue("TKERJASERVICEA", "NO_ORDER='" & MySqlHelper.EscapeString(txtNoKerja.Text) & "'")) Then
-            If Not (DataIsValid()) Then Exit Sub
+            If Not (DataIsValid()) Then e.Valid = False : Exit Sub
             SimpanData()
         End If
 
@@ -148,13 +148,13 @@ Partial Public Class frmPengerjaanService
                 bPromptGrid = True 'Untuk mencengah Userform Tertutup saat record ditambahkan
                 GridView1.AddNewRow()
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SUPP"), sValues(1))
-                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(2))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NO_ORDER"), txtNoKerja.Text)
                 bPromptGrid = True 'Untuk mencengah Userform Tertutup saat record ditambahkan
                 GridView1.UpdateCurrentRow()
             Else
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("SUPP"), sValues(1))
-                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(2))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NO_ORDER"), txtNoKerja.Text)
             End If
             GridView1.FocusedColumn = GridView1.Columns("NAMA")
