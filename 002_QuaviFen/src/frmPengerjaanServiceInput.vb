@@ -315,7 +315,8 @@ Public Class frmPengerjaanServiceInput
                         txtGD.Focus()
                         Exit Function
                     Else
-                        Dim MIN_STOK As Double = GetFieldValue("MBARANG", "KLP='" & SqlText(txtKLP.Text) & "' AND KODE='" & SqlText(txtKODE.Text) & "'", "MIN_STOCK", "")
+                        Dim MIN_STOK As Double = 0
+                        Double.TryParse(GetFieldValue("MBARANG", "KLP='" & SqlText(txtKLP.Text) & "' AND KODE='" & SqlText(txtKODE.Text) & "'", "MIN_STOCK", "").ToString(), MIN_STOK)
 
                         ' The warning does not block saving. For example, stock 10, qty 4 and
                         ' MIN_STOCK 6 leaves 6, which is at or below the minimum, so the message
@@ -346,7 +347,7 @@ Public Class frmPengerjaanServiceInput
                 ' form must still hold the current work order. The INPOS key is formed as
                 ' "KLP.KODE".
                 sSQL = "INSERT INTO TKERJASERVICEB(NO_KERJA,KLP,KODE,TRACKING,NAMA,TEKS,GD,QTY,SATUAN,HARGA,TOTAL,INPOS,HPP)" & vbNewLine &
-                  "VALUES ('" & SqlText(frmPengerjaanService.txtNoKerja.Text) & "','" & SqlText(txtKLP.Text) & "','" & SqlText(txtKODE.Text) & "','" & GetFieldValue("MBARANG", "KLP='" & SqlText(txtKLP.Text) & "' AND KODE='" & SqlText(txtKODE.Text) & "'", "TRACKING", "") & "','" & SqlText(txtSparePart.Text) & "','" & SqlText(txtTeks.Text) & "','" & SqlText(txtGD.Text) & "'," & txtQty.Value & ",'" & GetFieldValue("MBARANG", "KLP='" & SqlText(txtKLP.Text) & "' AND KODE='" & SqlText(txtKODE.Text) & "'", "SATUAN", "") & "'," & txtHarga.Value & "," & txtTotal.Value & ",'" & GetINPOS(txtKLP.Text & "." & txtKODE.Text) & "'," & HPP & ")" & vbNewLine
+                  "VALUES ('" & SqlText(frmPengerjaanService.txtNoKerja.Text) & "','" & SqlText(txtKLP.Text) & "','" & SqlText(txtKODE.Text) & "','" & GetFieldValue("MBARANG", "KLP='" & SqlText(txtKLP.Text) & "' AND KODE='" & SqlText(txtKODE.Text) & "'", "TRACKING", "") & "','" & SqlText(txtSparePart.Text) & "','" & SqlText(txtTeks.Text) & "','" & SqlText(txtGD.Text) & "'," & txtQty.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & GetFieldValue("MBARANG", "KLP='" & SqlText(txtKLP.Text) & "' AND KODE='" & SqlText(txtKODE.Text) & "'", "SATUAN", "") & "'," & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & GetINPOS(txtKLP.Text & "." & txtKODE.Text) & "'," & HPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")" & vbNewLine
                 Debug.Print(sSQL)
                 ExecuteSQL(sSQL)
             End If
