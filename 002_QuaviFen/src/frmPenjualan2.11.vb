@@ -52,7 +52,7 @@ Partial Public Class frmPenjualan2
                 dble4 = IIf(txtLain2.Value > 0, txtLain2.Value / dblTotQTY, 0)
                 ' Every row of the invoice is rewritten in one statement, so running this again
                 ' replaces the earlier shares instead of adding to them.
-                BELREVEX.CELLULAR.sSQL = "UPDATE TJUALB SET HDISC=QTY * " & dble1 & ",HONGKOS=QTY * " & dble2 & ",HPPN=QTY * " & dble3 & ",HLAIN2=QTY * " & dble4 & " WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
+                BELREVEX.CELLULAR.sSQL = "UPDATE TJUALB SET HDISC=QTY * " & dble1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HONGKOS=QTY * " & dble2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPPN=QTY * " & dble3.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HLAIN2=QTY * " & dble4.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
                 BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
             End If
             'HPP PERBARANG
@@ -64,7 +64,7 @@ Partial Public Class frmPenjualan2
             If dsL.Tables("ELEKTRIK").Rows.Count > 0 Then
                 For i As Integer = 0 To dsL.Tables("ELEKTRIK").Rows.Count - 1
                     Dim dHPP As Double = BELREVEX.CELLULAR.GetFieldValue("MPECAHAN", "NAMA='" & SqlText(dsL.Tables("ELEKTRIK").Rows(i).Item("NAMA").ToString) & "'", "HPP", "")
-                    BELREVEX.CELLULAR.sSQL = "UPDATE TJUALB SET HPP=" & dHPP & " WHERE RECNUM='" & SqlText(dsL.Tables("ELEKTRIK").Rows(i).Item("RECNUM").ToString) & "'"
+                    BELREVEX.CELLULAR.sSQL = "UPDATE TJUALB SET HPP=" & dHPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlText(dsL.Tables("ELEKTRIK").Rows(i).Item("RECNUM").ToString) & "'"
                     BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
                 Next
             End If
