@@ -265,9 +265,9 @@ Partial Public Class frmPenjualan2
                 End If
 
                 ' This overdue check depends on BATAS_LUNAS_FAKTUR, not on the term, and it
-                ' does not test bJatuhTempo. It therefore also runs for cash sales and on
-                ' every attempt, and its authorized path sets no flag.
-                If CInt(GetFieldValue("MSYSTEM", "", "BATAS_LUNAS_FAKTUR", "")) > 0 Then
+                ' is skipped once bJatuhTempo is set. It therefore also runs for cash sales,
+                ' and its authorized path sets bJatuhTempo.
+                If bJatuhTempo = False AndAlso CInt(GetFieldValue("MSYSTEM", "", "BATAS_LUNAS_FAKTUR", "")) > 0 Then
                     sSQL = "SELECT T3.TIPE,T3.RELASI,T3.NAMA AS RELASI,T3.BUKTI AS NO_FAKTUR,T3.NETTO,T3.TGL,T3.JTGL,T3.DISC FROM(" & vbCrLf _
                         & "SELECT T2.TIPE,T2.CABANG,T2.NO_FAKTUR AS BUKTI,T2.REF,T2.TGL,T2.JTGL,T2.PELANGGAN AS RELASI,(SELECT NAMA FROM MPELANGGAN WHERE KODE=T2.PELANGGAN) AS NAMA,T2.NETTO,T2.BAYAR,T2.DISC FROM (" & vbCrLf
                     sSQL += "SELECT DISTINCT 'Piutang' AS TIPE,A.CABANG,A.PELANGGAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.NETTO,SUM(IFNULL(B.BAYAR,0)) AS BAYAR,SUM(IFNULL(B.DISC,0)) AS DISC FROM TJUALA A LEFT JOIN TPENERIMAANB B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf _
@@ -306,6 +306,7 @@ Partial Public Class frmPenjualan2
                                 Return False
                             Else
                                 bAuthorized = False
+                                bJatuhTempo = True
                             End If
                         Else
                             MsgBox(txtNamaPelanggan.Text & " masih mempunyai faktur yang sudah jatuh tempo dan belum lunas." & vbCrLf _
