@@ -200,7 +200,7 @@ Partial Public Class frmPenjualan2
                     If dTRACK = "2" Then
                         ProsesHPP_T2Edit(dQTY, dKLP, dKDBRG)
                     End If
-                    ExecuteSQL("CALL sp_HitungStock('" & EscapeSql(sToko) & "','" & EscapeSql(dKLP) & "','" & EscapeSql(dKDBRG) & "')")
+                    ExecuteSQL("CALL sp_HitungStock('" & EscapeSql(CStr(IIf(bAdaToko = True, txtToko.Text, sToko))) & "','" & EscapeSql(dKLP) & "','" & EscapeSql(dKDBRG) & "')")
                 End If
                 ' The customer's credit limit is refreshed after every line deletion, whatever the
                 ' tracking code.
