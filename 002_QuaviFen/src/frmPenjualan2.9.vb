@@ -75,6 +75,7 @@ Partial Public Class frmPenjualan2
                         If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then
                             If bValidFieldValue("MLOGIN_GD", "GD='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "GD")) & "' AND UID='" & EscapeSql(sUserName) & "'") = False Then
                                 If bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & EscapeSql(sUserName) & "'") = False Then
+                                    e.Valid = False
                                     MsgBox("Gudang tidak terdaftar di Master User untuk user '" & sUserName & "'.", MsgBoxStyle.Information, "Pesan")
                                     GridView1.FocusedColumn = GridView1.Columns("GD")
                                     Exit Sub
@@ -85,6 +86,7 @@ Partial Public Class frmPenjualan2
                             ' For any other MLOGIN_GD setting, the warehouse only has to exist in
                             ' MGUDANG.
                             If bValidFieldValue("MGUDANG", "KODE='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "GD")) & "'") = False Then
+                                e.Valid = False
                                 MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
                                 GridView1.FocusedColumn = GridView1.Columns("GD")
                                 Exit Sub
@@ -94,6 +96,7 @@ Partial Public Class frmPenjualan2
                         ' With multiple branches, the warehouse must belong to branch sToko unless
                         ' bAdaToko is set.
                         If bValidFieldValue("MGUDANG", "KODE='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "GD")) & "' " & IIf(bAdaToko = True, "", "AND CABANG='" & EscapeSql(sToko) & "'") & "") = False Then
+                            e.Valid = False
                             MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
                             GridView1.FocusedColumn = GridView1.Columns("GD")
                             Exit Sub
@@ -316,9 +319,9 @@ Partial Public Class frmPenjualan2
             If CDbl(GetFieldValue("MPELANGGAN", "KODE='" & EscapeSql(txtPelanggan.Text) & "'", "KREDIT_LIMIT", "")) > 0 Then
                 Dim dBatasKredit As Double = GetFieldValue("MPELANGGAN", "KODE='" & EscapeSql(txtPelanggan.Text) & "'", "BATAS_KREDIT", "")
                 Dim dQtyBeli As Double = View.GetRowCellValue(e.RowHandle, "QTY")
-                ' The old value uses the saved price times the current quantity. Remaining credit
+                ' The old value uses the saved price times the saved quantity. Remaining credit
                 ' gets this back before the new value is charged.
-                Dim dNilaiLama As Double = CDbl(GetFieldValue("TJUALB", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "' AND KLP='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KLP")) & "' AND KODE='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KODE")) & "'", "HARGA", "")) * dQtyBeli
+                Dim dNilaiLama As Double = CDbl(GetFieldValue("TJUALB", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "' AND KLP='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KLP")) & "' AND KODE='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KODE")) & "'", "HARGA", "")) * CDbl(GetFieldValue("TJUALB", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "' AND KLP='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KLP")) & "' AND KODE='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KODE")) & "'", "QTY", ""))
                 Dim dNilaiPakai As Double = CDbl(View.GetRowCellValue(e.RowHandle, "HARGA")) * dQtyBeli
 
                 ' For example, remaining 1,000,000, old price 50,000, new price 60,000 and
