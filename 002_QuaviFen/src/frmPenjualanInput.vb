@@ -36,7 +36,7 @@ Public Class frmPenjualanInput
             txtGD_d.Focus()
             Return False
         End If
-        If bValidFieldValue("MGUDANG", "KODE='" & SqlText(txtGD_d.Text) & "'") = False Then
+        If bValidFieldValue("MGUDANG", "KODE='" & SqlText(txtGD_d.Text) & "' AND IFNULL(TIPE,'0')<>'1'") = False Then
             MsgBox("Kode Gudang tidak ditemukan..", MsgBoxStyle.Information, "Message")
             txtGD_d.Focus()
             Return False
