@@ -118,13 +118,13 @@ Partial Public Class frmPenjualanKanvaser
                         If col.FieldName = "QTY" Then
                             ' A missing quantity or one below 1 becomes 1. For example, 0.5
                             ' becomes 1.
-                            If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) Or CType(view.GetRowCellValue(e.RowHandle, "QTY").ToString.Trim, Double) < 1 Then
+                            If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) OrElse CType(view.GetRowCellValue(e.RowHandle, "QTY").ToString.Trim, Double) < 1 Then
                                 view.SetRowCellValue(e.RowHandle, "QTY", 1)
                             End If
                         End If
                         If col.FieldName = "HARGA" Then
                             ' Any price below 1 becomes 0. For example, 0.5 is stored as 0.
-                            If IsDBNull(view.GetRowCellValue(e.RowHandle, "HARGA")) Or CType(view.GetRowCellValue(e.RowHandle, "HARGA").ToString.Trim, Double) < 1 Then
+                            If IsDBNull(view.GetRowCellValue(e.RowHandle, "HARGA")) OrElse CType(view.GetRowCellValue(e.RowHandle, "HARGA").ToString.Trim, Double) < 1 Then
                                 view.SetRowCellValue(e.RowHandle, "HARGA", 0)
                             End If
                         End If
