@@ -41,6 +41,7 @@ Partial Public Class frmPenjualanKanvaser
 
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
