@@ -209,7 +209,7 @@ Partial Public Class frmPersediaanAwal
             My.Forms.frmProgress.Close()
         End If
         '----------------------
-        ExecuteSQL("UPDATE TPERSEDIAANAWALB SET TOTAL=HARGA*QTY WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'")
+        ExecuteSQL("UPDATE TPERSEDIAANAWALB SET NILAI_DISC=HARGA*QTY*IFNULL(DISC,0)/100,TOTAL=HARGA*QTY-HARGA*QTY*IFNULL(DISC,0)/100 WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'")
         RefreshGrid(txtFaktur.Text)
         ' The first save of a new number only creates the header and leaves the form in edit mode
         ' for adding lines. A later save finishes the document, checks quantities, releases the
