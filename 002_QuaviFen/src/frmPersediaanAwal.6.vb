@@ -134,6 +134,7 @@ Partial Public Class frmPersediaanAwal
                                         If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then
                                             If bValidFieldValue("MLOGIN_GD", "GD='" & SqlStr(dv.GetRowCellValue(e.RowHandle, "GD").ToString) & "' AND UID='" & SqlStr(sUserName) & "'") = False Then
                                                 If bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & SqlStr(sUserName) & "'") = False Then
+                                                    e.Valid = False
                                                     MsgBox("Gudang tidak terdaftar di Master User untuk user '" & sUserName & "'.", MsgBoxStyle.Information, "Pesan")
                                                     GridView1.FocusedColumn = GridView1.Columns("GD")
                                                     Exit Sub
@@ -141,6 +142,7 @@ Partial Public Class frmPersediaanAwal
                                             End If
                                         Else
                                             If bValidFieldValue("MGUDANG", "KODE='" & SqlStr(dv.GetRowCellValue(e.RowHandle, "GD").ToString) & "'") = False Then
+                                                e.Valid = False
                                                 MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
                                                 GridView1.FocusedColumn = GridView1.Columns("GD")
                                                 Exit Sub
@@ -150,6 +152,7 @@ Partial Public Class frmPersediaanAwal
                                         ' With bAdaToko False, the warehouse must also belong to
                                         ' branch sToko.
                                         If bValidFieldValue("MGUDANG", "KODE='" & SqlStr(dv.GetRowCellValue(e.RowHandle, "GD").ToString) & "' " & IIf(bAdaToko, "", "AND CABANG='" & SqlStr(sToko) & "'") & "") = False Then
+                                            e.Valid = False
                                             MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
                                             GridView1.FocusedColumn = GridView1.Columns("GD")
                                             Exit Sub
