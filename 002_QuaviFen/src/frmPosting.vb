@@ -5,8 +5,8 @@ Imports BELREVEX.CELLULAR
 ''' </summary>
 Public Class frmPosting
     ''' <summary>
-    ''' Only the Catch blocks below write bValid and sError. Nothing in this class resets them, so
-    ''' messages pile up across repeated runs on the same form instance.
+    ''' The Catch blocks below set bValid and append to sError. SimpleButton1_Click resets them
+    ''' before each run and shows sError when a step has failed.
     ''' </summary>
     Dim bValid As Boolean = True
     Dim sError As String = ""
@@ -37,12 +37,15 @@ Public Class frmPosting
 
         ' The progress form is shown without being modal, and the posting runs on the UI thread.
         ' Both procedures catch their own exceptions, so Close is reached even when a step fails.
+        bValid = True
+        sError = ""
         frmProgress2.Show()
         ' Runs before ProsesTradingBagian. Each procedure deletes and refills only its own table,
         ' so the two are independent of each other's result.
         ProsesTrading()
         ProsesTradingBagian()
         frmProgress2.Close()
+        If Not bValid Then MsgBox(sError, vbCritical)
     End Sub
     Private Sub frmPosting_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
