@@ -1,4 +1,5 @@
 Imports BELREVEX
+Imports System.Globalization
 
 Partial Public Class frmPostingGL
     Inherits DevExpress.XtraEditors.XtraForm
@@ -12,6 +13,8 @@ Partial Public Class frmPostingGL
 
         sCABANG = Replace(sCABANG, "'", "''")
         sNCABANG = Replace(sNCABANG, "'", "''")
+
+        If Database.OpenDB_MULTI(sConString) = False Then Exit Sub
 
         sSQL = "DELETE FROM TNERACATRADING WHERE CABANG='" & sCABANG & "' AND DATE(TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "'"
         ExecuteSQL(sSQL)
@@ -38,10 +41,10 @@ Partial Public Class frmPostingGL
         sSQL += "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
         sSQL += "UNION ALL " & vbCrLf
         sSQL += "SELECT '3' AS SORT,'PENJUALAN' AS NSORT,'" & sCABANG & "' AS CABANG,'" & sNCABANG & "' AS NCABANG,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI," & vbCrLf
-        sSQL += "B.TRACKING,B.KLP,B.KODE,B.NAMA,B.TOTAL,IFNULL(B.HDISC,0) AS HDISC,IFNULL(B.HONGKOS,0) AS HONGKOS,IFNULL(B.HPPN,0) AS HPPN,IFNULL(B.HLAIN2,0) AS HLAIN2,B.RECNUM,'' AS VOUCHER,A.TGL AS TGL_VOUCHER,'' AS TIPE_BAYAR,0 AS BAYAR,0 AS DISC_BAYAR,CASE WHEN B.TRACKING='1' THEN IFNULL(C.HPP_SN,0) WHEN B.TRACKING='2' THEN IFNULL(B.HPP,0) WHEN B.TRACKING='3' THEN B.HARGA ELSE 0 END AS HPP " & vbCrLf
+        sSQL += "B.TRACKING,B.KLP,B.KODE,B.NAMA,B.TOTAL,IFNULL(B.HDISC,0) AS HDISC,IFNULL(B.HONGKOS,0) AS HONGKOS,IFNULL(B.HPPN,0) AS HPPN,IFNULL(B.HLAIN2,0) AS HLAIN2,B.RECNUM,'' AS VOUCHER,A.TGL AS TGL_VOUCHER,'' AS TIPE_BAYAR,0 AS BAYAR,0 AS DISC_BAYAR,CASE WHEN B.TRACKING='1' THEN IFNULL(SUM(C.HPP_SN),0) WHEN B.TRACKING='2' THEN IFNULL(B.HPP,0) WHEN B.TRACKING='3' THEN B.HARGA ELSE 0 END AS HPP " & vbCrLf
         sSQL += "FROM TJUALA A INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR LEFT JOIN TJUALC C ON B.RECNUM=C.RECNUM_BARANG " & vbCrLf
         sSQL += "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-        sSQL += "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.PELANGGAN,B.TRACKING,B.KLP,B.KODE,B.NAMA,B.TOTAL,B.HDISC,B.HONGKOS,B.HPPN,B.HLAIN2 " & vbCrLf
+        sSQL += "GROUP BY A.NO_FAKTUR,A.REF,A.TGL,A.PELANGGAN,B.TRACKING,B.KLP,B.KODE,B.NAMA,B.TOTAL,B.HDISC,B.HONGKOS,B.HPPN,B.HLAIN2,B.RECNUM " & vbCrLf
         sSQL += "UNION ALL " & vbCrLf
         sSQL += "SELECT '4' AS SORT,'RETUR PENJUALAN' AS NSORT,'" & sCABANG & "' AS CABANG,'" & sNCABANG & "' AS NCABANG,A.NO_FAKTUR AS BUKTI,A.REF,A.TGL,A.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI," & vbCrLf
         sSQL += "B.TRACKING,B.KLP,B.KODE,B.NAMA,B.TOTAL,0 AS HDISC,0 AS HONGKOS,IFNULL(B.HPPN,0) AS HPPN,IFNULL(B.HLAIN2,0) AS HLAIN2,B.RECNUM,'' AS VOUCHER,A.TGL AS TGL_VOUCHER,'' AS TIPE_BAYAR,0 AS BAYAR,0 AS DISC_BAYAR,0 AS HPP FROM TRETURJUALA A INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
@@ -55,8 +58,6 @@ Partial Public Class frmPostingGL
         sSQL += "0 AS TRACKING,'' AS KLP,'' AS KODE,'' AS NAMA,0 AS TOTAL,0 AS HDISC,0 AS HONGKOS,0 AS HPPN,0 AS HLAIN2,B.RECNUM,A.VOUCHER,A.TGL AS TGL_VOUCHER,B.TIPE_BAYAR,IFNULL(B.BAYAR,0) AS BAYAR,IFNULL(B.DISC,0) AS DISC_BAYAR,0 AS HPP FROM TPENERIMAANA A INNER JOIN TPENERIMAANB B ON A.VOUCHER=B.VOUCHER INNER JOIN MPELANGGAN ON B.PELANGGAN=MPELANGGAN.KODE " & vbCrLf
         sSQL += "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
         sSQL += ") T1 ORDER BY T1.SORT,T1.BUKTI,T1.NAMA"
-
-        If Database.OpenDB_MULTI(sConString) = False Then Exit Sub
 
         Dim DS As New DataSet
         DS = Database.GetDataSet_MULTI(sConString, "POST", sSQL)
@@ -137,10 +138,6 @@ Partial Public Class frmPostingGL
                     pTIPE_BAYAR = Replace(DS.Tables("POST").Rows(X).Item("TIPE_BAYAR").ToString, "'", "''")
                     pHPP = DS.Tables("POST").Rows(X).Item("HPP")
 
-                    If pBUKTI = "SI-2018/12-000064" Then
-                        Stop
-                    End If
-
                     Select Case pID_TRANSAKSI
                         Case "A0" 'PERSEDIAAN AWAL
                             pPERKIRAAN = Replace(GetFieldValue("MKLPBARANG", "CABANG='" & pCABANG & "' AND KODE='" & pKLP & "'", "AC_PERSEDIAAN", "").ToString, "'", "''")
@@ -153,7 +150,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                         Case "A1" 'HUTANG DAGANG AWAL
                             pPERKIRAAN = Replace(GetFieldValue("MSUPPLIER", "CABANG='" & pCABANG & "' AND KODE='" & pRELASI & "'", "AC_HUTANG", "").ToString, "'", "''")
@@ -166,7 +163,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                         Case "A2" 'PIUTANG DAGANG AWAL
                             pPERKIRAAN = Replace(GetFieldValue("MPELANGGAN", "CABANG='" & pCABANG & "' AND KODE='" & pRELASI & "'", "AC_PIUTANG", "").ToString, "'", "''")
@@ -179,7 +176,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                         Case "1" 'PEMBELIAN
                             pPERKIRAAN = Replace(GetFieldValue("MKLPBARANG", "CABANG='" & pCABANG & "' AND KODE='" & pKLP & "'", "AC_PERSEDIAAN", "").ToString, "'", "''")
@@ -192,7 +189,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             pPERKIRAAN = Replace(GetFieldValue("MSUPPLIER", "CABANG='" & pCABANG & "' AND KODE='" & pRELASI & "'", "AC_HUTANG", "").ToString, "'", "''")
@@ -205,7 +202,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                         Case "2" 'RETUR PEMBELIAN
                             pPERKIRAAN = Replace(GetFieldValue("MSUPPLIER", "CABANG='" & pCABANG & "' AND KODE='" & pRELASI & "'", "AC_HUTANG", "").ToString, "'", "''")
@@ -218,7 +215,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             pPERKIRAAN = Replace(GetFieldValue("MKLPBARANG", "CABANG='" & pCABANG & "' AND KODE='" & pKLP & "'", "AC_PERSEDIAAN", "").ToString, "'", "''")
@@ -231,7 +228,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                         Case "3" 'PENJUALAN
                             pPERKIRAAN = Replace(GetFieldValue("MPELANGGAN", "CABANG='" & pCABANG & "' AND KODE='" & pRELASI & "'", "AC_PIUTANG", "").ToString, "'", "''")
@@ -244,7 +241,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             pPERKIRAAN = Replace(GetFieldValue("MKLPBARANG", "CABANG='" & pCABANG & "' AND KODE='" & pKLP & "'", "AC_PENJUALAN", "").ToString, "'", "''")
@@ -257,7 +254,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             pPERKIRAAN = Replace(GetFieldValue("MKLPBARANG", "CABANG='" & pCABANG & "' AND KODE='" & pKLP & "'", "AC_HPPJUAL", "").ToString, "'", "''")
@@ -270,7 +267,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             pPERKIRAAN = Replace(GetFieldValue("MKLPBARANG", "CABANG='" & pCABANG & "' AND KODE='" & pKLP & "'", "AC_PERSEDIAAN", "").ToString, "'", "''")
@@ -283,7 +280,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                         Case "4" 'RETUR PENJUALAN
                             pPERKIRAAN = Replace(GetFieldValue("MKLPBARANG", "CABANG='" & pCABANG & "' AND KODE='" & pKLP & "'", "AC_RETURJUAL", "").ToString, "'", "''")
@@ -296,7 +293,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             pPERKIRAAN = Replace(GetFieldValue("MPELANGGAN", "CABANG='" & pCABANG & "' AND KODE='" & pRELASI & "'", "AC_PIUTANG", "").ToString, "'", "''")
@@ -309,7 +306,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                         Case "5" 'PEMBAYARAN
                             pPERKIRAAN = Replace(GetFieldValue("MSUPPLIER", "CABANG='" & pCABANG & "' AND KODE='" & pRELASI & "'", "AC_HUTANG", "").ToString, "'", "''")
@@ -322,7 +319,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             If pTIPE_BAYAR = "" Then
@@ -342,7 +339,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                         Case "6" 'PENERIMAAN
                             If pTIPE_BAYAR = "" Then
@@ -362,7 +359,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             pPERKIRAAN = Replace(GetFieldValue("MPELANGGAN", "CABANG='" & pCABANG & "' AND KODE='" & pRELASI & "'", "AC_PIUTANG", "").ToString, "'", "''")
@@ -375,7 +372,7 @@ Partial Public Class frmPostingGL
                             sSQL = "INSERT INTO TNERACATRADING(CABANG,NCABANG,ID_TRANSAKSI,NTRANSAKSI,RELASI,NRELASI,TGL,NOBUK,REF,PERKIRAAN,NPERKIRAAN,KET,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (" & vbCrLf
                             sSQL += "'" & pCABANG & "','" & pNCABANG & "','" & pID_TRANSAKSI & "','" & pNTRANSAKSI & "','" & pRELASI & "','" & pNRELASI & "'," & vbCrLf
                             sSQL += "'" & pTGL.ToString("yyyy/MM/dd") & "','" & pBUKTI & "','" & pREF & "','" & pPERKIRAAN & "','" & pNPERKIRAAN & "','" & pKET & "'," & vbCrLf
-                            sSQL += "'','','" & pKET_DC & "','" & pDEBET & "','" & pKREDIT & "')" & vbCrLf
+                            sSQL += "'','','" & pKET_DC & "','" & pDEBET.ToString(CultureInfo.InvariantCulture) & "','" & pKREDIT.ToString(CultureInfo.InvariantCulture) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
                     End Select
 
