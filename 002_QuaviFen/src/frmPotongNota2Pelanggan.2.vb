@@ -163,6 +163,8 @@ Partial Public Class frmPotongNota2Pelanggan
 
             Else
                 ClearForm()
+                cmdUbah.Enabled = False
+                cmdHapus.Enabled = False
             End If
 
         Catch ex As Exception
