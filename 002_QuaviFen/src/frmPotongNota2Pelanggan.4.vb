@@ -289,7 +289,7 @@ True, New String() {"NAMA"}, _
                     End If
                     If col.FieldName = "QTY" Then
                         ' A null quantity, or one below 1, is forced to 1 rather than rejected.
-                        If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) Or View.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
+                        If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) OrElse View.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
                             View.SetRowCellValue(e.RowHandle, "QTY", 1)
                         End If
                     End If
@@ -411,8 +411,8 @@ True, New String() {"NAMA"}, _
         Dim pString() As String = {"lblJudul", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim pValue() As String = _
             {GetFieldValue("MSYSTEM", "", "JF7", "").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, _
-             AttributToko.sFax, GetFieldValue("TPOTONGNOTA2A", "NO_FAKTUR='" & SqlEsc(txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & _
-             sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & _
+             AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TPOTONGNOTA2A", "NO_FAKTUR='" & SqlEsc(txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & _
+             Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & _
                   dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         ' The report is filtered to this note. Index 0 of the paper box prints half continuous
         ' form, any other index full form.
