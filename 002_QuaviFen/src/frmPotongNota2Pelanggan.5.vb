@@ -293,8 +293,8 @@ Partial Public Class frmPotongNota2Pelanggan
     End Sub
 
     Private Sub frmSP()
-        ' Any exception, including one from the dialog, is swallowed, and focus then does not
-        ' return to the grid.
+        ' Any exception, including one from the dialog, is shown to the user, and focus then does
+        ' not return to the grid.
         Try
             If bDariFormKey = True Then Exit Sub
 
@@ -324,6 +324,7 @@ Partial Public Class frmPotongNota2Pelanggan
             End With
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
 
         End Try
     End Sub
