@@ -484,9 +484,9 @@ Partial Public Class frmPotongNota2Supp
 
         Dim DS As New DataSet
         Dim sPembayaran As String = ""
-        ' Deletion is refused when TPEMBAYARANB holds rows for this number. Each one is listed
-        ' with its voucher and date.
-        DS = GetDataSet("TPEMBAYARANB", "SELECT * FROM TPEMBAYARANB WHERE NO_FAKTUR='" & EscapeSqlValue(txtFaktur.Text) & "'")
+        ' Deletion is refused when TPEMBAYARANB lines use this note through FAKTUR_POT_NOTA. Each
+        ' voucher is listed with its date.
+        DS = GetDataSetParam("TPEMBAYARANB", "SELECT A.VOUCHER,A.TGL FROM TPEMBAYARANA A INNER JOIN TPEMBAYARANB B ON A.VOUCHER=B.VOUCHER WHERE B.FAKTUR_POT_NOTA=@p0 GROUP BY A.VOUCHER,A.TGL", txtFaktur.Text)
         If DS.Tables("TPEMBAYARANB").Rows.Count > 0 Then
             For i = 0 To DS.Tables("TPEMBAYARANB").Rows.Count - 1
                 sPembayaran = sPembayaran & "VOUCHER : " & DS.Tables("TPEMBAYARANB").Rows(i).Item("VOUCHER").ToString & " ,TGL : " & Format(CDate(DS.Tables("TPEMBAYARANB").Rows(i).Item("TGL").ToString), "dd/MM/yyyy").ToString & " " & vbCrLf
@@ -494,6 +494,7 @@ Partial Public Class frmPotongNota2Supp
             MsgBox("Transaksi '" & txtFaktur.Text & "' tidak bisa di hapus karena sudah ada pembayaran." & vbCrLf & sPembayaran, MsgBoxStyle.Information, "Pesan")
             Exit Sub
         Else
+            If bFakturLocked(eJTrans.PotongNota1, txtFaktur.Text) = True Then Exit Sub
             If MsgBox("No Nota '" & txtFaktur.Text & "' akan di hapus?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = vbYes Then
                 ' The header cannot be deleted while lines remain in TPOTONGNOTA1B. The user has
                 ' to remove the lines first.
