@@ -351,7 +351,7 @@ Partial Public Class frmPotongNota2Supp
         ' upper case. For example, ADMIN and KASIR give "ADM/KAS". sKota reads like "city , 5
         ' <month name> 2024".
         Dim sIsiField() As String = New String() {GetFieldValue("MSYSTEM", "", "JF3", "").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
-                                    GetFieldValue("TPOTONGNOTA1A", "NO_FAKTUR='" & SqlEsc(Me.txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota + " , " + Me.dtTgl.DateTime.Day.ToString + " " + GetNamaBulan(Me.dtTgl.DateTime.Month) + " " + Me.dtTgl.DateTime.Year.ToString}
+                                    Microsoft.VisualBasic.Strings.Left(GetFieldValue("TPOTONGNOTA1A", "NO_FAKTUR='" & SqlEsc(Me.txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Strings.Left(sUserName, 3).ToUpper, AttributToko.sKota + " , " + Me.dtTgl.DateTime.Day.ToString + " " + GetNamaBulan(Me.dtTgl.DateTime.Month) + " " + Me.dtTgl.DateTime.Year.ToString}
 
         ' Index 0 of cboTipeKertas selects half continuous paper, and any other index selects full
         ' continuous paper.
@@ -377,7 +377,7 @@ Partial Public Class frmPotongNota2Supp
 
         Dim sNamaField() As String = New String() {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim sIsiField() As String = New String() {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
-                                                  GetFieldValue("TPOTONGNOTA1A", "NO_NOTA='" & SqlEsc(Me.txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota + " , " + Me.dtTgl.DateTime.Day.ToString + " " + GetNamaBulan(Me.dtTgl.DateTime.Month) + " " + Me.dtTgl.DateTime.Year.ToString}
+                                                  Microsoft.VisualBasic.Strings.Left(GetFieldValue("TPOTONGNOTA1A", "NO_NOTA='" & SqlEsc(Me.txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Strings.Left(sUserName, 3).ToUpper, AttributToko.sKota + " , " + Me.dtTgl.DateTime.Day.ToString + " " + GetNamaBulan(Me.dtTgl.DateTime.Month) + " " + Me.dtTgl.DateTime.Year.ToString}
 
         Dim sNamaDetil As String() = New String() {}
         Dim sIsiDetil As String() = New String() {}
@@ -407,7 +407,7 @@ Partial Public Class frmPotongNota2Supp
 
         Dim sNamaField() As String = New String() {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim sIsiField() As String = New String() {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
-                                                  GetFieldValue("TPOTONGNOTA1A", "NO_NOTA='" & SqlEsc(Me.txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota + " , " + Me.dtTgl.DateTime.Day.ToString + " " + GetNamaBulan(Me.dtTgl.DateTime.Month) + " " + Me.dtTgl.DateTime.Year.ToString}
+                                                  Microsoft.VisualBasic.Strings.Left(GetFieldValue("TPOTONGNOTA1A", "NO_NOTA='" & SqlEsc(Me.txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Strings.Left(sUserName, 3).ToUpper, AttributToko.sKota + " , " + Me.dtTgl.DateTime.Day.ToString + " " + GetNamaBulan(Me.dtTgl.DateTime.Month) + " " + Me.dtTgl.DateTime.Year.ToString}
 
         ShowReportRibbon(Application.StartupPath & "\Report\FRefundPembelian.repx", _
                              "[NO_FAKTUR] = '" & nofaktur & "'", sNamaField, sIsiField, "Print Faktur Refund Pembelian", bPrint, False, "", "", Nothing, Nothing, eJTrans.RefundPembelian, Me.txtFaktur.Text, False, 1, _
@@ -426,7 +426,7 @@ Partial Public Class frmPotongNota2Supp
 
         Dim sNamaField() As String = New String() {"lblJudul", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim sIsiField() As String = New String() {GetFieldValue("MSYSTEM", "", "JF3", "").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
-                                     GetFieldValue("TPOTONGNOTA1A", "NO_FAKTUR='" & SqlEsc(Me.txtFaktur.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota + " , " + Me.dtTgl.DateTime.Day.ToString + " " + GetNamaBulan(Me.dtTgl.DateTime.Month) + " " + Me.dtTgl.DateTime.Year.ToString}
+                                     Microsoft.VisualBasic.Strings.Left(GetFieldValue("TPOTONGNOTA1A", "NO_FAKTUR='" & SqlEsc(Me.txtFaktur.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Strings.Left(sUserName, 3).ToUpper, AttributToko.sKota + " , " + Me.dtTgl.DateTime.Day.ToString + " " + GetNamaBulan(Me.dtTgl.DateTime.Month) + " " + Me.dtTgl.DateTime.Year.ToString}
 
         ShowReportRibbon(Application.StartupPath + "\Report\FPotongNota1.repx", _
                          "[NO_FAKTUR] = '" & nofaktur & "'", sNamaField, sIsiField, "Print Faktur Potong Nota Service Supplier", False, True, "", "", Nothing, Nothing, eJTrans.PotongNota1, Me.txtFaktur.Text, False, 1, _
