@@ -68,6 +68,7 @@ Partial Public Class frmPotongNota2Supp
             GridView1.Focus()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
 
         End Try
     End Sub
