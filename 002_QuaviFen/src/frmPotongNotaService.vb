@@ -250,7 +250,7 @@ Public Class frmPotongNotaService
     Private Sub frmHutangDagangAwal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Releases the lock on the current number on every close, including when no lock was
         ' taken.
-        Call UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
+        Call UNLOCKED(eJTrans.PotongNotaService, txtFaktur.Text)
     End Sub
     Private Sub frTPOTONGNOTASERVICE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' This works because KeyPreview is set, so the form sees keys before the focused editor.
@@ -260,7 +260,7 @@ Public Class frmPotongNotaService
         ElseIf e.KeyCode = Keys.Escape Then
             ' Escape backs out one level. It hides the print panel if shown. Otherwise it closes
             ' the form in browse mode, or drops the edit and returns to browse mode.
-            UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
+            UNLOCKED(eJTrans.PotongNotaService, txtFaktur.Text)
 
             If PanelCetak.Visible Then
                 PanelCetak.Visible = False
@@ -340,8 +340,8 @@ Public Class frmPotongNotaService
 
         ' If another session holds the lock, the edit stops here and the form stays in browse
         ' mode.
-        If Not bFakturLocked(eJTrans.HutangDagang, txtFaktur.Text) Then
-            LOCKED(eJTrans.HutangDagang, txtFaktur.Text)
+        If Not bFakturLocked(eJTrans.PotongNotaService, txtFaktur.Text) Then
+            LOCKED(eJTrans.PotongNotaService, txtFaktur.Text)
         Else
             Exit Sub
         End If
@@ -368,8 +368,9 @@ Public Class frmPotongNotaService
     End Sub
     Private Sub cmdSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
         ' The lock taken in cmdUbah_Click is released after saving.
+        If Not DataIsValid() Then Exit Sub
         Call SimpanData()
-        Call UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
+        Call UNLOCKED(eJTrans.PotongNotaService, txtFaktur.Text)
 
         cmdTabel.Enabled = True
 
@@ -415,6 +416,7 @@ Public Class frmPotongNotaService
                     Exit Sub
                 End If
 
+                Dim sSupp As String = GetFieldValue("TPOTONGNOTASERVICE", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'", "SUPP", "").ToString
                 sSQL = "DELETE FROM TPOTONGNOTASERVICE WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
                 ExecuteSQL(sSQL)
 
@@ -422,7 +424,7 @@ Public Class frmPotongNotaService
                 ' this record.
                 UpdateStatusAkhirSN(sSN)
                 UpdateStatusAkhirService(sSN)
-                UpdateBatasKreditSupplier(txtSupp.Text)
+                UpdateBatasKreditSupplier(sSupp)
 
                 setTombol(True)
                 ClearForm()
