@@ -65,7 +65,8 @@ Partial Public Class frmPrompt
         For Each col As GridColumn In GridView1.Columns
             ' The index is taken from the counter rather than from col, so sValues(i) always
             ' matches GridView1.Columns(i).
-            sValues(i) = CStr(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns(i)))
+            Dim v As Object = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns(i))
+            sValues(i) = If(IsDBNull(v), String.Empty, CStr(v))
             i += 1
         Next
     End Sub
