@@ -385,9 +385,10 @@ Public Class frmPromptGudang
     End Sub
 
     Private Sub cmdSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
-        ' After saving, the grid is refreshed with an empty search and a new entry begins. That
-        ' entry checks the add permission again.
+        ' After a successful save, the grid is refreshed with an empty search and a new entry
+        ' begins. That entry checks the add permission again.
         SimpanData()
+        If Me.cmdTambah.Enabled = False Then Exit Sub
         frmPrompt.RefreshGrid("")
         Tambah()
 
@@ -446,7 +447,7 @@ Public Class frmPromptGudang
             End If
 
             sSQL = "DELETE FROM MGUDANG WHERE " & _
-                   IIf(sToko <> sTokoPusat, "TOKO='" & SqlText(sToko) & "' AND ", "") & _
+                   IIf(sToko <> sTokoPusat, "CABANG='" & SqlText(sToko) & "' AND ", "") & _
                    "KODE='" & SqlText(Me.txtKode.Text) & "'"
             Call ExecuteSQL(sSQL)
 
