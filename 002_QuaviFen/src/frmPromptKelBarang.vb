@@ -119,10 +119,10 @@ Public Class frmPromptKelBarang
                 sSQL = "INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,BELI,JUAL,MIN_JUAL,SUB_INDEX,TRACKING) VALUES("
                 ' With no tracking selected, SelectedIndex + 1 writes 0, which RefreshData maps
                 ' back to no selection.
-                sSQL &= "'" & SqlStr(txtKode.Text) & "','" & SqlStr(txtInisial.Text) & "','" & SqlStr(txtNama.Text) & "','" & SqlStr(luSatuan.Text) & "'," & txtStdBeli.Value & "," & txtStdJual.Value & "," & txtMinJual.Value & "," & iIndex & "," & txtTracking.SelectedIndex + 1 & ")"
+                sSQL &= "'" & SqlStr(txtKode.Text) & "','" & SqlStr(txtInisial.Text) & "','" & SqlStr(txtNama.Text) & "','" & SqlStr(luSatuan.Text) & "'," & txtStdBeli.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtStdJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtMinJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & iIndex & "," & txtTracking.SelectedIndex + 1 & ")"
                 ExecuteSQL(sSQL)
             Else
-                sSQL = "UPDATE MKLPBARANG SET INISIAL='" & SqlStr(txtInisial.Text) & "',NAMA='" & SqlStr(txtNama.Text) & "',SATUAN='" & SqlStr(luSatuan.Text) & "',BELI=" & txtStdBeli.Value & ",JUAL=" & txtStdJual.Value & ",MIN_JUAL=" & txtMinJual.Value & ",SUB_INDEX=" & iIndex & ",TRACKING=" & txtTracking.SelectedIndex + 1 & " WHERE KODE='" & SqlStr(txtKode.Text) & "'"
+                sSQL = "UPDATE MKLPBARANG SET INISIAL='" & SqlStr(txtInisial.Text) & "',NAMA='" & SqlStr(txtNama.Text) & "',SATUAN='" & SqlStr(luSatuan.Text) & "',BELI=" & txtStdBeli.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",JUAL=" & txtStdJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",MIN_JUAL=" & txtMinJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",SUB_INDEX=" & iIndex & ",TRACKING=" & txtTracking.SelectedIndex + 1 & " WHERE KODE='" & SqlStr(txtKode.Text) & "'"
                 ExecuteSQL(sSQL)
                 ' The flag is reset so that the following save inserts again.
                 bEdit = False
@@ -312,9 +312,9 @@ Public Class frmPromptKelBarang
     End Sub
 
     Private Sub cmdSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
-        ' Saving is always followed by a fresh insert with the next code.
+        ' A successful save is followed by a fresh insert with the next code.
         Call SimpanData()
-        Call Tambah()
+        If cmdTambah.Enabled Then Call Tambah()
     End Sub
 
     Private Sub cmdTabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTabel.Click
