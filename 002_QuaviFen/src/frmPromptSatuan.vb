@@ -171,6 +171,8 @@ Public Class frmPromptSatuan
         ElseIf e.KeyCode = Keys.F4 Then
             If cmdTambah.Enabled = True Then : cmdTambah.PerformClick() : End If
         ElseIf e.KeyCode = Keys.F5 Then
+            If cmdUbah.Enabled Then : cmdUbah.PerformClick() : End If
+        ElseIf e.KeyCode = Keys.F12 Then
             If cmdSimpan.Enabled Then : cmdSimpan.PerformClick() : End If
         End If
     End Sub
