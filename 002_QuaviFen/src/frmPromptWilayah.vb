@@ -118,8 +118,15 @@ Public Class frmPromptWilayah
                     txtAL2.Text = MyData.Tables("MKLPPELANGGAN").Rows(0).Item("ALAMAT_PERUSAHAAN2").ToString
                     txtTelp.Text = MyData.Tables("MKLPPELANGGAN").Rows(0).Item("TELP_PERUSAHAAN").ToString
                     txtFax.Text = MyData.Tables("MKLPPELANGGAN").Rows(0).Item("FAX_PERUSAHAAN").ToString
+                Else
+                    txtNamaPerusahaan.Text = ""
+                    txtAL1.Text = ""
+                    txtAL2.Text = ""
+                    txtTelp.Text = ""
+                    txtFax.Text = ""
                 End If
     
+                txtKode.Properties.ReadOnly = True
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
 
@@ -172,9 +179,9 @@ Public Class frmPromptWilayah
 
     Private Function DataIsValid() As Boolean
         Try
-            ' The trailing dot is added before any check. This makes the duplicate check and the
-            ' stored value use the same dotted form.
-            If Not txtInisial.Text.EndsWith(".") Then
+            ' The trailing dot is added to a non-empty initial before any check. This makes the
+            ' duplicate check and the stored value use the same dotted form.
+            If txtInisial.Text <> "" AndAlso Not txtInisial.Text.EndsWith(".") Then
                 txtInisial.Text = txtInisial.Text + "."
             End If
 
@@ -356,9 +363,9 @@ Public Class frmPromptWilayah
     End Sub
 
     Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
-        ' After saving, a new entry starts right away with a freshly computed code.
+        ' After a successful save, a new entry starts right away with a freshly computed code.
         SimpanData()
-        Tambah()
+        If cmdTambah.Enabled Then Tambah()
     End Sub
 
     Private Sub cmdTabel_Click(sender As Object, e As EventArgs) Handles cmdTabel.Click
