@@ -109,6 +109,7 @@ Public Class frmProsesBarcodeMasterBarang
                 Else
                     If Not txtKelBrg.Text = "" Then
                         Dim sInisial As String = CELLULAR.GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKelBrg.Text) & "'", "INISIAL", "").ToString
+                        If sInisial = "" Then CELLULAR.sSQL &= "AND KLP='" & SqlText(txtKelBrg.Text) & "' " & vbCrLf
                         Dim dsInisial As New DataSet
                         ' Prefix match: an initial "AB" selects groups whose INISIAL is AB, ABX,
                         ' and so on.
@@ -130,12 +131,12 @@ Public Class frmProsesBarcodeMasterBarang
                 End If
             End If
             ' The message and closing run only if execution doesn't throw. On an exception the
-            ' form stays open with no message.
+            ' form stays open and the error is shown.
             CELLULAR.ExecuteSQL(CELLULAR.sSQL)
             MsgBox("Proses selesai.", MsgBoxStyle.Information, "Perhatian")
             Me.Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Perhatian")
         End Try
     End Sub
 
