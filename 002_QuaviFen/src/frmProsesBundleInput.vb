@@ -48,7 +48,7 @@ Public Class frmProsesBundleInput
             ' next number.
             createBarcode()
             sSQL = "INSERT INTO TBUNDLEB(NO_FAKTUR,KLP,KODE,NAMA,BARCODE,QTY,QTY2,SATUAN,HARGA_BELI,HARGA,TOTAL,INPOS) VALUES (" + vbCrLf
-            sSQL = sSQL & "'" & SqlText(txtFaktur.Text) & "'," & "'" & SqlText(txtKlpBarang.Text) & "','" & SqlText(txtKodeBarang.Text) & "','" & SqlText(lblNamaBarang.Text) & "','" & SqlText(BarCodeControl1.Text) & "','" & txtQty.Value & "','" & txtQtyBersih.Value & "','" & SqlText(lblSatuan.Text) & "','" & txtHargaBeli.Value & "','" & txtHarga.Value & "','" & txtTotal.Value & "','" & GetINPOS(txtKlpBarang.Text + txtKodeBarang.Text) & "')" & vbCrLf
+            sSQL = sSQL & "'" & SqlText(txtFaktur.Text) & "'," & "'" & SqlText(txtKlpBarang.Text) & "','" & SqlText(txtKodeBarang.Text) & "','" & SqlText(lblNamaBarang.Text) & "','" & SqlText(BarCodeControl1.Text) & "','" & txtQty.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & txtQtyBersih.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & SqlText(lblSatuan.Text) & "','" & txtHargaBeli.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & GetINPOS(txtKlpBarang.Text + txtKodeBarang.Text) & "')" & vbCrLf
             ExecuteSQL(sSQL)
         Next
 
