@@ -196,7 +196,7 @@ Public Class frmProsesLRDitahan
                     dNilai2 = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & s1 & " BETWEEN '" & s4 & "' AND '" & s5 & "'", "SUM(IFNULL(NILAI2,0))", "")
                     dNilai3 = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & s1 & " BETWEEN '" & s4 & "' AND '" & s5 & "'", "SUM(IFNULL(NILAI3,0))", "")
 
-                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dNilai1 & "',NILAI2='" & dNilai2 & "',NILAI3='" & dNilai3 & "' WHERE URUT1='" & iURUT_1 & "' AND URUT2='" & iURUT_2 & "'")
+                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dNilai1 & "',NILAI2='" & dNilai2 & "',NILAI3='" & dNilai3 & "' WHERE UID='" & sUserName & "' AND URUT1='" & iURUT_1 & "' AND URUT2='" & iURUT_2 & "'")
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
                     frmProgress.lblInfo.Text = sNPerkiraan
@@ -215,10 +215,10 @@ Public Class frmProsesLRDitahan
             Dim dLaba_Setelah_Pajak As Double = dLaba_Sebelum_Pajak - dTotal_Pajak
 
 
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLABA_KOTOR_PENJUALAN & "' WHERE NPERKIRAAN='LABA KOTOR PENJUALAN'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Setelah_BO & "' WHERE NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Sebelum_Pajak & "' WHERE NPERKIRAAN='LABA SEBELUM PAJAK'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Setelah_Pajak & "' WHERE NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLABA_KOTOR_PENJUALAN & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Setelah_BO & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Sebelum_Pajak & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Setelah_Pajak & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
 
             Dim ADA As Boolean = bValidFieldValue("TLR_DITAHAN", "MONTH(BLN)='" & dTGL.Month & "' AND YEAR(BLN)='" & dTGL.Year & "'")
             If ADA = True Then
@@ -372,8 +372,7 @@ Public Class frmProsesLRDitahan
             sSQL &= "SELECT '" & sUserName & "',A.MK,A.KLP,A.KODE,A.NAMA,A.STD_BELI,A.STD_JUAL,A.QTY,A.SATUAN,A.TRACKING,A.JUMLAH,A.GD,A.INPOS,A.SN,A.BUKTI,A.RELASI,A.HARGA_BELI,A.SORT1,A.SORT2,A.TGL FROM LPERSEDIAANAKHIRTemp AS A INNER JOIN (SELECT SN,MAX(INPOS) AS INPOS FROM LPERSEDIAANAKHIRTemp WHERE UID='" & sUserName & "' GROUP BY SN) AS B ON A.SN=B.SN AND A.INPOS=B.INPOS WHERE A.MK='M' AND A.UID='" & sUserName & "'"
             ExecuteSQL(sSQL)
         Catch ex As Exception
-            MsgBox(ex.Message)
-            Return 0
+            Throw
         End Try
 
         Try
@@ -457,8 +456,7 @@ Public Class frmProsesLRDitahan
             ExecuteSQL(sSQL1)
 
         Catch ex As Exception
-            MsgBox(ex.Message)
-            Return 0
+            Throw
         End Try
 
         Dim dTOTAL As Double = GetFieldValue("LPERSEDIAANAKHIR", "QTY<>0 AND UID='" & sUserName & "'", "IFNULL(SUM(QTY*HARGA_BELI),0)", "")
