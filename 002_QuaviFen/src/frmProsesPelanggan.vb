@@ -133,6 +133,7 @@ Public Class frmProsesPelanggan
                 RefreshGrid(IIf(txtCari.Text <> "", True, False))
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
