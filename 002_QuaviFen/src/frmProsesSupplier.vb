@@ -83,7 +83,9 @@ Public Class frmProsesSupplier
         ElseIf e.KeyCode = Keys.Delete Then
             ' With KeyPreview on, Delete pressed in any control, the search box included, starts
             ' deleting the focused supplier.
-            DeletePelanggan(GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "KODE").ToString)
+            Dim oKode As Object = GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "KODE")
+            If oKode Is Nothing Then Exit Sub
+            DeletePelanggan(oKode.ToString)
         End If
     End Sub
     Private Sub frmProsesPelanggan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -123,7 +125,7 @@ Public Class frmProsesSupplier
                 RefreshGrid(IIf(txtCari.Text <> "", True, False))
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub repDelete_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repDelete.ButtonClick
