@@ -35,7 +35,7 @@ Public Class frmRefreshNettoPenjualan
                     ' LAIN2. For example, 1,000,000 - 50,000 + 20,000 + 97,000 + 0 gives
                     ' 1,067,000.
                     netto = total - CDbl(dsP.Tables("TJUALA").Rows(r).Item("DISC")) + CDbl(dsP.Tables("TJUALA").Rows(r).Item("ONGKOS")) + CDbl(dsP.Tables("TJUALA").Rows(r).Item("NILAI_PPN")) + CDbl(dsP.Tables("TJUALA").Rows(r).Item("LAIN2"))
-                    ExecuteSQL("UPDATE TJUALA SET NETTO='" & netto & "' WHERE NO_FAKTUR='" & faktur.Replace("\", "\\").Replace("'", "''") & "'")
+                    ExecuteSQL("UPDATE TJUALA SET NETTO='" & netto.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & faktur.Replace("\", "\\").Replace("'", "''") & "'")
                     MemoEdit1.Text = MemoEdit1.Text & dsP.Tables("TJUALA").Rows.Count & " data | " & r + 1 & ". " & faktur & " | Disc : " & CDbl(dsP.Tables("TJUALA").Rows(r).Item("DISC")).ToString("0,##0") & ", Netto : " & netto.ToString("0,##0") & " - OK " & vbNewLine
                     MemoEdit1.Select(MemoEdit1.Text.Length, MemoEdit1.Text.Length) : MemoEdit1.ScrollToCaret() : MemoEdit1.Update()
                 Catch ex As Exception
