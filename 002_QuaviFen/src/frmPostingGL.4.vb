@@ -65,14 +65,12 @@ Partial Public Class frmPostingGL
                     Dim Harga As Double = DS.Tables("SN").Rows(n).Item("HARGA")
                     ' HARGA_SN gets the selling price from this row, while HPP_SN comes from
                     ' GetHPPSN for this SN and INPOS. Only the single RECNUM row is changed.
-                    ExecuteSQL("UPDATE TJUALC SET HARGA_SN=" & Harga & ",HPP_SN=" & GetHPPSN(DS.Tables("SN").Rows(n).Item("SN").ToString, DS.Tables("SN").Rows(n).Item("INPOS").ToString) & " WHERE RECNUM='" & EscapeSqlText(DS.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TJUALC SET HARGA_SN=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN=" & GetHPPSN(DS.Tables("SN").Rows(n).Item("SN").ToString, DS.Tables("SN").Rows(n).Item("INPOS").ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & EscapeSqlText(DS.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
                 Next
             End If
 
             '--- HITUNG HPP SN TUKAR TAMBAH KELUAR 
-            sSQL = "SELECT C.*,IFNULL(B.HARGA-(B.NILAI_DISC/B.QTY),0) AS HARGA,B.NAMA " & vbCrLf
-            ' Unlike the sales query, these terms are not wrapped one by one. A NULL NILAI_DISC
-            ' therefore makes the whole expression NULL and HARGA 0.
+            sSQL = "SELECT C.*,IFNULL(B.HARGA-(IFNULL(B.NILAI_DISC,0)/B.QTY),0) AS HARGA,B.NAMA " & vbCrLf
             sSQL = sSQL & "FROM TTUKARTAMBAHA A INNER JOIN TTUKARTAMBAHB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TTUKARTAMBAHC C ON B.RECNUM=C.RECNUM_BARANG " & vbCrLf
 
             sSQL = sSQL & "WHERE "
@@ -95,15 +93,13 @@ Partial Public Class frmPostingGL
                     frmProgress.lblInfo.Text = (DS2.Tables("SN").Rows.Count - 1 - n) & ". " & DS2.Tables("SN").Rows(n).Item("NO_FAKTUR").ToString & " : " & DS2.Tables("SN").Rows(n).Item("NAMA").ToString & " - " & DS2.Tables("SN").Rows(n).Item("SN").ToString
                     frmProgress.lblInfo.Update()
                     Dim Harga As Double = DS2.Tables("SN").Rows(n).Item("HARGA")
-                    ExecuteSQL("UPDATE TTUKARTAMBAHC SET HARGA_SN=" & Harga & ",HPP_SN=" & GetHPPSN(DS2.Tables("SN").Rows(n).Item("SN").ToString, DS2.Tables("SN").Rows(n).Item("INPOS").ToString) & " WHERE RECNUM='" & EscapeSqlText(DS2.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TTUKARTAMBAHC SET HARGA_SN=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN=" & GetHPPSN(DS2.Tables("SN").Rows(n).Item("SN").ToString, DS2.Tables("SN").Rows(n).Item("INPOS").ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & EscapeSqlText(DS2.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
                 Next
             End If
 
 
             '--- HITUNG HPP SN RETUR JUAL 
-            sSQL = "SELECT C.*,IFNULL(B.HARGA-(B.NILAI_DISC/B.QTY)+(B.HPPN/B.QTY)+(B.HLAIN2/B.QTY),0) AS HARGA,B.NAMA " & vbCrLf
-            ' A NULL in NILAI_DISC, HPPN or HLAIN2 yields HARGA 0 here, since only the whole
-            ' expression is wrapped in IFNULL.
+            sSQL = "SELECT C.*,IFNULL(B.HARGA-(IFNULL(B.NILAI_DISC,0)/B.QTY)+(IFNULL(B.HPPN,0)/B.QTY)+(IFNULL(B.HLAIN2,0)/B.QTY),0) AS HARGA,B.NAMA " & vbCrLf
             sSQL = sSQL & "FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG " & vbCrLf
 
             sSQL = sSQL & "WHERE "
@@ -126,14 +122,12 @@ Partial Public Class frmPostingGL
                     frmProgress.lblInfo.Text = (DS3.Tables("SN").Rows.Count - 1 - n) & ". " & DS3.Tables("SN").Rows(n).Item("NO_FAKTUR").ToString & " : " & DS3.Tables("SN").Rows(n).Item("NAMA").ToString & " - " & DS3.Tables("SN").Rows(n).Item("SN").ToString
                     frmProgress.lblInfo.Update()
                     Dim Harga As Double = DS3.Tables("SN").Rows(n).Item("HARGA")
-                    ExecuteSQL("UPDATE TRETURJUALC SET HARGA_SN=" & Harga & ",HPP_SN=" & GetHPPSN(DS3.Tables("SN").Rows(n).Item("SN").ToString, DS3.Tables("SN").Rows(n).Item("INPOS").ToString) & " WHERE RECNUM='" & EscapeSqlText(DS3.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TRETURJUALC SET HARGA_SN=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN=" & GetHPPSN(DS3.Tables("SN").Rows(n).Item("SN").ToString, DS3.Tables("SN").Rows(n).Item("INPOS").ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & EscapeSqlText(DS3.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
                 Next
             End If
 
             '--- HITUNG HPP SN GANTI RETUR
-            sSQL = "SELECT C.*,IFNULL(B.HARGA-(B.NILAI_DISC/B.QTY)-(B.HDISC/B.QTY)+(B.HONGKOS/B.QTY)+(B.HPPN/B.QTY)+(B.HLAIN2/B.QTY),0) AS HARGA,B.NAMA " & vbCrLf
-            ' Same price terms as the sales query, but without per-term IFNULL, so any NULL term
-            ' makes HARGA 0.
+            sSQL = "SELECT C.*,IFNULL(B.HARGA-(IFNULL(B.NILAI_DISC,0)/B.QTY)-(IFNULL(B.HDISC,0)/B.QTY)+(IFNULL(B.HONGKOS,0)/B.QTY)+(IFNULL(B.HPPN,0)/B.QTY)+(IFNULL(B.HLAIN2,0)/B.QTY),0) AS HARGA,B.NAMA " & vbCrLf
             sSQL = sSQL & "FROM TGANTIRETURA A INNER JOIN TGANTIRETURB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN TGANTIRETURC C ON B.RECNUM=C.RECNUM_BARANG " & vbCrLf
             sSQL = sSQL & "WHERE "
             sSQL = sSQL & "DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & vbCrLf
@@ -153,7 +147,7 @@ Partial Public Class frmPostingGL
                     frmProgress.lblInfo.Text = (DS4.Tables("SN").Rows.Count - 1 - n) & ". " & DS4.Tables("SN").Rows(n).Item("NO_FAKTUR").ToString & " : " & DS4.Tables("SN").Rows(n).Item("NAMA").ToString & " - " & DS4.Tables("SN").Rows(n).Item("SN").ToString
                     frmProgress.lblInfo.Update()
                     Dim Harga As Double = DS4.Tables("SN").Rows(n).Item("HARGA")
-                    ExecuteSQL("UPDATE TGANTIRETURC SET HARGA_SN=" & Harga & ",HPP_SN=" & GetHPPSN(DS4.Tables("SN").Rows(n).Item("SN").ToString, DS4.Tables("SN").Rows(n).Item("INPOS").ToString) & " WHERE RECNUM='" & EscapeSqlText(DS4.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE TGANTIRETURC SET HARGA_SN=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN=" & GetHPPSN(DS4.Tables("SN").Rows(n).Item("SN").ToString, DS4.Tables("SN").Rows(n).Item("INPOS").ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & EscapeSqlText(DS4.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
                 Next
             End If
 
@@ -182,7 +176,7 @@ Partial Public Class frmPostingGL
                     Dim Harga As Double = DS5.Tables("SN").Rows(n).Item("HARGA2")
                     ' The update is keyed by NO_FAKTUR, so every row sharing that NO_FAKTUR gets
                     ' the values of whichever such row is processed last.
-                    ExecuteSQL("UPDATE TTUKARSNJUAL SET HARGA_SN=" & Harga & ",HPP_SN2=" & GetHPPSN(DS5.Tables("SN").Rows(n).Item("SN2").ToString, DS5.Tables("SN").Rows(n).Item("INPOS3").ToString) & " WHERE NO_FAKTUR='" & EscapeSqlText(DS5.Tables("SN").Rows(n).Item("NO_FAKTUR").ToString) & "'")
+                    ExecuteSQL("UPDATE TTUKARSNJUAL SET HARGA_SN=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP_SN2=" & GetHPPSN(DS5.Tables("SN").Rows(n).Item("SN2").ToString, DS5.Tables("SN").Rows(n).Item("INPOS3").ToString).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & EscapeSqlText(DS5.Tables("SN").Rows(n).Item("NO_FAKTUR").ToString) & "'")
                 Next
             End If
 
@@ -210,8 +204,8 @@ Partial Public Class frmPostingGL
                     ' 'L1' for SN_RETUR. These are two separate statements, so a failure in the
                     ' second leaves the first in place.
                     Dim Harga As Double = GetHargaBeli_SN_SetelahRefund(DS6.Tables("SN").Rows(n).Item("SN_RETUR").ToString, DS6.Tables("SN").Rows(n).Item("INPOS_RETUR").ToString)
-                    ExecuteSQL("UPDATE TGANTIRETUR2B SET HPP_RETUR=" & Harga & " WHERE RECNUM='" & EscapeSqlText(DS6.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
-                    ExecuteSQL("UPDATE STATUS_SN SET HARGA=" & Harga & " WHERE SN='" & EscapeSqlText(DS6.Tables("SN").Rows(n).Item("SN_RETUR").ToString) & "' AND JFORM='L1'")
+                    ExecuteSQL("UPDATE TGANTIRETUR2B SET HPP_RETUR=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & EscapeSqlText(DS6.Tables("SN").Rows(n).Item("RECNUM").ToString) & "'")
+                    ExecuteSQL("UPDATE STATUS_SN SET HARGA=" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & EscapeSqlText(DS6.Tables("SN").Rows(n).Item("SN_RETUR").ToString) & "' AND JFORM='L1'")
                 Next
             End If
         Catch ex As Exception
@@ -225,7 +219,7 @@ Partial Public Class frmPostingGL
             Dim DS As New DataSet
             DS = GetDataSet("MBARANG", sSQL)
             If DS.Tables("MBARANG").Rows.Count > 0 Then
-                frmProgress.Show(frmUtama)
+                If Not frmProgress.Visible Then frmProgress.Show(frmUtama)
                 For n As Integer = 0 To DS.Tables("MBARANG").Rows.Count - 1
                     Try
                         ' SISA_T2 is set back to QTY on all four receiving tables for this item,
@@ -296,11 +290,11 @@ Partial Public Class frmPostingGL
                             Next
                         End If
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
                     End Try
 
-                    ' Runs even when the block above failed for this item. Errors in either block
-                    ' are dropped and processing moves on to the next item.
+                    ' Runs even when the block above failed for this item. Errors in this block are
+                    ' dropped and processing moves on to the next item.
                     Try
                         sSQL = "SELECT * FROM (" & vbCrLf
                         sSQL = sSQL & "SELECT '1' AS JFORM,B.KLP,B.KODE,B.HARGA,B.RECNUM,B.INPOS,B.QTY,A.NO_FAKTUR,A.PELANGGAN FROM TRETURJUALA A INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE B.KLP='" & EscapeSqlText(DS.Tables("MBARANG").Rows(n).Item("KLP").ToString) & "' AND B.KODE='" & EscapeSqlText(DS.Tables("MBARANG").Rows(n).Item("KODE").ToString) & "' " & vbCrLf
@@ -333,13 +327,12 @@ Partial Public Class frmPostingGL
 
 
                 Next
-                ' Close is reached only when at least one TRACKING '2' item exists; otherwise the
-                ' progress form stays shown.
-                frmProgress.Close()
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            frmProgress.Close()
         End Try
 
     End Sub
