@@ -288,11 +288,11 @@ Public Class frmProsesBarang
             Else
                 sInfo = "Kel. Barang : " & GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "NAMA", "").ToString
                 ' Matching filter passed to the report, alongside the caption text in sInfo.
-                sCriteria = "[KLP] = '" & txtKlpBarang.Text & "' "
+                sCriteria = "[KLP] = '" & txtKlpBarang.Text.Replace("'", "''") & "' "
             End If
         Else
             sInfo = "Dari PN : " & txtPN_d.Text & " s.d " & txtPN_s.Text
-            sCriteria = "[PN] BETWEEN ('" & txtPN_d.Text & "','" & txtPN_s.Text & "')"
+            sCriteria = "[PN] BETWEEN ('" & txtPN_d.Text.Replace("'", "''") & "','" & txtPN_s.Text.Replace("'", "''") & "')"
         End If
 
         Dim sCaptKriteria() As String = {"Kriteria", "NamaPerusahaan"}
