@@ -103,7 +103,7 @@ Partial Public Class frmProsesBundle
     End Sub
 
     Private Sub txtKlpBarang_EditValueChanged(sender As Object, e As EventArgs) Handles txtKlpBarang.EditValueChanged
-        txtNamaKel.Text = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "NAMA", "").ToString
+        txtNamaKel.Text = GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "NAMA", "").ToString
     End Sub
 
     Private Sub txtKlpBarang_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtKlpBarang.ButtonClick
@@ -117,7 +117,7 @@ Partial Public Class frmProsesBundle
 
     Private Sub txtKlpBarang_KeyDown(sender As Object, e As KeyEventArgs) Handles txtKlpBarang.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If txtKlpBarang.Text = "" Or Not bValidFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'") Then
+            If txtKlpBarang.Text = "" Or Not bValidFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'") Then
                 If ShowPrompt("Prompt Kelompok Barang", "SELECT NAMA,KODE,INISIAL FROM MKLPBARANG", "MKLPBARANG", _
                      New String() {"Kelompok Barang", "Kode", "Inisial"}, _
                      False, _
@@ -138,7 +138,7 @@ Partial Public Class frmProsesBundle
     End Sub
 
     Private Sub txtKodeBarang_EditValueChanged(sender As Object, e As EventArgs) Handles txtKodeBarang.EditValueChanged
-        txtNamaBarang.Text = GetFieldValue("MBARANG", "KLP='" & txtKlpBarang.Text & "' AND KODE='" & txtKodeBarang.Text & "'", "NAMA", "")
+        txtNamaBarang.Text = GetFieldValue("MBARANG", "KLP='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "' AND KODE='" & MySqlHelper.EscapeString(txtKodeBarang.Text) & "'", "NAMA", "")
     End Sub
 
     Private Sub txtKodeBarang_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtKodeBarang.ButtonClick
@@ -158,7 +158,7 @@ Partial Public Class frmProsesBundle
 
     Private Sub txtKodeBarang_KeyDown(sender As Object, e As KeyEventArgs) Handles txtKodeBarang.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If txtKodeBarang.Text = "" Or Not bValidFieldValue("MBARANG", "KLP='" & txtKlpBarang.Text & "' AND KODE='" & txtKodeBarang.Text & "'") Then
+            If txtKodeBarang.Text = "" Or Not bValidFieldValue("MBARANG", "KLP='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "' AND KODE='" & MySqlHelper.EscapeString(txtKodeBarang.Text) & "'") Then
                 sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,0 AS PERSEDIAAN,A.HJUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN FROM MBARANG A WHERE A.AKTIF=1) TBA "
 
                 If ShowPromptBarang("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " "},
@@ -294,12 +294,12 @@ Partial Public Class frmProsesBundle
     End Sub
 
     Private Sub txtSupp_EditValueChanged(sender As Object, e As EventArgs) Handles txtSupp.EditValueChanged
-        txtNamaSupp.Text = GetFieldValue("MSUPPLIER", "KODE='" & txtSupp.Text & "' AND AKTIF=1", "NAMA", "").ToString
+        txtNamaSupp.Text = GetFieldValue("MSUPPLIER", "KODE='" & MySqlHelper.EscapeString(txtSupp.Text) & "' AND AKTIF=1", "NAMA", "").ToString
     End Sub
 
     Private Sub txtSupp_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSupp.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If txtSupp.Text = "" Or Not bValidFieldValue("MSUPPLIER", "KODE='" & txtSupp.Text & "'") Then
+            If txtSupp.Text = "" Or Not bValidFieldValue("MSUPPLIER", "KODE='" & MySqlHelper.EscapeString(txtSupp.Text) & "'") Then
                 If ShowPrompt("Prompt Supplier", "SELECT NAMA,KODE,AL1 FROM MSUPPLIER WHERE AKTIF=1", "MSUPPLIER", _
                                                                New String() {"Nama", "Kode", "Alamat"}, _
                                                                True, _
@@ -320,7 +320,7 @@ Partial Public Class frmProsesBundle
     End Sub
 
     Private Sub txtGD_d_EditValueChanged(sender As Object, e As EventArgs) Handles txtGD_d.EditValueChanged
-        txtNamaGD_d.Text = GetFieldValue("MGUDANG", "KODE='" & txtGD_d.Text & "'", "NAMA", "").ToString
+        txtNamaGD_d.Text = GetFieldValue("MGUDANG", "KODE='" & MySqlHelper.EscapeString(txtGD_d.Text) & "'", "NAMA", "").ToString
     End Sub
 
     Private Sub txtGD_d_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtGD_d.ButtonClick
@@ -349,7 +349,7 @@ Partial Public Class frmProsesBundle
 
     Private Sub txtGD_d_KeyDown(sender As Object, e As KeyEventArgs) Handles txtGD_d.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If txtGD_d.Text = "" Or Not bValidFieldValue("MGUDANG", "KODE='" & txtGD_d.Text & "'") Then
+            If txtGD_d.Text = "" Or Not bValidFieldValue("MGUDANG", "KODE='" & MySqlHelper.EscapeString(txtGD_d.Text) & "'") Then
                 sSQL = "SELECT NAMA,AL1,KODE FROM MGUDANG WHERE IFNULL(TIPE,'0')<>'1' "
                 If Not bMultiCabang Then
                     'single toko
