@@ -34,6 +34,7 @@ Public Class frmReIndexImei
             txtSN.SelectionStart = 0
             txtSN.SelectionLength = txtSN.Text.Length
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub frmReIndexImei_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -87,9 +88,8 @@ Public Class frmReIndexImei
             ' empty while the grid keeps its old rows until the next refresh.
             ExecuteSQL("DELETE FROM LREINDEX_IMEI")
 
-            ' The file read is the one last picked in the dialog; txtUpload only has to be
-            ' non-empty.
-            Dim excelFilename As String = OpenFileDialog1.FileName
+            ' The file read is the path in txtUpload, whether picked in the dialog or typed.
+            Dim excelFilename As String = txtUpload.Text
             Dim sheet As String = "Sheet1"
 
             ' Jet 4.0 with Excel 8.0 reads .xls files only. HDR=YES treats row 1 as headers, so
