@@ -115,7 +115,7 @@ Public Class frmProsesReindexImeiService
 
             'UPLOAD IMEI
             Dim icnString As String
-            Dim sData As String = OpenFileDialog1.FileName
+            Dim sData As String = txtUpload.Text
             Dim sSheetName As String = "Sheet1"
             Dim cn As OleDb.OleDbConnection
             Dim da As OleDb.OleDbDataAdapter

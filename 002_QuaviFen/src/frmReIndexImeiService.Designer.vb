@@ -289,7 +289,7 @@ Partial Class frmReIndexImeiService
         Me.txtUpload.Properties.Appearance.Options.UseFont = True
         Me.txtUpload.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
         Me.txtUpload.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtUpload.Properties.MaxLength = 5
+        Me.txtUpload.Properties.MaxLength = 0
         Me.txtUpload.Size = New System.Drawing.Size(372, 20)
         Me.txtUpload.TabIndex = 30
         Me.txtUpload.TabStop = False

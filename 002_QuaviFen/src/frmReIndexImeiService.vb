@@ -70,9 +70,8 @@ Public Class frmReIndexImeiService
                 ' The table is emptied before the file is opened, so if reading fails the grid
                 ' ends up empty.
                 ExecuteSQL("DELETE FROM LREINDEX_IMEI")
-                ' The file read is the dialog's last pick, not the text in txtUpload; that text
-                ' only has to be non-empty.
-                Dim myPath As String = OpenFileDialog1.FileName
+                ' The file read is the path in txtUpload, whether picked in the dialog or typed.
+                Dim myPath As String = txtUpload.Text
                 Dim sheetName As String = "Sheet1"
                 Dim myConnection As System.Data.OleDb.OleDbConnection
                 Dim DtSet As System.Data.DataSet
