@@ -329,7 +329,7 @@ Partial Public Class frmProsesBundle
         ' NETTO on the purchase header becomes the sum of TOTAL over its lines, for example lines
         ' of 100 and 250 give 350, or 0 when there are none. This must follow CreateFakturBeli
         ' because it reads txtFakturBeli.Text and TBELIB as they stand after that call.
-        sSQL = "UPDATE TBELIA SET NETTO=" & CDbl(GetFieldValue("TBELIB", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFakturBeli.Text) & "'", "IFNULL(SUM(TOTAL),0)")) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFakturBeli.Text) & "'"
+        sSQL = "UPDATE TBELIA SET NETTO=" & CDbl(GetFieldValue("TBELIB", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFakturBeli.Text) & "'", "IFNULL(SUM(TOTAL),0)")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFakturBeli.Text) & "'"
         ExecuteSQL(sSQL)
 
     End Sub

@@ -100,21 +100,21 @@ Public Class frmProsesLRDitahan
 
                     If sKODE = "60010000" Then
                         dSALDO = HitungPersediaanAwal(dTGL.AddDays(-1).ToString("yyyy/MM/dd"))
-                        If sTipe = "1" Then sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sURAIAN & "',NILAI1='" & dSALDO & "',NILAI2='" & dSALDO_LALU & "',NILAI3='" & dSALDO_BLN_LALU & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKODE & "' " : ExecuteSQL(sSQL)
+                        If sTipe = "1" Then sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sURAIAN & "',NILAI1='" & dSALDO.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dSALDO_LALU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dSALDO_BLN_LALU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKODE & "' " : ExecuteSQL(sSQL)
                         frmProgress.PB.PerformStep()
                         frmProgress.PB.Update()
                         frmProgress.lblInfo.Text = "[" & adsLR.Tables("LR").Rows(i)("KODE").ToString & "] - " & adsLR.Tables("LR").Rows(i)("KET").ToString
                         frmProgress.lblInfo.Update()
                     ElseIf sKODE = "61000000" Then
                         dSALDO = GetFieldValue("QRY_FBELIDETIL", "YEAR(TGL)=" & dTGL.Year & " AND MONTH(TGL)=" & dTGL.Month & "", "IFNULL(SUM(TOTAL),0)", "")
-                        If sTipe = "1" Then sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sURAIAN & "',NILAI1='" & dSALDO & "',NILAI2='" & dSALDO_LALU & "',NILAI3='" & dSALDO_BLN_LALU & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKODE & "' " : ExecuteSQL(sSQL)
+                        If sTipe = "1" Then sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sURAIAN & "',NILAI1='" & dSALDO.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dSALDO_LALU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dSALDO_BLN_LALU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKODE & "' " : ExecuteSQL(sSQL)
                         frmProgress.PB.PerformStep()
                         frmProgress.PB.Update()
                         frmProgress.lblInfo.Text = "[" & adsLR.Tables("LR").Rows(i)("KODE").ToString & "] - " & adsLR.Tables("LR").Rows(i)("KET").ToString
                         frmProgress.lblInfo.Update()
                     ElseIf sKODE = "69999999" Then
                         dSALDO = HitungPersediaanAwal(dTGL.Year & "/" & dTGL.Month & "/" & Date.DaysInMonth(dTGL.Year, dTGL.Month) & "")
-                        If sTipe = "1" Then sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sURAIAN & "',NILAI1='" & (dSALDO * -1) & "',NILAI2='" & dSALDO_LALU & "',NILAI3='" & dSALDO_BLN_LALU & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKODE & "' " : ExecuteSQL(sSQL)
+                        If sTipe = "1" Then sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sURAIAN & "',NILAI1='" & (dSALDO * -1).ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dSALDO_LALU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dSALDO_BLN_LALU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKODE & "' " : ExecuteSQL(sSQL)
                         frmProgress.PB.PerformStep()
                         frmProgress.PB.Update()
                         frmProgress.lblInfo.Text = "[" & adsLR.Tables("LR").Rows(i)("KODE").ToString & "] - " & adsLR.Tables("LR").Rows(i)("KET").ToString
@@ -161,7 +161,7 @@ Public Class frmProsesLRDitahan
                             dSALDO_BLN_LALU = 0
                         End If
 
-                        If sTipe = "1" Then sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sURAIAN & "',NILAI1='" & dSALDO & "',NILAI2='" & dSALDO_LALU & "',NILAI3='" & dSALDO_BLN_LALU & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKODE & "' " : ExecuteSQL(sSQL)
+                        If sTipe = "1" Then sSQL = "UPDATE LLABARUGI_GL SET NPERKIRAAN='" & sURAIAN & "',NILAI1='" & dSALDO.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dSALDO_LALU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dSALDO_BLN_LALU.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND PERKIRAAN='" & sKODE & "' " : ExecuteSQL(sSQL)
                         frmProgress.PB.PerformStep()
                         frmProgress.PB.Update()
                         frmProgress.lblInfo.Text = "[" & adsLR.Tables("LR").Rows(i)("KODE").ToString & "] - " & adsLR.Tables("LR").Rows(i)("KET").ToString
@@ -196,7 +196,7 @@ Public Class frmProsesLRDitahan
                     dNilai2 = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & s1 & " BETWEEN '" & s4 & "' AND '" & s5 & "'", "SUM(IFNULL(NILAI2,0))", "")
                     dNilai3 = GetFieldValue("LLABARUGI_GL", "UID='" & sUserName & "' AND TIPE=1 AND LEVEL" & s1 & " BETWEEN '" & s4 & "' AND '" & s5 & "'", "SUM(IFNULL(NILAI3,0))", "")
 
-                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dNilai1 & "',NILAI2='" & dNilai2 & "',NILAI3='" & dNilai3 & "' WHERE UID='" & sUserName & "' AND URUT1='" & iURUT_1 & "' AND URUT2='" & iURUT_2 & "'")
+                    ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dNilai1.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI2='" & dNilai2.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI3='" & dNilai3.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND URUT1='" & iURUT_1 & "' AND URUT2='" & iURUT_2 & "'")
                     frmProgress.PB.PerformStep()
                     frmProgress.PB.Update()
                     frmProgress.lblInfo.Text = sNPerkiraan
@@ -215,16 +215,16 @@ Public Class frmProsesLRDitahan
             Dim dLaba_Setelah_Pajak As Double = dLaba_Sebelum_Pajak - dTotal_Pajak
 
 
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLABA_KOTOR_PENJUALAN & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Setelah_BO & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Sebelum_Pajak & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
-            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Setelah_Pajak & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLABA_KOTOR_PENJUALAN.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA KOTOR PENJUALAN'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Setelah_BO.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SETELAH BIAYA OPERASIONAL'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Sebelum_Pajak.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA SEBELUM PAJAK'")
+            ExecuteSQL("UPDATE LLABARUGI_GL SET NILAI1='" & dLaba_Setelah_Pajak.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE UID='" & sUserName & "' AND NPERKIRAAN='LABA BERSIH SETELAH PAJAK'")
 
             Dim ADA As Boolean = bValidFieldValue("TLR_DITAHAN", "MONTH(BLN)='" & dTGL.Month & "' AND YEAR(BLN)='" & dTGL.Year & "'")
             If ADA = True Then
-                ExecuteSQL("UPDATE TLR_DITAHAN SET DEBET='" & dLaba_Setelah_Pajak & "' WHERE MONTH(BLN)='" & dTGL.Month & "' AND YEAR(BLN)='" & dTGL.Year & "'")
+                ExecuteSQL("UPDATE TLR_DITAHAN SET DEBET='" & dLaba_Setelah_Pajak.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE MONTH(BLN)='" & dTGL.Month & "' AND YEAR(BLN)='" & dTGL.Year & "'")
             Else
-                ExecuteSQL("INSERT INTO TLR_DITAHAN(BLN,DEBET,KREDIT,KET) VALUES ('" & dTGL.Year & "/" & dTGL.Month & "/" & Date.DaysInMonth(dTGL.Year, dTGL.Month) & "','" & dLaba_Setelah_Pajak & "','0','LABA RUGI')")
+                ExecuteSQL("INSERT INTO TLR_DITAHAN(BLN,DEBET,KREDIT,KET) VALUES ('" & dTGL.Year & "/" & dTGL.Month & "/" & Date.DaysInMonth(dTGL.Year, dTGL.Month) & "','" & dLaba_Setelah_Pajak.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','0','LABA RUGI')")
             End If
 
             RefreshGrid()
@@ -261,7 +261,7 @@ Public Class frmProsesLRDitahan
             Dim adsDVD As DataSet = GetDataSet("DVD", sSQL)
             If adsDVD.Tables("DVD").Rows.Count > 0 Then
                 For a As Integer = 0 To adsDVD.Tables("DVD").Rows.Count - 1
-                    sSQL = "INSERT INTO TLR_DITAHAN(BLN,DEBET,KREDIT,KET) VALUES ('" & CDate(adsDVD.Tables("DVD").Rows(a)("TGL")).ToString("yyyy/MM/dd") & "',0,'" & (CDbl(adsDVD.Tables("DVD").Rows(a)("DEBET")) - CDbl(adsDVD.Tables("DVD").Rows(a)("KREDIT"))) & "','" & adsDVD.Tables("DVD").Rows(a)("KET_BB").ToString.Replace("\", "\\").Replace("'", "''") & "')"
+                    sSQL = "INSERT INTO TLR_DITAHAN(BLN,DEBET,KREDIT,KET) VALUES ('" & CDate(adsDVD.Tables("DVD").Rows(a)("TGL")).ToString("yyyy/MM/dd") & "',0,'" & (CDbl(adsDVD.Tables("DVD").Rows(a)("DEBET")) - CDbl(adsDVD.Tables("DVD").Rows(a)("KREDIT"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & adsDVD.Tables("DVD").Rows(a)("KET_BB").ToString.Replace("\", "\\").Replace("'", "''") & "')"
                     ExecuteSQL(sSQL)
                 Next
                 RefreshGrid()
