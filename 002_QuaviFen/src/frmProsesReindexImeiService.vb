@@ -10,7 +10,6 @@ Public Class frmProsesReindexImeiService
     Dim cbRetail As MySqlCommandBuilder
 
     Private Sub RefreshGrid()
-        ' Any error is swallowed and the grid keeps whatever it showed before.
         Try
             sSQL = "SELECT * FROM LREINDEX_IMEI"
             daRetail = New MySqlDataAdapter(sSQL, CN)
@@ -23,6 +22,7 @@ Public Class frmProsesReindexImeiService
             ' Selecting the whole text lets the next scanned IMEI replace it.
             txtSN.SelectionLength = txtSN.Text.Length
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -21,7 +21,7 @@ Public Class frmReIndexImeiService
             txtSN.SelectionStart = 0
             txtSN.SelectionLength = txtSN.Text.Length
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
