@@ -45,7 +45,7 @@ Partial Public Class frmPostingGL
                 sPOS = MyDs.Tables("HARGA").Rows(0).Item("INPOS").ToString
             Else
                 ' Only used when nothing earlier exists, and this lookup has no INPOS cutoff.
-                sSQL = "SELECT IFNULL(B.HARGA-(B.NILAI_DISC/B.QTY)+(B.HPPN/B.QTY)+(B.HLAIN2/B.QTY),0) AS HARGA,C.INPOS FROM TRETURJUALB B INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' ORDER BY C.INPOS DESC LIMIT 1"
+                sSQL = "SELECT IFNULL(B.HARGA-(IFNULL(B.NILAI_DISC,0)/B.QTY)+(IFNULL(B.HPPN,0)/B.QTY)+(IFNULL(B.HLAIN2,0)/B.QTY),0) AS HARGA,C.INPOS FROM TRETURJUALB B INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & sSN & "' ORDER BY C.INPOS DESC LIMIT 1"
                 Dim dsS3 As New DataSet
                 dsS3 = GetDataSet("HARGA", sSQL)
                 If dsS3.Tables("HARGA").Rows.Count > 0 Then
