@@ -1088,4 +1088,19 @@ Public Class MasterTests
         f.cmdSimpan.PerformClick()
         Assert.That(Nilai("MLOGIN", "UID='HSUSER'", "HARGA_HISTORIS_SN"), [Is].EqualTo("1"), String.Join(" | ", dlg.Messages))
     End Sub
+
+    <Test>
+    Public Sub BarcodeKelompokTanpaInisialHanyaMengubahKelompokItu()
+        ExecuteSQLParam("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES(@p0,@p1,@p2,@p3,2,'2'),(@p4,@p5,@p6,@p3,2,'2')", "916", "", "KABEL OTG", "UNT", "917", "CM.917.", "CHARGER MOBIL")
+        ExecuteSQLParam("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,BARCODE) VALUES(@p0,@p1,@p2,@p3,'2','UNT',''),(@p4,@p1,@p5,@p6,'2','UNT',@p7)", "916", "00001", "KABEL OTG MICRO", "PN-OTG", "917", "CHARGER MOBIL 2A", "PN-CM", "8997716")
+        dlg.OnDialog(Of frmProsesBarcodeMasterBarang)(Sub(f)
+                                                          f.ImageComboBoxEdit1.SelectedIndex = 0
+                                                          f.txtKelBrg.Text = "916"
+                                                          f.CheckEdit1.Checked = False
+                                                          f.SimpleButton2.PerformClick()
+                                                      End Sub)
+        Menu(Of frmProsesBarcodeMasterBarang)("BarButtonItem157")
+        Assert.That(Nilai("MBARANG", "KLP='916' AND KODE='00001'", "BARCODE"), [Is].EqualTo("91600001"), String.Join(" | ", dlg.Messages))
+        Assert.That(Nilai("MBARANG", "KLP='917' AND KODE='00001'", "BARCODE"), [Is].EqualTo("8997716"), "another group stays")
+    End Sub
 End Class
