@@ -422,4 +422,15 @@ Public Class FinanceTests
             ExecuteSQLParam("UPDATE MSYSTEM SET LR_BERJALAN=@p0,LR_DITAHAN=@p1", sLama("LR_BERJALAN"), sLama("LR_DITAHAN"))
         End Try
     End Sub
+
+    <Test>
+    Public Sub LedgerPostingOfABranchWhoseDatabaseCannotBeOpenedKeepsItsRows()
+        ' Nothing listens where branch 002's database is set, so it cannot be opened.
+        ExecuteSQLParam("UPDATE MSYSTEM SET SERVER2=@p0,PORT2=@p1", "127.0.0.1", "1")
+        ExecuteSQLParam("INSERT INTO TNERACATRADING (CABANG,NOBUK,TGL,KREDIT) VALUES (@p0,@p1,NOW(),@p2)", "002", "FN-C2-1", 5000)
+        Dim f = Menu(Of frmPostingGL)("BarButtonItem207")
+        App.TypeInto(f.txtToko, "002")
+        App.Click(f.SimpleButton1)
+        Assert.That(Nilai("SELECT COUNT(*) FROM TNERACATRADING WHERE NOBUK=@p0", "FN-C2-1"), [Is].EqualTo(1), String.Join(" | ", d.Messages))
+    End Sub
 End Class
