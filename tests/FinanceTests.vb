@@ -433,4 +433,17 @@ Public Class FinanceTests
         App.Click(f.SimpleButton1)
         Assert.That(Nilai("SELECT COUNT(*) FROM TNERACATRADING WHERE NOBUK=@p0", "FN-C2-1"), [Is].EqualTo(1), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub LedgerPostingCostsASerialSaleLineByAllItsSerials()
+        ExecuteSQLParam("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AKTIF) VALUES (@p0,@p1,1)", "FC2", "Pelanggan SN")
+        ExecuteSQLParam("INSERT INTO TJUALA (NO_FAKTUR,TGL,PELANGGAN) VALUES (@p0,NOW(),@p1)", "FN-J-SN", "FC2")
+        ExecuteSQLParam("INSERT INTO TJUALB (NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL) VALUES (@p0,@p1,@p2,1,@p3,@p4,2,1500000,3000000)", "FN-J-SN", "FNK", "F0002", "HP FN", "FG")
+        ExecuteSQLParam("INSERT INTO TJUALC (RECNUM_BARANG,SN,HPP_SN) SELECT RECNUM,@p1,1000000 FROM TJUALB WHERE NO_FAKTUR=@p0 UNION ALL SELECT RECNUM,@p2,1000000 FROM TJUALB WHERE NO_FAKTUR=@p0", "FN-J-SN", "35FN0000000001", "35FN0000000002")
+        Dim f = Menu(Of frmPostingGL)("BarButtonItem207")
+        f.CheckEdit1.Checked = False
+        App.Click(f.SimpleButton1)
+        ' The receivable (3,000,000) and the cost of both serials (2 x 1,000,000) are debited.
+        Assert.That(Nilai("SELECT SUM(DEBET) FROM TNERACATRADING WHERE NOBUK=@p0", "FN-J-SN"), [Is].EqualTo(5000000), String.Join(" | ", d.Messages))
+    End Sub
 End Class
