@@ -32,11 +32,13 @@ Partial Public Class frmParameterSystem
         End If
 
         Try
-            Dim ms As New MemoryStream()
-            Dim myBitmap As Bitmap = ResizeImage(PictureEdit3.Image, 623, 362)
-            myBitmap.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Using ms As New MemoryStream()
+            Using myBitmap As Bitmap = ResizeImage(PictureEdit3.Image, 623, 362)
+                myBitmap.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
             bytes = ms.ToArray()
             ms.Close()
+            End Using
 
             ' The bytes go in as a parameter, not as text in the SQL.
             cmd.Parameters.AddWithValue("@Gambar", bytes)

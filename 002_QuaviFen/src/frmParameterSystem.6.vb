@@ -518,7 +518,11 @@ Partial Public Class frmParameterSystem
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            picWatermarkJual.Image = Image.FromFile(OpenFileDialog1.FileName)
+            Dim oldImage As Image = picWatermarkJual.Image
+            Using img As Image = Image.FromFile(OpenFileDialog1.FileName)
+                picWatermarkJual.Image = New Bitmap(img)
+            End Using
+            If oldImage IsNot Nothing AndAlso oldImage IsNot PictureEdit8.Image Then oldImage.Dispose()
         End If
     End Sub
 
@@ -538,7 +542,11 @@ Partial Public Class frmParameterSystem
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            PictureEdit10.Image = Image.FromFile(OpenFileDialog1.FileName)
+            Dim oldImage As Image = PictureEdit10.Image
+            Using img As Image = Image.FromFile(OpenFileDialog1.FileName)
+                PictureEdit10.Image = New Bitmap(img)
+            End Using
+            If oldImage IsNot Nothing AndAlso oldImage IsNot PictureEdit9.Image Then oldImage.Dispose()
         End If
     End Sub
 
