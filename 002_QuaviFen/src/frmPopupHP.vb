@@ -52,10 +52,9 @@ Public Class frmPopupHP
         sSQL = sSQL & "GROUP BY A.CABANG,A.PELANGGAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.NETTO " & vbCrLf
         sSQL = sSQL & ") T2" & vbCrLf
         sSQL = sSQL & ") T3" & vbCrLf
-        ' Fully settled documents are dropped. Returns and refunds carry a negated NETTO, so with
-        ' nothing settled they give a negative remainder and fail this test too. A NULL NETTO also
-        ' drops the row.
-        sSQL = sSQL & "WHERE T3.NETTO-T3.BAYAR > 0" & vbCrLf
+        ' Fully settled documents are dropped. Returns and refunds carry a negated NETTO, so the
+        ' remainder is taken on its absolute value. A NULL NETTO also drops the row.
+        sSQL = sSQL & "WHERE ABS(T3.NETTO)-T3.BAYAR > 0" & vbCrLf
         Dim dsPopup As New DataSet
         dsPopup = GetDataSet("POPUP", sSQL)
         ' An empty result closes the form here, so no grid is filled and no sound plays.
