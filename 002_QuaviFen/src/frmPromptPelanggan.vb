@@ -250,7 +250,7 @@ Public Class frmPromptPelanggan
             If txtKlpHarga.Text <> "" Then
                 If Not bValidFieldValue("MKLPHARGA", "KODE_HARGA='" & SqlStr(txtKlpHarga.Text) & "'") Then
                     MsgBox("Salah pengisian di kolom kelompok harga.", MsgBoxStyle.Information, "Pesan")
-                    txtSalesman.Focus()
+                    txtKlpHarga.Focus()
                     Return False
                 End If
             End If
@@ -578,9 +578,10 @@ Public Class frmPromptPelanggan
     End Sub
 
     Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
-        ' After saving, the frmPrompt grid is refreshed and Tambah prepares the next code, so the
-        ' form stays in entry mode.
+        ' After a successful save, the frmPrompt grid is refreshed and Tambah prepares the next
+        ' code, so the form stays in entry mode. A refused save keeps what was typed.
         SimpanData()
+        If Not cmdTambah.Enabled Then Exit Sub
         frmPrompt.RefreshGrid("")
         Call Tambah()
     End Sub
