@@ -83,6 +83,7 @@ Public Class frmPromptSalesman
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
                 bEdit = True
+                txtKode.Properties.ReadOnly = True
             Else
                 ClearForm()
             End If
@@ -281,11 +282,12 @@ Public Class frmPromptSalesman
     End Sub
 
     ''' <summary>
-    ''' After saving, the lookup grid reloads unfiltered and the form moves straight on to a fresh
-    ''' code.
+    ''' After a successful save, the lookup grid reloads unfiltered and the form moves straight on
+    ''' to a fresh code. A refused save keeps what was typed.
     ''' </summary>
     Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
         SimpanData()
+        If Not cmdTambah.Enabled Then Exit Sub
         frmPrompt.RefreshGrid("")
         Tambah()
     End Sub
