@@ -375,8 +375,10 @@ Public Class frmPromptSupplier
         txtNama.Focus()
     End Sub
     Private Sub cmdSimpan_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
-        ' After saving, the list is refreshed and a new record is started at once.
+        ' After a successful save, the list is refreshed and a new record is started at once. A
+        ' refused save keeps what was typed.
         Call SimpanData()
+        If Not cmdTambah.Enabled Then Exit Sub
         Call frmPrompt.RefreshGrid("")
         Call tambah()
     End Sub
