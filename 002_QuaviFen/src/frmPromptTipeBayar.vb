@@ -75,6 +75,7 @@ Public Class frmPromptTipeBayar
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
                 bEdit = True
+                txtKode.Properties.ReadOnly = True
             Else
                 ClearForm()
             End If
@@ -223,15 +224,16 @@ Public Class frmPromptTipeBayar
     End Sub
 
     Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
-        ' After saving, the caller's grid is refreshed and a new entry starts straight away with
-        ' the next code.
+        ' After a successful save, the caller's grid is refreshed and a new entry starts straight
+        ' away with the next code. A refused save keeps what was typed.
         SimpanData()
+        If Not cmdTambah.Enabled Then Exit Sub
         frmPrompt.RefreshGrid("")
         Tambah()
     End Sub
 
     Private Sub cmdTabel_Click(sender As Object, e As EventArgs) Handles cmdTabel.Click
-        If ShowPrompt("Prompt Tipe Bayar", "SELECT NAMA,KODE FROM MTIPEBAYAR", "MTIPEBAYAR", New String() {"Kode", "Nama"}, False, New String() {}, New Integer() {300, 100}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
+        If ShowPrompt("Prompt Tipe Bayar", "SELECT NAMA,KODE FROM MTIPEBAYAR", "MTIPEBAYAR", New String() {"Nama", "Kode"}, False, New String() {}, New Integer() {300, 100}, New Boolean() {True, True}, enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
             ' The prompt query returns NAMA first and KODE second, so sValues(1) is used as the
             ' key to reload.
             RefreshData(sValues(1))
