@@ -182,7 +182,7 @@ Public Class frmBayarPOS
         sSQL = sSQL & "DISC=" & txtDiskonFaktur.Value & ",NILAI_DISC=" & txtNilaiDiskonFaktur.Value & ",PPN=" & txtPPnFaktur.Value & ","
         sSQL = sSQL & "NILAI_PPN=" & txtNilaiPPnFaktur.Value & ",STATUS='BAYAR',PELANGGAN='" & SqlStr(frmPOS.txtPelanggan.Text) & "' WHERE INV='" & SqlStr(Trim(frmPOS.LabelControl6.Text)) & "'"
 
-        ExecuteSQL(sSQL)
+        If ExecuteSQLParam(sSQL) < 0 Then Exit Sub
 
         SetQtyBarang()
         SimpanImei()
