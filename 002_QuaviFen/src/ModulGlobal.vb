@@ -104,7 +104,8 @@ Partial Module ModulGlobal
                 ' Copies every column of the focused row into the shared sValues array, which has
                 ' 101 slots. Slots past this grid's column count keep values from earlier prompts.
                 For I = 0 To frmPrompt.GridView1.Columns.Count - 1
-                    sValues(I) = frmPrompt.GridView1.GetRowCellValue(frmPrompt.GridView1.FocusedRowHandle, frmPrompt.GridView1.Columns(I))
+                    Dim v As Object = frmPrompt.GridView1.GetRowCellValue(frmPrompt.GridView1.FocusedRowHandle, frmPrompt.GridView1.Columns(I))
+                    sValues(I) = If(IsDBNull(v), String.Empty, CStr(v))
                 Next
                 ' An OK with an empty first column returns the default False, the same as a
                 ' cancel.
@@ -138,7 +139,8 @@ Partial Module ModulGlobal
 
             If frmPromptBarang.ShowDialog(frmUtama) = System.Windows.Forms.DialogResult.OK Then
                 For I = 0 To frmPromptBarang.GridView1.Columns.Count - 1
-                    sValues(I) = frmPromptBarang.GridView1.GetRowCellValue(frmPromptBarang.GridView1.FocusedRowHandle, frmPromptBarang.GridView1.Columns(I))
+                    Dim v As Object = frmPromptBarang.GridView1.GetRowCellValue(frmPromptBarang.GridView1.FocusedRowHandle, frmPromptBarang.GridView1.Columns(I))
+                    sValues(I) = If(IsDBNull(v), String.Empty, CStr(v))
                 Next
                 ' Results go into the same sValues array as ShowPrompt, so each prompt overwrites
                 ' the values of the one before.
