@@ -743,4 +743,24 @@ Public Class SalesTests
                                                         End Sub)
         Assert.That(Value("SELECT GROUP_CONCAT(SN ORDER BY SN) FROM TJUALC WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("S-F9-01"), String.Join(" | ", dDialogs.Messages))
     End Sub
+
+    <Test>
+    Public Sub PosPaymentCountsTheChangeAgainWhenTheDiscountFollowsTheAmountPaid()
+        ' A case of its own, so that the chargers' costs stay as the other tests count them.
+        Sql("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,BARCODE,TRACKING,SATUAN,HJUAL,HJUAL2,HJUAL3,MIN_JUAL,AKTIF) VALUES('SLS','00004','Casing','CS-1','899004','2','PCS',50000,50000,50000,0,1)")
+        Sql("INSERT INTO TPERSEDIAANAWALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,SISA_T2,INPOS) VALUES('SAW-1','SLS','00004',2,'Casing','SG1',1,20000,20000,1,'2000010004')")
+        Sql("CALL sp_HitungStock('00','SLS','00004')")
+        Dim f As frmPOS2 = DirectCast(App.OpenFromMenu("T25"), frmPOS2)
+        dDialogs.OnDialog(Of frmPOS2Tambah)(Sub(t) App.Click(t.SimpleButton2))
+        App.Click(f.cmdTambah)
+        Dim sInv As String = f.lblInvoice.Text
+        Scan(f, "899004")
+        dDialogs.OnDialog(Of frmPOS2Bayar)(Sub(b)
+                                               App.TypeInto(b.txtTotalBayar, "50000")
+                                               App.TypeInto(b.txtDiscPersen, "5")
+                                               App.Click(b.cmdBayar)
+                                           End Sub)
+        App.Click(f.cmdBayar)
+        Assert.That(Value("SELECT CONCAT(TOTAL,'/',BAYAR,'/',KEMBALI) FROM TPOS2A WHERE INV='" & sInv & "'"), [Is].EqualTo("47500/50000/2500"))
+    End Sub
 End Class
