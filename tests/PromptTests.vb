@@ -77,4 +77,15 @@ Public Class PromptTests
                End Sub)
         Assert.That(fHarga.txtKode.Text, [Is].EqualTo(""))
     End Sub
+
+    <Test>
+    Public Sub AGroupWithoutANameIsTakenToo()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPHARGA(KODE_HARGA,NAMA_HARGA,KLP,KODE) VALUES('R3',NULL,'999','00001')")
+        LookUp(Sub(p)
+                   App.TypeInto(p.txtCari, "R3")
+                   App.PressKey(p.txtCari, Keys.Enter)
+                   App.PressKey(p.grdGrid, Keys.Enter)
+               End Sub)
+        Assert.That(fHarga.txtKode.Text, [Is].EqualTo("R3"))
+    End Sub
 End Class
