@@ -25,6 +25,8 @@ Partial Public Class frmPenjualan2
                 Else
                     Exit Sub
                 End If
+            Else
+                Exit Sub
             End If
         Else
             UNLOCKED(eJTrans.FakturPenjualan, txtFaktur.Text)
@@ -402,6 +404,7 @@ Partial Public Class frmPenjualan2
             Next n
             RefreshGrid(txtFaktur.Text, "")
             frmProgress.Close()
+            If CekQtyNol() = False Then Exit Sub
         End If
 
         ExecuteSQL("UPDATE TJUALB SET NILAI_DISC=(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0))*QTY,TOTAL=(HARGA*QTY)-NILAI_DISC WHERE NO_FAKTUR='" & txtFaktur.Text & "'")
