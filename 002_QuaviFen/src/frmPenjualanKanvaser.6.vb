@@ -48,8 +48,8 @@ Partial Public Class frmPenjualanKanvaser
 #End Region
 
     ''' <summary>
-    ''' Closing releases the edit lock, then refuses to close while any saved line has a quantity of
-    ''' zero or less, naming the item of the first such line.
+    ''' Closing refuses to close while any saved line has a quantity of zero or less, naming the
+    ''' item of the first such line, and releases the edit lock only when the form may close.
     ''' </summary>
     Private Sub frmPenjualan_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
@@ -362,9 +362,9 @@ Partial Public Class frmPenjualanKanvaser
     Private Sub cmdCetak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCetak.Click
         If cekPermission(iLevelUser, "T5", eTipeProses.CETAK, "") = False Then Exit Sub
         If sUserName.ToUpper <> "ADMINISTRATOR" Then
-            ' This checks the lock under the Kanvaser type, while editing locks under
-            ' FakturPenjualan.
-            If bFakturLocked(eJTrans.Kanvaser, txtFaktur.Text) = True Then
+            ' This checks the lock under the FakturPenjualan type, the same type editing locks
+            ' under.
+            If bFakturLocked(eJTrans.FakturPenjualan, txtFaktur.Text) = True Then
                 Exit Sub
             End If
         End If
