@@ -55,6 +55,7 @@ Partial Public Class frmReturPembelian2
                                 If GetFieldValue("MSYSTEM", "", "MLOGIN_GD").ToString = "0" Then
                                     If bValidFieldValue("MLOGIN_GD", "GD='" & SqlText(clView.GetRowCellValue(e.RowHandle, "GD").ToString) & "' AND UID='" & SqlText(sUserName) & "'") = False Then
                                         If bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & SqlText(sUserName) & "'") = False Then
+                                            e.Valid = False
                                             MsgBox("Gudang tidak terdaftar di Master User untuk user '" & sUserName & "'.", vbInformation, "Pesan")
                                             GridView1.FocusedColumn = GridView1.Columns("GD")
                                             Exit Sub
@@ -62,6 +63,7 @@ Partial Public Class frmReturPembelian2
                                     End If
                                 Else
                                     If bValidFieldValue("MGUDANG", "KODE='" & SqlText(clView.GetRowCellValue(e.RowHandle, "GD").ToString) & "'") = False Then
+                                        e.Valid = False
                                         MsgBox("Salah pengisian di kolom gudang.", vbInformation, "Pesan")
                                         GridView1.FocusedColumn = GridView1.Columns("GD")
                                         Exit Sub
@@ -71,6 +73,7 @@ Partial Public Class frmReturPembelian2
                                 ' In multi-branch mode the warehouse must exist, and it must
                                 ' belong to branch sToko unless bAdaToko is set.
                                 If bValidFieldValue("MGUDANG", "KODE='" & SqlText(clView.GetRowCellValue(e.RowHandle, "GD").ToString) & "' " & IIf(bAdaToko, "", "AND CABANG='" & SqlText(sToko) & "'") & "") = False Then
+                                    e.Valid = False
                                     MsgBox("Salah pengisian di kolom gudang.", vbInformation, "Pesan")
                                     GridView1.FocusedColumn = GridView1.Columns("GD")
                                     Exit Sub

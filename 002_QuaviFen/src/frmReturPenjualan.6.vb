@@ -55,6 +55,7 @@ Partial Public Class frmReturPenjualan
                                     If Not bValidFieldValue("MLOGIN_GD", "GD='" & EscapeSqlText(View.GetRowCellValue(e.RowHandle, "GD").ToString) & "' AND " & "UID='" & EscapeSqlText(sUserName) & "'") Then
 
                                         If Not bValidFieldValue("MLOGIN_GD", "GD='SG' AND " & "UID='" & EscapeSqlText(sUserName) & "'") Then
+                                            e.Valid = False
                                             MsgBox("Gudang tidak terdaftar di Master User untuk user '" & sUserName & "'.", MsgBoxStyle.Information, "Pesan")
                                             GridView1.FocusedColumn = GridView1.Columns("GD")
                                             Exit Sub
@@ -63,6 +64,7 @@ Partial Public Class frmReturPenjualan
                                 Else
                                     ' Otherwise any warehouse present in MGUDANG is accepted.
                                     If Not bValidFieldValue("MGUDANG", "KODE='" & EscapeSqlText(View.GetRowCellValue(e.RowHandle, "GD").ToString) & "'") Then
+                                        e.Valid = False
                                         MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
                                         GridView1.FocusedColumn = GridView1.Columns("GD")
                                         Exit Sub
@@ -73,6 +75,7 @@ Partial Public Class frmReturPenjualan
                                 ' branch sToko, unless bAdaToko lifts that limit.
                                 If Not bValidFieldValue("MGUDANG", "KODE='" & EscapeSqlText(View.GetRowCellValue(e.RowHandle, "GD").ToString) & "' " &
                                                         IIf(bAdaToko, "", "AND CABANG='" & EscapeSqlText(sToko) & "'") & "") Then
+                                    e.Valid = False
                                     MsgBox("Salah pengisian di kolom gudang.", MsgBoxStyle.Information, "Pesan")
                                     GridView1.FocusedColumn = GridView1.Columns("GD")
                                     Exit Sub

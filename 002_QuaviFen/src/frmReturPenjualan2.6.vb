@@ -72,6 +72,7 @@ Partial Public Class frmReturPenjualan2
                                 If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then
                                     If Not bValidFieldValue("MLOGIN_GD", "GD='" & SqlText(view.GetRowCellValue(e.RowHandle, "GD").ToString) & "' AND UID='" & SqlText(sUserName) & "'") Then
                                         If Not bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & SqlText(sUserName) & "'") Then
+                                            e.Valid = False
                                             MsgBox("Gudang tidak terdaftar di Master User untuk user '" & sUserName & "'.", vbInformation + vbOKOnly, "Pesan")
                                             GridView1.FocusedColumn = GridView1.Columns("GD")
                                             Exit Sub
@@ -79,6 +80,7 @@ Partial Public Class frmReturPenjualan2
                                     End If
                                 Else
                                     If Not bValidFieldValue("MGUDANG", "KODE='" & SqlText(view.GetRowCellValue(e.RowHandle, "GD").ToString) & "'") Then
+                                        e.Valid = False
                                         MsgBox("Salah pengisian di kolom gudang.", vbInformation + vbOKOnly, "Pesan")
                                         GridView1.FocusedColumn = GridView1.Columns("GD")
                                         Exit Sub
@@ -89,6 +91,7 @@ Partial Public Class frmReturPenjualan2
                                 ' With several branches, the warehouse must also belong to the
                                 ' current branch unless bAdaToko is set.
                                 If Not bValidFieldValue("MGUDANG", "KODE='" & SqlText(view.GetRowCellValue(e.RowHandle, "GD").ToString) & "' " & IIf(bAdaToko, "", "AND CABANG='" & SqlText(sToko) & "'") & "") Then
+                                    e.Valid = False
                                     MsgBox("Salah pengisian di kolom gudang.", vbInformation + vbOKOnly, "Pesan")
                                     GridView1.FocusedColumn = GridView1.Columns("GD")
                                     Exit Sub
