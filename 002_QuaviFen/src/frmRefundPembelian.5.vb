@@ -266,7 +266,7 @@ Partial Public Class frmRefundPembelian
             End If
             If column.FieldName = "QTY" Then
                 ' A missing quantity or one below 1 is forced to 1.
-                If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) Or CDbl(view.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
+                If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) OrElse CDbl(view.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
                     view.SetRowCellValue(e.RowHandle, "QTY", 1)
                 End If
             End If

@@ -289,7 +289,7 @@ Partial Public Class frmRefundPenjualan
                 Case "QTY"
                     ' Quantities below 1 are forced to 1 rather than rejected. For example, 0.5
                     ' becomes 1.
-                    If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) = True Or CDbl(view.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
+                    If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) = True OrElse CDbl(view.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
                         view.SetRowCellValue(e.RowHandle, "QTY", 1)
                     End If
             End Select

@@ -152,7 +152,7 @@ Partial Public Class frmReturPembelian
 
             If col.FieldName = "QTY" Then
                 ' An empty quantity or one below 1 is forced to 1, e.g. 0.5 becomes 1.
-                If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) Or CDbl(View.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
+                If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) OrElse CDbl(View.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
                     View.SetRowCellValue(e.RowHandle, "QTY", 1)
                 End If
             End If

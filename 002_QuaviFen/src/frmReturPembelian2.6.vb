@@ -84,7 +84,7 @@ Partial Public Class frmReturPembelian2
                 End If
                 If column.FieldName = "QTY" Then
                     ' A missing quantity or one below 1 is replaced with 1 rather than rejected.
-                    If IsDBNull(clView.GetRowCellValue(e.RowHandle, "QTY")) Or CDbl(clView.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
+                    If IsDBNull(clView.GetRowCellValue(e.RowHandle, "QTY")) OrElse CDbl(clView.GetRowCellValue(e.RowHandle, "QTY").ToString) < 1 Then
                         clView.SetRowCellValue(e.RowHandle, "QTY", 1)
                     End If
                 End If

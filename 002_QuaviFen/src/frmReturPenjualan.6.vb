@@ -87,7 +87,7 @@ Partial Public Class frmReturPenjualan
                 End If
                 If column.FieldName = "QTY" Then
                     ' An empty quantity or one below 1 is forced to 1 rather than rejected.
-                    If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) Or CDbl(View.GetRowCellValue(e.RowHandle, "QTY").ToString()) < 1 Then
+                    If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) OrElse CDbl(View.GetRowCellValue(e.RowHandle, "QTY").ToString()) < 1 Then
                         View.SetRowCellValue(e.RowHandle, "QTY", 1)
                     End If
                 End If

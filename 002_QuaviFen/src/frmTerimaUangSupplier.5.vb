@@ -166,7 +166,7 @@ Partial Public Class frmTerimaUangSupplier
                 End If
             ElseIf clmTemp.FieldName = "QTY" Then
                 ' A missing QTY or one below 1 is set to 1.
-                If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) Or view.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
+                If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) OrElse view.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
                     view.SetRowCellValue(e.RowHandle, "QTY", 1)
                 End If
             End If

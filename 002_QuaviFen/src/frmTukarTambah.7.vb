@@ -63,7 +63,7 @@ Partial Public Class frmTukarTambah
             If column.FieldName = "QTY" Then
                 ' Any quantity below 1, including zero, negatives and fractions such as 0.5, is
                 ' replaced by 1 rather than rejected.
-                If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) Or view.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
+                If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) OrElse view.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
                     view.SetRowCellValue(e.RowHandle, "QTY", 1)
                 End If
             End If
@@ -71,7 +71,7 @@ Partial Public Class frmTukarTambah
 
             If column.FieldName = "HARGA" Then
                 ' A price below 1, such as 0.5 or a negative, becomes 0.
-                If IsDBNull(view.GetRowCellValue(e.RowHandle, "HARGA")) Or view.GetRowCellValue(e.RowHandle, "HARGA").ToString < 1 Then
+                If IsDBNull(view.GetRowCellValue(e.RowHandle, "HARGA")) OrElse view.GetRowCellValue(e.RowHandle, "HARGA").ToString < 1 Then
                     view.SetRowCellValue(e.RowHandle, "HARGA", 0)
                 End If
             End If

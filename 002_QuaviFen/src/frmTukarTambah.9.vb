@@ -58,13 +58,13 @@ Partial Public Class frmTukarTambah
             If col.FieldName = "QTY" Then
                 ' An empty quantity or one below 1 defaults to 1, so the totals and stock checks
                 ' below always see at least 1.
-                If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) = True Or view.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
+                If IsDBNull(view.GetRowCellValue(e.RowHandle, "QTY")) = True OrElse view.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
                     view.SetRowCellValue(e.RowHandle, "QTY", 1)
                 End If
             End If
             If col.FieldName = "HARGA" Then
                 ' An empty price or one below 1 is stored as 0 rather than rejected.
-                If IsDBNull(view.GetRowCellValue(e.RowHandle, "HARGA")) = True Or view.GetRowCellValue(e.RowHandle, "HARGA").ToString < 1 Then
+                If IsDBNull(view.GetRowCellValue(e.RowHandle, "HARGA")) = True OrElse view.GetRowCellValue(e.RowHandle, "HARGA").ToString < 1 Then
                     view.SetRowCellValue(e.RowHandle, "HARGA", 0)
                 End If
             End If
