@@ -224,6 +224,7 @@ Partial Public Class frmPersediaanAwal
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub repDelete_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repDelete.ButtonClick

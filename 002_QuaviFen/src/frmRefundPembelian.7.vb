@@ -36,7 +36,7 @@ Partial Public Class frmRefundPembelian
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

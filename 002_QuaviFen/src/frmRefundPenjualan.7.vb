@@ -54,7 +54,7 @@ Partial Public Class frmRefundPenjualan
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

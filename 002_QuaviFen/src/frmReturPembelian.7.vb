@@ -257,6 +257,7 @@ Partial Public Class frmReturPembelian
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
