@@ -763,4 +763,28 @@ Public Class SalesTests
         App.Click(f.cmdBayar)
         Assert.That(Value("SELECT CONCAT(TOTAL,'/',BAYAR,'/',KEMBALI) FROM TPOS2A WHERE INV='" & sInv & "'"), [Is].EqualTo("47500/50000/2500"))
     End Sub
+
+    <Test>
+    Public Sub CreditSaleToACustomerWithAnOverdueInvoiceWantsOneAuthorization()
+        Sql("INSERT INTO MPELANGGAN(KODE,NAMA,AL1,SALESMAN,TERM,AKTIF,TIPE) VALUES('SC11','Toko Telat','Jl. Sebelas','SS1',30,1,'2')")
+        Sql("INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,SALESMAN,NETTO,JFORM,CABANG) VALUES('SI-2000/01-000011',NOW() - INTERVAL 2 DAY,NOW(),NOW() - INTERVAL 1 DAY,1,'SC11','SS1',100000,'1','00')")
+        Sql("UPDATE MSYSTEM SET BATAS_LUNAS_FAKTUR=30")
+        Try
+            dDialogs.OnDialog(Of frmAuthorized)(Sub(a)
+                                                    a.txtPassword.Text = "admin"
+                                                    a.SimpleButton2.PerformClick()
+                                                End Sub)
+            Dim f As frmPenjualan2 = NewInvoice("SC11")
+            Assert.That(dDialogs.Answered.OfType(Of frmAuthorized)().Count(), [Is].EqualTo(1))
+            ' Authorized once, Enter saves the header without asking again.
+            AnswerAnew()
+            dDialogs.OnDialog(Of frmAuthorized)(Sub(a) App.Click(a.SimpleButton1))
+            App.PressKey(f.txtSalesman, Keys.Enter)
+            Assert.That(dDialogs.Answered.OfType(Of frmAuthorized)().Count(), [Is].EqualTo(0))
+            Assert.That(Value("SELECT PELANGGAN FROM TJUALA WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("SC11"))
+        Finally
+            Sql("UPDATE MSYSTEM SET BATAS_LUNAS_FAKTUR=0")
+            Sql("DELETE FROM TJUALA WHERE PELANGGAN='SC11'")
+        End Try
+    End Sub
 End Class
