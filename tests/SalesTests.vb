@@ -787,4 +787,19 @@ Public Class SalesTests
             Sql("DELETE FROM TJUALA WHERE PELANGGAN='SC11'")
         End Try
     End Sub
+    <Test>
+    Public Sub CanvasserLineWhoseQuantityIsClearedIsSavedWithOne()
+        Dim f As frmPenjualanKanvaser = Global.QuaviFen.My.MyProject.Forms.frmPenjualanKanvaser
+        f.Show()
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtPelanggan, "SC01")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        App.TypeInto(f.txtSalesman, "SS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        AddLine(f.grdGrid, f.GridView1, "00001", 2, {})
+        EditCell(f.grdGrid, f.GridView1, 0, "QTY").EditValue = ""
+        f.GridView1.CloseEditor()
+        f.GridView1.UpdateCurrentRow()
+        Assert.That(Value("SELECT QTY FROM TJUALB WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("1"), String.Join(" | ", dDialogs.Messages))
+    End Sub
 End Class
