@@ -519,6 +519,7 @@ Public Class frmPengambilanPoin
         cmdNext.Enabled = False
 
         LockedControl(True)
+        txtToko.Enabled = True
         ClearForm()
 
         bEdit = False
@@ -776,10 +777,9 @@ Public Class frmPengambilanPoin
     Private Sub GridView1_ValidateRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
 
         ' A detail row cannot be saved without its header. If the header is missing, it is
-        ' validated and inserted first. If that validation fails, the method leaves with the row
-        ' still valid.
+        ' validated and inserted first. If that validation fails, the row is marked invalid.
         If bValidFieldValue("TAMBILPOINA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'") = False Then
-            If DataIsValid() = False Then Exit Sub
+            If DataIsValid() = False Then e.Valid = False : Exit Sub
             SimpanData()
         End If
 
