@@ -158,6 +158,9 @@ Partial Public Class frmPengembalianService
                 cmdHapus.Enabled = True
             Else
                 ClearForm()
+                cmdUbah.Enabled = False
+                cmdHapus.Enabled = False
+                lblLocked.Visible = False
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
