@@ -127,6 +127,9 @@ Public Class frmPengambilanPoin
                 cmdHapus.Enabled = True
             Else
                 ClearForm()
+                cmdUbah.Enabled = False
+                cmdHapus.Enabled = False
+                lblLocked.Visible = False
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")

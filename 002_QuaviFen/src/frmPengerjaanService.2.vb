@@ -184,6 +184,9 @@ Partial Public Class frmPengerjaanService
                 cmdHapus.Enabled = True
             Else
                 ClearForm()
+                cmdUbah.Enabled = False
+                cmdHapus.Enabled = False
+                lblLocked.Visible = False
             End If
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "Error")
