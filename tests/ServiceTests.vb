@@ -725,4 +725,15 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
+    <Test>
+    Public Sub ACutNoteThatFailsItsChecksStaysUnsavedAndUnprinted()
+        Using d As New Dialogs()
+            Dim f As frmPotongNotaService = CType(App.OpenFromMenu("TS4"), frmPotongNotaService)
+            f.cmdTambah.PerformClick()
+            f.cmdSimpan.PerformClick()
+            Assert.That(d.Messages, Has.Member("IMEI tidak boleh kosong."))
+            Assert.That(f.cmdCetak.Enabled, [Is].False, "nothing was saved to print")
+            f.Close()
+        End Using
+    End Sub
 End Class
