@@ -387,4 +387,29 @@ Public Class Sales2Tests
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FPotongNota2"), [Does].Contain(sFaktur).And.Contain("Toko Lima").And.Contain("T-RET-01").And.Contain("1,700,000"))
     End Sub
+
+    <Test>
+    Public Sub APointVoucherAddedAfterAnEditTakesItsBranch()
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            Dim f = Menu(Of frmPengambilanPoin)("BarButtonItem148")
+            App.Click(f.cmdTambah)
+            Dim sFaktur = f.txtFaktur.Text
+            App.TypeInto(f.txtToko, "00")
+            App.Click(f.cmdSimpan)
+            App.Click(f.cmdSimpan)
+            d.OnDialog(Of frmPrompt)(Sub(x) PilihPrompt(x, "BUKTI", sFaktur))
+            App.Click(f.cmdTabel)
+            App.Click(f.cmdUbah)
+            App.Click(f.cmdSimpan)
+            App.Click(f.cmdTambah)
+            sFaktur = f.txtFaktur.Text
+            App.TypeInto(f.txtToko, "00")
+            App.Click(f.cmdSimpan)
+            Assert.That(ServiceTests.Scalar("SELECT CABANG FROM TAMBILPOINA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("00"), String.Join("|", d.Messages))
+        Finally
+            bAdaToko = bToko
+        End Try
+    End Sub
 End Class
