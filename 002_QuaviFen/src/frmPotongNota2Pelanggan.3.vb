@@ -77,7 +77,7 @@ Partial Public Class frmPotongNota2Pelanggan
             ' The header total is recomputed from the detail rows on every refresh. IFNULL makes a
             ' faktur with no detail rows store 0 rather than NULL.
             Dim dTotal As Double = CDbl(GetFieldValue("TPOTONGNOTA2B", "NO_FAKTUR='" & MySqlHelper.EscapeString(sKey) & "'", "IFNULL(SUM(NILAI_RETUR),0)", ""))
-            ExecuteSQL("UPDATE TPOTONGNOTA2A SET TOTAL=" & dTotal & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(sKey) & "'")
+            ExecuteSQL("UPDATE TPOTONGNOTA2A SET TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(sKey) & "'")
 
             ' Puts focus back on the row the user was on before the table was reloaded.
             GridView1.FocusedRowHandle = iLastRow

@@ -118,7 +118,7 @@ Partial Public Class frmPotongNota2Supp
             daTrading.Fill(dtTrading)
             grdGrid.DataSource = dtTrading
             dTotal = GetFieldValue("TPOTONGNOTA1B", "NO_FAKTUR='" & sKeyAman & "'", "IFNULL(SUM(NILAI_RETUR),0)", "")
-            ExecuteSQL("UPDATE TPOTONGNOTA1A SET TOTAL=" & dTotal & " WHERE NO_FAKTUR='" & sKeyAman & "'")
+            ExecuteSQL("UPDATE TPOTONGNOTA1A SET TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & sKeyAman & "'")
             GridView1.FocusedRowHandle = iLastRow
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -253,7 +253,7 @@ Partial Public Class frmPotongNota2Supp
                         Else
                             sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TPOTONGNOTA1C WHERE NO_NOTA='" & SqlEsc(Me.txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlEsc(sNoRec) & "') T1 " & _
                                    "ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS " & _
-                                    "SET HARGA=" & snHarga & " "
+                                    "SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             ExecuteSQL(sSQL)
                         End If
 

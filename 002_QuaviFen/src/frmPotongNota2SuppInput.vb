@@ -195,18 +195,18 @@ Public Class frmPotongNota2SuppInput
                 MySqlHelper.EscapeString(txtNoRetur.Text) & "','" & _
                 MySqlHelper.EscapeString(CELLULAR.GetFieldValue("TRETURBELI2A", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoRetur.Text) & "'", "REF", "").ToString) & "','" & _
                 CDate(CELLULAR.GetFieldValue("TRETURBELI2A", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoRetur.Text) & "'", "TGL", "")).ToString("yyyy/MM/dd HH:mm:ss") & "','" & _
-                txtHarga.Value & "','" & _
+                CDec(txtHarga.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & _
                 MySqlHelper.EscapeString(txtGD_RETUR.Text) & "')"
             If Not bExecuteSQL(CELLULAR.sSQL, True, False) Then bCommit = False
             ' Setting IMEI_TERIMA marks the return row as settled. TGL_TERIMA keeps only the date,
             ' while STATUS_SN.TGL below keeps the time too.
-            CELLULAR.sSQL = "UPDATE TRETURBELI2C SET BUKTI_TERIMA='" & MySqlHelper.EscapeString(txtFaktur.Text) & "',IMEI_TERIMA='" & MySqlHelper.EscapeString(txtSNLama.Text) & "',HARGA_TERIMA='" & txtHarga.Value & "',KLP_TERIMA='',KODE_TERIMA='',NAMA_TERIMA='',TGL_TERIMA='" & frmPotongNota2Supp.dtTgl.DateTime.ToString("yyyy/MM/dd") & "',REF_TERIMA='" & MySqlHelper.EscapeString(frmPotongNota2Supp.txtRef.Text) & "' WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoRetur.Text) & "' AND SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "'"
+            CELLULAR.sSQL = "UPDATE TRETURBELI2C SET BUKTI_TERIMA='" & MySqlHelper.EscapeString(txtFaktur.Text) & "',IMEI_TERIMA='" & MySqlHelper.EscapeString(txtSNLama.Text) & "',HARGA_TERIMA='" & CDec(txtHarga.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "',KLP_TERIMA='',KODE_TERIMA='',NAMA_TERIMA='',TGL_TERIMA='" & frmPotongNota2Supp.dtTgl.DateTime.ToString("yyyy/MM/dd") & "',REF_TERIMA='" & MySqlHelper.EscapeString(frmPotongNota2Supp.txtRef.Text) & "' WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoRetur.Text) & "' AND SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "'"
             If Not bExecuteSQL(CELLULAR.sSQL, True, False) Then bCommit = False
             ' This overwrites the serial's current status with this deduction's document, supplier
             ' and the return warehouse. The second-warehouse fields are cleared.
             CELLULAR.sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & MySqlHelper.EscapeString(INPOS) & "',JFORM='N1',NFORM='Potong Nota Retur Supplier',BUKTI='" & MySqlHelper.EscapeString(txtFaktur.Text) & "',REF='" & MySqlHelper.EscapeString(frmPotongNota2Supp.txtRef.Text) & "',"
             CELLULAR.sSQL += "TGL='" & frmPotongNota2Supp.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & MySqlHelper.EscapeString(frmPotongNota2Supp.txtSupp.Text) & "',NRELASI='" & MySqlHelper.EscapeString(frmPotongNota2Supp.txtNamaSupp.Text) & "',GD='" & MySqlHelper.EscapeString(txtGD_RETUR.Text) & "',NGD='" & MySqlHelper.EscapeString(CELLULAR.GetFieldValue("MGUDANG", "KODE='" & MySqlHelper.EscapeString(txtGD_RETUR.Text) & "'", "NAMA", "").ToString) & "',"
-            CELLULAR.sSQL += "GD2='',NGD2='',HARGA=" & txtHarga.Value & ",KET='" & MySqlHelper.EscapeString(frmPotongNota2Supp.txtKet.Text) & "',KERUSAKAN='" & MySqlHelper.EscapeString(memoKerusakan.Text) & "' WHERE SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "'"
+            CELLULAR.sSQL += "GD2='',NGD2='',HARGA=" & CDec(txtHarga.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & MySqlHelper.EscapeString(frmPotongNota2Supp.txtKet.Text) & "',KERUSAKAN='" & MySqlHelper.EscapeString(memoKerusakan.Text) & "' WHERE SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "'"
             If Not bExecuteSQL(CELLULAR.sSQL, True, False) Then bCommit = False
             ' On commit the fields are cleared and the form stays open, so several serials can be
             ' added in turn. On rollback the entries stay for another try.
