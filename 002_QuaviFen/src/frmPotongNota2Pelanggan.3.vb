@@ -228,6 +228,7 @@ Partial Public Class frmPotongNota2Pelanggan
                 cmdTambah.Focus()
                 cmdPrev.Enabled = True
                 cmdNext.Enabled = True
+            Else : Exit Sub
             End If
         Else
             UNLOCKED(eJTrans.PotongNota2, txtFaktur.Text)
@@ -238,7 +239,7 @@ Partial Public Class frmPotongNota2Pelanggan
             cmdPrev.Enabled = True
             cmdNext.Enabled = True
         End If
-        ' The timer is reset on both paths, including when the user answers No to the prompt.
+        ' The timer is reset whenever the entry is cancelled; a No to the prompt keeps editing.
         Timer1.Enabled = False
         AutoRefresh.Visible = False
     End Sub

@@ -148,6 +148,8 @@ Partial Public Class frmPotongNota2Supp
                 cmdTambah.Focus()
                 cmdPrev.Enabled = True
                 cmdNext.Enabled = True
+            Else
+                Exit Sub
             End If
         Else
             UNLOCKED(eJTrans.PotongNota1, txtFaktur.Text)
