@@ -394,8 +394,9 @@ Partial Public Class frmPotongNota2Pelanggan
                 cmdCetak.Enabled = False
             End If
         ElseIf e.KeyCode = Keys.F3 Then
-            ' Search is offered only when the grid holds more than one row.
-            If GridView1.RowCount > 1 Then
+            ' Search is offered only when the grid holds more than one row; an open panel can
+            ' always be closed.
+            If GridView1.RowCount > 1 Or panelSearch.Visible Then
                 If panelSearch.Visible = False Then
                     panelSearch.Visible = True
                     txtSearch.Focus()

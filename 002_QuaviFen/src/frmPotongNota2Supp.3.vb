@@ -275,9 +275,9 @@ Partial Public Class frmPotongNota2Supp
                 cmdCetak.Enabled = False
             End If
         ElseIf e.KeyCode = Keys.F3 Then
-            ' Search is offered only when the grid has more than one row. Hiding it clears the
-            ' search text and reloads the full grid.
-            If GridView1.RowCount > 1 Then
+            ' Search is offered only when the grid has more than one row, and an open panel can
+            ' always be hidden. Hiding it clears the search text and reloads the full grid.
+            If GridView1.RowCount > 1 Or panelSearch.Visible Then
                 If panelSearch.Visible = False Then
                     panelSearch.Visible = True
                     txtSearch.Focus()
