@@ -69,12 +69,12 @@ Public Class frmPotongNota2PelangganInput
     Private Sub txtSNLama_EditValueChanged(sender As Object, e As EventArgs) Handles txtSNLama.EditValueChanged
         ' When the typed SN fails this check, every detail field is cleared, so details from an
         ' earlier SN never stay on screen.
-        If bValidFieldValue("TRETURBELI2C", "SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "' AND IFNULL(IMEI_TERIMA,'')=''") = True Then
+        If bValidFieldValue("TRETURJUAL2C", "SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "' AND IFNULL(IMEI_GANTI,'')=''") = True Then
             sSQL = "SELECT C.SN,B.NAMA,A.NO_FAKTUR AS BUKTI,B.GD,B.HARGA,C.KERUSAKAN,B.KLP,B.KODE FROM TRETURJUAL2A A" + vbCrLf
             sSQL = sSQL + "INNER JOIN TRETURJUAL2B B ON A.NO_FAKTUR=B.NO_FAKTUR" + vbCrLf
-            sSQL = sSQL + "INNER JOIN TRETURJUAL2C C ON B.RECNUM=C.RECNUM_BARANG WHERE A.PELANGGAN='" & MySqlHelper.EscapeString(frmPotongNota2Pelanggan.txtPelanggan.Text) & "' AND IFNULL(C.IMEI_GANTI,'')=''" + vbCrLf
+            sSQL = sSQL + "INNER JOIN TRETURJUAL2C C ON B.RECNUM=C.RECNUM_BARANG WHERE A.PELANGGAN='" & MySqlHelper.EscapeString(frmPotongNota2Pelanggan.txtPelanggan.Text) & "' AND C.SN=@p0 AND IFNULL(C.IMEI_GANTI,'')=''" + vbCrLf
             Dim oDatasetAwal2 As New DataSet
-            oDatasetAwal2 = GetDataSet("TRETURBELI2C", sSQL)
+            oDatasetAwal2 = GetDataSetParam("TRETURBELI2C", sSQL, txtSNLama.Text)
             If oDatasetAwal2.Tables("TRETURBELI2C").Rows.Count > 0 Then
                 txtNoFaktur.Text = oDatasetAwal2.Tables("TRETURBELI2C").Rows(0).Item("BUKTI").ToString
                 txtKlpRetur.Text = oDatasetAwal2.Tables("TRETURBELI2C").Rows(0).Item("KLP").ToString
