@@ -235,6 +235,7 @@ Public Class frmPotongNota2PelangganInput
             End If
         Catch ex As Exception
             BatalkanTransaksi(myTrans, CON)
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
         End Try
     End Sub
 

@@ -183,7 +183,7 @@ Public Class frmPotongNota2SuppInput
             Dim bCommit = True
             ' REF_RETUR and TGL_RETUR come from the return header matched by txtNoRetur. CDate
             ' throws if that header has no date, and the save then ends in the Catch with nothing
-            ' written and no message.
+            ' written and the error shown.
             CELLULAR.sSQL = "INSERT INTO TPOTONGNOTA1B(NO_FAKTUR,SN,KLP,KODE,INPOS,NAMA,KERUSAKAN,NO_RETUR,REF_RETUR,TGL_RETUR,NILAI_RETUR,GD) VALUES (" & vbCrLf
             CELLULAR.sSQL += "'" & MySqlHelper.EscapeString(txtFaktur.Text) & "','" & _
                 MySqlHelper.EscapeString(txtSNLama.Text) & "','" & _
@@ -229,6 +229,7 @@ Public Class frmPotongNota2SuppInput
             frmPotongNota2Supp.RefreshGrid(frmPotongNota2Supp.txtFaktur.Text, "")
         Catch ex As Exception
             BatalkanTransaksi(MyTrans, CON)
+            MsgBox(ex.Message, vbExclamation + vbOKOnly)
         End Try
     End Sub
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
