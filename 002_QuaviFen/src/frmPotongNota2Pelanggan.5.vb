@@ -29,9 +29,9 @@ Partial Public Class frmPotongNota2Pelanggan
         aField(2) = "AL2" : aValue(2) = AttributToko.sAlamat2
         aField(3) = "Telp" : aValue(3) = AttributToko.sTelp
         aField(4) = "Fax" : aValue(4) = AttributToko.sFax
-        ' Both the stored USER_NAME and sUserName need at least three characters, or Substring(0,
-        ' 3) throws. For example "admin" and "budi" give "ADM/BUD".
-        aField(5) = "sUser" : aValue(5) = GetFieldValue("TPOTONGNOTA2A", "NO_NOTA='" & Replace(Replace(txtFaktur.Text, "\", "\\"), "'", "''") & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        ' The first three characters of the stored USER_NAME and of sUserName, or fewer when a
+        ' name is shorter. For example "admin" and "budi" give "ADM/BUD".
+        aField(5) = "sUser" : aValue(5) = Microsoft.VisualBasic.Left(GetFieldValue("TPOTONGNOTA2A", "NO_NOTA='" & Replace(Replace(txtFaktur.Text, "\", "\\"), "'", "''") & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         ' The day is not zero-padded. Day 7 of month 3 gives "<kota> , 7 <GetNamaBulan(3)>
         ' <year>".
         aField(6) = "sKota" : aValue(6) = AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
@@ -78,7 +78,7 @@ Partial Public Class frmPotongNota2Pelanggan
         aField(2) = "AL2" : aValue(2) = AttributToko.sAlamat2
         aField(3) = "Telp" : aValue(3) = AttributToko.sTelp
         aField(4) = "Fax" : aValue(4) = AttributToko.sFax
-        aField(5) = "sUser" : aValue(5) = GetFieldValue("TPOTONGNOTA2A", "NO_NOTA='" & Replace(Replace(txtFaktur.Text, "\", "\\"), "'", "''") & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        aField(5) = "sUser" : aValue(5) = Microsoft.VisualBasic.Left(GetFieldValue("TPOTONGNOTA2A", "NO_NOTA='" & Replace(Replace(txtFaktur.Text, "\", "\\"), "'", "''") & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         aField(6) = "sKota" : aValue(6) = AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
 
         ShowReportRibbon(System.Windows.Forms.Application.StartupPath & "\Report\FRefundPenjualan.repx", "[NO_NOTA] = '" & sFaktur & "'", _
@@ -111,7 +111,7 @@ Partial Public Class frmPotongNota2Pelanggan
         aField(4) = "Telp" : aValue(4) = AttributToko.sTelp
         aField(5) = "Fax" : aValue(5) = AttributToko.sFax
         ' This print finds the creator by NO_FAKTUR, while the refund prints use NO_NOTA.
-        aField(6) = "sUser" : aValue(6) = GetFieldValue("TPOTONGNOTA2A", "NO_FAKTUR='" & Replace(Replace(txtFaktur.Text, "\", "\\"), "'", "''") & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        aField(6) = "sUser" : aValue(6) = Microsoft.VisualBasic.Left(GetFieldValue("TPOTONGNOTA2A", "NO_FAKTUR='" & Replace(Replace(txtFaktur.Text, "\", "\\"), "'", "''") & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         aField(7) = "sKota" : aValue(7) = AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
         ShowReportRibbon(System.Windows.Forms.Application.StartupPath & "\Report\FPotongNota2.repx", "[NO_FAKTUR] = '" & sFaktur & "'", _
                          aField, aValue, "Print Faktur Potong Nota Service Pelanggan", True, True, _
