@@ -106,7 +106,7 @@ Partial Public Class frmPotongNota2Pelanggan
 
         Dim dsCek As New DataSet
         Dim MSG As String = ""
-        dsCek = GetDataSet("TNOTAKREDITB", "SELECT * FROM TNOTAKREDITB WHERE NO_FAKTUR='" & SqlEsc(txtFaktur.Text) & "'")
+        dsCek = GetDataSetParam("TNOTAKREDITB", "SELECT A.VOUCHER,A.TGL FROM TPENERIMAANA A INNER JOIN TPENERIMAANB B ON A.VOUCHER=B.VOUCHER WHERE B.FAKTUR_POT_NOTA=@p0 GROUP BY A.VOUCHER,A.TGL", txtFaktur.Text)
         If dsCek.Tables("TNOTAKREDITB").Rows.Count > 0 Then
             For x As Integer = 0 To dsCek.Tables("TNOTAKREDITB").Rows.Count - 1
                 MSG = MSG & "VOUCHER : " & dsCek.Tables("TNOTAKREDITB").Rows(x)("VOUCHER").ToString() & " ,TGL : " & Format(CDate(dsCek.Tables("TNOTAKREDITB").Rows(x)("TGL").ToString()), "dd/MM/yyyy").ToString() & " " & vbCrLf
@@ -115,6 +115,7 @@ Partial Public Class frmPotongNota2Pelanggan
             Exit Sub
         End If
 
+        If bFakturLocked(eJTrans.PotongNota2, txtFaktur.Text) = True Then Exit Sub
         If MsgBox("No Nota '" & txtFaktur.Text & "' akan di hapus?", vbQuestion + vbYesNo, "Perhatian") = vbYes Then
 
             ' The header can only be deleted once no detail lines remain. Lines are removed one at
