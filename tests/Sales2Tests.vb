@@ -412,4 +412,26 @@ Public Class Sales2Tests
             bAdaToko = bToko
         End Try
     End Sub
+
+    <Test>
+    Public Sub NoteOffsetTakesTheTypedSerialAmongTheCustomersReturns()
+        ServiceTests.RunSQL(
+            "INSERT INTO TRETURJUAL2A(NO_FAKTUR,TGL,PELANGGAN,SALESMAN,CABANG) VALUES('TR2-2',NOW() - INTERVAL 1 DAY,'TC01','TS1','00'),('TR2-3',NOW() - INTERVAL 1 DAY,'TC01','TS1','00')",
+            "INSERT INTO TRETURJUAL2B(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA) VALUES('TR2-2','TLS','T0001',1,'Phone T','TG1',1,'UNIT',1800000),('TR2-3','TLS','T0001',1,'Phone T','TG1',1,'UNIT',1800000)",
+            "INSERT INTO TRETURJUAL2C(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,KERUSAKAN,KIRIM_SUPPLIER) SELECT NO_FAKTUR,RECNUM,KLP,KODE,CONCAT('T-RET-0',RIGHT(NO_FAKTUR,1)),CONCAT('Rusak ',NO_FAKTUR),'N' FROM TRETURJUAL2B WHERE NO_FAKTUR IN ('TR2-2','TR2-3')")
+        Dim f = Menu(Of frmPotongNota2Pelanggan)("BarButtonItem156")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtPelanggan, "TC01")
+        App.TypeInto(f.txtSalesman, "TS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        Dim sIsi As String = ""
+        d.OnDialog(Of frmPotongNota2PelangganInput)(Sub(p)
+                                                        App.TypeInto(p.txtSNLama, "T-RET-03")
+                                                        sIsi = p.txtNoFaktur.Text & "/" & p.memoKerusakan.Text
+                                                        App.Click(p.SimpleButton2)
+                                                    End Sub)
+        ServiceTests.ClickCellButton(f.grdGrid, BarisBaru, "SN")
+        App.Click(f.cmdSimpan)
+        Assert.That(sIsi, [Is].EqualTo("TR2-3/Rusak TR2-3"), String.Join(" | ", d.Messages))
+    End Sub
 End Class
