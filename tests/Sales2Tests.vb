@@ -434,4 +434,17 @@ Public Class Sales2Tests
         App.Click(f.cmdSimpan)
         Assert.That(sIsi, [Is].EqualTo("TR2-3/Rusak TR2-3"), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub NoteOffsetPrintsANoteOfAUserWithAShortName()
+        ServiceTests.RunSQL(
+            "INSERT INTO TPOTONGNOTA2A(NO_FAKTUR,TGL,PELANGGAN,CABANG,USER_NAME,TGL_INPUT) VALUES('PN2-AB',NOW(),'TC01','00','AB',NOW())",
+            "INSERT INTO TPOTONGNOTA2B(NO_FAKTUR,SN,NAMA,NO_RETUR,NILAI_RETUR) VALUES('PN2-AB','T-RET-09','Phone T','TR2-9',400000)")
+        Dim f = Menu(Of frmPotongNota2Pelanggan)("BarButtonItem156")
+        d.OnDialog(Of frmPrompt)(Sub(x) PilihPrompt(x, "BUKTI", "PN2-AB"))
+        App.Click(f.cmdTabel)
+        App.Click(f.cmdCetak)
+        App.Click(f.SimpleButton2)
+        Assert.That(Cetakan("FPotongNota2"), [Does].Contain("PN2-AB").And.Contain("AB/ADM"), String.Join(" | ", d.Messages))
+    End Sub
 End Class
