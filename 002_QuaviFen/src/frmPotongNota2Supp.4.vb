@@ -189,7 +189,7 @@ Partial Public Class frmPotongNota2Supp
                         Case "QTY"
                             ' An empty QTY, or one below 1, is forced to 1 before HitTotalGrid
                             ' runs, so the total always uses a quantity of at least 1.
-                            If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) Or View.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
+                            If IsDBNull(View.GetRowCellValue(e.RowHandle, "QTY")) OrElse View.GetRowCellValue(e.RowHandle, "QTY").ToString < 1 Then
                                 View.SetRowCellValue(e.RowHandle, "QTY", 1)
                             End If
                     End Select
