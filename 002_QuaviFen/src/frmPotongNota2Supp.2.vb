@@ -102,6 +102,8 @@ Partial Public Class frmPotongNota2Supp
                 Call GetAttributToko(ds.Tables("TPOTONGNOTA1A").Rows(0)("CABANG").ToString)
             Else
                 ClearForm()
+                cmdUbah.Enabled = False
+                cmdHapus.Enabled = False
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
