@@ -311,6 +311,7 @@ Partial Public Class frmPotongNota2Supp
             End With
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
 
         End Try
     End Sub
