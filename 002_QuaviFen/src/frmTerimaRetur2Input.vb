@@ -486,6 +486,7 @@ Public Class frmTerimaRetur2Input
             frmTerimaRetur2.RefreshGrid(frmTerimaRetur2.txtFaktur.Text, "")
         Catch ex As Exception
             BatalkanTransaksi(trans, CON)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     ''' <summary>

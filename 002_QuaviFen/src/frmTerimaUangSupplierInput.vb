@@ -248,6 +248,7 @@ Public Class frmTerimaUangSupplierInput
             frmTerimaUangSupplier.RefreshGrid(frmTerimaUangSupplier.txtFaktur.Text, "")
         Catch ex As Exception
             BatalkanTransaksi(MyTrans, CON)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
