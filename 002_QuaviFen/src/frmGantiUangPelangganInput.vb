@@ -88,7 +88,7 @@ Public Class frmGantiUangPelangganInput
     ''' fails, all detail fields are cleared, even ones the picker just filled.
     ''' </summary>
     Private Sub txtSNLama_EditValueChanged(sender As Object, e As EventArgs) Handles txtSNLama.EditValueChanged
-        If CELLULAR.bValidFieldValue("TRETURBELI2C", "SN='" + SqlText(txtSNLama.Text) + "' AND IFNULL(IMEI_TERIMA,'')=''") Then
+        If CELLULAR.bValidFieldValue("TRETURJUAL2C", "SN='" + SqlText(txtSNLama.Text) + "' AND IFNULL(IMEI_GANTI,'')=''") Then
             sSQL = "SELECT C.SN,B.NAMA,A.NO_FAKTUR AS BUKTI,B.GD,B.HARGA,C.KERUSAKAN,B.KLP,B.KODE FROM TRETURJUAL2A A" & vbCrLf
             sSQL += "INNER JOIN TRETURJUAL2B B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
             sSQL += "INNER JOIN TRETURJUAL2C C ON B.RECNUM=C.RECNUM_BARANG WHERE A.PELANGGAN='" & SqlText(frmGantiUangPelanggan.txtPelanggan.Text) & "' AND IFNULL(C.IMEI_GANTI,'')='' AND C.SN=@p0" & vbCrLf
