@@ -460,8 +460,7 @@ Partial Public Class frmRefundPembelian
             Dim iMax As Integer = rsCek.Tables("TREFUNDBELIB").Rows.Count - 1
             For i As Integer = 0 To iMax
                 ' QTY becomes the count of SN rows in TREFUNDBELIC for this line, so a tracked
-                ' line with no serial rows gets QTY 0. The zero-quantity check above ran before
-                ' this recount and saw the old quantities.
+                ' line with no serial rows gets QTY 0, which the check after the recount refuses.
                 Dim QTY As Double = CDbl(GetFieldValue("TREFUNDBELIC", "RECNUM_BARANG='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(rsCek.Tables("TREFUNDBELIB").Rows(i)("RECNUM").ToString) & "'", "COUNT(SN)", ""))
                 ExecuteSQL("UPDATE TREFUNDBELIB SET QTY=" & QTY & " WHERE RECNUM='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(rsCek.Tables("TREFUNDBELIB").Rows(i)("RECNUM").ToString) & "'")
                 frmProgress.PB.PerformStep()
@@ -469,6 +468,7 @@ Partial Public Class frmRefundPembelian
             Next
             RefreshGrid(txtNota.Text, "")
             frmProgress.Close()
+            If CekQtyNol() = False Then Exit Sub
         End If
         '*************************************
         ExecuteSQL("UPDATE TREFUNDBELIB SET TOTAL=(HARGA_LAMA-HARGA)*QTY WHERE NO_NOTA='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txtNota.Text) & "'")
