@@ -35,8 +35,8 @@ Partial Public Class frmTerimaRetur
 
     ''' <summary>
     ''' When MSYSTEM.HPP_BIAYA is "0", the invoice's discount, shipping, tax and other costs are
-    ''' spread evenly over every returned unit and subtracted from TOTAL. Any other setting leaves
-    ''' HPP equal to TOTAL.
+    ''' spread evenly over every returned unit; the discount is subtracted from TOTAL and the others
+    ''' are added. Any other setting leaves HPP equal to TOTAL.
     ''' </summary>
     Private Sub HitungHPP()
         Try
@@ -67,7 +67,7 @@ Partial Public Class frmTerimaRetur
                 ExecuteParamSQL(sSQL, New MySqlParameter("@HDISC", dDisc), New MySqlParameter("@HONGKOS", dOngkos), New MySqlParameter("@HPPN", dPpn), New MySqlParameter("@HLAIN2", dLain2), New MySqlParameter("@NO_FAKTUR", txtFaktur.Text))
 
                 ' Seting HPP Netto
-                sSQL = "UPDATE TTERIMARETURB SET HPP=TOTAL - (HDISC + HONGKOS + HPPN + HLAIN2) WHERE NO_FAKTUR=@NO_FAKTUR"
+                sSQL = "UPDATE TTERIMARETURB SET HPP=TOTAL - HDISC + HONGKOS + HPPN + HLAIN2 WHERE NO_FAKTUR=@NO_FAKTUR"
                 ExecuteParamSQL(sSQL, New MySqlParameter("@NO_FAKTUR", txtFaktur.Text))
             Else
                 ' Seting HPP Netto
