@@ -248,8 +248,8 @@ Partial Public Class frmReturPembelian
                 ' Each line takes its share by its own quantity. A line of 4 units gets HPPN 2000
                 ' and HLAIN2 1200. This update must run before the HPP update, which reads these
                 ' two columns.
-                sSQL = "UPDATE TRETURBELIB SET HPPN=QTY * " & HPPPPN & _
-                    ",HLAIN2=QTY * " & HPPLAIN2 & _
+                sSQL = "UPDATE TRETURBELIB SET HPPN=QTY * " & HPPPPN.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                    ",HLAIN2=QTY * " & HPPLAIN2.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                     " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'"
                 ExecuteSQL(sSQL)
 

@@ -236,7 +236,7 @@ Partial Public Class frmReturPembelian2
 
                 ' Each line gets its share by its own QTY. A line with QTY 4 gets HPPN 44 and
                 ' HLAIN2 20.
-                sSQL = "UPDATE TRETURBELI2B SET HPPN=QTY * " & HPPN & ",HLAIN2=QTY * " & HLAIN2 & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'"
+                sSQL = "UPDATE TRETURBELI2B SET HPPN=QTY * " & HPPN.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HLAIN2=QTY * " & HLAIN2.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'"
                 ExecuteSQL(sSQL)
                 ' Must run after the previous update, because HPP reads the HPPN and HLAIN2 just
                 ' written. With the numbers above, a line with TOTAL 400 gets HPP 336.

@@ -250,7 +250,7 @@ Partial Public Class frmReturPenjualan2
                 ' Split the tax and other charges evenly per unit across every line of the
                 ' invoice. Example: PPN 10000 and LAIN2 2000 over a total QTY of 4 give 2500 and
                 ' 500 per unit, so a line with QTY 3 gets HPPN 7500 and HLAIN2 1500.
-                sSQL = "UPDATE TRETURJUAL2B SET HPPN=QTY * " & dblPPN & ",HLAIN2=QTY * " & dblLain2 & " WHERE NO_FAKTUR='" & EscapeSqlValue(txtFaktur.Text) & "'"
+                sSQL = "UPDATE TRETURJUAL2B SET HPPN=QTY * " & dblPPN.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HLAIN2=QTY * " & dblLain2.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & EscapeSqlValue(txtFaktur.Text) & "'"
                 ExecuteSQL(sSQL)
                 ' This must run after the statement above, because it reads the HPPN and HLAIN2
                 ' values that statement just wrote. Example: TOTAL 30000 minus (7500 + 1500) gives
