@@ -24,12 +24,11 @@ Partial Public Class frmGantiRetur2
         Dim sLabel() As String = {"lblJudul", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         ' Values pair with sLabel by position, so both arrays must keep the same order and length.
         ' The user part takes the first three characters of the invoice's USER_NAME and of
-        ' sUserName, upper-cased. Each must be at least three characters long, or Substring
-        ' throws.
+        ' sUserName, upper-cased; a shorter name is used whole.
         Dim sValue() As String = {CELLULAR.GetFieldValue("MSYSTEM", "", "JF6", "").ToString, _
                                  AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
-                                 CELLULAR.GetFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & txtFaktur.Text.Replace("\", "\\").Replace("'", "''") & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & _
-                                 sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & _
+                                 Microsoft.VisualBasic.Left(CELLULAR.GetFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & txtFaktur.Text.Replace("\", "\\").Replace("'", "''") & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & _
+                                 Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & _
                                  CELLULAR.GetNamaBulan(dtTgl.DateTime.Month) & " " & _
                                  CStr(dtTgl.DateTime.Year)}
 
@@ -94,21 +93,20 @@ Partial Public Class frmGantiRetur2
         End If
 
         Dim sLabel() As String = {"SALESMAN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sKasir", "sUser"}
-        ' Pairs with sLabel by position. The last entry needs at least three characters in both
-        ' the stored USER_NAME and sUserName, or Substring throws. This handler has no Try, so the
-        ' exception leaves the handler before the report opens.
+        ' Pairs with sLabel by position. The last entry takes up to three characters of the stored
+        ' USER_NAME and of sUserName.
         Dim sValue() As String = {sNamaSales, _
                                  AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
                                 ": " & sUserName, _
-                                 CELLULAR.GetFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & txtFaktur.Text.Replace("\", "\\").Replace("'", "''") & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & _
-                                 sUserName.Substring(0, 3).ToUpper}
+                                 Microsoft.VisualBasic.Left(CELLULAR.GetFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & txtFaktur.Text.Replace("\", "\\").Replace("'", "''") & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & _
+                                 Microsoft.VisualBasic.Left(sUserName, 3).ToUpper}
 
         If txtPelanggan.Text.ToUpper = CELLULAR.GetFieldValue("MSYSTEM", "", "KODE_UMUM", "").ToString.ToUpper Then
             sValue = New String() {sNamaSales, _
                                 AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, _
                                ": " & sUserName, _
-                                CELLULAR.GetFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & txtFaktur.Text.Replace("\", "\\").Replace("'", "''") & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & _
-                                sUserName.Substring(0, 3).ToUpper}
+                                Microsoft.VisualBasic.Left(CELLULAR.GetFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & txtFaktur.Text.Replace("\", "\\").Replace("'", "''") & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & _
+                                Microsoft.VisualBasic.Left(sUserName, 3).ToUpper}
         End If
 
 

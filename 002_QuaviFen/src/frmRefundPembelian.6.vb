@@ -111,7 +111,7 @@ Partial Public Class frmRefundPembelian
         cmdCetak.Focus()
         Dim values1 As String() = {"sSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim values2 As String() = {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
-                                   GetFieldValue("TREFUNDBELIA", "NO_NOTA='" & EscapeSqlText(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper,
+                                   Microsoft.VisualBasic.Left(GetFieldValue("TREFUNDBELIA", "NO_NOTA='" & EscapeSqlText(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
                               AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         ExecuteSQL("call sp_createSNREFUNDBELI('" & EscapeSqlText(txtNota.Text) & "','N')")
         ShowReportRibbon(Application.StartupPath & "\Report\FRefundPembelian" & IIf(bHideHPP, "", "TH") & ".repx", "[NO_NOTA] = '" & sNota & "'",
@@ -128,7 +128,7 @@ Partial Public Class frmRefundPembelian
         Dim sSN As String = ""
         Dim values1 As String() = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim values2 As String() = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
-                                   GetFieldValue("TREFUNDBELIA", "NO_NOTA='" & EscapeSqlText(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper,
+                                   Microsoft.VisualBasic.Left(GetFieldValue("TREFUNDBELIA", "NO_NOTA='" & EscapeSqlText(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
                               AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         Dim subReportsValues1 As String() = {}
         Dim subReportsValues2 As String() = {}
@@ -147,7 +147,7 @@ Partial Public Class frmRefundPembelian
         cmdCetak.Focus()
         Dim values1 As String() = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim values2 As String() = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax,
-                                   GetFieldValue("TREFUNDBELIA", "NO_NOTA='" & EscapeSqlText(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper,
+                                   Microsoft.VisualBasic.Left(GetFieldValue("TREFUNDBELIA", "NO_NOTA='" & EscapeSqlText(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
                               AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         ShowReportRibbon(Application.StartupPath & "\Report\FRefundPembelian" & IIf(bHideHPP, "", "TH") & ".repx", "[NO_NOTA] = '" & sNota & "'",
                          values1, values2, "Print Faktur Refund Pembelian", bPrint, False, "", "", Nothing, Nothing, eJTrans.RefundPembelian, txtNota.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)

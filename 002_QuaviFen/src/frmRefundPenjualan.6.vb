@@ -185,9 +185,9 @@ Partial Public Class frmRefundPenjualan
         sValues(3) = AttributToko.sAlamat2
         sValues(4) = AttributToko.sTelp
         sValues(5) = AttributToko.sFax
-        ' Both user names must have at least three characters, or Substring throws. For example,
+        ' A user name shorter than three characters is used whole. For example,
         ' stored "admin" and current "kasir" give "ADM/KAS".
-        sValues(6) = GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & SqlSafe(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        sValues(6) = Microsoft.VisualBasic.Left(GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & SqlSafe(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         ' Format is city, day, month name from GetNamaBulan, then year.
         sValues(7) = AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & Year(dtTgl.DateTime)
 
@@ -227,7 +227,7 @@ Partial Public Class frmRefundPenjualan
         sValues(2) = AttributToko.sAlamat2
         sValues(3) = AttributToko.sTelp
         sValues(4) = AttributToko.sFax
-        sValues(5) = GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & SqlSafe(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        sValues(5) = Microsoft.VisualBasic.Left(GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & SqlSafe(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         sValues(6) = AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & Year(dtTgl.DateTime)
 
         ' Zero-length arrays: the sub-report FRefundPenjualanList gets no parameters, only the
@@ -265,7 +265,7 @@ Partial Public Class frmRefundPenjualan
         sValues(2) = AttributToko.sAlamat2
         sValues(3) = AttributToko.sTelp
         sValues(4) = AttributToko.sFax
-        sValues(5) = GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & SqlSafe(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        sValues(5) = Microsoft.VisualBasic.Left(GetFieldValue("TREFUNDJUALA", "NO_NOTA='" & SqlSafe(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         sValues(6) = AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & Year(dtTgl.DateTime)
 
         ShowReportRibbon(Application.StartupPath & "\Report\FRefundPenjualan.repx", "[NO_NOTA] = '" & sNota & "'", sTitle, sValues, "Print Faktur Refund Penjualan", bPrint, False, "", "", Nothing, Nothing, eJTrans.RefundPenjualan, txtNota.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)

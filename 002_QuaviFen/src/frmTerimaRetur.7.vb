@@ -36,7 +36,7 @@ Partial Public Class frmTerimaRetur
         ' sUserName, upper-cased and joined by "/". sKota is the city, " , ", the day, the month
         ' name from GetNamaBulan, and the year.
         Dim sValue() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
-                                    AttributToko.sFax, GetFieldValue("TTERIMARETURA", "NO_FAKTUR='" + EscapeSql(txtFaktur.Text) + "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper + "/" + sUserName.Substring(0, 3).ToUpper,
+                                    AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TTERIMARETURA", "NO_FAKTUR='" + EscapeSql(txtFaktur.Text) + "'", "USER_NAME", "").ToString, 3).ToUpper + "/" + Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
                                     AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         Dim asTotal() As String = {}
         Dim asA() As String = {}
@@ -64,7 +64,7 @@ Partial Public Class frmTerimaRetur
 
         Dim sKolom() As String = {"NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim sValue() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
-                                    AttributToko.sFax, GetFieldValue("TTERIMARETURA", "NO_FAKTUR='" + EscapeSql(txtFaktur.Text) + "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper + "/" + sUserName.Substring(0, 3).ToUpper,
+                                    AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TTERIMARETURA", "NO_FAKTUR='" + EscapeSql(txtFaktur.Text) + "'", "USER_NAME", "").ToString, 3).ToUpper + "/" + Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
                                     AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         ShowReportRibbon(CStr(Application.StartupPath + "\Report\FTerimaRetur" & IIf(bHideHPP, "", "TH") & ".repx"), "[NO_FAKTUR] = '" & sDocNo + "'", sKolom, sValue,
                                  "Print Faktur Pembelian", bPrint, sender Is SimpleButton5, "", "", Nothing, Nothing, eJTrans.TerimaRetur, txtFaktur.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)

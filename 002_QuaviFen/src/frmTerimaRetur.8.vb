@@ -99,7 +99,7 @@ Partial Public Class frmTerimaRetur
         ' Names and values are matched by index, so both arrays must keep the same 8 entries in
         ' the same order.
         Dim sNamaField As String() = New String(7) {"sSN", "NamaPerusahaan", "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
-        Dim sValueField As String() = New String(7) {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, sUserFaktur.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
+        Dim sValueField As String() = New String(7) {"", AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp, AttributToko.sFax, Microsoft.VisualBasic.Left(sUserFaktur, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         ' Runs before ShowReportRibbon so whatever the procedure writes exists before the report
         ' opens.
         ExecuteParamSQL("call sp_createSNTERIMA(@NO_FAKTUR,'N')", New MySqlParameter("@NO_FAKTUR", txtFaktur.Text))

@@ -307,9 +307,9 @@ Partial Public Class frmTerimaUangSupplier
         Dim nameArray() As String = New String() {"lblJudul", "NamaPerusahaan", _
                            "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         ' sUser is the first three letters of the creator and of the current user, e.g.
-        ' "ADMINISTRATOR" and "KASIR" give "ADM/KAS". Both names need at least three characters.
+        ' "ADMINISTRATOR" and "KASIR" give "ADM/KAS". A shorter name is used whole.
         Dim valuearray() As String = New String() {GetFieldValue("MSYSTEM", "", "JF4").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
-                               AttributToko.sFax, GetFieldValue("TTERIMAUANGA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, _
+                               AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TTERIMAUANGA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, _
                                AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
 
         ' Index 0 of cboTipeKertas prints on half continuous form and any other index on full.
@@ -333,7 +333,7 @@ Partial Public Class frmTerimaUangSupplier
                            "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim valuearray() As String = New String() {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
                            AttributToko.sFax,
-                           GetFieldValue("TTERIMAUANGA", "NO_NOTA='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, _
+                           Microsoft.VisualBasic.Left(GetFieldValue("TTERIMAUANGA", "NO_NOTA='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, _
                            AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         Dim NameArray1() As String = {}
         Dim valueArray1() As String = {}
@@ -359,7 +359,7 @@ Partial Public Class frmTerimaUangSupplier
                            "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim valuearray() As String = New String() {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
                            AttributToko.sFax,
-                           GetFieldValue("TTERIMAUANGA", "NO_NOTA='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, _
+                           Microsoft.VisualBasic.Left(GetFieldValue("TTERIMAUANGA", "NO_NOTA='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, _
                            AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
 
         ShowReportRibbon(Application.StartupPath & "\Report\FRefundPembelian" & IIf(bHideHPP, "", "TH") & ".repx", "[NO_NOTA] = '" & sFaktur & "'", nameArray, valuearray, "Print Faktur Refund Pembelian", bPrint, False, , , , , eJTrans.RefundPembelian, txtFaktur.Text, , , IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm))
@@ -376,7 +376,7 @@ Partial Public Class frmTerimaUangSupplier
         Dim nameArray() As String = New String() {"lblJudul", "NamaPerusahaan",
                            "AL1", "AL2", "Telp", "Fax", "sUser", "sKota"}
         Dim valuearray() As String = New String() {GetFieldValue("MSYSTEM", "", "JF4").ToString, AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
-                               AttributToko.sFax, GetFieldValue("TTERIMAUANGA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper, _
+                               AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TTERIMAUANGA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "USER_NAME").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper, _
                                AttributToko.sKota & " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
         ' This passes True where SimpleButton1 passes False. Otherwise it prints the same receipt.
         ShowReportRibbon(Application.StartupPath & "\Report\FTerimaUang.repx", "[NO_FAKTUR] = '" & sFaktur & "'", nameArray, valuearray, "Print Faktur Terima Uang Service", True, True, , , , , eJTrans.TerimaUang, txtFaktur.Text, , , IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm))

@@ -36,9 +36,8 @@ Partial Public Class frmTransferAntarGudang
         sIsi(4) = AttributToko.sTelp
         sIsi(5) = AttributToko.sFax
         ' Joins the first three letters of the user who saved the note and of the current user,
-        ' upper-cased: "admin" and "kasir" give "ADM/KAS". Both names need at least three
-        ' characters, or Substring throws.
-        sIsi(6) = GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        ' upper-cased: "admin" and "kasir" give "ADM/KAS". A shorter name is used whole.
+        sIsi(6) = Microsoft.VisualBasic.Left(GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         sIsi(7) = AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
         Dim sFile As String = ""
         ' With HARGA_TRF_GUDANG = 1 the layout is FTransferGudang.repx when bHideHPP is set and
@@ -60,7 +59,7 @@ Partial Public Class frmTransferAntarGudang
             sIsi(3) = GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtDrGD.Text) & "'", "AL2", "").ToString
             sIsi(4) = GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtDrGD.Text) & "'", "TELP", "").ToString
             sIsi(5) = ""
-            sIsi(6) = GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+            sIsi(6) = Microsoft.VisualBasic.Left(GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
             sIsi(7) = AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
         End If
         ' Runs for this note before the report is shown. SimpleButton3 prints without this call.
@@ -98,7 +97,7 @@ Partial Public Class frmTransferAntarGudang
         sIsi(2) = AttributToko.sAlamat2
         sIsi(3) = AttributToko.sTelp
         sIsi(4) = AttributToko.sFax
-        sIsi(5) = GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        sIsi(5) = Microsoft.VisualBasic.Left(GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         sIsi(6) = AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
         Dim sFormula2() As String = {}
         Dim sIsi2() As String = {}
@@ -117,7 +116,7 @@ Partial Public Class frmTransferAntarGudang
             sIsi(2) = GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtDrGD.Text) & "'", "AL2", "").ToString
             sIsi(3) = GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtDrGD.Text) & "'", "TELP", "").ToString
             sIsi(4) = ""
-            sIsi(5) = GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+            sIsi(5) = Microsoft.VisualBasic.Left(GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
             sIsi(6) = AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
         End If
         ExecuteSQL("call sp_createSNTRANSFERGUDANG('" & SqlStr(txtNota.Text) & "','N')")
@@ -148,7 +147,7 @@ Partial Public Class frmTransferAntarGudang
         sIsi(2) = AttributToko.sAlamat2
         sIsi(3) = AttributToko.sTelp
         sIsi(4) = AttributToko.sFax
-        sIsi(5) = GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+        sIsi(5) = Microsoft.VisualBasic.Left(GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
         sIsi(6) = AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
         Dim sFile As String = ""
         If GetFieldValue("MSYSTEM", "", "HARGA_TRF_GUDANG", "").ToString = "1" Then
@@ -164,7 +163,7 @@ Partial Public Class frmTransferAntarGudang
             sIsi(2) = GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtDrGD.Text) & "'", "AL2", "").ToString
             sIsi(3) = GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtDrGD.Text) & "'", "TELP", "").ToString
             sIsi(4) = ""
-            sIsi(5) = GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString.Substring(0, 3).ToUpper & "/" & sUserName.Substring(0, 3).ToUpper
+            sIsi(5) = Microsoft.VisualBasic.Left(GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & SqlStr(txtNota.Text) & "'", "USER_NAME", "").ToString, 3).ToUpper & "/" & Microsoft.VisualBasic.Left(sUserName, 3).ToUpper
             sIsi(6) = AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year
         End If
         ShowReportRibbon(Application.StartupPath & "\Report\" & sFile, "[NO_NOTA] = '" & sFaktur & "'", sFormula, sIsi, "Print Tanda Terima", bPrint, False, "", "", Nothing, Nothing, eJTrans.TransferGudang, txtNota.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
