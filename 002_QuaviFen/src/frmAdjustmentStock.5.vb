@@ -104,7 +104,7 @@ Partial Public Class frmAdjustmentStock
             RefreshGrid(txtFaktur.Text, "")
             frmProgress.Close()
         End If
-        ExecuteSQL("UPDATE TADJUSTMENTSTOCKB SET TOTAL=HARGA*QTY WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "'")
+        ExecuteSQL("UPDATE TADJUSTMENTSTOCKB SET NILAI_DISC=HARGA*QTY*IFNULL(DISC,0)/100,TOTAL=HARGA*QTY-HARGA*QTY*IFNULL(DISC,0)/100 WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "'")
         RefreshGrid(txtFaktur.Text, "")
 
         ' When no header row exists yet, the header is saved and the method returns while still in
