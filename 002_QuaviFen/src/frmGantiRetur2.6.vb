@@ -206,6 +206,7 @@ Partial Public Class frmGantiRetur2
     Private Sub frmEdit()
         Try
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -184,6 +184,7 @@ Partial Public Class frmPersediaanAwal
             End If
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -208,6 +208,7 @@ Partial Public Class frmRefundPembelian
             End If
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -324,8 +324,8 @@ Partial Public Class frmRefundPenjualan
             snKLP = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KLP").ToString
             snKode = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "KODE").ToString
             snGD = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "GD").ToString
-            ' HARGA and HARGA_LAMA must be numeric. A DBNull makes CDbl throw, and the empty Catch
-            ' then ends the call without opening the dialog.
+            ' HARGA and HARGA_LAMA must be numeric. A DBNull makes CDbl throw, and the Catch
+            ' then shows the error without opening the dialog.
             snHarga = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA"))
             snHargaLama = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA_LAMA"))
 
@@ -353,7 +353,7 @@ Partial Public Class frmRefundPenjualan
             End If
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub

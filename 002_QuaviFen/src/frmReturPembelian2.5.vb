@@ -158,6 +158,7 @@ Partial Public Class frmReturPembelian2
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -197,7 +197,7 @@ Partial Public Class frmReturPenjualan2
             sRecnum = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
             txtRecnum.Text = sRecnum
             ' HARGA is read without a conversion check. Any exception here or in the dialog is
-            ' swallowed by the Catch and ends the method silently.
+            ' shown by the Catch and ends the method.
             dHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
             snHarga = dHarga
             snNota = txtFaktur.Text
@@ -223,7 +223,7 @@ Partial Public Class frmReturPenjualan2
             End If
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -265,7 +265,7 @@ Partial Public Class frmReturPenjualan2
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

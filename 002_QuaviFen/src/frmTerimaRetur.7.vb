@@ -169,7 +169,7 @@ Partial Public Class frmTerimaRetur
     End Sub
     ''' <summary>
     ''' Opens serial entry for the focused line. It does nothing while bDariFormKey is set, while
-    ''' saving is disabled, or on the new-item row. Any exception ends the method silently.
+    ''' saving is disabled, or on the new-item row. Any exception ends the method with its message.
     ''' </summary>
     Private Sub frmSN()
         Try
@@ -215,7 +215,7 @@ Partial Public Class frmTerimaRetur
             GridView1.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub repEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repEdit.ButtonClick
@@ -252,7 +252,7 @@ Partial Public Class frmTerimaRetur
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -247,7 +247,7 @@ Partial Public Class frmTerimaRetur2
 
     ''' <summary>
     ''' This does nothing while a form key is being handled, when saving is disabled, or on the
-    ''' new-item row. Any error from the serial and spare-part dialog is discarded here.
+    ''' new-item row. Any error from the serial and spare-part dialog is shown here.
     ''' </summary>
     Private Sub frmSN()
         Try
@@ -274,6 +274,7 @@ Partial Public Class frmTerimaRetur2
                 GridView1.Focus()
             End With
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -61,6 +61,7 @@ Partial Public Class frmTerimaUangSupplier
 
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

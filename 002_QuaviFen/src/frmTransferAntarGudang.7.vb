@@ -330,7 +330,7 @@ Partial Public Class frmTransferAntarGudang
             End If
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub repEdit_ButtonClick(sender As System.Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repEdit.ButtonClick
@@ -369,7 +369,7 @@ Partial Public Class frmTransferAntarGudang
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

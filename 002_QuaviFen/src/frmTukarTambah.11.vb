@@ -200,7 +200,7 @@ Partial Public Class frmTukarTambah
 
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -236,7 +236,7 @@ Partial Public Class frmTukarTambah
             frmEditTransaksi.ShowDialog()
             GridView1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
