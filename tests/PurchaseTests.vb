@@ -657,4 +657,19 @@ Public Class PurchaseTests
         End Try
         Assert.That(Nilai("SELECT CONCAT(QTY,'/',NILAI_DISC,'/',TOTAL) FROM TBELIB WHERE NO_FAKTUR=@p0", p.txtFaktur.Text), [Is].EqualTo("2/250000.25/1750001.75"), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub FreightIsAddedToTheCostOfAPurchasedLine()
+        Dim p = BarisBeli(d, "PF1", "PFA", Sub(sn)
+                                           End Sub)
+        App.TypeInto(p.txtOngkos, "10000")
+        ' The next line's check shares the freight over the lines stored so far.
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PFA", pb.cmdOK))
+        Dim ed = DirectCast(Sel(p.GridView1, BarisBaru, "NAMA"), ButtonEdit)
+        ed.PerformClick(ed.Properties.Buttons(0))
+        Tunggu()
+        p.GridView1.UpdateCurrentRow()
+        Tunggu()
+        Assert.That(Nilai("SELECT HPP FROM TBELIB WHERE NO_FAKTUR=@p0 ORDER BY RECNUM LIMIT 1", p.txtFaktur.Text), [Is].EqualTo(60000), String.Join(" | ", d.Messages))
+    End Sub
 End Class
