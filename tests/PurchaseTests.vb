@@ -672,4 +672,19 @@ Public Class PurchaseTests
         Tunggu()
         Assert.That(Nilai("SELECT HPP FROM TBELIB WHERE NO_FAKTUR=@p0 ORDER BY RECNUM LIMIT 1", p.txtFaktur.Text), [Is].EqualTo(60000), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub ALineDiscountIsTakenOnceWhenTheTaxIsInThePrice()
+        Dim p = BarisBeli(d, "PF1", "PFA", Sub(sn)
+                                           End Sub)
+        ' The line's 2,000 discount as its edit leaves it.
+        ExecuteSQLParam("UPDATE TBELIB SET NILAI_DISC1=2000,NILAI_DISC=2000,TOTAL=48000 WHERE NO_FAKTUR=@p0", p.txtFaktur.Text)
+        ExecuteSQLParam("UPDATE MSYSTEM SET DEFAULT_PPN=2")
+        Try
+            App.Click(p.cmdSimpan)
+        Finally
+            ExecuteSQLParam("UPDATE MSYSTEM SET DEFAULT_PPN=0")
+        End Try
+        Assert.That(Nilai("SELECT TOTAL FROM TBELIB WHERE NO_FAKTUR=@p0", p.txtFaktur.Text), [Is].EqualTo(48000), String.Join(" | ", d.Messages))
+    End Sub
 End Class
