@@ -979,5 +979,23 @@ Public Class StockTests
         App.WaitUntil(Function() d.LastMessage = "Proses Selesai...", "the fix to finish")
         Assert.That(Value("TGANTIRETUR2B", "NO_FAKTUR='GR-FIX-1'", "GD_RETUR"), [Is].EqualTo("S1"))
     End Sub
+
+    <Test>
+    Public Sub AnOpeningStockLineKeepsItsDiscountWhenSaved()
+        Dim f As frmPersediaanAwal = DirectCast(App.OpenFromMenu("T1"), frmPersediaanAwal)
+        App.Click(f.cmdTambah)
+        Dim sFaktur As String = f.txtFaktur.Text
+        App.TypeInto(f.txtSupp, "ST1")
+        App.PressKey(f.txtSupp, Keys.Enter)
+        AddItem(f.GridView1, "C1")
+        f.GridView1.SetRowCellValue(NewRow, "GD", "S1")
+        f.GridView1.SetRowCellValue(NewRow, "HARGA", 40)
+        f.GridView1.SetRowCellValue(NewRow, "QTY", 5)
+        f.GridView1.UpdateCurrentRow()
+        ' The line's 10 % discount as its edit leaves it.
+        ExecuteSQLParam("UPDATE TPERSEDIAANAWALB SET DISC=10,NILAI_DISC=20,TOTAL=180 WHERE NO_FAKTUR=@p0", sFaktur)
+        App.Click(f.cmdSimpan)
+        Assert.That(Nilai("SELECT CONCAT(NILAI_DISC,'/',TOTAL) FROM TPERSEDIAANAWALB WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo("20/180"))
+    End Sub
 #End Region
 End Class
