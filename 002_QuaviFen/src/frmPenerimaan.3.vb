@@ -306,7 +306,10 @@ Partial Public Class frmPenerimaan
         ' The first row validation saves a header not yet stored, so detail rows always have a
         ' TPENERIMAANA row with this VOUCHER.
         If bValidFieldValue("TPENERIMAANA", "VOUCHER='" & MySqlHelper.EscapeString(txtVoucher.Text & "") & "'") = False Then
-            If DataIsValid() = False Then Exit Sub
+            If DataIsValid() = False Then
+                e.Valid = False
+                Exit Sub
+            End If
             SimpanData()
         End If
         ' bPromptGrid works once: a set flag rejects this one validation and is cleared.
