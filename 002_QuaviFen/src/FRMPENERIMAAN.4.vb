@@ -116,13 +116,14 @@ Partial Public Class frmPenerimaan
     End Sub
 
     Private Sub reLookFaktur_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles reLookFaktur.KeyDown
-        ' F1 and Enter both open the dialog. Focus returns to the grid after any key.
+        ' F1 and Enter both open the dialog. Focus returns to the grid after it closes.
         If e.KeyCode = Keys.F1 Then
             frmPenerimaanDetil.ShowDialog()
+            grdGrid.Focus()
         ElseIf e.KeyCode = Keys.Enter Then
             frmPenerimaanDetil.ShowDialog()
+            grdGrid.Focus()
         End If
-        grdGrid.Focus()
     End Sub
 
     Private Sub repLookSupp_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repLookSupp.ButtonClick
@@ -153,7 +154,13 @@ Partial Public Class frmPenerimaan
 
     Private Sub repLookSupp_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles repLookSupp.KeyDown
         If e.KeyCode = Keys.F1 Then
-            ' Unlike the button click, F1 opens the dialog without first saving the header.
+            ' As with the button click, a header not yet stored is validated and saved first.
+            If bValidFieldValue("TPENERIMAANA", "VOUCHER='" & EscapeSqlText(txtVoucher.Text) & "'") = False Then
+                If DataIsValid() = False Then
+                    Exit Sub
+                End If
+                SimpanData()
+            End If
             If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) = True Then
                 sRecordNumber = ""
             Else
