@@ -20,7 +20,7 @@ Partial Public Class frmPenerimaanDetil
             ' join.
             sSQL += "(SELECT UANG_MUKA, BAYAR FROM TPENERIMAANB WHERE UANG_MUKA<>'' AND PELANGGAN='" & SqlText(txtPelanggan.Text) & "'" & vbCrLf
             sSQL += ") TB ON TA.NO_FAKTUR=TB.UANG_MUKA" & vbCrLf
-            sSQL += "GROUP BY TA.NO_FAKTUR,TA.REF,TA.TGL,TA.PELANGGAN,TA.PELANGGAN" & vbCrLf
+            sSQL += "GROUP BY TA.NO_FAKTUR,TA.REF,TA.TGL,TA.PELANGGAN,TA.TIPE_BAYAR,TA.SALDO" & vbCrLf
             ' This filter sits outside the grouped query because NILAI exists only after the SUM.
             ' It drops down payments with nothing left or with a negative balance.
             sSQL += ") T1 WHERE T1.NILAI>0" & vbCrLf
