@@ -24,7 +24,7 @@ Partial Public Class frmPembayaranDetil
                 dtJTGL.DateTime = GetFieldValue("TBELIA", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'", "JTGL", "").ToString
             ElseIf bValidFieldValue("THUTANGDAGANGAWAL", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'") Then
                 dtTgl.DateTime = GetFieldValue("THUTANGDAGANGAWAL", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'", "TGL", "").ToString
-                dtJTGL.DateTime = GetFieldValue("THUTANGDAGANGAWAL", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'", "TGL", "").ToString
+                dtJTGL.DateTime = GetFieldValue("THUTANGDAGANGAWAL", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'", "JTGL", "").ToString
             ElseIf bValidFieldValue("TTerimaReturA", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'") Then
                 dtTgl.DateTime = GetFieldValue("TTerimaReturA", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'", "TGL", "").ToString
                 dtJTGL.DateTime = GetFieldValue("TTerimaReturA", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "'", "JTGL", "").ToString
