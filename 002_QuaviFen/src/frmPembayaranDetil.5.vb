@@ -128,7 +128,7 @@ Partial Public Class frmPembayaranDetil
         ' The list is limited to the chosen supplier. The INNER JOINs drop down payments whose
         ' supplier or payment type code is missing from the masters. SALDO holds the original
         ' NILAI, while NILAI is reused for the remainder and only positive remainders are listed.
-        sSQL = "SELECT * FROM(SELECT A.NO_FAKTUR,A.REF,A.TGL,B.NAMA AS SUPP,C.NAMA,A.NILAI AS SALDO,(A.NILAI - IFNULL(SUM(D.BAYAR),0)) AS NILAI FROM TUMBELI A INNER JOIN MSUPPLIER B ON A.SUPP=B.KODE INNER JOIN MTIPEBAYAR C ON A.TIPE_BAYAR=C.KODE LEFT JOIN TPEMBAYARANB D ON A.NO_FAKTUR=D.UANG_MUKA WHERE A.SUPP='" & EscapeSqlText(txtSupp.Text) & "' GROUP BY A.NO_FAKTUR,A.REF,A.TGL,B.NAMA,C.NAMA ) TA WHERE TA.NILAI>0 "
+        sSQL = "SELECT * FROM(SELECT A.NO_FAKTUR,A.REF,A.TGL,B.NAMA AS SUPP,C.NAMA,A.NILAI AS SALDO,(A.NILAI - IFNULL(SUM(D.BAYAR),0)) AS NILAI FROM TUMBELI A INNER JOIN MSUPPLIER B ON A.SUPP=B.KODE INNER JOIN MTIPEBAYAR C ON A.TIPE_BAYAR=C.KODE LEFT JOIN TPEMBAYARANB D ON A.NO_FAKTUR=D.UANG_MUKA WHERE A.SUPP='" & EscapeSqlText(txtSupp.Text) & "' GROUP BY A.NO_FAKTUR,A.REF,A.TGL,B.NAMA,C.NAMA,A.NILAI ) TA WHERE TA.NILAI>0 "
         ' IIf(Not bAdaToko, False, True) always equals bAdaToko.
         If ShowPrompt("Prompt Uang Muka Pembelian", sSQL, "TUMBELI", {"No. Faktur", "Ref", "Tanggal", "Supplier", "Cara Bayar", "Saldo", "Sisa Saldo"}, IIf(Not bAdaToko, False, True), {"NO_FAKTUR DESC"}, {150, 100, 100, 200, 120, 120, 120}, {True, True, True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
             txtFakturUM.Text = sValues(0)
@@ -141,7 +141,7 @@ Partial Public Class frmPembayaranDetil
             txtKet.Focus()
             Exit Sub
         ElseIf e.KeyCode = Keys.F1 Then
-            sSQL = "SELECT * FROM(SELECT A.NO_FAKTUR,A.REF,A.TGL,B.NAMA AS SUPP,C.NAMA,A.NILAI AS SALDO,(A.NILAI - IFNULL(SUM(D.BAYAR),0)) AS NILAI FROM TUMBELI A INNER JOIN MSUPPLIER B ON A.SUPP=B.KODE INNER JOIN MTIPEBAYAR C ON A.TIPE_BAYAR=C.KODE LEFT JOIN TPEMBAYARANB D ON A.NO_FAKTUR=D.UANG_MUKA WHERE A.SUPP='" & EscapeSqlText(txtSupp.Text) & "' GROUP BY A.NO_FAKTUR,A.REF,A.TGL,B.NAMA,C.NAMA ) TA WHERE TA.NILAI>0 "
+            sSQL = "SELECT * FROM(SELECT A.NO_FAKTUR,A.REF,A.TGL,B.NAMA AS SUPP,C.NAMA,A.NILAI AS SALDO,(A.NILAI - IFNULL(SUM(D.BAYAR),0)) AS NILAI FROM TUMBELI A INNER JOIN MSUPPLIER B ON A.SUPP=B.KODE INNER JOIN MTIPEBAYAR C ON A.TIPE_BAYAR=C.KODE LEFT JOIN TPEMBAYARANB D ON A.NO_FAKTUR=D.UANG_MUKA WHERE A.SUPP='" & EscapeSqlText(txtSupp.Text) & "' GROUP BY A.NO_FAKTUR,A.REF,A.TGL,B.NAMA,C.NAMA,A.NILAI ) TA WHERE TA.NILAI>0 "
             If ShowPrompt("Prompt Uang Muka Pembelian", sSQL, "TUMBELI", {"No. Faktur", "Ref", "Tanggal", "Supplier", "Cara Bayar", "Saldo", "Sisa Saldo"}, IIf(Not bAdaToko, False, True), {"NO_FAKTUR DESC"}, {150, 100, 100, 200, 120, 120, 120}, {True, True, True, True, True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
                 txtFakturUM.Text = sValues(0)
             End If
