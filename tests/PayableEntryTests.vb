@@ -129,4 +129,31 @@ Public Class PayableEntryTests
         Assert.That(Baris("SELECT SN FROM TSTOCKOPNAMEC WHERE NO_FAKTUR=@p0 ORDER BY RECNUM", f.txtFaktur.Text).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()),
                     [Is].EqualTo({"IMEIPE000001", "IMEIPE000002"}), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub ADownPaymentTakenIntoAReceiptLineIsNumberedUnderItsPaymentType()
+        ExecuteSQLParam("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AKTIF,TIPE) VALUES ('PE4','Pelanggan PE4','Jl. PE',1,'1')")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('U9','Uang Muka PE9','6')")
+        ExecuteSQLParam("INSERT INTO TPIUTANGDAGANGAWAL (NO_FAKTUR,CABANG,TGL,JTGL,PELANGGAN,SALDO) VALUES ('PE-AWAL-4','00',CURDATE(),CURDATE(),'PE4',300000)")
+        ExecuteSQLParam("INSERT INTO TUMJUAL (NO_FAKTUR,CABANG,TGL,PELANGGAN,TIPE_BAYAR,NILAI) VALUES ('DJ-PE-4','00',CURDATE(),'PE4','U9',200000)")
+        Dim f = Menu(Of frmPenerimaan)("T15")
+        ExecuteSQLParam("INSERT INTO INPOS_TB (BATAS,URUT) VALUES ('U9','2000010007')")
+        App.Click(f.cmdTambah)
+        App.Click(f.cmdSimpan)
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "PE-AWAL-4"))
+        d.OnDialog(Of frmPenerimaanDetil)(Sub(pd)
+                                              App.TypeInto(pd.txtPelanggan, "PE4")
+                                              App.PressKey(pd.txtFaktur, Keys.F1)
+                                              d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "DJ-PE-4"))
+                                              App.PressKey(pd.txtFakturUM, Keys.F1)
+                                              App.TypeInto(pd.txtBayar, "200000")
+                                              App.Click(pd.cmdSimpan)
+                                              If pd.Visible Then App.Click(pd.cmdKeluar)
+                                          End Sub)
+        f.GridView1.FocusedRowHandle = BarisBaru
+        f.GridView1.FocusedColumn = f.GridView1.Columns.ColumnByFieldName("NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.Columns.ColumnByFieldName("NO_FAKTUR")
+        Tunggu()
+        Assert.That(Nilai("SELECT INPOS_TB FROM TPENERIMAANB WHERE UANG_MUKA='DJ-PE-4'"), [Is].EqualTo(Nilai("SELECT MAX(URUT) FROM INPOS_TB WHERE BATAS='U9'")), String.Join(" | ", d.Messages))
+    End Sub
 End Class
