@@ -156,4 +156,28 @@ Public Class PayableEntryTests
         Tunggu()
         Assert.That(Nilai("SELECT INPOS_TB FROM TPENERIMAANB WHERE UANG_MUKA='DJ-PE-4'"), [Is].EqualTo(Nilai("SELECT MAX(URUT) FROM INPOS_TB WHERE BATAS='U9'")), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub ALineOpenedWithF1OnANewPaymentFindsItsHeaderSaved()
+        ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AKTIF,TERM,HUTANG) VALUES ('PE5','Supplier PE5','Jl. PE',1,30,1)")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('B5','BANK PE5','2')")
+        ExecuteSQLParam("INSERT INTO TKAS (JFORM,NO_FAKTUR,TGL,TIPE_BAYAR,NILAI) VALUES ('1','PE-BANK-5',NOW(),'B5',500000)")
+        ExecuteSQLParam("INSERT INTO TKASDETIL (JFORM,NO_FAKTUR,PERINCIAN,NILAI,TGL_INPUT) VALUES ('1','PE-BANK-5','Setoran',500000,NOW())")
+        ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,SALDO) VALUES ('PE-AWAL-5','00',CURDATE(),CURDATE(),'PE5',300000)")
+        Dim p = Menu(Of frmPembayaran)("T12")
+        App.Click(p.cmdTambah)
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "NO_FAKTUR", "PE-AWAL-5"))
+        d.OnDialog(Of frmPembayaranDetil)(Sub(pd)
+                                               App.TypeInto(pd.txtSupp, "PE5")
+                                               App.PressKey(pd.txtFaktur, Keys.F1)
+                                               App.TypeInto(pd.txtTipeBayar, "B5")
+                                               App.TypeInto(pd.txtBayar, "100000")
+                                               App.Click(pd.cmdSimpan)
+                                               If pd.Visible Then App.Click(pd.cmdKeluar)
+                                           End Sub)
+        App.PressKey(Sel(p.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        Tunggu()
+        Assert.That(Nilai("SELECT COUNT(*) FROM TPEMBAYARANB WHERE NO_FAKTUR='PE-AWAL-5'"), [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT COUNT(*) FROM TPEMBAYARANA WHERE VOUCHER=@p0", p.txtVoucher.Text), [Is].EqualTo(1), "the line's voucher has its header")
+    End Sub
 End Class
