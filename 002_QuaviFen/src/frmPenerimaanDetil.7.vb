@@ -57,7 +57,8 @@ Partial Public Class frmPenerimaanDetil
             End If
 
         Catch ex As Exception
-
+            txtNominalUM.Value = 0
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
