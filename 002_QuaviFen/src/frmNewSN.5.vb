@@ -25,11 +25,11 @@ Partial Public Class frmNewSN
             dPoin = GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "POIN", "") * dQTY
         End If
 
-        sSQL = "UPDATE TTUKARTAMBAHB SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
+        sSQL = "UPDATE TTUKARTAMBAHB SET QTY=" & dQTY & ",NILAI_DISC=" & dNilaiDiscRp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & dTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",POIN='" & dPoin.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND RECNUM='" & SqlText(sRecnuMBARANG) & "'"
         ExecuteSQL(sSQL)
 
         ''Update Total
-        frmPembelian.HitungTotal()
+        frmTukarTambah.HitungTotal()
 
         UpdateBatasKreditSupplier(frmTukarTambah.txtSupp.Text)
 
