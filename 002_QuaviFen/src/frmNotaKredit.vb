@@ -476,6 +476,7 @@ Public Class frmNotaKredit
         cmdPrev.Enabled = False
         cmdNext.Enabled = False
         LockedControl(True)
+        txtToko.Enabled = True
         ClearForm()
         ' bEdit False makes DataIsValid measure back-dating from today.
         bEdit = False
