@@ -86,6 +86,7 @@ Public Class frmNotaDebetDetil
                 txtDK.Value = CType(_dSet.Tables("TNOTADEBETB").Rows(0).Item("DK"), Double)
 
                 ControlLocked(False)
+                txtKet.Properties.ReadOnly = False
                 bEdit = True
             Else
                 ClearForm()
