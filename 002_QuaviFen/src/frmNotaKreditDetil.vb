@@ -265,7 +265,7 @@ Public Class frmNotaKreditDetil
             ' frmNotaKredit.
             sSQL = "INSERT INTO TNOTAKREDITB(VOUCHER,PELANGGAN,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_PIUTANG,DK,KET,TGL_A,REF_A,TGL_INPUT,INPOS_TB) VALUES ("
             sSQL = sSQL & "'" & SqlStr(frmNotaKredit.txtVoucher.Text) & "','" & SqlStr(txtPelanggan.Text) & "','" & SqlStr(txtNamaSupp.Text) & "','" & SqlStr(txtFaktur.Text) & "','" & Format(dtTgl.DateTime, "yyyy/MM/dd HH:mm:ss") & "',"
-            sSQL = sSQL & "'" & SqlStr(txtTipeBayar.Text) & "'," & txtSaldo.Value & "," & txtDK.Value & ",'" & SqlStr(txtKet.Text) & "','" & frmNotaKredit.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & SqlStr(frmNotaKredit.txtRef.Text) & "','" & frmNotaKredit.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & GetInposTB(txtTipeBayar.Text, frmNotaKredit.dtTgl.DateTime) & "')"
+            sSQL = sSQL & "'" & SqlStr(txtTipeBayar.Text) & "'," & txtSaldo.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtDK.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlStr(txtKet.Text) & "','" & frmNotaKredit.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & SqlStr(frmNotaKredit.txtRef.Text) & "','" & frmNotaKredit.dtTgl.DateTime.ToString("yyyy/MM/dd") & "','" & GetInposTB(txtTipeBayar.Text, frmNotaKredit.dtTgl.DateTime) & "')"
             ExecuteSQL(sSQL)
         End If
 
