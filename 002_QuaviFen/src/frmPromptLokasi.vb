@@ -71,8 +71,9 @@ Public Class frmPromptLokasi
                 txtNama.Text = Data.Tables("MKLPSUPPLIER").Rows(0).Item("NAMA").ToString
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
-                ' Switches the next save to an UPDATE of this code.
+                ' Switches the next save to an UPDATE of this code, which stays fixed.
                 bEdit = True
+                txtKode.Properties.ReadOnly = True
             Else
                 ClearForm()
             End If
@@ -106,17 +107,17 @@ Public Class frmPromptLokasi
 
     Private Function DataIsValid() As Boolean
         Try
-            ' The dot is added before any check, so the initials are stored, compared for
-            ' duplicates and split with the dot.
-            If Not txtInisial.Text.EndsWith(".") Then txtInisial.Text += "."
+            ' The dot is added to non-empty initials before any check, so the initials are
+            ' stored, compared for duplicates and split with the dot.
+            If txtInisial.Text <> "" AndAlso Not txtInisial.Text.EndsWith(".") Then txtInisial.Text += "."
 
             If txtKode.Text = "" Then
                 MsgBox("Kode tidak boleh kosong.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
                 txtKode.Focus()
                 Return False
             End If
-            ' Duplicate checks run only for new rows. In edit mode KODE is read-only and is the
-            ' row's own key.
+            ' The code is checked for duplicates only for new rows. In edit mode KODE is read-only
+            ' and is the row's own key, so the initials are compared with the other rows only.
             If Not bEdit Then
                 If bValidFieldValue("MKLPSUPPLIER", "KODE='" & SqlText(txtKode.Text) & "'") Then
                     MsgBox("Kode sudah ada.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
@@ -135,6 +136,10 @@ Public Class frmPromptLokasi
                     txtInisial.Focus()
                     Return False
                 End If
+            ElseIf GetDataSetParam("MKLPSUPPLIER", "SELECT KODE FROM MKLPSUPPLIER WHERE INISIAL=@p0 AND KODE<>@p1", txtInisial.Text, txtKode.Text).Tables("MKLPSUPPLIER").Rows.Count > 0 Then
+                MsgBox("Inisial sudah ada.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
+                txtInisial.Focus()
+                Return False
             End If
             If txtNama.Text = "" Then
                 MsgBox("Nama tidak boleh kosong.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
@@ -243,16 +248,16 @@ Public Class frmPromptLokasi
     End Sub
 
     ''' <summary>
-    ''' After the save attempt, Tambah opens a fresh entry with the next code. Tambah checks the
+    ''' After a successful save, Tambah opens a fresh entry with the next code. Tambah checks the
     ''' create permission again.
     ''' </summary>
     Private Sub cmdSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
         SimpanData()
-        Tambah()
+        If cmdTambah.Enabled Then Tambah()
     End Sub
 
     Private Sub cmdTabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTabel.Click
-        If ShowPrompt("Prompt Kelompok Supplier", "SELECT CASE WHEN SUB_INDEX=2 THEN NAMA WHEN SUB_INDEX=3 THEN '   ' + NAMA WHEN SUB_INDEX=4 THEN '      ' + NAMA WHEN SUB_INDEX=5 THEN '         ' + NAMA WHEN SUB_INDEX=6 THEN '            ' + NAMA WHEN SUB_INDEX=7 THEN '               ' + NAMA END AS NAMA,INISIAL,KODE AS KODE2,SUB_INDEX FROM MKLPSUPPLIER", _
+        If ShowPrompt("Prompt Kelompok Supplier", "SELECT CASE WHEN SUB_INDEX=2 THEN NAMA WHEN SUB_INDEX=3 THEN CONCAT('   ',NAMA) WHEN SUB_INDEX=4 THEN CONCAT('      ',NAMA) WHEN SUB_INDEX=5 THEN CONCAT('         ',NAMA) WHEN SUB_INDEX=6 THEN CONCAT('            ',NAMA) WHEN SUB_INDEX=7 THEN CONCAT('               ',NAMA) END AS NAMA,INISIAL,KODE AS KODE2,SUB_INDEX FROM MKLPSUPPLIER", _
                "MKLPSUPPLIER", New String() {"Kel. Supplier", "Inisial", "Kode", "Index"}, False, New String() {"INISIAL", "SUB_INDEX"}, New Integer() {200, 100, 60, 0}, New Boolean() {True, True, True, False}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
             ' Index 2 matches KODE2, the third column of the prompt query. Reordering the SELECT
             ' columns changes which value is loaded.
