@@ -97,6 +97,7 @@ Public Class frmPromptGudang
                 ' Marks the loaded record so the next save runs an UPDATE instead of an INSERT.
                 ' When no row is found, the form is cleared and this flag is left unchanged.
                 bEdit = True
+                Me.txtKode.Properties.ReadOnly = True
             Else
                 ClearForm()
             End If

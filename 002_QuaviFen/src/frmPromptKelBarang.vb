@@ -94,8 +94,10 @@ Public Class frmPromptKelBarang
                 txtTracking.SelectedIndex = CInt(ds.Tables("MKLPBARANG").Rows(0)("TRACKING")) - 1
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
-                ' Loading an existing row switches the next save to an UPDATE.
+                ' Loading an existing row switches the next save to an UPDATE of this code, which
+                ' stays fixed.
                 bEdit = True
+                txtKode.Properties.ReadOnly = True
             Else
                 ClearForm()
             End If

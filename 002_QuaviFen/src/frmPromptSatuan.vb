@@ -67,8 +67,9 @@ Public Class frmPromptSatuan
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
                 ' A loaded record makes the next save an UPDATE. When no row matches, bEdit keeps
-                ' its previous value.
+                ' its previous value. The code of a loaded record stays fixed.
                 bEdit = True
+                txtKode.Properties.ReadOnly = True
             Else
                 ClearForm()
             End If
