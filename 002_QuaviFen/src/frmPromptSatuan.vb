@@ -217,8 +217,9 @@ Public Class frmPromptSatuan
 
     Private Sub cmdSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
         SimpanData()
+        If cmdTambah.Enabled = False Then Exit Sub
         frmPrompt.RefreshGrid("")
-        ' This re-enters add mode, which checks the add permission again.
+        ' After a successful save this re-enters add mode, which checks the add permission again.
         Tambah()
     End Sub
 
