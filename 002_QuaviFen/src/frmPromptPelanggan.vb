@@ -157,6 +157,7 @@ Public Class frmPromptPelanggan
                 ' Marks the loaded row as the one SimpanData will UPDATE. The reload after a save
                 ' sets this again because the row now exists.
                 bEdit = True
+                txtKode.Properties.ReadOnly = True
             Else
                 ClearForm()
 
