@@ -148,8 +148,8 @@ Public Class frmPromptKelBarang
                 txtKode.Focus()
                 Return False
             End If
-            ' Duplicates are checked only on insert, right before saving, because another session
-            ' may have taken the code since the form opened.
+            ' The code is checked for duplicates only on insert, right before saving, because another
+            ' session may have taken it since the form opened.
             If Not bEdit Then
                 'ditambah pengecekan ulang sebelum transaksi disimpan untuk 
                 'mencegah adanya 2 transaksi login diwaktu yang bersamaan
@@ -172,6 +172,10 @@ Public Class frmPromptKelBarang
                     txtInisial.Focus()
                     Return False
                 End If
+            ElseIf GetDataSetParam("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL=@p0 AND KODE<>@p1", txtInisial.Text, txtKode.Text).Tables("MKLPBARANG").Rows.Count > 0 Then
+                MsgBox("Inisial sudah ada.", MsgBoxStyle.Information, "Pesan")
+                txtInisial.Focus()
+                Return False
             End If
             If txtNama.Text = "" Then
                 MsgBox("Nama tidak boleh kosong.", MsgBoxStyle.Information, "Pesan")

@@ -190,8 +190,8 @@ Public Class frmPromptWilayah
                 txtKode.Focus()
                 Return False
             Else
-                ' Duplicates are only checked when adding a new entry. When editing, KODE is
-                ' read-only and is the UPDATE key.
+                ' The code is only checked for duplicates when adding a new entry. When editing, KODE
+                ' is read-only and is the UPDATE key.
                 If Not bEdit Then
                     If bValidFieldValue("MKLPPELANGGAN", "KODE='" & EscapeSql(txtKode.Text) & "'") Then
                         MsgBox("Kode sudah ada.", MsgBoxStyle.Information, "Pesan")
@@ -211,6 +211,10 @@ Public Class frmPromptWilayah
                         txtInisial.Focus()
                         Return False
                     End If
+                ElseIf GetDataSetParam("MKLPPELANGGAN", "SELECT KODE FROM MKLPPELANGGAN WHERE INISIAL=@p0 AND KODE<>@p1", txtInisial.Text, txtKode.Text).Tables("MKLPPELANGGAN").Rows.Count > 0 Then
+                    MsgBox("Inisial sudah ada.", MsgBoxStyle.Information, "Pesan")
+                    txtInisial.Focus()
+                    Return False
                 End If
             End If
             If txtNama.Text = "" Then
