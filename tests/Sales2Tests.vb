@@ -447,4 +447,24 @@ Public Class Sales2Tests
         App.Click(f.SimpleButton2)
         Assert.That(Cetakan("FPotongNota2"), [Does].Contain("PN2-AB").And.Contain("AB/ADM"), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub TradeInTotalFollowsTheSerialsScannedForALine()
+        Dim f = Menu(Of frmTukarTambah)("BarButtonItem146")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "TSP")
+        App.TypeInto(f.txtPelanggan, "TC02")
+        App.TypeInto(f.txtSalesman, "TS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        d.OnDialog(Of frmNewSN)(Sub(sn)
+                                    For Each sSN As String In {"T-TT-21", "T-TT-22"}
+                                        App.TypeInto(sn.txtSerial, sSN)
+                                        App.PressKey(sn.txtSerial, Keys.Enter)
+                                    Next
+                                    App.Click(sn.cmdClose)
+                                End Sub)
+        Barang(f.GridView1, "T0001", 1200000, 1, "TG1")
+
+        Assert.That(f.txtTotalMasuk.Value, [Is].EqualTo(2400000), String.Join("|", d.Messages))
+    End Sub
 End Class
