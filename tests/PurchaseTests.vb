@@ -687,4 +687,20 @@ Public Class PurchaseTests
         End Try
         Assert.That(Nilai("SELECT TOTAL FROM TBELIB WHERE NO_FAKTUR=@p0", p.txtFaktur.Text), [Is].EqualTo(48000), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub TheOnlyLineOfADebitNoteIsDeletedAndThenTheNote()
+        ExecuteSQLParam("INSERT INTO TNOTADEBETA (VOUCHER,CABANG,TGL,TIPE_BAYAR) VALUES ('ND-DEL-1','00',NOW(),'Z7')")
+        ExecuteSQLParam("INSERT INTO TNOTADEBETB (VOUCHER,SUPP,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_HUTANG,DK) VALUES ('ND-DEL-1','PF1','Supplier PF','RB-DEL-1',NOW(),'Z7',-100000,100000)")
+        Dim f = Menu(Of frmNotaDebet)("T13")
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", "ND-DEL-1"))
+        App.Click(f.cmdTabel)
+        f.GridView1.FocusedRowHandle = 0
+        d.Answer(DialogResult.Yes)
+        App.PressKey(f.grdGrid, Keys.Delete)
+        d.Answer(DialogResult.Yes, DialogResult.Yes)
+        App.Click(f.cmdHapus)
+
+        Assert.That(Nilai("SELECT COUNT(*) FROM TNOTADEBETA WHERE VOUCHER='ND-DEL-1'"), [Is].EqualTo(0), String.Join(" | ", d.Messages))
+    End Sub
 End Class
