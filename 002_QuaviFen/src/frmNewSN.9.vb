@@ -7,6 +7,8 @@ Partial Public Class frmNewSN
         Dim sFld As String
 
         If txtSerial.Text = "" Then Exit Sub
+        ' The serial as it goes into the SQL text, its quotes doubled.
+        Dim sSerialSQL As String = txtSerial.Text.Replace("'", "''")
 
         sFld = "NO_FAKTUR"
         Select Case sn_Form
@@ -23,7 +25,7 @@ Partial Public Class frmNewSN
         End If
 
         If GetFieldValue("MSYSTEM", "", "TRANSFER_GUDANG_SERAH_TERIMA", "").ToString = 0 Then
-            Dim sNoNota As String = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "BUKTI", "").ToString
+            Dim sNoNota As String = GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "BUKTI", "").ToString
             If bValidFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & sNoNota & "'") Then
                 If GetFieldValue("TTRANSFERGUDANGA", "NO_NOTA='" & sNoNota & "'", "USER_TERIMA", "").ToString = "" Then
                     MsgBox("IMEI belum diterima oleh user yang dituju dari Transfer Gudang dengan No Nota : " & sNoNota & ".", MsgBoxStyle.Exclamation, "Perhatian")
@@ -35,7 +37,7 @@ Partial Public Class frmNewSN
         Select Case sn_Form
             Case sForm.TBELIC, sForm.TRETURJUALC
             Case Else
-                If bValidFieldValue(sn_Form.ToString, sFld & "='" & txtNoFaktur.Text.Replace("'", "''") & "' AND SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                If bValidFieldValue(sn_Form.ToString, sFld & "='" & txtNoFaktur.Text.Replace("'", "''") & "' AND SN='" & sSerialSQL & "'") Then
                     fPlaySound(Application.StartupPath & "\Sound\Error.wav")
                     StatusSN(txtSerial.Text, "", False)
                     txtSerial.Focus()
@@ -45,7 +47,7 @@ Partial Public Class frmNewSN
                 End If
         End Select
 
-        If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "SERVICE", "").ToString.ToUpper = "Y" Then
+        If GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "SERVICE", "").ToString.ToUpper = "Y" Then
             fPlaySound(Application.StartupPath & "\Sound\Error.wav")
             StatusSN(txtSerial.Text, "", False)
             txtSerial.Focus()
@@ -71,18 +73,18 @@ Partial Public Class frmNewSN
                 InputSNJual()
             Case sForm.TRETURBELIC
                 If bCtrl_F4 = True Then
-                    If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                    If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND SN='" & sSerialSQL & "'") Then
                         MsgBox("Duplikat IMEI", MsgBoxStyle.Exclamation)
                         txtSerial.Focus()
                         txtSerial.SelectionStart = 0
                         txtSerial.SelectionLength = txtSerial.Text.Length
                         Exit Sub
                     Else
-                        If bValidFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
-                            If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "MK", "").ToString = "M" Then
-                                If bValidFieldValue("TBELIC", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                        If bValidFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'") Then
+                            If GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "MK", "").ToString = "M" Then
+                                If bValidFieldValue("TBELIC", "SN='" & sSerialSQL & "'") Then
                                     sSQL = "select * from(" & vbCrLf
-                                    sSQL &= "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text.Replace("'", "''") & "'"
+                                    sSQL &= "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & sSerialSQL & "'"
                                     sSQL &= ") T1 where T1.SUPP='" & frmReturPembelian.txtSupp.Text.Replace("'", "''") & "'" & vbCrLf
                                     Dim dsCekSN As New DataSet
                                     dsCekSN = GetDataSet("SUPPLIER", sSQL)
@@ -113,9 +115,9 @@ Partial Public Class frmNewSN
                         End If
                     End If
 
-                    snKLP = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "KLP", "").ToString
-                    snKode = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "KODE", "").ToString
-                    snGD = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "GD", "").ToString
+                    snKLP = GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "KLP", "").ToString
+                    snKode = GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "KODE", "").ToString
+                    snGD = GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "GD", "").ToString
 
                     If sUserName.ToUpper <> "ADMINISTRATOR" Then
                         If Not bMultiCabang Then
@@ -150,8 +152,8 @@ Partial Public Class frmNewSN
                         End If
                     End If
 
-                    If bValidFieldValue("IMEITEMP", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
-                        Dim sRandomID As String = GetFieldValue("IMEITEMP", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "RANDOM_ID", "").ToString
+                    If bValidFieldValue("IMEITEMP", "SN='" & sSerialSQL & "'") Then
+                        Dim sRandomID As String = GetFieldValue("IMEITEMP", "SN='" & sSerialSQL & "'", "RANDOM_ID", "").ToString
                         If bValidFieldValue("MKOMPUTER", "RANDOM_ID='" & sRandomID & "'") Then
                             MsgBox("IMEI sudah diinput di komputer lain." & vbCrLf & _
                                "Komputer : '" & GetFieldValue("MKOMPUTER", "RANDOM_ID='" & sRandomID & "'", "KOMPUTER", "") & "'" & vbCrLf & _
@@ -164,7 +166,7 @@ Partial Public Class frmNewSN
                     End If
 
                     sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID,KERUSAKAN) " & vbCrLf
-                    sSQL = sSQL & "VALUES (0,'" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & txtSerial.Text.Replace("'", "''") & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "','" & MemoEdit5.Text.Replace("'", "''") & "') " & vbCrLf
+                    sSQL = sSQL & "VALUES (0,'" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & sSerialSQL & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "','" & MemoEdit5.Text.Replace("'", "''") & "') " & vbCrLf
                     Call ExecuteSQL(sSQL)
                     RefreshGrid(False)
                     txtSerial.Text = ""
@@ -203,18 +205,18 @@ Partial Public Class frmNewSN
                 InputSNGantiRetur()
             Case sForm.TRETURBELI2C
                 If bCtrl_F4 = True Then
-                    If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                    If bValidFieldValue("IMEITEMP", "RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND SN='" & sSerialSQL & "'") Then
                         MsgBox("Duplikat IMEI", MsgBoxStyle.Exclamation)
                         txtSerial.Focus()
                         txtSerial.SelectionStart = 0
                         txtSerial.SelectionLength = txtSerial.Text.Length
                         Exit Sub
                     Else
-                        If bValidFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
-                            If GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "MK", "").ToString = "M" Then
-                                If bValidFieldValue("TBELIC", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
+                        If bValidFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'") Then
+                            If GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "MK", "").ToString = "M" Then
+                                If bValidFieldValue("TBELIC", "SN='" & sSerialSQL & "'") Then
                                     sSQL = "select * from(" & vbCrLf
-                                    sSQL &= "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text.Replace("'", "''") & "'"
+                                    sSQL &= "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & sSerialSQL & "'"
                                     sSQL &= ") T1 where T1.SUPP='" & frmReturPembelian2.txtSupp.Text.Replace("'", "''") & "'" & vbCrLf
                                     Dim dsCekSN As New DataSet
                                     dsCekSN = GetDataSet("SUPPLIER", sSQL)
@@ -246,9 +248,9 @@ Partial Public Class frmNewSN
                     End If
 
 
-                    snKLP = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "KLP", "").ToString
-                    snKode = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "KODE", "").ToString
-                    snGD = GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "GD", "").ToString
+                    snKLP = GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "KLP", "").ToString
+                    snKode = GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "KODE", "").ToString
+                    snGD = GetFieldValue("STATUS_SN", "SN='" & sSerialSQL & "'", "GD", "").ToString
 
                     If sUserName.ToUpper <> "ADMINISTRATOR" Then
                         If Not bMultiCabang Then
@@ -283,8 +285,8 @@ Partial Public Class frmNewSN
                         End If
                     End If
 
-                    If bValidFieldValue("IMEITEMP", "SN='" & txtSerial.Text.Replace("'", "''") & "'") Then
-                        Dim sRandomID As String = GetFieldValue("IMEITEMP", "SN='" & txtSerial.Text.Replace("'", "''") & "'", "RANDOM_ID", "").ToString
+                    If bValidFieldValue("IMEITEMP", "SN='" & sSerialSQL & "'") Then
+                        Dim sRandomID As String = GetFieldValue("IMEITEMP", "SN='" & sSerialSQL & "'", "RANDOM_ID", "").ToString
                         If bValidFieldValue("MKOMPUTER", "RANDOM_ID='" & sRandomID & "'") Then
                             MsgBox("IMEI sudah diinput di komputer lain." & vbCrLf & _
                                "Komputer : '" & GetFieldValue("MKOMPUTER", "RANDOM_ID='" & sRandomID & "'", "KOMPUTER", "") & "'" & vbCrLf & _
@@ -297,7 +299,7 @@ Partial Public Class frmNewSN
                     End If
 
                     sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID,KERUSAKAN) " & vbCrLf
-                    sSQL = sSQL & "VALUES (0,'" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & txtSerial.Text.Replace("'", "''") & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "','" & MemoEdit5.Text.Replace("'", "''") & "') " & vbCrLf
+                    sSQL = sSQL & "VALUES (0,'" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & sSerialSQL & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "','" & MemoEdit5.Text.Replace("'", "''") & "') " & vbCrLf
                     Call ExecuteSQL(sSQL)
                     RefreshGrid(False)
                     txtSerial.Text = ""

@@ -357,12 +357,20 @@ Partial Public Class frmParameterSystem
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             ' The image shown here is the one UpdateGambar scales and writes to MSYSTEM.
-            Dim oldImage As Image = PictureEdit7.Image
-            Using img As Image = Image.FromFile(OpenFileDialog1.FileName)
-                PictureEdit7.Image = New Bitmap(img)
-            End Using
-            If oldImage IsNot Nothing AndAlso oldImage IsNot PictureEdit6.Image Then oldImage.Dispose()
+            GantiGambar(PictureEdit7, PictureEdit6.Image)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the file picked in OpenFileDialog1 in pic from a copy, so the file stays unlocked, and
+    ''' releases the image it replaces unless gambarLain shows that image too.
+    ''' </summary>
+    Private Sub GantiGambar(pic As DevExpress.XtraEditors.PictureEdit, gambarLain As Image)
+        Dim oldImage As Image = pic.Image
+        Using img As Image = Image.FromFile(OpenFileDialog1.FileName)
+            pic.Image = New Bitmap(img)
+        End Using
+        If oldImage IsNot Nothing AndAlso oldImage IsNot gambarLain Then oldImage.Dispose()
     End Sub
 
     Private Sub UpdateGambar()
@@ -518,11 +526,7 @@ Partial Public Class frmParameterSystem
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            Dim oldImage As Image = picWatermarkJual.Image
-            Using img As Image = Image.FromFile(OpenFileDialog1.FileName)
-                picWatermarkJual.Image = New Bitmap(img)
-            End Using
-            If oldImage IsNot Nothing AndAlso oldImage IsNot PictureEdit8.Image Then oldImage.Dispose()
+            GantiGambar(picWatermarkJual, PictureEdit8.Image)
         End If
     End Sub
 
@@ -542,11 +546,7 @@ Partial Public Class frmParameterSystem
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            Dim oldImage As Image = PictureEdit10.Image
-            Using img As Image = Image.FromFile(OpenFileDialog1.FileName)
-                PictureEdit10.Image = New Bitmap(img)
-            End Using
-            If oldImage IsNot Nothing AndAlso oldImage IsNot PictureEdit9.Image Then oldImage.Dispose()
+            GantiGambar(PictureEdit10, PictureEdit9.Image)
         End If
     End Sub
 

@@ -321,7 +321,7 @@ Partial Public Class frmPenjualan2
                 Dim dQtyBeli As Double = View.GetRowCellValue(e.RowHandle, "QTY")
                 ' The old value uses the saved price times the saved quantity. Remaining credit
                 ' gets this back before the new value is charged.
-                Dim dNilaiLama As Double = CDbl(GetFieldValue("TJUALB", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "' AND KLP='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KLP")) & "' AND KODE='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KODE")) & "'", "HARGA", "")) * CDbl(GetFieldValue("TJUALB", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "' AND KLP='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KLP")) & "' AND KODE='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KODE")) & "'", "QTY", ""))
+                Dim dNilaiLama As Double = CDbl(GetFieldValue("TJUALB", "NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "' AND KLP='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KLP")) & "' AND KODE='" & EscapeSql(View.GetRowCellValue(e.RowHandle, "KODE")) & "'", "HARGA*QTY", ""))
                 Dim dNilaiPakai As Double = CDbl(View.GetRowCellValue(e.RowHandle, "HARGA")) * dQtyBeli
 
                 ' For example, remaining 1,000,000, old price 50,000, new price 60,000 and
