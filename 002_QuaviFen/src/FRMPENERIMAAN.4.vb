@@ -153,22 +153,8 @@ Partial Public Class frmPenerimaan
     End Sub
 
     Private Sub repLookSupp_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles repLookSupp.KeyDown
-        If e.KeyCode = Keys.F1 Then
-            ' As with the button click, a header not yet stored is validated and saved first.
-            If bValidFieldValue("TPENERIMAANA", "VOUCHER='" & EscapeSqlText(txtVoucher.Text) & "'") = False Then
-                If DataIsValid() = False Then
-                    Exit Sub
-                End If
-                SimpanData()
-            End If
-            If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) = True Then
-                sRecordNumber = ""
-            Else
-                sRecordNumber = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
-            End If
-            frmPenerimaanDetil.ShowDialog()
-            grdGrid.Focus()
-        End If
+        ' F1 does what the button does: a header not yet stored is validated and saved first.
+        If e.KeyCode = Keys.F1 Then repLookSupp_ButtonClick(sender, Nothing)
     End Sub
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click

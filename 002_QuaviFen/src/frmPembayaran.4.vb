@@ -88,26 +88,8 @@ Partial Public Class frmPembayaran
 
     Private Sub repLookSupp_KeyDown(sender As Object, e As KeyEventArgs) Handles repLookSupp.KeyDown
         '---------------------------------------------------------------------------------------------------------------------------------
-        If e.KeyCode = Keys.F1 Then
-            If Not bValidFieldValue("TPEMBAYARANA", "VOUCHER='" & SqlText(txtVoucher.Text) & "'") Then
-                If DataIsValid() = False Then
-                    Exit Sub
-                Else
-                    SimpanData()
-                End If
-            End If
-
-
-            'Mppn ke detil proses
-            If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then
-                sRecordNumber = ""
-            Else
-                sRecordNumber = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
-            End If
-
-            frmPembayaranDetil.ShowDialog()
-            grdGrid.Focus()
-        End If
+        ' F1 does what the button does: a header not yet stored is validated and saved first.
+        If e.KeyCode = Keys.F1 Then repLookSupp_ButtonClick(sender, Nothing)
     End Sub
 
     ''' <summary>
