@@ -293,6 +293,7 @@ Public Class frmRejectService
         cmdCetak.Enabled = False
         ClearForm()
         bEdit = False
+        txtToko.Enabled = True
         ' The date must be set before GetAutoNumber, which builds the number from it. ClearForm
         ' just emptied it.
         dtTgl.DateTime = Now
