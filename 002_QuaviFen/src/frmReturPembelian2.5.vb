@@ -10,7 +10,7 @@ Partial Public Class frmReturPembelian2
         If Not CekQtyNol() Then Exit Sub
 
         sSQL = "SELECT * FROM TRETURBELI2B " _
-            & "WHERE NO_FAKTUR='" & txtFaktur.Text & "' AND TRACKING='1'"
+            & "WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND TRACKING='1'"
         Dim dsBarang As New DataSet
         dsBarang = GetDataSet("TRETURBELI2B", sSQL)
         If dsBarang.Tables("TRETURBELI2B").Rows.Count > 0 Then
@@ -34,10 +34,10 @@ Partial Public Class frmReturPembelian2
         ExecuteSQL("UPDATE TRETURBELI2B SET " _
                    & "NILAI_DISC=(IFNULL(NILAI_DISC1,0)+IFNULL(NILAI_DISC2,0)+IFNULL(NILAI_DISC3,0))*QTY," _
                    & "TOTAL=(HARGA*QTY)-NILAI_DISC " _
-                   & "WHERE NO_FAKTUR='" & txtFaktur.Text & "'")
+                   & "WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
         HitungTotal()
         RefreshGrid(txtFaktur.Text, "")
-        If Not bValidFieldValue("TRETURBELI2A", "NO_FAKTUR='" & txtFaktur.Text & "'") Then
+        If Not bValidFieldValue("TRETURBELI2A", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'") Then
             'NEW RECORD
             SimpanData()
             RefreshGrid(txtFaktur.Text, "")
@@ -175,7 +175,7 @@ Partial Public Class frmReturPembelian2
                 & "LEFT JOIN MSUPPLIER B ON A.SUPP=B.KODE "
         End If
 
-        If bONLINE Then sSQL = sSQL & "WHERE A.TGL >= NOW()-INTERVAL 3 MONTH "
+        If bONLINE Then sSQL = sSQL & IIf(bMultiCabang And Not bAdaToko, "AND ", "WHERE ") & "A.TGL >= NOW()-INTERVAL 3 MONTH "
 
         If ShowPrompt("Prompt Retur Service Supplier", sSQL, "TRETURBELI2A", _
                       New String() {"No. Faktur", "Ref", "Tanggal", "Supplier", _
@@ -195,7 +195,7 @@ Partial Public Class frmReturPembelian2
         If cekPermission(iLevelUser, "RS1", eTipeProses.DELETED, "") = False Then Exit Sub
         Dim dsdebet As New DataSet
         Dim sVocDebet As String = ""
-        dsdebet = GetDataSet("TNOTADEBETB", "SELECT * FROM TNOTADEBETB WHERE NO_FAKTUR='" & txtFaktur.Text & "'")
+        dsdebet = GetDataSet("TNOTADEBETB", "SELECT * FROM TNOTADEBETB WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
         If dsdebet.Tables("TNOTADEBETB").Rows.Count > 0 Then
             For s = 0 To dsdebet.Tables("TNOTADEBETB").Rows.Count - 1
                 sVocDebet = sVocDebet & "VOUCHER : " & dsdebet.Tables("TNOTADEBETB").Rows(s)("VOUCHER").ToString & " ,TGL : " & Format(CDate(dsdebet.Tables("TNOTADEBETB").Rows(s)("TGL").ToString), "dd/MM/yyyy").ToString & " " & vbNewLine
@@ -204,14 +204,14 @@ Partial Public Class frmReturPembelian2
         Else
             If MsgBox("No Faktur '" & txtFaktur.Text & "' akan di hapus?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Perhatian") = vbYes Then
                 'hapus 
-                If bValidFieldValue("TRETURBELI2B", "NO_FAKTUR='" & txtFaktur.Text & "'") = True Then
+                If bValidFieldValue("TRETURBELI2B", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'") = True Then
                     MsgBox("Hapus Barang dahulu.", MsgBoxStyle.Information, "Pesan")
                     Exit Sub
-                ElseIf bValidFieldValue("TRETURBELI2C", "NO_FAKTUR='" & txtFaktur.Text & "'") = True Then
+                ElseIf bValidFieldValue("TRETURBELI2C", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'") = True Then
                     MsgBox("Hapus Serial Number dahulu.", MsgBoxStyle.Information, "Pesan")
                     Exit Sub
                 End If
-                sSQL = "DELETE FROM TRETURBELI2A WHERE NO_FAKTUR='" & txtFaktur.Text & "'"
+                sSQL = "DELETE FROM TRETURBELI2A WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'"
                 ExecuteSQL(sSQL)
                 LockedControl(False)
                 setTombol(True)
@@ -256,10 +256,10 @@ Partial Public Class frmReturPembelian2
     End Sub
 
     Private Sub txtSupp_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSupp.EditValueChanged
-        txtNamaSupp.Text = GetFieldValue("MSUPPLIER", "KODE='" & txtSupp.Text & "' AND AKTIF=1", "NAMA", "").ToString
+        txtNamaSupp.Text = GetFieldValue("MSUPPLIER", "KODE='" & SqlText(txtSupp.Text) & "' AND AKTIF=1", "NAMA", "").ToString
         If bEdit = False Then
             If txtTerm.Value = 0 Then
-                txtTerm.Value = CInt(GetFieldValue("MSUPPLIER", "KODE='" & txtSupp.Text & "'", "TERM", ""))
+                txtTerm.Value = CInt(GetFieldValue("MSUPPLIER", "KODE='" & SqlText(txtSupp.Text) & "'", "TERM", ""))
             End If
         End If
     End Sub
@@ -298,7 +298,7 @@ Partial Public Class frmReturPembelian2
             iHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
             iTotal = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL")
             Dim iRecnum As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM").ToString
-            sSQL = "DELETE FROM TRETURBELI2B WHERE NO_FAKTUR='" & txtFaktur.Text & "' AND RECNUM='" & iRecnum & "'"
+            sSQL = "DELETE FROM TRETURBELI2B WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM='" & iRecnum & "'"
             ExecuteSQL(sSQL)
             RefreshGrid(txtFaktur.Text, "")
             HitungTotal()
@@ -354,7 +354,7 @@ Partial Public Class frmReturPembelian2
 
                 sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID,KERUSAKAN) " & vbNewLine
                 sSQL = sSQL & "SELECT RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,0 AS HPP_SN,'' AS GD,'" & RANDOM_ID & "' AS RANDOM_ID,KERUSAKAN FROM TRETURBELI2C " _
-                                    & "WHERE NO_FAKTUR='" & txtFaktur.Text & "' AND RECNUM_BARANG='" & iRecnum & "' " _
+                                    & "WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & iRecnum & "' " _
                                     & "ORDER BY RECNUM "
                 ExecuteSQL(sSQL)
                 bCtrl_F4 = False
@@ -379,7 +379,7 @@ Partial Public Class frmReturPembelian2
 
                 sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID,KERUSAKAN) " & vbNewLine
                 sSQL = sSQL & "SELECT RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,0 AS HPP_SN,'' AS GD,'" & RANDOM_ID & "' AS RANDOM_ID,KERUSAKAN FROM TRETURBELI2C " _
-                                    & "WHERE NO_FAKTUR='" & txtFaktur.Text & "' " _
+                                    & "WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' " _
                                     & "ORDER BY RECNUM "
                 ExecuteSQL(sSQL)
 
