@@ -38,7 +38,7 @@ Public Class frmRubahPelangganTransaksi
     End Sub
     Private Sub Proses()
         ' Any error outside the per-invoice blocks, such as in validation or a SELECT, ends the
-        ' run silently without the completion message.
+        ' run with an error message instead of the completion message.
         Try
             If txtPelanggan.Text = "" Then
                 MsgBox("Pilih pelanggan dahulu..", MsgBoxStyle.Information, "Error")
@@ -84,10 +84,9 @@ Public Class frmRubahPelangganTransaksi
                         .Maximum = dsData.Tables("TJUALA").Rows.Count
                         .Step = 1
                     End With
+                    PB12.Position = 0
                     For i = 0 To dsData.Tables("TJUALA").Rows.Count - 1
-                        ' A failing invoice is skipped without a message and the loop goes on.
-                        ' Because PerformStep comes after ExecuteSQL, the bar does not advance for
-                        ' that invoice.
+                        ' ExecuteSQL reports a failing invoice itself and the loop goes on.
                         Try
                             lblInfo.Text = dsData.Tables("TJUALA").Rows(i)("NO_FAKTUR").ToString
                             lblInfo.Update()
@@ -120,6 +119,7 @@ Public Class frmRubahPelangganTransaksi
                         .Maximum = dsData.Tables("TRETURJUALA").Rows.Count
                         .Step = 1
                     End With
+                    PB12.Position = 0
                     For i = 0 To dsData.Tables("TRETURJUALA").Rows.Count - 1
                         Try
                             lblInfo.Text = dsData.Tables("TRETURJUALA").Rows(i)("NO_FAKTUR").ToString
@@ -150,6 +150,7 @@ Public Class frmRubahPelangganTransaksi
                         .Maximum = dsData.Tables("TGANTIRETURA").Rows.Count
                         .Step = 1
                     End With
+                    PB12.Position = 0
                     For i = 0 To dsData.Tables("TGANTIRETURA").Rows.Count - 1
                         Try
                             lblInfo.Text = dsData.Tables("TGANTIRETURA").Rows(i)("NO_FAKTUR").ToString
@@ -169,7 +170,7 @@ Public Class frmRubahPelangganTransaksi
             MsgBox("Proses selesai", MsgBoxStyle.Information)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
 
