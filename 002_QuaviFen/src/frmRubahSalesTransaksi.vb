@@ -17,7 +17,6 @@ Public Class frmRubahSalesTransaksi
 
     Private Sub SimpleButton1_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton1.Click
         Proses()
-        MsgBox("Proses selesai", MsgBoxStyle.Information)
         ' The labels are cleared only after the message box is closed, so the last document number
         ' and count stay visible until then.
         lblInfo.Text = ""
@@ -47,8 +46,8 @@ Public Class frmRubahSalesTransaksi
     ''' returns, replacement returns.
     ''' </summary>
     Private Sub Proses()
-        ' Any exception that escapes a loop ends processing silently, and the click handler still
-        ' shows the completion message.
+        ' Any exception that escapes a loop ends processing and is shown; the completion message
+        ' comes only when processing ran to the end.
         Try
             If txtPelanggan_d.Text = "" Then
                 MsgBox("Pilih pelanggan dahulu..", MsgBoxStyle.Information, "Error")
@@ -89,8 +88,8 @@ Public Class frmRubahSalesTransaksi
                     PB12.Properties.Step = 1
                     PB12.Position = 0
                     For i = 0 To dsTEMP.Tables("TJUALA").Rows.Count - 1
-                        ' A failure on one document is swallowed here so the remaining documents
-                        ' are still updated.
+                        ' ExecuteSQL reports a failure on one document itself, so the remaining
+                        ' documents are still updated.
                         Try
                             lblInfo.Text = dsTEMP.Tables("TJUALA").Rows(i)("NO_FAKTUR").ToString
                             ' Update forces a repaint, because the loop runs on the UI thread and
@@ -174,7 +173,9 @@ Public Class frmRubahSalesTransaksi
                 End If
             End If
 
+            MsgBox("Proses selesai", MsgBoxStyle.Information)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
 
