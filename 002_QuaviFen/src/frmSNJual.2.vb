@@ -26,6 +26,7 @@ Partial Public Class frmSNJual
             GridView1.MoveLast()
             GridView1.MoveNext()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 
@@ -94,8 +95,8 @@ Partial Public Class frmSNJual
     End Sub
 
     Private Sub GridView1_Click(sender As Object, e As System.EventArgs) Handles GridView1.Click
-        txtSerial.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "SN").ToString
-        txtInpos.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "INPOS").ToString
+        txtSerial.Text = Convert.ToString(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "SN"))
+        txtInpos.Text = Convert.ToString(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "INPOS"))
     End Sub
 
     Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText
