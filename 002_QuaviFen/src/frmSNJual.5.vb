@@ -175,9 +175,9 @@ Partial Public Class frmSNJual
     End Sub
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        Dim STransaction As MySqlTransaction = Nothing
         Try
             Dim dsResult As DataSet
-            Dim STransaction As MySqlTransaction
             Dim iRange As Decimal
             Dim sSerial As String
             Dim iCounter As Integer
@@ -313,6 +313,7 @@ Partial Public Class frmSNJual
                 End If
 
                 CON.Close()
+                STransaction = Nothing
 
                 PBRange.PerformStep()
                 PBRange.Update()
@@ -324,7 +325,14 @@ Partial Public Class frmSNJual
             MsgBox("Proses Completed", MsgBoxStyle.Information)
 
         Catch ex As Exception
-
+            If STransaction IsNot Nothing Then
+                Try
+                    STransaction.Rollback()
+                Catch
+                End Try
+                CON.Close()
+            End If
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
