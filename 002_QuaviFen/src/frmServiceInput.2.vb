@@ -141,16 +141,15 @@ Partial Public Class frmServiceInput
                 txtTipeBarang.Text = ds.Tables("TSERVICEB").Rows(0)("NAMA").ToString
                 txtSupp.Text = ds.Tables("TSERVICEB").Rows(0)("SUPP").ToString
                 txtFakturBeli.Text = ds.Tables("TSERVICEB").Rows(0)("FAKTUR_BELI").ToString
-                ' CDate fails on a null date. The Catch then shows the message, fields after this
-                ' point keep their earlier values, and neither ControlLocked nor bEdit is set.
-                dtTglBeli.DateTime = CDate(ds.Tables("TSERVICEB").Rows(0)("TGL_BELI"))
+                ' A null date leaves the date field empty, as ClearForm does.
+                If IsDBNull(ds.Tables("TSERVICEB").Rows(0)("TGL_BELI")) Then dtTglBeli.Text = "" Else dtTglBeli.DateTime = CDate(ds.Tables("TSERVICEB").Rows(0)("TGL_BELI"))
                 lblTahunBeli.Text = ds.Tables("TSERVICEB").Rows(0)("THN_BELI").ToString
                 lblBulanBeli.Text = ds.Tables("TSERVICEB").Rows(0)("BLN_BELI").ToString
                 lblHariBeli.Text = ds.Tables("TSERVICEB").Rows(0)("HARI_BELI").ToString
                 txtPelanggan.Text = ds.Tables("TSERVICEB").Rows(0)("PELANGGAN").ToString
                 txtNamaPelanggan.Text = ds.Tables("TSERVICEB").Rows(0)("NPELANGGAN").ToString
                 txtFakturJual.Text = ds.Tables("TSERVICEB").Rows(0)("FAKTUR_JUAL").ToString
-                dtTglJual.DateTime = CDate(ds.Tables("TSERVICEB").Rows(0)("TGL_JUAL"))
+                If IsDBNull(ds.Tables("TSERVICEB").Rows(0)("TGL_JUAL")) Then dtTglJual.Text = "" Else dtTglJual.DateTime = CDate(ds.Tables("TSERVICEB").Rows(0)("TGL_JUAL"))
                 txtTelp.Text = ds.Tables("TSERVICEB").Rows(0)("TELP").ToString
                 lblTahunJual.Text = ds.Tables("TSERVICEB").Rows(0)("THN_JUAL").ToString
                 lblBulanJual.Text = ds.Tables("TSERVICEB").Rows(0)("BLN_JUAL").ToString
@@ -165,7 +164,7 @@ Partial Public Class frmServiceInput
                 CheckEdit2.Checked = IIf(ds.Tables("TSERVICEB").Rows(0)("SEBAB3").ToString = "Y", True, False)
                 ' The column stores the item position, so the combo's item order must stay in step
                 ' with the stored numbers. cboKondisi works the same way.
-                cboGaransi.SelectedIndex = ds.Tables("TSERVICEB").Rows(0)("GARANSI")
+                cboGaransi.SelectedIndex = If(IsDBNull(ds.Tables("TSERVICEB").Rows(0)("GARANSI")), 0, CInt(ds.Tables("TSERVICEB").Rows(0)("GARANSI")))
                 CheckEdit3.Checked = IIf(ds.Tables("TSERVICEB").Rows(0)("KELENGKAPAN1").ToString = "Y", True, False)
                 CheckEdit4.Checked = IIf(ds.Tables("TSERVICEB").Rows(0)("KELENGKAPAN2").ToString = "Y", True, False)
                 CheckEdit5.Checked = IIf(ds.Tables("TSERVICEB").Rows(0)("KELENGKAPAN3").ToString = "Y", True, False)
@@ -179,10 +178,10 @@ Partial Public Class frmServiceInput
                 CheckEdit13.Checked = IIf(ds.Tables("TSERVICEB").Rows(0)("KELENGKAPAN11").ToString = "Y", True, False)
                 txtLain2.Text = ds.Tables("TSERVICEB").Rows(0)("LAIN2").ToString
                 txtNoKG.Text = ds.Tables("TSERVICEB").Rows(0)("NO_KG").ToString
-                txtTerm.Value = CDbl(ds.Tables("TSERVICEB").Rows(0)("TERM"))
-                dtJTGL.DateTime = CDate(ds.Tables("TSERVICEB").Rows(0)("TGL_FINISH"))
-                txtBiaya.Value = CDbl(ds.Tables("TSERVICEB").Rows(0)("BIAYA"))
-                cboKondisi.SelectedIndex = ds.Tables("TSERVICEB").Rows(0)("KONDISI")
+                txtTerm.Value = If(IsDBNull(ds.Tables("TSERVICEB").Rows(0)("TERM")), 0, CDbl(ds.Tables("TSERVICEB").Rows(0)("TERM")))
+                If IsDBNull(ds.Tables("TSERVICEB").Rows(0)("TGL_FINISH")) Then dtJTGL.Text = "" Else dtJTGL.DateTime = CDate(ds.Tables("TSERVICEB").Rows(0)("TGL_FINISH"))
+                txtBiaya.Value = If(IsDBNull(ds.Tables("TSERVICEB").Rows(0)("BIAYA")), 0, CDbl(ds.Tables("TSERVICEB").Rows(0)("BIAYA")))
+                cboKondisi.SelectedIndex = If(IsDBNull(ds.Tables("TSERVICEB").Rows(0)("KONDISI")), 0, CInt(ds.Tables("TSERVICEB").Rows(0)("KONDISI")))
                 txtKet.Text = ds.Tables("TSERVICEB").Rows(0)("KETERANGAN").ToString
                 ControlLocked(False)
                 bEdit = True
