@@ -97,6 +97,7 @@ Partial Public Class frmServiceInput
 
             CON = New MySqlConnection(CONNECTION_STRING)
             CON.Open()
+            Try
             Dim trans As MySqlTransaction
             ' bOK records any failed write. The commit happens only when every write succeeded,
             ' otherwise everything is rolled back.
@@ -115,7 +116,7 @@ Partial Public Class frmServiceInput
             ' values aligned with the column list.
             sSQL = sSQL & "'" & IIf(CheckEdit3.Checked, "Y", "N") & "','" & IIf(CheckEdit4.Checked, "Y", "N") & "','" & IIf(CheckEdit5.Checked, "Y", "N") & "','" & IIf(CheckEdit6.Checked, "Y", "N") & "','" & IIf(CheckEdit7.Checked, "Y", "N") & "','" & IIf(CheckEdit8.Checked, "Y", "N") & "','" & IIf(CheckEdit9.Checked, "Y", "N") & "','" & IIf(CheckEdit10.Checked, "Y", "N") & "','" & IIf(CheckEdit11.Checked, "Y", "N") & "','" & IIf(CheckEdit12.Checked, "Y", "N") & "','" & IIf(CheckEdit13.Checked, "Y", "N") & "','" & Esc(sKELENGKAPAN.TrimEnd(";")) & "'," & vbCrLf
             ' TERM and BIAYA go in unquoted as numbers.
-            sSQL = sSQL & "'" & Esc(txtNoKG.Text) & "'," & txtTerm.Value & ",'" & Format(dtJTGL.DateTime, "yyyy/MM/dd HH:mm:ss") & "'," & txtBiaya.Value & ",'" & cboKondisi.SelectedIndex & "','" & Esc(cboKondisi.Text) & "','" & Esc(sINPOS) & "','" & Esc(txtKet.Text) & "')" & vbCrLf
+            sSQL = sSQL & "'" & Esc(txtNoKG.Text) & "'," & txtTerm.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & Format(dtJTGL.DateTime, "yyyy/MM/dd HH:mm:ss") & "'," & txtBiaya.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & cboKondisi.SelectedIndex & "','" & Esc(cboKondisi.Text) & "','" & Esc(sINPOS) & "','" & Esc(txtKet.Text) & "')" & vbCrLf
             If bExecuteSQL(sSQL, True, False) = False Then bOK = False
 
             Dim bMilikSendiri As Boolean = False
@@ -130,7 +131,7 @@ Partial Public Class frmServiceInput
                 sSQL = sSQL & "VALUES ('" & Esc(txtSN.Text) & "','" & Esc(txtKLP.Text) & "','" & Esc(txtKODE.Text) & "','" & Esc(txtTipeBarang.Text) & "','M','" & Esc(sINPOS) & "','S1','Form Service','" & Esc(frmService.txtNoOrder.Text) & "',"
                 sSQL = sSQL & "'" & Esc(frmService.txtNoDPP.Text) & "','" & frmService.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                 sSQL = sSQL & "'" & Esc(txtPelanggan.Text) & "','" & Esc(txtNamaPelanggan.Text) & "','" & Esc(sGD) & "','" & Esc(GetFieldValue("MGUDANG", "KODE='" & Esc(sGD) & "'", "NAMA", "").ToString()) & "',"
-                sSQL = sSQL & "'',''," & CDbl(GetFieldValue("STATUS_SN", "SN='" & Esc(txtSN.Text) & "'", "HARGA", "")) & ",'" & Esc(frmService.txtKet.Text) & "','" & IIf(bMilikSendiri, "Y", "N") & "',"
+                sSQL = sSQL & "'',''," & CDbl(GetFieldValue("STATUS_SN", "SN='" & Esc(txtSN.Text) & "'", "HARGA", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & Esc(frmService.txtKet.Text) & "','" & IIf(bMilikSendiri, "Y", "N") & "',"
                 sSQL = sSQL & "'" & Esc(txtSupp.Text) & "','" & Esc(txtFakturBeli.Text) & "','" & Format(dtTglBeli.DateTime, "yyyy/MM/dd HH:mm:ss") & "','" & Esc(lblTahunBeli.Text) & "','" & Esc(lblBulanBeli.Text) & "','" & Esc(lblHariBeli.Text) & "'," & vbCrLf
                 sSQL = sSQL & "'" & Esc(txtPelanggan.Text) & "','" & Esc(txtNamaPelanggan.Text) & "','" & Esc(txtFakturJual.Text) & "','" & Esc(txtTelp.Text) & "','" & Format(dtTglJual.DateTime, "yyyy/MM/dd HH:mm:ss") & "','" & Esc(lblTahunJual.Text) & "','" & Esc(lblBulanJual.Text) & "','" & Esc(lblHariJual.Text) & "','" & Esc(txtKerusakan1.Text) & "','" & Esc(txtKerusakan2.Text) & "','" & Esc(txtKerusakan3.Text) & "'," & vbCrLf
                 sSQL = sSQL & "'" & IIf(CheckEdit0.Checked, "Y", "N") & "','" & IIf(CheckEdit1.Checked, "Y", "N") & "','" & IIf(CheckEdit2.Checked, "Y", "N") & "','" & Esc(sSEBAB.TrimEnd(";")) & "','" & cboGaransi.SelectedIndex & "','" & Esc(cboGaransi.Text) & "'," & vbCrLf
@@ -138,12 +139,12 @@ Partial Public Class frmServiceInput
                 ' and CheckEdit13 appear here only inside the KET text.
                 sSQL = sSQL & "'" & IIf(CheckEdit3.Checked, "Y", "N") & "','" & IIf(CheckEdit4.Checked, "Y", "N") & "','" & IIf(CheckEdit5.Checked, "Y", "N") & "','" & IIf(CheckEdit6.Checked, "Y", "N") & "','" & IIf(CheckEdit7.Checked, "Y", "N") & "','" & IIf(CheckEdit8.Checked, "Y", "N") & "','" & IIf(CheckEdit9.Checked, "Y", "N") & "','" & IIf(CheckEdit10.Checked, "Y", "N") & "','" & IIf(CheckEdit11.Checked, "Y", "N") & "','" & Esc(sKELENGKAPAN.TrimEnd(";")) & "'," & vbCrLf
                 ' LOKASI is set to 1 on both the insert and the update paths.
-                sSQL = sSQL & "'" & Esc(txtNoKG.Text) & "'," & txtTerm.Value & ",'" & Format(dtJTGL.DateTime, "yyyy/MM/dd HH:mm:ss") & "'," & txtBiaya.Value & ",'" & cboKondisi.SelectedIndex & "','" & Esc(cboKondisi.Text) & "',1)" & vbCrLf
+                sSQL = sSQL & "'" & Esc(txtNoKG.Text) & "'," & txtTerm.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & Format(dtJTGL.DateTime, "yyyy/MM/dd HH:mm:ss") & "'," & txtBiaya.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & cboKondisi.SelectedIndex & "','" & Esc(cboKondisi.Text) & "',1)" & vbCrLf
                 If bExecuteSQL(sSQL, True, False) = False Then bOK = False
             Else
                 sSQL = "UPDATE STATUS_SERVICE SET MK='M',NAMA='" & Esc(txtTipeBarang.Text) & "',INPOS='" & Esc(sINPOS) & "',JFORM='S1',NFORM='Form Service',BUKTI='" & Esc(frmService.txtNoOrder.Text) & "',REF='" & Esc(frmService.txtNoDPP.Text) & "',"
                 sSQL = sSQL & "TGL='" & frmService.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & Esc(txtPelanggan.Text) & "',NRELASI='" & Esc(txtNamaPelanggan.Text) & "',GD='" & Esc(sGD) & "',NGD='" & Esc(GetFieldValue("MGUDANG", "KODE='" & Esc(sGD) & "'", "NAMA", "").ToString()) & "',"
-                sSQL = sSQL & "GD2='',NGD2='',HARGA=" & CDbl(GetFieldValue("STATUS_SN", "SN='" & Esc(txtSN.Text) & "'", "HARGA", "")) & ",KET='" & Esc(frmService.txtKet.Text) & "',MILIK='" & IIf(bMilikSendiri, "Y", "N") & "',LOKASI=1 WHERE SN='" & Esc(txtSN.Text) & "'"
+                sSQL = sSQL & "GD2='',NGD2='',HARGA=" & CDbl(GetFieldValue("STATUS_SN", "SN='" & Esc(txtSN.Text) & "'", "HARGA", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & Esc(frmService.txtKet.Text) & "',MILIK='" & IIf(bMilikSendiri, "Y", "N") & "',LOKASI=1 WHERE SN='" & Esc(txtSN.Text) & "'"
                 If bExecuteSQL(sSQL, True, False) = False Then bOK = False
             End If
 
@@ -161,6 +162,9 @@ Partial Public Class frmServiceInput
                 trans.Rollback()
                 Return False
             End If
+            Finally
+                CON.Close()
+            End Try
         Else
 
         End If
