@@ -342,7 +342,7 @@ Partial Public Class frmServiceInput
                       False, _
                       New String() {"NAMA"}, _
                       New Integer() {200, 100, 20, 100, 100, 100, 0, 0, 0, 60}, _
-                      New Boolean() {True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, True, False)}, _
+                      New Boolean() {True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, False, True)}, _
                       enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") = True Then txtTipeBarang.Text = sValues(0)
     End Sub
 
