@@ -11,21 +11,21 @@ Partial Public Class frmServiceInput
             If txtTipeBarang.Properties.ReadOnly = True Then Exit Sub
             If txtTipeBarang.Text = "" Then
                 ' When sToko equals sTokoPusat, stock is summed across all branches with no CABANG
-                ' column. Otherwise the shop name is added as a literal CABANG and grouping by
-                ' B.CABANG gives one row per branch. Backslashes and single quotes in the name are
+                ' column. Otherwise the shop name is added as a literal CABANG and only that
+                ' branch's stock is joined. Backslashes and single quotes in the name are
                 ' doubled so it stays inside the MySQL string literal.
                 BELREVEX.CELLULAR.sSQL = "SELECT * FROM (" &
                 "SELECT A.NAMA,A.PN,A.TRACKING,SUM(IFNULL(B.STOCK,0)) AS PERSEDIAAN,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN " &
                             IIf(sToko = sTokoPusat, "", ",'" & sToko.Replace("\", "\\").Replace("'", "''") & "' AS CABANG") &
                             " FROM MBARANG A LEFT JOIN MGUDANGDETIL B ON A.KLP=B.KLP" &
-                            " AND A.KODE=B.KODE WHERE A.TRACKING='1'" &
+                            " AND A.KODE=B.KODE" & IIf(sToko = sTokoPusat, "", " AND B.CABANG='" & sToko.Replace("\", "\\").Replace("'", "''") & "'") & " WHERE A.TRACKING='1'" &
                             " GROUP BY A.NAMA,A.PN,A.TRACKING,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,B.KLP,A.SATUAN" &
                             IIf(sToko = sTokoPusat, "", ",B.CABANG") &
                             ") TBA "
                 ' Header, width and visibility arrays are positional and must keep exactly one
                 ' entry per selected column, in query order.
                 If ShowPrompt("Prompt Barang", BELREVEX.CELLULAR.sSQL, "MBARANG", {"Nama Barang", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"}, False, {"NAMA"},
-                              {200, 100, 20, 100, 100, 100, 0, 0, 0, 60}, {True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, True, False)}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then txtTipeBarang.Text = sValues(0)
+                              {200, 100, 20, 100, 100, 100, 0, 0, 0, 60}, {True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, False, True)}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then txtTipeBarang.Text = sValues(0)
             End If
         ElseIf e.KeyCode = Keys.F1 Then
             ' F1 is gated on the lookup button's visibility, not on ReadOnly, and it opens even
@@ -37,12 +37,12 @@ Partial Public Class frmServiceInput
                 "SELECT A.NAMA,A.PN,A.TRACKING,SUM(IFNULL(B.STOCK,0)) AS PERSEDIAAN,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN " &
                        IIf(sToko = sTokoPusat, "", ",'" & sToko.Replace("\", "\\").Replace("'", "''") & "' AS CABANG") &
                        " FROM MBARANG A LEFT JOIN MGUDANGDETIL B ON A.KLP=B.KLP" &
-                       " AND A.KODE=B.KODE WHERE A.TRACKING='1'" &
+                       " AND A.KODE=B.KODE" & IIf(sToko = sTokoPusat, "", " AND B.CABANG='" & sToko.Replace("\", "\\").Replace("'", "''") & "'") & " WHERE A.TRACKING='1'" &
                        " GROUP BY A.NAMA,A.PN,A.TRACKING,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,B.KLP,A.SATUAN" &
                        IIf(sToko = sTokoPusat, "", ",B.CABANG") &
                        ") TBA "
             If ShowPrompt("Prompt Barang", BELREVEX.CELLULAR.sSQL, "MBARANG", {"Nama Barang", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"}, False, {"NAMA"},
-                          {200, 100, 20, 100, 100, 100, 0, 0, 0, 60}, {True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, True, False)}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then txtTipeBarang.Text = sValues(0)
+                          {200, 100, 20, 100, 100, 100, 0, 0, 0, 60}, {True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, False, True)}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then txtTipeBarang.Text = sValues(0)
         End If
     End Sub
 
