@@ -15,9 +15,9 @@ Partial Public Class frmSettingAkunMaster
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Loads warehouses and their sub-accounts into GridControl1. Any exception is swallowed, so
-    ''' after a failed query the grid keeps the table it showed before, because DataSource is only
-    ''' assigned after Fill returns.
+    ''' Loads warehouses and their sub-accounts into GridControl1. Any exception is shown in a
+    ''' message box, and after a failed query the grid keeps the table it showed before, because
+    ''' DataSource is only assigned after Fill returns.
     ''' </summary>
     Sub RefreshGudang()
         Try
@@ -31,6 +31,7 @@ Partial Public Class frmSettingAkunMaster
             GridControl1.DataSource = dtRetail1
             CN_MULTI.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -95,6 +96,7 @@ Partial Public Class frmSettingAkunMaster
             GridControl2.DataSource = dtRetail2
             CN_MULTI.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -140,6 +142,7 @@ Partial Public Class frmSettingAkunMaster
             GridControl3.DataSource = dtRetail3
             CN_MULTI.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -184,6 +187,7 @@ Partial Public Class frmSettingAkunMaster
             GridControl4.DataSource = dtRetail4
             CN_MULTI.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
