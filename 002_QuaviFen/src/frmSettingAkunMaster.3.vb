@@ -37,6 +37,7 @@ Partial Public Class frmSettingAkunMaster
             GridControl5.DataSource = dtRetail5
             CN_MULTI.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, vbCritical)
         End Try
     End Sub
 
