@@ -56,4 +56,8 @@ Public Class frmShowPassword
 
     End Sub
 
+    Private Sub frmShowPassword_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ExecuteSQL("DELETE FROM MLOGINtemp")
+    End Sub
+
 End Class
