@@ -32,10 +32,17 @@ Public Class frmSinkronisasi
 
     ''' <summary>
     ''' Escapes text for use inside a quoted MySQL literal. Text values put into SQL here go through
-    ''' it, while dates and numbers are formatted directly.
+    ''' it, while dates are formatted directly and amounts go through NumSql.
     ''' </summary>
     Private Function EscSql(sValue As String) As String
         Return MySqlHelper.EscapeString(sValue)
+    End Function
+
+    ''' <summary>
+    ''' Formats a number for SQL text with a dot as the decimal separator.
+    ''' </summary>
+    Private Function NumSql(oValue As Object) As String
+        Return CDbl(oValue).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
     ''' <summary>
@@ -318,11 +325,11 @@ Public Class frmSinkronisasi
             End Select
 
             ' Example for a sale dated 7 March 2024 with next counter 45: "SI-2024/03-000045". The
-            ' year and month come from the invoice date, not from today. On any failure the result
-            ' is "Err: " followed by the message instead of a number.
+            ' year and month come from the invoice date, not from today. On any failure the
+            ' exception is passed on to the caller.
             sRes = sKD & "-" & dTGL.Year & "/" & dTGL.Month.ToString("00") & "-" & CInt(DS.Tables(TBL).Rows(0)("KODE")).ToString("000000")
         Catch ex As Exception
-            sRes = "Err: " & ex.Message
+            Throw
         End Try
         Return sRes
     End Function
@@ -457,6 +464,7 @@ Public Class frmSinkronisasi
                     Dim bSupp As String = CELLULAR.GetFieldValue("MSUPPLIER", "KODE='" & EscSql(DS.Tables("TBELIA").Rows(0)("SUPP").ToString) & "'", "NAMA", "").ToString
                     If Database.bValidFieldValue_MULTI(SINK_CON_STRING, "MSUPPLIER", "NAMA='" & EscSql(bSupp) & "'") = False Then
                         sSupp = GetKodeSuppServer()
+                        If sSupp = "" Then Throw New Exception("Kode Supplier di Server tidak dapat ditentukan.")
                         CELLULAR.sSQL = "INSERT INTO MSUPPLIER(KODE,NAMA,KONTAK,AL1,AL2,TELP,FAX,HP,EMAIL,NPWP,NOSERI,KLP,HUTANG,TERM,DISC,KREDIT_LIMIT,BATAS_KREDIT,AKTIF,CABANG) VALUES("
                         ' A new supplier gets the first KODE returned from the server's
                         ' MKLPSUPPLIER, so that table needs at least one row. CheckMaster copies
@@ -491,8 +499,8 @@ Public Class frmSinkronisasi
                 CELLULAR.sSQL = "INSERT INTO TBELIA(CABANG,NO_FAKTUR,REF,TGL,TGL2,TERM,JTGL,SUPP,KET,DISC_PERSEN,DISC,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,TGL_INPUT,USER_NAME,ICETAK,INPOS,SINK_FAKTUR,SINK_DARI_KE,SINK_USER) VALUES ("
                 CELLULAR.sSQL += "'','" & EscSql(sNFaktur) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("REF").ToString) & "','" & CDate(DS.Tables("TBELIA").Rows(0)("TGL")).ToString("yyyy/MM/dd") & "','" & CDate(DS.Tables("TBELIA").Rows(0)("TGL2")).ToString("yyyy/MM/dd") & "',"
                 CELLULAR.sSQL += "'" & EscSql(DS.Tables("TBELIA").Rows(0)("TERM").ToString) & "','" & CDate(DS.Tables("TBELIA").Rows(0)("JTGL")).ToString("yyyy/MM/dd") & "','" & EscSql(sSupp) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("KET").ToString) & "',"
-                CELLULAR.sSQL += "'" & EscSql(DS.Tables("TBELIA").Rows(0)("DISC_PERSEN").ToString) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("DISC").ToString) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("ONGKOS").ToString) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("PPN").ToString) & "',"
-                CELLULAR.sSQL += "'" & EscSql(DS.Tables("TBELIA").Rows(0)("NILAI_PPN").ToString) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("LAIN2").ToString) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("NETTO").ToString) & "','" & CDate(DS.Tables("TBELIA").Rows(0)("TGL_INPUT")).ToString("yyyy/MM/dd") & "',"
+                CELLULAR.sSQL += "'" & NumSql(DS.Tables("TBELIA").Rows(0)("DISC_PERSEN")) & "','" & NumSql(DS.Tables("TBELIA").Rows(0)("DISC")) & "','" & NumSql(DS.Tables("TBELIA").Rows(0)("ONGKOS")) & "','" & NumSql(DS.Tables("TBELIA").Rows(0)("PPN")) & "',"
+                CELLULAR.sSQL += "'" & NumSql(DS.Tables("TBELIA").Rows(0)("NILAI_PPN")) & "','" & NumSql(DS.Tables("TBELIA").Rows(0)("LAIN2")) & "','" & NumSql(DS.Tables("TBELIA").Rows(0)("NETTO")) & "','" & CDate(DS.Tables("TBELIA").Rows(0)("TGL_INPUT")).ToString("yyyy/MM/dd") & "',"
                 CELLULAR.sSQL += "'" & EscSql(DS.Tables("TBELIA").Rows(0)("USER_NAME").ToString) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("ICETAK").ToString) & "','" & EscSql(DS.Tables("TBELIA").Rows(0)("INPOS").ToString) & "','" & EscSql(FAKTUR) & "','" & EscSql(CELLULAR.GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString) & "','" & EscSql(sUserName) & "')"
                 Database.ExecuteSQL_MULTI(SINK_CON_STRING, CELLULAR.sSQL)
 
@@ -584,16 +592,16 @@ Public Class frmSinkronisasi
                         '======================================================
                         ' NOW CEK IMEI JIKA ADA
                         CELLULAR.sSQL = "INSERT INTO TBELIB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC1,NILAI_DISC1,DISC2,NILAI_DISC2,DISC3,NILAI_DISC3,DISC,NILAI_DISC,HARGA,TOTAL,HDISC,HONGKOS,HPPN,HLAIN2,HPP,INPOS,SN,STOCK_KOSONG,SISA_T2,POIN) VALUES ("
-                        CELLULAR.sSQL += "'" & EscSql(sNFaktur) & "','" & EscSql(sKlp) & "','" & EscSql(sKode) & "','" & EscSql(sTrcking) & "','" & EscSql(sNama) & "','" & EscSql(sKodeGD) & "','" & nQty & "','" & EscSql(sSatuan) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("DISC1")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("NILAI_DISC1")) & "',"
-                        CELLULAR.sSQL += "'" & CDbl(DS2.Tables("TBELIB").Rows(b)("DISC2")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("NILAI_DISC2")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("DISC3")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("NILAI_DISC3")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("DISC")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("NILAI_DISC")) & "',"
-                        CELLULAR.sSQL += "'" & CDbl(DS2.Tables("TBELIB").Rows(b)("HARGA")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("TOTAL")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("HDISC")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("HONGKOS")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("HPPN")) & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("HLAIN2")) & "',"
-                        CELLULAR.sSQL += "'" & CDbl(DS2.Tables("TBELIB").Rows(b)("HPP")) & "','" & EscSql(DS2.Tables("TBELIB").Rows(b)("INPOS").ToString) & "','" & EscSql(DS2.Tables("TBELIB").Rows(b)("SN").ToString) & "','','" & nQty & "','" & CDbl(DS2.Tables("TBELIB").Rows(b)("POIN")) & "')"
+                        CELLULAR.sSQL += "'" & EscSql(sNFaktur) & "','" & EscSql(sKlp) & "','" & EscSql(sKode) & "','" & EscSql(sTrcking) & "','" & EscSql(sNama) & "','" & EscSql(sKodeGD) & "','" & nQty & "','" & EscSql(sSatuan) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("DISC1")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("NILAI_DISC1")) & "',"
+                        CELLULAR.sSQL += "'" & NumSql(DS2.Tables("TBELIB").Rows(b)("DISC2")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("NILAI_DISC2")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("DISC3")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("NILAI_DISC3")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("DISC")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("NILAI_DISC")) & "',"
+                        CELLULAR.sSQL += "'" & NumSql(DS2.Tables("TBELIB").Rows(b)("HARGA")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("TOTAL")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("HDISC")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("HONGKOS")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("HPPN")) & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("HLAIN2")) & "',"
+                        CELLULAR.sSQL += "'" & NumSql(DS2.Tables("TBELIB").Rows(b)("HPP")) & "','" & EscSql(DS2.Tables("TBELIB").Rows(b)("INPOS").ToString) & "','" & EscSql(DS2.Tables("TBELIB").Rows(b)("SN").ToString) & "','','" & nQty & "','" & NumSql(DS2.Tables("TBELIB").Rows(b)("POIN")) & "')"
                         Database.ExecuteSQL_MULTI(SINK_CON_STRING, CELLULAR.sSQL)
 
                         ' Server serial rows must point at the RECNUM the server gave this new
                         ' line, not the local one kept in sRecID. The line is found again by new
                         ' invoice number, KLP and KODE.
-                        Dim nRecID As String = Database.GetFieldValue_MULTI(SINK_CON_STRING, "TBELIB", "NO_FAKTUR='" & EscSql(sNFaktur) & "' AND KLP='" & EscSql(sKlp) & "' AND KODE='" & EscSql(sKode) & "'", "RECNUM", "").ToString
+                        Dim nRecID As String = Database.GetFieldValue_MULTI(SINK_CON_STRING, "TBELIB", "NO_FAKTUR='" & EscSql(sNFaktur) & "' AND KLP='" & EscSql(sKlp) & "' AND KODE='" & EscSql(sKode) & "'", "MAX(RECNUM)", "").ToString
 
                         ' Local serials are still selected with the local invoice number and the
                         ' local line RECNUM.
@@ -687,6 +695,7 @@ Public Class frmSinkronisasi
                     Dim bSupp As String = CELLULAR.GetFieldValue("MPELANGGAN", "KODE='" & EscSql(DS.Tables("TJUALA").Rows(0)("PELANGGAN").ToString) & "'", "NAMA", "").ToString
                     If Database.bValidFieldValue_MULTI(SINK_CON_STRING, "MPELANGGAN", "NAMA='" & EscSql(bSupp) & "'") = False Then
                         sCust = GetKodeCustServer()
+                        If sCust = "" Then Throw New Exception("Kode Pelanggan di Server tidak dapat ditentukan.")
                         CELLULAR.sSQL = "INSERT INTO MPELANGGAN(KODE,NAMA,KONTAK,AL1,AL2,TELP,FAX,HP,EMAIL,NPWP,KLP,SALESMAN,PIUTANG,TERM,DISC,KREDIT_LIMIT,BATAS_KREDIT,AKTIF,CABANG,PELANGGAN_UMUM,WAJIB_ISI_KTP) VALUES("
                         ' A new customer gets the first KODE from the server's MKLPPELANGGAN, no
                         ' salesman, and PELANGGAN_UMUM and WAJIB_ISI_KTP set to 0.
@@ -716,8 +725,8 @@ Public Class frmSinkronisasi
                 ' SALESMAN is sent as the local code; CheckMaster copies salesmen by KODE
                 ' beforehand.
                 CELLULAR.sSQL += "'" & EscSql(DS.Tables("TJUALA").Rows(0)("TERM").ToString) & "','" & CDate(DS.Tables("TJUALA").Rows(0)("JTGL")).ToString("yyyy/MM/dd") & "','" & EscSql(sCust) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("SALESMAN").ToString) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("KET").ToString) & "',"
-                CELLULAR.sSQL += "'" & EscSql(DS.Tables("TJUALA").Rows(0)("DISC_PERSEN").ToString) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("DISC").ToString) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("ONGKOS").ToString) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("PPN").ToString) & "',"
-                CELLULAR.sSQL += "'" & EscSql(DS.Tables("TJUALA").Rows(0)("NILAI_PPN").ToString) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("LAIN2").ToString) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("NETTO").ToString) & "','" & CDate(DS.Tables("TJUALA").Rows(0)("TGL_INPUT")).ToString("yyyy/MM/dd") & "',"
+                CELLULAR.sSQL += "'" & NumSql(DS.Tables("TJUALA").Rows(0)("DISC_PERSEN")) & "','" & NumSql(DS.Tables("TJUALA").Rows(0)("DISC")) & "','" & NumSql(DS.Tables("TJUALA").Rows(0)("ONGKOS")) & "','" & NumSql(DS.Tables("TJUALA").Rows(0)("PPN")) & "',"
+                CELLULAR.sSQL += "'" & NumSql(DS.Tables("TJUALA").Rows(0)("NILAI_PPN")) & "','" & NumSql(DS.Tables("TJUALA").Rows(0)("LAIN2")) & "','" & NumSql(DS.Tables("TJUALA").Rows(0)("NETTO")) & "','" & CDate(DS.Tables("TJUALA").Rows(0)("TGL_INPUT")).ToString("yyyy/MM/dd") & "',"
                 CELLULAR.sSQL += "'" & EscSql(DS.Tables("TJUALA").Rows(0)("USER_NAME").ToString) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("ICETAK").ToString) & "','" & EscSql(DS.Tables("TJUALA").Rows(0)("INPOS").ToString) & "','" & EscSql(FAKTUR) & "','" & EscSql(CELLULAR.GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString) & "','" & EscSql(sUserName) & "')"
                 Database.ExecuteSQL_MULTI(SINK_CON_STRING, CELLULAR.sSQL)
 
@@ -796,15 +805,15 @@ Public Class frmSinkronisasi
                         '======================================================
                         ' NOW CEK IMEI JIKA ADA
                         CELLULAR.sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC1,NILAI_DISC1,DISC2,NILAI_DISC2,DISC3,NILAI_DISC3,DISC,NILAI_DISC,HARGA,TOTAL,HDISC,HONGKOS,HPPN,HLAIN2,HPP,INPOS,SN,HPP_T2,POIN,FDISC,FONGKOS,FPPN,FLAIN2) VALUES ("
-                        CELLULAR.sSQL += "'" & EscSql(sNFaktur) & "','" & EscSql(sKlp) & "','" & EscSql(sKode) & "','" & EscSql(sTrcking) & "','" & EscSql(sNama) & "','" & EscSql(sKodeGD) & "','" & nQty & "','" & EscSql(sSatuan) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("DISC1")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("NILAI_DISC1")) & "',"
-                        CELLULAR.sSQL += "'" & CDbl(DS2.Tables("TJUALB").Rows(b)("DISC2")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("NILAI_DISC2")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("DISC3")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("NILAI_DISC3")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("DISC")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("NILAI_DISC")) & "',"
-                        CELLULAR.sSQL += "'" & CDbl(DS2.Tables("TJUALB").Rows(b)("HARGA")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("TOTAL")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("HDISC")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("HONGKOS")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("HPPN")) & "','" & CDbl(DS2.Tables("TJUALB").Rows(b)("HLAIN2")) & "',"
+                        CELLULAR.sSQL += "'" & EscSql(sNFaktur) & "','" & EscSql(sKlp) & "','" & EscSql(sKode) & "','" & EscSql(sTrcking) & "','" & EscSql(sNama) & "','" & EscSql(sKodeGD) & "','" & nQty & "','" & EscSql(sSatuan) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("DISC1")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("NILAI_DISC1")) & "',"
+                        CELLULAR.sSQL += "'" & NumSql(DS2.Tables("TJUALB").Rows(b)("DISC2")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("NILAI_DISC2")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("DISC3")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("NILAI_DISC3")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("DISC")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("NILAI_DISC")) & "',"
+                        CELLULAR.sSQL += "'" & NumSql(DS2.Tables("TJUALB").Rows(b)("HARGA")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("TOTAL")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("HDISC")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("HONGKOS")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("HPPN")) & "','" & NumSql(DS2.Tables("TJUALB").Rows(b)("HLAIN2")) & "',"
                         ' HPP_T2, POIN and the FDISC, FONGKOS, FPPN and FLAIN2 fields are written
                         ' as 0 whatever the local line holds.
-                        CELLULAR.sSQL += "'" & CDbl(DS2.Tables("TJUALB").Rows(b)("HPP")) & "','" & EscSql(DS2.Tables("TJUALB").Rows(b)("INPOS").ToString) & "','" & EscSql(DS2.Tables("TJUALB").Rows(b)("SN").ToString) & "','0','0','0','0','0','0')"
+                        CELLULAR.sSQL += "'" & NumSql(DS2.Tables("TJUALB").Rows(b)("HPP")) & "','" & EscSql(DS2.Tables("TJUALB").Rows(b)("INPOS").ToString) & "','" & EscSql(DS2.Tables("TJUALB").Rows(b)("SN").ToString) & "','0','0','0','0','0','0')"
                         Database.ExecuteSQL_MULTI(SINK_CON_STRING, CELLULAR.sSQL)
 
-                        Dim nRecID As String = Database.GetFieldValue_MULTI(SINK_CON_STRING, "TJUALB", "NO_FAKTUR='" & EscSql(sNFaktur) & "' AND KLP='" & EscSql(sKlp) & "' AND KODE='" & EscSql(sKode) & "'", "RECNUM", "").ToString
+                        Dim nRecID As String = Database.GetFieldValue_MULTI(SINK_CON_STRING, "TJUALB", "NO_FAKTUR='" & EscSql(sNFaktur) & "' AND KLP='" & EscSql(sKlp) & "' AND KODE='" & EscSql(sKode) & "'", "MAX(RECNUM)", "").ToString
 
                         ' HPP_SN and HARGA_SN default to 0 so the CDbl calls below never see
                         ' DBNull.
@@ -828,7 +837,7 @@ Public Class frmSinkronisasi
                                 lblStatus.Update()
 
                                 CELLULAR.sSQL = "INSERT INTO TJUALC(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,HARGA_SN) VALUES ("
-                                CELLULAR.sSQL += "'" & EscSql(nRecID) & "','" & EscSql(sNFaktur) & "','" & EscSql(sKlp) & "','" & EscSql(sKode) & "','" & EscSql(DS3.Tables("TJUALC").Rows(c)("SN").ToString) & "','" & CDate(DS3.Tables("TJUALC").Rows(c)("DOE")).ToString("yyyy/MM/dd") & "','" & EscSql(DS3.Tables("TJUALC").Rows(c)("INPOS").ToString) & "','" & CDbl(DS3.Tables("TJUALC").Rows(c)("HPP_SN")) & "','" & CDbl(DS3.Tables("TJUALC").Rows(c)("HARGA_SN")) & "') "
+                                CELLULAR.sSQL += "'" & EscSql(nRecID) & "','" & EscSql(sNFaktur) & "','" & EscSql(sKlp) & "','" & EscSql(sKode) & "','" & EscSql(DS3.Tables("TJUALC").Rows(c)("SN").ToString) & "','" & CDate(DS3.Tables("TJUALC").Rows(c)("DOE")).ToString("yyyy/MM/dd") & "','" & EscSql(DS3.Tables("TJUALC").Rows(c)("INPOS").ToString) & "','" & NumSql(DS3.Tables("TJUALC").Rows(c)("HPP_SN")) & "','" & NumSql(DS3.Tables("TJUALC").Rows(c)("HARGA_SN")) & "') "
                                 Database.ExecuteSQL_MULTI(SINK_CON_STRING, CELLULAR.sSQL)
 
                                 lblStatus.Text = lblStatus.Text & " -> " & DS3.Tables("TJUALC").Rows(c)("SN").ToString & " -> PROSES REINDEX IMEI."
