@@ -105,8 +105,8 @@ Partial Public Class frmStockOpname
     End Sub
 
     Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        ' Escape closes the form only when it is idle. During entry it cancels instead and
-        ' disables printing.
+        ' Escape closes the form only when it is idle. With a document shown it cancels and
+        ' disables printing; during entry the header fields' own Escape cancels.
         If e.KeyCode = 27 Then
             If cmdTambah.Enabled = True Then
                 Me.Close()
@@ -238,6 +238,7 @@ Partial Public Class frmStockOpname
             Me.cmdTambah.Enabled = True
             Me.cmdTabel.Enabled = True
             Me.cmdHapus.Enabled = True
+            Me.cmdUbah.Enabled = True
 
             Call Me.LockedControl(False)
             Me.cmdCetak.Focus()
