@@ -312,7 +312,7 @@ Partial Public Class frmStockOpname
 
             End If
             ''Baca Dokumen Excel
-            Dim XLPath As String = OpenFileDialog1.FileName
+            Dim XLPath As String = txtUpload.Text
             ' The workbook must have a sheet named exactly Sheet1.
             Dim XLSheet As String = "Sheet1"
             ' Jet 4.0 reads .xls through a 32-bit provider. HDR=YES treats the first row as a
