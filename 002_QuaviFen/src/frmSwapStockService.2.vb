@@ -321,6 +321,7 @@ Partial Public Class frmSwapStockService
         cmdCetak.Enabled = False
         ClearForm()
         bEdit = False
+        txtToko.Enabled = True
         ' The date is set before numbering because GetAutoNumber takes it as input.
         dtTgl.DateTime = Now
         txtFaktur.Text = GetAutoNumber(eJTrans.SwapStockService, dtTgl.DateTime, "")
