@@ -27,7 +27,7 @@ Public Class frmTabel
                 Next
             End If
 
-            If sLimit <> "" Then CELLULAR.sSQL = CELLULAR.sSQL & " " & Prompts.sLimit & vbCrLf
+            If sLimit <> "" Then CELLULAR.sSQL = CELLULAR.sSQL & " " & sLimit & vbCrLf
 
             'Jalankan query
             rsCMD = New MySqlCommand(CELLULAR.sSQL, CELLULAR.CN)
