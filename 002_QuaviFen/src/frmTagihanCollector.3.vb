@@ -368,12 +368,14 @@ Partial Public Class frmTagihanCollector
 
     ''' <summary>
     ''' If the header is not stored yet, it is validated and saved first, so a detail row is never
-    ''' written without its header. An invalid header only skips that save; row validation still
-    ''' continues below.
+    ''' written without its header. An invalid header rejects the row, so it is not saved.
     ''' </summary>
     Private Sub GridView1_ValidateRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles GridView1.ValidateRow
         If bValidFieldValue("TTAGIHANA", "NO_FAKTUR='" & EscapeSql(txtVoucher.Text) & "'") = Nothing Then
-            If Not DataIsValid() Then Return
+            If Not DataIsValid() Then
+                e.Valid = False
+                Return
+            End If
             SimpanData()
         End If
         Dim view As ColumnView = CType(sender, ColumnView)
