@@ -30,7 +30,7 @@ Partial Public Class frmTagihanCollector
         ' The LEFT JOIN with IFNULL keeps invoices that have no billing lines yet, with their
         ' discount, payment and cost set to 0. The store filter is added only when bAdaToko is
         ' set, and the supplier always comes from the SUPP cell of the focused row.
-        sSQL += "SELECT A.NO_FAKTUR,A.NETTO,IFNULL(B.DISC,0) AS DISC,IFNULL(B.BAYAR,0) AS BAYAR,IFNULL(B.BIAYA,0) AS BIAYA FROM TBELIA A LEFT JOIN TTAGIHANB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bAdaToko = False, "", "A.TOKO='" & MySqlHelper.EscapeString(sToko) & "' AND") & " A.SUPP='" & MySqlHelper.EscapeString(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("SUPP")).ToString) & "'" & vbCrLf
+        sSQL += "SELECT A.NO_FAKTUR,A.NETTO,IFNULL(B.DISC,0) AS DISC,IFNULL(B.BAYAR,0) AS BAYAR,IFNULL(B.BIAYA,0) AS BIAYA FROM TBELIA A LEFT JOIN TTAGIHANB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE " & IIf(bAdaToko = False, "", "A.TOKO='" & MySqlHelper.EscapeString(sToko) & "' AND") & " A.SUPP='" & MySqlHelper.EscapeString(Convert.ToString(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns.Item("SUPP")))) & "'" & vbCrLf
         sSQL += ") TBA GROUP BY TBA.NO_FAKTUR,TBA.NETTO" & vbCrLf
         ' The same SISA expression is repeated here because MySQL cannot use a select alias in the
         ' WHERE of the same level.
