@@ -45,7 +45,7 @@ Public Class frmTambahPecahan
             sSQL = "INSERT INTO MPECAHAN(KLP,KODE,NAMA,PECAHAN,HPP) VALUES (" & vbCrLf
             ' NAMA is the product name, a space, then the fraction value; for example, a product
             ' named X with fraction 12 is saved as X 12.
-            sSQL = sSQL + "'" & SqlText(frMBARANG.txtKlp.Text) & "','" & SqlText(frMBARANG.txtKode.Text) & "','" & SqlText(frMBARANG.txtNama.Text & " " & txtNilaiPecahan.Value.ToString) & "'," & txtNilaiPecahan.Value & "," & txtHPP.Value & ")" & vbCrLf
+            sSQL = sSQL + "'" & SqlText(frMBARANG.txtKlp.Text) & "','" & SqlText(frMBARANG.txtKode.Text) & "','" & SqlText(frMBARANG.txtNama.Text & " " & txtNilaiPecahan.Value.ToString) & "'," & txtNilaiPecahan.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtHPP.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")" & vbCrLf
 
             Call ExecuteSQL(sSQL)
 
