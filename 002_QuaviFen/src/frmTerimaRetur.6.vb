@@ -356,6 +356,7 @@ Partial Public Class frmTerimaRetur
                         frmProgress.Close()
                     End If
                 End If
+                UpdateBatasKreditSupplier(txtSupp.Text)
             ElseIf sTrack = "2" Then
                 If Not bBaru Then
                     ' For TRACKING "2", an edited line reruns cost from its own INPOS onward.
