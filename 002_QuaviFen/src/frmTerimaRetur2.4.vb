@@ -55,9 +55,9 @@ Partial Public Class frmTerimaRetur2
                 ' already consistent document issues no updates.
                 If (CDbl(MyData.Tables("TTERIMARETUR2B").Rows(i)("QTY")) <> dQty) Then
 
-                    sSQL = "UPDATE TTERIMARETUR2B SET QTY=" & dQty & "," &
-                            "NILAI_DISC=" & dNilaiDisc & "," &
-                            "TOTAL=" & dHarga - dNilaiDisc & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM='" & sRecnum & "'"
+                    sSQL = "UPDATE TTERIMARETUR2B SET QTY=" & dQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                            "NILAI_DISC=" & dNilaiDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                            "TOTAL=" & (dHarga - dNilaiDisc).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM='" & sRecnum & "'"
                     ExecuteSQL(sSQL)
 
                     ' The grid reloads once for every corrected row, not once per pass.
