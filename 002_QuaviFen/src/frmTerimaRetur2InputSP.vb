@@ -31,7 +31,7 @@ Public Class frmTerimaRetur2InputSP
             ' TOTAL is the item price less the returned value plus all its parts, e.g. HARGA
             ' 500,000, HARGA_RETUR 100,000, parts 75,000 gives 475,000.
             sSQL = "UPDATE TTERIMARETUR2B " & _
-                "SET TOTAL_SP=" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")) & ",TOTAL=(HARGA-HARGA_RETUR)+" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")) & " " & _
+                "SET TOTAL_SP=" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=(HARGA-HARGA_RETUR)+" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " " & _
                 "WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmTerimaRetur2.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
             ExecuteSQL(sSQL)
             frmTerimaRetur2.RefreshGrid(frmTerimaRetur2.txtFaktur.Text, "")
@@ -111,7 +111,7 @@ Public Class frmTerimaRetur2InputSP
                 ' Only TOTAL_SP is rewritten here; TOTAL is recomputed when the Close button is
                 ' pressed.
                 sSQL = "UPDATE TTERIMARETUR2B " & _
-                    "SET TOTAL_SP=" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")) & " " & _
+                    "SET TOTAL_SP=" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " " & _
                     "WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmTerimaRetur2.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
                 frmTerimaRetur2.RefreshGrid(frmTerimaRetur2.txtFaktur.Text, "")
