@@ -228,10 +228,10 @@ Public Class frmTerimaRetur2InputSP2
                 End If
             End If
 
-            ' Any exception above lands in the empty Catch, which returns False with no message.
+            ' Any exception above lands in the Catch, which shows its message and returns False.
             Return True
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Function
     Private Sub SimpanData()
