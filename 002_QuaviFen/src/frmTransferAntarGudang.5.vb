@@ -33,6 +33,7 @@ Partial Public Class frmTransferAntarGudang
                 If GetFieldValue("MSYSTEM", "", "IFNULL(USER_HAPUS_TG,'')", "") <> sUserName Then
                     If txtUserTerima.Text <> "" Then
                         MsgBox("Tidak bisa diubah.." & vbCrLf & "Karena barang sudah diterima oleh User yang dituju.", vbExclamation)
+                        UNLOCKED(ModuleProject.eJTrans.TransferGudang, txtNota.Text)
                         Exit Sub
                     End If
                 End If
