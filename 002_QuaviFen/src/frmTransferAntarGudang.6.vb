@@ -8,6 +8,8 @@ Imports BELREVEX
 Partial Public Class frmTransferAntarGudang
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Private bGridSaved As Boolean
+
     ''' <summary>
     ''' Every value concatenated into SQL in this form goes through here; Nothing becomes an empty
     ''' string rather than failing.
@@ -123,10 +125,11 @@ Partial Public Class frmTransferAntarGudang
         End If
 
         SaveGridData()
+        If Not bGridSaved Then Exit Sub
 
-        ' After the refresh, the row just before the new-item row is taken as the line just saved.
-        ' This relies on the refreshed grid listing it last.
-        sRECNUM = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString
+        ' After the refresh, the last row of the reloaded table is taken as the line just saved.
+        ' This relies on the refreshed data listing it last.
+        sRECNUM = dtTrading.Rows(dtTrading.Rows.Count - 1)("RECNUM").ToString
 
         With GridView1
             ' TRACKING decides the follow-up. For "1", new lines capture serial numbers and edited
@@ -173,6 +176,7 @@ Partial Public Class frmTransferAntarGudang
     ''' </summary>
     Private Sub SaveGridData()
 
+        bGridSaved = False
         Try
 
             Dim V As DevExpress.XtraGrid.Views.Base.ColumnView = grdGrid.FocusedView
@@ -191,6 +195,7 @@ Partial Public Class frmTransferAntarGudang
                 daTrading.Update(dtTrading)
 
             End If
+            bGridSaved = True
 
             RefreshGrid(txtNota.Text, "")
 
