@@ -269,13 +269,14 @@ Partial Public Class frmTransferAntarGudang
             ' full after the fourth step, and the fifth stays at the maximum.
             frmProgress.PB.Properties.Maximum = dsData.Tables("TTRANSFERGUDANGC").Rows.Count - 1
             frmProgress.Show()
+            Dim sGagal As String = ""
             For n = 0 To dsData.Tables("TTRANSFERGUDANGC").Rows.Count - 1
                 frmProgress.lblInfo.Text = "[" & dsData.Tables("TTRANSFERGUDANGC").Rows.Count & "] " & n & " | " & dsData.Tables("TTRANSFERGUDANGC").Rows(n)("NAMA").ToString & " : " & dsData.Tables("TTRANSFERGUDANGC").Rows(n)("SN").ToString
                 frmProgress.lblInfo.Update()
                 frmProgress.PB.PerformStep()
                 frmProgress.PB.Update()
-                ' Errors are swallowed per row, so one bad row (for example a null HARGA failing
-                ' CDbl) does not stop the rest from being updated.
+                ' Errors are collected per row and shown after the loop, so one bad row (for example
+                ' a null HARGA failing CDbl) does not stop the rest from being updated.
                 Try
                     ' Only existing STATUS_SN rows for this serial and this note get the price; a
                     ' serial with no status row is skipped, not inserted.
@@ -283,10 +284,11 @@ Partial Public Class frmTransferAntarGudang
                         ExecuteSQL("UPDATE STATUS_SN SET HARGA='" & CDbl(dsData.Tables("TTRANSFERGUDANGC").Rows(n)("HARGA")) & "' WHERE SN='" & MySqlHelper.EscapeString(dsData.Tables("TTRANSFERGUDANGC").Rows(n)("SN").ToString) & "' AND BUKTI='" & MySqlHelper.EscapeString(txtNota.Text) & "'")
                     End If
                 Catch ex As Exception
-
+                    sGagal = sGagal & dsData.Tables("TTRANSFERGUDANGC").Rows(n)("SN").ToString & " : " & ex.Message & vbCrLf
                 End Try
             Next
             frmProgress.Close()
+            If sGagal <> "" Then MsgBox(sGagal)
         End If
     End Sub
 
