@@ -40,10 +40,10 @@ Partial Public Class frmTransferData
             PB6.Properties.Maximum = ds.Tables(0).Rows.Count
             For tabel As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 PB6.PerformStep() : PB6.Update()
-                If bValidFieldValue("MSUPPLIER", "KODE='" & ds.Tables(0).Rows(tabel).Item(0).ToString & "'") = False Then
+                If bValidFieldValue("MSUPPLIER", "KODE='" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "'") = False Then
                     sSQL = "INSERT INTO MSUPPLIER(CABANG,KODE,NAMA,KONTAK,AL1,AL2,TELP,FAX,HP,EMAIL,NPWP,NOSERI,KLP,HUTANG,TERM,DISC,KREDIT_LIMIT,BATAS_KREDIT,AKTIF) VALUES ("
                     sSQL = sSQL & "'" & sTokoPusat & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(0).ToString & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "',"
                     sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(1).ToString.Replace("'", "`") & "',"
                     sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(2).ToString.Replace("'", "`") & "',"
                     If ds.Tables(0).Rows(tabel).Item(3).ToString.Length > 50 Then
@@ -52,14 +52,14 @@ Partial Public Class frmTransferData
                         sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(3).ToString.Replace("'", "`") & "',"
                     End If
                     sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(4).ToString.Replace("'", "`") & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(5).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(6).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(7).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(8).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(9).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(10).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(11).ToString & "','1',"
-                    sSQL = sSQL & CDbl(ds.Tables(0).Rows(tabel).Item(12)) & ",0,0,0,1)"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(5).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(6).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(7).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(8).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(9).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(10).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(11).ToString) & "','1',"
+                    sSQL = sSQL & CDbl(ds.Tables(0).Rows(tabel).Item(12)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,0,0,1)"
                     ExecuteSQL(sSQL)
                 End If
             Next
@@ -87,11 +87,11 @@ Partial Public Class frmTransferData
             PB7.Properties.Maximum = ds.Tables(0).Rows.Count
             For tabel As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 PB7.PerformStep() : PB7.Update()
-                If bValidFieldValue("MKLPPELANGGAN", "KODE='" & ds.Tables(0).Rows(tabel).Item(0).ToString & "'") = False Then
+                If bValidFieldValue("MKLPPELANGGAN", "KODE='" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "'") = False Then
                     sSQL = "INSERT INTO MKLPPELANGGAN(CABANG,KODE,INISIAL,NAMA,SUB_INDEX) VALUES ("
                     sSQL = sSQL & "'" & sTokoPusat & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(0).ToString & "',"       'KODE KLP
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(1).ToString & "',"       'INISIAL
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "',"       'KODE KLP
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(1).ToString) & "',"       'INISIAL
                     sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(2).ToString.Replace("'", "`") & "',"       'KETERANGAN
                     sSQL = sSQL & ds.Tables(0).Rows(tabel).Item(1).ToString.Split(".").Length & ")"
                     ExecuteSQL(sSQL)
@@ -122,10 +122,10 @@ Partial Public Class frmTransferData
         For tabel As Integer = 0 To ds.Tables(0).Rows.Count - 1
             Try
                 PB8.PerformStep() : PB8.Update()
-                If bValidFieldValue("MPELANGGAN", "KODE='" & ds.Tables(0).Rows(tabel).Item(0).ToString & "'") = False Then
+                If bValidFieldValue("MPELANGGAN", "KODE='" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "'") = False Then
                     sSQL = "INSERT INTO MPELANGGAN(CABANG,KODE,NAMA,KONTAK,AL1,AL2,TELP,FAX,HP,EMAIL,NPWP,KLP,SALESMAN,KLP_HARGA,PIUTANG,TERM,DISC,KREDIT_LIMIT,BATAS_KREDIT,AKTIF) VALUES ("
                     sSQL = sSQL & "'" & sTokoPusat & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(0).ToString & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "',"
                     If ds.Tables(0).Rows(tabel).Item(1).ToString.Length > 30 Then
                         sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(1).ToString.Substring(0, 30).Replace("'", "`") & "',"
                     Else
@@ -138,14 +138,14 @@ Partial Public Class frmTransferData
                     Else
                         sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(4).ToString.Replace("'", "`") & "',"
                     End If
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(5).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(6).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(7).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(8).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(9).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(10).ToString & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(11).ToString & "','','1',"
-                    sSQL = sSQL & CDbl(ds.Tables(0).Rows(tabel).Item(12)) & ",0,0,0,1)"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(5).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(6).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(7).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(8).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(9).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(10).ToString) & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(11).ToString) & "','','1',"
+                    sSQL = sSQL & CDbl(ds.Tables(0).Rows(tabel).Item(12)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,0,0,1)"
                     ExecuteSQL(sSQL)
                 End If
             Catch ex As Exception
@@ -176,14 +176,14 @@ Partial Public Class frmTransferData
             PB9.Properties.Maximum = ds.Tables(0).Rows.Count
             For tabel As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 PB9.PerformStep() : PB9.Update()
-                If bValidFieldValue("MSALESMAN", "KODE='" & ds.Tables(0).Rows(tabel).Item(0).ToString & "'") = False Then
+                If bValidFieldValue("MSALESMAN", "KODE='" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "'") = False Then
                     sSQL = "INSERT INTO MSALESMAN(CABANG,KODE,NAMA,AL1,AL2,TELP) VALUES ("
                     sSQL = sSQL & "'" & sTokoPusat & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(0).ToString & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "',"
                     sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(1).ToString.Replace("'", "`") & "',"
                     sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(2).ToString.Replace("'", "`") & "',"
                     sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(3).ToString.Replace("'", "`") & "',"
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(4).ToString & "')"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(4).ToString) & "')"
                     ExecuteSQL(sSQL)
                 End If
             Next
@@ -211,9 +211,9 @@ Partial Public Class frmTransferData
             PB10.Properties.Maximum = ds.Tables(0).Rows.Count
             For tabel As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 PB10.PerformStep() : PB10.Update()
-                If bValidFieldValue("MTIPEBAYAR", "KODE='" & ds.Tables(0).Rows(tabel).Item(0).ToString & "'") = False Then
+                If bValidFieldValue("MTIPEBAYAR", "KODE='" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "'") = False Then
                     sSQL = "INSERT INTO MTIPEBAYAR(KODE,NAMA,TIPE) VALUES ("
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(0).ToString & "',"
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "',"
                     sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(1).ToString.Replace("'", "`") & "','1')"
                     ExecuteSQL(sSQL)
                 End If
@@ -244,15 +244,15 @@ Partial Public Class frmTransferData
                 PB11.PerformStep() : PB11.Update()
 
                 Dim _Tgl As Date = ds.Tables(0).Rows(tabel).Item(1).ToString
-                If bValidFieldValue("MSUPPLIER", "KODE='" & ds.Tables(0).Rows(tabel).Item(3).ToString & "'") = True Then
+                If bValidFieldValue("MSUPPLIER", "KODE='" & EscapeSql(ds.Tables(0).Rows(tabel).Item(3).ToString) & "'") = True Then
                     sSQL = "INSERT INTO THutangDagangAwal(CABANG,NO_FAKTUR,REF,TGL,JTGL,SUPP,SALDO,ICETAK,LAST_USER_PRINT) VALUES ("
                     sSQL = sSQL & "'" & sToko & "',"
                     sSQL = sSQL & "'" & AutoNumberAwalHutang(_Tgl.Month, _Tgl.Year) & "',"     'NOMOR
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(0).ToString & "',"   'REF
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "',"   'REF
                     sSQL = sSQL & "'" & CDate(ds.Tables(0).Rows(tabel).Item(1)).ToString("yyyy/MM/dd") & "',"    'TGL
                     sSQL = sSQL & "'" & CDate(ds.Tables(0).Rows(tabel).Item(2)).ToString("yyyy/MM/dd") & "',"    'JTGL
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(3).ToString & "',"   'SUPP
-                    sSQL = sSQL & CDbl(ds.Tables(0).Rows(tabel).Item(5)) & ",0,'')"     'SALDO
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(3).ToString) & "',"   'SUPP
+                    sSQL = sSQL & CDbl(ds.Tables(0).Rows(tabel).Item(5)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'')"     'SALDO
                     ExecuteSQL(sSQL)
                 End If
             Next
@@ -282,15 +282,15 @@ Partial Public Class frmTransferData
                 PB12.PerformStep() : PB12.Update()
 
                 Dim _Tgl As Date = ds.Tables(0).Rows(tabel).Item(1).ToString
-                If bValidFieldValue("MPELANGGAN", "KODE='" & ds.Tables(0).Rows(tabel).Item(3).ToString & "'") = True Then
+                If bValidFieldValue("MPELANGGAN", "KODE='" & EscapeSql(ds.Tables(0).Rows(tabel).Item(3).ToString) & "'") = True Then
                     sSQL = "INSERT INTO TPiutangDagangAwal(CABANG,NO_FAKTUR,REF,TGL,JTGL,PELANGGAN,SALDO,ICETAK,LAST_USER_PRINT) VALUES ("
                     sSQL = sSQL & "'" & sToko & "',"
                     sSQL = sSQL & "'" & AutoNumberAwalPiutang(_Tgl.Month, _Tgl.Year) & "',"     'NOMOR
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(0).ToString & "',"   'REF
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(0).ToString) & "',"   'REF
                     sSQL = sSQL & "'" & CDate(ds.Tables(0).Rows(tabel).Item(1)).ToString("yyyy/MM/dd") & "',"    'TGL
                     sSQL = sSQL & "'" & CDate(ds.Tables(0).Rows(tabel).Item(2)).ToString("yyyy/MM/dd") & "',"    'JTGL
-                    sSQL = sSQL & "'" & ds.Tables(0).Rows(tabel).Item(3).ToString & "',"   'PELANGGAN
-                    sSQL = sSQL & CDbl(ds.Tables(0).Rows(tabel).Item(6)) & ",0,'')"     'SALDO
+                    sSQL = sSQL & "'" & EscapeSql(ds.Tables(0).Rows(tabel).Item(3).ToString) & "',"   'PELANGGAN
+                    sSQL = sSQL & CDbl(ds.Tables(0).Rows(tabel).Item(6)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'')"     'SALDO
                     ExecuteSQL(sSQL)
                 End If
             Next
