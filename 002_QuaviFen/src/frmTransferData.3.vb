@@ -66,7 +66,7 @@ Partial Public Class frmTransferData
                 sSQL += "'" & MySqlHelper.EscapeString(xKodeBrg) & "','1',"
                 sSQL += "'" & MySqlHelper.EscapeString(xNoInput) & "',"
                 sSQL += "1,"
-                sSQL += "" & xQty & ","
+                sSQL += "" & xQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 sSQL += "'" & MySqlHelper.EscapeString(xHargaBeli) & "',"
                 sSQL += "'','','')"
                 ExecuteSQL(sSQL)
@@ -131,7 +131,7 @@ Partial Public Class frmTransferData
                     sSQL += "'" & MySqlHelper.EscapeString(xKodeBrg) & "','2',"
                     sSQL += "'" & MySqlHelper.EscapeString(xNoInput) & "',"
                     sSQL += "" & xQty & ","
-                    sSQL += "" & xHarga & ","
+                    sSQL += "" & xHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     sSQL += "'','','','')"
                     ExecuteSQL(sSQL)
 
@@ -149,7 +149,7 @@ Partial Public Class frmTransferData
     ''' <summary>
     ''' Rebuilds the opening-stock documents from LPersediaanAkhir. It makes one document per
     ''' RELASI, one line per item, warehouse and price group, and one serial row per tracked unit.
-    ''' Every error ends the run with no message, and by then the deletes above have already run.
+    ''' Every error ends the run with a message, and by then the deletes above have already run.
     ''' </summary>
     Private Sub PersediaanAkhir()
         ' Each run empties these tables completely, not just the rows an earlier import made. Any
@@ -231,7 +231,7 @@ Partial Public Class frmTransferData
                             sSQL += "'" & MySqlHelper.EscapeString(xNamaBrg) & "'," & ""
                             ' Discounts are written as zero, so TOTAL is QTY times HARGA. For
                             ' example, 4 at 2500 gives 10000.
-                            sSQL += "'" & MySqlHelper.EscapeString(xKodeGd) & "'," & xQty & ",'" & MySqlHelper.EscapeString(xSatuan) & "',0,0,0,0,0,0,0,0," & xHarga & "," & xQty * xHarga & ",'" & GetINPOS(xKodeKlp & "." & xKodeBrg) & "')" & vbCrLf
+                            sSQL += "'" & MySqlHelper.EscapeString(xKodeGd) & "'," & xQty & ",'" & MySqlHelper.EscapeString(xSatuan) & "',0,0,0,0,0,0,0,0," & xHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & (xQty * xHarga).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & GetINPOS(xKodeKlp & "." & xKodeBrg) & "')" & vbCrLf
                             ExecuteSQL(sSQL)
 
                             ' Only lines with TRACKING "1" get serial rows and a QTY correction.
@@ -250,7 +250,7 @@ Partial Public Class frmTransferData
                                 ' so each serial goes to the line with its own warehouse and
                                 ' price. RELASI here is the raw value from the header row, not the
                                 ' txtSupp fallback.
-                                xSN = "SELECT KLP,KODE,SN FROM LPersediaanAkhir WHERE RELASI='" & MySqlHelper.EscapeString(dsHead.Tables("HEADER").Rows(h)("RELASI").ToString) & "' AND TRACKING='1' AND KLP='" & MySqlHelper.EscapeString(xKodeKlp) & "' AND KODE='" & MySqlHelper.EscapeString(xKodeBrg) & "' AND GD='" & MySqlHelper.EscapeString(xKodeGd) & "' AND HARGA_BELI='" & xHarga & "' ORDER BY KLP,KODE,SN "
+                                xSN = "SELECT KLP,KODE,SN FROM LPersediaanAkhir WHERE RELASI='" & MySqlHelper.EscapeString(dsHead.Tables("HEADER").Rows(h)("RELASI").ToString) & "' AND TRACKING='1' AND KLP='" & MySqlHelper.EscapeString(xKodeKlp) & "' AND KODE='" & MySqlHelper.EscapeString(xKodeBrg) & "' AND GD='" & MySqlHelper.EscapeString(xKodeGd) & "' AND HARGA_BELI='" & xHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY KLP,KODE,SN "
                                 Dim dsSN As New DataSet
                                 dsSN = GetDataSet("SN", xSN)
                                 If dsSN.Tables("SN").Rows.Count > 0 Then
@@ -274,7 +274,7 @@ Partial Public Class frmTransferData
                                         ' The warehouse name comes from MGUDANG, and is empty when
                                         ' the code is not found there.
                                         sSQL += "'" & MySqlHelper.EscapeString(xSupp) & "','" & MySqlHelper.EscapeString(dsHead.Tables("HEADER").Rows(h)("RELASI").ToString) & "','" & MySqlHelper.EscapeString(xKodeGd) & "','" & MySqlHelper.EscapeString(GetFieldValue("MGUDANG", "KODE='" & MySqlHelper.EscapeString(xKodeGd) & "'", "NAMA", "").ToString) & "',"
-                                        sSQL += "'',''," & xHarga & ",'','N')"
+                                        sSQL += "'',''," & xHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'','N')"
                                         ExecuteSQL(sSQL)
 
                                         ' Lets the form repaint and respond while many serials are
@@ -306,7 +306,7 @@ Partial Public Class frmTransferData
                                     xTotalD = CDbl(dsPAB2.Tables("TPERSEDIAANAWALB").Rows(dsPAB)("HARGA")) * xQtyD
 
                                     If CDbl(dsPAB2.Tables("TPERSEDIAANAWALB").Rows(dsPAB)("QTY")) <> xQtyD Then
-                                        sSQL = "UPDATE TPERSEDIAANAWALB SET QTY=" & xQtyD & ",NILAI_DISC=0,TOTAL=" & xTotalD & " WHERE NO_FAKTUR='" & xNoFaktur & "' AND RECNUM='" & xRecnum & "'"
+                                        sSQL = "UPDATE TPERSEDIAANAWALB SET QTY=" & xQtyD & ",NILAI_DISC=0,TOTAL=" & xTotalD.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & xNoFaktur & "' AND RECNUM='" & xRecnum & "'"
                                         ExecuteSQL(sSQL)
                                     End If
                                 Next
@@ -322,7 +322,7 @@ Partial Public Class frmTransferData
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
