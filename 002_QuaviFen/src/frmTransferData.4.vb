@@ -27,9 +27,9 @@ Partial Public Class frmTransferData
     ''' </summary>
     Private Function AutoNumberAwalHutang(ByVal iBln As Integer, ByVal iThn As Integer) As String
         Dim _ds As New DataSet
-        ' IFNULL makes the first invoice of a month number 1. Only rows whose last four characters
-        ' are digits are counted. Example: highest suffix 0041 in month 3 gives -03-000042.
-        _ds = GetDataSet("THutangDagangAwal", "SELECT IFNULL(MAX(RIGHT(NO_FAKTUR,4)),0)+1 AS KODE FROM THutangDagangAwal WHERE RIGHT(NO_FAKTUR,4) REGEXP '^-?[0-9]+$' AND SUBSTRING(NO_FAKTUR,4,4)='" & iThn & "' AND SUBSTRING(NO_FAKTUR,9,2)='" & iBln.ToString("00") & "'")
+        ' IFNULL makes the first invoice of a month number 1. Only rows whose last six characters
+        ' are digits are counted. Example: highest suffix 000041 in month 3 gives -03-000042.
+        _ds = GetDataSet("THutangDagangAwal", "SELECT IFNULL(MAX(RIGHT(NO_FAKTUR,6)),0)+1 AS KODE FROM THutangDagangAwal WHERE RIGHT(NO_FAKTUR,6) REGEXP '^-?[0-9]+$' AND SUBSTRING(NO_FAKTUR,4,4)='" & iThn & "' AND SUBSTRING(NO_FAKTUR,9,2)='" & iBln.ToString("00") & "'")
         AutoNumberAwalHutang = "AP-" & iThn & "/" & iBln.ToString("00") & "-" & CInt(_ds.Tables("THutangDagangAwal").Rows(0)("KODE")).ToString("000000")
     End Function
 
@@ -39,7 +39,7 @@ Partial Public Class frmTransferData
     ''' </summary>
     Private Function AutoNumberAwalPiutang(ByVal iBln As Integer, ByVal iThn As Integer) As String
         Dim _ds As New DataSet
-        _ds = GetDataSet("TPiutangDagangAwal", "SELECT IFNULL(MAX(RIGHT(NO_FAKTUR,4)),0)+1 AS KODE FROM TPiutangDagangAwal WHERE RIGHT(NO_FAKTUR,4) REGEXP '^-?[0-9]+$' AND SUBSTRING(NO_FAKTUR,4,4)='" & iThn & "' AND SUBSTRING(NO_FAKTUR,9,2)='" & iBln.ToString("00") & "'")
+        _ds = GetDataSet("TPiutangDagangAwal", "SELECT IFNULL(MAX(RIGHT(NO_FAKTUR,6)),0)+1 AS KODE FROM TPiutangDagangAwal WHERE RIGHT(NO_FAKTUR,6) REGEXP '^-?[0-9]+$' AND SUBSTRING(NO_FAKTUR,4,4)='" & iThn & "' AND SUBSTRING(NO_FAKTUR,9,2)='" & iBln.ToString("00") & "'")
         AutoNumberAwalPiutang = "AR-" & iThn & "/" & iBln.ToString("00") & "-" & CInt(_ds.Tables("TPiutangDagangAwal").Rows(0)("KODE")).ToString("000000")
 
     End Function
