@@ -148,8 +148,8 @@ Partial Public Class frmTransferData
     End Sub
 
     ''' <summary>
-    ''' Opening and reading the sheet are outside any Try here, so an error there leaves this method
-    ''' rather than showing a message.
+    ''' Opening and reading the sheet are inside the outer Try here, so an error there shows a message
+    ''' and this method returns.
     ''' </summary>
     Private Sub UploadKelBarang()
         Dim DBConnection As OleDbConnection
@@ -157,6 +157,7 @@ Partial Public Class frmTransferData
         Dim dsExcel As DataSet
         Dim xLoc As String
         xLoc = txtKlpBarang.Text
+        Try
         Dim ExcelPath, ExcelSheet, ExcelCon As String
         ExcelPath = txtKlpBarang.Text
         ExcelSheet = "Sheet1"
@@ -186,11 +187,11 @@ Partial Public Class frmTransferData
                 sSQL = sSQL & "'" & EscapeSql(dsExcel.Tables(0).Rows(i)(3).ToString) & "',"        '<-- TRACKING
                 sSQL = sSQL & "'" & EscapeSql(dsExcel.Tables(0).Rows(i)(4).ToString) & "',"        '<-- SATUAN
                 ' CDbl throws on a blank or non-numeric cell, which sends that row to the Catch.
-                ' The Double becomes text in the current culture, so the SQL relies on a period as
-                ' the decimal separator.
-                sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(5)) & ","                  '<-- BELI
-                sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(6)) & ","                  '<-- JUAL
-                sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(7)) & ","                  '<-- MIN JUAL
+                ' The Double becomes text in the invariant culture, so the SQL always uses a
+                ' period as the decimal separator.
+                sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(5)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","                  '<-- BELI
+                sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(6)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","                  '<-- JUAL
+                sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(7)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","                  '<-- MIN JUAL
                 ' SUB_INDEX is the number of dot-separated parts in INISIAL, for example
                 ' "01.02.03" gives 3. A value with no dot, or an empty one, gives 1.
                 sSQL = sSQL & dsExcel.Tables(0).Rows(i)(1).ToString.Split(".").Length & ")"      '<-- SUB INDEX
@@ -200,6 +201,9 @@ Partial Public Class frmTransferData
             End Try
         Next
         DBConnection.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly)
+        End Try
     End Sub
 
     Private Sub UploadBarang()
@@ -241,15 +245,15 @@ Partial Public Class frmTransferData
                     sSQL = sSQL & "'" & EscapeSql(dsExcel.Tables(0).Rows(i)(3).ToString.Replace("'", "`")) & "',"
                     sSQL = sSQL & CInt(dsExcel.Tables(0).Rows(i)(4)) & "," ' Tracking
                     sSQL = sSQL & "'" & EscapeSql(dsExcel.Tables(0).Rows(i)(5).ToString) & "'," '(Satuan)
-                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(6)) & ","
-                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(7)) & ","
+                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(6)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(7)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     ' HBELI and HJUAL take the same columns 6 and 7 as BELI and JUAL, so both
                     ' start equal.
-                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(6)) & ","
-                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(7)) & ","
-                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(8)) & ","
-                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(9)) & ","
-                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(10)) & ",'"
+                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(6)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(7)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(8)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(9)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL = sSQL & CDbl(dsExcel.Tables(0).Rows(i)(10)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'"
                     ' AKTIF is always '1' for imported items.
                     sSQL = sSQL & EscapeSql(dsExcel.Tables(0).Rows(i)(11).ToString) & "','1','"
                     sSQL = sSQL & EscapeSql(dsExcel.Tables(0).Rows(i)(12).ToString) & "')"
