@@ -128,6 +128,7 @@ Public Class frmTransferGudangTerima
     Private Sub cmdTerima_Click(sender As Object, e As EventArgs) Handles cmdTerima.Click
         If GridView6.FocusedRowHandle < 0 Then Exit Sub
         If GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "BUKTI").ToString = "" Then Exit Sub
+        If GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "STATUS").ToString <> "Sedang Dikirim" Then Exit Sub
         ' Answering No here or Cancel at the second prompt leaves the database untouched.
         If MsgBox("No Nota : " & GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "BUKTI").ToString & vbCrLf & "Apakah anda yakin semua barang telah diterima?", vbQuestion + vbYesNo, "Konfirmasi ke 1") = vbYes Then
             If MsgBox("Klik OK bila semua barang telah diterima." & vbCrLf & "Klik Cancel bila belum diterima semua.", vbOKCancel + vbQuestion, "Konfirmasi ke 2") = vbOK Then
