@@ -319,10 +319,11 @@ Public Class FinanceTests
     Public Sub TransferMovesMoneyBetweenPaymentTypesWithinTheBalance()
         Dim f = Menu(Of frmTransferTipeBayar)("BarButtonItem245")
         Dim dBank = GetSaldoTipeBayar("Y2"), dKas = GetSaldoTipeBayar("Y1")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtTipeBayar_d, "Y2")
+        App.TypeInto(f.txtTipeBayar_s, "Y1")
+        ' A refused save keeps the entry open, so the amount is corrected in place.
         For Each dNilai In {dBank + 1, 200000}
-            App.Click(f.cmdTambah)
-            App.TypeInto(f.txtTipeBayar_d, "Y2")
-            App.TypeInto(f.txtTipeBayar_s, "Y1")
             App.TypeInto(f.txtNilaiTransfer, dNilai.ToString())
             App.Click(f.cmdSimpan)
         Next

@@ -95,6 +95,7 @@ Partial Public Class frmTransferTipeBayar
                     .dtTgl.DateTime = CDate(ds.Tables("TTRANSFER_TIPEBAYAR").Rows(0)("TGL"))
                     .txtTipeBayar_d.Text = ds.Tables("TTRANSFER_TIPEBAYAR").Rows(0)("TIPE_BAYAR_D").ToString
                     .txtTipeBayar_s.Text = ds.Tables("TTRANSFER_TIPEBAYAR").Rows(0)("TIPE_BAYAR_S").ToString
+                    .txtSaldoTipeBayar.Value = GetSaldoTipeBayar(.txtTipeBayar_d.Text)
                     .txtNilaiTransfer.Value = CDbl(ds.Tables("TTRANSFER_TIPEBAYAR").Rows(0)("NILAI"))
                     ' Maps the stored number straight onto the radio index: 0 is "Ya" and 1 is
                     ' "Tidak".
@@ -458,6 +459,7 @@ Partial Public Class frmTransferTipeBayar
     Private Sub cmdSimpan_Click(sender As Object, e As EventArgs) Handles cmdSimpan.Click
         ' Once SimpanData returns, the form goes back to browse mode and releases the lock taken
         ' in cmdUbah_Click.
+        If Not DataIsValid() Then Exit Sub
         SimpanData() : setTombol(True) : UNLOCKED(ModuleProject.eJTrans.TransferTipeBayar, txtFaktur.Text) : cmdTabel.Enabled = True : cmdCetak.Enabled = True
     End Sub
 
@@ -539,7 +541,7 @@ Partial Public Class frmTransferTipeBayar
     End Sub
 
     ''' <summary>
-    ''' The balance is reloaded only when the source code field loses focus. DataIsValid checks the
+    ''' The balance is reloaded when the source code field loses focus and when a transfer is loaded. DataIsValid checks the
     ''' amount against this value.
     ''' </summary>
     Private Sub txtTipeBayar_LostFocus(sender As Object, e As EventArgs) Handles txtTipeBayar_d.LostFocus
