@@ -616,7 +616,7 @@ Partial Class frmTukarSNBeli
         Me.txtSNLama.Properties.Appearance.Options.UseForeColor = True
         Me.txtSNLama.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
         Me.txtSNLama.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtSNLama.Properties.MaxLength = 5
+        Me.txtSNLama.Properties.MaxLength = 20
         Me.txtSNLama.Size = New System.Drawing.Size(181, 20)
         Me.txtSNLama.TabIndex = 0
         '
