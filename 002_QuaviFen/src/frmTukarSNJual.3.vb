@@ -17,6 +17,8 @@ Partial Public Class frmTukarSNJual
             txtNamaBarang.Text = GetFieldValue("MBARANG", "KLP='" + SqlText(sValues(5)) + "' AND KODE='" + SqlText(sValues(6)) + "'", "NAMA", "").ToString
             txtGD.Text = sValues(7)
             txtNamaGd.Text = GetFieldValue("MGUDANG", "KODE='" + SqlText(sValues(7)) + "'", "NAMA", "").ToString
+            txtPelangganDummy.Text = sValues(8)
+            txtPelanggan.Text = sValues(4)
             txtHarga.Value = GetHargaJual_SN_SetelahRefund(txtSNLama.Text)
         End If
     End Sub
@@ -36,6 +38,8 @@ Partial Public Class frmTukarSNJual
                     txtNamaBarang.Text = GetFieldValue("MBARANG", "KLP='" + SqlText(sValues(5)) + "' AND KODE='" + SqlText(sValues(6)) + "'", "NAMA", "").ToString
                     txtGD.Text = sValues(7)
                     txtNamaGd.Text = GetFieldValue("MGUDANG", "KODE='" + SqlText(sValues(7)) + "'", "NAMA", "").ToString
+                    txtPelangganDummy.Text = sValues(8)
+                    txtPelanggan.Text = sValues(4)
                     txtHarga.Value = GetHargaJual_SN_SetelahRefund(txtSNLama.Text)
                 Else
                     Exit Sub
@@ -54,8 +58,8 @@ Partial Public Class frmTukarSNJual
                 txtNamaBarang.Text = GetFieldValue("MBARANG", "KLP='" + SqlText(sValues(5)) + "' AND KODE='" + SqlText(sValues(6)) + "'", "NAMA", "").ToString
                 txtGD.Text = sValues(7)
                 txtNamaGd.Text = GetFieldValue("MGUDANG", "KODE='" + SqlText(sValues(7)) + "'", "NAMA", "").ToString
-                ' Only the F1 path fills the customer fields. The button and Enter paths leave
-                ' them as they were.
+                ' The customer fields are filled from the picked row, as in the button and
+                ' Enter paths.
                 txtPelangganDummy.Text = sValues(8)
                 txtPelanggan.Text = sValues(4)
                 txtHarga.Value = GetHargaJual_SN_SetelahRefund(txtSNLama.Text)
