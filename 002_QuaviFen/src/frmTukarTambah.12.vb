@@ -22,8 +22,8 @@ Partial Public Class frmTukarTambah
             Dim sTracking As String = GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "TRACKING").ToString
             Dim sRecnumBarang As String = GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "RECNUM").ToString
             txtRecnum2.Text = sRecnumBarang
-            ' CDbl throws on an empty price cell. The Catch then ends the routine quietly without
-            ' opening the dialog.
+            ' CDbl throws on an empty price cell. The Catch then shows the error and ends the
+            ' routine without opening the dialog.
             ModulGlobal.snHarga = CDbl(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "HARGA"))
             ' These shared values are set before the dialog opens and stay set for items without
             ' tracking.
@@ -69,7 +69,7 @@ Partial Public Class frmTukarTambah
             GridView2.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 
