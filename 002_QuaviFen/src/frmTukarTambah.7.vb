@@ -100,7 +100,7 @@ Partial Public Class frmTukarTambah
             'update berubah isi grid (gunakan selisih)
             Dim dtotalGRID, dtotalTABEL As Double
             dtotalGRID = view.GetRowCellValue(e.RowHandle, "TOTAL")
-            dtotalTABEL = BELREVEX.cELLULAR.GetFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" + MySqlHelper.EscapeString(txtFaktur.Text) + "' AND KLP='" + MySqlHelper.EscapeString(view.GetRowCellValue(e.RowHandle, "KLP").ToString) + "' AND KODE='" + MySqlHelper.EscapeString(view.GetRowCellValue(e.RowHandle, "KODE").ToString) + "'", "TOTAL", "")
+            dtotalTABEL = BELREVEX.cELLULAR.GetFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" + MySqlHelper.EscapeString(txtFaktur.Text) + "' AND RECNUM='" + MySqlHelper.EscapeString(view.GetRowCellValue(e.RowHandle, "RECNUM").ToString) + "'", "TOTAL", "")
             dnilaiBatasSUP = dtotalGRID - dtotalTABEL
         End If
         If BatasKreditSupplier(txtSupp.Text, dnilaiBatasSUP) Then
@@ -174,7 +174,7 @@ Partial Public Class frmTukarTambah
         End If
 
         'ambil last recnum saja
-        vRECNUM = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString
+        If bAppendGrid Then vRECNUM = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString
         If bAppendGrid Then
             ' INPOS is written only for newly appended lines.
             BELREVEX.cELLULAR.ExecuteSQL("UPDATE TTUKARTAMBAHB SET INPOS='" + MySqlHelper.EscapeString(GetINPOS(xKLP + "." + xKODE)) + "' WHERE RECNUM='" + MySqlHelper.EscapeString(vRECNUM) + "'")
@@ -198,7 +198,7 @@ Partial Public Class frmTukarTambah
                     frmNewSN.Text = "Serial Number - Tukar Tambah [M]"
                     frmNewSN.sn_Form = frmNewSN.sForm.TTUKARTAMBAHC
                     frmNewSN.eTukarTambah = frmNewSN.enumTukarTambah.Masuk
-                    frmNewSN.txtNamaBarang.Text = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+                    frmNewSN.txtNamaBarang.Text = vNamaBarang
                     frmNewSN.txtNoFaktur.Text = txtFaktur.Text
                     frmNewSN.ShowDialog()
                     ' Clearing the default instance makes the next use create a fresh form.
