@@ -4,7 +4,7 @@ Public Class frmUkuranReport
 
     Private Sub frmUkuranReport_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cboTipeKertas.Focus()
-        ' Activated fires on every refocus, so the first paper size is reselected each time.
-        cboTipeKertas.SelectedIndex = 0
+        ' Activated fires on every refocus, so the first paper size is selected only when nothing is selected yet.
+        If cboTipeKertas.SelectedIndex < 0 Then cboTipeKertas.SelectedIndex = 0
     End Sub
 End Class
