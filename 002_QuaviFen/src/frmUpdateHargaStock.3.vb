@@ -341,10 +341,11 @@ Partial Public Class frmUpdateHargaStock
             ExecuteSQL(sSQL)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
-        ' This step runs even when the first step failed and showed its error. It then works on
-        ' whatever temp rows already exist for this user.
+        ' This step runs only when the first step succeeded. It then works on the temp rows
+        ' that exist for this user.
         Try
             'Filter Berdasarkan GUDANG
             CELLULAR.sSQL = "INSERT INTO LPERSEDIAANAKHIR(" & _
