@@ -76,11 +76,11 @@ Partial Public Class frmUpdateHargaStock
             ' ignored.
             If txtPN_d.Text <> "" Then
                 ' With a % wildcard only txtPN_d is used, as a LIKE pattern. Without one, txtPN_d
-                ' to txtPN_s is an inclusive range.
+                ' to txtPN_s is an inclusive range, or txtPN_d alone when txtPN_s is empty.
                 If txtPN_d.Text.Contains("%") Then
                     sCriteria &= "AND MBARANG.PN LIKE '" & EscapeSql(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    sCriteria &= "AND MBARANG.PN BETWEEN '" & EscapeSql(txtPN_d.Text) & "' AND '" & EscapeSql(txtPN_s.Text) & "' " & vbCrLf
+                    sCriteria &= "AND MBARANG.PN BETWEEN '" & EscapeSql(txtPN_d.Text) & "' AND '" & EscapeSql(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtKodeBarang.Text <> "" Then
@@ -178,7 +178,7 @@ Partial Public Class frmUpdateHargaStock
                             sSQL = "INSERT INTO LPERSEDIAANAKHIR(MK,KLP,KODE,NAMA,STD_BELI,STD_JUAL,QTY,SATUAN,TRACKING,JUMLAH,GD,INPOS,SN,BUKTI,RELASI,HARGA_BELI,SORT1,SORT2,TGL) " & vbCrLf
                             ' There is no GROUP BY, so the aggregates collapse all rows of the
                             ' item and warehouse into one result row.
-                            sSQL &= "SELECT MK,KLP,KODE,NAMA,AVG(STD_BELI) AS STD_BELI,AVG(STD_JUAL) AS STD_JUAL,SUM(QTY) AS QTY,SATUAN,TRACKING,SUM(JUMLAH) AS JUMLAH,GD,INPOS,SN,BUKTI,RELASI,AVG(HARGA_BELI) AS HARGA_BELI,SORT1,SORT2,TGL FROM LPERSEDIAANAKHIRTEMP WHERE KLP='" & sKLP & "' AND KODE='" & sKODE & "' AND GD='" & sGD & "' " & vbCrLf
+                            sSQL &= "SELECT MK,KLP,KODE,NAMA,SUM(QTY*STD_BELI)/SUM(QTY) AS STD_BELI,AVG(STD_JUAL) AS STD_JUAL,SUM(QTY) AS QTY,SATUAN,TRACKING,SUM(QTY*JUMLAH)/SUM(QTY) AS JUMLAH,GD,INPOS,SN,BUKTI,RELASI,SUM(QTY*HARGA_BELI)/SUM(QTY) AS HARGA_BELI,SORT1,SORT2,TGL FROM LPERSEDIAANAKHIRTEMP WHERE KLP='" & sKLP & "' AND KODE='" & sKODE & "' AND GD='" & sGD & "' " & vbCrLf
                             ExecuteSQL(sSQL)
                         Else
                             ' Outgoing quantity is applied to incoming rows oldest TGL first. For
@@ -213,7 +213,7 @@ Partial Public Class frmUpdateHargaStock
                                 ' some remain.
                                 If bValidFieldValue("LPERSEDIAANAKHIRTEMP", "KLP='" & sKLP & "' AND KODE='" & sKODE & "' AND GD='" & sGD & "'") = True Then
                                     sSQL = "INSERT INTO LPERSEDIAANAKHIR(MK,KLP,KODE,NAMA,STD_BELI,STD_JUAL,QTY,SATUAN,TRACKING,JUMLAH,GD,INPOS,SN,BUKTI,RELASI,HARGA_BELI,SORT1,SORT2,TGL) " & vbCrLf
-                                    sSQL &= "SELECT MK,KLP,KODE,NAMA,AVG(STD_BELI) AS STD_BELI,AVG(STD_JUAL) AS STD_JUAL,SUM(QTY) AS QTY,SATUAN,TRACKING,SUM(JUMLAH) AS JUMLAH,GD,INPOS,SN,BUKTI,RELASI,AVG(HARGA_BELI) AS HARGA_BELI,SORT1,SORT2,TGL FROM LPERSEDIAANAKHIRTEMP WHERE KLP='" & sKLP & "' AND KODE='" & sKODE & "' AND GD='" & sGD & "' " & vbCrLf
+                                    sSQL &= "SELECT MK,KLP,KODE,NAMA,SUM(QTY*STD_BELI)/SUM(QTY) AS STD_BELI,AVG(STD_JUAL) AS STD_JUAL,SUM(QTY) AS QTY,SATUAN,TRACKING,SUM(QTY*JUMLAH)/SUM(QTY) AS JUMLAH,GD,INPOS,SN,BUKTI,RELASI,SUM(QTY*HARGA_BELI)/SUM(QTY) AS HARGA_BELI,SORT1,SORT2,TGL FROM LPERSEDIAANAKHIRTEMP WHERE KLP='" & sKLP & "' AND KODE='" & sKODE & "' AND GD='" & sGD & "' " & vbCrLf
                                     ExecuteSQL(sSQL)
                                 End If
                             End If
