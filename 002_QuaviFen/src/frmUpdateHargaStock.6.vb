@@ -14,7 +14,7 @@ Partial Public Class frmUpdateHargaStock
 
     Private Sub txtPN_s_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPN_s.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtGD_s.Focus()
+            txtGD_d.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt PN", "SELECT PN,KLP,KODE FROM MBARANG", "MBARANG", {"PN", "Kelompok", "Kode"}, False, {"PN"}, {200, 100, 120}, {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
                 txtPN_s.Text = sValues(0)
@@ -268,11 +268,12 @@ Partial Public Class frmUpdateHargaStock
             ' code wins over a group.
             If txtPN_d.Text <> "" Then
                 ' A PN containing % is used as a LIKE pattern and the upper bound is ignored.
-                ' Otherwise the filter is an inclusive string range from txtPN_d to txtPN_s.
+                ' Otherwise the filter is an inclusive string range from txtPN_d to txtPN_s, or
+                ' txtPN_d alone when txtPN_s is empty.
                 If txtPN_d.Text.Contains("%") Then
                     sSQL += "AND MBARANG.PN LIKE '" & EscSql(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    sSQL += "AND MBARANG.PN BETWEEN '" & EscSql(txtPN_d.Text) & "' AND '" & EscSql(txtPN_s.Text) & "' " & vbCrLf
+                    sSQL += "AND MBARANG.PN BETWEEN '" & EscSql(txtPN_d.Text) & "' AND '" & EscSql(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             ElseIf txtKodeBarang.Text <> "" Then
                 sSQL += "AND A.KLP='" & EscSql(txtKlpBarang.Text) & "' AND A.KODE='" & EscSql(txtKodeBarang.Text) & "' " & vbCrLf
