@@ -18,7 +18,7 @@ Public Class frmUploadDataBarang
 
     ''' <summary>
     ''' Returns the lowest five-digit code from 00001 to 99999 not yet used in MBARANG for group
-    ''' KLP. Gaps are reused: with 00001 and 00003 taken it returns 00002. Any error returns "".
+    ''' KLP. Gaps are reused: with 00001 and 00003 taken it returns 00002. Any error is passed to the caller.
     ''' </summary>
     Private Function AutoKode(ByVal KLP As String) As String
         Try
@@ -40,7 +40,7 @@ Public Class frmUploadDataBarang
             Return sKode
 
         Catch ex As Exception
-            Return ""
+            Throw
         End Try
     End Function
 
