@@ -117,7 +117,7 @@ Partial Public Class frmUtama
                 IIf(sToko = sTokoPusat, "", ",B.CABANG") & ") TBA "
             ' Headers, widths and visibility are matched to the selected columns by position, so
             ' all three arrays must keep the column order.
-            If ShowPromptBarang("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "Barcode", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"}, False, New String() {"NAMA"}, New Integer() {380, 120, 100, 20, 100, 100, 100, 0, 0, 0, 60}, New Boolean() {True, True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, True, False)}, False) Then
+            If ShowPromptBarang("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "Barcode", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"}, False, New String() {"NAMA"}, New Integer() {380, 120, 100, 20, 100, 100, 100, 0, 0, 0, 60}, New Boolean() {True, True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, False, True)}, False) Then
 
             End If
 #End Region
