@@ -19,7 +19,13 @@ Partial Public Class frmUtama
         OpenFileDialog1.FileName = ""
 
         If OpenFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-            picSetting.Image = Image.FromFile(OpenFileDialog1.FileName)
+            Try
+                Using tmpImage As Image = Image.FromFile(OpenFileDialog1.FileName)
+                    picSetting.Image = New Bitmap(tmpImage)
+                End Using
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
     Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click
@@ -94,6 +100,7 @@ Partial Public Class frmUtama
 
             If txtPassBaru.Text = txtKonfirmPass.Text Then
                 ExecuteSQL("UPDATE MLOGIN SET PASS='" + MySqlHelper.EscapeString(txtPassBaru.Text) + "' WHERE UID='" + MySqlHelper.EscapeString(sUserName) + "'")
+                sPassword = txtPassBaru.Text
                 MsgBox("Password berhasil diganti", MsgBoxStyle.Information)
                 txtPassLama.Text = ""
                 txtPassBaru.Text = ""
@@ -104,7 +111,7 @@ Partial Public Class frmUtama
                 Exit Sub
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
