@@ -15,7 +15,7 @@ Partial Public Class frmUtama
                "(SELECT A.NAMA,A.BARCODE,A.PN,A.TRACKING,SUM(IFNULL(B.STOCK,0)) AS PERSEDIAAN,A.HJUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN " _
                & IIf(sToko = sTokoPusat, "", ",'" & sToko & "' AS CABANG") & " FROM MBARANG A LEFT JOIN MGUDANGDETIL B ON A.KLP=B.KLP AND A.KODE=B.KODE " _
                  & IIf(sToko = sTokoPusat, "", "AND '" & sToko & "'=B.CABANG") _
-                 & " GROUP BY A.NAMA,A.PN,A.TRACKING,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,B.KLP,A.SATUAN" _
+                 & " GROUP BY A.NAMA,A.BARCODE,A.PN,A.TRACKING,A.HJUAL,A.MIN_JUAL,A.KODE,A.KLP,B.KLP,A.SATUAN" _
                  & IIf(sToko = sTokoPusat, "", ",B.CABANG") & ") TBA "
 
         ' The caption, width and flag arrays are positional and must stay in the same order as the
@@ -51,9 +51,9 @@ Partial Public Class frmUtama
         ' The about box depends on sKANTOR. Both versions are shown modeless with this form as
         ' owner, so they stay above the main window without becoming MDI children.
         If sKANTOR = eKANTOR.BELREVEX Then
-            frmAbout.Show(Me)
+            If frmAbout.Visible Then frmAbout.Activate() Else frmAbout.Show(Me)
         Else
-            frmAbout2.Show(Me)
+            If frmAbout2.Visible Then frmAbout2.Activate() Else frmAbout2.Show(Me)
         End If
     End Sub
 
