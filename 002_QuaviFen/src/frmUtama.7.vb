@@ -149,8 +149,8 @@ Partial Public Class frmUtama
                     ' serial and its INPOS.
                     Dim Harga As Double = GetHargaBeli_SN_SetelahRefund(sSN, sINPOS_C)
                     sSQL = "UPDATE TTRANSFERGUDANGB " & _
-                           "SET HARGA='" & Harga & "'," & _
-                           "TOTAL='" & sQty * Harga & "' " & _
+                           "SET HARGA='" & Harga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," & _
+                           "TOTAL='" & (sQty * Harga).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' " & _
                            "WHERE RECNUM='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(sRECNUM) & "' "
                     ExecuteSQL(sSQL)
 
@@ -167,6 +167,8 @@ Partial Public Class frmUtama
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     ''' <summary>
@@ -192,7 +194,7 @@ Partial Public Class frmUtama
                     Dim sINPOS As String = DSsn.Tables("STATUS_SN").Rows(I).Item("INPOS").ToString
                     ' The update matches on SN alone, so every STATUS_SN row with that serial gets
                     ' the price, not only the JFORM '4' row.
-                    sSQL = "UPDATE STATUS_SN SET HARGA='" & GetHargaBeli_SN_SetelahRefund(sSN, sINPOS) & "' WHERE SN='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(sSN) & "' "
+                    sSQL = "UPDATE STATUS_SN SET HARGA='" & GetHargaBeli_SN_SetelahRefund(sSN, sINPOS).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE SN='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(sSN) & "' "
                     ExecuteSQL(sSQL)
 
                     frmProgress.lblInfo.Text = sSN
@@ -206,6 +208,8 @@ Partial Public Class frmUtama
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     ''' <summary>
@@ -239,6 +243,8 @@ Partial Public Class frmUtama
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     ''' <summary>
@@ -273,6 +279,8 @@ Partial Public Class frmUtama
                 frmProgress.Close()
             End If
         Catch ex As Exception
+            frmProgress.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
