@@ -45,7 +45,7 @@ Partial Public Class frmUtama
                     ' with KODE "001" is looked up as "HP.001".
                     Dim INPOS_KELUAR As String = GetINPOS(KLP_KELUAR & "." & KODE_KELUAR)
                     ' HARGA is converted without a null check. A row with no price raises an
-                    ' exception that the handler swallows. The loop stops at that row, and rows
+                    ' exception that the handler reports. The loop stops at that row, and rows
                     ' already inserted and flagged stay as they are.
                     Dim HARGA_KELUAR As Double = DS.Tables("TGANTIRETURA").Rows(i)("HARGA")
                     Dim GD_KELUAR As String = DS.Tables("TGANTIRETURA").Rows(i)("GD").ToString
@@ -94,7 +94,8 @@ Partial Public Class frmUtama
                 frmProgress.Close()
             End If
         Catch ex As Exception
-
+            frmProgress.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
