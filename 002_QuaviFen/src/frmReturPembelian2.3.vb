@@ -196,8 +196,8 @@ Partial Public Class frmReturPembelian2
         sSQL = "SELECT * FROM TRETURBELI2B WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'"
         DS = New DataSet
         DS = GetDataSet("TRETURBELI2B", sSQL)
-        ' VAT and net are recomputed only when lines exist; with no lines the previous values stay
-        ' on screen.
+        ' VAT and net are recomputed when lines exist; with no lines VAT is zero and net is the
+        ' other costs alone.
         If DS.Tables("TRETURBELI2B").Rows.Count > 0 Then
 
             Dim nPPN As Double
@@ -207,6 +207,9 @@ Partial Public Class frmReturPembelian2
 
             txtPpn.Value = nPPN
             txtNetto.Value = Total + txtPpn.Value + txtLain2.Value
+        Else
+            txtPpn.Value = 0
+            txtNetto.Value = txtLain2.Value
         End If
 
     End Sub
