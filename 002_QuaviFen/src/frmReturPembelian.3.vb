@@ -242,8 +242,8 @@ Partial Public Class frmReturPembelian
                 ' PPN and other costs are spread per unit over the summed quantity of all lines.
                 ' For example, PPN 10000 over 20 units gives 500 per unit, and other costs of 6000
                 ' give 300 per unit.
-                Dim HPPPPN As Double = IIf(txtPpn.Value > 0, txtPpn.Value / iQty, 0)
-                Dim HPPLAIN2 As Double = IIf(txtLain2.Value > 0, txtLain2.Value / iQty, 0)
+                Dim HPPPPN As Double = IIf(txtPpn.Value > 0 AndAlso iQty <> 0, txtPpn.Value / iQty, 0)
+                Dim HPPLAIN2 As Double = IIf(txtLain2.Value > 0 AndAlso iQty <> 0, txtLain2.Value / iQty, 0)
 
                 ' Each line takes its share by its own quantity. A line of 4 units gets HPPN 2000
                 ' and HLAIN2 1200. This update must run before the HPP update, which reads these
