@@ -703,4 +703,29 @@ Public Class PurchaseTests
 
         Assert.That(Nilai("SELECT COUNT(*) FROM TNOTADEBETA WHERE VOUCHER='ND-DEL-1'"), [Is].EqualTo(0), String.Join(" | ", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub AServiceReturnWhoseOnlyLineIsDeletedIsSavedWithNoNetAmount()
+        Beli("PFA")
+        Dim r = Menu(Of frmReturPembelian2)("BarButtonItem159")
+        App.Click(r.cmdTambah)
+        App.TypeInto(r.txtSupp, "PF1")
+        App.PressKey(r.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmPromptBarang)(Sub(pb) Pilih(pb.GridView1, "KLP", "PFA", pb.cmdOK))
+        App.PressKey(Sel(r.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        r.GridView1.UpdateCurrentRow()
+        Tunggu()
+        App.Click(r.cmdSimpan)
+        Assert.That(Nilai("SELECT NETTO FROM TRETURBELI2A WHERE NO_FAKTUR=@p0", r.txtFaktur.Text), [Is].EqualTo(50000), String.Join(" | ", d.Messages))
+        Dim sRetur = r.txtFaktur.Text
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", sRetur))
+        App.Click(r.cmdTabel)
+        App.Click(r.cmdUbah)
+        r.GridView1.FocusedRowHandle = 0
+        d.Answer(DialogResult.Yes)
+        App.PressKey(r.grdGrid, Keys.Delete)
+        App.Click(r.cmdSimpan)
+
+        Assert.That(Nilai("SELECT NETTO FROM TRETURBELI2A WHERE NO_FAKTUR=@p0", r.txtFaktur.Text), [Is].EqualTo(0), String.Join(" | ", d.Messages))
+    End Sub
 End Class
