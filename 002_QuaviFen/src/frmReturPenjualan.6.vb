@@ -188,7 +188,7 @@ Partial Public Class frmReturPenjualan
                     ' Edits to an existing serial-tracked row only push the new price to its
                     ' serials in STATUS_SN, matched on SN and INPOS.
                     sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TRETURJUALC WHERE NO_FAKTUR='" & EscapeSqlText(txtFaktur.Text) & "' AND " & "RECNUM_BARANG='" & EscapeSqlText(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET " _
-                    & "HARGA=" & snHarga & " "
+                    & "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     ExecuteSQL(sSQL)
                 End If
             ElseIf sTracking = "2" Then

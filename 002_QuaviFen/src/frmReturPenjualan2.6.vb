@@ -198,7 +198,7 @@ Partial Public Class frmReturPenjualan2
                 Else
                     ' For an existing serial-tracked row, the row's price is copied to every
                     ' serial recorded for it in TRETURJUAL2C, matched on serial number and INPOS.
-                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TRETURJUAL2C WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlText(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga & " "
+                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TRETURJUAL2C WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlText(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     ExecuteSQL(sSQL)
                 End If
             ElseIf sTracking = "2" Then
