@@ -278,14 +278,14 @@ Partial Public Class frmNewSN
                         CELLULAR.sSQL += "VALUES ('" & sSN & "','" & MySqlHelper.EscapeString(sKLP) & "','" & MySqlHelper.EscapeString(sKode) & "','M','" & iDate & "','2','Pembelian','" & MySqlHelper.EscapeString(txtNoFaktur.Text) & "',"
                         CELLULAR.sSQL += "'" & MySqlHelper.EscapeString(frmTerimaRetur.txtRef.Text) & "','" & frmTerimaRetur.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                         CELLULAR.sSQL += "'" & sSupp & "','" & MySqlHelper.EscapeString(frmTerimaRetur.txtNamaSupp.Text) & "','" & MySqlHelper.EscapeString(snGD) & "','" & MySqlHelper.EscapeString(CELLULAR.GetFieldValue("MGUDANG", "KODE='" + MySqlHelper.EscapeString(snGD) + "'", "NAMA", "").ToString) & "',"
-                        CELLULAR.sSQL += "'',''," & snHarga & ",'" & MySqlHelper.EscapeString(frmTerimaRetur.txtKet.Text) & "','N')"
+                        CELLULAR.sSQL += "'',''," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(frmTerimaRetur.txtKet.Text) & "','N')"
                         If bExecuteSQL(CELLULAR.sSQL, True, False) = False Then bValidTransaction = False
                     Else
                         CELLULAR.sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" + iDate + "',JFORM='K',NFORM='Terima Retur',BUKTI='" + MySqlHelper.EscapeString(txtNoFaktur.Text) + "',REF='" + MySqlHelper.EscapeString(frmTerimaRetur.txtRef.Text) + "',KLP='" & MySqlHelper.EscapeString(sKLP) & "',KODE='" & MySqlHelper.EscapeString(sKode) & "',"
                         CELLULAR.sSQL += "TGL='" & frmTerimaRetur.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & sSupp & "',NRELASI='" & MySqlHelper.EscapeString(frmTerimaRetur.txtNamaSupp.Text) & "',GD='" & MySqlHelper.EscapeString(snGD) & "',NGD='" & MySqlHelper.EscapeString(CELLULAR.GetFieldValue("MGUDANG", "KODE='" + MySqlHelper.EscapeString(snGD) + "'", "NAMA", "").ToString) & "',"
                         ' The second warehouse fields are blanked, so the serial sits only in
                         ' snGD.
-                        CELLULAR.sSQL += "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & MySqlHelper.EscapeString(frmTerimaRetur.txtKet.Text) & "' WHERE SN='" + sSN + "'"
+                        CELLULAR.sSQL += "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & MySqlHelper.EscapeString(frmTerimaRetur.txtKet.Text) & "' WHERE SN='" + sSN + "'"
                         If bExecuteSQL(CELLULAR.sSQL, True, False) = False Then bValidTransaction = False
                     End If
                 Catch ex As Exception

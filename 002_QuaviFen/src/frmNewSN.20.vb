@@ -162,7 +162,7 @@ Partial Public Class frmNewSN
                             '---UPDATE STATUS_SN---
                             sSQL = "UPDATE STATUS_SN SET INPOS='" & EscapeSqlValue(sInPOS) & "',JFORM='9',NFORM='Refund Pembelian',BUKTI='" & EscapeSqlValue(txtNoFaktur.Text) & "',REF='" & EscapeSqlValue(frmRefundPembelian.txtRef.Text) & "',"
                             sSQL += "TGL='" & frmRefundPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSqlValue(frmRefundPembelian.txtSupp.Text) & "',NRELASI='" & EscapeSqlValue(frmRefundPembelian.txtNamaSupp.Text) & "',"
-                            sSQL += "HARGA=" & snHarga & ",KET='" & EscapeSqlValue(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & EscapeSqlValue(cSN) & "'"
+                            sSQL += "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSqlValue(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & EscapeSqlValue(cSN) & "'"
 
                             ExecuteSQL(sSQL)
 
@@ -250,7 +250,7 @@ SKIP_LANJUT:
                             '---UPDATE STATUS_SN---
                             sSQL = "UPDATE STATUS_SN SET INPOS='" & EscapeSqlValue(sInPOS) & "',JFORM='9',NFORM='Refund Pembelian',BUKTI='" & EscapeSqlValue(txtNoFaktur.Text) & "',REF='" & EscapeSqlValue(frmRefundPembelian.txtRef.Text) & "',"
                             sSQL += "TGL='" & frmRefundPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSqlValue(frmRefundPembelian.txtSupp.Text) & "',NRELASI='" & EscapeSqlValue(frmRefundPembelian.txtNamaSupp.Text) & "',"
-                            sSQL += "HARGA=" & snHarga & ",KET='" & EscapeSqlValue(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & EscapeSqlValue(cSN) & "'"
+                            sSQL += "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSqlValue(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & EscapeSqlValue(cSN) & "'"
 
                             ExecuteSQL(sSQL)
                         Catch ex As Exception

@@ -36,7 +36,7 @@ Partial Public Class frmNewSN
                     Dim snINPOS_IMEITEMP As String = GetINPOS(snKLP & "." & snKode)
                     sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                     sSQL &= "VALUES ('" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "',1,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "NAMA", "").ToString & "','" & snGD & "',"
-                    sSQL &= "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0," & snHarga & ",0,'" & snINPOS_IMEITEMP & "')"
+                    sSQL &= "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" & snINPOS_IMEITEMP & "')"
                     ExecuteSQL(sSQL)
                     sRecnuMBARANG = GetFieldValue("TJUALB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND INPOS='" & snINPOS_IMEITEMP & "' ", "RECNUM", "").ToString
                     frmPenjualan2.RefreshGrid(txtNoFaktur.Text, "")
@@ -46,7 +46,7 @@ Partial Public Class frmNewSN
 
                 sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT A.SN,A.KLP,A.KODE,A.GD,A.INPOS FROM(SELECT * FROM IMEITEMP WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS A LEFT JOIN (SELECT NO_FAKTUR,SN FROM TJUALC WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS B ON A.SN=B.SN WHERE B.SN IS NULL AND A.KLP='" & snKLP & "' AND A.KODE='" & snKode & "' AND A.GD='" & snGD & "') A ON STATUS_SN.SN=A.SN SET MK='K',STATUS_SN.INPOS=A.INPOS,JFORM='C',NFORM='Penjualan',BUKTI='" & txtNoFaktur.Text & "',REF='" & frmPenjualan2.txtRef.Text & "',"
                 sSQL &= "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan2.txtPelanggan.Text & "',NRELASI='" & frmPenjualan2.txtNamaPelanggan.Text & "',STATUS_SN.GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                sSQL &= "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & frmPenjualan2.txtKet.Text & "' "
+                sSQL &= "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPenjualan2.txtKet.Text & "' "
                 ExecuteSQL(sSQL)
 
                 sSQL = "INSERT INTO TJUALC(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN) " & vbCrLf
@@ -97,14 +97,14 @@ Partial Public Class frmNewSN
                     End If
 
                     If bCtrl_F4 Then
-                        If bValidFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' AND HARGA=" & snHarga & "") = False Then
+                        If bValidFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' AND HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "") = False Then
                             sSQL = "INSERT INTO TTUKARTAMBAHB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC1,NILAI_DISC1,DISC2,NILAI_DISC2,DISC3,NILAI_DISC3,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                             sSQL &= "VALUES ('" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "',1,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "NAMA", "").ToString & "','" & snGD & "',"
-                            sSQL &= "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0,0,0,0,0,0,0," & snHarga & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
+                            sSQL &= "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0,0,0,0,0,0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
                             ExecuteSQL(sSQL)
                             sRecnuMBARANG = GetFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' ", "MAX(RECNUM)", "").ToString
                         Else
-                            sRecnuMBARANG = GetFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' AND HARGA=" & snHarga & "", "RECNUM", "").ToString
+                            sRecnuMBARANG = GetFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' AND HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "", "RECNUM", "").ToString
                         End If
                     End If
 
@@ -116,7 +116,7 @@ Partial Public Class frmNewSN
 
                         sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & snINPOS_IMEITEMP & "',JFORM='G',NFORM='Tukar Tambah Keluar',BUKTI='" & txtNoFaktur.Text & "',REF='" & frmTukarTambah.txtRef.Text & "',"
                         sSQL &= "TGL='" & frmTukarTambah.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmTukarTambah.txtPelanggan.Text & "',NRELASI='" & frmTukarTambah.txtNamaPelanggan.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                        sSQL &= "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & frmTukarTambah.txtKet.Text & "' WHERE SN='" & snSN & "'"
+                        sSQL &= "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmTukarTambah.txtKet.Text & "' WHERE SN='" & snSN & "'"
                         ExecuteSQL(sSQL)
 
                     Catch ex As Exception
@@ -156,16 +156,16 @@ Partial Public Class frmNewSN
 
                 If bValidFieldValue("TTRANSFERGUDANGC", "SN='" & SN_Date & "'") Then Continue For
 
-                If bValidFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA='" & snHarga & "' ") = False Then
+                If bValidFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA='" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' ") = False Then
                     Dim snINPOS_MBARANG As String = GetINPOS(ModulGlobal.snKLP & "." & ModulGlobal.snKode)
                     sSQL = "INSERT INTO TTRANSFERGUDANGB(NO_NOTA,KLP,KODE,TRACKING,NAMA,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                     sSQL &= "VALUES ('" & txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "',1,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "NAMA", "").ToString & "',"
-                    sSQL &= "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0," & snHarga & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
+                    sSQL &= "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
                     ExecuteSQL(sSQL)
                     frmTransferAntarGudang.RefreshGrid(txtNoFaktur.Text, "")
                     sRecnuMBARANG = GetFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' ", "MAX(RECNUM)", "").ToString
                 Else
-                    sRecnuMBARANG = GetFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA='" & snHarga & "' ", "RECNUM", "").ToString
+                    sRecnuMBARANG = GetFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA='" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' ", "RECNUM", "").ToString
                 End If
 
                 sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & snINPOS & "',JFORM='3',NFORM='Transfer Gudang',BUKTI='" & txtNoFaktur.Text & "',REF='" & frmTransferAntarGudang.txtRef.Text & "',"

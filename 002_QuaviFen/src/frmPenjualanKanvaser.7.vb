@@ -259,7 +259,7 @@ Partial Public Class frmPenjualanKanvaser
         If bNew = False Then dUPD_Qty = CType(GetFieldValue("TJUALB", "NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM='" & SqlStr(sRec) & "'", "QTY", ""), Double)
         If SaveGridData() Then
             ' The item's stored JUAL price is overwritten with the price of this line.
-            ExecuteSQL("UPDATE MBARANG SET JUAL=" & snHarga &
+            ExecuteSQL("UPDATE MBARANG SET JUAL=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) &
                       " WHERE KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'")
             ' After the reload, sRec is taken from row handle RowCount - 2. Both the INPOS update
             ' and serial-number entry use this value.

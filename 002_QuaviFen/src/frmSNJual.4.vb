@@ -117,7 +117,7 @@ Partial Public Class frmSNJual
                             sSQL = sSQL & "VALUES ('" & SqlText(snNota) & "','" & SqlText(snKLP) & "','" & SqlText(snKode) & "',1,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "NAMA").ToString) & "','" & SqlText(snGD) & "',"
                             ' snHarga is inserted without quotes, so its text must be a valid SQL
                             ' number.
-                            sSQL = sSQL & "0,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "SATUAN").ToString) & "',0,0," & snHarga & ",0,'" & SqlText(GetINPOS(snKLP & "." & snKode)) & "')"
+                            sSQL = sSQL & "0,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "SATUAN").ToString) & "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" & SqlText(GetINPOS(snKLP & "." & snKode)) & "')"
                             If bExecuteSQL(sSQL, True) = False Then bValidTransaction = False
                         End If
 
@@ -141,7 +141,7 @@ Partial Public Class frmSNJual
                         ' format is.
                         sSQL = sSQL + "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & SqlText(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & SqlText(snGD) & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & SqlText(snGD) & "'", "NAMA").ToString) & "',"
                         ' A sale has no destination warehouse, so GD2 and NGD2 are cleared.
-                        sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlText(sSN) & "'"
+                        sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlText(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlText(sSN) & "'"
                         If bExecuteSQL(sSQL, True) = False Then bValidTransaction = False
                     End If
                     If bValidTransaction Then
