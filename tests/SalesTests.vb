@@ -802,4 +802,24 @@ Public Class SalesTests
         f.GridView1.UpdateCurrentRow()
         Assert.That(Value("SELECT QTY FROM TJUALB WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("1"), String.Join(" | ", dDialogs.Messages))
     End Sub
+    <Test>
+    Public Sub SalesReturnSerialLineKeepsAFractionalPriceUnderADecimalCommaCulture()
+        ' A phone of its own, sold to SC02 on the earlier invoice.
+        Sql("INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'SAW-1',RECNUM,KLP,KODE,'S-IMEI-RP','2000010009' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SAW-1' AND KODE='00002'")
+        Sql("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-RP','2001010009' FROM TJUALB WHERE NO_FAKTUR='SI-2000/01-000001' AND KODE='00002'")
+        ModuleProject.UpdateStatusAkhirSN("S-IMEI-RP")
+        Dim f As frmReturPenjualan = DirectCast(App.OpenFromMenu("T8"), frmReturPenjualan)
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtPelanggan, "SC02")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        App.TypeInto(f.txtSalesman, "SS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        AddLine(f.grdGrid, f.GridView1, "00002", 1, {"S-IMEI-RP"})
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        EditCell(f.grdGrid, f.GridView1, 0, "HARGA").EditValue = 1999999.5
+        f.GridView1.CloseEditor()
+        f.GridView1.UpdateCurrentRow()
+        Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        Assert.That(Value("SELECT HARGA FROM STATUS_SN WHERE SN='S-IMEI-RP'"), [Is].EqualTo("1999999.5"), String.Join(" | ", dDialogs.Messages))
+    End Sub
 End Class
