@@ -215,7 +215,7 @@ Partial Public Class frmTerimaRetur2
             ' header NETTO so the header keeps pace with its lines. IFNULL gives 0 when there are
             ' no lines.
             txtTotal.Value = CDbl(GetFieldValue("TTERIMARETUR2B", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "IFNULL(SUM(TOTAL),0)", ""))
-            ExecuteSQL("UPDATE TTERIMARETUR2A SET NETTO=" & txtTotal.Value & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'")
+            ExecuteSQL("UPDATE TTERIMARETUR2A SET NETTO=" & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'")
 
         Catch myerror As Exception
             MsgBox(myerror.Message)
@@ -250,7 +250,7 @@ Partial Public Class frmTerimaRetur2
         sSQL &= "GROUP BY A.CABANG,A.SUPP,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.NETTO " & vbCrLf
         sSQL &= "UNION ALL" & vbCrLf
 
-        ' Operator precedence makes this -HARGA_LAMA - HARGA; for example, 100 and 30 give -130.
+        ' This negates the price difference HARGA_LAMA - HARGA; for example, 100 and 30 give -70.
         sSQL &= "Select DISTINCT 'Hutang' AS TIPE,A.CABANG,A.SUPP,A.TGL,A.TGL AS JTGL,A.NO_NOTA AS NO_FAKTUR,A.REF,(-1 * (C.HARGA_LAMA-C.HARGA)) AS NETTO,SUM(IFNULL(B.DK,0)) AS BAYAR,0 AS DISC FROM TREFUNDBELIA A LEFT JOIN TREFUNDBELIB C ON A.NO_NOTA=C.NO_NOTA LEFT JOIN TNOTADEBETB B ON A.NO_NOTA=B.NO_FAKTUR" & vbCrLf
         sSQL &= "GROUP BY A.CABANG,A.SUPP,A.TGL,A.NO_NOTA,A.REF,C.HARGA_LAMA,C.HARGA" & vbCrLf
 
