@@ -247,7 +247,7 @@ Public Class frmTagihanInput
             ' number. The date is written as yyyy/MM/dd HH:mm:ss, a form MySQL accepts for
             ' datetime literals.
             sSQL = "INSERT INTO TTAGIHANB(NO_FAKTUR,PELANGGAN,NAMA,FAKTUR,TGL,REF,SALDO) VALUES ("
-            sSQL &= "'" & SqlText(frmTagihanCollector.txtVoucher.Text) & "','" & SqlText(txtPelanggan.Text) & "','" & SqlText(txtNamaPelanggan.Text) & "','" & SqlText(txtFaktur.Text) & "','" & Format(dtTgl.DateTime, "yyyy/MM/dd HH:mm:ss") & "','" & SqlText(txtRef.Text) & "'," & txtSaldo.Value & ")"
+            sSQL &= "'" & SqlText(frmTagihanCollector.txtVoucher.Text) & "','" & SqlText(txtPelanggan.Text) & "','" & SqlText(txtNamaPelanggan.Text) & "','" & SqlText(txtFaktur.Text) & "','" & Format(dtTgl.DateTime, "yyyy/MM/dd HH:mm:ss") & "','" & SqlText(txtRef.Text) & "'," & txtSaldo.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
             ExecuteSQL(sSQL)
         End If
         ' After saving, the form clears for the next entry, and the collector's grid reloads for

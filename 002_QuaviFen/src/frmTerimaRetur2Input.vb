@@ -413,15 +413,15 @@ Public Class frmTerimaRetur2Input
             Dim sukses As Boolean = True
             sSQL = "INSERT INTO TTERIMARETUR2B(NO_FAKTUR,SN_RETUR,KLP_RETUR,KODE_RETUR,GD_RETUR,INPOS_RETUR,NAMA_RETUR,HARGA_RETUR,SN,KLP,KODE,INPOS,NAMA,HARGA,GD,KERUSAKAN,NO_RETUR) VALUES (" & vbCrLf
             sSQL = sSQL & "'" & SqlStr(frmTerimaRetur2.txtFaktur.Text) & "','" & SqlStr(txtSNLama.Text) & "','" & SqlStr(txtKlpRetur.Text) & "','" & SqlStr(txtKodeRetur.Text) & "','" & SqlStr(txtGDRetur.Text) & "'," & _
-                        "'" & SqlStr(sInpos) & "','" & SqlStr(txtNamaBarang.Text) & "','" & txtHarga.Value & "'," & _
-                        "'" & SqlStr(txtSNPengganti.Text) & "','" & SqlStr(txtKLP.Text) & "','" & SqlStr(txtKode.Text) & "','" & SqlStr(sInpos2) & "','" & SqlStr(txtNamaBarang2.Text) & "','" & txtHarga2.Value & "'," & _
+                        "'" & SqlStr(sInpos) & "','" & SqlStr(txtNamaBarang.Text) & "','" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," & _
+                        "'" & SqlStr(txtSNPengganti.Text) & "','" & SqlStr(txtKLP.Text) & "','" & SqlStr(txtKode.Text) & "','" & SqlStr(sInpos2) & "','" & SqlStr(txtNamaBarang2.Text) & "','" & txtHarga2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," & _
                         "'" & SqlStr(txtGD2.Text) & "','" & SqlStr(memoKerusakan.Text) & "','" & SqlStr(txtNoFaktur.Text) & "')"
             If bExecuteSQL(sSQL, True, False) = False Then
                 sukses = False
             End If
             ' Filling IMEI_TERIMA closes this return line. Every serial prompt and lookup on this
             ' form filters on an empty IMEI_TERIMA, so a closed line no longer appears.
-            sSQL = "UPDATE TRETURBELI2C SET BUKTI_TERIMA='" & SqlStr(frmTerimaRetur2.txtFaktur.Text) & "',IMEI_TERIMA='" & SqlStr(txtSNPengganti.Text) & "',HARGA_TERIMA='" & txtHarga2.Value & "'," & _
+            sSQL = "UPDATE TRETURBELI2C SET BUKTI_TERIMA='" & SqlStr(frmTerimaRetur2.txtFaktur.Text) & "',IMEI_TERIMA='" & SqlStr(txtSNPengganti.Text) & "',HARGA_TERIMA='" & txtHarga2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," & _
                     "KLP_TERIMA='" & SqlStr(txtKLP.Text) & "',KODE_TERIMA='" & SqlStr(txtKode.Text) & "'," & _
                     "NAMA_TERIMA='" & SqlStr(txtNamaBarang2.Text) & "',TGL_TERIMA='" & frmTerimaRetur2.dtTgl.DateTime.ToString("yyyy/MM/dd") & "',REF_TERIMA='" & SqlStr(frmTerimaRetur2.txtRef.Text) & "' WHERE NO_FAKTUR='" & SqlStr(txtNoFaktur.Text) & "' AND SN='" & SqlStr(txtSNLama.Text) & "'"
             If bExecuteSQL(sSQL, True, False) = False Then
@@ -430,7 +430,7 @@ Public Class frmTerimaRetur2Input
             'Update Status SN :
             sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlStr(sInpos) & "',JFORM='K1',NFORM='Terima Retur 2 (Imei Retur)',BUKTI='" & SqlStr(frmTerimaRetur2.txtFaktur.Text) & "',REF='" & SqlStr(frmTerimaRetur2.txtRef.Text) & "',"
             sSQL = sSQL & "TGL='" & frmTerimaRetur2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlStr(frmTerimaRetur2.txtSupp.Text) & "',NRELASI='" & SqlStr(frmTerimaRetur2.txtNamaSupp.Text) & "',GD='" & SqlStr(txtGDRetur.Text) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtGDRetur.Text) & "'", "NAMA", "").ToString) & "'," & _
-                        "GD2='',NGD2='',HARGA=" & txtHarga2.Value & ",KET='" & SqlStr(frmTerimaRetur2.txtKet.Text) & "',KERUSAKAN='" & SqlStr(memoKerusakan.Text) & "' WHERE SN='" & SqlStr(txtSNLama.Text) & "'"
+                        "GD2='',NGD2='',HARGA=" & txtHarga2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlStr(frmTerimaRetur2.txtKet.Text) & "',KERUSAKAN='" & SqlStr(memoKerusakan.Text) & "' WHERE SN='" & SqlStr(txtSNLama.Text) & "'"
             If bExecuteSQL(sSQL, True, False) = False Then
                 sukses = False
             End If
@@ -440,7 +440,7 @@ Public Class frmTerimaRetur2Input
                 sSQL = sSQL & "VALUES ('" & SqlStr(txtSNPengganti.Text) & "','" & SqlStr(txtKLP.Text) & "','" & SqlStr(txtKode.Text) & "','M','" & SqlStr(sInpos2) & "','K2','Terima Retur 2 (Imei Ganti)','" & SqlStr(frmTerimaRetur2.txtFaktur.Text) & "',"
                 sSQL = sSQL & "'" & SqlStr(frmTerimaRetur2.txtRef.Text) & "','" & frmTerimaRetur2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                 sSQL = sSQL & "'" & SqlStr(frmTerimaRetur2.txtSupp.Text) & "','" & SqlStr(frmTerimaRetur2.txtNamaSupp.Text) & "','" & SqlStr(txtGD2.Text) & "','" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtGD2.Text) & "'", "NAMA", "").ToString) & "',"
-                sSQL = sSQL & "'',''," & txtHarga2.Value & ",'" & SqlStr(frmTerimaRetur2.txtKet.Text) & "','N')"
+                sSQL = sSQL & "'',''," & txtHarga2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlStr(frmTerimaRetur2.txtKet.Text) & "','N')"
                 If bExecuteSQL(sSQL, True, False) = False Then
                     sukses = False
                 End If
@@ -452,7 +452,7 @@ Public Class frmTerimaRetur2Input
                     If MsgBox("Imei sudah keluar. Apakah Imei tetap ingin diinput sebagai stock baru?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Perhatian") = MsgBoxResult.Yes Then
                         sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & SqlStr(sInpos2) & "',JFORM='K2',NFORM='Terima Retur 2 (Imei Ganti)',BUKTI='" & SqlStr(frmTerimaRetur2.txtFaktur.Text) & "',REF='" & SqlStr(frmTerimaRetur2.txtRef.Text) & "',"
                         sSQL = sSQL & "TGL='" & frmTerimaRetur2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlStr(frmTerimaRetur2.txtSupp.Text) & "',NRELASI='" & SqlStr(frmTerimaRetur2.txtNamaSupp.Text) & "',GD='" & SqlStr(txtGD2.Text) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(txtGD2.Text) & "'", "NAMA", "").ToString) & "'," & _
-                                    "GD2='',NGD2='',HARGA=" & txtHarga2.Value & ",KET='" & SqlStr(frmTerimaRetur2.txtKet.Text) & "' WHERE SN='" & SqlStr(txtSNPengganti.Text) & "'"
+                                    "GD2='',NGD2='',HARGA=" & txtHarga2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlStr(frmTerimaRetur2.txtKet.Text) & "' WHERE SN='" & SqlStr(txtSNPengganti.Text) & "'"
                         If bExecuteSQL(sSQL, True, False) = False Then
                             sukses = False
                         End If

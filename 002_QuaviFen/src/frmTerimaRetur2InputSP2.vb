@@ -240,7 +240,7 @@ Public Class frmTerimaRetur2InputSP2
             ' This always inserts a new row. TRACKING and SATUAN are copied from MBARANG at save
             ' time, and INPOS is looked up by "KLP.KODE".
             sSQL = "INSERT INTO TTERIMARETUR2C(NO_FAKTUR,RECNUM_SN,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,INPOS)" & vbNewLine
-            sSQL += "VALUES ('" & SqlValue(frmTerimaRetur2.txtFaktur.Text) & "','" & SqlValue(sRecnumSP2) & "','" & SqlValue(txtKLP.Text) & "','" & SqlValue(txtKODE.Text) & "','" & SqlValue(GetFieldValue("MBARANG", "KLP='" & SqlValue(txtKLP.Text) & "' AND KODE='" & SqlValue(txtKODE.Text) & "'", "TRACKING", "")) & "','" & SqlValue(txtSparePart.Text) & "','" & SqlValue(txtGD.Text) & "'," & txtQty.Value & ",'" & SqlValue(GetFieldValue("MBARANG", "KLP='" & SqlValue(txtKLP.Text) & "' AND KODE='" & SqlValue(txtKODE.Text) & "'", "SATUAN", "")) & "'," & txtHarga.Value & "," & txtTotal.Value & ",'" & SqlValue(ModuleProject.GetINPOS(txtKLP.Text & "." & txtKODE.Text)) & "')" & vbNewLine
+            sSQL += "VALUES ('" & SqlValue(frmTerimaRetur2.txtFaktur.Text) & "','" & SqlValue(sRecnumSP2) & "','" & SqlValue(txtKLP.Text) & "','" & SqlValue(txtKODE.Text) & "','" & SqlValue(GetFieldValue("MBARANG", "KLP='" & SqlValue(txtKLP.Text) & "' AND KODE='" & SqlValue(txtKODE.Text) & "'", "TRACKING", "")) & "','" & SqlValue(txtSparePart.Text) & "','" & SqlValue(txtGD.Text) & "'," & txtQty.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlValue(GetFieldValue("MBARANG", "KLP='" & SqlValue(txtKLP.Text) & "' AND KODE='" & SqlValue(txtKODE.Text) & "'", "SATUAN", "")) & "'," & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlValue(ModuleProject.GetINPOS(txtKLP.Text & "." & txtKODE.Text)) & "')" & vbNewLine
             ExecuteSQL(sSQL)
 
             frmTerimaRetur2InputSP.RefreshGrid()
@@ -255,7 +255,7 @@ Public Class frmTerimaRetur2InputSP2
             objDs = GetDataSet("HARGA", sSQL)
             If objDs.Tables("HARGA").Rows.Count > 0 Then
                 ' This must run before the next UPDATE, which reads the SELISIH set here.
-                sSQL = "UPDATE TTERIMARETUR2B SET SELISIH=HARGA-HARGA_RETUR,TOTAL_SP=" & CDbl(objDs.Tables("HARGA").Rows(0)("HARGA")) & " WHERE NO_FAKTUR='" & SqlValue(frmTerimaRetur2.txtFaktur.Text) & "' AND RECNUM='" & SqlValue(frmTerimaRetur2InputSP.txtRecnum.Text) & "'"
+                sSQL = "UPDATE TTERIMARETUR2B SET SELISIH=HARGA-HARGA_RETUR,TOTAL_SP=" & CDbl(objDs.Tables("HARGA").Rows(0)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & SqlValue(frmTerimaRetur2.txtFaktur.Text) & "' AND RECNUM='" & SqlValue(frmTerimaRetur2InputSP.txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
 
                 ' For example, HARGA 100,000, HARGA_RETUR 80,000 and parts 37,500 give SELISIH
