@@ -322,7 +322,7 @@ Partial Public Class frmTerimaRetur
                     sSQL = _
                         "UPDATE STATUS_SN " & _
                         "INNER JOIN (SELECT * FROM TTERIMARETURC WHERE NO_FAKTUR='" & SqlEsc(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlEsc(recnumSN) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS " & _
-                        "SET HARGA=" & snHarga & " "
+                        "SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     ExecuteSQL(sSQL)
 
                     sSQL = "SELECT SN,INPOS FROM TTERIMARETURC WHERE NO_FAKTUR='" & SqlEsc(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlEsc(recnumSN) & "'"
@@ -340,11 +340,11 @@ Partial Public Class frmTerimaRetur
                             ' Each serial's later warehouse transfer (INPOS after this receipt)
                             ' gets the new price. Its TOTAL is then recomputed as HARGA * QTY.
                             Dim recnumGudang As String = GetFieldValue("TTRANSFERGUDANGC", "SN='" & SqlEsc(dsSN.Tables("TTERIMARETURC").Rows(i)("SN").ToString()) & "' AND INPOS>'" & SqlEsc(dsSN.Tables("TTERIMARETURC").Rows(i)("INPOS").ToString()) & "'", "RECNUM_BARANG").ToString()
-                            sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA=" & snHarga & " WHERE RECNUM='" & SqlEsc(recnumGudang) & "'"
+                            sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlEsc(recnumGudang) & "'"
                             ExecuteSQL(sSQL)
                             sSQL = "UPDATE TTRANSFERGUDANGB SET TOTAL=HARGA*QTY WHERE RECNUM='" & SqlEsc(recnumGudang) & "'"
                             ExecuteSQL(sSQL)
-                            sSQL = "UPDATE STATUS_SN SET HARGA=" & snHarga & " WHERE SN='" & SqlEsc(dsSN.Tables("TTERIMARETURC").Rows(i)("SN").ToString()) & "' AND JFORM='3'"
+                            sSQL = "UPDATE STATUS_SN SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SN='" & SqlEsc(dsSN.Tables("TTERIMARETURC").Rows(i)("SN").ToString()) & "' AND JFORM='3'"
                             ExecuteSQL(sSQL)
                             ' The progress label shows how many serials are left to reprice.
                             MaxProg -= 1
