@@ -156,7 +156,7 @@ Partial Public Class frmTerimaRetur
                 ' Only lines whose QTY differs are written. HitungTotal still runs once whenever
                 ' tracked lines exist.
                 If CDbl(ds.Tables("TTERIMARETURB").Rows(i).Item("QTY")) <> dbncSN Then
-                    sSQL = "UPDATE TTERIMARETURB SET QTY=" & dbncSN & ",NILAI_DISC=" & dbncDisc & ",TOTAL=" & dbncHarga - dbncDisc & " WHERE NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "' AND RECNUM='" & EscapeSql(sRecnum) & "'"
+                    sSQL = "UPDATE TTERIMARETURB SET QTY=" & dbncSN.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=" & dbncDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & (dbncHarga - dbncDisc).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & EscapeSql(txtFaktur.Text) & "' AND RECNUM='" & EscapeSql(sRecnum) & "'"
                     ExecuteSQL(sSQL)
                     RefreshGrid(txtFaktur.Text, "")
                 End If
