@@ -150,7 +150,7 @@ Partial Public Class frmKembaliService
         ' The header is saved before the first detail row if it is not yet in TKEMBALISERVICEA, so
         ' detail rows always have a NO_FAKTUR to point to.
         If bValidFieldValue("TKEMBALISERVICEA", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'") = False Then
-            If DataIsValid() = False Then Exit Sub
+            If DataIsValid() = False Then e.Valid = False : Exit Sub
             SimpanData()
         End If
 

@@ -705,7 +705,7 @@ Public Class frmKirimService
         'Periksa Apakah Faktur sudah ada
         If bValidFieldValue("TKIRIMSERVICEA", "NO_NOTA='" & MySqlHelper.EscapeString(txtNoNota.Text) & "'") = False Then
             'Periksa Terlebih dahulu Datanya 
-            If DataIsValid() = False Then Exit Sub
+            If DataIsValid() = False Then e.Valid = False : Exit Sub
             Call SimpanData()
         End If
 

@@ -773,6 +773,7 @@ Public Class frmNotaDebet
             If DataIsValid() Then
                 SimpanData()
             Else
+                e.Valid = False
                 Exit Sub
             End If
         End If

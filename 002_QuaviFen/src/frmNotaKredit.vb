@@ -715,7 +715,7 @@ Public Class frmNotaKredit
     ''' </summary>
     Private Sub GridView1_ValidateRow(sender As Object, e As ValidateRowEventArgs) Handles GridView1.ValidateRow
         If bValidFieldValue("TNOTAKREDITA", "VOUCHER='" & SqlStr(txtVoucher.Text) & "'") = False Then
-            If DataIsValid() = False Then Exit Sub
+            If DataIsValid() = False Then e.Valid = False : Exit Sub
             SimpanData()
         End If
 
