@@ -822,4 +822,14 @@ Public Class SalesTests
         Threading.Thread.CurrentThread.CurrentCulture = ciStart
         Assert.That(Value("SELECT HARGA FROM STATUS_SN WHERE SN='S-IMEI-RP'"), [Is].EqualTo("1999999.5"), String.Join(" | ", dDialogs.Messages))
     End Sub
+    <Test>
+    Public Sub CollectorBillLineTypedBeforeAValidHeaderIsNotSaved()
+        Dim f As frmTagihanCollector = DirectCast(App.OpenFromMenu("TF6"), frmTagihanCollector)
+        App.Click(f.cmdTambah)
+        f.GridView1.FocusedRowHandle = NewRow
+        f.GridView1.SetRowCellValue(NewRow, "NAMA", "Toko Tanpa Kepala")
+        f.GridView1.UpdateCurrentRow()
+        Assert.That(dDialogs.LastMessage, [Is].EqualTo("Finance tidak boleh kosong."))
+        Assert.That(Value("SELECT COUNT(*) FROM TTAGIHANB WHERE NAMA='Toko Tanpa Kepala'"), [Is].EqualTo("0"), "no line without its header")
+    End Sub
 End Class
