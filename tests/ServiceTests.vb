@@ -736,4 +736,23 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
+    <Test>
+    Public Sub ServiceReceiptKeepsAFractionalTotalUnderADecimalCommaCulture()
+        RunSQL(
+            "DELETE FROM TTERIMARETUR2A WHERE NO_FAKTUR='SVT2-0F'", "DELETE FROM TTERIMARETUR2B WHERE NO_FAKTUR='SVT2-0F'",
+            "INSERT INTO TTERIMARETUR2A (NO_FAKTUR,TGL,TGL2,JTGL,TERM,SUPP,REF,NETTO) VALUES ('SVT2-0F',NOW(),NOW(),NOW(),0,'V1','T2-F',0)",
+            "INSERT INTO TTERIMARETUR2B (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING) VALUES ('SVT2-0F','SV1','SV001','HP Service A','V2',1,100000.5,100000.5,1)")
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Try
+            Using d As New Dialogs()
+                Dim f As frmTerimaRetur2 = CType(App.OpenFromMenu("BarButtonItem160"), frmTerimaRetur2)
+                StepTo(f.txtFaktur, f.cmdNext, "SVT2-0F")
+                f.Close()
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        End Try
+        Assert.That(Scalar("SELECT CONCAT(NETTO) FROM TTERIMARETUR2A WHERE NO_FAKTUR='SVT2-0F'"), [Is].EqualTo("100000.5"), "the receipt's NETTO follows its lines")
+    End Sub
 End Class
