@@ -164,7 +164,7 @@ Partial Public Class frmTerimaUangSupplier
             cTot = CDbl(GetFieldValue("TTERIMAUANGB", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'", "IFNULL(SUM(NILAI_RETUR),0)", ""))
             ' The total is keyed by txtFaktur.Text, not sKey, so the header number must already be
             ' in the textbox before this runs.
-            ExecuteSQL("UPDATE TTERIMAUANGA SET NETTO=" & CStr(cTot) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'")
+            ExecuteSQL("UPDATE TTERIMAUANGA SET NETTO=" & cTot.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtFaktur.Text) & "'")
 
         Catch ex As Exception
             MsgBox(ex.Message)
