@@ -308,6 +308,7 @@ Partial Public Class frmTerimaUangSupplier
             End With
             GridView1.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
