@@ -198,7 +198,7 @@ Public Class frmTerimaUangSupplierInput
                             "'" & MySqlHelper.EscapeString(txtNoFaktur.Text) & "'," & _
                             "'" & MySqlHelper.EscapeString(GetFieldValue("TRETURBELI2A", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoFaktur.Text) & "'", "REF", "").ToString) & "'," & _
                             "'" & CDate(GetFieldValue("TRETURBELI2A", "NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoFaktur.Text) & "'", "TGL", "")).ToString("yyyy/MM/dd HH:mm:ss") & "'," & _
-                            "'" & txtHarga.Value & "'," & _
+                            "'" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," & _
                             "'" & MySqlHelper.EscapeString(txtGD_RETUR.Text) & "')"
 
             If bExecuteSQL(sSQL, True, False) = False Then
@@ -208,7 +208,7 @@ Public Class frmTerimaUangSupplierInput
             ' Marks the return line as settled by this receipt. KLP_TERIMA, KODE_TERIMA and
             ' NAMA_TERIMA are left empty; only the money value is recorded. TGL_TERIMA takes the
             ' date only, while STATUS_SN gets the date and time.
-            sSQL = "UPDATE TRETURBELI2C SET BUKTI_TERIMA='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtFaktur.Text) & "',IMEI_TERIMA='" & MySqlHelper.EscapeString(txtSNLama.Text) & "',HARGA_TERIMA='" & txtHarga.Value & "',KLP_TERIMA='',KODE_TERIMA='',NAMA_TERIMA='',TGL_TERIMA='" & frmTerimaUangSupplier.dtTgl.DateTime.ToString("yyyy/MM/dd") & "',REF_TERIMA='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtRef.Text) & "' WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoFaktur.Text) & "' AND SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "'"
+            sSQL = "UPDATE TRETURBELI2C SET BUKTI_TERIMA='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtFaktur.Text) & "',IMEI_TERIMA='" & MySqlHelper.EscapeString(txtSNLama.Text) & "',HARGA_TERIMA='" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',KLP_TERIMA='',KODE_TERIMA='',NAMA_TERIMA='',TGL_TERIMA='" & frmTerimaUangSupplier.dtTgl.DateTime.ToString("yyyy/MM/dd") & "',REF_TERIMA='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtRef.Text) & "' WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(txtNoFaktur.Text) & "' AND SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "'"
 
             If bExecuteSQL(sSQL, True, False) = False Then
                 bSuccess = False
@@ -219,7 +219,7 @@ Public Class frmTerimaUangSupplierInput
             ' the empty default when no MGUDANG row matches.
             sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & MySqlHelper.EscapeString(sInpos) & "',JFORM='M1',NFORM='Terima Uang Retur',BUKTI='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtFaktur.Text) & "',REF='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtRef.Text) & "',"
             sSQL = sSQL & "TGL='" & frmTerimaUangSupplier.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtSupp.Text) & "',NRELASI='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtNamaSupp.Text) & "',GD='" & MySqlHelper.EscapeString(txtGD_RETUR.Text) & "',NGD='" & MySqlHelper.EscapeString(GetFieldValue("MGUDANG", "KODE='" & MySqlHelper.EscapeString(txtGD_RETUR.Text) & "'", "NAMA", "").ToString) & "',"
-            sSQL = sSQL & "GD2='',NGD2='',HARGA=" & txtHarga.Value & ",KET='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtKet.Text) & "',KERUSAKAN='" & MySqlHelper.EscapeString(memoKerusakan.Text) & "' WHERE SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "'"
+            sSQL = sSQL & "GD2='',NGD2='',HARGA=" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & MySqlHelper.EscapeString(frmTerimaUangSupplier.txtKet.Text) & "',KERUSAKAN='" & MySqlHelper.EscapeString(memoKerusakan.Text) & "' WHERE SN='" & MySqlHelper.EscapeString(txtSNLama.Text) & "'"
 
             If bExecuteSQL(sSQL, True, False) = False Then
                 bSuccess = False
