@@ -317,7 +317,7 @@ Partial Public Class frmTransferAntarGudang
                         Dim QtyTTRANSFERGUDANGB As Double = CDbl(fixds.Tables("TTRANSFERGUDANGB").Rows(f)("QTY"))
                         ' TOTAL is rebuilt as HARGA times QTY, e.g. a cost of 150000 on 2 units
                         ' gives 300000.
-                        sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & NewHargaHPP & "',TOTAL='" & NewHargaHPP * QtyTTRANSFERGUDANGB & "' WHERE RECNUM='" & EscapeSql(RecnumTTRANSFERGUDANGB) & "'"
+                        sSQL = "UPDATE TTRANSFERGUDANGB SET HARGA='" & NewHargaHPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',TOTAL='" & (NewHargaHPP * QtyTTRANSFERGUDANGB).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE RECNUM='" & EscapeSql(RecnumTTRANSFERGUDANGB) & "'"
                         ExecuteSQL(sSQL)
                         frmProgress3.PB.PerformStep()
                         frmProgress3.PB.Update()
@@ -329,7 +329,8 @@ Partial Public Class frmTransferAntarGudang
             End If
 
         Catch ex As Exception
-
+            frmProgress3.Close()
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Pesan")
         End Try
 
     End Sub
