@@ -227,7 +227,7 @@ Partial Public Class frmTransferAntarGudang
                 ' Only lines whose count differs are written, and the grid is reloaded after each
                 ' write.
                 If CDbl(dtSet.Tables("TTRANSFERGUDANGB").Rows(s)("QTY")) <> dQtySekarang Then
-                    sSQL = "UPDATE TTRANSFERGUDANGB SET QTY=" & dQtySekarang & ",TOTAL=" & dHargaSekarang - DeltaQty & " WHERE NO_NOTA='" & SqlStr(txtNota.Text) & "' AND RECNUM='" & SqlStr(sRecnum) & "'"
+                    sSQL = "UPDATE TTRANSFERGUDANGB SET QTY=" & dQtySekarang & ",TOTAL=" & (dHargaSekarang - DeltaQty).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_NOTA='" & SqlStr(txtNota.Text) & "' AND RECNUM='" & SqlStr(sRecnum) & "'"
                     ExecuteSQL(sSQL)
                     RefreshGrid(txtNota.Text, "")
                 End If

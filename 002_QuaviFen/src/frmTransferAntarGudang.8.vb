@@ -281,7 +281,7 @@ Partial Public Class frmTransferAntarGudang
                     ' Only existing STATUS_SN rows for this serial and this note get the price; a
                     ' serial with no status row is skipped, not inserted.
                     If bValidFieldValue("STATUS_SN", "SN='" & MySqlHelper.EscapeString(dsData.Tables("TTRANSFERGUDANGC").Rows(n)("SN").ToString) & "' AND BUKTI='" & MySqlHelper.EscapeString(txtNota.Text) & "'") Then
-                        ExecuteSQL("UPDATE STATUS_SN SET HARGA='" & CDbl(dsData.Tables("TTRANSFERGUDANGC").Rows(n)("HARGA")) & "' WHERE SN='" & MySqlHelper.EscapeString(dsData.Tables("TTRANSFERGUDANGC").Rows(n)("SN").ToString) & "' AND BUKTI='" & MySqlHelper.EscapeString(txtNota.Text) & "'")
+                        ExecuteSQL("UPDATE STATUS_SN SET HARGA='" & CDbl(dsData.Tables("TTRANSFERGUDANGC").Rows(n)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE SN='" & MySqlHelper.EscapeString(dsData.Tables("TTRANSFERGUDANGC").Rows(n)("SN").ToString) & "' AND BUKTI='" & MySqlHelper.EscapeString(txtNota.Text) & "'")
                     End If
                 Catch ex As Exception
                     sGagal = sGagal & dsData.Tables("TTRANSFERGUDANGC").Rows(n)("SN").ToString & " : " & ex.Message & vbCrLf
