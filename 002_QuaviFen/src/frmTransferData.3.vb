@@ -174,12 +174,12 @@ Partial Public Class frmTransferData
                     Dim xNoFaktur As String = ""
                     Dim dsPA As New DataSet
                     ' Next document number for the current year and month. The year sits at
-                    ' characters 4-7 and the month at 9-10. Only the last four characters are
+                    ' characters 4-7 and the month at 9-10. The last six characters are
                     ' compared, and only when they are all digits, so the comparison works as a
-                    ' number. If the highest is "...-000007", RIGHT gives "0007", and 7+1 becomes
+                    ' number. If the highest is "...-000007", RIGHT gives "000007", and 7+1 becomes
                     ' "000008". With no match, IFNULL gives 0+1, so after the deletes above
                     ' numbering restarts at 000001.
-                    dsPA = GetDataSet("TPERSEDIAANAWALA", "SELECT IFNULL(MAX(RIGHT(NO_FAKTUR,4)),0)+1 AS KODE FROM TPERSEDIAANAWALA WHERE RIGHT(NO_FAKTUR,4) REGEXP '^-?[0-9]+$' AND SUBSTRING(NO_FAKTUR,4,4)='" & Now.Year & "' AND SUBSTRING(NO_FAKTUR,9,2)='" & Now.Month.ToString("00") & "'")
+                    dsPA = GetDataSet("TPERSEDIAANAWALA", "SELECT IFNULL(MAX(RIGHT(NO_FAKTUR,6)),0)+1 AS KODE FROM TPERSEDIAANAWALA WHERE RIGHT(NO_FAKTUR,6) REGEXP '^-?[0-9]+$' AND SUBSTRING(NO_FAKTUR,4,4)='" & Now.Year & "' AND SUBSTRING(NO_FAKTUR,9,2)='" & Now.Month.ToString("00") & "'")
                     xNoFaktur = "PB-" & Now.Year & "/" & Now.Month.ToString("00") & "-" & CInt(dsPA.Tables("TPERSEDIAANAWALA").Rows(0)("KODE")).ToString("000000")
 
                     PB110.PerformStep()
