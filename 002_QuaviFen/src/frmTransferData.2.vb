@@ -113,7 +113,12 @@ Partial Public Class frmTransferData
                            "Extended Properties=""Excel 8.0;IMEX=1;HDR=YES;""")
         Dim da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter("select * from [" & strSheet & "$]", Conn)
         Dim ds As DataSet = New DataSet()
-        da.Fill(ds)
+        Try
+            da.Fill(ds)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
 
         'PROGRESS BAR CONTROL
         PB8.Text = 0 : PB8.Properties.Step = 1
