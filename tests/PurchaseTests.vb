@@ -728,4 +728,31 @@ Public Class PurchaseTests
 
         Assert.That(Nilai("SELECT NETTO FROM TRETURBELI2A WHERE NO_FAKTUR=@p0", r.txtFaktur.Text), [Is].EqualTo(0), String.Join(" | ", d.Messages))
     End Sub
+    <Test>
+    Public Sub MoneyFromTheSupplierWithCentsIsSavedUnderADecimalCommaCulture()
+        Beli("PFH", "35PF0000000141")
+        Dim sRetur = ReturService("35PF0000000141")
+        Dim f = Menu(Of frmTerimaUangSupplier)("BarButtonItem163")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.PressKey(f.txtSupp, Keys.Enter)
+        d.OnDialog(Of frmTerimaUangSupplierInput)(Sub(ti)
+                                                       Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+                                                       Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+                                                       Try
+                                                           App.TypeInto(ti.txtSNLama, "35PF0000000141")
+                                                           App.TypeInto(ti.txtHarga, "700000,5")
+                                                           App.Click(ti.SimpleButton1)
+                                                       Finally
+                                                           Threading.Thread.CurrentThread.CurrentCulture = ciStart
+                                                       End Try
+                                                       App.Click(ti.SimpleButton2)
+                                                   End Sub)
+        App.PressKey(Sel(f.GridView1, BarisBaru, "NAMA"), Keys.F1)
+        Tunggu()
+
+        Assert.That(Nilai("SELECT NILAI_RETUR FROM TTERIMAUANGB WHERE NO_FAKTUR=@p0 AND SN='35PF0000000141'", f.txtFaktur.Text), [Is].EqualTo(700000.5), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT CONCAT(HARGA_TERIMA,'/',IMEI_TERIMA) FROM TRETURBELI2C WHERE NO_FAKTUR=@p0", sRetur), [Is].EqualTo("700000.5/35PF0000000141"))
+        Assert.That(Nilai("SELECT NETTO FROM TTERIMAUANGA WHERE NO_FAKTUR=@p0", f.txtFaktur.Text), [Is].EqualTo(700000.5))
+    End Sub
 End Class
