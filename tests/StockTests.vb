@@ -998,4 +998,19 @@ Public Class StockTests
         Assert.That(Nilai("SELECT CONCAT(NILAI_DISC,'/',TOTAL) FROM TPERSEDIAANAWALB WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo("20/180"))
     End Sub
 #End Region
+
+    <Test>
+    Public Sub AReceivedTransferRefusedForEditingIsLeftUnlocked()
+        Sql("UPDATE MSYSTEM SET TRANSFER_GUDANG_SERAH_TERIMA=0")
+        Try
+            Sql("INSERT INTO TTRANSFERGUDANGA (NO_NOTA,TGL,DR_GD,KE_GD,CABANG,USER_TERIMA) VALUES ('TRF-RCV',NOW(),'S1','S2','00','GUDANG')")
+            Dim f As frmTransferAntarGudang = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
+            LookUp(f.cmdTabel, "TRF-RCV")
+            App.Click(f.cmdUbah)
+            StringAssert.StartsWith("Tidak bisa diubah", d.LastMessage)
+            Assert.That(Value("LOCKED", "BUKTI='TRF-RCV'", "COUNT(*)"), [Is].EqualTo("0"), "another user may still edit it")
+        Finally
+            Sql("UPDATE MSYSTEM SET TRANSFER_GUDANG_SERAH_TERIMA=1")
+        End Try
+    End Sub
 End Class
