@@ -130,4 +130,15 @@ Public Class ImportTests
         Assert.That(Nilai("SELECT GROUP_CONCAT(SN ORDER BY SN) FROM LREINDEX_IMEI"), [Is].EqualTo("35IM0000000021,35IM0000000022"))
         Assert.That(f.GridView6.RowCount, [Is].EqualTo(2))
     End Sub
+
+    <Test>
+    Public Sub TransferDataGoesOnPastASheetThatItCannotRead()
+        Dim f = Menu(Of frmTransferData)("BarButtonItem38")
+        PilihFile(f.txtKlpBarang, Buku("Kelompok", {"KODE"}, {"KI1"}))
+        PilihFile(f.txtSatuan, Buku("Sheet1", {"KODE", "NAMA"}, {"SI1", "SATUAN IMPOR"}))
+        App.Click(f.SimpleButton1)
+        Assert.That(String.Join(" | ", d.Messages), [Does].Contain("'Sheet1$'"), "the item groups' sheet is refused")
+        Assert.That(d.LastMessage, [Is].EqualTo("Transfer Data Berhasil."))
+        Assert.That(Nilai("SELECT NAMA FROM MSATUAN WHERE KODE='SI1'"), [Is].EqualTo("SATUAN IMPOR"))
+    End Sub
 End Class
