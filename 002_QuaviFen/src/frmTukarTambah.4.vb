@@ -65,6 +65,12 @@ Partial Public Class frmTukarTambah
         txtNamaSalesman.Text = ""
         txtKet.Text = ""
         txtNetto.Value = 0
+        txtTotalMasuk.Value = 0
+        txtTotalKeluar.Value = 0
+        txtTerima.Text = ""
+        txtNilaiTerima.Value = 0
+        txtBayar.Text = ""
+        txtNilaiBayar.Value = 0
         lblCetak.Text = ""
         RefreshGrid("")
     End Sub
