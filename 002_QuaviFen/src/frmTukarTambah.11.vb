@@ -272,7 +272,7 @@ Partial Public Class frmTukarTambah
             frmEditTransaksi.ShowDialog()
             GridView2.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
