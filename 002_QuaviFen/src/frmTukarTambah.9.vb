@@ -86,7 +86,7 @@ Partial Public Class frmTukarTambah
         If GridView2.IsNewItemRow(e.RowHandle) = True Then
             dSisaKredit = view.GetRowCellValue(e.RowHandle, "TOTAL")
         Else
-            dSisaKredit = CDbl(view.GetRowCellValue(e.RowHandle, "TOTAL")) - CDbl(CELLULAR.GetFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND KLP='" & SqlText(view.GetRowCellValue(e.RowHandle, "KLP").ToString) & "' AND KODE='" & SqlText(view.GetRowCellValue(e.RowHandle, "KODE").ToString) & "'", "TOTAL", ""))
+            dSisaKredit = CDbl(view.GetRowCellValue(e.RowHandle, "TOTAL")) - CDbl(CELLULAR.GetFieldValue("TTUKARTAMBAHB", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM='" & SqlText(view.GetRowCellValue(e.RowHandle, "RECNUM").ToString) & "'", "TOTAL", ""))
         End If
 
         If ModuleProject.BatasKreditSupplier(txtSupp.Text, dSisaKredit) = True Then
