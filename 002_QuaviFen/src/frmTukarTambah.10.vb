@@ -68,7 +68,7 @@ Partial Public Class frmTukarTambah
                     frmNewSN.Text = "Serial Number - Tukar Tambah [K]"
                     frmNewSN.sn_Form = frmNewSN.sForm.TTUKARTAMBAHC
                     frmNewSN.eTukarTambah = frmNewSN.enumTukarTambah.Keluar
-                    frmNewSN.txtNamaBarang.Text = GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "NAMA").ToString
+                    frmNewSN.txtNamaBarang.Text = sNamaBrg
                     frmNewSN.txtNoFaktur.Text = Me.txtFaktur.Text
                     frmNewSN.ShowDialog()
                     frmNewSN = Nothing
