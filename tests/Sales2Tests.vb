@@ -467,4 +467,21 @@ Public Class Sales2Tests
 
         Assert.That(f.txtTotalMasuk.Value, [Is].EqualTo(2400000), String.Join("|", d.Messages))
     End Sub
+
+    <Test>
+    Public Sub NewTradeInAfterOneWithAReceiptSavesItsHeader()
+        ServiceTests.RunSQL("INSERT INTO TTUKARTAMBAHA(NO_FAKTUR,TGL,CABANG,SUPP,PELANGGAN,SALESMAN,TOTAL_KELUAR,NETTO,TERIMA,NILAI_TERIMA) VALUES('TT-TERIMA',NOW(),'00','TSP','TC02','TS1',50000,-50000,'TK',50000)")
+        Dim f = Menu(Of frmTukarTambah)("BarButtonItem146")
+        d.OnDialog(Of frmPrompt)(Sub(x) PilihPrompt(x, "BUKTI", "TT-TERIMA"))
+        App.Click(f.cmdTabel)
+        Assert.That(f.txtNilaiTerima.Value, [Is].EqualTo(50000))
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "TSP")
+        App.TypeInto(f.txtPelanggan, "TC02")
+        App.TypeInto(f.txtSalesman, "TS1")
+        App.Click(f.cmdSimpan)
+
+        Assert.That(d.LastMessage, [Is].EqualTo("Header berhasil disimpan."))
+        Assert.That(ServiceTests.Scalar("SELECT CONCAT(TOTAL_KELUAR,'/',IFNULL(TERIMA,''),'/',NILAI_TERIMA) FROM TTUKARTAMBAHA WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("0//0"))
+    End Sub
 End Class
