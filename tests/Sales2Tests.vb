@@ -484,4 +484,27 @@ Public Class Sales2Tests
         Assert.That(d.LastMessage, [Is].EqualTo("Header berhasil disimpan."))
         Assert.That(ServiceTests.Scalar("SELECT CONCAT(TOTAL_KELUAR,'/',IFNULL(TERIMA,''),'/',NILAI_TERIMA) FROM TTUKARTAMBAHA WHERE NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo("0//0"))
     End Sub
+
+    <Test>
+    Public Sub RepricingTheFirstOfTwoTradedInPhonesRepricesItsOwnSerial()
+        Dim f = Menu(Of frmTukarTambah)("BarButtonItem146")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "TSP")
+        App.TypeInto(f.txtPelanggan, "TC02")
+        App.TypeInto(f.txtSalesman, "TS1")
+        App.PressKey(f.txtSalesman, Keys.Enter)
+        For Each sSN As String In {"T-TT-31", "T-TT-32"}
+            d.OnDialog(Of frmNewSN)(Sub(sn)
+                                        App.TypeInto(sn.txtSerial, sSN)
+                                        App.PressKey(sn.txtSerial, Keys.Enter)
+                                        App.Click(sn.cmdClose)
+                                    End Sub)
+            Barang(f.GridView1, "T0001", 1200000, 1, "TG1")
+        Next
+        Sel(f.GridView1, 0, "HARGA").EditValue = 1100000
+        f.GridView1.CloseEditor()
+        f.GridView1.UpdateCurrentRow()
+
+        Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(SN,':',HARGA) ORDER BY SN) FROM STATUS_SN WHERE SN IN ('T-TT-31','T-TT-32')"), [Is].EqualTo("T-TT-31:1100000,T-TT-32:1200000"), String.Join("|", d.Messages))
+    End Sub
 End Class
