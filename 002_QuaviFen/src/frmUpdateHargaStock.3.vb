@@ -301,12 +301,12 @@ Partial Public Class frmUpdateHargaStock
 
             ' Part number filtering takes precedence over item code and group. A % in the first
             ' box switches to a LIKE pattern and ignores the second box. Otherwise the two boxes
-            ' form an inclusive range.
+            ' form an inclusive range, or the first box alone when the second is empty.
             If txtPN_d.Text <> "" Then
                 If txtPN_d.Text.Contains("%") Then
                     sSQL = sSQL & "AND MBARANG.PN LIKE '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtPN_s.Text) & "' " & vbCrLf
+                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 ' A specific item requires both group and code to match. The group-only filter

@@ -247,11 +247,11 @@ Partial Public Class frmUpdateHargaStock
             ' the first one given is applied.
             If txtPN_d.Text <> "" Then
                 ' A % in txtPN_d switches to a LIKE pattern and ignores txtPN_s. Otherwise the
-                ' range txtPN_d to txtPN_s is inclusive, and txtPN_s is used as typed.
+                ' range txtPN_d to txtPN_s is inclusive, or txtPN_d alone when txtPN_s is empty.
                 If txtPN_d.Text.Contains("%") = True Then
                     strSQL = strSQL & "AND MBARANG.PN LIKE '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    strSQL = strSQL & "AND MBARANG.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtPN_s.Text) & "' " & vbCrLf
+                    strSQL = strSQL & "AND MBARANG.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtKodeBarang.Text <> "" Then
