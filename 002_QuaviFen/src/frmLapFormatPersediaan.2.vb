@@ -45,7 +45,7 @@ Partial Public Class frmLapFormatPersediaan
             ' any other value adds it as a fixed amount. For example, JUMLAH 1,000,000 over
             ' QTY_HPP 100 gives 10,000. With MARKUP 10 that becomes 11,000 as a percentage, or
             ' 10,010 as an amount.
-            Dim S_Hrg_Beli As String = "CASE WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
+            Dim S_Hrg_Beli As String = "CASE WHEN T1.QTY_HPP=0 THEN 0 WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
 
             TRK = ""
             TRK = "INSERT INTO LPERSEDIAANAKHIR(MK,KLP,KODE,NAMA,STD_BELI,STD_JUAL,QTY,SATUAN,TRACKING,JUMLAH,GD,INPOS,SN,BUKTI,RELASI,HARGA_BELI,SORT1,SORT2) " & vbCrLf

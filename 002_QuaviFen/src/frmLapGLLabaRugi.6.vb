@@ -169,7 +169,7 @@ Partial Public Class frmLapGLLabaRugi
             ' so outgoing rows lower QTY but leave the average alone. Example: buying 10 for 1000
             ' and 5 for 650 gives 1650/15 = 110. With MARKUP 10 and JMARKUP 0 that becomes 121,
             ' and after selling 4 the group is worth 11 * 121 = 1331.
-            Dim sHarga As String = "CASE WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
+            Dim sHarga As String = "CASE WHEN T1.QTY_HPP=0 THEN 0 WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
             Dim sSQL As String = ""
             ' TGL is not written for quantity rows, and INPOS, SN, BUKTI and RELASI hold '-'.
             ' Groups with QTY 0 are still inserted but are ignored by the final total.

@@ -232,8 +232,8 @@ Partial Public Class frmLapGLNeracaSaldo
             ' plus a sales return of 2 with TOTAL 220 give JUMLAH 1,220 over QTY_HPP 12, an
             ' average of about 101.67. After 5 are sold, QTY is 7. Outbound rows carry QTY_HPP 0
             ' and JUMLAH 0, so they change the quantity but not the average. A group with no
-            ' inbound rows has QTY_HPP 0 and so no usable average.
-            Dim sHARGA_BELI As String = "CASE WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
+            ' inbound rows has QTY_HPP 0 and so no usable average: its buying price is 0.
+            Dim sHARGA_BELI As String = "CASE WHEN T1.QTY_HPP=0 THEN 0 WHEN MBARANG.JMARKUP=0 THEN (T1.JUMLAH/T1.QTY_HPP)+((T1.JUMLAH/T1.QTY_HPP)*(MBARANG.MARKUP/100)) ELSE (T1.JUMLAH/T1.QTY_HPP)+MBARANG.MARKUP END"
             Dim sQuery As String = ""
 
             sQuery = "INSERT INTO LPERSEDIAANAKHIR(UID,MK,KLP,KODE,NAMA,STD_BELI,STD_JUAL,QTY,SATUAN,TRACKING,JUMLAH,GD,INPOS,SN,BUKTI,RELASI,HARGA_BELI,SORT1,SORT2) " & vbCrLf
