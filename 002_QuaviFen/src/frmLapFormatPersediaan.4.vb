@@ -35,7 +35,7 @@ Partial Public Class frmLapFormatPersediaan
 
     Private Sub txtPN_s_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPN_s.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtGD_s.Focus()
+            txtGD_d.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ModulGlobal.ShowPrompt("Prompt PN", "SELECT PN,KLP,KODE FROM MBARANG", "MBARANG", New String() {"PN", "Kelompok", "Kode"}, False, New String() {"PN"}, New Integer() {200, 100, 120}, New Boolean() {True, True, True}, ModulGlobal.enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") Then
                 txtPN_s.Text = ModulGlobal.sValues(0)

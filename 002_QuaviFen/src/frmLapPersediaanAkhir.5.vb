@@ -327,7 +327,7 @@ Partial Public Class frmLapPersediaanAkhir
 
     Private Sub txtPN_s_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtPN_s.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtGD_s.Focus()
+            txtGD_d.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt PN", "SELECT PN,KLP,KODE FROM MBARANG", "MBARANG", _
                           New String() {"PN", "Kelompok", "Kode"}, False, _

@@ -291,7 +291,7 @@ Partial Public Class frmLapPersediaanAkhir2
 
     Private Sub txtPN_s_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPN_s.KeyDown
         If e.KeyCode = Keys.Return Then
-            txtGD_s.Focus()
+            txtGD_d.Focus()
         ElseIf e.KeyCode = Keys.F1 Then
             If ShowPrompt("Prompt PN", "SELECT PN,KLP,KODE FROM MBARANG", "MBARANG", New String() {"PN", "Kelompok", "Kode"}, False, New String() {"PN"}, New Integer() {200, 100, 120}, New Boolean() {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "") Then
                 txtPN_s.Text = sValues(0)
