@@ -137,7 +137,7 @@ Partial Public Class frmLapFormatPersediaan
                 If txtPN_d.Text.Contains("%") Then
                     TRK = TRK & "AND MBARANG.PN LIKE '" & SqlEscape(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    TRK = TRK & "AND MBARANG.PN BETWEEN '" & SqlEscape(txtPN_d.Text) & "' AND '" & SqlEscape(txtPN_s.Text) & "' " & vbCrLf
+                    TRK = TRK & "AND MBARANG.PN BETWEEN '" & SqlEscape(txtPN_d.Text) & "' AND '" & SqlEscape(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtKodeBarang.Text <> "" Then

@@ -83,7 +83,7 @@ Partial Public Class frmLapFormatPersediaan
                 If txtPN_d.Text.Contains("%") = True Then
                     s = s & "AND MBARANG.PN LIKE '" & EscapeSqlText(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    s = s & "AND MBARANG.PN BETWEEN '" & EscapeSqlText(txtPN_d.Text) & "' AND '" & EscapeSqlText(txtPN_s.Text) & "' " & vbCrLf
+                    s = s & "AND MBARANG.PN BETWEEN '" & EscapeSqlText(txtPN_d.Text) & "' AND '" & EscapeSqlText(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
                 ' A part number filter takes precedence, so the item and group filters are
                 ' skipped.

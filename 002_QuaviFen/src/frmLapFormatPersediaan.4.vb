@@ -277,9 +277,9 @@ Partial Public Class frmLapFormatPersediaan
                 If txtPN_d.Text.Contains("%") Then
                     sSQL = sSQL & "AND MBARANG.PN LIKE '" & EscapeSql(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    ' Both bounds are inclusive and are compared as strings. txtPN_s must be
-                    ' filled in, because an empty upper bound makes the range empty.
-                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & EscapeSql(txtPN_d.Text) & "' AND '" & EscapeSql(txtPN_s.Text) & "' " & vbCrLf
+                    ' Both bounds are inclusive and are compared as strings. An empty txtPN_s
+                    ' takes txtPN_d alone.
+                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & EscapeSql(txtPN_d.Text) & "' AND '" & EscapeSql(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtKodeBarang.Text <> "" Then

@@ -164,7 +164,7 @@ Partial Public Class frmLapFormatPersediaan
                 If txtPN_d.Text.Contains("%") = True Then
                     sSQL = sSQL & "AND MBARANG.PN LIKE '" & SqlText(txtPN_d.Text) & "' " & vbCrLf
                 Else
-                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(txtPN_s.Text) & "' " & vbCrLf
+                    sSQL = sSQL & "AND MBARANG.PN BETWEEN '" & SqlText(txtPN_d.Text) & "' AND '" & SqlText(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 End If
             Else
                 If txtKodeBarang.Text <> "" Then
