@@ -113,7 +113,7 @@ Partial Public Class frmUtama
                 IIf(sToko = sTokoPusat, "", ",'" + sToko + "' AS CABANG") &
                 " FROM MBARANG A LEFT JOIN MGUDANGDETIL B ON A.KLP=B.KLP AND A.KODE=B.KODE " &
                 IIf(sToko = sTokoPusat, "", "AND '" + sToko + "'=B.CABANG") &
-                " GROUP BY A.NAMA,A.PN,A.TRACKING,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,B.KLP,A.SATUAN" &
+                " GROUP BY A.NAMA,A.BARCODE,A.PN,A.TRACKING,A.HJUAL,A.MIN_JUAL,A.KODE,A.KLP,B.KLP,A.SATUAN" &
                 IIf(sToko = sTokoPusat, "", ",B.CABANG") & ") TBA "
             ' Headers, widths and visibility are matched to the selected columns by position, so
             ' all three arrays must keep the column order.

@@ -21,10 +21,10 @@ Partial Public Class frmUtama
         ' The caption, width and flag arrays are positional and must stay in the same order as the
         ' SELECT columns. Eleven entries cover the ten fixed columns plus CABANG. If a column is
         ' added or moved, all three arrays must change with it. The last flag uses the same
-        ' head-office test that decides whether CABANG exists.
+        ' head-office test that decides whether CABANG exists, and shows it only where it exists.
         ShowPromptBarang("Prompt Barang", sSQL, "MBARANG", _
             New String() {"Nama Barang", "Barcode", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"}, False, New String() {"NAMA"}, _
-            New Integer() {380, 120, 100, 20, 100, 100, 100, 0, 0, 0, 60}, New Boolean() {True, True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, True, False)}, False)
+            New Integer() {380, 120, 100, 20, 100, 100, 100, 0, 0, 0, 60}, New Boolean() {True, True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, False, True)}, False)
 
     End Sub
 
