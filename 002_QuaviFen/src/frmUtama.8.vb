@@ -76,8 +76,8 @@ Partial Public Class frmUtama
                     ' replacement.
                     sSQL = "INSERT INTO TGANTIRETURB2(NO_FAKTUR,SN_RETUR,KLP_RETUR,KODE_RETUR,INPOS_RETUR,NAMA_RETUR,HARGA_RETUR,"
                     sSQL = sSQL + "SN_GANTI,KLP_GANTI,KODE_GANTI,INPOS_GANTI,NAMA_GANTI,HARGA_GANTI,GD_GANTI) VALUES ("
-                    sSQL = sSQL + "'" & MySqlHelper.EscapeString(NO_FAKTUR) & "','" & MySqlHelper.EscapeString(SN_MASUK) & "','" & MySqlHelper.EscapeString(KLP_MASUK) & "','" & MySqlHelper.EscapeString(KODE_MASUK) & "','" & MySqlHelper.EscapeString(INPOS_MASUK) & "','" & MySqlHelper.EscapeString(NAMA_MASUK) & "','" & HARGA_MASUK & "',"
-                    sSQL = sSQL + "'" & MySqlHelper.EscapeString(SN_KELUAR) & "','" & MySqlHelper.EscapeString(KLP_KELUAR) & "','" & MySqlHelper.EscapeString(KODE_KELUAR) & "','" & MySqlHelper.EscapeString(INPOS_KELUAR) & "','" & MySqlHelper.EscapeString(NAMA_KELUAR) & "','" & HARGA_KELUAR & "','" & MySqlHelper.EscapeString(GD_KELUAR) & "')"
+                    sSQL = sSQL + "'" & MySqlHelper.EscapeString(NO_FAKTUR) & "','" & MySqlHelper.EscapeString(SN_MASUK) & "','" & MySqlHelper.EscapeString(KLP_MASUK) & "','" & MySqlHelper.EscapeString(KODE_MASUK) & "','" & MySqlHelper.EscapeString(INPOS_MASUK) & "','" & MySqlHelper.EscapeString(NAMA_MASUK) & "','" & HARGA_MASUK.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',"
+                    sSQL = sSQL + "'" & MySqlHelper.EscapeString(SN_KELUAR) & "','" & MySqlHelper.EscapeString(KLP_KELUAR) & "','" & MySqlHelper.EscapeString(KODE_KELUAR) & "','" & MySqlHelper.EscapeString(INPOS_KELUAR) & "','" & MySqlHelper.EscapeString(NAMA_KELUAR) & "','" & HARGA_KELUAR.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & MySqlHelper.EscapeString(GD_KELUAR) & "')"
                     ExecuteSQL(sSQL)
                     ' This must follow the insert and come before the next iteration. If it moved
                     ' or were dropped, a later serial of the same item and customer would claim
