@@ -92,4 +92,23 @@ Public Class StartTests
             Assert.That(fSplash.IsDisposed AndAlso fLogin.IsDisposed, [Is].True, "the splash and its login close once the main window shows")
         End Using
     End Sub
+
+    <Test>
+    Public Sub ThePasswordChangesTwiceInOneSession()
+        Using d As New Dialogs()
+            Dim fMain As frmUtama = App.Start()
+            Try
+                For Each aPass As String() In {New String() {"admin", "rahasia1"}, New String() {"rahasia1", "rahasia2"}}
+                    App.TypeInto(fMain.txtPassLama, aPass(0))
+                    App.TypeInto(fMain.txtPassBaru, aPass(1))
+                    App.TypeInto(fMain.txtKonfirmPass, aPass(1))
+                    App.Click(fMain.cmdApplyPassword)
+                    Assert.That(d.LastMessage, [Is].EqualTo("Password berhasil diganti"), "old password " & aPass(0))
+                Next
+                Assert.That(CELLULAR.GetFieldValue("MLOGIN", "UID='ADMIN'", "PASS", "").ToString, [Is].EqualTo("rahasia2"))
+            Finally
+                CELLULAR.ExecuteSQL("UPDATE MLOGIN SET PASS='admin' WHERE UID='ADMIN'")
+            End Try
+        End Using
+    End Sub
 End Class
