@@ -997,6 +997,16 @@ Public Class StockTests
         App.Click(f.cmdSimpan)
         Assert.That(Nilai("SELECT CONCAT(NILAI_DISC,'/',TOTAL) FROM TPERSEDIAANAWALB WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo("20/180"))
     End Sub
+
+    <Test>
+    Public Sub PriceUpdateTakesTheFromPartNumberAloneWhenTheToIsEmpty()
+        SerialInStock("IMEIUPD00002", "P5", "S1")
+        Sql("UPDATE MBARANG SET PN='PN-P5' WHERE KLP='ST' AND KODE='P5'")
+        Dim f As frmUpdateHargaStock = DirectCast(App.OpenFromMenu("BarButtonItem235"), frmUpdateHargaStock)
+        App.TypeInto(f.txtPN_d, "PN-P5")
+        App.Click(f.SimpleButton1)
+        Assert.That(Value("LPERSEDIAANAKHIR", "UID='ADMIN' AND SN='IMEIUPD00002'", "KODE"), [Is].EqualTo("P5"))
+    End Sub
 #End Region
 
     <Test>
