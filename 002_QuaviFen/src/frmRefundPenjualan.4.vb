@@ -240,8 +240,8 @@ Partial Public Class frmRefundPenjualan
     End Sub
 
     ''' <summary>
-    ''' The lock is released before the zero-quantity check. The close is cancelled while any row of
-    ''' this note has QTY &lt;= 0.
+    ''' The lock is released only after the zero-quantity check passes. The close is cancelled while
+    ''' any row of this note has QTY &lt;= 0.
     ''' </summary>
     Private Sub frmRefundPenjualan_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not txtNota.Text = "" Then
@@ -471,8 +471,8 @@ Partial Public Class frmRefundPenjualan
         ''check semua mandatory
         If Not DataIsValid() Then Exit Sub
 
-        ' The zero-quantity check runs before the serial recount, so it sees the quantities as
-        ' they were before this save.
+        ' The zero-quantity check runs before the serial recount, and again after it, since a
+        ' tracked row with no serials stored is recounted to QTY 0.
         If CekQtyNol() = False Then Exit Sub 'apabila ada qty = 0, batal close form tidak bisa
 
         sSQL = "SELECT * FROM TREFUNDJUALB WHERE NO_NOTA='" & SqlStr(txtNota.Text) & "' AND TRACKING='1'"
@@ -499,6 +499,7 @@ Partial Public Class frmRefundPenjualan
             Next
             RefreshGrid(txtNota.Text, "")
             frmProgress.Close()
+            If CekQtyNol() = False Then Exit Sub
         End If
 
         ' TOTAL is the refund per unit times quantity: HARGA_LAMA 100, HARGA 90 and QTY 3 give
