@@ -310,6 +310,7 @@ Partial Public Class frmRefundPenjualan
         Dim sTracking As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString
         Dim Total As Double = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL"))
         Dim sNamaBarang As String = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+        Dim sRecnumLama As String = Convert.ToString(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM"))
 
         snHarga = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA"))
         snHargaLama = CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA_LAMA"))
@@ -329,9 +330,10 @@ Partial Public Class frmRefundPenjualan
         ' stock or header work happens then.
         If SaveGridData() = False Then Return
 
-        ' Reads RECNUM from the second-to-last row of the refreshed grid and treats it as the line
-        ' just saved. The new-item row is taken to be last.
-        Dim sRecnum As String = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString()
+        ' For a new line, reads RECNUM from the second-to-last row of the refreshed grid and treats
+        ' it as the line just saved. The new-item row is taken to be last. An existing line keeps
+        ' the RECNUM read before saving.
+        Dim sRecnum As String = If(bAddnew, GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString(), sRecnumLama)
 
         With GridView1
             If sTracking = "1" Then
