@@ -297,6 +297,7 @@ Partial Public Class frmRefundPembelian
         sTracking = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TRACKING").ToString
         dTotal = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "TOTAL")
         sNamaBarang = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "NAMA").ToString
+        sRecnum = Convert.ToString(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM"))
 
         snHarga = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA")
         snHargaLama = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA_LAMA")
@@ -312,9 +313,9 @@ Partial Public Class frmRefundPembelian
         ' When the grid save fails, no serial, stock or credit work is done.
         If Not SaveGridData() Then Exit Sub
 
-        ' The row at RowCount - 2 after the refresh is taken as the line just saved. Its RECNUM
-        ' keys the serial-number rows below.
-        sRecnum = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString
+        ' For a new line, the row at RowCount - 2 after the refresh is taken as the line just saved.
+        ' An existing line keeps the RECNUM read before saving. It keys the serial-number rows below.
+        If Baru Then sRecnum = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString
         With GridView1
             If sTracking = "1" Then
                 If Baru Then
