@@ -134,6 +134,8 @@ Partial Public Class frmSNJual
 
             CON.Close()
         Catch ex As Exception
+            If CON IsNot Nothing Then CON.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 
@@ -234,6 +236,8 @@ Partial Public Class frmSNJual
             CON.Close()
 
         Catch ex As Exception
+            If CON IsNot Nothing Then CON.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 

@@ -152,7 +152,7 @@ Partial Public Class frmSNJual
                     End If
                     CON.Close()
                 Catch ex As Exception
-
+                    If CON IsNot Nothing Then CON.Close()
                 End Try
                 memoInfo.Text = memoInfo.Text & sSN & " : ok" & vbNewLine
                 memoInfo.Update()

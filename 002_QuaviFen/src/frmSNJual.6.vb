@@ -201,8 +201,8 @@ Partial Public Class frmSNJual
 
     ''' <summary>
     ''' Removes the serial in txtSerial from this invoice. It deletes the serial's TJUALC and
-    ''' IMEITEMP rows and runs UpdateStatusAkhirSN inside one transaction. Any exception is
-    ''' swallowed.
+    ''' IMEITEMP rows and runs UpdateStatusAkhirSN inside one transaction. Any exception closes
+    ''' the connection, which rolls that transaction back, and is otherwise swallowed.
     ''' </summary>
     Private Function DeleteSN_All() As Boolean
         Try
@@ -247,7 +247,7 @@ Partial Public Class frmSNJual
                 CON.Close()
             End If
         Catch ex As Exception
-
+            If CON IsNot Nothing Then CON.Close()
         End Try
     End Function
 End Class
