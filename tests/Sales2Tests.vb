@@ -507,4 +507,28 @@ Public Class Sales2Tests
 
         Assert.That(ServiceTests.Scalar("SELECT GROUP_CONCAT(CONCAT(SN,':',HARGA) ORDER BY SN) FROM STATUS_SN WHERE SN IN ('T-TT-31','T-TT-32')"), [Is].EqualTo("T-TT-31:1100000,T-TT-32:1200000"), String.Join("|", d.Messages))
     End Sub
+    <Test>
+    Public Sub RepricingARefundsPhoneLineAboveAnotherLineRepricesItsImei()
+        ServiceTests.RunSQL("INSERT INTO TJUALA(NO_FAKTUR,TGL,PELANGGAN,SALESMAN,JFORM,CABANG) VALUES('TJ-7',NOW() - INTERVAL 5 DAY,'TC01','TS1','1','00')",
+                            "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL) VALUES('TJ-7','TLS','T0001',1,'Phone T','TG1',1,'UNIT',2000000,2000000)",
+                            "INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'TAW-1',RECNUM,KLP,KODE,'T-IMEI-07','2000020007' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='TAW-1' AND KODE='T0001'",
+                            "INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'T-IMEI-07','2001020007' FROM TJUALB WHERE NO_FAKTUR='TJ-7'")
+        ModuleProject.UpdateStatusAkhirSN("T-IMEI-07")
+        Dim f = Menu(Of frmRefundPenjualan)("T10")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtPelanggan, "TC01")
+        App.PressKey(f.txtPelanggan, Keys.Enter)
+        d.OnDialog(Of frmNewSN)(Sub(sn)
+                                    App.TypeInto(sn.txtSerial, "T-IMEI-07")
+                                    App.PressKey(sn.txtSerial, Keys.Enter)
+                                    App.Click(sn.cmdClose)
+                                End Sub)
+        Barang(f.GridView1, "T0001", 1900000, 1)
+        Barang(f.GridView1, "T0002", 40000, 1)
+        Sel(f.GridView1, 0, "HARGA").EditValue = 1800000
+        f.GridView1.CloseEditor()
+        f.GridView1.UpdateCurrentRow()
+
+        Assert.That(ServiceTests.Scalar("SELECT HARGA FROM STATUS_SN WHERE SN='T-IMEI-07'"), [Is].EqualTo("1800000"), String.Join("|", d.Messages))
+    End Sub
 End Class
