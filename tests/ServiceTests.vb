@@ -755,4 +755,38 @@ Public Class ServiceTests
         End Try
         Assert.That(Scalar("SELECT CONCAT(NETTO) FROM TTERIMARETUR2A WHERE NO_FAKTUR='SVT2-0F'"), [Is].EqualTo("100000.5"), "the receipt's NETTO follows its lines")
     End Sub
+    <Test>
+    Public Sub ARejectAddedAfterAnEditTakesItsBranch()
+        Using d As New Dialogs()
+            GiveBack(d, "SVSN0092").Close()
+            GiveBack(d, "SVSN0093").Close()
+            Dim bToko As Boolean = bAdaToko
+            bAdaToko = True
+            Try
+                Dim f As frmRejectService = CType(App.OpenFromMenu("TS8"), frmRejectService)
+                f.cmdTambah.PerformClick()
+                Dim sNo As String = f.txtNoOrder.Text
+                App.TypeInto(f.txtToko, "00")
+                App.TypeInto(f.txtSN, "SVSN0092")
+                App.TypeInto(f.txtTeknisi, "V1")
+                App.TypeInto(f.txtTipeBayar, "V1")
+                f.cmdSimpan.PerformClick()
+                d.OnDialog(Of frmPrompt)(Sub(p) PilihPrompt(p, "NO_FAKTUR", sNo))
+                f.cmdTabel.PerformClick()
+                f.cmdUbah.PerformClick()
+                f.cmdSimpan.PerformClick()
+
+                f.cmdTambah.PerformClick()
+                App.TypeInto(f.txtToko, "00")
+                App.TypeInto(f.txtSN, "SVSN0093")
+                App.TypeInto(f.txtTeknisi, "V1")
+                App.TypeInto(f.txtTipeBayar, "V1")
+                f.cmdSimpan.PerformClick()
+                Assert.That(Scalar("SELECT CABANG FROM TREJECTSERVICE WHERE SN='SVSN0093'"), [Is].EqualTo("00"), String.Join("|", d.Messages))
+                f.Close()
+            Finally
+                bAdaToko = bToko
+            End Try
+        End Using
+    End Sub
 End Class
