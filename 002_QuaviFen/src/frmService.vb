@@ -597,6 +597,7 @@ Public Class frmService
         Me.cmdCetak.Enabled = True
         Me.cmdTambah.Enabled = True
         Me.cmdTabel.Enabled = True
+        Me.cmdUbah.Enabled = True
         Me.cmdHapus.Enabled = True
 
         Me.cmdPrev.Enabled = True
