@@ -78,7 +78,7 @@ Public Class frmSparePart
                 If ds2.Tables("HARGA").Rows.Count > 0 Then
                     ' The parent row is matched on RECNUM = sRecnum, while its parts are matched
                     ' on RECNUM_SN.
-                    sSQL = "UPDATE TPENGEMBALIANSERVICEB SET HARGA=" & CDbl(ds2.Tables("HARGA").Rows(0)("HARGA")) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmPengembalianService.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(If(sRecnum, "")) & "'"
+                    sSQL = "UPDATE TPENGEMBALIANSERVICEB SET HARGA=" & CDbl(ds2.Tables("HARGA").Rows(0)("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmPengembalianService.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(If(sRecnum, "")) & "'"
                     ExecuteSQL(sSQL)
                     ' Reloads the parent grid so the new HARGA appears there.
                     frmPengembalianService.RefreshGrid(frmPengembalianService.txtFaktur.Text)
