@@ -512,7 +512,7 @@ Partial Public Class frMBARANG
         If ShowPromptBarang("Prompt Barang", sSQL, "MBARANG", New String() {"Nama Barang", "Barcode", "P/N",
                                         " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"}, False, _
                                         {"NAMA"}, {380, 110, 100, 20, 70, 90, 90, 0, 0, 0, 60},
-                                        {True, True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, True, False)}, _
+                                        {True, True, False, True, True, True, True, False, False, False, IIf(sToko = sTokoPusat, False, True)}, _
                                         False) Then
 
             ' sValues follows the inner SELECT's column order: index 7 is KODE and index 8 is KLP.
