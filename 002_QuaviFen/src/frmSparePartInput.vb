@@ -263,7 +263,7 @@ Public Class frmSparePartInput
                 ' RECNUM_SN come from the open frmPengembalianService and frmSparePart, so both
                 ' must hold the current document and row.
                 sSQL = "INSERT INTO TPENGEMBALIANSERVICEC(NO_FAKTUR,RECNUM_SN,KLP,KODE,TRACKING,NAMA,TEKS,GD,QTY,SATUAN,HARGA,TOTAL,FLAG,INPOS,HPP)" & vbCrLf
-                sSQL += "VALUES ('" & MySqlHelper.EscapeString(frmPengembalianService.txtFaktur.Text) & "','" & MySqlHelper.EscapeString(frmSparePart.sRecnum) & "','" & MySqlHelper.EscapeString(txtKLP.Text) & "','" & MySqlHelper.EscapeString(txtKODE.Text) & "','" & MySqlHelper.EscapeString(GetFieldValue("MBARANG", "KLP='" & MySqlHelper.EscapeString(txtKLP.Text) & "' AND KODE='" & MySqlHelper.EscapeString(txtKODE.Text) & "'", "TRACKING", "").ToString) & "','" & MySqlHelper.EscapeString(txtSparePart.Text) & "','" & MySqlHelper.EscapeString(txtTeks.Text) & "','" & MySqlHelper.EscapeString(txtGD.Text) & "'," & txtQty.Value & ",'" & MySqlHelper.EscapeString(GetFieldValue("MBARANG", "KLP='" & MySqlHelper.EscapeString(txtKLP.Text) & "' AND KODE='" & MySqlHelper.EscapeString(txtKODE.Text) & "'", "SATUAN", "").ToString) & "'," & txtHarga.Value & "," & txtTotal.Value & ",'N','" & MySqlHelper.EscapeString(GetINPOS(txtKLP.Text + "." + txtKODE.Text).ToString) & "'," & dHPP & ")" & vbCrLf
+                sSQL += "VALUES ('" & MySqlHelper.EscapeString(frmPengembalianService.txtFaktur.Text) & "','" & MySqlHelper.EscapeString(frmSparePart.sRecnum) & "','" & MySqlHelper.EscapeString(txtKLP.Text) & "','" & MySqlHelper.EscapeString(txtKODE.Text) & "','" & MySqlHelper.EscapeString(GetFieldValue("MBARANG", "KLP='" & MySqlHelper.EscapeString(txtKLP.Text) & "' AND KODE='" & MySqlHelper.EscapeString(txtKODE.Text) & "'", "TRACKING", "").ToString) & "','" & MySqlHelper.EscapeString(txtSparePart.Text) & "','" & MySqlHelper.EscapeString(txtTeks.Text) & "','" & MySqlHelper.EscapeString(txtGD.Text) & "'," & txtQty.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(GetFieldValue("MBARANG", "KLP='" & MySqlHelper.EscapeString(txtKLP.Text) & "' AND KODE='" & MySqlHelper.EscapeString(txtKODE.Text) & "'", "SATUAN", "").ToString) & "'," & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'N','" & MySqlHelper.EscapeString(GetINPOS(txtKLP.Text + "." + txtKODE.Text).ToString) & "'," & dHPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")" & vbCrLf
                 ExecuteSQL(sSQL)
                 frmSparePart.RefreshGrid()
                 ' Stock for the item is recalculated after the line is written.
@@ -275,7 +275,7 @@ Public Class frmSparePartInput
                 objds = New DataSet
                 objds = GetDataSet("HARGA", sSQL)
                 If objds.Tables("HARGA").Rows.Count > 0 Then
-                    sSQL = "UPDATE TPENGEMBALIANSERVICEB SET HARGA=" & CDbl(objds.Tables("HARGA").Rows(0).Item("HARGA")) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmPengembalianService.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(frmSparePart.sRecnum) & "'"
+                    sSQL = "UPDATE TPENGEMBALIANSERVICEB SET HARGA=" & CDbl(objds.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmPengembalianService.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(frmSparePart.sRecnum) & "'"
                     ExecuteSQL(sSQL)
                     frmPengembalianService.RefreshGrid(frmPengembalianService.txtFaktur.Text)
                 End If
@@ -287,7 +287,7 @@ Public Class frmSparePartInput
                 Dim dHPP As Double = ProsesHPP_T2(txtQty.Value, txtKLP.Text, txtKODE.Text)
                 ' Only quantity, price, total and cost change; part, warehouse and note stay as
                 ' first saved.
-                sSQL = "UPDATE TPENGEMBALIANSERVICEC SET QTY=" & txtQty.Value & ",HARGA=" & txtHarga.Value & ",TOTAL=" & txtTotal.Value & ",HPP=" & dHPP & " WHERE RECNUM='" & MySqlHelper.EscapeString(sRecnum2) & "'"
+                sSQL = "UPDATE TPENGEMBALIANSERVICEC SET QTY=" & txtQty.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HARGA=" & txtHarga.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",HPP=" & dHPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & MySqlHelper.EscapeString(sRecnum2) & "'"
                 ExecuteSQL(sSQL)
                 frmSparePart.RefreshGrid()
                 ExecuteSQL("CALL sp_HitungStock('" & MySqlHelper.EscapeString(sToko) & "','" & MySqlHelper.EscapeString(txtKLP.Text) & "','" & MySqlHelper.EscapeString(txtKODE.Text) & "')")
@@ -296,7 +296,7 @@ Public Class frmSparePartInput
                 objds = New DataSet
                 objds = GetDataSet("HARGA", sSQL)
                 If objds.Tables("HARGA").Rows.Count > 0 Then
-                    sSQL = "UPDATE TPENGEMBALIANSERVICEB SET HARGA=" & CDbl(objds.Tables("HARGA").Rows(0).Item("HARGA")) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmPengembalianService.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(frmSparePart.sRecnum) & "'"
+                    sSQL = "UPDATE TPENGEMBALIANSERVICEB SET HARGA=" & CDbl(objds.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmPengembalianService.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(frmSparePart.sRecnum) & "'"
                     ExecuteSQL(sSQL)
                     frmPengembalianService.RefreshGrid(frmPengembalianService.txtFaktur.Text)
                 End If
