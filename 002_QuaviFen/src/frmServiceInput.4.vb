@@ -334,8 +334,8 @@ Partial Public Class frmServiceInput
     Private Sub txtTipeBarang_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtTipeBarang.ButtonClick
         ' TRACKING='1' limits the picker to serial-tracked items. The LEFT JOIN with IFNULL makes
         ' items without a warehouse row show a stock of 0. Outside the central store, a CABANG
-        ' column is added and grouping also splits by branch.
-        sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,SUM(IFNULL(B.STOCK,0)) AS PERSEDIAAN,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN " & IIf(sToko = sTokoPusat, "", ",'" & EscapeSqlValue(sToko) & "' AS CABANG") & " FROM MBARANG A LEFT JOIN MGUDANGDETIL B ON A.KLP=B.KLP AND A.KODE=B.KODE WHERE A.TRACKING='1'" & _
+        ' column is added and only that branch's stock is joined.
+        sSQL = "SELECT * FROM (SELECT A.NAMA,A.PN,A.TRACKING,SUM(IFNULL(B.STOCK,0)) AS PERSEDIAAN,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,A.SATUAN " & IIf(sToko = sTokoPusat, "", ",'" & EscapeSqlValue(sToko) & "' AS CABANG") & " FROM MBARANG A LEFT JOIN MGUDANGDETIL B ON A.KLP=B.KLP AND A.KODE=B.KODE" & IIf(sToko = sTokoPusat, "", " AND B.CABANG='" & EscapeSqlValue(sToko) & "'") & " WHERE A.TRACKING='1'" & _
         " GROUP BY A.NAMA,A.PN,A.TRACKING,A.JUAL,A.MIN_JUAL,A.KODE,A.KLP,B.KLP,A.SATUAN" & IIf(sToko = sTokoPusat, "", ",B.CABANG") & ") TBA "
         If ShowPrompt("Prompt Barang", sSQL, "MBARANG", _
                       New String() {"Nama Barang", "P/N", " ", "Persediaan", "Std. Jual", "Min. Jual", "Kode", " ", " ", "Toko"}, _
