@@ -322,7 +322,7 @@ Public Class frmStockOpname2
             SimpanData()
             UNLOCKED(eJTrans.StockOpname, txtFaktur.Text)
             cmdSimpan.Enabled = False : cmdCetak.Enabled = True : cmdTambah.Enabled = True : cmdTabel.Enabled = True
-            cmdHapus.Enabled = True : LockedControl(False) : cmdCetak.Focus()
+            cmdHapus.Enabled = True : cmdUbah.Enabled = True : LockedControl(False) : cmdCetak.Focus()
         End If
     End Sub
     Private Sub cmdTabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTabel.Click
