@@ -100,7 +100,7 @@ Public Class ServiceTests
     End Function
 
     ''' <summary>Service intake of one sold serial for the customer VP1 (menu TS1); returns frmService left open on the order.</summary>
-    Friend Shared Function TakeIn(ByVal d As Dialogs, ByVal sSN As String) As frmService
+    Friend Shared Function TakeIn(ByVal d As Dialogs, ByVal sSN As String, Optional ByVal dBiaya As Decimal = 0) As frmService
         SoldSerial(sSN)
         Dim f As frmService = CType(App.OpenFromMenu("TS1"), frmService)
         f.cmdTambah.PerformClick()
@@ -112,6 +112,7 @@ Public Class ServiceTests
                 App.TypeInto(i.txtSN, sSN)
                 App.TypeInto(i.txtPelanggan, "VP1")
                 App.TypeInto(i.txtKerusakan1, "LCD MATI")
+                i.txtBiaya.Value = dBiaya
                 i.cmdSimpan.PerformClick()
                 i.cmdKeluar.PerformClick()
             End Sub)
@@ -787,6 +788,37 @@ Public Class ServiceTests
             Finally
                 bAdaToko = bToko
             End Try
+        End Using
+    End Sub
+    <Test>
+    Public Sub IntakeWithAFractionalCostIsSavedUnderACommaCulture()
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Try
+            Using d As New Dialogs()
+                TakeIn(d, "SVSN0054", 1500.5D).Close()
+                Assert.That(Scalar("SELECT CONCAT(CAST(A.BIAYA AS CHAR),'|',CAST(B.BIAYA AS CHAR)) FROM TSERVICEB A, STATUS_SERVICE B WHERE A.SN='SVSN0054' AND B.SN=A.SN"), [Is].EqualTo("1500.5|1500.5"), String.Join("|", d.Messages))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub AnIntakeLineWithoutASaleDateOpensWhole()
+        Using d As New Dialogs()
+            Dim f As frmService = TakeIn(d, "SVSN0055")
+            CELLULAR.ExecuteSQL("UPDATE TSERVICEB SET TGL_JUAL=NULL WHERE SN='SVSN0055'")
+            Dim sKerusakan As String = ""
+            d.OnDialog(Of frmServiceInput)(
+                Sub(i)
+                    sKerusakan = i.txtKerusakan1.Text
+                    i.cmdKeluar.PerformClick()
+                End Sub)
+            f.cmdUbah.PerformClick()
+            ClickCellButton(f.grdGrid, 0, "SN")
+            Assert.That(sKerusakan, [Is].EqualTo("LCD MATI"), String.Join("|", d.Messages))
+            f.Close()
         End Using
     End Sub
 End Class
