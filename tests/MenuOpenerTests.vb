@@ -67,4 +67,26 @@ Public Class MenuOpenerTests
         ' The opening balance and this year's journal, less the limit.
         Assert.That(f.GridView6.GetRowCellValue(0, "SALDO"), [Is].EqualTo(1050000))
     End Sub
+    <Test>
+    Public Sub UploadKeepsTheFractionOfAnAmountUnderACommaCulture()
+        Dim sServer As String = TestSetup.DbName & "_sink"
+        TestSetup.CreateDatabase(sServer)
+        ExecuteSQLParam("UPDATE MSYSTEM SET SINK_SERVER=@p0,SINK_PORT=@p1,SINK_USER=@p2,SINK_PASSWORD=@p3,SINK_DATABASE=@p4",
+                        TestSetup.DbHost, TestSetup.DbPort, TestSetup.DbUser, TestSetup.DbPassword, sServer)
+        ExecuteSQLParam("INSERT INTO TBELIA (NO_FAKTUR,TGL,TGL2,JTGL,TGL_INPUT,SUPP,NETTO,USER_NAME) VALUES ('MO-B2',NOW(),NOW(),NOW(),NOW(),'MO1',150001.5,'ADMIN')")
+        ExecuteSQLParam("INSERT INTO TBELIB (NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA,TOTAL) VALUES ('MO-B2','MO1','00001',2,'Casing MO','MOG',3,'PCS',50000.5,150001.5)")
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Try
+            Dim f = Menu(Of frmSinkronisasi)("BarButtonItem77")
+            App.Click(f.CheckEdit1)
+            App.Click(f.CheckEdit2)
+            App.Click(f.SimpleButton3)
+            App.Click(f.SimpleButton1)
+            Dim sBeli = CStr(Nilai("SELECT SINK_FAKTUR FROM TBELIA WHERE NO_FAKTUR='MO-B2'"))
+            Assert.That(Nilai("SELECT CONCAT(A.NETTO,'|',B.HARGA,'|',B.TOTAL) FROM `" & sServer & "`.TBELIA A INNER JOIN `" & sServer & "`.TBELIB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR=@p0", sBeli), [Is].EqualTo("150001.5|50000.5|150001.5"), String.Join(" | ", d.Messages))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        End Try
+    End Sub
 End Class
