@@ -236,7 +236,7 @@ Partial Public Class frmGantiRetur
         End If
 
         ' The item's JUAL becomes the price of the row just saved, so the last saved price wins.
-        BELREVEX.CELLULAR.ExecuteSQL("UPDATE MBARANG SET JUAL=" & snHarga & " WHERE KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'")
+        BELREVEX.CELLULAR.ExecuteSQL("UPDATE MBARANG SET JUAL=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'")
         If bBaru = True Then
             ' After the refresh, the just-saved row's RECNUM is taken from position RowCount - 2.
             nRecnum = GridView1.GetRowCellValue(GridView1.RowCount - 2, "RECNUM").ToString()
@@ -270,7 +270,7 @@ Partial Public Class frmGantiRetur
                 Else
                     ' An edited serial row copies its new price to every serial of that row in
                     ' STATUS_SN, matched on both SN and INPOS.
-                    BELREVEX.CELLULAR.sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TGANTIRETURC WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlText(nRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga & " "
+                    BELREVEX.CELLULAR.sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TGANTIRETURC WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlText(nRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
                 End If
                 UpdateBatasKreditPelanggan(txtPelanggan.Text)

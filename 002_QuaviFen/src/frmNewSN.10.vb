@@ -67,7 +67,7 @@ Partial Public Class frmNewSN
                 Case sForm.TRETURJUAL2C
                     sSQL = "INSERT INTO TRETURJUAL2C(RECNUM_BARANG," & sFieldNo & ",KLP,KODE,SN,DOE,INPOS,HPP_SN,HARGA_SN,KERUSAKAN,BUKTI_GANTI,IMEI_GANTI,HARGA_GANTI,KIRIM_SUPPLIER,NO_KIRIM) " & vbCrLf
                     ' HARGA_HPP is the optional parameter and is 0 when the caller omits it.
-                    sSQL = sSQL & "VALUES (" & CInt(frmReturPenjualan2.txtRecnum.Text) & ",'" & SqlText(txtNoFaktur.Text) & "','" & snKLP & "','" & snKode & "','" & SqlText(txtSerial.Text) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & sINPOS & "','" & HARGA_HPP & "','" & snHarga & "','" & SqlText(MemoEdit5.Text) & "','','',0,'N','') " & vbCrLf
+                    sSQL = sSQL & "VALUES (" & CInt(frmReturPenjualan2.txtRecnum.Text) & ",'" & SqlText(txtNoFaktur.Text) & "','" & snKLP & "','" & snKode & "','" & SqlText(txtSerial.Text) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & sINPOS & "','" & HARGA_HPP & "','" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','" & SqlText(MemoEdit5.Text) & "','','',0,'N','') " & vbCrLf
                     If Not bExecuteSQL(sSQL, True, False) Then bValidTransaction = False
                 Case sForm.TTRANSFERGUDANGC
                     sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID,FLAG) " & vbCrLf
@@ -114,7 +114,7 @@ Partial Public Class frmNewSN
                     If Not bExecuteSQL(sSQL, True, False) Then bValidTransaction = False
                 Case sForm.TRETURJUALC
                     sSQL = "INSERT INTO " & sn_Form.ToString & "(RECNUM_BARANG," & sFieldNo & ",KLP,KODE,SN,DOE,INPOS,HPP_SN,HARGA_SN,ID_FLAG) " & vbCrLf
-                    sSQL = sSQL & "VALUES (" & CType(frmReturPenjualan.txtRecnum.Text, Integer) & ",'" & SqlText(txtNoFaktur.Text) & "','" & snKLP & "','" & snKode & "','" & SqlText(txtSerial.Text) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & sINPOS & "','" & HARGA_HPP & "','" & snHarga & "','1') " & vbCrLf
+                    sSQL = sSQL & "VALUES (" & CType(frmReturPenjualan.txtRecnum.Text, Integer) & ",'" & SqlText(txtNoFaktur.Text) & "','" & snKLP & "','" & snKode & "','" & SqlText(txtSerial.Text) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & sINPOS & "','" & HARGA_HPP & "','" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "','1') " & vbCrLf
                     If Not bExecuteSQL(sSQL, True, False) Then bValidTransaction = False
                 Case Else
                     sSQL = "INSERT INTO " & sn_Form.ToString & "(RECNUM_BARANG," & sFieldNo & ",KLP,KODE,SN,DOE,INPOS) " & vbCrLf
@@ -189,12 +189,12 @@ Partial Public Class frmNewSN
                         sSQL = sSQL & "'" & SqlText(frmPersediaanAwal.txtSupp.Text) & "','" & SqlText(frmPersediaanAwal.txtNamaSupp.Text) & "','" & snGD & "','" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
                         ' HARGA is written without quotes, so snHarga must render as a numeric
                         ' literal.
-                        sSQL = sSQL & "'',''," & snHarga & ",'" & SqlText(frmPersediaanAwal.txtKet.Text) & "','N')"
+                        sSQL = sSQL & "'',''," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & SqlText(frmPersediaanAwal.txtKet.Text) & "','N')"
                         If Not bExecuteSQL(sSQL, True, False) Then bValidTransaction = False
                     Else
                         sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & sINPOS & "',JFORM='1',NFORM='Persediaan Barang',BUKTI='" & SqlText(txtNoFaktur.Text) & "',REF='" & SqlText(frmPersediaanAwal.txtRef.Text) & "',KLP='" & snKLP & "',KODE='" & snKode & "',"
                         sSQL = sSQL & "TGL='" & frmPersediaanAwal.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPersediaanAwal.txtSupp.Text) & "',NRELASI='" & SqlText(frmPersediaanAwal.txtNamaSupp.Text) & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                        sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPersediaanAwal.txtKet.Text) & "' WHERE SN='" & SqlText(txtSerial.Text) & "'"
+                        sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlText(frmPersediaanAwal.txtKet.Text) & "' WHERE SN='" & SqlText(txtSerial.Text) & "'"
                         If Not bExecuteSQL(sSQL, True, False) Then bValidTransaction = False
                     End If
                 Catch ex As Exception

@@ -73,7 +73,7 @@ Partial Public Class frmNewSN
                         sSQL = sSQL & "'" & EscapeSql(frmPembelian.txtSupp.Text) & "','" & EscapeSql(frmPembelian.txtNamaSupp.Text) & "','" & snGD & "','" & EscapeSql(CELLULAR.GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
                         sSQL = sSQL & "'','',"
                         ' snHarga goes in unquoted as a numeric literal.
-                        sSQL = sSQL & snHarga & ",'" & EscapeSql(frmPembelian.txtKet.Text) & "','N')"
+                        sSQL = sSQL & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSql(frmPembelian.txtKet.Text) & "','N')"
                         If Not bExecuteSQL(sSQL, True, False) Then
                             bValidTransaction = False
                         End If
@@ -83,7 +83,7 @@ Partial Public Class frmNewSN
                         sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & sINPOS & "',JFORM='2',NFORM='Pembelian',BUKTI='" & EscapeSql(txtNoFaktur.Text) & "',REF='" & EscapeSql(frmPembelian.txtRef.Text) & "',KLP='" & snKLP & "',KODE='" & snKode & "',"
                         sSQL = sSQL & "TGL='" & frmPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmPembelian.txtSupp.Text) & "',NRELASI='" & EscapeSql(frmPembelian.txtNamaSupp.Text) & "',GD='" & snGD & "',NGD='" & EscapeSql(CELLULAR.GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
                         sSQL = sSQL & "GD2='',NGD2='',"
-                        sSQL = sSQL & "HARGA=" & snHarga & ",KET='" & EscapeSql(frmPembelian.txtKet.Text) & "' WHERE SN='" & EscapeSql(txtSerial.Text) & "'"
+                        sSQL = sSQL & "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSql(frmPembelian.txtKet.Text) & "' WHERE SN='" & EscapeSql(txtSerial.Text) & "'"
                         If Not bExecuteSQL(sSQL, True, False) Then bValidTransaction = False
                     End If
                 Catch ex As Exception
@@ -292,7 +292,7 @@ Partial Public Class frmNewSN
                         sSQL = sSQL & "'" & EscapeSql(frmReturPenjualan.txtRef.Text) & "','" & frmReturPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                         sSQL = sSQL & "'" & EscapeSql(frmReturPenjualan.txtPelanggan.Text) & "','" & EscapeSql(frmReturPenjualan.txtNamaPelanggan.Text) & "','" & snGD & "','" & EscapeSql(CELLULAR.GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
                         sSQL = sSQL & "'','',"
-                        sSQL = sSQL & snHarga & ",'" & EscapeSql(frmReturPenjualan.txtKet.Text) & "','N')"
+                        sSQL = sSQL & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSql(frmReturPenjualan.txtKet.Text) & "','N')"
                         If Not bExecuteSQL(sSQL, True, False) Then
                             bValidTransaction = False
                         End If

@@ -87,7 +87,7 @@ Partial Public Class frmNewSN
                     ' An adjustment has no partner, so RELASI and NRELASI are cleared. The
                     ' warehouse name is copied from MGUDANG for snGD.
                     sSQL = sSQL & "TGL='" & frmAdjustmentStock.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='',NRELASI='',GD='" & SqlText(snGD) & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & SqlText(snGD) & "'", "NAMA", "").ToString) & "',"
-                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmAdjustmentStock.txtKet.Text) & "' WHERE SN='" & sSN & "'"
+                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlText(frmAdjustmentStock.txtKet.Text) & "' WHERE SN='" & sSN & "'"
                     If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
                 Catch ex As Exception
                     bValidTransaction = False
@@ -176,7 +176,7 @@ Partial Public Class frmNewSN
 
             sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & SqlText(INPOS) & "',JFORM='9',NFORM='Pengajuan Refund Pembelian',BUKTI='" & sNota & "',REF='" & SqlText(frmPengajuanRefundBeli.txtRef.Text) & "',"
             sSQL = sSQL & "TGL='" & frmPengajuanRefundBeli.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPengajuanRefundBeli.txtSupp.Text) & "',NRELASI='" & SqlText(frmPengajuanRefundBeli.txtNamaSupp.Text) & "',"
-            sSQL = sSQL & "HARGA=" & snHarga & ",KET='" & SqlText(frmPengajuanRefundBeli.txtKet.Text) & "' WHERE SN='" & sSN & "'"
+            sSQL = sSQL & "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlText(frmPengajuanRefundBeli.txtKet.Text) & "' WHERE SN='" & sSN & "'"
             ExecuteSQL(sSQL)
 
             frmPengajuanRefundBeli.RefreshGrid(txtNoFaktur.Text, "")
@@ -303,7 +303,7 @@ Partial Public Class frmNewSN
                     ' sSupp was escaped when it was read, so it is not passed through SqlText
                     ' again.
                     sSQL = sSQL & "TGL='" & frmRefundPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & sSupp & "',NRELASI='" & SqlText(frmRefundPembelian.txtNamaSupp.Text) & "',"
-                    sSQL = sSQL & "HARGA=" & snHarga & ",KET='" & SqlText(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & sSN & "'"
+                    sSQL = sSQL & "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlText(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & sSN & "'"
                     If bExecuteSQL(sSQL, True, False) = False Then
                         bValidTransaction = False
                     End If

@@ -283,7 +283,7 @@ Partial Public Class frmNewSN
                 If bValidFieldValue("TRETURBELIB", "NO_FAKTUR='" & SqlText(txtNoFaktur.Text) & "' AND KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "' AND GD='" & SqlText(snGD) & "' ") = False Then
                     sSQL = "INSERT INTO TRETURBELIB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                     sSQL += "VALUES ('" & SqlText(txtNoFaktur.Text) & "','" & SqlText(snKLP) & "','" & SqlText(snKode) & "',1,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "NAMA", "").ToString) & "','" & SqlText(snGD) & "',"
-                    sSQL += "0,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "SATUAN", "").ToString) & "',0,0," & snHarga & ",0,'" & SqlText(GetINPOS(snKLP & "." & snKode)) & "')"
+                    sSQL += "0,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & SqlText(snKLP) & "' AND KODE='" & SqlText(snKode) & "'", "SATUAN", "").ToString) & "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" & SqlText(GetINPOS(snKLP & "." & snKode)) & "')"
                     ExecuteSQL(sSQL)
                     frmReturPembelian.RefreshGrid(frmReturPembelian.txtFaktur.Text, "")
                 End If
@@ -305,7 +305,7 @@ Partial Public Class frmNewSN
                     ' The date is written as yyyy/MM/dd HH:mm:ss, independent of the machine's
                     ' culture.
                     sSQL += "TGL='" & frmReturPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmReturPembelian.txtSupp.Text) & "',NRELASI='" & SqlText(frmReturPembelian.txtNamaSupp.Text) & "',GD='" & SqlText(snGD) & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & SqlText(snGD) & "'", "NAMA", "").ToString) & "',"
-                    sSQL += "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmReturPembelian.txtKet.Text) & "' WHERE SN='" & SqlText(txtSerial.Text) & "'"
+                    sSQL += "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlText(frmReturPembelian.txtKet.Text) & "' WHERE SN='" & SqlText(txtSerial.Text) & "'"
 
                     ' A failed update clears bValidTransaction, which rolls the transaction back
                     ' instead of committing.

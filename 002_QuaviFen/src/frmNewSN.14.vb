@@ -82,13 +82,13 @@ Partial Public Class frmNewSN
                     sSQL = "INSERT INTO TREFUNDJUALB(NO_NOTA,FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA_LAMA,HARGA,TOTAL,INPOS)"
                     ' The new line starts with QTY, HARGA and TOTAL at 0 and TRACKING at 1.
                     sSQL &= "VALUES ('" & EscapeSql(snNota) & "','" & EscapeSql(sNoSPK) & "','" & EscapeSql(snKLP) & "','" & EscapeSql(snKode) & "',1,'" & EscapeSql(GetFieldValue("MBARANG", "KLP='" & EscapeSql(snKLP) & "' AND KODE='" & EscapeSql(snKode) & "'", "NAMA", "").ToString) & "','" & EscapeSql(snGD) & "',"
-                    sSQL &= "0,'" & EscapeSql(GetFieldValue("MBARANG", "KLP='" & EscapeSql(snKLP) & "' AND KODE='" & EscapeSql(snKode) & "'", "SATUAN", "").ToString) & "'," & snHarga & ",0,0,'" & EscapeSql(GetINPOS(snKLP & "." & snKode)) & "')"
+                    sSQL &= "0,'" & EscapeSql(GetFieldValue("MBARANG", "KLP='" & EscapeSql(snKLP) & "' AND KODE='" & EscapeSql(snKode) & "'", "SATUAN", "").ToString) & "'," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,0,'" & EscapeSql(GetINPOS(snKLP & "." & snKode)) & "')"
                     ExecuteSQL(sSQL)
                     ' MAX(RECNUM) picks the newest of several lines for the same nota and item.
                     ' This relies on RECNUM growing with each insert.
                     sRecnuMBARANG = GetFieldValue("TREFUNDJUALB", "NO_NOTA='" & EscapeSql(snNota) & "' AND KLP='" & EscapeSql(snKLP) & "' AND KODE='" & EscapeSql(snKode) & "' ", "MAX(RECNUM)", "").ToString
                 Else
-                    sRecnuMBARANG = GetFieldValue("TREFUNDJUALB", "NO_NOTA='" & EscapeSql(snNota) & "' AND KLP='" & EscapeSql(snKLP) & "' AND KODE='" & EscapeSql(snKode) & "' AND HARGA_LAMA=" & snHarga & " ", "RECNUM", "").ToString
+                    sRecnuMBARANG = GetFieldValue("TREFUNDJUALB", "NO_NOTA='" & EscapeSql(snNota) & "' AND KLP='" & EscapeSql(snKLP) & "' AND KODE='" & EscapeSql(snKode) & "' AND HARGA_LAMA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " ", "RECNUM", "").ToString
                 End If
 
                 'Tampilkan Gridnya
@@ -295,13 +295,13 @@ Partial Public Class frmNewSN
                         ' NGD comes out empty when snGD has no row in MGUDANG.
                         sSQL &= "'" & EscapeSql(frmTukarTambah.txtSupp.Text) & "','" & EscapeSql(frmTukarTambah.txtNamaSupp.Text) & "','" & EscapeSql(snGD) & "','" & EscapeSql(GetFieldValue("MGUDANG", "KODE='" & EscapeSql(snGD) & "'", "NAMA", "").ToString) & "',"
                         ' New rows start with no second warehouse and SERVICE 'N'.
-                        sSQL &= "'',''," & snHarga & ",'" & EscapeSql(frmTukarTambah.txtKet.Text) & "','N')"
+                        sSQL &= "'',''," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & EscapeSql(frmTukarTambah.txtKet.Text) & "','N')"
                         If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
                         '2. Update sn beli ditabel Status_SN
                     Else
                         sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & EscapeSql(PosISN) & "',JFORM='8',NFORM='Tukar Tambah Masuk',BUKTI='" & EscapeSql(txtNoFaktur.Text) & "',REF='" & EscapeSql(frmTukarTambah.txtRef.Text) & "',KLP='" & EscapeSql(snKLP) & "',KODE='" & EscapeSql(snKode) & "',"
                         sSQL &= "TGL='" & frmTukarTambah.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmTukarTambah.txtSupp.Text) & "',NRELASI='" & EscapeSql(frmTukarTambah.txtNamaSupp.Text) & "',GD='" & EscapeSql(snGD) & "',NGD='" & EscapeSql(GetFieldValue("MGUDANG", "KODE='" & EscapeSql(snGD) & "'", "NAMA", "").ToString) & "',"
-                        sSQL &= "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & EscapeSql(frmTukarTambah.txtKet.Text) & "' WHERE SN='" & EscapeSql(txtSerial.Text) & "'"
+                        sSQL &= "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSql(frmTukarTambah.txtKet.Text) & "' WHERE SN='" & EscapeSql(txtSerial.Text) & "'"
                         If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
                     End If
                 Catch ex As Exception

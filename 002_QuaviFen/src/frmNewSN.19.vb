@@ -129,7 +129,7 @@ Partial Public Class frmNewSN
                                 'INSERT INTO TABEL MBARANG JIKA VALID
                                 sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                                 sSQL = sSQL + "VALUES ('" & Me.txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "',1,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "NAMA", "").ToString & "','" & snGD & "',"
-                                sSQL = sSQL + "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0," & snHarga & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
+                                sSQL = sSQL + "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
                                 If bExecuteSQL(sSQL, True, False) = False Then
                                     bValidTransaction = False
                                 End If
@@ -144,7 +144,7 @@ Partial Public Class frmNewSN
                         If InsertTableSN(sINPOS, 0) Then
                             sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='C',NFORM='Penjualan',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmPenjualan2.txtRef.Text & "',"
                             sSQL = sSQL + "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan2.txtPelanggan.Text & "',NRELASI='" & frmPenjualan2.txtNamaPelanggan.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & frmPenjualan2.txtKet.Text & "' WHERE SN='" & fif & "'"
+                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPenjualan2.txtKet.Text & "' WHERE SN='" & fif & "'"
                             If ModuleProject.bExecuteSQL(sSQL, True, False) = False Then
                                 bValidTransaction = False
                             End If
@@ -182,7 +182,7 @@ Partial Public Class frmNewSN
                             sSQL = sSQL + "VALUES ('" & fif & "','" & snKLP & "','" & snKode & "','M','" & sINPOS & "','1','Persediaan Barang','" & Me.txtNoFaktur.Text & "',"
                             sSQL = sSQL + "'" & frmPersediaanAwal.txtRef.Text & "','" & frmPersediaanAwal.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                             sSQL = sSQL + "'" & frmPersediaanAwal.txtSupp.Text & "','" & frmPersediaanAwal.txtNamaSupp.Text & "','" & snGD & "','" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                            sSQL = sSQL + "'',''," & snHarga & ",'" & frmPersediaanAwal.txtKet.Text & "','N')"
+                            sSQL = sSQL + "'',''," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & frmPersediaanAwal.txtKet.Text & "','N')"
                             If bExecuteSQL(sSQL, True, False) = False Then
                                 bValidTransaction = False
                             End If
@@ -230,14 +230,14 @@ Partial Public Class frmNewSN
                                 'jika barang masuk ke gudang biasa
                                 sSQL = sSQL + "'','',"
 
-                                sSQL = sSQL + "" & snHarga & ",'" & frmPembelian.txtKet.Text & "','N')"
+                                sSQL = sSQL + "" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & frmPembelian.txtKet.Text & "','N')"
                                 If bExecuteSQL(sSQL, True, False) = False Then
                                     bValidTransaction = False
                                 End If
                             Else
                                 sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & sINPOS & "',JFORM='2',NFORM='Pembelian',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmPembelian.txtRef.Text & "',"
                                 sSQL = sSQL + "TGL='" & frmPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPembelian.txtSupp.Text & "',NRELASI='" & frmPembelian.txtNamaSupp.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                                sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & frmPembelian.txtKet.Text & "' WHERE SN='" & fif & "'"
+                                sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPembelian.txtKet.Text & "' WHERE SN='" & fif & "'"
                                 If bExecuteSQL(sSQL, True, False) = False Then
                                     bValidTransaction = False
                                 End If
@@ -320,16 +320,16 @@ Partial Public Class frmNewSN
                             End If
 
                             'INSERT MBARANG JIKA BELUM ADA DI TABEL FAKTUR PENJUALAN B
-                            If bValidFieldValue("TREFUNDJUALB", "NO_NOTA='" & snNota & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA_LAMA=" & snHarga & " ") = False Then
+                            If bValidFieldValue("TREFUNDJUALB", "NO_NOTA='" & snNota & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA_LAMA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " ") = False Then
                                 'INSERT INTO TABEL MBARANG JIKA VALID
                                 sSQL = "INSERT INTO TREFUNDJUALB(NO_NOTA,FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA_LAMA,HARGA,TOTAL,INPOS)"
                                 sSQL = sSQL + "VALUES ('" & snNota & "','" & sNoFaktur & "','" & snKLP & "','" & snKode & "',1,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "NAMA", "").ToString & "','" & snGD & "',"
-                                sSQL = sSQL + "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "'," & snHarga & ",0,0,'" & GetINPOS(snKLP & "." & snKode) & "')"
+                                sSQL = sSQL + "0,'" & GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString & "'," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,0,'" & GetINPOS(snKLP & "." & snKode) & "')"
                                 BELREVEX.CELLULAR.ExecuteSQL(sSQL)
 
                                 sRecnuMBARANG = GetFieldValue("TREFUNDJUALB", "NO_NOTA='" & snNota & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' ", "MAX(RECNUM)", "").ToString
                             Else
-                                sRecnuMBARANG = GetFieldValue("TREFUNDJUALB", "NO_NOTA='" & snNota & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA_LAMA=" & snHarga & " ", "RECNUM", "").ToString
+                                sRecnuMBARANG = GetFieldValue("TREFUNDJUALB", "NO_NOTA='" & snNota & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA_LAMA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " ", "RECNUM", "").ToString
                             End If
 
                             frmRefundPenjualan.RefreshGrid(frmRefundPenjualan.txtNota.Text, "")
@@ -365,7 +365,7 @@ Partial Public Class frmNewSN
 
                         sSQL = "UPDATE STATUS_SN SET INPOS='" & sINPOS & "',JFORM='H',NFORM='Refund Penjualan',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmRefundPenjualan.txtRef.Text & "',"
                         sSQL = sSQL + "TGL='" & frmRefundPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmRefundPenjualan.txtPelanggan.Text & "',NRELASI='" & frmRefundPenjualan.txtNamaPelanggan.Text & "',"
-                        sSQL = sSQL + "HARGA=" & snHarga & ",KET='" & frmRefundPenjualan.txtKet.Text & "' WHERE SN='" & txtSerial.Text & "'"
+                        sSQL = sSQL + "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmRefundPenjualan.txtKet.Text & "' WHERE SN='" & txtSerial.Text & "'"
                         If bExecuteSQL(sSQL, True, False) = False Then
                             bValidTransaction = False
                         End If
@@ -451,7 +451,7 @@ Partial Public Class frmNewSN
                             Try
                                 sSQL = "UPDATE STATUS_SN SET INPOS='" & sINPOS & "',JFORM='9',NFORM='Refund Pembelian',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmRefundPembelian.txtRef.Text & "',"
                                 sSQL = sSQL + "TGL='" & frmRefundPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmRefundPembelian.txtSupp.Text & "',NRELASI='" & frmRefundPembelian.txtNamaSupp.Text & "',"
-                                sSQL = sSQL + "HARGA=" & snHarga & ",KET='" & frmRefundPembelian.txtKet.Text & "' WHERE SN='" & txtSerial.Text & "'"
+                                sSQL = sSQL + "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmRefundPembelian.txtKet.Text & "' WHERE SN='" & txtSerial.Text & "'"
                                 If bExecuteSQL(sSQL, True, False) = False Then
                                     bValidTransaction = False
                                 End If

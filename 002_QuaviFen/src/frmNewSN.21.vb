@@ -78,8 +78,8 @@ Partial Public Class frmNewSN
                             sSQL = sSQL + "'" + SqlText(frmPersediaanAwal.txtRef.Text) + "','" + frmPersediaanAwal.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',"
                             sSQL = sSQL + "'" + SqlText(frmPersediaanAwal.txtSupp.Text) + "','" + SqlText(frmPersediaanAwal.txtNamaSupp.Text) + "','" + SqlText(snGD) + "','" + SqlText(GetFieldValue("MGUDANG", "KODE='" + SqlText(snGD) + "'", "NAMA", "").ToString) + "',"
                             ' snHarga is written without quotes, as a numeric literal, after
-                            ' conversion to text with the current culture.
-                            sSQL = sSQL + "'',''," & snHarga & ",'" + SqlText(frmPersediaanAwal.txtKet.Text) + "','N')"
+                            ' conversion to text with the invariant culture.
+                            sSQL = sSQL + "'',''," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" + SqlText(frmPersediaanAwal.txtKet.Text) + "','N')"
 
                             If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
 
@@ -124,7 +124,7 @@ Partial Public Class frmNewSN
                             sSQL = sSQL + "VALUES ('" + SqlText(SN) + "','" + SqlText(snKLP) + "','" + SqlText(snKode) + "','M','" + SqlText(NewINPOS) + "','2','Pembelian','" + SqlText(txtNoFaktur.Text) + "',"
                             sSQL = sSQL + "'" + SqlText(frmPembelian.txtRef.Text) + "','" + frmPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',"
                             sSQL = sSQL + "'" + SqlText(frmPembelian.txtSupp.Text) + "','" + SqlText(frmPembelian.txtNamaSupp.Text) + "','" + SqlText(snGD) + "','" + SqlText(GetFieldValue("MGUDANG", "KODE='" + SqlText(snGD) + "'", "NAMA", "").ToString) + "',"
-                            sSQL = sSQL + "'',''," & snHarga & ",'" + SqlText(frmPembelian.txtKet.Text) + "','N')"
+                            sSQL = sSQL + "'',''," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" + SqlText(frmPembelian.txtKet.Text) + "','N')"
 
                             If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
 
@@ -214,7 +214,7 @@ Partial Public Class frmNewSN
                                 ' It is inserted with QTY 0 and TOTAL 0.
                                 sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                                 sSQL = sSQL + "VALUES ('" + SqlText(txtNoFaktur.Text) + "','" + SqlText(snKLP) + "','" + SqlText(snKode) + "',1,'" + SqlText(GetFieldValue("MBARANG", "KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "NAMA", "").ToString) + "','" + SqlText(snGD) + "',"
-                                sSQL = sSQL + "0,'" + SqlText(GetFieldValue("MBARANG", "KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "SATUAN", "").ToString) + "',0,0," & snHarga & ",0,'" + SqlText(GetINPOS(snKLP + "." + snKode)) + "')"
+                                sSQL = sSQL + "0,'" + SqlText(GetFieldValue("MBARANG", "KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "SATUAN", "").ToString) + "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" + SqlText(GetINPOS(snKLP + "." + snKode)) + "')"
                                 If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
                             End If
 
@@ -232,7 +232,7 @@ Partial Public Class frmNewSN
                         If InsertTableSN(NewINPOS, 0) = True Then
                             sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" + SqlText(NewINPOS) + "',JFORM='C',NFORM='Penjualan',BUKTI='" + SqlText(txtNoFaktur.Text) + "',REF='" + SqlText(frmPenjualan2.txtRef.Text) + "',"
                             sSQL = sSQL + "TGL='" + frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',RELASI='" + SqlText(frmPenjualan2.txtPelanggan.Text) + "',NRELASI='" + SqlText(frmPenjualan2.txtNamaPelanggan.Text) + "',GD='" + SqlText(snGD) + "',NGD='" + SqlText(GetFieldValue("MGUDANG", "KODE='" + SqlText(snGD) + "'", "NAMA", "").ToString) + "',"
-                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" + SqlText(frmPenjualan2.txtKet.Text) + "' WHERE SN='" + SqlText(txtSerial.Text) + "'"
+                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" + SqlText(frmPenjualan2.txtKet.Text) + "' WHERE SN='" + SqlText(txtSerial.Text) + "'"
                             If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
                         End If
 
@@ -291,19 +291,19 @@ Partial Public Class frmNewSN
                             End If
 
                             'tambah ke detail transfer jika belum ada
-                            If bValidFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" + SqlText(txtNoFaktur.Text) + "' AND HARGA=" & snHarga & " AND KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "' ") = False Then
+                            If bValidFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" + SqlText(txtNoFaktur.Text) + "' AND HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "' ") = False Then
                                 ' Transfer detail lines are keyed on nota, price and item, so
                                 ' serials of one item stored at different HARGA get separate
                                 ' lines.
                                 sSQL = "INSERT INTO TTRANSFERGUDANGB(NO_NOTA,KLP,KODE,TRACKING,NAMA,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                                 sSQL = sSQL + "VALUES ('" + SqlText(txtNoFaktur.Text) + "','" + SqlText(snKLP) + "','" + SqlText(snKode) + "',1,'" + SqlText(GetFieldValue("MBARANG", "KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "NAMA", "").ToString) + "',"
-                                sSQL = sSQL + "0,'" + SqlText(GetFieldValue("MBARANG", "KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "SATUAN", "").ToString) + "',0,0," & snHarga & ",0,'" + SqlText(GetINPOS(snKLP + "." + snKode)) + "')"
+                                sSQL = sSQL + "0,'" + SqlText(GetFieldValue("MBARANG", "KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "'", "SATUAN", "").ToString) + "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" + SqlText(GetINPOS(snKLP + "." + snKode)) + "')"
                                 ' This detail insert is issued before this serial's transaction is
                                 ' begun below.
                                 ExecuteSQL(sSQL)
                             End If
 
-                            sRecnuMBARANG = GetFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" + SqlText(txtNoFaktur.Text) + "' AND HARGA=" & snHarga & " AND KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "' ", "RECNUM", "").ToString
+                            sRecnuMBARANG = GetFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" + SqlText(txtNoFaktur.Text) + "' AND HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND KLP='" + SqlText(snKLP) + "' AND KODE='" + SqlText(snKode) + "' ", "RECNUM", "").ToString
 
                             frmTransferAntarGudang.RefreshGrid(frmTransferAntarGudang.txtNota.Text, "")
                         End If

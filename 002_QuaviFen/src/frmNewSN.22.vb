@@ -78,7 +78,7 @@ Partial Public Class frmNewSN
 
 					sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='C',NFORM='Penjualan',BUKTI='" & sNoFakturSQL & "',REF='" & MySqlHelper.EscapeString(frmPenjualan2.txtRef.Text) & "',"
 					sSQL += "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & MySqlHelper.EscapeString(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & MySqlHelper.EscapeString(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & snGD & "',NGD='" & MySqlHelper.EscapeString(GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
-					sSQL += "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & MySqlHelper.EscapeString(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & sSerialSQL & "'"
+					sSQL += "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & MySqlHelper.EscapeString(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & sSerialSQL & "'"
 					ExecuteSQL(sSQL)
 				Catch ex As Exception
 					MemoEdit3.Text += sSerial & " : " & ex.Message & vbCrLf

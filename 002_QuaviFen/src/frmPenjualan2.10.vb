@@ -44,7 +44,7 @@ Partial Public Class frmPenjualan2
             Exit Sub
         End If
         ' Every saved line writes its unit price back to the item's master selling price.
-        ExecuteSQL("UPDATE MBARANG SET JUAL=" & snHarga & " WHERE KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'")
+        ExecuteSQL("UPDATE MBARANG SET JUAL=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'")
 
 
         If bNewRow = True Then
@@ -87,7 +87,7 @@ Partial Public Class frmPenjualan2
                 Else
                     ' On an edited tracked line, the new price is copied to each sold serial,
                     ' matched on SN and INPOS.
-                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TJUALC WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga & " "
+                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TJUALC WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     ExecuteSQL(sSQL)
                 End If
                 ' Stock is recalculated per shop for this item after serials change.

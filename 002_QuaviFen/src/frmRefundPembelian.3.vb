@@ -306,7 +306,7 @@ Partial Public Class frmRefundPembelian
                             'LANGSUNG IN
                             sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & SqlText(sINPOS_A) & "',JFORM='I',NFORM='Refund Pembelian',BUKTI='" & SqlText(snNota) & "',REF='" & SqlText(txtRef.Text) & "',"
                             sSQL = sSQL & "TGL='" & dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(txtSupp.Text) & "',NRELASI='" & SqlText(txtNamaSupp.Text) & "',"
-                            sSQL = sSQL & "HARGA=" & snHarga & ",KET='" & SqlText(txtKet.Text) & "' WHERE SN='" & SqlText(sSN) & "'"
+                            sSQL = sSQL & "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlText(txtKet.Text) & "' WHERE SN='" & SqlText(sSN) & "'"
                             ExecuteSQL(sSQL)
                         Next
                     Else

@@ -338,7 +338,7 @@ Partial Public Class frmRefundPembelian
                 Else
                     ' For an existing tracked line, the new price is copied to every STATUS_SN row
                     ' whose SN and INPOS match this line's serial rows in TREFUNDBELIC.
-                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TREFUNDBELIC WHERE NO_NOTA='" & SqlEscape(txtNota.Text) & "' AND RECNUM_BARANG='" & SqlEscape(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga & " "
+                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TREFUNDBELIC WHERE NO_NOTA='" & SqlEscape(txtNota.Text) & "' AND RECNUM_BARANG='" & SqlEscape(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
 
                     ExecuteSQL(sSQL)
 

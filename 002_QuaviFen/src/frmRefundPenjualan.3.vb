@@ -235,7 +235,7 @@ Partial Public Class frmRefundPenjualan
 
                             sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='J',NFORM='Refund Penjualan',BUKTI='" & snNota & "',REF='" & MySqlHelper.EscapeString(txtRef.Text) & "',"
                             sSQL = sSQL & "TGL='" & dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & MySqlHelper.EscapeString(txtPelanggan.Text) & "',NRELASI='" & MySqlHelper.EscapeString(txtNamaPelanggan.Text) & "',"
-                            sSQL = sSQL & "HARGA=" & snHarga & ",KET='" & MySqlHelper.EscapeString(txtKet.Text) & "' WHERE SN='" & MySqlHelper.EscapeString(sSN) & "'"
+                            sSQL = sSQL & "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & MySqlHelper.EscapeString(txtKet.Text) & "' WHERE SN='" & MySqlHelper.EscapeString(sSN) & "'"
                             ExecuteSQL(sSQL)
 
 

@@ -355,7 +355,7 @@ Partial Public Class frmRefundPenjualan
                 Else
                     ' Copies the new price to every STATUS_SN row matching a serial under sRecnum,
                     ' joined on both SN and INPOS.
-                    CELLULAR.sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TREFUNDJUALC WHERE NO_NOTA='" & EscSql(txtNota.Text) & "' AND RECNUM_BARANG='" & EscSql(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga & " "
+                    CELLULAR.sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TREFUNDJUALC WHERE NO_NOTA='" & EscSql(txtNota.Text) & "' AND RECNUM_BARANG='" & EscSql(sRecnum) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 End If
             Else

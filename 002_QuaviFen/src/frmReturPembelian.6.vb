@@ -242,7 +242,7 @@ Partial Public Class frmReturPembelian
                 Else
                     ' For an existing serial-tracked line, the price of each of its serials in
                     ' STATUS_SN is set to the line's HARGA, matched on both SN and INPOS.
-                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TRETURBELIC WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(sRecnumBarang) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga & " "
+                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TRETURBELIC WHERE NO_FAKTUR='" & SqlStr(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlStr(sRecnumBarang) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     ExecuteSQL(sSQL)
                 End If
             ElseIf sTracking = "2" Then

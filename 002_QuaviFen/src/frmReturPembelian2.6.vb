@@ -189,7 +189,7 @@ Partial Public Class frmReturPembelian2
                 Else
                     ' Updates the price on every serial status row linked to this line through
                     ' TRETURBELI2C.
-                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TRETURBELI2C WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlText(sRECNUM) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga & " "
+                    sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TRETURBELI2C WHERE NO_FAKTUR='" & SqlText(txtFaktur.Text) & "' AND RECNUM_BARANG='" & SqlText(sRECNUM) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     ExecuteSQL(sSQL)
                 End If
             ElseIf sTRACKING = "2" Then

@@ -86,7 +86,7 @@ Partial Public Class frmSNJual
                 If Not bValidFieldValue("TJUALB", "NO_FAKTUR='" & SqlText(frmPenjualan2.txtFaktur.Text) & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' ") Then
                     sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                     sSQL = sSQL & "VALUES ('" & snNota & "','" & snKLP & "','" & snKode & "',1,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "NAMA", "").ToString) & "','" & snGD & "',"
-                    sSQL = sSQL & "0,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString) & "',0,0," & snHarga & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
+                    sSQL = sSQL & "0,'" & SqlText(GetFieldValue("MBARANG", "KLP='" & snKLP & "' AND KODE='" & snKode & "'", "SATUAN", "").ToString) & "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" & GetINPOS(snKLP & "." & snKode) & "')"
 
                     ExecuteSQL(sSQL)
                     frmPenjualan2.RefreshGrid(frmPenjualan2.txtFaktur.Text, "")
@@ -113,7 +113,7 @@ Partial Public Class frmSNJual
                 Try
                     sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlText(sINPOS) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & snNota & "',REF='" & SqlText(frmPenjualan2.txtRef.Text) & "',"
                     sSQL = sSQL & "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlText(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & SqlText(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & snGD & "',NGD='" & SqlText(GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString) & "',"
-                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlText(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlText(txtSerial.Text) & "'"
+                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlText(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlText(txtSerial.Text) & "'"
 
                     If Not bExecuteSQL(sSQL, True, False) Then
                         bValidTransaction = False

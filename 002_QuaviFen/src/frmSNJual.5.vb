@@ -62,7 +62,7 @@ Partial Public Class frmSNJual
 
                                 sSQL = "UPDATE STATUS_SN SET INPOS='" & SqlStr(sKey) & "',JFORM='9',NFORM='Refund Pembelian',BUKTI='" & SqlStr(snNota) & "',REF='" & SqlStr(frmRefundPembelian.txtRef.Text) & "',"
                                 sSQL = sSQL & "TGL='" & frmRefundPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlStr(frmRefundPembelian.txtSupp.Text) & "',NRELASI='" & SqlStr(frmRefundPembelian.txtNamaSupp.Text) & "',"
-                                sSQL = sSQL & "HARGA=" & snHarga & ",KET='" & SqlStr(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & SqlStr(dsSN.Tables("SN").Rows(iRow)("SN").ToString) & "'"
+                                sSQL = sSQL & "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlStr(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & SqlStr(dsSN.Tables("SN").Rows(iRow)("SN").ToString) & "'"
                                 ExecuteSQL(sSQL)
 
                                 ' This is the line's HARGA_LAMA minus HARGA. For example, 100000 -
@@ -162,7 +162,7 @@ Partial Public Class frmSNJual
 
                     sSQL = "UPDATE STATUS_SN SET INPOS='" & SqlStr(sKey) & "',JFORM='9',NFORM='Refund Pembelian',BUKTI='" & SqlStr(snNota) & "',REF='" & SqlStr(frmRefundPembelian.txtRef.Text) & "',"
                     sSQL = sSQL & "TGL='" & frmRefundPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlStr(frmRefundPembelian.txtSupp.Text) & "',NRELASI='" & SqlStr(frmRefundPembelian.txtNamaSupp.Text) & "',"
-                    sSQL = sSQL & "HARGA=" & snHarga & ",KET='" & SqlStr(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & SqlStr(dsSN.Tables("SN").Rows(iRow)("SN").ToString) & "'"
+                    sSQL = sSQL & "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlStr(frmRefundPembelian.txtKet.Text) & "' WHERE SN='" & SqlStr(dsSN.Tables("SN").Rows(iRow)("SN").ToString) & "'"
                     ExecuteSQL(sSQL)
                 Catch ex As Exception
                     MemoEdit1.Text = MemoEdit1.Text & dsSN.Tables("SN").Rows(iRow)("SN").ToString & " : " & ex.Message & Chr(13) & Chr(10)
@@ -278,7 +278,7 @@ Partial Public Class frmSNJual
                     If bValidFieldValue("TJUALB", "NO_FAKTUR='" & SqlStr(snNota) & "' AND KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "' AND GD='" & SqlStr(snGD) & "' ") = False Then
                         sSQL = "INSERT INTO TJUALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,INPOS)"
                         sSQL = sSQL & "VALUES ('" & SqlStr(snNota) & "','" & SqlStr(snKLP) & "','" & SqlStr(snKode) & "',1,'" & SqlStr(GetFieldValue("MBARANG", "KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'", "NAMA", "").ToString) & "','" & SqlStr(snGD) & "',"
-                        sSQL = sSQL & "0,'" & SqlStr(GetFieldValue("MBARANG", "KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'", "SATUAN", "").ToString) & "',0,0," & snHarga & ",0,'" & SqlStr(GetINPOS(snKLP & "." & snKode)) & "')"
+                        sSQL = sSQL & "0,'" & SqlStr(GetFieldValue("MBARANG", "KLP='" & SqlStr(snKLP) & "' AND KODE='" & SqlStr(snKode) & "'", "SATUAN", "").ToString) & "',0,0," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,'" & SqlStr(GetINPOS(snKLP & "." & snKode)) & "')"
                         If bExecuteSQL(sSQL, True, False) = False Then
                             bValidTransaction = False
                         End If
@@ -298,7 +298,7 @@ Partial Public Class frmSNJual
                     'update status SN
                     sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & SqlStr(sKey2) & "',JFORM='C',NFORM='Penjualan',BUKTI='" & SqlStr(snNota) & "',REF='" & SqlStr(frmPenjualan2.txtRef.Text) & "',"
                     sSQL = sSQL & "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & SqlStr(frmPenjualan2.txtPelanggan.Text) & "',NRELASI='" & SqlStr(frmPenjualan2.txtNamaPelanggan.Text) & "',GD='" & SqlStr(snGD) & "',NGD='" & SqlStr(GetFieldValue("MGUDANG", "KODE='" & SqlStr(snGD) & "'", "NAMA", "").ToString) & "',"
-                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga & ",KET='" & SqlStr(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlStr(txtSerial.Text) & "'"
+                    sSQL = sSQL & "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & SqlStr(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & SqlStr(txtSerial.Text) & "'"
                     If bExecuteSQL(sSQL, True, False) = False Then
                         bValidTransaction = False
                     End If

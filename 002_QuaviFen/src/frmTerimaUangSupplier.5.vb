@@ -221,7 +221,7 @@ Partial Public Class frmTerimaUangSupplier
                     ' linked through TTERIMAUANGC for this receipt and row, matched on both SN and
                     ' INPOS.
                     sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TTERIMAUANGC WHERE NO_NOTA='" & MySqlHelper.EscapeString(txtFaktur.Text) & "' AND RECNUM_BARANG='" & MySqlHelper.EscapeString(sRECNUM) & "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS" & _
-                       " SET HARGA=" & snHarga & " "
+                       " SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     ExecuteSQL(sSQL)
                 End If
             Else

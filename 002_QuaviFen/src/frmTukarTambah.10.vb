@@ -78,7 +78,7 @@ Partial Public Class frmTukarTambah
                     sSQL = "UPDATE STATUS_SN INNER JOIN " &
                        "(SELECT * FROM TTUKARTAMBAHC WHERE NO_FAKTUR='" & EscapeSqlText(Me.txtFaktur.Text) & "' AND RECNUM_BARANG='" & EscapeSqlText(sRecnum) & "') T1 " &
                        "ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS " &
-                       "SET HARGA=" & snHarga & " "
+                       "SET HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     ExecuteSQL(sSQL)
                     ' Stock is recalculated before the credit limit is updated.
                     ExecuteSQL("CALL sp_HitungStock('" & EscapeSqlText(sToko) & "','" & EscapeSqlText(sKLP) & "','" & EscapeSqlText(sKode) & "')")
