@@ -77,7 +77,7 @@ Partial Public Class frmNewSN
                 End If
                 ' A detail line is keyed by nota, KLP, KODE and HARGA_LAMA. Serials of one item at
                 ' one price share a line, and a different price opens a new one.
-                If Not bValidFieldValue("TREFUNDJUALB", "NO_NOTA='" & EscapeSql(snNota) & "' AND KLP='" & EscapeSql(snKLP) & "' AND KODE='" & EscapeSql(snKode) & "' AND HARGA_LAMA=" & CType(snHarga, String) & " ") Then
+                If Not bValidFieldValue("TREFUNDJUALB", "NO_NOTA='" & EscapeSql(snNota) & "' AND KLP='" & EscapeSql(snKLP) & "' AND KODE='" & EscapeSql(snKode) & "' AND HARGA_LAMA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & " ") Then
                     'Save di Detail Refund 
                     sSQL = "INSERT INTO TREFUNDJUALB(NO_NOTA,FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,HARGA_LAMA,HARGA,TOTAL,INPOS)"
                     ' The new line starts with QTY, HARGA and TOTAL at 0 and TRACKING at 1.
@@ -132,7 +132,7 @@ Partial Public Class frmNewSN
             '3. Update sn refund penjualan Ke Status_SN
             sSQL = "UPDATE STATUS_SN SET INPOS='" & EscapeSql(snINPOS_SN) & "',JFORM='H',NFORM='Refund Penjualan',BUKTI='" & EscapeSql(txtNoFaktur.Text) & "',REF='" & EscapeSql(frmRefundPenjualan.txtRef.Text) & "',"
             sSQL &= "TGL='" & frmRefundPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmRefundPenjualan.txtPelanggan.Text) & "',NRELASI='" & EscapeSql(frmRefundPenjualan.txtNamaPelanggan.Text) & "',"
-            sSQL &= "HARGA=" & CType(snHarga, String) & ",KET='" & EscapeSql(frmRefundPenjualan.txtKet.Text) & "' WHERE SN='" & EscapeSql(txtSerial.Text) & "'"
+            sSQL &= "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSql(frmRefundPenjualan.txtKet.Text) & "' WHERE SN='" & EscapeSql(txtSerial.Text) & "'"
             If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
 
             If bValidTransaction Then
@@ -224,7 +224,7 @@ Partial Public Class frmNewSN
                 Try
                     sSQL = "UPDATE STATUS_SN SET INPOS='" & EscapeSql(INPOS_SN) & "',JFORM='H',NFORM='Refund Penjualan',BUKTI='" & EscapeSql(txtNoFaktur.Text) & "',REF='" & EscapeSql(frmRefundPenjualan.txtRef.Text) & "',"
                     sSQL &= "TGL='" & frmRefundPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & EscapeSql(frmRefundPenjualan.txtPelanggan.Text) & "',NRELASI='" & EscapeSql(frmRefundPenjualan.txtNamaPelanggan.Text) & "',"
-                    sSQL &= "HARGA=" & CType(snHarga, String) & ",KET='" & EscapeSql(frmRefundPenjualan.txtKet.Text) & "' WHERE SN='" & EscapeSql(txtSerial.Text) & "'"
+                    sSQL &= "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & EscapeSql(frmRefundPenjualan.txtKet.Text) & "' WHERE SN='" & EscapeSql(txtSerial.Text) & "'"
                     If bExecuteSQL(sSQL, True, False) = False Then bValidTransaction = False
                 Catch exIN As Exception
                     bValidTransaction = False

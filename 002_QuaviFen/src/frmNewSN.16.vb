@@ -88,7 +88,7 @@ Partial Public Class frmNewSN
                 Try
                     sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" + sInpos + "',JFORM='L',NFORM='Ganti Retur',BUKTI='" + MySqlHelper.EscapeString(txtNoFaktur.Text) + "',REF='" + MySqlHelper.EscapeString(frmGantiRetur.txtRef.Text) + "',"
                     sSQL = sSQL + "TGL='" + frmGantiRetur.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") + "',RELASI='" + MySqlHelper.EscapeString(frmGantiRetur.txtPelanggan.Text) + "',NRELASI='" + MySqlHelper.EscapeString(frmGantiRetur.txtNamaPelanggan.Text) + "',GD='" + snGD + "',NGD='" + GetFieldValue("MGUDANG", "KODE='" + snGD + "'", "NAMA", "").ToString + "',"
-                    sSQL = sSQL + "GD2='',NGD2='',HARGA=" + CStr(snHarga) + ",KET='" + MySqlHelper.EscapeString(frmGantiRetur.txtKet.Text) + "' WHERE SN='" + MySqlHelper.EscapeString(txtSerial.Text) + "'"
+                    sSQL = sSQL + "GD2='',NGD2='',HARGA=" + snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) + ",KET='" + MySqlHelper.EscapeString(frmGantiRetur.txtKet.Text) + "' WHERE SN='" + MySqlHelper.EscapeString(txtSerial.Text) + "'"
                     If Not bExecuteSQL(sSQL, True, False) Then
                         bValidTransaction = False
                     End If

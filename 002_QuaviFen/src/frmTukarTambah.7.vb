@@ -207,10 +207,10 @@ Partial Public Class frmTukarTambah
                 Else
                     ' For an edited serial-tracked line, the price change is copied to STATUS_SN
                     ' and IMEI. The undiscounted HARGA is used.
-                    BELREVEX.cELLULAR.sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TTUKARTAMBAHC WHERE NO_FAKTUR='" + MySqlHelper.EscapeString(txtFaktur.Text) + "' AND RECNUM_BARANG='" + MySqlHelper.EscapeString(vRECNUM) + "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" + CStr(snHarga) + " "
+                    BELREVEX.cELLULAR.sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT * FROM TTUKARTAMBAHC WHERE NO_FAKTUR='" + MySqlHelper.EscapeString(txtFaktur.Text) + "' AND RECNUM_BARANG='" + MySqlHelper.EscapeString(vRECNUM) + "') T1 ON STATUS_SN.SN=T1.SN AND STATUS_SN.INPOS=T1.INPOS SET HARGA=" + snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) + " "
                     BELREVEX.cELLULAR.ExecuteSQL(BELREVEX.cELLULAR.sSQL)
 
-                    BELREVEX.cELLULAR.sSQL = "UPDATE IMEI SET HARGA=" + CStr(snHarga) + " WHERE BUKTI='" + MySqlHelper.EscapeString(txtFaktur.Text) + "' AND KLP='" + MySqlHelper.EscapeString(xKLP) + "' AND KODE='" + MySqlHelper.EscapeString(xKODE) + "' "
+                    BELREVEX.cELLULAR.sSQL = "UPDATE IMEI SET HARGA=" + snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) + " WHERE BUKTI='" + MySqlHelper.EscapeString(txtFaktur.Text) + "' AND KLP='" + MySqlHelper.EscapeString(xKLP) + "' AND KODE='" + MySqlHelper.EscapeString(xKODE) + "' "
                     BELREVEX.cELLULAR.ExecuteSQL(BELREVEX.cELLULAR.sSQL)
 
                 End If
