@@ -8,8 +8,6 @@ Imports BELREVEX
 Partial Public Class frmTransferAntarGudang
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private bGridSaved As Boolean
-
     ''' <summary>
     ''' Every value concatenated into SQL in this form goes through here; Nothing becomes an empty
     ''' string rather than failing.
@@ -124,8 +122,7 @@ Partial Public Class frmTransferAntarGudang
             dStock = CELLULAR.GetFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" & SqlText(txtNota.Text) & "' AND RECNUM='" & SqlText(sRECNUM) & "'", "QTY", "")
         End If
 
-        SaveGridData()
-        If Not bGridSaved Then Exit Sub
+        If Not SaveGridData() Then Exit Sub
 
         ' After the refresh, the last row of the reloaded table is taken as the line just saved.
         ' This relies on the refreshed data listing it last.
@@ -172,11 +169,10 @@ Partial Public Class frmTransferAntarGudang
 
     ''' <summary>
     ''' This commits the focused row to the database and then reloads the note. Errors are only
-    ''' shown in a message box.
+    ''' shown in a message box, and then it returns False.
     ''' </summary>
-    Private Sub SaveGridData()
+    Private Function SaveGridData() As Boolean
 
-        bGridSaved = False
         Try
 
             Dim V As DevExpress.XtraGrid.Views.Base.ColumnView = grdGrid.FocusedView
@@ -195,7 +191,7 @@ Partial Public Class frmTransferAntarGudang
                 daTrading.Update(dtTrading)
 
             End If
-            bGridSaved = True
+            SaveGridData = True
 
             RefreshGrid(txtNota.Text, "")
 
@@ -203,7 +199,7 @@ Partial Public Class frmTransferAntarGudang
             MsgBox(ex.Message)
         End Try
 
-    End Sub
+    End Function
 
     Private Sub PromptBRG()
 
