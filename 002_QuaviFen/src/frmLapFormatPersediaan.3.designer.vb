@@ -1,4 +1,0 @@
-Partial Class frmLapFormatPersediaan
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

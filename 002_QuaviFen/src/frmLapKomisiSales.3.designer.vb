@@ -1,4 +1,0 @@
-Partial Class frmLapKomisiSales
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

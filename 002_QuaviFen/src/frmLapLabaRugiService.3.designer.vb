@@ -1,4 +1,0 @@
-Partial Class frmLapLabaRugiService
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

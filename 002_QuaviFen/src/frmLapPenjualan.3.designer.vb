@@ -1,4 +1,0 @@
-Partial Class frmLapPenjualan
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapPenjualanSupplier
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapPersediaanAkhir2
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

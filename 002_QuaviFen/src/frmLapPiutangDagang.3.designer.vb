@@ -1,4 +1,0 @@
-Partial Class frmLapPiutangDagang
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

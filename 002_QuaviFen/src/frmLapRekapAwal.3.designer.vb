@@ -1,4 +1,0 @@
-Partial Class frmLapRekapAwal
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class frmLapRekapAwal
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapRekapBeli
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapRekapGantiRetur
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapRekapGantiServicePelanggan
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapRekapHutangDagang
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapRekapJual
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapRekapJualSupplier
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

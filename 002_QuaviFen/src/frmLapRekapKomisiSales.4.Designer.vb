@@ -1,4 +1,0 @@
-Partial Class frmLapRekapKomisiSales
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

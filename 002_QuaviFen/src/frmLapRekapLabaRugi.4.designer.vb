@@ -1,4 +1,0 @@
-Partial Class frmLapRekapLabaRugi
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapRekapLabaRugiService
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

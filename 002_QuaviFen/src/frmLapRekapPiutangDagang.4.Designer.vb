@@ -1,4 +1,0 @@
-Partial Class frmLapRekapPiutangDagang
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmLapRekapReturBeli
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

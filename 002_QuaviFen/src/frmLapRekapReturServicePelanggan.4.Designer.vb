@@ -1,4 +1,0 @@
-Partial Class frmLapRekapReturServicePelanggan
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

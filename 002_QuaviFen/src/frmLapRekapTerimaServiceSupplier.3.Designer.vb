@@ -1,4 +1,0 @@
-Partial Class frmLapRekapTerimaServiceSupplier
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmParameterSystem
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
