@@ -747,9 +747,9 @@ Partial Public Class frmLapKomisiSales
                         ' becomes 0.1. With LABA_RUGI 300,000 and TOTAL_POIN 6,000, KOMISI is
                         ' (300,000 - 6,000) * 0.1 = 29,400. A negative LABA_RUGI gives a negative
                         ' KOMISI.
-                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=(LABA_RUGI-TOTAL_POIN)*" & CDec(CDec(txtKomisi.Value) / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
+                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=(LABA_RUGI-TOTAL_POIN)*" & (CDec(txtKomisi.Value) / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     Else
-                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=LABA_RUGI*" & CDec(CDec(txtKomisi.Value) / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
+                        CELLULAR.sSQL = "UPDATE LTRLABARUGI SET KOMISI=LABA_RUGI*" & (CDec(txtKomisi.Value) / 100).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     End If
                     CELLULAR.ExecuteSQL(CELLULAR.sSQL)
                 Case 1
