@@ -175,7 +175,7 @@ Partial Public Class frmLapHutangDagang
             ExecuteSQL(sSQL)
 
             ' Rows still negative get DEBET from the debit-note sum, and DISC is added back
-            ' instead of subtracted. This includes rows that step 152 just pushed below zero.
+            ' instead of subtracted. This includes rows that the update above pushed below zero.
             ' Example: return KREDIT 500, debit notes 300, DISC 0 gives AKHIR = 0+300-500+0 =
             ' -200. Rows with AKHIR exactly 0 are touched by neither recalculation.
             sSQL = "UPDATE LHUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE AWAL=0 AND AKHIR<0"
