@@ -236,9 +236,9 @@ NEXT_LINE01:
         End If
 
         ' Parameter names pair with the values in the next array by index.
-        Dim newVar As String() = New String() {"RangeTgl", "NamaPerusahaan"}
-        Dim newVar2 As String() = New String() {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
-        ShowReportRibbon(Application.StartupPath & "\Report\LRekapPembelian.repx", tmpRptUrut, newVar, newVar2, "Print Rekap Pembelian", False, True, "", "", Nothing, Nothing,
+        Dim ParamName As String() = New String() {"RangeTgl", "NamaPerusahaan"}
+        Dim ParamValue As String() = New String() {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
+        ShowReportRibbon(Application.StartupPath & "\Report\LRekapPembelian.repx", tmpRptUrut, ParamName, ParamValue, "Print Rekap Pembelian", False, True, "", "", Nothing, Nothing,
                                     ModuleProject.eJTrans.Master, "", False, 1.0R, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
