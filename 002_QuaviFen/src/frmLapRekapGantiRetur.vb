@@ -182,11 +182,11 @@ Partial Public Class frmLapRekapGantiRetur
         ExecuteSQL(sSQL)
         ' Parameter names and values are paired by index, so both arrays must keep the same order
         ' and length.
-        Dim a() As String = {"RangeTgl", "NamaPerusahaan"}
-        Dim b() As String = {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"),
+        Dim ParamName() As String = {"RangeTgl", "NamaPerusahaan"}
+        Dim ParamValue() As String = {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"),
                              GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString
                             }
-        ShowReportRibbon(Application.StartupPath & "\Report\LRekapGantiRetur.repx", cReport, a, b, "Print Rekap Ganti Retur Penjualan", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1.0, eTipeKertas.HalfContinousForm, "", "", Nothing)
+        ShowReportRibbon(Application.StartupPath & "\Report\LRekapGantiRetur.repx", cReport, ParamName, ParamValue, "Print Rekap Ganti Retur Penjualan", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1.0, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
     ''' <summary>
