@@ -302,11 +302,11 @@ Partial Public Class frmLapRekapHutangDagang
 
         Dim ReportParam() As String = New String() {"RangeTgl", "NamaPerusahaan"}
         Dim ReportValue() As String = New String() {Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
-        Dim x As String = System.Windows.Forms.Application.StartupPath & "\Report\LRekapHutangDagang.repx"
+        Dim sReportFile As String = System.Windows.Forms.Application.StartupPath & "\Report\LRekapHutangDagang.repx"
         ' Limits the report to rows written with this user's UID, matching the UID inserted by the
         ' queries above.
-        Dim y As String = "[UID]='" & Replace(sUserName, "'", "''") & "'"
-        ShowReportRibbon(x, y, ReportParam, ReportValue, "Print Rekap Hutang Dagang", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
+        Dim sFilter As String = "[UID]='" & Replace(sUserName, "'", "''") & "'"
+        ShowReportRibbon(sReportFile, sFilter, ReportParam, ReportValue, "Print Rekap Hutang Dagang", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
 
     End Sub
 
