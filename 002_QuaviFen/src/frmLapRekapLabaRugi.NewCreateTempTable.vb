@@ -334,8 +334,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
             ElseIf cboTransaksi.SelectedIndex = 2 Then
@@ -389,8 +389,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
             Else
@@ -441,8 +441,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -492,8 +492,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -542,8 +542,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -592,8 +592,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
                 sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -645,8 +645,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND A.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND A.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND A.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND A.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
             End If
@@ -714,8 +714,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
             ElseIf cboTransaksi.SelectedIndex = 2 Then
@@ -768,8 +768,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
             Else
@@ -818,8 +818,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
 
@@ -874,8 +874,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
 
@@ -924,8 +924,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
 
@@ -978,8 +978,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
 
@@ -1032,8 +1032,8 @@ Partial Public Class frmLapRekapLabaRugi
                     sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
                 Else
                     If txtKlpBarang.Text <> "" Then
-                        Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                        Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                        sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                     End If
                 End If
             End If
@@ -1097,8 +1097,8 @@ Partial Public Class frmLapRekapLabaRugi
                 sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
             Else
                 If txtKlpBarang.Text <> "" Then
-                    Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                    Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                 End If
             End If
 
@@ -1148,8 +1148,8 @@ Partial Public Class frmLapRekapLabaRugi
                 sSQL = sSQL & "AND B.KLP='" & EscapeSqlText(txtKlpBarang.Text) & "' AND B.KODE='" & EscapeSqlText(txtKodeBarang.Text) & "' " & vbCrLf
             Else
                 If txtKlpBarang.Text <> "" Then
-                    Dim B_ As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
-                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(B_) & "%')" & vbCrLf
+                    Dim Inisial As String = GetFieldValue("MKLPBARANG", "KODE='" & EscapeSqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
+                    sSQL = sSQL & "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & EscapeSqlText(Inisial) & "%')" & vbCrLf
                 End If
             End If
             If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
