@@ -21,7 +21,7 @@ Partial Public Class frmLapPiutangDagangDetil
     Private Sub NewSaldoAwal()
         ' An exception ends the run at the failing step. Later steps are skipped, the error is
         ' shown, and Finally still drops the work tables.
-        Dim eTemp As String = ""
+        Dim TempTable As String = ""
         Try
             Dim S_Where As String = ""
             ' Only items dated strictly before the start date count, and DATE() drops the time
@@ -42,14 +42,14 @@ Partial Public Class frmLapPiutangDagangDetil
 
             ' The base name carries a new GUID on each run, so runs do not share tables. The
             ' statements below expect tables with suffixes A, B and C to exist under this name.
-            eTemp = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
-            TemporaryTable(eTemp)
+            TempTable = "TEMPTABLE_" & Guid.NewGuid().ToString("N")
+            TemporaryTable(TempTable)
 
             '=========================================================================================================================
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Insert Temporary Table A"
             frmProgress2.lblInfo.Update()
 
-            sSQL = "INSERT INTO " & eTemp & "A(NO_FAKTUR,TGL,JTGL,REF,RELASI,NRELASI,SALESMAN,NSALESMAN,NETTO)"
+            sSQL = "INSERT INTO " & TempTable & "A(NO_FAKTUR,TGL,JTGL,REF,RELASI,NRELASI,SALESMAN,NSALESMAN,NETTO)"
             sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.PELANGGAN AS RELASI,B.NAMA AS NRELASI,A.SALESMAN,C.NAMA AS NSALESMAN,A.NETTO FROM("
             sSQL += "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,SALESMAN,NETTO FROM TJUALA " & S_Where & vbCrLf
 
@@ -76,7 +76,7 @@ Partial Public Class frmLapPiutangDagangDetil
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Insert Temporary Table B"
             frmProgress2.lblInfo.Update()
 
-            sSQL = "INSERT INTO " & eTemp & "B(NO_FAKTUR,VOUCHER,TGL,REF,TIPE_BAYAR,NTIPE_BAYAR,BAYAR,BIAYA,DISC,DISC1,DISC2,DISC3,DISC4,DISC5,NO_GIRO,UANG_MUKA,FAKTUR_POT_NOTA,SALDO_POT_NOTA)" & vbCrLf
+            sSQL = "INSERT INTO " & TempTable & "B(NO_FAKTUR,VOUCHER,TGL,REF,TIPE_BAYAR,NTIPE_BAYAR,BAYAR,BIAYA,DISC,DISC1,DISC2,DISC3,DISC4,DISC5,NO_GIRO,UANG_MUKA,FAKTUR_POT_NOTA,SALDO_POT_NOTA)" & vbCrLf
             sSQL += "SELECT B.NO_FAKTUR,A.VOUCHER,A.TGL,A.REF,B.TIPE_BAYAR,C.NAMA AS NTIPE_BAYAR,B.BAYAR,B.BIAYA,B.DISC,B.DISC1,B.DISC2,B.DISC3,B.DISC4,B.DISC5,B.NO_GIRO,B.UANG_MUKA,B.FAKTUR_POT_NOTA,B.SALDO_POT_NOTA" &
                 " FROM TPENERIMAANA A INNER JOIN TPENERIMAANB B ON A.VOUCHER=B.VOUCHER INNER JOIN MTIPEBAYAR C ON B.TIPE_BAYAR=C.KODE " & vbCrLf
             ' Payments are taken up to the end date for all customers and are matched by invoice
@@ -91,13 +91,13 @@ Partial Public Class frmLapPiutangDagangDetil
             frmProgress2.lblInfo.Text = "[SALDO AWAL PENERIMAAN] : Proses Query 1"
             frmProgress2.lblInfo.Update()
 
-            sSQL = "INSERT INTO " & eTemp & "C(NO_FAKTUR,REF,TGL,JTGL,RELASI,NRELASI,NETTO)" & vbCrLf
+            sSQL = "INSERT INTO " & TempTable & "C(NO_FAKTUR,REF,TGL,JTGL,RELASI,NRELASI,NETTO)" & vbCrLf
             sSQL += "SELECT T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO FROM(" & vbCrLf
             ' An item with no payment rows gets NULL sums, and IFNULL turns these into 0, so the
             ' item keeps its full NETTO.
             sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NRELASI,A.SALESMAN,A.NSALESMAN,A.NETTO,IFNULL(SUM(B.BAYAR),0) AS BAYAR,IFNULL(SUM(B.DISC),0) AS DISC,IFNULL(SUM(B.BIAYA),0) AS BIAYA " & vbCrLf
-            sSQL += "FROM " & eTemp & "A A" & vbCrLf
-            sSQL += "LEFT JOIN " & eTemp & "B B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
+            sSQL += "FROM " & TempTable & "A A" & vbCrLf
+            sSQL += "LEFT JOIN " & TempTable & "B B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
             sSQL += "WHERE A.NO_FAKTUR<>'' AND A.NETTO<>0 AND A.RELASI<>''" & vbCrLf
             sSQL += "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.SALESMAN,A.NETTO" & vbCrLf
             sSQL += ") T1 " & vbCrLf
@@ -131,9 +131,9 @@ Partial Public Class frmLapPiutangDagangDetil
             sSQL += "TB.NTIPE_BAYAR,IFNULL(TB.FAKTUR_POT_NOTA,'') AS FAKTUR_POT_NOTA,IFNULL(TB.DISC1,0) AS DISC1,"
             sSQL += "IFNULL(TB.DISC2,0) AS DISC2,IFNULL(TB.DISC3,0) AS DISC3,IFNULL(TB.DISC4,0) AS DISC4,IFNULL(TB.DISC5,0) AS DISC5,"
             sSQL += "IFNULL(TB.DISC,0) AS TOTAL_DISC,IFNULL(TB.BAYAR,0) AS BAYAR,'Y' AS LUNAS " & vbCrLf
-            sSQL += "FROM " & eTemp & "C TA " & vbCrLf
+            sSQL += "FROM " & TempTable & "C TA " & vbCrLf
             sSQL += "LEFT JOIN "
-            sSQL += eTemp & "B TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
+            sSQL += TempTable & "B TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
             ExecuteSQL(sSQL)
 
 
@@ -142,11 +142,11 @@ Partial Public Class frmLapPiutangDagangDetil
             frmProgress2.lblInfo.Update()
 
             ' The work tables are emptied so the credit pass can reuse the same names.
-            sSQL = "DELETE FROM " & eTemp & "A"
+            sSQL = "DELETE FROM " & TempTable & "A"
             ExecuteSQL(sSQL)
-            sSQL = "DELETE FROM " & eTemp & "B"
+            sSQL = "DELETE FROM " & TempTable & "B"
             ExecuteSQL(sSQL)
-            sSQL = "DELETE FROM " & eTemp & "C"
+            sSQL = "DELETE FROM " & TempTable & "C"
             ExecuteSQL(sSQL)
 
 
@@ -156,7 +156,7 @@ Partial Public Class frmLapPiutangDagangDetil
                 frmProgress2.lblInfo.Text = "[SALDO AWAL NOTA KREDIT] : Insert Temporary Table A"
                 frmProgress2.lblInfo.Update()
 
-                sSQL = "INSERT INTO " & eTemp & "A(NO_FAKTUR,TGL,JTGL,REF,RELASI,NRELASI,SALESMAN,NSALESMAN,NETTO)"
+                sSQL = "INSERT INTO " & TempTable & "A(NO_FAKTUR,TGL,JTGL,REF,RELASI,NRELASI,SALESMAN,NSALESMAN,NETTO)"
                 sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.PELANGGAN AS RELASI,B.NAMA AS NRELASI,A.SALESMAN,C.NAMA AS NSALESMAN,A.NETTO FROM("
                 sSQL += "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,SALESMAN,NETTO AS NETTO FROM TRETURJUALA " & S_Where & vbCrLf
                 sSQL += "UNION ALL" & vbCrLf
@@ -187,7 +187,7 @@ Partial Public Class frmLapPiutangDagangDetil
                 frmProgress2.lblInfo.Text = "[SALDO AWAL NOTA KREDIT] : Insert Temporary Table B"
                 frmProgress2.lblInfo.Update()
 
-                sSQL = "INSERT INTO " & eTemp & "B(NO_FAKTUR,VOUCHER,TGL,REF,TIPE_BAYAR,NTIPE_BAYAR,BAYAR,BIAYA,DISC,DISC1,DISC2,DISC3,DISC4,DISC5,NO_GIRO,UANG_MUKA,FAKTUR_POT_NOTA,SALDO_POT_NOTA)" & vbCrLf
+                sSQL = "INSERT INTO " & TempTable & "B(NO_FAKTUR,VOUCHER,TGL,REF,TIPE_BAYAR,NTIPE_BAYAR,BAYAR,BIAYA,DISC,DISC1,DISC2,DISC3,DISC4,DISC5,NO_GIRO,UANG_MUKA,FAKTUR_POT_NOTA,SALDO_POT_NOTA)" & vbCrLf
                 ' Credit-note allocations use DK as the paid amount, with discounts and costs
                 ' fixed at zero.
                 sSQL += "SELECT B.NO_FAKTUR,A.VOUCHER,A.TGL,A.REF,B.TIPE_BAYAR,C.NAMA AS NTIPE_BAYAR,B.DK AS BAYAR,0 AS BIAYA,0 AS DISC,0 AS DISC1,0 AS DISC2,0 AS DISC3,0 AS DISC4,0 AS DISC5,'' AS NO_GIRO,'' AS UANG_MUKA,'' AS FAKTUR_POT_NOTA,0 AS SALDO_POT_NOTA" &
@@ -201,11 +201,11 @@ Partial Public Class frmLapPiutangDagangDetil
                 frmProgress2.lblInfo.Text = "[SALDO AWAL NOTA KREDIT] : Proses Query 1"
                 frmProgress2.lblInfo.Update()
 
-                sSQL = "INSERT INTO " & eTemp & "C(NO_FAKTUR,REF,TGL,JTGL,RELASI,NRELASI,NETTO)" & vbCrLf
+                sSQL = "INSERT INTO " & TempTable & "C(NO_FAKTUR,REF,TGL,JTGL,RELASI,NRELASI,NETTO)" & vbCrLf
                 sSQL += "SELECT T1.NO_FAKTUR AS BUKTI,T1.REF,T1.TGL,T1.JTGL,T1.RELASI,T1.NRELASI,T1.NETTO FROM(" & vbCrLf
                 sSQL += "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.NRELASI,A.SALESMAN,A.NSALESMAN,A.NETTO,IFNULL(SUM(B.BAYAR),0) AS BAYAR,IFNULL(SUM(B.DISC),0) AS DISC,IFNULL(SUM(B.BIAYA),0) AS BIAYA " & vbCrLf
-                sSQL += "FROM " & eTemp & "A A" & vbCrLf
-                sSQL += "LEFT JOIN " & eTemp & "B B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
+                sSQL += "FROM " & TempTable & "A A" & vbCrLf
+                sSQL += "LEFT JOIN " & TempTable & "B B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
                 sSQL += "WHERE A.NO_FAKTUR<>'' AND A.NETTO<>0 AND A.RELASI<>''" & vbCrLf
                 sSQL += "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.RELASI,A.SALESMAN,A.NETTO" & vbCrLf
                 sSQL += ") T1 " & vbCrLf
@@ -233,9 +233,9 @@ Partial Public Class frmLapPiutangDagangDetil
                 sSQL += "TB.TGL AS TGL_VOUCHER,IFNULL(TB.REF,'') AS REF_VOUCHER,IFNULL(TB.TIPE_BAYAR,'') AS TIPE_BAYAR,"
                 sSQL += "(SELECT NAMA FROM MTIPEBAYAR WHERE KODE=TB.TIPE_BAYAR) AS NTIPE_BAYAR,'' AS FAKTUR_POT_NOTA,0 AS DISC1,"
                 sSQL += "0 AS DISC2,0 AS DISC3,0 AS DISC4,0 AS DISC5,0 AS TOTAL_DISC,IFNULL(TB.BAYAR,0) AS BAYAR,'Y' AS LUNAS " & vbCrLf
-                sSQL += "FROM " & eTemp & "C TA " & vbCrLf
+                sSQL += "FROM " & TempTable & "C TA " & vbCrLf
                 sSQL += "LEFT JOIN "
-                sSQL += eTemp & "B TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
+                sSQL += TempTable & "B TB ON TA.NO_FAKTUR=TB.NO_FAKTUR" & vbCrLf
                 ExecuteSQL(sSQL)
 
                 '================================================================================================================================================================================================================================================
@@ -248,22 +248,22 @@ Partial Public Class frmLapPiutangDagangDetil
             End If
 
             ' Drops run once, after both passes.
-            sSQL = "DROP TABLE " & eTemp & "A"
+            sSQL = "DROP TABLE " & TempTable & "A"
             ExecuteSQL(sSQL)
 
-            sSQL = "DROP TABLE " & eTemp & "B"
+            sSQL = "DROP TABLE " & TempTable & "B"
             ExecuteSQL(sSQL)
 
-            sSQL = "DROP TABLE " & eTemp & "C"
+            sSQL = "DROP TABLE " & TempTable & "C"
             ExecuteSQL(sSQL)
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
-            If eTemp <> "" Then
-                ExecuteSQL("DROP TABLE IF EXISTS " & eTemp & "A")
-                ExecuteSQL("DROP TABLE IF EXISTS " & eTemp & "B")
-                ExecuteSQL("DROP TABLE IF EXISTS " & eTemp & "C")
+            If TempTable <> "" Then
+                ExecuteSQL("DROP TABLE IF EXISTS " & TempTable & "A")
+                ExecuteSQL("DROP TABLE IF EXISTS " & TempTable & "B")
+                ExecuteSQL("DROP TABLE IF EXISTS " & TempTable & "C")
             End If
         End Try
     End Sub
