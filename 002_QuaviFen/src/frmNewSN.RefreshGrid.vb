@@ -180,7 +180,7 @@ Partial Public Class frmNewSN
         ExecuteSQL(sSQL)
 
         frmPembelian.HitungTotal()
-        UpdateBatasKreditSupplier(CType(frmPembelian.txtSupp, DevExpress.XtraEditors.TextEdit).Text)
+        UpdateBatasKreditSupplier(frmPembelian.txtSupp.Text)
 
         sSQL = "CALL sp_HitungStock('" & sToko & "','" & snKLP & "','" & snKode & "')"
         ExecuteSQL(sSQL)
