@@ -48,34 +48,34 @@ Partial Public Class frmNewSN
 
             For p As Integer = 0 To DsSource.Tables(0).Rows.Count - 1
 
-                Dim fif As String
-                fif = DsSource.Tables(0).Rows(p).Item(0).ToString
-                txtSerial.Text = fif
+                Dim sSNExcel As String
+                sSNExcel = DsSource.Tables(0).Rows(p).Item(0).ToString
+                txtSerial.Text = sSNExcel
 
                 Try
 
                     '------------------------------POSTING JUAL COMPOSIT------------------------------------------------------
                     If sn_Form = sForm.TJUALC Then
 
-                        If bValidFieldValue("STATUS_SN", "SN='" & fif & "'") Then
+                        If bValidFieldValue("STATUS_SN", "SN='" & sSNExcel & "'") Then
                             'jika nota buatan pemborong sor
                             'jika sn ditemukan di gudang sistem
-                            If GetFieldValue("STATUS_SN", "SN='" & fif & "'", "MK", "").ToString = "M" Then
+                            If GetFieldValue("STATUS_SN", "SN='" & sSNExcel & "'", "MK", "").ToString = "M" Then
                                 'KALO CTRL+F4 (BUKAN PEMBORONG), SN GUDANGNYA HARUS SAMA DENGAN SN TERAKHIR
                                 If bCtrl_F4 = False Then
-                                    If (GetFieldValue("STATUS_SN", "SN='" & fif & "'", "GD", "").ToString <> snGD) Then
-                                        memoInfo.Text = memoInfo.Text & fif & " : Gudang tidak sama dengan gudang status terakhir" & vbCrLf
+                                    If (GetFieldValue("STATUS_SN", "SN='" & sSNExcel & "'", "GD", "").ToString <> snGD) Then
+                                        memoInfo.Text = memoInfo.Text & sSNExcel & " : Gudang tidak sama dengan gudang status terakhir" & vbCrLf
                                         memoInfo.Update()
                                         Continue For
                                     End If
                                 End If
                             Else
-                                memoInfo.Text = memoInfo.Text & fif & " : Serial Number sudah terjual/keluar" & vbCrLf
+                                memoInfo.Text = memoInfo.Text & sSNExcel & " : Serial Number sudah terjual/keluar" & vbCrLf
                                 memoInfo.Update()
                                 Continue For
                             End If
                         Else
-                            memoInfo.Text = memoInfo.Text & fif & " : Serial Number tidak ditemukan" & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : Serial Number tidak ditemukan" & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -84,7 +84,7 @@ Partial Public Class frmNewSN
                         If bCtrl_F4 = False Then
                             If (snKLP & "." & snKode).ToString = (GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KLP", "").ToString & "." & GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KODE", "").ToString).ToString Then
                             Else
-                                memoInfo.Text = memoInfo.Text & fif & " : Barang tidak sama dengan SN" & vbCrLf
+                                memoInfo.Text = memoInfo.Text & sSNExcel & " : Barang tidak sama dengan SN" & vbCrLf
                                 memoInfo.Update()
                                 Continue For
                             End If
@@ -140,11 +140,11 @@ Partial Public Class frmNewSN
                         End If
 
                         'insert data 
-                        Dim sINPOS As String = GetINPOS(fif)
+                        Dim sINPOS As String = GetINPOS(sSNExcel)
                         If InsertTableSN(sINPOS, 0) Then
                             sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='C',NFORM='Penjualan',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmPenjualan2.txtRef.Text & "',"
                             sSQL = sSQL + "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan2.txtPelanggan.Text & "',NRELASI='" & frmPenjualan2.txtNamaPelanggan.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPenjualan2.txtKet.Text & "' WHERE SN='" & fif & "'"
+                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPenjualan2.txtKet.Text & "' WHERE SN='" & sSNExcel & "'"
                             If ModuleProject.bExecuteSQL(sSQL, True, False) = False Then
                                 bValidTransaction = False
                             End If
@@ -165,10 +165,10 @@ Partial Public Class frmNewSN
                     '------------------------------------------PERSEDIAAN AWAL COMPOSIT----------------------------------------------------
                     If sn_Form = sForm.TPERSEDIAANAWALC Then
 
-                        If bValidFieldValue("STATUS_SN", "SN='" & fif & "'") Then
+                        If bValidFieldValue("STATUS_SN", "SN='" & sSNExcel & "'") Then
                             'jika nota buatan pemborong sor
                             'jika sn ditemukan di gudang sistem
-                            memoInfo.Text = memoInfo.Text & fif & " : SN sudah ada" & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : SN sudah ada" & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -176,10 +176,10 @@ Partial Public Class frmNewSN
                         'insert data 
                         CON = New MySqlConnection(CONNECTION_STRING) : CON.Open() : Dim MysqlTrans As MySqlTransaction : MysqlTrans = CON.BeginTransaction : bValidTransaction = True
 
-                        Dim sINPOS As String = GetINPOS(fif)
+                        Dim sINPOS As String = GetINPOS(sSNExcel)
                         If InsertTableSN(sINPOS, 0) Then
                             sSQL = "INSERT INTO STATUS_SN(SN,KLP,KODE,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,NGD,GD2,NGD2,HARGA,KET,SERVICE)"
-                            sSQL = sSQL + "VALUES ('" & fif & "','" & snKLP & "','" & snKode & "','M','" & sINPOS & "','1','Persediaan Barang','" & Me.txtNoFaktur.Text & "',"
+                            sSQL = sSQL + "VALUES ('" & sSNExcel & "','" & snKLP & "','" & snKode & "','M','" & sINPOS & "','1','Persediaan Barang','" & Me.txtNoFaktur.Text & "',"
                             sSQL = sSQL + "'" & frmPersediaanAwal.txtRef.Text & "','" & frmPersediaanAwal.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                             sSQL = sSQL + "'" & frmPersediaanAwal.txtSupp.Text & "','" & frmPersediaanAwal.txtNamaSupp.Text & "','" & snGD & "','" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
                             sSQL = sSQL + "'',''," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & frmPersediaanAwal.txtKet.Text & "','N')"
@@ -189,7 +189,7 @@ Partial Public Class frmNewSN
 
                             'karna faktur persediaan awal tidak ada 
                             If bValidTransaction = False Then
-                                InsertTHistoris_SN(fif, frmPersediaanAwal.dtTgl.DateTime, Me.txtNoFaktur.Text, frmPersediaanAwal.txtRef.Text, frmPersediaanAwal.txtNamaSupp.Text, snHarga, sINPOS, False)
+                                InsertTHistoris_SN(sSNExcel, frmPersediaanAwal.dtTgl.DateTime, Me.txtNoFaktur.Text, frmPersediaanAwal.txtRef.Text, frmPersediaanAwal.txtNamaSupp.Text, snHarga, sINPOS, False)
                             End If
 
                         End If
@@ -197,7 +197,7 @@ Partial Public Class frmNewSN
                         If bValidTransaction = True Then
                             MysqlTrans.Commit()
                             RefreshGrid(False)
-                            fif = ""
+                            sSNExcel = ""
                             txtSerial.Focus()
                         Else
                             MysqlTrans.Rollback()
@@ -209,10 +209,10 @@ Partial Public Class frmNewSN
                     '-------------------------------------PEMBELIAN-----------------------------------
                     If sn_Form = sForm.TBELIC Then
 
-                        If bValidFieldValue("STATUS_SN", "SN='" & fif & "'") Then
+                        If bValidFieldValue("STATUS_SN", "SN='" & sSNExcel & "'") Then
                             'jika nota buatan pemborong sor
                             'jika sn ditemukan di gudang sistem
-                            memoInfo.Text = memoInfo.Text & fif & " : SN sudah ada" & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : SN sudah ada" & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -220,11 +220,11 @@ Partial Public Class frmNewSN
                         'insert data 
                         CON = New MySqlConnection(CONNECTION_STRING) : CON.Open() : Dim MysqlTrans As MySqlTransaction : MysqlTrans = CON.BeginTransaction : bValidTransaction = True
 
-                        Dim sINPOS As String = GetINPOS(fif)
+                        Dim sINPOS As String = GetINPOS(sSNExcel)
                         If InsertTableSN(sINPOS, 0) Then
-                            If bValidFieldValue("STATUS_SN", "SN='" & fif & "'") = False Then
+                            If bValidFieldValue("STATUS_SN", "SN='" & sSNExcel & "'") = False Then
                                 sSQL = "INSERT INTO STATUS_SN(SN,KLP,KODE,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,NGD,GD2,NGD2,HARGA,KET,SERVICE)"
-                                sSQL = sSQL + "VALUES ('" & fif & "','" & snKLP & "','" & snKode & "','M','" & sINPOS & "','2','Pembelian','" & Me.txtNoFaktur.Text & "',"
+                                sSQL = sSQL + "VALUES ('" & sSNExcel & "','" & snKLP & "','" & snKode & "','M','" & sINPOS & "','2','Pembelian','" & Me.txtNoFaktur.Text & "',"
                                 sSQL = sSQL + "'" & frmPembelian.txtRef.Text & "','" & frmPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                                 sSQL = sSQL + "'" & frmPembelian.txtSupp.Text & "','" & frmPembelian.txtNamaSupp.Text & "','" & snGD & "','" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
                                 'jika barang masuk ke gudang biasa
@@ -237,7 +237,7 @@ Partial Public Class frmNewSN
                             Else
                                 sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & sINPOS & "',JFORM='2',NFORM='Pembelian',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmPembelian.txtRef.Text & "',"
                                 sSQL = sSQL + "TGL='" & frmPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPembelian.txtSupp.Text & "',NRELASI='" & frmPembelian.txtNamaSupp.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                                sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPembelian.txtKet.Text & "' WHERE SN='" & fif & "'"
+                                sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPembelian.txtKet.Text & "' WHERE SN='" & sSNExcel & "'"
                                 If bExecuteSQL(sSQL, True, False) = False Then
                                     bValidTransaction = False
                                 End If
@@ -245,7 +245,7 @@ Partial Public Class frmNewSN
 
                             'karna faktur persediaan awal tidak ada 
                             If bValidTransaction = False Then
-                                InsertTHistoris_SN(fif, frmPembelian.dtTgl.DateTime, Me.txtNoFaktur.Text, frmPembelian.txtRef.Text, frmPembelian.txtNamaSupp.Text, snHarga, sINPOS, False)
+                                InsertTHistoris_SN(sSNExcel, frmPembelian.dtTgl.DateTime, Me.txtNoFaktur.Text, frmPembelian.txtRef.Text, frmPembelian.txtNamaSupp.Text, snHarga, sINPOS, False)
                             End If
 
                         End If
@@ -253,7 +253,7 @@ Partial Public Class frmNewSN
                         If bValidTransaction = True Then
                             MysqlTrans.Commit()
                             RefreshGrid(False)
-                            fif = ""
+                            sSNExcel = ""
                             txtSerial.Focus()
                         Else
                             MysqlTrans.Rollback()
@@ -271,7 +271,7 @@ Partial Public Class frmNewSN
                             'jika sn ditemukan di gudang sistem
 
                         Else
-                            memoInfo.Text = memoInfo.Text & fif & " : Serial Number tidak ditemukan" & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : Serial Number tidak ditemukan" & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -288,7 +288,7 @@ Partial Public Class frmNewSN
                         If iDS.Tables("PELANGGAN").Rows.Count > 0 Then
 
                         Else
-                            memoInfo.Text = memoInfo.Text & fif & " : Serial Number bukan dari Pelanggan " & frmRefundPenjualan.txtNamaPelanggan.Text & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : Serial Number bukan dari Pelanggan " & frmRefundPenjualan.txtNamaPelanggan.Text & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -299,7 +299,7 @@ Partial Public Class frmNewSN
                         If snRefund.Tables("REFUND").Rows.Count > 0 Then
                             'jika harga sama dengan refund sebelumnya
                             If snHarga = CDbl(snRefund.Tables("REFUND").Rows(0).Item("HARGA")) Then
-                                memoInfo.Text = memoInfo.Text & fif & " : Harga sama dengan harga refund sebelumnya di no faktur " & snRefund.Tables("REFUND").Rows(0).Item("NO_NOTA") & vbCrLf
+                                memoInfo.Text = memoInfo.Text & sSNExcel & " : Harga sama dengan harga refund sebelumnya di no faktur " & snRefund.Tables("REFUND").Rows(0).Item("NO_NOTA") & vbCrLf
                                 memoInfo.Update()
                                 Continue For
                             End If
@@ -392,7 +392,7 @@ Partial Public Class frmNewSN
 
                         Else
                             BELREVEX.CELLULAR.fPlaySound(Application.StartupPath & "\Sound\Error.wav")
-                            memoInfo.Text = memoInfo.Text & fif & " : Serial Number tidak ditemukan " & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : Serial Number tidak ditemukan " & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -409,7 +409,7 @@ Partial Public Class frmNewSN
                         If iDS.Tables("SUPPLIER").Rows.Count > 0 Then
 
                         Else
-                            memoInfo.Text = memoInfo.Text & fif & " : Serial Number bukan dari Supplier " & frmRefundPembelian.txtNamaSupp.Text & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : Serial Number bukan dari Supplier " & frmRefundPembelian.txtNamaSupp.Text & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -417,7 +417,7 @@ Partial Public Class frmNewSN
                         'BRG HARUS SAMA DENGAN SN
                         If (snKLP & "." & snKode).ToString = (GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KLP", "").ToString & "." & GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KODE", "").ToString).ToString Then
                         Else
-                            memoInfo.Text = memoInfo.Text & fif & " : Barang tidak sama dengan SN" & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : Barang tidak sama dengan SN" & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -429,16 +429,16 @@ Partial Public Class frmNewSN
                         If snRefund.Tables("REFUND").Rows.Count > 0 Then
                             'jika harga sama dengan refund sebelumnya
                             If snHarga = CDbl(snRefund.Tables("REFUND").Rows(0).Item("HARGA")) Then
-                                memoInfo.Text = memoInfo.Text & fif & " : Harga sama dengan harga refund sebelumnya." & vbCrLf & "No Faktur : " & snRefund.Tables("REFUND").Rows(0).Item("NO_NOTA") & vbCrLf & "Tanggal : " & CDate(snRefund.Tables("REFUND").Rows(0).Item("TGL")).ToString("dd/MM/yyyy") & vbCrLf & "Harga : " & snHarga & vbCrLf
+                                memoInfo.Text = memoInfo.Text & sSNExcel & " : Harga sama dengan harga refund sebelumnya." & vbCrLf & "No Faktur : " & snRefund.Tables("REFUND").Rows(0).Item("NO_NOTA") & vbCrLf & "Tanggal : " & CDate(snRefund.Tables("REFUND").Rows(0).Item("TGL")).ToString("dd/MM/yyyy") & vbCrLf & "Harga : " & snHarga & vbCrLf
                                 memoInfo.Update()
                                 Continue For
                             End If
                         End If
 
-                        Dim nHargaBeli As Double = GetHargaBeliImeiTerakhir(fif)
+                        Dim nHargaBeli As Double = GetHargaBeliImeiTerakhir(sSNExcel)
                         If nHargaBeli <> snHargaLama Then
                             MsgBox("Harga beli " & nHargaBeli.ToString("#,##0") & " tidak sama dengan harga lama refund " & snHargaLama.ToString("#,##0"), MsgBoxStyle.Information)
-                            memoInfo.Text = memoInfo.Text & fif & " : Harga beli " & nHargaBeli.ToString("#,##0") & " tidak sama dengan harga lama refund " & snHargaLama.ToString("#,##0") & vbCrLf
+                            memoInfo.Text = memoInfo.Text & sSNExcel & " : Harga beli " & nHargaBeli.ToString("#,##0") & " tidak sama dengan harga lama refund " & snHargaLama.ToString("#,##0") & vbCrLf
                             memoInfo.Update()
                             Continue For
                         End If
@@ -480,12 +480,12 @@ Partial Public Class frmNewSN
 
                 End Try
 
-                memoInfo.Text = memoInfo.Text & fif & " : ok" & vbCrLf
+                memoInfo.Text = memoInfo.Text & sSNExcel & " : ok" & vbCrLf
                 memoInfo.Update()
 xx:
                 frmProgress.PB.PerformStep()
                 frmProgress.PB.Update()
-                frmProgress.lblInfo.Text = DsSource.Tables(0).Rows.Count - 1 - p & ". " & fif.ToString
+                frmProgress.lblInfo.Text = DsSource.Tables(0).Rows.Count - 1 - p & ". " & sSNExcel.ToString
                 frmProgress.lblInfo.Update()
             Next
 

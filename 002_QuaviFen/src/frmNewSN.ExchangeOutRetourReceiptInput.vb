@@ -76,7 +76,7 @@ Partial Public Class frmNewSN
                 End If
                 ' The cost check runs only when CEK_HPP_SN_JUAL is "0".
                 If CELLULAR.GetFieldValue("MSYSTEM", "", "CEK_HPP_SN_JUAL", "").ToString = "0" Then
-                    Dim sNOFAK As String = ""
+                    Dim sInposBeli As String = ""
                     Dim dHPP As Double = GetHPP_SN(txtSerial.Text)
                     ' Takes the newest purchase INPOS for this serial, so only refunds recorded
                     ' after it are subtracted.
@@ -84,7 +84,7 @@ Partial Public Class frmNewSN
                     Dim dsTgl As New DataSet
                     dsTgl = CELLULAR.GetDataSet("TGL", CELLULAR.sSQL)
                     If dsTgl.Tables("TGL").Rows.Count > 0 Then
-                        sNOFAK = dsTgl.Tables("TGL").Rows(0)("INPOS").ToString()
+                        sInposBeli = dsTgl.Tables("TGL").Rows(0)("INPOS").ToString()
                     End If
                     Dim dBayar As Double = 0
                     Dim dsBayar As New DataSet
@@ -92,7 +92,7 @@ Partial Public Class frmNewSN
                     ' cost 1,000,000 with HARGA_LAMA 1,000,000 and HARGA 950,000 gives 50,000 off,
                     ' so the cost becomes 950,000. The drops of all such refunds are added up.
                     CELLULAR.sSQL = "SELECT IFNULL(SUM(B.HARGA_LAMA-B.HARGA),0) AS TOTAL FROM TREFUNDBELIB B INNER JOIN TREFUNDBELIC C ON B.RECNUM=C.RECNUM_BARANG "
-                    CELLULAR.sSQL += "WHERE C.SN='" + sSN + "' AND C.INPOS>'" + MySqlHelper.EscapeString(sNOFAK) + "' "
+                    CELLULAR.sSQL += "WHERE C.SN='" + sSN + "' AND C.INPOS>'" + MySqlHelper.EscapeString(sInposBeli) + "' "
                     dsBayar = CELLULAR.GetDataSet("BELI", CELLULAR.sSQL)
                     If dsBayar.Tables("BELI").Rows.Count > 0 Then
                         dBayar = dsBayar.Tables("BELI").Rows(0)("TOTAL")

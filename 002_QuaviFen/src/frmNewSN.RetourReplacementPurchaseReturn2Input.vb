@@ -138,8 +138,8 @@ Partial Public Class frmNewSN
 
                     Dim bRetSrvc As String = GetFieldValue("MSYSTEM", "", "KIRIM_RETURSERVICESUPP", "").ToString
                     If bRetSrvc = "0" Then
-                        Dim bcbcek = bValidFieldValue("TBELIC", "SN='" + txtSerial.Text + "'")
-                        If bcbcek = True Then
+                        Dim bAdaBeliSN = bValidFieldValue("TBELIC", "SN='" + txtSerial.Text + "'")
+                        If bAdaBeliSN = True Then
                             sSQL = "select * from(" & vbCrLf
                             sSQL += "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" + txtSerial.Text + "'"
                             sSQL += ") T1 where T1.SUPP='" + frmReturPembelian2.txtSupp.Text + "'" & vbCrLf
