@@ -71,7 +71,7 @@ Partial Public Class frmPenjualanKanvaser
 
             ' The branch comes from the screen when bAdaToko is set, otherwise from sToko.
             Dim sCabang As String = MySqlHelper.EscapeString(CStr(IIf(bAdaToko = True, txtToko.Text, sToko)))
-            Dim sUid As String = MySqlHelper.EscapeString(CStr(sUserName))
+            Dim sUid As String = MySqlHelper.EscapeString(sUserName)
 
             ' Users at the MSYSTEM level get the GD8 warehouse pattern, unless their login record
             ' has its own GD value.
