@@ -98,14 +98,14 @@ Partial Public Class frmPenjualan2
                 dtTgl.Focus()
                 Return False
             End If
-            Dim Iml As Integer = CInt(GetFieldValue("MSYSTEM", "", "MUNDUR_TGL", ""))
-            If Iml = 1 Then
+            Dim iMundur As Integer = CInt(GetFieldValue("MSYSTEM", "", "MUNDUR_TGL", ""))
+            If iMundur = 1 Then
                 ' The setting is reduced by one before the comparison. MUNDUR_TGL = 1 allows
                 ' only today, and 3 allows up to 2 days back. A value of 0 or less skips the
                 ' back-date limit entirely.
-                Iml -= 1
+                iMundur -= 1
                 If Not bEdit Then
-                    If DateDiff(DateInterval.Day, dtTgl.DateTime, Now) > Iml Then
+                    If DateDiff(DateInterval.Day, dtTgl.DateTime, Now) > iMundur Then
                         MsgBox("Invalid Periode." & vbCrLf & "Tanggal tidak bisa mundur dari tanggal hari ini.", MsgBoxStyle.Information, "Pesan")
                         dtTgl.Focus()
                         Return False
@@ -113,25 +113,25 @@ Partial Public Class frmPenjualan2
                 Else
                     ' When editing, the limit is measured from the stored TGL_INPUT of this
                     ' invoice rather than from today.
-                    If DateDiff(DateInterval.Day, dtTgl.DateTime, CDate(GetFieldValue("TJUALA", "NO_FAKTUR='" & SqlEscape(txtFaktur.Text) & "'", "TGL_INPUT", ""))) > Iml Then
+                    If DateDiff(DateInterval.Day, dtTgl.DateTime, CDate(GetFieldValue("TJUALA", "NO_FAKTUR='" & SqlEscape(txtFaktur.Text) & "'", "TGL_INPUT", ""))) > iMundur Then
                         MsgBox("Invalid Periode." & vbCrLf & "Tanggal tidak bisa mundur dari tanggal input faktur.", MsgBoxStyle.Information, "Pesan")
                         dtTgl.Focus()
                         Return False
                     End If
                 End If
-            ElseIf Iml > 1 Then
-                Iml -= 1
+            ElseIf iMundur > 1 Then
+                iMundur -= 1
                 If Not bEdit Then
-                    If DateDiff(DateInterval.Day, dtTgl.DateTime, Now) > Iml Then
+                    If DateDiff(DateInterval.Day, dtTgl.DateTime, Now) > iMundur Then
                         ' The message shows the reduced value, so it reads one less than
                         ' MUNDUR_TGL.
-                        MsgBox("Invalid Periode." & vbCrLf & "Tanggal hanya bisa mundur " & Iml & "hari (H-" & Iml & "), dari tanggal hari ini.", MsgBoxStyle.Information, "Pesan")
+                        MsgBox("Invalid Periode." & vbCrLf & "Tanggal hanya bisa mundur " & iMundur & "hari (H-" & iMundur & "), dari tanggal hari ini.", MsgBoxStyle.Information, "Pesan")
                         dtTgl.Focus()
                         Return False
                     End If
                 Else
-                    If DateDiff(DateInterval.Day, dtTgl.DateTime, CDate(GetFieldValue("TJUALA", "NO_FAKTUR='" & SqlEscape(txtFaktur.Text) & "'", "TGL_INPUT", ""))) > Iml Then
-                        MsgBox("Invalid Periode." & vbCrLf & "Tanggal hanya bisa mundur " & Iml & "hari (H-" & Iml & "), dari tanggal input faktur.", MsgBoxStyle.Information, "Pesan")
+                    If DateDiff(DateInterval.Day, dtTgl.DateTime, CDate(GetFieldValue("TJUALA", "NO_FAKTUR='" & SqlEscape(txtFaktur.Text) & "'", "TGL_INPUT", ""))) > iMundur Then
+                        MsgBox("Invalid Periode." & vbCrLf & "Tanggal hanya bisa mundur " & iMundur & "hari (H-" & iMundur & "), dari tanggal input faktur.", MsgBoxStyle.Information, "Pesan")
                         dtTgl.Focus()
                         Return False
                     End If
