@@ -86,10 +86,10 @@ Partial Public Class frmPengajuanRefundBeli
             Dim dsMaster As New DataSet
             Dim daMaster As New MySqlDataAdapter(sSQL, CN)
             daMaster.Fill(dsMaster, "GD")
-            Dim bdSCust As New BindingSource(dsMaster, "GD")
+            Dim bsGD As New BindingSource(dsMaster, "GD")
 
             repLookGD.Columns.Clear()
-            repLookGD.DataSource = bdSCust
+            repLookGD.DataSource = bsGD
             repLookGD.DisplayMember = "GD"
             repLookGD.ValueMember = "GD"
 
