@@ -9,20 +9,20 @@ Partial Public Class frmPenerimaanDetil
         ' through the lookup.
         If txtFaktur.Properties.ReadOnly = True Then Exit Sub
         If e.KeyCode = Keys.Enter Then
-            Dim bWash As Boolean = False
+            Dim bFakturAda As Boolean = False
             ' Each check runs only while nothing has matched yet, so the first table that holds
             ' the number ends the search. All seven tables are checked whatever the version or
             ' logistics flags are.
-            bWash = bValidFieldValue("TJUALA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bWash = False Then bWash = bValidFieldValue("TPIUTANGDAGANGAWAL", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bWash = False Then bWash = bValidFieldValue("TGANTIRETURA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bWash = False Then bWash = bValidFieldValue("TPOSA", "INV='" & SqlText(txtFaktur.Text) & "'")
-            If bWash = False Then bWash = bValidFieldValue("TPENGEMBALIANSERVICEA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bWash = False Then bWash = bValidFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bWash = False Then bWash = bValidFieldValue("TLOGISTIKA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
+            bFakturAda = bValidFieldValue("TJUALA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
+            If bFakturAda = False Then bFakturAda = bValidFieldValue("TPIUTANGDAGANGAWAL", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
+            If bFakturAda = False Then bFakturAda = bValidFieldValue("TGANTIRETURA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
+            If bFakturAda = False Then bFakturAda = bValidFieldValue("TPOSA", "INV='" & SqlText(txtFaktur.Text) & "'")
+            If bFakturAda = False Then bFakturAda = bValidFieldValue("TPENGEMBALIANSERVICEA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
+            If bFakturAda = False Then bFakturAda = bValidFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
+            If bFakturAda = False Then bFakturAda = bValidFieldValue("TLOGISTIKA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
             ' An empty number also opens the lookup, even though the checks above were already run
             ' against it.
-            If (txtFaktur.Text = "") Or bWash = False Then
+            If (txtFaktur.Text = "") Or bFakturAda = False Then
                 ' The outstanding balance is (NETTO - DISC) - BAYAR + BIAYA. For example,
                 ' 1,000,000 net with 50,000 discount, 600,000 paid and 10,000 cost leaves 360,000.
                 sSQL = "SELECT TBA.NO_FAKTUR,TBA.REF,TBA.NPELANGGAN,DATE_FORMAT(TBA.TGL,'%d/%m/%Y') AS TGL,DATE_FORMAT(TBA.JTGL,'%d/%m/%Y') AS JTGL,(TBA.NETTO-TBA.DISC)-TBA.BAYAR + TBA.BIAYA AS SALDO FROM (" & vbCrLf
