@@ -19,15 +19,15 @@ Partial Public Class frMPERKIRAAN
         Dim s As String = txtUpload.Text
         Dim da As OleDbDataAdapter
         Dim ds As DataSet
-        Dim icon As OleDbConnection
+        Dim cnExcel As OleDbConnection
         Try
             Dim fpath As String = txtUpload.Text
             Dim sheet As String = "Sheet1"
             ' ----- Buka koneksi ex cel Dengan VBA/Klo 2010  keatas OLEDB.14.0/Klo  8  OLEDB.4.0
-            icon = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " + fpath + ";Extended Properties=""Excel 8.0;IMEX=1;HDR=YES;""")
+            cnExcel = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " + fpath + ";Extended Properties=""Excel 8.0;IMEX=1;HDR=YES;""")
 
             ' ----- Ambil semua datanya yang ada di Excel Sheet1
-            da = New OleDbDataAdapter("select * from [" + sheet + "$]", icon)
+            da = New OleDbDataAdapter("select * from [" + sheet + "$]", cnExcel)
             ds = New DataSet()
             ' HDR=YES makes the first sheet row a header, so every filled row is data. Columns are
             ' read by position, not by header name, so the sheet's column order must match the
@@ -82,7 +82,7 @@ Partial Public Class frMPERKIRAAN
                 sSQL += "'" & SqlText(ds.Tables(0).Rows(y).Item(12).ToString) & "')"
                 ExecuteSQL(sSQL)
             Next
-            icon.Close()
+            cnExcel.Close()
             MsgBox("Upload selesai", vbInformation)
         Catch ex As Exception
             MsgBox(ex.Message)
