@@ -109,8 +109,7 @@ Partial Public Class frmPotongNota2Supp
             dTotal = ((CDbl(Me.GridView1.GetRowCellValue(Me.GridView1.FocusedRowHandle, "HARGA_LAMA")) - _
                        CDbl(Me.GridView1.GetRowCellValue(Me.GridView1.FocusedRowHandle, "HARGA"))) * _
                        CDbl(Me.GridView1.GetRowCellValue(Me.GridView1.FocusedRowHandle, "QTY")))
-            Dim dAja As Double = dTotal
-            Me.GridView1.SetRowCellValue(GridView1.FocusedRowHandle, "TOTAL", dAja)
+            Me.GridView1.SetRowCellValue(GridView1.FocusedRowHandle, "TOTAL", dTotal)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
