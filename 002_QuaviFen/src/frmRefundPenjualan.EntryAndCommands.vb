@@ -490,10 +490,10 @@ Partial Public Class frmRefundPenjualan
             ' stored for it in TREFUNDJUALC, matched on that row's RECNUM. A row with five serials
             ' gets QTY 5, whatever was typed.
             For i As Integer = 0 To myTable.Tables("TREFUNDJUALB").Rows.Count - 1
-                Dim qyty As Double = GetFieldValue("TREFUNDJUALC", "RECNUM_BARANG='" & SqlStr(myTable.Tables("TREFUNDJUALB").Rows(i).Item("RECNUM").ToString) & "'", "COUNT(SN)", "")
+                Dim dQty As Double = GetFieldValue("TREFUNDJUALC", "RECNUM_BARANG='" & SqlStr(myTable.Tables("TREFUNDJUALB").Rows(i).Item("RECNUM").ToString) & "'", "COUNT(SN)", "")
                 ' The count is a whole number, so its text form has no decimal separator that
                 ' could break the SQL.
-                ExecuteSQL("UPDATE TREFUNDJUALB SET QTY=" & qyty & " WHERE RECNUM='" & SqlStr(myTable.Tables("TREFUNDJUALB").Rows(i).Item("RECNUM").ToString) & "'")
+                ExecuteSQL("UPDATE TREFUNDJUALB SET QTY=" & dQty & " WHERE RECNUM='" & SqlStr(myTable.Tables("TREFUNDJUALB").Rows(i).Item("RECNUM").ToString) & "'")
                 frmProgress.PB.PerformStep()
                 frmProgress.PB.Update()
             Next

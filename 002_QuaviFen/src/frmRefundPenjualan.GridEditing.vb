@@ -23,13 +23,13 @@ Partial Public Class frmRefundPenjualan
         If CELLULAR.cekPermission(iLevelUser, "T10", CELLULAR.eTipeProses.Delete, "") = False Then Return
 
 
-        Dim dsAdaierImei As New DataSet, sPesan As String = ""
+        Dim dsNotaKredit As New DataSet, sPesan As String = ""
         ' Any TNOTAKREDITB row for this note blocks deletion. The message lists each voucher with
         ' its date.
-        dsAdaierImei = CELLULAR.GetDataSet("TNOTAKREDITB", "SELECT * FROM TNOTAKREDITB WHERE NO_FAKTUR='" & EscSql(txtNota.Text) & "'")
-        If dsAdaierImei.Tables("TNOTAKREDITB").Rows.Count > 0 Then
-            For i As Integer = 0 To dsAdaierImei.Tables("TNOTAKREDITB").Rows.Count - 1
-                sPesan = sPesan & "VOUCHER : " & dsAdaierImei.Tables("TNOTAKREDITB").Rows(i).Item("VOUCHER").ToString() & " ,TGL : " & Format(CDate(dsAdaierImei.Tables("TNOTAKREDITB").Rows(i).Item("TGL").ToString()), "dd/MM/yyyy").ToString & " " & vbCrLf
+        dsNotaKredit = CELLULAR.GetDataSet("TNOTAKREDITB", "SELECT * FROM TNOTAKREDITB WHERE NO_FAKTUR='" & EscSql(txtNota.Text) & "'")
+        If dsNotaKredit.Tables("TNOTAKREDITB").Rows.Count > 0 Then
+            For i As Integer = 0 To dsNotaKredit.Tables("TNOTAKREDITB").Rows.Count - 1
+                sPesan = sPesan & "VOUCHER : " & dsNotaKredit.Tables("TNOTAKREDITB").Rows(i).Item("VOUCHER").ToString() & " ,TGL : " & Format(CDate(dsNotaKredit.Tables("TNOTAKREDITB").Rows(i).Item("TGL").ToString()), "dd/MM/yyyy").ToString & " " & vbCrLf
             Next
             MsgBox("Transaksi '" & txtNota.Text & "' tidak bisa di ubah karena sudah ada penerimaan." & vbCrLf & sPesan, MsgBoxStyle.Information, "Pesan")
             Return
