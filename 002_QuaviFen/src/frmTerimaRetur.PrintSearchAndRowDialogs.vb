@@ -43,7 +43,7 @@ Partial Public Class frmTerimaRetur
         ExecuteSQL("call sp_createSNTERIMA('" + EscapeSql(txtFaktur.Text) + "','N')")
         ' bHideHPP picks FTerimaRetur.repx when True and FTerimaReturTH.repx otherwise. Paper
         ' index 0 prints on half continuous form; any other index prints on full continuous form.
-        ShowReportRibbon(CStr(Application.StartupPath + "\Report\FTerimaRetur" & IIf(bHideHPP, "", "TH") & ".repx"), "[NO_FAKTUR] = '" & sDocNo + "'", sKolom, sValue,
+        ShowReportRibbon(Application.StartupPath + "\Report\FTerimaRetur" & IIf(bHideHPP, "", "TH") & ".repx", "[NO_FAKTUR] = '" & sDocNo + "'", sKolom, sValue,
                                   "Print Faktur Pembelian", bPrint, False, Application.StartupPath + "\Report\FTerimaReturList.repx", "[NO_FAKTUR] = '" & sDocNo + "'", asTotal, asA, eJTrans.TerimaRetur, txtFaktur.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
         ' bPrint lasts for one print only. It is set by SimpleButton2 and cleared here before the
         ' document is reloaded.
@@ -66,7 +66,7 @@ Partial Public Class frmTerimaRetur
         Dim sValue() As String = {AttributToko.sNama, AttributToko.sAlamat1, AttributToko.sAlamat2, AttributToko.sTelp,
                                     AttributToko.sFax, Microsoft.VisualBasic.Left(GetFieldValue("TTERIMARETURA", "NO_FAKTUR='" + EscapeSql(txtFaktur.Text) + "'", "USER_NAME", "").ToString, 3).ToUpper + "/" + Microsoft.VisualBasic.Left(sUserName, 3).ToUpper,
                                     AttributToko.sKota + " , " & dtTgl.DateTime.Day & " " & GetNamaBulan(dtTgl.DateTime.Month) & " " & dtTgl.DateTime.Year}
-        ShowReportRibbon(CStr(Application.StartupPath + "\Report\FTerimaRetur" & IIf(bHideHPP, "", "TH") & ".repx"), "[NO_FAKTUR] = '" & sDocNo + "'", sKolom, sValue,
+        ShowReportRibbon(Application.StartupPath + "\Report\FTerimaRetur" & IIf(bHideHPP, "", "TH") & ".repx", "[NO_FAKTUR] = '" & sDocNo + "'", sKolom, sValue,
                                  "Print Faktur Pembelian", bPrint, sender Is SimpleButton5, "", "", Nothing, Nothing, eJTrans.TerimaRetur, txtFaktur.Text, False, 1, IIf(cboTipeKertas.SelectedIndex = 0, eTipeKertas.HalfContinousForm, eTipeKertas.FullContinousForm), "", "", Nothing)
         bPrint = False
         RefreshData(txtFaktur.Text)
