@@ -1,5 +1,5 @@
 -- Views, functions and stored procedures that the program reads or CALLs and does not create
--- itself. What the code creates (the views and procedures of sp_query in ModulGlobal.7.vb,
+-- itself. What the code creates (the views and procedures of sp_query in ModulGlobal.sp_query.vb,
 -- HitungHPP, sp_PersediaanAkhirTracking2 ...) is left to it, except sp_HitungStock: the start
 -- (CekDatabase2 -> sp_hitungStock) drops it without IF EXISTS before creating it again, so it has
 -- to be there first. sp_query builds QRY_FBELIDETIL, QRY_FJUALDETIL, QRY_FGANTIDETIL and
@@ -40,7 +40,7 @@ CREATE PROCEDURE `sp_labarugi` ()
     LABARUGI=IFNULL(HARGA_JUAL_SN,0) - IFNULL(HARGA_BELI_SN,0);
 
 -- sp_HitungStock: recounts MGUDANGDETIL for one item; called after every stock movement. The
--- body is the one that sp_hitungStock (ModulGlobal.8.vb) creates on the first start.
+-- body is the one that sp_hitungStock (ModulGlobal.StockRoutineAndBackup.vb) creates on the first start.
 DROP PROCEDURE IF EXISTS `sp_HitungStock`;
 DELIMITER $$
 CREATE PROCEDURE `sp_HitungStock` (IN sCABANG VARCHAR(2),IN sKLP VARCHAR(3),IN sKode VARCHAR(5))
@@ -164,7 +164,7 @@ DELIMITER ;
 -- document into that line's SN, one CHAR(13)-ended entry per serial in the order they were
 -- entered, numbered "1. ", "2. " ... when ADA_NOMOR is 'Y', for the reports and receipts that
 -- print them; a line without serials gets ''. They do what the code's own sp_createSNTukarTambah
--- (ModulGlobal.7.vb) does, for the other documents.
+-- (ModulGlobal.sp_query.vb) does, for the other documents.
 
 -- sp_createSNAWAL: opening stock (frmPersediaanAwal, frmLapPersediaanAwal).
 DROP PROCEDURE IF EXISTS `sp_createSNAWAL`;
