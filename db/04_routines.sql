@@ -267,7 +267,7 @@ CREATE PROCEDURE `sp_createSNTUKARTAMBAH2` (BUKTI varchar(20), ADA_NOMOR varchar
 -- ---------------------------------------------------------------------------------------------
 
 -- An incoming line starts with all of its quantity unsold, unless its insert gives SISA_T2 (as
--- frmSinkronisasi's copy does): ProsesHPP_T2 (ModuleProject.18.vb) costs sales FIFO from these
+-- frmSinkronisasi's copy does): ProsesHPP_T2 (ModuleProject.GetPiutangAndProsesHPP_T2.vb) costs sales FIFO from these
 -- lines' SISA_T2 and lowers it.
 DROP TRIGGER IF EXISTS `TPERSEDIAANAWALB_SISA_T2`;
 CREATE TRIGGER `TPERSEDIAANAWALB_SISA_T2` BEFORE INSERT ON TPERSEDIAANAWALB FOR EACH ROW SET NEW.SISA_T2=IFNULL(NEW.SISA_T2,NEW.QTY);
