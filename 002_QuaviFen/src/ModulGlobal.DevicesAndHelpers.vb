@@ -168,7 +168,7 @@ Partial Module ModulGlobal
             sForm.BackColor = Color.Black
 
             Dim bb As New DWM_BLURBEHIND
-            bb.dwFlags = 1
+            bb.dwFlags = DWM_BB_ENABLE
             bb.fEnable = True
             ' A zero region applies the blur to the whole window.
             bb.hRgnBlur = IntPtr.Zero
