@@ -202,9 +202,7 @@ Partial Module ModulGlobal
             ' created on each call, so calls made very close together can return the same code.
             Return Result
         Catch ex As Exception
-            Dim strErr As String
-            strErr = ""
-            Return strErr
+            Return ""
         End Try
     End Function
 
