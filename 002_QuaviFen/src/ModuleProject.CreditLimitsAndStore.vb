@@ -156,7 +156,7 @@ Partial Module ModuleProject
         If CInt(GetFieldValue("MSYSTEM", "", "IFNULL(AD5,1)", "")) = 0 Then
             ' The warehouse code is read per installation from the VB settings store, under a key
             ' built from sID and the first CommandLineArgs entry.
-            Dim sGudang As String = GetSetting(sID & CommandLineArgs(0), "Setup", "GD_TOKO", "").ToString
+            Dim sGudang As String = GetSetting(sID & CommandLineArgs(0), "Setup", "GD_TOKO", "")
             sGudang = MySqlHelper.EscapeString(If(sGudang, ""))
             If bValidFieldValue("MGUDANG", "KODE='" & sGudang & "'") Then
                 AttributToko.sNama = GetFieldValue("MGUDANG", "KODE='" & sGudang & "'", "NAMA", "").ToString
