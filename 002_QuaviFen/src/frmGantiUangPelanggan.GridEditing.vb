@@ -161,10 +161,9 @@ Partial Public Class frmGantiUangPelanggan
                                 {"Nama", "Kode", "Alamat"}, False, {"NAMA"}, {200, 100, 200}, _
                                 {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "")
         If loadsupp Then
-            Dim a As Integer = 1
             ' Index 1 is the KODE column of the prompt query. Assigning it fires
             ' txtToko_EditValueChanged, which reloads the warehouse lookup and the branch name.
-            txtToko.Text = sValues(a)
+            txtToko.Text = sValues(1)
         End If
     End Sub
 

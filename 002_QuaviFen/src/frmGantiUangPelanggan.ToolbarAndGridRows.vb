@@ -390,8 +390,7 @@ Partial Public Class frmGantiUangPelanggan
             ' result is negative when the new price is higher. An empty cell makes CDbl throw; the
             ' message is shown and TOTAL is left unchanged.
             Dim dTotal As Double = ((CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA_LAMA")) - CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "HARGA"))) * CDbl(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "QTY")))
-            Dim post As Double = dTotal
-            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, "TOTAL", post)
+            GridView1.SetRowCellValue(GridView1.FocusedRowHandle, "TOTAL", dTotal)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
