@@ -208,10 +208,9 @@ Partial Public Class frmLapFormatPersediaan
             If txtGD_d.Text = "" And txtGD_s.Text = "" Then
                 If bMultiCabang = False Then
                     If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then
-                        Dim cuser As String = sUserName
-                        If cuser.ToUpper <> "ADMINISTRATOR" Then
-                            If bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & SqlText(cuser) & "'") = False Then
-                                sSQL = sSQL & "AND T1.GD IN (SELECT GD FROM MLOGIN_GD WHERE UID='" & SqlText(cuser) & "') " & vbCrLf
+                        If sUserName.ToUpper <> "ADMINISTRATOR" Then
+                            If bValidFieldValue("MLOGIN_GD", "GD='SG' AND UID='" & SqlText(sUserName) & "'") = False Then
+                                sSQL = sSQL & "AND T1.GD IN (SELECT GD FROM MLOGIN_GD WHERE UID='" & SqlText(sUserName) & "') " & vbCrLf
                             End If
                         End If
                     End If
