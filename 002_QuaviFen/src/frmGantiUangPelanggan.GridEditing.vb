@@ -157,10 +157,10 @@ Partial Public Class frmGantiUangPelanggan
     End Sub
 
     Private Sub txtToko_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtToko.ButtonClick
-        Dim loadsupp As Boolean = ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", _
+        Dim bCabangPicked As Boolean = ShowPrompt("Prompt Cabang", "SELECT NAMA,KODE,AL1 FROM MCABANG", "MCABANG", _
                                 {"Nama", "Kode", "Alamat"}, False, {"NAMA"}, {200, 100, 200}, _
                                 {True, True, True}, enumMaster.BUKAN_MASTER, eJTrans.Master, "", "")
-        If loadsupp Then
+        If bCabangPicked Then
             ' Index 1 is the KODE column of the prompt query. Assigning it fires
             ' txtToko_EditValueChanged, which reloads the warehouse lookup and the branch name.
             txtToko.Text = sValues(1)
