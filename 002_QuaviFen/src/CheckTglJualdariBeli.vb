@@ -323,14 +323,14 @@ Public Class CheckTglJualdariBeli
         Me.Close()
     End Sub
 
-    Private Sub frmHistorisSNGrid_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub CheckTglJualdariBeli_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The default range runs from the first day of the current month to now.
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1)
         dtTgl_s.DateTime = Now
     End Sub
 
 
-    Private Sub frmHistorisSNGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub CheckTglJualdariBeli_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
     Private Sub GridView1_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged

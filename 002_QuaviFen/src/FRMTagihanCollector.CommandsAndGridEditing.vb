@@ -70,14 +70,14 @@ Partial Public Class frmTagihanCollector
         End If
     End Sub
 
-    Private Sub frmTandaTerimaTagihan_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmTagihanCollector_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
     ''' <summary>
     ''' This runs on every close, including when no document is shown or nothing was locked.
     ''' </summary>
-    Private Sub frmPembayaran_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTagihanCollector_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         UNLOCKED(eJTrans.Tagihan, txtVoucher.Text)
     End Sub
 
@@ -85,7 +85,7 @@ Partial Public Class frmTagihanCollector
     ''' Escape first closes the print panel. In browse mode (cmdTambah enabled) it closes the form;
     ''' otherwise, when a document is shown, it cancels and disables printing.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTagihanCollector_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If PanelCetak.Visible Then
                 PanelCetak.Visible = False
@@ -118,7 +118,7 @@ Partial Public Class frmTagihanCollector
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTagihanCollector_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
@@ -135,7 +135,7 @@ Partial Public Class frmTagihanCollector
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmTagihanCollector_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The grid height uses a fixed 245-pixel offset for the header area above it.

@@ -59,7 +59,7 @@ Public Class FormMBarcode2
         End Select
     End Sub
     
-    Private Sub FormMBarcode_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub FormMBarcode2_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' While a cell is being edited, Escape does not close the form. KeyPreview lets the
             ' form see the key first.
@@ -67,7 +67,7 @@ Public Class FormMBarcode2
         End If
     End Sub
 
-    Private Sub FormMBarcode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormMBarcode2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call RefreshGrid()
     End Sub
 

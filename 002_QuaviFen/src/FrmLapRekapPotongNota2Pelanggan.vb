@@ -121,7 +121,7 @@ Public Class frmLapRekapPotongNota2Pelanggan
     ''' <summary>
     ''' KeyPreview is set on the form, so these keys reach here before the focused editor.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapRekapPotongNota2Pelanggan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
@@ -130,7 +130,7 @@ Public Class frmLapRekapPotongNota2Pelanggan
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapRekapPotongNota2Pelanggan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

@@ -353,7 +353,7 @@ Partial Public Class frmReturPembelian
         End Try
     End Function
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmReturPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape works in priority order: it hides the print panel, then closes when idle (Add
             ' enabled), then cancels when only Print is active.
@@ -438,7 +438,7 @@ Partial Public Class frmReturPembelian
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmReturPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -482,7 +482,7 @@ Partial Public Class frmReturPembelian
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmReturPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 308

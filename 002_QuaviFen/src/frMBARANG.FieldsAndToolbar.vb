@@ -284,7 +284,7 @@ Partial Public Class frMBARANG
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMBARANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes an open panel first. In browse mode (cmdTambah enabled) it closes the
         ' form. During add or edit it cancels and reloads the last shown item.
         If e.KeyCode = Keys.Escape Then
@@ -339,7 +339,7 @@ Partial Public Class frMBARANG
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frMBARANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)

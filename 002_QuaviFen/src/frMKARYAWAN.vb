@@ -241,7 +241,7 @@ Public Class frMKARYAWAN
   ''' state; otherwise it cancels the edit. Function keys act only through enabled buttons, so the
   ''' permission checks in the click handlers still run.
   ''' </summary>
-  Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+  Private Sub frMKARYAWAN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     If e.KeyCode = Keys.Escape Then
       If Me.cmdTambah.Enabled = True Then
         Me.Close()
@@ -264,7 +264,7 @@ Public Class frMKARYAWAN
     End If
   End Sub
 
-  Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub frMKARYAWAN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Me.cmdTambah.Focus()
     Call SetIconToolbar()
     Call setTombol(True)
@@ -283,7 +283,7 @@ Public Class frMKARYAWAN
     End If
   End Sub
 
-  Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+  Private Sub frMKARYAWAN_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
   End Sub
 
   Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

@@ -296,7 +296,7 @@ Public Class frMKLPBARANG
     ''' KeyPreview is set on the form, so these keys reach it before the focused editor. ESC closes
     ''' the form in browse mode and otherwise cancels the entry.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frMKLPBARANG_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = 27 Then ' ESC
             If cmdTambah.Enabled Then
                 Me.Close()
@@ -332,13 +332,13 @@ Public Class frMKLPBARANG
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frMKLPBARANG_Load(sender As Object, e As EventArgs) Handles Me.Load
         SetSatuan()
         Me.cmdTambah.Focus()
         Call SetIconToolbar()
         Call setTombol(True)
     End Sub
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frMKLPBARANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
     Private Sub cmdTambah_Click(sender As Object, e As EventArgs) Handles cmdTambah.Click

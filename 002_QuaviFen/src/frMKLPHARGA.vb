@@ -237,7 +237,7 @@ Public Class frMKLPHARGA
     ''' browse. Each function key acts only when its button is enabled, matching the key shown in
     ''' the button captions.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMKLPHARGA_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim CtrlDown As Boolean = e.Control
         Dim KeyCode As Keys = e.KeyCode
         If e.KeyCode = Keys.Escape Then
@@ -261,13 +261,13 @@ Public Class frMKLPHARGA
             If cmdSimpan.Enabled Then cmdSimpan.PerformClick()
         End If
     End Sub
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frMKLPHARGA_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frMKLPHARGA_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
     End Sub
 
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

@@ -264,7 +264,7 @@ Public Class frMKLPPELANGGAN
     Private Sub frMKLPPELANGGAN_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         cmdTambah.Focus()
     End Sub
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMKLPPELANGGAN_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' The form gets keys first because KeyPreview is set. Escape closes the form only in the
         ' idle state; during add or edit it cancels and clears instead.
         If e.KeyCode = Keys.Escape Then
@@ -296,12 +296,12 @@ Public Class frMKLPPELANGGAN
         End If
 
     End Sub
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frMKLPPELANGGAN_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
     End Sub
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frMKLPPELANGGAN_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
     End Sub
     Private Sub cmdTambah_Click(sender As Object, e As EventArgs) Handles cmdTambah.Click
         ' Add, edit, delete and print each check permission "M9" for their own action type.

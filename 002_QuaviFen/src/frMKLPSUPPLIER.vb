@@ -193,7 +193,7 @@ Public Class frMKLPSUPPLIER
     ''' KeyPreview lets the form see these keys first. Escape closes only in the browse state.
     ''' Otherwise it cancels the entry and returns to browse.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMKLPSUPPLIER_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdTambah.Enabled Then
                 Me.Close()
@@ -231,13 +231,13 @@ Public Class frMKLPSUPPLIER
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frMKLPSUPPLIER_Load(sender As Object, e As EventArgs) Handles Me.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frMKLPSUPPLIER_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

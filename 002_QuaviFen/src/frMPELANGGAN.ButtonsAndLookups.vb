@@ -3,7 +3,7 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frMPELANGGAN
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMPELANGGAN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form only in browse state, when cmdTambah is enabled. During add or
         ' edit it cancels instead and restores the buttons.
         If e.KeyCode = Keys.Escape Then
@@ -40,7 +40,7 @@ Partial Public Class frMPELANGGAN
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frMPELANGGAN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         Call setTombol(True)
@@ -56,7 +56,7 @@ Partial Public Class frMPELANGGAN
             LabelControl9.Visible = True
         End If
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frMPELANGGAN_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

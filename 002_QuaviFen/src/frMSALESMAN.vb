@@ -215,7 +215,7 @@ Public Class frMSALESMAN
     ''' KeyPreview on the form lets these keys reach it before the focused editor. Escape closes the
     ''' form in browse mode and cancels entry otherwise.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMSALESMAN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdTambah.Enabled = True Then
                 Me.Close()
@@ -248,7 +248,7 @@ Public Class frMSALESMAN
             End If
         End If
     End Sub
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frMSALESMAN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         Call SetIconToolbar()
         Call setTombol(True)
@@ -266,7 +266,7 @@ Public Class frMSALESMAN
             LabelControl8.Visible = True
         End If
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frMSALESMAN_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
     End Sub
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click
         ' The permission check runs before any state change, so a refusal leaves the form

@@ -192,7 +192,7 @@ Public Class frMSATUAN
     ''' KeyPreview is on, so these keys reach the form even while a text box has focus. Each
     ''' shortcut acts only when its button is enabled.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMSATUAN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then
             ' Escape closes the form only in browse mode. In edit mode it cancels the edit
@@ -218,7 +218,7 @@ Public Class frMSATUAN
 
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frMSATUAN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         cmdTambah.Focus()
         SetIconToolbar()
@@ -226,7 +226,7 @@ Public Class frMSATUAN
 
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frMSATUAN_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
     End Sub
 
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

@@ -147,7 +147,7 @@ Public Class frMSUBPERKIRAAN
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMSUBPERKIRAAN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then  'esc
             ' Esc closes the form only in browse state. In entry state it cancels the entry
             ' instead.
@@ -181,13 +181,13 @@ Public Class frMSUBPERKIRAAN
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frMSUBPERKIRAAN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frMSUBPERKIRAAN_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -310,7 +310,7 @@ Partial Public Class frMSUPPLIER
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMSUPPLIER_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' When Add is enabled the form is in browse mode, so Escape closes it. Otherwise Escape
         ' discards the current add or edit.
         If e.KeyCode = Keys.Escape Then
@@ -356,7 +356,7 @@ Partial Public Class frMSUPPLIER
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frMSUPPLIER_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
@@ -373,7 +373,7 @@ Partial Public Class frMSUPPLIER
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frMSUPPLIER_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

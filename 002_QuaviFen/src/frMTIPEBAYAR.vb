@@ -145,7 +145,7 @@ Public Class frMTIPEBAYAR
     ''' <summary>
     ''' The form sees these keys first because KeyPreview is set in the designer.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frMTIPEBAYAR_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form while browsing, but during entry or edit it only cancels back to
         ' browse mode.
         If e.KeyCode = Keys.Escape Then
@@ -179,13 +179,13 @@ Public Class frMTIPEBAYAR
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frMTIPEBAYAR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frMTIPEBAYAR_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
     End Sub
 

@@ -2,14 +2,14 @@ Public Class frmAbout2
     ''' <summary>
     ''' With ControlBox off, Escape and the Close button are the only ways shown to close the form.
     ''' </summary>
-    Private Sub frmAbout_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmAbout2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Close()
         End If
     End Sub
 
 
-    Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmAbout2_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
     End Sub
 
@@ -18,7 +18,7 @@ Public Class frmAbout2
     ''' once, then each move shifts the form by the cursor's offset from it. Example: saved (10,10)
     ''' and cursor at (15,12) move the form by (5,2).
     ''' </summary>
-    Private Sub frmAbout_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub frmAbout2_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' cek dulu status perlu di drag atau tidak
             If MouseIsDown = False Then
@@ -37,7 +37,7 @@ Public Class frmAbout2
     ''' Clearing the flag lets the next drag save a new press point. The picture handlers share this
     ''' flag.
     ''' </summary>
-    Private Sub frmAbout_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub frmAbout2_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
         MouseIsDown = False
     End Sub
 

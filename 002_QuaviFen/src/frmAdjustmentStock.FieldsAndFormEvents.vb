@@ -333,10 +333,10 @@ Partial Public Class frmAdjustmentStock
             End If
         End If
     End Sub
-    Private Sub frmPersediaanAwal_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmAdjustmentStock_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
-    Private Sub frmPersediaanAwal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmAdjustmentStock_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
             ' The close is cancelled while any line has zero or negative quantity.
             If Not CekQtyNol() Then e.Cancel = True : Exit Sub
@@ -362,7 +362,7 @@ Partial Public Class frmAdjustmentStock
             Return (False) : Exit Function
         End Try
     End Function
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmAdjustmentStock_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Esc first closes the print panel, then closes the form when idle, and otherwise cancels
         ' the open document.
         If e.KeyCode = 27 Then
@@ -420,7 +420,7 @@ Partial Public Class frmAdjustmentStock
             End If
         End If
     End Sub
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAdjustmentStock_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The lookups are filled before any document is shown, so grid editors have their lists
         ' ready.
         SetLookUpGD()
@@ -443,7 +443,7 @@ Partial Public Class frmAdjustmentStock
             txtNamaToko.Visible = True
         End If
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmAdjustmentStock_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 280

@@ -316,7 +316,7 @@ Public Class frmCetakBarcode
     ''' closes the print panel. If the panel is not open, it closes the form in browse mode or
     ''' cancels the edit otherwise.
     ''' </summary>
-    Private Sub frmGudang_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmCetakBarcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             If GroupControl3.Visible Then
                 GroupControl3.Visible = False
@@ -345,12 +345,12 @@ Public Class frmCetakBarcode
             If cmdSimpan.Enabled Then cmdSimpan.PerformClick()
         End If
     End Sub
-    Private Sub frmGudang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCetakBarcode_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         Call SetIconToolbar()
         setTombol(True)
     End Sub
-    Private Sub frmGudang_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmCetakBarcode_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
     End Sub
     ''' <summary>
     ''' ClearForm runs before the new code is set, so its RefreshGrid reads the empty code. The

@@ -217,13 +217,13 @@ Partial Public Class frmFixedAsset
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmPembayaran_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmFixedAsset_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing the form releases the edit lock, so the record is not left locked for other
         ' users.
         UNLOCKED(eJTrans.FixedAsset, txtKodeAktiva.Text)
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmFixedAsset_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape first closes the print panel. Otherwise it closes the form when idle (Add
         ' enabled), or cancels the current view or edit.
         If e.KeyCode = System.Windows.Forms.Keys.Escape Then
@@ -260,7 +260,7 @@ Partial Public Class frmFixedAsset
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFixedAsset_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
@@ -269,7 +269,7 @@ Partial Public Class frmFixedAsset
         dtTglJual.Enabled = False
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmFixedAsset_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' The fixed pixel margins keep the panels and grid inside the form when it is resized.
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20

@@ -131,14 +131,14 @@ Partial Public Class frmGantiRetur
     ''' <summary>
     ''' This runs on every activation, not only the first, and moves focus back to Add each time.
     ''' </summary>
-    Private Sub frmPenjualan_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmGantiRetur_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Me.cmdTambah.Focus()
     End Sub
     ''' <summary>
     ''' With no document number there is nothing to unlock or check. Otherwise closing is cancelled
     ''' while any item row has QTY zero or below.
     ''' </summary>
-    Private Sub frmPenjualan_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmGantiRetur_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text = "" Then Exit Sub
         If Not CekQtyNol() Then
             e.Cancel = True
@@ -165,7 +165,7 @@ Partial Public Class frmGantiRetur
             Return False
         End Try
     End Function
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmGantiRetur_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the innermost open panel first. With no panel open, it closes the form
         ' when Add is enabled, or cancels the displayed document when Print is enabled.
         If e.KeyCode = Keys.Escape Then
@@ -229,7 +229,7 @@ Partial Public Class frmGantiRetur
             ShowInfoUserEdit(eJTrans.GantiRetur, txtFaktur.Text)
         End If
     End Sub
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmGantiRetur_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         Me.cmdTambah.Focus()
@@ -255,7 +255,7 @@ Partial Public Class frmGantiRetur
         End If
         Timer2.Enabled = True
     End Sub
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmGantiRetur_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' 386 pixels are kept for the header area, so a 900-pixel-high form gets a 514-pixel grid.

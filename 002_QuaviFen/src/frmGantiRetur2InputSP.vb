@@ -55,10 +55,10 @@ Public Class frmGantiRetur2InputSP
         End Try
     End Sub
 
-    Private Sub frmSparePart_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmGantiRetur2InputSP_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
     End Sub
 
-    Private Sub frmSparePart_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmGantiRetur2InputSP_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -75,7 +75,7 @@ Public Class frmGantiRetur2InputSP
         End Select
     End Sub
 
-    Private Sub frmSparePart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmGantiRetur2InputSP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         RefreshGrid()
     End Sub
 

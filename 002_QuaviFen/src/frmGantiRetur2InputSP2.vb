@@ -61,7 +61,7 @@ Public Class frmGantiRetur2InputSP2
         End Try
     End Sub
 
-    Private Sub frmPengerjaanServiceInput_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmGantiRetur2InputSP2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If bEdit Then
             txtQty.Focus()
         Else
@@ -70,7 +70,7 @@ Public Class frmGantiRetur2InputSP2
 
     End Sub
 
-    Private Sub frmPengerjaanServiceInput_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmGantiRetur2InputSP2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' KeyPreview lets the form catch Enter from any editor and turn it into Tab.
             SendKeys.Send("{TAB}")
@@ -79,7 +79,7 @@ Public Class frmGantiRetur2InputSP2
         End If
     End Sub
 
-    Private Sub frmPengerjaanServiceInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGantiRetur2InputSP2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         cmdSimpan.ImageIndex = 6
         cmdKeluar.ImageList = frmUtama.ToolbarImageList2

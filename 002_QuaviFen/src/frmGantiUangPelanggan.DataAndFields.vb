@@ -432,10 +432,10 @@ Partial Public Class frmGantiUangPelanggan
             End If
         End If
     End Sub
-    Private Sub frmRefundPenjualan_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmGantiUangPelanggan_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
-    Private Sub frmRefundPenjualan_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmGantiUangPelanggan_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' An empty invoice number means no record is loaded, so there is nothing to unlock.
         If txtFaktur.Text <> "" Then
             UNLOCKED(eJTrans.GantiUang, txtFaktur.Text)

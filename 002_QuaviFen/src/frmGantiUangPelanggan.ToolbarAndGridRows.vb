@@ -33,7 +33,7 @@ Partial Public Class frmGantiUangPelanggan
     ''' enabled the form is idle and closes. Otherwise the current entry is cancelled and printing
     ''' is disabled.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmGantiUangPelanggan_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'Keyboard jalan pintas ESC,F3,F4,F5,F6,F7,F8,F12
         If e.KeyCode = Keys.Escape Then
             If PanelCetak.Visible Then
@@ -80,7 +80,7 @@ Partial Public Class frmGantiUangPelanggan
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmGantiUangPelanggan_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         'PROSES SAAT LOAD FORM
         SetLookUpGD()
         Call LockedControl(False)
@@ -99,7 +99,7 @@ Partial Public Class frmGantiUangPelanggan
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+    Private Sub frmGantiUangPelanggan_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The fixed 305 leaves room above the grid for the header fields.

@@ -44,13 +44,13 @@ Public Class frmGiro2
         End Try
     End Sub
 
-    Private Sub frmLapInfoGiro_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub frmGiro2_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' Each activation reloads a new table, except while a row is still being edited.
         If GridView6.IsEditing OrElse GridView6.FocusedRowModified Then Exit Sub
         RefreshGrid()
     End Sub
 
-    Private Sub frmLapInfoGiro_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmGiro2_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview lets Escape reach the form while the grid has focus.
         If e.KeyCode = Windows.Forms.Keys.Escape Then Me.Close()
     End Sub

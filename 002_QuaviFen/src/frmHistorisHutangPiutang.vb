@@ -255,11 +255,11 @@ Public Class frmHistorisHutangPiutang
     ''' <summary>
     ''' This works from any child control only because KeyPreview is set on the form.
     ''' </summary>
-    Private Sub frmHistorisDeleteSN_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmHistorisHutangPiutang_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmHistorisDeleteSN_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmHistorisHutangPiutang_Load(sender As Object, e As EventArgs) Handles Me.Load
 
     End Sub
 

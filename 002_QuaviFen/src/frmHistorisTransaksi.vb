@@ -92,11 +92,11 @@ Public Class frmHistorisTransaksi
         RefreshGrid()
     End Sub
 
-    Private Sub frmLapJatuhTempo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmHistorisTransaksi_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         bAdaPopup = False
     End Sub
 
-    Private Sub frmLapJatuhTempo_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmHistorisTransaksi_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so Escape closes the form even while an editor has focus.
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
@@ -104,7 +104,7 @@ Public Class frmHistorisTransaksi
     ''' <summary>
     ''' The range defaults to the first of the current month through today, with all types selected.
     ''' </summary>
-    Private Sub frmLapJatuhTempo_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmHistorisTransaksi_Load(sender As Object, e As EventArgs) Handles Me.Load
         cboTipe.SelectedIndex = 0
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1)
         dtTgl_s.DateTime = Now

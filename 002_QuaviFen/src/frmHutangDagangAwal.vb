@@ -280,7 +280,7 @@ Public Class frmHutangDagangAwal
         End If
     End Sub
 
-    Private Sub frTHUTANGDAGANGAWAL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHutangDagangAwal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
@@ -296,7 +296,7 @@ Public Class frmHutangDagangAwal
         End If
     End Sub
 
-    Private Sub frTHUTANGDAGANGAWAL_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmHutangDagangAwal_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
     End Sub
 
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

@@ -9,7 +9,7 @@ Public Class frmInputDetail
         Me.Close()
     End Sub
 
-    Private Sub frmDetil3_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmInputDetail_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

@@ -55,11 +55,11 @@ Public Class frmInputSparePart
         End Try
     End Sub
 
-    Private Sub frmSparePart_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmInputSparePart_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     End Sub
 
-    Private Sub frmSparePart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmInputSparePart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -81,7 +81,7 @@ Public Class frmInputSparePart
         End With
     End Sub
 
-    Private Sub frmSparePart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmInputSparePart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         RefreshGrid()
     End Sub
 

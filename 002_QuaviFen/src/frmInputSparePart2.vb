@@ -70,7 +70,7 @@ Public Class frmInputSparePart2
     ''' <summary>
     ''' Activated fires each time the form regains focus, not only on first show.
     ''' </summary>
-    Private Sub frmPengerjaanServiceInput_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmInputSparePart2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If bEdit Then
             txtQty.Focus()
         Else
@@ -82,7 +82,7 @@ Public Class frmInputSparePart2
     ''' KeyPreview is on, so the form sees keys before the focused editor. Enter moves to the next
     ''' field like Tab, and Escape closes.
     ''' </summary>
-    Private Sub frmPengerjaanServiceInput_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmInputSparePart2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         ElseIf e.KeyCode = Keys.Escape Then
@@ -90,7 +90,7 @@ Public Class frmInputSparePart2
         End If
     End Sub
 
-    Private Sub frmPengerjaanServiceInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmInputSparePart2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         With cmdSimpan
             .ImageList = frmUtama.ToolbarImageList2
             .ImageIndex = 6

@@ -216,14 +216,14 @@ keluar:
     End Sub
 
 
-    Private Sub frmFixedAsset_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmJurnalBerulang_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
     ''' <summary>
     ''' The record lock is released on every close, including closes where no lock was taken.
     ''' </summary>
-    Private Sub frmPembayaran_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmJurnalBerulang_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         UNLOCKED(eJTrans.FixedAsset, txtKodeAktiva.Text)
     End Sub
 
@@ -232,7 +232,7 @@ keluar:
     ''' Escape first closes the print panel. It closes the form only when idle (Add enabled), and
     ''' otherwise cancels the current work.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmJurnalBerulang_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If PanelCetak.Visible = True Then
                 PanelCetak.Visible = False
@@ -284,7 +284,7 @@ keluar:
     ''' <summary>
     ''' The form opens in browse mode. Print stays disabled until a record is loaded.
     ''' </summary>
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmJurnalBerulang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
@@ -296,7 +296,7 @@ keluar:
     ''' <summary>
     ''' Panels keep fixed margins. The grid keeps a fixed 245-pixel band above and below.
     ''' </summary>
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmJurnalBerulang_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 245

@@ -357,12 +357,12 @@ Partial Public Class frmJurnalUmum
         End If
     End Sub
 
-    Private Sub frmPembayaran_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmJurnalUmum_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing the form always releases the voucher lock, whatever state the form is in.
         UNLOCKED(eJTrans.JurnalUmum, Me.txtVoucher.Text)
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmJurnalUmum_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape is handled in priority order: close the print panel, then close the form when
             ' in browse state, then cancel the current edit. KeyPreview lets the form see these
@@ -410,7 +410,7 @@ Partial Public Class frmJurnalUmum
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmJurnalUmum_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LockedControl(False)
         Me.cmdTambah.Focus()
         SetIconToolbar()
@@ -421,7 +421,7 @@ Partial Public Class frmJurnalUmum
         Me.cmdCetak.Enabled = False
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmJurnalUmum_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Me.PanelControl1.Width = Me.Width - 20
         Me.PanelControl1.Height = Me.Height - Me.PanelControl2.Height - 20
         ' The grid height uses a fixed offset of 245 from the form height to leave room for the

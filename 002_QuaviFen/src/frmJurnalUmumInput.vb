@@ -25,7 +25,7 @@ Public Class frmJurnalUmumInput
         End If
     End Sub
 
-    Private Sub frmKasInput_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub frmJurnalUmumInput_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         txtAccount1.Focus()
     End Sub
 
@@ -35,7 +35,7 @@ Public Class frmJurnalUmumInput
         End If
     End Sub
 
-    Private Sub frmKasInput_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmJurnalUmumInput_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         cmdSimpan.ImageIndex = 6
         cmdKeluar.ImageList = frmUtama.ToolbarImageList2

@@ -382,13 +382,13 @@ Public Class frmKasKeluarGL
 
     End Sub
 
-    Private Sub frmPembayaran_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmKasKeluarGL_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         UNLOCKED(eJTrans.KasKeluar, Me.txtFaktur.Text)
 
     End Sub
 
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmKasKeluarGL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.Escape Then
             If PanelCetak.Visible Then
@@ -428,7 +428,7 @@ Public Class frmKasKeluarGL
 
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKasKeluarGL_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LockedControl(False)
 
         cmdTambah.Focus()

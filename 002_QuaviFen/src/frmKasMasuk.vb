@@ -317,17 +317,17 @@ Public Class frmKasMasuk
 
         End If
     End Sub
-    Private Sub frmTransaksiKas_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmKasMasuk_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' This runs on every activation, including after the detail dialog closes, so focus
         ' returns to Tambah.
         cmdTambah.Focus()
     End Sub
-    Private Sub frmTransaksiKas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmKasMasuk_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The lock for whatever number is shown is released on closing, whether or not it was
         ' being edited.
         UNLOCKED(eJTrans.KasMasuk, txtFaktur.Text)
     End Sub
-    Private Sub frTHutangDagangAwal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmKasMasuk_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             UNLOCKED(eJTrans.KasMasuk, txtFaktur.Text)
             ' Escape closes the form in browse mode. In entry mode it discards the entry and
@@ -360,7 +360,7 @@ Public Class frmKasMasuk
             If cmdPrev.Enabled = True Then cmdPrev.PerformClick()
         End If
     End Sub
-    Private Sub frTHutangDagangAwal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKasMasuk_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
@@ -377,7 +377,7 @@ Public Class frmKasMasuk
             txtNamaToko.Visible = True
         End If
     End Sub
-    Private Sub frTHutangDagangAwal_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmKasMasuk_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click
         If Not cekPermission(iLevelUser, "T23", eTipeProses.BARU, "") Then Exit Sub

@@ -443,7 +443,7 @@ Public Class frmKasMasukGL
     ''' <summary>
     ''' Releases the record lock on every close, so a lock taken by Ubah does not outlive the form.
     ''' </summary>
-    Private Sub frmPembayaran_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmKasMasukGL_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ModuleProject.UNLOCKED(ModuleProject.eJTrans.KasMasuk, txtFaktur.Text)
     End Sub
     ''' <summary>
@@ -451,7 +451,7 @@ Public Class frmKasMasukGL
     ''' print panel first. In browse mode it closes the form. Otherwise it cancels, but only when
     ''' Cetak is enabled.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmKasMasukGL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If PanelCetak.Visible Then
                 PanelCetak.Visible = False
@@ -484,14 +484,14 @@ Public Class frmKasMasukGL
     ''' <summary>
     ''' Opens read-only in browse mode. Printing stays off until a voucher is loaded or saved.
     ''' </summary>
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKasMasukGL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
         cmdCetak.Enabled = False
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmKasMasukGL_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 245

@@ -329,15 +329,15 @@ Partial Public Class frmKembaliService
             End If
         End If
     End Sub
-    Private Sub frmService_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmKembaliService_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
-    Private Sub frmPembayaran_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmKembaliService_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The lock is released on every close, including Escape on an idle form and the exit
         ' button.
         UNLOCKED(eJTrans.ServiceKembali, txtFaktur.Text)
     End Sub
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmKembaliService_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape closes the print panel first, then closes the form if it is idle, and
             ' otherwise cancels the current entry.
@@ -374,7 +374,7 @@ Partial Public Class frmKembaliService
             If cmdPrev.Enabled Then cmdPrev.PerformClick()
         End If
     End Sub
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmKembaliService_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()

@@ -21,7 +21,7 @@ Public Class frmKembaliServiceInput
     ''' KeyPreview is on, so the form sees keys first. Escape closes without saving, and Enter is
     ''' turned into Tab to move to the next field.
     ''' </summary>
-    Private Sub frmServiceInput_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmKembaliServiceInput_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
@@ -36,7 +36,7 @@ Public Class frmKembaliServiceInput
     ''' <summary>
     ''' Button icons come from indexes 6 and 7 of the main form's image list.
     ''' </summary>
-    Private Sub frmServiceInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKembaliServiceInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         cmdSimpan.ImageIndex = 6
 

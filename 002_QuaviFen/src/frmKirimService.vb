@@ -393,17 +393,17 @@ Public Class frmKirimService
     End Sub
 
     'LOAD, CLOSE, RESIZE FORM
-    Private Sub frmService_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmKirimService_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
     ''' <summary>
     ''' Releases the edit lock whenever the form closes, so a note opened with Ubah is not left
     ''' locked.
     ''' </summary>
-    Private Sub frmPembayaran_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmKirimService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         UNLOCKED(ModuleProject.eJTrans.KirimService, txtNoNota.Text)
     End Sub
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmKirimService_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'F4 untuk tambah data baru
         'F5 untuk ubah data
         'F6 untuk hapus data
@@ -457,7 +457,7 @@ Public Class frmKirimService
     ''' Branch fields are hidden unless bAdaToko is set, matching the branch rule in DataIsValid and
     ''' the Enter order in txtRef_KeyDown.
     ''' </summary>
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKirimService_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         LockedControl(False)
         cmdTambah.Focus()
@@ -475,7 +475,7 @@ Public Class frmKirimService
             txtNamaToko.Visible = True
         End If
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmKirimService_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' 245 is the fixed height left for the header panel, the notes panel and the button bar.

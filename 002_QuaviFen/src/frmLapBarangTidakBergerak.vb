@@ -4,12 +4,12 @@ Public Class frmLapBarangTidakBergerak
     ''' <summary>
     ''' KeyPreview lets the form see Escape even while an editor has focus.
     ''' </summary>
-    Private Sub frmLapGrafikJualBulanan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapBarangTidakBergerak_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmLapGrafikJualBulanan_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapBarangTidakBergerak_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The default range runs from the first of the current month to today.
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1)
         dtTgl_s.DateTime = Now
@@ -29,7 +29,7 @@ Public Class frmLapBarangTidakBergerak
         txtJumlah.Focus()
     End Sub
 
-    Private Sub frmLapGrafikJualBulanan_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmLapBarangTidakBergerak_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
     End Sub
 

@@ -157,11 +157,11 @@ Public Class frmLapBonusPenjualan
         Call ShowReportRibbon(Application.StartupPath & "\Report\LBonusPenjualan.repx", "", s, v, "Print Laporan Bonus Penjualan", False, IIf(cboSN.SelectedIndex = 0, False, True), "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapBonusPenjualan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapBonusPenjualan_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -185,7 +185,7 @@ Public Class frmLapBonusPenjualan
         txtPelanggan_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapBonusPenjualan_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Keeps the group control 25 pixels inside the form on each side that grows.
         GroupControl1.Height = Me.Height - 25
         GroupControl1.Width = Me.Width - 25

@@ -215,13 +215,13 @@ Public Class frmLapBukuBesar
     ''' <summary>
     ''' Escape closes the form from any control, because KeyPreview is on.
     ''' </summary>
-    Private Sub frmLapServiceMasuk_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapBukuBesar_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapServiceMasuk_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

@@ -260,12 +260,12 @@ Public Class frmLapDaftarImeiBeli
     ''' <summary>
     ''' KeyPreview is on for the form, so Escape closes it from any focused control.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapDaftarImeiBeli_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Windows.Forms.Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapDaftarImeiBeli_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5
         Me.SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -285,7 +285,7 @@ Public Class frmLapDaftarImeiBeli
         Me.txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapDaftarImeiBeli_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click

@@ -205,11 +205,11 @@ Public Class frmLapDaftarImeiJual
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form from any focused control.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapDaftarImeiJual_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmLapDaftarImeiJual_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -225,7 +225,7 @@ Public Class frmLapDaftarImeiJual
 
         txtPelanggan_d.Focus()
     End Sub
-    Private Sub frmLapPembelian_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapDaftarImeiJual_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         ' This keeps the group 25 pixels inside the form on each side when the form is resized.
         GroupControl1.Height = Me.Height - 25
         GroupControl1.Width = Me.Width - 25

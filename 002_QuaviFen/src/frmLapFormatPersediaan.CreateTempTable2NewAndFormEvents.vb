@@ -342,11 +342,11 @@ FilterGudang:
         Exit Sub
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapFormatPersediaan_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapFormatPersediaan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -365,7 +365,7 @@ FilterGudang:
         txtKlpBarang.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapFormatPersediaan_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -68,11 +68,11 @@ Partial Public Class frmLapGLLabaRugi
 
   End Sub
 
-  Private Sub frmLapServiceMasuk_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+  Private Sub frmLapGLLabaRugi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     If e.KeyCode = Keys.Escape Then Me.Close()
   End Sub
 
-  Private Sub frmLapServiceMasuk_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub frmLapGLLabaRugi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     cboTahun.Properties.Items.Clear()
     ' Eleven years are listed, ending with the current year, which is why index 10 is selected.
     Dim TahunKemaren As Integer = Now.Year - 10

@@ -95,11 +95,11 @@ Partial Public Class frmLapGLNeracaSaldo
 
     End Sub
 
-    Private Sub frmLapServiceMasuk_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapGLNeracaSaldo_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapServiceMasuk_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapGLNeracaSaldo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cboTahun.Properties.Items.Clear()
         ' Lists 11 years, from ten years back up to the current year. Index 10 is therefore the
         ' current year.

@@ -182,7 +182,7 @@ Public Class frmLapGantiRetur
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form from any focused editor.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapGantiRetur_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -192,7 +192,7 @@ Public Class frmLapGantiRetur
     ''' The default range runs from the first of the current month to now; opened on 17/03, it shows
     ''' 01/03 to 17/03. The Toko controls stay hidden unless bAdaToko.
     ''' </summary>
-    Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapGantiRetur_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -213,7 +213,7 @@ Public Class frmLapGantiRetur
     ''' <summary>
     ''' Keeps the group box 25 pixels smaller than the form in each direction.
     ''' </summary>
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmLapGantiRetur_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         GroupControl1.Height = Me.Height - 25
         GroupControl1.Width = Me.Width - 25
     End Sub

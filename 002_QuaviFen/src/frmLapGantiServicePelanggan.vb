@@ -96,13 +96,13 @@ Public Class frmLapGantiServicePelanggan
     ''' Escape closes the form. KeyPreview is set on the form, so it gets the key before the focused
     ''' editor.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapGantiServicePelanggan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapGantiServicePelanggan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -127,7 +127,7 @@ Public Class frmLapGantiServicePelanggan
     ''' <summary>
     ''' Keeps the group box 25 pixels smaller than the form in each direction as it resizes.
     ''' </summary>
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapGantiServicePelanggan_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         GroupControl1.Height = Me.Height - 25
         GroupControl1.Width = Me.Width - 25
     End Sub

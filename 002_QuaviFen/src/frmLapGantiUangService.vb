@@ -30,13 +30,13 @@ Public Class frmLapGantiUangService
         ShowReportRibbon(Application.StartupPath & "\Report\LGantiUangService.repx", sFilter, ParamName, ParamValue, "Print Laporan Ganti Uang Service", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapGantiUangService_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' This only fires for keys typed in child editors because the designer sets KeyPreview to
         ' True.
         If e.KeyCode = Keys.Escape Then Me.Close() Else If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub frmLapPembelian_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapGantiUangService_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2 : SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2 : SimpleButton2.ImageIndex = 7
         ' The default range runs from the first day of the current month to now.

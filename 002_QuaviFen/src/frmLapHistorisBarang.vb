@@ -319,11 +319,11 @@ Public Class frmLapHistorisBarang
     ''' Escape reaches the form even when an editor has focus, because KeyPreview is True in the
     ''' designer.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapHistorisBarang_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapHistorisBarang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -340,7 +340,7 @@ Public Class frmLapHistorisBarang
         cboRelasi.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapHistorisBarang_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         GroupControl1.Height = Me.Height - 25
         GroupControl1.Width = Me.Width - 25
     End Sub

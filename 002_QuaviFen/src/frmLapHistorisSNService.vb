@@ -126,7 +126,7 @@ Public Class frmLapHistorisSNService
     ''' <summary>
     ''' The designer sets KeyPreview, so Escape closes the form even while an editor has focus.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapHistorisSNService_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -136,7 +136,7 @@ Public Class frmLapHistorisSNService
     ''' Button images are taken by index from the main form's toolbar image list. The date range
     ''' defaults to the first of the current month through today.
     ''' </summary>
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapHistorisSNService_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

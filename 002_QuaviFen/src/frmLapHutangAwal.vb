@@ -54,13 +54,13 @@ Public Class frmLapHutangAwal
     ''' <summary>
     ''' Escape closes the form from anywhere because the form itself handles KeyDown.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapHutangAwal_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapHutangAwal_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -81,7 +81,7 @@ Public Class frmLapHutangAwal
     End Sub
 
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapHutangAwal_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click

@@ -291,11 +291,11 @@ Partial Public Class frmLapHutangDagang
                          Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapHutangDagang_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapHutangDagang_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 
@@ -315,7 +315,7 @@ Partial Public Class frmLapHutangDagang
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapHutangDagang_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -67,12 +67,12 @@ Partial Public Class frmLapHutangDagangDetil
         ShowReportRibbon(Application.StartupPath + "\Report\LNewHutangDetil.repx", "", sNames, sValues, "Print Hutang Dagang Detil", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
 
     End Sub
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapHutangDagangDetil_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapHutangDagangDetil_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5
         Me.SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -94,7 +94,7 @@ Partial Public Class frmLapHutangDagangDetil
         Me.txtSupp_d.Focus()
 
     End Sub
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapHutangDagangDetil_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors.Controls
 Imports BELREVEX.CELLULAR
 Imports QuaviFen.ModuleProject
 Public Class frmLapJurnalBerulang
-    Private Sub frmLapAktivaTetap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapJurnalBerulang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -20,7 +20,7 @@ Public Class frmLapJurnalBerulang
         Return Replace(Replace(sValue, "\", "\\"), "'", "''")
     End Function
 
-    Private Sub frmLapAktivaTetap_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapJurnalBerulang_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is set, so Escape reaches the form even while an editor has focus.
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -146,7 +146,7 @@ Public Class frmLapJurnalBerulang
     ''' Activated fires each time the form becomes active, not only when it is first shown, so focus
     ''' returns to the start code each time.
     ''' </summary>
-    Private Sub frmLapAktivaTetap_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmLapJurnalBerulang_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Me.txtKode_d.Focus()
     End Sub
 

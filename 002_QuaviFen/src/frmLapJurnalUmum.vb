@@ -205,7 +205,7 @@ Public Class frmLapJurnalUmum
         End If
     End Sub
 
-    Private Sub frmLapAktivaTetap_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmLapJurnalUmum_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Runs each time the form is activated, not only on first show, so focus returns to the
         ' first voucher box.
         txtKode_d.Focus()

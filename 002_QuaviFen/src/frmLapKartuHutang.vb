@@ -167,12 +167,12 @@ Public Class frmLapKartuHutang
         Dim sKriteriaIsi() As String = {txtNamaSupplier.Text, Format(dtTgl_d.DateTime, "dd/MM/yyyy") & " - " & Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
         ShowReportRibbon(Application.StartupPath & "\Report\LKartuHutang.repx", "", sCriteria, sKriteriaIsi, "Print Kartu Hutang", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapKartuHutang_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmLapPembelian_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmLapKartuHutang_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -188,7 +188,7 @@ Public Class frmLapKartuHutang
         End If
         txtSupp.Focus()
     End Sub
-    Private Sub frmLapPembelian_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapKartuHutang_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
     End Sub
     Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click

@@ -168,12 +168,12 @@ Public Class frmLapKartuPiutang
         ShowReportRibbon(Application.StartupPath & "\Report\LKartuPiutang.repx", "", xParam, xData, "Print Kartu Piutang", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1.0, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapKartuPiutang_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so Escape closes the form from any control.
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapKartuPiutang_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -196,7 +196,7 @@ Public Class frmLapKartuPiutang
         txtPelanggan.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapKartuPiutang_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click

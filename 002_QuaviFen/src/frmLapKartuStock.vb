@@ -502,12 +502,12 @@ Public Class frmLapKartuStock
     ''' Escape closes the form. KeyPreview is set to True in the designer so the form gets the key
     ''' before the focused editor.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapKartuStock_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmLapPembelian_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapKartuStock_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

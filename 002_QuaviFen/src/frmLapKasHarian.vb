@@ -150,13 +150,13 @@ Public Class frmLapKasHarian
         Dim sVal As String() = {vHutang, vNotaDebet, vPiutang, vNotaKredit, vPotHutang, vPotNotaDebet, vPotPiutang, vPotNotaKredit, Format(dtTgl_d.DateTime, "dd/MM/yyyy") + " - " + Format(dtTgl_s.DateTime, "dd/MM/yyyy"), GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString}
         ShowReportRibbon(Application.StartupPath + "\Report\LKasHarian.repx", "", sPar, sVal, "Print Kas Harian", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1.0, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapKasHarian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapKasHarian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
@@ -180,7 +180,7 @@ Public Class frmLapKasHarian
 
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapKasHarian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click

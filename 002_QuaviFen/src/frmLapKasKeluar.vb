@@ -54,11 +54,11 @@ Public Class frmLapKasKeluar
     ''' <summary>
     ''' KeyPreview is set, so Escape closes the form whichever control has focus.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapKasKeluar_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmLapKasKeluar_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5
 
@@ -73,7 +73,7 @@ Public Class frmLapKasKeluar
 
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapKasKeluar_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

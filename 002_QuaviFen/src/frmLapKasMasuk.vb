@@ -41,13 +41,13 @@ Public Class frmLapKasMasuk
     ''' <summary>
     ''' KeyPreview on the form lets Escape close it whichever editor has focus.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapKasMasuk_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmLapKasMasuk_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         With SimpleButton1
             .ImageList = frmUtama.ToolbarImageList2
             .ImageIndex = 5
@@ -65,7 +65,7 @@ Public Class frmLapKasMasuk
 
     End Sub
 
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapKasMasuk_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

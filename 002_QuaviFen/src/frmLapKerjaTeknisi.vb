@@ -88,7 +88,7 @@ Public Class frmLapKerjaTeknisi
         Call ShowReportRibbon(Application.StartupPath & "\Report\LKerjaTeknisi.repx", sSort, sFields, sValues, "Print Laporan Pengerjaan Service", False, CBool(IIf(cboSparePart.SelectedIndex = 0, True, False)), "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1.0, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapKerjaTeknisi_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
@@ -97,7 +97,7 @@ Public Class frmLapKerjaTeknisi
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapKerjaTeknisi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5 'Show Report
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

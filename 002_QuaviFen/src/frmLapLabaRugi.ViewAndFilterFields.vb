@@ -108,13 +108,13 @@ Partial Public Class frmLapLabaRugi
         End If
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapLabaRugi_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapLabaRugi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5
         Me.SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -150,7 +150,7 @@ Partial Public Class frmLapLabaRugi
 
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapLabaRugi_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

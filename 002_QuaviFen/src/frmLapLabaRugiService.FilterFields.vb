@@ -16,7 +16,7 @@ Partial Public Class frmLapLabaRugiService
     End Function
 
 #Region "Form Load"
-    Private Sub frmLapPembelian_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapLabaRugiService_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The icons come from the main form's toolbar image list, so these indexes depend on that
         ' list's order.
         SimpleButton1.ImageList = My.Forms.frmUtama.ToolbarImageList2
@@ -48,7 +48,7 @@ Partial Public Class frmLapLabaRugiService
 #End Region
 
 #Region "Protected Sub"
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapLabaRugiService_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -229,7 +229,7 @@ Partial Public Class frmLapLabaRugiService
     ''' <summary>
     ''' Escape closes the form.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapLabaRugiService_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

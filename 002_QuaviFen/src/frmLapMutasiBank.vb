@@ -130,14 +130,14 @@ Public Class frmLapMutasiBank
         txtNamaToko.Text = FN.GetFieldValue("MCABANG", "KODE='" & EscapeSql(txtToko.Text) & "'", "NAMA", "").ToString
     End Sub
 
-    Private Sub frmLapMutasiKas_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapMutasiBank_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is set on the form, so Escape closes it from any focused control.
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapMutasiKas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapMutasiBank_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The image indexes refer to the shared toolbar image list on frmUtama.
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5

@@ -180,14 +180,14 @@ Public Class frmLapNeracaPercobaan
         ShowReportRibbon(Application.StartupPath & "\Report\LNeracaPercobaan.repx", CRIT, sFormula, sValue, "Print Laporan Neraca Percobaan", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1.0, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapServiceMasuk_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapNeracaPercobaan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is set on the form, so Escape closes it even while an editor has focus.
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapServiceMasuk_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapNeracaPercobaan_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Example: on 17 March the range defaults to 1 March through the current moment.
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1)
         dtTgl_s.DateTime = Now

@@ -143,10 +143,10 @@ Public Class frmLapNotaDebet
     ''' <summary>
     ''' Works from any editor because the designer sets KeyPreview on the form.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapNotaDebet_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
-    Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmLapNotaDebet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5
         Me.SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -167,7 +167,7 @@ Public Class frmLapNotaDebet
         End If
         txtSupp_d.Focus()
     End Sub
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapNotaDebet_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click

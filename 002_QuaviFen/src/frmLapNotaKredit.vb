@@ -165,10 +165,10 @@ Public Class frmLapNotaKredit
     ''' <summary>
     ''' This handler only sees Escape because the form has KeyPreview set.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapNotaKredit_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapNotaKredit_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2 : SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2 : SimpleButton2.ImageIndex = 7
         ' The default range runs from the first of the current month to today.
@@ -179,7 +179,7 @@ Public Class frmLapNotaKredit
         If bAdaToko Then : lblToko.Visible = True : txtToko.Visible = True : txtNamaToko.Visible = True : End If
         txtPelanggan_d.Focus()
     End Sub
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapNotaKredit_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

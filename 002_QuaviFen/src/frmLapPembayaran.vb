@@ -198,12 +198,12 @@ Public Class frmLapPembayaran
         ShowReportRibbon(Application.StartupPath & "\Report\LPembayaran.repx", sMsg, arrField, arrValue, "Print Laporan Pembayaran", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPembayaran_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' The designer sets KeyPreview, so Escape closes the form whichever control has focus.
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapPembayaran_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 
@@ -227,7 +227,7 @@ Public Class frmLapPembayaran
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmLapPembayaran_Resize(sender As Object, e As System.EventArgs) Handles MyBase.Resize
 
 
     End Sub

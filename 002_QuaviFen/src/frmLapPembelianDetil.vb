@@ -202,13 +202,13 @@ Public Class frmLapPembelianDetil
 
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPembelianDetil_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapPembelianDetil_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5
 
@@ -231,7 +231,7 @@ Public Class frmLapPembelianDetil
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapPembelianDetil_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click

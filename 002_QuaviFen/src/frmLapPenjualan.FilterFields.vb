@@ -7,7 +7,7 @@ Partial Public Class frmLapPenjualan
     ''' Keeps the group box 25 pixels smaller than the form in each direction, so an 800 by 600 form
     ''' gives a 775 by 575 group box.
     ''' </summary>
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapPenjualan_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         GroupControl1.Height = Me.Height - 25
         GroupControl1.Width = Me.Width - 25
     End Sub

@@ -293,13 +293,13 @@ Public Class frmLapPenjualanDetil
     ''' <summary>
     ''' The designer sets KeyPreview, so Escape closes the form whichever control has focus.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPenjualanDetil_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapPenjualanDetil_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -322,7 +322,7 @@ Public Class frmLapPenjualanDetil
         txtPelanggan_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmLapPenjualanDetil_Resize(sender As Object, e As System.EventArgs) Handles MyBase.Resize
         ' Keeps the group box 25 pixels smaller than the form in both height and width.
         GroupControl1.Height = Me.Height - 25 '25 ADALAH BATAS MINIMAL
         GroupControl1.Width = Me.Width - 25

@@ -161,7 +161,7 @@ Public Class frmLapPenjualanKanvaser
     ''' <summary>
     ''' The designer sets KeyPreview, so Escape reaches the form even while an editor has focus.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapPenjualanKanvaser_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -171,7 +171,7 @@ Public Class frmLapPenjualanKanvaser
     ''' Sets the button images and sets the default date range to run from the first day of the
     ''' current month to now. The store (toko) controls are shown only when bAdaToko is set.
     ''' </summary>
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapPenjualanKanvaser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -193,7 +193,7 @@ Public Class frmLapPenjualanKanvaser
     ''' <summary>
     ''' Keeps the group box 25 pixels smaller than the form in each direction.
     ''' </summary>
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmLapPenjualanKanvaser_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         GroupControl1.Height = Me.Height - 25
         GroupControl1.Width = Me.Width - 25
     End Sub

@@ -93,7 +93,7 @@ Public Class frmLapPenjualanKirimExpedisi
         End Try
     End Sub
 
-    Private Sub frmDaftarImeiBeliGrid_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapPenjualanKirimExpedisi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Both dates start at today, so the first query covers a single day.
         dtTgl_d.DateTime = Now
         dtTgl_s.DateTime = Now

@@ -41,12 +41,12 @@ Partial Public Class frmLapPenjualanSupplier
         End Try
     End Sub
 #Region "FORM EVENT"
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPenjualanSupplier_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmLapPembelian_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapPenjualanSupplier_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -65,7 +65,7 @@ Partial Public Class frmLapPenjualanSupplier
         End If
         txtSupp_d.Focus()
     End Sub
-    Private Sub frmLapPembelian_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapPenjualanSupplier_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         GroupControl1.Height = Me.Height - 25
         GroupControl1.Width = Me.Width - 25
     End Sub

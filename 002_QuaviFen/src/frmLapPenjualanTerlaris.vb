@@ -1,13 +1,13 @@
 Imports BELREVEX.CELLULAR
 
 Public Class frmLapPenjualanTerlaris
-    Private Sub frmLapGrafikJualBulanan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPenjualanTerlaris_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapGrafikJualBulanan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapPenjualanTerlaris_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The default range is the first day of the current month through now.
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1)
         dtTgl_s.DateTime = Now
@@ -27,7 +27,7 @@ Public Class frmLapPenjualanTerlaris
         txtJumlah.Focus()
     End Sub
 
-    Private Sub frmLapGrafikJualBulanan_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapPenjualanTerlaris_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -5,11 +5,11 @@ Public Class frmLapPenjualanTerlaris2
     ''' <summary>
     ''' This fires for keys pressed in any child editor because KeyPreview is on for the form.
     ''' </summary>
-    Private Sub frmLapGrafikJualBulanan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPenjualanTerlaris2_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapGrafikJualBulanan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapPenjualanTerlaris2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The default range runs from the first day of the current month to today.
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1)
         dtTgl_s.DateTime = Now
@@ -31,7 +31,7 @@ Public Class frmLapPenjualanTerlaris2
 
     End Sub
 
-    Private Sub frmLapGrafikJualBulanan_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapPenjualanTerlaris2_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

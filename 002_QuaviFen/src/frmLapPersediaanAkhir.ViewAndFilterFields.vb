@@ -188,13 +188,13 @@ Partial Public Class frmLapPersediaanAkhir
     ''' <summary>
     ''' Escape closes the form from any control.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPersediaanAkhir_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapPersediaanAkhir_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -233,7 +233,7 @@ Partial Public Class frmLapPersediaanAkhir
         Me.txtKlpBarang.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapPersediaanAkhir_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click

@@ -174,7 +174,7 @@ Partial Public Class frmLapPersediaanAkhir2
     ''' <summary>
     ''' Esc closes the screen from any control, as the Close button does.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPersediaanAkhir2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -185,7 +185,7 @@ Partial Public Class frmLapPersediaanAkhir2
     ''' combo and moves dtTgl up into its place, enabled and set to now. Other versions show the
     ''' combo and keep dtTgl disabled and empty.
     ''' </summary>
-    Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapPersediaanAkhir2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -218,7 +218,7 @@ Partial Public Class frmLapPersediaanAkhir2
         txtKlpBarang.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapPersediaanAkhir2_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -75,10 +75,10 @@ Partial Public Class frmLapPiutangDagang
                          False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1.0, _
                          eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPiutangDagang_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
-    Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapPiutangDagang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 
@@ -101,7 +101,7 @@ Partial Public Class frmLapPiutangDagang
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapPiutangDagang_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click

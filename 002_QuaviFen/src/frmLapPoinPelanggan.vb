@@ -233,11 +233,11 @@ Public Class frmLapPoinPelanggan
         Return True
     End Function
 
-    Private Sub frmLapPoinSupplier_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPoinPelanggan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPoinSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapPoinPelanggan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

@@ -96,13 +96,13 @@ Public Class frmLapPotongNota2Pelanggan
         Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(sValue, ""))
     End Function
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPotongNota2Pelanggan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so the form sees keys before the editors. Enter acts as Tab throughout
         ' the form.
         If e.KeyCode = Keys.Escape Then Me.Close() Else If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapPotongNota2Pelanggan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2 : SimpleButton1.ImageIndex = 5 : SimpleButton2.ImageList = frmUtama.ToolbarImageList2 : SimpleButton2.ImageIndex = 7
         ' The default range runs from the first day of the current month to now.
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1) : dtTgl_s.DateTime = Now

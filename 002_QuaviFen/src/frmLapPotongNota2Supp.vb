@@ -96,7 +96,7 @@ Public Class frmLapPotongNota2Supp
         ShowReportRibbon(Application.StartupPath & "\Report\LPotongNotaServiceSupplier.repx", sFilter, param, value, "Print Laporan Potong Nota Service Supplier", False, CBool(IIf(cboSN.SelectedIndex = 0, False, True)), "", "", Nothing, Nothing, eJTrans.Master, "", False, 1.0, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPotongNotaSupplier_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapPotongNota2Supp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
@@ -105,7 +105,7 @@ Public Class frmLapPotongNota2Supp
         End If
     End Sub
 
-    Private Sub frmLapPotongNotaSupplier_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapPotongNota2Supp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

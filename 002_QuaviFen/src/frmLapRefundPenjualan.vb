@@ -204,13 +204,13 @@ Public Class frmLapRefundPenjualan
     ''' Escape reaches the form first because KeyPreview is True, so it closes the form from any
     ''' field.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapRefundPenjualan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapRefundPenjualan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 
@@ -234,7 +234,7 @@ Public Class frmLapRefundPenjualan
 
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapRefundPenjualan_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

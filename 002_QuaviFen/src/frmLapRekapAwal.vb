@@ -241,11 +241,11 @@ Partial Public Class frmLapRekapAwal
         ShowReportRibbon(Application.StartupPath & "\Report\LRekapPersediaanAwal.repx", sReportPath, aReportParams, aValuesParams, "Print Rekap Persediaan Awal", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapRekapAwal_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapRekapAwal_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 
@@ -264,7 +264,7 @@ Partial Public Class frmLapRekapAwal
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+    Private Sub frmLapRekapAwal_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
 
     End Sub
 

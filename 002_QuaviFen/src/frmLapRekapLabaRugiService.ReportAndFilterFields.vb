@@ -27,10 +27,10 @@ Partial Public Class frmLapRekapLabaRugiService
         ' LRekapLabaRugi.repx. Both files must exist in the Report folder under the startup path.
         ShowReportRibbon(Application.StartupPath & "\Report\LRekapLabaRugi" & IIf(cboTipeKertas.SelectedIndex = 0, "p", "") & ".repx", FilterLabaRugi, Keterangan, Nilai, "Print Rekap Laba/Rugi", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapRekapLabaRugiService_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
-    Private Sub frmLapPembelian_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapRekapLabaRugiService_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5
         Me.SimpleButton2.ImageList = frmUtama.ToolbarImageList2

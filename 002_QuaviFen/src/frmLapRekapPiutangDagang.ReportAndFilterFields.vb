@@ -56,13 +56,13 @@ Partial Public Class frmLapRekapPiutangDagang
     ShowReportRibbon(Application.StartupPath + "\Report\LRekapPiutangDagang.repx", sFilter, asCaption, asValue, "Print Rekap Piutang Dagang", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1.0, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
   End Sub
 
-  Private Sub frmLapPembelian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+  Private Sub frmLapRekapPiutangDagang_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     If e.KeyCode = Keys.Escape Then
       Close()
     End If
   End Sub
 
-  Private Sub frmLapPembelian_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub frmLapRekapPiutangDagang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     SimpleButton1.ImageList = frmUtama.ToolbarImageList2
     SimpleButton1.ImageIndex = 5
     SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -87,7 +87,7 @@ Partial Public Class frmLapRekapPiutangDagang
     txtSupp_d.Focus()
   End Sub
 
-  Private Sub frmLapPembelian_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+  Private Sub frmLapRekapPiutangDagang_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
   End Sub
 

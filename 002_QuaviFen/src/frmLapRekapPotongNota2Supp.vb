@@ -86,7 +86,7 @@ Public Class frmLapRekapPotongNota2Supp
 
     End Sub
 
-    Private Sub frmLapPotongNotaSupplier_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapRekapPotongNota2Supp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
@@ -96,7 +96,7 @@ Public Class frmLapRekapPotongNota2Supp
         End If
     End Sub
 
-    Private Sub frmLapPotongNotaSupplier_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapRekapPotongNota2Supp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

@@ -186,11 +186,11 @@ Partial Public Class frmLapRekapReturBeli
     End Sub
 
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapRekapReturBeli_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapRekapReturBeli_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 
@@ -207,7 +207,7 @@ Partial Public Class frmLapRekapReturBeli
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapRekapReturBeli_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

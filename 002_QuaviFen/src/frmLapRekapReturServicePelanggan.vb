@@ -134,11 +134,11 @@ Partial Public Class frmLapRekapReturServicePelanggan
         ShowReportRibbon(Application.StartupPath & "\Report\LRekapReturServicePelanggan.repx", xFilter, sField, sContent, "Print Rekap Retur Service Pelanggan", False, True, "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapRekapReturServicePelanggan_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapRekapReturServicePelanggan_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2 : SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2 : SimpleButton2.ImageIndex = 7
         ' The default range runs from the first day of the current month up to now.
@@ -155,7 +155,7 @@ Partial Public Class frmLapRekapReturServicePelanggan
         txtPelanggan_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmLapRekapReturServicePelanggan_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click

@@ -192,11 +192,11 @@ Partial Public Class frmLapRekapReturServiceSupp
         ShowReportRibbon(Application.StartupPath & "\Report\LRekapReturServiceSupp.repx", SortOleh, ParamReport, IsiParamReport, NamaReport, False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapRekapReturServiceSupp_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapRekapReturServiceSupp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -218,7 +218,7 @@ Partial Public Class frmLapRekapReturServiceSupp
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapRekapReturServiceSupp_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
     ''' <summary>

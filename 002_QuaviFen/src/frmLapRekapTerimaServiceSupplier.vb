@@ -214,13 +214,13 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
     ''' <summary>
     ''' Escape closes the form.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapRekapTerimaServiceSupplier_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapRekapTerimaServiceSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 
@@ -245,7 +245,7 @@ Partial Public Class frmLapRekapTerimaServiceSupplier
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapRekapTerimaServiceSupplier_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -212,13 +212,13 @@ Public Class frmLapReturPembelian
     ''' This works for any focused control because KeyPreview is set on the form, so Escape reaches
     ''' the form first.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapReturPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapReturPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 
@@ -243,7 +243,7 @@ Public Class frmLapReturPembelian
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmLapReturPembelian_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
 
     End Sub
 

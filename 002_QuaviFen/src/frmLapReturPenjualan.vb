@@ -220,12 +220,12 @@ Public Class frmLapReturPenjualan
 
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapReturPenjualan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Key code 27 is Escape.
         If e.KeyCode = 27 Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapReturPenjualan_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2 : SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2 : SimpleButton2.ImageIndex = 7
 
@@ -242,7 +242,7 @@ Public Class frmLapReturPenjualan
 
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapReturPenjualan_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

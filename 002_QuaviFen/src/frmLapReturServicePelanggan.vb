@@ -233,11 +233,11 @@ Public Class frmLapReturServicePelanggan
     ''' This works because the designer sets KeyPreview, so the form receives Esc before the focused
     ''' editor does.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapReturServicePelanggan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapReturServicePelanggan_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -260,7 +260,7 @@ Public Class frmLapReturServicePelanggan
         txtPelanggan_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapReturServicePelanggan_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

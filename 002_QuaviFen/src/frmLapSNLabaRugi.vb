@@ -113,7 +113,7 @@ Public Class frmLapSNLabaRugi
 
     End Sub
 
-    Private Sub frmLapServiceMasuk_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapSNLabaRugi_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -121,7 +121,7 @@ Public Class frmLapSNLabaRugi
 
 
     
-    Private Sub frmLapServiceMasuk_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapSNLabaRugi_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
 

@@ -80,7 +80,7 @@ Public Class frmLapServiceExternal
         ShowReportRibbon(Application.StartupPath & "\Report\LServiceKirim.repx", sCriteria, fieldNames, fieldValues, "Print Laporan Service External", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1D, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapServiceMasuk_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapServiceExternal_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
@@ -89,7 +89,7 @@ Public Class frmLapServiceExternal
         End If
     End Sub
 
-    Private Sub frmLapServiceMasuk_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapServiceExternal_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

@@ -200,13 +200,13 @@ Public Class frmLapSisaReturSupplier
     ''' <summary>
     ''' KeyPreview is set on the form, so Escape closes it from any field.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapSisaReturSupplier_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapSisaReturSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -226,7 +226,7 @@ Public Class frmLapSisaReturSupplier
 
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapSisaReturSupplier_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -107,13 +107,13 @@ Public Class frmLapTRLabaRugi
         ShowReportRibbon(Application.StartupPath & "\Report\LTRLabaRugi.repx", sCrit, New String() {"NamaPerusahaan", "RangeTgl"}, New String() {GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString(), dtTgl_d.DateTime.ToString("dd/MM/yyyy") & " s.d " & dtTgl_s.DateTime.ToString("dd/MM/yyyy")}, "Print Laporan TR-Laba/Rugi", False, CBool(IIf(cboSN.SelectedIndex = 0, True, False)), "", "", Nothing, Nothing, eJTrans.Master, "", False, 1, eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapServiceMasuk_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapTRLabaRugi_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapServiceMasuk_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapTRLabaRugi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2

@@ -95,7 +95,7 @@ Public Class frmLapTerimaServiceSupplier
         Return sValue.Replace("'", "''")
     End Function
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapTerimaServiceSupplier_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
@@ -103,7 +103,7 @@ Public Class frmLapTerimaServiceSupplier
     ''' Buttons take their icons from the main window's image list, so indexes 5 and 7 must stay in
     ''' step with that list.
     ''' </summary>
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapTerimaServiceSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -124,7 +124,7 @@ Public Class frmLapTerimaServiceSupplier
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapTerimaServiceSupplier_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

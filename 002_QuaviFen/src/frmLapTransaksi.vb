@@ -127,13 +127,13 @@ Public Class frmLapTransaksi
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form from any control.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapTransaksi_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapTransaksi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -155,7 +155,7 @@ Public Class frmLapTransaksi
         Me.dtTgl_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmLapTransaksi_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
 
 
     End Sub

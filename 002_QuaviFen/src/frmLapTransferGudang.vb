@@ -215,13 +215,13 @@ Public Class frmLapTransferGudang
     ''' <summary>
     ''' KeyPreview is on in the designer, so Escape closes the form from any field.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapTransferGudang_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLapTransferGudang_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         Me.SimpleButton1.ImageIndex = 5
 
@@ -240,7 +240,7 @@ Public Class frmLapTransferGudang
         txtFaktur_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmLapTransferGudang_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
 
     End Sub
 

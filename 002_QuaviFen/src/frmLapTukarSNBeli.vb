@@ -118,13 +118,13 @@ Public Class frmLapTukarSNBeli
     ''' <summary>
     ''' KeyPreview is set on the form, so Escape closes it even while an editor has focus.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapTukarSNBeli_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapTukarSNBeli_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -142,7 +142,7 @@ Public Class frmLapTukarSNBeli
 
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmLapTukarSNBeli_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
 
     End Sub
 

@@ -88,13 +88,13 @@ Public Class frmLapTukarSNJual
     ''' This handler fires for keys pressed in child editors because the designer sets KeyPreview on
     ''' the form.
     ''' </summary>
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmLapTukarSNJual_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLapTukarSNJual_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The image indexes refer to the main form's ToolbarImageList2 and shift if that list is
         ' reordered.
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
@@ -115,7 +115,7 @@ Public Class frmLapTukarSNJual
         txtPelanggan_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapTukarSNJual_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click

@@ -84,13 +84,13 @@ Public Class frmLapUMukaBeli
                                        "Print Laporan Uang Muka Pembelian", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLapUMukaBeli_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' This works because KeyPreview is set, so the form sees the key before the focused
         ' editor.
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmLapPembelian_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLapUMukaBeli_Load(sender As Object, e As EventArgs) Handles Me.Load
         SimpleButton1.ImageList = frmUtama.ToolbarImageList2
         SimpleButton1.ImageIndex = 5
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
@@ -101,7 +101,7 @@ Public Class frmLapUMukaBeli
         txtSupp_d.Focus()
     End Sub
 
-    Private Sub frmLapPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmLapUMukaBeli_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

@@ -427,14 +427,14 @@ Public Class frmLevel
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub frmLevel2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmLevel_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
     ''' <summary>
     ''' KeyPreview is set on the form, so F2, F4 and Esc reach this handler even when a child
     ''' control has focus.
     ''' </summary>
-    Private Sub frmLevel2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLevel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Windows.Forms.Keys.F2
                 commandTambah()

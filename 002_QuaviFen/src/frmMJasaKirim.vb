@@ -140,7 +140,7 @@ Public Class frmMJasaKirim
         End If
     End Sub
 
-    Private Sub frMJASAKIRIM_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub frmMJasaKirim_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
@@ -148,7 +148,7 @@ Public Class frmMJasaKirim
     ''' KeyPreview lets the form see keys before the focused editor. Each shortcut fires only when
     ''' its button is enabled, so keys follow the same mode rules as clicks.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmMJasaKirim_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape closes the form only in browse mode; otherwise it cancels the current entry.
             If cmdTambah.Enabled Then
@@ -181,13 +181,13 @@ Public Class frmMJasaKirim
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMJasaKirim_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmMJasaKirim_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub cmdTambah_Click(sender As System.Object, e As System.EventArgs) Handles cmdTambah.Click

@@ -263,7 +263,7 @@ Partial Public Class frmMUser
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmMUser_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdTambah.Enabled = True Then Me.Close() Else Call setTombol(True) : Call ClearForm() : cmdTambah.Focus()
         ElseIf e.KeyCode = Keys.F4 Then
@@ -281,7 +281,7 @@ Partial Public Class frmMUser
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BackstageViewControl1.SelectedTabIndex = 0
         If GetFieldValue("MSYSTEM", "", "MLOGIN_GD", "").ToString = "0" Then
             BackstageViewTabItem1.Enabled = True

@@ -9,7 +9,7 @@ Public Class frmNeracaSaldoInput
     ''' This runs on every activation, not only the first, so focus returns to the account field
     ''' each time the form becomes active again.
     ''' </summary>
-    Private Sub frmKasInput_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmNeracaSaldoInput_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         txtAccount1.Focus()
     End Sub
 

@@ -8,7 +8,7 @@ Partial Public Class frmNewSN
     ''' document's grid and, for most kinds, its totals. For sales, the credit check runs after the
     ''' serials are saved and the totals recomputed.
     ''' </summary>
-    Private Sub frmSN_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmNewSN_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Reset on every close attempt.
         bOtorisasiF4 = False
         Select Case sn_Form

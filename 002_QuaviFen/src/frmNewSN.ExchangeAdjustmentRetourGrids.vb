@@ -214,7 +214,7 @@ Partial Public Class frmNewSN
         sSQL = "CALL sp_HitungStock('" & SqlText(sToko) & "','" & SqlText(snKLP) & "','" & SqlText(snKode) & "')"
         ExecuteSQL(sSQL)
     End Sub
-    Private Sub frmSN_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmNewSN_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Serial entry goes to txtSerial every time the form is activated.
         txtSerial.Focus()
     End Sub

@@ -201,7 +201,7 @@ Partial Public Class frmNewSN
         End If
     End Sub
 
-    Private Sub frmSN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNewSN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdClose.ImageList = frmUtama.ToolbarImageList2
         cmdClose.ImageIndex = 7
         cmdDelete.ImageList = frmUtama.ToolbarImageList2

@@ -47,7 +47,7 @@ Public Class frmNilaiBonusKelBarang
 
     End Sub
 
-    Private Sub frmProsesPelanggan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNilaiBonusKelBarang_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' KeyPreview routes Escape here first; while a cell is open it is left to the grid
             ' editor.
@@ -58,7 +58,7 @@ Public Class frmNilaiBonusKelBarang
         End If
     End Sub
 
-    Private Sub frmProsesPelanggan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmNilaiBonusKelBarang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         RefreshGrid(False)
     End Sub
 End Class

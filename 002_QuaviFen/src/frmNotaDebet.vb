@@ -383,7 +383,7 @@ Public Class frmNotaDebet
         UNLOCKED(ModuleProject.eJTrans.NotaDebet, txtVoucher.Text)
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNotaDebet_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape first closes the print panel. It closes the form only in browse mode, when
             ' Tambah is enabled.
@@ -432,7 +432,7 @@ Public Class frmNotaDebet
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmNotaDebet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         '1.Set Kondisi Edit Per Record
         LockedControl(False)
 
@@ -457,7 +457,7 @@ Public Class frmNotaDebet
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmNotaDebet_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The grid height follows the form. For example, a height of 475 gives 230.

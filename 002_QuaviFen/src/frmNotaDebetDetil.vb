@@ -15,17 +15,17 @@ Public Class frmNotaDebetDetil
     ''' <summary>
     ''' The parent grid is refreshed on every close, whether or not anything was saved.
     ''' </summary>
-    Private Sub frmPembayaranDetil_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmNotaDebetDetil_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         frmNotaDebet.RefreshGrid(frmNotaDebet.txtVoucher.Text)
     End Sub
 
-    Private Sub frmPembayaranDetil_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNotaDebetDetil_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' This handler sees Escape before the focused editor does because KeyPreview is set on the
         ' form.
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmPembayaranDetil_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmNotaDebetDetil_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         cmdSimpan.ImageIndex = 6
         cmdKeluar.ImageList = frmUtama.ToolbarImageList2

@@ -384,7 +384,7 @@ Public Class frmNotaKredit
     ''' shortcut fires only when its button is enabled, keeping the keyboard bound by the same state
     ''' as the buttons.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNotaKredit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then 'escape
             ' Escape first closes the print panel, then closes the form in browse mode, and
             ' otherwise cancels the current edit.
@@ -439,7 +439,7 @@ Public Class frmNotaKredit
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNotaKredit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
@@ -458,7 +458,7 @@ Public Class frmNotaKredit
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmNotaKredit_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 245

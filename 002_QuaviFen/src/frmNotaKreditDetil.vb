@@ -28,7 +28,7 @@ Public Class frmNotaKreditDetil
     ''' The parent grid is reloaded on every close, whether the line was saved or the dialog was
     ''' cancelled.
     ''' </summary>
-    Private Sub frmPembayaranDetil_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmNotaKreditDetil_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         frmNotaKredit.RefreshGrid(frmNotaKredit.txtVoucher.Text)
         frmNotaKredit.grdGrid.Focus()
     End Sub
@@ -36,11 +36,11 @@ Public Class frmNotaKreditDetil
     ''' <summary>
     ''' Escape reaches the form because KeyPreview is set in the designer.
     ''' </summary>
-    Private Sub frmPembayaranDetil_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNotaKreditDetil_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmPembayaranDetil_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmNotaKreditDetil_Load(sender As Object, e As EventArgs) Handles Me.Load
         Call RefreshData()
     End Sub
 

@@ -25,7 +25,7 @@ Partial Public Class frmParameterSystem
         txtNama.Focus()
     End Sub
 
-    Private Sub frmParsys_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmParameterSystem_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' An enabled tab control means edit mode. The first Escape only cancels editing, and a
             ' second Escape closes the form.

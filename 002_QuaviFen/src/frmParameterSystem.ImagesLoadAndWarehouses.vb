@@ -132,7 +132,7 @@ Partial Public Class frmParameterSystem
     ''' Sets toolbar icons, fills the level lists, then shows or hides parts of the screen from
     ''' MSYSTEM flags and the user name.
     ''' </summary>
-    Private Sub frmParsys_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmParameterSystem_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cmdUbah.ImageList = frmUtama.ToolbarImageList2
         cmdUbah.ImageIndex = 2
 
@@ -215,7 +215,7 @@ Partial Public Class frmParameterSystem
     ''' Keeps PanelControl2 pinned to the bottom, with DETab filling the rest. For example, an 800 x
     ''' 600 form with a 50-high panel gives DETab 780 x 530 and a panel Top of 550.
     ''' </summary>
-    Private Sub frmParsys_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmParameterSystem_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         DETab.Width = Width - 20
         DETab.Height = Height - PanelControl2.Height - 20
         PanelControl2.Top = Height - PanelControl2.Height

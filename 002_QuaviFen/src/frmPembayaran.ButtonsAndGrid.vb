@@ -8,7 +8,7 @@ Partial Public Class frmPembayaran
     ''' Escape unwinds one level at a time: first it closes the print panel, then it closes the form
     ''' when in browse mode, otherwise it cancels the displayed record.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPembayaran_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 If PanelCetak.Visible Then
@@ -48,7 +48,7 @@ Partial Public Class frmPembayaran
         End Select
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPembayaran_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
@@ -66,7 +66,7 @@ Partial Public Class frmPembayaran
 
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmPembayaran_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 245

@@ -461,7 +461,7 @@ Partial Public Class frmPembelian
         End Try
     End Function
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPembelian_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape first closes the debt panel and does nothing else.
             If panelHistorisHutang.Visible = True Then
@@ -538,7 +538,7 @@ Partial Public Class frmPembelian
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPembelian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -586,7 +586,7 @@ Partial Public Class frmPembelian
     Private Sub frmPembelian_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmPembelian_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
 

@@ -6,7 +6,7 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frmPenerimaan
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPenerimaan_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape closes the print panel first. With no panel showing, it closes the form when
             ' cmdTambah is enabled; otherwise it calls Batal, but only when printing is enabled.
@@ -47,7 +47,7 @@ Partial Public Class frmPenerimaan
             ShowInfoUserEdit(eJTrans.Penerimaan, txtVoucher.Text)
         End If
     End Sub
-    Private Sub frMGUDANG_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPenerimaan_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Call LockedControl(False)
         cmdTambah.Focus()
         Call SetIconToolbar()
@@ -64,7 +64,7 @@ Partial Public Class frmPenerimaan
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPenerimaan_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The grid keeps its height at the form height minus 245 pixels.

@@ -10,18 +10,18 @@ Partial Public Class frmPenerimaanDetil
         Me.txtPelanggan.Focus()
     End Sub
 
-    Private Sub frmPembayaranDetil_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmPenerimaanDetil_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Refreshes the parent list for the current voucher, so any change made here shows up once
         ' this window closes.
         frmPenerimaan.RefreshGrid(frmPenerimaan.txtVoucher.Text)
         frmPenerimaan.grdGrid.Focus()
     End Sub
 
-    Private Sub frmPembayaranDetil_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPenerimaanDetil_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmPembayaranDetil_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPenerimaanDetil_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         Me.cmdSimpan.ImageIndex = 6
 

@@ -6,7 +6,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmPengajuanRefundBeli
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPengajuanRefundBeli_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' The order of checks matters. An open print panel is closed first, so Escape never closes
         ' the form while the panel is showing. The form closes only when Add is enabled, which is
         ' browse mode.
@@ -99,7 +99,7 @@ Partial Public Class frmPengajuanRefundBeli
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPengajuanRefundBeli_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         '_________________mematikan tombol save agar tidak bisa langsung disave, harus data di isi dulu
@@ -124,7 +124,7 @@ Partial Public Class frmPengajuanRefundBeli
         '_____________________________________
 
     End Sub
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmPengajuanRefundBeli_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 305

@@ -4,7 +4,7 @@ Imports BELREVEX.CELLULAR
 Partial Public Class frmPengajuanRefundJual
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPengajuanRefundJual_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape works in this order: it first closes the print panel. If the form is idle,
         ' meaning cmdTambah is enabled, it closes the form. Otherwise, if printing is enabled, it
         ' cancels.
@@ -56,7 +56,7 @@ Partial Public Class frmPengajuanRefundJual
             If cmdPrev.Enabled Then cmdPrev.PerformClick()
         End If
     End Sub
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPengajuanRefundJual_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetLookUpGD()
         Call LockedControl(False)
         cmdTambah.Focus()
@@ -74,7 +74,7 @@ Partial Public Class frmPengajuanRefundJual
             txtNamaToko.Visible = True
         End If
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPengajuanRefundJual_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The fixed offset of 305 leaves room for the header fields above the grid.

@@ -403,14 +403,14 @@ Public Class frmPengambilanPoin
 
     End Sub
    
-    Private Sub frmPembayaran_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmPengambilanPoin_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
     ''' <summary>
     ''' Releases the record lock however the form is closed.
     ''' </summary>
-    Private Sub frmPembayaran_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPengambilanPoin_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         UNLOCKED(eJTrans.Pembayaran, txtFaktur.Text)
     End Sub
 
@@ -418,7 +418,7 @@ Public Class frmPengambilanPoin
     ''' KeyPreview is on, so these shortcuts reach the form before the focused control. Shortcuts go
     ''' through PerformClick, so a disabled button also blocks its key.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmPengambilanPoin_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         ' Escape first closes the print panel. Otherwise it closes the form in browse state, and
         ' otherwise it cancels the current edit.
@@ -472,7 +472,7 @@ Public Class frmPengambilanPoin
 
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPengambilanPoin_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
 
@@ -497,7 +497,7 @@ Public Class frmPengambilanPoin
     ''' The grid height follows the form height minus 245. For example, a 520-pixel-high form gives
     ''' a 275-pixel grid.
     ''' </summary>
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmPengambilanPoin_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
 
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20

@@ -257,17 +257,17 @@ Partial Public Class frmPengembalianService
         End If
     End Sub
 
-    Private Sub frmService_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmPengembalianService_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmPembayaran_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPengembalianService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The lock is released on every close, including closes where the user confirmed
         ' discarding changes.
         UNLOCKED(eJTrans.PengembalianService, txtFaktur.Text)
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPengembalianService_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Escape is handled in priority order: first close the print panel, then close the form
         ' when idle, otherwise cancel the current entry.
         If e.KeyCode = Keys.Escape Then
@@ -298,7 +298,7 @@ Partial Public Class frmPengembalianService
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPengembalianService_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()

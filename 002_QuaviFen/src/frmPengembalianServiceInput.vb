@@ -8,11 +8,11 @@ Public Class frmPengembalianServiceInput
     ''' Runs on every activation, including after a prompt dialog closes, so focus always returns to
     ''' the IMEI field.
     ''' </summary>
-    Private Sub frmKembaliServiceInput_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmPengembalianServiceInput_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         txtSN.Focus()
     End Sub
 
-    Private Sub frmServiceInput_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPengembalianServiceInput_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -28,7 +28,7 @@ Public Class frmPengembalianServiceInput
         Me.Close()
     End Sub
 
-    Private Sub frmServiceInput_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPengembalianServiceInput_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         cmdSimpan.ImageIndex = 6
         cmdKeluar.ImageList = frmUtama.ToolbarImageList2

@@ -175,10 +175,10 @@ Partial Public Class frmPenjualan2
             End If
         End If
     End Sub
-    Private Sub frmPenjualan_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmPenjualan2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
-    Private Sub frmPenjualan_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPenjualan2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
             If Not CekQtyNol() Then e.Cancel = True : Exit Sub
             UNLOCKED(eJTrans.FakturPenjualan, txtFaktur.Text)
@@ -202,7 +202,7 @@ Partial Public Class frmPenjualan2
             Return False
         End Try
     End Function
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPenjualan2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If panelPelangganUmum.Visible Then
                 panelPelangganUmum.Visible = False
@@ -270,7 +270,7 @@ Partial Public Class frmPenjualan2
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPenjualan2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -292,7 +292,7 @@ Partial Public Class frmPenjualan2
         Timer2.Enabled = True
 
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPenjualan2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Width - 20
         PanelControl1.Height = Height - PanelControl2.Height - 20
         grdGrid.Height = Height - 386

@@ -42,7 +42,7 @@ Partial Public Class frmPenjualanKanvaser
         End If
     End Sub
 
-    Private Sub frmPenjualan_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmPenjualanKanvaser_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 #End Region
@@ -51,7 +51,7 @@ Partial Public Class frmPenjualanKanvaser
     ''' Closing refuses to close while any saved line has a quantity of zero or less, naming the
     ''' item of the first such line, and releases the edit lock only when the form may close.
     ''' </summary>
-    Private Sub frmPenjualan_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPenjualanKanvaser_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
             sSQL = "SELECT * FROM TJUALB WHERE NO_FAKTUR='" & SqlLiteralText(txtFaktur.Text) & "' AND QTY<=0"
             Dim dsRec As New DataSet
@@ -68,7 +68,7 @@ Partial Public Class frmPenjualanKanvaser
         End If
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPenjualanKanvaser_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Ctrl+F5 must be tested before the plain key chain, because the F5 branch would also
         ' match it and start an edit instead.
         If e.Control And e.KeyCode = Keys.F5 Then
@@ -146,7 +146,7 @@ Partial Public Class frmPenjualanKanvaser
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPenjualanKanvaser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetLookUpGD()
         Call LockedControl(False)
         cmdTambah.Focus()
@@ -170,7 +170,7 @@ Partial Public Class frmPenjualanKanvaser
         Timer2.Enabled = True
     End Sub
 #Region "Event Resize"
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPenjualanKanvaser_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = MyBase.Width - 20
         PanelControl1.Height = MyBase.Height - PanelControl2.Height - 20
         grdGrid.Height = MyBase.Height - 386

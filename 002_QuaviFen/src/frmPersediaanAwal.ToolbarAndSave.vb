@@ -7,7 +7,7 @@ Partial Public Class frmPersediaanAwal
     ''' Escape steps back one level at a time: it closes the print panel first, closes the form only
     ''' when idle (Add enabled), and otherwise cancels the open document.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPersediaanAwal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If PanelCetak.Visible = True Then
                 PanelCetak.Visible = False
@@ -60,7 +60,7 @@ Partial Public Class frmPersediaanAwal
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPersediaanAwal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetLookUpGD()
         Call LockedControl(False)
         cmdTambah.Focus()
@@ -84,7 +84,7 @@ Partial Public Class frmPersediaanAwal
             End If
         End If
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPersediaanAwal_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Width - 20
         PanelControl1.Height = Height - PanelControl2.Height - 20
         grdGrid.Height = Height - 280

@@ -286,7 +286,7 @@ Public Class frmPiutangDagangAwal
     ''' fires only while its button is enabled, so the keys follow the same mode rules as the
     ''' buttons.
     ''' </summary>
-    Private Sub frTPIUTANGDAGANGAWAL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPiutangDagangAwal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' The lock is released first. In browse mode Escape closes the form; in entry mode it
         ' cancels and clears.
         If e.KeyCode = Keys.Escape Then
@@ -319,7 +319,7 @@ Public Class frmPiutangDagangAwal
     ''' <summary>
     ''' Branch controls are shown only when bAdaToko is set.
     ''' </summary>
-    Private Sub frTPIUTANGDAGANGAWAL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPiutangDagangAwal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
@@ -332,7 +332,7 @@ Public Class frmPiutangDagangAwal
             txtNamaToko.Visible = True
         End If
     End Sub
-    Private Sub frTPIUTANGDAGANGAWAL_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPiutangDagangAwal_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
     End Sub
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click
         If Not cekPermission(iLevelUser, "T14", eTipeProses.TAMBAH, "") Then

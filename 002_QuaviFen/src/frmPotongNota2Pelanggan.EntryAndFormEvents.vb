@@ -371,17 +371,17 @@ Partial Public Class frmPotongNota2Pelanggan
         End If
     End Sub
 
-    Private Sub frmRefundPenjualan_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmPotongNota2Pelanggan_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmRefundPenjualan_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPotongNota2Pelanggan_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Releases the edit lock whenever a faktur number is on screen, including one that was
         ' never saved.
         If Not txtFaktur.Text = "" Then UNLOCKED(eJTrans.PotongNota2, txtFaktur.Text)
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPotongNota2Pelanggan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape has a fixed priority: first close the print panel, then close the form when idle
         ' (Add enabled), otherwise cancel the current entry.
         If e.KeyCode = Keys.Escape Then
@@ -431,7 +431,7 @@ Partial Public Class frmPotongNota2Pelanggan
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPotongNota2Pelanggan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The warehouse lookup is filled once at load. Changing the branch later does not rebuild
         ' it.
         SetLookUpGD()
@@ -455,7 +455,7 @@ Partial Public Class frmPotongNota2Pelanggan
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPotongNota2Pelanggan_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 305

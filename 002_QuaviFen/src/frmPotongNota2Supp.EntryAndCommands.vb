@@ -253,16 +253,16 @@ Partial Public Class frmPotongNota2Supp
             End If
         End If
     End Sub
-    Private Sub frmRefundPembelian_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmPotongNota2Supp_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
-    Private Sub frmRefundPembelian_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPotongNota2Supp_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing the form releases any lock held on the note currently shown.
         If txtFaktur.Text <> "" Then
             UNLOCKED(eJTrans.PotongNota1, txtFaktur.Text)
         End If
     End Sub
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPotongNota2Supp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape first closes the print panel. If no note is being entered, it then closes the
             ' form. Otherwise it cancels the current entry.
@@ -332,7 +332,7 @@ Partial Public Class frmPotongNota2Supp
             ShowInfoUserEdit(eJTrans.PotongNota1, txtFaktur.Text)
         End If
     End Sub
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPotongNota2Supp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
@@ -348,7 +348,7 @@ Partial Public Class frmPotongNota2Supp
             txtNamaToko.Visible = True
         End If
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPotongNota2Supp_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The grid keeps a fixed 305-pixel margin below the form height.

@@ -247,12 +247,12 @@ Public Class frmPotongNotaService
     Private Sub frmPotongNotaService_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
-    Private Sub frmHutangDagangAwal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPotongNotaService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Releases the lock on the current number on every close, including when no lock was
         ' taken.
         Call UNLOCKED(eJTrans.PotongNotaService, txtFaktur.Text)
     End Sub
-    Private Sub frTPOTONGNOTASERVICE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmPotongNotaService_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' This works because KeyPreview is set, so the form sees keys before the focused editor.
         ' Enter is turned into Tab to move between fields.
         If e.KeyCode = Keys.Enter Then
@@ -287,7 +287,7 @@ Public Class frmPotongNotaService
             If cmdSimpan.Enabled Then cmdSimpan.PerformClick()
         End If
     End Sub
-    Private Sub frTPOTONGNOTASERVICE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPotongNotaService_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         Call SetIconToolbar()
         Call setTombol(True)
@@ -305,7 +305,7 @@ Public Class frmPotongNotaService
             Me.txtNamaToko.Visible = True
         End If
     End Sub
-    Private Sub frTPOTONGNOTASERVICE_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmPotongNotaService_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
     End Sub
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click
         If Not cekPermission(iLevelUser, "TS4", eTipeProses.Tambah, "") Then Exit Sub

@@ -228,11 +228,11 @@ Public Class frmPotongNotaSupplier
         End Try
     End Sub
 
-    Private Sub frmPotongNotaService_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmPotongNotaSupplier_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmHutangDagangAwal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPotongNotaSupplier_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Call UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
     End Sub
 
@@ -240,7 +240,7 @@ Public Class frmPotongNotaSupplier
     ''' The form's KeyPreview is True, so these keys reach the form before the focused control. The
     ''' function keys match the button captions and respect each button's Enabled state.
     ''' </summary>
-    Private Sub frTPOTONGNOTASERVICE2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPotongNotaSupplier_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         ElseIf e.KeyCode = Keys.Escape Then
@@ -278,7 +278,7 @@ Public Class frmPotongNotaSupplier
         End If
     End Sub
 
-    Private Sub frTPOTONGNOTASERVICE2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPotongNotaSupplier_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call cmdTambah.Focus()
         Call SetIconToolbar()
         Call setTombol(True)
@@ -298,7 +298,7 @@ Public Class frmPotongNotaSupplier
         End If
     End Sub
 
-    Private Sub frTPOTONGNOTASERVICE2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmPotongNotaSupplier_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
     End Sub
 

@@ -281,7 +281,7 @@ Public Class frmPromptGudang
         frmPrompt.txtCari.Focus()
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPromptGudang_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         ' KeyPreview is on, so the form sees these keys first. While Tambah is enabled the form is
         ' in browse mode and Escape closes it. Otherwise Escape cancels the current entry.
@@ -311,7 +311,7 @@ Public Class frmPromptGudang
 
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPromptGudang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.cmdTambah.Focus()
         SetIconToolbar()
 
@@ -332,7 +332,7 @@ Public Class frmPromptGudang
 
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPromptGudang_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

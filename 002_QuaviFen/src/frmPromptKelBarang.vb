@@ -218,7 +218,7 @@ Public Class frmPromptKelBarang
     ''' <summary>
     ''' Escape closes the form only in browse state; while editing it cancels and clears instead.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPromptKelBarang_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdTambah.Enabled = True Then
                 Me.Close()
@@ -241,7 +241,7 @@ Public Class frmPromptKelBarang
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPromptKelBarang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The form opens straight into insert mode with the next code filled in.
         Call Tambah()
         RefreshSatuan()
@@ -272,7 +272,7 @@ Public Class frmPromptKelBarang
         End Try
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmPromptKelBarang_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
 
     End Sub
 

@@ -178,7 +178,7 @@ Public Class frmPromptLokasi
     ''' This needs KeyPreview, which the designer sets. Escape closes the form only when idle.
     ''' During entry it cancels the entry instead.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPromptLokasi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdTambah.Enabled Then
                 Me.Close()
@@ -198,11 +198,11 @@ Public Class frmPromptLokasi
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPromptLokasi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Tambah()
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPromptLokasi_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

@@ -443,7 +443,7 @@ Public Class frmPromptPelanggan
     ''' <summary>
     ''' KeyPreview is on in the designer, so these keys reach the form before the focused editor.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmPromptPelanggan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Escape closes the form in browse mode. In entry mode it discards the input and returns
         ' to browse mode instead.
         If e.KeyCode = Keys.Escape Then
@@ -475,14 +475,14 @@ Public Class frmPromptPelanggan
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPromptPelanggan_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetIconToolbar()
 
         Call RefreshWilayah()
         Call RefreshSalesman()
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmPromptPelanggan_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
     End Sub
 

@@ -203,7 +203,7 @@ Public Class frmPromptSalesman
     ''' KeyPreview is set, so these keys reach the form before the focused editor. In the browse
     ''' state Escape closes the form; otherwise it abandons the edit.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmPromptSalesman_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdTambah.Enabled = True Then
                 Me.Close()
@@ -225,11 +225,11 @@ Public Class frmPromptSalesman
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPromptSalesman_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call Tambah()
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmPromptSalesman_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
 
     End Sub
 

@@ -158,7 +158,7 @@ Public Class frmPromptSatuan
     ''' The form's KeyPreview is set, so these keys arrive here before the focused editor handles
     ''' them.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmPromptSatuan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' An enabled Tambah means browse mode, so Escape closes the form. In edit mode, Escape
             ' cancels the edit instead.
@@ -178,14 +178,14 @@ Public Class frmPromptSatuan
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPromptSatuan_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetIconToolbar()
         setTombol(True)
         ' The form opens ready to add. If the add permission is refused, it stays in browse mode.
         Tambah()
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmPromptSatuan_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
     End Sub
 
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

@@ -279,7 +279,7 @@ Public Class frmPromptSupplier
         Call frmPrompt.RefreshGrid(frmPrompt.txtCari.Text)
         frmPrompt.cboCari.Focus()
     End Sub
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPromptSupplier_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Esc closes the form only in browse mode; in entry mode it cancels back to browse
             ' mode and clears the form.
@@ -302,11 +302,11 @@ Public Class frmPromptSupplier
             frmPromptLokasi.Focus()
         End If
     End Sub
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPromptSupplier_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetIconToolbar()
         RefreshLokasi()
     End Sub
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmPromptSupplier_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
     End Sub
     Private Sub cmdTambah_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

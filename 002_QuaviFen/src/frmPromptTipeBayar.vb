@@ -162,7 +162,7 @@ Public Class frmPromptTipeBayar
         frmPrompt.txtCari.Focus()
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPromptTipeBayar_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form only in browse state. In entry state it drops the pending input
         ' and returns to browse state.
         If e.KeyCode = Keys.Escape Then
@@ -182,13 +182,13 @@ Public Class frmPromptTipeBayar
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPromptTipeBayar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmPromptTipeBayar_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 

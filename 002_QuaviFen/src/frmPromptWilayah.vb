@@ -283,7 +283,7 @@ Public Class frmPromptWilayah
         frmPromptPelanggan.RefreshWilayah()
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPromptWilayah_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Key 27 is Esc. It closes the form when idle, or cancels the current entry when Tambah is
         ' disabled.
         If e.KeyCode = 27 Then
@@ -306,13 +306,13 @@ Public Class frmPromptWilayah
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPromptWilayah_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' On load, the form opens ready for a new entry, which also runs the Tambah permission
         ' check.
         Tambah()
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmPromptWilayah_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
 
     End Sub
 

@@ -26,7 +26,7 @@ Public Class frmProsesReindexImeiService
         End Try
     End Sub
 
-    Private Sub frmReIndexImei_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmProsesReindexImeiService_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.Shift And e.KeyCode = Keys.B Then
@@ -37,7 +37,7 @@ Public Class frmProsesReindexImeiService
         End If
     End Sub
 
-    Private Sub frmReIndexImei_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProsesReindexImeiService_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
         SimpleButton2.ImageIndex = 7
     End Sub

@@ -76,7 +76,7 @@ Public Class frmProsesSupplier
             GridView6.Focus()
         End If
     End Sub
-    Private Sub frmProsesPelanggan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmProsesSupplier_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If GridView6.IsEditing Then Exit Sub
             Me.Close()
@@ -88,7 +88,7 @@ Public Class frmProsesSupplier
             DeletePelanggan(oKode.ToString)
         End If
     End Sub
-    Private Sub frmProsesPelanggan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmProsesSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         RefreshGrid(False)
     End Sub
     Private Sub DeletePelanggan(ByVal sKode As String)

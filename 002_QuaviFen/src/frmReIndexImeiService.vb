@@ -25,13 +25,13 @@ Public Class frmReIndexImeiService
         End Try
     End Sub
 
-    Private Sub frmReIndexImei_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmReIndexImeiService_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Close()
         End If
     End Sub
 
-    Private Sub frmReIndexImei_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmReIndexImeiService_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SimpleButton2.ImageList = frmUtama.ToolbarImageList2
         SimpleButton2.ImageIndex = 7
     End Sub

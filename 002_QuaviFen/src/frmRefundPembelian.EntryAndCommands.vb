@@ -233,7 +233,7 @@ Partial Public Class frmRefundPembelian
     ''' Escape first closes the print panel. Otherwise it closes the form when idle (cmdTambah
     ''' enabled), or cancels and disables printing when a note is loaded.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRefundPembelian_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If PanelCetak.Visible = True Then
                 PanelCetak.Visible = False
@@ -303,7 +303,7 @@ Partial Public Class frmRefundPembelian
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRefundPembelian_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -332,7 +332,7 @@ Partial Public Class frmRefundPembelian
 
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmRefundPembelian_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 305

@@ -272,7 +272,7 @@ Partial Public Class frmRefundPenjualan
         End Try
     End Function
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRefundPenjualan_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape is handled in layers: first the print panel closes, then an idle form closes,
             ' then an open edit is cancelled and printing is disabled.
@@ -328,7 +328,7 @@ Partial Public Class frmRefundPenjualan
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRefundPenjualan_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         SetLookUpGD()
 
         LockedControl(False)
@@ -356,7 +356,7 @@ Partial Public Class frmRefundPenjualan
 
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmRefundPenjualan_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
 

@@ -195,14 +195,14 @@ Public Class frmRejectService
     ''' <summary>
     ''' Focus returns to Add every time the form is activated.
     ''' </summary>
-    Private Sub frmPotongNotaService_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmRejectService_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
     ''' <summary>
     ''' Releases the lock for whatever order number is on screen, including an empty one.
     ''' </summary>
-    Private Sub frmHutangDagangAwal_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmRejectService_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         UNLOCKED(eJTrans.RejecTSERVICE, txtNoOrder.Text)
     End Sub
 
@@ -210,7 +210,7 @@ Public Class frmRejectService
     ''' KeyPreview is on, so this runs before the focused control's own KeyDown. Enter is turned
     ''' into Tab here even when a field handler also reacted to Enter.
     ''' </summary>
-    Private Sub frTPOTONGNOTASERVICE_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRejectService_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
@@ -264,7 +264,7 @@ Public Class frmRejectService
     ''' Printing stays disabled until a record is saved or picked from the table. Branch fields are
     ''' shown only when bAdaToko is set.
     ''' </summary>
-    Private Sub frTPOTONGNOTASERVICE_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmRejectService_Load(sender As Object, e As EventArgs) Handles Me.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
@@ -280,7 +280,7 @@ Public Class frmRejectService
         End If
     End Sub
 
-    Private Sub frTPOTONGNOTASERVICE_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmRejectService_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub cmdTambah_Click(sender As Object, e As EventArgs) Handles cmdTambah.Click

@@ -325,11 +325,11 @@ Partial Public Class frmReturPembelian2
     ''' This fires on every activation, including a return from a child window, and always moves
     ''' focus to the add button.
     ''' </summary>
-    Private Sub frmReturPembelian_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmReturPembelian2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmReturPembelian_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmReturPembelian2_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
             If CekQtyNol() = False Then e.Cancel = True : Exit Sub
             UNLOCKED(eJTrans.ReturPembelian, txtFaktur.Text)
@@ -357,7 +357,7 @@ Partial Public Class frmReturPembelian2
         End Try
     End Function
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmReturPembelian2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape works through layers. It first closes the print panel. It closes the form
             ' only while idle, when adding is possible. Otherwise it cancels the current entry.
@@ -418,7 +418,7 @@ Partial Public Class frmReturPembelian2
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReturPembelian2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -445,7 +445,7 @@ Partial Public Class frmReturPembelian2
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReturPembelian2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 308

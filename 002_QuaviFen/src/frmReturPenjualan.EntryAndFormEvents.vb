@@ -362,7 +362,7 @@ Partial Public Class frmReturPenjualan
         Return sValue.Replace("'", "''")
     End Function
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmReturPenjualan_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape closes the print panel first. Otherwise it closes the form when idle, or
             ' cancels the entry when printing is possible.
@@ -436,7 +436,7 @@ EndOfFormKey:
         Exit Sub
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReturPenjualan_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -468,7 +468,7 @@ EndOfFormKey:
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReturPenjualan_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 335

@@ -407,11 +407,11 @@ Partial Public Class frmReturPenjualan2
         End If
     End Sub
 
-    Private Sub frmReturPenjualan_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+    Private Sub frmReturPenjualan2_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmReturPenjualan_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmReturPenjualan2_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
             If Not CekQtyNol() Then
                 e.Cancel = True
@@ -443,7 +443,7 @@ Partial Public Class frmReturPenjualan2
         End Try
     End Function
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmReturPenjualan2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape first closes the print panel. It closes the form only when idle, with Tambah
             ' enabled. During entry it cancels only while Cetak is enabled.
@@ -534,7 +534,7 @@ Partial Public Class frmReturPenjualan2
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReturPenjualan2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetLookUpGD()
         Call LockedControl(False)
         cmdTambah.Focus()
@@ -562,7 +562,7 @@ Partial Public Class frmReturPenjualan2
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReturPenjualan2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The grid is kept 335 pixels shorter than the form; a form 800 high gives a grid 465

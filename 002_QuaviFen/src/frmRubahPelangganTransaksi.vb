@@ -12,11 +12,11 @@ Public Class frmRubahPelangganTransaksi
     '           TGANTIRETURA  ; di field PELANGGAN
 
 
-    Private Sub frmRubahSalesTransaksi_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmRubahPelangganTransaksi_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmRubahSalesTransaksi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmRubahPelangganTransaksi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The default range runs from the first day of the current month to today.
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1)
         dtTgl_s.DateTime = Now

@@ -90,7 +90,7 @@ Partial Public Class frmSNJual
         Call RefreshGrid()
     End Sub
 
-    Private Sub frmSN_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub frmSNJual_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         txtSerial.Focus()
     End Sub
 

@@ -430,7 +430,7 @@ Public Class frmService
     ''' <summary>
     ''' Releases the record lock on any close.
     ''' </summary>
-    Private Sub frmPembayaran_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmService_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         UNLOCKED(ModuleProject.eJTrans.Pembayaran, Me.txtNoOrder.Text)
     End Sub
 
@@ -439,7 +439,7 @@ Public Class frmService
     ''' closes the print panel; otherwise it closes the form in browse state, and cancels only when
     ''' Cetak is enabled.
     ''' </summary>
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmService_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If Me.PanelCetak.Visible Then
                 Me.PanelCetak.Visible = False
@@ -487,7 +487,7 @@ Public Class frmService
     ''' <summary>
     ''' Branch fields are shown only when bAdaToko is set.
     ''' </summary>
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmService_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LockedControl(False)
         Me.cmdTambah.Focus()
         SetIconToolbar()
@@ -504,7 +504,7 @@ Public Class frmService
             Me.txtNamaToko.Visible = True
         End If
     End Sub
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmService_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Me.PanelControl1.Width = Me.Width - 20
         Me.PanelControl1.Height = Me.Height - Me.PanelControl2.Height - 20
         Me.grdGrid.Height = Me.Height - 245

@@ -73,7 +73,7 @@ Public Class frmSparePartInput
     ''' <summary>
     ''' In edit mode the part is locked, so focus starts on quantity.
     ''' </summary>
-    Private Sub frmPengerjaanServiceInput_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+    Private Sub frmSparePartInput_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         If bEdit Then
             txtQty.Focus()
         Else
@@ -85,7 +85,7 @@ Public Class frmSparePartInput
     ''' KeyPreview is on, so this sees Enter and Escape before the focused editor; Enter moves on
     ''' like Tab.
     ''' </summary>
-    Private Sub frmPengerjaanServiceInput_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmSparePartInput_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
             Exit Sub
@@ -95,7 +95,7 @@ Public Class frmSparePartInput
         End If
     End Sub
 
-    Private Sub frmPengerjaanServiceInput_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSparePartInput_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         cmdSimpan.ImageIndex = 6
         cmdKeluar.ImageList = frmUtama.ToolbarImageList2

@@ -20,7 +20,7 @@ Public Class frmStatusService
         txtSN.SelectionLength = txtSN.Text.Length
     End Sub
 
-    Private Sub frmStatusSN_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmStatusService_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         txtSN.Focus()
     End Sub
 
@@ -37,7 +37,7 @@ Public Class frmStatusService
         Me.Close()
     End Sub
 
-    Private Sub frmStatusSN_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmStatusService_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
 End Class

@@ -94,17 +94,17 @@ Partial Public Class frmStockOpname
 
     End Sub
 
-    Private Sub frmTransferAntarGudang_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmStockOpname_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Me.cmdTambah.Focus()
     End Sub
 
-    Private Sub frmTransferAntarGudang_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmStockOpname_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' This releases the document lock taken in cmdUbah_Click, whenever a document number is
         ' shown.
         If Me.txtFaktur.Text <> "" Then Call UNLOCKED(eJTrans.StockOpname, Me.txtFaktur.Text)
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmStockOpname_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form only when it is idle. With a document shown it cancels and
         ' disables printing; during entry the header fields' own Escape cancels.
         If e.KeyCode = 27 Then
@@ -135,7 +135,7 @@ Partial Public Class frmStockOpname
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmStockOpname_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Me.LockedControl(False)
         Call Me.cmdTambah.Focus()
         Call SetIconToolbar()

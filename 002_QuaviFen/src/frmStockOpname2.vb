@@ -241,13 +241,13 @@ Public Class frmStockOpname2
             End If
         End If
     End Sub
-    Private Sub frmTransferAntarGudang_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmStockOpname2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
-    Private Sub frmTransferAntarGudang_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmStockOpname2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then UNLOCKED(eJTrans.StockOpname, txtFaktur.Text)
     End Sub
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmStockOpname2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdTambah.Enabled = True Then
                 Me.Close()
@@ -276,7 +276,7 @@ Public Class frmStockOpname2
             ShowInfoUserEdit(eJTrans.StockOpname, txtFaktur.Text)
         End If
     End Sub
-    Private Sub frMGUDANG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmStockOpname2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         LockedControl(False) : cmdTambah.Focus() : SetIconToolbar() : setTombol(True)
         cmdCetak.Enabled = False : lblCetak.Text = ""
         lblToko.Visible = False : txtToko.Visible = False : txtNamaToko.Visible = False

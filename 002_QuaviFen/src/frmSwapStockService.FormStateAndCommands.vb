@@ -269,17 +269,17 @@ Partial Public Class frmSwapStockService
 
     End Sub
 
-    Private Sub frmPotongNotaService_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmSwapStockService_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmHutangDagangAwal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmSwapStockService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Locks are taken and released under eJTrans.HutangDagang. The same type must be used in
         ' bFakturLocked, LOCKED and UNLOCKED, or the lock is never released.
         UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
     End Sub
 
-    Private Sub frTPOTONGNOTASERVICE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmSwapStockService_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Enter moves to the next field like Tab. Escape releases the lock, then closes the form
         ' in browse mode or cancels the edit.
         If e.KeyCode = Keys.Enter Then
@@ -309,7 +309,7 @@ Partial Public Class frmSwapStockService
             If cmdSimpan.Enabled Then cmdSimpan.PerformClick()
         End If
     End Sub
-    Private Sub frTPOTONGNOTASERVICE_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmSwapStockService_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click
         If Not cekPermission(iLevelUser, "TS5", eTipeProses.Baru, "") Then

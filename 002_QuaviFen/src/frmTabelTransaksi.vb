@@ -85,11 +85,11 @@ Public Class frmTabelTransaksi
         Call RefreshGrid()
     End Sub
 
-    Private Sub frmLapJatuhTempo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTabelTransaksi_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         bAdaPopup = False
     End Sub
 
-    Private Sub frmLapJatuhTempo_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTabelTransaksi_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
@@ -111,7 +111,7 @@ Public Class frmTabelTransaksi
         ShowReportRibbon(Application.StartupPath & "\Report\LTabelTransaksi.repx", "", Labels, Values, "Print Lap. Tabel Transaksi", False, True, "", "", Nothing, Nothing, ModuleProject.eJTrans.Master, "", False, 1.0, ModulGlobal.eTipeKertas.HalfContinousForm, "", "", Nothing)
     End Sub
 
-    Private Sub frmLapJatuhTempo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTabelTransaksi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cboTipe.SelectedIndex = 0
         ' The default range runs from the first of the current month to now.
         dtTgl_d.DateTime = DateSerial(Now.Year, Now.Month, 1)

@@ -11,19 +11,19 @@ Public Class frmTagihanInput
     ''' <summary>
     ''' Focus returns to the customer code each time the window is activated.
     ''' </summary>
-    Private Sub frmPenerimaanDetil_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmTagihanInput_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         txtPelanggan.Focus()
     End Sub
-    Private Sub frmPembayaranDetil_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmTagihanInput_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     End Sub
-    Private Sub frmPembayaranDetil_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTagihanInput_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on in the designer, so Escape reaches this handler even while an editor
         ' has focus.
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmPembayaranDetil_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmTagihanInput_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         cmdSimpan.ImageIndex = 6
         cmdKeluar.ImageList = frmUtama.ToolbarImageList2

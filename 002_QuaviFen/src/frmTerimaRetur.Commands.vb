@@ -4,7 +4,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmTerimaRetur
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTerimaRetur_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If PanelCetak.Visible Then
                 PanelCetak.Visible = False
@@ -58,7 +58,7 @@ Partial Public Class frmTerimaRetur
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTerimaRetur_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -89,7 +89,7 @@ Partial Public Class frmTerimaRetur
         End If
     End Sub
 
-    Private Sub frmPembelian_LocationChanged(sender As Object, e As System.EventArgs) Handles Me.LocationChanged
+    Private Sub frmTerimaRetur_LocationChanged(sender As Object, e As System.EventArgs) Handles Me.LocationChanged
 
     End Sub
 
@@ -98,7 +98,7 @@ Partial Public Class frmTerimaRetur
         Return MySqlHelper.EscapeString(sValue)
     End Function
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmTerimaRetur_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 360

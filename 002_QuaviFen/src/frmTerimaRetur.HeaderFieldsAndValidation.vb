@@ -442,12 +442,12 @@ Partial Public Class frmTerimaRetur
         End If
     End Sub
 
-    Private Sub frmPembelian_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+    Private Sub frmTerimaRetur_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
 
     End Sub
 
-    Private Sub frmPembelian_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTerimaRetur_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
             ' Closing is cancelled while any line has a quantity of zero or less.
             If Not CekQtyNol() Then

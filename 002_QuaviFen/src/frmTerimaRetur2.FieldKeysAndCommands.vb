@@ -193,13 +193,13 @@ Partial Public Class frmTerimaRetur2
     End Sub
 #End Region
 
-    Private Sub frmPembelian_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmTerimaRetur2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         cmdTambah.Focus()
 
     End Sub
 
 
-    Private Sub frmPembelian_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTerimaRetur2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Unlocks only when a number is present, because an empty number means there is nothing to
         ' release.
         If txtFaktur.Text <> "" Then
@@ -208,7 +208,7 @@ Partial Public Class frmTerimaRetur2
 
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTerimaRetur2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape works in priority order. It closes the print panel first, closes the form
             ' when idle (Add enabled), and otherwise cancels the current entry.
@@ -281,7 +281,7 @@ Partial Public Class frmTerimaRetur2
 
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTerimaRetur2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -302,11 +302,11 @@ Partial Public Class frmTerimaRetur2
 
     End Sub
 
-    Private Sub frmPembelian_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LocationChanged
+    Private Sub frmTerimaRetur2_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LocationChanged
 
     End Sub
 
-    Private Sub frMGUDANG_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmTerimaRetur2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The grid keeps 360 px for the header area, so an 800 px form gives a 440 px grid.

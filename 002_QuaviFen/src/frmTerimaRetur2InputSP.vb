@@ -56,12 +56,12 @@ Public Class frmTerimaRetur2InputSP
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub frmSparePart_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTerimaRetur2InputSP_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
     End Sub
     ''' <summary>
     ''' Escape closes without writing the totals back; only the Close button does that.
     ''' </summary>
-    Private Sub frmSparePart_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTerimaRetur2InputSP_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -79,7 +79,7 @@ Public Class frmTerimaRetur2InputSP
         End If
     End Sub
 
-    Private Sub frmSparePart_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmTerimaRetur2InputSP_Load(sender As Object, e As EventArgs) Handles Me.Load
         RefreshGrid()
     End Sub
 

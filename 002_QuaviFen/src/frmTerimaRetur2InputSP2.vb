@@ -65,14 +65,14 @@ Public Class frmTerimaRetur2InputSP2
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
-    Private Sub frmPengerjaanServiceInput_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmTerimaRetur2InputSP2_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If bEdit Then
             txtQty.Focus()
         Else
             txtSparePart.Focus()
         End If
     End Sub
-    Private Sub frmPengerjaanServiceInput_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmTerimaRetur2InputSP2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter moves to the next control. This works because KeyPreview lets the form see
             ' keys first.
@@ -81,7 +81,7 @@ Public Class frmTerimaRetur2InputSP2
             Me.Close()
         End If
     End Sub
-    Private Sub frmPengerjaanServiceInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTerimaRetur2InputSP2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmdSimpan.ImageList = frmUtama.ToolbarImageList2
         cmdSimpan.ImageIndex = 6
         cmdKeluar.ImageList = frmUtama.ToolbarImageList2

@@ -260,20 +260,20 @@ Partial Public Class frmTerimaUangSupplier
         End If
     End Sub
 
-    Private Sub frmRefundPembelian_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmTerimaUangSupplier_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
     ''' <summary>
     ''' Releases the lock this form may hold on the shown receipt when the form closes.
     ''' </summary>
-    Private Sub frmRefundPembelian_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTerimaUangSupplier_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
             UNLOCKED(eJTrans.TerimaUang, txtFaktur.Text)
         End If
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTerimaUangSupplier_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape closes the print panel first. Otherwise it closes the form only when idle, or
             ' cancels out of a record that can be printed.
@@ -344,7 +344,7 @@ Partial Public Class frmTerimaUangSupplier
         End If
     End Sub
 
-    Private Sub frMGUDANG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTerimaUangSupplier_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
@@ -362,7 +362,7 @@ Partial Public Class frmTerimaUangSupplier
         End If
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmTerimaUangSupplier_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 305

@@ -220,7 +220,7 @@ Partial Public Class frmTransferAntarGudang
             End If
         End If
     End Sub
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTransferAntarGudang_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Ctrl+F5 is tested first and exits, because the plain F5 branch below ignores modifiers
         ' and would otherwise also click cmdUbah.
         If e.Control And e.KeyCode = Keys.F5 Then
@@ -335,7 +335,7 @@ Partial Public Class frmTransferAntarGudang
 
     End Sub
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTransferAntarGudang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LockedControl(False)
         cmdTambah.Focus()
         SetIconToolbar()
@@ -403,7 +403,7 @@ Partial Public Class frmTransferAntarGudang
         grdGrid.Refresh()
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmTransferAntarGudang_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         grdGrid.Height = Me.Height - 300

@@ -369,7 +369,7 @@ Partial Public Class frmTransferTipeBayar
     ''' Releases any edit lock on the current invoice so it is not left locked after the form
     ''' closes.
     ''' </summary>
-    Private Sub frmTransaksiKas2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTransferTipeBayar_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         UNLOCKED(ModuleProject.eJTrans.TransferTipeBayar, txtFaktur.Text)
     End Sub
 
@@ -377,7 +377,7 @@ Partial Public Class frmTransferTipeBayar
     ''' KeyPreview is on, so these keys reach the form before the focused editor. Each shortcut acts
     ''' only when its button is enabled.
     ''' </summary>
-    Private Sub frTHutangDagangAwal_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmTransferTipeBayar_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             UNLOCKED(ModuleProject.eJTrans.TransferTipeBayar, txtFaktur.Text)
             ' Escape closes the form only in browse mode. While adding or editing, it cancels back
@@ -406,14 +406,14 @@ Partial Public Class frmTransferTipeBayar
         End If
     End Sub
 
-    Private Sub frTHutangDagangAwal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTransferTipeBayar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
         cmdCetak.Enabled = False
     End Sub
 
-    Private Sub frTHutangDagangAwal_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmTransferTipeBayar_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
     End Sub
 
     Private Sub cmdTambah_Click(sender As Object, e As EventArgs) Handles cmdTambah.Click

@@ -287,7 +287,7 @@ Partial Public Class frmTukarSNJual
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmTukarSNBeli_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTukarSNJual_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Escape first closes the print panel. In browse mode it then closes the form. In entry
         ' mode it drops the entry and returns to browse mode with printing off.
         If e.KeyCode = Keys.Escape Then
@@ -338,7 +338,7 @@ Partial Public Class frmTukarSNJual
     ''' <summary>
     ''' The form opens in browse mode, and printing stays off until a record is loaded.
     ''' </summary>
-    Private Sub frmTukarSNBeli_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTukarSNJual_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cmdTambah.Focus()
         Call SetIconToolbar()
         Call setTombol(True)

@@ -6,7 +6,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmTukarTambah
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frMGUDANG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTukarTambah_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetLookUpGD()
         LockedControl(False)
         cmdTambah.Focus()
@@ -25,11 +25,11 @@ Partial Public Class frmTukarTambah
         End If
     End Sub
 
-    Private Sub frmPembelian_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
+    Private Sub frmTukarTambah_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
 
     End Sub
 
-    Private Sub frMGUDANG_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmTukarTambah_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         PanelControl1.Width = Me.Width - 20
         PanelControl1.Height = Me.Height - PanelControl2.Height - 20
         ' The grid gets the form height minus 360 for the header fields. Example: a form 768 high

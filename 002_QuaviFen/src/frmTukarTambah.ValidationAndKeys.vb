@@ -270,11 +270,11 @@ Partial Public Class frmTukarTambah
         End If
     End Sub
 
-    Private Sub frmPembelian_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmTukarTambah_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         cmdTambah.Focus()
     End Sub
 
-    Private Sub frmPembelian_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTukarTambah_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If txtFaktur.Text <> "" Then
             ' Any item row with QTY zero or below blocks closing.
             sSQL = "SELECT * FROM TTUKARTAMBAHB WHERE NO_FAKTUR='" & SqlValue(txtFaktur.Text) & "' AND QTY<=0"
@@ -293,7 +293,7 @@ Partial Public Class frmTukarTambah
         End If
     End Sub
 
-    Private Sub frMGUDANG_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTukarTambah_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Control = True And e.KeyCode = Keys.M Then
             XtraTabControl1.SelectedTabPageIndex = 0
         ElseIf e.Control = True And e.KeyCode = Keys.K Then

@@ -478,14 +478,14 @@ Public Class frmUangMukaBeli
     ''' <summary>
     ''' Closing the form releases the lock on the current invoice number.
     ''' </summary>
-    Private Sub frmHutangDagangAwal_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmUangMukaBeli_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
     End Sub
 
     ''' <summary>
     ''' KeyPreview is set on the form, so these shortcuts work while any field has focus.
     ''' </summary>
-    Private Sub frTUMBELI_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmUangMukaBeli_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
 
             ' The lock is released on every Escape, even when nothing was locked.
@@ -544,7 +544,7 @@ Public Class frmUangMukaBeli
         End If
     End Sub
 
-    Private Sub frTUMBELI_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmUangMukaBeli_Load(sender As Object, e As EventArgs) Handles Me.Load
         cmdTambah.Focus()
 
         Call SetIconToolbar()
@@ -564,7 +564,7 @@ Public Class frmUangMukaBeli
         End If
     End Sub
 
-    Private Sub frTUMBELI_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmUangMukaBeli_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub cmdTambah_Click(sender As Object, e As EventArgs) Handles cmdTambah.Click

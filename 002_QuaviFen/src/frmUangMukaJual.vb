@@ -359,13 +359,13 @@ Public Class frmUangMukaJual
         If e.KeyCode = Keys.Enter Then cmdSimpan.PerformClick()
     End Sub
 
-    Private Sub frmHutangDagangAwal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmUangMukaJual_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Releases the lock on the current number whenever the form closes, including when the
         ' number is empty.
         UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
     End Sub
 
-    Private Sub frTUMJUAL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmUangMukaJual_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' The lock is released before any of the three outcomes, so even closing the print
             ' panel releases it.
@@ -417,7 +417,7 @@ Public Class frmUangMukaJual
         End If
     End Sub
 
-    Private Sub frTUMJUAL_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmUangMukaJual_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         cmdTambah.Focus()
         SetIconToolbar()
         setTombol(True)
@@ -433,7 +433,7 @@ Public Class frmUangMukaJual
         End If
     End Sub
 
-    Private Sub frTUMJUAL_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmUangMukaJual_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub cmdTambah_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTambah.Click

@@ -11,13 +11,13 @@ Public Class setingAkunPelanggan
     Private Shared Function SqlText(value As String) As String
         Return If(value, "").Replace("\", "\\").Replace("'", "''")
     End Function
-    Private Sub setingAkunSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub setingAkunPelanggan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     End Sub
     ''' <summary>
     ''' This only catches Escape while an editor has focus because the designer sets KeyPreview to
     ''' True.
     ''' </summary>
-    Private Sub setingAkunSupplier_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub setingAkunPelanggan_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

@@ -8,11 +8,11 @@ Imports MySql.Data.MySqlClient
 ''' accounts and the cost sub-account for one payment type, or all when the code is "#ALL".
 ''' </summary>
 Public Class setingAkunTipeBayar
-    Private Sub setingAkunSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub setingAkunTipeBayar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
 
-    Private Sub setingAkunSupplier_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub setingAkunTipeBayar_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Escape reaches the form even while an editor has focus because KeyPreview is set in the
         ' designer.
         If (e.KeyCode = Keys.Escape) Then
