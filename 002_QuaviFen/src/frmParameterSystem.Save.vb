@@ -209,7 +209,7 @@ Partial Public Class frmParameterSystem
         End If
         frmUtama.lblCompany.Caption = GetFieldValue("MSYSTEM", "", "NAMA_PERUSAHAAN", "").ToString
 
-        ExecuteSQL("UPDATE MCABANG SET NAMA='" & txtNama.Text & "',AL1='" & txtAL1.Text & "',AL2='" & txtAL2.Text & "',TELP='" & txtTelp.Text & "' WHERE KODE='00'")
+        ExecuteSQLParam("UPDATE MCABANG SET NAMA=@p0,AL1=@p1,AL2=@p2,TELP=@p3 WHERE KODE='00'", txtNama.Text, txtAL1.Text, txtAL2.Text, txtTelp.Text)
 
         UpdateGambar()
         UpdateGambar3()
