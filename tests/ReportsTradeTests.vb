@@ -505,6 +505,14 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub SupplierProfitReportLeavesOutARefWithAnApostrophe()
+        Dim f = Reports.Open(Of frmLapLabaRugiSupplier)("BarButtonItem200")
+        f.chkKecuali.Checked = True
+        App.TypeInto(f.txtRef, "O'Neil")
+        Assert.That(Reports.LineOf(Reports.Preview(f.SimpleButton1), "RJ-001"), [Is].Not.Empty, "no invoice has that ref")
+    End Sub
+
+    <Test>
     Public Sub SupplierProfitReportTakesBackAReturnOfAStockTrackedItem()
         CELLULAR.ExecuteSQL("UPDATE TRETURJUALB SET TRACKING=4 WHERE NO_FAKTUR='RRJ-001'")
         Try

@@ -11,6 +11,8 @@ Partial Public Class frmLapLabaRugiSupplier
     Private Sub NewCreateTempTable()
         Try
             Dim SORT1, NCUST As String
+            ' The filter boxes reach the statements below as parameters @p0 to @p10, in this order.
+            Dim oFilter() As Object = {txtPelanggan_d.Text, txtSalesman.Text, txtGD.Text, txtFaktur_d.Text, txtFaktur_s.Text, txtPN_d.Text, txtPN_s.Text, txtKlpBarang.Text, txtKodeBarang.Text, txtRef.Text, txtRef_s.Text}
             SORT1 = "MPELANGGAN.NAMA"
             NCUST = "MSUPPLIER.NAMA"
             Select Case rgTotal.SelectedIndex
@@ -48,44 +50,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "INNER JOIN TJUALC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
             ElseIf cboTransaksi.SelectedIndex = 2 Then
@@ -96,44 +98,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
             Else
@@ -144,44 +146,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "INNER JOIN TJUALC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
 
@@ -193,44 +195,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "INNER JOIN TTUKARTAMBAHC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE B.TIPE_BARANG='K' AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
 
@@ -242,44 +244,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "INNER JOIN TRETURJUALC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
 
@@ -291,44 +293,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "INNER JOIN TGANTIRETURC C ON B.RECNUM=C.RECNUM_BARANG" & vbCrLf
                 sSQL = sSQL & "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
 
@@ -337,47 +339,47 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL += "INNER JOIN MBARANG ON A.KLP=MBARANG.KLP AND A.KODE=MBARANG.KODE" & vbCrLf
                 sSQL += "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
                 sSQL += "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND A.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND A.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND MBARANG.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND MBARANG.PN LIKE @p5 "
                     Else
-                        sSQL += " AND MBARANG.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND MBARANG.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND MBARANG.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND MBARANG.PN LIKE @p5 "
                     Else
-                        sSQL += " AND MBARANG.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND MBARANG.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND A.KLP='" & txtKlpBarang.Text & "' AND A.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND A.KLP=@p7 AND A.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND A.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
             End If
-            ExecuteSQL(sSQL)
+            ExecuteSQLParam(sSQL, oFilter)
 
             sSQL = "INSERT INTO LTRLABARUGI(SORT1,BUKTI,REF,TGL,RELASI,NRELASI,SALESMAN,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,DISC,TOTAL,RECNUM,SN,HARGA_SN,HPP_SN,LABA_RUGI,DETIL,TRACKING,REFUND_KET,REFUND_BELI,REFUND_JUAL,RETUR_KET,RETUR)" & vbCrLf
             If cboTransaksi.SelectedIndex = 1 Then
@@ -389,44 +391,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL += "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL += "WHERE B.TRACKING='2'" & vbCrLf
                 sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
             ElseIf cboTransaksi.SelectedIndex = 2 Then
@@ -438,44 +440,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL += "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL += "WHERE B.TRACKING='2'" & vbCrLf
                 sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
             Else
@@ -487,44 +489,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL += "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL += "WHERE B.TRACKING='2'" & vbCrLf
                 sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
 
@@ -536,44 +538,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "WHERE B.TIPE_BARANG='K' AND B.TRACKING='2'" & vbCrLf
                 sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
 
@@ -586,44 +588,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "WHERE B.TRACKING='2'" & vbCrLf
                 sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
 
@@ -636,44 +638,44 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "WHERE B.TRACKING='2'" & vbCrLf
                 sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
 
@@ -684,36 +686,36 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL += "INNER JOIN TPOSB B ON A.INV=B.INV" & vbCrLf
                 sSQL += "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL += "WHERE DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL = sSQL & "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL = sSQL & "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL = sSQL & "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.INV='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.INV=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.INV BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.INV BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
             End If
-            ExecuteSQL(sSQL)
+            ExecuteSQLParam(sSQL, oFilter)
 
             If CheckEdit1.Checked Then
                 'NON TRACKING FROM TJUAL OF SN
@@ -725,33 +727,33 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL = sSQL & "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" & vbCrLf
                 sSQL = sSQL & "WHERE B.TRACKING='3'" & vbCrLf
                 sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-                If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+                If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+                If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+                If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If txtPN_d.Text <> "" And txtPN_s.Text = "" Then
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN='" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN=@p5 "
                     End If
                 ElseIf txtPN_d.Text = "" And txtPN_s.Text = "" Then
                     'SKIP
                 Else
                     If txtPN_d.Text.Contains("%") Then
-                        sSQL += " AND Z.PN LIKE '" & txtPN_d.Text & "' "
+                        sSQL += " AND Z.PN LIKE @p5 "
                     Else
-                        sSQL += " AND Z.PN BETWEEN '" & txtPN_d.Text & "' AND '" & txtPN_s.Text & "' " & vbCrLf
+                        sSQL += " AND Z.PN BETWEEN @p5 AND @p6 " & vbCrLf
                     End If
                 End If
                 If txtKodeBarang.Text <> "" Then
-                    sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                    sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
                 ElseIf txtKlpBarang.Text <> "" Then
-                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                    Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                     sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
                 End If
 
@@ -761,22 +763,22 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL += "WHERE A.JFORM='1' AND A.LINK_LR=0" & vbCrLf
                 sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
-                ExecuteSQL(sSQL)
+                ExecuteSQLParam(sSQL, oFilter)
             End If
 
             sSQL = "INSERT INTO LTRLABARUGI(SORT1,BUKTI,REF,TGL,RELASI,NRELASI,SALESMAN,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,DISC,TOTAL,RECNUM,SN,HARGA_SN,HPP_SN,LABA_RUGI,DETIL,TRACKING,REFUND_KET,REFUND_BELI,REFUND_JUAL,RETUR_KET,RETUR)" & vbCrLf
@@ -787,29 +789,29 @@ Partial Public Class frmLapLabaRugiSupplier
             sSQL += "INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
             sSQL += "WHERE B.TRACKING='4'" & vbCrLf
             sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-            If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-            If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-            If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+            If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+            If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+            If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
             If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
             ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
             End If
             If txtKodeBarang.Text <> "" Then
-                sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
             ElseIf txtKlpBarang.Text <> "" Then
-                Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
             End If
             If chkKecuali.Checked Then
                 If txtRef.Text <> "" Then
-                    sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                    sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                 End If
             Else
                 If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                    sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF=@p9 " & vbCrLf
                 ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                    sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                 End If
             End If
 
@@ -821,32 +823,32 @@ Partial Public Class frmLapLabaRugiSupplier
             sSQL = sSQL & "INNER JOIN TRETURJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
             sSQL = sSQL & "WHERE B.TRACKING='4'" & vbCrLf
             sSQL = sSQL & "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
-            If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN='" & txtPelanggan_d.Text & "' " & vbCrLf
-            If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN='" & txtSalesman.Text & "' " & vbCrLf
-            If txtGD.Text <> "" Then sSQL += "AND B.GD='" & txtGD.Text & "' " & vbCrLf
+            If txtPelanggan_d.Text <> "" Then sSQL += "AND A.PELANGGAN=@p0 " & vbCrLf
+            If txtSalesman.Text <> "" Then sSQL += "AND A.SALESMAN=@p1 " & vbCrLf
+            If txtGD.Text <> "" Then sSQL += "AND B.GD=@p2 " & vbCrLf
             If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
             ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
             End If
             If txtKodeBarang.Text <> "" Then
-                sSQL += "AND B.KLP='" & txtKlpBarang.Text & "' AND B.KODE='" & txtKodeBarang.Text & "' " & vbCrLf
+                sSQL += "AND B.KLP=@p7 AND B.KODE=@p8 " & vbCrLf
             ElseIf txtKlpBarang.Text <> "" Then
-                Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & txtKlpBarang.Text & "'", "INISIAL", "").ToString
+                Dim sInKlpBrg = GetFieldValue("MKLPBARANG", "KODE='" & SqlText(txtKlpBarang.Text) & "'", "INISIAL", "").ToString
                 sSQL += "AND B.KLP IN (SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE '" & sInKlpBrg & "%')" & vbCrLf
             End If
             If chkKecuali.Checked Then
                 If txtRef.Text <> "" Then
-                    sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                    sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                 End If
             Else
                 If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                    sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF=@p9 " & vbCrLf
                 ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                    sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                    sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                 End If
             End If
-            ExecuteSQL(sSQL)
+            ExecuteSQLParam(sSQL, oFilter)
 
             If CheckEdit2.Checked Then
                 sSQL = "INSERT INTO LTRLABARUGI(SORT1,BUKTI,REF,TGL,RELASI,NRELASI,SALESMAN,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,DISC,TOTAL,RECNUM,SN,HARGA_SN,HPP_SN,LABA_RUGI,DETIL,TRACKING,REFUND_KET,REFUND_BELI,REFUND_JUAL,RETUR_KET,RETUR)" & vbCrLf
@@ -854,22 +856,22 @@ Partial Public Class frmLapLabaRugiSupplier
                 sSQL += "WHERE A.JFORM='2' AND A.LINK_LR=0" & vbCrLf
                 sSQL += "AND DATE(A.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' " & vbCrLf
                 If txtFaktur_d.Text <> "" And txtFaktur_s.Text = "" Then
-                    sSQL += "AND A.NO_FAKTUR='" & txtFaktur_d.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR=@p3 " & vbCrLf
                 ElseIf txtFaktur_d.Text <> "" And txtFaktur_s.Text <> "" Then
-                    sSQL += "AND A.NO_FAKTUR BETWEEN '" & txtFaktur_d.Text & "' AND '" & txtFaktur_s.Text & "' " & vbCrLf
+                    sSQL += "AND A.NO_FAKTUR BETWEEN @p3 AND @p4 " & vbCrLf
                 End If
                 If chkKecuali.Checked Then
                     If txtRef.Text <> "" Then
-                        sSQL += " AND A.REF NOT LIKE '%" & txtRef.Text & "%' " & vbCrLf
+                        sSQL += " AND A.REF NOT LIKE CONCAT('%',@p9,'%') " & vbCrLf
                     End If
                 Else
                     If txtRef.Text <> "" And txtRef_s.Text = "" Then
-                        sSQL += " AND A.REF='" & txtRef.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF=@p9 " & vbCrLf
                     ElseIf txtRef.Text <> "" And txtRef_s.Text <> "" Then
-                        sSQL += " AND A.REF BETWEEN '" & txtRef.Text & "' AND '" & txtRef_s.Text & "' " & vbCrLf
+                        sSQL += " AND A.REF BETWEEN @p9 AND @p10 " & vbCrLf
                     End If
                 End If
-                ExecuteSQL(sSQL)
+                ExecuteSQLParam(sSQL, oFilter)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
