@@ -400,6 +400,13 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub StockReportTakesALoneUpperWarehouseAsTheEndOfTheRange()
+        Dim g = Reports.Open(Of frmLapPersediaanAkhir2)("L5B")
+        App.TypeInto(g.txtGD_s, "R1")
+        Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("R1 - GUDANG PUSAT R").And.Not.Contain("R2 - GUDANG CABANG R"))
+    End Sub
+
+    <Test>
     Public Sub StockFormatReportListsTheSerialsInStock()
         Dim f = Reports.Open(Of frmLapFormatPersediaan)("BarButtonItem145")
         f.cboSN.SelectedIndex = 1

@@ -364,7 +364,7 @@ Partial Public Class frmLapPersediaanAkhir2
             If Me.txtGD_d.Text <> "" And Me.txtGD_s.Text = "" Then
                 sSQL = sSQL & "AND T1.GD='" & EscapeSql(Me.txtGD_d.Text) & "' " & vbCrLf
             End If
-            If Me.txtGD_d.Text <> "" And Me.txtGD_s.Text <> "" Then
+            If Me.txtGD_s.Text <> "" Then
                 sSQL = sSQL & "AND T1.GD BETWEEN '" & EscapeSql(Me.txtGD_d.Text) & "' AND '" & EscapeSql(Me.txtGD_s.Text) & "' " & vbCrLf
             End If
             ' With no warehouse entered, the list is limited to the user's own warehouses only

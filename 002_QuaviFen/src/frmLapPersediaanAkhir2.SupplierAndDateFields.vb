@@ -117,12 +117,11 @@ Partial Public Class frmLapPersediaanAkhir2
                 End If
             End If
 
-            ' With only the upper warehouse filled, none of these branches applies and no
-            ' warehouse filter is added.
+            ' With only the upper warehouse filled, the range runs from the lowest code up to it.
             If txtGD_d.Text <> "" And txtGD_s.Text = "" Then
                 sSQL += "AND A.GD='" + SqlText(txtGD_d.Text) + "' " + vbCrLf
             End If
-            If txtGD_d.Text <> "" And txtGD_s.Text <> "" Then
+            If txtGD_s.Text <> "" Then
                 sSQL += "AND A.GD BETWEEN '" + SqlText(txtGD_d.Text) + "' AND '" + SqlText(txtGD_s.Text) + "' " + vbCrLf
             End If
             If txtGD_d.Text = "" And txtGD_s.Text = "" Then

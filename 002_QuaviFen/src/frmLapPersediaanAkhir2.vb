@@ -182,11 +182,11 @@ Partial Public Class frmLapPersediaanAkhir2
             ' Warehouse and supplier filters run only here, after the latest movement is picked
             ' across all warehouses. Filtering earlier would let an older 'M' row in the chosen
             ' warehouse survive after the unit had moved or been sold. With only the upper bound
-            ' filled, no warehouse condition is added.
+            ' filled, the range runs from the lowest code up to it.
             If txtGD_d.Text <> "" And txtGD_s.Text = "" Then
                 sSQL = sSQL & "AND A.GD='" & sqlText(txtGD_d.Text) & "' " & vbCrLf
             End If
-            If txtGD_d.Text <> "" And txtGD_s.Text <> "" Then
+            If txtGD_s.Text <> "" Then
                 sSQL = sSQL & "AND (A.GD BETWEEN '" & sqlText(txtGD_d.Text) & "' AND '" & sqlText(txtGD_s.Text) & "') " & vbCrLf
             End If
             If txtGD_d.Text = "" And txtGD_s.Text = "" Then
