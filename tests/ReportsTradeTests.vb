@@ -428,6 +428,17 @@ Public Class ReportsTradeTests
         Dim f = Reports.Open(Of frmLapBarangTidakBergerak)("L9")
         Dim s = Reports.Preview(f.SimpleButton1)
         Assert.That(s, [Does].Contain("HEADSET X").And.Not.Contain("CASING A10"))
+        CELLULAR.ExecuteSQL("INSERT INTO MGUDANGDETIL (CABANG,GD,KLP,KODE,AWAL,MASUK,KELUAR,STOCK) VALUES ('01','R3','RAC','R0001',1,0,0,1)")
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            Dim g = Reports.Open(Of frmLapBarangTidakBergerak)("L9")
+            App.TypeInto(g.txtToko, "01")
+            Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("CASING A10").And.Not.Contain("HEADSET X"), "store 01 holds one casing and sold none")
+        Finally
+            bAdaToko = bToko
+            CELLULAR.ExecuteSQL("DELETE FROM MGUDANGDETIL WHERE GD='R3'")
+        End Try
     End Sub
 
     <Test>

@@ -46,14 +46,16 @@ Public Class frmLapBarangTidakBergerak
         sSQL += "INNER JOIN MGudangDetil B ON A.KLP=B.KLP AND A.KODE=B.KODE " & vbCrLf
         ' DATE() drops the time part, so both end days count in full; a range ending 31/05 still
         ' matches a sale at 31/05 23:00.
-        sSQL += "LEFT JOIN (SELECT B.KLP,B.KODE FROM TJualA A INNER JOIN TJualB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' GROUP BY B.KLP,B.KODE) C ON A.KLP=C.KLP AND A.KODE=C.KODE " & vbCrLf
+        sSQL += "LEFT JOIN (SELECT B.KLP,B.KODE FROM TJualA A INNER JOIN TJualB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd") & "' " & IIf(bAdaToko And txtToko.Text <> "", "AND A.CABANG=@p0 ", "") & "GROUP BY B.KLP,B.KODE) C ON A.KLP=C.KLP AND A.KODE=C.KODE " & vbCrLf
         ' Keeps only items with no match in C, that is, items with no sale in the range.
         sSQL += "WHERE IFNULL(C.KODE,'')=''" & vbCrLf
+        ' A chosen store (@p0) limits both the stock rows and the sales that count.
+        If bAdaToko And txtToko.Text <> "" Then sSQL += "AND B.CABANG=@p0" & vbCrLf
         sSQL += ") T" & vbCrLf
         ' A value of 0 adds no LIMIT, so every item is listed; 10 appends "LIMIT 10" after the
         ' grouping, so it caps items, not warehouse rows.
         sSQL += "GROUP BY T.KLP,T.KODE,T.NAMA,T.SATUAN,T.JUAL,T.MIN_JUAL " & IIf(txtJumlah.Value > 0, "LIMIT " & txtJumlah.Value & "", "") & vbCrLf
-        ExecuteSQL(sSQL)
+        ExecuteSQLParam(sSQL, txtToko.Text)
 
         ' Values pair by position with the parameter names. For example, 10 gives "10 BARANG YANG
         ' TIDAK BERGERAK."
