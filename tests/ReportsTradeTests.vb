@@ -158,6 +158,16 @@ Public Class ReportsTradeTests
         Dim g = Reports.Open(Of frmLapBonusPenjualan)("BarButtonItem138")
         App.TypeInto(g.txtRef, "PO-9")
         Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("RJ-001"), "a start ref alone")
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            Dim h = Reports.Open(Of frmLapBonusPenjualan)("BarButtonItem138")
+            App.TypeInto(h.txtToko, "01")
+            Assert.That(Reports.Preview(h.SimpleButton1), [Does].Not.Contain("RJ-001"), "RJ-001 is store 00's")
+            Assert.That(d.Messages, [Is].Empty)
+        Finally
+            bAdaToko = bToko
+        End Try
     End Sub
 
     <Test>

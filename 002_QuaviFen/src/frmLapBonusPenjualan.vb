@@ -78,6 +78,8 @@ Public Class frmLapBonusPenjualan
         End If
 
         If txtGD.Text <> "" Then sKriteria = sKriteria & " And GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
+        ' A chosen store keeps the invoices saved for it; its code is the statements' @p0.
+        If bAdaToko And txtToko.Text <> "" Then sKriteria += " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TJUALA WHERE CABANG=@p0) " & vbCrLf
         ' "2. Ya" keeps only zero-price lines. "1. Tidak" adds no condition, so zero-price lines
         ' stay in.
         If cboHargaNol.SelectedIndex = 1 Then sKriteria += " And HARGA = 0 " & vbCrLf
@@ -119,7 +121,7 @@ Public Class frmLapBonusPenjualan
         ' filled.
         If cboSN.SelectedIndex = 1 Then
             Dim dt As New DataSet
-            dt = GetDataSet("JUAL", "SELECT NO_FAKTUR FROM QRY_FJUALDETIL " & sKriteria & " GROUP BY NO_FAKTUR")
+            dt = GetDataSetParam("JUAL", "SELECT NO_FAKTUR FROM QRY_FJUALDETIL " & sKriteria & " GROUP BY NO_FAKTUR", txtToko.Text)
             If dt.Tables("JUAL").Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Tables("JUAL").Rows.Count - 1
                     ExecuteSQL("call sp_createSNJUAL('" & SqlStr(dt.Tables("JUAL").Rows(i)("NO_FAKTUR").ToString) & "','N')")
@@ -137,7 +139,7 @@ Public Class frmLapBonusPenjualan
         ' HARGA and TOTAL go in as 0 and are filled by the bonus UPDATE, so the INSERT must run
         ' first. Rows whose KLP has no MKLPBARANG match are skipped by the inner join and keep 0.
         sSQL = sSQL & "SELECT " & sTemp & " AS SORT1,NO_FAKTUR,REF,TGL,TGL2,TERM,JTGL,KET,DISC_BAPAK,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,ICETAK,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,0 AS HARGA,0 AS TOTAL,HPP,SN,PELANGGAN,SALESMAN,KONTAK,AL1,TELP,FAX,AL2,NAMA_UMUM,AL1_UMUM,AL2_UMUM,TELP_UMUM,PN,CUST,BAYAR,LUNAS,RECNUM FROM QRY_FJUALDETIL " & sKriteria & vbCrLf
-        ExecuteSQL(sSQL)
+        ExecuteSQLParam(sSQL, txtToko.Text)
 
         ' Bonus per line is the group's NILAI_BONUS per unit sold. For example, QTY 4 with
         ' NILAI_BONUS 2500 gives HARGA 2500 and TOTAL 10000. The statement has no WHERE clause and
