@@ -16,7 +16,7 @@ Public Class AdminTests
     <OneTimeSetUp>
     Public Sub MasterData()
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AKTIF) VALUES ('AD1','Supplier Admin',1)")
-        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA,TIPE) VALUES ('A1','00','Gudang Admin','0'),('A2','00','Gudang Admin Dua','0')")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA,TIPE) VALUES ('A1','00','Gudang Admin','0'),('A2','00','Gudang Admin Dua','0'),('A''3','00','Gudang Admin Tiga','1')")
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,AKTIF) VALUES ('AD','K1','Kabel K1','','2','PCS',1),('AD','H1','Handset H1','','1','PCS',1)")
     End Sub
 
@@ -51,6 +51,20 @@ Public Class AdminTests
         Assert.That(Value("MSYSTEM", "", "CONCAT(NAMA_PERUSAHAAN,'/',KOTA)"), [Is].EqualTo("TOKO UJI/BANDUNG"))
         Assert.That(Value("MCABANG", "KODE='00'", "NAMA"), [Is].EqualTo("TOKO UJI"))
         Assert.That(f.cmdSimpan.Enabled, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub SystemParametersKeepAnApostropheInTheCompanyTextsAndCodes()
+        Dim f As frmParameterSystem = DirectCast(App.OpenFromMenu("BarButtonItem6"), frmParameterSystem)
+        App.Click(f.cmdUbah)
+        App.TypeInto(f.txtNama, "TOKO JAYA'S")
+        App.TypeInto(f.txtAL1, "JL. D'ANGELO 5")
+        App.TypeInto(f.txtFakturFooter, "Terima kasih, Bu O'Neil")
+        f.BackstageViewControl1.SelectedTab = f.BackstageViewTabItem5
+        App.TypeInto(f.txtGDSelesai, "A'3")
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("MSYSTEM", "", "CONCAT(NAMA_PERUSAHAAN,'/',ALAMAT_PERUSAHAAN,'/',FOOTER,'/',GD_SELESAI)"), [Is].EqualTo("TOKO JAYA'S/JL. D'ANGELO 5/Terima kasih, Bu O'Neil/A'3"))
+        Assert.That(Value("MCABANG", "KODE='00'", "CONCAT(NAMA,'/',AL1)"), [Is].EqualTo("TOKO JAYA'S/JL. D'ANGELO 5"))
     End Sub
 
     <Test>
