@@ -9,9 +9,9 @@ Partial Public Class frMBARANG
 
     Private Sub RefreshData(ByVal sKLP As String, ByVal sKey As String)
         Try
-            sSQL = "SELECT * FROM MBARANG WHERE KLP='" & sKLP & "' AND KODE='" & sKey & "'"
+            sSQL = "SELECT * FROM MBARANG WHERE KLP=@p0 AND KODE=@p1"
             Dim rs As New DataSet
-            rs = GetDataSet("MBARANG", sSQL)
+            rs = GetDataSetParam("MBARANG", sSQL, sKLP, sKey)
             If rs.Tables("MBARANG").Rows.Count > 0 Then
                 txtKlp.Text = rs.Tables("MBARANG").Rows(0).Item("KLP").ToString
                 txtKode.Text = rs.Tables("MBARANG").Rows(0).Item("KODE").ToString
@@ -59,7 +59,7 @@ Partial Public Class frMBARANG
                     chkAktif.Visible = False
                 End If
 
-                PictureEdit1.Image = GetImageFromDB("MBARANG", "KLP='" & rs.Tables("MBARANG").Rows(0).Item("KLP").ToString & "' AND KODE='" & rs.Tables("MBARANG").Rows(0).Item("KODE").ToString & "'", "GAMBAR")
+                PictureEdit1.Image = GetImageFromDB("MBARANG", "KLP='" & MySqlHelper.EscapeString(rs.Tables("MBARANG").Rows(0).Item("KLP").ToString) & "' AND KODE='" & MySqlHelper.EscapeString(rs.Tables("MBARANG").Rows(0).Item("KODE").ToString) & "'", "GAMBAR")
                 If PictureEdit1.Image Is Nothing Then
                     PictureEdit1.Image = PictureEdit2.Image
                 End If
