@@ -87,38 +87,35 @@ Partial Public Class frMBARANG
             iLen = sStr.Length
 
             If bEdit = False Then
-                If bValidFieldValue("MBARANG", "KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'") = True Then AutoKode()
+                If GetDataSetParam("MBARANG", "SELECT KODE FROM MBARANG WHERE KLP=@p0 AND KODE=@p1", txtKlp.Text, txtKode.Text).Tables("MBARANG").Rows.Count > 0 Then AutoKode()
 
                 sSQL = "INSERT INTO" & _
                 " MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,BELI,JUAL,MIN_JUAL,MIN_STOCK,MAX_STOCK,KET,BARCODE,HBELI,HJUAL,HJUAL2,HJUAL3,HJUAL4,AKTIF,JMARKUP,MARKUP,POIN,JDISC,DISC)" & _
-                " VALUES('" & txtKlp.Text & "','" & txtKode.Text & _
-                "','" & txtNama.Text.Replace("'", "`") & _
-                "','" & txtPN.Text.Replace("'", "`") & _
-                "'," & txtTracking.SelectedIndex + 1 & _
-                ",'" & txtStn.Text & "'," & txtStdBeli.Value & "," & txtStdJual.Value & "," & _
-                txtMinJual.Value & "," & txtMinStock.Value & "," & txtMaxStock.Value & ",'" & txtKet.Text.Replace("'", "`") & "','" & _
-                txtBarcode.Text & "'," & _
+                " VALUES(@p0,@p1,@p2,@p3," & _
+                txtTracking.SelectedIndex + 1 & _
+                ",@p4," & txtStdBeli.Value & "," & txtStdJual.Value & "," & _
+                txtMinJual.Value & "," & txtMinStock.Value & "," & txtMaxStock.Value & ",@p5,@p6," & _
                 txtHBeli.Value & "," & _
                 IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "2", txtHGrosir.Value, txtHJual.Value) & "," & _
                 IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1", txtHEceran.Value, txtHJual2.Value) & "," & _
                 txtHJual3.Value & "," & _
                 txtHJual4.Value & ",1,'" & _
                 rbMarkUp.SelectedIndex & "'," & txtMarkUp.Value & "," & txtPoin.Value & ",'" & rbDisc.SelectedIndex & "','" & txtDisc.Value & "')"
-                ExecuteSQL(sSQL)
+                ExecuteSQLParam(sSQL, txtKlp.Text, txtKode.Text, txtNama.Text.Replace("'", "`"), txtPN.Text.Replace("'", "`"), txtStn.Text, txtKet.Text.Replace("'", "`"), txtBarcode.Text)
             Else
-                sSQL = "UPDATE MBARANG SET KLP='" & txtKlp.Text & _
-                "',NAMA='" & txtNama.Text.Replace("'", "`") & _
-                "',PN='" & txtPN.Text.Replace("'", "`") & _
-                "',TRACKING=" & txtTracking.SelectedIndex + 1 & _
-                ",SATUAN='" & txtStn.Text & _
-                "',BELI=" & txtStdBeli.Value & _
+                sSQL = "UPDATE MBARANG SET KLP=@p0" & _
+                ",NAMA=@p2" & _
+                ",PN=@p3" & _
+                ",TRACKING=" & txtTracking.SelectedIndex + 1 & _
+                ",SATUAN=@p4" & _
+                ",BELI=" & txtStdBeli.Value & _
                 ",JUAL=" & txtStdJual.Value & _
                 ",MIN_JUAL=" & txtMinJual.Value & _
                 ",MIN_STOCK=" & txtMinStock.Value & _
                 ",MAX_STOCK=" & txtMaxStock.Value & _
-                ",KET='" & txtKet.Text.Replace("'", "`") & _
-                "',BARCODE='" & txtBarcode.Text & _
-                "',HBELI=" & txtHBeli.Value & _
+                ",KET=@p5" & _
+                ",BARCODE=@p6" & _
+                ",HBELI=" & txtHBeli.Value & _
                 ",HJUAL=" & IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "2", txtHGrosir.Value, txtHJual.Value) & _
                 ",HJUAL2=" & IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1", txtHEceran.Value, txtHJual2.Value) & _
                 ",HJUAL3=" & txtHJual3.Value & _
@@ -129,12 +126,12 @@ Partial Public Class frMBARANG
                 ",POIN=" & txtPoin.Value & _
                 ",JDISC='" & rbDisc.SelectedIndex & _
                 "',DISC='" & txtDisc.Value & _
-                "' WHERE KLP='" & txtKlp.Text & _
-                "' AND KODE='" & txtKode.Text & "'"
-                ExecuteSQL(sSQL)
+                "' WHERE KLP=@p0" & _
+                " AND KODE=@p1"
+                ExecuteSQLParam(sSQL, txtKlp.Text, txtKode.Text, txtNama.Text.Replace("'", "`"), txtPN.Text.Replace("'", "`"), txtStn.Text, txtKet.Text.Replace("'", "`"), txtBarcode.Text)
 
-                sSQL = "UPDATE MBARCODE SET HARGA=" & txtHJual.Value & " WHERE BARCODE='" & txtBarcode.Text & "'"
-                ExecuteSQL(sSQL)
+                sSQL = "UPDATE MBARCODE SET HARGA=" & txtHJual.Value & " WHERE BARCODE=@p0"
+                ExecuteSQLParam(sSQL, txtBarcode.Text)
 
                 ExecuteSQL("UPDATE TPERSEDIAANAWALB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
                 ExecuteSQL("UPDATE TBELIB SET NAMA='" & txtNama.Text & "' WHERE KLP='" & txtKlp.Text & "' AND KODE='" & txtKode.Text & "'")
