@@ -421,7 +421,7 @@ Partial Module ModuleProject
     ''' True when at least one row has sKey equal to sValue. Table and key are pasted into the SQL
     ''' text as in GetFieldValueParam.
     ''' </summary>
-    Private Function bValidFieldValueParam(ByVal sTable As String, ByVal sKey As String, ByVal sValue As String) As Boolean
+    Public Function bValidFieldValueParam(ByVal sTable As String, ByVal sKey As String, ByVal sValue As String) As Boolean
         Return OnCON(Function(oCon)
                          Using oCmd As New MySqlCommand("SELECT 1 FROM " & sTable & " WHERE " & sKey & "=@VAL LIMIT 1", oCon)
                              oCmd.Parameters.AddWithValue("@VAL", sValue)

@@ -204,7 +204,7 @@ Partial Public Class frMBARANG
                 Return False
             End If
 
-            If bValidFieldValue("MKLPBARANG", "KODE='" & txtKlp.Text & "'") = False Then
+            If bValidFieldValueParam("MKLPBARANG", "KODE", txtKlp.Text) = False Then
                 MsgBox("Salah pengisian dikolom Kel. Barang.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
                 txtKlp.Focus()
                 Return False
@@ -229,7 +229,7 @@ Partial Public Class frMBARANG
                     Return False
                 End If
 
-                If bValidFieldValue("MBARANG", "PN='" & txtPN.Text & "'") = True Then
+                If bValidFieldValueParam("MBARANG", "PN", txtPN.Text.Replace("'", "`")) = True Then
                     MsgBox("PN sudah ada.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
                     txtPN.Focus()
                     Return False
@@ -242,7 +242,7 @@ Partial Public Class frMBARANG
                 Return False
             End If
 
-            If bValidFieldValue("MSATUAN", "KODE='" & txtStn.Text & "'") = False Then
+            If bValidFieldValueParam("MSATUAN", "KODE", txtStn.Text) = False Then
                 MsgBox("Salah pengisian dikolom Satuan.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Pesan")
                 txtStn.Focus()
                 Return False
