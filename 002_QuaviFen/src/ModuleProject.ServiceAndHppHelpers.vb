@@ -274,9 +274,9 @@ Partial Module ModuleProject
     ''' <summary>
     ''' The sSQL parameter hides the module-level variable of the same name. With bSP True it is a
     ''' stored procedure name. Runs on the shared CON and returns False on failure, showing the
-    ''' error only when bMessage is True.
+    ''' error only when bMessage is True. The values of oValues fill @p0, @p1 ... in their order.
     ''' </summary>
-    Function bExecuteSQL(ByVal sSQL As String, Optional ByVal bMessage As Boolean = True, Optional ByVal bSP As Boolean = False) As Boolean
+    Function bExecuteSQL(ByVal sSQL As String, Optional ByVal bMessage As Boolean = True, Optional ByVal bSP As Boolean = False, Optional ByVal oValues() As Object = Nothing) As Boolean
         Dim oCmd As New MySqlCommand
         Try
             oCmd.Connection = CON
@@ -286,6 +286,11 @@ Partial Module ModuleProject
                 oCmd.CommandType = CommandType.Text
             End If
             oCmd.CommandText = sSQL
+            If oValues IsNot Nothing Then
+                For i As Integer = 0 To oValues.Length - 1
+                    oCmd.Parameters.AddWithValue("@p" & i, oValues(i))
+                Next
+            End If
             ' A value of 0 lets the command wait without a time limit.
             oCmd.CommandTimeout = 0
             oCmd.ExecuteNonQuery()
@@ -406,7 +411,7 @@ Partial Module ModuleProject
     ''' be fixed identifiers or expressions such as MAX(URUT). Returns "" when no row matches or the
     ''' value is NULL, otherwise the raw value.
     ''' </summary>
-    Private Function GetFieldValueParam(ByVal sTable As String, ByVal sKey As String, ByVal sValue As String, ByVal sField As String) As Object
+    Public Function GetFieldValueParam(ByVal sTable As String, ByVal sKey As String, ByVal sValue As String, ByVal sField As String) As Object
         Return OnCON(Function(oCon)
                          Using oCmd As New MySqlCommand("SELECT " & sField & " FROM " & sTable & " WHERE " & sKey & "=@VAL LIMIT 1", oCon)
                              oCmd.Parameters.AddWithValue("@VAL", sValue)

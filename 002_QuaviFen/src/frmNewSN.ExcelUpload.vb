@@ -57,13 +57,13 @@ Partial Public Class frmNewSN
                     '------------------------------POSTING JUAL COMPOSIT------------------------------------------------------
                     If sn_Form = sForm.TJUALC Then
 
-                        If bValidFieldValue("STATUS_SN", "SN='" & sSNExcel & "'") Then
+                        If bValidFieldValueParam("STATUS_SN", "SN", sSNExcel) Then
                             'jika nota buatan pemborong sor
                             'jika sn ditemukan di gudang sistem
-                            If GetFieldValue("STATUS_SN", "SN='" & sSNExcel & "'", "MK", "").ToString = "M" Then
+                            If GetFieldValueParam("STATUS_SN", "SN", sSNExcel, "MK").ToString = "M" Then
                                 'KALO CTRL+F4 (BUKAN PEMBORONG), SN GUDANGNYA HARUS SAMA DENGAN SN TERAKHIR
                                 If bCtrl_F4 = False Then
-                                    If (GetFieldValue("STATUS_SN", "SN='" & sSNExcel & "'", "GD", "").ToString <> snGD) Then
+                                    If (GetFieldValueParam("STATUS_SN", "SN", sSNExcel, "GD").ToString <> snGD) Then
                                         memoInfo.Text = memoInfo.Text & sSNExcel & " : Gudang tidak sama dengan gudang status terakhir" & vbCrLf
                                         memoInfo.Update()
                                         Continue For
@@ -82,7 +82,7 @@ Partial Public Class frmNewSN
 
                         'KALO CTRL+F4 (BUKAN PEMBORONG), BRG HARUS SAMA DENGAN SN
                         If bCtrl_F4 = False Then
-                            If (snKLP & "." & snKode).ToString = (GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KLP", "").ToString & "." & GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KODE", "").ToString).ToString Then
+                            If (snKLP & "." & snKode).ToString = (GetFieldValueParam("STATUS_SN", "SN", txtSerial.Text, "KLP").ToString & "." & GetFieldValueParam("STATUS_SN", "SN", txtSerial.Text, "KODE").ToString).ToString Then
                             Else
                                 memoInfo.Text = memoInfo.Text & sSNExcel & " : Barang tidak sama dengan SN" & vbCrLf
                                 memoInfo.Update()
@@ -94,12 +94,12 @@ Partial Public Class frmNewSN
                         'ambil klp & kode di status_sn
                         If bCtrl_F4 = True Then
                             'cari klp kode dan gd berdasarkan serial number
-                            snKLP = GetFieldValue("STATUS_SN", "SN='" & Me.txtSerial.Text & "'", "KLP", "").ToString
-                            snKode = GetFieldValue("STATUS_SN", "SN='" & Me.txtSerial.Text & "'", "KODE", "").ToString
-                            snGD = GetFieldValue("STATUS_SN", "SN='" & Me.txtSerial.Text & "'", "GD", "").ToString
+                            snKLP = GetFieldValueParam("STATUS_SN", "SN", Me.txtSerial.Text, "KLP").ToString
+                            snKode = GetFieldValueParam("STATUS_SN", "SN", Me.txtSerial.Text, "KODE").ToString
+                            snGD = GetFieldValueParam("STATUS_SN", "SN", Me.txtSerial.Text, "GD").ToString
                             sSQL = "INSERT INTO IMEITEMP(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN,GD,RANDOM_ID) " & vbCrLf
-                            sSQL = sSQL + "VALUES (" & 0 & ",'" & Me.txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "','" & Me.txtSerial.Text & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(Me.txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "') " & vbCrLf
-                            Call BELREVEX.CELLULAR.ExecuteSQL(sSQL)
+                            sSQL = sSQL + "VALUES (" & 0 & ",'" & Me.txtNoFaktur.Text & "','" & snKLP & "','" & snKode & "',@p0,'" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & GetINPOS(Me.txtSerial.Text) & "',0,'" & snGD & "','" & RANDOM_ID & "') " & vbCrLf
+                            ExecuteSQLParam(sSQL, Me.txtSerial.Text)
                             GoTo xx
                         End If
 
@@ -111,7 +111,7 @@ Partial Public Class frmNewSN
 
                             'cari klp kode dan gd berdasarkan serial number
                             Dim dsSN As New DataSet
-                            dsSN = GetDataSet("STATUS_SN", "SELECT * FROM STATUS_SN WHERE SN='" & Me.txtSerial.Text & "'")
+                            dsSN = GetDataSetParam("STATUS_SN", "SELECT * FROM STATUS_SN WHERE SN=@p0", Me.txtSerial.Text)
                             If dsSN.Tables("STATUS_SN").Rows.Count > 0 Then
                                 snKLP = dsSN.Tables("STATUS_SN").Rows(0).Item("KLP").ToString
                                 snKode = dsSN.Tables("STATUS_SN").Rows(0).Item("KODE").ToString
@@ -144,8 +144,8 @@ Partial Public Class frmNewSN
                         If InsertTableSN(sINPOS, 0) Then
                             sSQL = "UPDATE STATUS_SN SET MK='K',INPOS='" & sINPOS & "',JFORM='C',NFORM='Penjualan',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmPenjualan2.txtRef.Text & "',"
                             sSQL = sSQL + "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan2.txtPelanggan.Text & "',NRELASI='" & frmPenjualan2.txtNamaPelanggan.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPenjualan2.txtKet.Text & "' WHERE SN='" & sSNExcel & "'"
-                            If ModuleProject.bExecuteSQL(sSQL, True, False) = False Then
+                            sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPenjualan2.txtKet.Text & "' WHERE SN=@p0"
+                            If ModuleProject.bExecuteSQL(sSQL, True, False, {sSNExcel}) = False Then
                                 bValidTransaction = False
                             End If
                         End If
@@ -165,7 +165,7 @@ Partial Public Class frmNewSN
                     '------------------------------------------PERSEDIAAN AWAL COMPOSIT----------------------------------------------------
                     If sn_Form = sForm.TPERSEDIAANAWALC Then
 
-                        If bValidFieldValue("STATUS_SN", "SN='" & sSNExcel & "'") Then
+                        If bValidFieldValueParam("STATUS_SN", "SN", sSNExcel) Then
                             'jika nota buatan pemborong sor
                             'jika sn ditemukan di gudang sistem
                             memoInfo.Text = memoInfo.Text & sSNExcel & " : SN sudah ada" & vbCrLf
@@ -179,11 +179,11 @@ Partial Public Class frmNewSN
                         Dim sINPOS As String = GetINPOS(sSNExcel)
                         If InsertTableSN(sINPOS, 0) Then
                             sSQL = "INSERT INTO STATUS_SN(SN,KLP,KODE,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,NGD,GD2,NGD2,HARGA,KET,SERVICE)"
-                            sSQL = sSQL + "VALUES ('" & sSNExcel & "','" & snKLP & "','" & snKode & "','M','" & sINPOS & "','1','Persediaan Barang','" & Me.txtNoFaktur.Text & "',"
+                            sSQL = sSQL + "VALUES (@p0,'" & snKLP & "','" & snKode & "','M','" & sINPOS & "','1','Persediaan Barang','" & Me.txtNoFaktur.Text & "',"
                             sSQL = sSQL + "'" & frmPersediaanAwal.txtRef.Text & "','" & frmPersediaanAwal.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                             sSQL = sSQL + "'" & frmPersediaanAwal.txtSupp.Text & "','" & frmPersediaanAwal.txtNamaSupp.Text & "','" & snGD & "','" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
                             sSQL = sSQL + "'',''," & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & frmPersediaanAwal.txtKet.Text & "','N')"
-                            If bExecuteSQL(sSQL, True, False) = False Then
+                            If bExecuteSQL(sSQL, True, False, {sSNExcel}) = False Then
                                 bValidTransaction = False
                             End If
 
@@ -209,7 +209,7 @@ Partial Public Class frmNewSN
                     '-------------------------------------PEMBELIAN-----------------------------------
                     If sn_Form = sForm.TBELIC Then
 
-                        If bValidFieldValue("STATUS_SN", "SN='" & sSNExcel & "'") Then
+                        If bValidFieldValueParam("STATUS_SN", "SN", sSNExcel) Then
                             'jika nota buatan pemborong sor
                             'jika sn ditemukan di gudang sistem
                             memoInfo.Text = memoInfo.Text & sSNExcel & " : SN sudah ada" & vbCrLf
@@ -222,23 +222,23 @@ Partial Public Class frmNewSN
 
                         Dim sINPOS As String = GetINPOS(sSNExcel)
                         If InsertTableSN(sINPOS, 0) Then
-                            If bValidFieldValue("STATUS_SN", "SN='" & sSNExcel & "'") = False Then
+                            If bValidFieldValueParam("STATUS_SN", "SN", sSNExcel) = False Then
                                 sSQL = "INSERT INTO STATUS_SN(SN,KLP,KODE,MK,INPOS,JFORM,NFORM,BUKTI,REF,TGL,RELASI,NRELASI,GD,NGD,GD2,NGD2,HARGA,KET,SERVICE)"
-                                sSQL = sSQL + "VALUES ('" & sSNExcel & "','" & snKLP & "','" & snKode & "','M','" & sINPOS & "','2','Pembelian','" & Me.txtNoFaktur.Text & "',"
+                                sSQL = sSQL + "VALUES (@p0,'" & snKLP & "','" & snKode & "','M','" & sINPOS & "','2','Pembelian','" & Me.txtNoFaktur.Text & "',"
                                 sSQL = sSQL + "'" & frmPembelian.txtRef.Text & "','" & frmPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',"
                                 sSQL = sSQL + "'" & frmPembelian.txtSupp.Text & "','" & frmPembelian.txtNamaSupp.Text & "','" & snGD & "','" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
                                 'jika barang masuk ke gudang biasa
                                 sSQL = sSQL + "'','',"
 
                                 sSQL = sSQL + "" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & frmPembelian.txtKet.Text & "','N')"
-                                If bExecuteSQL(sSQL, True, False) = False Then
+                                If bExecuteSQL(sSQL, True, False, {sSNExcel}) = False Then
                                     bValidTransaction = False
                                 End If
                             Else
                                 sSQL = "UPDATE STATUS_SN SET MK='M',INPOS='" & sINPOS & "',JFORM='2',NFORM='Pembelian',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmPembelian.txtRef.Text & "',"
                                 sSQL = sSQL + "TGL='" & frmPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPembelian.txtSupp.Text & "',NRELASI='" & frmPembelian.txtNamaSupp.Text & "',GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
-                                sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPembelian.txtKet.Text & "' WHERE SN='" & sSNExcel & "'"
-                                If bExecuteSQL(sSQL, True, False) = False Then
+                                sSQL = sSQL + "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPembelian.txtKet.Text & "' WHERE SN=@p0"
+                                If bExecuteSQL(sSQL, True, False, {sSNExcel}) = False Then
                                     bValidTransaction = False
                                 End If
                             End If
@@ -266,7 +266,7 @@ Partial Public Class frmNewSN
 
                     If sn_Form = sForm.TREFUNDJUALC Then
 
-                        If bValidFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'") Then
+                        If bValidFieldValueParam("STATUS_SN", "SN", txtSerial.Text) Then
                             'jika nota buatan pemborong sor
                             'jika sn ditemukan di gudang sistem
 
@@ -276,15 +276,15 @@ Partial Public Class frmNewSN
                             Continue For
                         End If
 
-                        sSQL = "select * from(select c.SN,A.PELANGGAN from TJUALA A INNER JOIN TJUALB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TJUALC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text & "'" & vbCrLf
+                        sSQL = "select * from(select c.SN,A.PELANGGAN from TJUALA A INNER JOIN TJUALB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TJUALC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN=@p0" & vbCrLf
                         sSQL = sSQL & "union all" & vbCrLf
-                        sSQL = sSQL & "select c.SN,A.PELANGGAN from TGANTIRETURA A INNER JOIN TGANTIRETURB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TGANTIRETURC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text & "'"
+                        sSQL = sSQL & "select c.SN,A.PELANGGAN from TGANTIRETURA A INNER JOIN TGANTIRETURB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TGANTIRETURC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN=@p0"
                         sSQL = sSQL & "union all" & vbCrLf
-                        sSQL = sSQL & "select SN2 AS SN,PELANGGAN from TTUKARSNJUAL where SN2='" & txtSerial.Text & "'" & vbCrLf
+                        sSQL = sSQL & "select SN2 AS SN,PELANGGAN from TTUKARSNJUAL where SN2=@p0" & vbCrLf
                         sSQL = sSQL & ") T1 where T1.PELANGGAN='" & frmRefundPenjualan.txtPelanggan.Text & "'" & vbCrLf
 
                         Dim iDS As New DataSet
-                        iDS = GetDataSet("PELANGGAN", sSQL)
+                        iDS = GetDataSetParam("PELANGGAN", sSQL, txtSerial.Text)
                         If iDS.Tables("PELANGGAN").Rows.Count > 0 Then
 
                         Else
@@ -294,8 +294,8 @@ Partial Public Class frmNewSN
                         End If
 
                         Dim snRefund As New DataSet
-                        sSQL = "SELECT A.NO_NOTA,B.HARGA FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.NO_NOTA=C.NO_NOTA AND B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & txtSerial.Text & "' ORDER BY TGL DESC LIMIT 1"
-                        snRefund = GetDataSet("REFUND", sSQL)
+                        sSQL = "SELECT A.NO_NOTA,B.HARGA FROM TREFUNDJUALA A INNER JOIN TREFUNDJUALB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDJUALC C ON B.NO_NOTA=C.NO_NOTA AND B.RECNUM=C.RECNUM_BARANG WHERE C.SN=@p0 ORDER BY TGL DESC LIMIT 1"
+                        snRefund = GetDataSetParam("REFUND", sSQL, txtSerial.Text)
                         If snRefund.Tables("REFUND").Rows.Count > 0 Then
                             'jika harga sama dengan refund sebelumnya
                             If snHarga = CDbl(snRefund.Tables("REFUND").Rows(0).Item("HARGA")) Then
@@ -310,7 +310,7 @@ Partial Public Class frmNewSN
                         If bCtrl_F4 = True Then
                             'cari klp kode dan gd berdasarkan serial number
                             Dim dsSN As New DataSet
-                            dsSN = GetDataSet("STATUS_SN", "SELECT * FROM STATUS_SN WHERE SN='" & Me.txtSerial.Text & "'")
+                            dsSN = GetDataSetParam("STATUS_SN", "SELECT * FROM STATUS_SN WHERE SN=@p0", Me.txtSerial.Text)
                             If dsSN.Tables("STATUS_SN").Rows.Count > 0 Then
                                 snKLP = dsSN.Tables("STATUS_SN").Rows(0).Item("KLP").ToString
                                 snKode = dsSN.Tables("STATUS_SN").Rows(0).Item("KODE").ToString
@@ -358,15 +358,15 @@ Partial Public Class frmNewSN
                         CON = New MySqlConnection(CONNECTION_STRING) : CON.Open() : Dim MysqlTrans As MySqlTransaction : MysqlTrans = CON.BeginTransaction : bValidTransaction = True
                         Dim sINPOS As String = GetINPOS(txtSerial.Text)
                         sSQL = "INSERT INTO TREFUNDJUALC(RECNUM_BARANG,NO_NOTA,KLP,KODE,SN,GD,DOE,INPOS) " & vbCrLf
-                        sSQL = sSQL + "VALUES (" & CInt(sRecnuMBARANG) & ",'" & snNota & "','" & snKLP & "','" & snKode & "','" & Me.txtSerial.Text & "','" & GetFieldValue("STATUS_SN", "SN='" & Me.txtSerial.Text & "'", "GD", "").ToString & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & sINPOS & "') " & vbCrLf
-                        If bExecuteSQL(sSQL, True, False) = False Then
+                        sSQL = sSQL + "VALUES (" & CInt(sRecnuMBARANG) & ",'" & snNota & "','" & snKLP & "','" & snKode & "',@p0,'" & GetFieldValueParam("STATUS_SN", "SN", Me.txtSerial.Text, "GD").ToString & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & sINPOS & "') " & vbCrLf
+                        If bExecuteSQL(sSQL, True, False, {Me.txtSerial.Text}) = False Then
                             bValidTransaction = False
                         End If
 
                         sSQL = "UPDATE STATUS_SN SET INPOS='" & sINPOS & "',JFORM='H',NFORM='Refund Penjualan',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmRefundPenjualan.txtRef.Text & "',"
                         sSQL = sSQL + "TGL='" & frmRefundPenjualan.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmRefundPenjualan.txtPelanggan.Text & "',NRELASI='" & frmRefundPenjualan.txtNamaPelanggan.Text & "',"
-                        sSQL = sSQL + "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmRefundPenjualan.txtKet.Text & "' WHERE SN='" & txtSerial.Text & "'"
-                        If bExecuteSQL(sSQL, True, False) = False Then
+                        sSQL = sSQL + "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmRefundPenjualan.txtKet.Text & "' WHERE SN=@p0"
+                        If bExecuteSQL(sSQL, True, False, {txtSerial.Text}) = False Then
                             bValidTransaction = False
                         End If
 
@@ -386,7 +386,7 @@ Partial Public Class frmNewSN
 
                     If sn_Form = sForm.TREFUNDBELIC Then
 
-                        If bValidFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'") Then
+                        If bValidFieldValueParam("STATUS_SN", "SN", txtSerial.Text) Then
                             'jika nota buatan pemborong sor
                             'jika sn ditemukan di gudang sistem
 
@@ -397,15 +397,15 @@ Partial Public Class frmNewSN
                             Continue For
                         End If
 
-                        sSQL = "select * from(select c.SN,A.SUPP from TPERSEDIAANAWALA A INNER JOIN TPERSEDIAANAWALB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TPERSEDIAANAWALC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text & "'" & vbCrLf
+                        sSQL = "select * from(select c.SN,A.SUPP from TPERSEDIAANAWALA A INNER JOIN TPERSEDIAANAWALB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TPERSEDIAANAWALC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN=@p0" & vbCrLf
                         sSQL = sSQL & "union all" & vbCrLf
-                        sSQL = sSQL & "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text & "'"
+                        sSQL = sSQL & "select c.SN,A.SUPP from TBELIA A INNER JOIN TBELIB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TBELIC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN=@p0"
                         sSQL = sSQL & "union all" & vbCrLf
-                        sSQL = sSQL & "select c.SN,A.SUPP from TTERIMARETURA A INNER JOIN TTERIMARETURB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TTERIMARETURC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN='" & txtSerial.Text & "'"
+                        sSQL = sSQL & "select c.SN,A.SUPP from TTERIMARETURA A INNER JOIN TTERIMARETURB B on A.NO_FAKTUR=B.NO_FAKTUR inner join TTERIMARETURC c on B.NO_FAKTUR=c.NO_FAKTUR and B.KLP=c.KLP and B.KODE=c.KODE where c.SN=@p0"
                         sSQL = sSQL & ") T1 where T1.SUPP='" & frmRefundPembelian.txtSupp.Text & "'" & vbCrLf
 
                         Dim iDS As New DataSet
-                        iDS = GetDataSet("SUPPLIER", sSQL)
+                        iDS = GetDataSetParam("SUPPLIER", sSQL, txtSerial.Text)
                         If iDS.Tables("SUPPLIER").Rows.Count > 0 Then
 
                         Else
@@ -415,7 +415,7 @@ Partial Public Class frmNewSN
                         End If
 
                         'BRG HARUS SAMA DENGAN SN
-                        If (snKLP & "." & snKode).ToString = (GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KLP", "").ToString & "." & GetFieldValue("STATUS_SN", "SN='" & txtSerial.Text & "'", "KODE", "").ToString).ToString Then
+                        If (snKLP & "." & snKode).ToString = (GetFieldValueParam("STATUS_SN", "SN", txtSerial.Text, "KLP").ToString & "." & GetFieldValueParam("STATUS_SN", "SN", txtSerial.Text, "KODE").ToString).ToString Then
                         Else
                             memoInfo.Text = memoInfo.Text & sSNExcel & " : Barang tidak sama dengan SN" & vbCrLf
                             memoInfo.Update()
@@ -424,8 +424,8 @@ Partial Public Class frmNewSN
 
                         'cek harga refund terakhir
                         Dim snRefund As New DataSet
-                        sSQL = "SELECT A.NO_NOTA,A.TGL,B.HARGA FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.NO_NOTA=C.NO_NOTA AND B.RECNUM=C.RECNUM_BARANG WHERE C.SN='" & txtSerial.Text & "' ORDER BY TGL DESC LIMIT 1"
-                        snRefund = GetDataSet("REFUND", sSQL)
+                        sSQL = "SELECT A.NO_NOTA,A.TGL,B.HARGA FROM TREFUNDBELIA A INNER JOIN TREFUNDBELIB B ON A.NO_NOTA=B.NO_NOTA INNER JOIN TREFUNDBELIC C ON B.NO_NOTA=C.NO_NOTA AND B.RECNUM=C.RECNUM_BARANG WHERE C.SN=@p0 ORDER BY TGL DESC LIMIT 1"
+                        snRefund = GetDataSetParam("REFUND", sSQL, txtSerial.Text)
                         If snRefund.Tables("REFUND").Rows.Count > 0 Then
                             'jika harga sama dengan refund sebelumnya
                             If snHarga = CDbl(snRefund.Tables("REFUND").Rows(0).Item("HARGA")) Then
@@ -451,8 +451,8 @@ Partial Public Class frmNewSN
                             Try
                                 sSQL = "UPDATE STATUS_SN SET INPOS='" & sINPOS & "',JFORM='9',NFORM='Refund Pembelian',BUKTI='" & Me.txtNoFaktur.Text & "',REF='" & frmRefundPembelian.txtRef.Text & "',"
                                 sSQL = sSQL + "TGL='" & frmRefundPembelian.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmRefundPembelian.txtSupp.Text & "',NRELASI='" & frmRefundPembelian.txtNamaSupp.Text & "',"
-                                sSQL = sSQL + "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmRefundPembelian.txtKet.Text & "' WHERE SN='" & txtSerial.Text & "'"
-                                If bExecuteSQL(sSQL, True, False) = False Then
+                                sSQL = sSQL + "HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmRefundPembelian.txtKet.Text & "' WHERE SN=@p0"
+                                If bExecuteSQL(sSQL, True, False, {txtSerial.Text}) = False Then
                                     bValidTransaction = False
                                 End If
                             Catch ex As Exception
