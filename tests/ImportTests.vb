@@ -110,14 +110,14 @@ Public Class ImportTests
         ExecuteSQLParam("INSERT IGNORE INTO MBARANG (KLP,KODE,NAMA,PN,TRACKING,SATUAN,HBELI,AKTIF) VALUES ('IMH','00001','Ponsel Impor','','1','UNIT',1000000,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MGUDANG (KODE,CABANG,NAMA) VALUES ('IMG','00','Gudang Impor')")
         ExecuteSQLParam("UPDATE MSYSTEM SET GD1='IMG',GD2='IMG'")
-        Dim sFile = Buku("Sheet1", {"SN"}, {"35IM0000000011"}, {"35IM0000000012"})
+        Dim sFile = Buku("Sheet1", {"SN"}, {"35IM0000000011"}, {"35IM0000000012"}, {"35IM'000000013"})
         Dim p = BarisBeli(d, "IMS", "IMH", Sub(sn)
                                                App.PressKey(sn.txtSerial, Keys.F6)
                                                PilihFile(sn.txtUpload, sFile)
                                                App.Click(sn.cmdUpload)
                                            End Sub)
         Assert.That(d.LastMessage, [Is].EqualTo("Proses Completed."), String.Join(" | ", d.Messages))
-        Assert.That(Nilai("SELECT GROUP_CONCAT(SN ORDER BY SN) FROM TBELIC WHERE NO_FAKTUR=@p0 AND KLP='IMH'", p.txtFaktur.Text), [Is].EqualTo("35IM0000000011,35IM0000000012"))
+        Assert.That(Nilai("SELECT GROUP_CONCAT(SN ORDER BY SN) FROM TBELIC WHERE NO_FAKTUR=@p0 AND KLP='IMH'", p.txtFaktur.Text), [Is].EqualTo("35IM'000000013,35IM0000000011,35IM0000000012"), "a serial with a quote too")
     End Sub
 
     <Test>

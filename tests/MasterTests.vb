@@ -1079,6 +1079,30 @@ Public Class MasterTests
     End Sub
 
     <Test>
+    Public Sub BarangDenganPetikDiKodeDanNamaDisimpanDicariDanDiubahNamanyaSampaiKeTransaksi()
+        ExecuteSQLParam("INSERT INTO MSATUAN(KODE,NAMA) VALUES(@p0,'UNIT PETIK')", "U'T")
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('901','HP.901.','HANDPHONE B','UNT',2,'1')")
+        ExecuteSQLParam("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES(@p0,'HP.918.','HP PETIK',@p1,2,'1')", "98'", "U'T")
+        Dim f = Menu(Of frMBARANG)("M4")
+        f.cmdTambah.PerformClick()
+        Cari(Sub() App.PressKey(f.txtKlp, Keys.F1), "KODE2", "98'")
+        f.txtNama.Text = "O'NEIL X1"
+        f.txtPN.Text = "PN-O'NEIL"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MBARANG", "KLP='98''' AND KODE='00001'", "CONCAT(NAMA,'|',PN,'|',SATUAN,'|',BARCODE)"), [Is].EqualTo("O`NEIL X1|PN-O`NEIL|U'T|98'00001"), String.Join(" | ", dlg.Messages))
+        ExecuteSQLParam("INSERT INTO TBELIB(NO_FAKTUR,KLP,KODE,NAMA,QTY) VALUES('FB-PETIK',@p0,'00001','O`NEIL X1',1)", "98'")
+        CariBarang(f, "NEIL X1")
+        Assert.That(f.txtPN.Text, [Is].EqualTo("PN-O`NEIL"), "the item is found by its quoted group code")
+        f.cmdUbah.PerformClick()
+        f.txtNama.Text = "O'NEIL X2"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MBARANG", "KLP='98''' AND KODE='00001'", "NAMA"), [Is].EqualTo("O`NEIL X2"))
+        Assert.That(Nilai("TBELIB", "NO_FAKTUR='FB-PETIK'", "NAMA"), [Is].EqualTo("O`NEIL X2"), "the purchase line takes the new name as the master keeps it")
+        ' The quoted group goes again: later tests' jobs list every group's code in their SQL.
+        ExecuteSQLParam("DELETE FROM MKLPBARANG WHERE KODE=@p0", "98'")
+    End Sub
+
+    <Test>
     Public Sub UserKeepsTheHistoricalSerialPriceOption()
         CELLULAR.ExecuteSQL("INSERT INTO MLOGIN(UID,NAMA,PASS,LVL,POPUP_HP,HARGA_HISTORIS_SN,TIPE_USER) VALUES('HSUSER','USER HARGA','x','ADMIN',0,0,0)")
         Dim f = Menu(Of frmMUser)("UUser")
