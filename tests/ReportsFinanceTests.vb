@@ -450,14 +450,17 @@ Public Class ReportsFinanceTests
         CELLULAR.ExecuteSQL("INSERT INTO TTERIMARETUR2A (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,REF,NETTO) VALUES ('RTR-001','00','2019-03-10','2019-03-10','RS9','',1150000)")
         CELLULAR.ExecuteSQL("INSERT INTO TTERIMARETUR2B (NO_FAKTUR,KLP,KODE,QTY,HARGA,TOTAL) VALUES ('RTR-001','RHP','RH001',1,1150000,1150000)")
         CELLULAR.ExecuteSQL("INSERT INTO MFORMNERACA (KODE,KET,TIPE,I_LEVEL,LEVEL1,LEVEL2,SALDO_NORMAL,URUT1,URUT2,TOTAL_GROUP) VALUES ('21010000','HUTANG RETUR','1','2','20000000','21010000','1',2,1,'N'),('67010000','TERIMA RETUR SERVICE','1','2','60000000','67010000','0',3,1,'N')")
+        CELLULAR.ExecuteSQL("INSERT INTO TKASA (NO_FAKTUR,CABANG,JKAS,TGL,REF,TIPE_BAYAR,PERKIRAAN,USER_NAME,ICETAK) VALUES ('RKG-008','00','K','2019-03-16','KG-8','RK','11010000','ADMIN',0)")
+        CELLULAR.ExecuteSQL("INSERT INTO TKASB (RECNUM,NO_FAKTUR,PERKIRAAN,KET,BAGIAN,NAMA_BAGIAN,JUMLAH) VALUES (9008,'RKG-008','21010000','BAYAR RETUR','','',50000)")
         Try
             Dim y = Reports.Open(Of frmLapGLNeracaSaldo)("BarButtonItem206")
             y.RadioGroup1.SelectedIndex = 1
             y.cboTahun.SelectedIndex = y.cboTahun.Properties.Items.IndexOf(y.cboTahun.Properties.Items.GetItem(2019))
             Dim s = Reports.Preview(y.SimpleButton1)
-            Assert.That(Reports.LineOf(s, "21010000"), [Does].Contain("-1,150"), "the payable is credited, in thousands")
+            Assert.That(Reports.LineOf(s, "21010000"), [Does].Contain("-1,100"), "the payable is credited and the cash paid out on it debited, in thousands")
             Assert.That(Reports.LineOf(s, "67010000"), [Does].Contain("1,150").And.Not.Contain("-1,150"), "the return-receipt cost is debited")
         Finally
+            CELLULAR.ExecuteSQL("DELETE A,B FROM TKASA A INNER JOIN TKASB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE A.NO_FAKTUR='RKG-008'")
             CELLULAR.ExecuteSQL("DELETE FROM MFORMNERACA WHERE KODE IN ('21010000','67010000')")
             CELLULAR.ExecuteSQL("DELETE FROM TTERIMARETUR2B WHERE NO_FAKTUR='RTR-001'")
             CELLULAR.ExecuteSQL("DELETE FROM TTERIMARETUR2A WHERE NO_FAKTUR='RTR-001'")

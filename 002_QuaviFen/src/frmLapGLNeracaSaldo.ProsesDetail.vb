@@ -111,7 +111,7 @@ Partial Public Class frmLapGLNeracaSaldo
                 ' puts the sum on the debit side; any other JKAS puts it on the credit side.
                 sSQL += "SELECT 'KAS KELUAR GL' AS KET_BB,A.TGL,A.NO_FAKTUR,A.REF,CASE WHEN MPERKIRAAN.SALDO_NORMAL=0 THEN 'D' ELSE 'C' END AS DC," &
                     "CASE WHEN A.JKAS='K' THEN SUM(B.JUMLAH) ELSE 0 END AS DEBET,CASE WHEN A.JKAS='K' THEN 0 ELSE SUM(B.JUMLAH) END AS KREDIT," &
-                    "A.PERKIRAAN,'' AS SUB_PERKIRAAN,'' AS KET2 FROM TKASA A " &
+                    "B.PERKIRAAN,'' AS SUB_PERKIRAAN,'' AS KET2 FROM TKASA A " &
                     "INNER JOIN TKASB B ON A.NO_FAKTUR=B.NO_FAKTUR INNER JOIN MPERKIRAAN ON B.PERKIRAAN=MPERKIRAAN.KODE " &
                     "WHERE YEAR(A.TGL)<='" & CInt(cboTahun.Text) & "' AND B.PERKIRAAN='" & sKode & "' GROUP BY A.NO_FAKTUR,A.PERKIRAAN,MPERKIRAAN.KET,A.REF,A.TGL,MPERKIRAAN.SALDO_NORMAL" & vbCrLf
                 sSQL += "UNION ALL" & vbCrLf
