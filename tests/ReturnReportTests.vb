@@ -103,6 +103,14 @@ Public Class ReturnReportTests
     End Sub
 
     <Test>
+    Public Sub ServiceReplacementsByDueDateOfACustomer()
+        Assert.That(ServiceTests.Preview("BarButtonItem175", Sub(f)
+                                                                 CType(f, frmLapGantiServicePelanggan).cboKriteria.SelectedIndex = 1
+                                                                 CType(f, frmLapGantiServicePelanggan).txtPelanggan_d.Text = "VP1"
+                                                             End Sub), [Does].Contain("SVGR2-01"))
+    End Sub
+
+    <Test>
     Public Sub ReturnReportsKeepToTheChosenBranch()
         ServiceTests.RunSQL("UPDATE TTERIMARETURA SET CABANG='01' WHERE NO_FAKTUR='SVTR-01'", "UPDATE TRETURBELI2A SET CABANG='01' WHERE NO_FAKTUR='SVRB2-01'")
         Dim bToko As Boolean = bAdaToko

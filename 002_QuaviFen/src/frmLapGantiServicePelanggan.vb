@@ -28,6 +28,8 @@ Public Class frmLapGantiServicePelanggan
         ' anywhere in the last day are included.
         If cboKriteria.SelectedIndex = 0 Then
             sCriteria = sCriteria & " [TGL] Between(#" & Format(dtTgl_d.DateTime, "yyyy-MM-dd") & "#, #" & Format(dtTgl_s.DateTime, "yyyy-MM-dd 23:59:59") & "#) "
+        Else
+            sCriteria = sCriteria & " [JTGL] Between(#" & Format(dtTgl_d.DateTime, "yyyy-MM-dd") & "#, #" & Format(dtTgl_s.DateTime, "yyyy-MM-dd 23:59:59") & "#) "
         End If
 
         ' A start code alone gives an exact match, and both empty gives no customer filter.
