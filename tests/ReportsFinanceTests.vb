@@ -172,6 +172,22 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub ReceivableCardKeepsToTheChosenBranch()
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            For Each sToko As String In {"00", "01"}
+                Dim p = Reports.Open(Of frmLapKartuPiutang)("BarButtonItem34")
+                App.TypeInto(p.txtPelanggan, "RP1")
+                p.txtToko.Text = sToko
+                Assert.That(Reports.Preview(p.SimpleButton1).Contains("RPN-001"), [Is].EqualTo(sToko = "00"), "branch " & sToko)
+            Next
+        Finally
+            bAdaToko = bToko
+        End Try
+    End Sub
+
+    <Test>
     Public Sub CardsAndTrialBalanceRefuseToRunWithoutTheirSubject()
         Dim h = Reports.Open(Of frmLapKartuHutang)("BarButtonItem26")
         App.Click(h.SimpleButton1)
