@@ -506,6 +506,22 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub ProfitReportOfASalesmanLeavesOutAnotherSalesmansTillSales()
+        CELLULAR.ExecuteSQL("INSERT INTO TPOS2A (INV,TGL,STATUS,PELANGGAN,SALESMAN) VALUES ('RPT-003','2019-03-29 10:00:00','BAYAR','RP1','RS9')")
+        CELLULAR.ExecuteSQL("INSERT INTO TPOS2B (INV,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TRACKING) VALUES ('RPT-003','RAC','R0001','CASING A10','R1',1,'PCS',25000,2)")
+        Try
+            Dim f = Reports.Open(Of frmLapLabaRugi)("L18A")
+            App.TypeInto(f.txtSalesman, "RSL")
+            Dim s = Reports.Preview(f.SimpleButton1)
+            Assert.That(Reports.LineOf(s, "RJ-001"), [Does].Contain("540,000"))
+            Assert.That(Reports.LineOf(s, "RPT-003"), [Is].Empty, "a till sale of RS9")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TPOS2B WHERE INV='RPT-003'")
+            CELLULAR.ExecuteSQL("DELETE FROM TPOS2A WHERE INV='RPT-003'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ProfitReportTakesBackAReturnedTracking4LineAtItsCost()
         CELLULAR.ExecuteSQL("INSERT INTO TRETURJUALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,HPP,TRACKING) VALUES ('RRJ-001','RAC','R0002','ONGKOS REPORT','R1',2,'PCS',30000,60000,10000,4)")
         Try

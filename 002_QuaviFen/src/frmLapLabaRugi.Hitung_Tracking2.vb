@@ -616,8 +616,7 @@ Partial Public Class frmLapLabaRugi
             sSQL = sSQL + "LEFT JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" + vbCrLf
             sSQL = sSQL + "INNER JOIN TPOS2B B ON A.INV=B.INV" + vbCrLf
             sSQL = sSQL + "INNER JOIN MBARANG Z ON B.KLP=Z.KLP AND B.KODE=Z.KODE" + vbCrLf
-            ' There is no salesman or REF filter in this branch, so txtSalesman and txtRef never
-            ' narrow the POS rows.
+            ' There is no REF filter in this branch, so txtRef never narrows the POS rows.
             sSQL = sSQL + "WHERE B.TRACKING='2' AND DATE(A.TGL) BETWEEN '" + dtTgl_d.DateTime.ToString("yyyy/MM/dd") + "' AND '" + dtTgl_s.DateTime.ToString("yyyy/MM/dd") + "' " + vbCrLf
             ' Any customer condition, including the AD13 restriction, compares A.PELANGGAN
             ' directly. Walk-in receipts with a NULL or empty customer are therefore excluded
@@ -632,6 +631,9 @@ Partial Public Class frmLapLabaRugi
                 If sUserName.ToUpper <> "ADMINISTRATOR" Then
                     sSQL = sSQL + "AND A.PELANGGAN IN (SELECT PELANGGAN FROM MLOGIN_CUST WHERE UID='" + EscapeSqlValue(sUserName) + "') " + vbCrLf
                 End If
+            End If
+            If txtSalesman.Text <> "" Then
+                sSQL = sSQL + "AND A.SALESMAN='" + EscapeSqlValue(txtSalesman.Text) + "' " + vbCrLf
             End If
             If txtGD.Text <> "" Then
                 sSQL = sSQL + "AND B.GD='" + EscapeSqlValue(txtGD.Text) + "' " + vbCrLf
