@@ -58,6 +58,13 @@ Public Class PrintTests
     End Sub
 
     <Test>
+    Public Sub PrintOfAnInvoiceNumberWithAnApostropheIsCounted()
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALA(NO_FAKTUR,TGL,TGL2,JTGL,TERM,PELANGGAN,NETTO,JFORM,CABANG,ICETAK) VALUES('PJ-O''NEIL',NOW(),NOW(),NOW(),0,'PC1',0,'1','00',0)")
+        ModuleProject.UpdateCetakFaktur(ModuleProject.eJTrans.FakturPenjualan, "PJ-O'NEIL")
+        Assert.That(Nilai("SELECT ICETAK FROM TJUALA WHERE NO_FAKTUR='PJ-O''NEIL'"), [Is].EqualTo(1), String.Join("|", d.Messages))
+    End Sub
+
+    <Test>
     Public Sub CustomerListPrintsEachCustomersBalance()
         Dim s As String = Reports.Preview(Menu(Of frMPELANGGAN)("M10").cmdCetak)
         Assert.That(Reports.LineOf(s, "PC1"), [Does].Contain("TOKO BERSALDO").And.EndWith(" 255,000"))

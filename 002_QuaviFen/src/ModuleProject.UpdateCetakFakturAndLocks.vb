@@ -264,8 +264,8 @@ Partial Module ModuleProject
                     FieldNoFaktur = "NO_FAKTUR"
             End Select
             If JenisTransaksi = eJTrans.Master Then Exit Sub
-            sSQL = "UPDATE " & TableOnDB & " SET ICETAK=ICETAK+1 WHERE " & FieldNoFaktur & "='" & sFaktur & "'"
-            ExecuteSQL(sSQL)
+            sSQL = "UPDATE " & TableOnDB & " SET ICETAK=ICETAK+1 WHERE " & FieldNoFaktur & "=@p0"
+            ExecuteSQLParam(sSQL, sFaktur)
         Catch ex As Exception
 
             MsgBox(ex.Message)
