@@ -925,11 +925,15 @@ Public Class StockTests
         QtyInStock("C5", "S1", 4)
         Sql("INSERT INTO TTRANSFERGUDANGA (NO_NOTA,TGL,DR_GD,KE_GD) VALUES ('TRF-NOL',NOW(),'S1','S2')")
         Sql("INSERT INTO TTRANSFERGUDANGB (NO_NOTA,KLP,KODE,NAMA,QTY,HARGA,TOTAL,TRACKING,INPOS) VALUES ('TRF-NOL','ST','C5','Charger C5',2,0,0,2,'ZZZZ')")
+        ' An item code with an apostrophe takes its cost from its own purchase.
+        Sql("INSERT INTO TBELIB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL,TRACKING,INPOS) VALUES ('PB-O-NEIL','ST','O''N','Kabel O''Neil','S1',1,300,300,2,'A')")
+        Sql("INSERT INTO TTRANSFERGUDANGB (NO_NOTA,KLP,KODE,NAMA,QTY,HARGA,TOTAL,TRACKING,INPOS) VALUES ('TRF-NOL2','ST','O''N','Kabel O''Neil',1,0,0,2,'ZZZZ')")
         Dim f As frmHitungUlangHargaTGudang = DirectCast(App.OpenFromMenu("BarButtonItem221"), frmHitungUlangHargaTGudang)
         App.Click(f.CheckEdit1)
         App.Click(f.SimpleButton3)
         Assert.That(d.LastMessage, [Is].EqualTo("Proses selesai."))
         Assert.That(Value("TTRANSFERGUDANGB", "NO_NOTA='TRF-NOL'", "CONCAT(HARGA,'/',TOTAL)"), [Is].EqualTo("100/200"))
+        Assert.That(Value("TTRANSFERGUDANGB", "NO_NOTA='TRF-NOL2'", "CONCAT(HARGA,'/',TOTAL)"), [Is].EqualTo("300/300"))
     End Sub
 
     <Test>

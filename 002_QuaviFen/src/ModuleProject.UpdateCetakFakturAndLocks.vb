@@ -327,12 +327,12 @@ Partial Module ModuleProject
         Try
             GetHargaModalAkhir = 0.0
             sSQL = "SELECT IFNULL(T1.DHARGA,0) AS HPP from (" & vbCrLf
-            sSQL &= "SELECT B.NO_FAKTUR,B.HARGA AS DHARGA,B.INPOS FROM TPERSEDIAANAWALB B WHERE B.KLP='" & KLP & "' AND B.KODE='" & KODE & "' AND B.INPOS<'" & INPOS & "' " & vbCrLf
+            sSQL &= "SELECT B.NO_FAKTUR,B.HARGA AS DHARGA,B.INPOS FROM TPERSEDIAANAWALB B WHERE B.KLP=@p0 AND B.KODE=@p1 AND B.INPOS<@p2 " & vbCrLf
             sSQL &= "union all" & vbCrLf
-            sSQL &= "SELECT B.NO_FAKTUR,B.HARGA AS DHARGA,B.INPOS FROM TBELIB B WHERE B.KLP='" & KLP & "' AND B.KODE='" & KODE & "' AND B.INPOS<'" & INPOS & "' " & vbCrLf
+            sSQL &= "SELECT B.NO_FAKTUR,B.HARGA AS DHARGA,B.INPOS FROM TBELIB B WHERE B.KLP=@p0 AND B.KODE=@p1 AND B.INPOS<@p2 " & vbCrLf
             sSQL &= ") T1 ORDER BY T1.INPOS DESC LIMIT 1" & vbCrLf
             Dim msDs As New DataSet
-            msDs = GetDataSet("HPP", sSQL)
+            msDs = ModuleSales.GetDataSetParam("HPP", sSQL, KLP, KODE, INPOS)
             If msDs.Tables("HPP").Rows.Count > 0 Then
                 GetHargaModalAkhir = msDs.Tables("HPP").Rows(0).Item("HPP")
             End If
