@@ -172,6 +172,19 @@ Public Class SalesTests
     ' Named to run after SalesInvoiceTakesStock...: deleting a line draws the charger's cost layers (SISA_T2) down
     ' again through ProsesHPP_T2Edit, which that test's cost would feel.
     <Test>
+    Public Sub SalesInvoiceNumberWhoseCounterIsNotSavedIsNotGiven()
+        Sql("INSERT INTO MAUTO_NUMBER(FORM,BULAN,TAHUN,AUTO_NUMBER) VALUES('SI','2','2001','7')")
+        ' The counter's update fails: the number stays free for the next sale.
+        Sql("CREATE TRIGGER TOLAK_NOMOR BEFORE UPDATE ON MAUTO_NUMBER FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT='ditolak'")
+        Try
+            Assert.That(ModuleProject.GetAutoNumber(ModuleProject.eJTrans.FakturPenjualan, New Date(2001, 2, 3)), [Is].EqualTo("ERR-012"))
+        Finally
+            Sql("DROP TRIGGER TOLAK_NOMOR")
+        End Try
+        Assert.That(ModuleProject.GetAutoNumber(ModuleProject.eJTrans.FakturPenjualan, New Date(2001, 2, 3)), [Is].EqualTo("SI-2001/02-000008"))
+    End Sub
+
+    <Test>
     Public Sub SalesInvoiceWithALineDeletedGivesItsStockBack()
         Dim dCharger As Double = ModuleProject.GetStock("SLS", "00001", "SG1")
         Dim f As frmPenjualan2 = NewInvoice("SC01")

@@ -287,11 +287,12 @@ EndTrans:
                         TRANS.Commit()
                     Else
                         TRANS.Rollback()
+                        iAutoNumber = 0
                     End If
                     CON.Close()
 
-                    ' iAutoNumber stays 0 when the locked read fails, and "ERR-012" is returned in
-                    ' place of a number.
+                    ' iAutoNumber is 0 when the locked read or the counter update fails, and
+                    ' "ERR-012" is returned in place of a number.
                     If iAutoNumber = 0 Then
                         Return "ERR-012"
                     Else
