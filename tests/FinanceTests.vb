@@ -147,6 +147,27 @@ Public Class FinanceTests
     End Sub
 
     <Test>
+    Public Sub LedgerCashLineEditedChangesOnlyItsOwnSubLedgerRow()
+        Dim f = Menu(Of frmKasMasukGL)("BarButtonItem212")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtTipeBayar, "Y1")
+        App.PressKey(f.txtTipeBayar, Keys.Enter)
+        ' Two lines on one account with different sub-accounts, as the line entry books them.
+        ExecuteSQLParam("INSERT IGNORE INTO MSUBPERKIRAAN (KODE,NAMA) VALUES ('SB1','Bagian satu'),('SB2','Bagian dua')")
+        ExecuteSQLParam("INSERT INTO TKASB (NO_FAKTUR,PERKIRAAN,KET,BAGIAN,NAMA_BAGIAN,JUMLAH) VALUES (@p0,'41010000','Satu','SB1','Bagian satu',100000),(@p0,'41010000','Dua','SB2','Bagian dua',200000)", f.txtFaktur.Text)
+        ExecuteSQLParam("INSERT INTO TSUBPERKIRAAN (NOBUK,PERKIRAAN,KET_BB,SUB_PERKIRAAN,KET2,DC,DEBET,KREDIT) VALUES (@p0,'41010000','Satu','SB1','Bagian satu','C',0,100000),(@p0,'41010000','Dua','SB2','Bagian dua','C',0,200000)", f.txtFaktur.Text)
+        f.RefreshGrid(f.txtFaktur.Text)
+        Tunggu()
+        d.OnDialog(Of frmKasInput)(Sub(k)
+                                       App.TypeInto(k.txtJumlah, "150000")
+                                       App.PressKey(k.txtJumlah, Keys.Enter)
+                                   End Sub)
+        App.PressKey(Sel(f.GridView1, Enumerable.Range(0, f.GridView1.RowCount).First(Function(i) f.GridView1.GetRowCellValue(i, "BAGIAN").ToString = "SB1"), "PERKIRAAN"), Keys.F1)
+        Assert.That(Nilai("SELECT GROUP_CONCAT(SUB_PERKIRAAN,'=',DEBET+KREDIT ORDER BY SUB_PERKIRAAN) FROM TSUBPERKIRAAN WHERE NOBUK=@p0", f.txtFaktur.Text), [Is].EqualTo("SB1=150000,SB2=200000"), String.Join(" | ", d.Messages))
+        App.Click(f.cmdSimpan)
+    End Sub
+
+    <Test>
     Public Sub LedgerCashPaymentBooksItsAccountLines()
         Dim f = Menu(Of frmKasKeluarGL)("BarButtonItem213")
         App.Click(f.cmdTambah)

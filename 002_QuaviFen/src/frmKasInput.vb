@@ -21,6 +21,7 @@ Public Class frmKasInput
     ''' </summary>
     Public JenisKas As eKas
     Private bEdit As Boolean = False
+    Private sOldBagian As String = ""
     ''' <summary>
     ''' Focus goes back to the account field every time the form is activated, including when a
     ''' prompt dialog closes.
@@ -59,6 +60,7 @@ Public Class frmKasInput
             If dsTemp.Tables("TKasB").Rows.Count > 0 Then
                 txtAccount1.Text = dsTemp.Tables("TKasB").Rows(0).Item("PERKIRAAN").ToString
                 txtAccount2.Text = dsTemp.Tables("TKasB").Rows(0).Item("BAGIAN").ToString
+                sOldBagian = txtAccount2.Text
                 txtKet.Text = dsTemp.Tables("TKasB").Rows(0).Item("KET").ToString
                 txtJumlah.Value = CDbl(dsTemp.Tables("TKasB").Rows(0).Item("JUMLAH"))
                 ControlLocked(False)
@@ -220,10 +222,10 @@ Public Class frmKasInput
                     Else
                         snormal = "C"
                     End If
-                    ' This matches every sub-ledger row with this voucher number and account, not
-                    ' one row by record number.
-                    sSQL = "UPDATE TSUBPERKIRAAN SET KET_BB='" & EscapeSql(txtKet.Text) & "',SUB_PERKIRAAN='" & EscapeSql(txtAccount2.Text) & "',KET2='" & EscapeSql(txtNamaAccount2.Text) & "',DEBET=" & Convert.ToString(IIf(snormal = "D", txtJumlah.Value, 0), System.Globalization.CultureInfo.InvariantCulture) & ",KREDIT=" & Convert.ToString(IIf(snormal = "C", txtJumlah.Value, 0), System.Globalization.CultureInfo.InvariantCulture) & " WHERE NOBUK='" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtFaktur.Text, frmKasKeluarGL.txtFaktur.Text))) & "' AND PERKIRAAN='" & EscapeSql(txtAccount1.Text) & "' "
-                    ExecuteSQL(sSQL)
+                    ' The sub-ledger row has no record number of the line, so it is found by voucher
+                    ' number, account and the sub-account the line had before this edit.
+                    sSQL = "UPDATE TSUBPERKIRAAN SET KET_BB='" & EscapeSql(txtKet.Text) & "',SUB_PERKIRAAN='" & EscapeSql(txtAccount2.Text) & "',KET2='" & EscapeSql(txtNamaAccount2.Text) & "',DEBET=" & Convert.ToString(IIf(snormal = "D", txtJumlah.Value, 0), System.Globalization.CultureInfo.InvariantCulture) & ",KREDIT=" & Convert.ToString(IIf(snormal = "C", txtJumlah.Value, 0), System.Globalization.CultureInfo.InvariantCulture) & " WHERE NOBUK='" & EscapeSql(CStr(IIf(JenisKas = eKas.KasMasuk, frmKasMasukGL.txtFaktur.Text, frmKasKeluarGL.txtFaktur.Text))) & "' AND PERKIRAAN='" & EscapeSql(txtAccount1.Text) & "' AND SUB_PERKIRAAN=@p0"
+                    ExecuteSQLParam(sSQL, sOldBagian)
                 End If
             End If
             ' Reloads the parent grid so the saved line appears there.
