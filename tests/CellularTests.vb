@@ -18,6 +18,20 @@ Public Class CellularTests
     End Sub
 
     <Test>
+    Public Sub BackupDatabaseWritesTheDatabaseIntoTheNamedFileOfTheFolder()
+        Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "backup-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(sDir)
+        Try
+            Using d As New Dialogs()
+                Assert.That(CELLULAR.BackupDatabase(sDir, "cadangan.bak"), [Is].True, String.Join(" | ", d.Messages))
+            End Using
+            Assert.That(IO.File.ReadAllText(IO.Path.Combine(sDir, "cadangan.bak")), [Does].Contain("CREATE TABLE `MSATUAN`").IgnoreCase)
+        Finally
+            IO.Directory.Delete(sDir, True)
+        End Try
+    End Sub
+
+    <Test>
     Public Sub TerbilangSpellsAmountsInRupiah()
         Assert.That(CELLULAR.TERBILANG(0), [Is].EqualTo("NOL"))
         Assert.That(CELLULAR.TERBILANG(11), [Is].EqualTo("# SEBELAS RUPIAH"))

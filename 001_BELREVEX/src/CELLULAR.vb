@@ -648,15 +648,20 @@ Public Class CELLULAR
                 Return False
             End If
 
-            sSQL = "USE [" & GetSetting(sID & CL, "Database", "Database", "") & "];" & vbCrLf
-            sSQL = sSQL & "BACKUP DATABASE [" & GetSetting(sID & CL, "Database", "Database", "") & "]" & vbCrLf
-            sSQL = sSQL & "TO DISK = '" & MySqlHelper.EscapeString(sPath) & "'" & vbCrLf
-            sSQL = sSQL & "WITH FORMAT," & vbCrLf
-            sSQL = sSQL & "MEDIANAME = '" & MySqlHelper.EscapeString(sName) & "'," & vbCrLf
-            sSQL = sSQL & "NAME = '" & MySqlHelper.EscapeString(sName) & "';" & vbCrLf
-
-            ExecuteSQL(sSQL)
-            If Not bEksekusiOK Then Return False
+            ' MySQL has no BACKUP statement: mysqldump writes the database to the file sName in the
+            ' folder sPath. Each argument is quoted on its own, a quote inside it escaped.
+            Dim sArgs As String = ""
+            For Each sArg As String In New String() {"--host=" & GetSetting(sID & CL, "Database", "Server", ""), "--port=" & GetSetting(sID & CL, "Database", "Port", "3306"), "--user=" & GetSetting(sID & CL, "Database", "User", ""), "--password=" & Decrypt_Word(GetSetting(sID & CL, "Database", "Password", "")), "--result-file=" & System.IO.Path.Combine(sPath, sName), GetSetting(sID & CL, "Database", "Database", "")}
+                sArgs &= " """ & sArg.Replace("""", "\""") & """"
+            Next
+            Using p As Process = Process.Start(New ProcessStartInfo("mysqldump", sArgs) With {.UseShellExecute = False, .CreateNoWindow = True, .RedirectStandardError = True})
+                Dim sError As String = p.StandardError.ReadToEnd()
+                p.WaitForExit()
+                If p.ExitCode <> 0 Then
+                    MsgBox(sError)
+                    Return False
+                End If
+            End Using
 
             Return True
 
