@@ -147,7 +147,7 @@ Public Class FinanceTests
     End Sub
 
     <Test>
-    Public Sub LedgerCashLineEditedChangesOnlyItsOwnSubLedgerRow()
+    Public Sub LedgerCashLineEditedOrDeletedTouchesOnlyItsOwnSubLedgerRow()
         Dim f = Menu(Of frmKasMasukGL)("BarButtonItem212")
         App.Click(f.cmdTambah)
         App.TypeInto(f.txtTipeBayar, "Y1")
@@ -162,8 +162,14 @@ Public Class FinanceTests
                                        App.TypeInto(k.txtJumlah, "150000")
                                        App.PressKey(k.txtJumlah, Keys.Enter)
                                    End Sub)
-        App.PressKey(Sel(f.GridView1, Enumerable.Range(0, f.GridView1.RowCount).First(Function(i) f.GridView1.GetRowCellValue(i, "BAGIAN").ToString = "SB1"), "PERKIRAAN"), Keys.F1)
-        Assert.That(Nilai("SELECT GROUP_CONCAT(SUB_PERKIRAAN,'=',DEBET+KREDIT ORDER BY SUB_PERKIRAAN) FROM TSUBPERKIRAAN WHERE NOBUK=@p0", f.txtFaktur.Text), [Is].EqualTo("SB1=150000,SB2=200000"), String.Join(" | ", d.Messages))
+        Dim baris1 As Func(Of Integer) = Function() Enumerable.Range(0, f.GridView1.RowCount).First(Function(i) f.GridView1.GetRowCellValue(i, "BAGIAN").ToString = "SB1")
+        App.PressKey(Sel(f.GridView1, baris1(), "PERKIRAAN"), Keys.F1)
+        Dim sSub As String = "SELECT GROUP_CONCAT(SUB_PERKIRAAN,'=',DEBET+KREDIT ORDER BY SUB_PERKIRAAN) FROM TSUBPERKIRAAN WHERE NOBUK=@p0"
+        Assert.That(Nilai(sSub, f.txtFaktur.Text), [Is].EqualTo("SB1=150000,SB2=200000"), String.Join(" | ", d.Messages))
+        f.GridView1.FocusedRowHandle = baris1()
+        d.Answer(DialogResult.Yes)
+        App.PressKey(f.grdGrid, Keys.Delete)
+        Assert.That(Nilai(sSub, f.txtFaktur.Text), [Is].EqualTo("SB2=200000"), String.Join(" | ", d.Messages))
         App.Click(f.cmdSimpan)
     End Sub
 

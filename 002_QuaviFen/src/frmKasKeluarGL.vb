@@ -588,8 +588,8 @@ Public Class frmKasKeluarGL
         If GridView1.RowCount <= 1 Then Exit Sub
         If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then Exit Sub
         If MsgBox("Apakah anda yakin ingin menghapus perkiraan ini?", vbQuestion + vbYesNo, "Message") = vbYes Then
-            sSQL = "DELETE FROM TSUBPERKIRAAN WHERE NOBUK='" & txtFaktur.Text & "' AND PERKIRAAN='" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "PERKIRAAN").ToString & "' "
-            ExecuteSQL(sSQL)
+            sSQL = "DELETE FROM TSUBPERKIRAAN WHERE NOBUK='" & txtFaktur.Text & "' AND PERKIRAAN='" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "PERKIRAAN").ToString & "' AND SUB_PERKIRAAN=@p0"
+            ExecuteSQLParam(sSQL, GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "BAGIAN").ToString)
 
             sSQL = "DELETE FROM TKASB WHERE RECNUM=" & CInt(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM")) & ""
             ExecuteSQL(sSQL)

@@ -656,10 +656,9 @@ Public Class frmKasMasukGL
         If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) = True Then Exit Sub
 
         If MsgBox("Apakah anda yakin ingin menghapus perkiraan ini?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Message") = MsgBoxResult.Yes Then
-            ' Deletes every TSUBPERKIRAAN entry for this voucher and account. Two lines with the
-            ' same account share these entries.
-            sSQL = "DELETE FROM TSUBPERKIRAAN WHERE NOBUK='" & SqlStr(txtFaktur.Text) & "' AND PERKIRAAN='" & SqlStr(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "PERKIRAAN").ToString) & "' "
-            ExecuteSQL(sSQL)
+            ' Deletes the line's TSUBPERKIRAAN entry: this voucher, account and sub-account.
+            sSQL = "DELETE FROM TSUBPERKIRAAN WHERE NOBUK='" & SqlStr(txtFaktur.Text) & "' AND PERKIRAAN='" & SqlStr(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "PERKIRAAN").ToString) & "' AND SUB_PERKIRAAN=@p0"
+            ExecuteSQLParam(sSQL, GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "BAGIAN").ToString)
 
             sSQL = "DELETE FROM TKASB WHERE RECNUM=" & CInt(GridView1.GetRowCellValue(GridView1.FocusedRowHandle, "RECNUM")) & ""
             ExecuteSQL(sSQL)
