@@ -127,6 +127,16 @@ Public Class StockLockTests
     End Sub
 
     <Test>
+    Public Sub ADocumentNumberWithAnApostropheIsLockedAndSeenLocked()
+        ModuleProject.LOCKED(ModuleProject.eJTrans.FixedAsset, "FA-O'NEIL")
+        Assert.That(Nilai("SELECT COUNT(*) FROM LOCKED WHERE BUKTI='FA-O''NEIL'"), [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        ExecuteSQLParam("UPDATE LOCKED SET USERNAME='LAIN' WHERE BUKTI='FA-O''NEIL'")
+        Assert.That(ModuleProject.bFakturLocked(ModuleProject.eJTrans.FixedAsset, "FA-O'NEIL"), [Is].True, "another user holds it")
+        Assert.That(d.LastMessage, [Does].EndWith("sedang di buka oleh LAIN"))
+        ExecuteSQLParam("DELETE FROM LOCKED WHERE BUKTI='FA-O''NEIL'")
+    End Sub
+
+    <Test>
     Public Sub ALedgerCashReceiptIsPrintedEditedAndDeletedWithoutAnError()
         Dim f = Menu(Of frmKasMasukGL)("BarButtonItem212")
         ExecuteSQLParam("INSERT INTO TKASA (CABANG,JKAS,NO_FAKTUR,REF,TGL,TIPE_BAYAR,PERKIRAAN,USER_TERIMA,ICETAK,INPOS) VALUES ('00','M','LK-KM-1','SETOR',NOW(),'LT','','',0,'')")

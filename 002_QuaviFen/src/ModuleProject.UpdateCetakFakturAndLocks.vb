@@ -274,8 +274,8 @@ Partial Module ModuleProject
 
     Public Sub LOCKED(ByVal JFORM As eJTrans, ByVal BUKTI As String)
         Try
-            sSQL = "INSERT INTO LOCKED VALUES ('" & sUserName & "'," & JFORM & ",'" & BUKTI & "','" & Strings.Format(Now, "yyyy/MM/dd") & "')"
-            ExecuteSQL(sSQL)
+            sSQL = "INSERT INTO LOCKED VALUES ('" & sUserName & "'," & JFORM & ",@p0,'" & Strings.Format(Now, "yyyy/MM/dd") & "')"
+            ExecuteSQLParam(sSQL, BUKTI)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -295,9 +295,9 @@ Partial Module ModuleProject
 
     Public Function bFakturLocked(ByVal JFORM As eJTrans, ByVal BUKTI As String) As Boolean
         Try
-            If Not sUserName.ToUpper = GetFieldValue("LOCKED", "JFORM=" & JFORM & " AND BUKTI='" & BUKTI & "'", "USERNAME", "").ToString.ToUpper Then
-                If bValidFieldValue("LOCKED", "JFORM=" & JFORM & " AND BUKTI='" & BUKTI & "'") Then
-                    MsgBox("Tidak bisa ubah. Karena faktur " & BUKTI & " sedang di buka oleh " & GetFieldValue("LOCKED", "JFORM=" & JFORM.GetHashCode() & " AND BUKTI='" & BUKTI & "'", "USERNAME", ""), vbInformation, "Message")
+            If Not sUserName.ToUpper = GetFieldValue("LOCKED", "JFORM=" & JFORM & " AND BUKTI='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(BUKTI) & "'", "USERNAME", "").ToString.ToUpper Then
+                If bValidFieldValue("LOCKED", "JFORM=" & JFORM & " AND BUKTI='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(BUKTI) & "'") Then
+                    MsgBox("Tidak bisa ubah. Karena faktur " & BUKTI & " sedang di buka oleh " & GetFieldValue("LOCKED", "JFORM=" & JFORM.GetHashCode() & " AND BUKTI='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(BUKTI) & "'", "USERNAME", ""), vbInformation, "Message")
                     Return True
                 Else
                     Return False
