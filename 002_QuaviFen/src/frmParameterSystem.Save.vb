@@ -13,7 +13,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD0.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD0.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD0.Text) Then
                 MsgBox("Salah pengisian di Gudang Persediaan Awal.", MsgBoxStyle.Information, "Pesan")
                 txtGD0.Focus()
                 Exit Sub
@@ -21,7 +21,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD1.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD1.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD1.Text) Then
                 MsgBox("Salah pengisian di Gudang Pembelian.", MsgBoxStyle.Information, "Pesan")
                 txtGD1.Focus()
                 Exit Sub
@@ -29,7 +29,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD2.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD2.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD2.Text) Then
                 MsgBox("Salah pengisian di Gudang Retur Pembelian.", MsgBoxStyle.Information, "Pesan")
                 txtGD2.Focus()
                 Exit Sub
@@ -37,7 +37,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD3.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD3.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD3.Text) Then
                 MsgBox("Salah pengisian di Gudang Penjualan.", MsgBoxStyle.Information, "Pesan")
                 txtGD3.Focus()
                 Exit Sub
@@ -45,7 +45,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD4.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD4.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD4.Text) Then
                 MsgBox("Salah pengisian di Gudang Retur Penjualan.", MsgBoxStyle.Information, "Pesan")
                 txtGD4.Focus()
                 Exit Sub
@@ -53,7 +53,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD5.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD5.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD5.Text) Then
                 MsgBox("Salah pengisian di Gudang Refund Pembelian.", MsgBoxStyle.Information, "Pesan")
                 txtGD5.Focus()
                 Exit Sub
@@ -61,7 +61,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD6.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD6.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD6.Text) Then
                 MsgBox("Salah pengisian di Gudang Refund Penjualan.", MsgBoxStyle.Information, "Pesan")
                 txtGD6.Focus()
                 Exit Sub
@@ -69,7 +69,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD7.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD7.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD7.Text) Then
                 MsgBox("Salah pengisian di Gudang Transfer.", MsgBoxStyle.Information, "Pesan")
                 txtGD7.Focus()
                 Exit Sub
@@ -77,7 +77,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGD9.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGD9.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGD9.Text) Then
                 MsgBox("Salah pengisian di Gudang Transfer.", MsgBoxStyle.Information, "Pesan")
                 txtGD9.Focus()
                 Exit Sub
@@ -85,7 +85,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGDUtama.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGDUtama.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGDUtama.Text) Then
                 MsgBox("Salah pengisian di Gudang Utama.", MsgBoxStyle.Information, "Pesan")
                 txtGDUtama.Focus()
                 Exit Sub
@@ -93,7 +93,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGDInternal.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGDInternal.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGDInternal.Text) Then
                 MsgBox("Salah pengisian di Gudang Internal.", MsgBoxStyle.Information, "Pesan")
                 txtGDInternal.Focus()
                 Exit Sub
@@ -101,7 +101,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGDExternal.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGDExternal.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGDExternal.Text) Then
                 MsgBox("Salah pengisian di Gudang External.", MsgBoxStyle.Information, "Pesan")
                 txtGDExternal.Focus()
                 Exit Sub
@@ -109,7 +109,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtGDSelesai.Text.Trim <> "" Then
-            If GetDataSetParam("MGUDANG", "SELECT KODE FROM MGUDANG WHERE KODE=@p0", txtGDSelesai.Text).Tables("MGUDANG").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MGUDANG", "KODE", txtGDSelesai.Text) Then
                 MsgBox("Salah pengisian di Gudang Selesai.", MsgBoxStyle.Information, "Pesan")
                 txtGDSelesai.Focus()
                 Exit Sub
@@ -117,7 +117,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtLevel.Text.Trim <> "" Then
-            If GetDataSetParam("MLEVEL", "SELECT LVL FROM MLEVEL WHERE LVL=@p0", txtLevel.Text).Tables("MLEVEL").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MLEVEL", "LVL", txtLevel.Text) Then
                 MsgBox("Salah pengisian di level.", MsgBoxStyle.Information, "Pesan")
                 txtLevel.Focus()
                 Exit Sub
@@ -125,7 +125,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtTipeBayar.Text <> "" Then
-            If GetDataSetParam("MTIPEBAYAR", "SELECT KODE FROM MTIPEBAYAR WHERE KODE=@p0", txtTipeBayar.Text).Tables("MTIPEBAYAR").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MTIPEBAYAR", "KODE", txtTipeBayar.Text) Then
                 MsgBox("Salah pengisian di tipe bayar tunai.", MsgBoxStyle.Information, "Pesan")
                 txtTipeBayar.Focus()
                 Exit Sub
@@ -133,7 +133,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtPelangganUmum.Text <> "" Then
-            If GetDataSetParam("MPELANGGAN", "SELECT KODE FROM MPELANGGAN WHERE KODE=@p0", txtPelangganUmum.Text).Tables("MPELANGGAN").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MPELANGGAN", "KODE", txtPelangganUmum.Text) Then
                 MsgBox("Salah pengisian di Pelanggan Umum.", MsgBoxStyle.Information, "Pesan")
                 txtPelangganUmum.Focus()
                 Exit Sub
@@ -141,7 +141,7 @@ Partial Public Class frmParameterSystem
         End If
 
         If txtPelangganSendiri.Text.Trim <> "" Then
-            If GetDataSetParam("MPELANGGAN", "SELECT KODE FROM MPELANGGAN WHERE KODE=@p0", txtPelangganSendiri.Text).Tables("MPELANGGAN").Rows.Count = 0 Then
+            If Not bValidFieldValueParam("MPELANGGAN", "KODE", txtPelangganSendiri.Text) Then
                 MsgBox("Salah pengisian di Pelanggan Sendiri.", MsgBoxStyle.Information, "Pesan")
                 txtPelangganSendiri.Focus()
                 Exit Sub
