@@ -172,11 +172,15 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
-    Public Sub ReceivableCardKeepsToTheChosenBranch()
+    Public Sub PayableAndReceivableCardsKeepToTheChosenBranch()
         Dim bToko As Boolean = bAdaToko
         bAdaToko = True
         Try
             For Each sToko As String In {"00", "01"}
+                Dim h = Reports.Open(Of frmLapKartuHutang)("BarButtonItem26")
+                App.TypeInto(h.txtSupp, "RS1")
+                h.txtToko.Text = sToko
+                Assert.That(Reports.Preview(h.SimpleButton1).Contains("RB-001"), [Is].EqualTo(sToko = "00"), "payable card, branch " & sToko)
                 Dim p = Reports.Open(Of frmLapKartuPiutang)("BarButtonItem34")
                 App.TypeInto(p.txtPelanggan, "RP1")
                 p.txtToko.Text = sToko
