@@ -160,7 +160,7 @@ Public Class ReturnReportTests
     End Sub
 
     <Test>
-    Public Sub ReplacementRecapKeepsToTheChosenBranch()
+    Public Sub ReplacementReportAndRecapKeepToTheChosenBranch()
         ServiceTests.RunSQL("UPDATE TGANTIRETURA SET CABANG='01' WHERE NO_FAKTUR='SVGR-01'")
         Dim bToko As Boolean = bAdaToko
         bAdaToko = True
@@ -171,6 +171,7 @@ Public Class ReturnReportTests
                                                                              r.txtFaktur_d.Text = "SVGR-01" : r.txtFaktur_s.Text = "SVGR-01" : r.txtToko.Text = sToko
                                                                          End Sub)
                 Assert.That(s.Contains("1,450,000"), [Is].EqualTo(sToko = "01"), "branch " & sToko)
+                Assert.That(ServiceTests.Preview("BarButtonItem86", Sub(f) CType(f, frmLapGantiRetur).txtToko.Text = sToko).Contains("SVGR-01"), [Is].EqualTo(sToko = "01"), "report, branch " & sToko)
             Next
         Finally
             bAdaToko = bToko

@@ -101,6 +101,7 @@ Public Class frmLapGantiRetur
         If txtGD.Text <> "" Then
             sWhere = sWhere & " And GD='" & SqlText(txtGD.Text) & "' " & vbCrLf
         End If
+        If bAdaToko And txtToko.Text <> "" Then sWhere = sWhere & " AND NO_FAKTUR IN (SELECT NO_FAKTUR FROM TGANTIRETURA WHERE CABANG='" & SqlText(txtToko.Text) & "') " & vbCrLf
 
         ' Only "2. Ya" adds a clause. "1. Tidak" keeps zero and non-zero prices alike.
         If cboHargaNol.SelectedIndex = 1 Then
