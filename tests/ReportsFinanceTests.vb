@@ -145,6 +145,15 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub ReceiptReportKeepsToTheChosenBranch()
+        For Each sToko As String In {"00", "01"}
+            Dim f = Reports.Open(Of frmLapPenerimaan)("BarButtonItem36")
+            f.txtToko.Text = sToko
+            Assert.That(Reports.Preview(f.SimpleButton1).Contains("RPN-001"), [Is].EqualTo(sToko = "00"), "branch " & sToko)
+        Next
+    End Sub
+
+    <Test>
     Public Sub DebitAndCreditNoteReportsListTheNotes()
         Dim d = Reports.Open(Of frmLapNotaDebet)("BarButtonItem31")
         Assert.That(Reports.LineOf(Reports.Preview(d.SimpleButton1), "RFB-001"), [Does].Contain("RND-001").And.Contain("100,000"))

@@ -159,10 +159,10 @@ Public Class frmLapPenerimaan
             sSQL += "INNER JOIN MPELANGGAN ON MPELANGGAN.KODE=A.PELANGGAN" & vbCrLf
             ' Payments are summed per voucher and invoice. An invoice paid through several
             ' vouchers yields one row per voucher, and each row repeats the full invoice NETTO.
-            sSQL += "LEFT JOIN (SELECT TA.VOUCHER,TA.REF,TA.TGL AS TGL_BAYAR,TA.TOKO,TB.PELANGGAN,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR," & vbCrLf
+            sSQL += "LEFT JOIN (SELECT TA.VOUCHER,TA.REF,TA.TGL AS TGL_BAYAR,TA.CABANG,TB.PELANGGAN,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR," & vbCrLf
             sSQL += "IFNULL(SUM(TB.DISC),0) AS DISC,IFNULL(SUM(TB.BIAYA),0) AS BIAYA,IFNULL(SUM(TB.BAYAR),0) AS BAYAR FROM TPENERIMAANA TA " & vbCrLf
             sSQL += "INNER JOIN TPENERIMAANB TB ON TA.VOUCHER=TB.VOUCHER" & vbCrLf
-            sSQL += "GROUP BY TA.VOUCHER,TA.REF,TA.TGL,TA.TOKO,TB.PELANGGAN,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR)" & vbCrLf
+            sSQL += "GROUP BY TA.VOUCHER,TA.REF,TA.TGL,TA.CABANG,TB.PELANGGAN,TB.NAMA,TB.NO_FAKTUR,TB.TIPE_BAYAR)" & vbCrLf
             sSQL += "B ON A.NO_FAKTUR=B.NO_FAKTUR " & vbCrLf
             sSQL += "LEFT JOIN MTIPEBAYAR ON MTIPEBAYAR.KODE=B.TIPE_BAYAR " & vbCrLf
             ' Invoices with zero or negative NETTO are excluded.
@@ -198,7 +198,7 @@ Public Class frmLapPenerimaan
                 sSQL += "AND IFNULL(B.TIPE_BAYAR,'')='" & SqlText(txtTipeBayar.Text) & "' " & vbCrLf
             End If
             If txtToko.Text <> "" Then
-                sSQL += "AND IFNULL(B.TOKO,'')='" & SqlText(txtToko.Text) & "' " & vbCrLf
+                sSQL += "AND IFNULL(B.CABANG,'')='" & SqlText(txtToko.Text) & "' " & vbCrLf
             End If
 
             ExecuteSQL(sSQL)
