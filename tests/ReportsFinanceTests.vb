@@ -201,6 +201,23 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub PayableCardKeepsAFractionalAmountUnderADecimalCommaCulture()
+        CELLULAR.ExecuteSQL("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,CABANG,TGL,JTGL,SUPP,REF,SALDO,USER_NAME,ICETAK) VALUES ('RHA-F01','00','2019-03-03','2019-04-02','RS1','',1000.5,'ADMIN',0)")
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Dim s As String
+        Try
+            Dim h = Reports.Open(Of frmLapKartuHutang)("BarButtonItem26")
+            App.TypeInto(h.txtSupp, "RS1")
+            s = Reports.Preview(h.SimpleButton1)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+            CELLULAR.ExecuteSQL("DELETE FROM THUTANGDAGANGAWAL WHERE NO_FAKTUR='RHA-F01'")
+        End Try
+        Assert.That(s, [Does].Contain("RHA-F01").And.Contain("RB-001"))
+    End Sub
+
+    <Test>
     Public Sub CardsAndTrialBalanceRefuseToRunWithoutTheirSubject()
         Dim h = Reports.Open(Of frmLapKartuHutang)("BarButtonItem26")
         App.Click(h.SimpleButton1)

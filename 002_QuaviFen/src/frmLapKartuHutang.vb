@@ -53,9 +53,9 @@ Public Class frmLapKartuHutang
                 sSQL &= "'',"
                 sSQL &= "'',"
                 sSQL &= "'AWAL',"
-                sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(0).Item("DEBET")) & ","
-                sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(0).Item("KREDIT")) & ","
-                sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(0).Item("SALDO")) & ")"
+                sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(0).Item("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(0).Item("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(0).Item("SALDO")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 ExecuteSQL(sSQL)
             End If
         Catch ex As Exception
@@ -137,9 +137,9 @@ Public Class frmLapKartuHutang
                     sSQL &= "'" & SqlText(ds.Tables("LKARTUHUTANG").Rows(i).Item("NO_FAKTUR").ToString) & "',"
                     sSQL &= "'" & SqlText(ds.Tables("LKARTUHUTANG").Rows(i).Item("REF").ToString) & "',"
                     sSQL &= "'" & SqlText(ds.Tables("LKARTUHUTANG").Rows(i).Item("VOUCHER").ToString) & "',"
-                    sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(i).Item("DEBET")) & ","
-                    sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(i).Item("KREDIT")) & ","
-                    sSQL &= "" & sSaldoAncar & ")"
+                    sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(i).Item("DEBET")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL &= "" & CDbl(ds.Tables("LKARTUHUTANG").Rows(i).Item("KREDIT")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    sSQL &= "" & sSaldoAncar.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     ExecuteSQL(sSQL)
                     ' This holds the final balance as text, for example 1234567.5 becomes
                     ' "1,234,567.50". It is only assigned inside the loop, so a range with no rows
