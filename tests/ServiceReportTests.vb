@@ -53,6 +53,21 @@ Public Class ServiceReportTests
     End Sub
 
     <Test>
+    Public Sub ServiceStockReportKeepsToDevicesDueTodayOrLater()
+        ' No menu item opens this screen.
+        Using d As New Dialogs()
+            Dim f As New frmLapStockService()
+            f.Show()
+            f.cboBatasan.SelectedIndex = 1
+            f.SimpleButton1.PerformClick()
+            Dim r As frmReportRibbon = Application.OpenForms.OfType(Of frmReportRibbon)().LastOrDefault()
+            Assert.That(r.PrintControl1.Text, [Does].Contain("SVRP0004"), String.Join("|", d.Messages))
+            r.Close()
+            f.Close()
+        End Using
+    End Sub
+
+    <Test>
     Public Sub SwapReport()
         Assert.That(ServiceTests.Preview("BarButtonItem151"), [Does].Contain("SVRP0003").And.Contain("SVRP0013").And.Contain("1,400,000"))
     End Sub

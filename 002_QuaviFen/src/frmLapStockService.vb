@@ -33,10 +33,10 @@ Public Class frmLapStockService
                     sSQL += "AND LOKASI='3' " & vbCrLf
             End Select
 
-            ' "Jatuh Tempo" keeps rows whose TGL_FINISHING is today or later. MySQL reads the
+            ' "Jatuh Tempo" keeps rows whose TGL_FINISH is today or later. MySQL reads the
             ' yyyy/MM/dd string as a date.
             If cboBatasan.SelectedIndex = 1 Then
-                sSQL += "AND DATE(TGL_FINISHING)>='" & Now.ToString("yyyy/MM/dd") & "' " & vbCrLf
+                sSQL += "AND DATE(TGL_FINISH)>='" & Now.ToString("yyyy/MM/dd") & "' " & vbCrLf
             End If
             ' Index 0 ("Semua") adds no filter. Otherwise the index itself is the KONDISI code, so
             ' the designer item order must match the codes.
