@@ -138,6 +138,13 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub SalesDetailReportGroupsByTheCustomersGroup()
+        Dim f = Reports.Open(Of frmLapPenjualanDetil)("BarButtonItem73")
+        f.rgTotal.SelectedIndex = 1
+        Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("GROSIR REPORT"))
+    End Sub
+
+    <Test>
     Public Sub CanvasserSalesReportListsOnlyTheCanvasserInvoices()
         Dim f = Reports.Open(Of frmLapPenjualanKanvaser)("BarButtonItem15")
         Dim s = Reports.Preview(f.SimpleButton1)

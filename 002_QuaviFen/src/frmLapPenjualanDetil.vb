@@ -203,7 +203,7 @@ Public Class frmLapPenjualanDetil
             Case 0
                 _sGroup = "PELANGGAN"
             Case 1
-                _sGroup = "(SELECT NAMA FROM MKLPPELANGGAN WHERE KODE=CUST)"
+                _sGroup = "(SELECT NAMA FROM MKLPPELANGGAN WHERE KODE=(SELECT KLP FROM MPELANGGAN WHERE KODE=CUST))"
             Case 2
                 _sGroup = "SALESMAN"
             Case 3
@@ -257,7 +257,7 @@ Public Class frmLapPenjualanDetil
         sSQL = "INSERT INTO LPenjualan(SORT1,NO_FAKTUR,REF,TGL,TGL2,TERM,JTGL,KET,DISC_BAPAK,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME," & vbCrLf
         sSQL += "ICETAK,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,HPP,SN,PELANGGAN,SALESMAN,KONTAK,AL1,TELP,FAX,AL2,NAMA_UMUM,AL1_UMUM,AL2_UMUM,TELP_UMUM,PN,CUST,BAYAR,LUNAS,RECNUM)" & vbCrLf
         ' _sGroup is spliced in as SORT1, the column the report groups on. For "Per Kelompok" it
-        ' is a subquery that looks up the customer group name by CUST.
+        ' is a subquery that looks up the name of CUST's customer group.
         sSQL += "SELECT " & _sGroup & " AS SORT1,NO_FAKTUR,REF,TGL,TGL2,TERM,JTGL,KET,DISC_BAPAK,ONGKOS,PPN,NILAI_PPN,LAIN2,NETTO,USER_NAME,ICETAK,KLP,KODE,TRACKING,NAMA,GD,QTY,SATUAN,DISC,NILAI_DISC,HARGA,TOTAL,HPP,SN,PELANGGAN,SALESMAN,KONTAK,AL1,TELP,FAX,AL2,NAMA_UMUM,AL1_UMUM,AL2_UMUM,TELP_UMUM,PN,CUST,BAYAR,LUNAS,RECNUM FROM QRY_FJUALDETIL " & sFilter & vbCrLf
         ExecuteSQL(sSQL)
 
