@@ -597,6 +597,20 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub TradeInReportListsTheSerialsOfASalesmansTradeIn()
+        CELLULAR.ExecuteSQL("UPDATE TTUKARTAMBAHB SET TRACKING=1 WHERE RECNUM=9002")
+        CELLULAR.ExecuteSQL("INSERT INTO TTUKARTAMBAHC (NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) VALUES ('RTT-001',9002,'RAC','R0002','HSX-SN-01','1')")
+        Try
+            Dim f = Reports.Open(Of frmLapTukarTambah)("BarButtonItem147")
+            f.cboSN.SelectedIndex = 1
+            Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("HSX-SN-01"), "RSL is a salesman, not an employee")
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TTUKARTAMBAHC WHERE NO_FAKTUR='RTT-001'")
+            CELLULAR.ExecuteSQL("UPDATE TTUKARTAMBAHB SET TRACKING=2,SN='' WHERE RECNUM=9002")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub LogisticsReportsListTheShipments()
         Dim f = Reports.Open(Of frmLapLogistik)("BarButtonItem228")
         App.TypeInto(f.txtPelanggan_d, "RP1")

@@ -132,7 +132,7 @@ Public Class frmLapTukarTambah
             sSQL = "SELECT A.NO_FAKTUR,B.TIPE_BARANG" & vbCrLf
             sSQL = sSQL & "FROM TTUKARTAMBAHA A INNER JOIN TTUKARTAMBAHB B ON A.NO_FAKTUR=B.NO_FAKTUR" & vbCrLf
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON A.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
-            sSQL = sSQL & "INNER JOIN MKARYAWAN ON A.SALESMAN=MKARYAWAN.KODE" & vbCrLf
+            sSQL = sSQL & "INNER JOIN MSALESMAN ON A.SALESMAN=MSALESMAN.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MSUPPLIER ON A.SUPP=MSUPPLIER.KODE" & vbCrLf
             sSQL = sSQL & "INNER JOIN MBARANG ON B.KLP=MBARANG.KLP AND B.KODE=MBARANG.KODE" & vbCrLf
             ' Reuses the same filter string as the report insert.
