@@ -611,6 +611,13 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub TradeInReportFiltersByALonePartNumber()
+        Dim f = Reports.Open(Of frmLapTukarTambah)("BarButtonItem147")
+        App.TypeInto(f.txtPN_d, "HSX")
+        Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("HEADSET X").And.Not.Contain("CASING A10"))
+    End Sub
+
+    <Test>
     Public Sub LogisticsReportsListTheShipments()
         Dim f = Reports.Open(Of frmLapLogistik)("BarButtonItem228")
         App.TypeInto(f.txtPelanggan_d, "RP1")

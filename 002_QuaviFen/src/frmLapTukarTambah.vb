@@ -81,9 +81,9 @@ Public Class frmLapTukarTambah
             End If
         End If
 
-        ' The range end is taken from txtPN_s as it stands.
+        ' An empty txtPN_s ends the range at txtPN_d, so a lone start keeps that part number.
         If txtPN_d.Text <> "" Then
-            s = s & " And MBARANG.PN Between '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(txtPN_s.Text) & "' " & vbCrLf
+            s = s & " And MBARANG.PN Between '" & SqlStr(txtPN_d.Text) & "' AND '" & SqlStr(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
         End If
 
         If txtGD.Text <> "" Then
