@@ -158,10 +158,10 @@ Partial Public Class frmLapHutangDagang
                 End If
             End If
 
-            ' The running balance below resets whenever BUKTI changes, so rows must arrive grouped
-            ' by BUKTI. Dropping or reordering this ORDER BY would split one invoice's balance
-            ' across several restarts.
-            sSQL += "ORDER BY T4.BUKTI,T4.TGL" & vbCrLf
+            ' The running balance below resets whenever branch, supplier or BUKTI changes, so rows
+            ' must arrive grouped by them. Dropping or reordering this ORDER BY would split one
+            ' invoice's balance across several restarts.
+            sSQL += "ORDER BY T4.BUKTI,T4.RELASI,T4.CABANG,T4.TGL" & vbCrLf
 
             Dim dsTemp As New DataSet
             dsTemp = GetDataSet("LHUTANGDAGANG", sSQL)
@@ -192,11 +192,11 @@ Partial Public Class frmLapHutangDagang
                     sSQL += "'" & Format(CDate(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("JTGL").ToString), "yyyy/MM/dd") & "',"
                     sSQL += "'" & MySqlHelper.EscapeString(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("RELASI").ToString) & "',"
                     sSQL += "'" & MySqlHelper.EscapeString(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("NAMA").ToString) & "',"
-                    ' The first row of each BUKTI opens the balance as AWAL+DEBET-KREDIT-DISC. For
-                    ' example, 1000+500-200-50 gives 1250. Later rows with the same BUKTI only
-                    ' subtract their own KREDIT and DISC, so a next row with KREDIT 300 and DISC 0
-                    ' leaves 950.
-                    If sBukti <> dsTemp.Tables("LHUTANGDAGANG").Rows(i)("BUKTI").ToString Then
+                    ' The first row of each branch, supplier and BUKTI opens the balance as
+                    ' AWAL+DEBET-KREDIT-DISC. For example, 1000+500-200-50 gives 1250. Later rows
+                    ' with the same three only subtract their own KREDIT and DISC, so a next row
+                    ' with KREDIT 300 and DISC 0 leaves 950.
+                    If sBukti <> dsTemp.Tables("LHUTANGDAGANG").Rows(i)("CABANG").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("RELASI").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("BUKTI").ToString Then
                         dKredit = 0
                         dKredit = CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("AWAL")) + CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DEBET")) - CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("KREDIT")) - CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DISC"))
                         sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("AWAL")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
@@ -216,7 +216,7 @@ Partial Public Class frmLapHutangDagang
                         sSQL += ")"
                     End If
                     ExecuteSQL(sSQL)
-                    sBukti = dsTemp.Tables("LHUTANGDAGANG").Rows(i)("BUKTI").ToString
+                    sBukti = dsTemp.Tables("LHUTANGDAGANG").Rows(i)("CABANG").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("RELASI").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("BUKTI").ToString
                 Next
             End If
             frmProgress.Close()
