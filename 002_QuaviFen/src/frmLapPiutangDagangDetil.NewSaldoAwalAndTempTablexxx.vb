@@ -141,7 +141,7 @@ Partial Public Class frmLapPiutangDagangDetil
             CON.Close()
             bValid = True
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -253,7 +253,7 @@ Partial Public Class frmLapPiutangDagangDetil
             CON.Close()
             bValid = True
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
