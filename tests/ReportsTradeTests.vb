@@ -618,6 +618,19 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub TradeInReportKeepsToTheChosenStore()
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            Dim f = Reports.Open(Of frmLapTukarTambah)("BarButtonItem147")
+            App.TypeInto(f.txtToko, "01")
+            Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("LAPORAN TUKAR TAMBAH").And.Not.Contain("RTT-001"), "RTT-001 is store 00's")
+        Finally
+            bAdaToko = bToko
+        End Try
+    End Sub
+
+    <Test>
     Public Sub LogisticsReportsListTheShipments()
         Dim f = Reports.Open(Of frmLapLogistik)("BarButtonItem228")
         App.TypeInto(f.txtPelanggan_d, "RP1")

@@ -90,6 +90,10 @@ Public Class frmLapTukarTambah
             s = s & " And B.GD='" & SqlStr(txtGD.Text) & "' " & vbCrLf
         End If
 
+        If bAdaToko = True And txtToko.Text <> "" Then
+            s = s & " And A.CABANG='" & SqlStr(txtToko.Text) & "' " & vbCrLf
+        End If
+
         ' Index 1 ("2. Ya") keeps only zero-price lines. Index 0 adds nothing, so zero-price lines
         ' are not excluded.
         If cboHargaNol.SelectedIndex = 1 Then
