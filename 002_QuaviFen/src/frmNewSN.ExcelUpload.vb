@@ -477,7 +477,9 @@ Partial Public Class frmNewSN
 
                     End If
                 Catch ex As Exception
-
+                    memoInfo.Text = memoInfo.Text & sSNExcel & " : " & ex.Message & vbCrLf
+                    memoInfo.Update()
+                    Continue For
                 End Try
 
                 memoInfo.Text = memoInfo.Text & sSNExcel & " : ok" & vbCrLf
