@@ -67,6 +67,20 @@ Public Class MenuOpenerTests
         ' The opening balance and this year's journal, less the limit.
         Assert.That(f.GridView6.GetRowCellValue(0, "SALDO"), [Is].EqualTo(1050000))
     End Sub
+
+    <Test>
+    Public Sub TheMonitorCreditsATradeInsPaymentToThePaymentTypesCashAccount()
+        ExecuteSQLParam("INSERT IGNORE INTO MPERKIRAAN (KODE,KET,TIPE,I_LEVEL,KEUANGAN,SALDO_NORMAL) VALUES ('11980000','Kas terima MO','1','4','0','0'),('11970000','Kas bayar MO','1','4','0','0')")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE,AC_KAS) VALUES ('MT','Terima MO','1','11980000'),('MB','Bayar MO','1','11970000')")
+        ExecuteSQLParam("INSERT INTO TTUKARTAMBAHA (NO_FAKTUR,TGL,TERIMA,BAYAR,NILAI_BAYAR) VALUES ('TT-MO',NOW(),'MT','MB',300000)")
+        Dim f = Menu(Of frmMonitorSaldoEfektif)("BarButtonItem78")
+        ExecuteSQLParam("INSERT INTO MONITOR_SALDO (PERKIRAAN,KET) VALUES ('11970000','Kas bayar MO')")
+        f.RefreshGrid()
+        f.GridView6.FocusedRowHandle = Enumerable.Range(0, f.GridView6.RowCount).First(Function(i) f.GridView6.GetRowCellValue(i, "PERKIRAAN").ToString = "11970000")
+        App.PressKey(f.grdGrid.Controls.OfType(Of DataGridView)().First(), Keys.F9)
+        App.Click(f.SimpleButton2)
+        Assert.That(Nilai("SELECT SALDO FROM MONITOR_SALDO WHERE PERKIRAAN='11970000'"), [Is].EqualTo(-300000), String.Join(" | ", d.Messages))
+    End Sub
     <Test>
     Public Sub UploadKeepsTheFractionOfAnAmountUnderACommaCulture()
         Dim sServer As String = TestSetup.DbName & "_sink"
