@@ -180,4 +180,19 @@ Public Class PayableEntryTests
         Assert.That(Nilai("SELECT COUNT(*) FROM TPEMBAYARANB WHERE NO_FAKTUR='PE-AWAL-5'"), [Is].EqualTo(1), String.Join(" | ", d.Messages))
         Assert.That(Nilai("SELECT COUNT(*) FROM TPEMBAYARANA WHERE VOUCHER=@p0", p.txtVoucher.Text), [Is].EqualTo(1), "the line's voucher has its header")
     End Sub
+
+    <Test>
+    Public Sub TheOnlyLineOfAPaymentIsDeletedAndThenThePayment()
+        ExecuteSQLParam("INSERT INTO TPEMBAYARANA (VOUCHER,CABANG,TGL) VALUES ('PY-DEL-1','00',NOW())")
+        ExecuteSQLParam("INSERT INTO TPEMBAYARANB (VOUCHER,SUPP,NAMA,NO_FAKTUR,TGL,TIPE_BAYAR,SALDO_HUTANG,BAYAR) VALUES ('PY-DEL-1','PE5','Supplier PE5','PE-DEL-1',NOW(),'B5',300000,100000)")
+        Dim p = Menu(Of frmPembayaran)("T12")
+        d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "BUKTI", "PY-DEL-1"))
+        App.Click(p.cmdTabel)
+        p.GridView1.FocusedRowHandle = 0
+        d.Answer(DialogResult.Yes)
+        App.PressKey(p.grdGrid, Keys.Delete)
+        d.Answer(DialogResult.Yes, DialogResult.Yes)
+        App.Click(p.cmdHapus)
+        Assert.That(Nilai("SELECT COUNT(*) FROM TPEMBAYARANA WHERE VOUCHER='PY-DEL-1'"), [Is].EqualTo(0), String.Join(" | ", d.Messages))
+    End Sub
 End Class

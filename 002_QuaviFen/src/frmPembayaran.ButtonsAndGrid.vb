@@ -243,9 +243,9 @@ Partial Public Class frmPembayaran
     End Sub
 
     Private Sub DeleteGrid()
-        ' Nothing is deleted when the view has one row or fewer, or when the focused row is the
-        ' new-item row.
-        If GridView1.RowCount <= 1 Then Exit Sub
+        ' Nothing is deleted when the view has no rows, or when the focused row is the new-item
+        ' row.
+        If GridView1.RowCount < 1 Then Exit Sub
         If GridView1.IsNewItemRow(GridView1.FocusedRowHandle) Then
             Exit Sub
         End If
