@@ -158,6 +158,30 @@ Public Class PayableEntryTests
     End Sub
 
     <Test>
+    Public Sub AnInvoiceNumberTypedIntoAReceiptLineBringsItsBalance()
+        ExecuteSQLParam("INSERT IGNORE INTO MPELANGGAN (KODE,NAMA,AL1,AKTIF,TIPE) VALUES ('PE6','Pelanggan PE6','Jl. PE',1,'1')")
+        ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('KAS','Kas PE','1')")
+        ExecuteSQLParam("INSERT INTO TPIUTANGDAGANGAWAL (NO_FAKTUR,CABANG,TGL,JTGL,PELANGGAN,SALDO) VALUES ('PE-AWAL-6','00',CURDATE(),CURDATE(),'PE6',300000)")
+        Dim f = Menu(Of frmPenerimaan)("T15")
+        App.Click(f.cmdTambah)
+        App.Click(f.cmdSimpan)
+        d.OnDialog(Of frmPenerimaanDetil)(Sub(pd)
+                                              App.TypeInto(pd.txtPelanggan, "PE6")
+                                              App.TypeInto(pd.txtFaktur, "PE-AWAL-6")
+                                              App.PressKey(pd.txtFaktur, Keys.Enter)
+                                              App.TypeInto(pd.txtTipeBayar, "KAS")
+                                              App.TypeInto(pd.txtBayar, "100000")
+                                              App.Click(pd.cmdSimpan)
+                                              If pd.Visible Then App.Click(pd.cmdKeluar)
+                                          End Sub)
+        f.GridView1.FocusedRowHandle = BarisBaru
+        f.GridView1.FocusedColumn = f.GridView1.Columns.ColumnByFieldName("NAMA")
+        f.GridView1.FocusedColumn = f.GridView1.Columns.ColumnByFieldName("NO_FAKTUR")
+        Tunggu()
+        Assert.That(Nilai("SELECT SALDO_PIUTANG FROM TPENERIMAANB WHERE NO_FAKTUR='PE-AWAL-6'"), [Is].EqualTo(300000), String.Join(" | ", d.Messages))
+    End Sub
+
+    <Test>
     Public Sub ALineOpenedWithF1OnANewPaymentFindsItsHeaderSaved()
         ExecuteSQLParam("INSERT IGNORE INTO MSUPPLIER (KODE,NAMA,AL1,AKTIF,TERM,HUTANG) VALUES ('PE5','Supplier PE5','Jl. PE',1,30,1)")
         ExecuteSQLParam("INSERT IGNORE INTO MTIPEBAYAR (KODE,NAMA,TIPE) VALUES ('B5','BANK PE5','2')")
