@@ -462,6 +462,16 @@ Public Class MasterTests
         CariUbahHapus(f, f.txtNama, "MKLPHARGA", "KODE_HARGA", "NAMA_HARGA", "KODE_HARGA", "H1", "GROSIR KECIL")
     End Sub
     <Test>
+    Public Sub KelompokHargaBaruDisimpanDenganTombolSimpan()
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('918','00001','CASING','PN-CS','2','UNT',30000,'BC-CS')")
+        Dim f = Menu(Of frMKLPHARGA)("M5")
+        f.cmdTambah.PerformClick()
+        f.txtKode.Text = "H7"
+        f.txtNama.Text = "HARGA H7"
+        f.cmdSimpan.PerformClick()
+        Assert.That(Nilai("MKLPHARGA", "KODE_HARGA='H7' AND KLP='918' AND KODE='00001'", "CONCAT(NAMA_HARGA,'|',STD_JUAL)"), [Is].EqualTo("HARGA H7|30000"))
+    End Sub
+    <Test>
     Public Sub KelompokHargaNaikPersenNaikAtauTurunNominalAtauSamaDenganHargaJual()
         CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('912','00001','TONGSIS','PN-TS','2','UNT',20000,'BC-TS')")
         Dim f = Menu(Of frMKLPHARGA)("M5")

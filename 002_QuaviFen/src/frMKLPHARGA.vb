@@ -163,6 +163,7 @@ Public Class frMKLPHARGA
                        "SELECT '" & MySqlHelper.EscapeString(txtKode.Text) & "','" & MySqlHelper.EscapeString(txtNama.Text.Replace("'", "`")) & "',KLP,KODE,NAMA,MIN_JUAL,0," & sNilai & " AS HJUAL,BARCODE FROM MBARANG"
                 ExecuteSQL(sSQL)
                 RefreshGrid()
+                bEdit = True
             Else
                 sSQL = "UPDATE MKLPHARGA SET NAMA_HARGA='" & MySqlHelper.EscapeString(txtNama.Text.Replace("'", "`")) & "' WHERE KODE_HARGA='" & MySqlHelper.EscapeString(txtKode.Text) & "'"
                 ExecuteSQL(sSQL)
@@ -293,10 +294,8 @@ Public Class frMKLPHARGA
     End Sub
 
     Private Sub cmdSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
-        ' Setting bEdit here sends SimpanData down the UPDATE branch, which changes only
-        ' NAMA_HARGA. The INSERT that builds a new group runs only when Enter is pressed on
-        ' CheckEdit1 (left unchecked) or on txtNilai after cmdTambah has set bEdit to False.
-        bEdit = True
+        ' A new group (bEdit False after cmdTambah) is inserted; a loaded or just-inserted group
+        ' goes down the UPDATE branch, which changes only NAMA_HARGA.
         SimpanData()
         setTombol(True)
         ClearForm()
