@@ -538,6 +538,19 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
+    <Test>
+    Public Sub ReplacementDiscountShowsItsPercent()
+        RunSQL(
+            "DELETE FROM TGANTIRETURA WHERE NO_FAKTUR='SVGR-0C'", "DELETE FROM TGANTIRETURB WHERE NO_FAKTUR='SVGR-0C'",
+            "INSERT INTO TGANTIRETURA (NO_FAKTUR,TGL,TGL2,JTGL,PELANGGAN,SALESMAN,REF,DISC,NETTO,USER_NAME) VALUES ('SVGR-0C',NOW(),NOW(),NOW(),'VP1','V1','GR-3',145000,1305000,'ADMIN')",
+            "INSERT INTO TGANTIRETURB (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES (47121,'SVGR-0C','SV1','SV001','HP Service A','V2',1,'UNIT',1450000,1450000,1)")
+        Using d As New Dialogs()
+            Dim f As frmGantiRetur = CType(App.OpenFromMenu("T22"), frmGantiRetur)
+            StepTo(f.txtFaktur, f.cmdNext, "SVGR-0C")
+            Assert.That(CDbl(f.txtDisc.Value) & "|" & CDbl(f.txtDiscPersen.Value), [Is].EqualTo("145000|10"))
+            f.Close()
+        End Using
+    End Sub
 
     <Test>
     Public Sub ServiceUnitComesBackFromTheSupplier()

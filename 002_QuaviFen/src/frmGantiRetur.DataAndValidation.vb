@@ -40,7 +40,9 @@ Partial Public Class frmGantiRetur
                 txtPelanggan.Text = rs.Tables("TGANTIRETURA").Rows(0).Item("PELANGGAN").ToString
                 txtSalesman.Text = rs.Tables("TGANTIRETURA").Rows(0).Item("SALESMAN").ToString
                 txtKet.Text = rs.Tables("TGANTIRETURA").Rows(0).Item("KET").ToString
-                txtDiscPersen.Value = CDbl(rs.Tables("TGANTIRETURA").Rows(0).Item("DISC"))
+                ' DISC holds the amount; the percent is that amount over the lines' total.
+                Dim dTotal As Double = TotalBarang()
+                txtDiscPersen.Value = If(dTotal <> 0, CDec(CDbl(rs.Tables("TGANTIRETURA").Rows(0).Item("DISC")) / dTotal * 100), 0)
                 txtDisc.Value = CDbl(rs.Tables("TGANTIRETURA").Rows(0).Item("DISC"))
                 txtOngkos.Value = CDbl(rs.Tables("TGANTIRETURA").Rows(0).Item("ONGKOS"))
                 txtPpnPersen.Value = CDbl(rs.Tables("TGANTIRETURA").Rows(0).Item("PPN"))
