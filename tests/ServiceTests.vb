@@ -551,6 +551,29 @@ Public Class ServiceTests
             f.Close()
         End Using
     End Sub
+    <Test>
+    Public Sub NewStockLineOfAReplacementGetsItsCost()
+        RunSQL(
+            "DELETE FROM TGANTIRETURA WHERE NO_FAKTUR='SVGR-0D'", "DELETE FROM TRETURJUALA WHERE NO_FAKTUR='SVRJ-0D'", "DELETE FROM TRETURJUALB WHERE NO_FAKTUR='SVRJ-0D'",
+            "INSERT INTO TRETURJUALA (NO_FAKTUR,TGL,PELANGGAN,REF) VALUES ('SVRJ-0D',NOW(),'VP1','RJ-2')",
+            "INSERT INTO TRETURJUALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,HPP,TRACKING) VALUES ('SVRJ-0D','SV1','SP001','LCD A','V2',1,'PCS',200000,200000,150000,'2')",
+            "INSERT INTO TGANTIRETURA (NO_FAKTUR,TGL,TGL2,JTGL,PELANGGAN,SALESMAN,REF,NETTO,USER_NAME) VALUES ('SVGR-0D',NOW(),NOW(),NOW(),'VP1','V1','GR-4',0,'ADMIN')",
+            "UPDATE MSYSTEM SET GD3='V2'")
+        Try
+            Using d As New Dialogs()
+                Dim f As frmGantiRetur = CType(App.OpenFromMenu("T22"), frmGantiRetur)
+                StepTo(f.txtFaktur, f.cmdNext, "SVGR-0D")
+                f.cmdUbah.PerformClick()
+                d.OnDialog(Of frmPrompt)(Sub(pr) PilihPrompt(pr, "KODE", "SP001"))
+                ClickCellButton(f.grdGrid, NewRow, "NAMA")
+                f.GridView1.UpdateCurrentRow()
+                Assert.That(Scalar("SELECT CONCAT(KODE,'|',QTY,'|',IFNULL(HPP,0)) FROM TGANTIRETURB WHERE NO_FAKTUR='SVGR-0D'"), [Is].EqualTo("SP001|1|150000"), String.Join("|", d.Messages))
+                f.Close()
+            End Using
+        Finally
+            RunSQL("UPDATE MSYSTEM SET GD3=''")
+        End Try
+    End Sub
 
     <Test>
     Public Sub ServiceUnitComesBackFromTheSupplier()

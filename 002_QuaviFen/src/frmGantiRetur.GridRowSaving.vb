@@ -278,7 +278,7 @@ Partial Public Class frmGantiRetur
                 If bBaru = True Then
                     ''''''''''''''HPP'''''''''''''''''''''''
                     Dim dHPP As Double = ProsesHPP_T2(nQTy, nKLP, nKode)
-                    BELREVEX.CELLULAR.sSQL = "UPDATE TJUALB SET HPP=" & dHPP & " WHERE RECNUM='" & SqlText(nRecnum) & "' "
+                    BELREVEX.CELLULAR.sSQL = "UPDATE TGANTIRETURB SET HPP=" & dHPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlText(nRecnum) & "' "
                     BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
                 Else
                     ' HPP is only recomputed when QTY changed. The old quantity is processed
@@ -287,11 +287,11 @@ Partial Public Class frmGantiRetur
                     If OldQty <> nQTy Then
                         If ProsesHPP_T2Edit(OldQty, nKLP, nKode) = True Then
                             '''''''reset rehitung hpp new
-                            BELREVEX.CELLULAR.sSQL = "UPDATE TJUALB SET HPP=0 WHERE RECNUM='" & SqlText(nRecnum) & "' "
+                            BELREVEX.CELLULAR.sSQL = "UPDATE TGANTIRETURB SET HPP=0 WHERE RECNUM='" & SqlText(nRecnum) & "' "
                             BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
                             ''''''''''''''HPP'''''''''''''''''''''''
                             Dim dHPP As Double = ProsesHPP_T2(nQTy, nKLP, nKode)
-                            BELREVEX.CELLULAR.sSQL = "UPDATE TJUALB SET HPP=" & dHPP & " WHERE RECNUM='" & SqlText(nRecnum) & "' "
+                            BELREVEX.CELLULAR.sSQL = "UPDATE TGANTIRETURB SET HPP=" & dHPP.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlText(nRecnum) & "' "
                             BELREVEX.CELLULAR.ExecuteSQL(BELREVEX.CELLULAR.sSQL)
                         End If
                     End If
