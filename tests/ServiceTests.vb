@@ -399,15 +399,16 @@ Public Class ServiceTests
     <Test>
     Public Sub ReindexingLinksEachCreditNoteLineToItsOwnReturn()
         Using d As New Dialogs()
-            CELLULAR.ExecuteSQL("INSERT INTO TPOTONGNOTA1A (NO_FAKTUR,TGL,REF) VALUES ('PN-RIX',NOW(),'R')")
+            CELLULAR.ExecuteSQL("INSERT INTO TPOTONGNOTA1A (NO_FAKTUR,TGL,REF) VALUES ('PN-RIX',NOW(),'R'),('PN-RIX2',NOW(),'S')")
             CELLULAR.ExecuteSQL("INSERT INTO TRETURBELI2A (NO_FAKTUR,TGL,REF) VALUES ('RB-RIX1',NOW(),'R1'),('RB-RIX2',NOW(),'R2')")
             CELLULAR.ExecuteSQL("INSERT INTO TRETURBELI2C (NO_FAKTUR,SN,INPOS,KLP,KODE) VALUES ('RB-RIX1','IMEIRIX01','IMEIRIX01A','ST','P1'),('RB-RIX2','IMEIRIX01','IMEIRIX01C','ST','P1')")
-            CELLULAR.ExecuteSQL("INSERT INTO TPOTONGNOTA1B (NO_FAKTUR,SN,INPOS,NILAI_RETUR) VALUES ('PN-RIX','IMEIRIX01','IMEIRIX01B',100),('PN-RIX','IMEIRIX01','IMEIRIX01D',100)")
+            CELLULAR.ExecuteSQL("INSERT INTO TPOTONGNOTA1B (NO_FAKTUR,SN,INPOS,NILAI_RETUR) VALUES ('PN-RIX','IMEIRIX01','IMEIRIX01B',100),('PN-RIX2','IMEIRIX01','IMEIRIX01D',200)")
             Dim fSN As frmProsesReindexImeiService = CType(App.OpenFromMenu("BarButtonItem246"), frmProsesReindexImeiService)
             App.TypeInto(fSN.txtSN, "IMEIRIX01")
             fSN.SimpleButton3.PerformClick()
             fSN.Close()
             Assert.That(Scalar("SELECT GROUP_CONCAT(NO_RETUR ORDER BY RECNUM) FROM TPOTONGNOTA1B WHERE SN='IMEIRIX01'"), [Is].EqualTo("RB-RIX1,RB-RIX2"), String.Join("|", d.Messages))
+            Assert.That(Scalar("SELECT GROUP_CONCAT(CONCAT(BUKTI_TERIMA,' ',HARGA_TERIMA,' ',REF_TERIMA) ORDER BY RECNUM) FROM TRETURBELI2C WHERE SN='IMEIRIX01'"), [Is].EqualTo("PN-RIX 100 R,PN-RIX2 200 S"))
         End Using
     End Sub
 

@@ -56,14 +56,16 @@ Public Class frmProsesReindexImeiService
         ' ORDER BY RECNUM makes Rows(0) the earliest credit-note line for this IMEI.
         Dim dsPOT As DataSet = GetDataSet("POT", sSQL)
         If dsPOT.Tables("POT").Rows.Count > 0 Then
-            ' The invoice number and value come from the first row only and are reused for every
-            ' row in the loop.
+            ' The invoice number, value and REF are taken again from each row in the loop.
             Dim sNoFaktur_POT As String = dsPOT.Tables("POT").Rows(0)("NO_FAKTUR").ToString
             Dim sIMEI_POT As String = txtSN.Text
             Dim iHarga_POT As Double = dsPOT.Tables("POT").Rows(0)("NILAI_RETUR")
 
             Dim sRefPOT As String = GetFieldValue("TPOTONGNOTA1A", "NO_FAKTUR='" & MySqlHelper.EscapeString(sNoFaktur_POT) & "'", "REF", "").ToString
             For i As Integer = 0 To dsPOT.Tables("POT").Rows.Count - 1
+                sNoFaktur_POT = dsPOT.Tables("POT").Rows(i)("NO_FAKTUR").ToString
+                iHarga_POT = dsPOT.Tables("POT").Rows(i)("NILAI_RETUR")
+                sRefPOT = GetFieldValue("TPOTONGNOTA1A", "NO_FAKTUR='" & MySqlHelper.EscapeString(sNoFaktur_POT) & "'", "REF", "").ToString
                 ' For each credit-note row, take the newest return entry (highest RECNUM) for this
                 ' IMEI whose INPOS is below that row's INPOS. A credit-note row with no earlier
                 ' return is left unlinked.
