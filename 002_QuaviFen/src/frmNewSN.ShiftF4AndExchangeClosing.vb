@@ -154,7 +154,7 @@ Partial Public Class frmNewSN
                 Dim snINPOS As String = GetINPOS(snSN)
                 Dim snNama As String = ""
 
-                If bValidFieldValue("TTRANSFERGUDANGC", "NO_NOTA='" & txtNoFaktur.Text & "' AND SN='" & snSN & "'") Then Continue For
+                If bValidFieldValue("TTRANSFERGUDANGC", "NO_NOTA='" & EscapeSql(txtNoFaktur.Text) & "' AND SN='" & EscapeSql(snSN) & "'") Then Continue For
 
                 If bValidFieldValue("TTRANSFERGUDANGB", "NO_NOTA='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND HARGA='" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' ") = False Then
                     Dim snINPOS_MBARANG As String = GetINPOS(ModulGlobal.snKLP & "." & ModulGlobal.snKode)
