@@ -9,20 +9,9 @@ Partial Public Class frmPenerimaanDetil
         ' through the lookup.
         If txtFaktur.Properties.ReadOnly = True Then Exit Sub
         If e.KeyCode = Keys.Enter Then
-            Dim bFakturAda As Boolean = False
-            ' Each check runs only while nothing has matched yet, so the first table that holds
-            ' the number ends the search. All seven tables are checked whatever the version or
-            ' logistics flags are.
-            bFakturAda = bValidFieldValue("TJUALA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bFakturAda = False Then bFakturAda = bValidFieldValue("TPIUTANGDAGANGAWAL", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bFakturAda = False Then bFakturAda = bValidFieldValue("TGANTIRETURA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bFakturAda = False Then bFakturAda = bValidFieldValue("TPOSA", "INV='" & SqlText(txtFaktur.Text) & "'")
-            If bFakturAda = False Then bFakturAda = bValidFieldValue("TPENGEMBALIANSERVICEA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bFakturAda = False Then bFakturAda = bValidFieldValue("TGANTIRETUR2A", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            If bFakturAda = False Then bFakturAda = bValidFieldValue("TLOGISTIKA", "NO_FAKTUR='" & SqlText(txtFaktur.Text) & "'")
-            ' An empty or unknown number opens the lookup. A known number is taken only when the
-            ' list below, this customer's open invoices in the tables used here, holds it, and its
-            ' balance is read from there. Otherwise the lookup opens as well.
+            ' A number is taken only when the list below, this customer's open invoices in the
+            ' tables used here, holds it, and its balance is read from there. Otherwise, empty or
+            ' not, the lookup opens.
             ' The outstanding balance is (NETTO - DISC) - BAYAR + BIAYA. For example,
             ' 1,000,000 net with 50,000 discount, 600,000 paid and 10,000 cost leaves 360,000.
             sSQL = "SELECT TBA.NO_FAKTUR,TBA.REF,TBA.NPELANGGAN,DATE_FORMAT(TBA.TGL,'%d/%m/%Y') AS TGL,DATE_FORMAT(TBA.JTGL,'%d/%m/%Y') AS JTGL,(TBA.NETTO-TBA.DISC)-TBA.BAYAR + TBA.BIAYA AS SALDO FROM (" & vbCrLf
@@ -74,7 +63,7 @@ Partial Public Class frmPenerimaanDetil
             ' is NO_FAKTUR and index 5 is SALDO. Reordering those columns changes what gets
             ' filled in.
             Dim dtFaktur As DataTable = GetDataSetParam("TBA", sSQL & "AND TBA.NO_FAKTUR=@p0", txtFaktur.Text).Tables("TBA")
-            If bFakturAda And dtFaktur.Rows.Count > 0 Then
+            If dtFaktur.Rows.Count > 0 Then
                 txtSaldo.Value = CDbl(dtFaktur.Rows(0).Item("SALDO"))
                 txtTipeBayar.Focus()
             ElseIf ShowPrompt("Prompt Faktur", sSQL, "TBELIA", {"No. Faktur", "Ref.", "Pelanggan", "Tanggal", "Jatuh Tempo", "Saldo"}, False, {"JTGL"}, {150, 150, 250, 100, 150, 100}, {True, True, True, True, True, True}, ModulGlobal.enumMaster.BUKAN_MASTER, ModuleProject.eJTrans.Master, "", "") = True Then
