@@ -56,12 +56,12 @@ Public Class frmProsesReindexImeiService
         ' ORDER BY RECNUM makes Rows(0) the earliest credit-note line for this IMEI.
         Dim dsPOT As DataSet = GetDataSet("POT", sSQL)
         If dsPOT.Tables("POT").Rows.Count > 0 Then
-            ' The invoice number, value and REF are taken again from each row in the loop.
-            Dim sNoFaktur_POT As String = dsPOT.Tables("POT").Rows(0)("NO_FAKTUR").ToString
+            ' The invoice number, value and REF are taken from each row in the loop.
+            Dim sNoFaktur_POT As String
             Dim sIMEI_POT As String = txtSN.Text
-            Dim iHarga_POT As Double = dsPOT.Tables("POT").Rows(0)("NILAI_RETUR")
+            Dim iHarga_POT As Double
 
-            Dim sRefPOT As String = GetFieldValue("TPOTONGNOTA1A", "NO_FAKTUR='" & MySqlHelper.EscapeString(sNoFaktur_POT) & "'", "REF", "").ToString
+            Dim sRefPOT As String
             For i As Integer = 0 To dsPOT.Tables("POT").Rows.Count - 1
                 sNoFaktur_POT = dsPOT.Tables("POT").Rows(i)("NO_FAKTUR").ToString
                 iHarga_POT = dsPOT.Tables("POT").Rows(i)("NILAI_RETUR")
