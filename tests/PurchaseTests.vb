@@ -341,6 +341,23 @@ Public Class PurchaseTests
     End Sub
 
     <Test>
+    Public Sub OpeningPayableSavedWithEnterIsUnlocked()
+        Dim f = Menu(Of frmHutangDagangAwal)("T11")
+        App.Click(f.cmdTambah)
+        App.TypeInto(f.txtSupp, "PF1")
+        App.TypeInto(f.txtSaldo, "500000")
+        App.Click(f.cmdSimpan)
+        Dim sFaktur = f.txtFaktur.Text
+        UbahHutangAwal(f, sFaktur)
+        Assert.That(Nilai("SELECT COUNT(*) FROM LOCKED WHERE BUKTI=@p0", sFaktur), [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        App.TypeInto(f.txtSaldo, "650000")
+        App.PressKey(f.txtSaldo, Keys.Enter)
+        Assert.That(Nilai("SELECT SALDO FROM THUTANGDAGANGAWAL WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(650000), String.Join(" | ", d.Messages))
+        Assert.That(Nilai("SELECT COUNT(*) FROM LOCKED WHERE BUKTI=@p0", sFaktur), [Is].EqualTo(0), "the edit is saved, so its lock is let go")
+        Assert.That(f.cmdTabel.Enabled, [Is].True)
+    End Sub
+
+    <Test>
     Public Sub DownPaymentIsSavedAndPrinted()
         Dim f = Menu(Of frmUangMukaBeli)("BarButtonItem106")
         App.Click(f.cmdTambah)

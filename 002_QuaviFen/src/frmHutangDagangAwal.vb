@@ -239,9 +239,8 @@ Public Class frmHutangDagangAwal
 
     Private Sub txtSaldo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSaldo.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' Saving from here bypasses cmdSimpan_Click, so its UNLOCKED call and Tabel re-enable
-            ' do not run.
-            SimpanData()
+            ' Enter here saves as the Simpan button does, so the lock goes and Tabel comes back too.
+            cmdSimpan.PerformClick()
         End If
     End Sub
 
