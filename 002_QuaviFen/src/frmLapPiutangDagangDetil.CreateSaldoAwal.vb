@@ -63,9 +63,8 @@ Partial Public Class frmLapPiutangDagangDetil
                     sCriteria1 += "AND A.REF NOT LIKE '%" & MySqlHelper.EscapeString(txtRef.Text) & "%' " & vbCrLf
                 End If
             End If
-            sSQL = "INSERT INTO LPIUTANGDETIL(SORT1,SORT2,TOKO,NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,NAMA_PELANGGAN,QTY,AWAL,SALDO,TGL_BAYAR,TIPE_BAYAR," & vbCrLf
-            sSQL += "BAYAR_VIA,RETUR,REFUND,POT_HARGA,VOUCHER,BAYAR,LUNAS,SISA,DISC1,DISC2,DISC3,DISC4,DISC5,TOTAL_FAKTUR)" & vbCrLf
-            sSQL += "SELECT TA.* FROM (SELECT T1.* FROM(" & vbCrLf
+            sSQL = "INSERT INTO LPIUTANGDAGANG(BUKTI,REF,TGL,JTGL,RELASI,NAMA,AWAL,DEBET,KREDIT,AKHIR,SORT1,SORT2,SORT3,DISC,UMUR)" & vbCrLf
+            sSQL += "SELECT TA.NO_FAKTUR,TA.REF,TA.TGL,TA.JTGL,TA.PELANGGAN,TB.NAMA,TA.AWAL,0 AS DEBET,0 AS KREDIT,TA.AWAL AS AKHIR,TB.NAMA AS SORT1,'' AS SORT2,IFNULL((SELECT NAMA FROM MSALESMAN WHERE KODE=TA.SALESMAN),'') AS SORT3,TA.DISC AS DISC,DATEDIFF(DATE(NOW()),DATE(TA.TGL)) AS UMUR FROM (SELECT T1.* FROM(" & vbCrLf
             sSQL += "SELECT A.CABANG,A.PELANGGAN,A.SALESMAN,A.TGL,A.JTGL,A.NO_FAKTUR,A.REF,A.NETTO AS AWAL,0 AS DEBET,0 AS KREDIT,0 AS DISC" & vbCrLf
             ' Grouping by header columns yields one row per invoice, so NETTO is not multiplied by
             ' its line count. The inner join drops invoices that have no detail lines.
