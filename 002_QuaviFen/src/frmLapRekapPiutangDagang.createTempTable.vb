@@ -313,15 +313,16 @@ Partial Public Class frmLapRekapPiutangDagang
             BELREVEX.CELLULAR.ExecuteSQL(sSQL)
 
             ' DEBET is replaced by the summed DK of credit notes in the range, so for matched rows
-            ' the original document amount no longer stays in DEBET.
+            ' the original document amount no longer stays in DEBET. AKHIR is taken from it at
+            ' once, whatever its sign, with DISC added back as for the credit documents below.
             sSQL = "UPDATE LPIUTANGDAGANG INNER JOIN (SELECT B1.NO_FAKTUR,SUM(B1.DK) AS BAYAR FROM TNOTAKREDITA A1 INNER JOIN TNOTAKREDITB B1 ON A1.VOUCHER=B1.VOUCHER WHERE DATE(A1.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY B1.NO_FAKTUR) A " & vbCrLf
-            sSQL = sSQL & "ON LPIUTANGDAGANG.BUKTI=A.NO_FAKTUR AND LPIUTANGDAGANG.AWAL=0 SET LPIUTANGDAGANG.DEBET=A.BAYAR"
+            sSQL = sSQL & "ON LPIUTANGDAGANG.BUKTI=A.NO_FAKTUR AND LPIUTANGDAGANG.AWAL=0 SET LPIUTANGDAGANG.DEBET=A.BAYAR,LPIUTANGDAGANG.AKHIR=LPIUTANGDAGANG.AWAL+A.BAYAR-LPIUTANGDAGANG.KREDIT+LPIUTANGDAGANG.DISC"
             BELREVEX.CELLULAR.ExecuteSQL(sSQL)
 
-            ' Picks up rows that were negative from the insert and rows the step above pushed
-            ' below zero. It uses the credit-note DEBET just written, and here DISC is added back
-            ' instead of subtracted.
-            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE AWAL=0 AND AKHIR<0"
+            ' Picks up the credit documents (negative from the insert, DEBET still 0) that no
+            ' credit note touched; here DISC is added back instead of subtracted. An overpaid
+            ' invoice keeps the AKHIR worked out above.
+            sSQL = "UPDATE LPIUTANGDAGANG SET AKHIR=AWAL+DEBET-KREDIT+DISC WHERE AWAL=0 AND AKHIR<0 AND DEBET=0"
             BELREVEX.CELLULAR.ExecuteSQL(sSQL)
         Catch ex As Exception
             MsgBox(ex.Message)
