@@ -500,6 +500,7 @@ Public Class ReportsTradeTests
         q.cboTransaksi.SelectedIndex = 2
         Dim sRetur = Reports.Preview(q.SimpleButton1)
         Assert.That(sRetur, [Does].Contain("RRJ-001").And.Contain("CASING A10"))
+        Assert.That(Reports.LineOf(sRetur, "RRJ-001"), [Does].Contain("-25,000").And.Contain("-15,000"), "a return takes its profit back")
         Assert.That(Reports.LineOf(sRetur, "RJ-001"), [Is].Empty, "sales returns only")
     End Sub
 
