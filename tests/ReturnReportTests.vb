@@ -103,6 +103,17 @@ Public Class ReturnReportTests
     End Sub
 
     <Test>
+    Public Sub ServiceReturnsReceivedKeepToThePNAndTheZeroPriceChoice()
+        Dim preview = Function(sPN As String, iHargaNol As Integer) ServiceTests.Preview("BarButtonItem169", Sub(f)
+                                                                                                              CType(f, frmLapTerimaServiceSupplier).txtPN_d.Text = sPN
+                                                                                                              CType(f, frmLapTerimaServiceSupplier).cboHargaNol.SelectedIndex = iHargaNol
+                                                                                                          End Sub)
+        Assert.That(preview("%", 0), [Does].Contain("SVTR2-01"), "every PN")
+        Assert.That(preview("SV-PN", 0), [Does].Not.Contain("SVTR2-01"), "another PN")
+        Assert.That(preview("%", 1), [Does].Not.Contain("SVTR2-01"), "a price that is not zero")
+    End Sub
+
+    <Test>
     Public Sub ServiceReplacementsByDueDateOfACustomer()
         Assert.That(ServiceTests.Preview("BarButtonItem175", Sub(f)
                                                                  CType(f, frmLapGantiServicePelanggan).cboKriteria.SelectedIndex = 1
@@ -112,13 +123,14 @@ Public Class ReturnReportTests
 
     <Test>
     Public Sub ReturnReportsKeepToTheChosenBranch()
-        ServiceTests.RunSQL("UPDATE TTERIMARETURA SET CABANG='01' WHERE NO_FAKTUR='SVTR-01'", "UPDATE TRETURBELI2A SET CABANG='01' WHERE NO_FAKTUR='SVRB2-01'")
+        ServiceTests.RunSQL("UPDATE TTERIMARETURA SET CABANG='01' WHERE NO_FAKTUR='SVTR-01'", "UPDATE TRETURBELI2A SET CABANG='01' WHERE NO_FAKTUR='SVRB2-01'", "UPDATE TTERIMARETUR2A SET CABANG='01' WHERE NO_FAKTUR='SVTR2-01'")
         Dim bToko As Boolean = bAdaToko
         bAdaToko = True
         Try
             For Each sToko As String In {"01", "00"}
                 Assert.That(ServiceTests.Preview("BarButtonItem83", Sub(f) CType(f, frmLapTerimaRetur).txtToko.Text = sToko).Contains("SVTR-01"), [Is].EqualTo(sToko = "01"), "receipts, branch " & sToko)
                 Assert.That(ServiceTests.Preview("BarButtonItem167", Sub(f) CType(f, frmLapReturServiceSupp).txtToko.Text = sToko).Contains("SVRB2-01"), [Is].EqualTo(sToko = "01"), "service returns, branch " & sToko)
+                Assert.That(ServiceTests.Preview("BarButtonItem169", Sub(f) CType(f, frmLapTerimaServiceSupplier).txtToko.Text = sToko).Contains("SVTR2-01"), [Is].EqualTo(sToko = "01"), "service returns received, branch " & sToko)
             Next
         Finally
             bAdaToko = bToko

@@ -65,9 +65,25 @@ Public Class frmLapTerimaServiceSupplier
             End If
         End If
 
+        ' The report's rows carry no PN, so the items whose PN matches are listed by group and code;
+        ' a % in the first PN makes it a pattern, and the second PN is then ignored.
+        If txtPN_d.Text <> "" Or txtPN_s.Text <> "" Then
+            Dim dsPN As DataSet = GetDataSetParam("MBARANG", "SELECT KLP,KODE FROM MBARANG WHERE " & IIf(txtPN_d.Text.Contains("%"), "PN LIKE @p0", IIf(txtPN_s.Text = "", "PN=@p0", "PN BETWEEN @p0 AND @p1")), txtPN_d.Text, txtPN_s.Text)
+            sWhere += " AND [KLP] + '|' + [KODE] IN (''"
+            For Each r As DataRow In dsPN.Tables("MBARANG").Rows
+                sWhere += ", '" & FilterText(r("KLP").ToString & "|" & r("KODE").ToString) & "'"
+            Next
+            sWhere += ") "
+        End If
+
         If txtGD.Text <> "" Then
             sWhere += " AND [GD] = '" & FilterText(txtGD.Text) & "' "
         End If
+
+        ' Index 1 is "2. Ya" and keeps only rows with a zero price.
+        If cboHargaNol.SelectedIndex = 1 Then sWhere += " AND [HARGA] = 0 "
+        ' The report's rows carry no branch, so the branch's receipt numbers are listed.
+        If bAdaToko And txtToko.Text <> "" Then sWhere += FilterFakturCabang("TTERIMARETUR2A", txtToko.Text)
 
         ' Report parameters pair with sValues by position: RangeTgl gets the shown date range,
         ' NamaPerusahaan the company name read from MSYSTEM.
