@@ -282,6 +282,21 @@ Public Class ReportsFinanceTests
     End Sub
 
     <Test>
+    Public Sub CashMovementReportKeepsToTheChosenBranch()
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            For Each sToko As String In {"00", "01"}
+                Dim f = Reports.Open(Of frmLapMutasiKas)("L17A")
+                f.txtToko.Text = sToko
+                Assert.That(Reports.Preview(f.SimpleButton1).Contains("RPB-001"), [Is].EqualTo(sToko = "00"), "branch " & sToko)
+            Next
+        Finally
+            bAdaToko = bToko
+        End Try
+    End Sub
+
+    <Test>
     Public Sub CashMovementRecapPrintsOpeningAndClosingBalancesFromItsData()
         CELLULAR.ExecuteSQL("INSERT INTO MTIPEBAYAR (KODE,CABANG,NAMA,TIPE) VALUES ('RR','00','KAS REKAP','1')")
         CELLULAR.ExecuteSQL("INSERT INTO TKAS (NO_FAKTUR,CABANG,JFORM,TGL,TIPE_BAYAR,NILAI) VALUES ('RRM-1','00','1','2019-02-10','RR',300000),('RRK-1','00','2','2019-03-06','RR',50000)")
