@@ -771,10 +771,12 @@ Public Class SalesTests
         dDialogs.OnDialog(Of frmPOS2Bayar)(Sub(b)
                                                App.TypeInto(b.txtTotalBayar, "50000")
                                                App.TypeInto(b.txtDiscPersen, "5")
+                                               ' Changed to 10%, the discount is taken from the subtotal again, not from the total that holds the 5%.
+                                               App.TypeInto(b.txtDiscPersen, "10")
                                                App.Click(b.cmdBayar)
                                            End Sub)
         App.Click(f.cmdBayar)
-        Assert.That(Value("SELECT CONCAT(TOTAL,'/',BAYAR,'/',KEMBALI) FROM TPOS2A WHERE INV='" & sInv & "'"), [Is].EqualTo("47500/50000/2500"))
+        Assert.That(Value("SELECT CONCAT(TOTAL,'/',BAYAR,'/',KEMBALI) FROM TPOS2A WHERE INV='" & sInv & "'"), [Is].EqualTo("45000/50000/5000"))
     End Sub
 
     <Test>

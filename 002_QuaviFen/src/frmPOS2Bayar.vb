@@ -118,9 +118,9 @@ Public Class frmPOS2Bayar
     Private Sub txtDiscPersen_EditValueChanged(sender As Object, e As EventArgs) Handles txtDiscPersen.EditValueChanged
         ' While the total is zero, a new percentage leaves the value and the total untouched.
         If txtTotalInv.Value > 0 Then
-            ' The discount is a percentage of the current invoice total, not the subtotal. For
-            ' example, 10% of 110,000 gives 11,000.
-            txtDiscNilai.Value = txtTotalInv.Value * (txtDiscPersen.Value / 100)
+            ' The discount is a percentage of the subtotal, not of the total that already holds
+            ' the old discount and PPn. For example, 10% of 100,000 gives 10,000.
+            txtDiscNilai.Value = txtSubTotal.Value * (txtDiscPersen.Value / 100)
             HitungTotal()
         End If
     End Sub
