@@ -601,7 +601,7 @@ Public Class StockTests
     Public Sub SerialStatusAndHistoryFollowTheSerialsDocuments()
         SerialInStock("IMEIHIS00001", "P1", "S1")
         Sql("INSERT INTO TTRANSFERGUDANGA (NO_NOTA,TGL,DR_GD,KE_GD,USER_TERIMA) VALUES ('TRF-HIS',NOW(),'S1','S2','ADMIN')")
-        Sql("INSERT INTO TTRANSFERGUDANGB (NO_NOTA,KLP,KODE,NAMA,QTY,HARGA,TRACKING) VALUES ('TRF-HIS','ST','P1','Phone P1',1,500,1)")
+        Sql("INSERT INTO TTRANSFERGUDANGB (NO_NOTA,KLP,KODE,NAMA,QTY,HARGA,TRACKING) VALUES ('TRF-HIS','ST','P1','Phone P1',1,500.5,1)")
         Sql("INSERT INTO TTRANSFERGUDANGC (NO_NOTA,RECNUM_BARANG,KLP,KODE,SN,DOE,INPOS) SELECT NO_NOTA,RECNUM,KLP,KODE,'IMEIHIS00001',NOW(),'IMEIHIS00001Z' FROM TTRANSFERGUDANGB WHERE NO_NOTA='TRF-HIS'")
 
         Dim sStatus As String = ""
@@ -621,10 +621,18 @@ Public Class StockTests
         Assert.That(Value("STATUS_SN", "SN='IMEIHIS00001'", "CONCAT(GD,BUKTI)"), [Is].EqualTo("S2TRF-HIS"), "the lookup rebuilds the status from the documents")
 
         Dim g As frmHistorisSNGrid = DirectCast(App.OpenFromMenu("BarButtonItem230"), frmHistorisSNGrid)
-        App.TypeInto(g.txtCari, "IMEIHIS00001")
-        App.PressKey(g.txtCari, Keys.Enter)
+        ' On a machine whose decimal separator is a comma, the transfer's fractional price is stored as it is.
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Try
+            App.TypeInto(g.txtCari, "IMEIHIS00001")
+            App.PressKey(g.txtCari, Keys.Enter)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        End Try
         Assert.That(g.GridView1.RowCount, [Is].EqualTo(1))
         Assert.That(g.GridView6.RowCount, [Is].EqualTo(3), "opening stock, transfer out and transfer in")
+        Assert.That(Value("HISTORISSN", "NO_FAKTUR='TRF-HIS' AND QTY=-1", "CONCAT(HARGA,'/',NETTO)"), [Is].EqualTo("500.5/500.5"))
         Assert.That(g.GridView6.GetRowCellValue(0, "NFORM"), [Is].EqualTo("Persediaan Barang"))
     End Sub
     <Test>

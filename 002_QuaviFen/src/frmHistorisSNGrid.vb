@@ -159,7 +159,7 @@ Public Class frmHistorisSNGrid
                     ' "M" row followed by a "K" row sums to 0 on hand.
                     sSQL &= "'" & MySqlHelper.EscapeString(dsTemp.Tables("HISTORIS").Rows(i)("GD").ToString) & "'," & IIf(dsTemp.Tables("HISTORIS").Rows(i)("MK").ToString = "M", "1", "-1") & ","
                     sSQL &= "'" & MySqlHelper.EscapeString(sSatuan) & "',"
-                    sSQL &= dHarga & "," & dDisc & "," & dNetto & ",'" & MySqlHelper.EscapeString(dsTemp.Tables("HISTORIS").Rows(i)("NFORM").ToString) & "','" & MySqlHelper.EscapeString(dsTemp.Tables("HISTORIS").Rows(i)("INPOS").ToString) & "','" & MySqlHelper.EscapeString(sUserName) & "','" & MySqlHelper.EscapeString(sSNGanti) & "')"
+                    sSQL &= dHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & dDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & dNetto.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & MySqlHelper.EscapeString(dsTemp.Tables("HISTORIS").Rows(i)("NFORM").ToString) & "','" & MySqlHelper.EscapeString(dsTemp.Tables("HISTORIS").Rows(i)("INPOS").ToString) & "','" & MySqlHelper.EscapeString(sUserName) & "','" & MySqlHelper.EscapeString(sSNGanti) & "')"
                     ExecuteSQL(sSQL)
                 Next
             End If

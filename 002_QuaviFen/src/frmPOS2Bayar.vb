@@ -86,9 +86,9 @@ Public Class frmPOS2Bayar
         End If
 
         Try
-            sSQL = "UPDATE TPOS2A SET STATUS='BAYAR',DISC_PERSEN_FAKTUR='" & txtDiscPersen.Value & "',DISC_NILAI_FAKTUR='" & txtDiscNilai.Value & "'," & vbCrLf
-            sSQL = sSQL & "PPN='" & txtPPnPersen.Value & "',NILAI_PPN='" & txtPPnNilai.Value & "',TOTAL='" & txtTotalInv.Value & "'," & vbCrLf
-            sSQL = sSQL & "NAMA_UMUM='" & SqlText(txtNama.Text) & "',AL1_UMUM='" & SqlText(txtAL1.Text) & "',AL2_UMUM='" & SqlText(txtAL2.Text) & "',TELP_UMUM='" & SqlText(txtTelp.Text) & "',BAYAR='" & txtTotalBayar.Value & "',KEMBALI='" & txtKembalian.Value & "' WHERE INV='" & SqlText(frmPOS2.lblInvoice.Text) & "'"
+            sSQL = "UPDATE TPOS2A SET STATUS='BAYAR',DISC_PERSEN_FAKTUR='" & txtDiscPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',DISC_NILAI_FAKTUR='" & txtDiscNilai.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," & vbCrLf
+            sSQL = sSQL & "PPN='" & txtPPnPersen.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',NILAI_PPN='" & txtPPnNilai.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',TOTAL='" & txtTotalInv.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "'," & vbCrLf
+            sSQL = sSQL & "NAMA_UMUM='" & SqlText(txtNama.Text) & "',AL1_UMUM='" & SqlText(txtAL1.Text) & "',AL2_UMUM='" & SqlText(txtAL2.Text) & "',TELP_UMUM='" & SqlText(txtTelp.Text) & "',BAYAR='" & txtTotalBayar.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',KEMBALI='" & txtKembalian.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "' WHERE INV='" & SqlText(frmPOS2.lblInvoice.Text) & "'"
             If ExecuteSQLParam(sSQL) < 0 Then Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Perhatian")

@@ -48,7 +48,7 @@ Public Class frmPOS2EditBarang
                 ProsesHPP_T2Edit(CDbl(rLama("QTY")), txtKLP.Text, txtKode.Text)
                 ExecuteSQLParam("UPDATE TPOS2B SET HPP=@p0 WHERE RECNUM=@p1", ProsesHPP_T2(txtQty.Value, txtKLP.Text, txtKode.Text), txtRecnum.Text)
             End If
-            sSQL = "UPDATE TPOS2B SET QTY=" & txtQty.Value & ",NILAI_DISC=" & txtNilaiDisc.Value & ",TOTAL=" & txtTotal.Value & " WHERE RECNUM='" & SqlText(txtRecnum.Text) & "'"
+            sSQL = "UPDATE TPOS2B SET QTY=" & txtQty.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",NILAI_DISC=" & txtNilaiDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=" & txtTotal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & SqlText(txtRecnum.Text) & "'"
             ExecuteSQL(sSQL)
             ExecuteSQLParam("CALL sp_HitungStock(@p0,@p1,@p2)", sToko, txtKLP.Text, txtKode.Text)
 

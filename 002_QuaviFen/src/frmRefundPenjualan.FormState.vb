@@ -212,7 +212,7 @@ Partial Public Class frmRefundPenjualan
                     sSQL = sSQL & "'" & MySqlHelper.EscapeString(DS.Tables("REFUND").Rows(J).Item("KLP").ToString) & "','" & MySqlHelper.EscapeString(DS.Tables("REFUND").Rows(J).Item("KODE").ToString) & "'," & vbCrLf  'KLP,KODE
                     sSQL = sSQL & "'" & MySqlHelper.EscapeString(DS.Tables("REFUND").Rows(J).Item("TRACKING").ToString) & "','" & MySqlHelper.EscapeString(DS.Tables("REFUND").Rows(J).Item("NAMA").ToString) & "'," & vbCrLf  'TRACKING,NAMA
                     sSQL = sSQL & "'" & MySqlHelper.EscapeString(DS.Tables("REFUND").Rows(J).Item("GD").ToString) & "'," & CInt(DS.Tables("REFUND").Rows(J).Item("QTY")) & "," & vbCrLf  'GD,QTY
-                    sSQL = sSQL & "'" & MySqlHelper.EscapeString(DS.Tables("REFUND").Rows(J).Item("SATUAN").ToString) & "'," & CDbl(DS.Tables("REFUND").Rows(J).Item("HARGA_LAMA")) & ",0,0," & vbCrLf  'SATUAN,HARGA_LAMA,HARGA,TOTAL
+                    sSQL = sSQL & "'" & MySqlHelper.EscapeString(DS.Tables("REFUND").Rows(J).Item("SATUAN").ToString) & "'," & CDbl(DS.Tables("REFUND").Rows(J).Item("HARGA_LAMA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,0," & vbCrLf  'SATUAN,HARGA_LAMA,HARGA,TOTAL
                     sSQL = sSQL & "'" & GetINPOS(DS.Tables("REFUND").Rows(J).Item("KLP").ToString & "." & DS.Tables("REFUND").Rows(J).Item("KODE").ToString) & "') " & vbCrLf  'INPOS
                     ExecuteSQL(sSQL)
 
