@@ -296,7 +296,7 @@ EndTrans:
                     If iAutoNumber = 0 Then
                         Return "ERR-012"
                     Else
-                        Return sCode & "-" & dTGL.Year & "/" & dTGL.Month.ToString("00") & "-" & iAutoNumber.ToString("000000")
+                        Return sCode & "-" & dTGL.Year & "/" & dTGL.Month.ToString("00") & "-" & IIf(bMultiToko = True, sToko, "") & iAutoNumber.ToString("000000")
                     End If
                 Case Else
                     Dim DS As DataSet = New DataSet
