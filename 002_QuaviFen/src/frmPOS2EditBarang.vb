@@ -61,8 +61,8 @@ Public Class frmPOS2EditBarang
     End Sub
 
     Private Sub HitungTotal()
-        ' Any failure here, such as qty 0 on a fixed discount making CInt(NaN) throw, leaves the
-        ' previous discount and total on screen.
+        ' Any failure here, such as qty 0 on a fixed discount making CInt(NaN) throw, is shown and
+        ' leaves the previous discount and total on screen.
         Try
             Dim harga As Double = Convert.ToDouble(txtHarga.Value * txtQty.Value)
             Dim klp As String = txtKLP.Text
@@ -95,6 +95,7 @@ Public Class frmPOS2EditBarang
             End If
             txtTotal.Value = Total
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
