@@ -247,7 +247,7 @@ Partial Public Class frmRefundPenjualan
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
