@@ -674,6 +674,29 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub BestSellersChartKeepsToTheChosenBranch()
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALA (NO_FAKTUR,CABANG,TGL,PELANGGAN,SALESMAN,NETTO) VALUES ('RJ-B01','01','2019-03-10','RP1','RSL',100000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES ('RJ-B01','RAC','R0001','CASING A10','R1',4,'PCS',25000,100000,2)")
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            Dim f = Reports.Open(Of frmLapPenjualanTerlaris)("L11")
+            App.TypeInto(f.txtToko, "00")
+            App.Click(f.SimpleButton1)
+            Dim c = App.FindForm(Of frmChart)()
+            Assert.That(c, [Is].Not.Null, "the chart")
+            Dim casing = c.CC.Series(0).Points.Where(Function(p) CStr(p.Argument).Contains("CASING A10")).Sum(Function(p) CDbl(p.Values(0)))
+            Assert.That(casing, [Is].EqualTo(5), "RJ-001 and RJ-K01, not branch 01's sale of the same day nor the point of sale")
+            c.Close()
+            f.Close()
+        Finally
+            bAdaToko = bToko
+            CELLULAR.ExecuteSQL("DELETE FROM TJUALB WHERE NO_FAKTUR LIKE 'RJ-B0%'")
+            CELLULAR.ExecuteSQL("DELETE FROM TJUALA WHERE NO_FAKTUR LIKE 'RJ-B0%'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ShippedSalesListShowsPrintsAndSavesTheCourierOfEachInvoice()
         Dim f = Reports.Open(Of frmLapPenjualanKirimExpedisi)("BarButtonItem236")
         f.ImageComboBoxEdit1.SelectedIndex = 0
