@@ -723,6 +723,18 @@ Public Class MasterTests
     End Sub
 
     <Test>
+    Public Sub DaftarHargaKelompokMemuatKelompokSeawalanYangDitampilkanGrid()
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('921','AKS.921.','AKSESORIS','UNT',2,'2'),('922','AKS.921.1.','AKSESORIS MOBIL','UNT',2,'2')")
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('921','00001','CHARGER HP','PN-CHH','2','UNT',40000,'BC-CHH'),('922','00001','HOLDER MOBIL','PN-HM','2','UNT',30000,'BC-HM')")
+        Dim f = Menu(Of frmProsesBarang)("L7")
+        f.txtKlpBarang.Text = "921"
+        f.SimpleButton1.PerformClick()
+        Assert.That(f.GridView6.RowCount, [Is].EqualTo(2), "the group and the one whose initial begins with its own")
+        f.SimpleButton2.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("CHARGER HP").And.Contain("HOLDER MOBIL"), "the items that the grid shows")
+    End Sub
+
+    <Test>
     Public Sub PelangganDiubahDanDihapusDariDaftarnya()
         CELLULAR.ExecuteSQL("INSERT INTO MPELANGGAN(KODE,NAMA,KLP,TELP) VALUES('C801','UD SINAR JAYA','P01','111'),('C802','UD SINAR TERANG','P01','222')")
         CELLULAR.ExecuteSQL("INSERT INTO TJUALA(NO_FAKTUR,PELANGGAN,TGL,NETTO) VALUES('FJ-C802','C802',CURDATE(),1000)")

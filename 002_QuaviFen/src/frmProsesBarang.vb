@@ -289,6 +289,16 @@ Public Class frmProsesBarang
                 sInfo = "Kel. Barang : " & GetFieldValue("MKLPBARANG", "KODE='" & MySqlHelper.EscapeString(txtKlpBarang.Text) & "'", "NAMA", "").ToString
                 ' Matching filter passed to the report, alongside the caption text in sInfo.
                 sCriteria = "[KLP] = '" & txtKlpBarang.Text.Replace("'", "''") & "' "
+                If txtKodeBarang.Text = "" Then
+                    ' Without a code the grid shows every group whose INISIAL starts with the
+                    ' chosen group's, so the report takes the same groups.
+                    Dim sKlp As String = GetFieldValueParam("MKLPBARANG", "KODE", txtKlpBarang.Text, "INISIAL").ToString
+                    sCriteria = "[KLP] In (''"
+                    For Each r As DataRow In GetDataSetParam("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE CONCAT(@p0,'%')", sKlp).Tables("MKLPBARANG").Rows
+                        sCriteria &= ", '" & r("KODE").ToString.Replace("'", "''") & "'"
+                    Next
+                    sCriteria &= ") "
+                End If
             End If
         Else
             sInfo = "Dari PN : " & txtPN_d.Text & " s.d " & txtPN_s.Text
