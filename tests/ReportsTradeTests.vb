@@ -697,6 +697,25 @@ Public Class ReportsTradeTests
     End Sub
 
     <Test>
+    Public Sub BestSellersChartKeepsToTheChosenCustomer()
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALA (NO_FAKTUR,CABANG,TGL,PELANGGAN,SALESMAN,NETTO) VALUES ('RJ-B02','00','2019-03-10','RP2','RSL',25000)")
+        CELLULAR.ExecuteSQL("INSERT INTO TJUALB (NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,SATUAN,HARGA,TOTAL,TRACKING) VALUES ('RJ-B02','RAC','R0001','CASING A10','R1',1,'PCS',25000,25000,2)")
+        Try
+            Dim f = Reports.Open(Of frmLapPenjualanTerlaris)("L11")
+            App.TypeInto(f.txtPelanggan_d, "RP1")
+            App.Click(f.SimpleButton1)
+            Dim c = App.FindForm(Of frmChart)()
+            Dim casing = c.CC.Series(0).Points.Where(Function(p) CStr(p.Argument).Contains("CASING A10")).Sum(Function(p) CDbl(p.Values(0)))
+            Assert.That(casing, [Is].EqualTo(5), "RJ-001 and RJ-K01, not another customer's sale of the same day")
+            c.Close()
+            f.Close()
+        Finally
+            CELLULAR.ExecuteSQL("DELETE FROM TJUALB WHERE NO_FAKTUR='RJ-B02'")
+            CELLULAR.ExecuteSQL("DELETE FROM TJUALA WHERE NO_FAKTUR='RJ-B02'")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ShippedSalesListShowsPrintsAndSavesTheCourierOfEachInvoice()
         Dim f = Reports.Open(Of frmLapPenjualanKirimExpedisi)("BarButtonItem236")
         f.ImageComboBoxEdit1.SelectedIndex = 0

@@ -45,18 +45,18 @@ Public Class frmLapPenjualanTerlaris
         ' Each bound carries a time of day, while DATE() strips the time from the column. On load
         ' the range runs from the first of the month at 00:00:00 to the current moment.
         sSQL += "SELECT A.PELANGGAN,A.SALESMAN,A.TGL,B.KLP,B.KODE,B.NAMA,SUM(B.QTY) AS QTY,B.GD,A.CABANG FROM TJUALA A INNER JOIN TJUALB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd HH:mm:ss") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
-        sSQL += "GROUP BY A.TGL,A.CABANG,B.KLP,B.KODE,B.NAMA" & vbCrLf
+        sSQL += "GROUP BY A.TGL,A.PELANGGAN,A.SALESMAN,A.CABANG,B.KLP,B.KODE,B.NAMA,B.GD" & vbCrLf
         ' UNION ALL keeps rows that match exactly across sources, so equal sales and exchange
         ' quantities both count. All three branches must keep the same column order, because the
         ' union matches columns by position.
         sSQL += "UNION ALL" & vbCrLf
         'Retur Jual
         sSQL += "SELECT A.PELANGGAN,A.SALESMAN,A.TGL,B.KLP,B.KODE,B.NAMA,SUM(B.QTY) AS QTY,B.GD,A.CABANG FROM TGANTIRETURA A INNER JOIN TGANTIRETURB B ON A.NO_FAKTUR=B.NO_FAKTUR WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd HH:mm:ss") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
-        sSQL += "GROUP BY A.TGL,A.CABANG,B.KLP,B.KODE,B.NAMA" & vbCrLf
+        sSQL += "GROUP BY A.TGL,A.PELANGGAN,A.SALESMAN,A.CABANG,B.KLP,B.KODE,B.NAMA,B.GD" & vbCrLf
         sSQL += "UNION ALL" & vbCrLf
         'POS
         sSQL += "SELECT A.PELANGGAN,'' AS SALESMAN,A.TGL,B.KLP,B.KODE,B.NAMA,SUM(B.QTY) AS QTY,B.GD,'' AS CABANG FROM TPOSA A INNER JOIN TPOSB B ON A.INV=B.INV WHERE DATE(A.TGL) BETWEEN '" & Format(dtTgl_d.DateTime, "yyyy/MM/dd HH:mm:ss") & "' AND '" & Format(dtTgl_s.DateTime, "yyyy/MM/dd HH:mm:ss") & "' " & vbCrLf
-        sSQL += "GROUP BY A.TGL,B.KLP,B.KODE,B.NAMA" & vbCrLf
+        sSQL += "GROUP BY A.TGL,A.PELANGGAN,B.KLP,B.KODE,B.NAMA,B.GD" & vbCrLf
         sSQL += ") T1" & vbCrLf
         ' The outer date test repeats the one in each branch. Keep both in step when changing the
         ' range.
