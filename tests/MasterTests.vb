@@ -735,6 +735,17 @@ Public Class MasterTests
     End Sub
 
     <Test>
+    Public Sub DaftarHargaDariSatuPNMemuatBarangPNItu()
+        CELLULAR.ExecuteSQL("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,HJUAL,BARCODE) VALUES('923','00001','SPEAKER MINI','PN-923SP','2','UNT',60000,'BC-923SP')")
+        Dim f = Menu(Of frmProsesBarang)("L7")
+        f.txtPN_d.Text = "PN-923SP"
+        f.SimpleButton1.PerformClick()
+        Assert.That(f.GridView6.RowCount, [Is].EqualTo(1), "an empty end P/N ends the range at the start")
+        f.SimpleButton2.PerformClick()
+        Assert.That(Laporan(), [Does].Contain("SPEAKER MINI"))
+    End Sub
+
+    <Test>
     Public Sub PelangganDiubahDanDihapusDariDaftarnya()
         CELLULAR.ExecuteSQL("INSERT INTO MPELANGGAN(KODE,NAMA,KLP,TELP) VALUES('C801','UD SINAR JAYA','P01','111'),('C802','UD SINAR TERANG','P01','222')")
         CELLULAR.ExecuteSQL("INSERT INTO TJUALA(NO_FAKTUR,PELANGGAN,TGL,NETTO) VALUES('FJ-C802','C802',CURDATE(),1000)")

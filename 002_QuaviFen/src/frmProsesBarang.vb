@@ -16,8 +16,8 @@ Public Class frmProsesBarang
         Try
             sSQL = "SELECT A.* FROM MBARANG A "
             ' The P/N range takes precedence: group, code and name filters apply only while both
-            ' P/N boxes are empty. If just one P/N box is filled, the other bound of BETWEEN is an
-            ' empty string.
+            ' P/N boxes are empty. An empty end box ends the range at the start box, and an empty
+            ' start box starts it at an empty string.
             If txtPN_d.Text = "" And txtPN_s.Text = "" Then
                 ' An item is keyed by group plus code, so the code filter always goes together
                 ' with the group box.
@@ -44,7 +44,7 @@ Public Class frmProsesBarang
                     End If
                 End If
             Else
-                sSQL += "WHERE A.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtPN_s.Text) & "' " & vbCrLf
+                sSQL += "WHERE A.PN BETWEEN '" & MySqlHelper.EscapeString(txtPN_d.Text) & "' AND '" & MySqlHelper.EscapeString(If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text)) & "' " & vbCrLf
                 sSQL += IIf(bCari, "AND " & IIf(Me.ImageComboBoxEdit1.SelectedIndex = 1, "A.NAMA", "A.BARCODE") & " LIKE '%" & MySqlHelper.EscapeString(Me.txtCari.Text) & "%' " & "", "") & vbCrLf
             End If
             sSQL += "ORDER BY A.NAMA"
@@ -302,7 +302,7 @@ Public Class frmProsesBarang
             End If
         Else
             sInfo = "Dari PN : " & txtPN_d.Text & " s.d " & txtPN_s.Text
-            sCriteria = "[PN] BETWEEN ('" & txtPN_d.Text.Replace("'", "''") & "','" & txtPN_s.Text.Replace("'", "''") & "')"
+            sCriteria = "[PN] BETWEEN ('" & txtPN_d.Text.Replace("'", "''") & "','" & If(txtPN_s.Text = "", txtPN_d.Text, txtPN_s.Text).Replace("'", "''") & "')"
         End If
 
         Dim sCaptKriteria() As String = {"Kriteria", "NamaPerusahaan"}
