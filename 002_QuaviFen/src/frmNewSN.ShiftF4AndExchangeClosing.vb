@@ -44,7 +44,7 @@ Partial Public Class frmNewSN
                     sRecnuMBARANG = GetFieldValue("TJUALB", "NO_FAKTUR='" & txtNoFaktur.Text & "' AND KLP='" & snKLP & "' AND KODE='" & snKode & "' AND GD='" & snGD & "' ", "RECNUM", "").ToString
                 End If
 
-                sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT A.SN,A.KLP,A.KODE,A.GD,A.INPOS FROM(SELECT * FROM IMEITEMP WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS A LEFT JOIN (SELECT NO_FAKTUR,SN FROM TJUALC WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS B ON A.SN=B.SN WHERE B.SN IS NULL AND A.KLP='" & snKLP & "' AND A.KODE='" & snKode & "' AND A.GD='" & snGD & "') A ON STATUS_SN.SN=A.SN SET MK='K',STATUS_SN.INPOS=A.INPOS,JFORM='C',NFORM='Penjualan',BUKTI='" & txtNoFaktur.Text & "',REF='" & frmPenjualan2.txtRef.Text & "',"
+                sSQL = "UPDATE STATUS_SN INNER JOIN (SELECT A.SN,A.KLP,A.KODE,A.GD,A.INPOS FROM(SELECT * FROM IMEITEMP WHERE RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND FLAG='1') AS A LEFT JOIN (SELECT NO_FAKTUR,SN FROM TJUALC WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS B ON A.SN=B.SN WHERE B.SN IS NULL AND A.KLP='" & snKLP & "' AND A.KODE='" & snKode & "' AND A.GD='" & snGD & "') A ON STATUS_SN.SN=A.SN SET MK='K',STATUS_SN.INPOS=A.INPOS,JFORM='C',NFORM='Penjualan',BUKTI='" & txtNoFaktur.Text & "',REF='" & frmPenjualan2.txtRef.Text & "',"
                 sSQL &= "TGL='" & frmPenjualan2.dtTgl.DateTime.ToString("yyyy/MM/dd HH:mm:ss") & "',RELASI='" & frmPenjualan2.txtPelanggan.Text & "',NRELASI='" & frmPenjualan2.txtNamaPelanggan.Text & "',STATUS_SN.GD='" & snGD & "',NGD='" & GetFieldValue("MGUDANG", "KODE='" & snGD & "'", "NAMA", "").ToString & "',"
                 sSQL &= "GD2='',NGD2='',HARGA=" & snHarga.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",KET='" & frmPenjualan2.txtKet.Text & "' "
                 ExecuteSQL(sSQL)
@@ -53,7 +53,7 @@ Partial Public Class frmNewSN
                 sSQL &= "SELECT " & CInt(sRecnuMBARANG) & " AS RECNUM_BARANG,'" & txtNoFaktur.Text & "' AS NO_FAKTUR" & _
                         ",A.KLP,A.KODE,A.SN,'" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "'" & _
                         ",A.INPOS,0 FROM(SELECT * FROM IMEITEMP " & _
-                        "WHERE RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "') AS A " & _
+                        "WHERE RANDOM_ID='" & RANDOM_ID & "' AND NO_FAKTUR='" & txtNoFaktur.Text & "' AND FLAG='1') AS A " & _
                         "LEFT JOIN (SELECT NO_FAKTUR,SN FROM TJUALC WHERE NO_FAKTUR='" & txtNoFaktur.Text & "') AS B " & _
                         "ON A.SN=B.SN WHERE B.SN IS NULL AND A.KLP='" & snKLP & "' AND A.KODE='" & snKode & "' AND A.GD='" & snGD & "'"
                 ExecuteSQL(sSQL)
