@@ -239,7 +239,7 @@ Partial Public Class frmNewSN
                     Try
                         sSQL = "INSERT INTO TJUALC(RECNUM_BARANG,NO_FAKTUR,KLP,KODE,SN,DOE,INPOS,HPP_SN) VALUES (" & vbCrLf
                         ' CInt throws when sRecnuMBARANG is empty or not numeric. The Catch then
-                        ' skips this serial's insert and status update without any message.
+                        ' skips this serial's insert and status update and shows the error.
                         sSQL += "'" & CInt(sRecnuMBARANG) & "','" & EscapeSql(txtNoFaktur.Text) & "','" & EscapeSql(sKodeKlp) & "','" & EscapeSql(sKodeMBarang) & "','" & EscapeSql(sSN) & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & EscapeSql(sKodeMSATLokasi) & "',0)" & vbCrLf
                         Call ExecuteSQL(sSQL)
 
@@ -248,7 +248,7 @@ Partial Public Class frmNewSN
                         sSQL += "GD2='',NGD2='',HARGA=" & dStdJual & ",KET='" & EscapeSql(frmPenjualan2.txtKet.Text) & "' WHERE SN='" & EscapeSql(sSN) & "'"
                         Call ExecuteSQL(sSQL)
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
                     End Try
                 End If
 
@@ -328,7 +328,7 @@ Partial Public Class frmNewSN
                             sSQL += "GD2='',NGD2='',KET='" & EscapeSql(frmTransferAntarGudang.txtKet.Text) & "' WHERE SN='" & EscapeSql(sSN) & "'"
                             Call ExecuteSQL(sSQL)
                         Catch ex As Exception
-
+                            MsgBox(ex.Message)
                         End Try
                     End If
 

@@ -120,7 +120,7 @@ Partial Public Class frmNewSN
                         ExecuteSQL(sSQL)
 
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
                     End Try
 
                     frmProgress.PB.PerformStep()
