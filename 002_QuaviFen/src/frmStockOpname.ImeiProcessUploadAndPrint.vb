@@ -46,7 +46,7 @@ Partial Public Class frmStockOpname
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KODE"), sValues(6))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KLP"), sValues(7))
-                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), sValues(7))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), sValues(1))
 
                 bPromptGrid = True
                 GridView1.UpdateCurrentRow()
@@ -54,7 +54,7 @@ Partial Public Class frmStockOpname
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("NAMA"), sValues(0))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KODE"), sValues(6))
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("KLP"), sValues(7))
-                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), sValues(7))
+                GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("GD"), sValues(1))
             End If
 
             GridView1.FocusedColumn = GridView1.Columns("NAMA")
