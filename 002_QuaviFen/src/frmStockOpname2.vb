@@ -61,6 +61,7 @@ Public Class frmStockOpname2
                 dtTgl.DateTime = CDate(Tbl.Tables("TSTOCKOPNAMEA").Rows(0)("TGL"))
                 lblCetak.Text = Tbl.Tables("TSTOCKOPNAMEA").Rows(0)("ICETAK").ToString
                 txtGD.Text = Tbl.Tables("TSTOCKOPNAMEA").Rows(0)("GD").ToString
+                txtToko.Text = Tbl.Tables("TSTOCKOPNAMEA").Rows(0)("CABANG").ToString
                 RefreshGrid(txtFaktur.Text)
                 cmdUbah.Enabled = True : cmdHapus.Enabled = True
                 GetAttributToko(Tbl.Tables("TSTOCKOPNAMEA").Rows(0)("CABANG").ToString)
