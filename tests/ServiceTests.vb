@@ -333,6 +333,22 @@ Public Class ServiceTests
         End Using
     End Sub
     <Test>
+    Public Sub AnEditedSwapThatFailsItsCheckStaysLockedAndUnprinted()
+        Using d As New Dialogs()
+            Dim f As frmSwapStockService = Swap(d, "SVSN0014", "SVST0002")
+            Dim sFaktur As String = f.txtFaktur.Text
+            RunSQL("UPDATE TSWAPSTOCKSERVICE SET TERIMA='VPX' WHERE NO_FAKTUR='" & sFaktur & "'")
+            d.OnDialog(Of frmPrompt)(Sub(p) PilihPrompt(p, "NO_FAKTUR", sFaktur))
+            f.cmdTabel.PerformClick()
+            f.cmdUbah.PerformClick()
+            f.cmdSimpan.PerformClick()
+            Assert.That(d.LastMessage, [Is].EqualTo("Salah pengisian di kolom Pelanggan."))
+            Assert.That(Scalar("SELECT COUNT(*) FROM LOCKED WHERE BUKTI='" & sFaktur & "'"), [Is].EqualTo("1"), "the edit keeps its lock")
+            Assert.That(f.cmdCetak.Enabled, [Is].False)
+            f.Close()
+        End Using
+    End Sub
+    <Test>
     Public Sub CuttingTheSaleNoteOfAServicedDevice()
         Using d As New Dialogs()
             TakeIn(d, "SVSN0008").Close()

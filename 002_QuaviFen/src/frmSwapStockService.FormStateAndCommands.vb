@@ -370,8 +370,9 @@ Partial Public Class frmSwapStockService
     Private Sub cmdSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
 
         Call SimpanData()
-        ' The lock is released right after SimpanData returns, and printing is re-enabled without
-        ' checking the outcome of the save.
+        ' A save that stopped short leaves Save enabled: the form stays in edit mode, keeps its
+        ' lock and does not offer printing.
+        If cmdSimpan.Enabled Then Exit Sub
         UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
         cmdTabel.Enabled = True
 
