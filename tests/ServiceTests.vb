@@ -825,6 +825,27 @@ Public Class ServiceTests
         Assert.That(Scalar("SELECT CONCAT(NETTO) FROM TTERIMARETUR2A WHERE NO_FAKTUR='SVT2-0F'"), [Is].EqualTo("100000.5"), "the receipt's NETTO follows its lines")
     End Sub
     <Test>
+    Public Sub ASparePartDeletedFromAServiceReceiptLeavesTheLineTotalWithoutIt()
+        RunSQL(
+            "DELETE FROM TTERIMARETUR2A WHERE NO_FAKTUR='SVT2-0D'", "DELETE FROM TTERIMARETUR2B WHERE NO_FAKTUR='SVT2-0D'", "DELETE FROM TTERIMARETUR2C WHERE NO_FAKTUR='SVT2-0D'",
+            "INSERT INTO TTERIMARETUR2A (NO_FAKTUR,TGL,TGL2,JTGL,TERM,SUPP,REF,NETTO) VALUES ('SVT2-0D',NOW(),NOW(),NOW(),0,'V1','T2-D',550000)",
+            "INSERT INTO TTERIMARETUR2B (RECNUM,NO_FAKTUR,KLP,KODE,NAMA,GD,QTY,HARGA,HARGA_RETUR,TOTAL_SP,TOTAL,TRACKING) VALUES (47104,'SVT2-0D','SV1','SV001','HP Service A','V2',1,500000,0,50000,550000,1)",
+            "INSERT INTO TTERIMARETUR2C (NO_FAKTUR,RECNUM_SN,KLP,KODE,NAMA,GD,QTY,HARGA,TOTAL) VALUES ('SVT2-0D',47104,'SV1','SP001','LCD A','V2',1,50000,50000)")
+        Using d As New Dialogs()
+            Dim f As frmTerimaRetur2 = CType(App.OpenFromMenu("BarButtonItem160"), frmTerimaRetur2)
+            StepTo(f.txtFaktur, f.cmdNext, "SVT2-0D")
+            f.cmdUbah.PerformClick()
+            d.OnDialog(Of frmTerimaRetur2InputSP)(
+                Sub(sp)
+                    ClickCellButton(sp.GridControl1, 0, "GridColumn20")
+                    App.PressKey(sp.GridControl1, Keys.Escape)
+                End Sub)
+            ClickCellButton(f.grdGrid, 0, "GridColumn21")
+            Assert.That(Scalar("SELECT CONCAT(TOTAL_SP,'|',TOTAL) FROM TTERIMARETUR2B WHERE RECNUM=47104"), [Is].EqualTo("0|500000"), String.Join("|", d.Messages))
+            f.Close()
+        End Using
+    End Sub
+    <Test>
     Public Sub ARejectAddedAfterAnEditTakesItsBranch()
         Using d As New Dialogs()
             GiveBack(d, "SVSN0092").Close()

@@ -108,10 +108,10 @@ Public Class frmTerimaRetur2InputSP
             Dim DS As New DataSet
             DS = GetDataSet("HARGA", sSQL)
             If DS.Tables("HARGA").Rows.Count > 0 Then
-                ' Only TOTAL_SP is rewritten here; TOTAL is recomputed when the Close button is
-                ' pressed.
+                ' TOTAL_SP and TOTAL are rewritten here as the Close button does, so closing with
+                ' Escape keeps them.
                 sSQL = "UPDATE TTERIMARETUR2B " & _
-                    "SET TOTAL_SP=" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " " & _
+                    "SET TOTAL_SP=" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",TOTAL=(HARGA-HARGA_RETUR)+" & CDbl(DS.Tables("HARGA").Rows(0).Item("HARGA")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " " & _
                     "WHERE NO_FAKTUR='" & MySqlHelper.EscapeString(frmTerimaRetur2.txtFaktur.Text) & "' AND RECNUM='" & MySqlHelper.EscapeString(txtRecnum.Text) & "'"
                 ExecuteSQL(sSQL)
                 frmTerimaRetur2.RefreshGrid(frmTerimaRetur2.txtFaktur.Text, "")
