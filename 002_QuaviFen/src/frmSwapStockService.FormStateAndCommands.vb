@@ -97,6 +97,7 @@ Partial Public Class frmSwapStockService
             If dt.Tables.Item("TSWAPSTOCKSERVICE").Rows.Count > 0 Then
 
                 txtFaktur.Text = dt.Tables.Item("TSWAPSTOCKSERVICE").Rows(0).Item("NO_FAKTUR").ToString
+                txtToko.Text = dt.Tables.Item("TSWAPSTOCKSERVICE").Rows(0).Item("CABANG").ToString
                 txtSN.Text = dt.Tables.Item("TSWAPSTOCKSERVICE").Rows(0).Item("SN").ToString
                 txtGD.Text = dt.Tables.Item("TSWAPSTOCKSERVICE").Rows(0).Item("GD").ToString
                 txtGD2.Text = dt.Tables.Item("TSWAPSTOCKSERVICE").Rows(0).Item("GD2").ToString
