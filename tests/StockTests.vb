@@ -589,6 +589,24 @@ Public Class StockTests
     End Sub
 
     <Test>
+    Public Sub ASerialCountOfABranchIsEditedAndSavedWithItsBranch()
+        Sql("INSERT INTO TSTOCKOPNAMEA (NO_FAKTUR,TGL,TIPE,TIPE_GD,GD,CABANG) VALUES ('SO-EDT-1',NOW(),'1','1','S1','00')")
+        Dim bToko As Boolean = bAdaToko
+        bAdaToko = True
+        Try
+            d.OnDialog(Of frmStockOpnameChoose)(Sub(c) App.Click(c.SimpleButton4))
+            Dim f As frmStockOpname = DirectCast(App.OpenFromMenu("BarButtonItem130"), frmStockOpname)
+            LookUp(f.cmdTabel, "SO-EDT-1")
+            App.Click(f.cmdUbah)
+            App.Click(f.cmdSimpan)
+            Assert.That(f.cmdSimpan.Enabled, [Is].False, String.Join("|", d.Messages))
+            Assert.That(Value("TSTOCKOPNAMEA", "NO_FAKTUR='SO-EDT-1'", "CONCAT(CABANG,'/',USER_EDIT)"), [Is].EqualTo("00/" & sUserName))
+        Finally
+            bAdaToko = bToko
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ASerialCountIsFoundAndDeletedWithItsSerials()
         Sql("INSERT INTO TSTOCKOPNAMEA (NO_FAKTUR,TGL,TIPE,TIPE_GD,GD,CABANG) VALUES ('SO-DEL-1',NOW(),'1','1','S1','00')")
         Sql("INSERT INTO TSTOCKOPNAMEB (NO_FAKTUR,SN,GD,KLP,KODE) VALUES ('SO-DEL-1','IMEIOPNDEL01','S1','ST','P3')")

@@ -100,6 +100,7 @@ Partial Public Class frmStockOpname
                 cmdUbah.Enabled = True
                 cmdHapus.Enabled = True
                 ' The branch fields are filled last, from the header's CABANG column.
+                txtToko.Text = ds.Tables("TSTOCKOPNAMEA").Rows(0).Item("CABANG").ToString
                 GetAttributToko(ds.Tables("TSTOCKOPNAMEA").Rows(0).Item("CABANG").ToString)
             Else
                 ClearForm()
