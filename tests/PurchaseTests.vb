@@ -350,6 +350,11 @@ Public Class PurchaseTests
         Dim sFaktur = f.txtFaktur.Text
         UbahHutangAwal(f, sFaktur)
         Assert.That(Nilai("SELECT COUNT(*) FROM LOCKED WHERE BUKTI=@p0", sFaktur), [Is].EqualTo(1), String.Join(" | ", d.Messages))
+        App.TypeInto(f.txtSupp, "ZZ9")
+        App.Click(f.cmdSimpan)
+        Assert.That(d.LastMessage, [Is].EqualTo("Salah pengisian di kolom Supplier."))
+        Assert.That(Nilai("SELECT COUNT(*) FROM LOCKED WHERE BUKTI=@p0", sFaktur), [Is].EqualTo(1), "a save stopped by its check keeps the lock")
+        App.TypeInto(f.txtSupp, "PF1")
         App.TypeInto(f.txtSaldo, "650000")
         App.PressKey(f.txtSaldo, Keys.Enter)
         Assert.That(Nilai("SELECT SALDO FROM THUTANGDAGANGAWAL WHERE NO_FAKTUR=@p0", sFaktur), [Is].EqualTo(650000), String.Join(" | ", d.Messages))

@@ -367,8 +367,10 @@ Public Class frmHutangDagangAwal
     End Sub
 
     Private Sub cmdSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSimpan.Click
-        ' The lock is released and Tabel re-enabled whatever the save outcome.
+        ' A save that stopped short leaves Save enabled: the form stays in edit mode and keeps its
+        ' lock.
         SimpanData()
+        If cmdSimpan.Enabled Then Exit Sub
         UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
         cmdTabel.Enabled = True
     End Sub
