@@ -57,10 +57,18 @@ Module ModuleSales
     ''' entry keeps the list valid when the branch has none.
     ''' </summary>
     Public Function FilterFakturCabang(ByVal sTable As String, ByVal sCabang As String) As String
-        Dim ds As DataSet = GetDataSetParam(sTable, "SELECT NO_FAKTUR FROM " & sTable & " WHERE CABANG=@p0", sCabang)
-        Dim sFilter As String = " AND [NO_FAKTUR] In (''"
-        For Each r As DataRow In ds.Tables(sTable).Rows
-            sFilter &= ", '" & r("NO_FAKTUR").ToString.Replace("'", "''") & "'"
+        Return " AND " & FilterIn("[NO_FAKTUR]", "SELECT NO_FAKTUR FROM " & sTable & " WHERE CABANG=@p0", sCabang)
+    End Function
+
+    ''' <summary>
+    ''' A report filter clause that keeps the rows whose sField is one of the values in the first
+    ''' column of sQuery (its values given as @p0, @p1 ...). The empty entry keeps the list valid
+    ''' when the query gives none.
+    ''' </summary>
+    Public Function FilterIn(ByVal sField As String, ByVal sQuery As String, ByVal ParamArray oValues() As Object) As String
+        Dim sFilter As String = sField & " In (''"
+        For Each r As DataRow In GetDataSetParam("FILTER", sQuery, oValues).Tables("FILTER").Rows
+            sFilter &= ", '" & r(0).ToString.Replace("'", "''") & "'"
         Next
         Return sFilter & ") "
     End Function

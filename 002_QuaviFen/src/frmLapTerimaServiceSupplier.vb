@@ -68,12 +68,7 @@ Public Class frmLapTerimaServiceSupplier
         ' The report's rows carry no PN, so the items whose PN matches are listed by group and code;
         ' a % in the first PN makes it a pattern, and the second PN is then ignored.
         If txtPN_d.Text <> "" Or txtPN_s.Text <> "" Then
-            Dim dsPN As DataSet = GetDataSetParam("MBARANG", "SELECT KLP,KODE FROM MBARANG WHERE " & IIf(txtPN_d.Text.Contains("%"), "PN LIKE @p0", IIf(txtPN_s.Text = "", "PN=@p0", "PN BETWEEN @p0 AND @p1")), txtPN_d.Text, txtPN_s.Text)
-            sWhere += " AND [KLP] + '|' + [KODE] IN (''"
-            For Each r As DataRow In dsPN.Tables("MBARANG").Rows
-                sWhere += ", '" & FilterText(r("KLP").ToString & "|" & r("KODE").ToString) & "'"
-            Next
-            sWhere += ") "
+            sWhere += " AND " & FilterIn("[KLP] + '|' + [KODE]", "SELECT CONCAT(KLP,'|',KODE) FROM MBARANG WHERE " & IIf(txtPN_d.Text.Contains("%"), "PN LIKE @p0", IIf(txtPN_s.Text = "", "PN=@p0", "PN BETWEEN @p0 AND @p1")), txtPN_d.Text, txtPN_s.Text)
         End If
 
         If txtGD.Text <> "" Then

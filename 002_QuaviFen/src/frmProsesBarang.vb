@@ -293,11 +293,7 @@ Public Class frmProsesBarang
                     ' Without a code the grid shows every group whose INISIAL starts with the
                     ' chosen group's, so the report takes the same groups.
                     Dim sKlp As String = GetFieldValueParam("MKLPBARANG", "KODE", txtKlpBarang.Text, "INISIAL").ToString
-                    sCriteria = "[KLP] In (''"
-                    For Each r As DataRow In GetDataSetParam("MKLPBARANG", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE CONCAT(@p0,'%')", sKlp).Tables("MKLPBARANG").Rows
-                        sCriteria &= ", '" & r("KODE").ToString.Replace("'", "''") & "'"
-                    Next
-                    sCriteria &= ") "
+                    sCriteria = FilterIn("[KLP]", "SELECT KODE FROM MKLPBARANG WHERE INISIAL LIKE CONCAT(@p0,'%')", sKlp)
                 End If
             End If
         Else
