@@ -196,7 +196,8 @@ Partial Public Class frmLapHutangDagang
                     ' AWAL+DEBET-KREDIT-DISC. For example, 1000+500-200-50 gives 1250. Later rows
                     ' with the same three only subtract their own KREDIT and DISC, so a next row
                     ' with KREDIT 300 and DISC 0 leaves 950.
-                    If sBukti <> dsTemp.Tables("LHUTANGDAGANG").Rows(i)("CABANG").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("RELASI").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("BUKTI").ToString Then
+                    Dim sKey As String = dsTemp.Tables("LHUTANGDAGANG").Rows(i)("CABANG").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("RELASI").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("BUKTI").ToString
+                    If sBukti <> sKey Then
                         dKredit = 0
                         dKredit = CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("AWAL")) + CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DEBET")) - CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("KREDIT")) - CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("DISC"))
                         sSQL += "" & CDbl(dsTemp.Tables("LHUTANGDAGANG").Rows(i)("AWAL")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
@@ -216,7 +217,7 @@ Partial Public Class frmLapHutangDagang
                         sSQL += ")"
                     End If
                     ExecuteSQL(sSQL)
-                    sBukti = dsTemp.Tables("LHUTANGDAGANG").Rows(i)("CABANG").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("RELASI").ToString & vbTab & dsTemp.Tables("LHUTANGDAGANG").Rows(i)("BUKTI").ToString
+                    sBukti = sKey
                 Next
             End If
             frmProgress.Close()
