@@ -418,6 +418,9 @@ Public Class ReportsTradeTests
 
     <Test>
     Public Sub StockReportTakesALoneUpperWarehouseAsTheEndOfTheRange()
+        Dim f = Reports.Open(Of frmLapPersediaanAkhir)("L5A")
+        App.TypeInto(f.txtGD_s, "R1")
+        Assert.That(Reports.Preview(f.SimpleButton1), [Does].Contain("R1 - GUDANG PUSAT R").And.Not.Contain("R2 - GUDANG CABANG R"))
         Dim g = Reports.Open(Of frmLapPersediaanAkhir2)("L5B")
         App.TypeInto(g.txtGD_s, "R1")
         Assert.That(Reports.Preview(g.SimpleButton1), [Does].Contain("R1 - GUDANG PUSAT R").And.Not.Contain("R2 - GUDANG CABANG R"))

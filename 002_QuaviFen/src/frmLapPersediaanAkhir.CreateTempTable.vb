@@ -261,12 +261,12 @@ Partial Public Class frmLapPersediaanAkhir
             ' movement, the serial is left out.
             BELREVEX.CELLULAR.sSQL = BELREVEX.CELLULAR.sSQL & "SELECT '" & MySqlHelper.EscapeString(sUserName) & "',A.MK,A.KLP,A.KODE,A.NAMA,A.GAMBAR,A.STD_BELI,A.STD_JUAL,A.QTY,A.SATUAN,A.TRACKING,A.JUMLAH,A.GD,A.INPOS,A.SN,A.BUKTI,A.RELASI,A.HARGA_BELI,A.SORT1,A.SORT2,A.TGL FROM LPERSEDIAANAKHIRTemp AS A INNER JOIN (SELECT SN,MAX(INPOS) AS INPOS FROM LPERSEDIAANAKHIRTemp WHERE UID='" & MySqlHelper.EscapeString(sUserName) & "' GROUP BY SN) AS B ON A.SN=B.SN AND A.INPOS=B.INPOS WHERE A.MK='M' AND A.UID='" & MySqlHelper.EscapeString(sUserName) & "' "
             ' Warehouse filters apply after the latest movement is chosen, so a serial that left
-            ' the warehouse is not counted there. If only txtGD_s is filled, none of these three
-            ' warehouse branches applies.
+            ' the warehouse is not counted there. If only txtGD_s is filled, the range runs from
+            ' the lowest code up to it.
             If txtGD_d.Text <> "" And txtGD_s.Text = "" Then
                 BELREVEX.CELLULAR.sSQL = BELREVEX.CELLULAR.sSQL & "AND A.GD='" & MySqlHelper.EscapeString(txtGD_d.Text) & "' " & vbCrLf
             End If
-            If txtGD_d.Text <> "" And txtGD_s.Text <> "" Then
+            If txtGD_s.Text <> "" Then
                 BELREVEX.CELLULAR.sSQL = BELREVEX.CELLULAR.sSQL & "AND (A.GD BETWEEN '" & MySqlHelper.EscapeString(txtGD_d.Text) & "' AND '" & MySqlHelper.EscapeString(txtGD_s.Text) & "') " & vbCrLf
             End If
             ' With no warehouse chosen, a single-branch setup with MSYSTEM.MLOGIN_GD = "0" limits

@@ -385,12 +385,11 @@ Partial Public Class frmLapPersediaanAkhir
 
             'GUDANG
             If txtGD_d.Text <> "" And txtGD_s.Text = "" Then
-                ' When only the upper warehouse is filled in, none of these three branches adds a
-                ' warehouse condition.
                 s += "AND T1.GD='" & SqlStr(txtGD_d.Text) & "' " & vbCrLf
             End If
 
-            If txtGD_d.Text <> "" And txtGD_s.Text <> "" Then
+            ' With only the upper warehouse filled, the range runs from the lowest code up to it.
+            If txtGD_s.Text <> "" Then
                 s += "AND T1.GD BETWEEN '" & SqlStr(txtGD_d.Text) & "' AND '" & SqlStr(txtGD_s.Text) & "' " & vbCrLf
             End If
 

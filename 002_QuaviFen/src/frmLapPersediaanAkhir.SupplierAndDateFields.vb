@@ -163,11 +163,11 @@ Partial Public Class frmLapPersediaanAkhir
                     End If
                 End If
             End If
-            ' A "to" warehouse on its own adds no warehouse filter.
+            ' A "to" warehouse on its own ends a range from the lowest code.
             If txtGD_d.Text <> "" And txtGD_s.Text = "" Then
                 Str = Str & "AND A.GD='" & SqlStr(txtGD_d.Text) & "' " & vbCrLf
             End If
-            If txtGD_d.Text <> "" And txtGD_s.Text <> "" Then
+            If txtGD_s.Text <> "" Then
                 Str = Str & "AND A.GD BETWEEN '" & SqlStr(txtGD_d.Text) & "' AND '" & SqlStr(txtGD_s.Text) & "' " & vbCrLf
             End If
             ' With no warehouse given, rows are limited to this user's MLOGIN_GD warehouses. This
