@@ -101,7 +101,7 @@ Partial Public Class frmLapPiutangDagangDetil
             ' Refunds have no due date, so TGL fills JTGL. The note number is used as NO_FAKTUR so
             ' the TNOTAKREDITB join matches on it. NETTO is the sum of the note's detail TOTAL,
             ' one row per note.
-            sSQL = sSQL & "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,SUM(F2.TOTAL)*-1 AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.PELANGGAN" & vbCrLf
+            sSQL = sSQL & "SELECT * FROM (SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,SUM(F2.TOTAL)*-1 AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL)<'" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.PELANGGAN) F " & myWhere & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
             sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,NETTO FROM TGANTIRETUR2A " & myWhere & " AND NETTO<0 " & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -217,7 +217,7 @@ Partial Public Class frmLapPiutangDagangDetil
             sSQL = sSQL & "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.PELANGGAN,A.NETTO,IFNULL(SUM(B.DK),0)*-1 AS BAYAR FROM(" & vbCrLf
             sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,NETTO*-1 AS NETTO FROM TRETURJUALA " & myWhere & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
-            sSQL = sSQL & "SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,SUM(F2.TOTAL)*-1 AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.PELANGGAN" & vbCrLf
+            sSQL = sSQL & "SELECT * FROM (SELECT F1.NO_NOTA AS NO_FAKTUR,F1.TGL,F1.TGL AS JTGL,F1.REF,F1.PELANGGAN,SUM(F2.TOTAL)*-1 AS NETTO FROM TREFUNDJUALA F1 INNER JOIN TREFUNDJUALB F2 ON F1.NO_NOTA=F2.NO_NOTA WHERE DATE(F1.TGL) BETWEEN '" & dtTgl_d.DateTime.ToString("yyyy/MM/dd") & "' AND '" & dtTgl_s.DateTime.ToString("yyyy/MM/dd") & "' GROUP BY F1.NO_NOTA,F1.TGL,F1.REF,F1.PELANGGAN) F " & myWhere & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
             sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,NETTO FROM TGANTIRETUR2A " & myWhere & " AND NETTO<0 " & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
