@@ -92,9 +92,9 @@ Partial Public Class frmLapPiutangDagangDetil
 
             CreateTemporaryTable("B")
             sSQL = "INSERT INTO " & sTempTable & "(NO_FAKTUR,TGL,JTGL,REF,RELASI,NRELASI,NETTO,BAYAR,LUNAS) " & vbCrLf
-            sSQL = sSQL & "SELECT T1.NO_FAKTUR,T1.TGL,T1.JTGL,T1.REF,T1.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,T1.NETTO,T1.BAYAR,CASE WHEN T1.BAYAR>=T1.NETTO THEN 'Y' ELSE 'N' END AS LUNAS FROM(" & vbCrLf
+            sSQL = sSQL & "SELECT T1.NO_FAKTUR,T1.TGL,T1.JTGL,T1.REF,T1.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,T1.NETTO,T1.BAYAR,CASE WHEN T1.BAYAR<=T1.NETTO THEN 'Y' ELSE 'N' END AS LUNAS FROM(" & vbCrLf
             ' Credit documents are negated so they reduce the receivable, and settlements from
-            ' TNOTAKREDITB are negated the same way.
+            ' TNOTAKREDITB are negated the same way, so a credit is settled once BAYAR<=NETTO.
             sSQL = sSQL & "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.PELANGGAN,A.NETTO,IFNULL(SUM(B.DK),0)*-1 AS BAYAR FROM(" & vbCrLf
             sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,NETTO*-1 AS NETTO FROM TRETURJUALA " & myWhere & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
@@ -112,7 +112,7 @@ Partial Public Class frmLapPiutangDagangDetil
             sSQL = sSQL & "GROUP BY A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.PELANGGAN,A.NETTO" & vbCrLf
             sSQL = sSQL & ") T1 " & vbCrLf
             sSQL = sSQL & "INNER JOIN MPELANGGAN ON T1.PELANGGAN=MPELANGGAN.KODE" & vbCrLf
-            sSQL = sSQL & "WHERE T1.NETTO>T1.BAYAR" & vbCrLf
+            sSQL = sSQL & "WHERE T1.NETTO<T1.BAYAR" & vbCrLf
             If Not bExecuteSQL(sSQL, True, False) Then
                 bValid = False
             End If
@@ -213,7 +213,7 @@ Partial Public Class frmLapPiutangDagangDetil
 
             CreateTemporaryTable("B")
             sSQL = "INSERT INTO " & sTempTable & "(NO_FAKTUR,TGL,JTGL,REF,RELASI,NRELASI,NETTO,BAYAR,LUNAS) " & vbCrLf
-            sSQL = sSQL & "SELECT T1.NO_FAKTUR,T1.TGL,T1.JTGL,T1.REF,T1.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,T1.NETTO,T1.BAYAR,CASE WHEN T1.BAYAR>=T1.NETTO THEN 'Y' ELSE 'N' END AS LUNAS FROM(" & vbCrLf
+            sSQL = sSQL & "SELECT T1.NO_FAKTUR,T1.TGL,T1.JTGL,T1.REF,T1.PELANGGAN AS RELASI,MPELANGGAN.NAMA AS NRELASI,T1.NETTO,T1.BAYAR,CASE WHEN T1.BAYAR<=T1.NETTO THEN 'Y' ELSE 'N' END AS LUNAS FROM(" & vbCrLf
             sSQL = sSQL & "SELECT A.NO_FAKTUR,A.TGL,A.JTGL,A.REF,A.PELANGGAN,A.NETTO,IFNULL(SUM(B.DK),0)*-1 AS BAYAR FROM(" & vbCrLf
             sSQL = sSQL & "SELECT NO_FAKTUR,TGL,JTGL,REF,PELANGGAN,NETTO*-1 AS NETTO FROM TRETURJUALA " & myWhere & vbCrLf
             sSQL = sSQL & "UNION ALL" & vbCrLf
