@@ -199,6 +199,23 @@ Public Class SalesTests
         Assert.That(ModuleProject.GetStock("SLS", "00001", "SG1"), [Is].EqualTo(dCharger - 1))
     End Sub
     <Test>
+    Public Sub SalesInvoiceLinesBuiltAgainFromItsSerialsLeaveAnotherInvoicesSerialOnItsLine()
+        ' A phone of its own, sold before on the earlier invoice and back in stock since.
+        Sql("INSERT INTO TPERSEDIAANAWALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT 'SAW-1',RECNUM,KLP,KODE,'S-IMEI-RL','2000010010' FROM TPERSEDIAANAWALB WHERE NO_FAKTUR='SAW-1' AND KODE='00002'")
+        ModuleProject.UpdateStatusAkhirSN("S-IMEI-RL")
+        Sql("INSERT INTO TJUALC(NO_FAKTUR,RECNUM_BARANG,KLP,KODE,SN,INPOS) SELECT NO_FAKTUR,RECNUM,KLP,KODE,'S-IMEI-RL','2001010010' FROM TJUALB WHERE NO_FAKTUR='SI-2000/01-000001' AND KODE='00002'")
+        Dim sLine As String = Value("SELECT RECNUM FROM TJUALB WHERE NO_FAKTUR='SI-2000/01-000001' AND KODE='00002'")
+        Dim f As frmPenjualan2 = NewInvoice("SC01")
+        AddSaleLine(f, "00002", 1, "S-IMEI-RL")
+        ' Shift+F4 with "Reset Tipe Barang" ticked builds the invoice's lines again from its serials.
+        dDialogs.OnDialog(Of frmNewSN)(Sub(sn)
+                                           sn.CheckEdit1.Checked = True
+                                           App.Click(sn.cmdClose)
+                                       End Sub)
+        App.Click(f.SimpleButton16)
+        Assert.That(Value("SELECT RECNUM_BARANG FROM TJUALC WHERE NO_FAKTUR='SI-2000/01-000001' AND SN='S-IMEI-RL'"), [Is].EqualTo(sLine), String.Join(" | ", dDialogs.Messages))
+    End Sub
+    <Test>
     Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesReceiptsOrALockExist()
         Dim f As frmPenjualan2 = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
         App.Click(f.cmdTambah)

@@ -232,8 +232,7 @@ Partial Public Class frmNewSN
                     End If
                 End If
                 If CheckEdit1.Checked Then
-                    ' Matched on SN alone, across all invoices.
-                    sSQL = "UPDATE TJUALC SET RECNUM_BARANG='" & EscapeSql(sRecnuMBARANG) & "' WHERE SN='" & EscapeSql(sSN) & "'"
+                    sSQL = "UPDATE TJUALC SET RECNUM_BARANG='" & EscapeSql(sRecnuMBARANG) & "' WHERE NO_FAKTUR='" & EscapeSql(txtNoFaktur.Text) & "' AND SN='" & EscapeSql(sSN) & "'"
                     Call ExecuteSQL(sSQL)
                 Else
                     Try
