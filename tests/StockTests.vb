@@ -312,6 +312,32 @@ Public Class StockTests
     End Sub
 
     <Test>
+    Public Sub TransferLinesBuiltAgainFromItsSerialsLeaveAnEarlierTransfersSerialOnItsLine()
+        SerialInStock("IMEITRF00002", "P2", "S1")
+        ' The serial went to S2 on an earlier note and has come back since.
+        Sql("INSERT INTO TTRANSFERGUDANGA (NO_NOTA,TGL,DR_GD,KE_GD,CABANG) VALUES ('TRF-OLD',NOW() - INTERVAL 1 DAY,'S1','S2','00')")
+        Sql("INSERT INTO TTRANSFERGUDANGB (NO_NOTA,KLP,KODE,NAMA,QTY,HARGA,TOTAL,TRACKING,INPOS) VALUES ('TRF-OLD','ST','P2','Phone P2',1,500,500,1,'ZZZZ')")
+        Sql("INSERT INTO TTRANSFERGUDANGC (NO_NOTA,RECNUM_BARANG,KLP,KODE,SN,DOE,INPOS) SELECT NO_NOTA,RECNUM,KLP,KODE,'IMEITRF00002',NOW(),'IMEITRF00002Y' FROM TTRANSFERGUDANGB WHERE NO_NOTA='TRF-OLD'")
+        Dim sLine As String = Value("TTRANSFERGUDANGB", "NO_NOTA='TRF-OLD'", "RECNUM")
+        Dim f As frmTransferAntarGudang = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)
+        App.Click(f.cmdTambah)
+        Dim sNota As String = f.txtNota.Text
+        App.TypeInto(f.txtDrGD, "S1")
+        App.TypeInto(f.txtKeGD, "S2")
+        App.PressKey(f.txtKeGD, Keys.Enter)
+        EnterSerials("IMEITRF00002")
+        App.Click(f.SimpleButton16)
+        ' Shift+F4 again with "Reset Tipe Barang" ticked builds the note's lines again from its serials.
+        d.OnDialog(Of frmNewSN)(Sub(sn) sn.BeginInvoke(Sub()
+                                                           sn.CheckEdit1.Checked = True
+                                                           sn.cmdClose.PerformClick()
+                                                       End Sub))
+        App.Click(f.SimpleButton16)
+        Assert.That(Value("TTRANSFERGUDANGC", "NO_NOTA='TRF-OLD'", "RECNUM_BARANG"), [Is].EqualTo(sLine), String.Join(" | ", d.Messages))
+        Assert.That(Value("TTRANSFERGUDANGC C INNER JOIN TTRANSFERGUDANGB B ON C.RECNUM_BARANG=B.RECNUM", "C.NO_NOTA='" & sNota & "' AND B.NO_NOTA=C.NO_NOTA", "COUNT(*)"), [Is].EqualTo("1"))
+    End Sub
+
+    <Test>
     Public Sub AFoundTransferGivesBackItsStockWhenItsLineAndNoteAreDeleted()
         QtyInStock("C6", "S2", 6)
         Dim f As frmTransferAntarGudang = DirectCast(App.OpenFromMenu("T2"), frmTransferAntarGudang)

@@ -307,7 +307,7 @@ Partial Public Class frmNewSN
                     End If
 
                     If CheckEdit1.Checked Then
-                        sSQL = "UPDATE TTRANSFERGUDANGC SET RECNUM_BARANG='" & EscapeSql(sRecnuMBARANG) & "' WHERE SN='" & EscapeSql(sSN) & "'"
+                        sSQL = "UPDATE TTRANSFERGUDANGC SET RECNUM_BARANG='" & EscapeSql(sRecnuMBARANG) & "' WHERE NO_NOTA='" & EscapeSql(txtNoFaktur.Text) & "' AND SN='" & EscapeSql(sSN) & "'"
                         Call ExecuteSQL(sSQL)
                     Else
                         Try
