@@ -165,8 +165,8 @@ Partial Public Class frmNewSN
                 bCtrl_F4 = True
             End If
 
-            ' CInt fails on an empty RECNUM. The outer Catch then ends the method before the
-            ' serial row and the status update are written.
+            ' CInt fails on an empty RECNUM. The outer Catch then shows the error and ends the
+            ' method before the serial row and the status update are written.
             Dim RECNUMBARANG As String = GetFieldValue("TPENGAJUANREFUNDBELIB", "NO_NOTA='" & sNota & "' AND FAKTUR='" & SqlText(NO_FAKTUR) & "'", "RECNUM", "").ToString
             Dim INPOS As String = GetINPOS(txtSerial.Text)
             sSQL = "INSERT INTO TPENGAJUANREFUNDBELIC(RECNUM_BARANG,NO_NOTA,KLP,KODE,SN,GD,DOE,INPOS) " & vbCrLf
@@ -184,6 +184,7 @@ Partial Public Class frmNewSN
             txtSerial.Text = ""
             txtSerial.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
