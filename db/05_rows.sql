@@ -6,6 +6,8 @@
 -- the value those checks set (HPP_PENJUALAN, HIDE_SUPP_LEVEL_SALES,
 -- FILL_SUPP_PERSEDIAAN_AKHIR and STARTUP 1, AD14 0, CEKDATABASE '0'); SP_HITUNGSTOCK and
 -- SP_QUERY are not 9, so the first start creates the program's procedures and views.
+-- ISHIFT_F4 is 1: GET_SHIFTF4 hands it out as the ID_F4 of the first line that Shift+F4
+-- adds, and every other line holds ID_F4 0.
 INSERT INTO MSYSTEM SET
   KODE_PERUSAHAAN              = '00',
   NAMA_PERUSAHAAN              = '',
@@ -117,7 +119,7 @@ INSERT INTO MSYSTEM SET
   BATAS_CETAK_FAKTUR           = 0,
   IJUAL                        = 0,
   AUTO1                        = 0,
-  ISHIFT_F4                    = 0,
+  ISHIFT_F4                    = 1,
   AD1                          = 0,
   AD2                          = 0,
   AD3                          = 0,

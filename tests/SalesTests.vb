@@ -214,6 +214,8 @@ Public Class SalesTests
                                        End Sub)
         App.Click(f.SimpleButton16)
         Assert.That(Value("SELECT RECNUM_BARANG FROM TJUALC WHERE NO_FAKTUR='SI-2000/01-000001' AND SN='S-IMEI-RL'"), [Is].EqualTo(sLine), String.Join(" | ", dDialogs.Messages))
+        ' The line that it builds is this invoice's own, also on the first Shift+F4 of a new install.
+        Assert.That(Value("SELECT B.NO_FAKTUR FROM TJUALC C INNER JOIN TJUALB B ON C.RECNUM_BARANG=B.RECNUM WHERE C.NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo(f.txtFaktur.Text))
     End Sub
     <Test>
     Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesReceiptsOrALockExist()
