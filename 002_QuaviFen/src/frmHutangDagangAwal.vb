@@ -245,7 +245,8 @@ Public Class frmHutangDagangAwal
     End Sub
 
     Private Sub frmHutangDagangAwal_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Releases the lock on whatever invoice is shown, whether or not this form took it.
+        ' UNLOCKED drops only the locks this user holds, so another user's lock on the shown
+        ' invoice stays.
         UNLOCKED(eJTrans.HutangDagang, txtFaktur.Text)
     End Sub
 
