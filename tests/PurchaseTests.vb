@@ -244,6 +244,27 @@ Public Class PurchaseTests
         Assert.That(Nilai("SELECT COUNT(*) FROM TBELIB WHERE NO_FAKTUR=@p0", p.txtFaktur.Text), [Is].EqualTo(0), "closing the authorization leaves the line out")
     End Sub
 
+    <Test>
+    Public Sub AnAuthorizationPastTheSuppliersLimitIsUsedUp()
+        ExecuteSQLParam("INSERT INTO MSUPPLIER (KODE,NAMA,AKTIF,TERM,HUTANG,KREDIT_LIMIT,BATAS_KREDIT) VALUES ('PF8','Supplier Otorisasi PF',1,30,1,100000,10000)")
+        ExecuteSQLParam("INSERT INTO THUTANGDAGANGAWAL (NO_FAKTUR,SUPP,TGL,JTGL,SALDO,CABANG) VALUES ('PF8-A1','PF8',CURDATE(),CURDATE(),90000,@p0)", ModulGlobal.sToko)
+        d.OnDialog(Of frmAuthorized)(Sub(a)
+                                         a.txtPassword.Text = "admin"
+                                         a.SimpleButton2.PerformClick()
+                                     End Sub)
+        For i = 1 To 2
+            Dim p = BarisBeli(d, "PF8", "PFA", Sub(sn)
+                                               End Sub)
+            Assert.That(Nilai("SELECT COUNT(*) FROM TBELIB WHERE NO_FAKTUR=@p0", p.txtFaktur.Text), [Is].EqualTo(1), String.Join(" | ", d.Messages))
+            App.Click(p.cmdSimpan)
+        Next
+        ' The authorization is used up: the next line past the limit asks again, and closing the box leaves it out.
+        d.OnDialog(Of frmAuthorized)(Sub(a) App.Click(a.SimpleButton1))
+        Dim q = BarisBeli(d, "PF8", "PFA", Sub(sn)
+                                           End Sub)
+        Assert.That(Nilai("SELECT COUNT(*) FROM TBELIB WHERE NO_FAKTUR=@p0", q.txtFaktur.Text), [Is].EqualTo(0), String.Join(" | ", d.Messages))
+    End Sub
+
     ''' <summary>A payment voucher: its header, then one line that pays part of an invoice from cash.</summary>
     Private Function Bayar(ByVal sFaktur As String, ByVal dBayar As Double) As frmPembayaran
         Dim p = Menu(Of frmPembayaran)("T12")

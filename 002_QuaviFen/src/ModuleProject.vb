@@ -219,6 +219,10 @@ Partial Module ModuleProject
                         ' Callers reject the line on True, so only a granted authorization lets it pass.
                         Return Not bAuthorized
 
+                    Else
+                        ' A carried authorization lets this check pass once and is used up.
+                        bAuthorized = False
+                        Return False
                     End If
                 Else
                     ' Users at an authorized level only see the warning.
