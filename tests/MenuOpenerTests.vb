@@ -82,6 +82,28 @@ Public Class MenuOpenerTests
         Assert.That(Nilai("SELECT SALDO FROM MONITOR_SALDO WHERE PERKIRAAN='11970000'"), [Is].EqualTo(-300000), String.Join(" | ", d.Messages))
     End Sub
     <Test>
+    Public Sub MonitorStoresAFractionalBalanceUnderACommaCulture()
+        ExecuteSQLParam("INSERT IGNORE INTO MPERKIRAAN (KODE,KET,TIPE,I_LEVEL,KEUANGAN,SALDO_NORMAL) VALUES ('11960000','Bank koma MO','1','4','0','0')")
+        ExecuteSQLParam("INSERT INTO TNERACASALDO (TGL,NOBUK,REF,PERKIRAAN,DEBET,KREDIT) VALUES (NOW(),'SA-MO2','','11960000',1000000,0)")
+        Dim f = Menu(Of frmMonitorSaldoEfektif)("BarButtonItem78")
+        ExecuteSQLParam("INSERT INTO MONITOR_SALDO (PERKIRAAN,KET,PLAFON) VALUES ('11960000','Bank koma MO',100000.5)")
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Try
+            ' SALDO REALTIME, then POSTING TERAKHIR: both store the balance less the limit.
+            For Each btn In {f.SimpleButton2, f.SimpleButton1}
+                ExecuteSQLParam("UPDATE MONITOR_SALDO SET SALDO=0 WHERE PERKIRAAN='11960000'")
+                f.RefreshGrid()
+                f.GridView6.FocusedRowHandle = Enumerable.Range(0, f.GridView6.RowCount).First(Function(i) f.GridView6.GetRowCellValue(i, "PERKIRAAN").ToString = "11960000")
+                App.PressKey(f.grdGrid.Controls.OfType(Of DataGridView)().First(), Keys.F9)
+                App.Click(btn)
+                Assert.That(Nilai("SELECT SALDO FROM MONITOR_SALDO WHERE PERKIRAAN='11960000'"), [Is].EqualTo(899999.5), btn.Name & " " & String.Join(" | ", d.Messages))
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        End Try
+    End Sub
+    <Test>
     Public Sub UploadKeepsTheFractionOfAnAmountUnderACommaCulture()
         Dim sServer As String = TestSetup.DbName & "_sink"
         TestSetup.CreateDatabase(sServer)

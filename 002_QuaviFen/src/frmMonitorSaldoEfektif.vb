@@ -555,10 +555,10 @@ Public Class frmMonitorSaldoEfektif
         Dim PLAFON As Double = CType(GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "PLAFON"), Double)
         Dim SALDO_EFEKTIF As Double = HitungSaldoEfektif(PERKIRAAN)
 
-        ' Subtraction binds tighter than &, so SALDO_EFEKTIF - PLAFON is computed before it is
-        ' joined into the SQL. Example: a balance of 12,000,000 and a limit of 5,000,000 store
-        ' 7,000,000.
-        sSQL = "UPDATE MONITOR_SALDO SET SALDO=" & SALDO_EFEKTIF - PLAFON & " WHERE RECNUM='" & MySqlHelper.EscapeString(GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "RECNUM").ToString) & "' "
+        ' SALDO_EFEKTIF - PLAFON is joined into the SQL in invariant figures, so a fraction
+        ' keeps its decimal point on any machine. Example: a balance of 12,000,000 and a limit
+        ' of 5,000,000 store 7,000,000.
+        sSQL = "UPDATE MONITOR_SALDO SET SALDO=" & (SALDO_EFEKTIF - PLAFON).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & MySqlHelper.EscapeString(GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "RECNUM").ToString) & "' "
         ExecuteSQL(sSQL)
         RefreshGrid()
         Me.GroupControl1.Visible = False
@@ -638,7 +638,7 @@ Public Class frmMonitorSaldoEfektif
         ' 11,500,000. PLAFON is subtracted in the UPDATE below.
         saldo_efektif = SALDO + SALDO1 + SALDO2 + SALDO3 + SALDO4
 
-        sSQL = "UPDATE MONITOR_SALDO SET SALDO=" & saldo_efektif - PLAFON & " WHERE RECNUM='" & MySqlHelper.EscapeString(GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "RECNUM").ToString) & "' "
+        sSQL = "UPDATE MONITOR_SALDO SET SALDO=" & (saldo_efektif - PLAFON).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE RECNUM='" & MySqlHelper.EscapeString(GridView6.GetRowCellValue(GridView6.FocusedRowHandle, "RECNUM").ToString) & "' "
         ExecuteSQL(sSQL)
         RefreshGrid()
         Me.GroupControl1.Visible = False
