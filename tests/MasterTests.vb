@@ -1112,6 +1112,32 @@ Public Class MasterTests
     End Sub
 
     <Test>
+    Public Sub BarangDenganHargaPecahanDisimpanDanDiubahDiMesinKomaDesimal()
+        CELLULAR.ExecuteSQL("INSERT IGNORE INTO MSATUAN(KODE,NAMA) VALUES('UNT','UNIT')")
+        CELLULAR.ExecuteSQL("INSERT INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('919','AKS.919.','AKSESORIS KOMA','UNT',2,'2')")
+        Dim f = Menu(Of frMBARANG)("M4")
+        Dim ciStart = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("id-ID")
+        Try
+            f.cmdTambah.PerformClick()
+            Cari(Sub() App.PressKey(f.txtKlp, Keys.F1), "KODE2", "919")
+            f.txtNama.Text = "TEMPERED GLASS KOMA"
+            f.txtPN.Text = "PN-KOMA"
+            f.txtHJual.Value = 45000.5D
+            f.txtDisc.Value = 2.5D
+            f.cmdSimpan.PerformClick()
+            Assert.That(Nilai("MBARANG", "KLP='919' AND KODE='00001'", "CONCAT(HJUAL,'|',DISC)"), [Is].EqualTo("45000.5|2.5"), String.Join(" | ", dlg.Messages))
+            CariBarang(f, "GLASS KOMA")
+            f.cmdUbah.PerformClick()
+            f.txtHJual.Value = 46000.25D
+            f.cmdSimpan.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciStart
+        End Try
+        Assert.That(Nilai("MBARANG", "KLP='919' AND KODE='00001'", "CONCAT(HJUAL,'|',DISC)"), [Is].EqualTo("46000.25|2.5"), String.Join(" | ", dlg.Messages))
+    End Sub
+
+    <Test>
     Public Sub BarangDenganPetikDiKodeDanNamaDisimpanDicariDanDiubahNamanyaSampaiKeTransaksi()
         ExecuteSQLParam("INSERT INTO MSATUAN(KODE,NAMA) VALUES(@p0,'UNIT PETIK')", "U'T")
         CELLULAR.ExecuteSQL("INSERT IGNORE INTO MKLPBARANG(KODE,INISIAL,NAMA,SATUAN,SUB_INDEX,TRACKING) VALUES('901','HP.901.','HANDPHONE B','UNT',2,'1')")

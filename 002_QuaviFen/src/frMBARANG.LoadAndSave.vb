@@ -93,14 +93,14 @@ Partial Public Class frMBARANG
                 " MBARANG(KLP,KODE,NAMA,PN,TRACKING,SATUAN,BELI,JUAL,MIN_JUAL,MIN_STOCK,MAX_STOCK,KET,BARCODE,HBELI,HJUAL,HJUAL2,HJUAL3,HJUAL4,AKTIF,JMARKUP,MARKUP,POIN,JDISC,DISC)" & _
                 " VALUES(@p0,@p1,@p2,@p3," & _
                 txtTracking.SelectedIndex + 1 & _
-                ",@p4," & txtStdBeli.Value & "," & txtStdJual.Value & "," & _
-                txtMinJual.Value & "," & txtMinStock.Value & "," & txtMaxStock.Value & ",@p5,@p6," & _
-                txtHBeli.Value & "," & _
-                IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "2", txtHGrosir.Value, txtHJual.Value) & "," & _
-                IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1", txtHEceran.Value, txtHJual2.Value) & "," & _
-                txtHJual3.Value & "," & _
-                txtHJual4.Value & ",1,'" & _
-                rbMarkUp.SelectedIndex & "'," & txtMarkUp.Value & "," & txtPoin.Value & ",'" & rbDisc.SelectedIndex & "','" & txtDisc.Value & "')"
+                ",@p4," & txtStdBeli.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtStdJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                txtMinJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtMinStock.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtMaxStock.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",@p5,@p6," & _
+                txtHBeli.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                CDec(IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "2", txtHGrosir.Value, txtHJual.Value)).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                CDec(IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1", txtHEceran.Value, txtHJual2.Value)).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                txtHJual3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                txtHJual4.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",1,'" & _
+                rbMarkUp.SelectedIndex & "'," & txtMarkUp.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & txtPoin.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & rbDisc.SelectedIndex & "','" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "')"
                 ExecuteSQLParam(sSQL, txtKlp.Text, txtKode.Text, txtNama.Text.Replace("'", "`"), txtPN.Text.Replace("'", "`"), txtStn.Text, txtKet.Text.Replace("'", "`"), txtBarcode.Text)
             Else
                 sSQL = "UPDATE MBARANG SET KLP=@p0" & _
@@ -108,29 +108,29 @@ Partial Public Class frMBARANG
                 ",PN=@p3" & _
                 ",TRACKING=" & txtTracking.SelectedIndex + 1 & _
                 ",SATUAN=@p4" & _
-                ",BELI=" & txtStdBeli.Value & _
-                ",JUAL=" & txtStdJual.Value & _
-                ",MIN_JUAL=" & txtMinJual.Value & _
-                ",MIN_STOCK=" & txtMinStock.Value & _
-                ",MAX_STOCK=" & txtMaxStock.Value & _
+                ",BELI=" & txtStdBeli.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",JUAL=" & txtStdJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",MIN_JUAL=" & txtMinJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",MIN_STOCK=" & txtMinStock.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",MAX_STOCK=" & txtMaxStock.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                 ",KET=@p5" & _
                 ",BARCODE=@p6" & _
-                ",HBELI=" & txtHBeli.Value & _
-                ",HJUAL=" & IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "2", txtHGrosir.Value, txtHJual.Value) & _
-                ",HJUAL2=" & IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1", txtHEceran.Value, txtHJual2.Value) & _
-                ",HJUAL3=" & txtHJual3.Value & _
-                ",HJUAL4=" & txtHJual4.Value & _
+                ",HBELI=" & txtHBeli.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",HJUAL=" & CDec(IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "2", txtHGrosir.Value, txtHJual.Value)).ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",HJUAL2=" & CDec(IIf(GetFieldValue("MSYSTEM", "", "LEVEL_HARGA_JUAL", "").ToString = "1", txtHEceran.Value, txtHJual2.Value)).ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",HJUAL3=" & txtHJual3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",HJUAL4=" & txtHJual4.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                 ",AKTIF=" & IIf(chkAktif.Checked = True, 1, 0) & _
                 ",JMARKUP='" & rbMarkUp.SelectedIndex & _
-                "',MARKUP=" & txtMarkUp.Value & _
-                ",POIN=" & txtPoin.Value & _
+                "',MARKUP=" & txtMarkUp.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                ",POIN=" & txtPoin.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                 ",JDISC='" & rbDisc.SelectedIndex & _
-                "',DISC='" & txtDisc.Value & _
+                "',DISC='" & txtDisc.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                 "' WHERE KLP=@p0" & _
                 " AND KODE=@p1"
                 ExecuteSQLParam(sSQL, txtKlp.Text, txtKode.Text, txtNama.Text.Replace("'", "`"), txtPN.Text.Replace("'", "`"), txtStn.Text, txtKet.Text.Replace("'", "`"), txtBarcode.Text)
 
-                sSQL = "UPDATE MBARCODE SET HARGA=" & txtHJual.Value & " WHERE BARCODE=@p0"
+                sSQL = "UPDATE MBARCODE SET HARGA=" & txtHJual.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE BARCODE=@p0"
                 ExecuteSQLParam(sSQL, txtBarcode.Text)
 
                 ExecuteSQLParam("UPDATE TPERSEDIAANAWALB SET NAMA=@p0 WHERE KLP=@p1 AND KODE=@p2", txtNama.Text.Replace("'", "`"), txtKlp.Text, txtKode.Text)
