@@ -218,6 +218,26 @@ Public Class SalesTests
         Assert.That(Value("SELECT B.NO_FAKTUR FROM TJUALC C INNER JOIN TJUALB B ON C.RECNUM_BARANG=B.RECNUM WHERE C.NO_FAKTUR='" & f.txtFaktur.Text & "'"), [Is].EqualTo(f.txtFaktur.Text))
     End Sub
     <Test>
+    Public Sub SalesInvoiceOpenedAgainShowsAndKeepsItsDiscountPercent()
+        ' An item of its own, so that the chargers' costs stay as the other tests count them.
+        Sql("INSERT INTO MBARANG(KLP,KODE,NAMA,PN,BARCODE,TRACKING,SATUAN,HJUAL,HJUAL2,HJUAL3,MIN_JUAL,AKTIF) VALUES('SLS','00005','Kabel Data','KD-1','899005','2','PCS',50000,50000,50000,0,1)")
+        Sql("INSERT INTO TPERSEDIAANAWALB(NO_FAKTUR,KLP,KODE,TRACKING,NAMA,GD,QTY,HARGA,TOTAL,SISA_T2,INPOS) VALUES('SAW-1','SLS','00005',2,'Kabel Data','SG1',1,20000,20000,1,'2000010005')")
+        Sql("CALL sp_HitungStock('00','SLS','00005')")
+        Dim f As frmPenjualan2 = NewInvoice("SC01")
+        Dim sFaktur As String = f.txtFaktur.Text
+        AddSaleLine(f, "00005", 1)
+        App.TypeInto(f.txtDiscPersen, "10")
+        App.Click(f.cmdSimpan)
+        f.Close()
+        f = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
+        App.Click(f.cmdPrev)
+        Assert.That(f.txtFaktur.Text, [Is].EqualTo(sFaktur))
+        Assert.That({f.txtDiscPersen.Value, f.txtDisc.Value}, [Is].EqualTo({10D, 5000D}))
+        App.Click(f.cmdUbah)
+        App.Click(f.cmdSimpan)
+        Assert.That(Value("SELECT CONCAT(DISC_PERSEN,'/',DISC,'/',NETTO) FROM TJUALA WHERE NO_FAKTUR='" & sFaktur & "'"), [Is].EqualTo("10/5000/45000"), String.Join(" | ", dDialogs.Messages))
+    End Sub
+    <Test>
     Public Sub SalesInvoiceRefusesNoCustomerShortStockAndChangesOnceLinesReceiptsOrALockExist()
         Dim f As frmPenjualan2 = DirectCast(App.OpenFromMenu("T5"), frmPenjualan2)
         App.Click(f.cmdTambah)

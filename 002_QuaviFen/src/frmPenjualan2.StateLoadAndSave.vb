@@ -110,7 +110,7 @@ Partial Public Class frmPenjualan2
                 txtPelanggan.Text = rsTmp.Tables("TJUALA").Rows(0).Item("PELANGGAN").ToString
                 txtSalesman.Text = rsTmp.Tables("TJUALA").Rows(0).Item("SALESMAN").ToString
                 txtKet.Text = rsTmp.Tables("TJUALA").Rows(0).Item("KET").ToString
-                txtDiscPersen.Value = CDbl(rsTmp.Tables("TJUALA").Rows(0).Item("DISC"))
+                txtDiscPersen.Value = CDbl(rsTmp.Tables("TJUALA").Rows(0).Item("DISC_PERSEN"))
                 txtDisc.Value = CDbl(rsTmp.Tables("TJUALA").Rows(0).Item("DISC"))
                 txtOngkos.Value = CDbl(rsTmp.Tables("TJUALA").Rows(0).Item("ONGKOS"))
                 txtPpnPersen.Value = CDbl(rsTmp.Tables("TJUALA").Rows(0).Item("PPN"))
